@@ -1,0 +1,317 @@
+Partial Public Class RecordEntryForm4
+    Inherits System.Windows.Forms.Form
+
+    Private _primaryFilter As String
+    Private _categoryFilter As String
+    Friend RecordIdLabel As System.Windows.Forms.Label
+    Friend NewButton As System.Windows.Forms.Button
+    Friend PrimaryLookup As DevExpress.XtraEditors.LookUpEdit
+    Friend NoteLookup As DevExpress.XtraEditors.LookUpEdit
+
+    Private Sub HandleDetailTabKey(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs)
+        If e.KeyCode = Keys.Tab Then
+            Dim isLastRow As Boolean = _detailGridView.FocusedRowHandle = _detailGridView.DataRowCount - 1
+            If _detailGridView.FocusedColumn.VisibleIndex = _detailGridView.VisibleColumns.Count - 1 And isLastRow Then
+                e.Handled = True
+                SaveButton.Focus()
+            End If
+        End If
+    End Sub
+
+    Private Sub OnF2RenameColumn(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs)
+        If e.KeyCode = Keys.F2 Then
+            Me.MainGridView.FocusedColumn.Caption = InputBox("New Uom :", "Master Barang", Me.MainGridView.FocusedColumn.FieldName, -1, -1)
+        End If
+    End Sub
+
+    Private Sub OnFocusedColumnChanged(ByVal sender As Object, ByVal e As DevExpress.XtraGrid.Views.Base.FocusedColumnChangedEventArgs)
+        Try
+            If e.FocusedColumn.Name = "MdnCode" Then
+                System.Windows.Forms.SendKeys.Send("")
+            End If
+        Catch ex As Exception
+        End Try
+    End Sub
+
+    Private Sub OnCellValueChanged2(ByVal sender As Object, ByVal e As DevExpress.XtraGrid.Views.Base.CellValueChangedEventArgs)
+        _hasChanges = True
+    End Sub
+
+    Private Sub OnCellValueChanged22(ByVal sender As Object, ByVal e As DevExpress.XtraGrid.Views.Base.CellValueChangedEventArgs)
+        _hasChanges = True
+    End Sub
+
+    Private Sub OnCellValueChanged3(ByVal sender As Object, ByVal e As DevExpress.XtraGrid.Views.Base.CellValueChangedEventArgs)
+        _hasChanges = True
+    End Sub
+
+    Private Sub OnSaveClick3(ByVal sender As System.Object, ByVal e As System.EventArgs)
+        If ChoiceBox05.SelectedIndex = -1 Then
+            MsgBox("Silahkan pilih salah satu Type !", MsgBoxStyle.Information)
+            ChoiceBox05.Focus()
+            Return
+        End If
+        If ChoiceBox04.SelectedIndex = -1 Then
+            MsgBox("Silahkan pilih salah satu Category !", MsgBoxStyle.Information)
+            ChoiceBox04.Focus()
+            Return
+        End If
+        If Val(InputBox28.Text) = 0 Then
+            MsgBox("Data Products belum diisi !", MsgBoxStyle.Information)
+            InputBox28.Focus()
+            Return
+        End If
+
+        Dim statz As String = ""
+        statz = " AND yo.modul='" & Format(AppSettings.bvyz, AppSettings.bwjk) & "' AND ( yo.Keterangan LIKE '%" & Format(AppSettings.bvza, AppSettings.bwjk) & "%'"
+
+        Dim jjg As Integer = 0
+
+        _sqlText = "SELECT count(*) AS AdaData FROM products_product WHERE  BrgName='" & _codeLength & "' " & statz & " AND  productsId !=" & AppSettings.bvzq
+        jjg = CInt(DbHelper.byob(_sqlText))
+
+        SaveRecord(_codeLength, CInt(ChoiceBox05.SelectedValue), CInt(ChoiceBox04.SelectedValue), jjg, CInt(Val(RecordIdLabel.Text)), Format(DatePicker11.Value, AppSettings.bwjh))
+
+        MsgBox("Tambah Barang Sukses ", MsgBoxStyle.Information)
+        If ChoiceBox05.SelectedValue = AppSettings.bwjv AndAlso UCase(AppSettings.bwju) = "E" Then
+            AppSettings.bvyo = ""
+            MyServices2.Forms.cisj.ShowDialog()
+        End If
+
+        InputBox28.Clear()
+        InputBox27.Clear()
+        If UCase(AppSettings.bwjt) = "E" Then
+            If MsgBox("Maintain another one?", MsgBoxStyle.YesNo) = MsgBoxResult.Yes Then
+                RunReport(AppSettings.DefaultFilter, CInt(Val(RecordIdLabel.Text)))
+                LoadRecordDetails()
+                InputBox28.Focus()
+            Else
+                RunReport(AppSettings.DefaultFilter, CInt(Val(RecordIdLabel.Text)))
+                ResetFields()
+                NewButton.Focus()
+            End If
+        Else
+            RunReport(AppSettings.DefaultFilter, CInt(Val(RecordIdLabel.Text)))
+            ResetFields()
+            NewButton.Focus()
+        End If
+    End Sub
+
+    Private Sub OnFormClosing3(ByVal sender As System.Object, ByVal e As System.ComponentModel.CancelEventArgs)
+        If IsDuplicateRecord() Then
+            MsgBox("Detail on edit Products not complete", MsgBoxStyle.Critical)
+            InputBox17.Focus()
+        End If
+    End Sub
+
+    Private Sub OnShowFilterDialog(ByVal sender As System.Object, ByVal e As System.EventArgs)
+        If Val(RecordIdLabel.Text) > 0 Then
+            Dim pointX As Integer = (MyBase.Location.X / 2) + 400
+            Dim pointY As Integer = (MyBase.Location.Y / 2) + 120
+            Dim positifPoint As New Point(pointX, pointY)
+            AppSettings.bvys = "57"
+            MyServices2.Forms.cisy.ShowDialog()
+        End If
+    End Sub
+
+    Private Sub OnShowSortDialog(ByVal sender As System.Object, ByVal e As System.EventArgs)
+        If Val(RecordIdLabel.Text) > 0 Then
+            Dim pointX As Integer = (MyBase.Location.X / 2) + 400
+            Dim pointY As Integer = (MyBase.Location.Y / 2) + 120
+            Dim positifPoint As New Point(pointX, pointY)
+            AppSettings.bvyv = "5A"
+            MyServices2.Forms.cisx.ShowDialog()
+        End If
+    End Sub
+
+    Private Sub OnShowExportDialog(ByVal sender As System.Object, ByVal e As System.EventArgs)
+        If Val(RecordIdLabel.Text) > 0 Then
+            Dim pointX As Integer = (MyBase.Location.X / 2) + 400
+            Dim pointY As Integer = (MyBase.Location.Y / 2) + 120
+            Dim positifPoint As New Point(pointX, pointY)
+            AppSettings.currentMode = "54"
+            MyServices2.Forms.cisw.ShowDialog()
+        End If
+    End Sub
+
+    Private Sub OnRefreshKeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs)
+        If e.KeyCode = Keys.F5 Then
+            Select Case True
+                Case sender Is ChoiceBox03
+                    LoadDistricts()
+                Case sender Is ChoiceBox05
+                Case sender Is ChoiceBox04
+                    LoadCities("")
+            End Select
+        End If
+    End Sub
+
+    Private Sub OnSearchButtonPressed(ByVal sender As Object, ByVal e As DevExpress.XtraEditors.Controls.ButtonPressedEventArgs)
+        AppSettings.bvyx = "53"
+        MyServices2.Forms.cisd.ShowDialog()
+    End Sub
+
+    Private Sub OnAddFirstButtonPressed(ByVal sender As Object, ByVal e As DevExpress.XtraEditors.Controls.ButtonPressedEventArgs)
+        If e.Button.Index = 1 Then
+            MyServices2.Forms.LabelSetB.Close()
+            AppSettings.bwam = True
+            AppSettings.bwao = "1"
+            MyServices2.Forms.LabelSetB.bnwx.Text = _primaryFilter
+            MyServices2.Forms.LabelSetB.ShowDialog()
+            MyServices2.Forms.LabelSetB.bnwy.Focus()
+
+            InitLookUpFull(PrimaryLookup, "MySELECT tipe from groups_user where fullname='Administrator'", "tipe")
+            _sqlText = "SELECT modul from groups_user where type='MASTER'" & _
+            " AND GroupId=" & AppSettings.bvzq
+            PrimaryLookup.EditValue = DbHelper.byob(_sqlText)
+        End If
+    End Sub
+
+    Private Sub OnAddSecondButtonPressed(ByVal sender As Object, ByVal e As DevExpress.XtraEditors.Controls.ButtonPressedEventArgs)
+        If e.Button.Index = 2 Then
+            MyServices2.Forms.cirn.Close()
+            AppSettings.bwam = True
+            AppSettings.bwao = "2"
+            MyServices2.Forms.cirn.ajmy.Text = _codeFilter
+            MyServices2.Forms.cirn.ShowDialog()
+            MyServices2.Forms.cirn.ajmi.Focus()
+            InitLookUpOptional(SelectionLookup06, "" & AppSettings.bvzq & "", "")
+            _sqlText = "SELECT modul from groups_user where type='PRODUK-SC'" & _
+            " AND GroupId=" & AppSettings.bvzq
+            SelectionLookup06.EditValue = DbHelper.byob(_sqlText)
+        End If
+    End Sub
+
+    Private Sub OnEditSecondButtonPressed(ByVal sender As Object, ByVal e As DevExpress.XtraEditors.Controls.ButtonPressedEventArgs)
+        If e.Button.Index = 2 Then
+            MyServices2.Forms.cirn.Close()
+            AppSettings.bwam = True
+            AppSettings.bwao = "4"
+            MyServices2.Forms.cirn.ajmy.Text = _certificateNumber
+            MyServices2.Forms.cirn.ShowDialog()
+            MyServices2.Forms.cirn.ajmi.Focus()
+            InitLookUpOptional(ColorLookup, "" & AppSettings.bvzq & "", "")
+            _sqlText = "SELECT modul from groups_user where type='PRODUK-SC'" & _
+            " AND GroupId=" & AppSettings.bvzq
+            ColorLookup.EditValue = DbHelper.byob(_sqlText)
+        End If
+    End Sub
+
+    Private Sub OnEditFirstButtonPressed(ByVal sender As Object, ByVal e As DevExpress.XtraEditors.Controls.ButtonPressedEventArgs)
+        If e.Button.Index = 1 Then
+            MyServices2.Forms.LabelSetD.Close()
+            AppSettings.bwam = True
+            AppSettings.bwao = "3"
+            MyServices2.Forms.LabelSetD.arjy.Text = _noteFilter
+            MyServices2.Forms.LabelSetD.ShowDialog()
+            MyServices2.Forms.LabelSetD.arji.Focus()
+            InitLookUpBasic(NoteLookup, "" & AppSettings.bvzq & "", "")
+            _sqlText = "SELECT modul from groups_user where type='PRODUK-SC'" & _
+            " AND GroupId=" & AppSettings.bvzq
+            NoteLookup.EditValue = DbHelper.byob(_sqlText)
+        End If
+    End Sub
+
+    Private Sub OnEditThirdButtonPressed(ByVal sender As Object, ByVal e As DevExpress.XtraEditors.Controls.ButtonPressedEventArgs)
+        If e.Button.Index = 1 Then
+            MyServices2.Forms.cirn.Close()
+            AppSettings.bwam = True
+            AppSettings.bwao = "5"
+            MyServices2.Forms.cirn.ajmy.Text = _categoryFilter
+            MyServices2.Forms.cirn.ShowDialog()
+            MyServices2.Forms.cirn.ajmi.Focus()
+            InitLookUpOptional(CategoryLookUp, "" & AppSettings.bvzq & "", "")
+            _sqlText = "SELECT modul from groups_user where type='PRODUK-SC'" & _
+            " AND GroupId=" & AppSettings.bvzq
+            CategoryLookUp.EditValue = DbHelper.byob(_sqlText)
+        End If
+    End Sub
+
+    Private Sub OnDeleteButtonPressed(ByVal sender As Object, ByVal e As DevExpress.XtraEditors.Controls.ButtonPressedEventArgs)
+        If e.Button.Index = 1 Then
+            MyServices2.Forms.LabelSetC.Close()
+            AppSettings.bwam = True
+            AppSettings.bwao = "6"
+            MyServices2.Forms.LabelSetC.blrt.Text = _billingCode
+            MyServices2.Forms.LabelSetC.ShowDialog()
+            MyServices2.Forms.LabelSetC.blrd.Focus()
+            InitLookUpOptional(AccountLookup, "SELECT FullName FROM groups_user WHERE tipe='Administrator' ORDER BY fullname ASC", "Fullname")
+            _sqlText = "" & AppSettings.bvzq
+            AccountLookup.EditValue = DbHelper.byob(_sqlText)
+        End If
+    End Sub
+
+    Private Sub OnApproveClick(ByVal sender As System.Object, ByVal e As System.EventArgs)
+        If MainGridView.SelectedRowsCount = 1 AndAlso MainGridView.GetFocusedRowCellValue("MdnCode") = Val(RecordIdLabel.Text) Then
+            _sqlText = "SELECT * FROM JurnalUmum WHERE JurnalUmumId =" & Val(RecordIdLabel.Text)
+            Dim result As Object = DbHelper.byob(_sqlText)
+            If result = 0 Then
+                If MsgBox("Hapus Akun  ", MsgBoxStyle.YesNo) = MsgBoxResult.Yes Then
+                    AppSettings.bwld = True
+                    AppSettings.bvyy = "27"
+                    MyServices2.Forms.ciut.ShowDialog()
+                End If
+            ElseIf result >= 1 Then
+                MsgBox("Data tidak dapat diDELETE", MsgBoxStyle.Information)
+            End If
+        End If
+    End Sub
+
+    Private Sub OnPostClick(ByVal sender As System.Object, ByVal e As System.EventArgs)
+        _sqlText = "" & Val(RecordIdLabel.Text)
+        Dim result As Object = DbHelper.byob(_sqlText)
+        If result = 0 Then
+            _sqlText = "" & PrimaryLookup.EditValue & ""
+            If DbHelper.byob(_sqlText) = 1 Then
+                _sqlText = "" & PrimaryLookup.EditValue & ""
+                Dim postCount As Integer = CInt(DbHelper.byob(_sqlText))
+                If MsgBox("" & postCount & "", MsgBoxStyle.YesNo) = MsgBoxResult.Yes Then
+                    _sqlText = "" & postCount & "" & Val(RecordIdLabel.Text)
+                    DbHelper.bynx(_sqlText)
+                End If
+            End If
+        ElseIf result > 0 Then
+            MsgBox("", MsgBoxStyle.Information)
+        End If
+    End Sub
+
+    Private Sub OnRejectClick(ByVal sender As System.Object, ByVal e As System.EventArgs)
+        If MainGridView.SelectedRowsCount = 1 AndAlso MainGridView.GetFocusedRowCellValue("MdnCode") = Val(RecordIdLabel.Text) Then
+            _sqlText = "" & Val(RecordIdLabel.Text)
+            Dim result As Object = DbHelper.byob(_sqlText)
+            If result = 0 Then
+                MsgBox("", MsgBoxStyle.Information)
+            ElseIf result > 0 Then
+                If Not IsDBNull(MainGridView.GetFocusedRowCellValue("")) Then
+                    MsgBox("", MsgBoxStyle.Information)
+                    If MsgBox("", MsgBoxStyle.YesNo) = MsgBoxResult.Yes Then
+                        AppSettings.bwld = False
+                        AppSettings.bvyy = "1"
+                        MyServices2.Forms.ciut.ShowDialog()
+                    End If
+                Else
+                    AppSettings.bwld = False
+                    AppSettings.bvyy = "53"
+                    MyServices2.Forms.ciut.ShowDialog()
+                End If
+            End If
+        End If
+    End Sub
+
+    Private Sub OnDelayedRefresh(ByVal sender As Object, ByVal e As System.EventArgs)
+        Dim popup As New ActiveEditorPopup()
+        popup.GridView = TryCast(sender, DevExpress.XtraGrid.Views.Grid.GridView)
+        popup.GridView.GridControl.BeginInvoke(New MethodInvoker(AddressOf popup.ShowPopupForActiveEditor))
+    End Sub
+
+    Private Sub OnRowIndicatorCustomDraw(ByVal sender As Object, ByVal e As DevExpress.XtraGrid.Views.Grid.RowIndicatorCustomDrawEventArgs)
+        If e.Info.IsRowIndicator Then
+            e.Info.DisplayText = CStr(e.RowHandle + 1)
+        End If
+    End Sub
+
+    Private Sub RefreshNotesText(ByVal sender As Object, ByVal e As System.ComponentModel.CancelEventArgs)
+        _sqlText = "" & Trim(SelectionLookup11.Text).Replace("'", "''") & "" & Format(AppSettings.bvyz, AppSettings.bwjk) & "" & Format(AppSettings.bvza, AppSettings.bwjk) & "" & AppSettings.bvzq
+        CodePrefixBox.Text = DbHelper.byob(_sqlText)
+    End Sub
+End Class

@@ -1,0 +1,122 @@
+Partial Public Class ReportForm
+    Inherits System.Windows.Forms.Form
+
+    Public Sub GenerateReport2()
+        Dim lineCount, pageNumber As Integer
+        Dim printHeader As Boolean
+        Dim fileNumber As Integer
+        Dim reportPath As String
+        Dim totalColumn1 As Double
+        Dim totalColumn2 As Double
+        Dim totalColumn3, totalColumn4 As Double
+        lineCount = 0
+        pageNumber = 0
+        printHeader = True
+        fileNumber = xmw()
+        reportPath = xmf(xmx(), "\CurrentReport.txt")
+        xmy(fileNumber, reportPath, OpenMode.Output, OpenAccess.Default, OpenShare.Default, -1)
+        xls(SourceDataSet12)
+        _commandText = xlj(New String() {"select * from Bank_Entrants b ", xmh(CategoryComboBox), " where b.order_date between ", xli(xlh(FromDatePicker), AppSettings.bwjk), " and ", xli(xlh(ToDatePicker), AppSettings.bwjk), " order by b.account_id, b.order_date"})
+        _queryExecutor.byoc(_commandText, SourceDataSet12)
+        Dim lastRowIndex As Integer = xlw(xlv(xlu(xlt(SourceDataSet12), 0))) - 1
+        For rowIndex As Integer = 0 To lastRowIndex
+            If printHeader = True Then
+                pageNumber += 1
+                xoe(fileNumber, Chr(18))
+                xoe(fileNumber, AppSettings.bwlj("", 166))
+                xoe(fileNumber, xne(xop(15), AppSettings.bwlj("PRISHJET E IMPORTUAR===>", 136), AppSettings.bwlk(xmf("DATE:", xlc(pageNumber)), 15, True)))
+                xoe(fileNumber, AppSettings.bwlj("", 166))
+                xoe(fileNumber, xne("", xmh(CategoryComboBox), "BORDERO NR.     : "))
+                xoe(fileNumber, "")
+                xoe(fileNumber, "")
+                xoe(fileNumber, xne("", AppSettings.bvzs, ""))
+                xoe(fileNumber, xld(" PER PERIDHEN E DATAVE ", xmh(FromDatePicker), " DERI ", xmh(ToDatePicker)))
+                xoe(fileNumber, "")
+                PrintLine(fileNumber, "" & Format(xpg().Date, AppSettings.bwjk))
+                PrintLine(fileNumber, StrDup(166, ""))
+                PrintLine(fileNumber, "")
+                PrintLine(fileNumber, "")
+                PrintLine(fileNumber, StrDup(166, ""))
+                PrintLine(fileNumber, "")
+                PrintLine(fileNumber, "")
+                PrintLine(fileNumber, StrDup(166, ""))
+                printHeader = False
+                lineCount = 16
+            End If
+            printHeader = False
+            If CategoryComboBox.Text = "" Then
+                If SourceDataSet12.Tables(0).Rows(rowIndex).Item("") = "" Then
+                    If SourceDataSet12.Tables(0).Rows(rowIndex).Item("") >= 891 Then
+                        PrintLine(fileNumber, AppSettings.bwlk(CStr(rowIndex + 1), 5, True) & "" & AppSettings.bwlk(CStr(SourceDataSet12.Tables(0).Rows(rowIndex).Item("")), 8, False) & "" & AppSettings.bwlk(CStr(SourceDataSet12.Tables(0).Rows(rowIndex).Item("")), 10, True) & "" & AppSettings.bwlk(Strings.Left(CStr(SourceDataSet12.Tables(0).Rows(rowIndex).Item("")), 40), 40, False) & "" & AppSettings.bwlk(Strings.Left(CStr(SourceDataSet12.Tables(0).Rows(rowIndex).Item("")), 26), 26, False) & Space(12) & AppSettings.bwlk(Format(Val(SourceDataSet12.Tables(0).Rows(rowIndex).Item("")), ""), 14, True) & "" & AppSettings.bwlk(Format(Val(SourceDataSet12.Tables(0).Rows(rowIndex).Item("")) + Val(SourceDataSet12.Tables(0).Rows(rowIndex).Item("")), ""), 12, True) & "" & AppSettings.bwlk(Format(Val(SourceDataSet12.Tables(0).Rows(rowIndex).Item("")) + Val(SourceDataSet12.Tables(0).Rows(rowIndex).Item("")), ""), 12, True) & "" & AppSettings.bwlk(Format(Val(SourceDataSet12.Tables(0).Rows(rowIndex).Item("")), ""), 12, True))
+                    Else
+                        PrintLine(fileNumber, AppSettings.bwlk(CStr(rowIndex + 1), 5, True) & "" & AppSettings.bwlk(CStr(SourceDataSet12.Tables(0).Rows(rowIndex).Item("")), 8, False) & "" & AppSettings.bwlk(CStr(SourceDataSet12.Tables(0).Rows(rowIndex).Item("")), 10, True) & "" & AppSettings.bwlk(Strings.Left(CStr(SourceDataSet12.Tables(0).Rows(rowIndex).Item("")), 40), 40, False) & "" & AppSettings.bwlk(Strings.Left(CStr(SourceDataSet12.Tables(0).Rows(rowIndex).Item("")), 26), 26, False) & Space(12) & AppSettings.bwlk(Format(Val(SourceDataSet12.Tables(0).Rows(rowIndex).Item("")), ""), 14, True) & "" & AppSettings.bwlk(Format(Val(SourceDataSet12.Tables(0).Rows(rowIndex).Item("")) + Val(SourceDataSet12.Tables(0).Rows(rowIndex).Item("")), ""), 12, True) & "" & AppSettings.bwlk(Format(Val(SourceDataSet12.Tables(0).Rows(rowIndex).Item("")) + Val(SourceDataSet12.Tables(0).Rows(rowIndex).Item("")), ""), 12, True) & "" & AppSettings.bwlk(Format(Val(SourceDataSet12.Tables(0).Rows(rowIndex).Item("")), ""), 12, True))
+                    End If
+                Else
+                    PrintLine(fileNumber, AppSettings.bwlk(CStr(rowIndex + 1), 5, True) & "" & AppSettings.bwlk(CStr(SourceDataSet12.Tables(0).Rows(rowIndex).Item("")), 8, False) & "" & AppSettings.bwlk(CStr(SourceDataSet12.Tables(0).Rows(rowIndex).Item("")), 10, True) & "" & AppSettings.bwlk(Strings.Left(CStr(SourceDataSet12.Tables(0).Rows(rowIndex).Item("")), 40), 40, False) & "" & AppSettings.bwlk(Strings.Left(CStr(SourceDataSet12.Tables(0).Rows(rowIndex).Item("")), 26), 26, False) & Space(12) & AppSettings.bwlk(Format(Val(SourceDataSet12.Tables(0).Rows(rowIndex).Item("")), ""), 14, True) & "" & AppSettings.bwlk(Format(Val(SourceDataSet12.Tables(0).Rows(rowIndex).Item("")) + Val(SourceDataSet12.Tables(0).Rows(rowIndex).Item("")), ""), 12, True) & "" & AppSettings.bwlk(Format(Val(SourceDataSet12.Tables(0).Rows(rowIndex).Item("")) + Val(SourceDataSet12.Tables(0).Rows(rowIndex).Item("")), ""), 12, True) & "" & AppSettings.bwlk(Format(Val(SourceDataSet12.Tables(0).Rows(rowIndex).Item("")), ""), 12, True))
+                End If
+            ElseIf SourceDataSet12.Tables(0).Rows(rowIndex).Item("") = "" Then
+                If SourceDataSet12.Tables(0).Rows(rowIndex).Item("") >= 891 Then
+                    PrintLine(fileNumber, AppSettings.bwlk(CStr(rowIndex + 1), 5, True) & "" & AppSettings.bwlk(CStr(SourceDataSet12.Tables(0).Rows(rowIndex).Item("")), 8, False) & "" & AppSettings.bwlk(CStr(SourceDataSet12.Tables(0).Rows(rowIndex).Item("")), 10, True) & "" & AppSettings.bwlk(Strings.Left(CStr(SourceDataSet12.Tables(0).Rows(rowIndex).Item("")), 40), 40, False) & "" & AppSettings.bwlk(Strings.Left(CStr(SourceDataSet12.Tables(0).Rows(rowIndex).Item("")), 26), 26, False) & Space(12) & AppSettings.bwlk(Format(Val(SourceDataSet12.Tables(0).Rows(rowIndex).Item("")), ""), 14, True) & "" & AppSettings.bwlk(Format(Val(SourceDataSet12.Tables(0).Rows(rowIndex).Item("")), ""), 12, True) & "" & AppSettings.bwlk(Format(Val(SourceDataSet12.Tables(0).Rows(rowIndex).Item("")), ""), 12, True) & "" & AppSettings.bwlk(Format(Val(SourceDataSet12.Tables(0).Rows(rowIndex).Item("")), ""), 12, True))
+                Else
+                    PrintLine(fileNumber, AppSettings.bwlk(CStr(rowIndex + 1), 5, True) & "" & AppSettings.bwlk(CStr(SourceDataSet12.Tables(0).Rows(rowIndex).Item("")), 8, False) & "" & AppSettings.bwlk(CStr(SourceDataSet12.Tables(0).Rows(rowIndex).Item("")), 10, True) & "" & AppSettings.bwlk(Strings.Left(CStr(SourceDataSet12.Tables(0).Rows(rowIndex).Item("")), 40), 40, False) & "" & AppSettings.bwlk(Strings.Left(CStr(SourceDataSet12.Tables(0).Rows(rowIndex).Item("")), 26), 26, False) & Space(12) & AppSettings.bwlk(Format(Val(SourceDataSet12.Tables(0).Rows(rowIndex).Item("")), ""), 14, True) & "" & AppSettings.bwlk(Format(Val(SourceDataSet12.Tables(0).Rows(rowIndex).Item("")), ""), 12, True) & "" & AppSettings.bwlk(Format(Val(SourceDataSet12.Tables(0).Rows(rowIndex).Item("")), ""), 12, True) & "" & AppSettings.bwlk(Format(Val(SourceDataSet12.Tables(0).Rows(rowIndex).Item("")), ""), 12, True))
+                End If
+            Else
+                PrintLine(fileNumber, AppSettings.bwlk(CStr(rowIndex + 1), 5, True) & "" & AppSettings.bwlk(CStr(SourceDataSet12.Tables(0).Rows(rowIndex).Item("")), 8, False) & "" & AppSettings.bwlk(CStr(SourceDataSet12.Tables(0).Rows(rowIndex).Item("")), 10, True) & "" & AppSettings.bwlk(Strings.Left(CStr(SourceDataSet12.Tables(0).Rows(rowIndex).Item("")), 40), 40, False) & "" & AppSettings.bwlk(Strings.Left(CStr(SourceDataSet12.Tables(0).Rows(rowIndex).Item("")), 26), 26, False) & Space(12) & AppSettings.bwlk(Format(Val(SourceDataSet12.Tables(0).Rows(rowIndex).Item("")), ""), 14, True) & "" & AppSettings.bwlk(Format(Val(SourceDataSet12.Tables(0).Rows(rowIndex).Item("")), ""), 12, True) & "" & AppSettings.bwlk(Format(Val(SourceDataSet12.Tables(0).Rows(rowIndex).Item("")), ""), 12, True) & "" & AppSettings.bwlk(Format(Val(SourceDataSet12.Tables(0).Rows(rowIndex).Item("")), ""), 12, True))
+            End If
+            lineCount += 1
+            If CategoryComboBox.Text = "" Then
+                If SourceDataSet12.Tables(0).Rows(rowIndex).Item("") <> "" Then
+                    totalColumn1 = totalColumn1 + Val(SourceDataSet12.Tables(0).Rows(rowIndex).Item(""))
+                Else
+                    If SourceDataSet12.Tables(0).Rows(rowIndex).Item("") >= 891 Then
+                        totalColumn1 = totalColumn1 + Val(SourceDataSet12.Tables(0).Rows(rowIndex).Item(""))
+                    Else
+                        totalColumn1 = totalColumn1 + Val(SourceDataSet12.Tables(0).Rows(rowIndex).Item(""))
+                    End If
+                End If
+                totalColumn2 = totalColumn2 + Val(SourceDataSet12.Tables(0).Rows(rowIndex).Item("")) + Val(SourceDataSet12.Tables(0).Rows(rowIndex).Item(""))
+
+                totalColumn3 = totalColumn3 + Val(SourceDataSet12.Tables(0).Rows(rowIndex).Item("")) + Val(SourceDataSet12.Tables(0).Rows(rowIndex).Item(""))
+                totalColumn4 = totalColumn4 + Val(SourceDataSet12.Tables(0).Rows(rowIndex).Item(""))
+            Else
+                If SourceDataSet12.Tables(0).Rows(rowIndex).Item("") <> "" Then
+                    totalColumn1 = totalColumn1 + Val(SourceDataSet12.Tables(0).Rows(rowIndex).Item(""))
+                Else
+                    If SourceDataSet12.Tables(0).Rows(rowIndex).Item("") >= 891 Then
+                        totalColumn1 = totalColumn1 + Val(SourceDataSet12.Tables(0).Rows(rowIndex).Item(""))
+                    Else
+                        totalColumn1 = totalColumn1 + Val(SourceDataSet12.Tables(0).Rows(rowIndex).Item(""))
+                    End If
+                End If
+
+                totalColumn2 = totalColumn2 + Val(SourceDataSet12.Tables(0).Rows(rowIndex).Item(""))
+                totalColumn3 = totalColumn3 + Val(SourceDataSet12.Tables(0).Rows(rowIndex).Item(""))
+                totalColumn4 = totalColumn4 + Val(SourceDataSet12.Tables(0).Rows(rowIndex).Item(""))
+            End If
+            If lineCount > 65 Then
+                PrintLine(fileNumber, StrDup(190, ""))
+
+                PrintLine(fileNumber, Chr(12))
+                printHeader = True
+            End If
+        Next rowIndex
+        PrintLine(fileNumber, AppSettings.bwlk("", 5, True) & "" & AppSettings.bwlk("", 8, False) & "" & AppSettings.bwlk("", 10, True) & "" & AppSettings.bwlk("", 40, False) & "" & AppSettings.bwlk("", 26, False) & Space(12) & AppSettings.bwlk(StrDup(12, ""), 14, True) & "" & AppSettings.bwlk(StrDup(12, ""), 12, True) & "" & AppSettings.bwlk(StrDup(12, ""), 12, True) & "" & AppSettings.bwlk(StrDup(12, ""), 12, True))
+        PrintLine(fileNumber, AppSettings.bwlk("", 5, True) & "" & AppSettings.bwlk("", 8, False) & "" & AppSettings.bwlk("", 10, True) & "" & AppSettings.bwlk("", 40, False) & "" & AppSettings.bwlk(" E GONGES:", 38, True) & AppSettings.bwlk(Format(totalColumn1, ""), 14, True) & "" & AppSettings.bwlk(Format(totalColumn2, ""), 12, True) & "" & AppSettings.bwlk(Format(totalColumn3, ""), 12, True) & "" & AppSettings.bwlk(Format(totalColumn4, ""), 12, True))
+        PrintLine(fileNumber, AppSettings.bwlk("", 5, True) & "" & AppSettings.bwlk("", 8, False) & "" & AppSettings.bwlk("", 10, True) & "" & AppSettings.bwlk("", 40, False) & "" & AppSettings.bwlk("", 26, False) & Space(12) & AppSettings.bwlk(StrDup(12, "        "), 14, True) & "" & AppSettings.bwlk(StrDup(12, ""), 12, True) & "" & AppSettings.bwlk(StrDup(12, "        "), 12, True) & "" & AppSettings.bwlk(StrDup(12, ""), 12, True))
+        PrintLine(fileNumber, "")
+        PrintLine(fileNumber, AppSettings.bwlj("", 166))
+        PrintLine(fileNumber, "")
+        PrintLine(fileNumber, "")
+        PrintLine(fileNumber, "")
+        PrintLine(fileNumber, "")
+        PrintLine(fileNumber, "" & ToDatePicker.Text & "")
+        PrintLine(fileNumber, "")
+        FileClose(fileNumber)
+        If OpenModeCombo.SelectedIndex = 0 Then
+            Shell("" & reportPath, AppWinStyle.MaximizedFocus, False, -1)
+        End If
+        If OpenModeCombo.SelectedIndex = 1 Then
+            Shell("" & reportPath & "", AppWinStyle.NormalFocus, False, -1)
+        End If
+    End Sub
+End Class

@@ -1,0 +1,457 @@
+Partial Public Class ReportForm
+    Inherits System.Windows.Forms.Form
+
+    ''' <summary>
+    ''' Writes the reconciliation statement in two sections, then opens a viewer. The first section
+    ''' ends with the balance of travel amounts against account payments. The second section carries
+    ''' that balance forward and adds the commission and rpTax rows. Neither the method nor any
+    ''' caller shown changes postFlag, so every SaveReportRecord call passes False.
+    ''' </summary>
+    Public Sub ExportReconciliation()
+        Dim reportData, accountData As DataSet
+        reportData = CreateDataSet()
+        accountData = CreateDataSet()
+        Dim lineCount, pageNumber As Integer
+        ' Starting above 65 forces a page header before the first row. After every header the
+        ' count restarts at 13. A header follows the row that pushes the count to 66, so a page
+        ' holds 53 rows (13 + 53 = 66).
+        lineCount = 66
+        pageNumber = 0
+        Dim postFlag As Boolean = False
+        Dim fileNumber As Integer = xmw()
+        Dim outputPath As String = xmf(xmx(), "AccountStatement.dat")
+        xmy(fileNumber, outputPath, OpenMode.Output, OpenAccess.Default, OpenShare.Default, -1)
+        If lineCount > 65 Then
+            WriteReportHeader2(fileNumber, pageNumber)
+            pageNumber = pageNumber + 1
+            lineCount = 13
+        End If
+        xls(reportData)
+        ' Both queries in a pass share the same date range and CompanyID, so travel rows and
+        ' account rows come from the same window.
+        _commandText = xlj(New String() {"select * from Travel_Reports where DECLARATION_DATE Between ", xli(xlh(FromDatePicker), AppSettings.bwjk), " and ", xli(xlh(ToDatePicker), AppSettings.bwjk), " and CompanyID = ", xlc(AppSettings.bvzq), ""})
+        _queryExecutor.byoc(_commandText, reportData)
+        xls(accountData)
+        _commandText = xlj(New String() {"select * from Accounts where Account_Date Between ", xli(xlh(FromDatePicker), AppSettings.bwjk), " and ", xli(xlh(ToDatePicker), AppSettings.bwjk), " and CompanyID = ", xlc(AppSettings.bvzq), ""})
+        _queryExecutor.byoc(_commandText, accountData)
+        ' When the upper bound works out to -1, the For body never runs and nothing is added to
+        ' debitTotal.
+        Dim lastRow As Integer = xlw(xlv(xlu(xlt(reportData), 0))) - 1
+        Dim debitTotal As Double = 0.0
+        ' The first pass sets debitTotal to the sum of open travel amounts, less unmatched account
+        ' amounts, plus the value in DebitTextBox.
+        For rowIndex As Integer = 0 To lastRow
+            ' If no account row has the same TravelId, paidAmount stays 0 and the whole Amount
+            ' counts as open.
+            Dim paidAmount As Double = 0.0
+            For accountIndex As Integer = 0 To xlw(xlv(xlu(xlt(accountData), 0))) - 1
+                If xll(xlk(xly(xlx(xlv(xlu(xlt(reportData), 0)), rowIndex), "TravelId"))) = xll(xlk(xly(xlx(xlv(xlu(xlt(accountData), 0)), accountIndex), "TravelId"))) Then
+                    paidAmount = xll(xlk(xly(xlx(xlv(xlu(xlt(accountData), 0)), accountIndex), "Amount")))
+                    ' Only the first account row with a matching TravelId is used. Any later rows
+                    ' with the same TravelId are ignored.
+                    Exit For
+                End If
+            Next
+            xoe(fileNumber, New Object() {xlj(New String() {AppSettings.bwlk(xle(xly(xlx(xlv(xlu(xlt(reportData), 0)), rowIndex), "TravelId")), 4, True), "|", AppSettings.bwlk(xno(xle(xly(xlx(xlv(xlu(xlt(reportData), 0)), rowIndex), "Declaration for")), 35), 35, False), AppSettings.bwlk("", 16, True), "|", AppSettings.bwlk(xli(xll(xlk(xly(xlx(xlv(xlu(xlt(reportData), 0)), rowIndex), "Amount"))) - paidAmount, ""), 16, True)})})
+            ' A positive open amount calls SaveReportRecord with VoucherNo first and 1 second.
+            ' Zero or negative amounts swap those two arguments.
+            If xll(xlk(xly(xlx(xlv(xlu(xlt(reportData), 0)), rowIndex), "Amount"))) - paidAmount > 0 Then
+                SaveReportRecord(xna(xly(xlx(xlv(xlu(xlt(reportData), 0)), rowIndex), "VoucherNo")), 1, xll(xlk(xly(xlx(xlv(xlu(xlt(reportData), 0)), rowIndex), "amount"))) - paidAmount, postFlag)
+            Else
+                SaveReportRecord(1, xna(xly(xlx(xlv(xlu(xlt(reportData), 0)), rowIndex), "VoucherNo")), xll(xlk(xly(xlx(xlv(xlu(xlt(reportData), 0)), rowIndex), "receiver"))) - paidAmount, postFlag)
+            End If
+            lineCount = lineCount + 1
+            ' The check runs after the row is written, so the header goes after the row that
+            ' crossed the limit.
+            If lineCount > 65 Then
+                WriteReportHeader2(fileNumber, pageNumber)
+                pageNumber = pageNumber + 1
+                lineCount = 13
+            End If
+            debitTotal += (xll(xlk(xly(xlx(xlv(xlu(xlt(reportData), 0)), rowIndex), "Amount"))) - paidAmount)
+        Next
+
+        ' This pass finds account rows whose TravelId matches no travel row in the range. Those
+        ' rows are printed and saved with the negated Paid value.
+        Dim matched As Boolean = False
+        For accountIndex As Integer = 0 To xlw(xlv(xlu(xlt(accountData), 0))) - 1
+            For rowIndex As Integer = 0 To xlw(xlv(xlu(xlt(reportData), 0))) - 1
+                If xll(xlk(xly(xlx(xlv(xlu(xlt(accountData), 0)), accountIndex), "TravelId"))) = xll(xlk(xly(xlx(xlv(xlu(xlt(reportData), 0)), rowIndex), "TravelId"))) Then
+                    matched = True
+                    Exit For
+                End If
+            Next
+            If Not matched Then
+                xoe(fileNumber, New Object() {xlj(New String() {AppSettings.bwlk(xle(xly(xlx(xlv(xlu(xlt(accountData), 0)), accountIndex), "TravelId")), 4, True), "|", AppSettings.bwlk(xno(xle(xly(xlx(xlv(xlu(xlt(accountData), 0)), accountIndex), "Declaration for")), 35), 35, False), AppSettings.bwlk("", 16, True), "|", AppSettings.bwlk(xli(0 - xll(xlk(xly(xlx(xlv(xlu(xlt(accountData), 0)), accountIndex), "Paid"))), ""), 16, True)})})
+                SaveReportRecord(1, xna(xly(xlx(xlv(xlu(xlt(accountData), 0)), accountIndex), "VoucherNo")), 0 - xll(xlk(xly(xlx(xlv(xlu(xlt(accountData), 0)), accountIndex), "Paid"))), postFlag)
+                ' An unmatched row prints and saves Paid but subtracts Amount from debitTotal.
+                debitTotal -= xll(xlk(xly(xlx(xlv(xlu(xlt(accountData), 0)), accountIndex), "Amount")))
+            End If
+            ' Resetting here keeps a match on one account row from hiding the next account row.
+            matched = False
+        Next
+        xoe(fileNumber, New Object() {xlj(New String() {AppSettings.bwlk("", 4, True), "|", AppSettings.bwlk(xno("N-T ", 35), 35, False), AppSettings.bwlk("", 16, True), "|", AppSettings.bwlk(xli(xpe(xmh(DebitTextBox)), ""), 16, True)})})
+        lineCount = lineCount + 1
+        If lineCount > 65 Then
+            WriteReportHeader2(fileNumber, pageNumber)
+            pageNumber = pageNumber + 1
+            lineCount = 13
+        End If
+        ' DebitTextBox is added after its row is printed, so the printed figure and the total use
+        ' the same value.
+        debitTotal = debitTotal + xpe(xmh(DebitTextBox))
+        xoe(fileNumber, New Object() {xlj(New String() {AppSettings.bwlk("", 4, True), "|", AppSettings.bwlk(xno("Commission", 35), 35, False), AppSettings.bwlk(xli(xpe(xmh(AmountTextBox)), ""), 16, True), "|", AppSettings.bwlk("", 16, True)})})
+        lineCount = lineCount + 1
+        If lineCount > 65 Then
+            WriteReportHeader2(fileNumber, pageNumber)
+            pageNumber = pageNumber + 1
+            lineCount = 13
+        End If
+        ' The credit side starts from the commission value in AmountTextBox, not from zero.
+        Dim creditTotal As Double = xpe(xmh(AmountTextBox))
+        ' The queries are rebuilt from the pickers before the second pass, with the same filters
+        ' as the first pass.
+        xls(reportData)
+        _commandText = xlj(New String() {"select * from Travel_Reports where DECLARATION_DATE Between ", xli(xlh(FromDatePicker), AppSettings.bwjk), " and ", xli(xlh(ToDatePicker), AppSettings.bwjk), " and CompanyID = ", xlc(AppSettings.bvzq), ""})
+        _queryExecutor.byoc(_commandText, reportData)
+        xls(accountData)
+        _commandText = xlj(New String() {"select * from Accounts where Account_Date Between ", xli(xlh(FromDatePicker), AppSettings.bwjk), " and ", xli(xlh(ToDatePicker), AppSettings.bwjk), " and CompanyID = ", xlc(AppSettings.bvzq), ""})
+        _queryExecutor.byoc(_commandText, accountData)
+        For rowIndex As Integer = 0 To xlw(xlv(xlu(xlt(reportData), 0))) - 1
+            Dim paidAmount As Double = 0.0
+            For accountIndex As Integer = 0 To xlw(xlv(xlu(xlt(accountData), 0))) - 1
+                ' Here the travel row's VoucherNo is compared with the account's TravelId, and the
+                ' matched account's Paid is used.
+                If xll(xlk(xly(xlx(xlv(xlu(xlt(reportData), 0)), rowIndex), "VoucherNo"))) = xll(xlk(xly(xlx(xlv(xlu(xlt(accountData), 0)), accountIndex), "TravelId"))) Then
+                    paidAmount = xll(xlk(xly(xlx(xlv(xlu(xlt(accountData), 0)), accountIndex), "Paid")))
+                    Exit For
+                End If
+            Next
+            xoe(fileNumber, New Object() {xlj(New String() {AppSettings.bwlk(xle(xly(xlx(xlv(xlu(xlt(reportData), 0)), rowIndex), "TravelId")), 4, True), "|", AppSettings.bwlk(xno(xle(xly(xlx(xlv(xlu(xlt(reportData), 0)), rowIndex), "Declaration for")), 35), 35, False), AppSettings.bwlk(xli(xll(xlk(xly(xlx(xlv(xlu(xlt(reportData), 0)), rowIndex), "Amount"))) - paidAmount, ""), 16, True), "|", AppSettings.bwlk("", 16, True)})})
+            If xll(xlk(xly(xlx(xlv(xlu(xlt(reportData), 0)), rowIndex), "Amount"))) - paidAmount > 0 Then
+                SaveReportRecord(1, xna(xly(xlx(xlv(xlu(xlt(reportData), 0)), rowIndex), "TravelId")), xll(xlk(xly(xlx(xlv(xlu(xlt(reportData), 0)), rowIndex), "Amount"))) - paidAmount, postFlag)
+            Else
+                SaveReportRecord(xna(xly(xlx(xlv(xlu(xlt(reportData), 0)), rowIndex), "TravelId")), 1, xll(xlk(xly(xlx(xlv(xlu(xlt(reportData), 0)), rowIndex), "Balance"))) - paidAmount, postFlag)
+            End If
+            lineCount = lineCount + 1
+            If lineCount > 65 Then
+                WriteReportHeader2(fileNumber, pageNumber)
+                pageNumber = pageNumber + 1
+                lineCount = 13
+            End If
+            creditTotal += xll(xlk(xly(xlx(xlv(xlu(xlt(reportData), 0)), rowIndex), "Amount"))) - paidAmount
+        Next
+        matched = False
+        For accountIndex As Integer = 0 To xlw(xlv(xlu(xlt(accountData), 0))) - 1
+            For rowIndex As Integer = 0 To xlw(xlv(xlu(xlt(reportData), 0))) - 1
+                If xll(xlk(xly(xlx(xlv(xlu(xlt(accountData), 0)), accountIndex), "TravelId"))) = xll(xlk(xly(xlx(xlv(xlu(xlt(reportData), 0)), rowIndex), "TravelId"))) Then
+                    matched = True
+                    Exit For
+                End If
+            Next
+            ' Unmatched rows print and save the negated Commission but subtract Paid from
+            ' creditTotal.
+            If Not matched Then
+                xoe(fileNumber, New Object() {xlj(New String() {AppSettings.bwlk(xle(xly(xlx(xlv(xlu(xlt(accountData), 0)), accountIndex), "TravelId")), 4, True), "|", AppSettings.bwlk(xno(xle(xly(xlx(xlv(xlu(xlt(accountData), 0)), accountIndex), "Declaration for")), 35), 35, False), AppSettings.bwlk("", 16, True), "|", AppSettings.bwlk(xli(0 - xll(xlk(xly(xlx(xlv(xlu(xlt(accountData), 0)), accountIndex), "Commission"))), ""), 16, True)})})
+                SaveReportRecord(xna(xly(xlx(xlv(xlu(xlt(accountData), 0)), accountIndex), "TravelId")), 1, 0 - xll(xlk(xly(xlx(xlv(xlu(xlt(accountData), 0)), accountIndex), "Commission"))), postFlag)
+                creditTotal -= xll(xlk(xly(xlx(xlv(xlu(xlt(accountData), 0)), accountIndex), "Paid")))
+            End If
+            matched = False
+        Next
+        ' Only one of the two blocks below can run. If creditTotal equals debitTotal, both
+        ' balances stay 0 and nothing is printed. Example: creditTotal 1200 and debitTotal 1000
+        ' give creditBalance 200. That 200 is printed beside "Plus on behalf of Truck", followed
+        ' by a row showing 1200 twice.
+        Dim creditBalance As Double = 0
+        If creditTotal > debitTotal Then
+            Dim difference As Double = creditTotal - debitTotal
+            creditBalance += difference
+            xoe(fileNumber, New Object() {xlj(New String() {AppSettings.bwlk("", 4, True), "|", AppSettings.bwlk(xno("Plus on behalf of Truck", 35), 35, False), AppSettings.bwlk("", 16, True), "|", AppSettings.bwlk(xli(difference, ""), 16, True)})})
+            lineCount = lineCount + 1
+            If lineCount > 65 Then
+                WriteReportHeader2(fileNumber, pageNumber)
+                pageNumber = pageNumber + 1
+                lineCount = 13
+            End If
+            xoe(fileNumber, New Object() {""})
+            lineCount = lineCount + 1
+            If lineCount > 65 Then
+                WriteReportHeader2(fileNumber, pageNumber)
+                pageNumber = pageNumber + 1
+                lineCount = 13
+            End If
+            xoe(fileNumber, New Object() {xlj(New String() {AppSettings.bwlk("", 4, True), "'", AppSettings.bwlk(xno("", 35), 35, False), AppSettings.bwlk(xli(creditTotal, ""), 16, True), "|", AppSettings.bwlk(xli(creditTotal, ""), 16, True)})})
+            lineCount = lineCount + 1
+            If lineCount > 65 Then
+                WriteReportHeader2(fileNumber, pageNumber)
+                pageNumber = pageNumber + 1
+                lineCount = 13
+            End If
+            xoe(fileNumber, New Object() {""})
+            lineCount = lineCount + 1
+            If lineCount > 65 Then
+                WriteReportHeader2(fileNumber, pageNumber)
+                pageNumber = pageNumber + 1
+                lineCount = 13
+            End If
+        End If
+        Dim debitBalance As Double = 0
+        ' Example: debitTotal 1000 and creditTotal 800 give debitBalance 200. That 200 is printed
+        ' beside "Plus on behalf of office", followed by a row showing 1000 twice.
+        If debitTotal > creditTotal Then
+            Dim difference As Double = debitTotal - creditTotal
+            debitBalance += difference
+            xoe(fileNumber, New Object() {xlj(New String() {AppSettings.bwlk("", 4, True), "|", AppSettings.bwlk(xno("Plus on behalf of office", 35), 35, False), AppSettings.bwlk(xli(difference, ""), 16, True), "|", AppSettings.bwlk("", 16, True)})})
+            lineCount = lineCount + 1
+            If lineCount > 65 Then
+                WriteReportHeader2(fileNumber, pageNumber)
+                pageNumber = pageNumber + 1
+                lineCount = 13
+            End If
+            xoe(fileNumber, New Object() {""})
+            lineCount = lineCount + 1
+            If lineCount > 65 Then
+                WriteReportHeader2(fileNumber, pageNumber)
+                pageNumber = pageNumber + 1
+                lineCount = 13
+            End If
+            xoe(fileNumber, New Object() {xlj(New String() {AppSettings.bwlk("", 4, True), "|", AppSettings.bwlk(xno("", 35), 35, False), AppSettings.bwlk(xli(debitTotal, ""), 16, True), "|", AppSettings.bwlk(xli(debitTotal, ""), 16, True)})})
+            lineCount = lineCount + 1
+            If lineCount > 65 Then
+                WriteReportHeader2(fileNumber, pageNumber)
+                pageNumber = pageNumber + 1
+                lineCount = 13
+            End If
+            xoe(fileNumber, New Object() {""})
+            lineCount = lineCount + 1
+            If lineCount > 65 Then
+                WriteReportHeader2(fileNumber, pageNumber)
+                pageNumber = pageNumber + 1
+                lineCount = 13
+            End If
+        End If
+        ' Character code 18 is written at the end of each section.
+        xoe(fileNumber, New Object() {ChrW(18)})
+
+        ' Resetting pageNumber to 0 restarts page numbering for the second section. Setting
+        ' lineCount to 66 forces a PrintSummaryHeader before the first summary row.
+        pageNumber = 0
+        lineCount = 66
+        If lineCount > 65 Then
+            PrintSummaryHeader(fileNumber, pageNumber)
+            pageNumber = pageNumber + 1
+            lineCount = 13
+        End If
+        ' At most one of debitBalance and creditBalance is nonzero at this point. Whichever side
+        ' it is, after this block debitBalance is 0 and creditBalance holds the carried amount.
+        ' Example: a debit balance of 200 prints as "Bal Plus on behalf of Office Rs." 200, then
+        ' becomes creditBalance 200.
+        If debitBalance > creditBalance Then
+            xoe(fileNumber, New Object() {xld(AppSettings.bwlj("Bal Plus on behalf of Office Rs.", 40), AppSettings.bwlk("", 16, True), "|", AppSettings.bwlk(xli(debitBalance, ""), 16, True))})
+            lineCount = lineCount + 1
+            If lineCount > 65 Then
+                PrintSummaryHeader(fileNumber, pageNumber)
+                pageNumber = pageNumber + 1
+                lineCount = 13
+            End If
+            creditBalance += debitBalance
+            debitBalance = 0
+        ElseIf creditBalance > debitBalance Then
+            xoe(fileNumber, New Object() {xld(AppSettings.bwlj("On behalf of Rs.", 40), AppSettings.bwlk(xli(creditBalance, ""), 16, True), "|", AppSettings.bwlk("", 16, True))})
+            lineCount = lineCount + 1
+            If lineCount > 65 Then
+                PrintSummaryHeader(fileNumber, pageNumber)
+                pageNumber = pageNumber + 1
+                lineCount = 13
+            End If
+            debitBalance += creditBalance
+            ' This overwrites the sum just made, so after this branch debitBalance is 0 and
+            ' creditBalance is unchanged.
+            debitBalance = 0
+        End If
+
+        xls(reportData)
+        ' The last two passes filter travel rows on Travel_Reports_Date, while the first two
+        ' filter on DECLARATION_DATE. A row can therefore appear in one section and not the other.
+        _commandText = xlj(New String() {"select * from Travel_Reports where Travel_Reports_Date Between ", xli(xlh(FromDatePicker), AppSettings.bwjk), " and ", xli(xlh(ToDatePicker), AppSettings.bwjk), " and CompanyID = ", xlc(AppSettings.bvzq), ""})
+        _queryExecutor.byoc(_commandText, reportData)
+        xls(accountData)
+        _commandText = xlj(New String() {"select * from Accounts where Account_Date Between ", xli(xlh(FromDatePicker), AppSettings.bwjk), " and ", xli(xlh(ToDatePicker), AppSettings.bwjk), " and CompanyID = ", xlc(AppSettings.bvzq), ""})
+        _queryExecutor.byoc(_commandText, accountData)
+
+        For rowIndex As Integer = 0 To xlw(xlv(xlu(xlt(reportData), 0))) - 1
+            Dim paidAmount As Double = 0.0
+            For accountIndex As Integer = 0 To xlw(xlv(xlu(xlt(accountData), 0))) - 1
+                If xll(xlk(xly(xlx(xlv(xlu(xlt(reportData), 0)), rowIndex), "TravelId"))) = xll(xlk(xly(xlx(xlv(xlu(xlt(accountData), 0)), accountIndex), "TravelId"))) Then
+                    paidAmount = xll(xlk(xly(xlx(xlv(xlu(xlt(accountData), 0)), accountIndex), "Paid")))
+                    Exit For
+                End If
+            Next
+            ' This row shows Commission less Paid, while creditBalance below grows by rpTax less
+            ' Paid. The printed figure and the running balance can differ.
+            xoe(fileNumber, New Object() {xlj(New String() {AppSettings.bwlk(xle(xly(xlx(xlv(xlu(xlt(reportData), 0)), rowIndex), "VoucherNo")), 4, True), "|", AppSettings.bwlk(xno(xle(xly(xlx(xlv(xlu(xlt(reportData), 0)), rowIndex), "Declaration for")), 35), 35, False), AppSettings.bwlk("", 16, True), "|", AppSettings.bwlk(xli(xll(xlk(xly(xlx(xlv(xlu(xlt(reportData), 0)), rowIndex), "Commission"))) - paidAmount, ""), 16, True)})})
+            If xll(xlk(xly(xlx(xlv(xlu(xlt(reportData), 0)), rowIndex), "Commission"))) - paidAmount > 0 Then
+                SaveReportRecord(xna(xly(xlx(xlv(xlu(xlt(reportData), 0)), rowIndex), "TravelId")), 1, xll(xlk(xly(xlx(xlv(xlu(xlt(reportData), 0)), rowIndex), "Commission"))) - paidAmount, postFlag)
+            Else
+                SaveReportRecord(1, xna(xly(xlx(xlv(xlu(xlt(reportData), 0)), rowIndex), "TravelId")), xll(xlk(xly(xlx(xlv(xlu(xlt(reportData), 0)), rowIndex), "rpTax"))) - paidAmount, postFlag)
+            End If
+            lineCount = lineCount + 1
+            If lineCount > 65 Then
+                PrintSummaryHeader(fileNumber, pageNumber)
+                pageNumber = pageNumber + 1
+                lineCount = 13
+            End If
+            creditBalance += xll(xlk(xly(xlx(xlv(xlu(xlt(reportData), 0)), rowIndex), "rpTax"))) - paidAmount
+        Next
+        matched = False
+        For accountIndex As Integer = 0 To xlw(xlv(xlu(xlt(accountData), 0))) - 1
+            For rowIndex As Integer = 0 To xlw(xlv(xlu(xlt(reportData), 0))) - 1
+                If xll(xlk(xly(xlx(xlv(xlu(xlt(accountData), 0)), accountIndex), "TravelId"))) = xll(xlk(xly(xlx(xlv(xlu(xlt(reportData), 0)), rowIndex), "TravelId"))) Then
+                    matched = True
+                    Exit For
+                End If
+            Next
+            If Not matched Then
+                ' Unmatched rows print and save the negated Bags value, while Paid is what is
+                ' taken off creditBalance.
+                xoe(fileNumber, New Object() {xlj(New String() {AppSettings.bwlk(xle(xly(xlx(xlv(xlu(xlt(accountData), 0)), accountIndex), "TravelId")), 4, True), "|", AppSettings.bwlk(xno(xle(xly(xlx(xlv(xlu(xlt(accountData), 0)), accountIndex), "Ittar Khad Description")), 35), 35, False), AppSettings.bwlk("", 16, True), "|", AppSettings.bwlk(xli(0 - xll(xlk(xly(xlx(xlv(xlu(xlt(accountData), 0)), accountIndex), "Bags"))), ""), 16, True)})})
+                SaveReportRecord(1, xna(xly(xlx(xlv(xlu(xlt(accountData), 0)), accountIndex), "TravelId")), 0 - xll(xlk(xly(xlx(xlv(xlu(xlt(accountData), 0)), accountIndex), "Bags"))), postFlag)
+                creditBalance -= xll(xlk(xly(xlx(xlv(xlu(xlt(accountData), 0)), accountIndex), "Paid")))
+            End If
+            matched = False
+        Next
+
+        xls(reportData)
+        _commandText = xlj(New String() {"select * from Travel_Reports where Travel_Reports_Date Between ", xli(xlh(FromDatePicker), AppSettings.bwjk), " and ", xli(xlh(ToDatePicker), AppSettings.bwjk), " and CompanyID = ", xlc(AppSettings.bvzq), ""})
+        _queryExecutor.byoc(_commandText, reportData)
+        xls(accountData)
+        _commandText = xlj(New String() {"select * from Accounts where Account_Date Between ", xli(xlh(FromDatePicker), AppSettings.bwjk), " and ", xli(xlh(ToDatePicker), AppSettings.bwjk), " and CompanyID = ", xlc(AppSettings.bvzq), ""})
+        _queryExecutor.byoc(_commandText, accountData)
+        ' This pass adds rpTax less Paid for each travel row to debitBalance, which is 0 on entry.
+        For rowIndex As Integer = 0 To xlw(xlv(xlu(xlt(reportData), 0))) - 1
+            Dim paidAmount As Double = 0.0
+            For accountIndex As Integer = 0 To xlw(xlv(xlu(xlt(accountData), 0))) - 1
+                If xll(xlk(xly(xlx(xlv(xlu(xlt(reportData), 0)), rowIndex), "TravelId"))) = xll(xlk(xly(xlx(xlv(xlu(xlt(accountData), 0)), accountIndex), "TravelId"))) Then
+                    paidAmount = xll(xlk(xly(xlx(xlv(xlu(xlt(accountData), 0)), accountIndex), "Paid")))
+                    Exit For
+                End If
+            Next
+            xoe(fileNumber, New Object() {xlj(New String() {AppSettings.bwlk(xle(xly(xlx(xlv(xlu(xlt(reportData), 0)), rowIndex), "TravelId")), 4, True), "|", AppSettings.bwlk(xno(xle(xly(xlx(xlv(xlu(xlt(reportData), 0)), rowIndex), "Ittar Khad Description")), 35), 35, False), AppSettings.bwlk(xli(xll(xlk(xly(xlx(xlv(xlu(xlt(reportData), 0)), rowIndex), "rpTax"))) - paidAmount, ""), 16, True), "|", AppSettings.bwlk("", 16, True)})})
+            If xll(xlk(xly(xlx(xlv(xlu(xlt(reportData), 0)), rowIndex), "rpTax"))) - paidAmount > 0 Then
+                SaveReportRecord(1, xna(xly(xlx(xlv(xlu(xlt(reportData), 0)), rowIndex), "TravelId")), xll(xlk(xly(xlx(xlv(xlu(xlt(reportData), 0)), rowIndex), "rpTax"))) - paidAmount, postFlag)
+            Else
+                SaveReportRecord(xna(xly(xlx(xlv(xlu(xlt(reportData), 0)), rowIndex), "TravelId")), 1, xll(xlk(xly(xlx(xlv(xlu(xlt(reportData), 0)), rowIndex), "rpTax"))) - paidAmount, postFlag)
+            End If
+            lineCount = lineCount + 1
+            If lineCount > 65 Then
+                PrintSummaryHeader(fileNumber, pageNumber)
+                pageNumber = pageNumber + 1
+                lineCount = 13
+            End If
+            debitBalance += xll(xlk(xly(xlx(xlv(xlu(xlt(reportData), 0)), rowIndex), "rpTax"))) - paidAmount
+        Next
+        matched = False
+        For accountIndex As Integer = 0 To xlw(xlv(xlu(xlt(accountData), 0))) - 1
+            For rowIndex As Integer = 0 To xlw(xlv(xlu(xlt(reportData), 0))) - 1
+                ' Unlike the other unmatched-row passes, this one matches on VoucherNo. An account
+                ' row whose TravelId is in range can still print here if its VoucherNo differs.
+                If xll(xlk(xly(xlx(xlv(xlu(xlt(accountData), 0)), accountIndex), "VoucherNo"))) = xll(xlk(xly(xlx(xlv(xlu(xlt(reportData), 0)), rowIndex), "VoucherNo"))) Then
+                    matched = True
+                    Exit For
+                End If
+            Next
+            If Not matched Then
+                xoe(fileNumber, New Object() {xlj(New String() {AppSettings.bwlk(xle(xly(xlx(xlv(xlu(xlt(accountData), 0)), accountIndex), "TravelId")), 4, True), "|", AppSettings.bwlk(xno(xle(xly(xlx(xlv(xlu(xlt(accountData), 0)), accountIndex), "Ittaar KhaD Description")), 35), 35, False), AppSettings.bwlk("", 16, True), "|", AppSettings.bwlk(xli(0 - xll(xlk(xly(xlx(xlv(xlu(xlt(accountData), 0)), accountIndex), "Bags"))), ""), 16, True)})})
+                SaveReportRecord(xna(xly(xlx(xlv(xlu(xlt(accountData), 0)), accountIndex), "TravelId")), 1, 0 - xll(xlk(xly(xlx(xlv(xlu(xlt(accountData), 0)), accountIndex), "Bags"))), postFlag)
+                debitBalance -= xll(xlk(xly(xlx(xlv(xlu(xlt(accountData), 0)), accountIndex), "Paid")))
+            End If
+            matched = False
+        Next
+
+        xoe(fileNumber, New Object() {xlj(New String() {AppSettings.bwlk("", 4, True), "|", AppSettings.bwlk("Commission", 35, False), AppSettings.bwlk(xli(xpe(xmh(BalanceTextBox)), ""), 16, True), "|", AppSettings.bwlk("", 16, True)})})
+        lineCount = lineCount + 1
+        If lineCount > 65 Then
+            PrintSummaryHeader(fileNumber, pageNumber)
+            pageNumber = pageNumber + 1
+            lineCount = 13
+        End If
+        ' BalanceTextBox is added to the debit side after its row is printed. The comparison below
+        ' then sets the closing figure for the summary.
+        debitBalance = debitBalance + xpe(xmh(BalanceTextBox))
+        ' Both of the following blocks test strict inequality, so equal balances print no closing
+        ' rows. Example: debitBalance 500 and creditBalance 300 print 200 beside "Plus on behalf
+        ' of office", then 500 twice.
+        If debitBalance > creditBalance Then
+            Dim difference As Double = debitBalance - creditBalance
+            xoe(fileNumber, New Object() {xlj(New String() {AppSettings.bwlk("", 4, True), "|", AppSettings.bwlk(xno("Plus on behalf of office", 35), 35, False), AppSettings.bwlk("", 16, True), "|", AppSettings.bwlk(xli(difference, ""), 16, True)})})
+            lineCount = lineCount + 1
+            If lineCount > 65 Then
+                PrintSummaryHeader(fileNumber, pageNumber)
+                pageNumber = pageNumber + 1
+                lineCount = 13
+            End If
+            xoe(fileNumber, New Object() {""})
+            lineCount = lineCount + 1
+            If lineCount > 65 Then
+                PrintSummaryHeader(fileNumber, pageNumber)
+                pageNumber = pageNumber + 1
+                lineCount = 13
+            End If
+            xoe(fileNumber, New Object() {xlj(New String() {AppSettings.bwlk("", 4, True), "|", AppSettings.bwlk(xno("", 35), 35, False), AppSettings.bwlk(xli(debitBalance, ""), 16, True), "|", AppSettings.bwlk(xli(debitBalance, ""), 16, True)})})
+            lineCount = lineCount + 1
+            If lineCount > 65 Then
+                PrintSummaryHeader(fileNumber, pageNumber)
+                pageNumber = pageNumber + 1
+                lineCount = 13
+            End If
+            xoe(fileNumber, New Object() {""})
+            lineCount = lineCount + 1
+            If lineCount > 65 Then
+                PrintSummaryHeader(fileNumber, pageNumber)
+                pageNumber = pageNumber + 1
+                lineCount = 13
+            End If
+        End If
+        If creditBalance > debitBalance Then
+            Dim difference As Double = creditBalance - debitBalance
+            xoe(fileNumber, New Object() {xlj(New String() {AppSettings.bwlk("", 4, True), "|", AppSettings.bwlk(xno("Plus on behalf of Truck", 35), 35, False), AppSettings.bwlk(xli(difference, ""), 16, True), "|", AppSettings.bwlk("", 16, True)})})
+            lineCount = lineCount + 1
+            If lineCount > 65 Then
+                PrintSummaryHeader(fileNumber, pageNumber)
+                pageNumber = pageNumber + 1
+                lineCount = 13
+            End If
+            xoe(fileNumber, New Object() {""})
+            lineCount = lineCount + 1
+            If lineCount > 65 Then
+                PrintSummaryHeader(fileNumber, pageNumber)
+                pageNumber = pageNumber + 1
+                lineCount = 13
+            End If
+            xoe(fileNumber, New Object() {xlj(New String() {AppSettings.bwlk("", 4, True), "|", AppSettings.bwlk(xno("", 35), 35, False), AppSettings.bwlk(xli(creditBalance, ""), 16, True), "|", AppSettings.bwlk(xli(creditBalance, ""), 16, True)})})
+            lineCount = lineCount + 1
+            If lineCount > 65 Then
+                PrintSummaryHeader(fileNumber, pageNumber)
+                pageNumber = pageNumber + 1
+                lineCount = 13
+            End If
+            xoe(fileNumber, New Object() {""})
+            lineCount = lineCount + 1
+            If lineCount > 65 Then
+                PrintSummaryHeader(fileNumber, pageNumber)
+                pageNumber = pageNumber + 1
+                lineCount = 13
+            End If
+        End If
+        xoe(fileNumber, New Object() {ChrW(18)})
+        xnb(New Integer() {fileNumber})
+        ' Only selections 0 and 1 open a viewer. Any other value leaves the file written with
+        ' nothing opened.
+        If xnc(OpenModeCombo) = 0 Then
+            xnd(xmf("Branolor_Ger_Sarkari.rpt", outputPath), AppWinStyle.MaximizedFocus, False, -1)
+        End If
+        If xnc(OpenModeCombo) = 1 Then
+            xnd(xne("Branolor_With_Ger_Sarkari", outputPath, "AccountStatement"), AppWinStyle.NormalFocus, False, -1)
+        End If
+    End Sub
+End Class
