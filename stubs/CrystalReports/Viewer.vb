@@ -1,0 +1,56 @@
+' Stand-in for the Crystal Reports viewer control (CrystalDecisions.Windows.Forms): it shows the
+' report's bound rows and parameter values in plain grids.
+Imports CrystalDecisions.CrystalReports.Engine
+Imports CrystalDecisions.ReportSource
+Imports CrystalDecisions.Shared
+
+Namespace CrystalDecisions.Windows.Forms
+
+    Public Class CrystalReportViewer
+        Inherits ReportStandIn.ContentView
+
+        Private _source As Object
+
+        ''' <summary>A ReportDocument, a source that creates one, or the name of a layout.</summary>
+        Public Property ReportSource As Object
+            Get
+                Return _source
+            End Get
+            Set(ByVal value As Object)
+                _source = value
+                Refresh()
+            End Set
+        End Property
+
+        ''' <summary>Parameter values given to the viewer, shown beside the report's own.</summary>
+        Public Property ParameterFieldInfo As ParameterFields
+            Get
+                Return _fields
+            End Get
+            Set(ByVal value As ParameterFields)
+                _fields = value
+                Refresh()
+            End Set
+        End Property
+        Private _fields As New ParameterFields
+
+        Public Overrides Sub Refresh()
+            Dim report As ReportDocument = TryCast(_source, ReportDocument)
+            If TypeOf _source Is ICachedReport Then report = CType(_source, ICachedReport).CreateReport()
+            If TypeOf _source Is String Then
+                report = New ReportDocument
+                report.Load(CStr(_source))
+            End If
+            If report Is Nothing Then
+                Display(Nothing)
+            Else
+                Dim content As ReportStandIn.ReportContent = report.Render()
+                For Each field As ParameterField In _fields
+                    content.Values(field.Name) = String.Join(", ", field.CurrentValues.Cast(Of ParameterValue).Select(Function(v) v.ToString()))
+                Next
+                Display(content)
+            End If
+            MyBase.Refresh()
+        End Sub
+    End Class
+End Namespace
