@@ -95,7 +95,7 @@ Namespace ReportStandIn
     Public Class ContentView
         Inherits UserControl
 
-        Private ReadOnly _values As New DataGridView With {.Dock = DockStyle.Top, .Height = 120, .ReadOnly = True}
+        Private ReadOnly _values As New DataGridView With {.Dock = DockStyle.Top, .Height = 120, .ReadOnly = True, .AllowUserToAddRows = False}
         Private ReadOnly _tabs As New TabControl With {.Dock = DockStyle.Fill}
 
         Public Sub New()
@@ -118,7 +118,7 @@ Namespace ReportStandIn
             _values.DataSource = values
             For Each t As DataTable In content.Tables
                 Dim page As New TabPage(t.TableName)
-                page.Controls.Add(New DataGridView With {.Dock = DockStyle.Fill, .ReadOnly = True, .DataSource = t})
+                page.Controls.Add(New DataGridView With {.Dock = DockStyle.Fill, .ReadOnly = True, .AllowUserToAddRows = False, .DataSource = t})
                 _tabs.TabPages.Add(page)
             Next
         End Sub
