@@ -10,16 +10,15 @@ Namespace CrystalDecisions.CrystalReports.Engine
         Inherits Component
 
         Private ReadOnly _data As New ReportStandIn.ReportContent
+        Private _fileName As String = ""
         Public ReadOnly Property DataDefinition As New DataDefinition
         Public ReadOnly Property ReportDefinition As New ReportDefinition
         Public ReadOnly Property Database As New Database
-        Public ReadOnly Property PrintOptions As New PrintOptions
-        Public Property FileName As String = ""
         Public Property RecordSelectionFormula As String = ""
 
         ''' <summary>Takes the layout's name; the layout file itself is not needed.</summary>
         Public Sub Load(ByVal fileName As String)
-            Me.FileName = fileName
+            _fileName = fileName
         End Sub
 
         Public Sub SetDataSource(ByVal dataSource As Object)
@@ -27,31 +26,21 @@ Namespace CrystalDecisions.CrystalReports.Engine
             _data.Bind("Table", dataSource)
         End Sub
 
-        Public Sub SetParameterValue(ByVal name As String, ByVal value As Object)
-            Dim values As New ParameterValues
-            values.AddValue(value)
-            DataDefinition.ParameterFields(name).ApplyCurrentValues(values)
-        End Sub
-
         Public Sub Refresh()
-        End Sub
-
-        Public Sub Close()
-            FileName = ""
         End Sub
 
         Public Sub ExportToDisk(ByVal formatType As ExportFormatType, ByVal fileName As String)
             Render().WriteText(fileName)
         End Sub
 
-        ''' <summary>Prints on PrintOptions.PrinterName, or the default printer; every page is printed.</summary>
+        ''' <summary>Prints on the default printer; every page is printed.</summary>
         Public Sub PrintToPrinter(ByVal nCopies As Integer, ByVal collated As Boolean, ByVal startPageN As Integer, ByVal endPageN As Integer)
-            Render().Print(PrintOptions.PrinterName, nCopies)
+            Render().Print("", nCopies)
         End Sub
 
         ''' <summary>The bound tables and the current parameter values, as the viewer, export and print show them.</summary>
         Friend Function Render() As ReportStandIn.ReportContent
-            _data.Title = IO.Path.GetFileNameWithoutExtension(FileName)
+            _data.Title = IO.Path.GetFileNameWithoutExtension(_fileName)
             _data.Values.Clear()
             For Each field As ParameterFieldDefinition In DataDefinition.ParameterFields
                 _data.Values(field.Name) = field.ValueText()
@@ -70,10 +59,6 @@ Namespace CrystalDecisions.CrystalReports.Engine
         Public Overridable Property EnableParameterPrompting As Boolean
     End Class
 
-    Public Class PrintOptions
-        Public Property PrinterName As String = ""
-    End Class
-
     Public Class ReportDefinition
         Public ReadOnly Property Sections As New Sections
     End Class
@@ -83,7 +68,6 @@ Namespace CrystalDecisions.CrystalReports.Engine
     End Class
 
     Public Class Section
-        Public Property Name As String = ""
     End Class
 
     Public Class DataDefinition
@@ -109,7 +93,7 @@ Namespace CrystalDecisions.CrystalReports.Engine
     Public Class ParameterFieldDefinition
         Implements IParameterField
 
-        Public Property Name As String = ""
+        Friend Name As String = ""
         Private _values As New ParameterValues
 
         ''' <summary>A copy: changes count once they are passed to ApplyCurrentValues.</summary>
@@ -132,12 +116,12 @@ Namespace CrystalDecisions.CrystalReports.Engine
         Public ReadOnly Property Tables As New Tables
     End Class
 
+    ''' <summary>The layout's tables; without a layout file there are none.</summary>
     Public Class Tables
         Inherits List(Of Table)
     End Class
 
     Public Class Table
-        Public Property Name As String = ""
         Public Property LogOnInfo As New TableLogOnInfo
 
         Public Sub ApplyLogOnInfo(ByVal logOnInfo As TableLogOnInfo)

@@ -32,11 +32,6 @@ Namespace ReportStandIn
             End If
         End Sub
 
-        Public Sub Clear()
-            Tables.Clear()
-            Values.Clear()
-        End Sub
-
         Public Function ToText() As String
             Dim sb As New System.Text.StringBuilder
             sb.AppendLine(Title)
@@ -79,15 +74,6 @@ Namespace ReportStandIn
                     End Sub
                 doc.Print()
             End Using
-        End Sub
-
-        ''' <summary>Shows the content in a plain window of its own.</summary>
-        Public Sub ShowWindow(ByVal modal As Boolean)
-            Dim frm As New Form With {.Text = Title, .Size = New Size(800, 600)}
-            Dim view As New ContentView With {.Dock = DockStyle.Fill}
-            frm.Controls.Add(view)
-            view.Display(Me)
-            If modal Then frm.ShowDialog() Else frm.Show()
         End Sub
     End Class
 

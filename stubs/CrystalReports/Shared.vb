@@ -28,15 +28,8 @@ Namespace CrystalDecisions.Shared
     Public Class ParameterRangeValue
         Inherits ParameterValue
 
-        Public Property StartValue As Object
-        Public Property EndValue As Object
-
         Friend Overrides Function Clone() As ParameterValue
-            Return New ParameterRangeValue With {.StartValue = StartValue, .EndValue = EndValue}
-        End Function
-
-        Public Overrides Function ToString() As String
-            Return Convert.ToString(StartValue) & " - " & Convert.ToString(EndValue)
+            Return New ParameterRangeValue
         End Function
     End Class
 
@@ -46,16 +39,6 @@ Namespace CrystalDecisions.Shared
         Public Function Add(ByVal value As ParameterValue) As Integer
             Return List.Add(value)
         End Function
-
-        Public Sub AddValue(ByVal value As Object)
-            Add(New ParameterDiscreteValue With {.Value = value})
-        End Sub
-
-        Default Public ReadOnly Property Item(ByVal index As Integer) As ParameterValue
-            Get
-                Return CType(List(index), ParameterValue)
-            End Get
-        End Property
 
         ''' <summary>A copy holding copies of the values, so that a value changed later is not changed here.</summary>
         Friend Function Copy() As ParameterValues
@@ -69,9 +52,6 @@ Namespace CrystalDecisions.Shared
 
     Public Class ParameterField
         Implements IParameterField
-
-        Public Property Name As String = ""
-        Public Property CurrentValues As New ParameterValues
     End Class
 
     Public Class ParameterFields

@@ -22,17 +22,8 @@ Namespace CrystalDecisions.Windows.Forms
             End Set
         End Property
 
-        ''' <summary>Parameter values given to the viewer, shown beside the report's own.</summary>
-        Public Property ParameterFieldInfo As ParameterFields
-            Get
-                Return _fields
-            End Get
-            Set(ByVal value As ParameterFields)
-                _fields = value
-                Refresh()
-            End Set
-        End Property
-        Private _fields As New ParameterFields
+        ''' <summary>Kept as given; the values shown are the report's own.</summary>
+        Public Property ParameterFieldInfo As New ParameterFields
 
         Public Overrides Sub Refresh()
             Dim report As ReportDocument = TryCast(_source, ReportDocument)
@@ -41,15 +32,7 @@ Namespace CrystalDecisions.Windows.Forms
                 report = New ReportDocument
                 report.Load(CStr(_source))
             End If
-            If report Is Nothing Then
-                Display(Nothing)
-            Else
-                Dim content As ReportStandIn.ReportContent = report.Render()
-                For Each field As ParameterField In _fields
-                    content.Values(field.Name) = String.Join(", ", field.CurrentValues.Cast(Of ParameterValue).Select(Function(v) v.ToString()))
-                Next
-                Display(content)
-            End If
+            Display(If(report Is Nothing, Nothing, report.Render()))
             MyBase.Refresh()
         End Sub
     End Class

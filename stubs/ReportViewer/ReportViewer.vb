@@ -5,7 +5,6 @@ Namespace Microsoft.Reporting.WinForms
 
     Public Enum ProcessingMode
         Local
-        Remote
     End Enum
 
     Public Class ReportViewer
@@ -51,8 +50,8 @@ Namespace Microsoft.Reporting.WinForms
     End Class
 
     Public Class ReportParameter
-        Public ReadOnly Property Name As String
-        Public ReadOnly Property Value As String
+        Friend ReadOnly Name As String
+        Friend ReadOnly Value As String
 
         Public Sub New(ByVal name As String, ByVal value As String)
             Me.Name = name

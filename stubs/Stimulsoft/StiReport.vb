@@ -1,6 +1,6 @@
 ' Stand-in for Stimulsoft Reports (Stimulsoft.Report and its Dictionary and Viewer namespaces): a
-' report is the data registered with it and its variables; no layout file is read. Show and the
-' viewer control show them in plain grids, export and print write them as plain text
+' report is the data registered with it and its variables; no layout file is read. The viewer
+' control shows them in plain grids, export and print write them as plain text
 ' (see stubs/CrystalReports/ReportStandIn.vb).
 Imports Stimulsoft.Report.Dictionary
 
@@ -13,14 +13,14 @@ Namespace Stimulsoft.Report
     Public Class StiReport
         Private ReadOnly _data As New ReportStandIn.ReportContent
         Public ReadOnly Property Dictionary As New StiDictionary
-        Public Property ReportFile As String = ""
+        Private _reportFile As String = ""
 
         ''' <summary>Nothing until Compile has run; then the report itself.</summary>
         Public Property CompiledReport As StiReport
 
         ''' <summary>Takes the layout's name; the layout file itself is not needed.</summary>
         Public Sub Load(ByVal path As String)
-            ReportFile = path
+            _reportFile = path
         End Sub
 
         Public Sub Compile()
@@ -46,10 +46,6 @@ Namespace Stimulsoft.Report
         Public Sub Render(ByVal showProgress As Boolean)
         End Sub
 
-        Public Sub Show()
-            Render().ShowWindow(False)
-        End Sub
-
         ''' <summary>Prints on the default printer; the dialog, when asked for, lets the user choose another.</summary>
         Public Sub Print(ByVal showPrintDialog As Boolean)
             Dim printer As String = ""
@@ -67,7 +63,7 @@ Namespace Stimulsoft.Report
         End Sub
 
         Friend Function Render() As ReportStandIn.ReportContent
-            _data.Title = IO.Path.GetFileNameWithoutExtension(ReportFile)
+            _data.Title = IO.Path.GetFileNameWithoutExtension(_reportFile)
             Return _data
         End Function
     End Class
@@ -88,7 +84,6 @@ Namespace Stimulsoft.Report.Dictionary
     End Class
 
     Public Class StiSqlDatabase
-        Public Property Name As String = ""
         Public Property ConnectionString As String = ""
     End Class
 End Namespace
