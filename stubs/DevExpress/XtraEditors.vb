@@ -146,6 +146,12 @@ Namespace DevExpress.XtraEditors
             AddHandler Box.TextChanged, AddressOf BoxTextChanged
         End Sub
 
+        Protected Overrides ReadOnly Property DefaultSize As Size
+            Get
+                Return New Size(100, 22)
+            End Get
+        End Property
+
         Protected Overridable Function CreateProperties() As RepositoryItem
             Return New RepositoryItemTextEdit
         End Function
@@ -484,10 +490,10 @@ Namespace DevExpress.XtraEditors
                 _popup.Controls.Add(content)
             End If
             Dim inner = _popup.Controls(0)
-            FillPopup(inner)
             _popup.Size = PopupSize(inner)
             _popup.Location = PointToScreen(New Point(0, Height))
             _popup.Show(FindForm())
+            FillPopup(inner)
             RaiseEvent Popup(Me, EventArgs.Empty)
             TryCast(MyBase.Properties, RepositoryItemPopupBase)?.RaisePopup(Me)
         End Sub
@@ -692,7 +698,7 @@ Namespace DevExpress.XtraEditors
         End Property
 
         Protected Overrides Function CreatePopupContent() As Control
-            Dim list As New DataGridView With {.ReadOnly = True, .AllowUserToAddRows = False, .AllowUserToDeleteRows = False, .RowHeadersVisible = False,
+            Dim list As New DataGridView With {.ReadOnly = True, .AllowUserToAddRows = False, .BackgroundColor = SystemColors.Window, .AllowUserToDeleteRows = False, .RowHeadersVisible = False,
                 .SelectionMode = DataGridViewSelectionMode.FullRowSelect, .MultiSelect = False, .AutoSizeColumnsMode = DataGridViewAutoSizeColumnsMode.Fill}
             If Properties.AppearanceDropDown.Options.UseFont Then list.Font = Properties.AppearanceDropDown.Font
             AddHandler list.CellClick, Sub(s, e) If e.RowIndex >= 0 Then Choose(CInt(list.Rows(e.RowIndex).Tag))

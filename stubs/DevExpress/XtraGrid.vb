@@ -958,7 +958,10 @@ Namespace DevExpress.XtraGrid.Views.Base
             End Set
         End Property
 
+        Private _quiet As Boolean
+
         Private Sub CheckFocusedRow()
+            If _quiet Then Return
             Dim now = FocusedRowHandle
             If now = _lastHandle Then Return
             Dim prev = _lastHandle
@@ -984,13 +987,31 @@ Namespace DevExpress.XtraGrid.Views.Base
 
         ''' <summary>Starts a new row at the end and focuses it; UpdateCurrentRow keeps it.</summary>
         Public Sub AddNewRow()
-            Rows.AddNew()
+            Dim item = Rows.AddNew()
+            Dim i = Rows.IndexOf(item)
+            Rows.Position = If(i >= 0, i, Rows.Count - 1)
             RaiseEvent InitNewRow(Me, EventArgs.Empty)
             CheckFocusedRow()
         End Sub
 
         Public Sub DeleteRow(rowHandle As Integer)
-            If IsValidRowHandle(rowHandle) Then Rows.RemoveAt(rowHandle)
+            If Not IsValidRowHandle(rowHandle) Then Return
+            Dim focused = If(rowHandle = Rows.Position, Nothing, Rows.Current)
+            _quiet = True
+            Try
+                Rows.RemoveAt(rowHandle)
+                Resync(If(focused Is Nothing, rowHandle, Rows.IndexOf(focused)))
+            Finally
+                _quiet = False
+            End Try
+            CheckFocusedRow()
+        End Sub
+
+        ''' <summary>Shows the rows again and focuses a row.</summary>
+        Private Sub Resync(Optional position As Integer = -1)
+            If position < 0 Then position = Rows.Position
+            Rows.ResetBindings(False)
+            Rows.Position = Math.Min(position, Rows.Count - 1)
         End Sub
 
         Public Sub DeleteSelectedRows()
@@ -1002,7 +1023,11 @@ Namespace DevExpress.XtraGrid.Views.Base
         ''' <summary>Ends the editing of the focused cell and row and keeps the row in the data.</summary>
         Public Sub UpdateCurrentRow()
             CloseEditor()
+            Dim drv = TryCast(Rows.Current, DataRowView)
+            Dim added = drv IsNot Nothing AndAlso drv.IsNew
+            If drv IsNot Nothing AndAlso (drv.IsNew OrElse drv.IsEdit) Then drv.EndEdit()
             Rows.EndEdit()
+            If added Then Resync()
         End Sub
 
         Public Sub CancelUpdateCurrentRow()
@@ -1050,6 +1075,8 @@ Namespace DevExpress.XtraGrid.Views.Base
         Public Function GetRowCellDisplayText(rowHandle As Integer, column As Object) As String
             Dim v = GetRowCellValue(rowHandle, column)
             Dim c = ColumnOf(column)
+            Dim lookup = TryCast(c?.ColumnEdit, RepositoryItemLookUpEditBase)
+            If lookup IsNot Nothing Then Return Convert.ToString(lookup.GetDisplayValueByKeyValue(v))
             Return If(c Is Nothing, Convert.ToString(v), c.DisplayFormat.GetDisplayText(v))
         End Function
 
