@@ -199,7 +199,7 @@ Namespace DevExpress.XtraEditors.Repository
 
         Public ReadOnly Property Appearance As New AppearanceObject
         Public ReadOnly Property AppearanceReadOnly As New AppearanceObject
-        Public Property LookAndFeel As Object
+        Public ReadOnly Property LookAndFeel As New DevExpress.LookAndFeel.UserLookAndFeel
         Public Property NullText As String = ""
         Public ReadOnly Property DisplayFormat As New FormatInfo
         Public ReadOnly Property EditFormat As New FormatInfo

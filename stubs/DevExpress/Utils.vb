@@ -226,12 +226,3 @@ Namespace DevExpress.Data
     End Class
 
 End Namespace
-
-Namespace DevExpress.Data.PivotGrid
-
-    Public Enum PivotSummaryType
-        Count
-        Max
-    End Enum
-
-End Namespace

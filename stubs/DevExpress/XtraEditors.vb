@@ -40,7 +40,7 @@ Namespace DevExpress.XtraEditors
         Inherits Button
 
         Public ReadOnly Property Appearance As New AppearanceObject
-        Public Property LookAndFeel As Object
+        Public ReadOnly Property LookAndFeel As New DevExpress.LookAndFeel.UserLookAndFeel
         Public Property AllowFocus As Boolean = True
         Public Property ButtonStyle As BorderStyles = BorderStyles.Default
 
@@ -70,7 +70,7 @@ Namespace DevExpress.XtraEditors
         Inherits Panel
 
         Public ReadOnly Property Appearance As New AppearanceObject
-        Public Property LookAndFeel As Object
+        Public ReadOnly Property LookAndFeel As New DevExpress.LookAndFeel.UserLookAndFeel
         Public Shadows Property BorderStyle As BorderStyles = BorderStyles.Default
     End Class
 

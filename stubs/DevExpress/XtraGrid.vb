@@ -16,7 +16,7 @@ Namespace DevExpress.XtraGrid
     ''' <summary>Shows the rows of its DataSource through its MainView.</summary>
     Public Class GridControl
         Inherits UserControl
-        Implements ISupportInitialize
+        Implements ISupportInitialize, XtraPrinting.IPrintable
 
         Public Const InvalidRowHandle As Integer = Integer.MinValue
         Public Const NewItemRowHandle As Integer = Integer.MinValue + 1
@@ -31,7 +31,7 @@ Namespace DevExpress.XtraGrid
         Public ReadOnly Property ViewCollection As New ViewCollection
         Public ReadOnly Property LevelTree As New GridLevelNode
         Public ReadOnly Property RepositoryItems As New RepositoryItemCollection
-        Public Property LookAndFeel As Object
+        Public ReadOnly Property LookAndFeel As New DevExpress.LookAndFeel.UserLookAndFeel
         Public Property UseEmbeddedNavigator As Boolean
 
         Public Sub New()
