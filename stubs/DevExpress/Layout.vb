@@ -1,6 +1,6 @@
 ' Stand-in for DevExpress.XtraLayout and DevExpress.XtraSplashScreen on plain Windows Forms: a
 ' layout control is a panel whose controls are found by name, and the splash manager shows a wait
-' form while a long job runs.
+' form (a small window that says the program is busy) while a long job runs.
 
 Namespace DevExpress.XtraLayout
 
@@ -17,6 +17,17 @@ Namespace DevExpress.XtraLayout
 End Namespace
 
 Namespace DevExpress.XtraSplashScreen
+
+    Public Class WaitForm
+        Inherits Form
+
+        Public Sub New()
+            FormBorderStyle = FormBorderStyle.FixedToolWindow
+            ShowInTaskbar = False
+            ClientSize = New Size(260, 70)
+            Controls.Add(New Label With {.Text = "Please wait...", .Dock = DockStyle.Fill, .TextAlign = ContentAlignment.MiddleCenter})
+        End Sub
+    End Class
 
     Public Class SplashScreenManager
         Private Shared _shown As Form

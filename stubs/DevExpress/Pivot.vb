@@ -6,16 +6,6 @@ Imports System.ComponentModel
 Imports System.Drawing.Printing
 Imports DevExpress.Data.PivotGrid
 
-Namespace DevExpress.Data.PivotGrid
-
-    Public Enum PivotSummaryType
-        Sum
-        Count
-        Max
-    End Enum
-
-End Namespace
-
 Namespace DevExpress.XtraPivotGrid
 
     Public Enum PivotArea
@@ -44,12 +34,19 @@ Namespace DevExpress.XtraPivotGrid
         Public Property AreaIndex As Integer
         Public Property GroupInterval As PivotGroupInterval
         Public Property UnboundFieldName As String = ""
-        Public Property SummaryType As PivotSummaryType
+        ''' <summary>Unset, the values are summed.</summary>
+        Public Property SummaryType As PivotSummaryType?
 
         Friend Function GroupValue(value As Object) As Object
             If GroupInterval = PivotGroupInterval.DateMonth AndAlso TypeOf value Is Date Then Return CDate(value).Month
             Return value
         End Function
+    End Class
+
+    Public Class PivotGridAppearances
+        Public ReadOnly Property GrandTotalCell As New DevExpress.Utils.AppearanceObject
+        Public ReadOnly Property RowHeaderArea As New DevExpress.Utils.AppearanceObject
+        Public ReadOnly Property SelectedCell As New DevExpress.Utils.AppearanceObject
     End Class
 
     Public Class PivotGridOptionsData
@@ -98,6 +95,7 @@ Namespace DevExpress.XtraPivotGrid
         Public ReadOnly Property OptionsData As New PivotGridOptionsData
         Public ReadOnly Property OptionsView As New PivotGridOptionsView With {.Owner = Me}
         Public ReadOnly Property LookAndFeel As New DevExpress.LookAndFeel.UserLookAndFeel
+        Public ReadOnly Property Appearance As New PivotGridAppearances
 
         Public Sub New()
             Controls.Add(_grid)
@@ -174,7 +172,7 @@ Namespace DevExpress.XtraPivotGrid
                 If Max Is Nothing OrElse Comparer.Default.Compare(value, Max) > 0 Then Max = value
             End Sub
 
-            Public Function Result(type As PivotSummaryType) As Object
+            Public Function Result(type As PivotSummaryType?) As Object
                 Select Case type
                     Case PivotSummaryType.Count : Return Count
                     Case PivotSummaryType.Max : Return If(Max, DBNull.Value)

@@ -11,8 +11,10 @@ Namespace DevExpress.XtraPrinting
     Public Interface IPrintable
     End Interface
 
+    ''' <summary>SingleFilePageByPage: a sheet a page in the one file; DifferentFiles: a file a page.</summary>
     Public Enum XlsxExportMode
         SingleFilePageByPage
+        DifferentFiles
     End Enum
 
     Public Class XlsxExportOptions
@@ -87,8 +89,16 @@ Namespace DevExpress.XtraPrinting
             Return _pages
         End Function
 
+        ''' <summary>With DifferentFiles the second page on goes to the file name with the page's number added.</summary>
         Public Sub ExportToXlsx(fileName As String, options As XlsxExportOptions)
-            PrintData.WriteWorkbook(Pages(), fileName, True)
+            If options Is Nothing OrElse options.ExportMode <> XlsxExportMode.DifferentFiles Then
+                PrintData.WriteWorkbook(Pages(), fileName, True)
+                Return
+            End If
+            For p As Integer = 0 To Pages().Count - 1
+                Dim name As String = If(p = 0, fileName, IO.Path.ChangeExtension(fileName, Nothing) & (p + 1) & IO.Path.GetExtension(fileName))
+                PrintData.WriteWorkbook(Pages().GetRange(p, 1), name, True)
+            Next
         End Sub
     End Class
 
@@ -128,30 +138,28 @@ Namespace DevExpress.XtraPrinting
         Friend Function TableOf(component As Object) As DataTable
             Dim pivot = TryCast(component, DevExpress.XtraPivotGrid.PivotGridControl)
             If pivot IsNot Nothing Then Return pivot.Summary()
-            Dim view As Object = component
-            If TypeOf component Is Control Then view = component.MainView
-            Dim columns As New List(Of Object)
-            For Each column As Object In view.Columns
-                If column.Visible Then columns.Add(column)
-            Next
-            columns.Sort(Function(a, b) CInt(a.VisibleIndex).CompareTo(CInt(b.VisibleIndex)))
+            Dim grid = TryCast(component, DevExpress.XtraGrid.GridControl)
+            Dim view = CType(If(grid IsNot Nothing, grid.MainView, component), DevExpress.XtraGrid.Views.Base.ColumnView)
+            Dim columns = view.Columns.Where(Function(c) c.Visible).OrderBy(Function(c) c.VisibleIndex).ToList()
             Dim table As New DataTable
-            For Each column As Object In columns
-                Dim caption As String = If(String.IsNullOrEmpty(column.Caption), CStr(column.FieldName), CStr(column.Caption))
+            For Each column In columns
+                Dim caption As String = column.GetCaption()
                 While table.Columns.Contains(caption)
                     caption &= " "
                 End While
                 table.Columns.Add(caption, GetType(Object))
             Next
             For row As Integer = 0 To view.RowCount - 1
-                Dim values(columns.Count - 1) As Object
-                For i As Integer = 0 To columns.Count - 1
-                    values(i) = view.GetRowCellValue(row, columns(i))
-                Next
-                table.Rows.Add(values)
+                Dim handle As Integer = row
+                table.Rows.Add(columns.Select(Function(c) view.GetRowCellValue(handle, c)).ToArray())
             Next
             Return table
         End Function
+
+        ''' <summary>A grid view's export: its rows to a workbook of one sheet.</summary>
+        Friend Sub ExportView(view As Object, fileName As String, xlsx As Boolean)
+            WriteWorkbook(New List(Of DataTable) From {TableOf(view)}, fileName, xlsx)
+        End Sub
 
         ''' <summary>Prints on the default printer, or says that none is installed.</summary>
         Friend Sub Print(document As TableDocument)
@@ -278,6 +286,14 @@ Namespace DevExpress.XtraPrinting
         End Class
 
     End Module
+
+End Namespace
+
+Namespace DevExpress.XtraGrid
+
+    Partial Public Class GridControl
+        Implements DevExpress.XtraPrinting.IPrintable
+    End Class
 
 End Namespace
 

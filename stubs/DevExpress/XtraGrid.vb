@@ -1307,20 +1307,13 @@ Namespace DevExpress.XtraGrid.Views.Base
 
 #End Region
 
-        ''' <summary>Writes the shown columns and rows as tab-separated text, which spreadsheets open.</summary>
+        ''' <summary>Writes the shown columns and rows as an Excel 97 workbook.</summary>
         Public Overrides Sub ExportToXls(fileName As String)
-            Dim shown = Columns.Where(Function(c) c.Visible).OrderBy(Function(c) c.VisibleIndex).ToList()
-            Using w As New IO.StreamWriter(fileName, False, Text.Encoding.UTF8)
-                w.WriteLine(String.Join(vbTab, shown.Select(Function(c) c.GetCaption())))
-                For h = 0 To RowCount - 1
-                    Dim row = h
-                    w.WriteLine(String.Join(vbTab, shown.Select(Function(c) GetRowCellDisplayText(row, c))))
-                Next
-            End Using
+            DevExpress.XtraPrinting.PrintData.ExportView(Me, fileName, False)
         End Sub
 
         Public Sub ExportToXlsx(fileName As String, Optional options As Object = Nothing)
-            ExportToXls(fileName)
+            DevExpress.XtraPrinting.PrintData.ExportView(Me, fileName, True)
         End Sub
     End Class
 
