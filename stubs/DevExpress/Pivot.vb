@@ -6,6 +6,16 @@ Imports System.ComponentModel
 Imports System.Drawing.Printing
 Imports DevExpress.Data.PivotGrid
 
+Namespace DevExpress.Data.PivotGrid
+
+    Public Enum PivotSummaryType
+        Sum
+        Count
+        Max
+    End Enum
+
+End Namespace
+
 Namespace DevExpress.XtraPivotGrid
 
     Public Enum PivotArea
@@ -34,8 +44,7 @@ Namespace DevExpress.XtraPivotGrid
         Public Property AreaIndex As Integer
         Public Property GroupInterval As PivotGroupInterval
         Public Property UnboundFieldName As String = ""
-        ''' <summary>Unset, the values are summed.</summary>
-        Public Property SummaryType As PivotSummaryType?
+        Public Property SummaryType As PivotSummaryType
 
         Friend Function GroupValue(value As Object) As Object
             If GroupInterval = PivotGroupInterval.DateMonth AndAlso TypeOf value Is Date Then Return CDate(value).Month
@@ -172,7 +181,7 @@ Namespace DevExpress.XtraPivotGrid
                 If Max Is Nothing OrElse Comparer.Default.Compare(value, Max) > 0 Then Max = value
             End Sub
 
-            Public Function Result(type As PivotSummaryType?) As Object
+            Public Function Result(type As PivotSummaryType) As Object
                 Select Case type
                     Case PivotSummaryType.Count : Return Count
                     Case PivotSummaryType.Max : Return If(Max, DBNull.Value)

@@ -289,14 +289,6 @@ Namespace DevExpress.XtraPrinting
 
 End Namespace
 
-Namespace DevExpress.XtraGrid
-
-    Partial Public Class GridControl
-        Implements DevExpress.XtraPrinting.IPrintable
-    End Class
-
-End Namespace
-
 Namespace DevExpress.XtraPrintingLinks
 
     Public Class PrintableComponentLinkBase
