@@ -3,7 +3,7 @@
 Imports System.Globalization
 Imports System.Text.RegularExpressions
 
-Public Class Engine
+Friend Class Engine
     Public Shared Current As Engine
     Public ReadOnly Db As SqliteConnection
     Public ReadOnly Gate As New Object
@@ -690,7 +690,7 @@ Public Class Engine
     End Function
 End Class
 
-Public Enum Flow
+Friend Enum Flow
     Normal
     Break
     [Continue]
@@ -698,7 +698,7 @@ Public Enum Flow
 End Enum
 
 ' What one client connection keeps between requests.
-Public Class Session
+Friend Class Session
     Public Id As Integer
     Public NoCount As Boolean
     Public Dmy As Boolean
@@ -711,14 +711,14 @@ Public Class Session
     Public Cursors As New Dictionary(Of String, Cursor)(StringComparer.OrdinalIgnoreCase)
 End Class
 
-Public Class Cursor
+Friend Class Cursor
     Public Definition As SelectStatement
     Public Rows As ResultSet
     Public Position As Integer
 End Class
 
 ' The variables of a batch, procedure or function call, and where its results go.
-Public Class Frame
+Friend Class Frame
     Public ReadOnly Vars As New Dictionary(Of String, Variable)(StringComparer.OrdinalIgnoreCase)
     Public ReadOnly Temps As New List(Of String)
     Public ReadOnly Id As Integer
@@ -733,13 +733,13 @@ Public Class Frame
     End Sub
 End Class
 
-Public Class Variable
+Friend Class Variable
     Public Type As String
     Public Value As Object = DBNull.Value
     Public Table As String
 End Class
 
-Public Class Column
+Friend Class Column
     Public Name As String
     Public Type As String
     Friend Tds As Byte
@@ -747,13 +747,13 @@ Public Class Column
     Friend Plp As Boolean
 End Class
 
-Public Class ResultSet
+Friend Class ResultSet
     Public ReadOnly Columns As New List(Of Column)
     Public ReadOnly Rows As New List(Of Object())
 End Class
 
 ' Where results, row counts and messages go: the base keeps result sets (INSERT ... EXEC, functions).
-Public Class Sink
+Friend Class Sink
     Public ReadOnly Results As New List(Of ResultSet)
     Public Overridable Sub Result(rs As ResultSet)
         Results.Add(rs)
@@ -764,7 +764,7 @@ Public Class Sink
     End Sub
 End Class
 
-Public Class ConsoleSink
+Friend Class ConsoleSink
     Inherits Sink
     Public Name As String
     Public Overrides Sub Message(e As SqlError, info As Boolean)
@@ -772,7 +772,7 @@ Public Class ConsoleSink
     End Sub
 End Class
 
-Public Class SqlError
+Friend Class SqlError
     Inherits Exception
     Public Number As Integer
     Public Severity As Integer = 16

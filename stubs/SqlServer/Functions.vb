@@ -3,7 +3,7 @@ Imports System.Globalization
 Imports System.Text.RegularExpressions
 
 <SqliteFunction(Name:="tsql", Arguments:=-1, FuncType:=FunctionType.Scalar)>
-Public Class TsqlFunction
+Friend Class TsqlFunction
     Inherits SqliteFunction
 
     Public Overrides Function Invoke(args As Object()) As Object
@@ -18,7 +18,7 @@ Public Class TsqlFunction
     End Function
 End Class
 
-Public Module Functions
+Friend Module Functions
     Private Function D(v As Object) As DateTime
         Return CDate(ToType(v, "datetime"))
     End Function

@@ -3,7 +3,7 @@
 Imports System.Net.Sockets
 
 ' One client connection: reads requests, hands them to the engine and writes the answer tokens.
-Public Class TdsSession
+Friend Class TdsSession
     Inherits Sink
     Private ReadOnly _client As TcpClient
     Private ReadOnly _stream As NetworkStream
@@ -400,7 +400,7 @@ Public Class TdsSession
 End Class
 
 ' A parameter of an RPC call, with the TDS type it came in.
-Public Class RpcParam
+Friend Class RpcParam
     Public Name As String
     Public Value As Object
     Public Type As String
@@ -408,7 +408,7 @@ Public Class RpcParam
     Public Info As TypeInfo
 End Class
 
-Public Class TypeInfo
+Friend Class TypeInfo
     Public Tds As Byte
     Public Len As Integer
     Public Precision As Byte

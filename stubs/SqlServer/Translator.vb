@@ -1,7 +1,7 @@
 ' Stand-in for SQL Server: translates a T-SQL query or DML statement (its ScriptDom tree) into one SQLite statement.
 ' Variables become SQLite parameters; T-SQL functions that SQLite lacks go through tsql(...) (Functions.vb).
 
-Public Class Translator
+Friend Class Translator
     Private ReadOnly E As Engine
     Private ReadOnly F As Frame
     Public ReadOnly Binds As New Dictionary(Of String, Object)

@@ -3,7 +3,7 @@ Imports System.Globalization
 Imports System.Text.RegularExpressions
 
 ' Types are kept as plain names: int, bigint, smallint, tinyint, bit, decimal(p,s), float, nvarchar, datetime, uniqueidentifier, varbinary.
-Public Module Values
+Friend Module Values
     Public Const DateFormat As String = "yyyy-MM-dd HH:mm:ss.fff"
 
     Public Function BaseType(t As String) As String
