@@ -103,6 +103,9 @@ Friend Module Functions
             Case "CONVERT" : Return Convert(CStr(a(0)), a(1), a(2), CStr(a(3)), CInt(a(4)))
             Case "UDF" : Return Engine.Current.CallFunction(CStr(a(0)), a.Skip(1).ToList())
             Case "NEWID" : Return Guid.NewGuid()
+            Case "NZ"
+                If a(0) IsNot DBNull.Value AndAlso Num(a(0)) = 0 Then Throw New SqlError(8134, "Divide by zero error encountered.")
+                Return a(0)
             Case "OBJECT_ID" : Return ObjectId(a(0))
             Case "ISDATE" : Return If(Not nulls AndAlso (TypeOf a(0) Is String AndAlso ParseDate(CStr(a(0)), Engine.Current.CurrentSession.Dmy).HasValue), 1L, 0L)
             Case "ISNUMERIC"

@@ -36,8 +36,8 @@ Friend Class TdsSession
                     Case Else : Throw New IOException("TDS packet type " & type & " is not served by the stand-in")
                 End Select
             Loop
-        Catch ex As IOException
-        Catch ex As ObjectDisposedException
+        Catch ex As Exception
+            If Not TypeOf ex Is IOException AndAlso Not TypeOf ex Is ObjectDisposedException Then Console.WriteLine("Connection " & _session.Id & " closed: " & ex.ToString())
         Finally
             _engine.EndSession(_session)
             _client.Close()
@@ -128,6 +128,8 @@ Friend Class TdsSession
             work()
         Catch ex As SqlError
             Message(ex, False) : status = 2
+        Catch ex As Exception When Not TypeOf ex Is IOException
+            Message(New SqlError("The SQL Server stand-in failed: " & ex.Message), False) : status = 2
         End Try
         Done(final, status, 0, 0)
         Flush()
@@ -282,7 +284,13 @@ Friend Class TdsSession
         If n = 0 AndAlso t.Tds <> &H23 AndAlso t.Tds <> &H63 AndAlso t.Tds <> &H22 Then Return DBNull.Value
         Dim b = r.ReadBytes(n)
         Select Case t.Tds
-            Case &H30, &H34, &H38, &H7F, &H26 : Return Choose(Array.IndexOf({1, 2, 4, 8}, n) + 1, CLng(b(0)), CLng(BitConverter.ToInt16(b, 0)), CLng(BitConverter.ToInt32(b, 0)), BitConverter.ToInt64(b, 0))
+            Case &H30, &H34, &H38, &H7F, &H26
+                Select Case n
+                    Case 1 : Return CLng(b(0))
+                    Case 2 : Return CLng(BitConverter.ToInt16(b, 0))
+                    Case 4 : Return CLng(BitConverter.ToInt32(b, 0))
+                    Case Else : Return BitConverter.ToInt64(b, 0)
+                End Select
             Case &H32, &H68 : Return b(0) <> 0
             Case &H3E, &H3B, &H6D : Return If(n = 4, CDbl(BitConverter.ToSingle(b, 0)), BitConverter.ToDouble(b, 0))
             Case &H3D, &H3A, &H6F

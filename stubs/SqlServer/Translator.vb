@@ -239,22 +239,32 @@ Friend Class Translator
         Throw Engine.Unsupported(t.GetType().Name & " as the target of INSERT, UPDATE or DELETE")
     End Function
 
-    ' The table reference in FROM that an UPDATE or DELETE names as its target (by al or name).
-    Private Function FindTarget(refs As IEnumerable(Of TableReference), name As String) As String
+    ' The table reference in FROM that an UPDATE or DELETE names as its target (by alias or name).
+    Private Function FindTarget(refs As IEnumerable(Of TableReference), name As String) As NamedTableReference
         For Each t In refs
+            Dim r As NamedTableReference = Nothing
             If TypeOf t Is NamedTableReference Then
-                Dim n = DirectCast(t, NamedTableReference)
-                If name.Equals(If(n.Alias?.Value, n.SchemaObject.BaseIdentifier.Value), StringComparison.OrdinalIgnoreCase) Then Return If(n.Alias?.Value, If(n.SchemaObject.BaseIdentifier.Value.StartsWith("#"), n.SchemaObject.BaseIdentifier.Value, E.TableName(n.SchemaObject, F)))
+                r = DirectCast(t, NamedTableReference)
+                If Not name.Equals(If(r.Alias?.Value, r.SchemaObject.BaseIdentifier.Value), StringComparison.OrdinalIgnoreCase) Then r = Nothing
             ElseIf TypeOf t Is JoinTableReference Then
-                Dim j = DirectCast(t, JoinTableReference)
-                Dim r = FindTarget({j.FirstTableReference, j.SecondTableReference}, name)
-                If r IsNot Nothing Then Return r
+                r = FindTarget({DirectCast(t, JoinTableReference).FirstTableReference, DirectCast(t, JoinTableReference).SecondTableReference}, name)
             ElseIf TypeOf t Is JoinParenthesisTableReference Then
-                Dim r = FindTarget({DirectCast(t, JoinParenthesisTableReference).Join}, name)
-                If r IsNot Nothing Then Return r
+                r = FindTarget({DirectCast(t, JoinParenthesisTableReference).Join}, name)
             End If
+            If r IsNot Nothing Then Return r
         Next
         Return Nothing
+    End Function
+
+    ' UPDATE and DELETE: the target (its SQLite table) and, when FROM holds it, the name it has there.
+    Private Function DmlTarget(t As TableReference, from As FromClause, ByRef al As String) As String
+        al = Nothing
+        Dim n = TryCast(t, NamedTableReference)
+        Dim found = If(from Is Nothing OrElse n Is Nothing, Nothing, FindTarget(from.TableReferences, n.SchemaObject.BaseIdentifier.Value))
+        If found Is Nothing Then Return Target(t)
+        Dim b = found.SchemaObject.BaseIdentifier.Value
+        al = If(found.Alias?.Value, If(b.StartsWith("#"), b, E.TableName(found.SchemaObject, F)))
+        Return E.TableName(found.SchemaObject, F)
     End Function
 
     Public Function DmlSql(st As DataModificationStatement) As String
@@ -322,12 +332,11 @@ Friend Class Translator
     End Function
 
     Private Function Update(s As UpdateSpecification) As String
-        TargetTable = Target(s.Target)
+        Dim al As String = Nothing
+        TargetTable = DmlTarget(s.Target, s.FromClause, al)
         If s.TopRowFilter IsNot Nothing Then Throw Engine.Unsupported("UPDATE TOP")
-        Dim tname = If(TypeOf s.Target Is NamedTableReference, DirectCast(s.Target, NamedTableReference).SchemaObject.BaseIdentifier.Value, TargetTable)
-        Dim al = If(s.FromClause Is Nothing, Nothing, FindTarget(s.FromClause.TableReferences, tname))
         If al Is Nothing Then
-            Register(tname, TargetTable)
+            Register(If(TypeOf s.Target Is NamedTableReference, DirectCast(s.Target, NamedTableReference).SchemaObject.BaseIdentifier.Value, TargetTable), TargetTable)
             Dim from = If(s.FromClause Is Nothing, "", " FROM " & String.Join(", ", s.FromClause.TableReferences.Select(AddressOf TableRef)))
             Dim sets = SetList(s, Function(v, i) Expr(v))
             Return "UPDATE " & Q(TargetTable) & " SET " & sets & from & If(s.WhereClause Is Nothing, "", Where(s.WhereClause)) & Returning(s.OutputClause, s.OutputIntoClause, "inserted")
@@ -340,22 +349,18 @@ Friend Class Translator
                                     Return "__u." & Q("s" & i)
                                 End Function)
         Dim sub_ = "SELECT " & Q(al) & ".rowid AS __r, " & String.Join(", ", values) & f & If(s.WhereClause Is Nothing, "", Where(s.WhereClause))
+        _scopes.Last().Clear()
         Register(TargetTable, TargetTable)
         Return "UPDATE " & Q(TargetTable) & " SET " & setSql & " FROM (" & sub_ & ") AS __u WHERE " & Q(TargetTable) & ".rowid = __u.__r" & Returning(s.OutputClause, s.OutputIntoClause, "inserted")
     End Function
 
     Private Function Delete(s As DeleteSpecification) As String
-        TargetTable = Target(s.Target)
+        Dim al As String = Nothing
+        TargetTable = DmlTarget(s.Target, s.FromClause, al)
         If s.TopRowFilter IsNot Nothing Then Throw Engine.Unsupported("DELETE TOP")
         Dim ret = Returning(s.OutputClause, s.OutputIntoClause, "deleted")
-        If s.FromClause Is Nothing Then
-            Register(TargetTable, TargetTable)
-            Dim tname = If(TypeOf s.Target Is NamedTableReference, DirectCast(s.Target, NamedTableReference).SchemaObject.BaseIdentifier.Value, TargetTable)
-            Register(tname, TargetTable)
-            Return "DELETE FROM " & Q(TargetTable) & If(s.WhereClause Is Nothing, "", Where(s.WhereClause)) & ret
-        End If
-        Dim n = If(TypeOf s.Target Is NamedTableReference, DirectCast(s.Target, NamedTableReference).SchemaObject.BaseIdentifier.Value, TargetTable)
-        Dim al = FindTarget(s.FromClause.TableReferences, n)
+        Register(If(TypeOf s.Target Is NamedTableReference, DirectCast(s.Target, NamedTableReference).SchemaObject.BaseIdentifier.Value, TargetTable), TargetTable)
+        If s.FromClause Is Nothing Then Return "DELETE FROM " & Q(TargetTable) & If(s.WhereClause Is Nothing, "", Where(s.WhereClause)) & ret
         Dim from = String.Join(", ", s.FromClause.TableReferences.Select(AddressOf TableRef))
         If al Is Nothing Then al = TargetTable : from = Q(TargetTable) & ", " & from
         Return "DELETE FROM " & Q(TargetTable) & " WHERE rowid IN (SELECT " & Q(al) & ".rowid FROM " & from & If(s.WhereClause Is Nothing, "", Where(s.WhereClause)) & ")" & ret
@@ -491,8 +496,8 @@ Friend Class Translator
                 If ta = "datetime" Then Return "(julianday(" & a & ") - julianday(" & c & "))"
                 Return "(" & a & " - " & c & ")"
             Case BinaryExpressionType.Multiply : Return "(" & a & " * " & c & ")"
-            Case BinaryExpressionType.Divide : Return "(" & a & " / " & c & ")"
-            Case BinaryExpressionType.Modulo : Return "(" & a & " % " & c & ")"
+            Case BinaryExpressionType.Divide : Return "(" & a & " / tsql('NZ', " & c & "))"
+            Case BinaryExpressionType.Modulo : Return "(" & a & " % tsql('NZ', " & c & "))"
             Case BinaryExpressionType.BitwiseAnd : Return "(" & a & " & " & c & ")"
             Case BinaryExpressionType.BitwiseOr : Return "(" & a & " | " & c & ")"
             Case Else : Return "((" & a & " | " & c & ") - (" & a & " & " & c & "))"
@@ -517,6 +522,7 @@ Friend Class Translator
         Dim name = fc.FunctionName.Value.ToUpperInvariant()
         Dim args = fc.Parameters.Select(Function(p, i)
                                             If i = 0 AndAlso DateParts.Contains(name) AndAlso TypeOf p Is ColumnReferenceExpression Then Return "'" & DirectCast(p, ColumnReferenceExpression).MultiPartIdentifier.Identifiers.Last().Value.ToLowerInvariant() & "'"
+                                            If i = 0 AndAlso DateParts.Contains(name) AndAlso TypeOf p Is IdentifierLiteral Then Return "'" & DirectCast(p, IdentifierLiteral).Value.ToLowerInvariant() & "'"
                                             Return Expr(p)
                                         End Function).ToList()
         Dim all = String.Join(", ", args)
