@@ -671,7 +671,7 @@ Friend Class Engine
     End Function
 
     Public Shared Function Q(name As String) As String
-        Return """" & name.Replace("""", """""") & """"
+        Return "`" & name.Replace("`", "``") & "`"
     End Function
 
     ' RAISERROR's message with %s, %d and %i filled in.

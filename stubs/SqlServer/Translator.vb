@@ -390,7 +390,7 @@ Friend Class Translator
                 Return DirectCast(x, Literal).Value
             Case TypeOf x Is MoneyLiteral
                 Return DirectCast(x, Literal).Value.TrimStart("$"c)
-            Case TypeOf x Is StringLiteral
+            Case TypeOf x Is StringLiteral, TypeOf x Is IdentifierLiteral
                 Return "'" & DirectCast(x, Literal).Value.Replace("'", "''") & "'"
             Case TypeOf x Is NullLiteral
                 Return "NULL"
@@ -625,7 +625,7 @@ Friend Class Translator
                 Return "decimal(38," & If(v.Contains("."), v.Length - v.IndexOf("."c) - 1, 0) & ")"
             Case TypeOf x Is RealLiteral : Return "float"
             Case TypeOf x Is MoneyLiteral : Return "decimal(19,4)"
-            Case TypeOf x Is StringLiteral : Return "nvarchar"
+            Case TypeOf x Is StringLiteral, TypeOf x Is IdentifierLiteral : Return "nvarchar"
             Case TypeOf x Is BinaryLiteral : Return "varbinary"
             Case TypeOf x Is VariableReference
                 Dim v As Variable = Nothing
