@@ -304,13 +304,13 @@ Friend Class TdsSession
                 v /= CDec(Math.Pow(10, t.Scale))
                 Return If(b(0) = 0, -v, v)
             Case &H24 : Return New Guid(b)
-            Case &H28 : Return New DateTime(1, 1, 1).AddDays(b(0) Or b(1) << 8 Or b(2) << 16)
+            Case &H28 : Return New DateTime(1, 1, 1).AddDays(b(0) Or CInt(b(1)) << 8 Or CInt(b(2)) << 16)
             Case &H29, &H2A, &H2B
                 Dim tl = n - If(t.Tds = &H29, 0, 3) - If(t.Tds = &H2B, 2, 0), ticks = 0L
                 For i = tl - 1 To 0 Step -1 : ticks = ticks * 256 + b(i) : Next
                 ticks *= CLng(Math.Pow(10, 7 - t.Scale))
                 If t.Tds = &H29 Then Return New TimeSpan(ticks).ToString()
-                Return New DateTime(1, 1, 1).AddDays(b(tl) Or b(tl + 1) << 8 Or b(tl + 2) << 16).AddTicks(ticks)
+                Return New DateTime(1, 1, 1).AddDays(b(tl) Or CInt(b(tl + 1)) << 8 Or CInt(b(tl + 2)) << 16).AddTicks(ticks)
             Case Else : Return Decode(b, t)
         End Select
     End Function
