@@ -156,7 +156,7 @@ Friend Class Engine
                 For Each c In DirectCast(st, SetCommandStatement).Commands.OfType(Of GeneralSetCommand)()
                     If c.CommandType = GeneralSetCommandType.DateFormat Then s.Dmy = CStr(Eval(c.Parameter, f)).StartsWith("d", StringComparison.OrdinalIgnoreCase)
                 Next
-            Case "SetTransactionIsolationLevelStatement", "SetIdentityInsertStatement", "SetRowCountStatement", "UseStatement", "GrantStatement", "SetStatisticsStatement", "SetErrorLevelStatement", "DenyStatement", "RevokeStatement"
+            Case "SetTransactionIsolationLevelStatement", "SetIdentityInsertStatement", "AlterTableConstraintModificationStatement", "SetRowCountStatement", "UseStatement", "GrantStatement", "SetStatisticsStatement", "SetErrorLevelStatement", "DenyStatement", "RevokeStatement"
             Case "IfStatement"
                 If Truth(o.Predicate, f) Then Return Exec(o.ThenStatement, f)
                 If o.ElseStatement IsNot Nothing Then Return Exec(o.ElseStatement, f)
@@ -709,6 +709,11 @@ Friend Class Session
     Public FetchStatus As Integer = -1
     Public Temps As New List(Of String)
     Public Cursors As New Dictionary(Of String, Cursor)(StringComparer.OrdinalIgnoreCase)
+
+    ' A pooled connection taken again starts afresh.
+    Public Sub Reset()
+        NoCount = False : Dmy = False : Temps.Clear() : Cursors.Clear() : TranCount = 0
+    End Sub
 End Class
 
 Friend Class Cursor

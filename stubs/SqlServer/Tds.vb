@@ -51,6 +51,7 @@ Friend Class TdsSession
             Dim h = ReadExact(8)
             If h Is Nothing Then Return Nothing
             type = h(0)
+            If (h(1) And 8) <> 0 Then _engine.EndSession(_session) : _session.Reset()
             Dim data = ReadExact(h(2) * 256 + h(3) - 8)
             If data Is Nothing Then Return Nothing
             body.Write(data, 0, data.Length)

@@ -10,6 +10,9 @@ Friend Class Translator
     Private ReadOnly _scopes As New List(Of Dictionary(Of String, String))
     Private ReadOnly _ctes As New HashSet(Of String)(StringComparer.OrdinalIgnoreCase)
     Private _subst As Dictionary(Of String, String)
+    ' Column types of derived tables and CTEs (by their key in the scopes), and of the select list translated last.
+    Private ReadOnly _derived As New Dictionary(Of String, Dictionary(Of String, String))(StringComparer.OrdinalIgnoreCase)
+    Private _lastTypes As Dictionary(Of String, String)
     Private _temps As New List(Of String)
     Private _output As String
     ' The top-level select list: names and types, unless it has a *; the variables of SELECT @v = ...
@@ -49,7 +52,9 @@ Friend Class Translator
         If s.WithCtesAndXmlNamespaces IsNot Nothing Then
             w = "WITH RECURSIVE " & String.Join(", ", s.WithCtesAndXmlNamespaces.CommonTableExpressions.Select(Function(c)
                                                                                                                   _ctes.Add(c.ExpressionName.Value)
-                                                                                                                  Return Q(c.ExpressionName.Value) & If(c.Columns.Count > 0, "(" & String.Join(", ", c.Columns.Select(Function(x) Q(x.Value))) & ")", "") & " AS (" & Query(c.QueryExpression, False) & ")"
+                                                                                                                  Dim sql = Q(c.ExpressionName.Value) & If(c.Columns.Count > 0, "(" & String.Join(", ", c.Columns.Select(Function(x) Q(x.Value))) & ")", "") & " AS (" & Query(c.QueryExpression, False) & ")"
+                                                                                                                  If c.Columns.Count = 0 Then _derived("~" & c.ExpressionName.Value) = _lastTypes
+                                                                                                                  Return sql
                                                                                                               End Function)) & " "
         End If
         If s.ComputeClauses.Count > 0 Then Throw Engine.Unsupported("COMPUTE")
@@ -129,11 +134,20 @@ Friend Class Translator
 
     Private Function Elements(list As IList(Of SelectElement), top As Boolean) As String
         Dim parts As New List(Of String)
+        Dim types As New Dictionary(Of String, String)(StringComparer.OrdinalIgnoreCase)
+        _lastTypes = types
         For Each el In list
             If TypeOf el Is SelectStarExpression Then
                 Dim s = DirectCast(el, SelectStarExpression)
                 If top Then Star = True
                 parts.Add(If(s.Qualifier Is Nothing, "*", Q(s.Qualifier.Identifiers.Last().Value) & ".*"))
+                For Each kv In _scopes.Last().Where(Function(x) s.Qualifier Is Nothing OrElse x.Key.Equals(s.Qualifier.Identifiers.Last().Value, StringComparison.OrdinalIgnoreCase))
+                    Dim d As Dictionary(Of String, String) = Nothing
+                    If Not _derived.TryGetValue(kv.Value, d) Then d = If(kv.Value.StartsWith("~"), Nothing, E.ColumnTypes(kv.Value))
+                    If d IsNot Nothing Then
+                        For Each c In d : types(c.Key) = c.Value : Next
+                    End If
+                Next
             ElseIf TypeOf el Is SelectSetVariable Then
                 Dim s = DirectCast(el, SelectSetVariable)
                 If s.AssignmentKind <> AssignmentKind.Equals Then Throw Engine.Unsupported("SELECT @variable " & s.AssignmentKind.ToString())
@@ -147,6 +161,7 @@ Friend Class Translator
                     If c.MultiPartIdentifier IsNot Nothing Then name = c.MultiPartIdentifier.Identifiers.Last().Value
                 End If
                 If top Then Columns.Add(New Column With {.Name = If(name, ""), .Type = [TypeOf](s.Expression)})
+                If name IsNot Nothing Then types(name) = [TypeOf](s.Expression)
                 parts.Add(Expr(s.Expression) & If(name Is Nothing, "", " AS " & Q(name)))
             End If
         Next
@@ -166,6 +181,10 @@ Friend Class Translator
                 Dim b = n.SchemaObject.BaseIdentifier.Value
                 Dim al = If(n.Alias?.Value, If(b.StartsWith("#"), b, Nothing))
                 Dim name = If(_ctes.Contains(b), b, E.TableName(n.SchemaObject, F))
+                If _ctes.Contains(b) Then
+                    Register(If(al, b), "~" & b)
+                    Return Q(name) & If(al Is Nothing, "", " AS " & Q(al))
+                End If
                 Register(If(al, b), name)
                 Return Q(name) & If(al Is Nothing, "", " AS " & Q(al))
             Case TypeOf t Is QualifiedJoin
@@ -181,7 +200,10 @@ Friend Class Translator
             Case TypeOf t Is QueryDerivedTable
                 Dim d = DirectCast(t, QueryDerivedTable)
                 If d.Columns.Count > 0 Then Throw Engine.Unsupported("column names after a derived table's al")
-                Return "(" & Query(d.QueryExpression, False) & ") AS " & Q(d.Alias.Value)
+                Dim sql = "(" & Query(d.QueryExpression, False) & ") AS " & Q(d.Alias.Value)
+                _derived("~~" & d.Alias.Value) = _lastTypes
+                Register(d.Alias.Value, "~~" & d.Alias.Value)
+                Return sql
             Case TypeOf t Is VariableTableReference
                 Dim v = DirectCast(t, VariableTableReference)
                 Dim var As Variable = Nothing
@@ -743,7 +765,9 @@ Friend Class Translator
             For Each kv In _scopes(i)
                 If ids.Count > 1 AndAlso Not kv.Key.Equals(ids(ids.Count - 2).Value, StringComparison.OrdinalIgnoreCase) Then Continue For
                 Dim t As String = Nothing
-                If E.ColumnTypes(kv.Value).TryGetValue(col, t) Then Return t
+                Dim d As Dictionary(Of String, String) = Nothing
+                If Not _derived.TryGetValue(kv.Value, d) Then d = If(kv.Value.StartsWith("~"), Nothing, E.ColumnTypes(kv.Value))
+                If d IsNot Nothing AndAlso d.TryGetValue(col, t) Then Return t
             Next
         Next
         Return Nothing
