@@ -13,6 +13,7 @@ Friend Class Engine
     Public ReadOnly Identities As New Dictionary(Of String, String)(StringComparer.OrdinalIgnoreCase)
     Private ReadOnly _types As New Dictionary(Of String, Dictionary(Of String, String))(StringComparer.OrdinalIgnoreCase)
     Private ReadOnly _executeSql As New Dictionary(Of String, ProcedureStatementBody)
+    Private ReadOnly _definitions As New Dictionary(Of String, List(Of String))(StringComparer.OrdinalIgnoreCase)
     Private _frames As Integer
     Private _inTran As Boolean
     Public Pending As SqlError
@@ -21,6 +22,7 @@ Friend Class Engine
         SqliteFunction.RegisterFunction(GetType(TsqlFunction))
         Db = New SqliteConnection("Data Source=" & path)
         Db.Open()
+        Run("PRAGMA legacy_alter_table = ON")
         Current = Me
         CurrentSession = New Session With {.Id = 1}
     End Sub
@@ -211,22 +213,36 @@ Friend Class Engine
                 Dim a = DirectCast(st, AlterTableAddTableElementStatement)
                 Dim name = TableName(a.SchemaObjectName, f)
                 Dim tr As New Translator(Me, f)
-                For Each c In a.Definition.ColumnDefinitions
-                    Run("ALTER TABLE " & Q(name) & " ADD COLUMN " & tr.ColumnDef(c, Nothing, True))
+                Dim parts = Definition(name)
+                parts.AddRange(a.Definition.ColumnDefinitions.Select(Function(c) tr.ColumnDef(c, Nothing, True)))
+                For Each c In a.Definition.TableConstraints
+                    If TypeOf c Is UniqueConstraintDefinition Then parts.Add("UNIQUE (" & String.Join(", ", DirectCast(c, UniqueConstraintDefinition).Columns.Select(Function(x) Q(x.Column.MultiPartIdentifier.Identifiers.Last().Value))) & ")")
+                    If TypeOf c Is DefaultConstraintDefinition Then
+                        Dim d = DirectCast(c, DefaultConstraintDefinition)
+                        Dim i = parts.FindIndex(Function(p) p.StartsWith(Q(d.Column.Value) & " ", StringComparison.OrdinalIgnoreCase))
+                        If i < 0 Then Throw New SqlError(1752, "Column '" & d.Column.Value & "' in table '" & name & "' is invalid for creating a default constraint.")
+                        parts(i) = parts(i).Split({" DEFAULT ("}, StringSplitOptions.None)(0) & " DEFAULT (" & tr.Expr(d.Expression) & ")"
+                    End If
                 Next
-                For Each c In a.Definition.TableConstraints.OfType(Of UniqueConstraintDefinition)()
-                    Run("CREATE UNIQUE INDEX " & Q(name & "~" & If(c.ConstraintIdentifier?.Value, CStr(f.Id))) & " ON " & Q(name) & " (" & String.Join(", ", c.Columns.Select(Function(x) Q(x.Column.MultiPartIdentifier.Identifiers.Last().Value))) & ")")
-                Next
-                If a.Definition.TableConstraints.Any(Function(x) TypeOf x Is DefaultConstraintDefinition) Then Throw Unsupported("ALTER TABLE ADD DEFAULT")
-                Normalize(name)
+                Rebuild(name, parts)
+            Case "AlterTableAlterColumnStatement"
+                Dim a = DirectCast(st, AlterTableAlterColumnStatement)
+                Dim name = TableName(a.SchemaObjectName, f)
+                Dim parts = Definition(name)
+                Dim i = parts.FindIndex(Function(p) p.StartsWith(Q(a.ColumnIdentifier.Value) & " ", StringComparison.OrdinalIgnoreCase))
+                If i < 0 OrElse a.DataType Is Nothing Then Throw New SqlError(4924, "ALTER TABLE ALTER COLUMN failed because column '" & a.ColumnIdentifier.Value & "' does not exist in table '" & name & "'.")
+                Dim t = Canon(a.DataType)
+                Dim parts2 = parts(i).Split({" DEFAULT ("}, StringSplitOptions.None)
+                parts(i) = Q(a.ColumnIdentifier.Value) & " " & Decl(t) & If(t = "nvarchar", " COLLATE NOCASE", "") & If(a.AlterTableAlterColumnOption = AlterTableAlterColumnOption.NotNull, " NOT NULL", "") & If(parts2.Length > 1, " DEFAULT (" & parts2(1), "")
+                Rebuild(name, parts)
             Case "AlterTableDropTableElementStatement"
                 Dim a = DirectCast(st, AlterTableDropTableElementStatement)
                 Dim name = TableName(a.SchemaObjectName, f)
+                Dim parts = Definition(name)
                 For Each el In a.AlterTableDropTableElements.Where(Function(x) x.TableElementType = TableElementType.Column)
-                    Run("DROP TRIGGER IF EXISTS " & Q(name & "~i")) : Run("DROP TRIGGER IF EXISTS " & Q(name & "~u"))
-                    Run("ALTER TABLE " & Q(name) & " DROP COLUMN " & Q(el.Name.Value))
+                    parts.RemoveAll(Function(p) p.StartsWith(Q(el.Name.Value) & " ", StringComparison.OrdinalIgnoreCase))
                 Next
-                Normalize(name)
+                Rebuild(name, parts)
             Case "DropTableStatement", "DropViewStatement"
                 Dim d = DirectCast(st, DropObjectsStatement)
                 For Each n In d.Objects
@@ -284,6 +300,7 @@ Friend Class Engine
             parts.Add(If(c.IsPrimaryKey AndAlso ident Is Nothing, "PRIMARY KEY (", "UNIQUE (") & String.Join(", ", c.Columns.Select(Function(x) Q(x.Column.MultiPartIdentifier.Identifiers.Last().Value))) & ")")
         Next
         Run("CREATE " & If(temp, "TEMP ", "") & "TABLE " & Q(name) & " (" & String.Join(", ", parts) & ")")
+        _definitions(name) = parts
         If ident IsNot Nothing Then
             Identities(name) = ident.ColumnIdentifier.Value
             Dim seed = ident.IdentityOptions.IdentitySeed
@@ -293,6 +310,36 @@ Friend Class Engine
         Normalize(name)
         Return name
     End Function
+
+    Private Function Definition(name As String) As List(Of String)
+        Dim parts As List(Of String) = Nothing
+        If Not _definitions.TryGetValue(name, parts) Then Throw New SqlError(4902, "Cannot find the object """ & name & """ because it does not exist or you do not have permissions.")
+        Return parts.ToList()
+    End Function
+
+    ' ALTER TABLE: the table is made again with its new columns and constraints, and its rows and indexes are copied over.
+    Private Sub Rebuild(name As String, parts As List(Of String))
+        Dim keep = ColumnTypes(name).Keys.Where(Function(c) parts.Any(Function(p) p.StartsWith(Q(c) & " ", StringComparison.OrdinalIgnoreCase))).Select(AddressOf Q).ToList()
+        Dim temp = CLng(Scalar("SELECT count(*) FROM sqlite_temp_master WHERE name = '" & name.Replace("'", "''") & "'")) > 0
+        Dim indexes As New List(Of String)
+        Using cmd As New SqliteCommand("SELECT sql FROM " & If(temp, "sqlite_temp_master", "sqlite_master") & " WHERE type = 'index' AND sql IS NOT NULL AND tbl_name = '" & name.Replace("'", "''") & "'", Db), r = cmd.ExecuteReader()
+            While r.Read() : indexes.Add(r.GetString(0)) : End While
+        End Using
+        Run("SAVEPOINT rebuild")
+        Try
+            Run("CREATE " & If(temp, "TEMP ", "") & "TABLE " & Q(name & "~new") & " (" & String.Join(", ", parts) & ")")
+            Run("INSERT INTO " & Q(name & "~new") & " (" & String.Join(", ", keep) & ") SELECT " & String.Join(", ", keep) & " FROM " & Q(name))
+            Run("DROP TABLE " & Q(name))
+            Run("ALTER TABLE " & Q(name & "~new") & " RENAME TO " & Q(name))
+            indexes.ForEach(Sub(x) Run(x))
+            Run("RELEASE rebuild")
+        Catch ex As SqlError
+            Run("ROLLBACK TO rebuild") : Run("RELEASE rebuild")
+            Throw
+        End Try
+        _definitions(name) = parts
+        Normalize(name)
+    End Sub
 
     ' Triggers that keep datetime columns as ISO text and bit columns as 0/1, whatever form a value came in.
     Private Sub Normalize(name As String)
@@ -334,7 +381,9 @@ Friend Class Engine
             End If
         ElseIf st.Into IsNot Nothing Then
             Dim name = TableName(st.Into, f)
-            Run("CREATE " & If(name.StartsWith("#"), "TEMP ", "") & "TABLE " & Q(name) & " (" & String.Join(", ", rs.Columns.Select(Function(c) Q(c.Name) & " " & Decl(c.Type) & If(c.Type = "nvarchar", " COLLATE NOCASE", ""))) & ")")
+            Dim parts = rs.Columns.Select(Function(c) Q(c.Name) & " " & Decl(c.Type) & If(c.Type = "nvarchar", " COLLATE NOCASE", "")).ToList()
+            Run("CREATE " & If(name.StartsWith("#"), "TEMP ", "") & "TABLE " & Q(name) & " (" & String.Join(", ", parts) & ")")
+            _definitions(name) = parts
             If name.StartsWith("#") Then CurrentSession.Temps.Add(name)
             Normalize(name)
             InsertRows(name, rs)
