@@ -1,16 +1,23 @@
-' Starts the SQL Server stand-in (stubs/SqlServer, built beside Tests.dll) with a fresh in-memory database on the port
-' of the program's connection setting, for the tests of the "Database" collection, and stops it at the end.
+' Starts the SQL Server stand-in (stubs/SqlServer, built beside Tests.dll) with a fresh in-memory database for the tests
+' of the "Database" collection, on a free port of 127.0.0.1 that the program's connection setting is pointed at for
+' this run, and stops it at the end.
 Imports System.Diagnostics
+Imports System.Net
 Imports System.Net.Sockets
 
 Public Class SqlServerFixture
     Implements IDisposable
     Private ReadOnly _server As Process
+    Public ReadOnly ConnectionString As String
 
     Public Sub New()
+        Dim free As New TcpListener(IPAddress.Loopback, 0)
+        free.Start()
+        Dim port = CType(free.LocalEndpoint, IPEndPoint).Port
+        free.Stop()
         Dim settings = Reflection.Assembly.Load("App").GetType("My.MySettings").GetProperty("Default").GetValue(Nothing)
-        Dim port = CInt(New SqlClient.SqlConnectionStringBuilder(CStr(settings.ConnectionString)).DataSource.Split(","c)(1))
-        If Answers(port) Then Throw New InvalidOperationException("Port " & port & " is taken: stop the SQL Server stand-in that runs there first.")
+        ConnectionString = New SqlClient.SqlConnectionStringBuilder(CStr(settings("ConnectionString"))) With {.DataSource = "127.0.0.1," & port}.ConnectionString
+        settings("ConnectionString") = ConnectionString
         Dim exe = IO.Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "SqlServer.exe")
         _server = Process.Start(New ProcessStartInfo("mono", """" & exe & """ " & port) With {.UseShellExecute = False})
         Dim until = DateTime.Now.AddSeconds(60)

@@ -47,22 +47,19 @@ Friend Class Engine
         End Try
     End Sub
 
-    ' The db/ scripts: each batch (split on GO) runs on its own; errors are printed and the next batch goes on.
+    ' The db/ scripts: split on GO lines, each batch runs on its own; errors are printed and the next batch goes on.
     Public Sub RunScript(text As String, name As String)
         Dim sink As New ConsoleSink With {.Name = name}
-        SyncLock Gate
+        Dim line = 1
+        For Each batch In Regex.Split(text, "^[ \t]*GO[ \t]*\r?$", RegexOptions.Multiline Or RegexOptions.IgnoreCase)
             Try
-                For Each b In Parse(text).Batches
-                    Try
-                        RunParsed(b, sink)
-                    Catch ex As SqlError
-                        sink.Message(ex, False)
-                    End Try
-                Next
+                RunBatch(batch, CurrentSession, sink)
             Catch ex As SqlError
+                ex.LineNumber += line - 1
                 sink.Message(ex, False)
             End Try
-        End SyncLock
+            line += batch.Count(Function(c) c = vbLf)
+        Next
     End Sub
 
     Public Function RunRpc(name As String, args As List(Of RpcParam), s As Session, sink As Sink) As Integer
