@@ -672,7 +672,7 @@ Public Class ReportForm17
         ResultGrid.Refresh()
         LoadReportData()
         SplashScreenManager.CloseForm()
-        AppSettings.ReportName(ResultView, "RTA Invoice History" & "Branch=" & TypeComboBox.Text & " & " & "Activity=" & StatusComboBox.Text)
+        AppSettings.PrintGrid(ResultView, "RTA Invoice History" & "Branch=" & TypeComboBox.Text & " & " & "Activity=" & StatusComboBox.Text)
     End Sub
 
     Private Sub CloseButton_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CloseButton.Click
