@@ -360,7 +360,7 @@ Public NotInheritable Class AppSettings
 
     ' ---- Rights: the signed-in user's row for a code in UserRights (db/AppSettings.sql) ----
     Private Shared Function UserHasRight(code As String, column As String) As Boolean
-        Return ReadCount("SELECT @Result = COUNT(*) FROM UserRights WHERE UserId = @p0 AND RightCode = @p1 AND " & column & " = 1", UserId, code) > 0
+        Return ReadCount("SET @Result = (SELECT COUNT(*) FROM UserRights WHERE UserId = @p0 AND RightCode = @p1 AND " & column & " = 1)", UserId, code) > 0
     End Function
 
     Public Shared Function HasAccess(code As String) As Boolean
@@ -562,7 +562,7 @@ Public NotInheritable Class AppSettings
 
     ''' <summary>A period is open for a code while no PeriodLock row locks it up to the working period's start.</summary>
     Public Shared Function IsPeriodOpen(code As String) As Boolean
-        Return ReadCount("SELECT @Result = COUNT(*) FROM PeriodLock WHERE LockCode = @p0 AND LockedUntil >= @p1", code, PeriodStart.ToString("yyyy-MM-dd")) = 0
+        Return ReadCount("SET @Result = (SELECT COUNT(*) FROM PeriodLock WHERE LockCode = @p0 AND LockedUntil >= @p1)", code, PeriodStart.ToString("yyyy-MM-dd")) = 0
     End Function
 
     ' ---- Printed lists: text fitted to a column ----
@@ -963,7 +963,7 @@ Public NotInheritable Class AppSettings
 
     ' ---- Lookup values: the F2 key of a lookup adds its text under the lookup's Tag to LookupData ----
     Public Shared Function RecordExists(category As String, code As String) As Boolean
-        Return ReadCount("SELECT @Result = COUNT(*) FROM LookupData WHERE Category = @p0 AND Code = @p1", category, code) > 0
+        Return ReadCount("SET @Result = (SELECT COUNT(*) FROM LookupData WHERE Category = @p0 AND Code = @p1)", category, code) > 0
     End Function
     ' Other names of RecordExists.
     Public Shared Function CodeExists(category As String, code As String) As Boolean
