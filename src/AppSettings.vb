@@ -134,6 +134,7 @@ Public NotInheritable Class AppSettings
     Public Shared PeriodStart, PeriodEnd, PeriodStart2, PeriodEnd2 As Date
     Public Shared FromDate, ToDate, PeriodStartDate, PeriodEndDate, DateFrom, DateTo As Date
     Public Shared csDateBegin, csDateEnd, Period_Start, Period_End, vgFromDate, vgToDate As Date
+    Public Shared MinimumDate, MaximumDate, StartAppDate, EndAppDate, RangeEndDate, ReportDate, InitYear As Date
 
     ' ---- Licence: the dates MainForm3.StartSession checks; nothing here gives them a value ----
     Public Shared StartDate, ta_ExpiredDate, RenewDate, FinalDate As Date
@@ -256,7 +257,7 @@ Public NotInheritable Class AppSettings
     Public Shared DetailReportName, DetailRowCaption1, DetailRowCaption2, DetailRowCaption3, DetailRowCaption4 As String
     Public Shared DetailRowCaption5, DetailTabOption, DialogKey, DocumentTemplate, DocumentType, DocumentTypeId As String
     Public Shared Dollar, DoneCondition, DummyVar, DuplicateCheck, DuplicateCheckMode, EditAction, EditMode As String
-    Public Shared EditorKey, EditQuery, EditSource, EmployeeId, EndAppDate, EndDateValue, EntityId, EntryId As String
+    Public Shared EditorKey, EditQuery, EditSource, EmployeeId, EndDateValue, EntityId, EntryId As String
     Public Shared EntryMode, EntrySource, EntryTableName, Exchange, exchangeValue, ExpenseColumn, ExpenseItemType As String
     Public Shared ExpenseMode, ExportReportFile, ExportReportName, ExportSummaryFile, ExpressionTemplate As String
     Public Shared ExtraCondition, ExtraFilter, FeatureFlags, FeeCaption1, FeeCaption10, FeeCaption2, FeeCaption3 As String
@@ -275,7 +276,7 @@ Public NotInheritable Class AppSettings
     Public Shared HeaderAccountId, HeaderLine1, HeaderLine2, HeaderLine3, HeaderLine4, HeaderText1, HeaderText2 As String
     Public Shared HeaderText3, HeaderText4, HeaderValue1, HeaderValue2, HelpTable, HelpTopic, HelpValue, HelpView As String
     Public Shared HistoryMode, HistoryOption, HistoryReportName, HomeCity, HomeLocation, HoValue, HslColumn As String
-    Public Shared IdEmpresa, IDType, ImportMode, IncotermId, Indent_Report_Name, InitYear, InputMode As String
+    Public Shared IdEmpresa, IDType, ImportMode, IncotermId, Indent_Report_Name, InputMode As String
     Public Shared InvoiceReportName, IsAddFrom, ItemCaption, ItemCodeFilter, ItemCodeMode, ItemCondition, ItemFilter As String
     Public Shared ItemMode, ItemSearchSource, JourneyReport, KeyColumn, KeyColumnName, KindFilter, LabelText As String
     Public Shared Language, LanguageId, LanguageValue, LastCharacter, lastKey, LastRecordId, LastSavedText As String
@@ -284,8 +285,8 @@ Public NotInheritable Class AppSettings
     Public Shared LockCustomer, LockGroup, LogoPath, LookupCaller, LookupCode1, LookupCode2, LookupCode3 As String
     Public Shared LookupCode4, LookupFilter, LookupInitialChar, LookupKey, LookupKeyColumn, LookupOperation As String
     Public Shared LookupProcedure, LookupQuery, LookupResult, LookupSeed, LookupSource, lookupSql, LookupTable As String
-    Public Shared LookupText, LookupTextColumn, MA_DVCS, Ma_Nhanh, MasterOrigin, MasterTable, MaximumDate As String
-    Public Shared MaxQuantity, MenuCode, MillAdd, MinimumDate, MobileNumberLength, Mode, modul, ModuleID As String
+    Public Shared LookupText, LookupTextColumn, MA_DVCS, Ma_Nhanh, MasterOrigin, MasterTable As String
+    Public Shared MaxQuantity, MenuCode, MillAdd, MobileNumberLength, Mode, modul, ModuleID As String
     Public Shared MultiHelpValue, NameCasing, NameCheckMode, NameFilter, NameMode, NAMLV, NavigationMode As String
     Public Shared NavigationTarget, NegativePaymentAccount, NewCustomerType, NewEntry, neworedit, NewRecordFlag As String
     Public Shared NextNumber, NoteIndex, NoteTemplate, NoticeSource, NotifyMode, NotPostedStatus, NumAdd As String
@@ -299,10 +300,10 @@ Public NotInheritable Class AppSettings
     Public Shared PriceMode, PriceOption, PricingMode, PrimaryAccountId, PrimaryCurrency, PrimaryFilter As String
     Public Shared PrimarySource, Print_Copies, Printer, PrinterCopies, PrintOnSave, PrintOption, PrintReportName As String
     Public Shared PrioritySource, ProcessMode, ProductCategoryCode, ProfitCheckMode, ProjectCode, ProjectId, ptj As String
-    Public Shared QuantityFieldName, QuantityLoadMode, QuerySuffix, QuickAddTable, RangeEndDate, RateOption As String
+    Public Shared QuantityFieldName, QuantityLoadMode, QuerySuffix, QuickAddTable, RateOption As String
     Public Shared ReadFormControl, ReceiptReport, ReceiptReportName, ReceiveWeightMode, RecordCountText As String
     Public Shared reduceProductCode, ReferenceColumn, ReferenceSearchSource, RegionCode, RegionSetting, ReloadMode As String
-    Public Shared ReloadOption, ReportCaller, ReportCompanyAd, ReportCompName, ReportCondition, ReportDate As String
+    Public Shared ReloadOption, ReportCaller, ReportCompanyAd, ReportCompName, ReportCondition As String
     Public Shared ReportFileName, ReportFilter, ReportHeader, ReportHeader1, ReportHeader2, ReportHeader3 As String
     Public Shared ReportHeader4, ReportMode, ReportOpenMode, ReportSource, ReportSuffix, ReportTitle, RestrictClient As String
     Public Shared RestrictItem, RestrictOther, RestrictSite, ResultMode, rewriteData, RvId, SalesLedgerId, Satuan As String
@@ -314,7 +315,7 @@ Public NotInheritable Class AppSettings
     Public Shared ServerType, SessionId, SettingsCaller, SettingsMode, ShiftId, ShiftNo, ShowCodeField As String
     Public Shared ShowColumnMode, ShowDueDate, ShowQuantity, ShowReportName, SiteCode, SiteFilter, SmsConfirmMode As String
     Public Shared SortSource, SourceDatabase, SourceDatabase1, SourceDatabase2, SourceDatabase3, SourceName As String
-    Public Shared SourceSchema, SourceType, SpecialAccountId, SpecialTypeCode, SrcTable, StartAppDate As String
+    Public Shared SourceSchema, SourceType, SpecialAccountId, SpecialTypeCode, SrcTable As String
     Public Shared StartDateValue, StateValue, StationId, Status, StatusCode, StatusMode, StatusTable, StatusText As String
     Public Shared StockCheck, StockCheckSetting, StockLimitMode, Stockmaintained, StockOption, StoreId, StoreNumber As String
     Public Shared strMRRState, strMRRType, StTitle, SubMode, SummaryAltRowCaption1, SummaryAltRowCaption2 As String
@@ -900,6 +901,9 @@ Public NotInheritable Class AppSettings
         csDateBegin = PeriodStart : csDateEnd = PeriodEnd
         Period_Start = PeriodStart : Period_End = PeriodEnd
         vgFromDate = PeriodStart : vgToDate = PeriodEnd
+        MinimumDate = PeriodStart : MaximumDate = PeriodEnd
+        StartAppDate = PeriodStart : EndAppDate = PeriodEnd : RangeEndDate = PeriodEnd
+        ReportDate = PeriodEnd : InitYear = PeriodStart
     End Sub
 
     ''' <summary>
