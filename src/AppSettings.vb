@@ -57,6 +57,26 @@ Public NotInheritable Class AppSettings
             Return CompanyId
         End Get
     End Property
+    Public Shared ReadOnly Property Company_Code As String
+        Get
+            Return CompanyCode
+        End Get
+    End Property
+    Public Shared ReadOnly Property Company_Name As String
+        Get
+            Return CompanyName
+        End Get
+    End Property
+    Public Shared ReadOnly Property Company_Address As String
+        Get
+            Return CompanyAddress
+        End Get
+    End Property
+    Public Shared ReadOnly Property Company_Phone As String
+        Get
+            Return CompanyPhone
+        End Get
+    End Property
     Public Shared ReadOnly Property CurrentBranchId As String
         Get
             Return BranchId
@@ -225,8 +245,8 @@ Public NotInheritable Class AppSettings
     Public Shared cocuoichuyen, Code1, Code2, Code3, Code_5209, Code_Nonessix, Code_Secondary, CodeCheckMode As String
     Public Shared CodeCondition, CodeFieldName, CodeMode, CodePrefix, ColumnCaption1, ColumnCaption10 As String
     Public Shared ColumnCaption2, ColumnCaption3, ColumnCaption4, ColumnCaption5, ColumnCaption6, ColumnCaption7 As String
-    Public Shared ColumnCaption8, ColumnCaption9, CompAdd, Company, Company_Address, Company_Code, Company_Name As String
-    Public Shared Company_Phone, CompanyCity, CompanyColumn, CompanyFax, CompanyFilter, CompanyInfo, CompanyKey As String
+    Public Shared ColumnCaption8, ColumnCaption9, CompAdd, Company As String
+    Public Shared CompanyCity, CompanyColumn, CompanyFax, CompanyFilter, CompanyInfo, CompanyKey As String
     Public Shared CompanyNote, CompanyNumber, CompanyTaxCode, CompanyTaxId, CompanyType, ComputedText, ComputedValue As String
     Public Shared ComputeFrom, ComputeTo, ConfigCode, ConfigDetailLabel1, ConfigDetailLabel2, ConfigDetailLabel3 As String
     Public Shared ConfigDetailLabel4, ConfigMode, ConfigPageLabel1, ConfigPageLabel2, ConfigPageLabel3 As String
