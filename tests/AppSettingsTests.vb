@@ -51,3 +51,29 @@ Public Class AppSettingsTests
     End Sub
 
 End Class
+
+<Collection("Database")>
+Public Class AppSettingsRightsTests
+    Private ReadOnly _db As SqlServerFixture
+
+    Public Sub New(db As SqlServerFixture)
+        _db = db
+        Using connection As New SqlClient.SqlConnection(db.ConnectionString)
+            connection.Open()
+            Call New SqlClient.SqlCommand("DELETE FROM UserRights; INSERT INTO UserRights (UserId, RightCode, CanOpen, CanAdd, CanEdit, CanDelete) VALUES ('7', 'CustomerForm', 1, 1, 0, 0)", connection).ExecuteNonQuery()
+        End Using
+        AppSettings.UserId = "7"
+    End Sub
+
+    <Fact>
+    Public Sub ARightTheUserHasIsGranted()
+        Assert.True(AppSettings.bwls("CustomerForm"))
+        Assert.True(AppSettings.get_Cursor("CustomerForm"))
+    End Sub
+
+    <Fact>
+    Public Sub ARightTheUserLacksIsRefused()
+        Assert.False(AppSettings.CanDelete("CustomerForm"))
+        Assert.False(AppSettings.CanAdd("OtherForm"))
+    End Sub
+End Class
