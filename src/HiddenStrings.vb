@@ -5,7 +5,7 @@
 ' key always gives the same text), and a named member returns its own name. The jobs that send these
 ' names to the database or show them therefore do not work; see the README.
 
-' [Module].up ... ut(Of T)(key), Text1-5, ReadStringA-E; unqualified up ... ut(key) and InputbyVal(key).
+' [Module].up ... ut(Of T)(key), Text1-5, ReadStringA-E; unqualified up ... ut(key), InputbyVal(key) and DataVal(key).
 Friend Module [Module]
 
     Public Function up(Of T)(ByVal key As Long) As T
@@ -89,6 +89,10 @@ Friend Module [Module]
     End Function
 
     Public Function InputbyVal(ByVal key As Long) As String
+        Return CStr(key)
+    End Function
+
+    Public Function DataVal(ByVal key As Long) As String
         Return CStr(key)
     End Function
 End Module
