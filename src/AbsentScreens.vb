@@ -1,10 +1,30 @@
 ' The screens below are not in this repository. The program opens them from the menus of
-' MainForm3 and from other screens; each stands here under its name as a plain empty window.
+' MainForm3 and from other screens; each stands here under its name as a plain empty window,
+' holding only the boxes, labels and grids that other screens fill or read.
 Public MustInherit Class AbsentScreen
     Inherits Form
 
     Protected Sub New()
         Text = Me.GetType().Name
+    End Sub
+
+    ' The controls a screen declares are laid out top to bottom, each under its name.
+    Protected Overrides Sub OnLoad(e As EventArgs)
+        Dim panel As New FlowLayoutPanel With {.Dock = DockStyle.Fill, .FlowDirection = FlowDirection.TopDown, .WrapContents = False, .AutoScroll = True}
+        Dim screen As Type = Me.GetType()
+        Do Until screen Is GetType(AbsentScreen)
+            For Each field In screen.GetFields(Reflection.BindingFlags.Instance Or Reflection.BindingFlags.Public Or Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.DeclaredOnly)
+                Dim box = TryCast(field.GetValue(Me), Control)
+                If box IsNot Nothing Then
+                    box.Name = field.Name
+                    panel.Controls.Add(New Label With {.Text = field.Name, .AutoSize = True})
+                    panel.Controls.Add(box)
+                End If
+            Next
+            screen = screen.BaseType
+        Loop
+        Controls.Add(panel)
+        MyBase.OnLoad(e)
     End Sub
 End Class
 
@@ -156,3 +176,163 @@ Public Class SubgroupUnitForm : Inherits AbsentScreen : End Class
 Public Class SummaryForm : Inherits AbsentScreen : End Class
 Public Class ThirdEditorForm : Inherits AbsentScreen : End Class
 Public Class TransferForm : Inherits AbsentScreen : End Class
+
+' The screens whose boxes and labels other screens fill or read.
+Public Class RecordFields
+    Inherits AbsentScreen
+    Friend txtPassNum, txtPassId, txtSerDate, txtSerNum, txtWrkId, txtWrkSerNum, txtWrkSerDate, txtStdrcId, txtStdrcSerNum, txtStdrcTin As New TextBox
+End Class
+
+Public Class ReceiptFields
+    Inherits AbsentScreen
+    Friend bfsy, bfvh, bfvj, bfxt, bfvp, bfvg, bfvn, bfve, bfwf, bfwe As New TextBox
+End Class
+
+Public Class OrderEntryForm
+    Inherits AbsentScreen
+    Friend ShipperIdBox, ShipperNameBox, ShipperAddressBox, ShipperReferenceBox, ConsigneeIdBox, ConsigneeNameBox, ConsigneeAddressBox, ConsigneeReferenceBox, PayerIdBox, PayerNameBox, PayerAddressBox, PayerReferenceBox, AgentIdBox, AgentNameBox As New TextBox
+End Class
+
+Public Class DeliveryEntryForm
+    Inherits OrderEntryForm
+End Class
+
+Public Class ContractEntryForm
+    Inherits AbsentScreen
+    Friend CustomerIdBox, CustomerNameBox, CustomerTypeBox, AgentIdBox, AgentNameBox, ShipperIdBox, ShipperNameBox As New TextBox
+End Class
+
+Public Class VehicleEntryForm
+    Inherits AbsentScreen
+    Friend OwnerIdBox, OwnerNameBox, OwnerTypeBox, DriverIdBox, DriverNameBox, DriverTypeBox As New TextBox
+End Class
+
+Public Class ciqt
+    Inherits AbsentScreen
+    Friend zwd, zvw, zxc, zwf, zwj, zwx, zwh As New TextBox
+End Class
+
+Public Class ciqu
+    Inherits AbsentScreen
+    Friend aaik, aaio, aaid, aaim As New TextBox
+End Class
+
+Public Class ciqv
+    Inherits AbsentScreen
+    Friend aawf, aawo As New TextBox
+End Class
+
+Public Class citk
+    Inherits AbsentScreen
+    Friend babb, babi, babs, baad, babg, babr As New TextBox
+End Class
+
+Public Class cito
+    Inherits AbsentScreen
+    Friend bblv, bblw, bbmp, bbmn, bbmy, bbmz, bbmw, bbna, bbmt, bbmu, bbmr, bbnb, bbny, bbnh As New TextBox
+End Class
+
+Public Class citp
+    Inherits AbsentScreen
+    Friend bbyw, bbws, bbwh, bbwi, bbww, bbwu, bbxf, bbxg, bbxd, bbxh, bbxa, bbxb, bbwy, bbxi, bbxw, bbxo As New TextBox
+End Class
+
+Public Class citq
+    Inherits AbsentScreen
+    Friend bclp, bcjx, bcjp, bcjq, bckb, bcjz, bckk, bckl, bcki, bckm, bckf, bckg, bckd, bckn, bckw, bckt As New TextBox
+End Class
+
+Public Class cirn
+    Inherits AbsentScreen
+    Friend ajmy, ajmi As New TextBox
+End Class
+
+Public Class cisb
+    Inherits AbsentScreen
+    Friend ardq As New TextBox
+End Class
+
+Public Class AssetDetailForm
+    Inherits AbsentScreen
+    Friend AssetCodeBox As New TextBox
+End Class
+
+Public Class DetailForm
+    Inherits AbsentScreen
+    Friend InputTextBox, FirstInput As New TextBox
+End Class
+
+Public Class EditForm
+    Inherits AbsentScreen
+    Friend FirstTextBox As New TextBox
+End Class
+
+Public Class CodeForm
+    Inherits AbsentScreen
+    Friend CodeBox, NameBox As New TextBox
+End Class
+
+Public Class CodeLookupForm
+    Inherits AbsentScreen
+    Friend CodeTextBox, DescriptionTextBox As New TextBox
+End Class
+
+Public Class ClientEntryForm
+    Inherits AbsentScreen
+    Friend CodeTextBox, NameTextBox As New TextBox
+End Class
+
+Public Class SiteEntryForm
+    Inherits ClientEntryForm
+End Class
+
+Public Class UnitEntryForm
+    Inherits ClientEntryForm
+End Class
+
+Public Class MasterEntryForm
+    Inherits AbsentScreen
+    Friend TitleLabel As New Label
+    Friend NameTextBox As New TextBox
+End Class
+
+Public Class PartyMaster
+    Inherits MasterEntryForm
+End Class
+
+Public Class SupplierForm
+    Inherits AbsentScreen
+    Friend SearchTextBox As New TextBox
+    Friend ResultGrid As New DataGridView
+End Class
+
+Public Class SelectionForm
+    Inherits AbsentScreen
+    Friend SelectionGrid As New DataGridView
+End Class
+
+Public Class LabelSetB
+    Inherits AbsentScreen
+    Friend TitleLabel, IdLabel, NameLabel As New Label
+    Friend SearchTextBox, CodeTextBox, NameTextBox, DescriptionTextBox, CodeBox, NameBox, bnwx, bnwy As New TextBox
+    Friend ResultsGrid, ResultGrid As New DataGridView
+End Class
+
+Public Class LabelSetC
+    Inherits AbsentScreen
+    Friend TitleLabel, IdLabel, NameLabel As New Label
+    Friend NameTextBox, blrt, blrd As New TextBox
+End Class
+
+Public Class LabelSetD
+    Inherits AbsentScreen
+    Friend TitleLabel, IdLabel, NameLabel As New Label
+    Friend SearchTextBox, CodeTextBox, NameTextBox, CodeBox, NameBox, arjy, arji As New TextBox
+    Friend ResultsGrid As New DataGridView
+End Class
+
+' The main window of the transport screens; the system it works for is 0 until one is chosen.
+Public Class TransportMDI
+    Inherits AbsentScreen
+    Public _SystemID As Integer
+End Class
