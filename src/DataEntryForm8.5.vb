@@ -209,17 +209,17 @@ Partial Public Class DataEntryForm8
         For Each row As DataRow In _mainDataSet.Tables(0).Select()
             reportData.Tables("").ImportRow(row)
         Next
-        My.Forms.ReportForm.MainReportViewer.ProcessingMode = ProcessingMode.Local
-        Dim report As LocalReport = My.Forms.ReportForm.MainReportViewer.LocalReport
+        My.Forms.LocalReportForm.MainReportViewer.ProcessingMode = ProcessingMode.Local
+        Dim report As LocalReport = My.Forms.LocalReportForm.MainReportViewer.LocalReport
         report.ReportPath = Strings.Left(Application.StartupPath, Len(Application.StartupPath) - 9) & ""
         source = New ReportDataSource
         source.Name = ""
         source.Value = reportData.Tables("")
         report.DataSources.Add(source)
-        My.Forms.ReportForm.MainReportViewer.LocalReport.Refresh()
+        My.Forms.LocalReportForm.MainReportViewer.LocalReport.Refresh()
         report.SetParameters(New ReportParameter() {New ReportParameter("", AppSettings.CompanyName), New ReportParameter("", CStr(PeriodStartPicker.Value)), New ReportParameter("", CStr(PeriodEndPicker.Value))})
-        My.Forms.ReportForm.MainReportViewer.RefreshReport()
-        My.Forms.ReportForm.Show()
+        My.Forms.LocalReportForm.MainReportViewer.RefreshReport()
+        My.Forms.LocalReportForm.Show()
     End Sub
 
     Public Function CountByCode(ByVal code As String) As Integer

@@ -150,17 +150,17 @@ Public Class LedgerComparisonForm
             End If
         Next
 
-        MyServices2.Forms.ReportViewerForm.ReportViewer1.ProcessingMode = ProcessingMode.Local
-        Dim localReport As LocalReport = MyServices2.Forms.ReportViewerForm.ReportViewer1.LocalReport
+        MyServices2.Forms.LocalReportForm.ReportViewer1.ProcessingMode = ProcessingMode.Local
+        Dim localReport As LocalReport = MyServices2.Forms.LocalReportForm.ReportViewer1.LocalReport
         localReport.ReportPath = Strings.Left(Application.StartupPath, Len(Application.StartupPath) - 9) & ""
         rds = New ReportDataSource()
         rds.Name = ""
         rds.Value = objPrn.Tables("dt_CurrentStock")
         localReport.DataSources.Add(rds)
-        MyServices2.Forms.ReportViewerForm.ReportViewer1.LocalReport.Refresh()
+        MyServices2.Forms.LocalReportForm.ReportViewer1.LocalReport.Refresh()
         localReport.SetParameters(New ReportParameter() {New ReportParameter("parCompName", AppSettings.CompanyName)})
-        MyServices2.Forms.ReportViewerForm.ReportViewer1.RefreshReport()
-        MyServices2.Forms.ReportViewerForm.Show()
+        MyServices2.Forms.LocalReportForm.ReportViewer1.RefreshReport()
+        MyServices2.Forms.LocalReportForm.Show()
 
     End Sub
 

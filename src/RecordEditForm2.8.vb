@@ -78,8 +78,8 @@ Partial Public Class RecordEditForm2
         For Each row As DataRow In _dataSetOne.Tables(0).Select()
             reportData.Tables("").ImportRow(row)
         Next
-        My.Forms.ReportForm.ReportViewer1.ProcessingMode = ProcessingMode.Local
-        Dim report As LocalReport = My.Forms.ReportForm.ReportViewer1.LocalReport
+        My.Forms.LocalReportForm.ReportViewer1.ProcessingMode = ProcessingMode.Local
+        Dim report As LocalReport = My.Forms.LocalReportForm.ReportViewer1.LocalReport
         ' The path is built by cutting the last 9 characters off the startup folder. For example,
         ' "C:\App\bin\Debug" (16 characters) becomes "C:\App\". A startup path shorter than 9
         ' characters makes Strings.Left throw ArgumentException.
@@ -88,11 +88,11 @@ Partial Public Class RecordEditForm2
         source.Name = ""
         source.Value = reportData.Tables("")
         report.DataSources.Add(source)
-        My.Forms.ReportForm.ReportViewer1.LocalReport.Refresh()
+        My.Forms.LocalReportForm.ReportViewer1.LocalReport.Refresh()
         ' The dates go through CStr, so they appear in the current culture's format.
         report.SetParameters(New ReportParameter() {New ReportParameter("", AppSettings.CompanyName), New ReportParameter("", CStr(_fromDatePicker.Value)), New ReportParameter("", CStr(_toDatePicker.Value))})
-        My.Forms.ReportForm.ReportViewer1.RefreshReport()
-        My.Forms.ReportForm.Show()
+        My.Forms.LocalReportForm.ReportViewer1.RefreshReport()
+        My.Forms.LocalReportForm.Show()
     End Sub
 
     Public Sub ExportToExcel()

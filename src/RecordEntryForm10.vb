@@ -1002,9 +1002,9 @@ Public Class RecordEntryForm10
             Exit Sub
         End If
         AppSettings.ReportTitle = "[up4282391210]"
-        MyServices2.Forms.ReportForm.MdiParent = MyServices2.Forms.SessionInfo
-        MyServices2.Forms.ReportForm.Show()
-        MyServices2.Forms.ReportForm.ViewerControl.Focus()
+        MyServices2.Forms.LocalReportForm.MdiParent = MyServices2.Forms.SessionInfo
+        MyServices2.Forms.LocalReportForm.Show()
+        MyServices2.Forms.LocalReportForm.ViewerControl.Focus()
     End Sub
 
     Private Sub _dataGridView_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles _dataGridView.KeyDown

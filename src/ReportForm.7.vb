@@ -149,8 +149,8 @@ Partial Public Class ReportForm
             ' ImportRow copies values into the typed table's matching columns.
             sqlString.Tables("dt_ChiTietChung").ImportRow(row)
         Next
-        MyServices2.Forms.ReportViewerForm.ReportViewer1.ProcessingMode = ProcessingMode.Local
-        Dim ltrString As LocalReport = MyServices2.Forms.ReportViewerForm.ReportViewer1.LocalReport
+        MyServices2.Forms.LocalReportForm.ReportViewer1.ProcessingMode = ProcessingMode.Local
+        Dim ltrString As LocalReport = MyServices2.Forms.LocalReportForm.ReportViewer1.LocalReport
         ' Drops the last 9 characters of the startup path, e.g. "C:\App\bin\Debug" becomes
         ' "C:\App\", and the report is looked up there. A startup path shorter than 9 characters
         ' makes Strings.Left throw.
@@ -160,9 +160,9 @@ Partial Public Class ReportForm
         repsource.Name = "DataSet1"
         repsource.Value = sqlString.Tables("dt_ChiTietChung")
         ltrString.DataSources.Add(repsource)
-        MyServices2.Forms.ReportViewerForm.ReportViewer1.LocalReport.Refresh()
-        MyServices2.Forms.ReportViewerForm.ReportViewer1.RefreshReport()
-        MyServices2.Forms.ReportViewerForm.Show()
+        MyServices2.Forms.LocalReportForm.ReportViewer1.LocalReport.Refresh()
+        MyServices2.Forms.LocalReportForm.ReportViewer1.RefreshReport()
+        MyServices2.Forms.LocalReportForm.Show()
     End Sub
 
     Public Sub ShowCrystalReport2()
