@@ -336,3 +336,128 @@ Public Class TransportMDI
     Inherits AbsentScreen
     Public _SystemID As Integer
 End Class
+
+Public Class LabelSetE
+    Inherits AbsentScreen
+    Friend TitleLabel, IdLabel, NameLabel As New Label
+    Friend LineCountBox, VoucherTypeBox, atwp, atwr, atwo, atwl As New TextBox
+    Friend StoresGrid As New DataGridView
+    Friend ReadOnly StoresTable As New DataTable
+
+    Public Sub New()
+        StoresTable.Columns.Add("Storesid", GetType(Integer))
+        For Each column In {"Vouchertype", "Empid", "Empname", "Address", "Mobileno", "Dateofown", "Escno"}
+            StoresTable.Columns.Add(column)
+        Next
+    End Sub
+End Class
+
+' The list screens below reload their lists when another screen has changed the rows; the lists
+' themselves are not in this repository.
+Public Class poyezdFrm
+    Inherits AbsentScreen
+    Friend KeyLabel As New Label
+    Friend HeaderTextBox As New TextBox
+
+    Friend Sub LoadCatalog(filter As String, page As Integer)
+    End Sub
+End Class
+
+Public Class AppSession
+    Inherits poyezdFrm
+    Friend Row As New Label
+    Friend CodeHeader As New TextBox
+
+    Friend Sub ReloadData()
+    End Sub
+
+    Friend Sub FillGrid(filter As String, page As Integer)
+    End Sub
+End Class
+
+Public Class CargoLabelSet
+    Inherits AbsentScreen
+    Friend txtCatalogId, txtCatalogCode As New TextBox
+
+    Friend Sub catatlog(filter As String, page As String)
+    End Sub
+
+    Friend Sub sql_muatan()
+    End Sub
+End Class
+
+Public Class MonitoringForm
+    Inherits AbsentScreen
+    Friend NomorTextBox As New TextBox
+
+    Friend Sub MasterView()
+    End Sub
+
+    Friend Sub DetailView(filter As String)
+    End Sub
+End Class
+
+Public Class TlForm
+    Inherits AbsentScreen
+    Friend TransTextBox, VerifTextBox As New TextBox
+
+    Friend Sub MasterView()
+    End Sub
+
+    Friend Sub DetailView(filter As String, page As Integer)
+    End Sub
+End Class
+
+' The route screens, reached through RouteHost.RouteGroup, which is My.Forms under another name.
+Friend Module RouteHost
+    Friend ReadOnly Property RouteGroup As My.MyProject.MyForms
+        Get
+            Return My.Forms
+        End Get
+    End Property
+End Module
+
+Public Class PrimaryRoutes
+    Inherits AbsentScreen
+    Friend angs, anbz, angu, angw As New TextBox
+
+    Friend Sub anmz()
+    End Sub
+
+    Friend Sub anlx(filter As String, id As Integer)
+    End Sub
+End Class
+
+Public Class SecondaryRoutes
+    Inherits AbsentScreen
+    Friend aozs, aozc, aozp, aozh As New TextBox
+
+    Friend Sub apih()
+    End Sub
+
+    Friend Sub aphg(filter As String, id As Integer, kind As String)
+    End Sub
+End Class
+
+Public Class TertiaryRoutes
+    Inherits AbsentScreen
+    Friend aqdu, apzo, aqdw, aqdy As New TextBox
+
+    Friend Sub aqky()
+    End Sub
+
+    Friend Sub aqjy(filter As String, id As Integer)
+    End Sub
+End Class
+
+' The wait window that SplashScreenManager shows while a screen loads its rows.
+Public Class ProgressWaitForm
+    Inherits Form
+
+    Public Sub New()
+        FormBorderStyle = FormBorderStyle.None
+        ShowInTaskbar = False
+        Size = New Size(260, 28)
+        Controls.Add(New ProgressBar With {.Dock = DockStyle.Fill, .Style = ProgressBarStyle.Marquee})
+    End Sub
+End Class
