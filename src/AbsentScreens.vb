@@ -131,6 +131,7 @@ Public Class ApprovalForm : Inherits AbsentScreen : End Class
 Public Class BranchForm : Inherits AbsentScreen : End Class
 Public Class CancelForm : Inherits AbsentScreen : End Class
 Public Class CashForm : Inherits AbsentScreen : End Class
+Public Class BrowseForm : Inherits AbsentScreen : End Class
 Public Class cisd : Inherits AbsentScreen : End Class
 Public Class cisf : Inherits AbsentScreen : End Class
 Public Class cisj : Inherits AbsentScreen : End Class
