@@ -332,6 +332,18 @@ Public Class LabelSetD
     Friend ResultsGrid As New DataGridView
 End Class
 
+Public Class ListingForm
+    Inherits AbsentScreen
+    Friend SessionInfo As New DataGridView
+    Friend bqzf, bqzg, IdTextBox, TyreCodeTextBox As New TextBox
+    Friend bqzc As New DateTimePicker
+    Friend bqzd As New NumericUpDown
+
+    Public Sub New()
+        SessionInfo.Columns.Add("Column_1", "Column_1")
+    End Sub
+End Class
+
 ' The main window of the transport screens; the system it works for is 0 until one is chosen.
 Public Class TransportMDI
     Inherits AbsentScreen
