@@ -3,6 +3,7 @@ Public Class LookupForm
     Dim dsList As New DataSet
     Dim _DAO As New DataAccess3
     Dim _Statement As String
+    Dim _caller As Control
 
     Sub LoadData()
         Select Case AppSettings.Mode
@@ -15,6 +16,9 @@ Public Class LookupForm
             Case "R1_F_H_TR_PT_JP_WRK"
                 dsList.Clear()
                 Me._Statement = ""
+            Case Else
+                dsList.Clear()
+                Me._Statement = AppSettings.LookupQuery
         End Select
 
         _DAO.GetDS(Me._Statement, dsList)
@@ -69,6 +73,11 @@ Public Class LookupForm
                     MyServices2.Forms.RecordFields.txtStdrcTin.Text = CStr(dgStock.Item("CUST_TIN", dgStock.CurrentRow.Index).Value)
 
                     Me.Close()
+                Case Else
+
+                    LookupScreen.HandBackTo(_caller, dgStock.CurrentRow.Cells(0).Value)
+
+                    Me.Close()
 
             End Select
 
@@ -78,6 +87,7 @@ Public Class LookupForm
 
     Private Sub LookupForm_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
 
+        _caller = LookupScreen.FocusedBox(Me)
         Call LoadData()
 
     End Sub
