@@ -338,14 +338,17 @@ Friend Class Engine
         Normalize(name)
     End Sub
 
-    ' Triggers that keep datetime columns as ISO text and bit columns as 0/1, whatever form a value came in.
+    ' Triggers that store each value in its column's type (datetime as ISO text, bit as 0/1, numbers as numbers),
+    ' whatever form it came in, or fail as SQL Server's conversion would.
     Private Sub Normalize(name As String)
         _types.Remove(name)
-        Dim cols = ColumnTypes(name).Where(Function(c) c.Value = "datetime" OrElse c.Value = "bit").ToList()
+        Dim ident As String = Nothing
+        Identities.TryGetValue(name, ident)
+        Dim cols = ColumnTypes(name).Where(Function(c) c.Value <> "nvarchar" AndAlso c.Value <> "varbinary" AndAlso c.Value IsNot Nothing AndAlso Not c.Key.Equals(ident, StringComparison.OrdinalIgnoreCase)).ToList()
         Dim temp = Scalar("SELECT count(*) FROM sqlite_temp_master WHERE name = '" & name.Replace("'", "''") & "'")
         Run("DROP TRIGGER IF EXISTS " & Q(name & "~i")) : Run("DROP TRIGGER IF EXISTS " & Q(name & "~u"))
         If cols.Count = 0 Then Return
-        Dim body = " ON " & Q(name) & " BEGIN UPDATE " & Q(name) & " SET " & String.Join(", ", cols.Select(Function(c) Q(c.Key) & " = tsql('" & If(c.Value = "bit", "BIT", "DT") & "', NEW." & Q(c.Key) & ")")) & " WHERE rowid = NEW.rowid; END"
+        Dim body = " ON " & Q(name) & " BEGIN UPDATE " & Q(name) & " SET " & String.Join(", ", cols.Select(Function(c) Q(c.Key) & " = tsql('TYPE', NEW." & Q(c.Key) & ", '" & c.Value & "')")) & " WHERE rowid = NEW.rowid; END"
         Dim kind = If(CLng(temp) > 0, "CREATE TEMP TRIGGER ", "CREATE TRIGGER ")
         Run(kind & Q(name & "~i") & " AFTER INSERT" & body)
         Run(kind & Q(name & "~u") & " AFTER UPDATE OF " & String.Join(", ", cols.Select(Function(c) Q(c.Key))) & body)

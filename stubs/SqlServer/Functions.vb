@@ -100,6 +100,7 @@ Friend Module Functions
         Select Case name
             Case "DT" : Return ToType(a(0), "datetime")
             Case "BIT" : Return ToType(a(0), "bit")
+            Case "TYPE" : Return ToType(a(0), CStr(a(1)))
             Case "CONVERT" : Return Convert(CStr(a(0)), a(1), a(2), CStr(a(3)), CInt(a(4)))
             Case "UDF" : Return Engine.Current.CallFunction(CStr(a(0)), a.Skip(1).ToList())
             Case "NEWID" : Return Guid.NewGuid()

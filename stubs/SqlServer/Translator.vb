@@ -629,12 +629,12 @@ Friend Class Translator
         Throw Engine.Unsupported(b.GetType().Name.Replace("Expression", "").Replace("Predicate", "") & " conditions")
     End Function
 
-    ' Compared with a datetime, text (a literal or a string variable) is read as a date first.
+    ' Compared with a datetime (or bit), text (a literal or a string variable) is read as a date (or bit) first.
     Private Function Dates(first As ScalarExpression, others As ScalarExpression()) As String()
         Dim all = {first}.Concat(others).ToList()
         Dim types = all.Select(Function(x) BaseType([TypeOf](x))).ToList()
-        Dim anyDate = types.Contains("datetime")
-        Return all.Select(Function(x, i) If(anyDate AndAlso types(i) <> "datetime" AndAlso Not TypeOf x Is NullLiteral, "tsql('DT', " & Expr(x) & ")", Expr(x))).ToArray()
+        Dim target = If(types.Contains("datetime"), "DT", If(types.Contains("bit") AndAlso types.Contains("nvarchar"), "BIT", Nothing))
+        Return all.Select(Function(x, i) If(target IsNot Nothing AndAlso types(i) <> "datetime" AndAlso types(i) <> "bit" AndAlso Not TypeOf x Is NullLiteral, "tsql('" & target & "', " & Expr(x) & ")", Expr(x))).ToArray()
     End Function
 
     ' ---- static types: what T-SQL type an expression has, where it can be told without running it ----

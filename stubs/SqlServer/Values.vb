@@ -89,6 +89,8 @@ Friend Module Values
                 Dim n As Long
                 If TypeOf v Is Boolean Then
                     n = If(CBool(v), 1, 0)
+                ElseIf TypeOf v Is String AndAlso CStr(v).Trim() = "" Then
+                    n = 0
                 ElseIf TypeOf v Is String Then
                     Dim d As Decimal
                     If Not Decimal.TryParse(CStr(v).Trim(), NumberStyles.Float, CultureInfo.InvariantCulture, d) Then Throw Fail(v, t)
