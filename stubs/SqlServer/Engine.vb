@@ -609,7 +609,7 @@ Friend Class Engine
 
     Public Function Eval(e As ScalarExpression, f As Frame) As Object
         If TypeOf e Is VariableReference AndAlso f.Vars.ContainsKey(DirectCast(e, VariableReference).Name) Then Return f.Vars(DirectCast(e, VariableReference).Name).Value
-        If TypeOf e Is IntegerLiteral Then Return CInt(DirectCast(e, Literal).Value)
+        If TypeOf e Is IntegerLiteral Then Return CLng(DirectCast(e, Literal).Value)
         If TypeOf e Is StringLiteral Then Return DirectCast(e, Literal).Value
         Dim tr As New Translator(Me, f)
         Dim sql = "SELECT " & tr.Expr(e)

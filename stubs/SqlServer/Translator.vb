@@ -47,7 +47,7 @@ Friend Class Translator
 
     ' ---- queries ----
 
-    Public Function SelectSql(s As SelectStatement) As String
+    Public Function SelectSql(s As SelectStatement, Optional top As Boolean = True) As String
         Dim w = ""
         If s.WithCtesAndXmlNamespaces IsNot Nothing Then
             w = "WITH RECURSIVE " & String.Join(", ", s.WithCtesAndXmlNamespaces.CommonTableExpressions.Select(Function(c)
@@ -58,7 +58,7 @@ Friend Class Translator
                                                                                                               End Function)) & " "
         End If
         If s.ComputeClauses.Count > 0 Then Throw Engine.Unsupported("COMPUTE")
-        Return w & Query(s.QueryExpression, True)
+        Return w & Query(s.QueryExpression, top)
     End Function
 
     Public Function Query(q As QueryExpression, top As Boolean) As String
@@ -237,7 +237,7 @@ Friend Class Translator
             Next
             _scopes.Clear()
             Try
-                Return "(" & SelectSql(DirectCast(body.ReturnType, SelectFunctionReturnType).SelectStatement) & ") AS " & Q(al)
+                Return "(" & SelectSql(DirectCast(body.ReturnType, SelectFunctionReturnType).SelectStatement, False) & ") AS " & Q(al)
             Finally
                 _subst = saved : _scopes.AddRange(savedScopes)
             End Try
@@ -571,6 +571,7 @@ Friend Class Translator
             Case "ERROR_LINE" : sql = Bind(F.ErrorInfo?.LineNumber)
             Case "ERROR_PROCEDURE" : sql = Bind(F.ErrorInfo?.Procedure)
             Case "DB_NAME" : sql = "'App'"
+            Case "XACT_STATE" : sql = If(E.CurrentSession.TranCount > 0, "1", "0")
             Case "USER_NAME", "SUSER_SNAME", "SUSER_NAME", "SYSTEM_USER" : sql = "'sa'"
             Case "HOST_NAME" : sql = "'localhost'"
             Case "APP_NAME" : sql = "''"
@@ -691,7 +692,7 @@ Friend Class Translator
                     Return If(rt Is Nothing, Nothing, Canon(rt.DataType))
                 End If
                 Select Case fc.FunctionName.Value.ToUpperInvariant()
-                    Case "LEN", "CHARINDEX", "DATEDIFF", "DATEPART", "YEAR", "MONTH", "DAY", "COUNT", "ISNUMERIC", "ISDATE", "PATINDEX", "DATALENGTH", "ROW_NUMBER", "RANK", "DENSE_RANK", "NTILE", "OBJECT_ID", "ERROR_NUMBER", "ERROR_SEVERITY", "ERROR_STATE", "ERROR_LINE", "ASCII", "UNICODE" : Return "int"
+                    Case "LEN", "CHARINDEX", "DATEDIFF", "DATEPART", "YEAR", "MONTH", "DAY", "COUNT", "ISNUMERIC", "ISDATE", "PATINDEX", "DATALENGTH", "ROW_NUMBER", "RANK", "DENSE_RANK", "NTILE", "OBJECT_ID", "ERROR_NUMBER", "ERROR_SEVERITY", "ERROR_STATE", "ERROR_LINE", "ASCII", "UNICODE", "XACT_STATE" : Return "int"
                     Case "COUNT_BIG" : Return "bigint"
                     Case "GETDATE", "GETUTCDATE", "SYSDATETIME", "SYSUTCDATETIME", "DATEADD", "EOMONTH", "DATEFROMPARTS", "CURRENT_TIMESTAMP" : Return "datetime"
                     Case "SUM", "MIN", "MAX", "AVG", "ABS", "ROUND", "ISNULL", "COALESCE", "FLOOR", "CEILING", "LAG", "LEAD", "FIRST_VALUE", "LAST_VALUE", "SIGN"
