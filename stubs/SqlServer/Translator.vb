@@ -395,7 +395,7 @@ Friend Class Translator
         If c Is ident Then Return name & " INTEGER PRIMARY KEY AUTOINCREMENT"
         Dim t = Canon(c.DataType)
         Dim sb As New StringBuilder(name & " " & Decl(t))
-        If t = "nvarchar" Then sb.Append(" COLLATE NOCASE")
+        If t = "nvarchar" OrElse t = "uniqueidentifier" Then sb.Append(" COLLATE NOCASE")
         For Each k In c.Constraints
             If TypeOf k Is NullableConstraintDefinition AndAlso Not DirectCast(k, NullableConstraintDefinition).Nullable AndAlso Not (adding AndAlso c.DefaultConstraint Is Nothing) Then sb.Append(" NOT NULL")
             If TypeOf k Is UniqueConstraintDefinition AndAlso Not adding Then sb.Append(If(DirectCast(k, UniqueConstraintDefinition).IsPrimaryKey AndAlso ident Is Nothing, " PRIMARY KEY", " UNIQUE"))
