@@ -11,6 +11,7 @@ Friend Class TdsSession
     Private ReadOnly _session As Session
     Private _out As New MemoryStream()
     Private _inProc As Boolean
+    Private _clientTran As Boolean
     Private Shared ReadOnly Collation As Byte() = {&H9, &H4, &HD0, &H0, &H34}
     Private Shared ReadOnly Latin1 As Encoding = Encoding.GetEncoding(1252)
 
@@ -132,6 +133,12 @@ Friend Class TdsSession
         Catch ex As Exception When Not TypeOf ex Is IOException
             Message(New SqlError("The SQL Server stand-in failed: " & ex.Message), False) : status = 2
         End Try
+        ' An error ends the session's transaction, so that no other connection's work waits on it.
+        If status = 2 AndAlso _session.TranCount > 0 Then
+            _engine.Transaction(_session, "ROLLBACK")
+            If _clientTran Then EnvChange(10, New Byte() {}, BitConverter.GetBytes(CLng(_session.Id)))
+            _clientTran = False
+        End If
         Done(final, status, 0, 0)
         Flush()
     End Sub
@@ -183,9 +190,9 @@ Friend Class TdsSession
         Dim descriptor = BitConverter.GetBytes(CLng(_session.Id))
         Request(Sub()
                     Select Case kind
-                        Case 5 : _engine.Transaction(_session, "BEGIN") : EnvChange(8, descriptor, New Byte() {})
-                        Case 7 : _engine.Transaction(_session, "COMMIT") : EnvChange(9, New Byte() {}, descriptor)
-                        Case 8 : _engine.Transaction(_session, "ROLLBACK") : EnvChange(10, New Byte() {}, descriptor)
+                        Case 5 : _engine.Transaction(_session, "BEGIN") : EnvChange(8, descriptor, New Byte() {}) : _clientTran = True
+                        Case 7 : _engine.Transaction(_session, "COMMIT") : EnvChange(9, New Byte() {}, descriptor) : _clientTran = False
+                        Case 8 : _engine.Transaction(_session, "ROLLBACK") : EnvChange(10, New Byte() {}, descriptor) : _clientTran = False
                         Case Else : Throw New SqlError("Transaction request " & kind & " is not supported by the stand-in.")
                     End Select
                 End Sub)
