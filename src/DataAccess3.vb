@@ -2,10 +2,11 @@
 ''' The program's data access over System.Data.SqlClient. It is always made without arguments and
 ''' takes its connection string from My.Settings.ConnectionString. It does six jobs: set a command
 ''' (text and kind), add a parameter to it and run it; run a SQL text that returns no rows; return
-''' a scalar; fill a DataSet. The screens call these jobs under many names; each name below the
-''' jobs forwards to one of them. A failing command never reaches the caller, since the screens do
-''' not catch but test for empty results: a fill leaves an empty table, a scalar returns Nothing,
-''' and the error is written to the error output.
+''' a scalar; fill a DataSet (from the database, or through an OLE DB connection string). The
+''' screens call these jobs under many names; each name below the jobs forwards to one of them. A
+''' failing command never reaches the caller, since the screens do not catch but test for empty
+''' results: a fill leaves an empty table, a scalar returns Nothing, and the error is written to
+''' the error output.
 ''' </summary>
 Public Class DataAccess3
 
