@@ -5,7 +5,7 @@ Imports Microsoft.VisualBasic.CompilerServices
 ' and text joins with Visual Basic's own rules, late-bound member access, file output, and one-step
 ' accessors of controls, grids, tables and rows. Arguments whose type varies between callers (a
 ' DataTable or a grid, a Windows Forms control or an editor) are taken As Object and reached late-bound.
-Friend Module Helpers
+Partial Friend Module Helpers
 
 #Region "Conversions"
 
@@ -1124,6 +1124,11 @@ Friend Module Helpers
         Return container.Controls(name)
     End Function
 
+    ' A Crystal report's parameter field by its name (or index).
+    Public Function GetParameterField(fields As Object, key As Object) As Object
+        Return fields(key)
+    End Function
+
     Public Sub SetRowFieldValue(row As DataRow, name As String, value As Object)
         row(name) = value
     End Sub
@@ -1205,6 +1210,22 @@ Friend Module Helpers
     Public Function GetDataColumns(table As DataTable) As DataColumnCollection
         Return table.Columns
     End Function
+
+    Public Function CreateColumn(columnName As String, dataType As Type, expression As String, mapping As MappingType) As DataColumn
+        Return New DataColumn(columnName, dataType, expression, mapping)
+    End Function
+
+    Public Sub SetMaxLength(column As DataColumn, maxLength As Integer)
+        column.MaxLength = maxLength
+    End Sub
+
+    Public Function GetEnumerator(items As IEnumerable) As IEnumerator
+        Return items.GetEnumerator()
+    End Function
+
+    Public Sub ClearCollection(items As Object)
+        items.Clear()
+    End Sub
 
     Public Function ComputeTableExpression(table As DataTable, expression As String, filter As String) As Object
         Return table.Compute(expression, filter)
@@ -1318,6 +1339,10 @@ Friend Module Helpers
         Return cell.Value
     End Function
 
+    Public Sub SetCellValue(cell As DataGridViewCell, value As Object)
+        cell.Value = value
+    End Sub
+
     Public Sub SetCellSelected(cell As DataGridViewCell, selected As Boolean)
         cell.Selected = selected
     End Sub
@@ -1360,6 +1385,10 @@ Friend Module Helpers
 
     ' Clears the rows of a grid, a table or a list.
     Public Sub ClearRows(items As Object)
+        items.Clear()
+    End Sub
+
+    Public Sub ClearGridRows(items As Object)
         items.Clear()
     End Sub
 
@@ -1495,6 +1524,10 @@ Friend Module Helpers
     Public Sub SetRowCellValue3(view As Object, rowHandle As Integer, fieldName As String, value As Object)
         view.SetRowCellValue(rowHandle, fieldName, value)
     End Sub
+
+    Public Function GetCellValue(view As Object, rowHandle As Integer, fieldName As String) As Object
+        Return view.GetRowCellValue(rowHandle, fieldName)
+    End Function
 
     Public Function GetFocusedRowCellValue(view As Object, fieldName As String) As Object
         Return view.GetFocusedRowCellValue(fieldName)
@@ -1897,6 +1930,10 @@ Friend Module Helpers
     Public Sub SetTextBoxReadOnly(control As Object, value As Boolean)
         control.ReadOnly = value
     End Sub
+
+    Public Function IsChecked(control As Object) As Boolean
+        Return control.Checked
+    End Function
 
     Public Sub SetCheckedState(control As Object, value As Boolean)
         control.Checked = value
