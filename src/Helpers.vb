@@ -479,7 +479,7 @@ Partial Friend Module Helpers
     End Function
 
     Public Function CombineValues(left As Object, right As Object) As Object
-        Return Operators.OrObject(left, right)
+        Return Operators.AndObject(left, right)
     End Function
 
     Public Function AddValues(left As Object, right As Object) As Object
@@ -752,9 +752,8 @@ Partial Friend Module Helpers
         Return Strings.Format(value, style)
     End Function
 
-    ' Adds the condition after the value, as the SQL the callers build expects: "<value> <condition>".
-    Public Function FormatFilter(value As Object, condition As String) As String
-        Return Conversions.ToString(value) & " " & condition
+    Public Function FormatFilter(value As Object, style As String) As String
+        Return Strings.Format(value, style)
     End Function
 
 #End Region
@@ -1596,7 +1595,7 @@ Partial Friend Module Helpers
     End Function
 
     Public Function GetViewItems(view As Object) As Object
-        Return view.Items
+        Return view.Columns
     End Function
 
     Public Function GetGridViewOptions(view As Object) As Object
