@@ -695,7 +695,11 @@ Partial Friend Module Helpers
         Return Strings.Left(text, length)
     End Function
 
-    ' Mid: the rest of the text from a one-based position.
+    ' Mid: the rest of the text from a one-based position (Substring counts from zero).
+    Public Function Substring(text As String, start As Integer, length As Integer) As String
+        Return text.Substring(start, length)
+    End Function
+
     Public Function SubstringFrom(text As String, start As Integer) As String
         Return Strings.Mid(text, start)
     End Function
@@ -1022,6 +1026,10 @@ Partial Friend Module Helpers
         Return items(index)
     End Function
 
+    Public Function GridRow(items As Object, index As Integer) As Object
+        Return items(index)
+    End Function
+
     Public Function RowAt(items As Object, index As Integer) As Object
         Return items(index)
     End Function
@@ -1150,6 +1158,10 @@ Partial Friend Module Helpers
     End Function
 
     Public Function CountRows(items As Object) As Integer
+        Return CountOf(items)
+    End Function
+
+    Public Function RowCount(items As Object) As Integer
         Return CountOf(items)
     End Function
 
@@ -1810,6 +1822,10 @@ Partial Friend Module Helpers
         Return items.Current
     End Function
 
+    Public Function MoveNext(items As IEnumerator) As Boolean
+        Return items.MoveNext()
+    End Function
+
     Public Function MoveNextItem(items As IEnumerator) As Boolean
         Return items.MoveNext()
     End Function
@@ -2127,6 +2143,10 @@ Partial Friend Module Helpers
     End Sub
 
     Public Sub CloseParentForm(form As Form)
+        form.Close()
+    End Sub
+
+    Public Sub CloseWindow(form As Form)
         form.Close()
     End Sub
 
