@@ -82,4 +82,5 @@ Partial Friend Module Helpers
     Public Function ShowMessage(text As String, caption As String, buttons As System.Windows.Forms.MessageBoxButtons, icon As System.Windows.Forms.MessageBoxIcon, defaultButton As System.Windows.Forms.MessageBoxDefaultButton) As System.Windows.Forms.DialogResult
         Return DataEntryForm5.ShowMessage(text, caption, buttons, icon, defaultButton)
     End Function
+
 End Module

@@ -18,4 +18,5 @@ Partial Friend Module Helpers
     Public Sub SetCellValue(view As DevExpress.XtraGrid.Views.Base.ColumnView, rowHandle As Integer, fieldName As String, value As Object)
         RecordEditForm2.SetCellValue(view, rowHandle, fieldName, value)
     End Sub
+
 End Module

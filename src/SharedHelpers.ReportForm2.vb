@@ -50,8 +50,10 @@ Partial Friend Module Helpers
     Public Function ToInt(value As Object) As Integer
         Return ReportForm2.ToInt(value)
     End Function
+
     ' The callers also pass a DataGridView's rows.
     Public Function GetRow(rows As DataGridViewRowCollection, index As Integer) As DataGridViewRow
         Return rows(index)
     End Function
+
 End Module

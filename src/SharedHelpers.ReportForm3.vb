@@ -78,4 +78,5 @@ Partial Friend Module Helpers
     Public Function ToStringValue(value As Object) As String
         Return ReportForm3.ToStringValue(value)
     End Function
+
 End Module

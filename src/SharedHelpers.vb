@@ -768,4 +768,5 @@ Partial Friend Module Helpers
     Public Function ShowMessage(prompt As String, buttons As MsgBoxStyle, title As Object) As MsgBoxResult
         Return Interaction.MsgBox(prompt, buttons, title)
     End Function
+
 End Module
