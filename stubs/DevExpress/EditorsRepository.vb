@@ -47,7 +47,6 @@ Namespace DevExpress.XtraEditors.Controls
         Public Property IsLeft As Boolean
         Public Property ImageOptions As New EditorButtonImageOptions
         Public Property Shortcut As KeyShortcut
-        Public Property Tag As Object
 
         Public Sub New()
         End Sub
@@ -116,19 +115,6 @@ Namespace DevExpress.XtraEditors.Controls
 
     Public Delegate Sub ButtonPressedEventHandler(sender As Object, e As ButtonPressedEventArgs)
 
-    Public Class ChangingEventArgs
-        Inherits CancelEventArgs
-        Public ReadOnly Property OldValue As Object
-        Public Property NewValue As Object
-
-        Public Sub New(oldValue As Object, newValue As Object)
-            Me.OldValue = oldValue
-            Me.NewValue = newValue
-        End Sub
-    End Class
-
-    Public Delegate Sub ChangingEventHandler(sender As Object, e As ChangingEventArgs)
-
     Public Class PopupFilterEventArgs
         Inherits EventArgs
         Public Property Criteria As String
@@ -136,8 +122,6 @@ Namespace DevExpress.XtraEditors.Controls
 
     Public Class ProcessNewValueEventArgs
         Inherits EventArgs
-        Public Property DisplayValue As Object
-        Public Property Handled As Boolean
     End Class
 
     ''' <summary>A column of a lookup's popup list.</summary>
@@ -198,11 +182,9 @@ Namespace DevExpress.XtraEditors.Repository
         Friend Owner As BaseEdit
 
         Public ReadOnly Property Appearance As New AppearanceObject
-        Public ReadOnly Property AppearanceReadOnly As New AppearanceObject
         Public ReadOnly Property LookAndFeel As New DevExpress.LookAndFeel.UserLookAndFeel
         Public Property NullText As String = ""
         Public ReadOnly Property DisplayFormat As New FormatInfo
-        Public ReadOnly Property EditFormat As New FormatInfo
         Public Property AutoHeight As Boolean = True
         Public Property BorderStyle As BorderStyles
         Public Property Name As String = ""
@@ -342,8 +324,6 @@ Namespace DevExpress.XtraEditors.Repository
         Public Property PopupWidth As Integer
         Public Property PopupFilterMode As PopupFilterMode = PopupFilterMode.Default
 
-        Public Event ProcessNewValue As EventHandler(Of ProcessNewValueEventArgs)
-
         Public Property DataSource As Object
             Get
                 Return _dataSource
@@ -383,16 +363,12 @@ Namespace DevExpress.XtraEditors.Repository
             Return ListBindingHelper.GetList(_dataSource, Nothing)
         End Function
 
-        Public ReadOnly Property ItemCount As Integer
+        Friend ReadOnly Property ItemCount As Integer
             Get
                 Dim l = List()
                 Return If(l Is Nothing, 0, l.Count)
             End Get
         End Property
-
-        Public Function GetItem(index As Integer) As Object
-            Return List()(index)
-        End Function
 
         ''' <summary>A field of the item at the index; the item itself when no field is named.</summary>
         Public Function GetDataSourceValue(fieldName As String, index As Integer) As Object
@@ -404,7 +380,7 @@ Namespace DevExpress.XtraEditors.Repository
         End Function
 
         ''' <summary>The index of the item whose ValueMember equals the value, or -1.</summary>
-        Public Function FindIndex(value As Object) As Integer
+        Friend Function FindIndex(value As Object) As Integer
             If value Is Nothing OrElse IsDBNull(value) Then Return -1
             For i = 0 To ItemCount - 1
                 If ValuesEqual(GetDataSourceValue(ValueMember, i), value) Then Return i
@@ -412,12 +388,7 @@ Namespace DevExpress.XtraEditors.Repository
             Return -1
         End Function
 
-        Public Function GetDataSourceRowByKeyValue(value As Object) As Object
-            Dim i = FindIndex(value)
-            Return If(i < 0, Nothing, GetItem(i))
-        End Function
-
-        Public Function GetDisplayValueByKeyValue(value As Object) As Object
+        Friend Function GetDisplayValueByKeyValue(value As Object) As Object
             Dim i = FindIndex(value)
             Return If(i < 0, Nothing, GetDataSourceValue(DisplayMember, i))
         End Function
@@ -435,7 +406,6 @@ Namespace DevExpress.XtraEditors.Repository
         Inherits RepositoryItemLookUpEditBase
 
         Public ReadOnly Property Columns As New LookUpColumnInfoCollection
-        Public Property ShowHeader As Boolean = True
         Public Property AutoSearchColumnIndex As Integer
         Public Property PopupFormWidth As Integer
 
@@ -500,7 +470,7 @@ Namespace DevExpress.XtraEditors.Repository
     Public Class RepositoryItemCheckedComboBoxEdit
         Inherits RepositoryItemLookUpEditBase
 
-        Public Property SeparatorChar As Char = ","c
+        Friend ReadOnly SeparatorChar As Char = ","c
         Public Property IncrementalSearch As Boolean
 
         Friend Overrides Function CreateEditor() As BaseEdit
@@ -510,10 +480,6 @@ Namespace DevExpress.XtraEditors.Repository
 
     Public Class RepositoryItemCheckEdit
         Inherits RepositoryItem
-
-        Public Property ValueChecked As Object = True
-        Public Property ValueUnchecked As Object = False
-        Public Property Caption As String = ""
 
         Public Event CheckedChanged As EventHandler
 

@@ -16,13 +16,6 @@ Namespace DevExpress.Utils
         Far
     End Enum
 
-    Public Enum VertAlignment
-        [Default]
-        Top
-        Center
-        Bottom
-    End Enum
-
     Public Enum WordWrap
         [Default]
         Wrap
@@ -49,7 +42,7 @@ Namespace DevExpress.Utils
         Public Property FormatType As FormatType = FormatType.None
         Public Property FormatString As String = ""
 
-        Public Function GetDisplayText(value As Object) As String
+        Friend Function GetDisplayText(value As Object) As String
             If value Is Nothing OrElse IsDBNull(value) Then Return ""
             If FormatType = FormatType.None OrElse FormatString = "" Then Return Convert.ToString(value)
             Try
@@ -63,17 +56,13 @@ Namespace DevExpress.Utils
 
     Public Class TextOptions
         Public Property HAlignment As HorzAlignment = HorzAlignment.Default
-        Public Property VAlignment As VertAlignment = VertAlignment.Default
         Public Property WordWrap As WordWrap = WordWrap.Default
     End Class
 
     Public Class AppearanceOptions
         Public Property UseFont As Boolean
-        Public Property UseForeColor As Boolean
         Public Property UseBackColor As Boolean
-        Public Property UseBorderColor As Boolean
         Public Property UseTextOptions As Boolean
-        Public Property UseImage As Boolean
     End Class
 
     ''' <summary>Colours, font and alignment of one part of a control; setting a value marks it as used.</summary>
@@ -83,8 +72,6 @@ Namespace DevExpress.Utils
         Public ReadOnly Property TextOptions As New TextOptions
         Public Property BackColor2 As Color
         Public Property BorderColor As Color
-        Public Property GradientMode As Drawing2D.LinearGradientMode
-        Public Property Image As Image
 
         Public Property Font As Font
             Get
@@ -102,7 +89,6 @@ Namespace DevExpress.Utils
             End Get
             Set(value As Color)
                 _foreColor = value
-                Options.UseForeColor = Not value.IsEmpty
             End Set
         End Property
 
@@ -119,7 +105,7 @@ Namespace DevExpress.Utils
         ''' <summary>Puts the used values on a cell style.</summary>
         Friend Sub ApplyTo(style As DataGridViewCellStyle)
             If Options.UseFont AndAlso _font IsNot Nothing Then style.Font = _font
-            If Options.UseForeColor AndAlso Not _foreColor.IsEmpty Then style.ForeColor = _foreColor
+            If Not _foreColor.IsEmpty Then style.ForeColor = _foreColor
             If Options.UseBackColor AndAlso Not _backColor.IsEmpty Then style.BackColor = _backColor
             Select Case TextOptions.HAlignment
                 Case HorzAlignment.Near : style.Alignment = DataGridViewContentAlignment.MiddleLeft
@@ -131,7 +117,7 @@ Namespace DevExpress.Utils
         ''' <summary>Puts the used font and colours on a control.</summary>
         Friend Sub ApplyTo(control As Control)
             If Options.UseFont AndAlso _font IsNot Nothing Then control.Font = _font
-            If Options.UseForeColor AndAlso Not _foreColor.IsEmpty Then control.ForeColor = _foreColor
+            If Not _foreColor.IsEmpty Then control.ForeColor = _foreColor
             If Options.UseBackColor AndAlso Not _backColor.IsEmpty Then control.BackColor = _backColor
         End Sub
     End Class
@@ -166,7 +152,6 @@ Namespace DevExpress.Utils.Drawing
     Public Class IndicatorObjectInfoArgs
         Public Property DisplayText As String = ""
         Public Property IsRowIndicator As Boolean
-        Public Property ImageIndex As Integer = -1
     End Class
 
 End Namespace
@@ -195,12 +180,6 @@ Namespace DevExpress.Data
         Start
         Calculate
         Finalize
-    End Enum
-
-    Public Enum ColumnSortOrder
-        None
-        Ascending
-        Descending
     End Enum
 
     Public Enum UnboundColumnType

@@ -102,7 +102,7 @@ Namespace DevExpress.XtraEditors
             Set(value As Integer)
                 Try
                     SplitterDistance = value
-                Catch ex As InvalidOperationException
+                Catch ex As Exception When TypeOf ex Is InvalidOperationException OrElse TypeOf ex Is ArgumentOutOfRangeException
                 End Try
             End Set
         End Property
@@ -131,7 +131,6 @@ Namespace DevExpress.XtraEditors
         Private _settingText As Boolean
 
         Public Event EditValueChanged As EventHandler
-        Public Event EditValueChanging As ChangingEventHandler
 
         Public Sub New()
             SetStyle(ControlStyles.Selectable, False)
@@ -173,7 +172,6 @@ Namespace DevExpress.XtraEditors
         End Sub
 
         Public Property EnterMoveNextControl As Boolean
-        Public Property ErrorText As String = ""
 
         Public Overridable Property EditValue As Object
             Get
@@ -181,9 +179,6 @@ Namespace DevExpress.XtraEditors
             End Get
             Set(value As Object)
                 If Same(value, _editValue) Then Return
-                Dim e As New ChangingEventArgs(_editValue, value)
-                RaiseEvent EditValueChanging(Me, e)
-                If e.Cancel Then Return
                 _editValue = value
                 ShowValue()
                 OnEditValueChanged()
@@ -191,7 +186,6 @@ Namespace DevExpress.XtraEditors
         End Property
 
         Protected Sub OnEditValueChanged()
-            IsModified = True
             RaiseEvent EditValueChanged(Me, EventArgs.Empty)
             Properties.RaiseEditValueChanged(Me)
         End Sub
@@ -237,8 +231,6 @@ Namespace DevExpress.XtraEditors
 
         ''' <summary>The user typed in the box: the text becomes the EditValue.</summary>
         Protected Overridable Sub OnTextTyped()
-            Dim e As New ChangingEventArgs(_editValue, Box.Text)
-            RaiseEvent EditValueChanging(Me, e)
             _editValue = Box.Text
             OnEditValueChanged()
         End Sub
@@ -262,33 +254,14 @@ Namespace DevExpress.XtraEditors
             End Set
         End Property
 
-        Public Property [ReadOnly] As Boolean
-            Get
-                Return Properties.ReadOnly
-            End Get
-            Set(value As Boolean)
-                Properties.ReadOnly = value
-            End Set
-        End Property
-
         Public Shadows Function Focus() As Boolean
             Return Box.Focus()
         End Function
-
-        Public Sub SelectAll()
-            Box.SelectAll()
-        End Sub
-
-        Public Overridable Sub Reset()
-            EditValue = Nothing
-        End Sub
 
         ''' <summary>Sets the EditValue as the user would.</summary>
         Public Sub SetEditValue(value As Object)
             EditValue = value
         End Sub
-
-        Public Property IsModified As Boolean
 
         Protected Overrides Sub OnGotFocus(e As EventArgs)
             MyBase.OnGotFocus(e)
@@ -384,7 +357,6 @@ Namespace DevExpress.XtraEditors
         Private ReadOnly _buttonPanel As New FlowLayoutPanel With {.Dock = DockStyle.Right, .AutoSize = True, .WrapContents = False, .Margin = Padding.Empty}
 
         Public Event ButtonClick As ButtonPressedEventHandler
-        Public Event ButtonPressed As ButtonPressedEventHandler
 
         Public Sub New()
             Controls.Add(_buttonPanel)
@@ -423,7 +395,6 @@ Namespace DevExpress.XtraEditors
             If Not Enabled Then Return
             Box.Focus()
             Dim e As New ButtonPressedEventArgs(button)
-            RaiseEvent ButtonPressed(Me, e)
             RaiseEvent ButtonClick(Me, e)
             Properties.RaiseButtonClick(Me, e)
         End Sub
@@ -447,11 +418,7 @@ Namespace DevExpress.XtraEditors
 
         Private _popup As PopupBaseForm
 
-        Public Event QueryPopUp As CancelEventHandler
         Public Event Popup As EventHandler
-        Public Event QueryCloseUp As CancelEventHandler
-        Public Event CloseUp As EventHandler
-        Public Event Closed As EventHandler
 
         Public ReadOnly Property PopupWindow As Control Implements IPopupControl.PopupWindow
             Get
@@ -459,7 +426,7 @@ Namespace DevExpress.XtraEditors
             End Get
         End Property
 
-        Public ReadOnly Property IsPopupOpen As Boolean
+        Friend ReadOnly Property IsPopupOpen As Boolean
             Get
                 Return _popup IsNot Nothing AndAlso _popup.Visible
             End Get
@@ -480,9 +447,6 @@ Namespace DevExpress.XtraEditors
 
         Public Sub ShowPopup()
             If IsPopupOpen OrElse Not Enabled OrElse Properties.ReadOnly Then Return
-            Dim c As New CancelEventArgs
-            RaiseEvent QueryPopUp(Me, c)
-            If c.Cancel Then Return
             If _popup Is Nothing Then
                 _popup = New PopupBaseForm(Me)
                 Dim content = CreatePopupContent()
@@ -500,17 +464,8 @@ Namespace DevExpress.XtraEditors
 
         Public Sub ClosePopup()
             If Not IsPopupOpen Then Return
-            Dim c As New CancelEventArgs
-            RaiseEvent QueryCloseUp(Me, c)
-            If c.Cancel Then Return
             _popup.Hide()
-            RaiseEvent CloseUp(Me, EventArgs.Empty)
-            RaiseEvent Closed(Me, EventArgs.Empty)
             Box.Focus()
-        End Sub
-
-        Public Sub CancelPopup()
-            ClosePopup()
         End Sub
 
         Protected Overrides Sub PressButton(button As EditorButton)
@@ -664,11 +619,6 @@ Namespace DevExpress.XtraEditors
             Return If(i < 0, Nothing, Properties.GetDataSourceValue(fieldName, i))
         End Function
 
-        Public Function GetSelectedDataRow() As Object
-            Dim i = ItemIndex
-            Return If(i < 0, Nothing, Properties.GetItem(i))
-        End Function
-
         Protected Overrides Sub OnTextTyped()
             If Properties.TextEditStyle <> TextEditStyles.Standard Then Return
             If Not IsPopupOpen Then ShowPopup() Else FillPopup(PopupWindow.Controls(0))
@@ -715,7 +665,6 @@ Namespace DevExpress.XtraEditors
             For Each c In cols
                 list.Columns.Add(c.FieldName, If(c.Caption <> "", c.Caption, c.FieldName))
             Next
-            list.ColumnHeadersVisible = Properties.ShowHeader
             Dim typed = If(Box.Text = GetDisplayText(_editValue), "", Box.Text)
             Properties.RaisePopupFilter(Me, New PopupFilterEventArgs)
             Dim current = Properties.FindIndex(_editValue)
@@ -879,7 +828,7 @@ Namespace DevExpress.XtraEditors.Popup
     Public Class PopupBaseForm
         Inherits Form
 
-        Public ReadOnly Property OwnerEdit As PopupBaseEdit
+        Private ReadOnly OwnerEdit As PopupBaseEdit
 
         Public Sub New(owner As PopupBaseEdit)
             OwnerEdit = owner

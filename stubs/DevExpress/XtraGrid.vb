@@ -18,9 +18,6 @@ Namespace DevExpress.XtraGrid
         Inherits UserControl
         Implements ISupportInitialize, XtraPrinting.IPrintable
 
-        Public Const InvalidRowHandle As Integer = Integer.MinValue
-        Public Const NewItemRowHandle As Integer = Integer.MinValue + 1
-
         Friend ReadOnly Grid As New DataGridView With {.Dock = DockStyle.Fill, .AutoGenerateColumns = False, .BackgroundColor = SystemColors.Window,
             .SelectionMode = DataGridViewSelectionMode.FullRowSelect, .AllowUserToResizeRows = False, .BorderStyle = Windows.Forms.BorderStyle.None}
         Friend ReadOnly Footer As New Panel With {.Dock = DockStyle.Bottom, .Height = 22, .Visible = False}
@@ -32,7 +29,6 @@ Namespace DevExpress.XtraGrid
         Public ReadOnly Property LevelTree As New GridLevelNode
         Public ReadOnly Property RepositoryItems As New RepositoryItemCollection
         Public ReadOnly Property LookAndFeel As New DevExpress.LookAndFeel.UserLookAndFeel
-        Public Property UseEmbeddedNavigator As Boolean
 
         Public Sub New()
             Controls.Add(Grid)
@@ -66,7 +62,7 @@ Namespace DevExpress.XtraGrid
         End Property
 
         ''' <summary>The main view, created as a GridView when none is set.</summary>
-        Public ReadOnly Property DefaultView As BaseView
+        Friend ReadOnly Property DefaultView As BaseView
             Get
                 If _mainView Is Nothing Then MainView = New GridView
                 Return _mainView
@@ -95,9 +91,6 @@ Namespace DevExpress.XtraGrid
 
         Public Sub RefreshDataSource()
             _mainView?.RefreshData()
-        End Sub
-
-        Public Sub ForceInitialize()
         End Sub
 
         Public ReadOnly Property IsPrintingAvailable As Boolean
@@ -136,7 +129,6 @@ Namespace DevExpress.XtraGrid
     ''' <summary>A level of master-detail views; the stand-in keeps the tree and shows the main level.</summary>
     Public Class GridLevelNode
         Public Property RelationName As String = ""
-        Public Property LevelTemplate As BaseView
         Public ReadOnly Property Nodes As New GridLevelNodeCollection
     End Class
 
@@ -155,8 +147,7 @@ Namespace DevExpress.XtraGrid
         Public Property SummaryType As SummaryItemType = SummaryItemType.None
         Public Property FieldName As String = ""
         Public Property DisplayFormat As String = ""
-        Public Property Tag As Object
-        Public Property SummaryValue As Object
+        Friend SummaryValue As Object
 
         Public Sub New()
         End Sub
@@ -168,7 +159,7 @@ Namespace DevExpress.XtraGrid
         End Sub
 
         ''' <summary>The value shown in the format, or the value alone.</summary>
-        Public Function GetDisplayText() As String
+        Friend Function GetDisplayText() As String
             If SummaryType = SummaryItemType.None Then Return ""
             Dim v = If(SummaryValue, "")
             If DisplayFormat = "" Then Return Convert.ToString(v)
@@ -270,7 +261,7 @@ Namespace DevExpress.XtraGrid.Columns
 
     ''' <summary>A column's filter, as a DataView row filter.</summary>
     Public Class ColumnFilterInfo
-        Public Property FilterString As String = ""
+        Friend FilterString As String = ""
 
         Public Sub New()
         End Sub
@@ -292,7 +283,6 @@ Namespace DevExpress.XtraGrid.Columns
         Friend BuiltField As String
 
         Public Property Name As String = ""
-        Public Property Tag As Object
         Public Property UnboundType As UnboundColumnType = UnboundColumnType.Bound
         Private _filterInfo As New ColumnFilterInfo
         Public Property GroupIndex As Integer = -1
@@ -397,25 +387,15 @@ Namespace DevExpress.XtraGrid.Columns
             If View IsNot Nothing AndAlso View.Rows.SupportsSorting AndAlso FieldName <> "" Then View.Rows.Sort = "[" & FieldName & "]"
         End Sub
 
-        Public ReadOnly Property AbsoluteIndex As Integer
+        Friend ReadOnly Property AbsoluteIndex As Integer
             Get
                 Return If(View Is Nothing, -1, View.Columns.IndexOf(Me))
             End Get
         End Property
 
-        Public ReadOnly Property RealColumnEdit As RepositoryItem
-            Get
-                Return _columnEdit
-            End Get
-        End Property
-
-        Public Function GetCaption() As String
+        Friend Function GetCaption() As String
             Return If(_caption <> "", _caption, _fieldName)
         End Function
-
-        Public Sub BestFit()
-            GridColumnCell?.DataGridView?.AutoResizeColumn(GridColumnCell.Index, DataGridViewAutoSizeColumnMode.AllCells)
-        End Sub
 
         ''' <summary>Puts the column's settings on its grid column.</summary>
         Friend Sub Changed()
@@ -424,7 +404,7 @@ Namespace DevExpress.XtraGrid.Columns
             c.HeaderText = GetCaption()
             c.Width = Math.Max(_width, 5)
             c.ReadOnly = Not (TypeOf c Is DataGridViewCheckBoxColumn AndAlso View IsNot Nothing AndAlso View.CanEdit(Me))
-            AppearanceCell.ApplyTo(c.DefaultCellStyle)
+            AppearanceHeader.ApplyTo(c.HeaderCell.Style)
             If BuiltField <> _fieldName AndAlso View IsNot Nothing Then View.BuildColumns() : Return
             If c.Visible <> _visible Then c.Visible = _visible
             View?.OrderColumns()
@@ -449,19 +429,6 @@ Namespace DevExpress.XtraGrid.Columns
 
         Public Function ColumnByName(name As String) As GridColumn
             Return Me.FirstOrDefault(Function(c) String.Equals(c.Name, name, StringComparison.OrdinalIgnoreCase))
-        End Function
-
-        Public Function AddField(fieldName As String) As GridColumn
-            Dim c As New GridColumn With {.FieldName = fieldName}
-            Add(c)
-            Return c
-        End Function
-
-        Public Function AddVisible(fieldName As String, Optional caption As String = "") As GridColumn
-            Dim c = AddField(fieldName)
-            c.Caption = caption
-            c.Visible = True
-            Return c
         End Function
 
         Public Sub AddRange(columns As GridColumn())
@@ -510,26 +477,11 @@ Namespace DevExpress.XtraGrid.Views.Base
 
     Public Delegate Sub CellValueChangedEventHandler(sender As Object, e As CellValueChangedEventArgs)
 
-    Public Class FocusedRowChangedEventArgs
-        Inherits EventArgs
-        Public ReadOnly Property PrevFocusedRowHandle As Integer
-        Public ReadOnly Property FocusedRowHandle As Integer
-
-        Public Sub New(prev As Integer, focused As Integer)
-            PrevFocusedRowHandle = prev
-            FocusedRowHandle = focused
-        End Sub
-    End Class
-
-    Public Delegate Sub FocusedRowChangedEventHandler(sender As Object, e As FocusedRowChangedEventArgs)
-
     Public Class FocusedColumnChangedEventArgs
         Inherits EventArgs
-        Public ReadOnly Property PrevFocusedColumn As GridColumn
         Public ReadOnly Property FocusedColumn As GridColumn
 
-        Public Sub New(prev As GridColumn, focused As GridColumn)
-            PrevFocusedColumn = prev
+        Public Sub New(focused As GridColumn)
             FocusedColumn = focused
         End Sub
     End Class
@@ -539,14 +491,9 @@ Namespace DevExpress.XtraGrid.Views.Base
     Public Class RowObjectCustomDrawEventArgs
         Inherits EventArgs
         Public ReadOnly Property RowHandle As Integer
-        Public ReadOnly Property Graphics As Graphics
-        Public ReadOnly Property Bounds As Rectangle
-        Public Property Handled As Boolean
 
-        Public Sub New(rowHandle As Integer, graphics As Graphics, bounds As Rectangle)
+        Public Sub New(rowHandle As Integer)
             Me.RowHandle = rowHandle
-            Me.Graphics = graphics
-            Me.Bounds = bounds
         End Sub
     End Class
 
@@ -558,18 +505,11 @@ Namespace DevExpress.XtraGrid.Views.Base
         Private _gridControl As GridControl
 
         Public Property Name As String = ""
-        Public Property Tag As Object
-        Public Property LevelName As String = ""
 
         Public Event Click As EventHandler
         Public Event DoubleClick As EventHandler
         Public Event KeyDown As KeyEventHandler
         Public Event KeyUp As KeyEventHandler
-        Public Event KeyPress As KeyPressEventHandler
-        Public Event MouseDown As MouseEventHandler
-        Public Event MouseUp As MouseEventHandler
-        Public Event GotFocus As EventHandler
-        Public Event LostFocus As EventHandler
 
         Public Property GridControl As GridControl
             Get
@@ -597,11 +537,6 @@ Namespace DevExpress.XtraGrid.Views.Base
             AddHandler g.DoubleClick, AddressOf GridDoubleClick
             AddHandler g.KeyDown, AddressOf GridKeyDown
             AddHandler g.KeyUp, AddressOf GridKeyUp
-            AddHandler g.KeyPress, AddressOf GridKeyPress
-            AddHandler g.MouseDown, AddressOf GridMouseDown
-            AddHandler g.MouseUp, AddressOf GridMouseUp
-            AddHandler g.GotFocus, AddressOf GridGotFocus
-            AddHandler g.LostFocus, AddressOf GridLostFocus
         End Sub
 
         Friend Overridable Sub Detach()
@@ -611,11 +546,6 @@ Namespace DevExpress.XtraGrid.Views.Base
             RemoveHandler g.DoubleClick, AddressOf GridDoubleClick
             RemoveHandler g.KeyDown, AddressOf GridKeyDown
             RemoveHandler g.KeyUp, AddressOf GridKeyUp
-            RemoveHandler g.KeyPress, AddressOf GridKeyPress
-            RemoveHandler g.MouseDown, AddressOf GridMouseDown
-            RemoveHandler g.MouseUp, AddressOf GridMouseUp
-            RemoveHandler g.GotFocus, AddressOf GridGotFocus
-            RemoveHandler g.LostFocus, AddressOf GridLostFocus
         End Sub
 
         Private Sub GridClick(sender As Object, e As EventArgs)
@@ -632,26 +562,6 @@ Namespace DevExpress.XtraGrid.Views.Base
 
         Private Sub GridKeyUp(sender As Object, e As KeyEventArgs)
             RaiseEvent KeyUp(Me, e)
-        End Sub
-
-        Private Sub GridKeyPress(sender As Object, e As KeyPressEventArgs)
-            RaiseEvent KeyPress(Me, e)
-        End Sub
-
-        Private Sub GridMouseDown(sender As Object, e As MouseEventArgs)
-            RaiseEvent MouseDown(Me, e)
-        End Sub
-
-        Private Sub GridMouseUp(sender As Object, e As MouseEventArgs)
-            RaiseEvent MouseUp(Me, e)
-        End Sub
-
-        Private Sub GridGotFocus(sender As Object, e As EventArgs)
-            RaiseEvent GotFocus(Me, e)
-        End Sub
-
-        Private Sub GridLostFocus(sender As Object, e As EventArgs)
-            RaiseEvent LostFocus(Me, e)
         End Sub
 
         Friend Const InvalidRowHandle As Integer = Integer.MinValue
@@ -687,10 +597,6 @@ Namespace DevExpress.XtraGrid.Views.Base
         Public Overridable Sub RefreshData()
         End Sub
 
-        Public Sub LayoutChanged()
-            RefreshData()
-        End Sub
-
         Public Sub BeginInit() Implements ISupportInitialize.BeginInit
         End Sub
 
@@ -706,24 +612,17 @@ Namespace DevExpress.XtraGrid.Views.Base
         Inherits BaseView
 
         Friend ReadOnly Rows As New BindingSource
-        Private _lastHandle As Integer = InvalidRowHandle
         Private _lastColumn As GridColumn
 
         Public ReadOnly Property Columns As New GridColumnCollection
 
-        Public Event FocusedRowChanged As FocusedRowChangedEventHandler
         Public Event FocusedColumnChanged As FocusedColumnChangedEventHandler
         Public Event CellValueChanged As CellValueChangedEventHandler
         Public Event CellValueChanging As CellValueChangedEventHandler
-        Public Event ShowingEditor As CancelEventHandler
         Public Event ShownEditor As EventHandler
-        Public Event HiddenEditor As EventHandler
-        Public Event InitNewRow As EventHandler
-        Public Event DataSourceChanged As EventHandler
 
         Public Sub New()
             Columns.View = Me
-            AddHandler Rows.PositionChanged, Sub(s, e) CheckFocusedRow()
             AddHandler Rows.ListChanged, Sub(s, e) RefreshFooter()
         End Sub
 
@@ -738,13 +637,12 @@ Namespace DevExpress.XtraGrid.Views.Base
             Else
                 BuildColumns()
             End If
-            RaiseEvent DataSourceChanged(Me, EventArgs.Empty)
-            CheckFocusedRow()
         End Sub
 
+        ''' <summary>The list the rows come from: a DataView for a DataTable.</summary>
         Public ReadOnly Property DataSource As Object
             Get
-                Return Rows.DataSource
+                Return If(Rows.DataSource Is Nothing, Nothing, Rows.List)
             End Get
         End Property
 
@@ -754,7 +652,6 @@ Namespace DevExpress.XtraGrid.Views.Base
             For Each p As PropertyDescriptor In Rows.GetItemProperties(Nothing)
                 adding.Add(New GridColumn With {.FieldName = p.Name, .Caption = p.Name, .VisibleIndex = adding.Count})
             Next
-            Dim g = Grid
             Columns.View = Nothing
             Columns.Clear()
             Columns.AddRange(adding.ToArray())
@@ -808,15 +705,11 @@ Namespace DevExpress.XtraGrid.Views.Base
             For Each c In Columns
                 Dim col As DataGridViewColumn
                 Dim field = fields.Find(c.FieldName, True)
-                Dim check = TryCast(c.ColumnEdit, RepositoryItemCheckEdit)
-                If check IsNot Nothing OrElse (c.ColumnEdit Is Nothing AndAlso field?.PropertyType Is GetType(Boolean)) Then
+                If TypeOf c.ColumnEdit Is RepositoryItemCheckEdit OrElse (c.ColumnEdit Is Nothing AndAlso field?.PropertyType Is GetType(Boolean)) Then
                     Dim box As New DataGridViewCheckBoxColumn
-                    If check IsNot Nothing AndAlso field IsNot Nothing AndAlso field.PropertyType IsNot GetType(Boolean) Then
-                        Try
-                            box.TrueValue = Convert.ChangeType(check.ValueChecked, field.PropertyType)
-                            box.FalseValue = Convert.ChangeType(check.ValueUnchecked, field.PropertyType)
-                        Catch ex As Exception When TypeOf ex Is InvalidCastException OrElse TypeOf ex Is FormatException
-                        End Try
+                    If field IsNot Nothing AndAlso field.PropertyType IsNot GetType(Boolean) AndAlso field.PropertyType.IsPrimitive Then
+                        box.TrueValue = Convert.ChangeType(1, field.PropertyType)
+                        box.FalseValue = Convert.ChangeType(0, field.PropertyType)
                     End If
                     col = box
                 Else
@@ -870,10 +763,6 @@ Namespace DevExpress.XtraGrid.Views.Base
             RefreshFooter()
         End Sub
 
-        Public Sub RefreshRow(rowHandle As Integer)
-            If IsValidRowHandle(rowHandle) Then Rows.ResetItem(rowHandle)
-        End Sub
-
         Friend Sub ApplyFilter()
             Dim filters = Columns.Select(Function(c) c.FilterInfo.FilterString).Where(Function(f) Not String.IsNullOrEmpty(f)).ToList()
             If Not Rows.SupportsFiltering Then Return
@@ -896,7 +785,7 @@ Namespace DevExpress.XtraGrid.Views.Base
         End Property
 
         Public Sub BestFitColumns()
-            Grid?.AutoResizeColumns(DataGridViewAutoSizeColumnsMode.DisplayedCells)
+            If Grid?.AutoSizeColumnsMode = DataGridViewAutoSizeColumnsMode.None Then Grid.AutoResizeColumns(DataGridViewAutoSizeColumnsMode.DisplayedCells)
         End Sub
 
 #Region "Rows"
@@ -913,7 +802,7 @@ Namespace DevExpress.XtraGrid.Views.Base
             End Get
         End Property
 
-        Public Function IsValidRowHandle(rowHandle As Integer) As Boolean
+        Friend Function IsValidRowHandle(rowHandle As Integer) As Boolean
             Return rowHandle >= 0 AndAlso rowHandle < Rows.Count
         End Function
 
@@ -933,23 +822,8 @@ Namespace DevExpress.XtraGrid.Views.Base
             Return GetDataRow(FocusedRowHandle)
         End Function
 
-        ''' <summary>The handle of the row at a position of the data source's own list.</summary>
-        Public Function GetRowHandle(dataSourceIndex As Integer) As Integer
-            Dim list = TryCast(Rows.List, DataView)
-            If list Is Nothing Then Return dataSourceIndex
-            Dim table = list.Table
-            If dataSourceIndex < 0 OrElse dataSourceIndex >= table.DefaultView.Count Then Return InvalidRowHandle
-            Dim row = table.DefaultView(dataSourceIndex).Row
-            For i = 0 To list.Count - 1
-                If list(i).Row Is row Then Return i
-            Next
-            Return InvalidRowHandle
-        End Function
-
         Public Property FocusedRowHandle As Integer
             Get
-                Dim g = Grid
-                If g IsNot Nothing AndAlso g.CurrentRow IsNot Nothing AndAlso g.CurrentRow.IsNewRow Then Return Global.DevExpress.XtraGrid.GridControl.NewItemRowHandle
                 If Rows.Count = 0 OrElse Rows.Position < 0 Then Return InvalidRowHandle
                 Return Rows.Position
             End Get
@@ -958,53 +832,19 @@ Namespace DevExpress.XtraGrid.Views.Base
             End Set
         End Property
 
-        Private _quiet As Boolean
-
-        Private Sub CheckFocusedRow()
-            If _quiet Then Return
-            Dim now = FocusedRowHandle
-            If now = _lastHandle Then Return
-            Dim prev = _lastHandle
-            _lastHandle = now
-            RaiseEvent FocusedRowChanged(Me, New FocusedRowChangedEventArgs(prev, now))
-        End Sub
-
-        Public Sub MoveFirst()
-            FocusedRowHandle = 0
-        End Sub
-
-        Public Sub MoveLast()
-            FocusedRowHandle = RowCount - 1
-        End Sub
-
-        Public Sub MoveNext()
-            FocusedRowHandle = FocusedRowHandle + 1
-        End Sub
-
-        Public Sub MovePrev()
-            FocusedRowHandle = FocusedRowHandle - 1
-        End Sub
-
         ''' <summary>Starts a new row at the end and focuses it; UpdateCurrentRow keeps it.</summary>
-        Public Sub AddNewRow()
+        Friend Sub AddNewRow()
             Dim item = Rows.AddNew()
             Dim i = Rows.IndexOf(item)
             Rows.Position = If(i >= 0, i, Rows.Count - 1)
-            RaiseEvent InitNewRow(Me, EventArgs.Empty)
-            CheckFocusedRow()
         End Sub
 
+        ''' <summary>Deletes a row; the focus stays on the row it was on.</summary>
         Public Sub DeleteRow(rowHandle As Integer)
             If Not IsValidRowHandle(rowHandle) Then Return
             Dim focused = If(rowHandle = Rows.Position, Nothing, Rows.Current)
-            _quiet = True
-            Try
-                Rows.RemoveAt(rowHandle)
-                Resync(If(focused Is Nothing, rowHandle, Rows.IndexOf(focused)))
-            Finally
-                _quiet = False
-            End Try
-            CheckFocusedRow()
+            Rows.RemoveAt(rowHandle)
+            Resync(If(focused Is Nothing, rowHandle, Rows.IndexOf(focused)))
         End Sub
 
         ''' <summary>Shows the rows again and focuses a row.</summary>
@@ -1012,12 +852,6 @@ Namespace DevExpress.XtraGrid.Views.Base
             If position < 0 Then position = Rows.Position
             Rows.ResetBindings(False)
             Rows.Position = Math.Min(position, Rows.Count - 1)
-        End Sub
-
-        Public Sub DeleteSelectedRows()
-            For Each h In GetSelectedRows().OrderByDescending(Function(x) x)
-                DeleteRow(h)
-            Next
         End Sub
 
         ''' <summary>Ends the editing of the focused cell and row and keeps the row in the data.</summary>
@@ -1028,11 +862,6 @@ Namespace DevExpress.XtraGrid.Views.Base
             If drv IsNot Nothing AndAlso (drv.IsNew OrElse drv.IsEdit) Then drv.EndEdit()
             Rows.EndEdit()
             If added Then Resync()
-        End Sub
-
-        Public Sub CancelUpdateCurrentRow()
-            Grid?.CancelEdit()
-            Rows.CancelEdit()
         End Sub
 
 #End Region
@@ -1072,16 +901,12 @@ Namespace DevExpress.XtraGrid.Views.Base
             Return GetRowCellValue(FocusedRowHandle, column)
         End Function
 
-        Public Function GetRowCellDisplayText(rowHandle As Integer, column As Object) As String
+        Friend Function GetRowCellDisplayText(rowHandle As Integer, column As Object) As String
             Dim v = GetRowCellValue(rowHandle, column)
             Dim c = ColumnOf(column)
             Dim lookup = TryCast(c?.ColumnEdit, RepositoryItemLookUpEditBase)
             If lookup IsNot Nothing Then Return Convert.ToString(lookup.GetDisplayValueByKeyValue(v))
             Return If(c Is Nothing, Convert.ToString(v), c.DisplayFormat.GetDisplayText(v))
-        End Function
-
-        Public Function GetFocusedRowCellDisplayText(column As Object) As String
-            Return GetRowCellDisplayText(FocusedRowHandle, column)
         End Function
 
         ''' <summary>The text of the focused cell.</summary>
@@ -1136,12 +961,6 @@ Namespace DevExpress.XtraGrid.Views.Base
 
         Private _editor As BaseEdit, _editHandle As Integer, _editColumn As GridColumn
 
-        Public ReadOnly Property IsEditing As Boolean
-            Get
-                Return _editor IsNot Nothing
-            End Get
-        End Property
-
         ''' <summary>The editor open on the focused cell, made from the column's ColumnEdit, or Nothing.</summary>
         Public Overrides ReadOnly Property ActiveEditor As BaseEdit
             Get
@@ -1155,9 +974,6 @@ Namespace DevExpress.XtraGrid.Views.Base
             If g Is Nothing OrElse g.CurrentCell Is Nothing OrElse _editor IsNot Nothing Then Return
             Dim c = TryCast(g.Columns(g.CurrentCell.ColumnIndex).Tag, GridColumn)
             If Not CanEdit(c) OrElse TypeOf c.GridColumnCell Is DataGridViewCheckBoxColumn Then Return
-            Dim cancel As New CancelEventArgs
-            RaiseEvent ShowingEditor(Me, cancel)
-            If cancel.Cancel Then Return
             If g.CurrentRow.IsNewRow Then AddNewRow()
             _editHandle = FocusedRowHandle
             _editColumn = c
@@ -1197,7 +1013,7 @@ Namespace DevExpress.XtraGrid.Views.Base
         End Sub
 
         ''' <summary>Closes the editor without keeping its value.</summary>
-        Public Sub HideEditor()
+        Friend Sub HideEditor()
             Dim editor = _editor
             If editor Is Nothing Then Return
             _editor = Nothing
@@ -1208,11 +1024,10 @@ Namespace DevExpress.XtraGrid.Views.Base
                 If refocus Then g.Focus()
             End If
             editor.Dispose()
-            RaiseEvent HiddenEditor(Me, EventArgs.Empty)
         End Sub
 
         ''' <summary>Writes the value of the open editor to its cell.</summary>
-        Public Sub PostEditor()
+        Friend Sub PostEditor()
             If _editor Is Nothing Then
                 Dim g = Grid
                 If g IsNot Nothing AndAlso g.IsCurrentCellDirty Then g.CommitEdit(DataGridViewDataErrorContexts.Commit)
@@ -1224,7 +1039,7 @@ Namespace DevExpress.XtraGrid.Views.Base
             If Not Object.Equals(If(value, DBNull.Value), If(old, DBNull.Value)) Then SetRowCellValue(_editHandle, _editColumn, value)
         End Sub
 
-        Public Sub CloseEditor()
+        Friend Sub CloseEditor()
             PostEditor()
             HideEditor()
         End Sub
@@ -1269,19 +1084,19 @@ Namespace DevExpress.XtraGrid.Views.Base
 
         Private Sub GridCurrentCellChanged(sender As Object, e As EventArgs)
             If _editor IsNot Nothing AndAlso (Grid.CurrentCell Is Nothing OrElse Grid.Columns(Grid.CurrentCell.ColumnIndex).Tag IsNot _editColumn OrElse Grid.CurrentCell.RowIndex <> _editHandle) Then CloseEditor()
-            CheckFocusedRow()
             Dim now = FocusedColumn
             If now Is _lastColumn Then Return
-            Dim prev = _lastColumn
             _lastColumn = now
-            RaiseEvent FocusedColumnChanged(Me, New FocusedColumnChangedEventArgs(prev, now))
+            RaiseEvent FocusedColumnChanged(Me, New FocusedColumnChangedEventArgs(now))
         End Sub
 
         ''' <summary>A cell shows its value through the column's lookup or display format.</summary>
         Private Sub GridCellFormatting(sender As Object, e As DataGridViewCellFormattingEventArgs)
-            If e.RowIndex < 0 OrElse e.ColumnIndex < 0 OrElse TypeOf Grid.Columns(e.ColumnIndex) Is DataGridViewCheckBoxColumn Then Return
+            If e.RowIndex < 0 OrElse e.ColumnIndex < 0 Then Return
             Dim c = TryCast(Grid.Columns(e.ColumnIndex).Tag, GridColumn)
             If c Is Nothing Then Return
+            c.AppearanceCell.ApplyTo(e.CellStyle)
+            If TypeOf Grid.Columns(e.ColumnIndex) Is DataGridViewCheckBoxColumn Then Return
             Dim lookup = TryCast(c.ColumnEdit, RepositoryItemLookUpEditBase)
             If lookup IsNot Nothing Then
                 e.Value = If(lookup.GetDisplayValueByKeyValue(e.Value), "")
@@ -1313,24 +1128,6 @@ Namespace DevExpress.XtraGrid.Views.Base
         Public Function IsRowSelected(rowHandle As Integer) As Boolean
             Return GetSelectedRows().Contains(rowHandle)
         End Function
-
-        Public Sub SelectRow(rowHandle As Integer)
-            Dim g = Grid
-            If g IsNot Nothing AndAlso rowHandle >= 0 AndAlso rowHandle < g.Rows.Count Then g.Rows(rowHandle).Selected = True
-        End Sub
-
-        Public Sub UnselectRow(rowHandle As Integer)
-            Dim g = Grid
-            If g IsNot Nothing AndAlso rowHandle >= 0 AndAlso rowHandle < g.Rows.Count Then g.Rows(rowHandle).Selected = False
-        End Sub
-
-        Public Sub ClearSelection()
-            Grid?.ClearSelection()
-        End Sub
-
-        Public Sub SelectAll()
-            Grid?.SelectAll()
-        End Sub
 
 #End Region
 
@@ -1371,7 +1168,7 @@ Namespace DevExpress.XtraGrid.Views.Grid
         Friend View As GridView
         Private _showFooter, _showIndicator As Boolean
 
-        Public Property ColumnAutoWidth As Boolean = True
+        Private _columnAutoWidth As Boolean = True
         Public Property ShowGroupPanel As Boolean = True
         Public Property ShowAutoFilterRow As Boolean
         Public Property ColumnHeaderAutoHeight As DefaultBoolean = DefaultBoolean.Default
@@ -1379,6 +1176,17 @@ Namespace DevExpress.XtraGrid.Views.Grid
         Public Sub New()
             _showIndicator = True
         End Sub
+
+        ''' <summary>Columns share the grid's width; off, each keeps its own width.</summary>
+        Public Property ColumnAutoWidth As Boolean
+            Get
+                Return _columnAutoWidth
+            End Get
+            Set(value As Boolean)
+                _columnAutoWidth = value
+                View?.ApplyOptions()
+            End Set
+        End Property
 
         Public Property ShowFooter As Boolean
             Get
@@ -1515,29 +1323,17 @@ Namespace DevExpress.XtraGrid.Views.Grid
         End Sub
     End Class
 
-    Public Class RowStyleEventArgs
-        Inherits EventArgs
-        Public ReadOnly Property RowHandle As Integer
-        Public ReadOnly Property Appearance As New AppearanceObject
-        Public Property HighPriority As Boolean
-
-        Public Sub New(rowHandle As Integer)
-            Me.RowHandle = rowHandle
-        End Sub
-    End Class
-
     Public Class RowIndicatorCustomDrawEventArgs
         Inherits RowObjectCustomDrawEventArgs
         Public ReadOnly Property Info As New Utils.Drawing.IndicatorObjectInfoArgs
 
-        Public Sub New(rowHandle As Integer, graphics As Graphics, bounds As Rectangle)
-            MyBase.New(rowHandle, graphics, bounds)
+        Public Sub New(rowHandle As Integer)
+            MyBase.New(rowHandle)
             Info.IsRowIndicator = rowHandle >= 0
         End Sub
     End Class
 
     Public Delegate Sub RowCellStyleEventHandler(sender As Object, e As RowCellStyleEventArgs)
-    Public Delegate Sub RowStyleEventHandler(sender As Object, e As RowStyleEventArgs)
     Public Delegate Sub RowIndicatorCustomDrawEventHandler(sender As Object, e As RowIndicatorCustomDrawEventArgs)
     Public Delegate Sub CustomSummaryEventHandler(sender As Object, e As CustomSummaryEventArgs)
 
@@ -1560,10 +1356,8 @@ Namespace DevExpress.XtraGrid.Views.Grid
         Public Property GroupPanelText As String = ""
         Public Property FocusRectStyle As DrawFocusRectStyle = DrawFocusRectStyle.Default
         Public Property IndicatorWidth As Integer = -1
-        Public Property RowHeight As Integer = -1
 
         Public Event RowCellStyle As RowCellStyleEventHandler
-        Public Event RowStyle As RowStyleEventHandler
         Public Event CustomDrawRowIndicator As RowIndicatorCustomDrawEventHandler
         Public Event CustomSummaryCalculate As CustomSummaryEventHandler
 
@@ -1605,6 +1399,7 @@ Namespace DevExpress.XtraGrid.Views.Grid
             g.AllowUserToDeleteRows = False
             g.MultiSelect = OptionsSelection.MultiSelect
             g.SelectionMode = If(OptionsBehavior.Editable, DataGridViewSelectionMode.RowHeaderSelect, DataGridViewSelectionMode.FullRowSelect)
+            g.AutoSizeColumnsMode = If(OptionsView.ColumnAutoWidth, DataGridViewAutoSizeColumnsMode.Fill, DataGridViewAutoSizeColumnsMode.None)
             g.RowHeadersVisible = OptionsView.ShowIndicator
             g.RowHeadersWidth = If(IndicatorWidth > 0, IndicatorWidth, 40)
             Appearance.Row.ApplyTo(g.DefaultCellStyle)
@@ -1615,15 +1410,12 @@ Namespace DevExpress.XtraGrid.Views.Grid
 
         Friend Overrides ReadOnly Property Editable As Boolean
             Get
-                Return OptionsBehavior.Editable AndAlso Not OptionsBehavior.ReadOnly
+                Return OptionsBehavior.Editable AndAlso Not OptionsBehavior.ReadOnly AndAlso Not TypeOf GridControl?.Parent Is Editors.SearchEditLookUpPopup
             End Get
         End Property
 
         Private Sub GridStyleFormatting(sender As Object, e As DataGridViewCellFormattingEventArgs)
             If e.RowIndex < 0 OrElse e.ColumnIndex < 0 OrElse e.RowIndex >= RowCount Then Return
-            Dim rs As New RowStyleEventArgs(e.RowIndex)
-            RaiseEvent RowStyle(Me, rs)
-            rs.Appearance.ApplyTo(e.CellStyle)
             Dim cs As New RowCellStyleEventArgs(e.RowIndex, TryCast(Grid.Columns(e.ColumnIndex).Tag, GridColumn))
             RaiseEvent RowCellStyle(Me, cs)
             cs.Appearance.ApplyTo(e.CellStyle)
@@ -1633,7 +1425,7 @@ Namespace DevExpress.XtraGrid.Views.Grid
             Dim g = Grid
             If g Is Nothing OrElse Not g.RowHeadersVisible Then Return
             Dim bounds As New Rectangle(e.RowBounds.Left, e.RowBounds.Top, g.RowHeadersWidth, e.RowBounds.Height)
-            Dim a As New RowIndicatorCustomDrawEventArgs(e.RowIndex, e.Graphics, bounds)
+            Dim a As New RowIndicatorCustomDrawEventArgs(e.RowIndex)
             RaiseEvent CustomDrawRowIndicator(Me, a)
             If a.Info.DisplayText <> "" Then
                 TextRenderer.DrawText(e.Graphics, a.Info.DisplayText, g.RowHeadersDefaultCellStyle.Font, bounds, g.RowHeadersDefaultCellStyle.ForeColor, TextFormatFlags.VerticalCenter Or TextFormatFlags.Right)
@@ -1703,9 +1495,6 @@ Namespace DevExpress.XtraGrid.Views.Grid
 #End Region
 
         Public Sub ExpandAllGroups()
-        End Sub
-
-        Public Sub CollapseAllGroups()
         End Sub
     End Class
 
