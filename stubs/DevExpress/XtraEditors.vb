@@ -240,10 +240,15 @@ Namespace DevExpress.XtraEditors
                 Return Box.Text
             End Get
             Set(value As String)
-                EditValue = value
-                SetBoxText(value)
+                EditValue = ValueOfText(value)
+                ShowValue()
             End Set
         End Property
+
+        ''' <summary>The EditValue that a text set on the editor stands for.</summary>
+        Protected Overridable Function ValueOfText(text As String) As Object
+            Return text
+        End Function
 
         Public Shadows Property TabStop As Boolean
             Get
@@ -257,6 +262,13 @@ Namespace DevExpress.XtraEditors
         Public Shadows Function Focus() As Boolean
             Return Box.Focus()
         End Function
+
+        ''' <summary>True while the focus is in the editor.</summary>
+        Friend Overridable ReadOnly Property HasFocus As Boolean
+            Get
+                Return ContainsFocus
+            End Get
+        End Property
 
         ''' <summary>Sets the EditValue as the user would.</summary>
         Public Sub SetEditValue(value As Object)
@@ -445,18 +457,25 @@ Namespace DevExpress.XtraEditors
             Return New Size(Math.Max(Width, 200), 200)
         End Function
 
+        ''' <summary>Shows the popup on the editor's form, under the editor (or over it when there is no room below).</summary>
         Public Sub ShowPopup()
-            If IsPopupOpen OrElse Not Enabled OrElse Properties.ReadOnly Then Return
+            Dim host = FindForm()
+            If IsPopupOpen OrElse host Is Nothing OrElse Not Enabled OrElse Properties.ReadOnly Then Return
             If _popup Is Nothing Then
-                _popup = New PopupBaseForm(Me)
+                _popup = New PopupBaseForm
                 Dim content = CreatePopupContent()
                 content.Dock = DockStyle.Fill
+                AddHandler content.KeyDown, Sub(s, e) If e.KeyCode = Keys.Escape Then ClosePopup()
                 _popup.Controls.Add(content)
             End If
+            If _popup.Parent IsNot host Then host.Controls.Add(_popup)
             Dim inner = _popup.Controls(0)
-            _popup.Size = PopupSize(inner)
-            _popup.Location = PointToScreen(New Point(0, Height))
-            _popup.Show(FindForm())
+            Dim size = PopupSize(inner)
+            Dim place = host.PointToClient(PointToScreen(New Point(0, Height)))
+            If place.Y + size.Height > host.ClientSize.Height Then place.Y = Math.Max(0, place.Y - Height - size.Height)
+            _popup.Bounds = New Rectangle(place, size)
+            _popup.Visible = True
+            _popup.BringToFront()
             FillPopup(inner)
             RaiseEvent Popup(Me, EventArgs.Empty)
             TryCast(MyBase.Properties, RepositoryItemPopupBase)?.RaisePopup(Me)
@@ -464,12 +483,20 @@ Namespace DevExpress.XtraEditors
 
         Public Sub ClosePopup()
             If Not IsPopupOpen Then Return
-            _popup.Hide()
+            _popup.Visible = False
             Box.Focus()
         End Sub
 
+        ''' <summary>True while the focus is in the editor or its popup.</summary>
+        Friend Overrides ReadOnly Property HasFocus As Boolean
+            Get
+                Return ContainsFocus OrElse (_popup IsNot Nothing AndAlso _popup.ContainsFocus)
+            End Get
+        End Property
+
         Protected Overrides Sub PressButton(button As EditorButton)
             If button.Kind = ButtonPredefines.Combo Then
+                Box.Focus()
                 If IsPopupOpen Then ClosePopup() Else ShowPopup()
             Else
                 MyBase.PressButton(button)
@@ -494,9 +521,15 @@ Namespace DevExpress.XtraEditors
             Return False
         End Function
 
+        ''' <summary>The popup closes once the focus has left both the editor and the popup.</summary>
         Protected Overrides Sub OnLeave(e As EventArgs)
             MyBase.OnLeave(e)
-            If IsPopupOpen AndAlso Not _popup.ContainsFocus Then _popup.Hide()
+            If IsPopupOpen Then BeginInvoke(New MethodInvoker(Sub() If Not HasFocus AndAlso IsPopupOpen Then _popup.Visible = False))
+        End Sub
+
+        Protected Overrides Sub Dispose(disposing As Boolean)
+            If disposing Then _popup?.Dispose()
+            MyBase.Dispose(disposing)
         End Sub
     End Class
 
@@ -563,11 +596,12 @@ Namespace DevExpress.XtraEditors
         End Function
 
         Protected Overrides Sub FillPopup(content As Control)
+            content.Dock = DockStyle.None
             If TypeOf _editValue Is Date Then DirectCast(content, MonthCalendar).SetDate(CDate(_editValue))
         End Sub
 
         Protected Overrides Function PopupSize(content As Control) As Size
-            Return New Size(content.PreferredSize.Width, content.PreferredSize.Height)
+            Return New Size(Math.Max(content.Width, 230), Math.Max(content.Height, 180))
         End Function
 
         Protected Overrides Sub OnLeave(e As EventArgs)
@@ -603,6 +637,15 @@ Namespace DevExpress.XtraEditors
         Friend Sub DataChanged()
             ShowValue()
         End Sub
+
+        ''' <summary>The value of the item shown as the text (or whose value it is), or Nothing.</summary>
+        Protected Overrides Function ValueOfText(text As String) As Object
+            For i = 0 To Properties.ItemCount - 1
+                If String.Equals(Convert.ToString(Properties.GetDataSourceValue(Properties.DisplayMember, i)), text, StringComparison.CurrentCultureIgnoreCase) Then Return Properties.GetDataSourceValue(Properties.ValueMember, i)
+            Next
+            Dim index = Properties.FindIndex(text)
+            Return If(index < 0, Nothing, Properties.GetDataSourceValue(Properties.ValueMember, index))
+        End Function
 
         Public Property ItemIndex As Integer
             Get
@@ -716,11 +759,13 @@ Namespace DevExpress.XtraEditors
         Protected Overrides Function CreatePopupContent() As Control
             Dim popup As New XtraGrid.Editors.SearchEditLookUpPopup(Properties.View)
             AddHandler popup.Chosen, Sub(handle) ChooseRow(handle)
+            AddHandler popup.FindBox.KeyDown, Sub(s, e)
+                                                  If e.KeyCode = Keys.Escape Then ClosePopup() Else If PopupKey(popup, e) Then e.Handled = True
+                                              End Sub
             Return popup
         End Function
 
         Protected Overrides Sub FillPopup(content As Control)
-            Properties.View.SetDataSource(Properties.DataSource)
             Dim popup = DirectCast(content, XtraGrid.Editors.SearchEditLookUpPopup)
             popup.Find(If(Box.Text = GetDisplayText(_editValue), "", Box.Text))
             Dim v = Properties.View
@@ -824,34 +869,13 @@ End Namespace
 
 Namespace DevExpress.XtraEditors.Popup
 
-    ''' <summary>The borderless window an editor's popup content is shown in.</summary>
+    ''' <summary>The frame an editor's popup content is shown in, laid over the editor's form.</summary>
     Public Class PopupBaseForm
-        Inherits Form
+        Inherits Panel
 
-        Private ReadOnly OwnerEdit As PopupBaseEdit
-
-        Public Sub New(owner As PopupBaseEdit)
-            OwnerEdit = owner
-            FormBorderStyle = FormBorderStyle.None
-            ShowInTaskbar = False
-            StartPosition = FormStartPosition.Manual
-            KeyPreview = True
-        End Sub
-
-        Protected Overrides ReadOnly Property ShowWithoutActivation As Boolean
-            Get
-                Return True
-            End Get
-        End Property
-
-        Protected Overrides Sub OnDeactivate(e As EventArgs)
-            MyBase.OnDeactivate(e)
-            Hide()
-        End Sub
-
-        Protected Overrides Sub OnKeyDown(e As KeyEventArgs)
-            MyBase.OnKeyDown(e)
-            If e.KeyCode = Keys.Escape Then OwnerEdit.ClosePopup()
+        Public Sub New()
+            BorderStyle = Windows.Forms.BorderStyle.FixedSingle
+            Visible = False
         End Sub
     End Class
 

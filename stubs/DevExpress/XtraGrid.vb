@@ -984,7 +984,7 @@ Namespace DevExpress.XtraGrid.Views.Base
             editor.Bounds = g.GetCellDisplayRectangle(c.GridColumnCell.Index, g.CurrentCell.RowIndex, False)
             AddHandler editor.EditValueChanged, Sub(s, e) RaiseEvent CellValueChanging(Me, New CellValueChangedEventArgs(_editHandle, _editColumn, DirectCast(s, BaseEdit).EditValue))
             AddHandler editor.KeyDown, AddressOf EditorKeyDown
-            AddHandler editor.Leave, Sub(s, e) If _editor Is s Then CloseEditor()
+            AddHandler editor.Leave, Sub(s, e) g.BeginInvoke(New MethodInvoker(Sub() If _editor Is s AndAlso Not _editor.HasFocus Then CloseEditor()))
             _editor = editor
             g.Controls.Add(editor)
             editor.Focus()
@@ -1434,14 +1434,8 @@ Namespace DevExpress.XtraGrid.Views.Grid
 
 #Region "Summaries"
 
-        ''' <summary>Works out every column summary over the rows.</summary>
+        ''' <summary>The footer shows the summaries again.</summary>
         Friend Overrides Sub RefreshFooter()
-            For Each c In Columns
-                For Each item In c.Summary
-                    If item.FieldName = "" Then item.FieldName = c.FieldName
-                    item.SummaryValue = Calculate(item)
-                Next
-            Next
             GridControl?.Footer.Invalidate()
         End Sub
 
@@ -1478,12 +1472,17 @@ Namespace DevExpress.XtraGrid.Views.Grid
             End Select
         End Function
 
+        ''' <summary>Works out each shown column's summaries over the rows and draws them under the column.</summary>
         Friend Sub PaintFooter(g As Graphics)
             Dim grid = Me.Grid
             If grid Is Nothing Then Return
             Dim font = If(Appearance.FooterPanel.Options.UseFont AndAlso Appearance.FooterPanel.Font IsNot Nothing, Appearance.FooterPanel.Font, grid.Font)
             For Each c In Columns
                 If c.GridColumnCell Is Nothing OrElse Not c.GridColumnCell.Visible OrElse c.GridColumnCell.DataGridView IsNot grid Then Continue For
+                For Each item In c.Summary
+                    If item.FieldName = "" Then item.FieldName = c.FieldName
+                    item.SummaryValue = Calculate(item)
+                Next
                 Dim text = String.Join(" ", c.Summary.Select(Function(s) s.GetDisplayText()).Where(Function(s) s <> "").Distinct())
                 If text = "" Then Continue For
                 Dim r = grid.GetColumnDisplayRectangle(c.GridColumnCell.Index, False)
@@ -1507,7 +1506,7 @@ Namespace DevExpress.XtraGrid.Editors
         Inherits UserControl
 
         Private ReadOnly _view As GridView
-        Private ReadOnly _find As New XtraEditors.TextEdit With {.Name = "teFind", .Dock = DockStyle.Top}
+        Friend ReadOnly FindBox As New XtraEditors.TextEdit With {.Name = "teFind", .Dock = DockStyle.Top}
         Private ReadOnly _grid As New GridControl With {.Dock = DockStyle.Fill}
 
         Public Event Chosen As Action(Of Integer)
@@ -1515,15 +1514,15 @@ Namespace DevExpress.XtraGrid.Editors
         Public Sub New(view As GridView)
             _view = view
             Controls.Add(_grid)
-            Controls.Add(_find)
+            Controls.Add(FindBox)
             _grid.MainView = view
-            AddHandler _find.EditValueChanged, Sub(s, e) Find(_find.Text, False)
+            AddHandler FindBox.EditValueChanged, Sub(s, e) Find(FindBox.Text, False)
             AddHandler _grid.Grid.CellClick, Sub(s, e) If e.RowIndex >= 0 Then RaiseEvent Chosen(e.RowIndex)
         End Sub
 
         ''' <summary>Shows the rows where a shown column holds the text.</summary>
         Public Sub Find(text As String, Optional showText As Boolean = True)
-            If showText Then _find.Text = text
+            If showText Then FindBox.Text = text
             Dim fields = _view.Columns.Where(Function(c) c.Visible AndAlso c.FieldName <> "").Select(Function(c) c.FieldName).ToList()
             Dim list = TryCast(_view.Rows.List, DataView)
             If list Is Nothing Then Return
