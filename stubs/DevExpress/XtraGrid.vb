@@ -21,6 +21,7 @@ Namespace DevExpress.XtraGrid
         Friend ReadOnly Grid As New DataGridView With {.Dock = DockStyle.Fill, .AutoGenerateColumns = False, .BackgroundColor = SystemColors.Window,
             .SelectionMode = DataGridViewSelectionMode.FullRowSelect, .AllowUserToResizeRows = False, .BorderStyle = Windows.Forms.BorderStyle.None}
         Friend ReadOnly Footer As New Panel With {.Dock = DockStyle.Bottom, .Height = 22, .Visible = False}
+        Friend ReadOnly FilterRow As New Panel With {.Dock = DockStyle.Top, .Height = 22, .Visible = False}
         Private _mainView As BaseView
         Private _dataSource As Object
         Private _dataMember As String = ""
@@ -33,9 +34,12 @@ Namespace DevExpress.XtraGrid
         Public Sub New()
             Controls.Add(Grid)
             Controls.Add(Footer)
+            Controls.Add(FilterRow)
             AddHandler Footer.Paint, Sub(s, e) TryCast(_mainView, GridView)?.PaintFooter(e.Graphics)
-            AddHandler Grid.Scroll, Sub(s, e) Footer.Invalidate()
-            AddHandler Grid.ColumnWidthChanged, Sub(s, e) Footer.Invalidate()
+            AddHandler Grid.Scroll, AddressOf ColumnsMoved
+            AddHandler Grid.ColumnWidthChanged, AddressOf ColumnsMoved
+            AddHandler Grid.ColumnDisplayIndexChanged, AddressOf ColumnsMoved
+            AddHandler Grid.Resize, AddressOf ColumnsMoved
             AddHandler Grid.DataError, Sub(s, e) e.ThrowException = False
             AddHandler Grid.Click, Sub(s, e) OnClick(e)
             AddHandler Grid.DoubleClick, Sub(s, e) OnDoubleClick(e)
@@ -88,6 +92,11 @@ Namespace DevExpress.XtraGrid
                 If _dataSource IsNot Nothing Then DefaultView.SetDataSource(_dataSource, _dataMember)
             End Set
         End Property
+
+        Private Sub ColumnsMoved(sender As Object, e As EventArgs)
+            Footer.Invalidate()
+            TryCast(_mainView, GridView)?.LayoutFilterRow()
+        End Sub
 
         Public Sub RefreshDataSource()
             _mainView?.RefreshData()
@@ -281,6 +290,7 @@ Namespace DevExpress.XtraGrid.Columns
         Friend View As ColumnView
         Friend GridColumnCell As DataGridViewColumn
         Friend BuiltField As String
+        Friend AutoFilterText As String = ""
 
         Public Property Name As String = ""
         Public Property UnboundType As UnboundColumnType = UnboundColumnType.Bound
@@ -763,12 +773,21 @@ Namespace DevExpress.XtraGrid.Views.Base
             RefreshFooter()
         End Sub
 
+        ''' <summary>Shows the rows that pass every column's filter and the text typed in its auto filter box.</summary>
         Friend Sub ApplyFilter()
             Dim filters = Columns.Select(Function(c) c.FilterInfo.FilterString).Where(Function(f) Not String.IsNullOrEmpty(f)).ToList()
+            Dim list = TryCast(Rows.List, DataView)
+            If list IsNot Nothing Then filters.AddRange(Columns.Where(Function(c) c.AutoFilterText <> "" AndAlso list.Table.Columns.Contains(c.FieldName)).Select(Function(c) LikeFilter(c.FieldName, c.AutoFilterText, False)))
             If Not Rows.SupportsFiltering Then Return
             If filters.Count = 0 Then Rows.RemoveFilter() Else Rows.Filter = String.Join(" AND ", filters.Select(Function(f) "(" & f & ")"))
             RefreshFooter()
         End Sub
+
+        ''' <summary>A row filter: the field, read as text, starts with (or holds) the text.</summary>
+        Friend Shared Function LikeFilter(field As String, text As String, anywhere As Boolean) As String
+            Dim t = text.Replace("'", "''").Replace("[", "[[]").Replace("%", "[%]").Replace("*", "[*]")
+            Return "Convert([" & field & "], 'System.String') LIKE '" & If(anywhere, "%", "") & t & "%'"
+        End Function
 
         Public Sub ClearColumnsFilter()
             For Each c In Columns
@@ -1406,6 +1425,34 @@ Namespace DevExpress.XtraGrid.Views.Grid
             Appearance.HeaderPanel.ApplyTo(g.ColumnHeadersDefaultCellStyle)
             GridControl.Footer.Visible = OptionsView.ShowFooter
             RefreshFooter()
+            LayoutFilterRow()
+        End Sub
+
+        ''' <summary>Lays a filter box over each shown column when ShowAutoFilterRow is on; typing filters the rows.</summary>
+        Friend Sub LayoutFilterRow()
+            Dim g = Grid
+            If g Is Nothing Then Return
+            Dim row = GridControl.FilterRow
+            row.Visible = OptionsView.ShowAutoFilterRow
+            Dim boxes = row.Controls.Cast(Of TextBox)().ToList()
+            For Each c In Columns
+                Dim column = c, cell = c.GridColumnCell
+                Dim box = boxes.FirstOrDefault(Function(b) b.Tag Is column)
+                Dim r = If(row.Visible AndAlso cell IsNot Nothing AndAlso cell.Visible AndAlso cell.DataGridView Is g, g.GetColumnDisplayRectangle(cell.Index, False), Rectangle.Empty)
+                If r.Width = 0 Then
+                    If box IsNot Nothing Then box.Dispose()
+                    Continue For
+                End If
+                If box Is Nothing Then
+                    box = New TextBox With {.Tag = column, .Text = column.AutoFilterText}
+                    AddHandler box.TextChanged, Sub(s, e)
+                                                    column.AutoFilterText = DirectCast(s, TextBox).Text
+                                                    ApplyFilter()
+                                                End Sub
+                    row.Controls.Add(box)
+                End If
+                box.Bounds = New Rectangle(r.Left, 0, r.Width, row.Height)
+            Next
         End Sub
 
         Friend Overrides ReadOnly Property Editable As Boolean
@@ -1529,8 +1576,7 @@ Namespace DevExpress.XtraGrid.Editors
             If text = "" OrElse fields.Count = 0 Then
                 _view.Rows.RemoveFilter()
             Else
-                Dim t = text.Replace("'", "''").Replace("[", "[[]").Replace("%", "[%]").Replace("*", "[*]")
-                _view.Rows.Filter = String.Join(" OR ", fields.Where(Function(f) list.Table.Columns.Contains(f)).Select(Function(f) "Convert([" & f & "], 'System.String') LIKE '%" & t & "%'"))
+                _view.Rows.Filter = String.Join(" OR ", fields.Where(Function(f) list.Table.Columns.Contains(f)).Select(Function(f) ColumnView.LikeFilter(f, text, True)))
             End If
         End Sub
     End Class
