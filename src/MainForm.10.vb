@@ -17,7 +17,7 @@ Partial Public Class MainForm
         filter = "LOAI='" & Format(AppSettings.FromDate, AppSettings.QueryDateFormat) & "' AND PHIEU=" & Format(AppSettings.ToDate, AppSettings.QueryDateFormat) & ""
         Dim newId As Integer = 0
 
-        _commandText = "insert into HOPDONG(MANHACUNGCAP,PHIEUXUAT,LOAIPHIEU)values(" & RecordId & "," & filter & "," & AppSettings.BranchId
+        _commandText = "insert into HOPDONG(MANHACUNGCAP,PHIEUXUAT,LOAIPHIEU)values(" & RecordId & "," & filter & "," & AppSettings.BranchId & ")"
         ' The value returned here is passed to SaveSummary as the id, tying the summary to this
         ' insert.
         newId = CInt(_dataAccess.ExecuteScalar(_commandText))
@@ -95,7 +95,7 @@ Partial Public Class MainForm
         ' With no rows, the editor keeps its current text and value.
         If _editMode = 1 Then
             Dim ds As DataSet = New DataSet
-            _commandText = "SELECT a.MAHD FROM HOPDONG A LEFT JOIN THU_CHI B ON A.MAHD=B.MAHD WHERE A.MAHD='" & AppSettings.CurrentUser & "' AND A.LOAIPHIEU='1'" & AppSettings.BranchId & ""
+            _commandText = "SELECT a.MAHD FROM HOPDONG A LEFT JOIN THU_CHI B ON A.MAHD=B.MAHD WHERE A.MAHD='" & AppSettings.CurrentUser & "' AND A.LOAIPHIEU='" & AppSettings.BranchId & "'"
             _dataAccess.FillDataSet(_commandText, ds)
             If ds.Tables(0).Rows.Count <> 0 Then
                 LookupEdit.Text = CStr(ds.Tables(0).Rows(0)(""))

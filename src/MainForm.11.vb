@@ -294,19 +294,17 @@ Partial Public Class MainForm
                 Case ""
                     PrintReport(CInt(Val(AmountLabel.Text)), True, True, AppSettings.ReportFilter, ds.Tables(0).Rows(0)(""), False)
                 Case ""
-                    ' The second, third and fourth options print from tables 1, 2 and 3 of the
-                    ' same result.
-                    PrintReport(CInt(Val(AmountLabel.Text)), True, True, AppSettings.ReportFilter, ds.Tables(1).Rows(0)(""), False)
+                    PrintReport(CInt(Val(AmountLabel.Text)), True, True, AppSettings.ReportFilter, ds.Tables(0).Rows(1)(""), False)
                 Case ""
-                    PrintReport(CInt(Val(AmountLabel.Text)), True, True, AppSettings.ReportFilter, ds.Tables(2).Rows(0)(""), False)
+                    PrintReport(CInt(Val(AmountLabel.Text)), True, True, AppSettings.ReportFilter, ds.Tables(0).Rows(2)(""), False)
                 Case ""
-                    PrintReport(CInt(Val(AmountLabel.Text)), True, True, AppSettings.ReportFilter, ds.Tables(3).Rows(0)(""), False)
-                ' This option prints all four reports in table order.
+                    PrintReport(CInt(Val(AmountLabel.Text)), True, True, AppSettings.ReportFilter, ds.Tables(0).Rows(3)(""), False)
+                ' This option prints all four reports in row order.
                 Case ""
                     PrintReport(CInt(Val(AmountLabel.Text)), True, True, AppSettings.ReportFilter, ds.Tables(0).Rows(0)(""), False)
-                    PrintReport(CInt(Val(AmountLabel.Text)), True, True, AppSettings.ReportFilter, ds.Tables(1).Rows(0)(""), False)
-                    PrintReport(CInt(Val(AmountLabel.Text)), True, True, AppSettings.ReportFilter, ds.Tables(2).Rows(0)(""), False)
-                    PrintReport(CInt(Val(AmountLabel.Text)), True, True, AppSettings.ReportFilter, ds.Tables(3).Rows(0)(""), False)
+                    PrintReport(CInt(Val(AmountLabel.Text)), True, True, AppSettings.ReportFilter, ds.Tables(0).Rows(1)(""), False)
+                    PrintReport(CInt(Val(AmountLabel.Text)), True, True, AppSettings.ReportFilter, ds.Tables(0).Rows(2)(""), False)
+                    PrintReport(CInt(Val(AmountLabel.Text)), True, True, AppSettings.ReportFilter, ds.Tables(0).Rows(3)(""), False)
                 Case Else
                     MsgBox("", MsgBoxStyle.Information)
             End Select

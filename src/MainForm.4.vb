@@ -74,7 +74,7 @@ Partial Public Class MainForm
     ''' which value goes to which parameter.
     ''' </summary>
     Public Sub SaveHeaderRecord(ByVal e As Integer)
-        ' ComputeTotals must run first because _computedTotal1 to _computedTotal4 are sent near
+        ' ComputeTotals must run first because _totalFreight to _totalDiscount are sent near
         ' the end of the parameter list. If this call came after the parameters were added, stale
         ' totals would be saved.
         ComputeTotals()
@@ -151,11 +151,11 @@ Partial Public Class MainForm
         _dataAccess.AddParameter("", SqlDataType.float, Val(BalanceBox.Text), ParamDirection.Input, True)
         _dataAccess.AddParameter("", SqlDataType.float, 0, ParamDirection.Input, True)
         _dataAccess.AddParameter("", SqlDataType.float, 0, ParamDirection.Input, True)
-        _dataAccess.AddParameter("", SqlDataType.float, _computedTotal1, ParamDirection.Input, True)
+        _dataAccess.AddParameter("", SqlDataType.float, _totalFreight, ParamDirection.Input, True)
         _dataAccess.AddParameter("", SqlDataType.varchar, "", ParamDirection.Input, True)
-        _dataAccess.AddParameter("", SqlDataType.float, _computedTotal2, ParamDirection.Input, True)
-        _dataAccess.AddParameter("", SqlDataType.float, _computedTotal3, ParamDirection.Input, True)
-        _dataAccess.AddParameter("", SqlDataType.float, _computedTotal4, ParamDirection.Input, True)
+        _dataAccess.AddParameter("", SqlDataType.float, _totalCost, ParamDirection.Input, True)
+        _dataAccess.AddParameter("", SqlDataType.float, _totalSurcharge, ParamDirection.Input, True)
+        _dataAccess.AddParameter("", SqlDataType.float, _totalDiscount, ParamDirection.Input, True)
         _dataAccess.AddParameter("", SqlDataType.float, 0, ParamDirection.Input, True)
         _dataAccess.AddParameter("", SqlDataType.float, 0, ParamDirection.Input, True)
         _dataAccess.AddParameter("", SqlDataType.int, AppSettings.UserId, ParamDirection.Input, True)

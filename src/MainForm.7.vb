@@ -316,9 +316,11 @@ Partial Public Class MainForm
         If UCase(AppSettings.DuplicateCheckMode) = "" Then
             If IsValueMatching() AndAlso MsgBox("", MsgBoxStyle.YesNo) = MsgBoxResult.Yes Then
                 CancelEdit()
+                Exit Sub
             End If
         ElseIf HasPendingChanges() AndAlso MsgBox("", MsgBoxStyle.YesNo) = MsgBoxResult.Yes Then
             CancelEdit()
+            Exit Sub
         End If
         Select Case _modeLookUp.GetColumnValue("")
             Case ""
