@@ -1342,6 +1342,10 @@ Namespace DevExpress.XtraGrid.Views.Grid
         End Sub
     End Class
 
+    Public Class RowStyleEventArgs
+        Inherits EventArgs
+    End Class
+
     Public Class RowIndicatorCustomDrawEventArgs
         Inherits RowObjectCustomDrawEventArgs
         Public ReadOnly Property Info As New Utils.Drawing.IndicatorObjectInfoArgs
