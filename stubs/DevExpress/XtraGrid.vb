@@ -1335,6 +1335,10 @@ Namespace DevExpress.XtraGrid.Views.Grid
         End Sub
     End Class
 
+    Public Class RowStyleEventArgs
+        Inherits EventArgs
+    End Class
+
     Public Class RowIndicatorCustomDrawEventArgs
         Inherits RowObjectCustomDrawEventArgs
         Public ReadOnly Property Info As New Utils.Drawing.IndicatorObjectInfoArgs
