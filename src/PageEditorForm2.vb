@@ -110,7 +110,7 @@ Public Class PageEditorForm2
         End If
         ' The detail query depends on the focused row of _pagesView. With no focused row the value
         ' is empty.
-        strSQL = CStr("select * from spd_Core_CurrencyRate " & Replace(CStr(_pagesView.GetFocusedRowCellValue("NgayCapID")), "'", "''") & "'" & where_str & "")
+        strSQL = CStr("select * from spd_Core_CurrencyRate where NgayCapID = '" & Replace(CStr(_pagesView.GetFocusedRowCellValue("NgayCapID")), "'", "''") & "'" & where_str & "")
         SQL.sqlDataAdapter(strSQL, data_detail)
         _filesGrid.DataSource = data_detail.Tables(0).DefaultView
         _filesView.Columns("ID").Visible = False
@@ -130,10 +130,10 @@ Public Class PageEditorForm2
     Public Sub FillDetailFields()
 
         _selectedIdLabel.Text = CStr(_filesView.GetFocusedRowCellValue("ID"))
-        txtMC.Text = CStr(_filesView.GetFocusedRowCellValue("ID"))
-        _titleTextBox.Text = CStr(_filesView.GetFocusedRowCellValue("TyGiaMua"))
-        txtTP.Text = CStr(_filesView.GetFocusedRowCellValue("TyGiaBan"))
-        _codeTextBox.Text = CStr(_filesView.GetFocusedRowCellValue("NgayCap"))
+        txtMC.Text = CStr(_filesView.GetFocusedRowCellValue("MaNgoaiTe"))
+        _titleTextBox.Text = CStr(_filesView.GetFocusedRowCellValue("TyGiaBan"))
+        txtTP.Text = CStr(_filesView.GetFocusedRowCellValue("TyGiaMua"))
+        _codeTextBox.Text = CStr(_filesView.GetFocusedRowCellValue("CorporationID"))
         ' Active must hold a boolean value for CBool to convert it.
         _publishedCheckBox.Checked = CBool(_filesView.GetFocusedRowCellValue("Active"))
 
@@ -309,7 +309,7 @@ Public Class PageEditorForm2
         If _pagesView.GetSelectedRows.Length <> 0 Then
             LoadFiles()
             _detailsGroupBox.Text = CStr(_pagesView.GetFocusedRowCellValue("ID") & "    ")
-            lblNgay.Text = CStr(_pagesView.GetFocusedRowCellValue("ID"))
+            lblNgay.Text = CStr(_pagesView.GetFocusedRowCellValue("NgayCapID"))
             ' Contains is called late-bound on the cell value. The two side panels appear only
             ' when the ID text contains "Thứ Hai".
             If CBool(_pagesView.GetFocusedRowCellValue("ID").Contains("Thứ Hai")) Then

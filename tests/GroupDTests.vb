@@ -1,0 +1,114 @@
+' Group D's screens against the SQL Server stand-in (db/D_group.sql): each screen is opened under Xvfb,
+' filled in and its buttons pressed as a user would, and the result read back from the screen or the database.
+<Collection("Database")>
+Public Class GroupDTests
+    Private ReadOnly _db As SqlServerFixture
+
+    Public Sub New(db As SqlServerFixture)
+        _db = db
+        AppSettings.UserId = "D1"
+    End Sub
+
+    Private Function Query(sql As String) As DataTable
+        Dim t As New DataTable
+        Using a As New SqlClient.SqlDataAdapter(sql, _db.ConnectionString)
+            a.Fill(t)
+        End Using
+        Return t
+    End Function
+
+    Private Sub Run(sql As String)
+        Using c As New SqlClient.SqlConnection(_db.ConnectionString)
+            c.Open()
+            Call New SqlClient.SqlCommand(sql, c).ExecuteNonQuery()
+        End Using
+    End Sub
+
+    Private Sub Grant(code As String)
+        Run("DELETE FROM UserRights WHERE UserId = 'D1' AND RightCode = '" & code & "'; INSERT INTO UserRights (UserId, RightCode, CanOpen, CanAdd, CanEdit, CanDelete) VALUES ('D1', '" & code & "', 1, 1, 1, 1)")
+    End Sub
+
+    ''' <summary>Answers the next message box with the button whose text holds answer, as a user would.</summary>
+    Private Shared Sub Answer(answer As String)
+        Dim t As New Timer With {.Interval = 100}
+        AddHandler t.Tick, Sub()
+                               For Each f As Form In Application.OpenForms
+                                   If f.Modal Then
+                                       For Each b In f.Controls.OfType(Of Button)()
+                                           If b.Text.Replace("&", "") = answer Then t.Stop() : b.PerformClick() : Return
+                                       Next
+                                   End If
+                               Next
+                           End Sub
+        t.Start()
+    End Sub
+
+    ''' <summary>Raises a control's event (OnClick, OnDoubleClick, ...) as the user's action would.</summary>
+    Private Shared Sub Raise(c As Control, method As String, e As EventArgs)
+        c.GetType().GetMethod(method, Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance, Nothing, {e.GetType()}, Nothing).Invoke(c, {e})
+    End Sub
+
+    ''' <summary>The handle of the first row of a view whose column holds value.</summary>
+    Private Shared Function RowOf(view As DevExpress.XtraGrid.Views.Grid.GridView, column As String, value As String) As Integer
+        Return Enumerable.Range(0, view.RowCount).First(Function(h) CStr(view.GetRowCellValue(h, column)) = value)
+    End Function
+
+    ' ---- PageEditorForm2: the exchange rates ----
+
+    <Fact>
+    Public Sub PageEditorForm2ListsAddsEditsAndHidesRates()
+        Grant("RoadToll")
+        Run("DELETE FROM spd_Core_CurrencyRate; INSERT INTO spd_Core_CurrencyRate (NgayCapID, NgayUpdate, MaNgoaiTe, TyGiaBan, TyGiaMua, CorporationID, Active) VALUES ('2024-01-02', '2024-01-02', 'USD', '24000', '23800', 1, 1)")
+        Using f As New PageEditorForm2
+            f.Show()
+            ' The rate dates are listed; a click shows the date's rates.
+            f._pagesView.FocusedRowHandle = RowOf(f._pagesView, "NgayCapID", "2024-01-02")
+            Raise(f._pagesGrid.Controls(0), "OnClick", EventArgs.Empty)
+            Assert.Equal("2024-01-02", f.lblNgay.Text)
+            Assert.Equal(0, RowOf(f._filesView, "MaNgoaiTe", "USD"))
+            ' A new rate of that date: its code, sell and buy rates are saved as typed.
+            f.btnExit.PerformClick()
+            f.txtMC.Text = "EUR"
+            f._titleTextBox.Text = "26000"
+            f.txtTP.Text = "25800"
+            f.btnInactive.PerformClick()
+            Dim eur = Query("SELECT ID, NgayCapID, TyGiaBan, TyGiaMua FROM spd_Core_CurrencyRate WHERE MaNgoaiTe = 'EUR'").Rows(0)
+            Assert.Equal("2024-01-02", eur("NgayCapID"))
+            Assert.Equal("26000", eur("TyGiaBan"))
+            Assert.Equal("25800", eur("TyGiaMua"))
+            ' A double click edits a rate: the boxes show its code and its sell and buy rates where
+            ' the save reads them, so a saved edit keeps the buy rate.
+            f._filesView.FocusedRowHandle = RowOf(f._filesView, "MaNgoaiTe", "USD")
+            Raise(f._filesGrid.Controls(0), "OnDoubleClick", EventArgs.Empty)
+            Assert.Equal("USD", f.txtMC.Text)
+            Assert.Equal("24000", f._titleTextBox.Text)
+            f._titleTextBox.Text = "24100"
+            f.btnInactive.PerformClick()
+            Dim usd = Query("SELECT ID, TyGiaBan, TyGiaMua, Active FROM spd_Core_CurrencyRate WHERE MaNgoaiTe = 'USD'").Rows(0)
+            Assert.Equal("24100", usd("TyGiaBan"))
+            Assert.Equal("23800", usd("TyGiaMua"))
+            ' Hiding a rate keeps its row, inactive.
+            f._filesView.FocusedRowHandle = RowOf(f._filesView, "MaNgoaiTe", "EUR")
+            Raise(f._filesGrid.Controls(0), "OnClick", EventArgs.Empty)
+            Answer("Yes")
+            f._editButton.PerformClick()
+            Assert.False(CBool(Query("SELECT Active FROM spd_Core_CurrencyRate WHERE ID = " & eur("ID")).Rows(0)(0)))
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub PageEditorForm2RefusesASecondRateOfACodeOnOneDate()
+        Grant("RoadToll")
+        Run("DELETE FROM spd_Core_CurrencyRate; INSERT INTO spd_Core_CurrencyRate (NgayCapID, NgayUpdate, MaNgoaiTe, TyGiaBan, TyGiaMua, CorporationID, Active) VALUES ('2024-02-01', '2024-02-01', 'USD', '24000', '23800', 1, 1)")
+        Using f As New PageEditorForm2
+            f.Show()
+            f._pagesView.FocusedRowHandle = RowOf(f._pagesView, "NgayCapID", "2024-02-01")
+            Raise(f._pagesGrid.Controls(0), "OnClick", EventArgs.Empty)
+            f.btnExit.PerformClick()
+            f.txtMC.Text = "USD"
+            Answer("OK")
+            f.btnInactive.PerformClick()
+            Assert.Equal(1, Query("SELECT ID FROM spd_Core_CurrencyRate WHERE MaNgoaiTe = 'USD'").Rows.Count)
+        End Using
+    End Sub
+End Class
