@@ -46,3 +46,26 @@ UPDATE spd_Core_CurrencyRate SET NgayUpdate = @NgayUpdate, MaNgoaiTe = @MaNgoaiT
     TyGiaMua = @TyGiaMua, CorporationID = @CorporationID, UserID = @UserID, Active = @Active
 WHERE ID = @ID
 GO
+
+-- PivotReportForm: the changes of the orders' states, which the pivot counts by way and state.
+-- The screen reads them through the inline function for one kind of change ('dellevery'), by date.
+CREATE SCHEMA solnevo_betaV3
+GO
+CREATE TABLE OrderHistoryChange (
+    oName nvarchar(100),
+    TrackingCode nvarchar(50),
+    WayName nvarchar(100),
+    LastStateId int,
+    WayId int,
+    oId int,
+    LastStateName nvarchar(100),
+    Date date,
+    Kind nvarchar(50)
+)
+GO
+CREATE FUNCTION solnevo_betaV3.ListOrder_History_Change_Hidden (@Kind nvarchar(50))
+RETURNS TABLE
+AS
+RETURN SELECT oName, TrackingCode, WayName, LastStateId, WayId, oId, LastStateName, Date
+FROM OrderHistoryChange WHERE Kind = @Kind
+GO

@@ -111,4 +111,25 @@ Public Class GroupDTests
             Assert.Equal(1, Query("SELECT ID FROM spd_Core_CurrencyRate WHERE MaNgoaiTe = 'USD'").Rows.Count)
         End Using
     End Sub
+
+    ' ---- PivotReportForm: the hidden and shown orders ----
+
+    <Fact>
+    Public Sub PivotReportFormShowsTheChangesOfTheChosenDates()
+        Run("DELETE FROM OrderHistoryChange; INSERT INTO OrderHistoryChange (oName, TrackingCode, WayName, LastStateId, WayId, oId, LastStateName, Date, Kind) VALUES " &
+            "('A', 'T1', 'North', 2, 1, 10, 'Hidden', '2024-03-05', 'dellevery'), ('B', 'T2', 'North', 3, 1, 11, 'Shown', '2024-03-20', 'dellevery'), " &
+            "('C', 'T3', 'South', 2, 2, 12, 'Hidden', '2024-04-02', 'dellevery'), ('D', 'T4', 'South', 2, 2, 13, 'Hidden', '2024-03-06', 'other')")
+        AppSettings.FromDate = #3/1/2024#
+        AppSettings.ToDate = #3/31/2024#
+        Using f As New PivotReportForm
+            f.Show()
+            Dim rows = DirectCast(f.pgc.DataSource, DataSet).Tables("StockOut_Data").Rows
+            Assert.Equal({"T1", "T2"}, rows.Cast(Of DataRow).Select(Function(r) CStr(r("TrackingCode"))).OrderBy(Function(t) t).ToArray())
+            Assert.Equal("North", rows(0)("WayName"))
+            f.DateTimePicker1.Value = #4/30/2024#
+            f.btn_search.PerformClick()
+            rows = DirectCast(f.pgc.DataSource, DataSet).Tables("StockOut_Data").Rows
+            Assert.Equal(3, rows.Count)
+        End Using
+    End Sub
 End Class

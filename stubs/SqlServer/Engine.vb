@@ -262,6 +262,7 @@ Friend Class Engine
                 For Each n In d.Objects
                     If Not Modules.Remove(n.BaseIdentifier.Value) AndAlso Not d.IsIfExists Then Throw New SqlError(3701, "Cannot drop the object '" & n.BaseIdentifier.Value & "', because it does not exist or you do not have permission.")
                 Next
+            Case "CreateSchemaStatement" ' objects are kept by their base name, so a schema holds nothing to create
             Case "CreateIndexStatement"
                 Dim c = DirectCast(st, CreateIndexStatement)
                 Dim name = TableName(c.OnName, f)
