@@ -69,3 +69,67 @@ AS
 RETURN SELECT oName, TrackingCode, WayName, LastStateId, WayId, oId, LastStateName, Date
 FROM OrderHistoryChange WHERE Kind = @Kind
 GO
+
+-- RecordEditForm: the tractor units (ct_btxk), saved through ct_dangkybaoduongxe. The screen
+-- also counts the maintenance registrations of a unit under that name before deleting it, so,
+-- as with spd_Core_CurrencyRate, the name stands for a table and a procedure.
+CREATE TABLE ct_loaitoathuoc (
+    ID_ttx int IDENTITY(1,1) PRIMARY KEY,
+    ct_hangsanxuat nvarchar(100)
+)
+GO
+CREATE TABLE ct_btxk (
+    MaXe int IDENTITY(1,1) PRIMARY KEY,
+    STT int, MaTX nvarchar(50), SoXe nvarchar(50), ID_ttx int, SoNamSD int,
+    NgayDk nvarchar(50), Ma_Qly nvarchar(50), ND nvarchar(200), SoLuong nvarchar(50), SoSerial nvarchar(50),
+    HangSX nvarchar(100), NuocSX nvarchar(100), TrongLuong_Kich_Thuoc nvarchar(100), DungTich_CongSuat nvarchar(100),
+    NguonKP nvarchar(100), NgayDuaVaoSD datetime, NgayCapnhat datetime, NguoiTao nvarchar(50), NguoiSD nvarchar(50),
+    NguoiGiao nvarchar(50), NguoiNhan nvarchar(50), TinhTrang nvarchar(100), SuDung nvarchar(100), ViTri nvarchar(100),
+    ID_TTHAI nvarchar(50), ThanhLy nvarchar(50), HoatDong nvarchar(50), DDo nvarchar(50), MoTa nvarchar(200),
+    CongDung nvarchar(200), LichSuDichChuyen nvarchar(200), GiaTri nvarchar(50), GhiChu nvarchar(200),
+    ThongTinKhac nvarchar(200), ID_DVC int, Deleted bit, ID_TT int
+)
+GO
+CREATE TABLE ct_dangkybaoduongxe (
+    ID int IDENTITY(1,1) PRIMARY KEY,
+    MaXe_Dki int,
+    NgayDk datetime
+)
+GO
+-- Without @ID_DK a new unit, numbered @MaXe_Dki in its branch; with it, the unit it names.
+CREATE PROCEDURE ct_dangkybaoduongxe
+    @MaXe_Dki int, @LoaiXe nvarchar(50), @SoXe nvarchar(50), @LoaiToaThuoc int, @NgayDk nvarchar(50), @Ma_Qly nvarchar(50),
+    @ND nvarchar(200), @SoSerial nvarchar(50), @HangSX nvarchar(100), @NuocSX nvarchar(100), @TrongLuong_Kich_Thuoc nvarchar(100),
+    @DungTich_CongSuat nvarchar(100), @SoLuong nvarchar(50), @NguonKP nvarchar(100), @NgayDuaVaoSD datetime, @NgayCapnhat datetime,
+    @NguoiTao nvarchar(50), @NguoiSD nvarchar(50), @NguoiGiao nvarchar(50), @NguoiNhan nvarchar(50), @TinhTrang nvarchar(100),
+    @SuDung nvarchar(100), @ViTri nvarchar(100), @ID_TTHAI nvarchar(50), @ThanhLy nvarchar(50), @HoatDong nvarchar(50),
+    @DDo nvarchar(50), @MoTa nvarchar(200), @CongDung nvarchar(200), @LichSuDichChuyen nvarchar(200), @GiaTri nvarchar(50),
+    @GhiChu nvarchar(200), @ThongTinKhac nvarchar(200), @ID_DVC int, @Deleted bit, @ID_TT int, @ID_DK int = NULL
+AS
+IF @ID_DK IS NULL
+    INSERT INTO ct_btxk (STT, MaTX, SoXe, ID_ttx, NgayDk, Ma_Qly, ND, SoLuong, SoSerial, HangSX, NuocSX, TrongLuong_Kich_Thuoc,
+        DungTich_CongSuat, NguonKP, NgayDuaVaoSD, NgayCapnhat, NguoiTao, NguoiSD, NguoiGiao, NguoiNhan, TinhTrang, SuDung, ViTri,
+        ID_TTHAI, ThanhLy, HoatDong, DDo, MoTa, CongDung, LichSuDichChuyen, GiaTri, GhiChu, ThongTinKhac, ID_DVC, Deleted, ID_TT)
+    VALUES (@MaXe_Dki, @LoaiXe, @SoXe, @LoaiToaThuoc, @NgayDk, @Ma_Qly, @ND, @SoLuong, @SoSerial, @HangSX, @NuocSX, @TrongLuong_Kich_Thuoc,
+        @DungTich_CongSuat, @NguonKP, @NgayDuaVaoSD, @NgayCapnhat, @NguoiTao, @NguoiSD, @NguoiGiao, @NguoiNhan, @TinhTrang, @SuDung, @ViTri,
+        @ID_TTHAI, @ThanhLy, @HoatDong, @DDo, @MoTa, @CongDung, @LichSuDichChuyen, @GiaTri, @GhiChu, @ThongTinKhac, @ID_DVC, @Deleted, @ID_TT)
+ELSE
+    UPDATE ct_btxk SET MaTX = @LoaiXe, SoXe = @SoXe, ID_ttx = @LoaiToaThuoc, SoLuong = @SoLuong, ID_TT = @ID_TT, Deleted = @Deleted
+    WHERE MaXe = @ID_DK
+GO
+-- The customers' vehicles, by code (mask) and branch (mapb), against which a new code is checked.
+CREATE TABLE xe_kh (
+    id int IDENTITY(1,1) PRIMARY KEY,
+    makh nvarchar(50),
+    mask nvarchar(50),
+    mapb int
+)
+GO
+-- The side table of a unit's body type and value. Its name is a setting (AppSettings.TableConfig,
+-- column TenBang, one row per role), not in the code; this is the one the settings name.
+CREATE TABLE ct_btxk_thung (
+    ID int,
+    GiaTri float,
+    Loai nvarchar(50)
+)
+GO

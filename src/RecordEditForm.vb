@@ -380,7 +380,7 @@ Public Class RecordEditForm
     Function IsCodeDuplicate() As Boolean
         If AppSettings.CheckMode = "" Then Return False
         If FlagEdit = 1 Then
-            sdd = CStr(sql.LayGiaTri("select makh from xe_kh where mask='" & Replace(Trim(_codeTextBox.Text), "'", "''") & "' and mapb=" & AppSettings.BranchId))
+            sdd = CStr(sql.LayGiaTri("select mask from xe_kh where mask='" & Replace(Trim(_codeTextBox.Text), "'", "''") & "' and mapb=" & AppSettings.BranchId))
             If Trim(_codeTextBox.Text) = sdd Then
                 Return True
             End If
@@ -388,7 +388,7 @@ Public Class RecordEditForm
         End If
         ' When editing, the record's own id is excluded, so keeping its current code is not
         ' reported.
-        sdd = CStr(sql.LayGiaTri("select makh from xe_kh where id <> " & Val(_idLabel.Text) & " and mask='" & Replace(Trim(_codeTextBox.Text), "'", "''") & "' and mapb=" & AppSettings.BranchId))
+        sdd = CStr(sql.LayGiaTri("select mask from xe_kh where id <> " & Val(_idLabel.Text) & " and mask='" & Replace(Trim(_codeTextBox.Text), "'", "''") & "' and mapb=" & AppSettings.BranchId))
         If Trim(_codeTextBox.Text) = sdd Then
             Return True
         End If
@@ -534,7 +534,7 @@ Public Class RecordEditForm
                 MsgBox("Form này bạn không được quyền sửa đổi !", MsgBoxStyle.Information)
                 Exit Sub
             End If
-            If AppSettings.CanEdit("MTXKA") = False Then
+            If AppSettings.CanEdit("MTXKE") = False Then
                 MsgBox("Bạn không được quyền Sửa dữ liệu !", MsgBoxStyle.Information)
                 Exit Sub
             End If
