@@ -133,3 +133,49 @@ CREATE TABLE ct_btxk_thung (
     Loai nvarchar(50)
 )
 GO
+
+-- ProductMaintenanceForm: the incoming containers (tub_cntr), saved through the goods procedures
+-- sp_tub_brg_insert and sp_tub_brg_update, whose parameters carry the container's fields: code
+-- (@kd_brg), driver (@nm_brg), container kind (@kd_grp), goods (@kd_kat), size (@sat1), count
+-- (@stok_min), seal (@deskripsi), expiry (@tgl_exp) and area (@kawasan).
+CREATE TABLE tub_cntr (
+    id int IDENTITY(1,1) PRIMARY KEY,
+    No_LO nvarchar(50), kawasan nvarchar(100), nm_ctr nvarchar(100), etc datetime, jumlah_ctr float,
+    pemilik nvarchar(100), kd_ctr nvarchar(50), ukuran nvarchar(50), nm_brg nvarchar(100), nm_supir nvarchar(100),
+    ket_lain nvarchar(200), BANDARA nvarchar(100), aktif bit, bl nvarchar(50), no_seal nvarchar(100), kd_cbg int,
+    tgl_byr datetime DEFAULT GETDATE()
+)
+GO
+CREATE TABLE tub_ctr (kd_ctr nvarchar(50), nm_ctr nvarchar(100))
+GO
+CREATE TABLE tub_brg (kd_brg nvarchar(50), nm_brg nvarchar(100))
+GO
+CREATE TABLE br (kd_brg nvarchar(50), nm_brg nvarchar(100))
+GO
+CREATE VIEW q_tub_cntr AS SELECT kd_ctr, nm_ctr FROM tub_ctr
+GO
+CREATE PROCEDURE sp_tub_brg_insert
+    @kd_brg nvarchar(50), @barcode nvarchar(50), @nm_brg nvarchar(100), @hrg_beli float, @hrg_jual1 float, @hrg_jual2 float,
+    @hrg_jual3 float, @kd_grp nvarchar(100), @kd_sup nvarchar(50), @kd_kat nvarchar(100), @sat1 nvarchar(50), @sat2 nvarchar(50),
+    @isi1 float, @isi2 float, @stok_min float, @stok_max float, @sat3 nvarchar(50), @rak nvarchar(50), @gambar image,
+    @diskon int, @merk nvarchar(50), @aktif bit, @ket nvarchar(200), @ppn float, @jenis nvarchar(10), @bl nvarchar(50),
+    @status nvarchar(10), @tarif float, @nilai1 float, @nilai2 float, @nilai3 float, @nilai4 float, @nilai5 float,
+    @nilai6 float, @nilai7 float, @nilai8 float, @nilai9 float, @kd_cbg int, @deskripsi nvarchar(100), @tgl_exp datetime,
+    @kawasan nvarchar(100)
+AS
+INSERT INTO tub_cntr (No_LO, nm_supir, nm_ctr, nm_brg, ukuran, jumlah_ctr, aktif, bl, no_seal, etc, kawasan, kd_cbg)
+VALUES (@kd_brg, @nm_brg, @kd_grp, @kd_kat, @sat1, @stok_min, @aktif, @bl, @deskripsi, @tgl_exp, @kawasan, @kd_cbg)
+GO
+CREATE PROCEDURE sp_tub_brg_update
+    @kd_brg nvarchar(50), @barcode nvarchar(50), @nm_brg nvarchar(100), @hrg_beli float, @hrg_jual1 float, @hrg_jual2 float,
+    @hrg_jual3 float, @kd_grp nvarchar(100), @kd_sup nvarchar(50), @kd_kat nvarchar(100), @sat1 nvarchar(50), @sat2 nvarchar(50),
+    @isi1 float, @isi2 float, @stok_min float, @stok_max float, @sat3 nvarchar(50), @rak nvarchar(50), @gambar image,
+    @diskon int, @merk nvarchar(50), @aktif bit, @ket nvarchar(200), @ppn float, @jenis nvarchar(10), @bl nvarchar(50),
+    @status nvarchar(10), @tarif float, @nilai1 float, @nilai2 float, @nilai3 float, @nilai4 float, @nilai5 float,
+    @nilai6 float, @nilai7 float, @nilai8 float, @nilai9 float, @kd_cbg int, @deskripsi nvarchar(100), @tgl_exp datetime,
+    @kawasan nvarchar(100), @id int
+AS
+UPDATE tub_cntr SET No_LO = @kd_brg, nm_supir = @nm_brg, nm_ctr = @kd_grp, nm_brg = @kd_kat, ukuran = @sat1,
+    jumlah_ctr = @stok_min, aktif = @aktif, bl = @bl, no_seal = @deskripsi, etc = @tgl_exp, kawasan = @kawasan, kd_cbg = @kd_cbg
+WHERE id = @id
+GO
