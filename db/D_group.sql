@@ -179,3 +179,21 @@ UPDATE tub_cntr SET No_LO = @kd_brg, nm_supir = @nm_brg, nm_ctr = @kd_grp, nm_br
     jumlah_ctr = @stok_min, aktif = @aktif, bl = @bl, no_seal = @deskripsi, etc = @tgl_exp, kawasan = @kawasan, kd_cbg = @kd_cbg
 WHERE id = @id
 GO
+
+-- PageExportForm: the cars, their delivery invoices and the cost rows generated from them.
+CREATE TABLE Tb_Mobil (NoPol nvarchar(20), Mobil nvarchar(50))
+GO
+CREATE TABLE Tb_FKirim (
+    Faktur nvarchar(50), NoPol nvarchar(20), Kirim datetime, Harga float, Pembayaran nvarchar(50),
+    Mobil nvarchar(50), Supplier nvarchar(100)
+)
+GO
+CREATE TABLE Rp_Biaya (NoPol nvarchar(20), Mobil nvarchar(50), Jumlah float)
+GO
+-- Written by position: car, its name, the delivery invoice and its note, the diesel invoice and
+-- its note, a remark and an amount.
+CREATE TABLE Rp_SubBiaya (
+    NoPol nvarchar(20), Mobil nvarchar(50), FakturKirim nvarchar(50), KetKirim nvarchar(200),
+    FakturSolar nvarchar(50), KetSolar nvarchar(200), Keterangan nvarchar(200), Jumlah float
+)
+GO

@@ -42,7 +42,7 @@ Public Class PageExportForm
         For i = 0 To DtGridView1.Rows.Count - 1
             If DtGridView1.Rows(i).Cells("chxb2").Value = True Then
                 If mbil = "" Then
-                    mbil = SqlText(DtGridView1.Rows(i).Cells("chmf2").Value)
+                    mbil = SqlText(DtGridView1.Rows(i).Cells("chsf2").Value)
                 End If
                 If (i > 0 And i < DtGridView1.Rows.Count) Then
                     mbil = mbil & "','" & SqlText(DtGridView1.Rows(i).Cells("chsf2").Value)
@@ -72,7 +72,7 @@ Public Class PageExportForm
             DtGridView2.Rows.Add()
             DtGridView2.Rows(x).Cells("chmf").Value = ds.Tables(0).Rows(x).Item("Faktur")
             DtGridView2.Rows(x).Cells("chsf").Value = ds.Tables(0).Rows(x).Item("NoPol")
-            DtGridView2.Rows(x).Cells("chkol1").Value = ds.Tables(0).Rows(x).Item("NoPol")
+            DtGridView2.Rows(x).Cells("chkol1").Value = ds.Tables(0).Rows(x).Item("Harga")
             ' The lookup result is read from AppSettings.StatusText and StatusCode right after the
             ' call for this row.
             AppSettings.LookupStatus(DtGridView2.Rows(x).Cells("chmf").Value, "", DtGridView2.Rows(x).Cells("chsf").Value, AppSettings.StartDate, AppSettings.EndDate)
