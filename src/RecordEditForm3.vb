@@ -58,7 +58,7 @@ Public Class RecordEditForm3
             kondisi = "" + SqlText(_cboSubcategoryA.Text) + "'"
         End If
         If _cboSubcategoryB.Text <> "" Then
-            kondisi = "" + SqlText(_cboSubcategoryB.Text) + ""
+            kondisi = kondisi + "" + SqlText(_cboSubcategoryB.Text) + ""
         End If
         If Not _chkIncludeClosed.Checked Then
             kondisi = kondisi + ""
@@ -587,14 +587,14 @@ Public Class RecordEditForm3
         End If
 
         If mode = 1 Then
-            resultText = CStr(db.byob("select Count (*) from Download.strrekappelanggan where [kode pelanggan] = '" + SqlText(Trim(_txtCode.Text)) + "' and kode_admin = '" + CStr(AppSettings.bvzq)))
+            resultText = CStr(db.byob("select [kode pelanggan] from Download.strrekappelanggan where [kode pelanggan] = '" + SqlText(Trim(_txtCode.Text)) + "' and kode_admin = '" + CStr(AppSettings.bvzq) + "'"))
             If Trim(_txtCode.Text) = resultText Then
                 Return True
             Else
                 Return False
             End If
         Else
-            resultText = CStr(db.byob("select Count (*) from Download.strrekappelanggan where  [Cnt] = '" + CStr(Val(_lblRecordId.Text)) + "' and [kode pelanggan] = '" + SqlText(Trim(_txtCode.Text)) + "' and kode_admin = '" + CStr(AppSettings.bvzq)))
+            resultText = CStr(db.byob("select [kode pelanggan] from Download.strrekappelanggan where  [Cnt] <> '" + CStr(Val(_lblRecordId.Text)) + "' and [kode pelanggan] = '" + SqlText(Trim(_txtCode.Text)) + "' and kode_admin = '" + CStr(AppSettings.bvzq) + "'"))
             If Trim(_txtCode.Text) = resultText Then
                 Return True
             Else
