@@ -13,6 +13,7 @@ Friend Class Engine
     Public ReadOnly Identities As New Dictionary(Of String, String)(StringComparer.OrdinalIgnoreCase)
     Private ReadOnly _types As New Dictionary(Of String, Dictionary(Of String, String))(StringComparer.OrdinalIgnoreCase)
     Private ReadOnly _executeSql As New Dictionary(Of String, ProcedureStatementBody)
+    Private ReadOnly _definitions As New Dictionary(Of String, List(Of String))(StringComparer.OrdinalIgnoreCase)
     Private _frames As Integer
     Private _inTran As Boolean
     Public Pending As SqlError
@@ -21,6 +22,7 @@ Friend Class Engine
         SqliteFunction.RegisterFunction(GetType(TsqlFunction))
         Db = New SqliteConnection("Data Source=" & path)
         Db.Open()
+        Run("PRAGMA legacy_alter_table = ON")
         Current = Me
         CurrentSession = New Session With {.Id = 1}
     End Sub
@@ -45,22 +47,19 @@ Friend Class Engine
         End Try
     End Sub
 
-    ' The db/ scripts: each batch (split on GO) runs on its own; errors are printed and the next batch goes on.
+    ' The db/ scripts: split on GO lines, each batch runs on its own; errors are printed and the next batch goes on.
     Public Sub RunScript(text As String, name As String)
         Dim sink As New ConsoleSink With {.Name = name}
-        SyncLock Gate
+        Dim line = 1
+        For Each batch In Regex.Split(text, "^[ \t]*GO[ \t]*\r?$", RegexOptions.Multiline Or RegexOptions.IgnoreCase)
             Try
-                For Each b In Parse(text).Batches
-                    Try
-                        RunParsed(b, sink)
-                    Catch ex As SqlError
-                        sink.Message(ex, False)
-                    End Try
-                Next
+                RunBatch(batch, CurrentSession, sink)
             Catch ex As SqlError
+                ex.LineNumber += line - 1
                 sink.Message(ex, False)
             End Try
-        End SyncLock
+            line += batch.Count(Function(c) c = vbLf)
+        Next
     End Sub
 
     Public Function RunRpc(name As String, args As List(Of RpcParam), s As Session, sink As Sink) As Integer
@@ -156,7 +155,7 @@ Friend Class Engine
                 For Each c In DirectCast(st, SetCommandStatement).Commands.OfType(Of GeneralSetCommand)()
                     If c.CommandType = GeneralSetCommandType.DateFormat Then s.Dmy = CStr(Eval(c.Parameter, f)).StartsWith("d", StringComparison.OrdinalIgnoreCase)
                 Next
-            Case "SetTransactionIsolationLevelStatement", "SetIdentityInsertStatement", "SetRowCountStatement", "UseStatement", "GrantStatement", "SetStatisticsStatement", "SetErrorLevelStatement", "DenyStatement", "RevokeStatement"
+            Case "SetTransactionIsolationLevelStatement", "SetIdentityInsertStatement", "AlterTableConstraintModificationStatement", "SetRowCountStatement", "UseStatement", "GrantStatement", "SetStatisticsStatement", "SetErrorLevelStatement", "DenyStatement", "RevokeStatement"
             Case "IfStatement"
                 If Truth(o.Predicate, f) Then Return Exec(o.ThenStatement, f)
                 If o.ElseStatement IsNot Nothing Then Return Exec(o.ElseStatement, f)
@@ -211,22 +210,36 @@ Friend Class Engine
                 Dim a = DirectCast(st, AlterTableAddTableElementStatement)
                 Dim name = TableName(a.SchemaObjectName, f)
                 Dim tr As New Translator(Me, f)
-                For Each c In a.Definition.ColumnDefinitions
-                    Run("ALTER TABLE " & Q(name) & " ADD COLUMN " & tr.ColumnDef(c, Nothing, True))
+                Dim parts = Definition(name)
+                parts.AddRange(a.Definition.ColumnDefinitions.Select(Function(c) tr.ColumnDef(c, Nothing, True)))
+                For Each c In a.Definition.TableConstraints
+                    If TypeOf c Is UniqueConstraintDefinition Then parts.Add("UNIQUE (" & String.Join(", ", DirectCast(c, UniqueConstraintDefinition).Columns.Select(Function(x) Q(x.Column.MultiPartIdentifier.Identifiers.Last().Value))) & ")")
+                    If TypeOf c Is DefaultConstraintDefinition Then
+                        Dim d = DirectCast(c, DefaultConstraintDefinition)
+                        Dim i = parts.FindIndex(Function(p) p.StartsWith(Q(d.Column.Value) & " ", StringComparison.OrdinalIgnoreCase))
+                        If i < 0 Then Throw New SqlError(1752, "Column '" & d.Column.Value & "' in table '" & name & "' is invalid for creating a default constraint.")
+                        parts(i) = parts(i).Split({" DEFAULT ("}, StringSplitOptions.None)(0) & " DEFAULT (" & tr.Expr(d.Expression) & ")"
+                    End If
                 Next
-                For Each c In a.Definition.TableConstraints.OfType(Of UniqueConstraintDefinition)()
-                    Run("CREATE UNIQUE INDEX " & Q(name & "~" & If(c.ConstraintIdentifier?.Value, CStr(f.Id))) & " ON " & Q(name) & " (" & String.Join(", ", c.Columns.Select(Function(x) Q(x.Column.MultiPartIdentifier.Identifiers.Last().Value))) & ")")
-                Next
-                If a.Definition.TableConstraints.Any(Function(x) TypeOf x Is DefaultConstraintDefinition) Then Throw Unsupported("ALTER TABLE ADD DEFAULT")
-                Normalize(name)
+                Rebuild(name, parts)
+            Case "AlterTableAlterColumnStatement"
+                Dim a = DirectCast(st, AlterTableAlterColumnStatement)
+                Dim name = TableName(a.SchemaObjectName, f)
+                Dim parts = Definition(name)
+                Dim i = parts.FindIndex(Function(p) p.StartsWith(Q(a.ColumnIdentifier.Value) & " ", StringComparison.OrdinalIgnoreCase))
+                If i < 0 OrElse a.DataType Is Nothing Then Throw New SqlError(4924, "ALTER TABLE ALTER COLUMN failed because column '" & a.ColumnIdentifier.Value & "' does not exist in table '" & name & "'.")
+                Dim t = Canon(a.DataType)
+                Dim parts2 = parts(i).Split({" DEFAULT ("}, StringSplitOptions.None)
+                parts(i) = Q(a.ColumnIdentifier.Value) & " " & Decl(t) & If(t = "nvarchar", " COLLATE NOCASE", "") & If(a.AlterTableAlterColumnOption = AlterTableAlterColumnOption.NotNull, " NOT NULL", "") & If(parts2.Length > 1, " DEFAULT (" & parts2(1), "")
+                Rebuild(name, parts)
             Case "AlterTableDropTableElementStatement"
                 Dim a = DirectCast(st, AlterTableDropTableElementStatement)
                 Dim name = TableName(a.SchemaObjectName, f)
+                Dim parts = Definition(name)
                 For Each el In a.AlterTableDropTableElements.Where(Function(x) x.TableElementType = TableElementType.Column)
-                    Run("DROP TRIGGER IF EXISTS " & Q(name & "~i")) : Run("DROP TRIGGER IF EXISTS " & Q(name & "~u"))
-                    Run("ALTER TABLE " & Q(name) & " DROP COLUMN " & Q(el.Name.Value))
+                    parts.RemoveAll(Function(p) p.StartsWith(Q(el.Name.Value) & " ", StringComparison.OrdinalIgnoreCase))
                 Next
-                Normalize(name)
+                Rebuild(name, parts)
             Case "DropTableStatement", "DropViewStatement"
                 Dim d = DirectCast(st, DropObjectsStatement)
                 For Each n In d.Objects
@@ -284,6 +297,7 @@ Friend Class Engine
             parts.Add(If(c.IsPrimaryKey AndAlso ident Is Nothing, "PRIMARY KEY (", "UNIQUE (") & String.Join(", ", c.Columns.Select(Function(x) Q(x.Column.MultiPartIdentifier.Identifiers.Last().Value))) & ")")
         Next
         Run("CREATE " & If(temp, "TEMP ", "") & "TABLE " & Q(name) & " (" & String.Join(", ", parts) & ")")
+        _definitions(name) = parts
         If ident IsNot Nothing Then
             Identities(name) = ident.ColumnIdentifier.Value
             Dim seed = ident.IdentityOptions.IdentitySeed
@@ -294,14 +308,47 @@ Friend Class Engine
         Return name
     End Function
 
-    ' Triggers that keep datetime columns as ISO text and bit columns as 0/1, whatever form a value came in.
+    Private Function Definition(name As String) As List(Of String)
+        Dim parts As List(Of String) = Nothing
+        If Not _definitions.TryGetValue(name, parts) Then Throw New SqlError(4902, "Cannot find the object """ & name & """ because it does not exist or you do not have permissions.")
+        Return parts.ToList()
+    End Function
+
+    ' ALTER TABLE: the table is made again with its new columns and constraints, and its rows and indexes are copied over.
+    Private Sub Rebuild(name As String, parts As List(Of String))
+        Dim keep = ColumnTypes(name).Keys.Where(Function(c) parts.Any(Function(p) p.StartsWith(Q(c) & " ", StringComparison.OrdinalIgnoreCase))).Select(AddressOf Q).ToList()
+        Dim temp = CLng(Scalar("SELECT count(*) FROM sqlite_temp_master WHERE name = '" & name.Replace("'", "''") & "'")) > 0
+        Dim indexes As New List(Of String)
+        Using cmd As New SqliteCommand("SELECT sql FROM " & If(temp, "sqlite_temp_master", "sqlite_master") & " WHERE type = 'index' AND sql IS NOT NULL AND tbl_name = '" & name.Replace("'", "''") & "'", Db), r = cmd.ExecuteReader()
+            While r.Read() : indexes.Add(r.GetString(0)) : End While
+        End Using
+        Run("SAVEPOINT rebuild")
+        Try
+            Run("CREATE " & If(temp, "TEMP ", "") & "TABLE " & Q(name & "~new") & " (" & String.Join(", ", parts) & ")")
+            Run("INSERT INTO " & Q(name & "~new") & " (" & String.Join(", ", keep) & ") SELECT " & String.Join(", ", keep) & " FROM " & Q(name))
+            Run("DROP TABLE " & Q(name))
+            Run("ALTER TABLE " & Q(name & "~new") & " RENAME TO " & Q(name))
+            indexes.ForEach(Sub(x) Run(x))
+            Run("RELEASE rebuild")
+        Catch ex As SqlError
+            Run("ROLLBACK TO rebuild") : Run("RELEASE rebuild")
+            Throw
+        End Try
+        _definitions(name) = parts
+        Normalize(name)
+    End Sub
+
+    ' Triggers that store each value in its column's type (datetime as ISO text, bit as 0/1, numbers as numbers),
+    ' whatever form it came in, or fail as SQL Server's conversion would.
     Private Sub Normalize(name As String)
         _types.Remove(name)
-        Dim cols = ColumnTypes(name).Where(Function(c) c.Value = "datetime" OrElse c.Value = "bit").ToList()
+        Dim ident As String = Nothing
+        Identities.TryGetValue(name, ident)
+        Dim cols = ColumnTypes(name).Where(Function(c) c.Value <> "nvarchar" AndAlso c.Value <> "varbinary" AndAlso c.Value IsNot Nothing AndAlso Not c.Key.Equals(ident, StringComparison.OrdinalIgnoreCase)).ToList()
         Dim temp = Scalar("SELECT count(*) FROM sqlite_temp_master WHERE name = '" & name.Replace("'", "''") & "'")
         Run("DROP TRIGGER IF EXISTS " & Q(name & "~i")) : Run("DROP TRIGGER IF EXISTS " & Q(name & "~u"))
         If cols.Count = 0 Then Return
-        Dim body = " ON " & Q(name) & " BEGIN UPDATE " & Q(name) & " SET " & String.Join(", ", cols.Select(Function(c) Q(c.Key) & " = tsql('" & If(c.Value = "bit", "BIT", "DT") & "', NEW." & Q(c.Key) & ")")) & " WHERE rowid = NEW.rowid; END"
+        Dim body = " ON " & Q(name) & " BEGIN UPDATE " & Q(name) & " SET " & String.Join(", ", cols.Select(Function(c) Q(c.Key) & " = tsql('TYPE', NEW." & Q(c.Key) & ", '" & c.Value & "')")) & " WHERE rowid = NEW.rowid; END"
         Dim kind = If(CLng(temp) > 0, "CREATE TEMP TRIGGER ", "CREATE TRIGGER ")
         Run(kind & Q(name & "~i") & " AFTER INSERT" & body)
         Run(kind & Q(name & "~u") & " AFTER UPDATE OF " & String.Join(", ", cols.Select(Function(c) Q(c.Key))) & body)
@@ -334,7 +381,9 @@ Friend Class Engine
             End If
         ElseIf st.Into IsNot Nothing Then
             Dim name = TableName(st.Into, f)
-            Run("CREATE " & If(name.StartsWith("#"), "TEMP ", "") & "TABLE " & Q(name) & " (" & String.Join(", ", rs.Columns.Select(Function(c) Q(c.Name) & " " & Decl(c.Type) & If(c.Type = "nvarchar", " COLLATE NOCASE", ""))) & ")")
+            Dim parts = rs.Columns.Select(Function(c) Q(c.Name) & " " & Decl(c.Type) & If(c.Type = "nvarchar", " COLLATE NOCASE", "")).ToList()
+            Run("CREATE " & If(name.StartsWith("#"), "TEMP ", "") & "TABLE " & Q(name) & " (" & String.Join(", ", parts) & ")")
+            _definitions(name) = parts
             If name.StartsWith("#") Then CurrentSession.Temps.Add(name)
             Normalize(name)
             InsertRows(name, rs)
@@ -560,7 +609,7 @@ Friend Class Engine
 
     Public Function Eval(e As ScalarExpression, f As Frame) As Object
         If TypeOf e Is VariableReference AndAlso f.Vars.ContainsKey(DirectCast(e, VariableReference).Name) Then Return f.Vars(DirectCast(e, VariableReference).Name).Value
-        If TypeOf e Is IntegerLiteral Then Return CInt(DirectCast(e, Literal).Value)
+        If TypeOf e Is IntegerLiteral Then Return CLng(DirectCast(e, Literal).Value)
         If TypeOf e Is StringLiteral Then Return DirectCast(e, Literal).Value
         Dim tr As New Translator(Me, f)
         Dim sql = "SELECT " & tr.Expr(e)
@@ -709,6 +758,11 @@ Friend Class Session
     Public FetchStatus As Integer = -1
     Public Temps As New List(Of String)
     Public Cursors As New Dictionary(Of String, Cursor)(StringComparer.OrdinalIgnoreCase)
+
+    ' A pooled connection taken again starts afresh.
+    Public Sub Reset()
+        NoCount = False : Dmy = False : Temps.Clear() : Cursors.Clear() : TranCount = 0
+    End Sub
 End Class
 
 Friend Class Cursor
