@@ -1,3 +1,6 @@
+Imports DevExpress.XtraGrid
+Imports DevExpress.XtraGrid.Views.Grid
+
 ' The screens below are not in this repository. The program opens them from the menus of
 ' MainForm3 and from other screens; each stands here under its name as a plain empty window,
 ' holding only the boxes, labels and grids that other screens fill or read.
@@ -418,6 +421,161 @@ Public Class TlForm
     End Sub
 
     Friend Sub DetailView(filter As String, page As Integer)
+    End Sub
+End Class
+
+Public Class AltLabelSet
+    Inherits AbsentScreen
+    Friend KeyLabel, IdLabel, NameLabel, TitleLabel As New Label
+    Friend HeaderTextBox, txtCatalogId, txtCatalogCode, anee, qqqHotelId, qqqTypeOfAccommodationId, NomorTextBox, VerifTextBox As New TextBox
+    Friend VerifEdit As New DevExpress.XtraEditors.TextEdit
+    Friend qqqRefreshButton As New Button
+    Friend anfnGrid, qqqGrid As New GridControl
+    Friend anfn As New GridView(anfnGrid)
+    Friend qqqGridView As New GridView(qqqGrid)
+
+    Friend Sub LoadCatalog(filter As String, page As Integer)
+    End Sub
+
+    Friend Sub catatlog(filter As String, page As Integer)
+    End Sub
+
+    Friend Sub rd_general()
+    End Sub
+
+    Friend Sub qqqFillDatagridWithAllRecords(filter As String, page As Integer)
+    End Sub
+
+    Friend Sub MasterView()
+    End Sub
+
+    Friend Sub DetailView(filter As String, page As Integer)
+    End Sub
+End Class
+
+Public Class BaseLabelSet
+    Inherits AbsentScreen
+    Friend IdLabel, NameLabel, TitleLabel As New Label
+    Friend txtCatalogId, txtCatalogCode, apbm, qqqHotelId, qqqTypeOfAccommodationId As New TextBox
+    Friend qqqRefreshButton As New Button
+    Friend apgcGrid, qqqGrid As New GridControl
+    Friend apgc As New GridView(apgcGrid)
+    Friend qqqGridView As New GridView(qqqGrid)
+
+    Friend Sub sql_obyekCosting()
+    End Sub
+
+    Friend Sub catatlog(filter As String, page As Integer, kind As String)
+    End Sub
+
+    Friend Sub qqqFillDatagridWithAllRecords(filter As String, page As Integer, kind As String)
+    End Sub
+End Class
+
+Public Class StanokFrm
+    Inherits AbsentScreen
+    Friend Stanoklar_Header As New TextBox
+    Friend StanokGrid As New GridControl
+    Friend GridView1 As New GridView(StanokGrid)
+
+    Friend Sub LoadCatalogByFuelType(fuelType As String)
+    End Sub
+End Class
+
+Public Class FasilitatorForm
+    Inherits AbsentScreen
+    Friend VerifTextBox As New TextBox
+    Friend MasterGrid As New GridControl
+    Friend MasterGridView As New GridView(MasterGrid)
+
+    Friend Sub MasterView()
+    End Sub
+End Class
+
+' The list screens whose focused row other screens read.
+Public Class JobListForm
+    Inherits AbsentScreen
+    Friend JobGrid As New GridControl
+    Friend JobGridView As New GridView(JobGrid)
+End Class
+
+Public Class DeliveryListForm
+    Inherits AbsentScreen
+    Friend ListGrid As New GridControl
+    Friend ListGridView As New GridView(ListGrid)
+End Class
+
+Public Class BusyForm
+    Inherits AbsentScreen
+    Friend busyGrid As New GridControl
+    Friend busy As New GridView(busyGrid)
+End Class
+
+Public Class civx
+    Inherits BusyForm
+End Class
+
+Public Class GroupListForm
+    Inherits AbsentScreen
+    Friend GroupLookUp As New DevExpress.XtraEditors.LookUpEdit
+End Class
+
+Public Class ciqz
+    Inherits AbsentScreen
+    Friend acug, acyu, aczm, acvd As New TextBox
+    Friend acwuGrid As New GridControl
+    Friend acwu As New GridView(acwuGrid)
+End Class
+
+' The carrier payment screen, whose payment print is not in this repository.
+Public Class CarrierPaymentForm
+    Inherits AbsentScreen
+    Friend CarrierLookup As New DevExpress.XtraEditors.LookUpEdit
+    Friend HeaderIdText, AvailableText As New TextBox
+
+    Friend Sub PrintPayment()
+    End Sub
+End Class
+
+' The screens whose detail lines RecordBrowserForm fills with the rows ticked there.
+Public Class CoverLetterForm
+    Inherits AbsentScreen
+    Friend ReadOnly DetailTable As New DataTable
+    Friend DetailGrid As New GridControl
+    Friend DetailGridView As New GridView(DetailGrid)
+
+    Public Sub New()
+        DetailTable.Columns.Add("fcshow", GetType(Boolean))
+        DetailGrid.DataSource = DetailTable
+    End Sub
+End Class
+
+Public Class DriverTaskForm
+    Inherits CoverLetterForm
+End Class
+
+Public Class DeliveryOrderForm
+    Inherits CoverLetterForm
+    Friend OrderDatePicker As New DateTimePicker
+End Class
+
+' The order list that DataEntryForm6 writes the order being edited back into.
+Public Class OrderListForm
+    Inherits AbsentScreen
+    Friend ReadOnly OrdersTable As New DataTable
+    Friend OrdersGrid As New GridControl
+    Friend OrdersView As New GridView(OrdersGrid)
+
+    Public Sub New()
+        OrdersGrid.DataSource = OrdersTable
+    End Sub
+
+    Friend Sub AcceptEdits()
+        OrdersTable.AcceptChanges()
+    End Sub
+
+    Friend Sub RefreshList()
+        OrdersView.RefreshData()
     End Sub
 End Class
 
