@@ -82,6 +82,19 @@ Public Class LookupTests
     End Sub
 
     <Fact>
+    Public Sub LookupFormRunsLookupQueryAndHandsThePickToTheBox()
+        AppSettings.LookupQuery = Items
+        Dim box As New TextBox
+        Dim dialog As New LookupForm
+        OpenFrom(box, dialog, Sub(grid)
+                                  grid.CurrentCell = grid.Rows(2).Cells(0)
+                                  grid.Rows(2).Selected = True
+                                  dialog.ApplySelection()
+                              End Sub).Close()
+        Assert.Equal("C3", box.Text)
+    End Sub
+
+    <Fact>
     Public Sub TheTypedKeyFiltersTheListAndOkTakesTheOnlyRowLeft()
         AppSettings.LookupSource = Items
         AppSettings.FirstKeyChar = "an"
