@@ -623,12 +623,5 @@ End Class
 
 ' The wait window that SplashScreenManager shows while a screen loads its rows.
 Public Class ProgressWaitForm
-    Inherits Form
-
-    Public Sub New()
-        FormBorderStyle = FormBorderStyle.None
-        ShowInTaskbar = False
-        Size = New Size(260, 28)
-        Controls.Add(New ProgressBar With {.Dock = DockStyle.Fill, .Style = ProgressBarStyle.Marquee})
-    End Sub
+    Inherits DevExpress.XtraSplashScreen.WaitForm
 End Class
