@@ -491,23 +491,24 @@ Friend NotInheritable Class sq
     Public Const xet As String = "xet"
 End Class
 
-' vw.* (TypedDataSet.10.Designer.vb).
+' vw.* (TypedDataSet.10.Designer.vb): 137 columns of one table take their names from these 13, so each
+' is empty and the table names its columns itself (Column1, Column2, ...).
 Friend NotInheritable Class vw
 
     Private Sub New()
     End Sub
 
-    Public Const gw As String = "gw"
-    Public Const hb As String = "hb"
-    Public Const hfg As String = "hfg"
-    Public Const hkg As String = "hkg"
-    Public Const kn As String = "kn"
-    Public Const ko As String = "ko"
-    Public Const kp As String = "kp"
-    Public Const kr As String = "kr"
-    Public Const ks As String = "ks"
-    Public Const kt As String = "kt"
-    Public Const ku As String = "ku"
-    Public Const kv As String = "kv"
-    Public Const nv As String = "nv"
+    Public Const gw As String = ""
+    Public Const hb As String = ""
+    Public Const hfg As String = ""
+    Public Const hkg As String = ""
+    Public Const kn As String = ""
+    Public Const ko As String = ""
+    Public Const kp As String = ""
+    Public Const kr As String = ""
+    Public Const ks As String = ""
+    Public Const kt As String = ""
+    Public Const ku As String = ""
+    Public Const kv As String = ""
+    Public Const nv As String = ""
 End Class

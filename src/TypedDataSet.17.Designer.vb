@@ -9,7 +9,7 @@ Partial Public Class TypedDataSet
         
         Private _valueTable As RecordTable3
         
-        <Global.System.Diagnostics.DebuggerNonUserAttribute(),  _
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
          Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "15.0.0.0")>  _
         Public Property DoubleValue01() As Double
             Get
@@ -24,7 +24,7 @@ Partial Public Class TypedDataSet
             End Set
         End Property
         
-        <Global.System.Diagnostics.DebuggerNonUserAttribute(),  _
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
          Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "15.0.0.0")>  _
         Public Property StringValue01() As String
             Get
@@ -39,7 +39,7 @@ Partial Public Class TypedDataSet
             End Set
         End Property
         
-        <Global.System.Diagnostics.DebuggerNonUserAttribute(),  _
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
          Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "15.0.0.0")>  _
         Public Property StringValue02() As String
             Get
@@ -54,7 +54,7 @@ Partial Public Class TypedDataSet
             End Set
         End Property
         
-        <Global.System.Diagnostics.DebuggerNonUserAttribute(),  _
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
          Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "15.0.0.0")>  _
         Public Property StringValue03() As String
             Get
@@ -69,7 +69,7 @@ Partial Public Class TypedDataSet
             End Set
         End Property
         
-        <Global.System.Diagnostics.DebuggerNonUserAttribute(),  _
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
          Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "15.0.0.0")>  _
         Public Property StringValue04() As String
             Get
@@ -84,7 +84,7 @@ Partial Public Class TypedDataSet
             End Set
         End Property
         
-        <Global.System.Diagnostics.DebuggerNonUserAttribute(),  _
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
          Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "15.0.0.0")>  _
         Public Property IntValue01() As Integer
             Get
@@ -99,7 +99,7 @@ Partial Public Class TypedDataSet
             End Set
         End Property
         
-        <Global.System.Diagnostics.DebuggerNonUserAttribute(),  _
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
          Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "15.0.0.0")>  _
         Public Property IntValue02() As Integer
             Get
@@ -114,7 +114,7 @@ Partial Public Class TypedDataSet
             End Set
         End Property
         
-        <Global.System.Diagnostics.DebuggerNonUserAttribute(),  _
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
          Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "15.0.0.0")>  _
         Public Property StringValue05() As String
             Get
@@ -129,7 +129,7 @@ Partial Public Class TypedDataSet
             End Set
         End Property
         
-        <Global.System.Diagnostics.DebuggerNonUserAttribute(),  _
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
          Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "15.0.0.0")>  _
         Public Property StringValue06() As String
             Get
@@ -144,7 +144,7 @@ Partial Public Class TypedDataSet
             End Set
         End Property
         
-        <Global.System.Diagnostics.DebuggerNonUserAttribute(),  _
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
          Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "15.0.0.0")>  _
         Public Property StringValue07() As String
             Get
@@ -159,7 +159,7 @@ Partial Public Class TypedDataSet
             End Set
         End Property
         
-        <Global.System.Diagnostics.DebuggerNonUserAttribute(),  _
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
          Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "15.0.0.0")>  _
         Public Property StringValue08() As String
             Get
@@ -174,7 +174,7 @@ Partial Public Class TypedDataSet
             End Set
         End Property
         
-        <Global.System.Diagnostics.DebuggerNonUserAttribute(),  _
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
          Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "15.0.0.0")>  _
         Public Property StringValue09() As String
             Get
@@ -189,7 +189,7 @@ Partial Public Class TypedDataSet
             End Set
         End Property
         
-        <Global.System.Diagnostics.DebuggerNonUserAttribute(),  _
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
          Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "15.0.0.0")>  _
         Public Property DoubleValue02() As Double
             Get
@@ -204,7 +204,7 @@ Partial Public Class TypedDataSet
             End Set
         End Property
         
-        <Global.System.Diagnostics.DebuggerNonUserAttribute(),  _
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
          Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "15.0.0.0")>  _
         Public Property StringValue10() As String
             Get
@@ -219,7 +219,7 @@ Partial Public Class TypedDataSet
             End Set
         End Property
         
-        <Global.System.Diagnostics.DebuggerNonUserAttribute(),  _
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
          Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "15.0.0.0")>  _
         Public Property DoubleValue03() As Double
             Get
@@ -234,7 +234,7 @@ Partial Public Class TypedDataSet
             End Set
         End Property
         
-        <Global.System.Diagnostics.DebuggerNonUserAttribute(),  _
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
          Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "15.0.0.0")>  _
         Public Property DoubleValue04() As Double
             Get
@@ -249,7 +249,7 @@ Partial Public Class TypedDataSet
             End Set
         End Property
         
-        <Global.System.Diagnostics.DebuggerNonUserAttribute(),  _
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
          Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "15.0.0.0")>  _
         Public Property StringValue11() As String
             Get
@@ -264,7 +264,7 @@ Partial Public Class TypedDataSet
             End Set
         End Property
         
-        <Global.System.Diagnostics.DebuggerNonUserAttribute(),  _
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
          Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "15.0.0.0")>  _
         Public Property StringValue12() As String
             Get
@@ -279,7 +279,7 @@ Partial Public Class TypedDataSet
             End Set
         End Property
         
-        <Global.System.Diagnostics.DebuggerNonUserAttribute(),  _
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
          Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "15.0.0.0")>  _
         Public Property BinaryValue01() As Byte()
             Get
@@ -294,7 +294,7 @@ Partial Public Class TypedDataSet
             End Set
         End Property
         
-        <Global.System.Diagnostics.DebuggerNonUserAttribute(),  _
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
          Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "15.0.0.0")>  _
         Public Property IntValue03() As Integer
             Get
@@ -309,7 +309,7 @@ Partial Public Class TypedDataSet
             End Set
         End Property
         
-        <Global.System.Diagnostics.DebuggerNonUserAttribute(),  _
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
          Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "15.0.0.0")>  _
         Public Property IntValue04() As Integer
             Get
@@ -324,7 +324,7 @@ Partial Public Class TypedDataSet
             End Set
         End Property
         
-        <Global.System.Diagnostics.DebuggerNonUserAttribute(),  _
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
          Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "15.0.0.0")>  _
         Public Property IntValue05() As Integer
             Get
@@ -339,7 +339,7 @@ Partial Public Class TypedDataSet
             End Set
         End Property
         
-        <Global.System.Diagnostics.DebuggerNonUserAttribute(),  _
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
          Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "15.0.0.0")>  _
         Public Property StringValue13() As String
             Get
@@ -354,7 +354,7 @@ Partial Public Class TypedDataSet
             End Set
         End Property
         
-        <Global.System.Diagnostics.DebuggerNonUserAttribute(),  _
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
          Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "15.0.0.0")>  _
         Public Property DoubleValue05() As Double
             Get
@@ -369,7 +369,7 @@ Partial Public Class TypedDataSet
             End Set
         End Property
         
-        <Global.System.Diagnostics.DebuggerNonUserAttribute(),  _
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
          Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "15.0.0.0")>  _
         Public Property DateValue01() As Date
             Get
@@ -384,7 +384,7 @@ Partial Public Class TypedDataSet
             End Set
         End Property
         
-        <Global.System.Diagnostics.DebuggerNonUserAttribute(),  _
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
          Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "15.0.0.0")>  _
         Public Property StringValue14() As String
             Get
@@ -399,7 +399,7 @@ Partial Public Class TypedDataSet
             End Set
         End Property
         
-        <Global.System.Diagnostics.DebuggerNonUserAttribute(),  _
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
          Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "15.0.0.0")>  _
         Public Property DoubleValue06() As Double
             Get
@@ -414,7 +414,7 @@ Partial Public Class TypedDataSet
             End Set
         End Property
         
-        <Global.System.Diagnostics.DebuggerNonUserAttribute(),  _
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
          Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "15.0.0.0")>  _
         Public Property DoubleValue07() As Double
             Get
@@ -429,7 +429,7 @@ Partial Public Class TypedDataSet
             End Set
         End Property
         
-        <Global.System.Diagnostics.DebuggerNonUserAttribute(),  _
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
          Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "15.0.0.0")>  _
         Public Property DoubleValue08() As Double
             Get
@@ -444,7 +444,7 @@ Partial Public Class TypedDataSet
             End Set
         End Property
         
-        <Global.System.Diagnostics.DebuggerNonUserAttribute(),  _
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
          Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "15.0.0.0")>  _
         Public Property DoubleValue09() As Double
             Get
@@ -459,7 +459,7 @@ Partial Public Class TypedDataSet
             End Set
         End Property
         
-        <Global.System.Diagnostics.DebuggerNonUserAttribute(),  _
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
          Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "15.0.0.0")>  _
         Public Property StringValue15() As String
             Get
@@ -474,7 +474,7 @@ Partial Public Class TypedDataSet
             End Set
         End Property
         
-        <Global.System.Diagnostics.DebuggerNonUserAttribute(),  _
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
          Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "15.0.0.0")>  _
         Public Property IntValue06() As Integer
             Get
@@ -489,7 +489,7 @@ Partial Public Class TypedDataSet
             End Set
         End Property
         
-        <Global.System.Diagnostics.DebuggerNonUserAttribute(),  _
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
          Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "15.0.0.0")>  _
         Public Property StringValue16() As String
             Get
@@ -504,7 +504,7 @@ Partial Public Class TypedDataSet
             End Set
         End Property
         
-        <Global.System.Diagnostics.DebuggerNonUserAttribute(),  _
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
          Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "15.0.0.0")>  _
         Public Property DoubleValue10() As Double
             Get
@@ -519,7 +519,7 @@ Partial Public Class TypedDataSet
             End Set
         End Property
         
-        <Global.System.Diagnostics.DebuggerNonUserAttribute(),  _
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
          Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "15.0.0.0")>  _
         Public Property DoubleValue11() As Double
             Get
@@ -534,7 +534,7 @@ Partial Public Class TypedDataSet
             End Set
         End Property
         
-        <Global.System.Diagnostics.DebuggerNonUserAttribute(),  _
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
          Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "15.0.0.0")>  _
         Public Property StringValue17() As String
             Get
@@ -549,7 +549,7 @@ Partial Public Class TypedDataSet
             End Set
         End Property
         
-        <Global.System.Diagnostics.DebuggerNonUserAttribute(),  _
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
          Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "15.0.0.0")>  _
         Public Property DoubleValue12() As Double
             Get
@@ -564,7 +564,7 @@ Partial Public Class TypedDataSet
             End Set
         End Property
         
-        <Global.System.Diagnostics.DebuggerNonUserAttribute(),  _
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
          Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "15.0.0.0")>  _
         Public Property DoubleValue13() As Double
             Get
@@ -579,7 +579,7 @@ Partial Public Class TypedDataSet
             End Set
         End Property
         
-        <Global.System.Diagnostics.DebuggerNonUserAttribute(),  _
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
          Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "15.0.0.0")>  _
         Public Property DoubleValue14() As Double
             Get
@@ -594,7 +594,7 @@ Partial Public Class TypedDataSet
             End Set
         End Property
         
-        <Global.System.Diagnostics.DebuggerNonUserAttribute(),  _
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
          Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "15.0.0.0")>  _
         Public Property DoubleValue15() As Double
             Get
@@ -609,7 +609,7 @@ Partial Public Class TypedDataSet
             End Set
         End Property
         
-        <Global.System.Diagnostics.DebuggerNonUserAttribute(),  _
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
          Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "15.0.0.0")>  _
         Public Property DoubleValue16() As Double
             Get
@@ -624,7 +624,7 @@ Partial Public Class TypedDataSet
             End Set
         End Property
         
-        <Global.System.Diagnostics.DebuggerNonUserAttribute(),  _
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
          Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "15.0.0.0")>  _
         Public Property DoubleValue17() As Double
             Get
@@ -639,7 +639,7 @@ Partial Public Class TypedDataSet
             End Set
         End Property
         
-        <Global.System.Diagnostics.DebuggerNonUserAttribute(),  _
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
          Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "15.0.0.0")>  _
         Public Property DoubleValue18() As Double
             Get
@@ -654,7 +654,7 @@ Partial Public Class TypedDataSet
             End Set
         End Property
         
-        <Global.System.Diagnostics.DebuggerNonUserAttribute(),  _
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
          Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "15.0.0.0")>  _
         Public Property DoubleValue19() As Double
             Get
@@ -669,7 +669,7 @@ Partial Public Class TypedDataSet
             End Set
         End Property
         
-        <Global.System.Diagnostics.DebuggerNonUserAttribute(),  _
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
          Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "15.0.0.0")>  _
         Public Property StringValue18() As String
             Get
@@ -684,7 +684,7 @@ Partial Public Class TypedDataSet
             End Set
         End Property
         
-        <Global.System.Diagnostics.DebuggerNonUserAttribute(),  _
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
          Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "15.0.0.0")>  _
         Public Property DoubleValue20() As Double
             Get
@@ -699,7 +699,7 @@ Partial Public Class TypedDataSet
             End Set
         End Property
         
-        <Global.System.Diagnostics.DebuggerNonUserAttribute(),  _
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
          Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "15.0.0.0")>  _
         Public Property DoubleValue21() As Double
             Get
@@ -714,7 +714,7 @@ Partial Public Class TypedDataSet
             End Set
         End Property
         
-        <Global.System.Diagnostics.DebuggerNonUserAttribute(),  _
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
          Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "15.0.0.0")>  _
         Public Property DoubleValue22() As Double
             Get
@@ -729,7 +729,7 @@ Partial Public Class TypedDataSet
             End Set
         End Property
         
-        <Global.System.Diagnostics.DebuggerNonUserAttribute(),  _
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
          Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "15.0.0.0")>  _
         Public Property StringValue19() As String
             Get
@@ -744,7 +744,7 @@ Partial Public Class TypedDataSet
             End Set
         End Property
         
-        <Global.System.Diagnostics.DebuggerNonUserAttribute(),  _
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
          Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "15.0.0.0")>  _
         Public Property DoubleValue23() As Double
             Get
@@ -759,7 +759,7 @@ Partial Public Class TypedDataSet
             End Set
         End Property
         
-        <Global.System.Diagnostics.DebuggerNonUserAttribute(),  _
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
          Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "15.0.0.0")>  _
         Public Property DoubleValue24() As Double
             Get
@@ -774,7 +774,7 @@ Partial Public Class TypedDataSet
             End Set
         End Property
         
-        <Global.System.Diagnostics.DebuggerNonUserAttribute(),  _
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
          Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "15.0.0.0")>  _
         Public Property StringValue20() As String
             Get
@@ -789,7 +789,7 @@ Partial Public Class TypedDataSet
             End Set
         End Property
         
-        <Global.System.Diagnostics.DebuggerNonUserAttribute(),  _
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
          Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "15.0.0.0")>  _
         Public Property DoubleValue25() As Double
             Get
@@ -804,7 +804,7 @@ Partial Public Class TypedDataSet
             End Set
         End Property
         
-        <Global.System.Diagnostics.DebuggerNonUserAttribute(),  _
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
          Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "15.0.0.0")>  _
         Public Property DoubleValue26() As Double
             Get
@@ -819,7 +819,7 @@ Partial Public Class TypedDataSet
             End Set
         End Property
         
-        <Global.System.Diagnostics.DebuggerNonUserAttribute(),  _
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
          Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "15.0.0.0")>  _
         Public Property StringValue21() As String
             Get
@@ -834,7 +834,7 @@ Partial Public Class TypedDataSet
             End Set
         End Property
         
-        <Global.System.Diagnostics.DebuggerNonUserAttribute(),  _
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
          Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "15.0.0.0")>  _
         Public Property StringValue22() As String
             Get
@@ -849,7 +849,7 @@ Partial Public Class TypedDataSet
             End Set
         End Property
         
-        <Global.System.Diagnostics.DebuggerNonUserAttribute(),  _
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
          Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "15.0.0.0")>  _
         Public Property StringValue23() As String
             Get
@@ -864,7 +864,7 @@ Partial Public Class TypedDataSet
             End Set
         End Property
         
-        <Global.System.Diagnostics.DebuggerNonUserAttribute(),  _
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
          Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "15.0.0.0")>  _
         Public Property StringValue24() As String
             Get
@@ -879,7 +879,7 @@ Partial Public Class TypedDataSet
             End Set
         End Property
         
-        <Global.System.Diagnostics.DebuggerNonUserAttribute(),  _
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
          Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "15.0.0.0")>  _
         Public Property StringValue25() As String
             Get
@@ -894,7 +894,7 @@ Partial Public Class TypedDataSet
             End Set
         End Property
         
-        <Global.System.Diagnostics.DebuggerNonUserAttribute(),  _
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
          Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "15.0.0.0")>  _
         Public Property StringValue26() As String
             Get
