@@ -131,6 +131,7 @@ Public Class ApprovalForm : Inherits AbsentScreen : End Class
 Public Class BranchForm : Inherits AbsentScreen : End Class
 Public Class CancelForm : Inherits AbsentScreen : End Class
 Public Class CashForm : Inherits AbsentScreen : End Class
+Public Class BrowseForm : Inherits AbsentScreen : End Class
 Public Class cisd : Inherits AbsentScreen : End Class
 Public Class cisf : Inherits AbsentScreen : End Class
 Public Class cisj : Inherits AbsentScreen : End Class
@@ -329,6 +330,18 @@ Public Class LabelSetD
     Friend TitleLabel, IdLabel, NameLabel As New Label
     Friend SearchTextBox, CodeTextBox, NameTextBox, CodeBox, NameBox, arjy, arji As New TextBox
     Friend ResultsGrid As New DataGridView
+End Class
+
+Public Class ListingForm
+    Inherits AbsentScreen
+    Friend SessionInfo As New DataGridView
+    Friend bqzf, bqzg, IdTextBox, TyreCodeTextBox As New TextBox
+    Friend bqzc As New DateTimePicker
+    Friend bqzd As New NumericUpDown
+
+    Public Sub New()
+        SessionInfo.Columns.Add("Column_1", "Column_1")
+    End Sub
 End Class
 
 ' The main window of the transport screens; the system it works for is 0 until one is chosen.
