@@ -52,6 +52,12 @@ Namespace DevExpress.XtraPivotGrid
         End Function
     End Class
 
+    Public Class PivotGridAppearances
+        Public ReadOnly Property GrandTotalCell As New DevExpress.Utils.AppearanceObject
+        Public ReadOnly Property RowHeaderArea As New DevExpress.Utils.AppearanceObject
+        Public ReadOnly Property SelectedCell As New DevExpress.Utils.AppearanceObject
+    End Class
+
     Public Class PivotGridOptionsData
         Public Property DataProcessingEngine As PivotDataProcessingEngine
     End Class
@@ -98,6 +104,7 @@ Namespace DevExpress.XtraPivotGrid
         Public ReadOnly Property OptionsData As New PivotGridOptionsData
         Public ReadOnly Property OptionsView As New PivotGridOptionsView With {.Owner = Me}
         Public ReadOnly Property LookAndFeel As New DevExpress.LookAndFeel.UserLookAndFeel
+        Public ReadOnly Property Appearance As New PivotGridAppearances
 
         Public Sub New()
             Controls.Add(_grid)
