@@ -437,4 +437,27 @@ Partial Public Class ReportForm2
     Private Sub CloseButton_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
         TryClose()
     End Sub
+
+    ''' <summary>
+    ''' Removes the journal header of the current record (id in AmountLabel): the delete button
+    ''' calls it alone, and a save of an edited record before the record is written again.
+    ''' </summary>
+    Public Sub ValidateAndGenerate()
+        _dataAccess.SetCommand("DELETE FROM trxjournal WHERE id = @id", CType(CommandType.Text, CommandKind))
+        _dataAccess.AddParameter("@id", SqlDataType.int, CInt(Val(AmountLabel.Text)), ParamDirection.Input, True)
+        _dataAccess.ExecuteCommand()
+    End Sub
+
+    Public Sub SaveEntries()
+        SaveButton_Click(Me, EventArgs.Empty)
+    End Sub
+
+    Public Sub SaveWithShortcut(ByVal sender As Object)
+        SaveButton_Click(sender, EventArgs.Empty)
+    End Sub
+
+    ''' <summary>Prints the voucher of a record: SaveTmp under the name the buttons call.</summary>
+    Public Sub ModifyRows(ByVal lPeriode As Integer, ByVal bSub As Boolean, ByVal bTmp As Boolean, ByVal tTrxId As String, ByVal tKetHeader As String, ByVal bShown As Boolean)
+        SaveTmp(lPeriode, bSub, bTmp, tTrxId, tKetHeader, bShown)
+    End Sub
 End Class

@@ -2,7 +2,7 @@ Imports System.ComponentModel
 Imports Microsoft.VisualBasic.CompilerServices
 
 Partial Public Class ReportForm2
-    Inherits Form
+    Inherits System.Windows.Forms.Form
 
     ''' <summary>
     ''' Clicking or pressing a key in the item grid reloads the records and puts the buttons in

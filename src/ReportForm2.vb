@@ -164,6 +164,20 @@ Partial Public Class ReportForm2
         ' BuildLayout runs last, after every DataSet and the data access object exist. Moving it
         ' earlier would let layout code reach fields that are still Nothing.
         BuildLayout()
+        ' The handlers, on the controls they name; Simpan is the save button and Cancel resets.
+        AddHandler AddButton.Click, AddressOf AddButton_Click
+        AddHandler DeleteButton.Click, AddressOf DeleteButton_Click
+        AddHandler DeleteButton2.Click, AddressOf SaveButton_Click
+        AddHandler CancelButton2.Click, AddressOf ResetButton_Click
+        AddHandler ItemGrid.CellClick, AddressOf OnItemGridCellClick
+        AddHandler ItemGrid.KeyDown, AddressOf OnItemGridKeyDown
+        AddHandler DetailGrid.CellClick, AddressOf OnDetailCellClick
+        AddHandler TypeComboBox.SelectedIndexChanged, AddressOf OnTypeComboChanged
+        AddHandler CategoryComboBox.SelectedIndexChanged, AddressOf OnCategoryChanged
+        AddHandler DatePicker.ValueChanged, Sub(picker, args) UpdateDate(picker)
+        AddHandler FormClosing, AddressOf OnFormClosingSaveSettings
+        KeyPreview = True
+        AddHandler KeyDown, AddressOf OnCtrlSaveKeyDown
     End Sub
 
     'Form overrides dispose to clean up the component list.

@@ -1,5 +1,5 @@
 Partial Public Class ReportForm3
-    Inherits Form
+    Inherits System.Windows.Forms.Form
 
     Private _updateNo As Integer
     Private _linkNo1 As Integer

@@ -600,6 +600,136 @@ Partial Public Class ReportForm3
         LateSetMember(sender, Nothing, "SETCOLOR", New Object() {Color.White}, Nothing, Nothing)
     End Sub
 
+    ' The handlers the Designer wires: each runs the routine that does its control's job.
+
+    Private Sub OnFilterPendingClick(sender As Object, e As EventArgs)
+        BeginEdit()
+    End Sub
+
+    Private Sub OnRefreshClick(sender As Object, e As EventArgs)
+        InitializeDefaults()
+    End Sub
+
+    Private Sub OnEditClick(sender As Object, e As EventArgs)
+        ResetEditState()
+    End Sub
+
+    Private Sub OnDeleteClick(sender As Object, e As EventArgs)
+        ConfirmDelete(sender, e)
+    End Sub
+
+    Private Sub OnSaveClick(sender As Object, e As EventArgs)
+        SaveEntry()
+    End Sub
+
+    Private Sub OnSearchClick(sender As Object, e As EventArgs)
+        PreviewReport(sender, e)
+    End Sub
+
+    Private Sub OnAddClick(sender As Object, e As EventArgs)
+        ConfirmClose()
+    End Sub
+
+    Private Sub OnNumericKeyPress(sender As Object, e As KeyPressEventArgs)
+        OnNumericKeyPress2(sender, e)
+    End Sub
+
+    Private Sub OnCodeKeyPress(sender As Object, e As KeyPressEventArgs)
+        OnKeyPressEnter(sender, e)
+    End Sub
+
+    Private Sub OnAmountValidating(sender As Object, e As CancelEventArgs)
+        RecalculateTotals()
+    End Sub
+
+    Private Sub OnQuantityValidating(sender As Object, e As CancelEventArgs)
+        RecalculateSummary()
+    End Sub
+
+    Private Sub OnQuantityLeave(sender As Object, e As CancelEventArgs)
+        RecalculateTotals2()
+    End Sub
+
+    Private Sub OnNameValidating(sender As Object, e As CancelEventArgs)
+        ComputeResultValue()
+    End Sub
+
+    Private Sub OnLoadGridRows(sender As Object, e As EventArgs)
+        LoadReportData()
+    End Sub
+
+    Private Sub OnFilterAllClick(sender As Object, e As EventArgs)
+        LoadGridData(AppSettings.DefaultFilter, "")
+    End Sub
+
+    Private Sub OnStartDateChanged(sender As Object, e As EventArgs)
+        LoadGridData(AppSettings.DefaultFilter, "")
+    End Sub
+
+    Private Sub OnEndDateChanged(sender As Object, e As EventArgs)
+        LoadGridData(AppSettings.DefaultFilter, "")
+    End Sub
+
+    Private Sub OnFilterChanged(sender As Object, e As EventArgs)
+        LoadGridData(AppSettings.DefaultFilter, "")
+    End Sub
+
+    Private Sub OnShortcutKeyDown(sender As Object, e As KeyEventArgs)
+        OnKeyDownRefresh(sender, e)
+    End Sub
+
+    Private Sub OnItemChanged(sender As Object, e As EventArgs)
+        SetRowFilter()
+    End Sub
+
+    Private Sub OnSelectionChanged(sender As Object, e As EventArgs)
+        LoadSelectedRecord()
+    End Sub
+
+    Private Sub OnGridKeyDown(sender As Object, e As KeyEventArgs)
+        LoadSelectedRecord()
+    End Sub
+
+    Private Sub OnGridDoubleClick(sender As Object, e As EventArgs)
+        ResetEditState()
+    End Sub
+
+    ' The members the code calls that the class lost.
+
+    ''' <summary>The number of rows of a table.</summary>
+    Public Function CountRecords(ByVal tableName As String) As Integer
+        Return CInt(Val(_database.ExecuteScalar("SELECT COUNT(*) FROM " & tableName)))
+    End Function
+
+    ''' <summary>The next reference number of a document type in the company: its rows in tblGVT_170 plus one.</summary>
+    Public Function CountMatchingRows(ByVal documentType As Integer) As Integer
+        _database.SetCommand("SELECT @Next = COUNT(*) + 1 FROM tblGVT_170 WHERE fld_DType_n = @DType AND fld_Sin_n = @Sin", CType(CommandType.Text, CommandKind))
+        _database.AddParameter("@Next", SqlDataType.int, 0, CType(ParameterDirection.Output, ParamDirection), True)
+        _database.AddParameter("@DType", SqlDataType.int, documentType, ParamDirection.Input, True)
+        _database.AddParameter("@Sin", SqlDataType.int, AppSettings.CompanyId, ParamDirection.Input, True)
+        _database.ExecuteCommand()
+        Return CInt(Val(_database.GetParameterValue("@Next")))
+    End Function
+
+    ''' <summary>Prints the ledger of a record through PrintReport; an empty file name takes the Crystal branch.</summary>
+    Public Sub PrintLedgerReport(ByVal reportId As Integer, ByVal printDirect As Boolean, ByVal skipPrompt As Boolean, ByVal reportFile As String)
+        PrintReport(reportId, printDirect, skipPrompt, reportFile, "", False)
+    End Sub
+
+    Public Sub PrintVoucherReport(ByVal reportId As Integer, ByVal printDirect As Boolean, ByVal skipPrompt As Boolean, ByVal reportFile As String)
+        PrintReport(reportId, printDirect, skipPrompt, reportFile, "", False)
+    End Sub
+
+    ''' <summary>Exports the rows of the record grid to a workbook the user names.</summary>
+    Public Sub ExportToExcel()
+        AppSettings.ExportToExcel(grvData, "", Me)
+    End Sub
+
+    ''' <summary>Adds " AND field = value" to a condition, the value between the given quotes.</summary>
+    Public Shared Function AddCondition(ByVal condition As String, ByVal field As String, ByVal value As String, ByVal quote As String) As String
+        Return condition & " AND " & field & " = " & quote & value & quote
+    End Function
+
     Friend Shared Sub AddLoadHandler(sender As Form, handler As EventHandler)
         AddHandler sender.Load, handler
     End Sub

@@ -116,6 +116,35 @@ Partial Public Class ReportForm3
     Friend WidthLabel As System.Windows.Forms.Label
     Friend PrintMenuItem As System.Windows.Forms.ToolStripMenuItem
     Friend ZoneLabel As System.Windows.Forms.Label
+    Friend ResultsGrid As DevExpress.XtraGrid.GridControl
+    Friend LinesGridView As DevExpress.XtraGrid.Views.Grid.GridView
+    Friend LineGridView As DevExpress.XtraGrid.Views.Grid.GridView
+    Friend CustomerLookUpEdit As DevExpress.XtraEditors.LookUpEdit
+    Friend AuthUserLookUp As DevExpress.XtraEditors.LookUpEdit
+    Friend VehicleLookUp As DevExpress.XtraEditors.LookUpEdit
+    Friend StatusComboBox As System.Windows.Forms.ComboBox
+    Friend StockComboBox As System.Windows.Forms.ComboBox
+    Friend ChargeTextBox1 As System.Windows.Forms.TextBox
+    Friend ChargeTextBox2 As System.Windows.Forms.TextBox
+    Friend ChargeTextBox3 As System.Windows.Forms.TextBox
+    Friend ChargeTextBox4 As System.Windows.Forms.TextBox
+    Friend TotalLoadTextBox As System.Windows.Forms.TextBox
+    Friend TotalIdleTextBox As System.Windows.Forms.TextBox
+    Friend TotalPriceTextBox As System.Windows.Forms.TextBox
+    Friend SpecialWagonTextBox As System.Windows.Forms.TextBox
+    Friend TariffTextBox As System.Windows.Forms.TextBox
+    Friend ProvinceTextBox As System.Windows.Forms.TextBox
+    Friend DistrictTextBox As System.Windows.Forms.TextBox
+    Friend FeeTextBox As System.Windows.Forms.TextBox
+    Friend PiecesTextBox As System.Windows.Forms.TextBox
+    Friend StockTypeTextBox As System.Windows.Forms.TextBox
+    Friend StockUnitTextBox As System.Windows.Forms.TextBox
+    Friend ResultTextBox As System.Windows.Forms.TextBox
+    Private _minusEntered As Boolean = False
+    Private _serialId As Integer
+    Private _returnCode As Integer
+    Private _returnLine As Integer
+    Private _returnQuantity As Integer
 
     ''' <summary>
     ''' InitializeComponent must run before any control field is used, because every control field
@@ -123,6 +152,10 @@ Partial Public Class ReportForm3
     ''' </summary>
     Public Sub New()
         InitializeComponent()
+        ' The list grid of the Designer is the main grid that the code reads.
+        MainGridControl = ListGridControl
+        MainGridView = ListGridView
+        CreateDeclaredControls(Me)
     End Sub
 
     'Form overrides dispose to clean up the component list.

@@ -35,5 +35,9 @@ Namespace CrystalDecisions.Windows.Forms
             Display(If(report Is Nothing, Nothing, report.Render()))
             MyBase.Refresh()
         End Sub
+
+        Public Sub RefreshReport()
+            Refresh()
+        End Sub
     End Class
 End Namespace
