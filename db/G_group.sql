@@ -1,0 +1,133 @@
+-- The tables of the group G screens (ReportForm14, ReportForm16, ReportForm18, ReportForm19,
+-- ReportForm22, ReportForm23, ...): only the columns their queries name.
+
+-- ReportForm14: the cost sheets of trips by external trucks, with their delivery notes, vendors,
+-- trucks and the payments made against each sheet.
+CREATE TABLE tora_eksternal (
+    id_tora int NOT NULL PRIMARY KEY,
+    no_tora int NULL,
+    id_rit int NULL,
+    tgl_tora datetime NULL,
+    id_vendor int NULL,
+    id_do int NULL,
+    id_truck int NULL,
+    dept_id int NULL,
+    id_dept int NULL,
+    keterangan nvarchar(200) NULL,
+    pokok decimal(18, 2) NULL,
+    cash_advance decimal(18, 2) NULL,
+    meal decimal(18, 2) NULL,
+    labour decimal(18, 2) NULL,
+    grandtotal decimal(18, 2) NULL,
+    keamanan decimal(18, 2) NULL,
+    air decimal(18, 2) NULL,
+    flaghapus int NOT NULL DEFAULT 0
+)
+GO
+
+CREATE TABLE sj (
+    id_sj int NOT NULL PRIMARY KEY,
+    sj int NULL,
+    tgl datetime NULL
+)
+GO
+
+CREATE TABLE vendor (
+    vendor_id int NOT NULL PRIMARY KEY,
+    vendor_nama nvarchar(100) NULL
+)
+GO
+
+CREATE TABLE truck_external (
+    truck_id int NOT NULL PRIMARY KEY,
+    truck_nomor nvarchar(20) NULL
+)
+GO
+
+CREATE TABLE bayar_tora (
+    id_bayar int IDENTITY(1,1) PRIMARY KEY,
+    id_tora int NOT NULL,
+    jumlah decimal(18, 2) NOT NULL
+)
+GO
+
+-- ReportForm23: the employees, and their attendance day by day with every column the report
+-- shows or hides ("SELECT * FROM AllFULLTABLEDATA").
+CREATE TABLE TBL_EMP (
+    EMP_ID int NOT NULL PRIMARY KEY,
+    EMP_NAME nvarchar(100) NULL,
+    COM_ID int NULL,
+    Loginname nvarchar(50) NULL
+)
+GO
+
+CREATE TABLE AllFULLTABLEDATA (
+    ID nvarchar(20) NULL,
+    COM_ID int NULL,
+    EMP_ID int NULL,
+    EMP_NAME nvarchar(100) NULL,
+    EMP_CODE nvarchar(20) NULL,
+    EMP_DEPT_ID int NULL,
+    EMP_JOB_ID int NULL,
+    EMP_SEX nvarchar(10) NULL,
+    EMP_BIRTH datetime NULL,
+    EMP_NATION nvarchar(50) NULL,
+    EMP_MARITAL nvarchar(20) NULL,
+    EMP_CARD nvarchar(50) NULL,
+    EMP_MOBILE nvarchar(50) NULL,
+    EMP_TEL nvarchar(50) NULL,
+    EMP_MAIL nvarchar(100) NULL,
+    EMP_ADD nvarchar(200) NULL,
+    EMP_START datetime NULL,
+    EMP_END datetime NULL,
+    EMP_SALARY float NULL,
+    EMP_BANK nvarchar(50) NULL,
+    EMP_ACCOUNT nvarchar(50) NULL,
+    EMP_QUAL nvarchar(50) NULL,
+    EMP_NOTES nvarchar(200) NULL,
+    EMP_PHOTO varbinary(max) NULL,
+    EMP_STATUS nvarchar(20) NULL,
+    BLOOD_TYPE nvarchar(10) NULL,
+    GET_BLOOD nvarchar(10) NULL,
+    DEPT_ID int NULL,
+    DEPT_NAME nvarchar(100) NULL,
+    JOB_ID int NULL,
+    JOB_NAME nvarchar(100) NULL,
+    USER_ID int NULL,
+    ENTRY_DATE datetime NULL,
+    UPDATE_DATE datetime NULL,
+    PERIOD nvarchar(20) NULL,
+    DATEM datetime NULL,
+    DAY_NAME nvarchar(20) NULL,
+    HOLIDAY int NULL,
+    SHIFT_ID int NULL,
+    SHIFT_NAME nvarchar(50) NULL,
+    SHIFT_IN nvarchar(10) NULL,
+    SHIFT_OUT nvarchar(10) NULL,
+    SHIFT_GRACE int NULL,
+    SHIFT_LATE int NULL,
+    SHIFT_EARLY int NULL,
+    SHIFT_IO_ST nvarchar(10) NULL,
+    SHIFT_IO_END nvarchar(10) NULL,
+    T_IN nvarchar(10) NULL,
+    T_OUT nvarchar(10) NULL,
+    T_IN_ST nvarchar(10) NULL,
+    T_IN_END nvarchar(10) NULL,
+    T_OUT_ST nvarchar(10) NULL,
+    T_OUT_END nvarchar(10) NULL,
+    IN_DEVICE nvarchar(20) NULL,
+    OUT_DEVICE nvarchar(20) NULL,
+    ATTEND_STATS nvarchar(10) NULL,
+    TOTAL_HOURS float NULL,
+    NET_HOURS float NULL,
+    OVER_TIME float NULL,
+    LATE_MINUTES float NULL,
+    EARLY_MINUTES float NULL,
+    MINUTS_FIRE float NULL,
+    ABSENT_DAYS float NULL,
+    WORK_DAYS float NULL,
+    COUNTS float NULL,
+    DEDUCTION float NULL,
+    DEDUCTION_H float NULL
+)
+GO
