@@ -2176,154 +2176,42 @@ Partial Friend Module Helpers
 
 #End Region
 
-#Region "Wrappers that more than one imported class holds (MainForm, ReportForm2, ReportForm3)"
+#Region "Wrappers that no class holds, and the row and text wrappers ReportForm2 and ReportForm3 reach before MainForm is in the build"
 
-    ' A name that two imported classes hold would be ambiguous to every other caller; the one copy
-    ' here is the one they reach, doing what each class's own copy does.
+    ' MainForm (SharedHelpers.vb) holds typed forms of GetRows, GetRowAt, GetRowValue, SetFocusedRow,
+    ' ConcatStrings and SetColumnVisible; these take any argument late-bound.
 
-    Public Sub AddLoadHandler(form As Form, handler As EventHandler)
-        AddHandler form.Load, handler
-    End Sub
-
-    Public Sub BeginInitialize(target As ComponentModel.ISupportInitialize)
-        target.BeginInit()
-    End Sub
-
-    Public Sub ClearDataSet(data As DataSet)
-        data.Clear()
-    End Sub
-
-    Public Function CompareStrings(left As String, right As String, textCompare As Boolean) As Integer
-        Return StrComp(left, right, If(textCompare, CompareMethod.Text, CompareMethod.Binary))
-    End Function
-
-    Public Function ConcatThree(first As String, second As String, third As String) As String
-        Return first & second & third
-    End Function
-
-    Public Function ConcatFour(first As String, second As String, third As String, fourth As String) As String
-        Return first & second & third & fourth
-    End Function
-
-    Public Function ConcatObjects(left As Object, right As Object) As Object
-        Return Operators.ConcatenateObject(left, right)
-    End Function
-
-    Public Function CreateButton() As Button
-        Return New Button()
-    End Function
-
-    Public Function CreateComboBox() As ComboBox
-        Return New ComboBox()
-    End Function
-
-    Public Function CreateContainer() As ComponentModel.Container
-        Return New ComponentModel.Container()
-    End Function
-
-    Public Function CreateContextMenu(container As ComponentModel.IContainer) As ContextMenuStrip
-        Return New ContextMenuStrip(container)
-    End Function
-
-    Public Function CreateDataSet() As DataSet
-        Return New DataSet()
-    End Function
-
-    Public Function CreateDateTimePicker() As DateTimePicker
-        Return New DateTimePicker()
-    End Function
-
-    Public Function CreateGridView() As DevExpress.XtraGrid.Views.Grid.GridView
-        Return New DevExpress.XtraGrid.Views.Grid.GridView()
-    End Function
-
-    Public Function CreateGroupBox() As GroupBox
-        Return New GroupBox()
-    End Function
-
-    Public Function CreateLabel() As Label
-        Return New Label()
-    End Function
-
-    Public Function CreateMenuItem() As ToolStripMenuItem
-        Return New ToolStripMenuItem()
-    End Function
-
-    Public Function CreateTextBox() As TextBox
-        Return New TextBox()
-    End Function
-
-    Public Sub DisposeObject(target As IDisposable)
-        target.Dispose()
-    End Sub
-
-    Public Sub SuspendControlLayout(target As Control)
-        target.SuspendLayout()
-    End Sub
-
-    Public Function FormatValue(value As Object, style As String) As String
-        Return Format(value, style)
-    End Function
-
-    Public Function TrimText(text As String) As String
-        Return Trim(text)
-    End Function
-
-    Public Function IntToString(value As Integer) As String
-        Return CStr(value)
-    End Function
-
-    Public Function GetCellValue(row As DataRow, columnName As String) As Object
-        Return row(columnName)
-    End Function
-
-    Public Function GetCellValue(cell As DataGridViewCell) As Object
-        Return cell.Value
-    End Function
-
-    Public Function GetControlText(ctl As Control) As String
-        Return ctl.Text
-    End Function
-
-    Public Sub SetControlText(ctl As Control, text As String)
-        ctl.Text = text
-    End Sub
-
-    Public Function GetLookUpColumnValue(edit As DevExpress.XtraEditors.LookUpEdit, fieldName As String) As Object
-        Return edit.GetColumnValue(fieldName)
-    End Function
-
-    Public Function GetPickerDate(picker As DateTimePicker) As Date
-        Return picker.Value
-    End Function
-
-    Public Sub SetSelectedIndex(list As ListControl, index As Integer)
-        list.SelectedIndex = index
-    End Sub
-
-    Public Function ShowMessageBox(prompt As Object, style As MsgBoxStyle, title As Object) As MsgBoxResult
-        Return MsgBox(prompt, style, title)
-    End Function
-
-    Public Function GetRows(table As DataTable) As DataRowCollection
+    Public Function GetRows(table As Object) As Object
         Return table.Rows
     End Function
 
-    Public Function GetRowAt(rows As DataRowCollection, index As Integer) As DataRow
+    Public Function GetRowAt(rows As Object, index As Integer) As Object
         Return rows(index)
     End Function
 
-    Public Function GetRowValue(row As DataRow, columnName As String) As Object
+    Public Function GetRowValue(row As Object, columnName As String) As Object
         Return row(columnName)
     End Function
 
-    Public Sub SetFocusedRow(view As DevExpress.XtraGrid.Views.Base.ColumnView, rowHandle As Integer)
+    Public Sub SetFocusedRow(view As Object, rowHandle As Integer)
         view.FocusedRowHandle = rowHandle
     End Sub
 
-    Public Function CharToString(character As Char) As String
-        Return CStr(character)
+    Public Function ConcatStrings(parts As Object()) As String
+        Return String.Concat(parts)
     End Function
+
+    Public Sub SetColumnVisible(column As Object, visible As Boolean)
+        column.Visible = visible
+    End Sub
+
+    Public Function AddRow(rows As Object) As Object
+        Return rows.Add()
+    End Function
+
+    Public Sub SetCellValue(cell As Object, value As Object)
+        cell.Value = value
+    End Sub
 
     Public Sub SendKeyStrokes(keys As String)
         SendKeys.Send(keys)
@@ -2336,114 +2224,6 @@ Partial Friend Module Helpers
     Public Sub OpenLookup(edit As DevExpress.XtraEditors.LookUpEdit)
         edit.ShowPopup()
     End Sub
-
-    Public Function ConcatStrings(parts As String()) As String
-        Return String.Concat(parts)
-    End Function
-
-    Public Function ConcatStrings(first As String, second As String, third As String) As String
-        Return first & second & third
-    End Function
-
-    Public Sub SetColumnVisible(column As Object, visible As Boolean)
-        column.Visible = visible
-    End Sub
-
-    Public Function GridRow(rows As Object, index As Integer) As Object
-        Return rows(index)
-    End Function
-
-    Public Function RowCount(rows As Object) As Integer
-        Return rows.Count
-    End Function
-
-    Public Function AddRow(rows As Object) As Object
-        Return rows.Add()
-    End Function
-
-    Public Sub SetCellValue(cell As Object, value As Object)
-        cell.Value = value
-    End Sub
-
-    Public Function AddRow(rows As DataRowCollection, values As Object()) As DataRow
-        Return rows.Add(values)
-    End Function
-
-    Public Function CreateCheckBox() As CheckBox
-        Return New CheckBox()
-    End Function
-
-    Public Function CreateDataTable() As DataTable
-        Return New DataTable()
-    End Function
-
-    Public Function CreateFont(familyName As String, emSize As Single, style As FontStyle, unit As GraphicsUnit, gdiCharSet As Byte) As Font
-        Return New Font(familyName, emSize, style, unit, gdiCharSet)
-    End Function
-
-    Public Function CreateGridControl() As DevExpress.XtraGrid.GridControl
-        Return New DevExpress.XtraGrid.GridControl()
-    End Function
-
-    Public Function CreateLookUpEdit() As DevExpress.XtraEditors.LookUpEdit
-        Return New DevExpress.XtraEditors.LookUpEdit()
-    End Function
-
-    Public Sub SetAnchor(target As Control, anchor As AnchorStyles)
-        target.Anchor = anchor
-    End Sub
-
-    Public Sub SetFont(target As Control, font As Font)
-        target.Font = font
-    End Sub
-
-    Public Function GetCount(collection As InternalDataCollectionBase) As Integer
-        Return collection.Count
-    End Function
-
-    Public Function GetTables(data As DataSet) As DataTableCollection
-        Return data.Tables
-    End Function
-
-    Public Function GetTableAt(tables As DataTableCollection, index As Integer) As DataTable
-        Return tables(index)
-    End Function
-
-    Public Function GetDefaultView(table As DataTable) As DataView
-        Return table.DefaultView
-    End Function
-
-    Public Function GetGridColumns(view As DevExpress.XtraGrid.Views.Base.ColumnView) As DevExpress.XtraGrid.Columns.GridColumnCollection
-        Return view.Columns
-    End Function
-
-    Public Function GetGridColumnByName(columns As DevExpress.XtraGrid.Columns.GridColumnCollection, fieldName As String) As DevExpress.XtraGrid.Columns.GridColumn
-        Return columns(fieldName)
-    End Function
-
-    Public Sub SetColumnCaption(column As DevExpress.XtraGrid.Columns.GridColumn, caption As String)
-        column.Caption = caption
-    End Sub
-
-    Public Function GetCellAppearance(column As DevExpress.XtraGrid.Columns.GridColumn) As DevExpress.Utils.AppearanceObjectEx
-        Return column.AppearanceCell
-    End Function
-
-    Public Function GetTextOptions(appearance As DevExpress.Utils.AppearanceObject) As DevExpress.Utils.TextOptions
-        Return appearance.TextOptions
-    End Function
-
-    Public Sub SetHorizontalAlignment(options As DevExpress.Utils.TextOptions, alignment As DevExpress.Utils.HorzAlignment)
-        options.HAlignment = alignment
-    End Sub
-
-    Public Sub SetColumnAutoWidth(options As DevExpress.XtraGrid.Views.Grid.GridOptionsView, autoWidth As Boolean)
-        options.ColumnAutoWidth = autoWidth
-    End Sub
-
-    Public Function GetLookUpProperties(edit As DevExpress.XtraEditors.LookUpEdit) As DevExpress.XtraEditors.Repository.RepositoryItemLookUpEdit
-        Return edit.Properties
-    End Function
 
 #End Region
 

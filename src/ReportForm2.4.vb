@@ -3,7 +3,7 @@ Imports DevExpress.XtraEditors
 Imports DevExpress.XtraEditors.Controls
 
 Partial Public Class ReportForm2
-    Inherits System.Windows.Forms.Form
+    Inherits Form
 
     Public Sub RunExport()
         Dim cond As String = ""

@@ -9,7 +9,7 @@ Imports DevExpress.XtraEditors.Repository
 Imports DevExpress.XtraEditors.Controls
 
 Partial Public Class ReportForm2
-    Inherits System.Windows.Forms.Form
+    Inherits Form
 
 
     Public Sub LoadRecords()

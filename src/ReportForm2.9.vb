@@ -2,7 +2,7 @@ Imports System.ComponentModel
 Imports Microsoft.VisualBasic.CompilerServices
 
 Partial Public Class ReportForm2
-    Inherits System.Windows.Forms.Form
+    Inherits Form
 
     ''' <summary>
     ''' Clicking or pressing a key in the item grid reloads the records and puts the buttons in

@@ -1,5 +1,5 @@
 Partial Public Class ReportForm3
-    Inherits System.Windows.Forms.Form
+    Inherits Form
 
     Private _updateNo As Integer
     Private _linkNo1 As Integer
