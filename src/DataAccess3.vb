@@ -81,6 +81,16 @@ Public Class DataAccess3
         End Try
     End Sub
 
+    ''' <summary>The call of a procedure written as its name and values joined by separator; the values go as parameters.</summary>
+    Private Shared Function ProcedureCall(text As String, separator As Char) As SqlClient.SqlCommand
+        Dim parts As String() = text.Split(separator)
+        Dim command As New SqlClient.SqlCommand("EXEC " & parts(0) & String.Join(",", parts.Skip(1).Select(Function(p, i) " @p" & i)))
+        For i As Integer = 1 To parts.Length - 1
+            command.Parameters.AddWithValue("@p" & (i - 1), parts(i))
+        Next
+        Return command
+    End Function
+
     ' The same jobs under the other names the screens call them by.
     Public Sub ExecuteNonQuery()
         ExecuteCommand()
@@ -426,8 +436,9 @@ Public Class DataAccess3
     Public Sub ExcuteNonQuery(sql As String)
         ExecuteNonQuery(sql)
     End Sub
+    ''' <summary>Runs "procedure;value;value…": the procedure with the values in order.</summary>
     Public Sub ExcuteNonQueryMaster(sql As String)
-        ExecuteNonQuery(sql)
+        Run(ProcedureCall(sql, ";"c), Sub(c) c.ExecuteNonQuery())
     End Sub
     Public Sub ExecQuery(sql As String)
         ExecuteNonQuery(sql)
@@ -664,8 +675,9 @@ Public Class DataAccess3
     Public Sub byoc(sql As String, ds As DataSet)
         FillDataSet(sql, ds)
     End Sub
-    Public Sub byod(sql As String, ds As DataSet)
-        FillDataSet(sql, ds)
+    ''' <summary>Fills ds with the rows of the command set last, in a table of the given name.</summary>
+    Public Sub byod(tableName As String, ds As DataSet)
+        Run(_command, Sub(c) Call New SqlClient.SqlDataAdapter(c).Fill(ds, tableName))
     End Sub
     Public Sub CallSPParam(sql As String, ds As DataSet)
         FillDataSet(sql, ds)
@@ -766,8 +778,10 @@ Public Class DataAccess3
     Public Sub LoadDataSource(sql As String, ds As DataSet)
         FillDataSet(sql, ds)
     End Sub
+    ''' <summary>Fills ds from "procedure,value,value…": the procedure run with the values in order.</summary>
     Public Sub LoadDs(sql As String, ds As DataSet)
-        FillDataSet(sql, ds)
+        Run(ProcedureCall(sql, ","c), Sub(c) Call New SqlClient.SqlDataAdapter(c).Fill(ds))
+        If ds.Tables.Count = 0 Then ds.Tables.Add()
     End Sub
     Public Sub LoadHoSo(sql As String, ds As DataSet)
         FillDataSet(sql, ds)

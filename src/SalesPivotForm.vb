@@ -6,8 +6,8 @@ Public Class SalesPivotForm
     Dim strSql As String
 
     Private Sub rptDoanhSo_Load(sender As Object, e As EventArgs) Handles MyBase.Load
-        dtpBC_TuNgay.Value = defTuNgay
-        dtpBC_DenNgay.Value = defDenNgay
+        dtpBC_TuNgay.Value = AppSettings.bvyz
+        dtpBC_DenNgay.Value = AppSettings.bvza
 
         Call RefreshPivotData()
     End Sub
@@ -16,8 +16,8 @@ Public Class SalesPivotForm
         ' Clears the rows from the previous load. The tables themselves stay in ds.
         ds.Clear()
 
-        strSql = "SP_DOANHSO" & "," & Format(dtpBC_TuNgay.Value, sysDateFormat) & _
-                                 "," & Format(dtpBC_DenNgay.Value, sysDateFormat)
+        strSql = "SP_DOANHSO" & "," & Format(dtpBC_TuNgay.Value, AppSettings.bwjk) & _
+                                 "," & Format(dtpBC_DenNgay.Value, AppSettings.bwjk)
         clsTable.LoadDs(strSql, ds)
 
         ' Rows are copied into a new typed set by column position, so the procedure's columns must
@@ -48,7 +48,7 @@ Public Class SalesPivotForm
     Private Sub btnPrint_Click(sender As Object, e As EventArgs) Handles btnExport.Click
         Dim file As SaveFileDialog = New SaveFileDialog()
         Try
-            file.Filter = "Excel files|*.xls"
+            file.Filter = "Excel files|*.xlsx"
             If file.ShowDialog() = Windows.Forms.DialogResult.OK Then
                 Dim printSystem = New PrintingSystemBase()
                 Dim link = New DevExpress.XtraPrintingLinks.CompositeLinkBase()

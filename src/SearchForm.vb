@@ -119,4 +119,32 @@ Public Class SearchForm
     Private Sub ActionButton_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ActionButton.Click
         ExportExel()
     End Sub
+
+    ' The category names that rpDelivery files its deliveries and OrtherCompany its customers under.
+    Private Const CATE_Delivery As String = "Delivery"
+    Private Const CATE_Customer As String = "Customer"
+
+    ''' <summary>Writes the rows the grid shows, under its visible column headers, to an Excel file the user picks.</summary>
+    Private Sub ExportExel()
+        Using file As New SaveFileDialog With {.Filter = "Excel files|*.xlsx"}
+            If file.ShowDialog() <> DialogResult.OK Then Return
+            Dim book As New NPOI.XSSF.UserModel.XSSFWorkbook()
+            Dim sheet As NPOI.SS.UserModel.ISheet = book.CreateSheet("Sheet1")
+            Dim columns = ResultsGrid.Columns.Cast(Of DataGridViewColumn)().Where(Function(c) c.Visible).OrderBy(Function(c) c.DisplayIndex).ToList()
+            Dim line As NPOI.SS.UserModel.IRow = sheet.CreateRow(0)
+            For i As Integer = 0 To columns.Count - 1
+                line.CreateCell(i).SetCellValue(columns(i).HeaderText)
+            Next
+            For Each row As DataGridViewRow In ResultsGrid.Rows
+                If row.IsNewRow Then Continue For
+                line = sheet.CreateRow(sheet.LastRowNum + 1)
+                For i As Integer = 0 To columns.Count - 1
+                    line.CreateCell(i).SetCellValue(CStr(If(row.Cells(columns(i).Index).FormattedValue, "")))
+                Next
+            Next
+            Using stream As New IO.FileStream(file.FileName, IO.FileMode.Create)
+                book.Write(stream)
+            End Using
+        End Using
+    End Sub
 End Class
