@@ -57,6 +57,26 @@ Public NotInheritable Class AppSettings
             Return CompanyId
         End Get
     End Property
+    Public Shared ReadOnly Property Company_Code As String
+        Get
+            Return CompanyCode
+        End Get
+    End Property
+    Public Shared ReadOnly Property Company_Name As String
+        Get
+            Return CompanyName
+        End Get
+    End Property
+    Public Shared ReadOnly Property Company_Address As String
+        Get
+            Return CompanyAddress
+        End Get
+    End Property
+    Public Shared ReadOnly Property Company_Phone As String
+        Get
+            Return CompanyPhone
+        End Get
+    End Property
     Public Shared ReadOnly Property CurrentBranchId As String
         Get
             Return BranchId
@@ -134,6 +154,7 @@ Public NotInheritable Class AppSettings
     Public Shared PeriodStart, PeriodEnd, PeriodStart2, PeriodEnd2 As Date
     Public Shared FromDate, ToDate, PeriodStartDate, PeriodEndDate, DateFrom, DateTo As Date
     Public Shared csDateBegin, csDateEnd, Period_Start, Period_End, vgFromDate, vgToDate As Date
+    Public Shared MinimumDate, MaximumDate, StartAppDate, EndAppDate, RangeEndDate, ReportDate, InitYear As Date
 
     ' ---- Licence: the dates MainForm3.StartSession checks; nothing here gives them a value ----
     Public Shared StartDate, ta_ExpiredDate, RenewDate, FinalDate As Date
@@ -224,8 +245,8 @@ Public NotInheritable Class AppSettings
     Public Shared cocuoichuyen, Code1, Code2, Code3, Code_5209, Code_Nonessix, Code_Secondary, CodeCheckMode As String
     Public Shared CodeCondition, CodeFieldName, CodeMode, CodePrefix, ColumnCaption1, ColumnCaption10 As String
     Public Shared ColumnCaption2, ColumnCaption3, ColumnCaption4, ColumnCaption5, ColumnCaption6, ColumnCaption7 As String
-    Public Shared ColumnCaption8, ColumnCaption9, CompAdd, Company, Company_Address, Company_Code, Company_Name As String
-    Public Shared Company_Phone, CompanyCity, CompanyColumn, CompanyFax, CompanyFilter, CompanyInfo, CompanyKey As String
+    Public Shared ColumnCaption8, ColumnCaption9, CompAdd, Company As String
+    Public Shared CompanyCity, CompanyColumn, CompanyFax, CompanyFilter, CompanyInfo, CompanyKey As String
     Public Shared CompanyNote, CompanyNumber, CompanyTaxCode, CompanyTaxId, CompanyType, ComputedText, ComputedValue As String
     Public Shared ComputeFrom, ComputeTo, ConfigCode, ConfigDetailLabel1, ConfigDetailLabel2, ConfigDetailLabel3 As String
     Public Shared ConfigDetailLabel4, ConfigMode, ConfigPageLabel1, ConfigPageLabel2, ConfigPageLabel3 As String
@@ -256,7 +277,7 @@ Public NotInheritable Class AppSettings
     Public Shared DetailReportName, DetailRowCaption1, DetailRowCaption2, DetailRowCaption3, DetailRowCaption4 As String
     Public Shared DetailRowCaption5, DetailTabOption, DialogKey, DocumentTemplate, DocumentType, DocumentTypeId As String
     Public Shared Dollar, DoneCondition, DummyVar, DuplicateCheck, DuplicateCheckMode, EditAction, EditMode As String
-    Public Shared EditorKey, EditQuery, EditSource, EmployeeId, EndAppDate, EndDateValue, EntityId, EntryId As String
+    Public Shared EditorKey, EditQuery, EditSource, EmployeeId, EndDateValue, EntityId, EntryId As String
     Public Shared EntryMode, EntrySource, EntryTableName, Exchange, exchangeValue, ExpenseColumn, ExpenseItemType As String
     Public Shared ExpenseMode, ExportReportFile, ExportReportName, ExportSummaryFile, ExpressionTemplate As String
     Public Shared ExtraCondition, ExtraFilter, FeatureFlags, FeeCaption1, FeeCaption10, FeeCaption2, FeeCaption3 As String
@@ -275,7 +296,7 @@ Public NotInheritable Class AppSettings
     Public Shared HeaderAccountId, HeaderLine1, HeaderLine2, HeaderLine3, HeaderLine4, HeaderText1, HeaderText2 As String
     Public Shared HeaderText3, HeaderText4, HeaderValue1, HeaderValue2, HelpTable, HelpTopic, HelpValue, HelpView As String
     Public Shared HistoryMode, HistoryOption, HistoryReportName, HomeCity, HomeLocation, HoValue, HslColumn As String
-    Public Shared IdEmpresa, IDType, ImportMode, IncotermId, Indent_Report_Name, InitYear, InputMode As String
+    Public Shared IdEmpresa, IDType, ImportMode, IncotermId, Indent_Report_Name, InputMode As String
     Public Shared InvoiceReportName, IsAddFrom, ItemCaption, ItemCodeFilter, ItemCodeMode, ItemCondition, ItemFilter As String
     Public Shared ItemMode, ItemSearchSource, JourneyReport, KeyColumn, KeyColumnName, KindFilter, LabelText As String
     Public Shared Language, LanguageId, LanguageValue, LastCharacter, lastKey, LastRecordId, LastSavedText As String
@@ -284,8 +305,8 @@ Public NotInheritable Class AppSettings
     Public Shared LockCustomer, LockGroup, LogoPath, LookupCaller, LookupCode1, LookupCode2, LookupCode3 As String
     Public Shared LookupCode4, LookupFilter, LookupInitialChar, LookupKey, LookupKeyColumn, LookupOperation As String
     Public Shared LookupProcedure, LookupQuery, LookupResult, LookupSeed, LookupSource, lookupSql, LookupTable As String
-    Public Shared LookupText, LookupTextColumn, MA_DVCS, Ma_Nhanh, MasterOrigin, MasterTable, MaximumDate As String
-    Public Shared MaxQuantity, MenuCode, MillAdd, MinimumDate, MobileNumberLength, Mode, modul, ModuleID As String
+    Public Shared LookupText, LookupTextColumn, MA_DVCS, Ma_Nhanh, MasterOrigin, MasterTable As String
+    Public Shared MaxQuantity, MenuCode, MillAdd, MobileNumberLength, Mode, modul, ModuleID As String
     Public Shared MultiHelpValue, NameCasing, NameCheckMode, NameFilter, NameMode, NAMLV, NavigationMode As String
     Public Shared NavigationTarget, NegativePaymentAccount, NewCustomerType, NewEntry, neworedit, NewRecordFlag As String
     Public Shared NextNumber, NoteIndex, NoteTemplate, NoticeSource, NotifyMode, NotPostedStatus, NumAdd As String
@@ -299,10 +320,10 @@ Public NotInheritable Class AppSettings
     Public Shared PriceMode, PriceOption, PricingMode, PrimaryAccountId, PrimaryCurrency, PrimaryFilter As String
     Public Shared PrimarySource, Print_Copies, Printer, PrinterCopies, PrintOnSave, PrintOption, PrintReportName As String
     Public Shared PrioritySource, ProcessMode, ProductCategoryCode, ProfitCheckMode, ProjectCode, ProjectId, ptj As String
-    Public Shared QuantityFieldName, QuantityLoadMode, QuerySuffix, QuickAddTable, RangeEndDate, RateOption As String
+    Public Shared QuantityFieldName, QuantityLoadMode, QuerySuffix, QuickAddTable, RateOption As String
     Public Shared ReadFormControl, ReceiptReport, ReceiptReportName, ReceiveWeightMode, RecordCountText As String
     Public Shared reduceProductCode, ReferenceColumn, ReferenceSearchSource, RegionCode, RegionSetting, ReloadMode As String
-    Public Shared ReloadOption, ReportCaller, ReportCompanyAd, ReportCompName, ReportCondition, ReportDate As String
+    Public Shared ReloadOption, ReportCaller, ReportCompanyAd, ReportCompName, ReportCondition As String
     Public Shared ReportFileName, ReportFilter, ReportHeader, ReportHeader1, ReportHeader2, ReportHeader3 As String
     Public Shared ReportHeader4, ReportMode, ReportOpenMode, ReportSource, ReportSuffix, ReportTitle, RestrictClient As String
     Public Shared RestrictItem, RestrictOther, RestrictSite, ResultMode, rewriteData, RvId, SalesLedgerId, Satuan As String
@@ -314,7 +335,7 @@ Public NotInheritable Class AppSettings
     Public Shared ServerType, SessionId, SettingsCaller, SettingsMode, ShiftId, ShiftNo, ShowCodeField As String
     Public Shared ShowColumnMode, ShowDueDate, ShowQuantity, ShowReportName, SiteCode, SiteFilter, SmsConfirmMode As String
     Public Shared SortSource, SourceDatabase, SourceDatabase1, SourceDatabase2, SourceDatabase3, SourceName As String
-    Public Shared SourceSchema, SourceType, SpecialAccountId, SpecialTypeCode, SrcTable, StartAppDate As String
+    Public Shared SourceSchema, SourceType, SpecialAccountId, SpecialTypeCode, SrcTable As String
     Public Shared StartDateValue, StateValue, StationId, Status, StatusCode, StatusMode, StatusTable, StatusText As String
     Public Shared StockCheck, StockCheckSetting, StockLimitMode, Stockmaintained, StockOption, StoreId, StoreNumber As String
     Public Shared strMRRState, strMRRType, StTitle, SubMode, SummaryAltRowCaption1, SummaryAltRowCaption2 As String
@@ -360,7 +381,7 @@ Public NotInheritable Class AppSettings
 
     ' ---- Rights: the signed-in user's row for a code in UserRights (db/AppSettings.sql) ----
     Private Shared Function UserHasRight(code As String, column As String) As Boolean
-        Return ReadCount("SELECT @Result = COUNT(*) FROM UserRights WHERE UserId = @p0 AND RightCode = @p1 AND " & column & " = 1", UserId, code) > 0
+        Return ReadCount("SET @Result = (SELECT COUNT(*) FROM UserRights WHERE UserId = @p0 AND RightCode = @p1 AND " & column & " = 1)", UserId, code) > 0
     End Function
 
     Public Shared Function HasAccess(code As String) As Boolean
@@ -562,7 +583,7 @@ Public NotInheritable Class AppSettings
 
     ''' <summary>A period is open for a code while no PeriodLock row locks it up to the working period's start.</summary>
     Public Shared Function IsPeriodOpen(code As String) As Boolean
-        Return ReadCount("SELECT @Result = COUNT(*) FROM PeriodLock WHERE LockCode = @p0 AND LockedUntil >= @p1", code, PeriodStart.ToString("yyyy-MM-dd")) = 0
+        Return ReadCount("SET @Result = (SELECT COUNT(*) FROM PeriodLock WHERE LockCode = @p0 AND LockedUntil >= @p1)", code, PeriodStart.ToString("yyyy-MM-dd")) = 0
     End Function
 
     ' ---- Printed lists: text fitted to a column ----
@@ -900,6 +921,9 @@ Public NotInheritable Class AppSettings
         csDateBegin = PeriodStart : csDateEnd = PeriodEnd
         Period_Start = PeriodStart : Period_End = PeriodEnd
         vgFromDate = PeriodStart : vgToDate = PeriodEnd
+        MinimumDate = PeriodStart : MaximumDate = PeriodEnd
+        StartAppDate = PeriodStart : EndAppDate = PeriodEnd : RangeEndDate = PeriodEnd
+        ReportDate = PeriodEnd : InitYear = PeriodStart
     End Sub
 
     ''' <summary>
@@ -963,7 +987,7 @@ Public NotInheritable Class AppSettings
 
     ' ---- Lookup values: the F2 key of a lookup adds its text under the lookup's Tag to LookupData ----
     Public Shared Function RecordExists(category As String, code As String) As Boolean
-        Return ReadCount("SELECT @Result = COUNT(*) FROM LookupData WHERE Category = @p0 AND Code = @p1", category, code) > 0
+        Return ReadCount("SET @Result = (SELECT COUNT(*) FROM LookupData WHERE Category = @p0 AND Code = @p1)", category, code) > 0
     End Function
     ' Other names of RecordExists.
     Public Shared Function CodeExists(category As String, code As String) As Boolean

@@ -47,7 +47,7 @@ Friend Class Translator
 
     ' ---- queries ----
 
-    Public Function SelectSql(s As SelectStatement) As String
+    Public Function SelectSql(s As SelectStatement, Optional top As Boolean = True) As String
         Dim w = ""
         If s.WithCtesAndXmlNamespaces IsNot Nothing Then
             w = "WITH RECURSIVE " & String.Join(", ", s.WithCtesAndXmlNamespaces.CommonTableExpressions.Select(Function(c)
@@ -58,7 +58,7 @@ Friend Class Translator
                                                                                                               End Function)) & " "
         End If
         If s.ComputeClauses.Count > 0 Then Throw Engine.Unsupported("COMPUTE")
-        Return w & Query(s.QueryExpression, True)
+        Return w & Query(s.QueryExpression, top)
     End Function
 
     Public Function Query(q As QueryExpression, top As Boolean) As String
@@ -237,7 +237,7 @@ Friend Class Translator
             Next
             _scopes.Clear()
             Try
-                Return "(" & SelectSql(DirectCast(body.ReturnType, SelectFunctionReturnType).SelectStatement) & ") AS " & Q(al)
+                Return "(" & SelectSql(DirectCast(body.ReturnType, SelectFunctionReturnType).SelectStatement, False) & ") AS " & Q(al)
             Finally
                 _subst = saved : _scopes.AddRange(savedScopes)
             End Try
@@ -395,7 +395,7 @@ Friend Class Translator
         If c Is ident Then Return name & " INTEGER PRIMARY KEY AUTOINCREMENT"
         Dim t = Canon(c.DataType)
         Dim sb As New StringBuilder(name & " " & Decl(t))
-        If t = "nvarchar" Then sb.Append(" COLLATE NOCASE")
+        If t = "nvarchar" OrElse t = "uniqueidentifier" Then sb.Append(" COLLATE NOCASE")
         For Each k In c.Constraints
             If TypeOf k Is NullableConstraintDefinition AndAlso Not DirectCast(k, NullableConstraintDefinition).Nullable AndAlso Not (adding AndAlso c.DefaultConstraint Is Nothing) Then sb.Append(" NOT NULL")
             If TypeOf k Is UniqueConstraintDefinition AndAlso Not adding Then sb.Append(If(DirectCast(k, UniqueConstraintDefinition).IsPrimaryKey AndAlso ident Is Nothing, " PRIMARY KEY", " UNIQUE"))
@@ -571,6 +571,7 @@ Friend Class Translator
             Case "ERROR_LINE" : sql = Bind(F.ErrorInfo?.LineNumber)
             Case "ERROR_PROCEDURE" : sql = Bind(F.ErrorInfo?.Procedure)
             Case "DB_NAME" : sql = "'App'"
+            Case "XACT_STATE" : sql = If(E.CurrentSession.TranCount > 0, "1", "0")
             Case "USER_NAME", "SUSER_SNAME", "SUSER_NAME", "SYSTEM_USER" : sql = "'sa'"
             Case "HOST_NAME" : sql = "'localhost'"
             Case "APP_NAME" : sql = "''"
@@ -629,12 +630,12 @@ Friend Class Translator
         Throw Engine.Unsupported(b.GetType().Name.Replace("Expression", "").Replace("Predicate", "") & " conditions")
     End Function
 
-    ' Compared with a datetime, text (a literal or a string variable) is read as a date first.
+    ' Compared with a datetime (or bit), text (a literal or a string variable) is read as a date (or bit) first.
     Private Function Dates(first As ScalarExpression, others As ScalarExpression()) As String()
         Dim all = {first}.Concat(others).ToList()
         Dim types = all.Select(Function(x) BaseType([TypeOf](x))).ToList()
-        Dim anyDate = types.Contains("datetime")
-        Return all.Select(Function(x, i) If(anyDate AndAlso types(i) <> "datetime" AndAlso Not TypeOf x Is NullLiteral, "tsql('DT', " & Expr(x) & ")", Expr(x))).ToArray()
+        Dim target = If(types.Contains("datetime"), "DT", If(types.Contains("bit") AndAlso types.Contains("nvarchar"), "BIT", Nothing))
+        Return all.Select(Function(x, i) If(target IsNot Nothing AndAlso types(i) <> "datetime" AndAlso types(i) <> "bit" AndAlso Not TypeOf x Is NullLiteral, "tsql('" & target & "', " & Expr(x) & ")", Expr(x))).ToArray()
     End Function
 
     ' ---- static types: what T-SQL type an expression has, where it can be told without running it ----
@@ -691,7 +692,7 @@ Friend Class Translator
                     Return If(rt Is Nothing, Nothing, Canon(rt.DataType))
                 End If
                 Select Case fc.FunctionName.Value.ToUpperInvariant()
-                    Case "LEN", "CHARINDEX", "DATEDIFF", "DATEPART", "YEAR", "MONTH", "DAY", "COUNT", "ISNUMERIC", "ISDATE", "PATINDEX", "DATALENGTH", "ROW_NUMBER", "RANK", "DENSE_RANK", "NTILE", "OBJECT_ID", "ERROR_NUMBER", "ERROR_SEVERITY", "ERROR_STATE", "ERROR_LINE", "ASCII", "UNICODE" : Return "int"
+                    Case "LEN", "CHARINDEX", "DATEDIFF", "DATEPART", "YEAR", "MONTH", "DAY", "COUNT", "ISNUMERIC", "ISDATE", "PATINDEX", "DATALENGTH", "ROW_NUMBER", "RANK", "DENSE_RANK", "NTILE", "OBJECT_ID", "ERROR_NUMBER", "ERROR_SEVERITY", "ERROR_STATE", "ERROR_LINE", "ASCII", "UNICODE", "XACT_STATE" : Return "int"
                     Case "COUNT_BIG" : Return "bigint"
                     Case "GETDATE", "GETUTCDATE", "SYSDATETIME", "SYSUTCDATETIME", "DATEADD", "EOMONTH", "DATEFROMPARTS", "CURRENT_TIMESTAMP" : Return "datetime"
                     Case "SUM", "MIN", "MAX", "AVG", "ABS", "ROUND", "ISNULL", "COALESCE", "FLOOR", "CEILING", "LAG", "LEAD", "FIRST_VALUE", "LAST_VALUE", "SIGN"
