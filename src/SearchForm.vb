@@ -18,7 +18,7 @@ Public Class SearchForm
         cb_Search.Items.Clear()
         cb_Search.Items.Add("All")
         For i As Integer = 0 To ds.Tables(0).Rows.Count - 1
-            cb_Search.Items.Add((ds.Tables(0).Rows(i)(1)))
+            cb_Search.Items.Add((ds.Tables(0).Rows(i)(0)))
         Next
         ds.Dispose()
     End Sub 'Load Customer to combo

@@ -1,0 +1,139 @@
+' The group H screens against the SQL Server stand-in (db/H_group.sql): each is opened as the program
+' opens it, its input entered and its button pressed, and the result read back from the screen or
+' the database.
+<Collection("Database")>
+Public Class GroupHTests
+
+    Public Sub New()
+        ' The period a sign-in leaves behind, which the report screens take as their default dates.
+        AppSettings.bvyz = #1/1/2024#
+        AppSettings.bvza = #1/31/2024#
+    End Sub
+
+    ' Runs a SQL text with its values as parameters @p0, @p1, ...
+    Private Shared Sub Exec(sql As String, ParamArray values As Object())
+        Dim db As New DataAccess3
+        db.SetCommand(sql, CType(CommandType.Text, CommandKind))
+        For i As Integer = 0 To values.Length - 1
+            db.AddParameter("@p" & i, SqlDataType.NVarChar, values(i), ParamDirection.Input, True)
+        Next
+        db.ExecuteCommand()
+    End Sub
+
+    Private Shared Function Open(Of T As Form)(screen As T) As T
+        screen.Show()
+        Application.DoEvents()
+        Return screen
+    End Function
+
+    ' Answers each message box the action shows with answer.
+    Private Shared Sub Answering(answer As DialogResult, action As Action)
+        Dim timer As New Timer With {.Interval = 100}
+        AddHandler timer.Tick, Sub()
+                                   For Each box As Form In Application.OpenForms.Cast(Of Form)().Where(Function(f) f.GetType().Name = "MessageBoxForm").ToList()
+                                       box.DialogResult = answer
+                                   Next
+                               End Sub
+        timer.Start()
+        Try
+            action()
+        Finally
+            timer.Stop()
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub ReportForm9_ShowsTheGoodsIssuesInItsPivot()
+        Exec("DELETE FROM daruiden")
+        Exec("INSERT INTO daruiden (NGAY_N_X, THANG, NGAY, NAME, Ma_DV, SLDN, ma_sanpham) VALUES (@p0, 1, 5, N'Rice', N'KHO1', 12.5, N'SP1')", #1/5/2024#)
+        Exec("INSERT INTO daruiden (NGAY_N_X, THANG, NGAY, NAME, Ma_DV, SLDN, ma_sanpham) VALUES (@p0, 1, 9, N'Salt', N'KHO1', 7.5, N'SP2')", #1/9/2024#)
+        Dim screen = Open(New ReportForm9)
+        Dim shown = CType(screen.PivotGrid.DataSource, TypedDataSet).Tables(screen.PivotGrid.DataMember)
+        Assert.Equal(2, shown.Rows.Count)
+        Assert.Equal(20.0, shown.Rows.Cast(Of DataRow)().Sum(Function(r) CDbl(r("SLDN"))))
+        Assert.Equal("SP2", shown.Rows(1)("ma_sanpham"))
+        screen.Close()
+    End Sub
+
+    <Fact>
+    Public Sub SalesPivotForm_ShowsTheSalesOfThePeriodItIsGiven()
+        Exec("DELETE FROM DoanhSo")
+        Exec("INSERT INTO DoanhSo (MaKH, TenKH, Ngay_DoanhSo, LoaiKhachHang, MySub, DoanhSo) VALUES (N'KH1', N'An', @p0, N'Le', N'A', 100)", #1/10/2024#)
+        Exec("INSERT INTO DoanhSo (MaKH, TenKH, Ngay_DoanhSo, LoaiKhachHang, MySub, DoanhSo) VALUES (N'KH2', N'Binh', @p0, N'Si', N'B', 250)", #2/10/2024#)
+        Dim screen = Open(New SalesPivotForm)
+        Dim shown = CType(screen.PivotGridControl1.DataSource, TypedDataSet).Tables("DoanhSo")
+        Assert.Equal(1, shown.Rows.Count)
+        Assert.Equal("KH1", shown.Rows(0)("MaKH"))
+
+        screen.dtpBC_DenNgay.Value = #2/28/2024#
+        screen.btnShow.PerformClick()
+        shown = CType(screen.PivotGridControl1.DataSource, TypedDataSet).Tables("DoanhSo")
+        Assert.Equal(350.0, shown.Rows.Cast(Of DataRow)().Sum(Function(r) CDbl(r("DoanhSo"))))
+        screen.Close()
+    End Sub
+
+    <Fact>
+    Public Sub ReportForm8_MergesTheDiaryWithTheFuelFilledAndUsed()
+        For Each table In {"FuelDiary", "FuelFill", "FuelUse"}
+            Exec("DELETE FROM " & table)
+        Next
+        Exec("INSERT INTO FuelDiary (VehicleCode, DiaryDate, OpeningFuel) VALUES (N'V1', @p0, 100)", #1/5/2024#)
+        Exec("INSERT INTO FuelDiary (VehicleCode, DiaryDate, OpeningFuel) VALUES (N'V2', @p0, 40)", #1/6/2024#)
+        Exec("INSERT INTO FuelFill (VehicleCode, FillDate, Afternoon, OrderCodeName, DelayTime) VALUES (N'V1', @p0, 10, 20, 5)", #1/6/2024#)
+        Exec("INSERT INTO FuelUse (VehicleCode, UseDate, UsedFuel) VALUES (N'V1', @p0, 30)", #1/7/2024#)
+        Dim screen = Open(New ReportForm8)
+        screen.RefreshButton.PerformClick()
+        Dim shown = CType(screen.dgv.DataSource, DataTable)
+        Assert.Equal(2, shown.Rows.Count)
+        Dim v1 = shown.Rows(0)
+        Assert.Equal(35.0, CDbl(v1("TotalFuel")))
+        Assert.Equal(30.0, CDbl(v1("UsedFuel")))
+        Assert.Equal(70.0, CDbl(v1("EndTime")))
+        Assert.Equal(65.0, CDbl(v1("FinalTime")))
+        ' A vehicle with no fuel rows keeps its diary line with the fuel columns empty.
+        Assert.True(IsDBNull(shown.Rows(1)("TotalFuel")))
+        screen.Close()
+    End Sub
+
+    <Fact>
+    Public Sub RptPrintingSale_History_ListsTheHistoryAndSendsEachRowForExport()
+        Exec("DELETE FROM TRPRDTIN")
+        Exec("DELETE FROM TRPRDTIN_Export")
+        Exec("INSERT INTO TRPRDTIN (STT, Name, Description, EmpCode, TransID, [Order]) VALUES (1, N'Sales', N'L1', N'E1', N'T100', 2)")
+        Exec("INSERT INTO TRPRDTIN (STT, Name, Description, EmpCode, TransID, [Order]) VALUES (2, N'Stock', N'L1', N'E2', N'T200', 5)")
+        Dim screen = Open(New RptPrintingSale_History)
+        Assert.Equal(2, screen.grvw_main.DataRowCount)
+
+        Answering(DialogResult.Yes, Sub() screen._exportButton.PerformClick())
+        Dim sent As New DataSet
+        Call New DataAccess3().FillDataSet("SELECT TransID, [Order] FROM TRPRDTIN_Export ORDER BY TransID", sent)
+        Assert.Equal({"T100", "T200"}, sent.Tables(0).Rows.Cast(Of DataRow)().Select(Function(r) CStr(r("TransID"))).ToArray())
+        Assert.Equal(5, CInt(sent.Tables(0).Rows(1)("Order")))
+        screen.Close()
+    End Sub
+
+    <Fact>
+    Public Sub SearchForm_FindsTheDeliveriesOfTheChosenCustomer()
+        Exec("DELETE FROM rpDelivery")
+        Exec("DELETE FROM OrtherCompany")
+        For Each customer In {"Alpha", "Beta"}
+            Exec("INSERT INTO OrtherCompany (CustomerName, CustomerID, SystemID, Group_CategoryID) VALUES (@p0, @p1, 0, N'Customer')", customer, "C-" & customer)
+            Exec("INSERT INTO rpDelivery (RequestDeliveryID, ConfirmedOn, CustomerName, CustomerID, OrderNo, MoveDate, VehicleType, SystemID, CategoryName) VALUES (@p1, @p2, @p0, @p0, @p1, @p2, N'Internal', 0, N'Delivery')", customer, "D-" & customer, #1/15/2024#)
+        Next
+        ' One outside the period.
+        Exec("INSERT INTO rpDelivery (RequestDeliveryID, ConfirmedOn, CustomerName, CustomerID, OrderNo, MoveDate, VehicleType, SystemID, CategoryName) VALUES (N'D-Old', @p0, N'Alpha', N'Alpha', N'D-Old', @p0, N'Internal', 0, N'Delivery')", #12/15/2023#)
+        AppSettings.StartAppDate = "2024-01-01"
+        AppSettings.EndAppDate = "2024-01-31"
+        Dim screen = Open(New SearchForm)
+        Assert.Equal({"All", "Alpha", "Beta"}, screen.FieldSelector.Items.Cast(Of Object)().Select(Function(i) CStr(i)).ToArray())
+
+        screen.SearchButton.PerformClick()
+        Assert.Equal(2, screen.ResultsGrid.Rows.Count)
+        screen.FieldSelector.SelectedItem = "Beta"
+        screen.SearchButton.PerformClick()
+        Assert.Equal(1, screen.ResultsGrid.Rows.Count)
+        Assert.Equal("D-Beta", screen.ResultsGrid.Rows(0).Cells("Delivery Note").Value)
+        Assert.Equal("Total count  : 1", screen.StatusLabel.Text)
+        screen.Close()
+    End Sub
+End Class
