@@ -1,4 +1,4 @@
-''' <summary>
+﻿''' <summary>
 ''' The program's data access over System.Data.SqlClient. It is always made without arguments and
 ''' takes its connection string from My.Settings.ConnectionString. It does six jobs: set a command
 ''' (text and kind), add a parameter to it and run it; run a SQL text that returns no rows; return
@@ -139,8 +139,10 @@ Public Class DataAccess3
     Public Sub CreateStoredProcedure(commandText As String, kind As CommandKind)
         SetCommand(commandText, kind)
     End Sub
+    ''' <summary>Sets a SQL text as the command, as its name says, whatever kind it is given.</summary>
     Public Sub CreateTextSqlProcedure(commandText As String, kind As CommandKind)
         SetCommand(commandText, kind)
+        _command.CommandType = CommandType.Text
     End Sub
     Public Sub DBCommandSet(commandText As String, kind As CommandKind)
         SetCommand(commandText, kind)

@@ -102,7 +102,7 @@ Partial Class ReportForm7
         'qqqColumnName
         '
         Me.qqqColumnName.Caption = "Název"
-        Me.qqqColumnName.FieldName = "ParameterOfTypeAccommodation.Name"
+        Me.qqqColumnName.FieldName = "Name"
         Me.qqqColumnName.Name = "qqqColumnName"
         Me.qqqColumnName.Visible = True
         Me.qqqColumnName.VisibleIndex = 0
@@ -129,7 +129,7 @@ Partial Class ReportForm7
         'qqqHiddenIdOfTypeAccommodation1
         '
         Me.qqqHiddenIdOfTypeAccommodation1.Caption = "Unit"
-        Me.qqqHiddenIdOfTypeAccommodation1.FieldName = "NumberOfUnits"
+        Me.qqqHiddenIdOfTypeAccommodation1.FieldName = "Unit"
         Me.qqqHiddenIdOfTypeAccommodation1.Name = "qqqHiddenIdOfTypeAccommodation1"
         Me.qqqHiddenIdOfTypeAccommodation1.Visible = True
         Me.qqqHiddenIdOfTypeAccommodation1.VisibleIndex = 3

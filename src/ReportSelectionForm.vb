@@ -16,7 +16,7 @@ Public Class ReportSelectionForm
     Public Sub New()
         InitializeComponent()
         ' The search button is wired here rather than by a Handles clause.
-        AddHandler _exportButton.Click, AddressOf btnExport_Click
+        AddHandler _exportButton.Click, AddressOf btnsearch_Click
     End Sub
 
     ''' <summary>
@@ -160,6 +160,7 @@ Public Class ReportSelectionForm
         Dim sodong As Integer = datagrid.Rows.Count - 2
         For i = 0 To sodong
             ctk.Tables("database").Rows.Add()
+            ctk.Tables("reduceInput").Rows.Add()
             ctk.Tables("database").Rows(i).Item("proId") = datagrid.Rows(i).Cells("proId").Value
             ctk.Tables("reduceInput").Rows(i).Item("proNameVi") = datagrid.Rows(i).Cells("tenhang").Value
             ctk.Tables("reduceInput").Rows(i).Item("rd_current_soluong") = datagrid.Rows(i).Cells("soluong").Value

@@ -130,7 +130,7 @@ Public Class Transport_Information
         db.byoh("@Master_Detail_EN1", SqlDataType.int, 0, ParamDirection.Input, True)
         db.byoh("@Master_Detail_EB1", SqlDataType.Bit, False, ParamDirection.Input, True)
         ' Rows are stamped with bvzq in Master_Detail_EN2. LoadRecords joins T_Company on this
-        ' column, and IsDuplicateCode checks Company_Type against the same value.
+        ' column, and IsDuplicateCode looks for the code among rows of the same value.
         db.byoh("@Master_Detail_EN2", SqlDataType.int, AppSettings.bvzq, ParamDirection.Input, True)
         db.byoi()
     End Sub
@@ -333,7 +333,7 @@ Public Class Transport_Information
 
     ''' <summary>
     ''' Returns False without querying when bwbg is empty. A new record clashes with any row of the
-    ''' same code and Company_Type. An edited record clashes only with rows other than itself, found
+    ''' same code and company (Master_Detail_EN2). An edited record clashes only with rows other than itself, found
     ''' by excluding its primary key.
     ''' </summary>
     Public Function IsDuplicateCode() As Boolean
@@ -341,7 +341,7 @@ Public Class Transport_Information
             Return False
         End If
         If editMode = 1 Then
-            foundCode = CStr(db.byob("SELECT T_Master_Detail.Master_Detail_Code FROM T_Master_Detail WHERE T_Master_Detail.Master_Detail_Code = N'" & Replace(Trim(SearchTextBox.Text), "'", "''") & "' AND Company_Type = " & AppSettings.bvzq))
+            foundCode = CStr(db.byob("SELECT T_Master_Detail.Master_Detail_Code FROM T_Master_Detail WHERE T_Master_Detail.Master_Detail_Code = N'" & Replace(Trim(SearchTextBox.Text), "'", "''") & "' AND Master_Detail_EN2 = " & AppSettings.bvzq))
             ' True only when the query returns a code equal to the trimmed text.
             If Trim(SearchTextBox.Text) = foundCode Then
                 Return True
@@ -350,7 +350,7 @@ Public Class Transport_Information
             End If
         End If
 
-        foundCode = CStr(db.byob("SELECT T_Master_Detail.Master_Detail_Code FROM T_Master_Detail WHERE T_Master_Detail.Master_Detail_PK <> " & Val(SelectedIdLabel.Text) & " AND T_Master_Detail.Master_Detail_Code = N'" & Replace(Trim(SearchTextBox.Text), "'", "''") & "' AND Company_Type = " & AppSettings.bvzq))
+        foundCode = CStr(db.byob("SELECT T_Master_Detail.Master_Detail_Code FROM T_Master_Detail WHERE T_Master_Detail.Master_Detail_PK <> " & Val(SelectedIdLabel.Text) & " AND T_Master_Detail.Master_Detail_Code = N'" & Replace(Trim(SearchTextBox.Text), "'", "''") & "' AND Master_Detail_EN2 = " & AppSettings.bvzq))
         If Trim(SearchTextBox.Text) = foundCode Then
             Return True
         Else
@@ -585,6 +585,7 @@ Public Class Transport_Information
     Private Sub ExportExcelItem_Click(sender As Object, e As EventArgs) Handles ExportExcelItem.Click
         Dim saveDialog As New SaveFileDialog
         saveDialog.Filter = "Excel Files (*.xlsx)|*.xlsx"
+        If saveDialog.ShowDialog() <> DialogResult.OK Then Exit Sub
         Dim options As New DevExpress.XtraPrinting.XlsxExportOptions
         options.ExportMode = DevExpress.XtraPrinting.XlsxExportMode.SingleFilePageByPage
         GridView.ExportToXlsx(saveDialog.FileName, options)
