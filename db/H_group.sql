@@ -151,3 +151,151 @@ CREATE TABLE OrtherCompany (
     Group_CategoryID nvarchar(50)
 )
 GO
+
+-- ReportSelectionForm: the warehouse groups, the products and the products of each group.
+CREATE TABLE NhomKho (
+    nkId int IDENTITY(1,1) PRIMARY KEY,
+    nkName nvarchar(100),
+    amThuMat int DEFAULT 0
+)
+GO
+CREATE TABLE Product (
+    propid int IDENTITY(1,1) PRIMARY KEY,
+    proRelease nvarchar(20),
+    amThuMat int DEFAULT 0,
+    proOpen int DEFAULT 0,
+    nameSearch nvarchar(200),
+    proNameVi nvarchar(200),
+    proNote nvarchar(200),
+    proPrice float,
+    phieuNum float,
+    phieXuatDonGiaVND float
+)
+GO
+CREATE TABLE NhomKhoLKNhomHang (
+    nklknhPro int,
+    nklknhkho int
+)
+GO
+
+-- ReportForm7: the accommodation rows of each hotel.
+CREATE TABLE HotelAccommodations (
+    ID int IDENTITY(1,1) PRIMARY KEY,
+    idHotel int,
+    idTypeAccommodation int,
+    idParameterOfHotelAccommodatons int,
+    Name nvarchar(100),
+    FromDate datetime,
+    ToDate datetime,
+    Unit nvarchar(50),
+    PCGID nvarchar(50)
+)
+GO
+
+-- Transport_Information: the transport master codes, the companies, the transport places that
+-- refer to a code, the codes registered with F2 and the lookup lists drawn from them.
+CREATE TABLE T_Master_Detail (
+    Master_Detail_PK int IDENTITY(1,1) PRIMARY KEY,
+    Master_Detail_No int,
+    Master_Detail_Code nvarchar(50),
+    Master_Detail_SN nvarchar(50),
+    Master_Detail_MH int,
+    Master_Detail_RM nvarchar(100),
+    Master_Detail_LUD nvarchar(50),
+    Master_Detail_Name nvarchar(100),
+    Master_Detail_Oname nvarchar(100),
+    Master_Detail_Kini_name nvarchar(100),
+    Master_Detail_Remark nvarchar(200),
+    Master_Detail_BC nvarchar(50),
+    Master_Detail_AC nvarchar(50),
+    Master_Detail_PC nvarchar(50),
+    Master_Detail_UC nvarchar(50),
+    CR_DT datetime,
+    UP_DT datetime,
+    Creator nvarchar(50),
+    Updator nvarchar(50),
+    Owner_C nvarchar(50),
+    ASS_TR nvarchar(50),
+    PGM_NO nvarchar(50),
+    Update_Nbr nvarchar(50),
+    Update_I_O nvarchar(50),
+    Language_CD nvarchar(50),
+    Data_Match_Ctl nvarchar(50),
+    Master_Detail_ED1 nvarchar(100),
+    Master_Detail_ED2 nvarchar(100),
+    Master_Detail_ED3 nvarchar(100),
+    Master_Detail_ED4 nvarchar(100),
+    Master_Detail_ED5 nvarchar(100),
+    Master_Detail_ED6 nvarchar(100),
+    Master_Detail_ED7 nvarchar(100),
+    Master_Detail_ED8 nvarchar(100),
+    Master_Detail_EN1 int,
+    Master_Detail_EN2 int,
+    Master_Detail_EB1 bit
+)
+GO
+CREATE TABLE T_Company (
+    Company_Type int,
+    Company_Name nvarchar(100)
+)
+GO
+CREATE TABLE T_Transport_Place (
+    Transport_Place_PK int IDENTITY(1,1) PRIMARY KEY,
+    Master_Detail_FK int
+)
+GO
+CREATE TABLE T_Code_Master (
+    Code_Type nvarchar(100),
+    Code_Name nvarchar(200)
+)
+GO
+CREATE VIEW V_Lookup AS
+SELECT Code_Type AS Lookup_Type, Code_Name FROM T_Code_Master
+GO
+CREATE SCHEMA MD
+GO
+CREATE PROCEDURE [MD].[T_Master_Detail_Save]
+    @Master_Detail_No int, @Master_Detail_Code nvarchar(50), @Master_Detail_SN nvarchar(50), @Master_Detail_MH int,
+    @Master_Detail_RM nvarchar(100), @Master_Detail_LUD nvarchar(50), @Master_Detail_Name nvarchar(100),
+    @Master_Detail_Oname nvarchar(100), @Master_Detail_Kini_name nvarchar(100), @Master_Detail_Remark nvarchar(200),
+    @Master_Detail_BC nvarchar(50), @Master_Detail_AC nvarchar(50), @Master_Detail_PC nvarchar(50), @Master_Detail_UC nvarchar(50),
+    @CR_DT datetime, @UP_DT datetime, @Creator nvarchar(50), @Updator nvarchar(50), @Owner_C nvarchar(50), @ASS_TR nvarchar(50),
+    @PGM_NO nvarchar(50), @Update_Nbr nvarchar(50), @Update_I_O nvarchar(50), @Language_CD nvarchar(50), @Data_Match_Ctl nvarchar(50),
+    @Master_Detail_ED1 nvarchar(100), @Master_Detail_ED2 nvarchar(100), @Master_Detail_ED3 nvarchar(100), @Master_Detail_ED4 nvarchar(100),
+    @Master_Detail_ED5 nvarchar(100), @Master_Detail_ED6 nvarchar(100), @Master_Detail_ED7 nvarchar(100), @Master_Detail_ED8 nvarchar(100),
+    @Master_Detail_EN1 int, @Master_Detail_EB1 bit, @Master_Detail_EN2 int
+AS
+INSERT INTO T_Master_Detail (Master_Detail_No, Master_Detail_Code, Master_Detail_SN, Master_Detail_MH, Master_Detail_RM, Master_Detail_LUD,
+    Master_Detail_Name, Master_Detail_Oname, Master_Detail_Kini_name, Master_Detail_Remark, Master_Detail_BC, Master_Detail_AC,
+    Master_Detail_PC, Master_Detail_UC, CR_DT, UP_DT, Creator, Updator, Owner_C, ASS_TR, PGM_NO, Update_Nbr, Update_I_O, Language_CD,
+    Data_Match_Ctl, Master_Detail_ED1, Master_Detail_ED2, Master_Detail_ED3, Master_Detail_ED4, Master_Detail_ED5, Master_Detail_ED6,
+    Master_Detail_ED7, Master_Detail_ED8, Master_Detail_EN1, Master_Detail_EN2, Master_Detail_EB1)
+VALUES (@Master_Detail_No, @Master_Detail_Code, @Master_Detail_SN, @Master_Detail_MH, @Master_Detail_RM, @Master_Detail_LUD,
+    @Master_Detail_Name, @Master_Detail_Oname, @Master_Detail_Kini_name, @Master_Detail_Remark, @Master_Detail_BC, @Master_Detail_AC,
+    @Master_Detail_PC, @Master_Detail_UC, @CR_DT, @UP_DT, @Creator, @Updator, @Owner_C, @ASS_TR, @PGM_NO, @Update_Nbr, @Update_I_O, @Language_CD,
+    @Data_Match_Ctl, @Master_Detail_ED1, @Master_Detail_ED2, @Master_Detail_ED3, @Master_Detail_ED4, @Master_Detail_ED5, @Master_Detail_ED6,
+    @Master_Detail_ED7, @Master_Detail_ED8, @Master_Detail_EN1, @Master_Detail_EN2, @Master_Detail_EB1)
+GO
+CREATE PROCEDURE [MD].[T_Master_Detail_Update_Private]
+    @Master_Detail_No int, @Master_Detail_Code nvarchar(50), @Master_Detail_SN nvarchar(50), @Master_Detail_MH int,
+    @Master_Detail_RM nvarchar(100), @Master_Detail_LUD nvarchar(50), @Master_Detail_Name nvarchar(100),
+    @Master_Detail_Oname nvarchar(100), @Master_Detail_Kini_name nvarchar(100), @Master_Detail_Remark nvarchar(200),
+    @Master_Detail_BC nvarchar(50), @Master_Detail_AC nvarchar(50), @Master_Detail_PC nvarchar(50), @Master_Detail_UC nvarchar(50),
+    @CR_DT datetime, @UP_DT datetime, @Creator nvarchar(50), @Updator nvarchar(50), @Owner_C nvarchar(50), @ASS_TR nvarchar(50),
+    @PGM_NO nvarchar(50), @Update_Nbr nvarchar(50), @Update_I_O nvarchar(50), @Language_CD nvarchar(50), @Data_Match_Ctl nvarchar(50),
+    @Master_Detail_ED1 nvarchar(100), @Master_Detail_ED2 nvarchar(100), @Master_Detail_ED3 nvarchar(100), @Master_Detail_ED4 nvarchar(100),
+    @Master_Detail_ED5 nvarchar(100), @Master_Detail_ED6 nvarchar(100), @Master_Detail_ED7 nvarchar(100), @Master_Detail_ED8 nvarchar(100),
+    @Master_Detail_EN1 int, @Master_Detail_EN2 int, @Master_Detail_EB1 bit, @Master_Detail_PK int
+AS
+UPDATE T_Master_Detail SET Master_Detail_No = @Master_Detail_No, Master_Detail_Code = @Master_Detail_Code, Master_Detail_SN = @Master_Detail_SN,
+    Master_Detail_MH = @Master_Detail_MH, Master_Detail_RM = @Master_Detail_RM, Master_Detail_LUD = @Master_Detail_LUD,
+    Master_Detail_Name = @Master_Detail_Name, Master_Detail_Oname = @Master_Detail_Oname, Master_Detail_Kini_name = @Master_Detail_Kini_name,
+    Master_Detail_Remark = @Master_Detail_Remark, Master_Detail_BC = @Master_Detail_BC, Master_Detail_AC = @Master_Detail_AC,
+    Master_Detail_PC = @Master_Detail_PC, Master_Detail_UC = @Master_Detail_UC, CR_DT = @CR_DT, UP_DT = @UP_DT, Creator = @Creator,
+    Updator = @Updator, Owner_C = @Owner_C, ASS_TR = @ASS_TR, PGM_NO = @PGM_NO, Update_Nbr = @Update_Nbr, Update_I_O = @Update_I_O,
+    Language_CD = @Language_CD, Data_Match_Ctl = @Data_Match_Ctl, Master_Detail_ED1 = @Master_Detail_ED1, Master_Detail_ED2 = @Master_Detail_ED2,
+    Master_Detail_ED3 = @Master_Detail_ED3, Master_Detail_ED4 = @Master_Detail_ED4, Master_Detail_ED5 = @Master_Detail_ED5,
+    Master_Detail_ED6 = @Master_Detail_ED6, Master_Detail_ED7 = @Master_Detail_ED7, Master_Detail_ED8 = @Master_Detail_ED8,
+    Master_Detail_EN1 = @Master_Detail_EN1, Master_Detail_EN2 = @Master_Detail_EN2, Master_Detail_EB1 = @Master_Detail_EB1
+WHERE Master_Detail_PK = @Master_Detail_PK
+GO

@@ -550,7 +550,7 @@ Public Class Transport_Information
                 ' Lookup_Type is the control's Tag, so changing a Tag in the designer changes
                 ' which lookup list opens.
                 AppSettings.bvyi = "SELECT * FROM V_Lookup WHERE Lookup_Type = N'" & sender.Tag & "'"
-                MyServices2.Forms.LookupForm.ShowDialog()
+                MyServices2.Forms.citf.ShowDialog()
             End If
         End If
     End Sub
@@ -561,7 +561,7 @@ Public Class Transport_Information
             ' in T_Code_Master unless bwlx reports it as already present.
             Case Keys.F1
                 AppSettings.bvyi = "SELECT * FROM V_Lookup WHERE Lookup_Type = N'" & sender.Tag & "'"
-                MyServices2.Forms.LookupForm.ShowDialog()
+                MyServices2.Forms.citf.ShowDialog()
             Case Keys.F2
                 ' Empty or blank text is refused before any check or insert.
                 If Trim(sender.Text) = "" Then
@@ -579,7 +579,7 @@ Public Class Transport_Information
 
     Private Sub Field_DoubleClick(sender As Object, e As EventArgs) Handles DetailTextBox.DoubleClick, SourceTextBox.DoubleClick, CodeTextBox.DoubleClick
         AppSettings.bvyi = "SELECT * FROM V_Lookup WHERE Lookup_Type = N'" & sender.Tag & "'"
-        MyServices2.Forms.LookupForm.ShowDialog()
+        MyServices2.Forms.citf.ShowDialog()
     End Sub
 
     Private Sub ExportExcelItem_Click(sender As Object, e As EventArgs) Handles ExportExcelItem.Click
