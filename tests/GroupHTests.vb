@@ -136,4 +136,19 @@ Public Class GroupHTests
         Assert.Equal("Total count  : 1", screen.StatusLabel.Text)
         screen.Close()
     End Sub
+
+    <Fact>
+    Public Sub ReportViewerForm_ShowsTheReportItsCallerHandsIt()
+        ' As DataEntryForm4.PrintReport opens it: no report file, the report set on its viewer.
+        Dim report As New Stimulsoft.Report.StiReport()
+        report("BD") = "ACME Transport"
+        Dim screen As New ReportViewerForm("", Nothing, "", False)
+        screen.StiViewer.Report = report
+        screen.StiViewer.Refresh()
+        Open(screen)
+        Assert.Same(report, screen.Viewer2.Report)
+        Dim values = CType(screen.Viewer2.Controls.OfType(Of DataGridView)().Single().DataSource, DataTable)
+        Assert.Equal("ACME Transport", values.Select("Name = 'BD'").Single()("Value"))
+        screen.Close()
+    End Sub
 End Class
