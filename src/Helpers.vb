@@ -2213,10 +2213,6 @@ Partial Friend Module Helpers
         cell.Value = value
     End Sub
 
-    Public Sub SendKeyStrokes(keys As String)
-        SendKeys.Send(keys)
-    End Sub
-
     Public Function IsChecked(box As CheckBox) As Boolean
         Return box.Checked
     End Function

@@ -28,8 +28,6 @@ Partial Public Class MainForm
     Friend ItemRepositoryLookUp As RepositoryItemSearchLookUpEdit
     Friend UnitRepositoryLookUp As RepositoryItemSearchLookUpEdit
     Friend StoreRepositoryLookUp As RepositoryItemSearchLookUpEdit
-    ''' <summary>The list of documents; other screens read its focused row (ReportForm5).</summary>
-    Friend busy As GridView
     Private _layoutDataSet As New DataSet
     Private _lookUpDataSet As New DataSet
     Private _typeDataSet As New DataSet
@@ -225,7 +223,6 @@ Partial Public Class MainForm
             GoodsRepository, LaborRepository, LookupRepository, AmountRepository, ItemCheckRepository, FlagCheckRepository})
         ' The screens merged into MainForm each name the document list's view differently.
         grvList = MainGridView
-        busy = MainGridView
         DGV = MainGridView
         sluBranch = MainGridView
         _summaryGridView = MainGridView
