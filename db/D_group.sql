@@ -197,3 +197,16 @@ CREATE TABLE Rp_SubBiaya (
     FakturSolar nvarchar(50), KetSolar nvarchar(200), Keterangan nvarchar(200), Jumlah float
 )
 GO
+
+-- MainForm2: the equipment (asbob) attached to a machine tariff (stanok_tarif) or a train.
+CREATE TABLE stanok_tarif (
+    stanokTarif_id int IDENTITY(1,1) PRIMARY KEY,
+    stanok_nomi nvarchar(100)
+)
+GO
+CREATE TABLE asbob_ruyhatlari (
+    asbob_id int IDENTITY(1,1) PRIMARY KEY,
+    asbob_nomi nvarchar(100), flag int, asbob_prise float, benzin_prise float, probeg_prise float,
+    gruz_probeg_prise float, stanokTarif_id int, asbob_idFK int, isDeleted nvarchar(3) DEFAULT 'no'
+)
+GO

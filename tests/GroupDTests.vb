@@ -132,4 +132,31 @@ Public Class GroupDTests
             Assert.Equal(3, rows.Count)
         End Using
     End Sub
+
+    ' ---- MainForm2: the equipment of a machine or train ----
+
+    <Fact>
+    Public Sub MainForm2ListsAndDeletesTheEquipmentOfTheCaller()
+        Run("DELETE FROM asbob_ruyhatlari; DELETE FROM stanok_tarif; INSERT INTO stanok_tarif (stanok_nomi) VALUES ('T1')")
+        Dim tariff = CInt(Query("SELECT stanokTarif_id FROM stanok_tarif").Rows(0)(0))
+        ' The list holds the caller's rows whose flag is the table's row count (2 here).
+        Run("INSERT INTO asbob_ruyhatlari (asbob_nomi, flag, asbob_prise, stanokTarif_id, asbob_idFK, isDeleted) VALUES " &
+            "('Kran', 2, 100, " & tariff & ", 7, 'no'), ('Nasos', 2, 50, 0, 8, 'no')")
+        AppSettings.FormName_flag = "MaterialFrm"
+        My.Forms.AltLabelSet.KeyLabel.Text = "7"
+        My.Forms.AltLabelSet.HeaderTextBox.Text = "Vagon 7"
+        Using f As New MainForm2
+            f.Show()
+            Assert.Equal("Vagon 7", f._codeTextBox.Text)
+            Assert.Equal(1, f._gridView.RowCount)
+            Assert.Equal("Kran", f._gridView.GetRowCellValue(0, "asbob_nomi"))
+            ' Delete removes the equipment and its tariff and closes the form.
+            f._gridView.FocusedRowHandle = 0
+            Answer("Yes")
+            Raise(f._gridControl.Controls(0), "OnKeyDown", New KeyEventArgs(Keys.Delete))
+            Assert.Equal({"Nasos"}, Query("SELECT asbob_nomi FROM asbob_ruyhatlari").Rows.Cast(Of DataRow).Select(Function(r) CStr(r(0))).ToArray())
+            Assert.Equal(0, Query("SELECT stanokTarif_id FROM stanok_tarif").Rows.Count)
+            Assert.False(f.Visible)
+        End Using
+    End Sub
 End Class
