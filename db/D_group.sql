@@ -210,3 +210,43 @@ CREATE TABLE asbob_ruyhatlari (
     gruz_probeg_prise float, stanokTarif_id int, asbob_idFK int, isDeleted nvarchar(3) DEFAULT 'no'
 )
 GO
+
+-- PageEditorForm: a carrier's unpaid transport orders (tb_o_h), the payment headers and lines
+-- (tb_t_carrier, tb_t_carrier_detail) and the orders' delivery lines (tb_t_d_order).
+CREATE TABLE tb_o_h (
+    id_header int PRIMARY KEY, id_header_order int, o_date datetime, route nvarchar(100), tr_total float,
+    tax float, payment float, o_payment_rem float, reff_no int, m_cus_id nvarchar(50)
+)
+GO
+CREATE TABLE tb_t_carrier (
+    id_header_carrier int PRIMARY KEY, m_cus_id nvarchar(50), amt_hpp float, amt_pay float
+)
+GO
+CREATE TABLE tb_t_carrier_detail (
+    id_payment int IDENTITY(1,1) PRIMARY KEY, id_header_carrier int, id_o_h int, payment_carrier float,
+    hostname nvarchar(100), da datetime, rc_id nvarchar(50), m_tr_carrier_id int DEFAULT 0
+)
+GO
+CREATE TABLE tb_t_d_order (
+    id_d_order int IDENTITY(1,1) PRIMARY KEY, id_o_h int, flag_pay_out int, amt_hpp float, amt_pay float, avail int DEFAULT 1,
+    Chooes bit DEFAULT 0
+)
+GO
+-- The delivery lines of the branch's orders, each with its tick box.
+CREATE VIEW v_carrier_payment AS
+SELECT d.Chooes, d.id_d_order, o.id_header, o.o_date, o.route, d.avail, o.reff_no, o.m_cus_id
+FROM tb_t_d_order d JOIN tb_o_h o ON o.id_header = d.id_o_h
+GO
+-- A paid delivery line is no longer available.
+CREATE PROCEDURE update_avail_d_order_car_pay @id_d_order int
+AS
+UPDATE tb_t_d_order SET avail = 0 WHERE id_d_order = @id_d_order
+GO
+-- The payment lines of a payment header with their orders.
+CREATE PROCEDURE get_carrier_history_payment @id_header_carrier int
+AS
+SELECT p.id_payment, p.id_header_carrier AS id_header, p.da AS payment_dt, p.m_tr_carrier_id AS m_out_id, o.o_date AS date_out,
+    o.tr_total AS tot_order, o.tax, o.payment, p.payment_carrier AS o_payment_rem, o.o_payment_rem AS avail
+FROM tb_t_carrier_detail p JOIN tb_o_h o ON o.id_header = p.id_o_h
+WHERE p.id_header_carrier = @id_header_carrier
+GO

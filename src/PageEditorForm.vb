@@ -129,12 +129,12 @@ Public Class PageEditorForm
             End If
         Next
         MsgBox("Payment out has successfuly save", MsgBoxStyle.Information)
-        AppSettings.FormMode = ""
         Close()
         'Autoprint To Purchasing And Finance For Pay Trucking
         If AppSettings.FormMode = "autoprint" Then
             My.Forms.CarrierPaymentForm.PrintPayment()
         End If
+        AppSettings.FormMode = ""
     End Sub
     Private Sub DetailGrid_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles DetailGrid.KeyDown
         If e.KeyCode = Keys.Delete Then

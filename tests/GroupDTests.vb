@@ -159,4 +159,84 @@ Public Class GroupDTests
             Assert.False(f.Visible)
         End Using
     End Sub
+
+    ' ---- PageEditorForm: a carrier's payment ----
+
+    Private Sub CarrierSetUp()
+        AppSettings.BranchId = "1"
+        AppSettings.FormMode = ""
+        Run("DELETE FROM tb_o_h; DELETE FROM tb_t_carrier; DELETE FROM tb_t_carrier_detail; DELETE FROM tb_t_d_order; " &
+            "INSERT INTO tb_o_h (id_header, id_header_order, o_date, route, tr_total, tax, payment, o_payment_rem, reff_no, m_cus_id) VALUES " &
+            "(1, 1, '2024-06-01', 'A-B', 500, 0, 200, 300, 1, 'C1'), (2, 2, '2024-06-02', 'B-C', 400, 0, 200, 200, 1, 'C1'), (3, 3, '2024-06-03', 'C-D', 100, 0, 0, 100, 1, 'C2'); " &
+            "INSERT INTO tb_t_carrier (id_header_carrier, m_cus_id) VALUES (10, 'C1'); INSERT INTO tb_t_d_order (id_o_h) VALUES (1), (2)")
+        My.Forms.CarrierPaymentForm.CarrierLookup.EditValue = "C1"
+        My.Forms.CarrierPaymentForm.HeaderIdText.Text = "10"
+    End Sub
+
+    ''' <summary>Types an amount into a row's Received cell and ends the edit, as the user would.</summary>
+    Private Shared Sub Receive(f As PageEditorForm, row As Integer, amount As String)
+        Dim cell = f.PageGrid.Rows(row).Cells("Received")
+        f.PageGrid.CurrentCell = cell
+        cell.Value = amount
+        Raise(f.PageGrid, "OnCellEndEdit", New DataGridViewCellEventArgs(cell.ColumnIndex, row))
+    End Sub
+
+    <Fact>
+    Public Sub PageEditorFormPaysTheChosenOrdersOfACarrier()
+        CarrierSetUp()
+        My.Forms.CarrierPaymentForm.AvailableText.Text = "1000"
+        Using f As New PageEditorForm
+            f.Show()
+            Assert.Equal(2, f.PageGrid.Rows.Count)
+            Assert.Equal("500", f.TotalLabel.Text)
+            ' An amount above the order's remainder is refused; one within it counts.
+            Answer("OK")
+            Receive(f, 1, "300")
+            Assert.Equal("Amount Invalid", f.PageGrid.Rows(1).Cells("Received").Value)
+            Receive(f, 0, "250")
+            Assert.Equal("250", f.SelectedTotalLabel.Text)
+            ' The order's delivery line is ticked for payment; the other's tick is undone, as it has no amount.
+            f.DevGridView.FocusedRowHandle = RowOf(f.DevGridView, "id_header", "1")
+            f.DevGridView.SetRowCellValue(f.DevGridView.FocusedRowHandle, "Chooes", True)
+            f.DevGridView.FocusedRowHandle = RowOf(f.DevGridView, "id_header", "2")
+            f.DevGridView.SetRowCellValue(f.DevGridView.FocusedRowHandle, "Chooes", True)
+            Assert.False(CBool(f.DevGridView.GetRowCellValue(f.DevGridView.FocusedRowHandle, "Chooes")))
+            Answer("OK")
+            f.PayButton.PerformClick()
+        End Using
+        Assert.Equal(250.0, CDbl(Query("SELECT amt_pay FROM tb_t_carrier WHERE id_header_carrier = 10").Rows(0)(0)))
+        Dim line = Query("SELECT id_o_h, payment_carrier FROM tb_t_carrier_detail").Rows
+        Assert.Equal(1, line.Count)
+        Assert.Equal(1, CInt(line(0)("id_o_h")))
+        Assert.Equal(250.0, CDbl(line(0)("payment_carrier")))
+        Dim orders = Query("SELECT id_o_h, flag_pay_out, amt_pay, avail FROM tb_t_d_order ORDER BY id_o_h").Rows
+        Assert.Equal(3, CInt(orders(0)("flag_pay_out")))
+        Assert.Equal(0, CInt(orders(0)("avail")))
+        Assert.Equal(1, CInt(orders(1)("avail")))
+        ' The history lists the payment; Delete removes it.
+        Using f As New PageEditorForm
+            f.Show()
+            f.MainTabs.SelectedTab = f.HistoryTab
+            f.LoadDetailButton.PerformClick()
+            Assert.Equal(1, f.DetailGrid.Rows.Count)
+            Assert.Equal("250", CStr(f.DetailGrid.Rows(0).Cells("payment_carrier").Value))
+            f.DetailGrid.CurrentCell = f.DetailGrid.Rows(0).Cells("id_payment")
+            Answer("Yes") : Answer("OK")
+            Raise(f.DetailGrid, "OnKeyDown", New KeyEventArgs(Keys.Delete))
+            Assert.Equal(0, Query("SELECT id_payment FROM tb_t_carrier_detail").Rows.Count)
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub PageEditorFormRefusesAPaymentAboveTheFundsAvailable()
+        CarrierSetUp()
+        My.Forms.CarrierPaymentForm.AvailableText.Text = "100"
+        Using f As New PageEditorForm
+            f.Show()
+            Receive(f, 0, "250")
+            Answer("OK")
+            f.PayButton.PerformClick()
+            Assert.Equal(0, Query("SELECT id_payment FROM tb_t_carrier_detail").Rows.Count)
+        End Using
+    End Sub
 End Class
