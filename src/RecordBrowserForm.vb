@@ -94,13 +94,13 @@ Public Class RecordBrowserForm
         ' The grid is rebound on every reload. Column settings below are applied again each time
         ' because the columns come from the new binding.
         _grid.DataSource = dsFilter.Tables(0).DefaultView
-        ' Columns are made read-only only when rows came back, and fcrowposition stays editable.
+        ' Columns are made read-only only when rows came back, and the fcshow tick stays editable.
         ' With zero rows the columns keep the grid's default edit settings.
         If dsFilter.Tables(0).Rows.Count > 0 Then
             For i = 0 To _gridView.Columns.Count - 1
                 _gridView.Columns(i).OptionsColumn.AllowEdit = False
             Next
-            _gridView.Columns("fcrowposition").OptionsColumn.AllowEdit = True
+            _gridView.Columns("fcshow").OptionsColumn.AllowEdit = True
         End If
         ' Each field named from here on must be in the result set of every query branch, because
         ' the lines below look the columns up by name.
