@@ -250,3 +250,74 @@ SELECT p.id_payment, p.id_header_carrier AS id_header, p.da AS payment_dt, p.m_t
 FROM tb_t_carrier_detail p JOIN tb_o_h o ON o.id_header = p.id_o_h
 WHERE p.id_header_carrier = @id_header_carrier
 GO
+
+-- ProductEntryForm: the customers (MsBarang), listed through ViewBarang, with the provinces,
+-- cities and street kinds their address picks from, and the sales and purchases that keep a
+-- customer from being deleted. The list's Status is the status the screen saves (@JenisStatus);
+-- its Kolom columns are the extra fields the import fills.
+CREATE TABLE MsBarang (
+    Id int IDENTITY(1,1) PRIMARY KEY,
+    Flag int, UserName nvarchar(50), Kode nvarchar(50), IdJenis int, Nama nvarchar(100), Keterangan nvarchar(200),
+    Grup nvarchar(100), SubKode nvarchar(50), Kota nvarchar(100), JenisJalan nvarchar(100), NPWP nvarchar(50),
+    Kontak nvarchar(100), TglMulai datetime, TglAkhir datetime, Status nvarchar(50), NoRegistrasi nvarchar(50),
+    Catatan nvarchar(200), Sumber nvarchar(20), NamaDepan nvarchar(100), NamaBelakang nvarchar(100),
+    JenisStatus nvarchar(50), Urutan int, IsDeleted bit, IdCabang int, TglTrans datetime DEFAULT GETDATE(),
+    Ekstra1 nvarchar(100), Ekstra2 nvarchar(100), Ekstra3 nvarchar(100), Ekstra4 nvarchar(100), Ekstra5 nvarchar(100),
+    Ekstra6 nvarchar(100), Ekstra7 nvarchar(100), Ekstra8 nvarchar(100), Ekstra9 nvarchar(100), Ekstra10 nvarchar(100),
+    Ekstra11 nvarchar(100), Ekstra12 nvarchar(100)
+)
+GO
+CREATE VIEW ViewBarang AS
+SELECT Id, Kode, Nama, Keterangan, Grup, SubKode, Kota, JenisJalan, NPWP, Kontak, NamaDepan, NamaBelakang,
+    JenisStatus AS Status, NoRegistrasi, Catatan, TglAkhir AS [Tgl Selesai], UserName AS IdUser, Flag AS StaRecord,
+    IdJenis, TglTrans, IdCabang, Ekstra1 AS Kolom1, Ekstra2 AS Kolom2, Ekstra3 AS Kolom3, Ekstra4 AS Kolom4,
+    Ekstra5 AS Kolom5, Ekstra6 AS Kolom6, Ekstra7 AS Kolom7, Ekstra8 AS Kolom8, Ekstra9 AS Kolom9, Ekstra10 AS Kolom10,
+    Ekstra11 AS Kolom11, Ekstra12 AS Kolom12, TglMulai AS Kolom13, Sumber AS Kolom14, Urutan AS Kolom15,
+    IsDeleted AS Kolom16, Status AS Kolom17, UserName AS Kolom18, Flag AS Kolom19, IdJenis AS Kolom20, TglAkhir AS Kolom21
+FROM MsBarang
+GO
+CREATE PROCEDURE spInsertBarang
+    @Flag int, @UserName nvarchar(50), @Kode nvarchar(50), @IdJenis int, @Nama nvarchar(100), @Keterangan nvarchar(200),
+    @Grup nvarchar(100), @SubKode nvarchar(50), @Kota nvarchar(100), @JenisJalan nvarchar(100), @Ekstra1 nvarchar(100),
+    @NPWP nvarchar(50), @Ekstra2 nvarchar(100), @Kontak nvarchar(100), @TglMulai datetime, @TglAkhir datetime,
+    @Status nvarchar(50), @NoRegistrasi nvarchar(50), @Ekstra3 nvarchar(100), @Ekstra4 nvarchar(100), @Ekstra5 nvarchar(100),
+    @Ekstra6 nvarchar(100), @Ekstra7 nvarchar(100), @Ekstra8 nvarchar(100), @Ekstra9 nvarchar(100), @Catatan nvarchar(200),
+    @Ekstra10 nvarchar(100), @Ekstra11 nvarchar(100), @Ekstra12 nvarchar(100), @Sumber nvarchar(20), @NamaDepan nvarchar(100),
+    @NamaBelakang nvarchar(100), @JenisStatus nvarchar(50), @Urutan int, @IsDeleted bit = 0, @BranchId int
+AS
+INSERT INTO MsBarang (Flag, UserName, Kode, IdJenis, Nama, Keterangan, Grup, SubKode, Kota, JenisJalan, NPWP, Kontak, TglMulai,
+    TglAkhir, Status, NoRegistrasi, Catatan, Sumber, NamaDepan, NamaBelakang, JenisStatus, Urutan, IsDeleted, IdCabang,
+    Ekstra1, Ekstra2, Ekstra3, Ekstra4, Ekstra5, Ekstra6, Ekstra7, Ekstra8, Ekstra9, Ekstra10, Ekstra11, Ekstra12)
+VALUES (@Flag, @UserName, @Kode, @IdJenis, @Nama, @Keterangan, @Grup, @SubKode, @Kota, @JenisJalan, @NPWP, @Kontak, @TglMulai,
+    @TglAkhir, @Status, @NoRegistrasi, @Catatan, @Sumber, @NamaDepan, @NamaBelakang, @JenisStatus, @Urutan, @IsDeleted, @BranchId,
+    @Ekstra1, @Ekstra2, @Ekstra3, @Ekstra4, @Ekstra5, @Ekstra6, @Ekstra7, @Ekstra8, @Ekstra9, @Ekstra10, @Ekstra11, @Ekstra12)
+GO
+CREATE PROCEDURE spUpdateBarang
+    @Flag int, @UserName nvarchar(50), @Kode nvarchar(50), @IdJenis int, @Nama nvarchar(100), @Keterangan nvarchar(200),
+    @Grup nvarchar(100), @SubKode nvarchar(50), @Kota nvarchar(100), @JenisJalan nvarchar(100), @Ekstra1 nvarchar(100),
+    @NPWP nvarchar(50), @Ekstra2 nvarchar(100), @Kontak nvarchar(100), @TglMulai datetime, @TglAkhir datetime,
+    @Status nvarchar(50), @NoRegistrasi nvarchar(50), @Ekstra3 nvarchar(100), @Ekstra4 nvarchar(100), @Ekstra5 nvarchar(100),
+    @Ekstra6 nvarchar(100), @Ekstra7 nvarchar(100), @Ekstra8 nvarchar(100), @Ekstra9 nvarchar(100), @Catatan nvarchar(200),
+    @Ekstra10 nvarchar(100), @Ekstra11 nvarchar(100), @Ekstra12 nvarchar(100), @Sumber nvarchar(20), @NamaDepan nvarchar(100),
+    @NamaBelakang nvarchar(100), @JenisStatus nvarchar(50), @Urutan int, @BranchId int, @IsDeleted bit = 0, @Id int
+AS
+UPDATE MsBarang SET Flag = @Flag, UserName = @UserName, Kode = @Kode, IdJenis = @IdJenis, Nama = @Nama, Keterangan = @Keterangan,
+    Grup = @Grup, SubKode = @SubKode, Kota = @Kota, JenisJalan = @JenisJalan, NPWP = @NPWP, Kontak = @Kontak, TglMulai = @TglMulai,
+    TglAkhir = @TglAkhir, Status = @Status, NoRegistrasi = @NoRegistrasi, Catatan = @Catatan, Sumber = @Sumber,
+    NamaDepan = @NamaDepan, NamaBelakang = @NamaBelakang, JenisStatus = @JenisStatus, Urutan = @Urutan, IsDeleted = @IsDeleted,
+    IdCabang = @BranchId, Ekstra1 = @Ekstra1, Ekstra2 = @Ekstra2, Ekstra3 = @Ekstra3, Ekstra4 = @Ekstra4, Ekstra5 = @Ekstra5,
+    Ekstra6 = @Ekstra6, Ekstra7 = @Ekstra7, Ekstra8 = @Ekstra8, Ekstra9 = @Ekstra9, Ekstra10 = @Ekstra10, Ekstra11 = @Ekstra11,
+    Ekstra12 = @Ekstra12
+WHERE Id = @Id
+GO
+CREATE TABLE ListProvinsi (ProvID int, Prov nvarchar(100))
+GO
+-- A city and a street kind name their province (IdProv) as the province list shows it.
+CREATE TABLE ListKota (Kota nvarchar(100), IdProv nvarchar(100))
+GO
+CREATE TABLE listjenisjalan (jalan nvarchar(100), jalankeKota nvarchar(100), IdProv nvarchar(100))
+GO
+CREATE TABLE TrJual (Id int IDENTITY(1,1) PRIMARY KEY, IdBarang int, StaRecord int)
+GO
+CREATE TABLE TrBeli (Id int IDENTITY(1,1) PRIMARY KEY, IdBarang int)
+GO

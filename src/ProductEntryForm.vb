@@ -699,7 +699,7 @@ Partial Public Class ProductEntryForm
     Private Sub ImportMenuItem_Click(sender As Object, e As EventArgs)
         MsgBox("Fitur ini digunakan untuk mengeksport maksimal 10.000 data", MsgBoxStyle.Information)
         If MsgBox("Lanjutkan membuat report?", MsgBoxStyle.YesNo) = MsgBoxResult.Yes Then
-            Me.ImportDialog.Filter = "CSV files (*.csv)|*.csv"
+            Me.ImportDialog.Filter = "Excel Files|*.xlsx"
             ' FileName is reset so the designer default "OpenFileDialog1" is not offered. The file
             ' is read in ImportDialog_FileOk.
             Me.ImportDialog.FileName = ""
@@ -719,7 +719,7 @@ Partial Public Class ProductEntryForm
 
         Dim baris As Integer = 0
         Dim baris2 As Integer = 0
-        For j As Integer = 1 To ds.Tables(0).Rows.Count - 1
+        For j As Integer = 0 To ds.Tables(0).Rows.Count - 1
             For k As Integer = 0 To ds.Tables(0).Columns.Count - 1
                 ' Empty cells arrive as DBNull. They are replaced by "" so the date checks below
                 ' can compare with "".
