@@ -5,7 +5,7 @@ Imports Microsoft.VisualBasic.CompilerServices
 ' and text joins with Visual Basic's own rules, late-bound member access, file output, and one-step
 ' accessors of controls, grids, tables and rows. Arguments whose type varies between callers (a
 ' DataTable or a grid, a Windows Forms control or an editor) are taken As Object and reached late-bound.
-Friend Module Helpers
+Partial Friend Module Helpers
 
 #Region "Conversions"
 
@@ -479,7 +479,7 @@ Friend Module Helpers
     End Function
 
     Public Function CombineValues(left As Object, right As Object) As Object
-        Return Operators.OrObject(left, right)
+        Return Operators.AndObject(left, right)
     End Function
 
     Public Function AddValues(left As Object, right As Object) As Object
@@ -695,7 +695,11 @@ Friend Module Helpers
         Return Strings.Left(text, length)
     End Function
 
-    ' Mid: the rest of the text from a one-based position.
+    ' Mid: the rest of the text from a one-based position (Substring counts from zero).
+    Public Function Substring(text As String, start As Integer, length As Integer) As String
+        Return text.Substring(start, length)
+    End Function
+
     Public Function SubstringFrom(text As String, start As Integer) As String
         Return Strings.Mid(text, start)
     End Function
@@ -752,9 +756,8 @@ Friend Module Helpers
         Return Strings.Format(value, style)
     End Function
 
-    ' Adds the condition after the value, as the SQL the callers build expects: "<value> <condition>".
-    Public Function FormatFilter(value As Object, condition As String) As String
-        Return Conversions.ToString(value) & " " & condition
+    Public Function FormatFilter(value As Object, style As String) As String
+        Return Strings.Format(value, style)
     End Function
 
 #End Region
@@ -1023,6 +1026,10 @@ Friend Module Helpers
         Return items(index)
     End Function
 
+    Public Function GridRow(items As Object, index As Integer) As Object
+        Return items(index)
+    End Function
+
     Public Function RowAt(items As Object, index As Integer) As Object
         Return items(index)
     End Function
@@ -1124,6 +1131,11 @@ Friend Module Helpers
         Return container.Controls(name)
     End Function
 
+    ' A Crystal report's parameter field by its name (or index).
+    Public Function GetParameterField(fields As Object, key As Object) As Object
+        Return fields(key)
+    End Function
+
     Public Sub SetRowFieldValue(row As DataRow, name As String, value As Object)
         row(name) = value
     End Sub
@@ -1146,6 +1158,10 @@ Friend Module Helpers
     End Function
 
     Public Function CountRows(items As Object) As Integer
+        Return CountOf(items)
+    End Function
+
+    Public Function RowCount(items As Object) As Integer
         Return CountOf(items)
     End Function
 
@@ -1205,6 +1221,22 @@ Friend Module Helpers
     Public Function GetDataColumns(table As DataTable) As DataColumnCollection
         Return table.Columns
     End Function
+
+    Public Function CreateColumn(columnName As String, dataType As Type, expression As String, mapping As MappingType) As DataColumn
+        Return New DataColumn(columnName, dataType, expression, mapping)
+    End Function
+
+    Public Sub SetMaxLength(column As DataColumn, maxLength As Integer)
+        column.MaxLength = maxLength
+    End Sub
+
+    Public Function GetEnumerator(items As IEnumerable) As IEnumerator
+        Return items.GetEnumerator()
+    End Function
+
+    Public Sub ClearCollection(items As Object)
+        items.Clear()
+    End Sub
 
     Public Function ComputeTableExpression(table As DataTable, expression As String, filter As String) As Object
         Return table.Compute(expression, filter)
@@ -1318,6 +1350,10 @@ Friend Module Helpers
         Return cell.Value
     End Function
 
+    Public Sub SetCellValue(cell As DataGridViewCell, value As Object)
+        cell.Value = value
+    End Sub
+
     Public Sub SetCellSelected(cell As DataGridViewCell, selected As Boolean)
         cell.Selected = selected
     End Sub
@@ -1360,6 +1396,10 @@ Friend Module Helpers
 
     ' Clears the rows of a grid, a table or a list.
     Public Sub ClearRows(items As Object)
+        items.Clear()
+    End Sub
+
+    Public Sub ClearGridRows(items As Object)
         items.Clear()
     End Sub
 
@@ -1496,6 +1536,10 @@ Friend Module Helpers
         view.SetRowCellValue(rowHandle, fieldName, value)
     End Sub
 
+    Public Function GetCellValue(view As Object, rowHandle As Integer, fieldName As String) As Object
+        Return view.GetRowCellValue(rowHandle, fieldName)
+    End Function
+
     Public Function GetFocusedRowCellValue(view As Object, fieldName As String) As Object
         Return view.GetFocusedRowCellValue(fieldName)
     End Function
@@ -1563,7 +1607,7 @@ Friend Module Helpers
     End Function
 
     Public Function GetViewItems(view As Object) As Object
-        Return view.Items
+        Return view.Columns
     End Function
 
     Public Function GetGridViewOptions(view As Object) As Object
@@ -1778,6 +1822,10 @@ Friend Module Helpers
         Return items.Current
     End Function
 
+    Public Function MoveNext(items As IEnumerator) As Boolean
+        Return items.MoveNext()
+    End Function
+
     Public Function MoveNextItem(items As IEnumerator) As Boolean
         Return items.MoveNext()
     End Function
@@ -1897,6 +1945,10 @@ Friend Module Helpers
     Public Sub SetTextBoxReadOnly(control As Object, value As Boolean)
         control.ReadOnly = value
     End Sub
+
+    Public Function IsChecked(control As Object) As Boolean
+        Return control.Checked
+    End Function
 
     Public Sub SetCheckedState(control As Object, value As Boolean)
         control.Checked = value
@@ -2091,6 +2143,10 @@ Friend Module Helpers
     End Sub
 
     Public Sub CloseParentForm(form As Form)
+        form.Close()
+    End Sub
+
+    Public Sub CloseWindow(form As Form)
         form.Close()
     End Sub
 
