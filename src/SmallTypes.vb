@@ -118,32 +118,3 @@ Friend Class ReportDataSet
     End Sub
 
 End Class
-
-' The row type of TypedDataSet's ChallanDataTable and the event data of its RowChanged event, which
-' TypedDataSet.11.Designer.vb names and does not declare.
-Partial Public Class TypedDataSet
-
-    Partial Public Class ChallanRow
-        Inherits DataRow
-
-        Friend Sub New(rb As DataRowBuilder)
-            MyBase.New(rb)
-        End Sub
-
-    End Class
-
-    Public Class ChallanRowChangeEvent
-        Inherits EventArgs
-
-        Public Sub New(row As ChallanRow, action As DataRowAction)
-            Me.Row = row
-            Me.Action = action
-        End Sub
-
-        Public ReadOnly Property Row As ChallanRow
-
-        Public ReadOnly Property Action As DataRowAction
-
-    End Class
-
-End Class
