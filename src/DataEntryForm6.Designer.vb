@@ -11,7 +11,7 @@ Partial Class DataEntryForm6
         Me.CopyMenuItem = New System.Windows.Forms.ToolStripMenuItem()
         Me.ValueLabel = New System.Windows.Forms.Label()
         Me.RemarkBox = New System.Windows.Forms.TextBox()
-        Me.FilterLookUp = New DevExpress.XtraEditors.SearchLookUpEdit()
+        Me.FilterLookUp = New DevExpress.XtraEditors.LookUpEdit()
         Me.FilterLabel = New System.Windows.Forms.Label()
         Me.FilterCombo = New System.Windows.Forms.ComboBox()
         Me.ItemLabel = New System.Windows.Forms.Label()
@@ -57,8 +57,8 @@ Partial Class DataEntryForm6
         Me.CustomerLabel = New System.Windows.Forms.Label()
         Me.UpdatedLabel = New System.Windows.Forms.Label()
         Me.OwnerBox = New System.Windows.Forms.TextBox()
-        Me.ItemLookUp = New DevExpress.XtraEditors.SearchLookUpEdit()
-        Me._customerLookUp = New DevExpress.XtraEditors.SearchLookUpEdit()
+        Me.ItemLookUp = New DevExpress.XtraEditors.LookUpEdit()
+        Me._customerLookUp = New DevExpress.XtraEditors.LookUpEdit()
         Me.DateLabel = New System.Windows.Forms.Label()
         Me.StatusLabel = New System.Windows.Forms.Label()
         Me.StatusCombo = New System.Windows.Forms.ComboBox()
@@ -1167,7 +1167,7 @@ Partial Class DataEntryForm6
         AddHandler Me.ItemLookUp.KeyPress, AddressOf OnCodeKeyPress
         AddHandler Me.ItemLookUp.KeyDown, AddressOf OnLookUpKeyDown
         AddHandler Me.ItemLookUp.Enter, AddressOf RefreshSearchLookUp
-        AddHandler Me.ItemLookUp.Validating, AddressOf OnItemValidating
+        AddHandler Me.ItemLookUp.Validating, AddressOf OnBlankEvent
         AddHandler Me._customerLookUp.KeyPress, AddressOf OnCodeKeyPress
         AddHandler Me._customerLookUp.KeyDown, AddressOf OnLookUpKeyDown
         AddHandler Me._customerLookUp.Enter, AddressOf RefreshSearchLookUp
@@ -1211,21 +1211,23 @@ Partial Class DataEntryForm6
         AddHandler Me.PriceEdit.Enter, AddressOf OnNotesEnter
         AddHandler Me.NoteEdit.Leave, AddressOf OnDiscountLeave
         AddHandler Me.DetailView.Click, AddressOf OnLoadDetails
-        AddHandler Me.DetailView.DoubleClick, AddressOf OnDetailDoubleClick
-        AddHandler Me.DetailView.KeyDown, AddressOf OnDetailKeyDown
-        AddHandler Me.DetailView.KeyUp, AddressOf OnDetailKeyUp
+        AddHandler Me.DetailView.DoubleClick, AddressOf OnLoadDetails
+        AddHandler Me.DetailView.KeyDown, AddressOf OnLoadDetails
+        AddHandler Me.DetailView.KeyUp, AddressOf OnLoadDetails
         AddHandler Me.ApplyButton.Click, AddressOf CheckLineItems
         AddHandler Me.ResetButton.Click, AddressOf OnRefreshItems
         AddHandler Me._editButton.Click, AddressOf OnRefreshClick
         AddHandler Me.ClearButton.Click, AddressOf ConfirmAndPost
-        AddHandler Me.FromDatePicker.Validating, AddressOf OnDateValidating
-        AddHandler Me.FromDatePicker2.Validating, AddressOf OnDateValidating
-        AddHandler Me.RefreshButton.Click, AddressOf OnReloadClick
-        AddHandler Me.ResultCopyMenuItem.Click, AddressOf CopyResults
+        AddHandler Me.FromDatePicker.Validating, AddressOf RefreshAndClear
+        AddHandler Me.FromDatePicker2.Validating, AddressOf RefreshAndClear
+        AddHandler Me.RefreshButton.Click, AddressOf RefreshAndClear
+        AddHandler Me.ResultCopyMenuItem.Click, AddressOf ShowGridFormat
         AddHandler Me.NoteBox.KeyPress, AddressOf OnCodeKeyPress
         AddHandler Me.SearchEdit.Leave, AddressOf OnQuantityLeave
         AddHandler Me.FilterBox.KeyPress, AddressOf OnDecimalKeyPress
         AddHandler Me.FilterBox.Validating, AddressOf OnClosingRecalc
+        AddHandler Me.Load, AddressOf OnFormLoad
+        AddHandler Me.FormClosing, AddressOf OnFormClosing
         Me.ResumeLayout(False)
         Me.PerformLayout()
 

@@ -124,6 +124,8 @@ Partial Public Class DataEntryForm6
     Friend SearchCaptionLabel As Label
     Friend FilterBox As TextBox
     Friend FilterCaptionLabel As Label
+    Friend TotalLabel, CustomerLabel As Label
+    Friend ColumnLookup, ColumnNote As DevExpress.XtraGrid.Columns.GridColumn
 
     ''' <summary>
     ''' Every control field below stays Nothing until InitializeComponent has run, so nothing may
