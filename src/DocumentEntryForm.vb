@@ -262,8 +262,7 @@ Public Class DocumentEntryForm
             DT1.Rows(DT1.Rows.Count - 1).Item("Cole3") = detailData.Tables(0).Rows(a).Item("Cole3")
             DT1.Rows(DT1.Rows.Count - 1).Item("Colz4") = detailData.Tables(0).Rows(a).Item("Colz4")
             DT1.Rows(DT1.Rows.Count - 1).Item("Colg1") = detailData.Tables(0).Rows(a).Item("Colg1")
-            ' Colv1 is filled from the source Colv4.
-            DT1.Rows(DT1.Rows.Count - 1).Item("Colv1") = detailData.Tables(0).Rows(a).Item("Colv4")
+            DT1.Rows(DT1.Rows.Count - 1).Item("Colv1") = detailData.Tables(0).Rows(a).Item("Colv1")
             DT1.Rows(DT1.Rows.Count - 1).Item("Coly4") = detailData.Tables(0).Rows(a).Item("Coly4")
             DT1.Rows(DT1.Rows.Count - 1).Item("Colx4") = detailData.Tables(0).Rows(a).Item("Colx4")
             DT1.Rows(DT1.Rows.Count - 1).Item("Colj1") = detailData.Tables(0).Rows(a).Item("Colj1")
@@ -402,10 +401,9 @@ Public Class DocumentEntryForm
     End Sub
 
     ''' <summary>
-    ''' Sums only rows with Colu3 above 0: Ltot1 over Cole3, Ltot3 over Coly2, Ltot4 over Colv1.
-    ''' Ltot2 is assigned, not added, so it holds Coly4 of the last qualifying row. For example,
-    ''' Coly4 10 and then 20 gives 20. With no qualifying row all four stay 0. SaveDocument calls
-    ''' this first so the header gets current values.
+    ''' Sums only rows with Colu3 above 0: Ltot1 over Cole3, Ltot2 over Coly4, Ltot3 over Coly2,
+    ''' Ltot4 over Colv1. With no qualifying row all four stay 0. SaveDocument calls this first so
+    ''' the header gets current values.
     ''' </summary>
     Public Sub ComputeTotals()
         Ltot1 = 0
@@ -416,7 +414,7 @@ Public Class DocumentEntryForm
         For i As Integer = 0 To Dgb_View.RowCount - 1
             If Val(Dgb_View.GetRowCellValue(i, "Colu3")) > 0 Then
                 Ltot1 += Val(Dgb_View.GetRowCellValue(i, "Cole3"))
-                Ltot2 = Val(Dgb_View.GetRowCellValue(i, "Coly4"))
+                Ltot2 += Val(Dgb_View.GetRowCellValue(i, "Coly4"))
                 Ltot3 += Val(Dgb_View.GetRowCellValue(i, "Coly2"))
                 Ltot4 += Val(Dgb_View.GetRowCellValue(i, "Colv1"))
             End If
@@ -442,7 +440,7 @@ Public Class DocumentEntryForm
         BC.bylz("@ah9", SqlColumnType.float, Val(PaymentBalanceTextBox.Text), ParamDirection.Input, True)
         BC.bylz("@ah10", SqlColumnType.float, Val(ExpensePaidTextBox.Text), ParamDirection.Input, True)
         BC.bylz("@ah11", SqlColumnType.float, Val(ExpenseBalanceTextBox.Text), ParamDirection.Input, True)
-        BC.bylz("@ad36", SqlColumnType.float, Ltot1, ParamDirection.Input, True)
+        BC.bylz("@ah12", SqlColumnType.float, Ltot1, ParamDirection.Input, True)
         BC.bylz("@ah13", SqlColumnType.varchar, "", ParamDirection.Input, True)
         BC.bylz("@ah14", SqlColumnType.float, Ltot2, ParamDirection.Input, True)
         BC.bylz("@ah15", SqlColumnType.float, Ltot3, ParamDirection.Input, True)
