@@ -14,8 +14,6 @@ Partial Public Class DataEntryForm7
 
     Dim _focusedCellValue As Object
 
-    Friend CaptionGridView As GridView
-
 #Region "Customer /ItemMaster"
     ''' <summary>
     ''' Looks inside the popup for a SearchEditLookUpPopup, then for its LayoutControl, and returns
@@ -99,7 +97,7 @@ Partial Public Class DataEntryForm7
         If e.KeyCode = Keys.F2 Then
             ' The field name is offered as the default. Cancelling InputBox returns an empty
             ' string, which then becomes the caption.
-            CaptionGridView.FocusedColumn.Caption = InputBox("Enter the column caption", "Column Caption", CaptionGridView.FocusedColumn.FieldName, -1, -1)
+            MainGridView.FocusedColumn.Caption = InputBox("Enter the column caption", "Column Caption", MainGridView.FocusedColumn.FieldName, -1, -1)
         End If
     End Sub
 #End Region
@@ -391,4 +389,12 @@ Partial Public Class DataEntryForm7
         RegionLookup.EditValue = _dataAccess.ExecuteScalar(_commandText)
     End Sub
 
+    ''' <summary>
+    ''' The detail grid's field names.
+    ''' </summary>
+    Private NotInheritable Class Field
+        Public Const ItemCode = "ItemCode", ItemGroupCode = "ItemGroupCode", Amount = "Amount", TotalAmount = "TotalAmount", Quantity = "Quantity"
+        Public Const SortPCS = "SortPCS", SortNOs = "SortNOs", SortDone = "SortDone", Stock = "Stock", Rattasan = "Rattasan", Plane = "Plane"
+        Public Const AdjustmentNo = "AdjustmentNo", ReceiptNo = "ReceiptNo", DEMNO = "DEMNO", OrderNo = "OrderNo", Supplier = "Supplier", SupplierName = "SupplierName"
+    End Class
 End Class

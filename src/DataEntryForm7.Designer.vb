@@ -1853,6 +1853,8 @@ Partial Class DataEntryForm7
         AddHandler Me.ThirdActionButton.Click, AddressOf Me.OpenThirdTab
         AddHandler Me.ItemSevenTextBox.KeyPress, AddressOf Me.OnNumericKeyPress
         AddHandler Me.ItemSevenTextBox.Validating, AddressOf Me.OnFormClosing
+        AddHandler Me.Load, AddressOf Me.LoadLookupData
+        AddHandler Me.Load, AddressOf Me.LoadGridFromSource
         Me.ResumeLayout(False)
         Me.PerformLayout()
 

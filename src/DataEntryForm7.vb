@@ -77,7 +77,7 @@ Partial Public Class DataEntryForm7
     Friend ExportMenuItem As System.Windows.Forms.ToolStripMenuItem
     Friend PrintMenuItem As System.Windows.Forms.ToolStripMenuItem
     Friend SelectAllMenuItem As System.Windows.Forms.ToolStripMenuItem
-    Friend ExtraMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend CloseMenuItem As System.Windows.Forms.ToolStripMenuItem
     Friend ResetMenuItem As System.Windows.Forms.ToolStripMenuItem
     Friend TreeContextMenu As System.Windows.Forms.ContextMenuStrip
     Friend ExpandMenuItem As System.Windows.Forms.ToolStripMenuItem
@@ -87,7 +87,7 @@ Partial Public Class DataEntryForm7
     Friend DetailGrid As DevExpress.XtraGrid.GridControl
     Friend DetailGridView As DevExpress.XtraGrid.Views.Grid.GridView
     Friend DetailColumnId As DevExpress.XtraGrid.Columns.GridColumn
-    Friend DetailColumnItem As DevExpress.XtraGrid.Columns.GridColumn
+    Friend DetailColumnName As DevExpress.XtraGrid.Columns.GridColumn
     Friend DetailColumnAmount As DevExpress.XtraGrid.Columns.GridColumn
     Friend DetailLookUpRepository As DevExpress.XtraEditors.Repository.RepositoryItemSearchLookUpEdit
     Friend LookupGridView As DevExpress.XtraGrid.Views.Grid.GridView
