@@ -1458,6 +1458,7 @@ Partial Class EntryForm3
         AddHandler Me._detailExportMenuItem.Click, AddressOf Me.ClearAllRows
         AddHandler Me._commentBox.DoubleClick, AddressOf Me.CloseClick
         AddHandler Me._commentBox.KeyDown, AddressOf Me.HandleRefreshKey
+        AddHandler Me.Load, AddressOf Me.HandleFormLoad
         Me.ResumeLayout(False)
         Me.PerformLayout()
 

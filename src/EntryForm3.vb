@@ -130,6 +130,10 @@ Partial Public Class EntryForm3
     Friend _summarySecondLabel As System.Windows.Forms.Label
     Friend _summaryBox As System.Windows.Forms.TextBox
     Friend _summaryThirdLabel As System.Windows.Forms.Label
+    Friend _colonLabel, _shippedByLabel, _invoiceRemarkLabel, _requestRequiredLabel, _firmRequiredLabel As System.Windows.Forms.Label
+    Friend _commentBox, _motiveBox, _baseAmountBox As System.Windows.Forms.TextBox
+    Friend _findButton As System.Windows.Forms.Button
+    Friend _detailExportMenuItem, _detailDeleteMenuItem As System.Windows.Forms.ToolStripMenuItem
     Friend _summaryButton As System.Windows.Forms.Button
     Friend _summaryNoteLabel As System.Windows.Forms.Label
     Friend TxtCode As System.Windows.Forms.TextBox
