@@ -203,3 +203,24 @@ AS
 INSERT INTO tbbukti (aid, ajenis, apath, aext, anama, afile, aket)
 VALUES (@adt1, @adt2, @adt3, @adt4, @adt5, @adt6, @adt7)
 GO
+
+-- EntryEditorForm: the companies it offers and the customer contact persons it keeps (Type holds
+-- the contact's company id).
+CREATE TABLE tbl_Company (
+    cmp_ID int,
+    cmp_Abbr_TH nvarchar(50),
+    cmp_Active varchar(1)
+)
+GO
+CREATE TABLE tbl_Person_Master (
+    p_id int IDENTITY(1,1),
+    Name nvarchar(100),
+    Contact nvarchar(50),
+    Tel nvarchar(30),
+    Fax nvarchar(30),
+    Mobile nvarchar(30),
+    email nvarchar(100),
+    Product nvarchar(100),
+    Type int
+)
+GO

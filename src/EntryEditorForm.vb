@@ -19,17 +19,16 @@ Public Class EntryEditorForm
         ' The same DataSet is reused on every refresh; clearing it first means a reload starts
         ' from no rows.
         dtPayment.Clear()
-        gsStrSQL = "SELECT SLName, SLAddress, SLAddress2, State, PostCode, cmp_Abbr_TH, Tel, Amendsive, SLID FROM dbo.fn_SL(" & AppSettings.cmp & ") ORDER BY SLAddress"
+        gsStrSQL = "SELECT p.p_id AS ID, p.Name, p.Contact, p.Tel, p.Fax, p.Mobile, p.email, p.Product, p.Type, c.cmp_Abbr_TH FROM tbl_Person_Master p LEFT JOIN tbl_Company c ON c.cmp_ID = p.Type ORDER BY p.Name"
         cnTools.bsubDataLoad(gsStrSQL, dtPayment)
         Me._gridMain.DataSource = dtPayment.Tables(0).DefaultView
-        Me.GridView.Columns("SLAddress").Visible = False
-        Me.GridView.Columns("SLAddress2").Visible = False
-        Me.GridView.Columns("State").Visible = False
-        Me.GridView.Columns("PostCode").Visible = False
-        Me.GridView.Columns("Amendsive").Visible = False
+        Me.GridView.Columns("ID").Visible = False
+        Me.GridView.Columns("Fax").Visible = False
+        Me.GridView.Columns("Mobile").Visible = False
+        Me.GridView.Columns("email").Visible = False
+        Me.GridView.Columns("Type").Visible = False
         Me.GridView.Columns("Product").Visible = False
-        Me.GridView.Columns("SLID").Visible = False
-        Me.GridView.Columns("SLName").Caption = "Customer"
+        Me.GridView.Columns("Name").Caption = "Customer"
         Me.GridView.Columns("cmp_Abbr_TH").Caption = "Company"
         Me.GridView.Columns("Tel").Caption = "Tel."
         ' Auto width is turned off first so BestFitColumns widths are kept rather than squeezed to
@@ -52,7 +51,7 @@ Public Class EntryEditorForm
         cnTools.bsubDataLoad(gsStrSQL, dtBranch)
         Me.cmbOwner.DataSource = dtBranch.Tables(0).DefaultView
         Me.cmbOwner.DisplayMember = "cmp_Abbr_TH"
-        Me.cmbOwner.ValueMember = "cmp_Abbr_TH"
+        Me.cmbOwner.ValueMember = "cmp_ID"
         Exit Sub
     End Sub
 
@@ -102,9 +101,8 @@ Public Class EntryEditorForm
 
     Public Sub SaveNewRecord()
         Dim amd As Integer
-        ' SelectedValue here is the cmp_Abbr_TH text, because LoadCategories binds both
-        ' DisplayMember and ValueMember to that column. Or evaluates both sides, which is harmless
-        ' with two property reads.
+        ' SelectedValue here is the cmp_ID that LoadCategories binds as ValueMember. Or evaluates
+        ' both sides, which is harmless with two property reads.
         amd = If(cmbOwner.SelectedIndex = -1 Or Trim(cmbOwner.Text) = "", 0, CInt(cmbOwner.SelectedValue))
         gsStrSQL = "INSERT INTO tbl_Person_Master (Name, Contact, Tel, Fax, Mobile, email, Product, Type) VALUES ('" & SqlText(Trim(Me._txtTitle.Text)) & "','" & SqlText(Trim(Me.cmbSex.Text)) & "','" & SqlText(Trim(Me.txtTeaL.Text)) & "','" & SqlText(Trim(Me.txtFax.Text)) & "','" & SqlText(Trim(Me._txtOwner.Text)) & "','" & SqlText(Trim(Me._txtNote.Text)) & "','" & SqlText(Trim(Me.cmbCntPer.Text)) & "','" & amd & "');"
         cnTools.bsubExecTrans(gsStrSQL)
@@ -333,7 +331,7 @@ Public Class EntryEditorForm
     End Sub
 
     Private Sub btnDelete_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
-        If My.Forms.SessionInfo.CurrentRole.SelectedIndex <> 0 And Not AppSettings.CheckAccessRight("Add new customer contact(customerperson)") Then
+        If My.Forms.SessionInfo.CurrentRole.SelectedIndex <> 0 And Not AppSettings.CheckAccessRight("Delete customer contact(customerperson)") Then
             MsgBox("No right access.[Delete customer contact]", MsgBoxStyle.Information)
             Exit Sub
         End If
