@@ -1818,6 +1818,7 @@ Partial Class EntryForm
         AddHandler Me._contractMenuItem.Click, AddressOf Me.ExecuteUpdate
         AddHandler Me._findButton.Click, AddressOf Me.OpenReportSettings
         AddHandler Me._deliveryDatePicker.KeyPress, AddressOf Me.OnEnterKeyPress
+        AddHandler Me.Load, AddressOf Me.ResetFilters
         Me.ResumeLayout(False)
         Me.PerformLayout()
 

@@ -247,6 +247,20 @@ Partial Public Class EntryForm
     Friend ProjectNoTB As System.Windows.Forms.TextBox
     Friend Label42 As System.Windows.Forms.Label
     Friend GridColumn7 As DevExpress.XtraGrid.Columns.GridColumn
+    Friend _accountLabel, _balanceLabel, _currencyLabel, _currencyLabel2, _dateLabel, _discountCaptionLabel, _findLabel, _inLabel As System.Windows.Forms.Label
+    Friend _monthLabel, _nameCaptionLabel, _periodCaptionLabel, _qtyDiffLabel, _qtyLabel, _rangeLabel, _statusLabel As System.Windows.Forms.Label
+    Friend _applyButton, _clearButton, _exitButton, _findButton, _generateButton As System.Windows.Forms.Button
+    Friend _balanceBox, _codeBox, _discountAmountBox, _notesBox, _statusBox As System.Windows.Forms.TextBox
+    Friend _contractMenuItem, _layoutMenuItem, _qcMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend _deliveryDatePicker, _endDatePicker, _monthPicker, _startDatePicker As System.Windows.Forms.DateTimePicker
+    Friend _detailColumn1, _detailColumn10, _detailColumn11, _detailColumn12, _detailColumn13, _detailColumn14, _detailColumn15, _detailColumn16 As DevExpress.XtraGrid.Columns.GridColumn
+    Friend _detailColumn17, _detailColumn18, _detailColumn19, _detailColumn2, _detailColumn20, _detailColumn21, _detailColumn22, _detailColumn23 As DevExpress.XtraGrid.Columns.GridColumn
+    Friend _detailColumn24, _detailColumn25, _detailColumn26, _detailColumn27, _detailColumn28, _detailColumn29, _detailColumn3, _detailColumn30 As DevExpress.XtraGrid.Columns.GridColumn
+    Friend _detailColumn31, _detailColumn32, _detailColumn33, _detailColumn34, _detailColumn35, _detailColumn4, _detailColumn5, _detailColumn6 As DevExpress.XtraGrid.Columns.GridColumn
+    Friend _detailColumn7, _detailColumn8, _detailColumn9 As DevExpress.XtraGrid.Columns.GridColumn
+    Friend _detailContextMenu, _mainGridContextMenu As System.Windows.Forms.ContextMenuStrip
+    Friend _fromUnitLookUp, _toUnitLookUp As DevExpress.XtraEditors.LookUpEdit
+    Friend _toCombo, _yearCombo As System.Windows.Forms.ComboBox
 
 #End Region
 End Class
