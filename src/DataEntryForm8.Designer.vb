@@ -127,7 +127,7 @@ Partial Public Class DataEntryForm8
     Friend WithEvents DeleteButton As DevExpress.XtraEditors.SimpleButton
     Friend WithEvents _confirmButton As DevExpress.XtraEditors.SimpleButton
     Friend WithEvents _saveButton As DevExpress.XtraEditors.SimpleButton
-    Friend WithEvents CloseButton As DevExpress.XtraEditors.SimpleButton
+    Friend CloseButton As DevExpress.XtraEditors.SimpleButton
     Friend WithEvents _closeButton As DevExpress.XtraEditors.SimpleButton
     Friend WithEvents CountTextBox As System.Windows.Forms.TextBox
     Friend WithEvents _startDateLabel As System.Windows.Forms.Label
@@ -1873,6 +1873,26 @@ Partial Public Class DataEntryForm8
         Me._gridContextMenu.ResumeLayout(False)
         CType(Me.MainGrid, System.ComponentModel.ISupportInitialize).EndInit()
         CType(Me.ItemGridView, System.ComponentModel.ISupportInitialize).EndInit()
+        AddHandler Me.Load, AddressOf Me.InitDateRange
+        AddHandler Me.Load, AddressOf Me.LoadDetailRows
+        AddHandler Me.FormClosing, AddressOf Me.OnFormClosing
+        AddHandler Me.AddButton.Click, AddressOf Me.OnAddClick
+        AddHandler Me.EditButton.Click, AddressOf Me.OnEditClick
+        AddHandler Me._saveButton.Click, AddressOf Me.OnSaveClick
+        AddHandler Me.DeleteButton.Click, AddressOf Me.OnDeleteClick
+        AddHandler Me.CloseButton.Click, AddressOf Me.OnCancelClick
+        AddHandler Me._closeButton.Click, AddressOf Me.OnCloseClick
+        AddHandler Me.SearchButton.Click, AddressOf Me.OnSearchClick
+        AddHandler Me._printMenuItem.Click, AddressOf Me.OnPrintClick
+        AddHandler Me._previewMenuItem.Click, AddressOf Me.OnPreviewClick
+        AddHandler Me._gridExportMenuItem.Click, AddressOf Me.OnExportClick
+        AddHandler Me._gridDetailsMenuItem.Click, AddressOf Me.ShowDetailDialog
+        AddHandler Me._selectAllCheckBox.CheckedChanged, AddressOf Me.OnSelectAllCheckedChanged
+        AddHandler Me.ItemGridView.DoubleClick, AddressOf Me.OnMainGridDoubleClick
+        AddHandler Me.ItemGridView.KeyDown, AddressOf Me.OnMainGridKeyDown
+        AddHandler Me.ItemGridView.KeyUp, AddressOf Me.OnMainGridKeyUp
+        AddHandler Me._detailGridView.KeyDown, AddressOf Me.OnDetailGridKeyDown
+        AddHandler Me._detailGridView.CellValueChanged, AddressOf Me.RecalculateGridTotals
         Me.ResumeLayout(False)
         Me.PerformLayout()
     End Sub

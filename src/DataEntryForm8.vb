@@ -96,6 +96,13 @@ Partial Public Class DataEntryForm8
     Friend _exportMenuItem As System.Windows.Forms.ToolStripMenuItem
     Friend _endDateLabel As System.Windows.Forms.Label
     Friend ActiveCheckBox As System.Windows.Forms.CheckBox
+    Friend AdjustmentTextBox, AmountTextBox, ChargeTextBox, CommissionTextBox, ExtraPriceTextBox, ExtraQuantityTextBox, ExtraTextBox, FilterTextBox As System.Windows.Forms.TextBox
+    Friend FreightTextBox, GoodsAmountTextBox, GrandTotalTextBox, HandlingTextBox, InsuranceTextBox, KindPriceTextBox, KindQuantityTextBox, NoteTextBox As System.Windows.Forms.TextBox
+    Friend OtherFeeTextBox, PaidTextBox, PriceTextBox, RatePercentTextBox, ServiceFeeTextBox, SpecialTaxAmountTextBox, SpecialTaxRateTextBox, SurchargeTextBox As System.Windows.Forms.TextBox
+    Friend VatAmountTextBox, VatRateTextBox As System.Windows.Forms.TextBox
+    Friend BrowseButton, UndoButton As System.Windows.Forms.Button
+    Friend blab, blac, blae, blag, blak, blal, blam, blan, blao, blap, blaq, blaw, blax, blbu, blby, blce, blci As System.Windows.Forms.TextBox
+    Friend blco As DevExpress.XtraEditors.LookUpEdit
 
     ''' <summary>
     ''' InitializeComponent has to stay the first step here; any setup that reads or changes
