@@ -604,4 +604,28 @@ Partial Public Class EntryForm2
         SearchRecords(AppSettings.DefaultFilter, 0)
     End Sub
 
+    ''' <summary>
+    ''' Enter moves on to the next field.
+    ''' </summary>
+    Private Sub HandleEnterClose(ByVal sender As Object, ByVal e As KeyPressEventArgs)
+        If e.KeyChar = ChrW(13) Then SendKeys.Send("{TAB}")
+    End Sub
+
+    ''' <summary>
+    ''' Enter moves on; only digits, one decimal point and backspace are typed.
+    ''' </summary>
+    Private Sub HandleDecimalKeyPress(ByVal sender As Object, ByVal e As KeyPressEventArgs)
+        HandleEnterClose(sender, e)
+        If e.KeyChar = "."c AndAlso Not sender.Text.Contains(".") Then Exit Sub
+        If e.KeyChar <> ChrW(8) AndAlso Not AppSettings.IsNumericKey(Asc(e.KeyChar)) Then e.KeyChar = ChrW(0)
+    End Sub
+
+    ''' <summary>
+    ''' Enter moves on; only digits and backspace are typed.
+    ''' </summary>
+    Private Sub HandleNumericKeyPress(ByVal sender As Object, ByVal e As KeyPressEventArgs)
+        HandleEnterClose(sender, e)
+        If e.KeyChar <> ChrW(8) AndAlso Not AppSettings.IsNumericKey(Asc(e.KeyChar)) Then e.KeyChar = ChrW(0)
+    End Sub
+
 End Class

@@ -1738,11 +1738,7 @@ Partial Class EntryForm2
         Me._panel1.PerformLayout()
         CType(Me.ResultsGrid, System.ComponentModel.ISupportInitialize).EndInit()
         AddHandler Me.EntryDatePicker.KeyPress, AddressOf Me.HandleEnterClose
-        AddHandler Me._textBox1.KeyDown, AddressOf Me.HandleFunctionKeyDown
-        AddHandler Me._textBox1.DoubleClick, AddressOf Me.OnControlEnter
-        AddHandler Me._textBox1.KeyPress, AddressOf Me.HandleKeyPressInput
         AddHandler Me.WeightTextBox.KeyPress, AddressOf Me.HandleDecimalKeyPress
-        AddHandler Me.WeightTextBox.TextChanged, AddressOf Me.OnWeightTextChanged
         AddHandler Me.ResultsGrid.CellClick, AddressOf Me.OnGridCellClick
         AddHandler Me.ResultsGrid.KeyUp, AddressOf Me.OnGridKeyUp
         AddHandler Me.ResultsGrid.CellDoubleClick, AddressOf Me.OnGridCellDoubleClick
@@ -1752,21 +1748,8 @@ Partial Class EntryForm2
         AddHandler Me.FromDatePicker.KeyPress, AddressOf Me.HandleEnterClose
         AddHandler Me.ToDatePicker.Validating, AddressOf Me.OnFormClosing
         AddHandler Me.ToDatePicker.KeyPress, AddressOf Me.HandleEnterClose
-        AddHandler Me._textBox4.KeyPress, AddressOf Me.HandleEnterSave
-        AddHandler Me._textBox5.KeyDown, AddressOf Me.HandleFunctionKeyDown
-        AddHandler Me._textBox5.DoubleClick, AddressOf Me.OnControlEnter
-        AddHandler Me._textBox5.KeyPress, AddressOf Me.HandleKeyPressInput
-        AddHandler Me._textBox6.KeyDown, AddressOf Me.HandleFunctionKeyDown
-        AddHandler Me._textBox6.DoubleClick, AddressOf Me.OnControlEnter
-        AddHandler Me._textBox6.KeyPress, AddressOf Me.HandleKeyPressInput
         AddHandler Me.NameTextBox.KeyPress, AddressOf Me.HandleEnterClose
-        AddHandler Me.DescriptionTextBox.KeyDown, AddressOf Me.HandleFunctionKeyDown
-        AddHandler Me.DescriptionTextBox.DoubleClick, AddressOf Me.OnControlEnter
-        AddHandler Me.DescriptionTextBox.KeyPress, AddressOf Me.HandleKeyPressInput
         AddHandler Me.DescriptionTextBox.KeyPress, AddressOf Me.HandleEnterClose
-        AddHandler Me._textBox9.KeyDown, AddressOf Me.HandleFunctionKeyDown
-        AddHandler Me._textBox9.DoubleClick, AddressOf Me.OnControlEnter
-        AddHandler Me._textBox9.KeyPress, AddressOf Me.HandleKeyPressInput
         AddHandler Me.RemarksTextBox.TextChanged, AddressOf Me.OnFormActivated
         AddHandler Me.RemarksTextBox.KeyPress, AddressOf Me.HandleEnterClose
         AddHandler Me._button1.Click, AddressOf Me.OnRefreshClick
@@ -1788,25 +1771,14 @@ Partial Class EntryForm2
         AddHandler Me.MinValueTextBox.KeyPress, AddressOf Me.HandleEnterClose
         AddHandler Me.MaxValueTextBox.TextChanged, AddressOf Me.OnFormActivated
         AddHandler Me.MaxValueTextBox.KeyPress, AddressOf Me.HandleEnterClose
-        AddHandler Me._textBox17.KeyDown, AddressOf Me.HandleFunctionKeyDown
-        AddHandler Me._textBox17.DoubleClick, AddressOf Me.OnControlEnter
-        AddHandler Me._textBox17.Enter, AddressOf Me.OnFieldValidated
-        AddHandler Me._textBox17.KeyPress, AddressOf Me.HandleKeyPressInput
-        AddHandler Me.DetailGrid.CellEndEdit, AddressOf Me.SumItemAmounts
         AddHandler Me.TaxTextBox.KeyPress, AddressOf Me.HandleDecimalKeyPress
         AddHandler Me.ShippingTextBox.KeyPress, AddressOf Me.HandleDecimalKeyPress
         AddHandler Me.HandlingTextBox.KeyPress, AddressOf Me.HandleDecimalKeyPress
-        AddHandler Me.SummaryGrid.CellEndEdit, AddressOf Me.SumDiscountAmounts
         AddHandler Me.RateTextBox.KeyPress, AddressOf Me.HandleDecimalKeyPress
         AddHandler Me.DiscountRateTextBox.KeyPress, AddressOf Me.HandleDecimalKeyPress
-        AddHandler Me._button8.Click, AddressOf Me.SaveOrder
-        AddHandler Me._button9.Click, AddressOf Me.OnFilterClick
-        AddHandler Me.ItemsGrid.KeyDown, AddressOf Me.OnItemsGridKeyDown
         AddHandler Me.CreditTextBox.KeyPress, AddressOf Me.HandleDecimalKeyPress
         AddHandler Me.NoteTextBox.TextChanged, AddressOf Me.OnFormActivated
-        AddHandler Me._toolStripMenuItem1.Click, AddressOf Me.OnMoveBackClick
-        AddHandler Me._toolStripMenuItem2.Click, AddressOf Me.OnMoveNextClick
-        AddHandler Me._toolStripMenuItem3.Click, AddressOf Me.OnCancelItemClick
+        AddHandler Me.Load, AddressOf Me.OnFormLoad
         Me.ResumeLayout(False)
         Me.PerformLayout()
 

@@ -128,7 +128,7 @@ Partial Public Class EntryForm2
     Friend LookupComboBox As ComboBox
     Friend _label45 As Label
     Friend _label46 As Label
-    Friend _dataGridView1 As DataGridView
+    Friend ItemsGrid As DataGridView
     Friend CreditTextBox As TextBox
     Friend _label47 As Label
     Friend NoteTextBox As TextBox
@@ -143,7 +143,7 @@ Partial Public Class EntryForm2
     Friend _dataGridViewTextBoxColumn12 As DataGridViewTextBoxColumn
     Friend _toolStripMenuItem1 As ToolStripMenuItem
     Friend _toolStripMenuItem2 As ToolStripMenuItem
-    Friend _dataGridView2 As DataGridView
+    Friend ApprovalGrid As DataGridView
     Friend _dataGridViewTextBoxColumn13 As DataGridViewTextBoxColumn
     Friend _dataGridViewTextBoxColumn14 As DataGridViewTextBoxColumn
     Friend _dataGridViewTextBoxColumn15 As DataGridViewTextBoxColumn
@@ -156,6 +156,8 @@ Partial Public Class EntryForm2
     Friend _dataGridViewTextBoxColumn22 As DataGridViewTextBoxColumn
     Friend _dataGridViewTextBoxColumn23 As DataGridViewTextBoxColumn
     Friend _toolStripMenuItem3 As ToolStripMenuItem
+    Friend HistoryGrid, SecurityGrid As DataGridView
+    Friend AddButton, SubmitButton As Button
 
     ''' <summary>
     ''' Every control field above is Nothing until InitializeComponent has run, so it must stay the
@@ -163,6 +165,7 @@ Partial Public Class EntryForm2
     ''' </summary>
     Public Sub New()
         InitializeComponent()
+        AddButton = _button6
     End Sub
 
     ''' <summary>
