@@ -131,3 +131,92 @@ CREATE TABLE AllFULLTABLEDATA (
     DEDUCTION_H float NULL
 )
 GO
+
+-- ReportForm16: the saved snapshot queries of the worksheets and the settings of their columns.
+-- A query (site 'WORKSHEET') holds ",')" where the chosen columns go; the rows under it
+-- (ParentPK) give each result column's caption, alignment, format and total.
+CREATE TABLE FieldList (
+    PK int NOT NULL PRIMARY KEY,
+    FIELD nvarchar(100) NULL,
+    QUERY nvarchar(2000) NULL,
+    ORDERBY nvarchar(200) NULL,
+    site nvarchar(50) NULL,
+    ParentPK int NULL,
+    VISIBLE bit NOT NULL DEFAULT 0,
+    FIELDNAME nvarchar(100) NULL,
+    CAPTION nvarchar(100) NULL,
+    ALIGN nvarchar(10) NOT NULL DEFAULT '',
+    FORMAT nvarchar(50) NOT NULL DEFAULT '',
+    TOTAL nvarchar(1) NOT NULL DEFAULT '',
+    OPERATOR nvarchar(50) NULL
+)
+GO
+
+-- The customs-clearing worksheets (B/E = bill of entry) the snapshot queries read and filter.
+CREATE TABLE WORKSHEET (
+    SERIAL nvarchar(20) NOT NULL PRIMARY KEY,
+    COMPANY int NULL,
+    COMPANYCODE nvarchar(20) NULL,
+    CUSTOMER nvarchar(100) NULL,
+    BILLTO nvarchar(100) NULL,
+    EN_NO nvarchar(50) NULL,
+    TXTYPINVENTRY nvarchar(50) NULL,
+    BETO float NULL,
+    STARTED datetime NULL,
+    AMOUNT float NULL
+)
+GO
+
+-- ReportForm18: the dispatches of customer orders, with the order, the client, the web user who
+-- placed it, the places of its tools and the company.
+CREATE TABLE Zentaza_Salidas (
+    Ref_DocumentoSalida int NOT NULL PRIMARY KEY,
+    Ref_GuiaSalida int NULL,
+    AuxPedido int NULL,
+    Id_Empresa int NULL,
+    Ref_FechaSalida datetime NULL
+)
+GO
+
+CREATE TABLE Empresas_Clientes (
+    Coddelcliente int NOT NULL,
+    Id_Empresa int NOT NULL,
+    RazonSocial nvarchar(100) NULL
+)
+GO
+
+CREATE TABLE Zentaza_Pedidos (
+    Id_Pedidos int NOT NULL PRIMARY KEY,
+    Id_Empresa2 int NULL,
+    Usuario int NULL,
+    herramientasid int NULL,
+    Hoja_Ruta nvarchar(20) NULL,
+    ubicacion nvarchar(100) NULL,
+    Estado nvarchar(20) NULL,
+    Peso float NULL,
+    Volumen float NULL,
+    Cantidad float NULL,
+    TotalBultos float NULL,
+    Base_imponible float NULL,
+    Dto1 float NULL
+)
+GO
+
+CREATE TABLE Fennelix_UsuariosWeb (
+    Id_Usuario int NOT NULL PRIMARY KEY,
+    Id_Empresa int NULL
+)
+GO
+
+CREATE TABLE Ubicaciones (
+    Id_Herramienta int NOT NULL,
+    Id_Ubicacion int NOT NULL,
+    Ubicacion nvarchar(100) NULL
+)
+GO
+
+CREATE TABLE empresas (
+    id_empresa int NOT NULL PRIMARY KEY,
+    abreviatura nvarchar(20) NULL
+)
+GO

@@ -241,6 +241,16 @@ Public Class ReportForm16
         RunSearch()
     End Sub
 
+    ''' <summary>
+    ''' Shows every field of the chosen query: all the available fields are chosen and the snapshot
+    ''' runs.
+    ''' </summary>
+    Private Sub SecondaryActionButton_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+        SelectedListBox.Items.Clear()
+        AddAllButton_Click(sender, e)
+        SearchButton_Click(sender, e)
+    End Sub
+
     Private Sub CloseButton_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CloseButton.Click
         Me.Close()
     End Sub

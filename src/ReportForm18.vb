@@ -40,7 +40,7 @@ Partial Public Class ReportForm18
         ' Each filter box is trimmed and its single quotes are doubled so the text stays inside
         ' the LIKE literal. An empty box gives LIKE '%%', which matches any text but still drops
         ' rows where that column is NULL.
-        Consulta = "Select c.herramientasid, ub.Id_Ubicacion, a.Ref_DocumentoSalida, c.Hoja_Ruta, a.Ref_GuiaSalida, b.RazonSocial, uub.Id_Ubicacion, uub.Ubicacion, c.Peso, c.Volumen, c.Dto1, e.abreviatura " & _
+        Consulta = "Select c.herramientasid, ub.Id_Ubicacion, a.Ref_DocumentoSalida, c.Hoja_Ruta, a.Ref_GuiaSalida, b.RazonSocial, uub.Id_Ubicacion, uub.Ubicacion, c.Peso, c.Volumen, c.Dto1, e.abreviatura, c.Estado, c.Base_imponible, c.Cantidad, c.TotalBultos " & _
                 " from Zentaza_Salidas a" & _
                 " inner Join Empresas_Clientes b" & _
                 " On a.AuxPedido = b.Coddelcliente And a.Id_Empresa = " & CStr(AppSettings.IdEmpresa) & _
@@ -82,7 +82,7 @@ Partial Public Class ReportForm18
                 .Item("Centro", .Rows.Count - 1).Value = DsPedidos.Tables(0).Rows(I).Item("abreviatura")
                 .Item("Pedido", .Rows.Count - 1).Value = DsPedidos.Tables(0).Rows(I).Item("Ref_DocumentoSalida")
                 .Item("RazonSocial", .Rows.Count - 1).Value = DsPedidos.Tables(0).Rows(I).Item("RazonSocial")
-                .Item("HojaRuta", .Rows.Count - 1).Value = DsPedidos.Tables(0).Rows(I).Item("HojaRuta")
+                .Item("HojaRuta", .Rows.Count - 1).Value = DsPedidos.Tables(0).Rows(I).Item("Hoja_Ruta")
                 .Item("Estado", .Rows.Count - 1).Value = DsPedidos.Tables(0).Rows(I).Item("Estado")
                 .Item("Guia", .Rows.Count - 1).Value = DsPedidos.Tables(0).Rows(I).Item("Ref_GuiaSalida")
                 .Item("Base_imponible", .Rows.Count - 1).Value = DsPedidos.Tables(0).Rows(I).Item("Base_imponible")
@@ -129,18 +129,18 @@ Partial Public Class ReportForm18
             .Font = New Font("Tahoma", 9, FontStyle.Bold)
         End With
 
-        ResultsGrid.Rows(CInt(ResultsGrid.Rows.Count) - 1).Cells("Volumen").Value = SumaCajas
-        With ResultsGrid.Rows(CInt(ResultsGrid.Rows.Count) - 1).Cells("CantBultos").Style
+        ResultsGrid.Rows(CInt(ResultsGrid.Rows.Count) - 1).Cells("TotalCajas").Value = SumaCajas
+        With ResultsGrid.Rows(CInt(ResultsGrid.Rows.Count) - 1).Cells("TotalCajas").Style
             .Font = New Font("Verdana", 9, FontStyle.Bold)
         End With
 
-        ResultsGrid.Rows(CInt(ResultsGrid.Rows.Count) - 1).Cells("Cantidad").Value = SumaBultos
-        With ResultsGrid.Rows(CInt(ResultsGrid.Rows.Count) - 1).Cells("Cantidad").Style
-            .Font = New Font("Verdana", 9, FontStyle.Bold)
-        End With
-
-        ResultsGrid.Rows(CInt(ResultsGrid.Rows.Count) - 1).Cells("TotalBultos").Value = SumaTransporte
+        ResultsGrid.Rows(CInt(ResultsGrid.Rows.Count) - 1).Cells("TotalBultos").Value = SumaBultos
         With ResultsGrid.Rows(CInt(ResultsGrid.Rows.Count) - 1).Cells("TotalBultos").Style
+            .Font = New Font("Verdana", 9, FontStyle.Bold)
+        End With
+
+        ResultsGrid.Rows(CInt(ResultsGrid.Rows.Count) - 1).Cells("Dto1").Value = SumaTransporte
+        With ResultsGrid.Rows(CInt(ResultsGrid.Rows.Count) - 1).Cells("Dto1").Style
             .Font = New Font("Verdana", 9, FontStyle.Bold)
         End With
 
@@ -173,6 +173,27 @@ Partial Public Class ReportForm18
 
     Private Sub Exit_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CloseButton.Click
         Me.Close()
+    End Sub
+
+    ''' <summary>
+    ''' Writes the shown columns and rows of the list, totals row included, to an Excel workbook the
+    ''' user names.
+    ''' </summary>
+    Public Sub ExportarExcel()
+        Dim table As New DataTable
+        Dim shown = ResultsGrid.Columns.Cast(Of DataGridViewColumn)().Where(Function(c) c.Visible).ToList()
+        For Each column In shown
+            table.Columns.Add(column.Name).Caption = column.HeaderText
+        Next
+        For Each row As DataGridViewRow In ResultsGrid.Rows
+            table.Rows.Add(shown.Select(Function(c) row.Cells(c.Index).Value).ToArray())
+        Next
+        Using dialog As New SaveFileDialog With {.Filter = "Excel|*.xls"}
+            If dialog.ShowDialog(Me) <> DialogResult.OK Then Return
+            Using grid As New DevExpress.XtraGrid.GridControl With {.DataSource = table}
+                CType(grid.MainView, DevExpress.XtraGrid.Views.Grid.GridView).ExportToXls(dialog.FileName)
+            End Using
+        End Using
     End Sub
 
     Private Sub ExpandedList_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ExportButton.Click

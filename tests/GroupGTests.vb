@@ -85,4 +85,83 @@ Public Class GroupGTests
         screen.Close()
     End Sub
 
+    <Fact>
+    Public Sub ReportForm16_SnapshotsTheChosenWorksheetFieldsWithCaptionsAndTotals()
+        Exec("DELETE FROM FieldList")
+        Exec("DELETE FROM WORKSHEET")
+        Exec("INSERT INTO FieldList (PK, FIELD, QUERY, ORDERBY, site) VALUES (1, N'ALL FIELDS', N'SELECT ,'') FROM WORKSHEET', N'SERIAL', N'WORKSHEET')")
+        Exec("INSERT INTO FieldList (PK, ParentPK, FIELDNAME, CAPTION, VISIBLE, ALIGN) VALUES (2, 1, N'SERIAL', N'Serial', 1, N'LEFT')")
+        Exec("INSERT INTO FieldList (PK, ParentPK, FIELDNAME, CAPTION, VISIBLE, ALIGN, FORMAT, TOTAL) VALUES (3, 1, N'AMOUNT', N'Amount', 1, N'RIGHT', N'0.00', N'Y')")
+        For Each ws In {New Object() {"WS-1", 1, "Acme"}, New Object() {"WS-2", 1, "Beta"}, New Object() {"WS-3", 2, "Acme"}}
+            Exec("INSERT INTO WORKSHEET (SERIAL, COMPANY, CUSTOMER, BILLTO, EN_NO, TXTYPINVENTRY, AMOUNT) VALUES (@p0, @p1, @p2, N'', N'', N'', 12.5)", ws)
+        Next
+        AppSettings.GCompany = "1"
+
+        Dim screen = Open(New ReportForm16)
+        ' Leaving the query's combo lists its fields.
+        GetType(Control).GetMethod("OnValidating", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).Invoke(screen.ComboBox1, {New ComponentModel.CancelEventArgs})
+        Assert.Contains("AMOUNT", screen.AvailableListBox.Items.Cast(Of Object)().Select(Function(i) CStr(i)))
+        screen.SecondaryActionButton.PerformClick()
+
+        Assert.Equal("2 Records", screen.StatusLabel.Text)
+        Dim serial = screen.ResultsGrid.Columns(0)
+        Assert.True(serial.Visible)
+        Assert.Equal("Serial", serial.HeaderText)
+        Assert.Equal("WS-1", screen.ResultsGrid.Rows(0).Cells(0).Value)
+        Dim amount = Enumerable.Range(0, screen.SelectedListBox.Items.Count).First(Function(i) CStr(screen.SelectedListBox.Items(i)) = "AMOUNT")
+        Assert.Equal("12.50", screen.ResultsGrid.Rows(1).Cells(amount).Value)
+        Assert.Equal(25.0, CDbl(screen.ResultsGrid.Rows(2).Cells(amount).Value))
+        Assert.False(screen.ResultsGrid.Columns(1).Visible)
+
+        ' Typing a serial filters the snapshot at once.
+        screen.LeftTextBox1.Text = "WS-2"
+        Assert.Equal("1 Records", screen.StatusLabel.Text)
+        screen.Close()
+    End Sub
+
+    <Fact>
+    Public Sub ReportForm18_FindsTheDispatchedOrdersOfThePeriodWithTheirTotals()
+        For Each table In {"Zentaza_Salidas", "Empresas_Clientes", "Zentaza_Pedidos", "Fennelix_UsuariosWeb", "Ubicaciones", "empresas"}
+            Exec("DELETE FROM " & table)
+        Next
+        Exec("INSERT INTO empresas (id_empresa, abreviatura) VALUES (3, N'ZTZ')")
+        Exec("INSERT INTO Fennelix_UsuariosWeb (Id_Usuario, Id_Empresa) VALUES (40, 3)")
+        Exec("INSERT INTO Empresas_Clientes (Coddelcliente, Id_Empresa, RazonSocial) VALUES (501, 3, N'Bodega Sur')")
+        Exec("INSERT INTO Empresas_Clientes (Coddelcliente, Id_Empresa, RazonSocial) VALUES (502, 3, N'Mercado Norte')")
+        Exec("INSERT INTO Ubicaciones (Id_Herramienta, Id_Ubicacion, Ubicacion) VALUES (8, 18, N'Almacen Lima')")
+        For Each order In {New Object() {501, "HR-1", "Enviado", 10, 2, 3, 100, 4, 150}, New Object() {502, "HR-2", "Pendiente", 20, 5, 1, 50, 6, 80}}
+            Exec("INSERT INTO Zentaza_Pedidos (Id_Pedidos, Id_Empresa2, Usuario, herramientasid, ubicacion, Hoja_Ruta, Estado, Peso, Volumen, Cantidad, Base_imponible, TotalBultos, Dto1) " &
+                 "VALUES (@p0, 5, 40, 8, N'Lima', @p1, @p2, @p3, @p4, @p5, @p6, @p7, @p8)", order)
+        Next
+        Exec("INSERT INTO Zentaza_Salidas (Ref_DocumentoSalida, Ref_GuiaSalida, AuxPedido, Id_Empresa, Ref_FechaSalida) VALUES (9001, 71, 501, 3, @p0)", #6/10/2024#)
+        Exec("INSERT INTO Zentaza_Salidas (Ref_DocumentoSalida, Ref_GuiaSalida, AuxPedido, Id_Empresa, Ref_FechaSalida) VALUES (9002, 72, 502, 3, @p0)", #6/12/2024#)
+        Exec("INSERT INTO Zentaza_Salidas (Ref_DocumentoSalida, Ref_GuiaSalida, AuxPedido, Id_Empresa, Ref_FechaSalida) VALUES (9003, 73, 502, 3, @p0)", #7/2/2024#)
+        AppSettings.IdEmpresa = "3"
+
+        Dim screen = Open(New ReportForm18)
+        screen.DateFromPicker.Value = #6/1/2024#
+        screen.DateToPicker.Value = #6/30/2024#
+        screen.SearchButton.PerformClick()
+
+        Dim rows = screen.ResultsGrid.Rows
+        Assert.Equal(3, rows.Count)
+        Assert.Equal(9001, CInt(rows(0).Cells("Pedido").Value))
+        Assert.Equal("HR-1", rows(0).Cells("HojaRuta").Value)
+        Assert.Equal("Pendiente", rows(1).Cells("Estado").Value)
+        Assert.Equal("Almacen Lima", rows(1).Cells("Ubicacion").Value)
+        ' The totals row sums each amount under its own column.
+        Assert.Equal(150.0, CDbl(rows(2).Cells("Base_imponible").Value))
+        Assert.Equal(30.0, CDbl(rows(2).Cells("Peso").Value))
+        Assert.Equal(230.0, CDbl(rows(2).Cells("TotalCajas").Value))
+        Assert.Equal(10.0, CDbl(rows(2).Cells("TotalBultos").Value))
+        Assert.Equal(230.0, CDbl(rows(2).Cells("TotalHL").Value))
+
+        ' A guide number picks its one dispatch.
+        screen.CodeToTextBox.Text = "72"
+        screen.SearchButton.PerformClick()
+        Assert.Equal(2, screen.ResultsGrid.Rows.Count)
+        Assert.Equal("Mercado Norte", screen.ResultsGrid.Rows(0).Cells("RazonSocial").Value)
+        screen.Close()
+    End Sub
+
 End Class
