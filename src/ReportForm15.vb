@@ -263,6 +263,10 @@ Public Class ReportForm15
         My.Forms.ReportConfig.Show()
     End Sub
 
+    Private Sub ExportButton_Click(ByVal sender As Object, ByVal e As EventArgs)
+        BuildReportRows()
+    End Sub
+
     Private Sub CloseButton_Click(ByVal sender As Object, ByVal e As EventArgs) Handles CloseButton.Click
         Me.Close()
     End Sub

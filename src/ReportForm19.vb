@@ -845,6 +845,13 @@ Partial Class ReportForm19
         MsgBox("Eksekusi tidak bisa dilanjutkan, karna tampilan sudah pada menu terbawah", MsgBoxStyle.Information)
     End Sub
 
+    ''' <summary>
+    ''' Restore steps back one level, as the back button does.
+    ''' </summary>
+    Private Sub RestoreButton_Click(ByVal sender As Object, ByVal e As System.EventArgs)
+        BackButton_Click(sender, e)
+    End Sub
+
     Private Sub ExportButton_Click(sender As Object, e As EventArgs) Handles ExportButton.Click
         ExportReport()
     End Sub

@@ -102,6 +102,27 @@ Partial Public Class ReportForm21
     Friend SummaryColumn09 As System.Windows.Forms.DataGridViewTextBoxColumn
     Friend SummaryColumn10 As System.Windows.Forms.DataGridViewTextBoxColumn
     Friend SummaryColumn11 As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend ExportColumn01 As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend ExportColumn02 As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend ExportColumn03 As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend ExportColumn04 As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend ExportColumn05 As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend ExportColumn06 As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend ExportColumn07 As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend ExportColumn08 As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend ExportColumn09 As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend ExportColumn10 As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend ExportColumn11 As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend ExportColumn12 As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend ExportColumn13 As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend ExportGrid As System.Windows.Forms.DataGridView
+    Friend ExportProgressBar As System.Windows.Forms.ProgressBar
+    Friend ExportSaveDialog As System.Windows.Forms.SaveFileDialog
+    Friend ExportTab As System.Windows.Forms.TabPage
+    Friend SummaryTab As System.Windows.Forms.TabPage
+    Friend LevelTextBox As System.Windows.Forms.TextBox
+    Friend DecreaseButton As System.Windows.Forms.Button
+    Friend ReloadButton As System.Windows.Forms.Button
 
     Public Sub New()
         ' The Load handler is attached here but only runs when the form is first shown, after this
@@ -140,6 +161,85 @@ Partial Public Class ReportForm21
         ' The base class runs whichever branch was taken, so the form's own window and controls
         ' are still released.
         MyBase.Dispose(disposing)
+    End Sub
+
+    ''' <summary>Reloads the first level of the report.</summary>
+    Public Sub New_Data()
+        FillMainGrid()
+    End Sub
+
+    ' The factories and setters InitializeComponent builds the view with.
+
+    Private Function CreateTextColumn() As DataGridViewTextBoxColumn
+        Return New DataGridViewTextBoxColumn()
+    End Function
+
+    Private Function CreateCellStyle() As DataGridViewCellStyle
+        Return New DataGridViewCellStyle()
+    End Function
+
+    Private Function CreateDataGridView() As DataGridView
+        Return New DataGridView()
+    End Function
+
+    Private Function CreateButton() As Button
+        Return New Button()
+    End Function
+
+    Private Function CreateTextBox() As TextBox
+        Return New TextBox()
+    End Function
+
+    Private Function CreateLabel() As Label
+        Return New Label()
+    End Function
+
+    Private Function CreateDateTimePicker() As DateTimePicker
+        Return New DateTimePicker()
+    End Function
+
+    Private Function CreateProgressBar() As ProgressBar
+        Return New ProgressBar()
+    End Function
+
+    Private Function CreateSaveFileDialog() As SaveFileDialog
+        Return New SaveFileDialog()
+    End Function
+
+    Private Function CreateTabControl() As TabControl
+        Return New TabControl()
+    End Function
+
+    Private Function CreateTabPage() As TabPage
+        Return New TabPage()
+    End Function
+
+    Private Function CreateFont(ByVal familyName As String, ByVal emSize As Single, ByVal style As FontStyle, ByVal unit As GraphicsUnit, ByVal gdiCharSet As Byte) As Font
+        Return New Font(familyName, emSize, style, unit, gdiCharSet)
+    End Function
+
+    Private Sub SuspendControlLayout(ByVal target As Control)
+        target.SuspendLayout()
+    End Sub
+
+    Private Sub SuspendControlLayoutAlt(ByVal target As Control)
+        target.SuspendLayout()
+    End Sub
+
+    Private Sub BeginInitialize(ByVal target As System.ComponentModel.ISupportInitialize)
+        target.BeginInit()
+    End Sub
+
+    Private Sub SetPickerCustomFormat(ByVal picker As DateTimePicker, ByVal format As String)
+        picker.CustomFormat = format
+    End Sub
+
+    Private Sub SetPickerFormat(ByVal picker As DateTimePicker, ByVal format As DateTimePickerFormat)
+        picker.Format = format
+    End Sub
+
+    Private Sub SetControlFont(ByVal target As Control, ByVal font As Font)
+        target.Font = font
     End Sub
 
 End Class

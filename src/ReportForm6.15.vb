@@ -232,7 +232,7 @@ Partial Public Class ReportForm6
             Dim secondValue As Object = GetObjectValue(GetFocusedCellValue(GetGridLookUpView(GetSearchLookUpProperties(searchEdit)), ""))
             SetRowCellValue3(DetailGridView, GetFocusedRowHandle(DetailGridView), "", GetObjectValue(_lastValue))
             SetRowCellValue3(DetailGridView, GetFocusedRowHandle(DetailGridView), "", GetObjectValue(secondValue))
-            SendKeys("")
+            SendKeys.Send("")
         Catch ex As Exception
         End Try
     End Sub

@@ -264,7 +264,7 @@ Partial Public Class ReportForm6
 
     Private Sub RefreshDataBinding(ByVal sender As Object, ByVal e As EventArgs)
         SetFocusedColumn(DetailGridView, _columnAmount)
-        SendKeys("")
+        SendKeys.Send("")
     End Sub
 
     Private Sub IgnoreRowIndicatorDraw(ByVal sender As Object, ByVal e As RowIndicatorCustomDrawEventArgs)

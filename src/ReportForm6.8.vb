@@ -262,4 +262,9 @@ Partial Public Class ReportForm6
         Return CInt(_command.ExecuteScalar(_sqlText))
     End Function
 
+    ''' <summary>The rows a grid view shows (the helper of the same name, which this class's own hides).</summary>
+    Public Function GetRowCount(ByVal view As DevExpress.XtraGrid.Views.Base.ColumnView) As Integer
+        Return view.RowCount
+    End Function
+
 End Class

@@ -83,4 +83,15 @@ Partial Public Class ReportForm6
     Dim _dataSetPending As New DataSet
     Dim _dataSetArchive As New DataSet
     Dim _selectedName As String
+    Friend CountryCombo As System.Windows.Forms.ComboBox
+    Friend CodeTextBox As System.Windows.Forms.TextBox
+
+    ''' <summary>
+    ''' The view: no Designer creates the controls the form declares, so each is created under its
+    ''' name and laid out in a scrolling panel.
+    ''' </summary>
+    Private Sub InitializeComponent()
+        CreateDeclaredControls(Me)
+        Text = "ReportForm6"
+    End Sub
 End Class
