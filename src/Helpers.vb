@@ -2176,4 +2176,55 @@ Partial Friend Module Helpers
 
 #End Region
 
+#Region "Wrappers that no class holds, and the row and text wrappers ReportForm2 and ReportForm3 reach before MainForm is in the build"
+
+    ' MainForm (SharedHelpers.vb) holds typed forms of GetRows, GetRowAt, GetRowValue, SetFocusedRow,
+    ' ConcatStrings and SetColumnVisible; these take any argument late-bound.
+
+    Public Function GetRows(table As Object) As Object
+        Return table.Rows
+    End Function
+
+    Public Function GetRowAt(rows As Object, index As Integer) As Object
+        Return rows(index)
+    End Function
+
+    Public Function GetRowValue(row As Object, columnName As String) As Object
+        Return row(columnName)
+    End Function
+
+    Public Sub SetFocusedRow(view As Object, rowHandle As Integer)
+        view.FocusedRowHandle = rowHandle
+    End Sub
+
+    Public Function ConcatStrings(parts As Object()) As String
+        Return String.Concat(parts)
+    End Function
+
+    Public Sub SetColumnVisible(column As Object, visible As Boolean)
+        column.Visible = visible
+    End Sub
+
+    Public Function AddRow(rows As Object) As Object
+        Return rows.Add()
+    End Function
+
+    Public Sub SetCellValue(cell As Object, value As Object)
+        cell.Value = value
+    End Sub
+
+    Public Sub SendKeyStrokes(keys As String)
+        SendKeys.Send(keys)
+    End Sub
+
+    Public Function IsChecked(box As CheckBox) As Boolean
+        Return box.Checked
+    End Function
+
+    Public Sub OpenLookup(edit As DevExpress.XtraEditors.LookUpEdit)
+        edit.ShowPopup()
+    End Sub
+
+#End Region
+
 End Module
