@@ -172,7 +172,7 @@ Partial Public Class DataEntryForm5
         _database.AddParameter([Module].us(Of String)(887221675UI), SqlDataType.varchar, "", ParamDirection.[Input], True)
         _database.AddParameter([Module].ut(Of String)(2319758190UI), SqlDataType.[int], ParseNumber(GetControlText(Me.AmountLabel)), ParamDirection.[Input], True)
         _database.ExecuteCommand()
-        ShowMessage([Module].us(Of String)(1504710630UI), MsgBoxStyle.Information, Nothing)
+        MsgBox([Module].us(Of String)(1504710630UI), MsgBoxStyle.Information, Nothing)
     End Sub
     Public Sub SaveDocumentDetails()
         _database.PrepareCommand([Module].up(Of String)(2725483712UI), CommandKind.StoredProcedure)

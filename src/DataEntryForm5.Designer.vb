@@ -1830,6 +1830,7 @@ Partial Class DataEntryForm5
         AddHandler Me._toolsMenuItem.Click, AddressOf Me.HandleDeleteClick2
         AddHandler Me._footerTextBox.KeyPress, AddressOf Me.HandleDecimalKeyPress
         AddHandler Me._footerTextBox.Validating, AddressOf Me.FlushPendingUpdates
+        AddHandler Me.Load, AddressOf Me.HandleFormLoad
         Me.ResumeLayout(False)
         Me.PerformLayout()
 

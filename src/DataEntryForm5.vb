@@ -194,6 +194,36 @@ Partial Public Class DataEntryForm5
     Friend _toolsMenuItem As System.Windows.Forms.ToolStripMenuItem
     Friend _footerTextBox As System.Windows.Forms.TextBox
     Friend _footerCaptionLabel As System.Windows.Forms.Label
+    Friend AmountBox, EstimateBox, ExtraNote, FromDateMaskedBox, PriceEdit, SubtotalBox, SupVehicleButton, UnitCostBox As System.Windows.Forms.TextBox
+    Friend UnitPriceBox As System.Windows.Forms.TextBox
+    Friend ColorForDeliveryCodeText, ProvinceComboBox As System.Windows.Forms.ComboBox
+    Friend ContextMenuStrip1 As System.Windows.Forms.ContextMenuStrip
+    Friend DateRangeLabel, Label14, Label21, Label47, Label5, Label51, Label6, Label82 As System.Windows.Forms.Label
+    Friend MaterialText, PriceText, RePackingCheck, VehicleNumberText, cmbNoiLayHang As System.Windows.Forms.Label
+    Friend DetailLookUp, FinishedCombo, PaymentByCombo, PriceForCustomer As DevExpress.XtraEditors.LookUpEdit
+    Friend EditSupplierButton, PictureEditSuplier As DevExpress.XtraEditors.SimpleButton
+    Friend GridColumn10, GridColumn11, GridColumn14, GridColumn15, GridColumn2, GridColumn3, GridColumn7 As DevExpress.XtraGrid.Columns.GridColumn
+    Friend PanelControl1 As System.Windows.Forms.GroupBox
+    Friend btmAddNew, btnDelete, btnEdit, btnPre As System.Windows.Forms.Button
+    Friend dteFirstDate, dteLastDate As System.Windows.Forms.DateTimePicker
+    Friend grView, grViewRoad As DevExpress.XtraGrid.Views.Grid.GridView
+    Friend grcList As DevExpress.XtraGrid.GridControl
+    Friend mnAddNew, mnExit, mnExportFile, mnLockAllRow, mnPrint, mnSave, mnUnlockAllRow As System.Windows.Forms.ToolStripMenuItem
+    Private _database, _db As New DataAccess3
+    Private _otherData, _headerData As New DataSet
+    Private _formState, _documentType As Integer
+    Private _hasDecimalPoint As Boolean
+    Private _pendingSiteCode, _pendingUnitCode, _pendingClientCode As String
+    Friend _mainGrid As DevExpress.XtraGrid.GridControl
+    Friend _mainGridView, _detailGridView, _mainView, _selectionView As DevExpress.XtraGrid.Views.Grid.GridView
+    Friend _priceColumn, _detailFirstColumn As DevExpress.XtraGrid.Columns.GridColumn
+    Friend _searchTextBox, _priceTextBox, _discountTextBox, _numberTextBox, _documentNumberTextBox, _grandTotalTextBox, _remainingTextBox, _paidTextBox As System.Windows.Forms.TextBox
+    Friend _balanceTextBox, _quantityTextBox, _charge1TextBox, _charge2TextBox, _charge3TextBox, _volumeTextBox, _remarkTextBox, _recordIdTextBox As System.Windows.Forms.TextBox
+    Friend _startDatePicker, _endDatePicker As System.Windows.Forms.DateTimePicker
+    Friend _modeComboBox, _kindComboBox As System.Windows.Forms.ComboBox
+    Friend _firstCategoryEdit, _secondCategoryEdit, _partyLookUp, _accountLookUp, _sourceLookUp As DevExpress.XtraEditors.LookUpEdit
+    Friend _modeLabel, _summaryLabel As System.Windows.Forms.Label
+    Friend _siteConfirmButton, _unitConfirmButton, _printButton As System.Windows.Forms.Button
 
     ''' <summary>
     ''' InitializeComponent must run before anything touches the control fields, or they are still
