@@ -231,6 +231,7 @@ Partial Public Class DataEntryForm5
     ''' </summary>
     Public Sub New()
         InitializeComponent()
+        CreateDeclaredControls(Me)
     End Sub
 
     ''' <summary>

@@ -133,6 +133,7 @@ Partial Public Class DataEntryForm6
     ''' </summary>
     Public Sub New()
         InitializeComponent()
+        CreateDeclaredControls(Me)
     End Sub
 
     'Form overrides dispose to clean up the component list.

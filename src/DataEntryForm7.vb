@@ -202,6 +202,7 @@ Partial Public Class DataEntryForm7
     ''' </summary>
     Public Sub New()
         InitializeComponent()
+        CreateDeclaredControls(Me)
     End Sub
 
     'Form overrides dispose to clean up the component list.

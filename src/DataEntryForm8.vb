@@ -110,6 +110,7 @@ Partial Public Class DataEntryForm8
     ''' </summary>
     Public Sub New()
         InitializeComponent()
+        CreateDeclaredControls(Me)
     End Sub
 
     'Form overrides dispose to clean up the component list.

@@ -83,6 +83,7 @@ Partial Public Class EntryForm
         InitializeComponent()
 
         'Add any initialization after the InitializeComponent() call
+        CreateDeclaredControls(Me)
     End Sub
 
     'Form overrides dispose to clean up the component list.

@@ -166,6 +166,7 @@ Partial Public Class EntryForm2
     Public Sub New()
         InitializeComponent()
         AddButton = _button6
+        CreateDeclaredControls(Me)
     End Sub
 
     ''' <summary>

@@ -18,6 +18,7 @@ Partial Public Class EntryForm3
     ''' </summary>
     Public Sub New()
         InitializeComponent()
+        CreateDeclaredControls(Me)
     End Sub
 
     ''' <summary>
