@@ -1,7 +1,7 @@
 Partial Public Class ReportForm5
     Inherits Form
 
-    Dim oData As DataAccess3
+    Dim oData As New DataAccess3
     Dim iID_Order As Integer
     Dim sID_KH As String
     ''' <summary>

@@ -2217,6 +2217,10 @@ Partial Friend Module Helpers
         SendKeys.Send(keys)
     End Sub
 
+    Public Function ParseDouble(value As Object) As Double
+        Return Conversions.ToDouble(value)
+    End Function
+
     Public Function IsChecked(box As CheckBox) As Boolean
         Return box.Checked
     End Function

@@ -457,6 +457,7 @@ Friend NotInheritable Class sq
     Public Const uws As String = "uws"
     Public Const uwt As String = "uwt"
     Public Const uwu As String = "uwu"
+    Public Const uwv As String = "uwv"
     Public Const uww As String = "uww"
     Public Const uwx As String = "uwx"
     Public Const uwy As String = "uwy"

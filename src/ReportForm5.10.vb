@@ -1,7 +1,7 @@
 Partial Public Class ReportForm5
     Inherits System.Windows.Forms.Form
 
-    Dim dataAccess As DataAccess3
+    Dim dataAccess As New DataAccess3
     Dim queryText As String
     ''' <summary>
     ''' RecalculateTotals resets and fills these four fields.

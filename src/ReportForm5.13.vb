@@ -6,7 +6,7 @@ Imports DevExpress.XtraLayout
 Partial Public Class ReportForm5
     Inherits System.Windows.Forms.Form
 
-    Private iSQL As DataAccess3
+    Private iSQL As New DataAccess3
     Private iLoai As Integer
     Private vKhoaLich As Object
     Private vBanNgay As Object

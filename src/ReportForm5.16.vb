@@ -7,7 +7,7 @@ Imports DevExpress.XtraGrid.Columns
 Partial Public Class ReportForm5
     Inherits Form
 
-    Dim conn As DataAccess3
+    Dim conn As New DataAccess3
     Dim query As String
     Dim ownerTitle As String
     Dim partnerTitle As String
@@ -188,5 +188,18 @@ Partial Public Class ReportForm5
         query = "" & Trim(ledgerLookUp.Text) & "" & Format(AppSettings.FromDate, AppSettings.DateFormat) & "" & Format(AppSettings.ToDate, AppSettings.DateFormat) & "" & AppSettings.BranchCode
         balanceTextBox.Text = CStr(conn.ExecuteScalar(query))
     End Sub
+
+    ''' <summary>
+    ''' The grid view whose active editor opens its popup once the grid has finished handling the
+    ''' event that asked for it.
+    ''' </summary>
+    Private NotInheritable Class GridViewContext
+        Public FocusedGridView As GridView
+
+        Public Sub ShowActiveEditorPopup()
+            Dim edit As DevExpress.XtraEditors.PopupBaseEdit = TryCast(FocusedGridView.ActiveEditor, DevExpress.XtraEditors.PopupBaseEdit)
+            If edit IsNot Nothing Then edit.ShowPopup()
+        End Sub
+    End Class
 
 End Class

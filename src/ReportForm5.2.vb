@@ -6,7 +6,7 @@ Imports DevExpress.Utils
 Partial Public Class ReportForm5
     Inherits System.Windows.Forms.Form
 
-    Private _classAccess As DataAccess3
+    Private _classAccess As New DataAccess3
     Private _gridCatalog As String
     Private _comboDataSet As DataSet
     Private _dsGzz As DataSet

@@ -5,7 +5,7 @@ Partial Public Class ReportForm5
     Inherits System.Windows.Forms.Form
 
     Dim mdsItems As DataSet
-    Dim myTrans As DataAccess3
+    Dim myTrans As New DataAccess3
     Dim sSQLCommand As String
 
     Friend dtpTo_Date As DateTimePicker

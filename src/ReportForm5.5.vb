@@ -6,7 +6,7 @@ Partial Public Class ReportForm5
     ''' parameters one after another and closes with EndAddParameter, so parameters for one
     ''' procedure must not be mixed with calls for another.
     ''' </summary>
-    Dim clsDM As DataAccess3
+    Dim clsDM As New DataAccess3
     ''' <summary>
     ''' Reused for every ad hoc SQL statement in this form; each assignment replaces the previous
     ''' text.

@@ -4,7 +4,7 @@ Imports DevExpress.XtraEditors
 Partial Public Class ReportForm5
     Inherits System.Windows.Forms.Form
 
-    Dim clsFunc As DataAccess3
+    Dim clsFunc As New DataAccess3
     Dim stSQL As String
     ''' <summary>
     ''' Form state: -1 after ClearInputFields, 0 after EnterBrowseMode and 1 after LoadReportData.

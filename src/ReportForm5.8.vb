@@ -6,7 +6,7 @@ Imports Stimulsoft.Report.Dictionary
 Partial Public Class ReportForm5
     Inherits Form
 
-    Private myDB As DataAccess3
+    Private myDB As New DataAccess3
     Private sQuery As String
     Private isDot As Boolean
     Private dsFeeTypes As DataSet

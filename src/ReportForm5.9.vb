@@ -12,7 +12,7 @@ Partial Public Class ReportForm5
     ''' template that the save procedures read, and s holds the message text built by
     ''' ExportSelection.
     ''' </summary>
-    Dim var As DataAccess3
+    Dim var As New DataAccess3
     Dim sSQL As String
     Dim sUnEditor As String
     Dim s As String

@@ -261,7 +261,7 @@ Partial Public Class ReportForm5
     Friend Label8 As System.Windows.Forms.Label
     Friend TextBox5 As System.Windows.Forms.TextBox
     Friend Label9 As System.Windows.Forms.Label
-    Friend Label10 As System.Windows.Forms.Label
+    Friend Label10 As System.Windows.Forms.TextBox
     Friend TextBox6 As System.Windows.Forms.TextBox
     Friend gbLineItems As System.Windows.Forms.GroupBox
     Friend OptionsGroupBox As System.Windows.Forms.GroupBox
@@ -346,6 +346,104 @@ Partial Public Class ReportForm5
     Friend SupItemsView As DevExpress.XtraGrid.Views.Grid.GridView
     Friend lkeOrigin As DevExpress.XtraEditors.LookUpEdit
     Friend Label33 As System.Windows.Forms.Label
+    ' The controls and fields the form's parts use and no part declares.
+    Friend AdvanceTextBox As System.Windows.Forms.TextBox
+    Private AlternateCount As Integer
+    Friend AmountTextBox As System.Windows.Forms.TextBox
+    Friend BranchCaptionLabel As System.Windows.Forms.Label
+    Private BranchData As New DataSet
+    Friend BranchLookup2 As DevExpress.XtraEditors.LookUpEdit
+    Friend CategoryComboBox As System.Windows.Forms.ComboBox
+    Private CategoryData As New DataSet
+    Friend ChargeTotalTextBox As System.Windows.Forms.TextBox
+    Friend ChargeView As DevExpress.XtraGrid.Views.Grid.GridView
+    Friend ChargesTextBox As System.Windows.Forms.TextBox
+    Friend CodeCaptionLabel As System.Windows.Forms.Label
+    Private CompanyData As New DataSet
+    Friend CompanyLookUp As DevExpress.XtraEditors.LookUpEdit
+    Private CustomerData As New DataSet
+    Friend DeleteButton As System.Windows.Forms.Button
+    Friend DetailGridControl As DevExpress.XtraGrid.GridControl
+    Friend DetailGrid As DevExpress.XtraGrid.GridControl
+    Friend DetailView As DevExpress.XtraGrid.Views.Grid.GridView
+    Private DetailVoucherType As String
+    Friend DetailsPanel As System.Windows.Forms.Panel
+    Friend DiscountTextBox As System.Windows.Forms.TextBox
+    Friend DueDatePicker As System.Windows.Forms.DateTimePicker
+    Friend EditButton As System.Windows.Forms.Button
+    Private EditMode As Integer
+    Private EntryCount As Integer
+    Friend EntryDatePicker As System.Windows.Forms.DateTimePicker
+    Friend EntryIdTextBox As System.Windows.Forms.TextBox
+    Friend EntryNoTextBox As System.Windows.Forms.TextBox
+    Friend ExpenseGridView As DevExpress.XtraGrid.Views.Grid.GridView
+    Friend ExtraCaptionLabel As System.Windows.Forms.Label
+    Private ExtraData As New DataSet
+    Friend ExtraTextBox As System.Windows.Forms.TextBox
+    Private FieldSettingsData As New DataSet
+    Friend FilterComboBox As System.Windows.Forms.ComboBox
+    Friend FirstEntryTextBox As System.Windows.Forms.TextBox
+    Friend FreightTextBox As System.Windows.Forms.TextBox
+    Friend GrandTotalTextBox As System.Windows.Forms.TextBox
+    Friend GrossTextBox As System.Windows.Forms.TextBox
+    Friend HeaderView As DevExpress.XtraGrid.Views.Grid.GridView
+    Friend HistoryGridView As DevExpress.XtraGrid.Views.Grid.GridView
+    Friend IdTextBox As System.Windows.Forms.TextBox
+    Friend InvoiceNoTextBox As System.Windows.Forms.TextBox
+    Friend ItemColumn As DevExpress.XtraGrid.Columns.GridColumn
+    Private ListData As New DataSet
+    Friend MobileLookUp As DevExpress.XtraEditors.LookUpEdit
+    Friend NameCaptionLabel As System.Windows.Forms.Label
+    Friend NetTextBox As System.Windows.Forms.TextBox
+    Private NetTotal As Double
+    Private NextNumber As String
+    Friend OrderDatePicker As System.Windows.Forms.DateTimePicker
+    Friend OrderNoTextBox As System.Windows.Forms.TextBox
+    Friend PartyLookUp As DevExpress.XtraEditors.LookUpEdit
+    Friend PaymentTypeLookUp As DevExpress.XtraEditors.LookUpEdit
+    Friend PaymentView As DevExpress.XtraGrid.Views.Grid.GridView
+    Friend PostCheckBox As System.Windows.Forms.CheckBox
+    Friend PrintButton As System.Windows.Forms.Button
+    Friend QuantityColumn As DevExpress.XtraGrid.Columns.GridColumn
+    Friend RateTextBox As System.Windows.Forms.TextBox
+    Private RecordCount As Integer
+    Friend RecordIdTextBox As System.Windows.Forms.TextBox
+    Friend ReferenceCaptionLabel As System.Windows.Forms.Label
+    Friend RemarksTextBox As System.Windows.Forms.TextBox
+    Private RoundOff As Double
+    Friend RouteLookUp As DevExpress.XtraEditors.LookUpEdit
+    Friend SaveButton As System.Windows.Forms.Button
+    Friend SecondSumTextBox As System.Windows.Forms.TextBox
+    Friend SerialCaptionLabel As System.Windows.Forms.Label
+    Friend ShipDateCaptionLabel As System.Windows.Forms.Label
+    Friend ShipDatePicker As System.Windows.Forms.DateTimePicker
+    Friend SortComboBox As System.Windows.Forms.ComboBox
+    Friend SummaryGridView As DevExpress.XtraGrid.Views.Grid.GridView
+    Private SummaryVoucherType As String
+    Friend SupplierLookUp As DevExpress.XtraEditors.LookUpEdit
+    Friend TaxBaseTextBox As System.Windows.Forms.TextBox
+    Friend TaxGridView As DevExpress.XtraGrid.Views.Grid.GridView
+    Friend TaxTextBox As System.Windows.Forms.TextBox
+    Private TotalExpense As Double
+    Private TotalTax As Double
+    Friend TypeComboBox As System.Windows.Forms.ComboBox
+    Private TypeDataSet As New DataSet
+    Friend TypeTextBox As System.Windows.Forms.TextBox
+    Friend UndoButton As System.Windows.Forms.Button
+    Friend UnitComboBox As System.Windows.Forms.ComboBox
+    Friend VehicleLookUp As DevExpress.XtraEditors.LookUpEdit
+    Friend VehicleNoTextBox As System.Windows.Forms.TextBox
+    Friend VoucherIdTextBox As System.Windows.Forms.TextBox
+    Friend WeightTextBox As System.Windows.Forms.TextBox
+    Private _areaId As Integer
+    Private _defaultRowsData As New DataSet
+    Private _existingEntryNo As Integer
+    Private _itemSearchText As String
+    Private _recalculate As Boolean
+    Private _supplierSearchText As String
+    Private cmd As New DataAccess3
+    Private db As New DataAccess3
+    Private strSql As String
 
     ''' <summary>
     ''' Every data set, flag, string and total is set before InitializeComponent runs, so anything
@@ -404,6 +502,15 @@ Partial Public Class ReportForm5
         TotalCharges = 0.0
         SubTotal = 0.0
         InitializeComponent()
+    End Sub
+
+    ''' <summary>
+    ''' The view: no Designer creates the controls the form declares, so each is created under its
+    ''' name and laid out in a scrolling panel.
+    ''' </summary>
+    Private Sub InitializeComponent()
+        CreateDeclaredControls(Me)
+        Text = "ReportForm5"
     End Sub
 
     ''' <summary>
