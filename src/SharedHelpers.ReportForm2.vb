@@ -19,10 +19,6 @@ Partial Friend Module Helpers
         Return ReportForm2.CreateTextColumn()
     End Function
 
-    Public Sub DisposeObject(target As IDisposable)
-        ReportForm2.DisposeObject(target)
-    End Sub
-
     Public Function GetCellValue(row As DataRow, columnName As String) As Object
         Return ReportForm2.GetCellValue(row, columnName)
     End Function
