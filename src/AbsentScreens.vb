@@ -625,24 +625,3 @@ End Class
 Public Class ProgressWaitForm
     Inherits DevExpress.XtraSplashScreen.WaitForm
 End Class
-
-' The order list that DataEntryForm6 writes the edited order back into, and the screen it reads
-' the order's number, follower, date, note and focused group from.
-Public Class OrderListForm
-    Inherits AbsentScreen
-    Friend OrdersTable As New DataTable
-    Friend OrdersView As New DevExpress.XtraGrid.Views.Grid.GridView
-
-    Friend Sub AcceptEdits()
-        OrdersTable.AcceptChanges()
-    End Sub
-
-    Friend Sub RefreshList()
-    End Sub
-End Class
-
-Public Class ciqz
-    Inherits AbsentScreen
-    Friend acug, acyu, aczm, acvd As New TextBox
-    Friend acwu As New DevExpress.XtraGrid.Views.Grid.GridView
-End Class
