@@ -105,4 +105,16 @@ Public Class GroupBTests
         screen.Close()
     End Sub
 
+    <Fact>
+    Public Sub DataEntryForm6_TotalsTheDocumentAmountsLessTheAdjustment()
+        Dim screen As New DataEntryForm6
+        screen.CategoryBox.Text = "7"
+        screen.FilterBox.Text = "1.5"
+        screen.UpdatedBox.Text = "3"
+        screen.AmountBox2.Text = "100"
+        Assert.Equal(108.5, CDbl(screen.CreatedBox.Text))
+        Assert.Equal(105.5, CDbl(screen.OwnerBox.Text))
+        screen.Dispose()
+    End Sub
+
 End Class
