@@ -48,6 +48,16 @@ Public Class GroupDTests
         c.GetType().GetMethod(method, Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance, Nothing, {e.GetType()}, Nothing).Invoke(c, {e})
     End Sub
 
+    ''' <summary>
+    ''' Picks the main window's first site, the role the settings tables are indexed by (index 0, the
+    ''' unrestricted role), as the user does there; its list comes from a query the first commit blanks.
+    ''' </summary>
+    Private Shared Sub ChooseFirstSite()
+        Dim site = My.Forms.SessionInfo.CurrentRole
+        If site.Items.Count = 0 Then site.Items.Add("1")
+        site.SelectedIndex = 0
+    End Sub
+
     ''' <summary>The handle of the first row of a view whose column holds value.</summary>
     Private Shared Function RowOf(view As DevExpress.XtraGrid.Views.Grid.GridView, column As String, value As String) As Integer
         Return Enumerable.Range(0, view.RowCount).First(Function(h) CStr(view.GetRowCellValue(h, column)) = value)
@@ -237,6 +247,235 @@ Public Class GroupDTests
             Answer("OK")
             f.PayButton.PerformClick()
             Assert.Equal(0, Query("SELECT id_payment FROM tb_t_carrier_detail").Rows.Count)
+        End Using
+    End Sub
+
+    ' ---- RecordEditForm: the tractor units ----
+
+    Private Sub TractorSetUp()
+        Grant("SDXK") : Grant("MTXKA") : Grant("MTXKE")
+        AppSettings.BranchId = "1"
+        AppSettings.CheckMode = "1"
+        AppSettings.DefaultFilter = ""
+        AppSettings.TableConfig = New DataSet
+        AppSettings.TableConfig.Tables.Add().Columns.Add("TenBang")
+        AppSettings.TableConfig.Tables(0).Rows.Add("ct_btxk_thung")
+        ChooseFirstSite()
+        Run("DELETE FROM ct_btxk; DELETE FROM ct_btxk_thung; DELETE FROM ct_dangkybaoduongxe; DELETE FROM xe_kh; DELETE FROM ct_loaitoathuoc; INSERT INTO ct_loaitoathuoc (ct_hangsanxuat) VALUES ('Hino')")
+    End Sub
+
+    <Fact>
+    Public Sub RecordEditFormAddsEditsAndDeletesATractor()
+        TractorSetUp()
+        Using f As New RecordEditForm
+            f.Show()
+            f._addButton.PerformClick()
+            Assert.Equal("TX00001", f._codeTextBox.Text)
+            f._nameTextBox.Text = "51C-12345"
+            f._noteTextBox.Text = "2"
+            f._amountTextBox.Text = "1500"
+            f._typeComboBox.SelectedIndex = 0
+            f._saveButton.PerformClick()
+            Dim unit = Query("SELECT MaXe, STT, SoXe, SoLuong FROM ct_btxk WHERE MaTX = 'TX00001'").Rows(0)
+            Assert.Equal(1, CInt(unit("STT")))
+            Assert.Equal("51C-12345", unit("SoXe"))
+            Assert.Equal(1500.0, CDbl(Query("SELECT GiaTri FROM ct_btxk_thung WHERE ID = " & unit("MaXe")).Rows(0)(0)))
+            ' A click loads the unit with its side value; an edit saves the new plate and value.
+            f._gridView.FocusedRowHandle = RowOf(f._gridView, "MaTX", "TX00001")
+            Raise(f._dataGrid.Controls(0), "OnClick", EventArgs.Empty)
+            Assert.Equal("1500", f._amountTextBox.Text)
+            Assert.Equal("Lạnh", f._typeComboBox.Text)
+            f._editButton.PerformClick()
+            f._nameTextBox.Text = "51C-99999"
+            f._amountTextBox.Text = "1600"
+            f._saveButton.PerformClick()
+            Assert.Equal("51C-99999", Query("SELECT SoXe FROM ct_btxk WHERE MaXe = " & unit("MaXe")).Rows(0)(0))
+            Assert.Equal(1, Query("SELECT ID FROM ct_btxk_thung WHERE ID = " & unit("MaXe")).Rows.Count)
+            ' A unit under maintenance is not deleted; a free one is.
+            Run("INSERT INTO ct_dangkybaoduongxe (MaXe_Dki) VALUES (" & unit("MaXe") & ")")
+            f._gridView.FocusedRowHandle = RowOf(f._gridView, "MaTX", "TX00001")
+            Raise(f._dataGrid.Controls(0), "OnClick", EventArgs.Empty)
+            Answer("OK")
+            f._deleteButton.PerformClick()
+            Assert.Equal(1, Query("SELECT MaXe FROM ct_btxk WHERE MaXe = " & unit("MaXe")).Rows.Count)
+            Run("DELETE FROM ct_dangkybaoduongxe")
+            Answer("Yes")
+            f._deleteButton.PerformClick()
+            Assert.Equal(0, Query("SELECT MaXe FROM ct_btxk WHERE MaXe = " & unit("MaXe")).Rows.Count)
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub RecordEditFormRefusesACodeAVehicleHas()
+        TractorSetUp()
+        Run("INSERT INTO xe_kh (makh, mask, mapb) VALUES ('K1', 'TX00001', 1)")
+        Using f As New RecordEditForm
+            f.Show()
+            f._addButton.PerformClick()
+            f._nameTextBox.Text = "51C-12345"
+            Answer("OK")
+            f._saveButton.PerformClick()
+            Assert.Equal(0, Query("SELECT MaXe FROM ct_btxk").Rows.Count)
+        End Using
+    End Sub
+
+    ' ---- ProductMaintenanceForm: the incoming containers ----
+
+    Private Sub ContainerSetUp()
+        Grant("B_Barn") : Grant("Master_Van")
+        AppSettings.bvzq = "1"
+        AppSettings.bwbn = ""
+        AppSettings.DefaultFilter = "LO-000"
+        Run("DELETE FROM tub_cntr; DELETE FROM tub_ctr; DELETE FROM tub_brg; INSERT INTO tub_ctr VALUES ('C20', '20 FT'), ('C40', '40 FT'); INSERT INTO tub_brg VALUES ('B1', 'Beras')")
+    End Sub
+
+    <Fact>
+    Public Sub ProductMaintenanceFormAddsEditsAndDeletesAContainer()
+        ContainerSetUp()
+        Using f As New ProductMaintenanceForm
+            f.Show()
+            f._addButton.PerformClick()
+            Assert.Equal("LO-00000", f._codeTextBox.Text)
+            f._nameTextBox.Text = "Budi"
+            f._groupComboBox.SelectedIndex = 1
+            f._categoryComboBox.SelectedIndex = 0
+            f._typeComboBox.SelectedIndex = 0
+            f._unitTextBox.Text = "3"
+            f._remarksTextBox.Text = "Priok"
+            f._saveButton.PerformClick()
+            Dim box = Query("SELECT id, nm_supir, nm_ctr, nm_brg, ukuran, jumlah_ctr, kawasan, kd_cbg FROM tub_cntr WHERE No_LO = 'LO-00000'").Rows(0)
+            Assert.Equal("Budi", box("nm_supir"))
+            Assert.Equal("40 FT", box("nm_ctr"))
+            Assert.Equal("Beras", box("nm_brg"))
+            Assert.Equal(3.0, CDbl(box("jumlah_ctr")))
+            Assert.Equal("Priok", box("kawasan"))
+            ' The list shows it; a click loads it, and an edit saves the new driver.
+            f._gridView.FocusedRowHandle = RowOf(f._gridView, "No_LO", "LO-00000")
+            Raise(f._gridControl.Controls(0), "OnClick", EventArgs.Empty)
+            Assert.Equal("Budi", f._nameTextBox.Text)
+            f._editButton.PerformClick()
+            f._nameTextBox.Text = "Andi"
+            f._saveButton.PerformClick()
+            Assert.Equal("Andi", Query("SELECT nm_supir FROM tub_cntr WHERE id = " & box("id")).Rows(0)(0))
+            f._gridView.FocusedRowHandle = RowOf(f._gridView, "No_LO", "LO-00000")
+            Raise(f._gridControl.Controls(0), "OnClick", EventArgs.Empty)
+            Answer("Yes")
+            f._deleteButton.PerformClick()
+            Assert.Equal(0, Query("SELECT id FROM tub_cntr").Rows.Count)
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub ProductMaintenanceFormRefusesARepeatedCode()
+        ContainerSetUp()
+        Run("INSERT INTO tub_cntr (No_LO, nm_supir, kd_cbg) VALUES ('LO-00000', 'Budi', 1)")
+        Using f As New ProductMaintenanceForm
+            f.Show()
+            f._addButton.PerformClick()
+            f._codeTextBox.Text = "LO-00000"
+            f._nameTextBox.Text = "Andi"
+            f._groupComboBox.SelectedIndex = 0
+            f._categoryComboBox.SelectedIndex = 0
+            f._typeComboBox.SelectedIndex = 0
+            Answer("OK")
+            f._saveButton.PerformClick()
+            Assert.Equal(1, Query("SELECT id FROM tub_cntr").Rows.Count)
+        End Using
+    End Sub
+
+    ' ---- PageExportForm: the cars' delivery invoices ----
+
+    <Fact>
+    Public Sub PageExportFormListsTheInvoicesOfTheTickedCars()
+        Run("DELETE FROM Tb_Mobil; DELETE FROM Tb_FKirim; INSERT INTO Tb_Mobil VALUES ('B 1', 'Truk A'), ('B 2', 'Truk B'), ('B 3', 'Truk C'); " &
+            "INSERT INTO Tb_FKirim (Faktur, NoPol, Kirim, Harga, Mobil) VALUES ('F1', 'B 1', '2024-05-01', 100, 'Truk A'), ('F2', 'B 2', '2024-05-02', 200, 'Truk B'), ('F3', 'B 3', '2024-05-03', 300, 'Truk C')")
+        AppSettings.CarData = New DataSet
+        AppSettings.CarData.Tables.Add().Columns.AddRange({New DataColumn("NoPol"), New DataColumn("Mobil")})
+        AppSettings.CarData.Tables(0).Rows.Add("B 1", "Truk A")
+        ChooseFirstSite()
+        Using f As New PageExportForm
+            f.Show()
+            Assert.Equal(3, f.DtGridView1.Rows.Count)
+            f.DtGridView1.Rows(2).Cells("chxb2").Value = False
+            f.cmproses1.PerformClick()
+            Dim invoices = Enumerable.Range(0, f.DtGridView2.Rows.Count).Select(Function(x) CStr(f.DtGridView2.Rows(x).Cells("chmf").Value)).ToArray()
+            Assert.Equal({"F1", "F2"}, invoices)
+            Assert.Equal("200", CStr(f.DtGridView2.Rows(1).Cells("chkol1").Value))
+        End Using
+    End Sub
+
+    ' ---- ProductEntryForm: the customers ----
+
+    Private Sub CustomerSetUp()
+        Grant("Tambah") : Grant("edit")
+        AppSettings.UserType = ""
+        AppSettings.BranchId = "1"
+        AppSettings.DefaultFilter = ""
+        AppSettings.OpenedFromLookup = False
+        AppSettings.DefaultLevelOne = "Bandung"
+        AppSettings.DefaultLevelTwo = "Jalan"
+        Run("DELETE FROM MsBarang; DELETE FROM TrJual; DELETE FROM TrBeli; DELETE FROM ListProvinsi; DELETE FROM ListKota; DELETE FROM listjenisjalan; " &
+            "INSERT INTO ListProvinsi VALUES (1, 'Banten'), (2, 'Jawa Barat'); INSERT INTO ListKota VALUES ('Bandung', 'Jawa Barat'), ('Bogor', 'Jawa Barat'); " &
+            "INSERT INTO listjenisjalan VALUES ('Jalan', 'Jalan Kota', 'Jawa Barat')")
+    End Sub
+
+    <Fact>
+    Public Sub ProductEntryFormAddsEditsAndDeletesACustomer()
+        CustomerSetUp()
+        Using f As New ProductEntryForm
+            f.Show()
+            f.AddButton.PerformClick()
+            Assert.Equal("Bandung", f.LevelOneCombo.Text)
+            Assert.Equal("1", f.StatusCombo.Text)
+            f.CodeBox.Text = "P001"
+            f.NameBox.Text = "Toko A"
+            f.GroupCombo.SelectedIndex = 1
+            f.LevelOneCombo.SelectedIndex = 0
+            f.LevelTwoCombo.SelectedIndex = 0
+            f.TaxIdBox.Text = "0812345678"
+            f.SaveButton.PerformClick()
+            Dim customer = Query("SELECT Id, Nama, Grup, Kota, JenisJalan, NPWP, JenisStatus, IdCabang FROM MsBarang WHERE Kode = 'P001'").Rows(0)
+            Assert.Equal("Jawa Barat", customer("Grup"))
+            Assert.Equal("Bandung", customer("Kota"))
+            Assert.Equal("0812345678", customer("NPWP"))
+            Assert.Equal("1", customer("JenisStatus"))
+            ' A click loads the customer, status included; an edit saves the new name and keeps it.
+            f.GridView1.FocusedRowHandle = RowOf(f.GridView1, "Kode", "P001")
+            Raise(f.DataGrid.Controls(0), "OnClick", EventArgs.Empty)
+            Assert.Equal("Toko A", f.NameBox.Text)
+            f.EditButton.PerformClick()
+            f.NameBox.Text = "Toko B"
+            f.LevelOneCombo.SelectedIndex = 0
+            f.LevelTwoCombo.SelectedIndex = 0
+            f.SaveButton.PerformClick()
+            Dim edited = Query("SELECT Nama, JenisStatus FROM MsBarang WHERE Id = " & customer("Id")).Rows(0)
+            Assert.Equal("Toko B", edited("Nama"))
+            Assert.Equal("1", edited("JenisStatus"))
+            ' A customer with a posted sale stays; without it, it is deleted.
+            Run("INSERT INTO TrJual (IdBarang, StaRecord) VALUES (" & customer("Id") & ", 1)")
+            f.GridView1.FocusedRowHandle = RowOf(f.GridView1, "Kode", "P001")
+            Raise(f.DataGrid.Controls(0), "OnClick", EventArgs.Empty)
+            Answer("OK")
+            f.UpdateButton.PerformClick()
+            Assert.Equal(1, Query("SELECT Id FROM MsBarang").Rows.Count)
+            Run("DELETE FROM TrJual")
+            Answer("Yes")
+            f.UpdateButton.PerformClick()
+            Assert.Equal(0, Query("SELECT Id FROM MsBarang").Rows.Count)
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub ProductEntryFormRefusesAPhoneNumberThatIsNotTenDigits()
+        CustomerSetUp()
+        Using f As New ProductEntryForm
+            f.Show()
+            f.AddButton.PerformClick()
+            f.CodeBox.Text = "P002"
+            f.TaxIdBox.Text = "08123"
+            Answer("OK")
+            f.SaveButton.PerformClick()
+            Assert.Equal(0, Query("SELECT Id FROM MsBarang").Rows.Count)
         End Using
     End Sub
 End Class
