@@ -235,7 +235,7 @@ Partial Public Class RecordEditForm2
         _database.AddParameter("", SqlDataType.int, 0, ParamDirection.Input, True)
         _database.AddParameter("", SqlDataType.varchar, "", ParamDirection.Input, True)
         _database.ExecuteCommand()
-        _commandText = "Select" & AppSettings.UserCode & " top 1 Transid FROM supplier_contract WHERE pid=" & CStr(AppSettings.ProjectId)
+        _commandText = "Select top 1 Transid FROM supplier_contract WHERE pid=" & CStr(AppSettings.ProjectId)
 
         ' The label now holds the new contract id. The expense rows, the header, the balance
         ' posting and the counter update all read it back through Val. Whatever this text holds
@@ -256,7 +256,7 @@ Partial Public Class RecordEditForm2
         _countSeventh = 0
         _countSixth = 0
 
-        SaveHeader(CInt(Val(lblcode.Text)), stajk, Trim(txtordertype.Text), ccaa)
+        SaveHeader(stajk, CInt(Val(lblcode.Text)), Trim(txtordertype.Text), ccaa)
         ' Ledger posting is tied to the category text "Bar" alone, whose code above stays 0.
         If _categoryComboBox.Text = "Bar" Then
             UpdateBalances("end", CInt(Val(lblcode.Text)))

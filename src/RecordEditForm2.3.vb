@@ -86,7 +86,7 @@ Partial Public Class RecordEditForm2
         Dim Dv As Integer = 0
         _commandText = "SELECT CTKT_MA_DVCS FROM dbo.chungtu WHERE 
     ( CTKT_MA_DVQHNS = N'" & CStr(recordId) & "' ) AND (CTKT_SO_CHUNG_TU = '" & Replace(documentKey, "'", "''") & "')" & _
-      "   AND (CTKT_MA_CTMT = " & CStr(AppSettings.NAMLV)
+      "   AND (CTKT_MA_CTMT = " & CStr(AppSettings.NAMLV) & ")"
         Dv = CInt(_database.ReturnValue(_commandText))
 
         _database.SetCommand("sp_updatechungtu", CommandKind.StoredProcedure)

@@ -160,7 +160,7 @@ Partial Public Class RecordEditForm2
 
     Private Sub OnKeyDownSave(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyEventArgs)
         ' This fires on the S key whether or not a modifier is held.
-        If e.KeyCode = Keys.S Then SaveRecord(sender)
+        If e.KeyCode = Keys.S Then SaveRecord()
     End Sub
 
     Private Sub OnQueryClosing(ByVal sender As System.Object, ByVal e As System.ComponentModel.CancelEventArgs)
