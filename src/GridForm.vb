@@ -121,7 +121,7 @@ Public Class GridForm
 
         ' The focused cell's value is copied into its own row and every row below it. For example,
         ' focused row 2 with 5 rows fills rows 2 to 4. Other columns do nothing.
-        Dim p As String = _gridView.FocusedColumn.Name
+        Dim p As String = _gridView.FocusedColumn.FieldName
         If p = "Empid" Then
 
             Dim m As Integer = _gridView.FocusedRowHandle
