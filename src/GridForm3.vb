@@ -112,9 +112,9 @@ Public Class GridForm3
             Dim newRow As DataRow = _commTable.NewRow()
 
             newRow.Item(0) = Me._detailSet.Tables(0).Rows(i).Item("Reg_Id")
-            newRow.Item(1) = Me._detailSet.Tables(0).Rows(i).Item("Marka")
+            newRow.Item(1) = Me._detailSet.Tables(0).Rows(i).Item("Subs_Id")
             newRow.Item(2) = Me._detailSet.Tables(0).Rows(i).Item("YearPeriod")
-            newRow.Item(3) = Me._detailSet.Tables(0).Rows(i).Item("Subs_Id")
+            newRow.Item(3) = Me._detailSet.Tables(0).Rows(i).Item("Reg_Id")
 
             _commTable.Rows.Add(newRow)
             DetailGrid.DataSource = _commTable
@@ -137,7 +137,7 @@ Public Class GridForm3
     Public Sub InsertResult(ByVal index As Integer)
         'добавление записи
         _sql = "INSERT INTO Subs_MatFind (Subs_Id, Reg_Id, CarName, Marka, MatPeriod, YearPeriod, Summa) VALUES (" _
-                    & SqlText(Me.TopicView.GetRowCellValue(index, "Reg_Id")) _
+                    & SqlText(Me.TopicView.GetFocusedRowCellValue("Reg_Id")) _
                     & ", " _
                     & SqlText(Me.ResultView.GetRowCellValue(index, "Reg_Id")) _
                     & ", " _
@@ -237,7 +237,7 @@ Public Class GridForm3
                 For i As Integer = 0 To Me.DetailView.RowCount - 1
                     If DetailView.IsRowSelected(i) Then
                         Dim rowId As Integer = CInt(Me.DetailView.GetFocusedRowCellValue("CarName"))
-                        _sql = "DELETE FROM SubFind WHERE Reg_Id=" & SqlText(Me.DetailView.GetFocusedRowCellValue("Reg_Id"))
+                        _sql = "DELETE FROM SubFind WHERE Reg_Id=" & SqlText(Me.DetailView.GetRowCellValue(i, "Reg_Id"))
                         _loader.bynx(_sql)
                         ' The target Reg_Id comes from CountLabel, i.e. the material copied with
                         ' Ctrl+C, not the focused one.

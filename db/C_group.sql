@@ -1,0 +1,34 @@
+-- Group C: the tables, views, procedures and functions that the group's screens run in plain view.
+
+-- GridForm3: the material register, the result rows of each material and the sub-account contents.
+CREATE TABLE Register_Mat (
+    Reg_Id int PRIMARY KEY,
+    Marka nvarchar(100),
+    YearPeriod nvarchar(20),
+    Calculator nvarchar(100)
+)
+GO
+CREATE TABLE Subs_MatFind (
+    Subs_Id int,
+    Reg_Id int,
+    CarName nvarchar(100),
+    Marka nvarchar(100),
+    MatPeriod nvarchar(20),
+    YearPeriod nvarchar(20),
+    Summa nvarchar(30),
+    Calculator nvarchar(100),
+    Rate nvarchar(30)
+)
+GO
+CREATE TABLE SubsContain (
+    Subs_Id int,
+    Reg_Id int,
+    Marka nvarchar(100),
+    YearPeriod nvarchar(20),
+    Subs_EndDate datetime
+)
+GO
+CREATE TABLE SubFind (
+    Reg_Id int
+)
+GO
