@@ -32,3 +32,14 @@ CREATE TABLE SubFind (
     Reg_Id int
 )
 GO
+
+-- LookupForm: the passport records its R1 modes search by holder name and passport number.
+CREATE TABLE SC_R1_H (
+    ID int PRIMARY KEY,
+    PASSP_NO nvarchar(100),
+    PASS_NUM nvarchar(30),
+    SER_DATE nvarchar(30),
+    SER_NUM nvarchar(30),
+    CUST_TIN nvarchar(30)
+)
+GO

@@ -12,7 +12,7 @@ Public Class LookupForm
                 dsList.Clear()
                 ' Quotes are doubled so a typed apostrophe stays inside the LIKE literal. An empty
                 ' box gives '%%', which matches every row. Both filters must match.
-                Me._Statement = "SELECT * FROM SC_R1_H WHERE  PASSP_NO LIKE '%" & Replace(Trim(_txtName.Text), "'", "''") & "%' AND PASSP_NUM LIKE '%" & Replace(Trim(_txtSearch.Text), "'", "''") & "%'"
+                Me._Statement = "SELECT * FROM SC_R1_H WHERE  PASSP_NO LIKE '%" & Replace(Trim(_txtName.Text), "'", "''") & "%' AND PASS_NUM LIKE '%" & Replace(Trim(_txtSearch.Text), "'", "''") & "%'"
             Case "R1_F_H_TR_PT_JP_WRK"
                 dsList.Clear()
                 Me._Statement = ""
