@@ -82,6 +82,7 @@ Partial Class ItemEntryForm
         Me._dataGrid.ColumnHeadersDefaultCellStyle = DataGridViewCellStyle1
         Me._dataGrid.ColumnHeadersHeightSizeMode = System.Windows.Forms.DataGridViewColumnHeadersHeightSizeMode.AutoSize
         Me._dataGrid.Columns.AddRange(New System.Windows.Forms.DataGridViewColumn() {Me.IdColumn, Me.RowKeyColumn, Me.DateColumn, Me.No_Telepon, Me.ExtraColumn, Me.Status, Me.Alamat, Me.Pajak, Me.Aktif, Me.Angka, Me.Hari, Me.Grace_Periode, Me.BalanceColumn, Me.TotalColumn})
+        For Each column In {"id_lokasi", "nama_lokasi", "id_basket", "id_terapi", "tanggal_rekanan", "tanggal_efektif", "KODE_PENYEIMBANG", "syarat_pembayaran", "Kodel"} : Me._dataGrid.Columns.Add(column, column) : Next
         Me._dataGrid.Location = New System.Drawing.Point(8, 51)
         Me._dataGrid.MultiSelect = False
         Me._dataGrid.Name = "DataGridView1"
