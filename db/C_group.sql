@@ -43,3 +43,184 @@ CREATE TABLE SC_R1_H (
     CUST_TIN nvarchar(30)
 )
 GO
+
+-- EntryForm6: deliveries, their lines and drivers, the lookups of the delivery header, and the
+-- stock cards, links and invoice notes an allocation to a location writes.
+CREATE TABLE DeliveryHeader (
+    ID int PRIMARY KEY,
+    VoucherNo nvarchar(30),
+    GroupCode nvarchar(30),
+    DeliveryTime datetime,
+    TransporterID int,
+    RegionID int,
+    CustomerID int,
+    Category nvarchar(100),
+    Product nvarchar(100),
+    GoodsID int,
+    Status nvarchar(30),
+    ShipType nvarchar(30),
+    Cost float DEFAULT 0,
+    Subtotal float DEFAULT 0,
+    Tax float DEFAULT 0,
+    Remaining float DEFAULT 0,
+    Balance float DEFAULT 0,
+    ToValue float DEFAULT 0,
+    FromValue float DEFAULT 0,
+    Weight float DEFAULT 0,
+    Net float DEFAULT 0,
+    Discount float DEFAULT 0,
+    QtyOut float DEFAULT 0
+)
+GO
+CREATE TABLE DeliveryDetail (
+    ID int IDENTITY(1,1) PRIMARY KEY,
+    HeaderID int,
+    Affst int DEFAULT 0,
+    PeriodID int,
+    ItemCode nvarchar(30),
+    ItemName nvarchar(100),
+    Qty float DEFAULT 0,
+    Unit nvarchar(20),
+    Returned float DEFAULT 0
+)
+GO
+CREATE TABLE DeliveryEntry (
+    ID int IDENTITY(1,1) PRIMARY KEY,
+    HeaderID int,
+    Item nvarchar(50),
+    EntryDate datetime,
+    DriverName nvarchar(100),
+    ReffNo nvarchar(50),
+    ComputerName nvarchar(100),
+    CreatedAt datetime,
+    UserName nvarchar(50)
+)
+GO
+CREATE PROCEDURE spInsertDeliveryEntry
+    @Item nvarchar(50), @EntryDate datetime, @Driver nvarchar(100), @ReffNo nvarchar(50),
+    @ComputerName nvarchar(100), @CreatedAt datetime, @UserName nvarchar(50), @HeaderID int
+AS
+INSERT INTO DeliveryEntry (HeaderID, Item, EntryDate, DriverName, ReffNo, ComputerName, CreatedAt, UserName)
+VALUES (@HeaderID, @Item, @EntryDate, @Driver, @ReffNo, @ComputerName, @CreatedAt, @UserName)
+GO
+CREATE TABLE Location (
+    ID int PRIMARY KEY,
+    Name nvarchar(100),
+    TypeID int,
+    Company nvarchar(30),
+    ValidFrom date,
+    ValidTo date,
+    WarehouseID int,
+    StoreID int
+)
+GO
+CREATE TABLE Item (ID int PRIMARY KEY, Name nvarchar(100))
+GO
+CREATE TABLE Customer (ID int PRIMARY KEY, Name nvarchar(100), Address nvarchar(200), Phone nvarchar(30), BranchID int)
+GO
+CREATE TABLE Transporter (ID int PRIMARY KEY, Name nvarchar(100), Address nvarchar(200), Phone nvarchar(30), BranchID int)
+GO
+CREATE TABLE Region (ID int PRIMARY KEY, Name nvarchar(100), Address nvarchar(200), Phone nvarchar(30), BranchID int)
+GO
+CREATE TABLE Goods (ID int PRIMARY KEY, Name nvarchar(100), Unit nvarchar(20))
+GO
+CREATE TABLE Category (Name nvarchar(100))
+GO
+CREATE TABLE Period (ID int PRIMARY KEY, Name nvarchar(30))
+GO
+CREATE TABLE StockCard (
+    ID int IDENTITY(1,1) PRIMARY KEY,
+    EntryDate datetime,
+    SourceID int,
+    DetailID int,
+    QtyIn float,
+    QtyOut float,
+    LocationID int,
+    Qty float,
+    CustomerID int,
+    Notes nvarchar(400),
+    Remark nvarchar(400),
+    RefNo nvarchar(30),
+    Returned int,
+    TransactionID int,
+    Kind nvarchar(10),
+    Amount float,
+    Price float,
+    Discount float,
+    Code nvarchar(30),
+    Status nvarchar(10),
+    PostDate datetime,
+    ComputerName nvarchar(100),
+    CreatedAt datetime,
+    UserName nvarchar(50),
+    BranchID int,
+    Source nvarchar(30)
+)
+GO
+CREATE PROCEDURE spInsertStockCard
+    @DateFrom datetime, @DateTo datetime, @SourceID int, @DetailID int, @QtyIn int, @QtyOut float,
+    @LocationID int, @Qty float, @CustomerID int, @Notes nvarchar(400), @Remark nvarchar(400),
+    @RefNo nvarchar(30), @Returned int, @TransactionID int, @Kind nvarchar(10), @Amount float,
+    @Price float, @Discount float, @Code nvarchar(30), @Flag1 int, @Flag2 int, @Extra nvarchar(100),
+    @Status nvarchar(10), @PostDate datetime, @ComputerName nvarchar(100), @CreatedAt datetime,
+    @UserName nvarchar(50), @Field1 nvarchar(100), @Field2 nvarchar(100), @BranchID int,
+    @Source nvarchar(30), @Rate float, @Memo nvarchar(100)
+AS
+INSERT INTO StockCard (EntryDate, SourceID, DetailID, QtyIn, QtyOut, LocationID, Qty, CustomerID, Notes, Remark, RefNo,
+    Returned, TransactionID, Kind, Amount, Price, Discount, Code, Status, PostDate, ComputerName, CreatedAt, UserName, BranchID, Source)
+VALUES (@DateFrom, @SourceID, @DetailID, @QtyIn, @QtyOut, @LocationID, @Qty, @CustomerID, @Notes, @Remark, @RefNo,
+    @Returned, @TransactionID, @Kind, @Amount, @Price, @Discount, @Code, @Status, @PostDate, @ComputerName, @CreatedAt, @UserName, @BranchID, @Source)
+GO
+CREATE TABLE StockHeader (
+    ID int IDENTITY(1,1) PRIMARY KEY,
+    SourceID int,
+    DetailID int,
+    BranchID int,
+    ComputerName nvarchar(100),
+    UserName nvarchar(50)
+)
+GO
+CREATE TABLE StockLink (
+    ID int IDENTITY(1,1) PRIMARY KEY,
+    TransactionID int,
+    HeaderID int,
+    SourceID int,
+    Status int,
+    Qty float,
+    Kind nvarchar(10),
+    Remark nvarchar(400)
+)
+GO
+CREATE PROCEDURE spInsertStockLink
+    @TransactionID int, @HeaderID int, @SourceID int, @Status int, @Qty float, @Kind nvarchar(10), @Remark nvarchar(400)
+AS
+INSERT INTO StockLink (TransactionID, HeaderID, SourceID, Status, Qty, Kind, Remark)
+VALUES (@TransactionID, @HeaderID, @SourceID, @Status, @Qty, @Kind, @Remark)
+GO
+CREATE TABLE Invoice (
+    ID int PRIMARY KEY,
+    CustomerID int,
+    PeriodID int,
+    DeliveryID int,
+    Notes nvarchar(1000)
+)
+GO
+-- The delivery's loaded, shipped and remaining quantities.
+CREATE FUNCTION fnRecalcLoad (@ID int) RETURNS float
+AS
+BEGIN
+    RETURN (SELECT ISNULL(SUM(Qty), 0) FROM DeliveryDetail WHERE HeaderID = @ID)
+END
+GO
+CREATE FUNCTION fnRecalcShipping (@ID int) RETURNS float
+AS
+BEGIN
+    RETURN (SELECT ISNULL(SUM(Qty), 0) FROM StockLink WHERE TransactionID = @ID)
+END
+GO
+CREATE FUNCTION fnRecalcRemaining (@ID int) RETURNS float
+AS
+BEGIN
+    RETURN (SELECT ISNULL(SUM(Remaining), 0) FROM DeliveryHeader WHERE ID = @ID)
+END
+GO

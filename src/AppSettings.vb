@@ -309,7 +309,8 @@ Public NotInheritable Class AppSettings
     Public Shared MaxQuantity, MenuCode, MillAdd, MobileNumberLength, Mode, modul, ModuleID As String
     Public Shared MultiHelpValue, NameCasing, NameCheckMode, NameFilter, NameMode, NAMLV, NavigationMode As String
     Public Shared NavigationTarget, NegativePaymentAccount, NewCustomerType, NewEntry, neworedit, NewRecordFlag As String
-    Public Shared NextNumber, NoteIndex, NoteTemplate, NoticeSource, NotifyMode, NotPostedStatus, NumAdd As String
+    Public Shared NoteTemplate As String = ""
+    Public Shared NextNumber, NoteIndex, NoticeSource, NotifyMode, NotPostedStatus, NumAdd As String
     Public Shared Number_Format, NumberSuffix, NumberTycSelected, NumMode, OpenMode, OpenStatus, OptionDocuTrade As String
     Public Shared OrderNo, OrderReportName, OtherFilter, PageLabel1, PageLabel2, PageLabel3, PageLabel4, PageLabel5 As String
     Public Shared PaymentCheckMode, PaymentMode, PaymentReport, PaymentTerm, PaymentTypeTable, pbUpToMrt As String
@@ -921,6 +922,7 @@ Public NotInheritable Class AppSettings
         csDateBegin = PeriodStart : csDateEnd = PeriodEnd
         Period_Start = PeriodStart : Period_End = PeriodEnd
         vgFromDate = PeriodStart : vgToDate = PeriodEnd
+        PeriodStartText = PeriodStart.ToString(DateFormatSql) : PeriodEndText = PeriodEnd.ToString(DateFormatSql)
         MinimumDate = PeriodStart : MaximumDate = PeriodEnd
         StartAppDate = PeriodStart : EndAppDate = PeriodEnd : RangeEndDate = PeriodEnd
         ReportDate = PeriodEnd : InitYear = PeriodStart

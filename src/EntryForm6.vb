@@ -47,7 +47,7 @@ Public Class EntryForm6
         MaxCaption.Text = dsnol.Tables(0).Rows(0)("ID")
         CodeTextBox.Text = dsnol.Tables(0).Rows(0)("VoucherNo")
         GroupCodeTextBox.Text = dsnol.Tables(0).Rows(0)("GroupCode")
-        StartDatePicker.Text = dsnol.Tables(0).Rows(0)("DeliveryTime")
+        StartDatePicker.Value = dsnol.Tables(0).Rows(0)("DeliveryTime")
         TransporterLookUp.EditValue = dsnol.Tables(0).Rows(0)("TransporterID")
         RegionLookUp.EditValue = dsnol.Tables(0).Rows(0)("RegionID")
         CustomerLookUp.EditValue = dsnol.Tables(0).Rows(0)("CustomerID")
@@ -446,7 +446,7 @@ Public Class EntryForm6
                 If i = 0 Then
                     noteList = ds.Tables(0).Rows(i)("ItemName") & " (" & ds.Tables(0).Rows(i)("Qty") & ")"
                 Else
-                    noteList = noteList & ", " & ds.Tables(0).Rows(i)("ItemName") & " (" & ds.Tables(0).Rows(i)("Returned") & " returned)"
+                    noteList = noteList & ", " & ds.Tables(0).Rows(i)("ItemName") & " (" & ds.Tables(0).Rows(i)("Qty") & ")"
                 End If
             Else
                 If i = 0 Then
