@@ -368,13 +368,6 @@ Public Class LabelSetE
     End Sub
 End Class
 
-' The delivery list; EntryForm6 opens the delivery focused in it.
-Public Class DeliveryListForm
-    Inherits AbsentScreen
-    Friend ReadOnly ListGridView As New DevExpress.XtraGrid.Views.Grid.GridView
-    Friend ReadOnly ListGrid As New DevExpress.XtraGrid.GridControl With {.MainView = ListGridView}
-End Class
-
 ' The list screens below reload their lists when another screen has changed the rows; the lists
 ' themselves are not in this repository.
 Public Class poyezdFrm
