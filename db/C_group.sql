@@ -224,3 +224,34 @@ BEGIN
     RETURN (SELECT ISNULL(SUM(Remaining), 0) FROM DeliveryHeader WHERE ID = @ID)
 END
 GO
+
+-- GridForm2: the departures of a conveyance request and its verification.
+CREATE TABLE TRANS_PERMOHONAN (
+    nomor int PRIMARY KEY,
+    no_kontrak nvarchar(30),
+    jumlah_pemb float DEFAULT 0,
+    jumlah_pemb_terima float DEFAULT 0,
+    sisa_pemb float DEFAULT 0
+)
+GO
+CREATE TABLE TRANS_DETPEMBERANGKATAN (
+    nomor int,
+    kode_trans int,
+    no_verifikasi nvarchar(30),
+    no_doc_angkut nvarchar(30),
+    tgl_doc_angkut date,
+    jumlah_pemb float DEFAULT 0,
+    nama_alat_angkut nvarchar(100),
+    no_segel nvarchar(30),
+    tgl_muat date
+)
+GO
+CREATE TABLE TRANS_VERIFIKASI (
+    nomor int,
+    kode_trans int,
+    no_verifikasi nvarchar(30),
+    no_doc_angkut nvarchar(30),
+    total_pemberangkatan float DEFAULT 0,
+    total_sisa float DEFAULT 0
+)
+GO

@@ -88,7 +88,7 @@ Public Class GridForm2
                 End If
                 Select Case AppSettings.currentMode
                     Case Is = WRDkonv
-                        cm = "delete from TRANS_DETPEMBERANGKATAN where no_verifikasi = " & Val(_gridView.GetFocusedRowCellValue("No. Verif")) & " and no_doc_angkut = " & Val(_gridView.GetFocusedRowCellValue("Tgl. Dok.")) & " and nomor = " & Val(AltLabelSet.NomorTextBox.Text)
+                        cm = "delete from TRANS_DETPEMBERANGKATAN where no_verifikasi = " & Val(_gridView.GetFocusedRowCellValue("No. Verif")) & " and no_doc_angkut = " & Val(_gridView.GetFocusedRowCellValue("No. Dok.")) & " and nomor = " & Val(AltLabelSet.NomorTextBox.Text)
                         clsInsert.CallCommandSQL(cm)
                         cm = "delete from TRANS_VERIFIKASI where nomor = " & Val(AltLabelSet.NomorTextBox.Text) & " and no_doc_angkut = " & _gridView.GetFocusedRowCellValue("No. Dok.")
                         clsInsert.CallCommandSQL(cm)
@@ -110,7 +110,7 @@ Public Class GridForm2
                         Call AltLabelSet.MasterView()
                         Call AltLabelSet.DetailView("", 0)
                     Case Is = WRDfasilitator
-                        cm = "delete from TRANS_DETPEMBERANGKATAN where no_doc_angkut = " & Val(_gridView.GetFocusedRowCellValue("No. Dok. Angkut")) & " and tgl_doc_angkut = " & Val(_gridView.GetFocusedRowCellValue("Tgl. Dok. Angkut")) & " and kode_trans = " & Val(FasilitatorForm.MasterGridView.GetFocusedRowCellValue("Kode Trans"))
+                        cm = "delete from TRANS_DETPEMBERANGKATAN where no_doc_angkut = " & Val(_gridView.GetFocusedRowCellValue("No. Dok.")) & " and tgl_doc_angkut = " & Val(_gridView.GetFocusedRowCellValue("Tgl. Dok.")) & " and kode_trans = " & Val(FasilitatorForm.MasterGridView.GetFocusedRowCellValue("Kode Trans"))
                         clsInsert.CallCommandSQL(cm)
                         cm = "delete from TRANS_VERIFIKASI where nomor = " & Val(FasilitatorForm.MasterGridView.GetFocusedRowCellValue("Kode Trans")) & " and no_verifikasi = " & _gridView.GetFocusedRowCellValue("No. Verif")
                         clsInsert.CallCommandSQL(cm)
@@ -134,14 +134,14 @@ Public Class GridForm2
                     Case Is = WRDMonitoring
                         cm = "delete from TRANS_DETPEMBERANGKATAN where no_verifikasi = " & Val(_gridView.GetFocusedRowCellValue("No. Verif")) & " and no_doc_angkut = " & Val(_gridView.GetFocusedRowCellValue("No. Dok.")) & " and nomor = " & Val(MonitoringForm.NomorTextBox.Text)
                         clsInsert.CallCommandSQL(cm)
-                        cm = "delete from TRANS_VERIFIKASI where kode_trans = " & Val(MonitoringForm.NomorTextBox.Text) & " and no_doc_angkut = " & _gridView.GetFocusedRowCellValue("Tgl. Dok.")
+                        cm = "delete from TRANS_VERIFIKASI where kode_trans = " & Val(MonitoringForm.NomorTextBox.Text) & " and no_doc_angkut = " & _gridView.GetFocusedRowCellValue("No. Dok.")
                         clsInsert.CallCommandSQL(cm)
                         cm = "update TRANS_PERMOHONAN set jumlah_pemb_terima = 0 where nomor = " & Val(MonitoringForm.NomorTextBox.Text) & " and no_segel = " & _gridView.GetFocusedRowCellValue("No. Segel")
                         clsInsert.CallCommandSQL(cm)
                         Call RefreshGrid()
                         Me.Close()
-                        Call TlForm.MasterView()
-                        Call TlForm.DetailView("", 0)
+                        Call MonitoringForm.MasterView()
+                        Call MonitoringForm.DetailView("")
                 End Select
 
             Case Is = Keys.F10

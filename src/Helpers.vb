@@ -2176,4 +2176,12 @@ Partial Friend Module Helpers
 
 #End Region
 
+#Region "Modes"
+
+    ' The screens GridForm2 serves, by AppSettings.currentMode: the conveyance request, the facilitator,
+    ' the team leader and the monitoring screen.
+    Public Const WRDkonv As String = "konv", WRDfasilitator As String = "fasilitator", WRDtl As String = "tl", WRDMonitoring As String = "Monitoring"
+
+#End Region
+
 End Module
