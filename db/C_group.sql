@@ -255,3 +255,35 @@ CREATE TABLE TRANS_VERIFIKASI (
     total_sisa float DEFAULT 0
 )
 GO
+
+-- LookupForm2: the vehicles of a catalogue entry (the code column is the quantity its F10 adds up),
+-- the catalogue's totals and the control table of the last change.
+CREATE TABLE CATALOG_bung (
+    CATALOG int PRIMARY KEY,
+    CATALOG_DESC nvarchar(200),
+    CATALOG_QTY float DEFAULT 0,
+    QTY1 float DEFAULT 0,
+    QTY2 float DEFAULT 0,
+    QTY3 float DEFAULT 0
+)
+GO
+CREATE TABLE item_kendaraan (
+    id_kendaraan int PRIMARY KEY,
+    id_kategori nvarchar(20),
+    kode_mobil nvarchar(30),
+    nama_mobil nvarchar(100),
+    jenis_mobil nvarchar(50),
+    jumlah float DEFAULT 0,
+    berat float DEFAULT 0
+)
+GO
+CREATE TABLE adapp_control_bung (
+    TABLE_NAME nvarchar(100),
+    last_action nvarchar(50),
+    last_id int
+)
+GO
+CREATE PROCEDURE SP_TampilDaftarMobil_bung @id nvarchar(20)
+AS
+SELECT id_kendaraan, kode_mobil, nama_mobil, jenis_mobil, jumlah AS code FROM item_kendaraan WHERE id_kategori = @id ORDER BY kode_mobil
+GO

@@ -60,7 +60,7 @@ Partial Class LookupForm2
                 If MsgBox("Apa anda yakin hapus data ini ?", MsgBoxStyle.YesNo) = MsgBoxResult.Yes Then
                     Select Case AppSettings.ptj
                         Case "user1"
-                            kons = "UPDATE CATALOG_bung SET CATALOG_DESC = '" & Val(GridView1.GetFocusedRowCellValue("kode_mobil")) & "' + ' - ' + '" & Val(GridView1.GetFocusedRowCellValue("nama_mobil")) & "' WHERE CATALOG = " & Val(MyServices2.Forms.AltLabelSet.txtCatalogId.Text)
+                            kons = "UPDATE CATALOG_bung SET CATALOG_DESC = '" & GridView1.GetFocusedRowCellValue("kode_mobil") & "' + ' - ' + '" & GridView1.GetFocusedRowCellValue("nama_mobil") & "' WHERE CATALOG = " & Val(MyServices2.Forms.AltLabelSet.txtCatalogId.Text)
                             vkn.doExec(kons)
 
                             ' This update only runs while the control table holds at least one
@@ -92,7 +92,7 @@ Partial Class LookupForm2
                             Me.Close()
                             MyServices2.Forms.AltLabelSet.catatlog("", 0)
                         Case "user2"
-                            kons = "UPDATE CATALOG_bung SET CATALOG_DESC = '" & Val(GridView1.GetFocusedRowCellValue("kode_mobil")) & "' + ' - ' + '" & Val(GridView1.GetFocusedRowCellValue("nama_mobil")) & "' WHERE CATALOG = " & Val(MyServices2.Forms.BaseLabelSet.txtCatalogId.Text)
+                            kons = "UPDATE CATALOG_bung SET CATALOG_DESC = '" & GridView1.GetFocusedRowCellValue("kode_mobil") & "' + ' - ' + '" & GridView1.GetFocusedRowCellValue("nama_mobil") & "' WHERE CATALOG = " & Val(MyServices2.Forms.BaseLabelSet.txtCatalogId.Text)
                             vkn.doExec(kons)
 
                             kons = "UPDATE item_kendaraan SET id_kategori = '" & Val(MyServices2.Forms.BaseLabelSet.txtCatalogId.Text) & "' WHERE id_kendaraan = " & GridView1.GetFocusedRowCellValue("id_kendaraan")
@@ -119,7 +119,7 @@ Partial Class LookupForm2
                             MyServices2.Forms.BaseLabelSet.catatlog("", 0, "")
                         ' Unlike the other two cases, this one does not recompute QTY1 to QTY3.
                         Case "user3"
-                            kons = "UPDATE CATALOG_bung SET CATALOG_DESC = '" & Val(GridView1.GetFocusedRowCellValue("kode_mobil")) & "' + ' - ' + '" & Val(GridView1.GetFocusedRowCellValue("nama_mobil")) & "' WHERE CATALOG = " & Val(MyServices2.Forms.CargoLabelSet.txtCatalogId.Text)
+                            kons = "UPDATE CATALOG_bung SET CATALOG_DESC = '" & GridView1.GetFocusedRowCellValue("kode_mobil") & "' + ' - ' + '" & GridView1.GetFocusedRowCellValue("nama_mobil") & "' WHERE CATALOG = " & Val(MyServices2.Forms.CargoLabelSet.txtCatalogId.Text)
                             vkn.doExec(kons)
 
                             kons = "UPDATE item_kendaraan SET id_kategori = '" & Val(MyServices2.Forms.CargoLabelSet.txtCatalogId.Text) & "' WHERE id_kendaraan = " & GridView1.GetFocusedRowCellValue("id_kendaraan")
