@@ -5721,14 +5721,6 @@ Partial Public Class TypedDataSet
         End Sub
     End Class
 
-    Public Class ChallanRow
-        Inherits Global.System.Data.DataRow
-
-        Friend Sub New(ByVal rb As Global.System.Data.DataRowBuilder)
-            MyBase.New(rb)
-        End Sub
-    End Class
-
     Partial Public Class RecordRow2
 
         Friend Sub New(ByVal rb As Global.System.Data.DataRowBuilder)
@@ -5762,18 +5754,4 @@ Partial Public Class TypedDataSet
     End Class
 
     Public Delegate Sub ChallanRowChangeEventHandler(ByVal sender As Object, ByVal e As ChallanRowChangeEvent)
-
-    Public Class ChallanRowChangeEvent
-        Inherits Global.System.EventArgs
-
-        Private eventRow As ChallanRow
-
-        Private eventAction As Global.System.Data.DataRowAction
-
-        Public Sub New(ByVal row As ChallanRow, ByVal action As Global.System.Data.DataRowAction)
-            MyBase.New
-            Me.eventRow = row
-            Me.eventAction = action
-        End Sub
-    End Class
 End Class
