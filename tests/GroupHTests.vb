@@ -151,4 +151,43 @@ Public Class GroupHTests
         Assert.Equal("ACME Transport", values.Select("Name = 'BD'").Single()("Value"))
         screen.Close()
     End Sub
+
+    <Fact>
+    Public Sub ReportForm7_ListsAHotelsAccommodationsAndSavesTheRowsTyped()
+        Exec("DELETE FROM HotelAccommodations")
+        Exec("INSERT INTO HotelAccommodations (idHotel, idTypeAccommodation, Name, FromDate, ToDate, Unit, PCGID) VALUES (7, 3, N'Single', @p0, @p1, N'room', N'')", #1/1/2024#, #1/31/2024#)
+        ' The hotel screen it is opened from: its hotel and accommodation type, and its focused row.
+        AppSettings.pPK_CodeOfSubSubSubClassificationOfTheAmount = "ubjm.zbuo.zqs"
+        Dim hotels As New DataTable
+        hotels.Columns.Add("idHotel", GetType(Integer))
+        hotels.Rows.Add(7)
+        My.Forms.AltLabelSet.qqqGrid.DataSource = hotels
+        My.Forms.AltLabelSet.qqqHotelId.Text = "7"
+        My.Forms.AltLabelSet.qqqTypeOfAccommodationId.Text = "3"
+        Dim screen = Open(New ReportForm7)
+        Dim rows = CType(screen.qqqGridControl.DataSource, DataTable)
+        Assert.Equal("Single", rows.Rows(0)("Name"))
+        Assert.Equal(11, rows.Rows.Count)
+
+        ' A name typed into a blank row is saved; rows left blank are not.
+        screen.qqqGridView.SetRowCellValue(1, screen.qqqColumnName, "Double")
+        screen.qqqGridView.SetRowCellValue(1, screen.qqqHiddenIdOfTypeAccommodation1, "room")
+        rows.Rows(1)("FromDate") = #2/1/2024#
+        rows.Rows(1)("ToDate") = #2/28/2024#
+        screen.qqqOK.PerformClick()
+        Dim saved As New DataSet
+        Call New DataAccess3().FillDataSet("SELECT Name, Unit, idHotel, idTypeAccommodation FROM HotelAccommodations ORDER BY ID", saved)
+        Assert.Equal({"Single", "Double"}, saved.Tables(0).Rows.Cast(Of DataRow)().Select(Function(r) CStr(r("Name"))).ToArray())
+        Assert.Equal("room", saved.Tables(0).Rows(1)("Unit"))
+        Assert.Equal(7, CInt(saved.Tables(0).Rows(1)("idHotel")))
+        Assert.Equal("", AppSettings.pPK_CodeOfSubSubSubClassificationOfTheAmount)
+    End Sub
+
+    <Fact>
+    Public Sub ReportForm7_ClosesWhenItsCallerNamesNoHotel()
+        AppSettings.pPK_CodeOfSubSubSubClassificationOfTheAmount = ""
+        Dim screen As New ReportForm7
+        Answering(DialogResult.OK, Sub() Open(screen))
+        Assert.True(screen.IsDisposed)
+    End Sub
 End Class

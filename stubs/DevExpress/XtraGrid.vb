@@ -1435,7 +1435,7 @@ Namespace DevExpress.XtraGrid.Views.Grid
             For Each c In Columns
                 Dim column = c, cell = c.GridColumnCell
                 Dim box = boxes.FirstOrDefault(Function(b) b.Tag Is column)
-                Dim r = If(row.Visible AndAlso cell IsNot Nothing AndAlso cell.Visible AndAlso cell.DataGridView Is g, g.GetColumnDisplayRectangle(cell.Index, False), Rectangle.Empty)
+                Dim r = If(row.Visible AndAlso cell IsNot Nothing AndAlso cell.Visible AndAlso cell.DataGridView Is g AndAlso cell.Index < g.Columns.Count, g.GetColumnDisplayRectangle(cell.Index, False), Rectangle.Empty)
                 If r.Width = 0 Then
                     If box IsNot Nothing Then box.Dispose()
                     Continue For
