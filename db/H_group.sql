@@ -169,7 +169,8 @@ CREATE TABLE Product (
     proNote nvarchar(200),
     proPrice float,
     phieuNum float,
-    phieXuatDonGiaVND float
+    phieXuatDonGiaVND float,
+    Name nvarchar(100) -- EntryForm6's product lookup (group C)
 )
 GO
 CREATE TABLE NhomKhoLKNhomHang (
