@@ -287,3 +287,103 @@ CREATE PROCEDURE SP_TampilDaftarMobil_bung @id nvarchar(20)
 AS
 SELECT id_kendaraan, kode_mobil, nama_mobil, jenis_mobil, jumlah AS code FROM item_kendaraan WHERE id_kategori = @id ORDER BY kode_mobil
 GO
+
+-- EntryForm9: the PTR routes, their ports, gates, plants and companies, the transactions that use
+-- a route, and the amounts a role's table (named by AppSettings.bvzi's nama_tabel) keeps per route.
+CREATE TABLE sapptr (
+    id int IDENTITY(1,1) PRIMARY KEY,
+    no_urut int, koderute varchar(50), customer varchar(100), kode_pelabuhan int, plant varchar(50),
+    port_loc varchar(100), kode_gate varchar(50), jenis_truk varchar(50), namaplant varchar(100),
+    namapt_sap varchar(100), lokasitbm varchar(50), vendor_no varchar(20), no_article varchar(50),
+    profile_center varchar(50), tgl_awal datetime, tgl_akhir datetime, ptp_pbh varchar(50),
+    jarak_prt varchar(50), cost_scope varchar(50), cost_element varchar(50), currency varchar(10),
+    jam varchar(20), departemen varchar(50), bisnis_unit varchar(50), cost_element_category varchar(50),
+    description varchar(200), keterangan varchar(200), luas_tbm varchar(50), kodecustomer varchar(50),
+    jenis_rute varchar(50), port_loading varchar(100), perkiraan varchar(10), ownership varchar(10),
+    balance int, fl bit, CBy int
+)
+GO
+CREATE PROCEDURE sp_Save_PTR
+    @no_urut int, @koderute varchar(50), @customer varchar(100), @kode_pelabuhan int, @plant varchar(50),
+    @port_loc varchar(100), @kode_gate varchar(50), @jenis_truk varchar(50), @namaplant varchar(100),
+    @namapt_sap varchar(100), @lokasitbm varchar(50), @vendor_no varchar(20), @no_article varchar(50),
+    @profile_center varchar(50), @tgl_awal datetime, @tgl_akhir datetime, @ptp_pbh varchar(50),
+    @jarak_prt varchar(50), @cost_scope varchar(50), @cost_element varchar(50), @currency varchar(10),
+    @jam varchar(20), @departemen varchar(50), @bisnis_unit varchar(50), @cost_element_category varchar(50),
+    @description varchar(200), @keterangan varchar(200), @luas_tbm varchar(50), @kodecustomer varchar(50),
+    @jenis_rute varchar(50), @port_loading varchar(100), @perkiraan varchar(10), @ownership varchar(10),
+    @balance int, @fl bit = 0, @CBy int
+AS
+INSERT INTO sapptr (no_urut, koderute, customer, kode_pelabuhan, plant, port_loc, kode_gate, jenis_truk, namaplant, namapt_sap,
+    lokasitbm, vendor_no, no_article, profile_center, tgl_awal, tgl_akhir, ptp_pbh, jarak_prt, cost_scope, cost_element, currency,
+    jam, departemen, bisnis_unit, cost_element_category, description, keterangan, luas_tbm, kodecustomer, jenis_rute, port_loading,
+    perkiraan, ownership, balance, fl, CBy)
+VALUES (@no_urut, @koderute, @customer, @kode_pelabuhan, @plant, @port_loc, @kode_gate, @jenis_truk, @namaplant, @namapt_sap,
+    @lokasitbm, @vendor_no, @no_article, @profile_center, @tgl_awal, @tgl_akhir, @ptp_pbh, @jarak_prt, @cost_scope, @cost_element, @currency,
+    @jam, @departemen, @bisnis_unit, @cost_element_category, @description, @keterangan, @luas_tbm, @kodecustomer, @jenis_rute, @port_loading,
+    @perkiraan, @ownership, @balance, @fl, @CBy)
+GO
+CREATE PROCEDURE sp_Import_PTR
+    @no_urut int, @koderute varchar(50), @customer varchar(100), @kode_pelabuhan int, @plant varchar(50),
+    @port_loc varchar(100), @kode_gate varchar(50), @jenis_truk varchar(50), @namaplant varchar(100),
+    @namapt_sap varchar(100), @lokasitbm varchar(50), @vendor_no varchar(20), @no_article varchar(50),
+    @profile_center varchar(50), @tgl_awal datetime, @tgl_akhir datetime, @ptp_pbh varchar(50),
+    @jarak_prt varchar(50), @cost_scope varchar(50), @cost_element varchar(50), @currency varchar(10),
+    @jam varchar(20), @departemen varchar(50), @bisnis_unit varchar(50), @cost_element_category varchar(50),
+    @description varchar(200), @keterangan varchar(200), @luas_tbm varchar(50), @kodecustomer varchar(50),
+    @jenis_rute varchar(50), @port_loading varchar(100), @perkiraan varchar(10), @ownership varchar(10),
+    @balance int, @CBy int
+AS
+EXEC sp_Save_PTR @no_urut, @koderute, @customer, @kode_pelabuhan, @plant, @port_loc, @kode_gate, @jenis_truk, @namaplant,
+    @namapt_sap, @lokasitbm, @vendor_no, @no_article, @profile_center, @tgl_awal, @tgl_akhir, @ptp_pbh, @jarak_prt, @cost_scope,
+    @cost_element, @currency, @jam, @departemen, @bisnis_unit, @cost_element_category, @description, @keterangan, @luas_tbm,
+    @kodecustomer, @jenis_rute, @port_loading, @perkiraan, @ownership, @balance, 0, @CBy
+GO
+CREATE PROCEDURE sp_Update_PTR
+    @no_urut int, @koderute varchar(50), @customer varchar(100), @kode_pelabuhan int, @plant varchar(50),
+    @port_loc varchar(100), @kode_gate varchar(50), @jenis_truk varchar(50), @namaplant varchar(100),
+    @namapt_sap varchar(100), @lokasitbm varchar(50), @vendor_no varchar(20), @no_article varchar(50),
+    @profile_center varchar(50), @tgl_awal datetime, @tgl_akhir datetime, @ptp_pbh varchar(50),
+    @jarak_prt varchar(50), @cost_scope varchar(50), @cost_element varchar(50), @currency varchar(10),
+    @jam varchar(20), @departemen varchar(50), @bisnis_unit varchar(50), @cost_element_category varchar(50),
+    @description varchar(200), @keterangan varchar(200), @luas_tbm varchar(50), @kodecustomer varchar(50),
+    @jenis_rute varchar(50), @port_loading varchar(100), @perkiraan varchar(10), @ownership varchar(10),
+    @balance int, @CBy int, @fl bit = 0, @id int
+AS
+UPDATE sapptr SET no_urut = @no_urut, koderute = @koderute, customer = @customer, kode_pelabuhan = @kode_pelabuhan, plant = @plant,
+    port_loc = @port_loc, kode_gate = @kode_gate, jenis_truk = @jenis_truk, namaplant = @namaplant, namapt_sap = @namapt_sap,
+    lokasitbm = @lokasitbm, vendor_no = @vendor_no, no_article = @no_article, profile_center = @profile_center, tgl_awal = @tgl_awal,
+    tgl_akhir = @tgl_akhir, ptp_pbh = @ptp_pbh, jarak_prt = @jarak_prt, cost_scope = @cost_scope, cost_element = @cost_element,
+    currency = @currency, jam = @jam, departemen = @departemen, bisnis_unit = @bisnis_unit, cost_element_category = @cost_element_category,
+    description = @description, keterangan = @keterangan, luas_tbm = @luas_tbm, kodecustomer = @kodecustomer, jenis_rute = @jenis_rute,
+    port_loading = @port_loading, perkiraan = @perkiraan, ownership = @ownership, balance = @balance, fl = @fl, CBy = @CBy
+WHERE id = @id
+GO
+CREATE PROCEDURE sp_ImportUpdate_PTR
+    @no_urut int, @koderute varchar(50), @customer varchar(100), @kode_pelabuhan int, @plant varchar(50),
+    @port_loc varchar(100), @kode_gate varchar(50), @jenis_truk varchar(50), @namaplant varchar(100),
+    @namapt_sap varchar(100), @lokasitbm varchar(50), @vendor_no varchar(20), @no_article varchar(50),
+    @profile_center varchar(50), @tgl_awal datetime, @tgl_akhir datetime, @ptp_pbh varchar(50),
+    @jarak_prt varchar(50), @cost_scope varchar(50), @cost_element varchar(50), @currency varchar(10),
+    @jam varchar(20), @departemen varchar(50), @bisnis_unit varchar(50), @cost_element_category varchar(50),
+    @description varchar(200), @keterangan varchar(200), @luas_tbm varchar(50), @kodecustomer varchar(50),
+    @jenis_rute varchar(50), @port_loading varchar(100), @perkiraan varchar(10), @ownership varchar(10),
+    @balance int, @CBy int, @id int
+AS
+EXEC sp_Update_PTR @no_urut, @koderute, @customer, @kode_pelabuhan, @plant, @port_loc, @kode_gate, @jenis_truk, @namaplant,
+    @namapt_sap, @lokasitbm, @vendor_no, @no_article, @profile_center, @tgl_awal, @tgl_akhir, @ptp_pbh, @jarak_prt, @cost_scope,
+    @cost_element, @currency, @jam, @departemen, @bisnis_unit, @cost_element_category, @description, @keterangan, @luas_tbm,
+    @kodecustomer, @jenis_rute, @port_loading, @perkiraan, @ownership, @balance, @CBy, 0, @id
+GO
+CREATE TABLE mst_pelabuhan (kode_pelabuhan int PRIMARY KEY, nama_pelabuhan varchar(100))
+GO
+CREATE TABLE mst_ptr (kode_ptr varchar(50) PRIMARY KEY, nama_ptr varchar(100))
+GO
+CREATE TABLE mst_plant (kode_plant varchar(50) PRIMARY KEY, nama_plant varchar(100), kode_ptr varchar(50))
+GO
+CREATE TABLE mst_pt (kode_pt varchar(50) PRIMARY KEY, nama_pt varchar(100), kode_ptr varchar(50))
+GO
+CREATE TABLE ptr_transaksi (id int IDENTITY(1,1) PRIMARY KEY, id_ptr int)
+GO
+CREATE TABLE ptr_jumlah (id_ptr int, jenis varchar(10), jumlah float)
+GO

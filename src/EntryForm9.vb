@@ -713,6 +713,7 @@ Public Class EntryForm9
         dlg.Filter = "Excel Files|*.xlsx"
         Dim opsi As New DevExpress.XtraPrinting.XlsxExportOptions
         opsi.ExportMode = DevExpress.XtraPrinting.XlsxExportMode.SingleFilePageByPage
+        If dlg.ShowDialog() <> Windows.Forms.DialogResult.OK Then Exit Sub
         DataGridView.ExportToXlsx(dlg.FileName, opsi)
     End Sub
 
@@ -735,7 +736,7 @@ Public Class EntryForm9
         Dim jumlahUbah As Integer = 0
         ' Empty cells become empty strings, so the date checks and varchar parameters below
         ' compare against "" instead of DBNull.
-        For baris As Integer = 1 To data.Tables(0).Rows.Count - 1
+        For baris As Integer = 0 To data.Tables(0).Rows.Count - 1
             For kolom As Integer = 0 To data.Tables(0).Columns.Count - 1
                 If IsDBNull(data.Tables(0).Rows(baris).Item(kolom)) Then
                     data.Tables(0).Rows(baris).Item(kolom) = ""
@@ -852,7 +853,7 @@ Public Class EntryForm9
         MsgBox("Inserted: " & jumlahBaru & ", updated: " & jumlahUbah, MsgBoxStyle.Information)
     End Sub
 
-    Private Sub cb_plant_Validating(ByVal sender As Object, ByVal e As System.ComponentModel.CancelEventArgs)
+    Private Sub cb_plant_Validating(ByVal sender As Object, ByVal e As System.ComponentModel.CancelEventArgs) Handles cb_plant.Validating
         RefreshCategory()
     End Sub
 
