@@ -7,7 +7,7 @@ Imports DevExpress.XtraGrid.Views.Grid
 Partial Public Class EntryForm7
     Inherits Form
 
-    Private _dataSet As DataSet
+    Private _dataSet As New DataSet
     Friend _editButton As Button
 
 #Region "Load system and category table"
