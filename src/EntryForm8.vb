@@ -189,6 +189,17 @@ Partial Public Class EntryForm8
     Friend FooterLabel3 As System.Windows.Forms.Label
     Friend FooterLabel4 As System.Windows.Forms.Label
     Friend FooterComboBox As System.Windows.Forms.ComboBox
+    ' The controls the layout creates without a declaration, and the names the code gives some of them.
+    Friend saveButton, deleteButton, printButton, ExitButton As System.Windows.Forms.Button
+    Friend Shadows cancelButton As System.Windows.Forms.Button
+    Friend keyBox, HeaderMemoBox As System.Windows.Forms.TextBox
+    Friend HiddenLabel, PeriodLabel1, PeriodLabel2, DetailsLabel2, unitSymbol As System.Windows.Forms.Label
+    Friend unitCombo As System.Windows.Forms.ComboBox
+    Friend CancelEditButton As System.Windows.Forms.Button, SubtotalBox As System.Windows.Forms.TextBox, UnitComboBox As System.Windows.Forms.ComboBox, UnitSymbolLabel As System.Windows.Forms.Label
+    ' The second share beside the first (DetailsTextBox17), and the minutes' voucher number, which no layout holds.
+    Friend DiscountTotalBox As New System.Windows.Forms.TextBox With {.Location = New System.Drawing.Point(127, 72), .Size = New System.Drawing.Size(75, 21)}
+    Friend VoucherNumberBox As New System.Windows.Forms.TextBox With {.Location = New System.Drawing.Point(272, 72), .Size = New System.Drawing.Size(75, 21)}
+    Dim _minusEntered As Boolean
 
     Public Sub New()
         ' This runs before InitializeComponent, so every Friend control field is still Nothing
@@ -215,6 +226,8 @@ Partial Public Class EntryForm8
 
         ' This call is required by the designer.
         InitializeComponent()
+        CancelEditButton = cancelButton : SubtotalBox = subtotal : UnitComboBox = unitCombo : UnitSymbolLabel = unitSymbol
+        FilterGroup.Controls.AddRange({DiscountTotalBox, VoucherNumberBox})
     End Sub
 
     'Form overrides dispose to clean up the component list.
