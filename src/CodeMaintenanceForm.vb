@@ -52,8 +52,8 @@ Public Class CodeMaintenanceForm
     Sub InsertRecord()
         SQL.ExecQuery("[Sp_GetEmp_Units]", CommandKind.StoredProcedure)
         SQL.AddParam("@Kind", SqlDataType.nvarchar, "", ParamDirection.Input, True)
-        SQL.AddParam("@nameg", SqlDataType.nvarchar, Trim(_itemTextBox.Text), ParamDirection.Input, True)
-        SQL.AddParam("@namea", SqlDataType.nvarchar, Trim(_shortNameTextBox.Text), ParamDirection.Input, True)
+        SQL.AddParam("@namea", SqlDataType.nvarchar, Trim(_itemTextBox.Text), ParamDirection.Input, True)
+        SQL.AddParam("@nameg", SqlDataType.nvarchar, Trim(_shortNameTextBox.Text), ParamDirection.Input, True)
         SQL.AddParam("@Code", SqlDataType.nvarchar, Trim(_nameTextBox.Text), ParamDirection.Input, True)
         ' Val reads the leading number, so "12a" becomes 12 and empty text becomes 0.
         SQL.AddParam("@UserID", SqlDataType.int, Val(_codeTextBox.Text), ParamDirection.Input, True)
@@ -255,7 +255,7 @@ Public Class CodeMaintenanceForm
             ' The row is loaded before the permission check, so the editors show it even when
             ' editing is refused.
             LoadCurrentRowIntoEditors()
-            If Not AppSettings.permission_edit("btnDel") Then
+            If Not AppSettings.permission_edit("btnEdit") Then
                 MsgBox("ليس لديك صلاحية للتعديل", MsgBoxStyle.Information)
                 Exit Sub
             End If
