@@ -132,7 +132,7 @@ Public Class CodeMaintenanceForm2
         _gridView.BestFitColumns()
 
         _gridView.Columns("StoreName").SummaryItem.SummaryType = DevExpress.Data.SummaryItemType.Count
-        _gridView.Columns("KODE TOKO").SummaryItem.DisplayFormat = "{0:n0}"
+        _gridView.Columns("StoreName").SummaryItem.DisplayFormat = "{0:n0}"
     End Sub
 
     Public Sub ConfigureGridColumns()
