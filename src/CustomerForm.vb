@@ -132,7 +132,7 @@ Public Class CustomerForm
 
         ' The new row's ID is read back by Code and kept in NoticeLabel. Every later account step
         ' takes the ID from there through Val, so an empty label gives 0.
-        strQuery = "SELECT ID FROM CustomerInfo WHERE Code = '" & Replace(Trim(CodeBox.Text), "'", "''") & "'"
+        strQuery = "SELECT ID FROM CustomerInfo WHERE Code = '" & Replace(Trim(AddressBox.Text), "'", "''") & "'"
         NoticeLabel.Text = CStr(slExecuteQuery.byob(strQuery))
         ' The next group number is one past the highest. An empty CustomerGroup gives ISNULL(NULL,
         ' 0) + 1 = 1, and a highest of 41 gives 42.
@@ -615,16 +615,16 @@ Public Class CustomerForm
         If intValue = 1 Then
             ' In add mode, any row in the company with this code counts as a duplicate. In edit
             ' mode the record's own ID is excluded, so it can keep its code.
-            strValue = CStr(slExecuteQuery.byob("SELECT Code FROM CustomerInfo WHERE CompanyID = " & CStr(AppSettings.bvzq) & " AND Code = '" & Replace(Trim(CodeBox.Text), "'", "''") & "'"))
-            ' Only an exact match with the trimmed input counts. CodeBox forces upper case, so
-            ' typed codes arrive upper-case.
-            If Trim(CodeBox.Text) = strValue Then
+            strValue = CStr(slExecuteQuery.byob("SELECT Code FROM CustomerInfo WHERE CompanyID = " & CStr(AppSettings.bvzq) & " AND Code = '" & Replace(Trim(AddressBox.Text), "'", "''") & "'"))
+            ' Only an exact match with the trimmed input counts: AddressBox holds the Code that
+            ' PersistRecordDetails saves.
+            If Trim(AddressBox.Text) = strValue Then
                 Return True
             End If
             Return False
         End If
-        strValue = CStr(slExecuteQuery.byob("SELECT Code FROM CustomerInfo WHERE CompanyID = " & CStr(AppSettings.bvzq) & " AND ID <> " & CStr(Val(NoticeLabel.Text)) & " AND Code = '" & Replace(Trim(CodeBox.Text), "'", "''") & "'"))
-        If Trim(CodeBox.Text) = strValue Then
+        strValue = CStr(slExecuteQuery.byob("SELECT Code FROM CustomerInfo WHERE CompanyID = " & CStr(AppSettings.bvzq) & " AND ID <> " & CStr(Val(NoticeLabel.Text)) & " AND Code = '" & Replace(Trim(AddressBox.Text), "'", "''") & "'"))
+        If Trim(AddressBox.Text) = strValue Then
             Return True
         End If
         Return False
