@@ -1,10 +1,10 @@
 Partial Public Class DataEntryForm4
     Inherits System.Windows.Forms.Form
 
-    Friend ValueTextBox As System.Windows.Forms.TextBox
-    Friend GridDetail2 As System.Windows.Forms.DataGridView
-    Friend IdTextBox As System.Windows.Forms.TextBox
-    Friend RateTextBox As System.Windows.Forms.TextBox
+    Friend ValueTextBox As New System.Windows.Forms.TextBox
+    Friend GridDetail2 As New System.Windows.Forms.DataGridView
+    Friend IdTextBox As New System.Windows.Forms.TextBox
+    Friend RateTextBox As New System.Windows.Forms.TextBox
 
 
     ''' <summary>
@@ -244,14 +244,6 @@ Partial Public Class DataEntryForm4
         _sqlText = "Update tbl_SalesInvoice Set ReceiptDescription='" & QuoteSqlText(ReceiptText) & "' Where InvoiceId=" & InvoiceId
         DataAdapter.ExecuteNonQuery(_sqlText)
     End Sub
-
-    ''' <summary>
-    ''' Doubles each single quote so the value stays one string literal; for example, a'b becomes
-    ''' a''b. Only single quotes are changed.
-    ''' </summary>
-    Private Shared Function QuoteSqlText(ByVal value As String) As String
-        Return Replace(value, "'", "''")
-    End Function
 
     Public Sub RefreshGrid()
         ' The id comes from DateRangeLabel, which SaveForm fills; if the label holds no number,

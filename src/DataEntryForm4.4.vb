@@ -3,11 +3,11 @@ Imports DevExpress.XtraEditors
 Partial Public Class DataEntryForm4
     Inherits Form
 
-    Friend MainFilterPanel As Panel
-    Friend SubtotalTextBox As TextBox
-    Friend NumberTextBox As TextBox
-    Friend InfoTextBox As TextBox
-    Friend PackageCountTextBox As TextBox
+    Friend MainFilterPanel As New Panel
+    Friend SubtotalTextBox As New TextBox
+    Friend NumberTextBox As New TextBox
+    Friend InfoTextBox As New TextBox
+    Friend PackageCountTextBox As New TextBox
 
 #Region "Add Data"
     ''' <summary>

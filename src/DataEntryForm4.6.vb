@@ -6,7 +6,7 @@ Imports Stimulsoft.Report.Dictionary
 Partial Public Class DataEntryForm4
     Inherits System.Windows.Forms.Form
 
-    Friend GroupTextBox As System.Windows.Forms.TextBox
+    Friend GroupTextBox As New System.Windows.Forms.TextBox
 
     Private Sub OnFunctionKeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs)
         Dim key As Keys = e.KeyCode

@@ -7,10 +7,10 @@ Partial Public Class DataEntryForm4
     Inherits System.Windows.Forms.Form
 
     Private _currentLedgerId As Integer
-    Friend VoucherDatePicker As System.Windows.Forms.DateTimePicker
-    Friend Grid2TotalTextBox As System.Windows.Forms.TextBox
-    Friend ReceivedAmountTextBox As System.Windows.Forms.TextBox
-    Friend ReferenceTextBox As System.Windows.Forms.TextBox
+    Friend VoucherDatePicker As New System.Windows.Forms.DateTimePicker
+    Friend Grid2TotalTextBox As New System.Windows.Forms.TextBox
+    Friend ReceivedAmountTextBox As New System.Windows.Forms.TextBox
+    Friend ReferenceTextBox As New System.Windows.Forms.TextBox
 
     ''' <summary>
     ''' A report whose name contains "AuthorizedSalesMemo" goes to Stimulsoft, which receives the

@@ -6,8 +6,8 @@ Partial Public Class DataEntryForm4
     Inherits System.Windows.Forms.Form
 
     Private _filterTemplate As String
-    Friend SummaryTextBox As TextBox
-    Friend TotalsGrid As DataGridView
+    Friend SummaryTextBox As New TextBox
+    Friend TotalsGrid As New DataGridView
 
     ''' <summary>
     ''' Builds the booking report for booking_id. It fills the Journey table, sets the header and

@@ -3,7 +3,7 @@ Imports DevExpress.XtraEditors
 Partial Public Class DataEntryForm4
     Inherits Form
 
-    Friend SecondDetailView As DevExpress.XtraGrid.Views.Grid.GridView
+    Friend SecondDetailView As New DevExpress.XtraGrid.Views.Grid.GridView
 
     Private Sub ExportSelectedRecord(ByVal sender As Object, ByVal e As EventArgs)
         If _gridView.SelectedRowsCount = 1 Then

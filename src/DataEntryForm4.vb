@@ -219,7 +219,7 @@ Partial Public Class DataEntryForm4
     Friend InvoiceMenuItem As System.Windows.Forms.ToolStripMenuItem
     Friend LookupLabel As System.Windows.Forms.Label
     Friend CustomerLookup As DevExpress.XtraEditors.LookUpEdit
-    Friend LookupTextBox As System.Windows.Forms.TextBox
+    Friend LookupTextBox As New System.Windows.Forms.TextBox
     Friend CodeColumn As System.Windows.Forms.DataGridViewTextBoxColumn
     Friend NumberColumn As System.Windows.Forms.DataGridViewTextBoxColumn
     Friend NameColumn As System.Windows.Forms.DataGridViewTextBoxColumn
@@ -247,6 +247,32 @@ Partial Public Class DataEntryForm4
     Friend PhoneColumn As System.Windows.Forms.DataGridViewTextBoxColumn
     Friend EmailColumn As System.Windows.Forms.DataGridViewTextBoxColumn
     Friend CityColumn As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend AdditionalMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend MoneyTypeMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend SecondarySearchButton As System.Windows.Forms.Button
+    Friend SecondaryOrderLabel As System.Windows.Forms.Label
+    Friend ToLabel As System.Windows.Forms.Label
+    Friend InsuranceLabel As System.Windows.Forms.Label
+    Friend InsuranceTextBox As System.Windows.Forms.TextBox
+    Friend CostGrid As System.Windows.Forms.DataGridView
+    Friend KeyTextBox As System.Windows.Forms.TextBox
+    Friend ContractLabel As System.Windows.Forms.Label
+    Friend ContractTextBox As System.Windows.Forms.TextBox
+    Friend PaymentDateTextBox As System.Windows.Forms.TextBox
+    Friend GroupIdLabel As System.Windows.Forms.Label
+    Friend ViewLabel As System.Windows.Forms.Label
+    Friend SecondLookupTextBox As System.Windows.Forms.TextBox
+    Friend CompanyIdColumn As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend SoldColumn As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend VisitColumn As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend AppointmentColumn As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend CenterColumn As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend LoadingKmColumn As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend ResultColumn As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend ParkingColumn As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend NumberBox As New System.Windows.Forms.TextBox
+    Friend SupplierTextBox As New System.Windows.Forms.TextBox
+    Private _lastNumber As String
 
     ''' <summary>
     ''' Every control declared above is Nothing until InitializeComponent runs. Anything that
@@ -254,6 +280,25 @@ Partial Public Class DataEntryForm4
     ''' </summary>
     Public Sub New()
         InitializeComponent()
+        ' The controls the code uses and the Designer does not place, in a strip below the form.
+        GridDetail2.Columns.Add("HaiQuan", "")
+        GridDetail2.Columns.Add("Truong", "")
+        Dim extra As New FlowLayoutPanel With {.Dock = DockStyle.Bottom, .Height = 160, .AutoScroll = True}
+        extra.Controls.AddRange(New Control() {NumberBox, NumberTextBox, IdTextBox, ValueTextBox, RateTextBox, SubtotalTextBox, InfoTextBox, PackageCountTextBox, GroupTextBox, SupplierTextBox, LookupTextBox, VoucherDatePicker, Grid2TotalTextBox, ReceivedAmountTextBox, ReferenceTextBox, SummaryTextBox, MainFilterPanel, GridDetail2, TotalsGrid, New DevExpress.XtraGrid.GridControl With {.MainView = SecondDetailView}})
+        Controls.Add(extra)
+        Height += extra.Height
+        AddHandler Load, AddressOf InitializeDefaults
+        AddHandler FormClosing, AddressOf OnFormClosing
+        AddHandler CloseButton.Click, AddressOf OnNewClick
+        AddHandler _addButton.Click, AddressOf OnDeleteClick
+        AddHandler ExportButton.Click, AddressOf OnSaveClick
+        AddHandler PrintButton.Click, AddressOf OnPurgeClick
+        AddHandler RefreshButton.Click, AddressOf OnRefreshClick
+        AddHandler SearchButton.Click, AddressOf OnSearchClick
+        AddHandler FilterApplyButton.Click, AddressOf OnSearchClick
+        AddHandler _gridView.Click, AddressOf OnSelectionChanged
+        AddHandler _gridView.DoubleClick, AddressOf OnPostClick
+        AddHandler _gridView.KeyDown, AddressOf OnGridKeyDown
     End Sub
 
     'Form overrides dispose to clean up the component list.
