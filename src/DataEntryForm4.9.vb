@@ -9,7 +9,7 @@ Partial Public Class DataEntryForm4
         If _gridView.SelectedRowsCount = 1 Then
             If _gridView.GetFocusedRowCellValue("Код") = Val(_countLabel.Text) Then
                 Dim Tb As DataSet = New DataSet()
-                _sqlText = "SELECT priem.ID, Product.Name as Товар,priem.Kol as [Кол-во],priem.Summa as Сумма FROM priem,product WHERE priem.Product=product.ID and priem.doc="
+                _sqlText = "SELECT priem.ID, Product.Name as Товар,priem.Kol as [Кол-во],priem.Summa as Сумма FROM priem,product WHERE priem.Product=product.ID and priem.doc=" & Val(_countLabel.Text)
                 DataAdapter.FillDataSet(_sqlText, Tb)
                 Dim sw As String = InputBox("SELECT DataDoc as Дата, Name_Firm as Фирма, product.Name as Приходный_Склад,Rashod_Sklad.Name as Расходный_Склад," & Tb.Tables(0).Rows(0)("Фирма") & "   " & "" & Tb.Tables(0).Rows(1)("Фирма") & "   " & "" & Tb.Tables(0).Rows(2)("Расходный_Склад") & "" & "" & Tb.Tables(0).Rows(3)("    ") & "  " & "", "", "1", -1, -1)
                 Select Case sw
@@ -121,7 +121,7 @@ Partial Public Class DataEntryForm4
                 DataAdapter.ExecuteNonQuery(_sqlText)
                 _sqlText = "DELETE FROM Rash_Prod_temp WHERE RollID=" & Val(DateRangeLabel.Text) & "   AND Rash_Prod_temp.ID=" & Val(XtraDetailView.GetFocusedRowCellValue("iD_Temp"))
                 DataAdapter.ExecuteNonQuery(_sqlText)
-                _sqlText = "DELETE FROM Rash_Prod_All WHERE RollID=" & Val(DateRangeLabel.Text) & " AND Rash_Product.RollID=" & Val(XtraDetailView.GetFocusedRowCellValue("iD_Temp"))
+                _sqlText = "DELETE FROM Rash_Prod_All WHERE RollID=" & Val(DateRangeLabel.Text) & " AND Rash_Prod_All.ID=" & Val(XtraDetailView.GetFocusedRowCellValue("iD_Temp"))
                 DataAdapter.ExecuteNonQuery(_sqlText)
                 ConfigureFirstGrid()
                 SaveRecord("", 0)
