@@ -1,24 +1,24 @@
 Partial Public Class DataEntryForm2
     Inherits System.Windows.Forms.Form
 
-    Dim DTFRA As DataSet
-    Dim SDA As DataAccess3
-    Dim dss5 As DataSet
-    Dim dss6 As DataSet
-    Dim dss7 As DataSet
-    Dim dss8 As DataSet
+    Dim DTFRA As New DataSet
+    Dim SDA As New DataAccess3
+    Dim dss5 As New DataSet
+    Dim dss6 As New DataSet
+    Dim dss7 As New DataSet
+    Dim dss8 As New DataSet
     Public ds_itm_rpr As DataTable
 
-    Friend DateTimePicker2 As System.Windows.Forms.DateTimePicker
-    Friend DateTimePicker1 As System.Windows.Forms.DateTimePicker
-    Friend btn_fra As System.Windows.Forms.Button
-    Friend CMB_Vehicles As System.Windows.Forms.ComboBox
+    Friend DateTimePicker2 As New System.Windows.Forms.DateTimePicker
+    Friend DateTimePicker1 As New System.Windows.Forms.DateTimePicker
+    Friend btn_fra As New System.Windows.Forms.Button
+    Friend CMB_Vehicles As New System.Windows.Forms.ComboBox
     Friend GridView4 As DevExpress.XtraGrid.Views.Grid.GridView
-    Friend cmb_destination_loc As System.Windows.Forms.ComboBox
-    Friend ltr_des_rev As DevExpress.XtraEditors.LookUpEdit
-    Friend TextBox1 As System.Windows.Forms.TextBox
-    Friend TextBox3 As System.Windows.Forms.TextBox
-    Friend LookUpEdit2 As DevExpress.XtraEditors.LookUpEdit
+    Friend cmb_destination_loc As New System.Windows.Forms.ComboBox
+    Friend ltr_des_rev As New DevExpress.XtraEditors.LookUpEdit
+    Friend TextBox1 As New System.Windows.Forms.TextBox
+    Friend TextBox3 As New System.Windows.Forms.TextBox
+    Friend LookUpEdit2 As New DevExpress.XtraEditors.LookUpEdit
 
     Public Sub LoadEntries()
         Dim ds_fra_rpr As DataSet = New DataSet()

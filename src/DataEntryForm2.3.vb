@@ -5,7 +5,7 @@ Partial Public Class DataEntryForm2
     ''' Entry form for adjusting supplier payable balances. SaveDocument is the entry point and runs
     ''' the whole chain, ending in PostAdjustments.
     ''' </summary>
-    Private _dataAccess As DataAccess3
+    Private _dataAccess As New DataAccess3
     Private _referenceNo As Integer
     Private _headerId As Integer
     Private _exchangeRate As Double
@@ -18,9 +18,9 @@ Partial Public Class DataEntryForm2
     Private _totalAmount As Double
     Private _taxAmount As Double
     Private _netAmount As Double
-    Friend ValueTextBox As System.Windows.Forms.TextBox
-    Friend DetailsTextBox2 As System.Windows.Forms.TextBox
-    Friend DifferenceTextBox As System.Windows.Forms.TextBox
+    Friend ValueTextBox As New System.Windows.Forms.TextBox
+    Friend DetailsTextBox2 As New System.Windows.Forms.TextBox
+    Friend DifferenceTextBox As New System.Windows.Forms.TextBox
 
     ''' <summary>
     ''' This saves the adjustment header through spTmPitclassHead. It then links the detail grid
@@ -200,11 +200,8 @@ Partial Public Class DataEntryForm2
         End If
 
         If ParseNumber(GetControlText(DifferenceTextBox)) < 0 Then
-            ' A negative difference is posted as its absolute value, so -250 posts 250. Here the
-            ' item id is passed in the periodMonth position and AppSettings.PeriodMonth in the
-            ' accountId position, the reverse of the positive branch. Check both calls together
-            ' before changing either one.
-            InsertMovementLine(CInt(RoundNumber(ParseNumber(GetControlText(ReferenceLabel)))), _referenceNo, CInt(RoundNumber(ParseObjectNumber(GetObjectCopy(GetEditValue(ItemLookUp))))), AppSettings.PeriodMonth, AbsoluteValue(ParseNumber(GetControlText(DifferenceTextBox))))
+            ' A negative difference is posted as its absolute value, so -250 posts 250.
+            InsertMovementLine(CInt(RoundNumber(ParseNumber(GetControlText(ReferenceLabel)))), _referenceNo, AppSettings.PeriodMonth, CInt(RoundNumber(ParseObjectNumber(GetObjectCopy(GetEditValue(ItemLookUp))))), AbsoluteValue(ParseNumber(GetControlText(DifferenceTextBox))))
             ShowMessage(ConcatenateObjects(ConcatenateObjects(ConcatenateObjects(ConcatenateObjects(ConcatenateObjects(ConcatenateObjects(GetLookUpColumnValue(ItemLookUp, ""), " - "), " ' "), "Data Transaksi Adjusment Hutang to Vendor"), " : "), "selisih Nilai WriteOff nya sebesar "), AbsoluteValue(ParseNumber(GetControlText(DifferenceTextBox)))), MsgBoxStyle.Information, Nothing)
         End If
 

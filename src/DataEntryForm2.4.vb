@@ -2,7 +2,7 @@ Partial Public Class DataEntryForm2
     Inherits System.Windows.Forms.Form
 
 #Region "Dəyişən və formlar"
-    Dim _dataSet As System.Data.DataSet
+    Dim _dataSet As New System.Data.DataSet
     Dim _accountText As String
     Dim _quantity As Double
     Dim _feeAmount As Double
@@ -15,11 +15,11 @@ Partial Public Class DataEntryForm2
     Dim _subtotal As Double
 #End Region
 
-    Friend Label4 As System.Windows.Forms.Label
-    Friend GroupComboBox As System.Windows.Forms.ComboBox
-    Friend PriceTextBox As System.Windows.Forms.TextBox
+    Friend Label4 As New System.Windows.Forms.Label
+    Friend GroupComboBox As New System.Windows.Forms.ComboBox
+    Friend PriceTextBox As New System.Windows.Forms.TextBox
     Friend ItemsGridView As DevExpress.XtraGrid.Views.Grid.GridView
-    Friend TotalTextBox As System.Windows.Forms.TextBox
+    Friend TotalTextBox As New System.Windows.Forms.TextBox
 
 #Region "Parametrli add proc"
 
@@ -341,7 +341,7 @@ Partial Public Class DataEntryForm2
             SaveDetailStock(i)
         Next
 
-        UpdateTotals()
+        RefreshSummary()
         PostAdjustments()
 
     End Sub

@@ -8,7 +8,7 @@ Imports DevExpress.XtraEditors.ViewInfo
 Partial Public Class DataEntryForm2
     Inherits System.Windows.Forms.Form
 
-  Dim mySqlConnector As DataAccess3
+  Dim mySqlConnector As New DataAccess3
   ' ======================================================================================
   '   FORM LEVEL VARIABLES & OBJECTS
   '   These are global to the form
@@ -26,17 +26,17 @@ Partial Public Class DataEntryForm2
     Private _count3 As Integer
     Private _count4 As Integer
 
-    Friend ToDatePicker As System.Windows.Forms.DateTimePicker
+    Friend ToDatePicker As New System.Windows.Forms.DateTimePicker
     Friend FromDatePicker As System.Windows.Forms.DateTimePicker
-    Friend IdLabel As System.Windows.Forms.Label
+    Friend IdLabel As New System.Windows.Forms.Label
     Friend EditButton As System.Windows.Forms.Button
     Friend SaveButton As System.Windows.Forms.Button
-    Friend CloseButton As System.Windows.Forms.Button
+    Friend CloseButton As New System.Windows.Forms.Button
     Friend NewButton As System.Windows.Forms.Button
-    Friend RemarkTextBox As System.Windows.Forms.TextBox
-    Friend ReferenceTextBox As System.Windows.Forms.TextBox
-    Friend AlternateTabPage As System.Windows.Forms.TabPage
-    Friend UnitLookUp As DevExpress.XtraEditors.LookUpEdit
+    Friend RemarkTextBox As New System.Windows.Forms.TextBox
+    Friend ReferenceTextBox As New System.Windows.Forms.TextBox
+    Friend AlternateTabPage As New System.Windows.Forms.TabPage
+    Friend UnitLookUp As New DevExpress.XtraEditors.LookUpEdit
 
 #Region "supplies record"
 

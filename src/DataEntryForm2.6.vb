@@ -5,7 +5,7 @@ Imports Stimulsoft.Report.Dictionary
 Partial Public Class DataEntryForm2
     Inherits System.Windows.Forms.Form
 
-    Dim refPub As DataAccess3
+    Dim refPub As New DataAccess3
     ''' <summary>
     ''' The value 1 selects SaveDocument and the unscoped duplicate query.
     ''' </summary>
@@ -36,16 +36,16 @@ Partial Public Class DataEntryForm2
     Dim TDT32_Count As Double
     Dim tdt21m2 As Double
 
-    Friend _Label16 As System.Windows.Forms.Label
-    Friend btnPrint As System.Windows.Forms.Button
-    Friend btnAddNewLine As System.Windows.Forms.Button
-    Friend btnRefresh As System.Windows.Forms.Button
-    Friend txtSearch As System.Windows.Forms.TextBox
+    Friend _Label16 As New System.Windows.Forms.Label
+    Friend btnPrint As New System.Windows.Forms.Button
+    Friend btnAddNewLine As New System.Windows.Forms.Button
+    Friend btnRefresh As New System.Windows.Forms.Button
+    Friend txtSearch As New System.Windows.Forms.TextBox
     Friend GridView1 As DevExpress.XtraGrid.Views.Grid.GridView
-    Friend txtOERPriceForCustomer As System.Windows.Forms.TextBox
-    Friend txtOERPriceForPOI As System.Windows.Forms.TextBox
-    Friend txtOERAmount As System.Windows.Forms.TextBox
-    Friend txtOERAdditionalPayment As System.Windows.Forms.TextBox
+    Friend txtOERPriceForCustomer As New System.Windows.Forms.TextBox
+    Friend txtOERPriceForPOI As New System.Windows.Forms.TextBox
+    Friend txtOERAmount As New System.Windows.Forms.TextBox
+    Friend txtOERAdditionalPayment As New System.Windows.Forms.TextBox
 
     ''' <summary>
     ''' Val keeps only the leading number of the label text, so the filter is always numeric and
@@ -143,7 +143,7 @@ Partial Public Class DataEntryForm2
     End Sub
 
     Public Function CountByCode(ByVal OERID As String) As Integer
-        _sqlText = "delete Operation_Expenses_Register where OERID='" & Replace(OERID, "'", "''") & "'"
+        _sqlText = "select count(*) from Operation_Expenses_Register where OERID='" & Replace(OERID, "'", "''") & "'"
         Return CInt(refPub.RetrieveSpecificValue(_sqlText))
     End Function
 
@@ -186,7 +186,7 @@ Partial Public Class DataEntryForm2
         ' bounds can move an out-of-range date into the period.
         _datePicker.MinDate = AppSettings.PeriodStart
         _datePicker.MaxDate = AppSettings.PeriodEnd
-        LoadGrid()
+        InitializeForm()
         AppSettings.SetUserGridLocalizationDsc(GridView1, "")
         GridView1.OptionsView.ColumnAutoWidth = False
         GridView1.BestFitColumns()
@@ -203,7 +203,7 @@ Partial Public Class DataEntryForm2
             MsgBox("", MsgBoxStyle.Information)
             Exit Sub
         End If
-        PrepareNewRecord()
+        BeginAdd()
     End Sub
 
     Private Sub HandleSaveClick(ByVal sender As Object, ByVal e As EventArgs)
@@ -221,7 +221,7 @@ Partial Public Class DataEntryForm2
             MsgBox("", MsgBoxStyle.YesNo)
             Exit Sub
         End If
-        PrepareEdit()
+        BeginEdit()
     End Sub
 
     ''' <summary>
@@ -282,7 +282,7 @@ Partial Public Class DataEntryForm2
         End If
         ' The form is reset only after the save call returns. An exception there leaves the
         ' entered values in place.
-        ResetAfterConfirm()
+        AfterSave()
     End Sub
 
     Public Function IsDuplicate() As Boolean
@@ -342,7 +342,7 @@ Partial Public Class DataEntryForm2
         End If
         If MsgBox("", MsgBoxStyle.YesNo) = MsgBoxResult.Yes Then
             DeleteRecord()
-            ResetAfterDelete()
+            AfterDelete()
         End If
     End Sub
 
@@ -376,7 +376,7 @@ Partial Public Class DataEntryForm2
             Exit Sub
         End If
         ' The record is shown and the buttons are switched before the rights checks. A user
-        ' without edit rights still sees the record and only PrepareEdit is withheld.
+        ' without edit rights still sees the record and only BeginEdit is withheld.
         ShowSelectedRecord()
         AddButton.Enabled = True
         btnPrint.Enabled = True
@@ -396,7 +396,7 @@ Partial Public Class DataEntryForm2
             MsgBox("", MsgBoxStyle.YesNo)
             Exit Sub
         End If
-        PrepareEdit()
+        BeginEdit()
     End Sub
 
     Private Sub HandleGridKeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs)

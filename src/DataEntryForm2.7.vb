@@ -9,7 +9,7 @@ Imports Stimulsoft.Report.Dictionary
 Partial Public Class DataEntryForm2
     Inherits Form
 
-    Dim DB As DataAccess3
+    Dim DB As New DataAccess3
     Dim Action As Integer
     Dim HeaderID As Integer
     Dim RateID As Integer
@@ -31,12 +31,12 @@ Partial Public Class DataEntryForm2
     Dim TX As Double
     Dim SC As Double
 
-    Friend RecordNoLabel As Label
-    Friend VehicleComboBox As ComboBox
-    Friend InvoiceTextBox As TextBox
+    Friend RecordNoLabel As New Label
+    Friend VehicleComboBox As New ComboBox
+    Friend InvoiceTextBox As New TextBox
     Friend DeductionTextBox As TextBox
     Friend RecordsGridView As GridView
-    Friend SourceComboBox As ComboBox
+    Friend SourceComboBox As New ComboBox
     Friend FeeTextBox As TextBox
     Friend DiscountTextBox As TextBox
     Friend DiscountPercentTextBox As TextBox
@@ -293,11 +293,11 @@ Partial Public Class DataEntryForm2
         ' "Pvt" customers see only their own godowns; others see every godown of the branch,
         ' sorted by name.
         If CustomerLookUp.GetColumnValue("Role") = "Pvt" Then
-            Call LoadLookUp(CategoryLookUp, "select GstNo,GodownName as Name from Tbl_Godown where PartyID = " & Val(CustomerLookUp.GetColumnValue("ID")), "---Select Vehicle No---")
+            Call LoadCodeLookUp(CategoryLookUp, "select GstNo,GodownName as Name from Tbl_Godown where PartyID = " & Val(CustomerLookUp.GetColumnValue("ID")), "---Select Vehicle No---")
             ' ItemIndex 1 selects the second row, not the first.
             CategoryLookUp.ItemIndex = 1
         Else
-            Call LoadLookUp(CategoryLookUp, "select GstNo,GodownName  as Name from Tbl_Godown where  BranchID = " & AppSettings.BranchID & " Order By GodownName", "Select Vehicle No")
+            Call LoadCodeLookUp(CategoryLookUp, "select GstNo,GodownName  as Name from Tbl_Godown where  BranchID = " & AppSettings.BranchID & " Order By GodownName", "Select Vehicle No")
             CategoryLookUp.ItemIndex = 1
         End If
     End Sub
@@ -306,7 +306,7 @@ Partial Public Class DataEntryForm2
         Select Case e.KeyCode
             Case Keys.F2 : CustomerLookUp.ShowPopup()
             Case Keys.F5
-                Call LoadLookUpList(CustomerLookUp, "select TransporterID as ID,TransporterName as Name from Tbl_Transporter Order By TransporterName", "--Select Transporter--")
+                Call LoadCustomerLookUp(CustomerLookUp, "select TransporterID as ID,TransporterName as Name from Tbl_Transporter Order By TransporterName", "--Select Transporter--")
                 CustomerLookUp.ShowPopup()
         End Select
 
@@ -316,7 +316,7 @@ Partial Public Class DataEntryForm2
         Select Case e.KeyCode
             Case Keys.F2 : CategoryLookUp.ShowPopup()
             Case Keys.F5
-                Call LoadLookUp(CategoryLookUp, "select GstNo,GodownName  as Name from Tbl_Godown where  BranchID = " & AppSettings.BranchID & " Order By GodownName", "---Select Vehicle No---")
+                Call LoadCodeLookUp(CategoryLookUp, "select GstNo,GodownName  as Name from Tbl_Godown where  BranchID = " & AppSettings.BranchID & " Order By GodownName", "---Select Vehicle No---")
                 CategoryLookUp.ShowPopup()
         End Select
     End Sub
@@ -325,7 +325,7 @@ Partial Public Class DataEntryForm2
         Select Case e.KeyCode
             Case Keys.F2 : SupplierLookUp.ShowPopup()
             Case Keys.F5
-                Call LoadLookUp(SupplierLookUp, "select BrokerID as ID,BrokerName as Name from Tbl_Broker where BranchID = " & AppSettings.BranchID & " Order By BrokerName", "-Select Broker-")
+                Call LoadCodeLookUp(SupplierLookUp, "select BrokerID as ID,BrokerName as Name from Tbl_Broker where BranchID = " & AppSettings.BranchID & " Order By BrokerName", "-Select Broker-")
                 SupplierLookUp.ShowPopup()
         End Select
     End Sub
@@ -516,7 +516,7 @@ Partial Public Class DataEntryForm2
                         ' stores totals without it.
                         Call RefreshSummary()
                         Call SaveRecord()
-                        Call ClearForm()
+                        Call ResetForm()
                         Call RunSearch(AppSettings.DefaultFilter, 0)
                     End If
                 End If
@@ -588,7 +588,7 @@ Partial Public Class DataEntryForm2
         Select Case e.KeyCode
             Case Keys.F2 : DetailsLookUp.ShowPopup()
             Case Keys.F5
-                Call LoadProjectLookUp(DetailsLookUp, "select ID,Name from Tbl_Project where ProjectCode = '" & AppSettings.ProjectCode & "'", "--Select Project--")
+                Call LoadDetailsLookUp(DetailsLookUp, "select ID,Name from Tbl_Project where ProjectCode = '" & AppSettings.ProjectCode & "'", "--Select Project--")
         End Select
     End Sub
     Private Sub OnShowSettingsClick(ByVal sender As Object, ByVal e As System.EventArgs)
@@ -632,7 +632,7 @@ Partial Public Class DataEntryForm2
             DB.ExecuteQuery(_sqlText)
         Next
         MsgBox("The batch has been submitted successfully", MsgBoxStyle.Information)
-        Call ClearForm()
+        Call ResetForm()
         Call RunSearch(AppSettings.DefaultFilter, 0)
     End Sub
     Private Sub OnClearAllClick(ByVal sender As Object, ByVal e As System.EventArgs)
@@ -658,7 +658,7 @@ Partial Public Class DataEntryForm2
         Next
         _sqlText = "Delete from Tbl_TransportBooking where TransID = " & Val(RecordNoLabel.Text)
         DB.ExecuteQuery(_sqlText)
-        Call ClearForm()
+        Call ResetForm()
         Call RunSearch(AppSettings.DefaultFilter, 0)
     End Sub
     Private Sub OnPreviewClick(ByVal sender As Object, ByVal e As System.EventArgs)

@@ -5,7 +5,7 @@ Partial Public Class DataEntryForm2
 
     Inherits System.Windows.Forms.Form
 
-    Dim _db As DataAccess3
+    Dim _db As New DataAccess3
     Dim _mode As Integer
     Dim _searchExpression As String
     Dim _cellChanged As Boolean
@@ -158,7 +158,7 @@ Partial Public Class DataEntryForm2
             DetailsGridView.DeleteRow(DetailsGridView.FocusedRowHandle)
             RefreshSummary()
             SaveRecord()
-            ClearEntry()
+            ResetForm()
             RunSearch(AppSettings.DefaultFilter, 0)
         End If
     End Sub
@@ -179,7 +179,7 @@ Partial Public Class DataEntryForm2
             DetailsGridView.DeleteRow(DetailsGridView.FocusedRowHandle)
             RefreshSummary()
             SaveRecord()
-            ClearEntry()
+            ResetForm()
             RunSearch(AppSettings.DefaultFilter, 0)
         End If
     End Sub

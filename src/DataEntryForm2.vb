@@ -165,17 +165,17 @@ Partial Public Class DataEntryForm2
     Friend DesignMenuItem As System.Windows.Forms.ToolStripMenuItem
     Friend DetailsSaveButton As System.Windows.Forms.Button
     Friend DetailsLabel1 As System.Windows.Forms.Label
-    Friend DetailsTextBox1 As System.Windows.Forms.TextBox
+    Friend DetailsTextBox1 As New System.Windows.Forms.TextBox
     Friend DetailsLabel2 As System.Windows.Forms.Label
     Friend ContactTextBox As System.Windows.Forms.TextBox
-    Friend DetailsTextBox3 As System.Windows.Forms.TextBox
+    Friend DetailsTextBox3 As New System.Windows.Forms.TextBox
     Friend DetailsLabel3 As System.Windows.Forms.Label
-    Friend DetailsTextBox4 As System.Windows.Forms.TextBox
+    Friend DetailsTextBox4 As New System.Windows.Forms.TextBox
     Friend DetailsLabel4 As System.Windows.Forms.Label
     Friend DetailsLabel5 As System.Windows.Forms.Label
     Friend DetailsLabel6 As System.Windows.Forms.Label
     Friend DetailsTextBox5 As System.Windows.Forms.TextBox
-    Friend DetailsTextBox6 As System.Windows.Forms.TextBox
+    Friend DetailsTextBox6 As New System.Windows.Forms.TextBox
     Friend DetailsTextBox7 As System.Windows.Forms.TextBox
     Friend DetailsLabel7 As System.Windows.Forms.Label
     Friend ItemLookUp As DevExpress.XtraEditors.LookUpEdit
@@ -214,6 +214,39 @@ Partial Public Class DataEntryForm2
     Friend txtPaye_Cur As System.Windows.Forms.TextBox
     Friend BalanceLabel As System.Windows.Forms.Label
     Friend AccountLookUp As DevExpress.XtraEditors.LookUpEdit
+    Friend DetailGridMenu As System.Windows.Forms.ContextMenuStrip
+    Friend EditMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend PrintSummaryMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend ListTypeComboBox As System.Windows.Forms.ComboBox
+    Friend ListAddButton As System.Windows.Forms.Button
+    Friend ReasonLabel As System.Windows.Forms.Label
+    Friend ReasonTextBox As System.Windows.Forms.TextBox
+    Friend ListRemarkLabel As System.Windows.Forms.Label
+    Friend UnitLabel As System.Windows.Forms.Label
+    Friend TimePicker As System.Windows.Forms.DateTimePicker
+    Friend NoteLabel As System.Windows.Forms.Label
+    Friend ExitButton As System.Windows.Forms.Button
+    Friend DeleteEntryButton As System.Windows.Forms.Button
+    Friend DateFromLabel As System.Windows.Forms.Label
+    Friend EndDateLabel As System.Windows.Forms.Label
+    Friend EmailLabel As System.Windows.Forms.Label
+    Friend HistoryTabPage As System.Windows.Forms.TabPage
+    Friend HistoryKindComboBox As System.Windows.Forms.ComboBox
+    Friend BalanceTextBox As System.Windows.Forms.TextBox
+    Friend ChargesRemarkLabel As System.Windows.Forms.Label
+    Friend SeparatorLabel As System.Windows.Forms.Label
+    Friend BodyNoLabel As System.Windows.Forms.Label
+    Friend RateLabel As System.Windows.Forms.Label
+    Friend ItemLabel As System.Windows.Forms.Label
+    Friend DetailsGridMenu As System.Windows.Forms.ContextMenuStrip
+    Friend RefreshMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend PaidLabel As System.Windows.Forms.Label
+    Friend CurrencyLookUp As DevExpress.XtraEditors.LookUpEdit
+    Friend OverrideQuantityTextBox As System.Windows.Forms.TextBox
+    Friend OverrideQuantityLabel As System.Windows.Forms.Label
+    Friend UnitCountTextBox As System.Windows.Forms.TextBox
+    Friend LimitLabel As System.Windows.Forms.Label
+    Friend LimitLookUp As DevExpress.XtraEditors.LookUpEdit
 
     ''' <summary>
     ''' Builds the form's working state in a fixed order: the handler registration, then the data
@@ -257,6 +290,28 @@ Partial Public Class DataEntryForm2
         _total10 = 0.0
         _total11 = 0.0
         InitializeComponent()
+        ' The list and line views under the names the other parts of the code use.
+        GridView1 = DetailGridView
+        GridView4 = DetailGridView
+        RecordsGridView = DetailGridView
+        SummaryGridView = DetailGridView
+        ItemsGridView = DetailsGridView
+        ' The controls the code uses and the Designer does not place, in a strip below the form.
+        DetailTabControl.TabPages.Add(AlternateTabPage)
+        Dim extra As New FlowLayoutPanel With {.Dock = DockStyle.Bottom, .Height = 120, .AutoScroll = True}
+        extra.Controls.AddRange(New Control() {_Label16, IdLabel, RecordNoLabel, Label4, DateTimePicker1, DateTimePicker2, ToDatePicker, TextBox1, TextBox3, txtSearch, ValueTextBox, DifferenceTextBox, PriceTextBox, TotalTextBox, RemarkTextBox, ReferenceTextBox, InvoiceTextBox, DetailsTextBox1, DetailsTextBox2, DetailsTextBox3, DetailsTextBox4, DetailsTextBox6, txtOERPriceForCustomer, txtOERPriceForPOI, txtOERAmount, txtOERAdditionalPayment, CMB_Vehicles, cmb_destination_loc, GroupComboBox, VehicleComboBox, SourceComboBox, ltr_des_rev, LookUpEdit2, UnitLookUp, btn_fra, btnPrint, btnAddNewLine, btnRefresh, CloseButton})
+        Controls.Add(extra)
+        Height += extra.Height
+        AddHandler NewButton.Click, AddressOf HandleNewClick
+        AddHandler EditButton.Click, AddressOf HandleSaveClick
+        AddHandler SaveButton.Click, AddressOf HandleConfirmClick
+        AddHandler DeleteEntryButton.Click, AddressOf HandleDeleteClick
+        AddHandler AddButton.Click, AddressOf HandleAddClick
+        AddHandler DeleteButton.Click, AddressOf OnPrintClick
+        AddHandler DetailGridView.Click, AddressOf HandleSelectionChanged
+        AddHandler DetailGridView.DoubleClick, AddressOf HandleRowDoubleClick
+        AddHandler DetailGridView.KeyDown, AddressOf HandleGridKeyDown
+        AddHandler FormClosing, AddressOf HandleClosing
     End Sub
 
     ''' <summary>

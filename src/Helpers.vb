@@ -1902,6 +1902,10 @@ Friend Module Helpers
         control.Checked = value
     End Sub
 
+    Public Function IsChecked(control As Object) As Boolean
+        Return control.Checked
+    End Function
+
     Public Sub setFocus(control As Object)
         control.Focus()
     End Sub

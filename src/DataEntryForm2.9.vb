@@ -1,0 +1,34 @@
+Partial Public Class DataEntryForm2
+    Inherits System.Windows.Forms.Form
+
+    ''' <summary>Fills a lookup with the company's rows of a table, shown by displayMember and valued by the first column.</summary>
+    Public Sub FillCustomerLookUp(ByVal lookup As DevExpress.XtraEditors.LookUpEdit, ByVal table As String, ByVal displayMember As String)
+        FillSupplierLookUp(lookup, "SELECT * FROM " & table & " WHERE CompanyID = " & CStr(AppSettings.CurrentId) & " ORDER BY " & displayMember, displayMember)
+    End Sub
+
+    ''' <summary>Fills a lookup with the rows of a query, shown by displayMember and valued by the first column.</summary>
+    Public Sub FillSupplierLookUp(ByVal lookup As DevExpress.XtraEditors.LookUpEdit, ByVal sql As String, ByVal displayMember As String)
+        Dim ds As New DataSet()
+        _db.FillDataSet(sql, ds)
+        lookup.Properties.DataSource = ds.Tables(0)
+        lookup.Properties.DisplayMember = displayMember
+        lookup.Properties.ValueMember = If(ds.Tables(0).Columns.Count > 0, ds.Tables(0).Columns(0).ColumnName, "")
+    End Sub
+
+    ''' <summary>Adds an empty line to the details grid.</summary>
+    Public Sub AddDetail()
+        DetailsGridView.AddNewRow()
+    End Sub
+
+    ''' <summary>Opens the focused cell of the details grid for editing.</summary>
+    Public Sub EditDetail()
+        DetailsGridView.ShowEditor()
+    End Sub
+
+    ''' <summary>
+    ''' The stock side of a detail line's save. Its statement is not in the repository; the line
+    ''' itself is saved by SaveDetailRow, whose procedure the first commit blanks.
+    ''' </summary>
+    Public Sub SaveDetailStock(ByVal row As Integer)
+    End Sub
+End Class
