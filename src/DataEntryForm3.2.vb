@@ -1,14 +1,14 @@
 Partial Public Class DataEntryForm3
     Inherits System.Windows.Forms.Form
 
-    Dim da_Danh_Sach As System.Data.DataSet
+    Dim da_Danh_Sach As New System.Data.DataSet
     ''' <summary>
     ''' Source of ComboBoxFour. Its row order must match the combo's item order, because it is
     ''' looked up by selected index.
     ''' </summary>
-    Dim da_Don_Vi As System.Data.DataSet
-    Dim da_Don_Gia As System.Data.DataSet
-    Dim obj As DataAccess3
+    Dim da_Don_Vi As New System.Data.DataSet
+    Dim da_Don_Gia As New System.Data.DataSet
+    Dim obj As New DataAccess3
     ''' <summary>
     ''' Shared by every method and overwritten before each query. LoadCounts reuses it for up to two
     ''' queries in a row.
@@ -25,14 +25,14 @@ Partial Public Class DataEntryForm3
     Dim iSo_Luot_Cuoc_Giam As Integer
     Dim iSo_Ket_Hoa_Don As Integer
 
-    Friend dtpThoi_Gian_Tu As System.Windows.Forms.DateTimePicker
-    Friend Label262 As System.Windows.Forms.Label
-    Friend Label225 As System.Windows.Forms.Label
-    Friend Label276 As System.Windows.Forms.Label
-    Friend dtpThoi_Gian_Khoi_Hanh As System.Windows.Forms.DateTimePicker
-    Friend dtpThoi_Gian_Den As System.Windows.Forms.DateTimePicker
-    Friend dgvCachTinh As System.Windows.Forms.DataGridView
-    Friend dgvDanh_Sach As System.Windows.Forms.DataGridView
+    Friend dtpThoi_Gian_Tu As New System.Windows.Forms.DateTimePicker
+    Friend Label262 As New System.Windows.Forms.Label
+    Friend Label225 As New System.Windows.Forms.Label
+    Friend Label276 As New System.Windows.Forms.Label
+    Friend dtpThoi_Gian_Khoi_Hanh As New System.Windows.Forms.DateTimePicker
+    Friend dtpThoi_Gian_Den As New System.Windows.Forms.DateTimePicker
+    Friend dgvCachTinh As New System.Windows.Forms.DataGridView
+    Friend dgvDanh_Sach As New System.Windows.Forms.DataGridView
 
     Public Sub Search(ByVal e As String)
         ClearDataSet(da_Danh_Sach)
@@ -374,7 +374,7 @@ Partial Public Class DataEntryForm3
         SetBandVisible(GetColumnByName(GetColumns(dgvDanh_Sach), ""), False)
         ' Auto-size runs after the visibility changes so that column widths are computed for the
         ' columns left visible.
-        SetAutoSizeMode(dgvDanh_Sach, DataGridViewAutoSizeColumnsMode.DisplayedCells)
+        Helpers.SetAutoSizeMode(dgvDanh_Sach, DataGridViewAutoSizeColumnsMode.DisplayedCells)
     End Sub
     ''' <summary>
     ''' The first column of the query result becomes the value member and the second becomes the

@@ -7,7 +7,7 @@ Partial Public Class DataEntryForm3
     ''' a new document for ApplyGridRows. intCartageAutoID keys the ledger and account rows.
     ''' strCartageNo is the number searched when computing intQOR.
     ''' </summary>
-    Private dtExcute As DataSet
+    Private dtExcute As New DataSet
     Private strSQL As String
     Private intCartageID As Integer
     Private intCartageAutoID As Integer
@@ -15,31 +15,31 @@ Partial Public Class DataEntryForm3
 #End Region
 
 #Region "Controls"
-    Friend txtQOR As TextBox
-    Friend txtWeight As TextBox
-    Friend txtCartageNo As TextBox
-    Friend dpCartageCreated As DateTimePicker
-    Friend lblCartageNo As Label
-    Friend cbCustomerType As ComboBox
-    Friend cbMarketAgent As ComboBox
-    Friend lblQR As Label
-    Friend txtHQFees As TextBox
-    Friend txtMKTFees As TextBox
-    Friend txtSCFees As TextBox
-    Friend txtTransportFees As TextBox
-    Friend txtAgentShare As TextBox
-    Friend txtCPOPrice As TextBox
-    Friend txtCPPPrice As TextBox
-    Friend txtMarketPullerPrice As TextBox
-    Friend txtPalletPrice As TextBox
-    Friend txtAmountTwo As TextBox
-    Friend txtRateTwo As TextBox
-    Friend txtAmountOne As TextBox
-    Friend txtRateOne As TextBox
-    Friend txtHandlingFees As TextBox
-    Friend lblPaymentType As Label
-    Friend lblChargeType As Label
-    Friend dgCartageTransport As DataGridView
+    Friend txtQOR As New TextBox
+    Friend txtWeight As New TextBox
+    Friend txtCartageNo As New TextBox
+    Friend dpCartageCreated As New DateTimePicker
+    Friend lblCartageNo As New Label
+    Friend cbCustomerType As New ComboBox
+    Friend cbMarketAgent As New ComboBox
+    Friend lblQR As New Label
+    Friend txtHQFees As New TextBox
+    Friend txtMKTFees As New TextBox
+    Friend txtSCFees As New TextBox
+    Friend txtTransportFees As New TextBox
+    Friend txtAgentShare As New TextBox
+    Friend txtCPOPrice As New TextBox
+    Friend txtCPPPrice As New TextBox
+    Friend txtMarketPullerPrice As New TextBox
+    Friend txtPalletPrice As New TextBox
+    Friend txtAmountTwo As New TextBox
+    Friend txtRateTwo As New TextBox
+    Friend txtAmountOne As New TextBox
+    Friend txtRateOne As New TextBox
+    Friend txtHandlingFees As New TextBox
+    Friend lblPaymentType As New Label
+    Friend lblChargeType As New Label
+    Friend dgCartageTransport As New DataGridView
 #End Region
 
 #Region "Save Cartage Header"

@@ -5,7 +5,7 @@ Partial Public Class DataEntryForm3
         ' Checks run in order. The first failure shows a message and exits, so nothing is saved.
         If ComboBoxThree.SelectedIndex = -1 Or Trim(ComboBoxThree.Text) = "" Then
             MsgBox("Line Name Required.", MsgBoxStyle.Information)
-            cmbShipmentNo.Focus()
+            ComboBoxThree.Focus()
             Exit Sub
         End If
         If cmbShipmentNo.SelectedIndex = -1 Or Trim(cmbShipmentNo.Text) = "" Then
@@ -25,7 +25,7 @@ Partial Public Class DataEntryForm3
         End If
         If _referenceTextBox.Text = "" Then
             MsgBox("Reference Required.", MsgBoxStyle.Information)
-            TextBoxSix.Focus()
+            _referenceTextBox.Focus()
             Exit Sub
         End If
         If Trim(txtCycleNo.Text) = "" Then
@@ -35,7 +35,7 @@ Partial Public Class DataEntryForm3
         End If
         If _taxTypeComboBox.SelectedIndex = -1 Then
             MsgBox("Tax Type Required.", MsgBoxStyle.Information)
-            TextBoxSix.Focus()
+            _taxTypeComboBox.Focus()
             Exit Sub
         End If
         If Trim(TextBoxTwentyOne.Text) = "" Then
@@ -95,17 +95,17 @@ Partial Public Class DataEntryForm3
         End If
 
         If MsgBox("Are you sure you want to cancel?", MsgBoxStyle.YesNo) = MsgBoxResult.Yes Then
-            FillForm()
-            CncelFrm()
+            BindFields()
+            CancelEdit()
         End If
     End Sub
 
     Private Sub OnRefreshClick(sender As Object, e As EventArgs)
-        RefreshForm()
+        InitializeForm()
     End Sub
 
     Private Sub OnCloseClick(sender As Object, e As EventArgs)
-        CloseForm()
+        CloseWithConfirm()
     End Sub
 
     Private Sub OnClearSearchClick(sender As Object, e As EventArgs)
@@ -363,7 +363,7 @@ Partial Public Class DataEntryForm3
                 Exit Sub
             End If
             BindFields()
-            EditRecord()
+            BeginEdit()
         End If
     End Sub
 

@@ -11,6 +11,37 @@ Partial Public Class DataEntryForm3
         InitializeComponent()
 
         ' Add any initialization after the InitializeComponent() call.
+        _saveButton = btnSave
+        _editButton = btnEdit
+        _deleteButton = btnDelete
+        _cancelButton = btnCancel
+        For Each column As String In New String() {"dgc_dgClCode", "dgc_No", "dgc_Date", "dgc_Supplier", "dgc_Account", "dgc_Reference", "Description", "dgc_Amount", "dgc_DiscountRate", "dgc_Discount", "TaxRate", "Tax", "Adjustment", "Total", "dgc_InvoiceNo", "dgc_InvoiceRate", "Notes", "dgc_UserName"}
+            _resultsGrid.Columns.Add(column, column)
+        Next
+        _resultsGrid.Columns.Insert(1, New DataGridViewCheckBoxColumn With {.Name = "dgc_dgClSelect"})
+        _searchTypeComboBox.Items.AddRange(New Object() {"Type 1", "Type 2", "Type 3"})
+        ' The controls the code uses and the Designer does not place, in a strip below the form.
+        Dim extra As New FlowLayoutPanel With {.Dock = DockStyle.Bottom, .Height = 200, .AutoScroll = True}
+        extra.Controls.AddRange(New Control() {ButtonSix, ButtonFive, ButtonFour, ButtonThree, ButtonTwo, ButtonOne, ButtonSeven, _printButton, _searchTypeComboBox, _searchTextBox, _resultsGrid, _listGrid, dgvDanh_Sach, dgvCachTinh, dgCartageTransport, dtpThoi_Gian_Tu, dtpThoi_Gian_Khoi_Hanh, dtpThoi_Gian_Den, _documentDatePicker, _limitDatePicker, _filterStartPicker, _filterEndPicker, dpCartageCreated,
+            cmbShipmentNo, _taxTypeComboBox, cbCustomerType, cbMarketAgent, Label225, Label262, Label276, lblCartageNo, lblQR, lblPaymentType, lblChargeType, _rateKindLabel, _rateKindText, _itemCountLabel, CommandNumberBox, SequenceBox, CountBox, txtCycleNo, txtEntrySize, txtDepartureDays, _referenceTextBox, txtInvoiceRate, txtInvoiceRateNo,
+            _baseAmountTextBox, _discountRateTextBox, _discountValueTextBox, _taxRateTextBox, _taxValueTextBox, _netAmountTextBox, _firstShareTextBox, _secondShareTextBox, _percentTextBox, _rateTextBox, _extraTextBox, _adjustmentTextBox, txtQOR, txtWeight, txtCartageNo, txtHQFees, txtMKTFees, txtSCFees, txtTransportFees, txtAgentShare,
+            txtCPOPrice, txtCPPPrice, txtMarketPullerPrice, txtPalletPrice, txtAmountOne, txtRateOne, txtAmountTwo, txtRateTwo, txtHandlingFees, GridToolOne, GridToolTwo, GridToolThree, EditPanelOne, EditPanelTwo, EditPanelThree, GroupBoxOne, GroupBoxTwo, GroupBoxThree})
+        Controls.Add(extra)
+        Height += extra.Height
+        AddHandler Load, AddressOf DataEntryForm3_Load
+        AddHandler FormClosing, AddressOf OnFormClosing
+        AddHandler ButtonSix.Click, AddressOf AddButton_Click
+        AddHandler btnEdit.Click, AddressOf EditButton_Click
+        AddHandler btnSave.Click, AddressOf OnSaveClick
+        AddHandler btnCancel.Click, AddressOf OnRefreshClick
+        AddHandler btnDelete.Click, AddressOf OnConfirmClick
+        AddHandler btnFind.Click, AddressOf SaveRecords
+        AddHandler btnBack.Click, AddressOf OnCloseClick
+        AddHandler ComboBoxTwo.SelectedIndexChanged, AddressOf OnSupplierChanged
+        AddHandler _taxTypeComboBox.SelectedIndexChanged, AddressOf OnSelectedRowChanged
+        AddHandler _listGrid.CellClick, AddressOf OnCellClick
+        AddHandler _listGrid.CellDoubleClick, AddressOf OnGridCellClick
+        AddHandler _listGrid.KeyUp, AddressOf OnGridKeyUp
 
     End Sub
 
@@ -88,16 +119,16 @@ Partial Public Class DataEntryForm3
     ''' clause for it. Replacing the control moves those handlers to the new one. Friend lets other
     ''' code in the same assembly reach the controls directly.
     ''' </summary>
-    Friend WithEvents GroupBoxOne As System.Windows.Forms.GroupBox
-    Friend WithEvents GroupBoxTwo As System.Windows.Forms.GroupBox
-    Friend WithEvents ButtonOne As System.Windows.Forms.Button
-    Friend WithEvents ButtonTwo As System.Windows.Forms.Button
-    Friend WithEvents ButtonThree As System.Windows.Forms.Button
-    Friend WithEvents ButtonFour As System.Windows.Forms.Button
-    Friend WithEvents ButtonFive As System.Windows.Forms.Button
-    Friend WithEvents ButtonSix As System.Windows.Forms.Button
-    Friend WithEvents ButtonSeven As System.Windows.Forms.Button
-    Friend WithEvents GroupBoxThree As System.Windows.Forms.GroupBox
+    Friend WithEvents GroupBoxOne As New System.Windows.Forms.GroupBox
+    Friend WithEvents GroupBoxTwo As New System.Windows.Forms.GroupBox
+    Friend WithEvents ButtonOne As New System.Windows.Forms.Button
+    Friend WithEvents ButtonTwo As New System.Windows.Forms.Button
+    Friend WithEvents ButtonThree As New System.Windows.Forms.Button
+    Friend WithEvents ButtonFour As New System.Windows.Forms.Button
+    Friend WithEvents ButtonFive As New System.Windows.Forms.Button
+    Friend WithEvents ButtonSix As New System.Windows.Forms.Button
+    Friend WithEvents ButtonSeven As New System.Windows.Forms.Button
+    Friend WithEvents GroupBoxThree As New System.Windows.Forms.GroupBox
     Friend WithEvents CheckBoxColumnOne As System.Windows.Forms.DataGridViewCheckBoxColumn
 #End Region
 
