@@ -14,20 +14,20 @@ Partial Public Class AccountsForm
     Private chiphithanhtoanvi As Double
     Private chiphikhac As Double
     Private bobodua As Double
-    Friend Label10 As Label
-    Friend NV_cb_ngaysinh As ComboBox
-    Friend txtUsername As TextBox
-    Friend ms_nv As TextBox
-    Friend txtIdentification As TextBox
-    Friend txtphone As TextBox
+    Friend Label10 As New Label
+    Friend NV_cb_ngaysinh As New ComboBox
+    Friend txtUsername As New TextBox
+    Friend ms_nv As New TextBox
+    Friend txtIdentification As New TextBox
+    Friend txtphone As New TextBox
     Friend GridView7 As GridView
-    Friend txtSoLuongKT As TextBox
-    Friend txtDoanhthuDB As TextBox
-    Friend txtDoanhthu As TextBox
-    Friend txtTienKhau As TextBox
-    Friend txtLuongBaoHiem As TextBox
-    Friend txtTelegram As TextBox
-    Friend ten_cv1 As LookUpEdit
+    Friend txtSoLuongKT As New TextBox
+    Friend txtDoanhthuDB As New TextBox
+    Friend txtDoanhthu As New TextBox
+    Friend txtTienKhau As New TextBox
+    Friend txtLuongBaoHiem As New TextBox
+    Friend txtTelegram As New TextBox
+    Friend ten_cv1 As New LookUpEdit
 
     ''' <summary>
     ''' Saves the receipt head, then reads back its id, tags transport rows, writes the note, posts
@@ -150,11 +150,9 @@ Partial Public Class AccountsForm
         _dataAccess.AddParameter("@phi_khac_13", SqlDataType.float, 0, ParamDirection.Input, True)
         _dataAccess.ExecuteCommand()
 
-        ' The new receipt id is read back as the highest vuaresort_id under
-        ' Val(CategoryLabel.Text), not under the CountBox value sent as @ms_pb. The row just
-        ' inserted is found only when both hold the same number. Label10 then carries this id into
-        ' every step below.
-        _sql = "SELECT MAX(vuaresort_id) FROM vuaresort where ms_pb = " & Val(CategoryLabel.Text)
+        ' The new receipt id is read back as the highest vuaresort_id under the @ms_pb sent.
+        ' Label10 then carries this id into every step below.
+        _sql = "SELECT MAX(vuaresort_id) FROM vuaresort where ms_pb = " & Val(CountBox.Text)
         Label10.Text = CStr(_dataAccess.ExecuteScalar(_sql))
 
         ' The transport row is matched by grid position, because vuaresort_id is compared with c +

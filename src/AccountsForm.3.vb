@@ -17,19 +17,19 @@ Partial Public Class AccountsForm
     Dim nP1 As Double
     Dim nP2 As Double
 
-    Friend lblCreator As System.Windows.Forms.Label
-    Friend txtSoHoaDon As System.Windows.Forms.TextBox
+    Friend lblCreator As New System.Windows.Forms.Label
+    Friend txtSoHoaDon As New System.Windows.Forms.TextBox
     Friend GridView1 As DevExpress.XtraGrid.Views.Grid.GridView
-    Friend txtTongCongBang_W As System.Windows.Forms.TextBox
-    Friend txtThuKhac As System.Windows.Forms.TextBox
+    Friend txtTongCongBang_W As New System.Windows.Forms.TextBox
+    Friend txtThuKhac As New System.Windows.Forms.TextBox
     Friend gridView_ins As DevExpress.XtraGrid.Views.Grid.GridView
-    Friend txtPhiCuoc As System.Windows.Forms.TextBox
-    Friend txtHangHoa As System.Windows.Forms.TextBox
-    Friend txtNhaXe As System.Windows.Forms.TextBox
-    Friend txtDienGiai_P As System.Windows.Forms.TextBox
-    Friend txtDotxuat As System.Windows.Forms.TextBox
-    Friend txtTenTuyenDuong As System.Windows.Forms.TextBox
-    Friend lueNhaXe As DevExpress.XtraEditors.LookUpEdit
+    Friend txtPhiCuoc As New System.Windows.Forms.TextBox
+    Friend txtHangHoa As New System.Windows.Forms.TextBox
+    Friend txtNhaXe As New System.Windows.Forms.TextBox
+    Friend txtDienGiai_P As New System.Windows.Forms.TextBox
+    Friend txtDotxuat As New System.Windows.Forms.TextBox
+    Friend txtTenTuyenDuong As New System.Windows.Forms.TextBox
+    Friend lueNhaXe As New DevExpress.XtraEditors.LookUpEdit
 
     Public Sub InsertHeader(ByVal tu As Integer, ByVal sobill As Integer, ByVal bill As Integer, ByVal vaoL As Integer, ByVal thuCuoc As Integer, ByVal ngaythang As String)
         ParseTemplate()

@@ -22,18 +22,18 @@ Partial Class AccountsForm
     Dim _total9 As Double
     Dim _total10 As Double
     Dim _total11 As Double
-    Friend IdLabel As System.Windows.Forms.Label
-    Friend AddButton As System.Windows.Forms.Button
-    Friend EditButton As System.Windows.Forms.Button
-    Friend UndoButton As System.Windows.Forms.Button
-    Friend NoteBox As System.Windows.Forms.TextBox
-    Friend AmountBox As System.Windows.Forms.TextBox
-    Friend PaidBox As System.Windows.Forms.TextBox
-    Friend SummaryGrid As DevExpress.XtraGrid.GridControl
-    Friend SummaryGridView As DevExpress.XtraGrid.Views.Grid.GridView
-    Friend DepositBox As System.Windows.Forms.TextBox
-    Friend DiscountBox As System.Windows.Forms.TextBox
-    Friend AccountLookUp As DevExpress.XtraEditors.LookUpEdit
+    Friend IdLabel As New System.Windows.Forms.Label
+    Friend AddButton As New System.Windows.Forms.Button
+    Friend EditButton As New System.Windows.Forms.Button
+    Friend UndoButton As New System.Windows.Forms.Button
+    Friend NoteBox As New System.Windows.Forms.TextBox
+    Friend AmountBox As New System.Windows.Forms.TextBox
+    Friend PaidBox As New System.Windows.Forms.TextBox
+    Friend SummaryGrid As New DevExpress.XtraGrid.GridControl
+    Friend SummaryGridView As New DevExpress.XtraGrid.Views.Grid.GridView
+    Friend DepositBox As New System.Windows.Forms.TextBox
+    Friend DiscountBox As New System.Windows.Forms.TextBox
+    Friend AccountLookUp As New DevExpress.XtraEditors.LookUpEdit
 
     Public Sub LoadSummary2()
         Dim data As New DataSet
@@ -554,7 +554,7 @@ Partial Class AccountsForm
             Me._dataAccess.AddParameter("@p24", SqlDataType.DateTime, entryDate, ParamDirection.Input, True)
         Else
             Me._dataAccess.AddParameter("@p23", SqlDataType.varchar, "N", ParamDirection.Input, True)
-            Me._dataAccess.AddParameter("@p25", SqlDataType.DateTime, DBNull.Value, ParamDirection.Input, True)
+            Me._dataAccess.AddParameter("@p24", SqlDataType.DateTime, DBNull.Value, ParamDirection.Input, True)
         End If
         Me._dataAccess.AddParameter("@p26", SqlDataType.varchar, MyServices2.Computer.Name, ParamDirection.Input, True)
         ' The time stamp is sent as text in AppSettings.DateTimeFormat followed by 24-hour time.

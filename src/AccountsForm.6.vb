@@ -13,12 +13,12 @@ Partial Public Class AccountsForm
     Private _refundAmount As Double
     Private _otherAmount As Double
 
-    Friend ResetButton As Button
-    Friend TaxCodeBox As TextBox
-    Friend RemarksBox As TextBox
-    Friend ReferenceBox As TextBox
-    Friend WarehouseLookUp As LookUpEdit
-    Friend DescriptionBox As TextBox
+    Friend ResetButton As New Button
+    Friend TaxCodeBox As New TextBox
+    Friend RemarksBox As New TextBox
+    Friend ReferenceBox As New TextBox
+    Friend WarehouseLookUp As New LookUpEdit
+    Friend DescriptionBox As New TextBox
 
     Public Sub BuildSaveQueries()
         _sql = "" & CStr(Val(IdLabel.Text)) & "" & CStr(_branchId)

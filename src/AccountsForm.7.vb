@@ -15,8 +15,8 @@ Imports Newtonsoft.Json
 Partial Public Class AccountsForm
     Inherits System.Windows.Forms.Form
 
-    Friend adtt As DevExpress.XtraEditors.LookUpEdit
-    Friend aduf As System.Windows.Forms.TextBox
+    Friend adtt As New DevExpress.XtraEditors.LookUpEdit
+    Friend aduf As New System.Windows.Forms.TextBox
 
     ''' <summary>
     ''' Closing is never cancelled, because e.Cancel is left untouched.

@@ -5,16 +5,16 @@ Partial Class AccountsForm
     Private _sql As String
     Private _dataSetPeriods As DataSet
 
-    Friend DateTimePicker2 As System.Windows.Forms.DateTimePicker
-    Friend DateTimePicker1 As System.Windows.Forms.DateTimePicker
-    Friend cmd_AnHoanTat As System.Windows.Forms.Button
-    Friend ComboBox4 As System.Windows.Forms.ComboBox
+    Friend DateTimePicker2 As New System.Windows.Forms.DateTimePicker
+    Friend DateTimePicker1 As New System.Windows.Forms.DateTimePicker
+    Friend cmd_AnHoanTat As New System.Windows.Forms.Button
+    Friend ComboBox4 As New System.Windows.Forms.ComboBox
     Friend grdPhieuDeXuat As DevExpress.XtraGrid.GridControl
     Friend GridView3 As DevExpress.XtraGrid.Views.Grid.GridView
     Friend grdChiTietPhieuDeXuat As DevExpress.XtraGrid.GridControl
     Friend GridView2 As DevExpress.XtraGrid.Views.Grid.GridView
-    Friend dlke_LoaiVatTu As DevExpress.XtraEditors.LookUpEdit
-    Friend dlke_DangBao As DevExpress.XtraEditors.LookUpEdit
+    Friend dlke_LoaiVatTu As New DevExpress.XtraEditors.LookUpEdit
+    Friend dlke_DangBao As New DevExpress.XtraEditors.LookUpEdit
 
     Public Sub BuildTableSchema()
         GridTable = New DataTable()
