@@ -1920,7 +1920,7 @@ Partial Class DataEntryForm
         AddHandler Me.FilterPanelButton.Click, AddressOf Me.SaveEntry
         AddHandler Me.FilterTextBox.KeyPress, AddressOf Me.OnNoteKeyPress
         AddHandler Me.AmountTextBox.KeyPress, AddressOf Me.OnAmountKeyPress
-        AddHandler Me.DetailPanelButton.Click, AddressOf Me.OnDetailPanelButtonClick
+        AddHandler Me.DetailPanelButton.Click, AddressOf Me.OnValidateAndSaveClick
         AddHandler Me.tbTrayekKendaraan.KeyPress, AddressOf Me.OnAmountKeyPress
         AddHandler Me.tbTotalBerat.TextChanged, AddressOf Me.OnFormLoad2
         AddHandler Me.InsertBarisToolStripMenuItem.Click, AddressOf Me.OnInsertRowClick
@@ -1929,7 +1929,7 @@ Partial Class DataEntryForm
         AddHandler Me.tbJurusanHrg.DoubleClick, AddressOf Me.OnCodeEnter
         AddHandler Me.tbJurusanHrg.KeyPress, AddressOf Me.OnCodeKeyPress
         AddHandler Me.tbUang.KeyPress, AddressOf Me.OnAmountKeyPress
-        AddHandler Me.tbUang.TextChanged, AddressOf Me.OnUangTextChanged
+        AddHandler Me.tbUang.TextChanged, AddressOf Me.UpdateItemTotals
         AddHandler Me.tbNamaKendaraan.KeyDown, AddressOf Me.OnKeyDown
         AddHandler Me.tbNamaKendaraan.DoubleClick, AddressOf Me.OnCodeEnter
         AddHandler Me.tbNamaKendaraan.KeyPress, AddressOf Me.OnCodeKeyPress
@@ -1945,7 +1945,7 @@ Partial Class DataEntryForm
         AddHandler Me.tbTrayek.DoubleClick, AddressOf Me.OnCodeEnter
         AddHandler Me.tbTrayek.KeyPress, AddressOf Me.OnCodeKeyPress
         AddHandler Me.tbUang2.KeyPress, AddressOf Me.OnAmountKeyPress
-        AddHandler Me.tbUang2.TextChanged, AddressOf Me.OnUang2TextChanged
+        AddHandler Me.tbUang2.TextChanged, AddressOf Me.UpdateSecondTotals
         AddHandler Me.dgItems2.CellEndEdit, AddressOf Me.SumItemAmounts
         AddHandler Me.tbJmhHutang.KeyPress, AddressOf Me.OnNoteKeyPress
         AddHandler Me.tbMasuk.KeyPress, AddressOf Me.OnAmountKeyPress
@@ -1973,7 +1973,7 @@ Partial Class DataEntryForm
         AddHandler Me.dgItems3.CellClick, AddressOf Me.OnGridCellClick
         AddHandler Me.dgItems3.KeyUp, AddressOf Me.OnGridKeyDown
         AddHandler Me.dgItems3.CellDoubleClick, AddressOf Me.OnSelectionChanged
-        AddHandler Me.ToolStripStatusLabel4.Click, AddressOf Me.OnMenuItem3Click
+        AddHandler Me.ToolStripStatusLabel4.Click, AddressOf Me.OnRefreshClick
         Me.ResumeLayout(False)
         Me.PerformLayout()
 

@@ -6,29 +6,29 @@ Partial Public Class DataEntryForm
     Inherits System.Windows.Forms.Form
 
 #Region "Declare Variables"
-    Dim dataAccess As DataAccess3
+    Dim dataAccess As New DataAccess3
     Dim str As String
 #End Region
 
 #Region "Controls"
-    Friend OrderDatePicker As System.Windows.Forms.DateTimePicker
-    Friend FleetTextBox As System.Windows.Forms.TextBox
-    Friend FleetLabel As System.Windows.Forms.Label
-    Friend BaseAmountTextBox As System.Windows.Forms.TextBox
-    Friend ProductTextBox As System.Windows.Forms.TextBox
-    Friend ProductLabel As System.Windows.Forms.Label
-    Friend TruckTextBox As System.Windows.Forms.TextBox
-    Friend TruckLabel As System.Windows.Forms.Label
-    Friend AgencyNameTextBox As System.Windows.Forms.TextBox
-    Friend AgencyTextBox As System.Windows.Forms.TextBox
-    Friend CustomerTextBox As System.Windows.Forms.TextBox
-    Friend SecondBaseTextBox As System.Windows.Forms.TextBox
+    Friend OrderDatePicker As New System.Windows.Forms.DateTimePicker
+    Friend FleetTextBox As New System.Windows.Forms.TextBox
+    Friend FleetLabel As New System.Windows.Forms.Label
+    Friend BaseAmountTextBox As New System.Windows.Forms.TextBox
+    Friend ProductTextBox As New System.Windows.Forms.TextBox
+    Friend ProductLabel As New System.Windows.Forms.Label
+    Friend TruckTextBox As New System.Windows.Forms.TextBox
+    Friend TruckLabel As New System.Windows.Forms.Label
+    Friend AgencyNameTextBox As New System.Windows.Forms.TextBox
+    Friend AgencyTextBox As New System.Windows.Forms.TextBox
+    Friend CustomerTextBox As New System.Windows.Forms.TextBox
+    Friend SecondBaseTextBox As New System.Windows.Forms.TextBox
     Friend ItemsGridView As System.Windows.Forms.DataGridView
-    Friend ItemsTotalTextBox As System.Windows.Forms.TextBox
-    Friend SecondItemsTotalTextBox As System.Windows.Forms.TextBox
-    Friend GrandTotalTextBox As System.Windows.Forms.TextBox
+    Friend ItemsTotalTextBox As New System.Windows.Forms.TextBox
+    Friend SecondItemsTotalTextBox As New System.Windows.Forms.TextBox
+    Friend GrandTotalTextBox As New System.Windows.Forms.TextBox
     Friend SecondItemsGridView As System.Windows.Forms.DataGridView
-    Friend SecondRemainingTextBox As System.Windows.Forms.TextBox
+    Friend SecondRemainingTextBox As New System.Windows.Forms.TextBox
     Friend RecordsGridView As System.Windows.Forms.DataGridView
     Friend DetailGridView As System.Windows.Forms.DataGridView
 #End Region
@@ -323,7 +323,7 @@ Partial Public Class DataEntryForm
             MsgBox("", MsgBoxStyle.Information)
             Exit Sub
         End If
-        Call Them_Moi_Lenh_Mua(CInt(CDbl(Me.AddressLabel.Text)), so_dong, Me.BarcodeTextBox.Text, lenhmua, Me.OrderDatePicker.Text)
+        Call InsertOrderRecord(CInt(CDbl(Me.AddressLabel.Text)), so_dong, Me.BarcodeTextBox.Text, lenhmua, Me.OrderDatePicker.Text)
         MsgBox("", MsgBoxStyle.Information)
         Me.AmountTextBox.Clear()
         Me.FilterTextBox.Clear()

@@ -4,6 +4,25 @@ Partial Class DataEntryForm
 
     Public Sub New()
         InitializeComponent()
+        ' The grids under the names the code's parts use: the trip list, its two item grids and the
+        ' destinations; the rate and extra-charge grids are the code's own.
+        MainGrid = dgItems3
+        SummaryGrid = dgItems3
+        RecordsGridView = dgItems3
+        ItemsGridView = dgItems2
+        SecondItemsGridView = dgItems4
+        DetailGrid = dgItemsTujuan
+        DetailGridView = dgItemsTujuan
+        DetailsGrid = RateGrid
+        ChargesGrid = ExtraGrid
+        ' The controls the code uses and the Designer does not place, in a strip below the form.
+        Dim extra As New FlowLayoutPanel With {.Dock = DockStyle.Bottom, .Height = 200, .AutoScroll = True}
+        extra.Controls.AddRange(New Control() {EntryPanel, RecordIdTextBox, RecordIdLabel, AccountIdLabel, ParentIdLabel, TypeIdLabel, FleetLabel, FleetTextBox, TruckLabel, TruckTextBox, ProductLabel, ProductTextBox, ProductComboBox, AgencyTextBox, AgencyNameTextBox, CustomerTextBox, DriverTextBox,
+            VehicleTextBox, TripTextBox, RouteTextBox, RouteIdTextBox, OriginTextBox, OriginIdTextBox, DestinationTextBox, DestinationIdTextBox, DistanceTextBox, FuelTextBox, TollTextBox, SurchargeTextBox, LoadingTextBox, WeightTextBox, PriceTextBox, FeeTextBox, RateTextBox, txtNote, RemarkTextBox, RemarksTextBox, DescriptionTextBox,
+            BaseAmountTextBox, SecondBaseTextBox, ItemsTotalTextBox, SecondItemsTotalTextBox, GrandTotalTextBox, SecondRemainingTextBox, TotalTextBox, CodeLabel, OrderDatePicker, FromDatePicker, ToDatePicker, DateFromPicker, DateToPicker, RateGrid, ExtraGrid})
+        Controls.Add(extra)
+        Height += extra.Height
+        AddHandler Load, AddressOf OnFormLoad
     End Sub
 
     <System.Diagnostics.DebuggerNonUserCode()> _
@@ -37,8 +56,8 @@ Partial Class DataEntryForm
     Friend WithEvents SearchTextBox As System.Windows.Forms.TextBox
     Friend WithEvents FromLabel As System.Windows.Forms.Label
     Friend WithEvents ToLabel As System.Windows.Forms.Label
-    Friend WithEvents FromDatePicker As System.Windows.Forms.DateTimePicker
-    Friend WithEvents ToDatePicker As System.Windows.Forms.DateTimePicker
+    Friend WithEvents FromDatePicker As New System.Windows.Forms.DateTimePicker
+    Friend WithEvents ToDatePicker As New System.Windows.Forms.DateTimePicker
     Friend WithEvents DateLabel As System.Windows.Forms.Label
     Friend WithEvents NameLabel As System.Windows.Forms.Label
     Friend WithEvents NameTextBox As System.Windows.Forms.TextBox
@@ -89,20 +108,20 @@ Partial Class DataEntryForm
     Friend WithEvents DescriptionLabel As System.Windows.Forms.Label
     Friend WithEvents UnitLabel As System.Windows.Forms.Label
     Friend WithEvents WeightLabel As System.Windows.Forms.Label
-    Friend WithEvents WeightTextBox As System.Windows.Forms.TextBox
+    Friend WithEvents WeightTextBox As New System.Windows.Forms.TextBox
     Friend WithEvents VolumeLabel As System.Windows.Forms.Label
     Friend WithEvents VolumeTextBox As System.Windows.Forms.TextBox
     Friend WithEvents TotalLabel As System.Windows.Forms.Label
     Friend WithEvents TaxLabel As System.Windows.Forms.Label
     Friend WithEvents TaxTextBox As System.Windows.Forms.TextBox
-    Friend WithEvents CodeLabel As System.Windows.Forms.Label
+    Friend WithEvents CodeLabel As New System.Windows.Forms.Label
     Friend WithEvents InfoLabel1 As System.Windows.Forms.Label
     Friend WithEvents InfoLabel2 As System.Windows.Forms.Label
     Friend WithEvents InfoLabel3 As System.Windows.Forms.Label
     Friend WithEvents InfoLabel4 As System.Windows.Forms.Label
-    Friend WithEvents TotalTextBox As System.Windows.Forms.TextBox
+    Friend WithEvents TotalTextBox As New System.Windows.Forms.TextBox
     Friend WithEvents RemarksLabel As System.Windows.Forms.Label
-    Friend WithEvents RemarksTextBox As System.Windows.Forms.TextBox
+    Friend WithEvents RemarksTextBox As New System.Windows.Forms.TextBox
     Friend WithEvents CountryTextBox As System.Windows.Forms.TextBox
     Friend WithEvents FaxTextBox As System.Windows.Forms.TextBox
     Friend WithEvents FaxLabel As System.Windows.Forms.Label
@@ -116,7 +135,7 @@ Partial Class DataEntryForm
     Friend WithEvents UnitPriceTextBox As System.Windows.Forms.TextBox
     Friend WithEvents ItemLabel As System.Windows.Forms.Label
     Friend WithEvents ItemTextBox As System.Windows.Forms.TextBox
-    Friend WithEvents DescriptionTextBox As System.Windows.Forms.TextBox
+    Friend WithEvents DescriptionTextBox As New System.Windows.Forms.TextBox
     Friend WithEvents DetailGrid As System.Windows.Forms.DataGridView
     Friend WithEvents PriceLabel As System.Windows.Forms.Label
     Friend WithEvents DiscountLabel As System.Windows.Forms.Label
@@ -172,4 +191,86 @@ Partial Class DataEntryForm
     Friend WithEvents GridColumn14 As System.Windows.Forms.DataGridViewTextBoxColumn
     Friend WithEvents GridColumn15 As System.Windows.Forms.DataGridViewTextBoxColumn
     Friend WithEvents RefreshMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend Database As New DataAccess3
+    Dim SqlText, _recordCode As String
+    Dim EditMode, ExistingCount As Integer
+    Friend RateGrid As New DataGridView, ExtraGrid As New DataGridView, EntryPanel As New Panel
+    Friend RecordIdTextBox As New TextBox, VehicleTextBox As New TextBox, TripTextBox As New TextBox, RouteTextBox As New TextBox, RouteIdTextBox As New TextBox
+    Friend OriginTextBox As New TextBox, OriginIdTextBox As New TextBox, DestinationTextBox As New TextBox, DestinationIdTextBox As New TextBox, DistanceTextBox As New TextBox
+    Friend FuelTextBox As New TextBox, TollTextBox As New TextBox, SurchargeTextBox As New TextBox, LoadingTextBox As New TextBox, RemarkTextBox As New TextBox
+    Friend WithEvents InsertBarisToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents DeleteBarisToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripStatusLabel4 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents cbOrderNumber As System.Windows.Forms.ComboBox
+    Friend WithEvents dtpTglJurnal As System.Windows.Forms.DateTimePicker
+    Friend WithEvents DetailPanelButton As System.Windows.Forms.Button
+    Friend WithEvents Label88 As System.Windows.Forms.Label
+    Friend WithEvents tbnopo As System.Windows.Forms.TextBox
+    Friend WithEvents Label89 As System.Windows.Forms.Label
+    Friend WithEvents Label25 As System.Windows.Forms.Label
+    Friend WithEvents tbTrayekKendaraan As System.Windows.Forms.TextBox
+    Friend WithEvents tbTrayekID As System.Windows.Forms.Label
+    Friend WithEvents FilterPanelButton As System.Windows.Forms.Button
+    Friend WithEvents dtpStatus2 As System.Windows.Forms.DateTimePicker
+    Friend WithEvents dtpTglStatus As System.Windows.Forms.DateTimePicker
+    Friend WithEvents Label13 As System.Windows.Forms.Label
+    Friend WithEvents Label14 As System.Windows.Forms.Label
+    Friend WithEvents tbTotalBerat As System.Windows.Forms.TextBox
+    Friend WithEvents Label47 As System.Windows.Forms.Label
+    Friend WithEvents tbJurusanHrg As System.Windows.Forms.TextBox
+    Friend WithEvents Label19 As System.Windows.Forms.Label
+    Friend WithEvents Label18 As System.Windows.Forms.Label
+    Friend WithEvents Label10 As System.Windows.Forms.Label
+    Friend WithEvents tbUang As System.Windows.Forms.TextBox
+    Friend WithEvents Label20 As System.Windows.Forms.Label
+    Friend WithEvents tbNamaKendaraan As System.Windows.Forms.TextBox
+    Friend WithEvents Label26 As System.Windows.Forms.Label
+    Friend WithEvents Label23 As System.Windows.Forms.Label
+    Friend WithEvents tbNoPolisi As System.Windows.Forms.TextBox
+    Friend WithEvents Label27 As System.Windows.Forms.Label
+    Friend WithEvents Label31 As System.Windows.Forms.Label
+    Friend WithEvents Label28 As System.Windows.Forms.Label
+    Friend WithEvents Label29 As System.Windows.Forms.Label
+    Friend WithEvents Label21 As System.Windows.Forms.Label
+    Friend WithEvents tbSopirNama As System.Windows.Forms.TextBox
+    Friend WithEvents Label32 As System.Windows.Forms.Label
+    Friend WithEvents tbNamaSopir As System.Windows.Forms.TextBox
+    Friend WithEvents tbTrayek As System.Windows.Forms.TextBox
+    Friend WithEvents tbUang2 As System.Windows.Forms.TextBox
+    Friend WithEvents Label36 As System.Windows.Forms.Label
+    Friend WithEvents Label39 As System.Windows.Forms.Label
+    Friend WithEvents dgItems2 As System.Windows.Forms.DataGridView
+    Friend WithEvents Column1 As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents Column2 As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents Label40 As System.Windows.Forms.Label
+    Friend WithEvents Label68 As System.Windows.Forms.Label
+    Friend WithEvents tbJmhHutang As System.Windows.Forms.TextBox
+    Friend WithEvents Label6 As System.Windows.Forms.Label
+    Friend WithEvents tbMasuk As System.Windows.Forms.TextBox
+    Friend WithEvents tbTotalAmbilKas As System.Windows.Forms.TextBox
+    Friend WithEvents dgItems4 As System.Windows.Forms.DataGridView
+    Friend WithEvents Column3 As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents Column4 As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents Label24 As System.Windows.Forms.Label
+    Friend WithEvents Label104 As System.Windows.Forms.Label
+    Friend WithEvents Label16 As System.Windows.Forms.Label
+    Friend WithEvents dtpTanggal As System.Windows.Forms.DateTimePicker
+    Friend WithEvents Label22 As System.Windows.Forms.Label
+    Friend WithEvents tbGajiBongkar As System.Windows.Forms.TextBox
+    Friend WithEvents Panel10 As System.Windows.Forms.GroupBox
+    Friend WithEvents Label42 As System.Windows.Forms.Label
+    Friend WithEvents Label94 As System.Windows.Forms.Label
+    Friend WithEvents dgItemsTujuan As System.Windows.Forms.DataGridView
+    Friend WithEvents Column5 As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents Column6 As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents Column7 As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents Column8 As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents Column9 As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents Column10 As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents Column11 As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents Column12 As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents Column13 As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents Column14 As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents Column15 As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents dgItems3 As System.Windows.Forms.DataGridView
 End Class

@@ -1,26 +1,26 @@
 Partial Public Class DataEntryForm
     Inherits System.Windows.Forms.Form
 
-    Dim dsSource As DataSet
-    Dim clDBCONN As DataAccess3
+    Dim dsSource As New DataSet
+    Dim clDBCONN As New DataAccess3
     Dim SQLSTR As String
-    Dim dsRouts As DataSet
-    Dim dsPriceCats As DataSet
+    Dim dsRouts As New DataSet
+    Dim dsPriceCats As New DataSet
 
-    Friend txtNote As System.Windows.Forms.TextBox
-    Friend DateToPicker As System.Windows.Forms.DateTimePicker
-    Friend DateFromPicker As System.Windows.Forms.DateTimePicker
-    Friend ProductComboBox As System.Windows.Forms.ComboBox
-    Friend DriverTextBox As System.Windows.Forms.TextBox
-    Friend AccountIdLabel As System.Windows.Forms.Label
-    Friend ParentIdLabel As System.Windows.Forms.Label
-    Friend TypeIdLabel As System.Windows.Forms.Label
-    Friend PriceTextBox As System.Windows.Forms.TextBox
+    Friend txtNote As New System.Windows.Forms.TextBox
+    Friend DateToPicker As New System.Windows.Forms.DateTimePicker
+    Friend DateFromPicker As New System.Windows.Forms.DateTimePicker
+    Friend ProductComboBox As New System.Windows.Forms.ComboBox
+    Friend DriverTextBox As New System.Windows.Forms.TextBox
+    Friend AccountIdLabel As New System.Windows.Forms.Label
+    Friend ParentIdLabel As New System.Windows.Forms.Label
+    Friend TypeIdLabel As New System.Windows.Forms.Label
+    Friend PriceTextBox As New System.Windows.Forms.TextBox
     Friend DetailsGrid As System.Windows.Forms.DataGridView
-    Friend FeeTextBox As System.Windows.Forms.TextBox
-    Friend RateTextBox As System.Windows.Forms.TextBox
+    Friend FeeTextBox As New System.Windows.Forms.TextBox
+    Friend RateTextBox As New System.Windows.Forms.TextBox
     Friend ChargesGrid As System.Windows.Forms.DataGridView
-    Friend RecordIdLabel As System.Windows.Forms.Label
+    Friend RecordIdLabel As New System.Windows.Forms.Label
     Friend SummaryGrid As System.Windows.Forms.DataGridView
 
     Public Sub BindFirstCombo(combo As ComboBox, sql As String)
@@ -205,7 +205,7 @@ Partial Public Class DataEntryForm
                 whePart = " AND Person_Number =" & Val(StatusTextBox.Text) & " AND Movement_Number =" & Val(CityTextBox.Text)
             End If
             If Val(txtNote.Text) > 0 Then
-                whePart = whePart & " AND Note= N'" & Val(txtNote.Text)
+                whePart = whePart & " AND Note= N'" & Val(txtNote.Text) & "'"
             End If
             If Val(DriverTextBox.Text) > 0 Then
                 whePart = whePart & " AND Driver_Acc_IDX =" & Val(DriverTextBox.Text)
