@@ -102,7 +102,7 @@ Namespace DevExpress.XtraEditors
             Set(value As Integer)
                 Try
                     SplitterDistance = value
-                Catch ex As InvalidOperationException
+                Catch ex As Exception When TypeOf ex Is InvalidOperationException OrElse TypeOf ex Is ArgumentOutOfRangeException
                 End Try
             End Set
         End Property
@@ -131,7 +131,6 @@ Namespace DevExpress.XtraEditors
         Private _settingText As Boolean
 
         Public Event EditValueChanged As EventHandler
-        Public Event EditValueChanging As ChangingEventHandler
 
         Public Sub New()
             SetStyle(ControlStyles.Selectable, False)
@@ -173,7 +172,6 @@ Namespace DevExpress.XtraEditors
         End Sub
 
         Public Property EnterMoveNextControl As Boolean
-        Public Property ErrorText As String = ""
 
         Public Overridable Property EditValue As Object
             Get
@@ -181,9 +179,6 @@ Namespace DevExpress.XtraEditors
             End Get
             Set(value As Object)
                 If Same(value, _editValue) Then Return
-                Dim e As New ChangingEventArgs(_editValue, value)
-                RaiseEvent EditValueChanging(Me, e)
-                If e.Cancel Then Return
                 _editValue = value
                 ShowValue()
                 OnEditValueChanged()
@@ -191,7 +186,6 @@ Namespace DevExpress.XtraEditors
         End Property
 
         Protected Sub OnEditValueChanged()
-            IsModified = True
             RaiseEvent EditValueChanged(Me, EventArgs.Empty)
             Properties.RaiseEditValueChanged(Me)
         End Sub
@@ -237,8 +231,6 @@ Namespace DevExpress.XtraEditors
 
         ''' <summary>The user typed in the box: the text becomes the EditValue.</summary>
         Protected Overridable Sub OnTextTyped()
-            Dim e As New ChangingEventArgs(_editValue, Box.Text)
-            RaiseEvent EditValueChanging(Me, e)
             _editValue = Box.Text
             OnEditValueChanged()
         End Sub
@@ -248,10 +240,15 @@ Namespace DevExpress.XtraEditors
                 Return Box.Text
             End Get
             Set(value As String)
-                EditValue = value
-                SetBoxText(value)
+                EditValue = ValueOfText(value)
+                ShowValue()
             End Set
         End Property
+
+        ''' <summary>The EditValue that a text set on the editor stands for.</summary>
+        Protected Overridable Function ValueOfText(text As String) As Object
+            Return text
+        End Function
 
         Public Shadows Property TabStop As Boolean
             Get
@@ -262,33 +259,21 @@ Namespace DevExpress.XtraEditors
             End Set
         End Property
 
-        Public Property [ReadOnly] As Boolean
-            Get
-                Return Properties.ReadOnly
-            End Get
-            Set(value As Boolean)
-                Properties.ReadOnly = value
-            End Set
-        End Property
-
         Public Shadows Function Focus() As Boolean
             Return Box.Focus()
         End Function
 
-        Public Sub SelectAll()
-            Box.SelectAll()
-        End Sub
-
-        Public Overridable Sub Reset()
-            EditValue = Nothing
-        End Sub
+        ''' <summary>True while the focus is in the editor.</summary>
+        Friend Overridable ReadOnly Property HasFocus As Boolean
+            Get
+                Return ContainsFocus
+            End Get
+        End Property
 
         ''' <summary>Sets the EditValue as the user would.</summary>
         Public Sub SetEditValue(value As Object)
             EditValue = value
         End Sub
-
-        Public Property IsModified As Boolean
 
         Protected Overrides Sub OnGotFocus(e As EventArgs)
             MyBase.OnGotFocus(e)
@@ -384,7 +369,6 @@ Namespace DevExpress.XtraEditors
         Private ReadOnly _buttonPanel As New FlowLayoutPanel With {.Dock = DockStyle.Right, .AutoSize = True, .WrapContents = False, .Margin = Padding.Empty}
 
         Public Event ButtonClick As ButtonPressedEventHandler
-        Public Event ButtonPressed As ButtonPressedEventHandler
 
         Public Sub New()
             Controls.Add(_buttonPanel)
@@ -423,7 +407,6 @@ Namespace DevExpress.XtraEditors
             If Not Enabled Then Return
             Box.Focus()
             Dim e As New ButtonPressedEventArgs(button)
-            RaiseEvent ButtonPressed(Me, e)
             RaiseEvent ButtonClick(Me, e)
             Properties.RaiseButtonClick(Me, e)
         End Sub
@@ -447,11 +430,7 @@ Namespace DevExpress.XtraEditors
 
         Private _popup As PopupBaseForm
 
-        Public Event QueryPopUp As CancelEventHandler
         Public Event Popup As EventHandler
-        Public Event QueryCloseUp As CancelEventHandler
-        Public Event CloseUp As EventHandler
-        Public Event Closed As EventHandler
 
         Public ReadOnly Property PopupWindow As Control Implements IPopupControl.PopupWindow
             Get
@@ -459,7 +438,7 @@ Namespace DevExpress.XtraEditors
             End Get
         End Property
 
-        Public ReadOnly Property IsPopupOpen As Boolean
+        Friend ReadOnly Property IsPopupOpen As Boolean
             Get
                 Return _popup IsNot Nothing AndAlso _popup.Visible
             End Get
@@ -478,21 +457,25 @@ Namespace DevExpress.XtraEditors
             Return New Size(Math.Max(Width, 200), 200)
         End Function
 
+        ''' <summary>Shows the popup on the editor's form, under the editor (or over it when there is no room below).</summary>
         Public Sub ShowPopup()
-            If IsPopupOpen OrElse Not Enabled OrElse Properties.ReadOnly Then Return
-            Dim c As New CancelEventArgs
-            RaiseEvent QueryPopUp(Me, c)
-            If c.Cancel Then Return
+            Dim host = FindForm()
+            If IsPopupOpen OrElse host Is Nothing OrElse Not Enabled OrElse Properties.ReadOnly Then Return
             If _popup Is Nothing Then
-                _popup = New PopupBaseForm(Me)
+                _popup = New PopupBaseForm
                 Dim content = CreatePopupContent()
                 content.Dock = DockStyle.Fill
+                AddHandler content.KeyDown, Sub(s, e) If e.KeyCode = Keys.Escape Then ClosePopup()
                 _popup.Controls.Add(content)
             End If
+            If _popup.Parent IsNot host Then host.Controls.Add(_popup)
             Dim inner = _popup.Controls(0)
-            _popup.Size = PopupSize(inner)
-            _popup.Location = PointToScreen(New Point(0, Height))
-            _popup.Show(FindForm())
+            Dim size = PopupSize(inner)
+            Dim place = host.PointToClient(PointToScreen(New Point(0, Height)))
+            If place.Y + size.Height > host.ClientSize.Height Then place.Y = Math.Max(0, place.Y - Height - size.Height)
+            _popup.Bounds = New Rectangle(place, size)
+            _popup.Visible = True
+            _popup.BringToFront()
             FillPopup(inner)
             RaiseEvent Popup(Me, EventArgs.Empty)
             TryCast(MyBase.Properties, RepositoryItemPopupBase)?.RaisePopup(Me)
@@ -500,21 +483,20 @@ Namespace DevExpress.XtraEditors
 
         Public Sub ClosePopup()
             If Not IsPopupOpen Then Return
-            Dim c As New CancelEventArgs
-            RaiseEvent QueryCloseUp(Me, c)
-            If c.Cancel Then Return
-            _popup.Hide()
-            RaiseEvent CloseUp(Me, EventArgs.Empty)
-            RaiseEvent Closed(Me, EventArgs.Empty)
+            _popup.Visible = False
             Box.Focus()
         End Sub
 
-        Public Sub CancelPopup()
-            ClosePopup()
-        End Sub
+        ''' <summary>True while the focus is in the editor or its popup.</summary>
+        Friend Overrides ReadOnly Property HasFocus As Boolean
+            Get
+                Return ContainsFocus OrElse (_popup IsNot Nothing AndAlso _popup.ContainsFocus)
+            End Get
+        End Property
 
         Protected Overrides Sub PressButton(button As EditorButton)
             If button.Kind = ButtonPredefines.Combo Then
+                Box.Focus()
                 If IsPopupOpen Then ClosePopup() Else ShowPopup()
             Else
                 MyBase.PressButton(button)
@@ -539,9 +521,15 @@ Namespace DevExpress.XtraEditors
             Return False
         End Function
 
+        ''' <summary>The popup closes once the focus has left both the editor and the popup.</summary>
         Protected Overrides Sub OnLeave(e As EventArgs)
             MyBase.OnLeave(e)
-            If IsPopupOpen AndAlso Not _popup.ContainsFocus Then _popup.Hide()
+            If IsPopupOpen Then BeginInvoke(New MethodInvoker(Sub() If Not HasFocus AndAlso IsPopupOpen Then _popup.Visible = False))
+        End Sub
+
+        Protected Overrides Sub Dispose(disposing As Boolean)
+            If disposing Then _popup?.Dispose()
+            MyBase.Dispose(disposing)
         End Sub
     End Class
 
@@ -608,11 +596,12 @@ Namespace DevExpress.XtraEditors
         End Function
 
         Protected Overrides Sub FillPopup(content As Control)
+            content.Dock = DockStyle.None
             If TypeOf _editValue Is Date Then DirectCast(content, MonthCalendar).SetDate(CDate(_editValue))
         End Sub
 
         Protected Overrides Function PopupSize(content As Control) As Size
-            Return New Size(content.PreferredSize.Width, content.PreferredSize.Height)
+            Return New Size(Math.Max(content.Width, 230), Math.Max(content.Height, 180))
         End Function
 
         Protected Overrides Sub OnLeave(e As EventArgs)
@@ -649,6 +638,15 @@ Namespace DevExpress.XtraEditors
             ShowValue()
         End Sub
 
+        ''' <summary>The value of the item shown as the text (or whose value it is), or Nothing.</summary>
+        Protected Overrides Function ValueOfText(text As String) As Object
+            For i = 0 To Properties.ItemCount - 1
+                If String.Equals(Convert.ToString(Properties.GetDataSourceValue(Properties.DisplayMember, i)), text, StringComparison.CurrentCultureIgnoreCase) Then Return Properties.GetDataSourceValue(Properties.ValueMember, i)
+            Next
+            Dim index = Properties.FindIndex(text)
+            Return If(index < 0, Nothing, Properties.GetDataSourceValue(Properties.ValueMember, index))
+        End Function
+
         Public Property ItemIndex As Integer
             Get
                 Return Properties.FindIndex(_editValue)
@@ -662,11 +660,6 @@ Namespace DevExpress.XtraEditors
         Public Function GetColumnValue(fieldName As String) As Object
             Dim i = ItemIndex
             Return If(i < 0, Nothing, Properties.GetDataSourceValue(fieldName, i))
-        End Function
-
-        Public Function GetSelectedDataRow() As Object
-            Dim i = ItemIndex
-            Return If(i < 0, Nothing, Properties.GetItem(i))
         End Function
 
         Protected Overrides Sub OnTextTyped()
@@ -715,7 +708,6 @@ Namespace DevExpress.XtraEditors
             For Each c In cols
                 list.Columns.Add(c.FieldName, If(c.Caption <> "", c.Caption, c.FieldName))
             Next
-            list.ColumnHeadersVisible = Properties.ShowHeader
             Dim typed = If(Box.Text = GetDisplayText(_editValue), "", Box.Text)
             Properties.RaisePopupFilter(Me, New PopupFilterEventArgs)
             Dim current = Properties.FindIndex(_editValue)
@@ -767,11 +759,13 @@ Namespace DevExpress.XtraEditors
         Protected Overrides Function CreatePopupContent() As Control
             Dim popup As New XtraGrid.Editors.SearchEditLookUpPopup(Properties.View)
             AddHandler popup.Chosen, Sub(handle) ChooseRow(handle)
+            AddHandler popup.FindBox.KeyDown, Sub(s, e)
+                                                  If e.KeyCode = Keys.Escape Then ClosePopup() Else If PopupKey(popup, e) Then e.Handled = True
+                                              End Sub
             Return popup
         End Function
 
         Protected Overrides Sub FillPopup(content As Control)
-            Properties.View.SetDataSource(Properties.DataSource)
             Dim popup = DirectCast(content, XtraGrid.Editors.SearchEditLookUpPopup)
             popup.Find(If(Box.Text = GetDisplayText(_editValue), "", Box.Text))
             Dim v = Properties.View
@@ -875,34 +869,13 @@ End Namespace
 
 Namespace DevExpress.XtraEditors.Popup
 
-    ''' <summary>The borderless window an editor's popup content is shown in.</summary>
+    ''' <summary>The frame an editor's popup content is shown in, laid over the editor's form.</summary>
     Public Class PopupBaseForm
-        Inherits Form
+        Inherits Panel
 
-        Public ReadOnly Property OwnerEdit As PopupBaseEdit
-
-        Public Sub New(owner As PopupBaseEdit)
-            OwnerEdit = owner
-            FormBorderStyle = FormBorderStyle.None
-            ShowInTaskbar = False
-            StartPosition = FormStartPosition.Manual
-            KeyPreview = True
-        End Sub
-
-        Protected Overrides ReadOnly Property ShowWithoutActivation As Boolean
-            Get
-                Return True
-            End Get
-        End Property
-
-        Protected Overrides Sub OnDeactivate(e As EventArgs)
-            MyBase.OnDeactivate(e)
-            Hide()
-        End Sub
-
-        Protected Overrides Sub OnKeyDown(e As KeyEventArgs)
-            MyBase.OnKeyDown(e)
-            If e.KeyCode = Keys.Escape Then OwnerEdit.ClosePopup()
+        Public Sub New()
+            BorderStyle = Windows.Forms.BorderStyle.FixedSingle
+            Visible = False
         End Sub
     End Class
 
