@@ -1954,10 +1954,6 @@ Partial Friend Module Helpers
         control.Checked = value
     End Sub
 
-    Public Function IsChecked(control As Object) As Boolean
-        Return control.Checked
-    End Function
-
     Public Sub setFocus(control As Object)
         control.Focus()
     End Sub
