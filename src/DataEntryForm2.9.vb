@@ -15,9 +15,9 @@ Partial Public Class DataEntryForm2
         lookup.Properties.ValueMember = If(ds.Tables(0).Columns.Count > 0, ds.Tables(0).Columns(0).ColumnName, "")
     End Sub
 
-    ''' <summary>Adds an empty line to the details grid.</summary>
+    ''' <summary>Adds an empty line to the details grid's table (InitializeGrid makes it).</summary>
     Public Sub AddDetail()
-        DetailsGridView.AddNewRow()
+        ds_itm_rpr.Rows.Add()
     End Sub
 
     ''' <summary>Opens the focused cell of the details grid for editing.</summary>

@@ -1850,6 +1850,10 @@ Partial Friend Module Helpers
         viewer.ProcessingMode = mode
     End Sub
 
+    Public Sub SetDataSource(grid As DataGridView, source As Object)
+        grid.DataSource = source
+    End Sub
+
     Public Sub SetDataSourceName(source As Object, name As String)
         source.Name = name
     End Sub
