@@ -11,4 +11,18 @@ Public Class SessionInfo
             Return _secondaryCombo
         End Get
     End Property
+
+    ''' <summary>The status line at the foot of the window, where a screen tells what it has done (CustomerForm: "Customer Added").</summary>
+    Friend ReadOnly bdas As New ToolStripStatusLabel
+
+    Public Sub New()
+        Dim strip As New StatusStrip
+        strip.Items.Add(bdas)
+        Controls.Add(strip)
+    End Sub
+
+    ''' <summary>Shows a text in a status label of the window.</summary>
+    Friend Sub bdfa(label As ToolStripStatusLabel, text As String)
+        label.Text = text
+    End Sub
 End Class
