@@ -1,9 +1,9 @@
 Partial Class AccountsForm
     Inherits System.Windows.Forms.Form
 
-    Private _dataSetReport As DataSet
+    Private _dataSetReport As New DataSet
     Private _sql As String
-    Private _dataSetPeriods As DataSet
+    Private _dataSetPeriods As New DataSet
 
     Friend DateTimePicker2 As New System.Windows.Forms.DateTimePicker
     Friend DateTimePicker1 As New System.Windows.Forms.DateTimePicker

@@ -991,7 +991,7 @@ Partial Class DataEntryForm4
         '
         Me.ItemColumn.HeaderText = "Từ"
         Me.ItemColumn.MaxInputLength = 100
-        Me.ItemColumn.Name = "ColumnNameIncome"
+        Me.ItemColumn.Name = "Ten"
         Me.ItemColumn.ReadOnly = True
         Me.ItemColumn.Width = 120
         '
@@ -1001,7 +1001,7 @@ Partial Class DataEntryForm4
         Me.QuantityColumn.DefaultCellStyle = DataGridViewCellStyle6
         Me.QuantityColumn.HeaderText = "Tồn"
         Me.QuantityColumn.MaxInputLength = 12
-        Me.QuantityColumn.Name = "ColumnMoneyIncome"
+        Me.QuantityColumn.Name = "Gia"
         Me.QuantityColumn.Width = 70
         '
         'MainGridLabel
