@@ -1,7 +1,7 @@
 ' Group A's screens against the SQL Server stand-in (db/A_group.sql): each screen is opened under Xvfb,
 ' filled in and its buttons pressed as a user would, and the result read back from the screen or the database.
 <Collection("Database")>
-Public Class GroupATests
+Partial Public Class GroupATests
     Private ReadOnly _db As SqlServerFixture
 
     Public Sub New(db As SqlServerFixture)
@@ -31,7 +31,10 @@ Public Class GroupATests
     ''' <summary>Answers the next message box with the button whose text holds answer, as a user would.</summary>
     Private Shared Sub Answer(answer As String)
         Dim t As New Timer With {.Interval = 100}
+        Dim left = 50
         AddHandler t.Tick, Sub()
+                               left -= 1
+                               If left = 0 Then t.Stop()
                                For Each f As Form In Application.OpenForms
                                    If f.Modal Then
                                        For Each b In f.Controls.OfType(Of Button)()
