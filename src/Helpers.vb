@@ -1850,6 +1850,10 @@ Partial Friend Module Helpers
         viewer.ProcessingMode = mode
     End Sub
 
+    Public Sub SetDataSource(grid As DataGridView, source As Object)
+        grid.DataSource = source
+    End Sub
+
     Public Sub SetDataSourceName(source As Object, name As String)
         source.Name = name
     End Sub
@@ -2181,6 +2185,61 @@ Partial Friend Module Helpers
     ' The screens GridForm2 serves, by AppSettings.currentMode: the conveyance request, the facilitator,
     ' the team leader and the monitoring screen.
     Public Const WRDkonv As String = "konv", WRDfasilitator As String = "fasilitator", WRDtl As String = "tl", WRDMonitoring As String = "Monitoring"
+
+#End Region
+
+#Region "Wrappers that no class holds, and the row and text wrappers ReportForm2 and ReportForm3 reach before MainForm is in the build"
+
+    ' MainForm (SharedHelpers.vb) holds typed forms of GetRows, GetRowAt, GetRowValue, SetFocusedRow,
+    ' ConcatStrings and SetColumnVisible; these take any argument late-bound.
+
+    Public Function GetRows(table As Object) As Object
+        Return table.Rows
+    End Function
+
+    Public Function GetRowAt(rows As Object, index As Integer) As Object
+        Return rows(index)
+    End Function
+
+    Public Function GetRowValue(row As Object, columnName As String) As Object
+        Return row(columnName)
+    End Function
+
+    Public Sub SetFocusedRow(view As Object, rowHandle As Integer)
+        view.FocusedRowHandle = rowHandle
+    End Sub
+
+    Public Function ConcatStrings(parts As Object()) As String
+        Return String.Concat(parts)
+    End Function
+
+    Public Sub SetColumnVisible(column As Object, visible As Boolean)
+        column.Visible = visible
+    End Sub
+
+    Public Function AddRow(rows As Object) As Object
+        Return rows.Add()
+    End Function
+
+    Public Sub SetCellValue(cell As Object, value As Object)
+        cell.Value = value
+    End Sub
+
+    Public Sub SendKeyStrokes(keys As String)
+        SendKeys.Send(keys)
+    End Sub
+
+    Public Function ParseDouble(value As Object) As Double
+        Return Conversions.ToDouble(value)
+    End Function
+
+    Public Function IsChecked(box As CheckBox) As Boolean
+        Return box.Checked
+    End Function
+
+    Public Sub OpenLookup(edit As DevExpress.XtraEditors.LookUpEdit)
+        edit.ShowPopup()
+    End Sub
 
 #End Region
 
