@@ -1,7 +1,7 @@
 Partial Public Class EntryForm8
     Inherits Form
 
-    Private _db As DataAccess3
+    Private _db As New DataAccess3
 
     Friend TotalLabel As Label
     Friend ItemCountLabel As Label

@@ -5,7 +5,7 @@ Partial Public Class EntryForm8
     ''' Shared by every call. Each stored procedure call sets its command, adds all its parameters,
     ''' then executes, and text queries run between those calls.
     ''' </summary>
-    Private builder As DataAccess3
+    Private builder As New DataAccess3
     Friend openingBox As Label
     Friend reference2Box As TextBox
     Friend statusBox As TextBox

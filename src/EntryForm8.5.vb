@@ -388,7 +388,7 @@ Partial Public Class EntryForm8
         End If
         If DescriptionTextBox.Text = "" Then
             MsgBox("", MsgBoxStyle.Information)
-            HeaderRefBox.Focus()
+            DescriptionTextBox.Focus()
             Exit Sub
         End If
         If Trim(NameTextBox.Text) = "" Then
@@ -398,7 +398,7 @@ Partial Public Class EntryForm8
         End If
         If CategoryComboBox.SelectedIndex = -1 Then
             MsgBox("", MsgBoxStyle.Information)
-            HeaderRefBox.Focus()
+            CategoryComboBox.Focus()
             Exit Sub
         End If
         If Trim(DetailsTextBox13.Text) = "" Then

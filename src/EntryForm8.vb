@@ -228,6 +228,7 @@ Partial Public Class EntryForm8
         InitializeComponent()
         CancelEditButton = cancelButton : SubtotalBox = subtotal : UnitComboBox = unitCombo : UnitSymbolLabel = unitSymbol
         FilterGroup.Controls.AddRange({DiscountTotalBox, VoucherNumberBox})
+        CreateDeclaredControls(Me)
     End Sub
 
     'Form overrides dispose to clean up the component list.
