@@ -1,10 +1,10 @@
 Partial Public Class EntryForm4
     Inherits System.Windows.Forms.Form
 
-    Dim _reportData As DataSet
-    Dim _lookupData As DataSet
-    Dim _columnData As DataSet
-    Dim _dataAccess As DataAccess3
+    Dim _reportData As New DataSet
+    Dim _lookupData As New DataSet
+    Dim _columnData As New DataSet
+    Dim _dataAccess As New DataAccess3
     Dim _gridConfigured As Boolean
 
     Friend SearchTextBox As System.Windows.Forms.TextBox

@@ -276,9 +276,9 @@ Partial Public Class EntryForm4
                 Case "3"
                     PrintReport(CInt(Val(EntryNumberTextBox.Text)), False, True, AppSettings.ReportName, CStr(ds.Tables(0).Rows(2)("stocktransaction_ex")), False)
                 Case "4"
-                    PrintReport(CInt(Val(EntryNumberTextBox.Text)), False, True, AppSettings.ReportName, CStr(ds.Tables(0).Rows(0)("electroniccode")), False)
+                    PrintReport(CInt(Val(EntryNumberTextBox.Text)), False, True, AppSettings.ReportName, CStr(ds.Tables(0).Rows(0)("stocktransaction_ex")), False)
                     PrintReport(CInt(Val(EntryNumberTextBox.Text)), False, True, AppSettings.ReportName, CStr(ds.Tables(0).Rows(1)("stocktransaction_ex")), False)
-                    PrintReport(CInt(Val(EntryNumberTextBox.Text)), False, True, AppSettings.ReportName, CStr(ds.Tables(0).Rows(2)("electroniccode")), False)
+                    PrintReport(CInt(Val(EntryNumberTextBox.Text)), False, True, AppSettings.ReportName, CStr(ds.Tables(0).Rows(2)("stocktransaction_ex")), False)
                 Case Else
                     MsgBox("Inalid Electronic Code", MsgBoxStyle.Information)
             End Select

@@ -1,7 +1,7 @@
 Partial Public Class EntryForm4
     Inherits Form
 
-    Dim db As DataAccess3
+    Dim db As New DataAccess3
     Dim Result As Integer
     Dim gtripid As Integer
     Dim supplierid As Integer

@@ -13,7 +13,7 @@ Partial Public Class EntryForm4
     Dim _secondCount As Integer
     Dim _thirdCount As Integer
     Dim _emptyTable As DataTable
-    Dim _itemsData As DataSet
+    Dim _itemsData As New DataSet
     Dim _existingQuantity As Integer
     Dim _pendingQuantity As Integer
     Dim _valueOne As Integer

@@ -243,7 +243,7 @@ Partial Public Class EntryForm4
         Return ObjectToInteger(AddObjects(DB.execute_scalar(_sqlText), 1))
     End Function
 
-    Private Sub RefreshBindings(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub RefreshBindings(ByVal sender As Object, ByVal e As EventArgs) Handles MyBase.Load
         SetPickerStart(StartPicker, AppSettings.PeriodStart)
         SetPickerEnd(StartPicker, AppSettings.PeriodEnd)
         SetPickerStart(EndPicker, AppSettings.PeriodStart)

@@ -1,7 +1,7 @@
 Partial Public Class EntryForm4
     Inherits System.Windows.Forms.Form
 
-    Dim report As DataAccess3
+    Dim report As New DataAccess3
     Friend cr_filter As System.Windows.Forms.ComboBox
     Friend GridView1 As DevExpress.XtraGrid.Views.Grid.GridView
 

@@ -214,7 +214,7 @@ Partial Public Class EntryForm4
         OwnerTwoTextBox.Text = Format(Val(FieldTextBox31.Text) + Val(FieldTextBox30.Text) + Val(FieldTextBox29.Text), AppSettings.AmountFormat)
         TotalTextBox.Text = Format(Val(OwnerTwoTextBox.Text) + Val(RegionTextBox.Text) + Val(AmountToTextBox.Text) + Val(ExtraTextBox.Text) + Val(FieldTextBox32.Text), AppSettings.MoneyFormat)
         FieldTextBox25.Text = CStr(deduction)
-        FieldTextBox26.Text = Format(Val(TotalTextBox.Text) - Val(FieldTextBox25.Text) - Val(FieldTextBox18.Text) - Val(FieldTextBox28.Text) + Val(FieldTextBox27.Text), AppSettings.MoneyFormat)
+        FieldTextBox26.Text = Format(Val(TotalTextBox.Text) - Val(FieldTextBox25.Text) - Val(FieldTextBox18.Text) - Val(FieldTextBox27.Text) + Val(FieldTextBox28.Text), AppSettings.MoneyFormat)
         DetailLabel9.Text = CStr(count)
         checkTable = New DataTable
         loadcheck()

@@ -196,12 +196,44 @@ Partial Public Class EntryForm4
     Friend WithEvents OptionCheckBox As System.Windows.Forms.CheckBox
     Friend WithEvents MenuItem7 As System.Windows.Forms.ToolStripMenuItem
 
+    ' The controls the Designer creates without a declaration.
+    Friend GeneralGroup As System.Windows.Forms.GroupBox
+    Friend FreightTextBox, DiscountTextBox, SpecTextBox, GoodsNoteTextBox, PhoneTextBox As System.Windows.Forms.TextBox
+    Friend SaveButton, RefreshButton, OpenFileButton, FindButton, DeleteButton, AddButton, MoreInfoButton As System.Windows.Forms.Button
+    Friend ToLabel, PhoneLabel, GoodsNoteLabel, DebtLabel, SupplierLabel, SpecLabel, ReceiptNoLabel, FreightLabel As System.Windows.Forms.Label
+    Friend ReceiptTypeComboBox, PurchasePlaceComboBox As System.Windows.Forms.ComboBox
+    Friend ReceiptDatePicker, BeginPicker As System.Windows.Forms.DateTimePicker
+    Friend RecordMenu As System.Windows.Forms.ContextMenuStrip
+    Friend ShowInfoItem, InvoiceInfoItem, HideInfoItem, ReceiptDetailItem, ConfirmReceiptItem As System.Windows.Forms.ToolStripMenuItem
+    ' The controls the code uses and no Designer creates (CreateDeclaredControls makes them).
+    Friend EntryNumberTextBox, RecordIdTextBox, IdTextBox, ReferenceTextBox, TotalValueTextBox, SignedValueTextBox, TransactionTypeBox, PaymentTextBox, CodeTextBox As System.Windows.Forms.TextBox
+    Friend ExtraTextBox, RateTextBox, ModeTextBox, KindTextBox, GeneralTextBox, FareTextBox, VatTextBox, UnitTextBox, ServiceTextBox As System.Windows.Forms.TextBox
+    Friend YearComboBox, ModeComboBox, TypeComboBox As System.Windows.Forms.ComboBox
+    Friend ReportStartPicker As System.Windows.Forms.DateTimePicker
+    Friend InputPanel As System.Windows.Forms.Panel
+    Friend ExitButton, EditButton, ButtonA, ButtonB, ButtonC, ButtonD, ExtraButton As System.Windows.Forms.Button
+    Friend SubTypeLabel As System.Windows.Forms.Label
+    Friend ItemsGridView As DevExpress.XtraGrid.Views.Grid.GridView
+    ' The code's other data access receivers, its data sets and its counters.
+    Dim _db, _database As New DataAccess3
+    Dim _entryData, _lookupSet, _itemData, _bankData As New DataSet
+    Dim _editMode, _formMode, _foundCount, _regionCount, _amountCount, _updatedRows, _pendingCount2, _pendingCount3, _itemCount, _extraCountOne, _extraCountTwo As Integer
+    Dim _entryRefId, _bankRefId, _accountRefId As Integer
+    Dim _itemCode As String
+    Dim _hasMinusSign, _hasDecimalPoint As Boolean
+
     ''' <summary>
     ''' Every WithEvents control field below starts as Nothing. Any code that reads or changes
     ''' controls belongs after InitializeComponent, not before it.
     ''' </summary>
     Public Sub New()
         InitializeComponent()
+        CreateDeclaredControls(Me)
+    End Sub
+
+    ' Writes the grid's open edit to its data, so that the ticks just made are read with it.
+    Private Sub loadcheck()
+        GridViewOne.UpdateCurrentRow()
     End Sub
 
     ''' <summary>
