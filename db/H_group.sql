@@ -196,6 +196,7 @@ GO
 -- refer to a code, the codes registered with F2 and the lookup lists drawn from them.
 CREATE TABLE T_Master_Detail (
     Master_Detail_PK int IDENTITY(1,1) PRIMARY KEY,
+    [No.] int,
     Master_Detail_No int,
     Master_Detail_Code nvarchar(50),
     Master_Detail_SN nvarchar(50),

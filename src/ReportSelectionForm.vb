@@ -157,7 +157,7 @@ Public Class ReportSelectionForm
     End Sub
     Private Sub bangkho_Click(sender As System.Object, e As System.EventArgs) Handles btndeleteall.Click
         Dim ctk As New TypedDataSet()
-        Dim sodong As Integer = datagrid.Rows.Count - 2
+        Dim sodong As Integer = datagrid.Rows.Count - 1
         For i = 0 To sodong
             ctk.Tables("database").Rows.Add()
             ctk.Tables("reduceInput").Rows.Add()
