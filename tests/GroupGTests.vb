@@ -1,0 +1,167 @@
+' The group G screens against the SQL Server stand-in (db/G_group.sql): each is opened as the program
+' opens it, its input entered and its button pressed, and the result read back from the screen or
+' the database.
+<Collection("Database")>
+Public Class GroupGTests
+
+    ' Runs a SQL text with its values as parameters @p0, @p1, ...
+    Private Shared Sub Exec(sql As String, ParamArray values As Object())
+        Dim db As New DataAccess3
+        db.SetCommand(sql, CType(CommandType.Text, CommandKind))
+        For i As Integer = 0 To values.Length - 1
+            db.AddParameter("@p" & i, SqlDataType.NVarChar, values(i), ParamDirection.Input, True)
+        Next
+        db.ExecuteCommand()
+    End Sub
+
+    Private Shared Function Open(Of T As Form)(screen As T) As T
+        screen.Show()
+        Application.DoEvents()
+        Return screen
+    End Function
+
+    Private Shared Function Cell(view As DevExpress.XtraGrid.Views.Grid.GridView, row As Integer, column As String) As Object
+        Return view.GetRowCellValue(row, column)
+    End Function
+
+    <Fact>
+    Public Sub ReportForm14_ListsTheTripSheetsOfTheDepartmentWithWhatIsLeftToPay()
+        For Each table In {"tora_eksternal", "sj", "vendor", "truck_external", "bayar_tora"}
+            Exec("DELETE FROM " & table)
+        Next
+        Exec("INSERT INTO vendor (vendor_id, vendor_nama) VALUES (1, N'PT Angkut')")
+        Exec("INSERT INTO truck_external (truck_id, truck_nomor) VALUES (5, N'B 1234 XY')")
+        Exec("INSERT INTO sj (id_sj, sj, tgl) VALUES (9, 77, @p0)", #3/2/2024#)
+        Exec("INSERT INTO tora_eksternal (id_tora, no_tora, id_rit, tgl_tora, id_vendor, id_do, id_truck, dept_id, id_dept, keterangan, pokok, cash_advance, meal, labour, grandtotal, keamanan, air, flaghapus) " &
+             "VALUES (1, 100, 3, @p0, 1, 9, 5, 2, 2, N'Tanjung Priok', 1000, 200, 50, 0, 1500, 0, 0, 0)", #3/3/2024#)
+        Exec("INSERT INTO tora_eksternal (id_tora, no_tora, tgl_tora, id_truck, id_dept, grandtotal, flaghapus) VALUES (2, 101, @p0, 5, 2, 900, 1)", #3/3/2024#)
+        Exec("INSERT INTO tora_eksternal (id_tora, no_tora, tgl_tora, id_truck, id_dept, grandtotal, flaghapus) VALUES (3, 102, @p0, 5, 4, 700, 0)", #3/3/2024#)
+        Exec("INSERT INTO bayar_tora (id_tora, jumlah) VALUES (1, 400)")
+        Exec("INSERT INTO bayar_tora (id_tora, jumlah) VALUES (1, 200)")
+        AppSettings.DepartmentId = "2"
+
+        Dim screen = Open(New ReportForm14)
+        screen._fromDatePicker.Value = #3/1/2024#
+        screen._toDatePicker.Value = #3/31/2024#
+        screen._nameBox.Text = "1234"
+        screen._searchButton.PerformClick()
+
+        Assert.Equal(1, screen._reportView.RowCount)
+        Assert.Equal("PT Angkut", Cell(screen._reportView, 0, "vendor_nama"))
+        Assert.Equal("77", Cell(screen._reportView, 0, "sj_nomor"))
+        Assert.Equal(600D, CDec(Cell(screen._reportView, 0, "terbayar")))
+        Assert.Equal(900D, CDec(Cell(screen._reportView, 0, "sisa")))
+
+        ' A delivery-note number that no sheet carries leaves the list empty.
+        screen._secondCodeBox.Text = "78"
+        screen._searchButton.PerformClick()
+        Assert.Equal(0, screen._reportView.RowCount)
+        screen.Close()
+    End Sub
+
+    <Fact>
+    Public Sub ReportForm23_ShowsTheAttendanceOfTheChosenEmployeeWithItsDeductions()
+        Exec("DELETE FROM TBL_EMP")
+        Exec("DELETE FROM AllFULLTABLEDATA")
+        Exec("INSERT INTO TBL_EMP (EMP_ID, EMP_NAME, COM_ID, Loginname) VALUES (7, N'Ali', 1, N'ali')")
+        Exec("INSERT INTO TBL_EMP (EMP_ID, EMP_NAME, COM_ID, Loginname) VALUES (8, N'Omar', 1, N'omar')")
+        For Each day In {#4/1/2024#, #4/2/2024#, #4/3/2024#}
+            Exec("INSERT INTO AllFULLTABLEDATA (ID, COM_ID, EMP_ID, EMP_NAME, DATEM, SHIFT_NAME, ATTEND_STATS, MINUTS_FIRE) VALUES (N'7', 1, 7, N'Ali', @p0, N'Morning', @p1, 15)", day, If(day = #4/2/2024#, "E01", "P"))
+        Next
+        Exec("INSERT INTO AllFULLTABLEDATA (ID, COM_ID, EMP_ID, EMP_NAME, DATEM, ATTEND_STATS, MINUTS_FIRE) VALUES (N'8', 1, 8, N'Omar', @p0, N'E02', 5)", #4/2/2024#)
+        Exec("INSERT INTO AllFULLTABLEDATA (ID, COM_ID, EMP_ID, EMP_NAME, DATEM, ATTEND_STATS, MINUTS_FIRE) VALUES (N'7', 1, 7, N'Ali', @p0, N'P', 0)", #5/1/2024#)
+        AppSettings.CompanyId = "1"
+
+        Dim screen = Open(New ReportForm23)
+        screen.dat1.Value = #4/1/2024#
+        screen.dat2.Value = #4/30/2024#
+        screen.txt_id.Text = "7"
+        screen._btnRun.PerformClick()
+
+        Assert.Equal(3, screen._gridView.RowCount)
+        ' Each row counts the employee's E01/E02 days and sums his late minutes over all his rows.
+        Assert.Equal(1.0, CDbl(Cell(screen._gridView, 0, "DEDUCTION")))
+        Assert.Equal(45.0, CDbl(Cell(screen._gridView, 2, "DEDUCTION_H")))
+        screen.Close()
+    End Sub
+
+    <Fact>
+    Public Sub ReportForm16_SnapshotsTheChosenWorksheetFieldsWithCaptionsAndTotals()
+        Exec("DELETE FROM FieldList")
+        Exec("DELETE FROM WORKSHEET")
+        Exec("INSERT INTO FieldList (PK, FIELD, QUERY, ORDERBY, site) VALUES (1, N'ALL FIELDS', N'SELECT ,'') FROM WORKSHEET', N'SERIAL', N'WORKSHEET')")
+        Exec("INSERT INTO FieldList (PK, ParentPK, FIELDNAME, CAPTION, VISIBLE, ALIGN) VALUES (2, 1, N'SERIAL', N'Serial', 1, N'LEFT')")
+        Exec("INSERT INTO FieldList (PK, ParentPK, FIELDNAME, CAPTION, VISIBLE, ALIGN, FORMAT, TOTAL) VALUES (3, 1, N'AMOUNT', N'Amount', 1, N'RIGHT', N'0.00', N'Y')")
+        For Each ws In {New Object() {"WS-1", 1, "Acme"}, New Object() {"WS-2", 1, "Beta"}, New Object() {"WS-3", 2, "Acme"}}
+            Exec("INSERT INTO WORKSHEET (SERIAL, COMPANY, CUSTOMER, BILLTO, EN_NO, TXTYPINVENTRY, AMOUNT) VALUES (@p0, @p1, @p2, N'', N'', N'', 12.5)", ws)
+        Next
+        AppSettings.GCompany = "1"
+
+        Dim screen = Open(New ReportForm16)
+        ' Leaving the query's combo lists its fields.
+        GetType(Control).GetMethod("OnValidating", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).Invoke(screen.ComboBox1, {New ComponentModel.CancelEventArgs})
+        Assert.Contains("AMOUNT", screen.AvailableListBox.Items.Cast(Of Object)().Select(Function(i) CStr(i)))
+        screen.SecondaryActionButton.PerformClick()
+
+        Assert.Equal("2 Records", screen.StatusLabel.Text)
+        Dim serial = screen.ResultsGrid.Columns(0)
+        Assert.True(serial.Visible)
+        Assert.Equal("Serial", serial.HeaderText)
+        Assert.Equal("WS-1", screen.ResultsGrid.Rows(0).Cells(0).Value)
+        Dim amount = Enumerable.Range(0, screen.SelectedListBox.Items.Count).First(Function(i) CStr(screen.SelectedListBox.Items(i)) = "AMOUNT")
+        Assert.Equal("12.50", screen.ResultsGrid.Rows(1).Cells(amount).Value)
+        Assert.Equal(25.0, CDbl(screen.ResultsGrid.Rows(2).Cells(amount).Value))
+        Assert.False(screen.ResultsGrid.Columns(1).Visible)
+
+        ' Typing a serial filters the snapshot at once.
+        screen.LeftTextBox1.Text = "WS-2"
+        Assert.Equal("1 Records", screen.StatusLabel.Text)
+        screen.Close()
+    End Sub
+
+    <Fact>
+    Public Sub ReportForm18_FindsTheDispatchedOrdersOfThePeriodWithTheirTotals()
+        For Each table In {"Zentaza_Salidas", "Empresas_Clientes", "Zentaza_Pedidos", "Fennelix_UsuariosWeb", "Ubicaciones", "empresas"}
+            Exec("DELETE FROM " & table)
+        Next
+        Exec("INSERT INTO empresas (id_empresa, abreviatura) VALUES (3, N'ZTZ')")
+        Exec("INSERT INTO Fennelix_UsuariosWeb (Id_Usuario, Id_Empresa) VALUES (40, 3)")
+        Exec("INSERT INTO Empresas_Clientes (Coddelcliente, Id_Empresa, RazonSocial) VALUES (501, 3, N'Bodega Sur')")
+        Exec("INSERT INTO Empresas_Clientes (Coddelcliente, Id_Empresa, RazonSocial) VALUES (502, 3, N'Mercado Norte')")
+        Exec("INSERT INTO Ubicaciones (Id_Herramienta, Id_Ubicacion, Ubicacion) VALUES (8, 18, N'Almacen Lima')")
+        For Each order In {New Object() {501, "HR-1", "Enviado", 10, 2, 3, 100, 4, 150}, New Object() {502, "HR-2", "Pendiente", 20, 5, 1, 50, 6, 80}}
+            Exec("INSERT INTO Zentaza_Pedidos (Id_Pedidos, Id_Empresa2, Usuario, herramientasid, ubicacion, Hoja_Ruta, Estado, Peso, Volumen, Cantidad, Base_imponible, TotalBultos, Dto1) " &
+                 "VALUES (@p0, 5, 40, 8, N'Lima', @p1, @p2, @p3, @p4, @p5, @p6, @p7, @p8)", order)
+        Next
+        Exec("INSERT INTO Zentaza_Salidas (Ref_DocumentoSalida, Ref_GuiaSalida, AuxPedido, Id_Empresa, Ref_FechaSalida) VALUES (9001, 71, 501, 3, @p0)", #6/10/2024#)
+        Exec("INSERT INTO Zentaza_Salidas (Ref_DocumentoSalida, Ref_GuiaSalida, AuxPedido, Id_Empresa, Ref_FechaSalida) VALUES (9002, 72, 502, 3, @p0)", #6/12/2024#)
+        Exec("INSERT INTO Zentaza_Salidas (Ref_DocumentoSalida, Ref_GuiaSalida, AuxPedido, Id_Empresa, Ref_FechaSalida) VALUES (9003, 73, 502, 3, @p0)", #7/2/2024#)
+        AppSettings.IdEmpresa = "3"
+
+        Dim screen = Open(New ReportForm18)
+        screen.DateFromPicker.Value = #6/1/2024#
+        screen.DateToPicker.Value = #6/30/2024#
+        screen.SearchButton.PerformClick()
+
+        Dim rows = screen.ResultsGrid.Rows
+        Assert.Equal(3, rows.Count)
+        Assert.Equal(9001, CInt(rows(0).Cells("Pedido").Value))
+        Assert.Equal("HR-1", rows(0).Cells("HojaRuta").Value)
+        Assert.Equal("Pendiente", rows(1).Cells("Estado").Value)
+        Assert.Equal("Almacen Lima", rows(1).Cells("Ubicacion").Value)
+        ' The totals row sums each amount under its own column.
+        Assert.Equal(150.0, CDbl(rows(2).Cells("Base_imponible").Value))
+        Assert.Equal(30.0, CDbl(rows(2).Cells("Peso").Value))
+        Assert.Equal(230.0, CDbl(rows(2).Cells("TotalCajas").Value))
+        Assert.Equal(10.0, CDbl(rows(2).Cells("TotalBultos").Value))
+        Assert.Equal(230.0, CDbl(rows(2).Cells("TotalHL").Value))
+
+        ' A guide number picks its one dispatch.
+        screen.CodeToTextBox.Text = "72"
+        screen.SearchButton.PerformClick()
+        Assert.Equal(2, screen.ResultsGrid.Rows.Count)
+        Assert.Equal("Mercado Norte", screen.ResultsGrid.Rows(0).Cells("RazonSocial").Value)
+        screen.Close()
+    End Sub
+
+End Class
