@@ -190,4 +190,66 @@ Public Class GroupHTests
         Answering(DialogResult.OK, Sub() Open(screen))
         Assert.True(screen.IsDisposed)
     End Sub
+
+    <Fact>
+    Public Sub Transport_Information_AddsACodeOnceForItsCompany()
+        Exec("DELETE FROM T_Master_Detail")
+        Exec("DELETE FROM UserRights WHERE UserId = N'tester'")
+        For Each code In {"Master Detail_Insert", "Master Detail_Update"}
+            Exec("INSERT INTO UserRights (UserId, RightCode, CanOpen, CanAdd, CanEdit, CanDelete) VALUES (N'tester', @p0, 1, 1, 1, 1)", code)
+        Next
+        AppSettings.UserId = "tester"
+        AppSettings.bvzq = "5"
+        AppSettings.bwbg = "1"
+        AppSettings.bwie = ""
+        AppSettings.bvzv = "KANA"
+        AppSettings.DefaultFilter = ""
+        Dim screen = Open(New Transport_Information)
+        Assert.Equal(0, screen.GridView.DataRowCount)
+
+        For Each attempt In {1, 2}
+            screen.NewButton.PerformClick()
+            screen.SearchTextBox.Text = "TR01"
+            screen.CodeTextBox.Text = "TRUCK"
+            ' The second save of the same code is refused as a duplicate.
+            Answering(DialogResult.OK, Sub() screen.SaveButton.PerformClick())
+        Next
+        Dim saved As New DataSet
+        Call New DataAccess3().FillDataSet("SELECT Master_Detail_Code, Master_Detail_Name, Master_Detail_Kini_name, Master_Detail_EN2 FROM T_Master_Detail", saved)
+        Assert.Equal(1, saved.Tables(0).Rows.Count)
+        Assert.Equal("TRUCK", saved.Tables(0).Rows(0)("Master_Detail_Name"))
+        Assert.Equal("KANA", saved.Tables(0).Rows(0)("Master_Detail_Kini_name"))
+        Assert.Equal(5, CInt(saved.Tables(0).Rows(0)("Master_Detail_EN2")))
+        screen.CancelButton.PerformClick()
+        screen.KeyFilterBox.Text = ""
+        Assert.Equal(1, screen.GridView.DataRowCount)
+        screen.Close()
+    End Sub
+
+    <Fact>
+    Public Sub ReportSelectionForm_ListsTheProductsSearchedAndPrintsThem()
+        Exec("DELETE FROM Product")
+        Exec("DELETE FROM NhomKho")
+        Exec("INSERT INTO Product (proRelease, nameSearch, proNameVi, proPrice, phieuNum, phieXuatDonGiaVND) VALUES (N'1', N'ao thun', N'Áo thun', 50, 4, 60)")
+        Exec("INSERT INTO Product (proRelease, nameSearch, proNameVi, proPrice, phieuNum, phieXuatDonGiaVND) VALUES (N'1', N'quan jean', N'Quần jean', 90, 2, 120)")
+        Exec("INSERT INTO Product (proRelease, nameSearch, proNameVi, proPrice, phieuNum, phieXuatDonGiaVND) VALUES (N'2', N'quan tay', N'Quần tây', 70, 1, 80)")
+        AppSettings.ClientID = "1"
+        AppSettings.InitYear = "2024-01-01"
+        Dim screen As New ReportSelectionForm
+        ' Each refresh asks whether to skip the stock balances, whose SQL is blanked.
+        Answering(DialogResult.Yes, Sub() Open(screen))
+        Assert.Equal({"Áo thun", "Quần jean"}, screen.datagrid.Rows.Cast(Of DataGridViewRow)().Select(Function(r) CStr(r.Cells("tenhang").Value)).ToArray())
+
+        Answering(DialogResult.Yes, Sub() screen.txtSearch.Text = "quan")
+        Assert.Equal(1, screen.datagrid.Rows.Count)
+        Answering(DialogResult.Yes, Sub() screen._exportButton.PerformClick())
+        Assert.Equal(1, screen.datagrid.Rows.Count)
+
+        screen.btndeleteall.PerformClick()
+        Dim printed = My.Forms.ReportConfig.CrystalReportViewer1.Controls.OfType(Of TabControl)().Single().TabPages.Cast(Of TabPage)()
+        Dim rows = CType(printed.Single(Function(p) p.Text = "reduceInput").Controls.OfType(Of DataGridView)().Single().DataSource, DataTable)
+        Assert.Equal("Quần jean", rows.Rows(0)("proNameVi"))
+        My.Forms.ReportConfig.Close()
+        screen.Close()
+    End Sub
 End Class
