@@ -2249,10 +2249,6 @@ Partial Friend Module Helpers
         cell.Value = value
     End Sub
 
-    Public Sub SendKeyStrokes(keys As String)
-        SendKeys.Send(keys)
-    End Sub
-
     Public Function ParseDouble(value As Object) As Double
         Return Conversions.ToDouble(value)
     End Function
