@@ -17,15 +17,15 @@ Partial Public Class DataEntryForm5
     Private _entryMode As Integer
     Private _primaryCount As Integer
     Private _secondaryCount As Integer
-    Private _siteData As DataSet
-    Private _itemData As DataSet
+    Private _siteData As New DataSet
+    Private _itemData As New DataSet
     ''' <summary>
     ''' Rebuilt from scratch by every BuildGridColumns call and unbound from the grid by
     ''' ResetEntryFields.
     ''' </summary>
     Private _detailTable As DataTable
-    Private _productData As DataSet
-    Private _entryData As DataSet
+    Private _productData As New DataSet
+    Private _entryData As New DataSet
     Friend _toDatePicker As DateTimePicker
     Friend _fromDatePicker As DateTimePicker
     Friend _deleteButton As Button

@@ -5,7 +5,7 @@ Partial Class DataEntryForm5
     Private _enteredValue As Object
     Private _messageTemplate As String
     Private _messageText As String
-    Private _dataSet As DataSet
+    Private _dataSet As New DataSet
     Friend grdMain As DevExpress.XtraGrid.Views.Grid.GridView
     Friend grdMatter As DevExpress.XtraGrid.Views.Grid.GridView
     Friend CustNoCol As DevExpress.XtraGrid.Columns.GridColumn

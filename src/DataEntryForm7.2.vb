@@ -1,7 +1,7 @@
 Partial Public Class DataEntryForm7
     Inherits System.Windows.Forms.Form
 
-    Private _comboDataSet As DataSet
+    Private _comboDataSet As New DataSet
 
     ''' <summary>
     ''' fieldName and tableName are placed into the command text exactly as passed, so they must

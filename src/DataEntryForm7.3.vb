@@ -3,7 +3,7 @@ Imports DevExpress.Utils
 Partial Public Class DataEntryForm7
     Inherits System.Windows.Forms.Form
 
-    Dim _branchesData As DataSet
+    Dim _branchesData As New DataSet
 
     ''' <summary>
     ''' Sends one detail line, identified by grid row handle e, to sp_addLaborUnionItem under the

@@ -2,7 +2,7 @@ Partial Public Class DataEntryForm7
     Inherits Form
 
 #Region "Variable"
-    Private _branchData As DataSet
+    Private _branchData As New DataSet
 #End Region
 
 #Region "Load and Loaddata"

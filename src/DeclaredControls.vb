@@ -28,7 +28,7 @@ Friend Module DeclaredControls
                 End If
                 DirectCast(item, DevExpress.XtraGrid.Views.Base.BaseView).GridControl = lastGrid
                 lastGrid = Nothing
-            ElseIf TypeOf item Is Control Then
+            ElseIf TypeOf item Is Control AndAlso Not TypeOf item Is ToolStripDropDown Then
                 DirectCast(item, Control).Name = field.Name
                 AddNamed(panel, DirectCast(item, Control), field.Name)
                 lastGrid = TryCast(item, DevExpress.XtraGrid.GridControl)

@@ -7,11 +7,11 @@ Imports DevExpress.XtraGrid.Views.Grid
 Partial Public Class EntryForm
     Inherits System.Windows.Forms.Form
 
-    Dim _searchDataSet As DataSet
+    Dim _searchDataSet As New DataSet
     Dim _sql As String
-    Dim _sourceDataSet As DataSet
-    Dim _lineDataSet As DataSet
-    Dim _stopDataSet As DataSet
+    Dim _sourceDataSet As New DataSet
+    Dim _lineDataSet As New DataSet
+    Dim _stopDataSet As New DataSet
 
     Friend _toDatePicker As System.Windows.Forms.DateTimePicker
     Friend _printButton As System.Windows.Forms.Button

@@ -1,7 +1,7 @@
 Partial Public Class EntryForm2
     Inherits System.Windows.Forms.Form
 
-    Dim _resultsDataSet As DataSet
+    Dim _resultsDataSet As New DataSet
 
     Public Sub FillComboFromQuery(ByVal e As ComboBox, ByVal sqlText As String)
         _firstDataSet.Clear()
