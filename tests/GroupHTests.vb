@@ -151,4 +151,105 @@ Public Class GroupHTests
         Assert.Equal("ACME Transport", values.Select("Name = 'BD'").Single()("Value"))
         screen.Close()
     End Sub
+
+    <Fact>
+    Public Sub ReportForm7_ListsAHotelsAccommodationsAndSavesTheRowsTyped()
+        Exec("DELETE FROM HotelAccommodations")
+        Exec("INSERT INTO HotelAccommodations (idHotel, idTypeAccommodation, Name, FromDate, ToDate, Unit, PCGID) VALUES (7, 3, N'Single', @p0, @p1, N'room', N'')", #1/1/2024#, #1/31/2024#)
+        ' The hotel screen it is opened from: its hotel and accommodation type, and its focused row.
+        AppSettings.pPK_CodeOfSubSubSubClassificationOfTheAmount = "ubjm.zbuo.zqs"
+        Dim hotels As New DataTable
+        hotels.Columns.Add("idHotel", GetType(Integer))
+        hotels.Rows.Add(7)
+        My.Forms.AltLabelSet.qqqGrid.DataSource = hotels
+        My.Forms.AltLabelSet.qqqHotelId.Text = "7"
+        My.Forms.AltLabelSet.qqqTypeOfAccommodationId.Text = "3"
+        Dim screen = Open(New ReportForm7)
+        Dim rows = CType(screen.qqqGridControl.DataSource, DataTable)
+        Assert.Equal("Single", rows.Rows(0)("Name"))
+        Assert.Equal(11, rows.Rows.Count)
+
+        ' A name typed into a blank row is saved; rows left blank are not.
+        screen.qqqGridView.SetRowCellValue(1, screen.qqqColumnName, "Double")
+        screen.qqqGridView.SetRowCellValue(1, screen.qqqHiddenIdOfTypeAccommodation1, "room")
+        rows.Rows(1)("FromDate") = #2/1/2024#
+        rows.Rows(1)("ToDate") = #2/28/2024#
+        screen.qqqOK.PerformClick()
+        Dim saved As New DataSet
+        Call New DataAccess3().FillDataSet("SELECT Name, Unit, idHotel, idTypeAccommodation FROM HotelAccommodations ORDER BY ID", saved)
+        Assert.Equal({"Single", "Double"}, saved.Tables(0).Rows.Cast(Of DataRow)().Select(Function(r) CStr(r("Name"))).ToArray())
+        Assert.Equal("room", saved.Tables(0).Rows(1)("Unit"))
+        Assert.Equal(7, CInt(saved.Tables(0).Rows(1)("idHotel")))
+        Assert.Equal("", AppSettings.pPK_CodeOfSubSubSubClassificationOfTheAmount)
+    End Sub
+
+    <Fact>
+    Public Sub ReportForm7_ClosesWhenItsCallerNamesNoHotel()
+        AppSettings.pPK_CodeOfSubSubSubClassificationOfTheAmount = ""
+        Dim screen As New ReportForm7
+        Answering(DialogResult.OK, Sub() Open(screen))
+        Assert.True(screen.IsDisposed)
+    End Sub
+
+    <Fact>
+    Public Sub Transport_Information_AddsACodeOnceForItsCompany()
+        Exec("DELETE FROM T_Master_Detail")
+        Exec("DELETE FROM UserRights WHERE UserId = N'tester'")
+        For Each code In {"Master Detail_Insert", "Master Detail_Update"}
+            Exec("INSERT INTO UserRights (UserId, RightCode, CanOpen, CanAdd, CanEdit, CanDelete) VALUES (N'tester', @p0, 1, 1, 1, 1)", code)
+        Next
+        AppSettings.UserId = "tester"
+        AppSettings.bvzq = "5"
+        AppSettings.bwbg = "1"
+        AppSettings.bwie = ""
+        AppSettings.bvzv = "KANA"
+        AppSettings.DefaultFilter = ""
+        Dim screen = Open(New Transport_Information)
+        Assert.Equal(0, screen.GridView.DataRowCount)
+
+        For Each attempt In {1, 2}
+            screen.NewButton.PerformClick()
+            screen.SearchTextBox.Text = "TR01"
+            screen.CodeTextBox.Text = "TRUCK"
+            ' The second save of the same code is refused as a duplicate.
+            Answering(DialogResult.OK, Sub() screen.SaveButton.PerformClick())
+        Next
+        Dim saved As New DataSet
+        Call New DataAccess3().FillDataSet("SELECT Master_Detail_Code, Master_Detail_Name, Master_Detail_Kini_name, Master_Detail_EN2 FROM T_Master_Detail", saved)
+        Assert.Equal(1, saved.Tables(0).Rows.Count)
+        Assert.Equal("TRUCK", saved.Tables(0).Rows(0)("Master_Detail_Name"))
+        Assert.Equal("KANA", saved.Tables(0).Rows(0)("Master_Detail_Kini_name"))
+        Assert.Equal(5, CInt(saved.Tables(0).Rows(0)("Master_Detail_EN2")))
+        screen.CancelButton.PerformClick()
+        screen.KeyFilterBox.Text = ""
+        Assert.Equal(1, screen.GridView.DataRowCount)
+        screen.Close()
+    End Sub
+
+    <Fact>
+    Public Sub ReportSelectionForm_ListsTheProductsSearchedAndPrintsThem()
+        Exec("DELETE FROM Product")
+        Exec("DELETE FROM NhomKho")
+        Exec("INSERT INTO Product (proRelease, nameSearch, proNameVi, proPrice, phieuNum, phieXuatDonGiaVND) VALUES (N'1', N'ao thun', N'Áo thun', 50, 4, 60)")
+        Exec("INSERT INTO Product (proRelease, nameSearch, proNameVi, proPrice, phieuNum, phieXuatDonGiaVND) VALUES (N'1', N'quan jean', N'Quần jean', 90, 2, 120)")
+        Exec("INSERT INTO Product (proRelease, nameSearch, proNameVi, proPrice, phieuNum, phieXuatDonGiaVND) VALUES (N'2', N'quan tay', N'Quần tây', 70, 1, 80)")
+        AppSettings.ClientID = "1"
+        AppSettings.InitYear = "2024-01-01"
+        Dim screen As New ReportSelectionForm
+        ' Each refresh asks whether to skip the stock balances, whose SQL is blanked.
+        Answering(DialogResult.Yes, Sub() Open(screen))
+        Assert.Equal({"Áo thun", "Quần jean"}, screen.datagrid.Rows.Cast(Of DataGridViewRow)().Select(Function(r) CStr(r.Cells("tenhang").Value)).ToArray())
+
+        Answering(DialogResult.Yes, Sub() screen.txtSearch.Text = "quan")
+        Assert.Equal(1, screen.datagrid.Rows.Count)
+        Answering(DialogResult.Yes, Sub() screen._exportButton.PerformClick())
+        Assert.Equal(1, screen.datagrid.Rows.Count)
+
+        screen.btndeleteall.PerformClick()
+        Dim printed = My.Forms.ReportConfig.CrystalReportViewer1.Controls.OfType(Of TabControl)().Single().TabPages.Cast(Of TabPage)()
+        Dim rows = CType(printed.Single(Function(p) p.Text = "reduceInput").Controls.OfType(Of DataGridView)().Single().DataSource, DataTable)
+        Assert.Equal("Quần jean", rows.Rows(0)("proNameVi"))
+        My.Forms.ReportConfig.Close()
+        screen.Close()
+    End Sub
 End Class
