@@ -3,10 +3,6 @@
 ' still goes to its own member. This file enters the build with ReportForm3.
 Partial Friend Module Helpers
 
-    Public Sub AddLoadHandler(sender As Form, handler As EventHandler)
-        ReportForm3.AddLoadHandler(sender, handler)
-    End Sub
-
     Public Function ConcatAll(args As String()) As String
         Return ReportForm3.ConcatAll(args)
     End Function
@@ -31,10 +27,6 @@ Partial Friend Module Helpers
         Return ReportForm3.GetCellValue(Sender)
     End Function
 
-    Public Function GetControlText(sender As Control) As String
-        Return ReportForm3.GetControlText(sender)
-    End Function
-
     Public Function GetCurrentRow(Sender As System.Windows.Forms.DataGridView) As System.Windows.Forms.DataGridViewRow
         Return ReportForm3.GetCurrentRow(Sender)
     End Function
@@ -55,20 +47,8 @@ Partial Friend Module Helpers
         Return ReportForm3.IntToString(expression)
     End Function
 
-    Public Sub SetControlText(sender As Control, value As String)
-        ReportForm3.SetControlText(sender, value)
-    End Sub
-
     Public Sub SetGridDataSource(Sender As DevExpress.XtraGrid.GridControl, Value As Object)
         ReportForm3.SetGridDataSource(Sender, Value)
-    End Sub
-
-    Public Sub SetSelectedIndex(sender As ListControl, value As Integer)
-        ReportForm3.SetSelectedIndex(sender, value)
-    End Sub
-
-    Public Sub SuspendControlLayout(sender As Control)
-        ReportForm3.SuspendControlLayout(sender)
     End Sub
 
     Public Function ToIntegerValue(value As String) As Integer
