@@ -88,3 +88,173 @@ CREATE PROCEDURE proc_forms_delete
 AS
 UPDATE master_forms SET name = @code, spec = @name WHERE mcode = @remark AND category = @category
 GO
+
+-- RecordEditorForm: the vehicles of each branch (BranchNo = AppSettings.bvzq, or Shared = 1)
+-- with their zone, the cost and account rows it opens for them, their capacity, and the trips
+-- that keep a vehicle from being deleted.
+CREATE TABLE tbl_Zones (
+    ID int IDENTITY(1,1) PRIMARY KEY,
+    ZoneName nvarchar(50) NULL
+)
+GO
+CREATE TABLE tbl_Vehicles (
+    ID int IDENTITY(1,1) PRIMARY KEY,
+    TRNo int NULL,
+    [No] nvarchar(20) NULL,
+    VehicleName nvarchar(100) NULL,
+    ZoneID int NULL,
+    Model nvarchar(50) NULL,
+    Make nvarchar(50) NULL,
+    Color nvarchar(50) NULL,
+    ChassisNo nvarchar(50) NULL,
+    EngineNo nvarchar(50) NULL,
+    PlateNo nvarchar(50) NULL,
+    Insurance nvarchar(50) NULL,
+    Permit nvarchar(50) NULL,
+    Fuel nvarchar(50) NULL,
+    Capacity nvarchar(50) NULL,
+    RegDate datetime NULL,
+    ExpDate datetime NULL,
+    Supplier nvarchar(100) NULL,
+    Contact nvarchar(100) NULL,
+    Status nvarchar(20) NULL,
+    VType nvarchar(20) NULL,
+    Depart nvarchar(50) NULL,
+    StartIdle nvarchar(50) NULL,
+    InternalNo nvarchar(50) NULL,
+    AddedTime datetime NOT NULL DEFAULT GETDATE(),
+    Destination nvarchar(100) NULL,
+    FinishKPM nvarchar(50) NULL,
+    DriverPostName nvarchar(100) NULL,
+    FinishIdle nvarchar(50) NULL,
+    FinishTime datetime NULL,
+    Note1 nvarchar(200) NULL,
+    Note2 nvarchar(200) NULL,
+    Note3 nvarchar(200) NULL,
+    Note4 nvarchar(200) NULL,
+    Note5 nvarchar(200) NULL,
+    Note6 nvarchar(200) NULL,
+    Completed int NOT NULL DEFAULT 0,
+    BranchNo int NULL,
+    Active bit NOT NULL DEFAULT 1,
+    Shared bit NOT NULL DEFAULT 0
+)
+GO
+CREATE VIEW vw_Vehicles AS
+SELECT v.ID, v.TRNo, v.[No], v.VehicleName, v.ZoneID, z.ZoneName, v.Model, v.Make, v.Color, v.ChassisNo, v.EngineNo,
+    v.PlateNo, v.Insurance, v.Permit, v.Fuel, v.Capacity, v.RegDate, v.ExpDate, v.Supplier, v.Contact, v.Status, v.VType,
+    v.Depart, v.StartIdle, v.InternalNo, v.AddedTime, v.Destination, v.FinishKPM, v.DriverPostName, v.FinishIdle,
+    v.FinishTime AS [Finish Time], v.Note1, v.Note2, v.Note3, v.Note4, v.Note5, v.Completed, v.BranchNo, v.Active, v.Shared
+FROM tbl_Vehicles v LEFT JOIN tbl_Zones z ON z.ID = v.ZoneID
+GO
+CREATE TABLE tbl_VehicleCosts (
+    ID int IDENTITY(1,1) PRIMARY KEY,
+    CostName nvarchar(100) NULL,
+    VehicleID int NOT NULL
+)
+GO
+CREATE TABLE tbl_VehicleAccounts (
+    ID int IDENTITY(1,1) PRIMARY KEY,
+    AccountName nvarchar(100) NULL,
+    VehicleID int NOT NULL,
+    AccountType nvarchar(20) NULL
+)
+GO
+CREATE TABLE tbl_VehicleCapacity (
+    VehicleID int NOT NULL,
+    Capacity float NULL,
+    UOM nvarchar(20) NULL
+)
+GO
+CREATE TABLE tbl_Trips (
+    ID int IDENTITY(1,1) PRIMARY KEY,
+    VehicleID int NULL,
+    TrailerID int NULL
+)
+GO
+CREATE PROCEDURE sp_InsertVehicle
+    @TRNo int, @No nvarchar(20), @VehicleName nvarchar(100), @ZoneID int, @Model nvarchar(50), @Make nvarchar(50),
+    @Color nvarchar(50), @ChassisNo nvarchar(50), @EngineNo nvarchar(50), @PlateNo nvarchar(50), @Insurance nvarchar(50),
+    @Permit nvarchar(50), @Fuel nvarchar(50), @Capacity nvarchar(50), @RegDate datetime, @ExpDate datetime,
+    @Supplier nvarchar(100), @Contact nvarchar(100), @Status nvarchar(20), @VType nvarchar(20), @Depart nvarchar(50),
+    @StartIdle nvarchar(50), @InternalNo nvarchar(50), @Note1 nvarchar(200), @Destination nvarchar(100),
+    @FinishKPM nvarchar(50), @DriverPostName nvarchar(100), @FinishIdle nvarchar(50), @Note2 nvarchar(200),
+    @Note3 nvarchar(200), @Note4 nvarchar(200), @Note5 nvarchar(200), @Note6 nvarchar(200), @Completed int,
+    @BranchNo int, @Active bit
+AS
+INSERT INTO tbl_Vehicles (TRNo, [No], VehicleName, ZoneID, Model, Make, Color, ChassisNo, EngineNo, PlateNo, Insurance,
+    Permit, Fuel, Capacity, RegDate, ExpDate, Supplier, Contact, Status, VType, Depart, StartIdle, InternalNo, Note1,
+    Destination, FinishKPM, DriverPostName, FinishIdle, Note2, Note3, Note4, Note5, Note6, Completed, BranchNo, Active)
+VALUES (@TRNo, @No, @VehicleName, @ZoneID, @Model, @Make, @Color, @ChassisNo, @EngineNo, @PlateNo, @Insurance,
+    @Permit, @Fuel, @Capacity, @RegDate, @ExpDate, @Supplier, @Contact, @Status, @VType, @Depart, @StartIdle, @InternalNo, @Note1,
+    @Destination, @FinishKPM, @DriverPostName, @FinishIdle, @Note2, @Note3, @Note4, @Note5, @Note6, @Completed, @BranchNo, @Active)
+GO
+CREATE PROCEDURE sp_UpdateVehicle
+    @TRNo int, @No nvarchar(20), @VehicleName nvarchar(100), @ZoneID int, @Model nvarchar(50), @Make nvarchar(50),
+    @Color nvarchar(50), @ChassisNo nvarchar(50), @EngineNo nvarchar(50), @PlateNo nvarchar(50), @Insurance nvarchar(50),
+    @Permit nvarchar(50), @Fuel nvarchar(50), @Capacity nvarchar(50), @RegDate datetime, @ExpDate datetime,
+    @Supplier nvarchar(100), @Contact nvarchar(100), @Status nvarchar(20), @VType nvarchar(20), @Depart nvarchar(50),
+    @StartIdle nvarchar(50), @InternalNo nvarchar(50), @Note1 nvarchar(200), @Destination nvarchar(100),
+    @FinishKPM nvarchar(50), @DriverPostName nvarchar(100), @FinishIdle nvarchar(50), @Note2 nvarchar(200),
+    @Note3 nvarchar(200), @Note4 nvarchar(200), @Note5 nvarchar(200), @Note6 nvarchar(200), @Completed int,
+    @BranchNo int, @Active bit, @ID int
+AS
+UPDATE tbl_Vehicles SET TRNo = @TRNo, [No] = @No, VehicleName = @VehicleName, ZoneID = @ZoneID, Model = @Model,
+    Make = @Make, Color = @Color, ChassisNo = @ChassisNo, EngineNo = @EngineNo, PlateNo = @PlateNo,
+    Insurance = @Insurance, Permit = @Permit, Fuel = @Fuel, Capacity = @Capacity, RegDate = @RegDate,
+    ExpDate = @ExpDate, Supplier = @Supplier, Contact = @Contact, Status = @Status, VType = @VType, Depart = @Depart,
+    StartIdle = @StartIdle, InternalNo = @InternalNo, Note1 = @Note1, Destination = @Destination,
+    FinishKPM = @FinishKPM, DriverPostName = @DriverPostName, FinishIdle = @FinishIdle, Note2 = @Note2,
+    Note3 = @Note3, Note4 = @Note4, Note5 = @Note5, Note6 = @Note6, Completed = @Completed, BranchNo = @BranchNo,
+    Active = @Active
+WHERE ID = @ID
+GO
+
+-- RecordEntryForm: the sub-districts (Master Kecamatan) that Tampil_Kecamatan lists. The screen
+-- sends a mode (0), a search text, its own conditions (" AND Kecamatan LIKE '%...%'", and for
+-- a "People Filter" user " AND Kd_Kasi = '<branch>'") and the sort ('KODE': by code).
+CREATE TABLE MasterKecamatan (
+    [Kd Kec] nvarchar(20) NOT NULL PRIMARY KEY,
+    [Nm Kec] nvarchar(100) NULL,
+    Kd_Stat nvarchar(20) NULL,
+    Nama_Stat nvarchar(100) NULL,
+    Kd_Kasi nvarchar(20) NULL,
+    Nm_Kasi nvarchar(100) NULL,
+    Nm_Kasir nvarchar(100) NULL,
+    Nama_Kecil nvarchar(50) NULL,
+    Campro nvarchar(50) NULL,
+    Kd_Area nvarchar(20) NULL,
+    Nama_Area nvarchar(100) NULL,
+    Nm_Wilayah nvarchar(100) NULL,
+    Kodepos nvarchar(10) NULL,
+    Nopol nvarchar(20) NULL,
+    Target nvarchar(20) NULL,
+    Email nvarchar(100) NULL,
+    [No Rekap] nvarchar(20) NULL,
+    [Nm Kel] nvarchar(100) NULL,
+    Alamat nvarchar(200) NULL,
+    [No Telp] nvarchar(30) NULL,
+    Wilayah nvarchar(50) NULL,
+    [Taf Stat] nvarchar(20) NULL,
+    [Tampil Promo] nvarchar(20) NULL,
+    Artikel nvarchar(20) NULL,
+    Buletin nvarchar(20) NULL,
+    Kategori nvarchar(50) NULL,
+    Keterangan nvarchar(200) NULL,
+    Status nvarchar(20) NULL,
+    [Kd Agama] nvarchar(20) NULL,
+    [Total Penduduk] int NULL,
+    Kecamatan nvarchar(100) NULL,
+    mskcampro nvarchar(50) NULL
+)
+GO
+CREATE PROCEDURE Tampil_Kecamatan
+    @Mode int,
+    @Cari nvarchar(100),
+    @Filter nvarchar(1000),
+    @Urut nvarchar(20)
+AS
+DECLARE @sql nvarchar(4000)
+SET @sql = 'SELECT * FROM MasterKecamatan WHERE [Nm Kec] LIKE ''%' + REPLACE(ISNULL(@Cari, ''), '''', '''''') + '%''' + @Filter + ' ORDER BY [Kd Kec]'
+EXEC (@sql)
+GO

@@ -414,7 +414,7 @@ Public Class RecordEditorForm
         If (My.Forms.SessionInfo.CurrentRole.SelectedIndex <> 0) And (pn.bwlv("rjwsdmcyway") = False) Then
             MsgBox("Sorry You Can Not Call Driver from other Branch", MsgBoxStyle.Information)
         Else
-            If (pn.bwlu("rjwsdmcyway") = False) Then
+            If (pn.bwlu("suwadqfjer") = False) Then
                 MsgBox("Sorry You Do not Have Permission To Print TR !", MsgBoxStyle.Information)
             Else
                 If MsgBox("Do you Want To Print This TR ?", MsgBoxStyle.YesNo) = MsgBoxResult.Yes Then
@@ -637,7 +637,7 @@ Public Class RecordEditorForm
             PopulateFieldsFromGrid()
             If My.Forms.SessionInfo.CurrentRole.SelectedIndex <> 0 And pn.bwlv("rjwsdmcyway") = False Then
                 MsgBox("Sorry You Can Not Call Driver from other Branch", MsgBoxStyle.Information)
-            ElseIf pn.bwlt("rjwsdmcyway") = False Then
+            ElseIf pn.bwlt("suwadqfjer") = False Then
                 MsgBox("Sorry You Do not Have Pemission To Edit !", MsgBoxStyle.Information)
             Else
                 EnterEditMode()

@@ -45,7 +45,7 @@ Public Class RecordEntryForm
     Public Sub LoadGridData(ByVal cari As String)
         Dim pencari As String = ""
         If AppSettings.UserLevel = "People Filter" Then
-            pencari = pencari & " AND Kd_Kasi = '" & AppSettings.BranchId
+            pencari = pencari & " AND Kd_Kasi = '" & AppSettings.BranchId & "'"
         End If
         pencari = pencari & " AND Kecamatan LIKE '%" & Replace(Trim(_referenceBox.Text), "'", "''") & "%'"
         DS.Clear()

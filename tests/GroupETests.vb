@@ -59,6 +59,105 @@ Public Class GroupETests
         Exec("INSERT INTO UserRights (UserId, RightCode, CanOpen, CanAdd, CanEdit, CanDelete) VALUES (N'tester', @p0, 1, 1, 1, 1)", code)
     End Sub
 
+    ' The main window's role combo on its first role, the unrestricted one, with the rows that the
+    ' session keeps for it (AppSettings.bvzi: the database each role works in).
+    Private Shared Sub FirstRole()
+        Dim roles As New DataTable
+        roles.Columns.Add("DBName")
+        roles.Rows.Add("App")
+        AppSettings.bvzi = New DataSet
+        AppSettings.bvzi.Tables.Add(roles)
+        My.Forms.SessionInfo.CurrentRole.Items.Clear()
+        My.Forms.SessionInfo.CurrentRole.Items.Add("HO")
+        My.Forms.SessionInfo.CurrentRole.SelectedIndex = 0
+    End Sub
+
+    <Fact>
+    Public Sub RecordEditorForm_AddsEditsAndDeletesTheVehiclesOfTheBranch()
+        For Each table In {"tbl_Zones", "tbl_Vehicles", "tbl_VehicleCosts", "tbl_VehicleAccounts", "tbl_VehicleCapacity", "tbl_Trips"}
+            Exec("DELETE FROM " & table)
+        Next
+        Exec("INSERT INTO tbl_Zones (ZoneName) VALUES (N'Internal')")
+        Exec("INSERT INTO tbl_Zones (ZoneName) VALUES (N'External')")
+        Exec("INSERT INTO tbl_Vehicles (TRNo, [No], VehicleName, BranchNo) VALUES (1, N'TR00001', N'Old truck', 1)")
+        Exec("INSERT INTO tbl_Vehicles (TRNo, [No], VehicleName, BranchNo, Shared) VALUES (7, N'TR00007', N'Pool van', 2, 1)")
+        Exec("INSERT INTO tbl_Vehicles (TRNo, [No], VehicleName, BranchNo) VALUES (3, N'TR00003', N'Other branch', 2)")
+        AppSettings.bvzq = "1"
+        AppSettings.bwie = ""
+        AppSettings.bwbg = ""
+        Allow("suwadqfjer")
+        FirstRole()
+        Dim screen = Open(New RecordEditorForm)
+        Assert.Equal(2, screen._dataGridView.RowCount)
+
+        ' A new vehicle takes the branch's next TR number and, in the internal zone, a cost row, a
+        ' fuel account and its capacity.
+        screen._addButton.PerformClick()
+        Assert.Equal("TR00002", screen._codeTextBox.Text)
+        screen._nameTextBox.Text = "New lorry"
+        screen._amountTextBox.Text = "12.5"
+        screen._saveButton.PerformClick()
+        Assert.Equal(3, screen._dataGridView.RowCount)
+        Dim id = CInt(Rows("SELECT ID FROM tbl_Vehicles WHERE VehicleName = 'New lorry'")(0)(0))
+        Assert.Equal(2, CInt(Rows("SELECT TRNo FROM tbl_Vehicles WHERE ID = " & id)(0)(0)))
+        Assert.Equal("Fuel", Rows("SELECT AccountType FROM tbl_VehicleAccounts WHERE VehicleID = " & id)(0)(0))
+        Assert.Equal(1, Rows("SELECT CostName FROM tbl_VehicleCosts WHERE VehicleID = " & id).Count)
+        Assert.Equal(12.5, CDbl(Rows("SELECT Capacity FROM tbl_VehicleCapacity WHERE VehicleID = " & id)(0)(0)))
+
+        ' The same TR number is refused.
+        screen._addButton.PerformClick()
+        screen._codeTextBox.Text = "TR00001"
+        screen._nameTextBox.Text = "Copy"
+        Answering(DialogResult.OK, Sub() screen._saveButton.PerformClick())
+        Assert.Equal(0, Rows("SELECT ID FROM tbl_Vehicles WHERE VehicleName = 'Copy'").Count)
+        screen._clearButton.PerformClick()
+
+        ' Double-clicking the newest row opens it for editing with its capacity; the save updates it.
+        screen._dataGridView.FocusedRowHandle = 0
+        Raise(Inner(screen._dataGrid), "OnDoubleClick", EventArgs.Empty)
+        Assert.Equal("12.5", screen._amountTextBox.Text)
+        screen._nameTextBox.Text = "Renamed lorry"
+        screen._amountTextBox.Text = "20"
+        screen._saveButton.PerformClick()
+        Assert.Equal("Renamed lorry", Rows("SELECT VehicleName FROM tbl_Vehicles WHERE ID = " & id)(0)(0))
+        Assert.Equal(20.0, CDbl(Rows("SELECT Capacity FROM tbl_VehicleCapacity WHERE VehicleID = " & id)(0)(0)))
+        Assert.Equal(1, Rows("SELECT ID FROM tbl_VehicleAccounts WHERE VehicleID = " & id).Count)
+
+        ' A vehicle that a trip names is kept; once the trip is gone it is deleted with its accounts.
+        Exec("INSERT INTO tbl_Trips (VehicleID) VALUES (" & id & ")")
+        screen._dataGridView.FocusedRowHandle = 0
+        Raise(Inner(screen._dataGrid), "OnClick", EventArgs.Empty)
+        Answering(DialogResult.Yes, Sub() screen._deleteButton.PerformClick())
+        Assert.Equal(1, Rows("SELECT ID FROM tbl_Vehicles WHERE ID = " & id).Count)
+        Exec("DELETE FROM tbl_Trips")
+        Answering(DialogResult.Yes, Sub() screen._deleteButton.PerformClick())
+        Assert.Equal(0, Rows("SELECT ID FROM tbl_Vehicles WHERE ID = " & id).Count)
+        Assert.Equal(0, Rows("SELECT ID FROM tbl_VehicleAccounts WHERE VehicleID = " & id).Count)
+        Assert.Equal(2, screen._dataGridView.RowCount)
+        screen.Close()
+    End Sub
+
+    <Fact>
+    Public Sub RecordEntryForm_ListsTheSubDistrictsFoundAndOnlyTheBranchsForAPeopleFilterUser()
+        Exec("DELETE FROM MasterKecamatan")
+        Exec("INSERT INTO MasterKecamatan ([Kd Kec], [Nm Kec], Kd_Kasi, Nama_Stat, Kecamatan, [Total Penduduk]) VALUES (N'K01', N'Sumbersari', N'B1', N'Paroki A', N'Sumbersari', 1200)")
+        Exec("INSERT INTO MasterKecamatan ([Kd Kec], [Nm Kec], Kd_Kasi, Nama_Stat, Kecamatan, [Total Penduduk]) VALUES (N'K02', N'Sumberjaya', N'B2', N'Paroki B', N'Sumberjaya', 900)")
+        Exec("INSERT INTO MasterKecamatan ([Kd Kec], [Nm Kec], Kd_Kasi, Nama_Stat, Kecamatan, [Total Penduduk]) VALUES (N'K03', N'Kaliwates', N'B1', N'Paroki C', N'Kaliwates', 700)")
+        AppSettings.UserLevel = ""
+        Dim screen = Open(New RecordEntryForm)
+        screen._referenceBox.Text = "Sumber"
+        Assert.Equal(2, screen._dataGridView.RowCount)
+        Assert.Equal("K01", screen._dataGridView.GetRowCellValue(0, "Kd Kec"))
+
+        AppSettings.UserLevel = "People Filter"
+        AppSettings.BranchId = "B2"
+        screen._refreshButton.PerformClick()
+        Assert.Equal(1, screen._dataGridView.RowCount)
+        Assert.Equal("Sumberjaya", screen._dataGridView.GetRowCellValue(0, "Kecamatan"))
+        screen.Close()
+        AppSettings.UserLevel = ""
+    End Sub
+
     <Fact>
     Public Sub RecordEditorForm4_ListsTheCodesAndSavesAddedAndEditedRows()
         Exec("DELETE FROM utl_codeTable")
