@@ -68,4 +68,26 @@ Public Class GroupFTests
         Assert.NotEqual(0, CInt(grid.Rows(0).Cells("PosLevelID").Value))
         screen.Close()
     End Sub
+
+    <Fact>
+    Public Sub RecordGridForm_SavesTheChangedRowsAndDeletesTheInactiveOnes()
+        Exec("DELETE FROM tbl_Account_Project_Sub_Header")
+        Exec("INSERT INTO tbl_Account_Project_Sub_Header (Account_Project_Sub_Name, Account_Project_Sub_NameCode, OrderBy, IsActive) VALUES (N'Cash', N'CS', 1, 1)")
+        Exec("INSERT INTO tbl_Account_Project_Sub_Header (Account_Project_Sub_Name, Account_Project_Sub_NameCode, OrderBy, IsActive) VALUES (N'Bank', N'BK', 2, 1)")
+        AppSettings.MasterTable = "Account_Project"
+        Dim screen = Open(New RecordGridForm)
+        Assert.Equal(2, screen._gridView.DataRowCount)
+
+        screen._gridView.SetRowCellValue(0, "Name", "Petty Cash")
+        screen._gridView.SetRowCellValue(1, "IsActive", 0)
+        Answering(DialogResult.Yes, Sub() screen._saveButton.PerformClick())
+
+        Dim saved = Query("SELECT Account_Project_Sub_Name, Account_Project_Sub_NameCode FROM tbl_Account_Project_Sub_Header")
+        Assert.Equal(1, saved.Rows.Count)
+        Assert.Equal("Petty Cash", saved.Rows(0)(0))
+        Assert.Equal("CS", saved.Rows(0)(1))
+        ' The save closes the screen and forgets the master it was opened for.
+        Assert.True(screen.IsDisposed)
+        Assert.Equal("", AppSettings.MasterTable)
+    End Sub
 End Class
