@@ -63,3 +63,89 @@ AS
 DELETE FROM tbl_Account_Project_Sub_Header
 WHERE Account_Project_Sub_ID = @Email_tbl_Account_Project_Sub_Header
 GO
+
+-- RecordsForm3: dated records, each of a type and for an object (a customer, supplier, employee,
+-- branch, vehicle, driver, bank, account or partner), which the record marks as in use.
+CREATE TABLE RecordTypes (ID int NOT NULL PRIMARY KEY, Name nvarchar(50) NOT NULL)
+GO
+CREATE TABLE RecordStatuses (ID int NOT NULL PRIMARY KEY, Name nvarchar(50) NOT NULL)
+GO
+CREATE TABLE Objects (
+    ID int NOT NULL PRIMARY KEY,
+    Code nvarchar(20) NULL,
+    FullName nvarchar(100) NULL,
+    RecordType nvarchar(50) NULL,
+    BalanceID int NULL,
+    Status nvarchar(50) NULL,
+    Zone nvarchar(50) NULL,
+    Category nvarchar(50) NULL
+)
+GO
+CREATE TABLE Balances (ID int NOT NULL PRIMARY KEY, DocNumber nvarchar(50) NULL, Balance float NULL)
+GO
+CREATE TABLE RefItems (ID int NOT NULL PRIMARY KEY, Code nvarchar(20) NULL, TopID int NULL, Name nvarchar(100) NULL)
+GO
+CREATE TABLE Branches (
+    ID int NOT NULL PRIMARY KEY,
+    Code nvarchar(20) NULL,
+    FullName nvarchar(100) NULL,
+    IsDefault bit NOT NULL DEFAULT 0,
+    BalanceID int NULL,
+    InUse bit NOT NULL DEFAULT 0
+)
+GO
+CREATE TABLE Customers (ID int NOT NULL PRIMARY KEY, InUse bit NOT NULL DEFAULT 0)
+GO
+CREATE TABLE Suppliers (ID int NOT NULL PRIMARY KEY, InUse bit NOT NULL DEFAULT 0)
+GO
+CREATE TABLE Employees (ID int NOT NULL PRIMARY KEY, InUse bit NOT NULL DEFAULT 0)
+GO
+CREATE TABLE Vehicles (ID int NOT NULL PRIMARY KEY, InUse bit NOT NULL DEFAULT 0)
+GO
+CREATE TABLE Drivers (ID int NOT NULL PRIMARY KEY, InUse bit NOT NULL DEFAULT 0)
+GO
+CREATE TABLE Banks (ID int NOT NULL PRIMARY KEY, InUse bit NOT NULL DEFAULT 0)
+GO
+CREATE TABLE Accounts (ID int NOT NULL PRIMARY KEY, InUse bit NOT NULL DEFAULT 0)
+GO
+CREATE TABLE Partners (ID int NOT NULL PRIMARY KEY, InUse bit NOT NULL DEFAULT 0)
+GO
+CREATE TABLE Records (
+    ID int IDENTITY(1, 1) NOT NULL PRIMARY KEY,
+    RecordDate datetime NULL,
+    RecordType nvarchar(50) NULL,
+    KeyID int NULL,
+    RefID int NULL,
+    MiddleID int NULL,
+    BottomID int NULL,
+    BalanceID int NULL,
+    Amount float NULL,
+    Status nvarchar(50) NULL,
+    Description nvarchar(200) NULL
+)
+GO
+
+CREATE VIEW vw_Records AS
+SELECT r.ID, t.ID AS TypeID, r.RecordDate, r.RecordType, r.KeyID AS [8 ký tự], o.Code, o.FullName, r.Amount, r.Status,
+       r.RefID, r.MiddleID, r.BottomID, r.BalanceID, ISNULL(b.Balance, 0) AS Balance, ISNULL(b.DocNumber, '') AS DocNumber,
+       o.Zone, o.Category, r.Description
+FROM Records r
+LEFT JOIN RecordTypes t ON t.Name = r.RecordType
+LEFT JOIN Objects o ON o.ID = r.KeyID
+LEFT JOIN Balances b ON b.ID = r.BalanceID
+GO
+
+CREATE PROCEDURE sp_Records_Insert @RecordDate datetime, @RecordType nvarchar(50), @KeyID int, @RefID int, @MiddleID int,
+    @BottomID int, @BalanceID int, @Amount float, @Status nvarchar(50), @Description nvarchar(200)
+AS
+INSERT INTO Records (RecordDate, RecordType, KeyID, RefID, MiddleID, BottomID, BalanceID, Amount, Status, Description)
+VALUES (@RecordDate, @RecordType, @KeyID, @RefID, @MiddleID, @BottomID, @BalanceID, @Amount, @Status, @Description)
+GO
+
+CREATE PROCEDURE sp_Records_Update @RecordDate datetime, @RecordType nvarchar(50), @KeyID int, @RefID int, @MiddleID int,
+    @BottomID int, @BalanceID int, @Amount float, @Status nvarchar(50), @Description nvarchar(200), @ID int
+AS
+UPDATE Records SET RecordDate = @RecordDate, RecordType = @RecordType, KeyID = @KeyID, RefID = @RefID, MiddleID = @MiddleID,
+    BottomID = @BottomID, BalanceID = @BalanceID, Amount = @Amount, Status = @Status, Description = @Description
+WHERE ID = @ID
+GO

@@ -143,7 +143,7 @@ Public Class RecordsForm3
                 SQLQuery = "UPDATE Customers SET InUse = 0 WHERE ID = " & Val(_keyLabel.Text)
                 CSQL.ExecSQL_NonQuery(SQLQuery)
             Case "CA018 - ZCC"
-                SQLQuery = "UPDATE Customers SET InUse = 0 WHERE ID = " & Val(_keyLabel.Text)
+                SQLQuery = "UPDATE Suppliers SET InUse = 0 WHERE ID = " & Val(_keyLabel.Text)
                 CSQL.ExecSQL_NonQuery(SQLQuery)
             Case "CA018 - G7"
                 SQLQuery = "UPDATE Employees SET InUse = 0 WHERE ID = " & Val(_keyLabel.Text)
@@ -158,7 +158,7 @@ Public Class RecordsForm3
                 SQLQuery = "UPDATE Drivers SET InUse = 0 WHERE ID = " & Val(_keyLabel.Text)
                 CSQL.ExecSQL_NonQuery(SQLQuery)
             Case "ABC"
-                SQLQuery = "UPDATE Accounts SET InUse = 0 WHERE ID = " & Val(_keyLabel.Text)
+                SQLQuery = "UPDATE Banks SET InUse = 0 WHERE ID = " & Val(_keyLabel.Text)
                 CSQL.ExecSQL_NonQuery(SQLQuery)
             Case "ULT - Công nợ phải trả"
                 SQLQuery = "UPDATE Accounts SET InUse = 0 WHERE ID = " & Val(_keyLabel.Text)

@@ -26,6 +26,19 @@ Public Class GroupFTests
         Return screen
     End Function
 
+    ' Clicks a DevExpress grid as the mouse would: its view raises Click.
+    Private Shared Sub ClickOn(grid As Control)
+        Dim inner As Control = grid.Controls.OfType(Of DataGridView)().First()
+        GetType(Control).GetMethod("OnClick", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).Invoke(inner, {EventArgs.Empty})
+    End Sub
+
+    ' Gives the user the rights on a code.
+    Private Shared Sub Grant(code As String)
+        AppSettings.UserId = "1"
+        Exec("DELETE FROM UserRights WHERE UserId = N'1' AND RightCode = @p0", code)
+        Exec("INSERT INTO UserRights (UserId, RightCode, CanOpen, CanAdd, CanEdit, CanDelete) VALUES (N'1', @p0, 1, 1, 1, 1)", code)
+    End Sub
+
     ' Answers each message box the action shows with answer.
     Private Shared Sub Answering(answer As DialogResult, action As Action)
         Dim timer As New Timer With {.Interval = 100}
@@ -89,5 +102,58 @@ Public Class GroupFTests
         ' The save closes the screen and forgets the master it was opened for.
         Assert.True(screen.IsDisposed)
         Assert.Equal("", AppSettings.MasterTable)
+    End Sub
+
+    <Fact>
+    Public Sub RecordsForm3_AddsARecordForTheDefaultBranchAndDeletesAVehiclesRecord()
+        For Each table In {"Records", "RecordTypes", "RecordStatuses", "Objects", "Balances", "Branches", "Vehicles"}
+            Exec("DELETE FROM " & table)
+        Next
+        Exec("INSERT INTO RecordTypes (ID, Name) VALUES (1, N'CA018 - CCC')")
+        Exec("INSERT INTO RecordTypes (ID, Name) VALUES (2, N'Nội bộ')")
+        Exec("INSERT INTO RecordStatuses (ID, Name) VALUES (1, N'Mở')")
+        Exec("INSERT INTO Branches (ID, Code, FullName, IsDefault, BalanceID) VALUES (5, N'CN1', N'Chi nhánh 1', 1, 3)")
+        Exec("INSERT INTO Objects (ID, Code, FullName, BalanceID) VALUES (5, N'CN1', N'Chi nhánh 1', 3)")
+        Exec("INSERT INTO Balances (ID, DocNumber, Balance) VALUES (3, N'BL-003', 1000)")
+        ' A vehicle's record of before.
+        Exec("INSERT INTO Vehicles (ID, InUse) VALUES (7, 1)")
+        Exec("INSERT INTO Objects (ID, Code, FullName) VALUES (7, N'51C-123', N'Xe tải')")
+        Exec("INSERT INTO Records (RecordDate, RecordType, KeyID, RefID, MiddleID, BottomID, BalanceID, Amount, Status, Description) VALUES (@p0, N'VINAXE-LONG BINH', 7, 0, 0, 0, 0, 90, N'', N'')", #3/1/2024#)
+        Grant("RECORDS")
+        AppSettings.FromDate = #1/1/2024#
+        AppSettings.ToDate = #12/31/2024#
+        Dim screen = Open(New RecordsForm3)
+        screen._addButton.PerformClick()
+        screen._datePicker.Value = #3/5/2024#
+        screen._typeCombo.Focus()
+        screen._typeCombo.SelectedIndex = 1
+        ' Leaving the type box fills in the default branch, its balance and document number.
+        screen._amountTextBox.Focus()
+        Application.DoEvents()
+        Assert.Equal("5", screen._keyLabel.Text)
+        Assert.Equal("BL-003", screen._numberTextBox.Text)
+        screen._amountTextBox.Text = "250"
+        screen._descriptionTextBox.Text = "Tạm ứng"
+        screen._saveButton.PerformClick()
+
+        ' (The stand-in keeps varchar text in Latin-1, as SQL Server's default collation does, so the
+        ' type's name is not read back here.)
+        Dim saved = Query("SELECT KeyID, BalanceID, Amount FROM Records WHERE KeyID = 5")
+        Assert.Equal(1, saved.Rows.Count)
+        Assert.Equal(3, CInt(saved.Rows(0)("BalanceID")))
+        Assert.Equal(250.0, CDbl(saved.Rows(0)("Amount")))
+        Assert.True(CBool(Query("SELECT InUse FROM Branches WHERE ID = 5").Rows(0)(0)))
+        Assert.Equal(2, screen._recordsView.RowCount)
+        Assert.Equal("Chi nhánh 1", screen._recordsView.GetRowCellValue(1, "FullName"))
+
+        ' The vehicle's record, picked in the list and deleted, frees the vehicle again.
+        screen._recordsView.FocusedRowHandle = 0
+        ClickOn(screen._recordsGrid)
+        Assert.True(screen._deleteButton.Enabled)
+        Answering(DialogResult.Yes, Sub() screen._deleteButton.PerformClick())
+        Assert.Equal({5}, Query("SELECT KeyID FROM Records").Rows.Cast(Of DataRow)().Select(Function(r) CInt(r(0))).ToArray())
+        Assert.False(CBool(Query("SELECT InUse FROM Vehicles WHERE ID = 7").Rows(0)(0)))
+        Assert.Equal(1, screen._recordsView.RowCount)
+        screen.Close()
     End Sub
 End Class
