@@ -149,3 +149,78 @@ UPDATE Records SET RecordDate = @RecordDate, RecordType = @RecordType, KeyID = @
     BottomID = @BottomID, BalanceID = @BalanceID, Amount = @Amount, Status = @Status, Description = @Description
 WHERE ID = @ID
 GO
+
+-- AssetPurchaseForm (ReportForm.18.vb): the receipt and payment of purchased assets by region
+-- and location. The screen keys a row by its IdWilayah column.
+CREATE TABLE SC_Wilayah (Id int NOT NULL PRIMARY KEY, NamaWilayah nvarchar(100) NOT NULL, IdLokasi nvarchar(20) NULL)
+GO
+CREATE TABLE SC_TransPembelian (
+    IdTrans int IDENTITY(1, 1) NOT NULL PRIMARY KEY,
+    NoInventarisasiAset int NULL,
+    IdWilayah nvarchar(100) NULL,
+    TanggalPenerimaan datetime NULL,
+    IdLokasi nvarchar(100) NULL,
+    TanggalPembayaran datetime NULL,
+    NamaPerusahaan nvarchar(200) NULL,
+    PPH nvarchar(50) NULL,
+    PPN nvarchar(50) NULL,
+    Tarif nvarchar(50) NULL,
+    NoBukti nvarchar(50) NULL,
+    WilayahAsal nvarchar(100) NULL,
+    UserName nvarchar(50) NULL,
+    LastUpdate datetime NULL,
+    Selesai bit NOT NULL DEFAULT 0
+)
+GO
+
+CREATE PROCEDURE SC_LIST_WILAYAH
+AS
+SELECT Id, NamaWilayah FROM SC_Wilayah ORDER BY NamaWilayah
+GO
+
+CREATE PROCEDURE sc_get_id_lokasi @Id nvarchar(20)
+AS
+SELECT IdLokasi FROM SC_Wilayah WHERE Id = @Id
+GO
+
+CREATE PROCEDURE SC_TRANS_PEMBELIAN @WID nvarchar(100) = ''
+AS
+SELECT NoBukti, NoInventarisasiAset, NoInventarisasiAset AS Id, IdWilayah AS WilayahAsal, IdLokasi, IdLokasi AS LokasiAsal,
+       TanggalPenerimaan, TanggalPembayaran, NamaPerusahaan, ISNULL(PPN, '') AS PPN, PPH, Tarif, UserName, LastUpdate,
+       IdTrans AS IdWilayah
+FROM SC_TransPembelian
+WHERE Selesai = 0 AND (ISNULL(@WID, '') = '' OR IdWilayah = @WID)
+ORDER BY TanggalPenerimaan, IdTrans
+GO
+
+CREATE PROCEDURE SC_INSERT_TRANS_PEMBELIAN @NoInventarisasiAset int, @IdWilayah nvarchar(100), @TanggalPenerimaan datetime,
+    @IdLokasi nvarchar(100), @TanggalPembayaran datetime, @NamaPerusahaan nvarchar(200), @PPH nvarchar(50),
+    @PPN varbinary(50), @Tarif nvarchar(50), @NoBukti nvarchar(50), @WilayahAsal nvarchar(100)
+AS
+INSERT INTO SC_TransPembelian (NoInventarisasiAset, IdWilayah, TanggalPenerimaan, IdLokasi, TanggalPembayaran, NamaPerusahaan,
+    PPH, Tarif, NoBukti, WilayahAsal, LastUpdate)
+VALUES (@NoInventarisasiAset, @IdWilayah, @TanggalPenerimaan, @IdLokasi, @TanggalPembayaran, @NamaPerusahaan, @PPH, @Tarif,
+    @NoBukti, @WilayahAsal, GETDATE())
+GO
+
+-- Called with all its values it updates the row keyed @IdKategori, or adds a row when no key is
+-- given (the screen's dated second row); called with a row key alone (the screen writes the name
+-- in capitals there) it marks that row's payment finished.
+CREATE PROCEDURE sc_update_trans_pembelian @NoInventarisasiAset int, @IdWilayah nvarchar(100) = NULL,
+    @TanggalPenerimaan datetime = NULL, @IdLokasi nvarchar(100) = NULL, @TanggalPembayaran datetime = NULL,
+    @NamaPerusahaan nvarchar(200) = NULL, @PPH nvarchar(50) = NULL, @PPN varbinary(50) = NULL, @Tarif nvarchar(50) = NULL,
+    @WilayahAsal nvarchar(100) = NULL, @Id nvarchar(50) = NULL, @IdKategori int = NULL
+AS
+IF @IdWilayah IS NULL
+    UPDATE SC_TransPembelian SET Selesai = 1, LastUpdate = GETDATE() WHERE IdTrans = @NoInventarisasiAset
+ELSE IF @IdKategori IS NULL
+    INSERT INTO SC_TransPembelian (NoInventarisasiAset, IdWilayah, TanggalPenerimaan, IdLokasi, TanggalPembayaran,
+        NamaPerusahaan, PPH, Tarif, WilayahAsal, LastUpdate)
+    VALUES (@NoInventarisasiAset, @IdWilayah, @TanggalPenerimaan, @IdLokasi, @TanggalPembayaran, @NamaPerusahaan, @PPH,
+        @Tarif, @WilayahAsal, GETDATE())
+ELSE
+    UPDATE SC_TransPembelian SET NoInventarisasiAset = @NoInventarisasiAset, IdWilayah = @IdWilayah,
+        TanggalPenerimaan = @TanggalPenerimaan, IdLokasi = @IdLokasi, TanggalPembayaran = @TanggalPembayaran,
+        NamaPerusahaan = @NamaPerusahaan, PPH = @PPH, Tarif = @Tarif, WilayahAsal = @WilayahAsal, LastUpdate = GETDATE()
+    WHERE IdTrans = @IdKategori
+GO

@@ -5,7 +5,7 @@ Imports DevExpress.XtraPrintingLinks
 ''' A form for browsing, adding, editing and removing records through stored procedures. State is
 ''' kept in PilihanSimpan and in the hidden labels LabelId and LabelAction.
 ''' </summary>
-Public Class ReportForm
+Public Class AssetPurchaseForm
     Dim ds As New DataSet
     Dim clsDB As New DataAccess
     Dim sqlQuery As String
@@ -152,7 +152,7 @@ Public Class ReportForm
             LabelId.Text = ViewResults.GetFocusedRowCellValue("IdWilayah")
             LookupRecord.EditValue = ViewResults.GetFocusedRowCellValue("Id")
             ComboCategory.Text = ViewResults.GetFocusedRowCellValue("WilayahAsal")
-            PickerEntryDate.Text = ViewResults.GetFocusedRowCellValue("TanggalPenerimaan")
+            PickerEntryDate.Value = ViewResults.GetFocusedRowCellValue("TanggalPenerimaan")
             ComboStatus.Text = ViewResults.GetFocusedRowCellValue("LokasiAsal")
             ' A null payment date leaves the picker unchecked, so a later save sends DBNull. The
             ' picker's old Value stays as it was.
@@ -266,7 +266,7 @@ Public Class ReportForm
 
     Public Sub DeleteRecord()
 
-        sqlQuery = "SC_UPDATE_TRANS_PEMBELIAN '" & CStr(Val(LabelId.Text))
+        sqlQuery = "SC_UPDATE_TRANS_PEMBELIAN '" & CStr(Val(LabelId.Text)) & "'"
         clsDB.ExecSQL(sqlQuery)
 
     End Sub
@@ -562,7 +562,7 @@ Public Class ReportForm
         ' Validating runs only when focus leaves ComboCategory, so LabelAction follows the
         ' category only after the user has tabbed or clicked away. Save then reads that hidden
         ' label to pick the follow-up action.
-        sqlQuery = "sc_get_id_lokasi'" & ComboCategory.SelectedValue
+        sqlQuery = "sc_get_id_lokasi '" & ComboCategory.SelectedValue & "'"
         LabelAction.Text = clsDB.getDLookup(sqlQuery)
 
     End Sub

@@ -1,5 +1,5 @@
 <Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()> _
-Partial Class ReportForm
+Partial Class AssetPurchaseForm
     Inherits System.Windows.Forms.Form
 
 #Region "Windows Form Designer generated code "
@@ -17,7 +17,7 @@ Partial Class ReportForm
 
     <System.Diagnostics.DebuggerStepThrough()> Private Sub InitializeComponent()
         Me.components = New System.ComponentModel.Container()
-        Dim resources As System.ComponentModel.ComponentResourceManager = New System.ComponentModel.ComponentResourceManager(GetType(ReportForm))
+        Dim resources As System.ComponentModel.ComponentResourceManager = New System.ComponentModel.ComponentResourceManager(GetType(AssetPurchaseForm))
         Me.LabelLookup = New System.Windows.Forms.Label()
         Me.LabelId = New System.Windows.Forms.Label()
         Me.LabelCategory = New System.Windows.Forms.Label()

@@ -156,4 +156,47 @@ Public Class GroupFTests
         Assert.Equal(1, screen._recordsView.RowCount)
         screen.Close()
     End Sub
+
+    <Fact>
+    Public Sub AssetPurchaseForm_AddsAReceiptAndEndsThePaymentOfAnother()
+        Exec("DELETE FROM SC_Wilayah")
+        Exec("DELETE FROM SC_TransPembelian")
+        Exec("INSERT INTO SC_Wilayah (Id, NamaWilayah, IdLokasi) VALUES (1, N'Jambi', N'L01')")
+        Exec("INSERT INTO SC_Wilayah (Id, NamaWilayah, IdLokasi) VALUES (2, N'Medan', N'L02')")
+        Exec("INSERT INTO SC_TransPembelian (NoInventarisasiAset, IdWilayah, IdLokasi, TanggalPenerimaan, NoBukti, NamaPerusahaan, Tarif, PPH) VALUES (10, N'Jambi', N'', @p0, N'BK-1', N'PT Lama', N'900', N'')", #2/1/2024#)
+        Grant("ADD")
+        Dim screen = Open(New AssetPurchaseForm)
+        Assert.Equal(1, screen.ViewResults.RowCount)
+
+        screen.ButtonAdd.PerformClick()
+        screen.LookupRecord.EditValue = 11
+        screen.ComboCategory.Focus()
+        screen.ComboCategory.SelectedIndex = 1
+        ' Leaving the region box reads its location code.
+        screen.TextDescription.Focus()
+        Application.DoEvents()
+        Assert.Equal("L02", screen.LabelAction.Text)
+        screen.PickerEntryDate.Value = #3/4/2024#
+        screen.TextDescription.Text = "PT Maju"
+        screen.TextAmount.Text = "1500"
+        screen.TextReference.Text = "BK-7"
+        screen.ButtonSave.PerformClick()
+
+        Dim saved = Query("SELECT IdWilayah, NoBukti, Tarif, NamaPerusahaan, TanggalPembayaran FROM SC_TransPembelian WHERE NoInventarisasiAset = 11")
+        Assert.Equal(1, saved.Rows.Count)
+        Assert.Equal("Medan", saved.Rows(0)("IdWilayah"))
+        Assert.Equal("BK-7", saved.Rows(0)("NoBukti"))
+        Assert.Equal("1500", saved.Rows(0)("Tarif"))
+        Assert.True(IsDBNull(saved.Rows(0)("TanggalPembayaran")))
+        Assert.Equal(2, screen.ViewResults.RowCount)
+
+        ' The older receipt, picked and marked paid, leaves the list.
+        screen.ViewResults.FocusedRowHandle = 0
+        ClickOn(screen.GridResults)
+        Answering(DialogResult.Yes, Sub() screen.ButtonDelete.PerformClick())
+        Assert.True(CBool(Query("SELECT Selesai FROM SC_TransPembelian WHERE NoInventarisasiAset = 10").Rows(0)(0)))
+        Assert.Equal(1, screen.ViewResults.RowCount)
+        Assert.Equal("BK-7", screen.ViewResults.GetRowCellValue(0, "NoBukti"))
+        screen.Close()
+    End Sub
 End Class
