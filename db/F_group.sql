@@ -224,3 +224,71 @@ ELSE
         NamaPerusahaan = @NamaPerusahaan, PPH = @PPH, Tarif = @Tarif, WilayahAsal = @WilayahAsal, LastUpdate = GETDATE()
     WHERE IdTrans = @IdKategori
 GO
+
+-- RecordForm2: the branches (au_CB, with their names in at_CB) of each company (CB, the screen's
+-- AppSettings.bvzq, which it sends as @UpdTglJam), and the loadings (AT_Muat) that use them.
+CREATE TABLE au_CB (
+    ID int IDENTITY(1, 1) NOT NULL PRIMARY KEY,
+    Urut int NULL, Kode nvarchar(20) NULL, Nama nvarchar(100) NULL, Biaya int NULL, CB nvarchar(20) NULL, Parent nvarchar(100) NULL,
+    NoAkun nvarchar(50) NULL, NmAkun nvarchar(100) NULL, Tambahan nvarchar(50) NULL, Type nvarchar(50) NULL,
+    KodeKanPerwakilan nvarchar(50) NULL, KodeKanConsigneer nvarchar(50) NULL, NoTelp nvarchar(50) NULL, Fax nvarchar(50) NULL,
+    NoHP nvarchar(50) NULL, NmPIC nvarchar(100) NULL, NoHpPIC nvarchar(50) NULL, KategoriAgen nvarchar(50) NULL,
+    KodeTugu nvarchar(50) NULL, HargaTugu float NULL, KodeKabupaten nvarchar(50) NULL, KodeKecamatan nvarchar(50) NULL,
+    KodePos nvarchar(20) NULL, SaldoModalPending float NULL, SaldoModalExpedisiPending float NULL, JarakTempuh float NULL,
+    FromSeq int NULL, ToSeq int NULL, NoPI nvarchar(50) NULL, NoPO nvarchar(50) NULL, PI_Administrasi datetime NULL,
+    PI_Meterai datetime NULL, PO_Administrasi nvarchar(100) NULL, PO_Meterai nvarchar(50) NULL, FlagKirimToTMS bit NULL,
+    TglFlagKirimToTMS datetime NULL, FeeRealisasiKm nvarchar(50) NULL, CashBack nvarchar(50) NULL, FeeMuat nvarchar(50) NULL,
+    EntryStatus bit NULL
+)
+GO
+CREATE TABLE at_CB (ID int NOT NULL PRIMARY KEY, Nama nvarchar(100) NULL)
+GO
+CREATE TABLE AT_Muat (ID int IDENTITY(1, 1) NOT NULL PRIMARY KEY, CabangID int NULL, CabangTujuanID int NULL)
+GO
+
+CREATE PROCEDURE LP_CabangMuatViewAll @CB nvarchar(20)
+AS
+SELECT * FROM au_CB WHERE CB = @CB ORDER BY Kode
+GO
+
+-- The next number of the company's branch codes.
+CREATE PROCEDURE ATUDGetAutoCode @Field nvarchar(50), @Table nvarchar(50), @CB nvarchar(20)
+AS
+SELECT ISNULL(MAX(Urut), 0) + 1 FROM au_CB WHERE CB = @CB
+GO
+
+CREATE PROCEDURE AT_Add @id int, @Kode nvarchar(20), @Nama nvarchar(100), @Biaya int, @CB nvarchar(20), @NoAkun nvarchar(50),
+    @NmAkun nvarchar(100), @Tambahan nvarchar(50), @Type nvarchar(50), @KodeKanPerwakilan nvarchar(50),
+    @KodeKanConsigneer nvarchar(50), @NoTelp nvarchar(50), @Fax nvarchar(50), @NoHP nvarchar(50), @PI_Administrasi datetime,
+    @PI_Meterai datetime, @PO_Administrasi nvarchar(100), @PO_Meterai nvarchar(50), @NoAkunHutang nvarchar(50),
+    @NoAkunTitipan nvarchar(50), @NoAkunModalPending nvarchar(50), @NoAkunKomisiPelangganPrepaid nvarchar(50),
+    @NoAkunKomisi nvarchar(50), @NoAkunTaxKomisi nvarchar(50), @NoAkunHutangKeAgen nvarchar(50), @NoAkunHutangToko nvarchar(50),
+    @NoAkunTitipanPremi nvarchar(50), @NoAkunHutangPremi nvarchar(50), @NoAkunModalExpedisi nvarchar(50),
+    @FeeRealisasiKm nvarchar(50), @CashBack nvarchar(50), @FeeMuat nvarchar(50), @FeeMuatCashback nvarchar(50),
+    @EntryTglJam int, @UpdTglJam int, @EntryStatus bit
+AS
+INSERT INTO au_CB (Urut, Kode, Nama, Biaya, CB, Parent, NoAkun, NmAkun, Tambahan, Type, KodeKanPerwakilan, KodeKanConsigneer,
+    NoTelp, Fax, NoHP, PI_Administrasi, PI_Meterai, PO_Administrasi, PO_Meterai, FeeRealisasiKm, CashBack, FeeMuat, EntryStatus)
+VALUES (@id, @Kode, @Nama, @Biaya, @UpdTglJam, @PO_Administrasi, @NoAkun, @NmAkun, @Tambahan, @Type, @KodeKanPerwakilan,
+    @KodeKanConsigneer, @NoTelp, @Fax, @NoHP, @PI_Administrasi, @PI_Meterai, @PO_Administrasi, @PO_Meterai, @FeeRealisasiKm,
+    @CashBack, @FeeMuat, @EntryStatus)
+INSERT INTO at_CB (ID, Nama) VALUES (SCOPE_IDENTITY(), @Nama)
+GO
+
+CREATE PROCEDURE AT_Edit @Kode nvarchar(20), @Nama nvarchar(100), @Biaya int, @CB nvarchar(20), @NoAkun nvarchar(50),
+    @NmAkun nvarchar(100), @Tambahan nvarchar(50), @Type nvarchar(50), @KodeKanPerwakilan nvarchar(50),
+    @KodeKanConsigneer nvarchar(50), @NoTelp nvarchar(50), @Fax nvarchar(50), @NoHP nvarchar(50), @PI_Administrasi datetime,
+    @PI_Meterai datetime, @PO_Administrasi nvarchar(100), @PO_Meterai nvarchar(50), @NoAkunHutang nvarchar(50),
+    @NoAkunTitipan nvarchar(50), @NoAkunModalPending nvarchar(50), @NoAkunKomisiPelangganPrepaid nvarchar(50),
+    @NoAkunKomisi nvarchar(50), @NoAkunTaxKomisi nvarchar(50), @NoAkunHutangKeAgen nvarchar(50), @NoAkunHutangToko nvarchar(50),
+    @NoAkunTitipanPremi nvarchar(50), @NoAkunHutangPremi nvarchar(50), @NoAkunModalExpedisi nvarchar(50),
+    @FeeRealisasiKm nvarchar(50), @CashBack nvarchar(50), @FeeMuat nvarchar(50), @FeeMuatCashback nvarchar(50),
+    @EntryTglJam int, @UpdTglJam int, @EntryStatus bit, @ID int
+AS
+UPDATE au_CB SET Kode = @Kode, Nama = @Nama, Biaya = @Biaya, Parent = @PO_Administrasi, NoAkun = @NoAkun, NmAkun = @NmAkun,
+    Tambahan = @Tambahan, Type = @Type, KodeKanPerwakilan = @KodeKanPerwakilan, KodeKanConsigneer = @KodeKanConsigneer,
+    NoTelp = @NoTelp, Fax = @Fax, NoHP = @NoHP, PI_Administrasi = @PI_Administrasi, PI_Meterai = @PI_Meterai,
+    PO_Administrasi = @PO_Administrasi, PO_Meterai = @PO_Meterai, FeeRealisasiKm = @FeeRealisasiKm, CashBack = @CashBack,
+    FeeMuat = @FeeMuat, EntryStatus = @EntryStatus
+WHERE ID = @ID
+GO

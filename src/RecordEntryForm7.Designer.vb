@@ -1214,7 +1214,7 @@ Partial Class RecordEntryForm7
         AddHandler Me.CountryBox.KeyPress, AddressOf Me.TextBox_KeyPress
         AddHandler Me.CountryBox.Enter, AddressOf Me.ControlLib_GotFocus
         AddHandler Me.CountryBox.Leave, AddressOf Me.ControlLib_LostFocus
-        AddHandler Me.ToolStripMenuItem1.Click, AddressOf Me.ToolStripMenuItem1_Click
+        AddHandler Me.ToolStripMenuItem1.Click, AddressOf Me.SimpleButton7_Click
         AddHandler Me.ToolStripMenuItem2.Click, AddressOf Me.ToolStripMenuItem2_Click
         AddHandler Me.OpenFileDialog1.FileOk, AddressOf Me.OpenFileDialog1_FileOk
         AddHandler Me.ComboBox2.KeyPress, AddressOf Me.Combo_KeyPress

@@ -61,7 +61,7 @@ Public Class RecordEntryForm7
         Dim where As String = ""
 
         If AppSettings.bwie = "Simpan" Then
-            where = where + " AND (TM0027.Aktif_TM0027 = " + CStr(AppSettings.bvzq)
+            where = where + " AND (TM0027.Aktif_TM0027 = " + CStr(AppSettings.bvzq) + ")"
         End If
 
         ds.Clear()
@@ -971,7 +971,7 @@ Public Class RecordEntryForm7
         Dim deltiga As Integer = 0
         Dim deltiga2 As Integer = 0
 
-        For baris = 1 To dsImport.Tables(0).Rows.Count - 1
+        For baris = 0 To dsImport.Tables(0).Rows.Count - 1
             For kolom = 0 To dsImport.Tables(0).Columns.Count - 1
                 If IsDBNull(dsImport.Tables(0).Rows(baris).Item(kolom)) Then
                     dsImport.Tables(0).Rows(baris).Item(kolom) = ""

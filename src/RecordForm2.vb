@@ -139,7 +139,6 @@ Public Class RecordForm2
 
     Sub SaveEdit()
         conn.byof("AT_Edit", CommandKind.StoredProcedure)
-        conn.byoh("@id", SqlDataType.int, Val(Label4.Text), ParamDirection.Input, True)
         conn.byoh("@Kode", SqlDataType.varchar, Trim(txtCode.Text), ParamDirection.Input, True)
         conn.byoh("@Nama", SqlDataType.varchar, Trim(txtName.Text), ParamDirection.Input, True)
         conn.byoh("@Biaya", SqlDataType.int, 12, ParamDirection.Input, True)
@@ -206,7 +205,7 @@ Public Class RecordForm2
         btnExit.Enabled = True
         _dataGrid.Enabled = True
         GroupBox1.Enabled = False
-        LookUp(LookUpEditParent, "au_CB", "Nama")
+        LookUp(LookUpEditParent, "SELECT Nama AS Name FROM au_CB", "Nama")
     End Sub
 
     Public Sub EnableEntry()

@@ -335,6 +335,7 @@ Partial Class RecordManagerForm
         AddHandler Me._addButton.Click, AddressOf Me.AddButton_Click
         AddHandler Me._exportMenuItem.Click, AddressOf Me.ExportMenuItem_Click
         AddHandler Me._printMenuItem.Click, AddressOf Me.PrintMenuItem_Click
+        AddHandler Me._searchTextBox.TextChanged, AddressOf Me.SearchTextBox_TextChanged
         Me.ResumeLayout(False)
         Me.PerformLayout()
 

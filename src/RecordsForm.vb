@@ -431,7 +431,7 @@ Public Class RecordsForm
     ''' A role at index 0 skips the first check. The ADD permission is checked for every role.
     ''' </summary>
     Private Sub cmdNew_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnAdd.Click
-        If MyServices2.Forms.SessionInfo.CurrentRole.SelectedIndex <> 0 And Not AppSettings.bwlv("DELTbJobOrderMixing") Then
+        If MyServices2.Forms.SessionInfo.CurrentRole.SelectedIndex <> 0 And Not AppSettings.bwlv("ADDTbJobOrderMixing") Then
             MsgBox("User Access Code Hasn't Been Registed", MsgBoxStyle.Information)
             Exit Sub
         End If
@@ -517,7 +517,7 @@ Public Class RecordsForm
     ''' also refused. Both checks run before the user is asked to confirm.
     ''' </summary>
     Private Sub cmdDelete_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles DeleteButton.Click
-        If MyServices2.Forms.SessionInfo.CurrentRole.SelectedIndex <> 0 And Not AppSettings.bwlv("ADDTbJobOrderMixing") Then
+        If MyServices2.Forms.SessionInfo.CurrentRole.SelectedIndex <> 0 And Not AppSettings.bwlv("DELTbJobOrderMixing") Then
             MsgBox("User Access Code Hasn't Been Registed", MsgBoxStyle.Information)
             Exit Sub
         End If
@@ -702,6 +702,7 @@ Public Class RecordsForm
     Private Sub ExportMenuItem_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles ExportMenuItem.Click
         Dim SaveDialog As New SaveFileDialog
         SaveDialog.Filter = ""
+        If SaveDialog.ShowDialog() <> DialogResult.OK Then Exit Sub
         Dim ExportOptions As New DevExpress.XtraPrinting.XlsxExportOptions
         ExportOptions.ExportMode = DevExpress.XtraPrinting.XlsxExportMode.SingleFilePageByPage
         RecordsView.ExportToXlsx(SaveDialog.FileName, ExportOptions)
@@ -850,7 +851,7 @@ Public Class RecordsForm
         MsgBox("" & CStr(InsertCount) & "" & CStr(UpdateCount), MsgBoxStyle.Information)
     End Sub
 
-    Private Sub cbbWrhsTo_Validating(ByVal sender As Object, ByVal e As System.ComponentModel.CancelEventArgs)
+    Private Sub cbbWrhsTo_Validating(ByVal sender As Object, ByVal e As System.ComponentModel.CancelEventArgs) Handles cbbWrhsTo.Validating
         UpdateKindOptions()
     End Sub
 
