@@ -118,4 +118,3 @@ Friend Class ReportDataSet
     End Sub
 
 End Class
-
