@@ -1418,7 +1418,7 @@ Partial Class RecordEntryForm8
         AddHandler Me.NoteBox.KeyPress, AddressOf Me.OnSearchKeyPress
         AddHandler Me.PrintTransactionToolStripMenuItem.Click, AddressOf Me.OnPrintSummaryClick
         AddHandler Me.CrystalReportToolStripMenuItem.Click, AddressOf Me.OnPrintDetailClick
-        AddHandler Me.StimulsoftReportToolStripMenuItem.Click, AddressOf Me.OnReportMenuClick
+        AddHandler Me.StimulsoftReportToolStripMenuItem.Click, AddressOf Me.OnPrintTotalsClick
         AddHandler Me.CategoryCombo.KeyPress, AddressOf Me.OnQuantityKeyPress
         AddHandler Me.CategoryCombo.Validating, AddressOf Me.OnComboValidated
         AddHandler Me.AccessCodeTextBox.KeyPress, AddressOf Me.OnSearchKeyPress

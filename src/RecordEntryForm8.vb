@@ -121,6 +121,11 @@ Partial Public Class RecordEntryForm8
     Friend CommentLabel As Label
     Friend FileMenuItem As ToolStripMenuItem
     Friend HelpMenuItem As ToolStripMenuItem
+    Friend HaulerLabel, ReceiverLabel, OriginInfoLabel As Label
+    Friend ReceiverTextBox, BillOfLadingTextBox, ConsigneeTextBox As TextBox
+    Friend PrintTransactionToolStripMenuItem, CrystalReportToolStripMenuItem, StimulsoftReportToolStripMenuItem As ToolStripMenuItem
+    Friend GridPanel As Panel
+    Friend ListButton As Button
 
     Public Sub New()
         ' OnFormLoad is hooked up before InitializeComponent creates any controls, so that handler
