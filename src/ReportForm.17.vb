@@ -552,4 +552,27 @@ Partial Public Class ReportForm
     Friend Shared Sub AddLoadHandler(form As System.Windows.Forms.Form, handler As EventHandler)
         AddHandler form.Load, handler
     End Sub
+
+    ' The folder the text reports are written under.
+    Private ReadOnly Property AppPath As String
+        Get
+            Return Application.StartupPath & "\"
+        End Get
+    End Property
+
+    ' The Excel export of the account list, the balance sheet, the delivery and return reports,
+    ' the statement export and the status history are not in the repository: these members keep
+    ' the callers' shape and do nothing.
+    Private Sub ExportToExcel()
+    End Sub
+    Private Sub PrintBalanceSheet()
+    End Sub
+    Private Sub ShowDeliveryReport()
+    End Sub
+    Private Sub ShowReturnReport()
+    End Sub
+    Private Sub ExportStatement()
+    End Sub
+    Private Sub OpenStatusHistory()
+    End Sub
 End Class

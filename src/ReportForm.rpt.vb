@@ -90,8 +90,8 @@ Partial Public Class ReportForm
             End Select
         Next
         Dim rpt As ReportDocument = NewReportDocument()
-        LoadReport(rpt, JoinText(LeftText(GetStartupPath(), LengthOf(GetStartupPath()) - 9), up(Of String)(3473744618UI)))
-        SetDataSource(rpt, dsResumen)
+        LoadCrystalReport(rpt, JoinText(LeftText(GetStartupPath(), LengthOf(GetStartupPath()) - 9), up(Of String)(3473744618UI)))
+        SetCrystalDataSource(rpt, dsResumen)
         Dim paramValues As ParameterValues = NewParameterValues()
         Dim Value As ParameterDiscreteValue = NewDiscreteValue()
         SetDiscreteValue(Value, AppSettings.HeaderText1)
@@ -119,7 +119,7 @@ Partial Public Class ReportForm
         AddParameterValue(paramValues, Value)
         ApplyCurrentValues(P4, paramValues)
         SetReportSource(MyServices2.Forms.ReportConfig.ReportViewer, rpt)
-        RefreshReport(MyServices2.Forms.ReportConfig.ReportViewer)
+        RefreshViewer(MyServices2.Forms.ReportConfig.ReportViewer)
         ShowForm(MyServices2.Forms.ReportConfig)
     End Sub
 
@@ -179,8 +179,8 @@ Partial Public Class ReportForm
             SetRowValue(GetDataRow(GetTableRows(GetTable(dsOtrosGtos.ReportTables, ur(Of String)(365329609UI))), rowIndex), up(Of String)(312137746UI), ObjectValue(GetRowValue(GetDataRow(GetTableRows(GetTableAt(GetTables(SourceDataSet01), 0)), rowIndex), uq(Of String)(4321693UI))))
         Next
         Dim rpt As ReportDocument = NewReportDocument()
-        LoadReport(rpt, JoinText(LeftText(GetStartupPath(), LengthOf(GetStartupPath()) - 9), up(Of String)(4117992460UI)))
-        SetDataSource(rpt, dsOtrosGtos)
+        LoadCrystalReport(rpt, JoinText(LeftText(GetStartupPath(), LengthOf(GetStartupPath()) - 9), up(Of String)(4117992460UI)))
+        SetCrystalDataSource(rpt, dsOtrosGtos)
         Dim paramValues As ParameterValues = NewParameterValues()
         Dim Value As ParameterDiscreteValue = NewDiscreteValue()
         SetDiscreteValue(Value, GetPickerValue(FromDatePicker))
@@ -196,7 +196,7 @@ Partial Public Class ReportForm
         AddParameterValue(paramValues, Value)
         ApplyCurrentValues(P2, paramValues)
         SetReportSource(MyServices2.Forms.ReportConfig.ReportViewer, rpt)
-        RefreshReport(MyServices2.Forms.ReportConfig.ReportViewer)
+        RefreshViewer(MyServices2.Forms.ReportConfig.ReportViewer)
         ShowForm(MyServices2.Forms.ReportConfig)
     End Sub
 

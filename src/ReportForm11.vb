@@ -112,12 +112,27 @@ Partial Public Class ReportForm11
     Friend CodeBox2 As System.Windows.Forms.TextBox
     Friend DatePicker As System.Windows.Forms.DateTimePicker
     Friend _dateLabel As System.Windows.Forms.Label
+    ' The controls the Designer creates and nothing declared, and those the code uses and nothing declared.
+    Friend CustomerNameBox, NumberBox, RemainingBox, OrderRefBox As System.Windows.Forms.TextBox
+    Friend DocumentDatePicker As System.Windows.Forms.DateTimePicker
+    Friend ExitButton As System.Windows.Forms.Button
+    Friend SearchTab, EntryTab As DevExpress.XtraTab.XtraTabPage
+    Friend UntilLabel As System.Windows.Forms.Label
 
     Public Sub New()
         ' AddressOf only creates a delegate here; InitializeDatePicker is not called at this
         ' point. The controls are still Nothing until InitializeComponent assigns them.
         AddLoadHandler(Me, AddressOf InitializeDatePicker)
         InitializeComponent()
+        CreateDeclaredControls(Me)
+        ' The buttons run the routines their captions name.
+        AddHandler DeleteButton.Click, AddressOf ValidateAddAccess
+        AddHandler RefreshButton.Click, AddressOf ValidateEditAccess
+        AddHandler PrintButton.Click, AddressOf ValidateAndSave
+        AddHandler SaveButton.Click, AddressOf DeleteSelected
+        AddHandler CloseButton.Click, AddressOf OnResetClick
+        AddHandler ExitButton.Click, AddressOf OnRefreshClick
+        AddHandler _applyButton.Click, AddressOf OnCloseClick
     End Sub
 
     ''' <summary>
