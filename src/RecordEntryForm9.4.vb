@@ -1,7 +1,7 @@
 Partial Public Class RecordEntryForm9
     Inherits System.Windows.Forms.Form
 
-    Dim _dataSetDetails As DataSet
+    Dim _dataSetDetails As DataSet = CreateDataSet()
 
     Friend RemarkLabel As System.Windows.Forms.Label
     Friend AmountNoteTextBox As System.Windows.Forms.TextBox

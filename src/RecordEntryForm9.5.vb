@@ -3,8 +3,8 @@ Imports System.ComponentModel
 Partial Public Class RecordEntryForm9
     Inherits Form
 
-    Private _entryData As DataSet
-    Private _historyData As DataSet
+    Private _entryData As DataSet = CreateDataSet()
+    Private _historyData As DataSet = CreateDataSet()
     Friend RemainderLabel As Label
 
     ''' <summary>

@@ -1471,7 +1471,7 @@ Partial Class RecordEntryForm9
         AddHandler Me.DetailSearchButton.Click, AddressOf OnPostClick
         AddHandler Me.DetailGrid.KeyDown, AddressOf DeleteKeyDown
         AddHandler Me.HistoryGrid.CellEndEdit, AddressOf RecalculateTotals
-        AddHandler Me.ExitButton.Click, AddressOf OnExitClick
+        AddHandler Me.ExitButton.Click, AddressOf OnRefreshClick
         Me.ResumeLayout(False)
         Me.PerformLayout()
 

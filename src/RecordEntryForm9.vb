@@ -12,6 +12,8 @@ Partial Public Class RecordEntryForm9
     ''' </summary>
     Public Sub New()
         InitializeComponent()
+        CreateDeclaredControls(Me)
+        AddHandler Load, AddressOf ConfigureDatePicker
     End Sub
 
     'Form overrides dispose to clean up the component list.
@@ -196,4 +198,12 @@ Partial Public Class RecordEntryForm9
     Friend LedgerColumn22 As System.Windows.Forms.DataGridViewTextBoxColumn
     Friend MainTabs As System.Windows.Forms.TabControl
     Friend ExitButton As System.Windows.Forms.Button
+    ' The controls the Designer creates and nothing declared.
+    Friend SummaryGroup As System.Windows.Forms.GroupBox
+    Friend RefreshButton, CancelEntryButton As System.Windows.Forms.Button
+    Friend SupplierTextBox, ShortCodeTextBox, DiscountTextBox As System.Windows.Forms.TextBox
+    Friend KindCombo As System.Windows.Forms.ComboBox
+    Friend TransactionDatePicker As System.Windows.Forms.DateTimePicker
+    Friend ActiveLabel, StateLabel, AmountCaptionLabel, TransactionDateLabel, SupplierLabel, SupplierCodeLabel As System.Windows.Forms.Label
+    Friend SupplierCaptionLabel, SubtotalLabel, SeparatorLabel, IdCodeLabel, DateCaptionLabel As System.Windows.Forms.Label
 End Class
