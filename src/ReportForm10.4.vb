@@ -1,8 +1,8 @@
 Partial Public Class ReportForm10
     Inherits System.Windows.Forms.Form
 
-    Private _filterDataSet As DataSet
-    Private _detailData As DataSet
+    Private _filterDataSet As DataSet = CreateDataSet()
+    Private _detailData As DataSet = CreateDataSet()
 
     Public Sub PrintDetailReport()
         ' 70 is above the 69-line limit, so the first row starts a page. After each

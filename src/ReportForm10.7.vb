@@ -1,7 +1,7 @@
 Partial Public Class ReportForm10
     Inherits System.Windows.Forms.Form
 
-    Private _cacheDataSet As DataSet
+    Private _cacheDataSet As DataSet = CreateDataSet()
 
     Friend SearchBox As System.Windows.Forms.TextBox
     Friend SelectAllCheck As System.Windows.Forms.CheckBox

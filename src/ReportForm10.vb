@@ -4,7 +4,7 @@ Partial Public Class ReportForm10
     ''' <summary>
     ''' Used by every method here that runs a query; it must be set before any of them is called.
     ''' </summary>
-    Private _dataAccess As DataAccess3
+    Private _dataAccess As DataAccess3 = New DataAccess3
     ''' <summary>
     ''' Shared by BindComboData, FillComboValues and UpdateFieldVisibility, so each call overwrites
     ''' the text the previous one used.
@@ -24,6 +24,25 @@ Partial Public Class ReportForm10
     Friend FirstLabel As System.Windows.Forms.Label
     Friend SecondTextBox As System.Windows.Forms.TextBox
     Friend SecondLabel As System.Windows.Forms.Label
+    ' The controls the Designer creates and nothing declared.
+    Friend _summaryGrid As System.Windows.Forms.DataGridView
+    Friend _searchButton, _exportButton, _clearButton As System.Windows.Forms.Button
+    Friend _typeLabel, _toLabel, _statusLabel, _searchLabel, _fromLabel As System.Windows.Forms.Label
+    Friend _optionCombo As System.Windows.Forms.ComboBox
+    Friend _archiveSelectColumn, _archiveFlagColumn As System.Windows.Forms.DataGridViewCheckBoxColumn
+    Friend _resultsIdColumn, _resultsNameColumn, _archiveCodeColumn, _archiveTitleColumn, _archiveDateColumn, _archiveOwnerColumn As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend _summaryColumn1, _summaryColumn2, _summaryColumn3, _summaryColumn4, _summaryColumn5, _summaryColumn6, _summaryColumn7, _summaryColumn8 As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend _summaryColumn9, _summaryColumn10, _summaryColumn11, _summaryColumn12, _summaryColumn13, _summaryColumn14, _summaryColumn15, _summaryColumn16 As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend _summaryColumn17, _summaryColumn18, _summaryColumn19, _summaryColumn20, _summaryColumn21, _summaryColumn22, _summaryColumn23, _summaryColumn24 As System.Windows.Forms.DataGridViewTextBoxColumn
+    Private _exportDataSet As DataSet = CreateDataSet(), _lookupDataSet As DataSet = CreateDataSet()
+    ' The number formats of the printed statements.
+    Private sDFormat As String = "0.00", sDFormatx As String = "0.00", sDFormatxx As String = "0.00"
+
+    Public Sub New()
+        InitializeComponent()
+        CreateDeclaredControls(Me)
+        AddHandler Load, AddressOf OnFormLoad
+    End Sub
 
     ''' <summary>
     ''' Rebuilds the list of report types from scratch. Clearing first keeps repeat calls from
