@@ -66,19 +66,46 @@ Public Class GroupFTests
 
         grid.Rows(0).Cells("LimitTo").Value = "25"
         Dim added = grid.Rows.Add()
-        grid.Rows(added).Cells("PosLevelNameLocal").Value = "Alpha's"
+        ' A name typed into the grid is kept in capitals.
+        grid.CurrentCell = grid.Rows(added).Cells("PosLevelNameLocal")
+        grid.BeginEdit(True)
+        grid.EditingControl.Text = "Alpha's"
+        grid.EndEdit()
         grid.Rows(added).Cells("LimitFrom").Value = "1"
         grid.Rows(added).Cells("LimitTo").Value = "9"
         Answering(DialogResult.OK, Sub() screen.btnDelete.PerformClick())
 
         Dim saved = Query("SELECT PosLevelNameLocal, LimitFrom, LimitTo FROM tblPosLevel ORDER BY PosLevelNameLocal")
-        Assert.Equal({"Alpha's", "BETA"}, saved.Rows.Cast(Of DataRow)().Select(Function(r) CStr(r(0))).ToArray())
+        Assert.Equal({"ALPHA'S", "BETA"}, saved.Rows.Cast(Of DataRow)().Select(Function(r) CStr(r(0))).ToArray())
         Assert.Equal(9D, CDec(saved.Rows(0)("LimitTo")))
         Assert.Equal(25D, CDec(saved.Rows(1)("LimitTo")))
         ' The grid is read back from the database, in name order, with the new level's key.
         Assert.Equal(3, grid.Rows.Count)
-        Assert.Equal("Alpha's", grid.Rows(0).Cells("PosLevelNameLocal").Value)
+        Assert.Equal("ALPHA'S", grid.Rows(0).Cells("PosLevelNameLocal").Value)
         Assert.NotEqual(0, CInt(grid.Rows(0).Cells("PosLevelID").Value))
+        screen.Close()
+    End Sub
+
+    <Fact>
+    Public Sub RecordsForm2_DeletesTheLevelPickedWithTheDeleteKey()
+        Exec("DELETE FROM tblPosLevel")
+        Exec("INSERT INTO tblPosLevel (PosLevelNameLocal, LimitFrom, LimitTo) VALUES (N'A', 1, 2)")
+        Exec("INSERT INTO tblPosLevel (PosLevelNameLocal, LimitFrom, LimitTo) VALUES (N'B', 3, 4)")
+        Dim screen = Open(New RecordsForm2)
+        Dim grid = screen.dgvPositionLevels
+        grid.CurrentCell = grid.Rows(1).Cells("PosLevelNameLocal")
+        Dim pressDelete = Sub() GetType(DataGridView).GetMethod("OnKeyDown", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).Invoke(grid, {New KeyEventArgs(Keys.Delete)})
+        Answering(DialogResult.Yes, pressDelete)
+        Assert.Equal({"A"}, Query("SELECT PosLevelNameLocal FROM tblPosLevel").Rows.Cast(Of DataRow)().Select(Function(r) CStr(r(0))).ToArray())
+
+        ' A level not saved yet leaves only the grid.
+        Dim added = grid.Rows.Add()
+        grid.Rows(added).Cells("PosLevelNameLocal").Value = "C"
+        Dim before = grid.Rows.Count
+        grid.CurrentCell = grid.Rows(added).Cells("PosLevelNameLocal")
+        Answering(DialogResult.Yes, pressDelete)
+        Assert.Equal(1, Query("SELECT PosLevelID FROM tblPosLevel").Rows.Count)
+        Assert.False(grid.Rows.Cast(Of DataGridViewRow)().Any(Function(r) CStr(r.Cells("PosLevelNameLocal").Value) = "C"))
         screen.Close()
     End Sub
 
