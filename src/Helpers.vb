@@ -2217,10 +2217,6 @@ Partial Friend Module Helpers
         cell.Value = value
     End Sub
 
-    Public Function ParseDouble(value As Object) As Double
-        Return Conversions.ToDouble(value)
-    End Function
-
     Public Function IsChecked(box As CheckBox) As Boolean
         Return box.Checked
     End Function
