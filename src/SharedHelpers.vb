@@ -659,6 +659,10 @@ Partial Friend Module Helpers
         Return MainForm.ShowMessage(text, caption)
     End Function
 
+    Public Function ShowMessage(text As String, caption As String, buttons As MessageBoxButtons, icon As MessageBoxIcon, defaultButton As MessageBoxDefaultButton) As System.Windows.Forms.DialogResult
+        Return DataEntryForm5.ShowMessage(text, caption, buttons, icon, defaultButton)
+    End Function
+
     Public Function ShowMessageBox(prompt As Object, style As MsgBoxStyle, title As Object) As MsgBoxResult
         Return MainForm.ShowMessageBox(prompt, style, title)
     End Function
