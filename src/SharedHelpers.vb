@@ -773,4 +773,12 @@ Partial Friend Module Helpers
         Return Interaction.MsgBox(prompt, buttons, title)
     End Function
 
+    Public Sub SetDiscreteParameterValue(parameter As CrystalDecisions.Shared.ParameterDiscreteValue, value As Object)
+        MainForm.SetDiscreteParameterValue(parameter, value)
+    End Sub
+
+    Public Function GetParameterFieldDefinitions(definition As CrystalDecisions.CrystalReports.Engine.DataDefinition) As CrystalDecisions.CrystalReports.Engine.ParameterFieldDefinitions
+        Return MainForm.GetParameterFieldDefinitions(definition)
+    End Function
+
 End Module
