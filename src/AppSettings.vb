@@ -196,7 +196,7 @@ Public NotInheritable Class AppSettings
     Public Shared VoucherFormat As String = "0"
     Public Shared Add, AddOnOpen, br4brwise, buttonEvent, bwam, bwaq, bwld, com, IsAdd, IsAddingNew, IsCopy As Boolean
     Public Shared IsDeleteMode, IsEditing, IsEditMode, IsEntryMode, IsFormOpen, IsLookupActive, IsLookupMode As Boolean
-    Public Shared IsNewEntry, IsNewRecord, IsPicking, IsPickMode, IsPopupSearch, IsQuickAdd, ListingFlag, LookupMode As Boolean
+    Public Shared IsNewEntry, IsNewRecord, IsPicking, IsPickMode, IsPopupSearch, IsQuickAdd, ListingFlag As Boolean
     Public Shared MasterOpenedFromForm, MultiHelpFlag, newb, OpenedFromLookup, OpenedFromReport, OpenForNew As Boolean
     Public Shared OpenInAddMode, OpenInNewMode As Boolean
     Public Shared AdjustmentCode, AdjustmentType, AmountOne, AmountTwo, bwkd, bwke, CoefficientLongBubble As Integer
@@ -305,7 +305,7 @@ Public NotInheritable Class AppSettings
     Public Shared LockCustomer, LockGroup, LogoPath, LookupCaller, LookupCode1, LookupCode2, LookupCode3 As String
     Public Shared LookupCode4, LookupFilter, LookupInitialChar, LookupKey, LookupKeyColumn, LookupOperation As String
     Public Shared LookupProcedure, LookupQuery, LookupResult, LookupSeed, LookupSource, lookupSql, LookupTable As String
-    Public Shared LookupText, LookupTextColumn, MA_DVCS, Ma_Nhanh, MasterOrigin, MasterTable As String
+    Public Shared LookupMode, LookupText, LookupTextColumn, MA_DVCS, Ma_Nhanh, MasterOrigin, MasterTable As String
     Public Shared MaxQuantity, MenuCode, MillAdd, MobileNumberLength, Mode, modul, ModuleID As String
     Public Shared MultiHelpValue, NameCasing, NameCheckMode, NameFilter, NameMode, NAMLV, NavigationMode As String
     Public Shared NavigationTarget, NegativePaymentAccount, NewCustomerType, NewEntry, neworedit, NewRecordFlag As String
@@ -926,6 +926,7 @@ Public NotInheritable Class AppSettings
         MinimumDate = PeriodStart : MaximumDate = PeriodEnd
         StartAppDate = PeriodStart : EndAppDate = PeriodEnd : RangeEndDate = PeriodEnd
         ReportDate = PeriodEnd : InitYear = PeriodStart
+        bvyz = PeriodStart : bvza = PeriodEnd
     End Sub
 
     ''' <summary>
