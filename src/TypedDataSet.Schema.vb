@@ -197,6 +197,7 @@ Partial Public Class TypedDataSet
         MyBase.Tables.Add(NewTable("DiscountCreditAmount", "Date", "No", "Particulars", "Type", "Remarks", "Debit"))
         MyBase.Tables.Add(NewTable("Jual", "id_jual", "no_ref", "qty", "tgl_jual", "kode_cabang", "id_cus", "nama_surat", "nama_cus", "status_ppn", "piutang", "status_harga", "harga_jual", "sisa_qty", "from", "user", "rute", "keterangan"))
         MyBase.Tables.Add(NewTable("Calculation", "Col01", "Col02", "Col03", "Col04", "Col05", "Col06", "veh_no", "Col08", "Col09", "Col10", "Col11", "Col12", "Col13", "Col14", "Col15", "Col16", "Col17", "Col18", "Col19", "Col20", "Col21"))
+        MyBase.Tables.Add(NewTable("DataTable1", "nopo", "tp", "tgla", "shw", "nmc", "nopl", "tglb", "nomb", "jmli", "bsk", "upjo", "uppa", "upjoid", "uppaid"))
         MyBase.Tables.Add(NewTable("Stage_Bill_Wise_Outstanding_Details", "sno", "Company_Code", "Customer_Code", "Customer_Name", "NO_TRIPS", "Amount", "SGST", "CGST", "IGST_AMOUNT", "Service_Tax_Amount", "Interest", "Bank_Id", "Conunt_No"))
     End Sub
 
