@@ -1891,6 +1891,7 @@ Partial Public Class DataEntryForm8
         AddHandler Me.ItemGridView.DoubleClick, AddressOf Me.OnMainGridDoubleClick
         AddHandler Me.ItemGridView.KeyDown, AddressOf Me.OnMainGridKeyDown
         AddHandler Me.ItemGridView.KeyUp, AddressOf Me.OnMainGridKeyUp
+        AddHandler Me.ItemGridView.FocusedRowChanged, AddressOf Me.OnMainGridFocusedRowChanged
         AddHandler Me._detailGridView.KeyDown, AddressOf Me.OnDetailGridKeyDown
         AddHandler Me._detailGridView.CellValueChanged, AddressOf Me.RecalculateGridTotals
         Me.ResumeLayout(False)

@@ -630,10 +630,12 @@ Namespace DevExpress.XtraGrid.Views.Base
         Public Event CellValueChanged As CellValueChangedEventHandler
         Public Event CellValueChanging As CellValueChangedEventHandler
         Public Event ShownEditor As EventHandler
+        Public Event FocusedRowChanged As EventHandler
 
         Public Sub New()
             Columns.View = Me
             AddHandler Rows.ListChanged, Sub(s, e) RefreshFooter()
+            AddHandler Rows.PositionChanged, Sub(s, e) RaiseEvent FocusedRowChanged(Me, EventArgs.Empty)
         End Sub
 
         Friend Overrides Sub SetDataSource(source As Object, Optional member As String = "")
