@@ -126,7 +126,7 @@ Partial Public Class EntryForm3
     Public Sub LoadRecords(ByVal code As String)
         _mainDataSet.Clear()
         If AppSettings.FilterMode = "" Then
-            _commandText = "SP_HopDongDauThau_GIKV_Select " & SqlText(code) & "" & CObj(My.Forms.ListingForm.SessionInfo).Value.Date.ToString("dd/MM/yyyy")
+            _commandText = "SP_HopDongDauThau_GIKV_Select " & SqlText(code) & "" & My.Forms.ListingForm.bqzc.Value.Date.ToString("dd/MM/yyyy")
             AppSettings.FilterValue = ""
         Else
             Dim filter As String = ""
