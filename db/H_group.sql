@@ -251,8 +251,9 @@ CREATE TABLE T_Code_Master (
     Code_Name nvarchar(200)
 )
 GO
+-- The name comes first: a lookup dialog hands back the first column of the row picked.
 CREATE VIEW V_Lookup AS
-SELECT Code_Type AS Lookup_Type, Code_Name FROM T_Code_Master
+SELECT Code_Name, Code_Type AS Lookup_Type FROM T_Code_Master
 GO
 CREATE SCHEMA MD
 GO

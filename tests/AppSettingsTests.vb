@@ -76,4 +76,37 @@ Public Class AppSettingsRightsTests
         Assert.False(AppSettings.CanDelete("CustomerForm"))
         Assert.False(AppSettings.CanAdd("OtherForm"))
     End Sub
+
+    ' The store screen's New asks for the menu right, which user 7 lacks, from every role but the
+    ' first (the unrestricted one), and then for the add right, which user 7 holds.
+    <Fact>
+    Public Sub TheFirstRoleSkipsTheMenuRightThatTheOthersNeed()
+        Using connection As New SqlClient.SqlConnection(_db.ConnectionString)
+            connection.Open()
+            Call New SqlClient.SqlCommand("INSERT INTO UserRights (UserId, RightCode, CanOpen, CanAdd, CanEdit, CanDelete) VALUES ('7', 'MsStore', 0, 1, 0, 0); INSERT INTO MsCity (Name, ModuleID) VALUES ('Bogor', 1)", connection).ExecuteNonQuery()
+        End Using
+        AppSettings.ModuleID = "1"
+        Dim role = MyServices2.Forms.SessionInfo.CurrentRole
+        role.Items.Clear()
+        role.Items.AddRange({"HO", "Branch"})
+        Dim addModes As New List(Of Boolean)
+        For Each index In {0, 1}
+            role.SelectedIndex = index
+            Using f As New CodeMaintenanceForm2
+                f.Show()
+                Dim t As New Timer With {.Interval = 100}
+                AddHandler t.Tick, Sub()
+                                       For Each box In Application.OpenForms.Cast(Of Form)().Where(Function(x) x.GetType().Name = "MessageBoxForm").ToList()
+                                           box.DialogResult = DialogResult.OK
+                                       Next
+                                   End Sub
+                t.Start()
+                f._newButton.PerformClick()
+                t.Stop()
+                addModes.Add(f._saveButton.Enabled)
+            End Using
+        Next
+        role.Items.Clear()
+        Assert.Equal({True, False}, addModes)
+    End Sub
 End Class

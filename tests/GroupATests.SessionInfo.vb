@@ -155,4 +155,30 @@ Partial Public Class GroupATests
             Assert.Equal(1, Query("SELECT * FROM LookupData WHERE Code = 'CHILLED' AND Category = 'POPUP' AND CompanyID = 1").Rows.Count)
         End Using
     End Sub
+
+    <Fact>
+    Public Sub CustomerFormExportsItsListToTheFileTheUserNames()
+        Dim file = IO.Path.Combine(IO.Path.GetTempPath(), "fishermen" & Guid.NewGuid().ToString("N"))
+        Using f = OpenCustomerForm()
+            AddFisherman(f, "FW-6", "C-600")
+            ' The user types the name in the save dialog and saves.
+            Dim t As New Timer With {.Interval = 100}
+            AddHandler t.Tick, Sub()
+                                   For Each dialog In Application.OpenForms.Cast(Of Form)().Where(Function(x) x.Modal).ToList()
+                                       t.Stop()
+                                       dialog.Controls.OfType(Of ComboBox)().First(Function(c) c.DropDownStyle = ComboBoxStyle.DropDown).Text = file
+                                       dialog.Controls.OfType(Of Button)().First(Function(b) b.Text = "Save").PerformClick()
+                                   Next
+                               End Sub
+            t.Start()
+            f.ExportMenuItem.PerformClick()
+        End Using
+        Using stream = IO.File.OpenRead(file & ".xls")
+            Dim sheet = New NPOI.HSSF.UserModel.HSSFWorkbook(stream).GetSheetAt(0)
+            Dim cells = Enumerable.Range(1, sheet.LastRowNum).SelectMany(Function(r) sheet.GetRow(r).Cells.Select(Function(c) c.ToString())).ToList()
+            Assert.Contains("C-600", cells)
+            Assert.Contains("Ghat Road", cells)
+        End Using
+        IO.File.Delete(file & ".xls")
+    End Sub
 End Class

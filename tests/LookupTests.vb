@@ -34,6 +34,12 @@ Public Class LookupTests
         shown?.Invoke()
         box.Focus()
         Application.DoEvents()
+        PickIn(dialog, pick, Sub() dialog.ShowDialog())
+        Return screen
+    End Function
+
+    ' Runs open, which shows the dialog, and lets pick choose a row of the dialog's list.
+    Private Shared Sub PickIn(dialog As Form, pick As Action(Of DataGridView), open As Action)
         Dim failure As Exception = Nothing
         Dim timer As New Timer With {.Interval = 100}
         AddHandler timer.Tick, Sub()
@@ -46,10 +52,9 @@ Public Class LookupTests
                                    If dialog.Visible Then dialog.Close()
                                End Sub
         timer.Start()
-        dialog.ShowDialog()
+        open()
         If failure IsNot Nothing Then Throw failure
-        Return screen
-    End Function
+    End Sub
 
     Private Shared Sub PickRow(grid As DataGridView, index As Integer)
         grid.CurrentCell = grid.Rows(index).Cells(0)
@@ -92,6 +97,23 @@ Public Class LookupTests
                                   dialog.ApplySelection()
                               End Sub).Close()
         Assert.Equal("C3", box.Text)
+    End Sub
+
+    <Fact>
+    Public Sub ALookupOpenedFromAScreenHandsItsPickBackToThatScreen()
+        Call New DataAccess3().ExecuteNonQuery("DELETE FROM T_Code_Master; INSERT INTO T_Code_Master (Code_Type, Code_Name) VALUES (N'Transport_Place_A3', N'Jakarta'), (N'Transport_Place_A3', N'Surabaya'), (N'Other', N'Bandung'); " &
+            "DELETE FROM UserRights WHERE UserId = N'picker'; INSERT INTO UserRights (UserId, RightCode, CanOpen, CanAdd, CanEdit, CanDelete) VALUES (N'picker', N'Master Detail_Insert', 1, 1, 1, 1), (N'picker', N'Master Detail_Update', 1, 1, 1, 1)")
+        AppSettings.UserId = "picker"
+        Using screen As New Transport_Information
+            screen.Show()
+            screen.NewButton.PerformClick()
+            screen.SourceTextBox.Focus()
+            Application.DoEvents()
+            ' F1 in the place box lists the places of its kind; the second is picked.
+            PickIn(MyServices2.Forms.citf, Sub(grid) PickRow(grid, 1),
+                   Sub() GetType(Control).GetMethod("OnKeyDown", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).Invoke(screen.SourceTextBox, {New KeyEventArgs(Keys.F1)}))
+            Assert.Equal("Surabaya", screen.SourceTextBox.Text)
+        End Using
     End Sub
 
     <Fact>
