@@ -258,3 +258,80 @@ DECLARE @sql nvarchar(4000)
 SET @sql = 'SELECT * FROM MasterKecamatan WHERE [Nm Kec] LIKE ''%' + REPLACE(ISNULL(@Cari, ''), '''', '''''') + '%''' + @Filter + ' ORDER BY [Kd Kec]'
 EXEC (@sql)
 GO
+
+-- RecordEntryForm5 (invoice import): the expense records of a department or project, the income
+-- and contract records, the suppliers and departments, and the suppliers' agreements.
+-- PIProc_InputInvoiceNO writes the imported invoice onto the record @id.
+CREATE TABLE 支出表 (
+    id int IDENTITY(1,1) PRIMARY KEY,
+    部门id int NULL,
+    项目id int NULL,
+    供应商id int NULL,
+    发票号 nvarchar(50) NOT NULL DEFAULT '',
+    发票附件名 nvarchar(400) NULL,
+    发票日期 datetime NULL,
+    收到日期 datetime NULL,
+    上传人 nvarchar(50) NULL,
+    发票格式 nvarchar(20) NULL,
+    附件id int NULL,
+    上传时间 datetime NULL,
+    状态 nvarchar(20) NULL,
+    备注 nvarchar(200) NULL,
+    创建人 nvarchar(50) NULL,
+    支付凭证发票号 nvarchar(400) NULL,
+    发票附件 varbinary(max) NULL
+)
+GO
+CREATE TABLE 收入表 (
+    id int IDENTITY(1,1) PRIMARY KEY,
+    部门id int NULL,
+    附件id int NULL,
+    上传时间 datetime NULL,
+    收到日期 datetime NULL,
+    状态 nvarchar(20) NULL,
+    备注 nvarchar(200) NULL,
+    创建人 nvarchar(50) NULL
+)
+GO
+CREATE TABLE 合同表 (
+    id int IDENTITY(1,1) PRIMARY KEY,
+    合同id int NULL,
+    部门id int NULL,
+    附件id int NULL,
+    上传时间 datetime NULL,
+    收到日期 datetime NULL,
+    状态 nvarchar(20) NULL,
+    备注 nvarchar(200) NULL,
+    创建人 nvarchar(50) NULL
+)
+GO
+CREATE TABLE 供应商表 (
+    id int IDENTITY(1,1) PRIMARY KEY,
+    供应商名 nvarchar(100) NULL,
+    供应商简称 nvarchar(50) NULL
+)
+GO
+CREATE TABLE 部门表 (
+    id int IDENTITY(1,1) PRIMARY KEY,
+    部门名 nvarchar(100) NULL
+)
+GO
+CREATE TABLE 第三方公司协议 (
+    id int IDENTITY(1,1) PRIMARY KEY,
+    供应商id nvarchar(100) NULL,
+    上传人 int NULL
+)
+GO
+CREATE PROCEDURE PIProc_InputInvoiceNO
+    @id int,
+    @税控发票号 nvarchar(50),
+    @发票附件名 nvarchar(400),
+    @上传人 nvarchar(50),
+    @支付凭证发票号 nvarchar(400),
+    @发票附件 varbinary(max),
+    @备注 nvarchar(200)
+AS
+UPDATE 支出表 SET 发票号 = @税控发票号, 发票附件名 = @发票附件名, 上传人 = @上传人, 支付凭证发票号 = @支付凭证发票号,
+    发票附件 = @发票附件, 备注 = @备注, 上传时间 = GETDATE()
+WHERE id = @id
+GO

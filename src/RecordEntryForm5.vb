@@ -84,7 +84,7 @@ Public Class RecordEntryForm5
         If GridView1.FocusedRowHandle >= 0 Then
             ' Label16 and Label11 hold the values that DeleteRecord and OpenAttachment (Label16)
             ' and SaveRecordWithFile (Label11) later read through Val.
-            Label16.Text = GridView1.GetFocusedRowCellValue("发票号")
+            Label16.Text = GridView1.GetFocusedRowCellValue("id")
             Label11.Text = GridView1.GetFocusedRowCellValue("发票附件名")
             Select Case AppSettings.FuncName
                 Case "报销登记", "借款登记"

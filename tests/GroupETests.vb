@@ -26,11 +26,11 @@ Public Class GroupETests
         Return screen
     End Function
 
-    ' Answers each message box the action shows with answer.
+    ' Answers each message box or dialog the action shows with answer.
     Private Shared Sub Answering(answer As DialogResult, action As Action)
         Dim timer As New Timer With {.Interval = 100}
         AddHandler timer.Tick, Sub()
-                                   For Each box As Form In Application.OpenForms.Cast(Of Form)().Where(Function(f) f.GetType().Name = "MessageBoxForm").ToList()
+                                   For Each box As Form In Application.OpenForms.Cast(Of Form)().Where(Function(f) f.Modal).ToList()
                                        box.DialogResult = answer
                                    Next
                                End Sub
@@ -156,6 +156,53 @@ Public Class GroupETests
         Assert.Equal("Sumberjaya", screen._dataGridView.GetRowCellValue(0, "Kecamatan"))
         screen.Close()
         AppSettings.UserLevel = ""
+    End Sub
+
+    <Fact>
+    Public Sub RecordEntryForm5_ImportsAnInvoiceFileOntoTheCallersRecordAndDeletesARecord()
+        For Each table In {"支出表", "供应商表", "第三方公司协议"}
+            Exec("DELETE FROM " & table)
+        Next
+        Exec("INSERT INTO 供应商表 (供应商名, 供应商简称) VALUES (N'华东物流', N'华东')")
+        For Each dept In {5, 5, 9}
+            Exec("INSERT INTO 支出表 (部门id, 发票号, 发票附件名, 发票日期, 收到日期, 发票格式) VALUES (@p0, N'', N'', @p1, @p1, N'')", dept, #3/1/2024#)
+        Next
+        Dim first = CInt(Rows("SELECT MIN(id) FROM 支出表")(0)(0))
+        AppSettings.FuncName = "付款登记"
+        MyServices2.Forms.AltLabelSet.IdLabel.Text = CStr(first)
+        Exec("UPDATE 支出表 SET 部门id = @p0 WHERE 部门id = 5", first)
+        Allow("发票管理")
+        Allow("发票引入-修改")
+        FirstRole()
+        Dim folder = IO.Path.Combine(IO.Path.GetTempPath(), "groupE-" & Guid.NewGuid().ToString("N"))
+        IO.Directory.CreateDirectory(IO.Path.Combine(folder, "发票引入"))
+        Dim scan = IO.Path.Combine(folder, "scan.jpg")
+        IO.File.WriteAllBytes(scan, {1, 2, 3})
+        AppSettings.FileFolder = folder
+
+        Dim screen = Open(New RecordEntryForm5)
+        Assert.Equal(2, screen.GridView1.RowCount)
+
+        ' Add opens the file picker; the file chosen is sent with the record and copied beside the others.
+        Answering(DialogResult.Cancel, Sub() screen._addButton.PerformClick())
+        screen.TextEdit7.Text = scan
+        screen.TextEdit8.Text = "scan.jpg"
+        Answering(DialogResult.OK, Sub() screen.BtnSearch.PerformClick())
+        Dim row = Rows("SELECT 发票附件名, 发票附件 FROM 支出表 WHERE id = " & first)(0)
+        Assert.EndsWith("_scan.jpg", CStr(row(0)))
+        Assert.Single(IO.Directory.GetFiles(IO.Path.Combine(folder, "发票引入"), "*_scan.jpg"))
+        Assert.Equal(New Byte() {1, 2, 3}, CType(row(1), Byte()))
+        Assert.False(screen.Visible)
+
+        ' A record picked in the list is deleted by its id.
+        AppSettings.FuncName = "付款登记"
+        screen = Open(New RecordEntryForm5)
+        screen.GridView1.FocusedRowHandle = 1
+        Raise(Inner(screen.GridControl1), "OnClick", EventArgs.Empty)
+        Answering(DialogResult.Yes, Sub() screen.BtnFirst.PerformClick())
+        Assert.Equal(2, Rows("SELECT id FROM 支出表").Count)
+        Assert.Equal(1, Rows("SELECT id FROM 支出表 WHERE id = " & first).Count)
+        IO.Directory.Delete(folder, True)
     End Sub
 
     <Fact>
