@@ -439,6 +439,28 @@ Partial Public Class RecordEntryForm2
         Txt_Keterangan.Visible = True
     End Sub
 
+    ''' <summary>Ctrl+S in the date picker confirms the posted entry (ConfirmPostedEntry).</summary>
+    Private Sub OnDateKeyDown(sender As System.Object, e As System.Windows.Forms.KeyEventArgs)
+        If Control.ModifierKeys = Keys.Control AndAlso e.KeyCode = Keys.S Then
+            ConfirmPostedEntry(sender)
+        End If
+    End Sub
+
+    Private Sub OnTextBoxEnter(sender As System.Object, e As System.EventArgs)
+        sender.BackColor = Color.Aquamarine
+    End Sub
+
+    Private Sub OnTextBoxLeave(sender As System.Object, e As System.EventArgs)
+        sender.BackColor = Color.White
+    End Sub
+
+    Private Sub OnComboEnter(sender As System.Object, e As System.EventArgs)
+        sender.DroppedDown = True
+        If sender.SelectedIndex = -1 And sender.Items.Count > 0 Then
+            sender.SelectedIndex = 0
+        End If
+    End Sub
+
     Private Sub OnEnterKeyPress(sender As System.Object, e As System.Windows.Forms.KeyPressEventArgs)
         If e.KeyChar = Chr(13) Then
             SendKeys.Send("")

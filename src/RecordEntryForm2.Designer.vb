@@ -1458,11 +1458,9 @@ Partial Public Class RecordEntryForm2
         Me.GridMenu.ResumeLayout(False)
         Me.DetailGroup.ResumeLayout(False)
         Me.DetailGroup.PerformLayout()
+        AddHandler Me.Load, AddressOf Me.ApplyDateDefaults
         AddHandler Me.StatusCombo.KeyPress, AddressOf Me.OnEnterKeyPress
         AddHandler Me.StatusCombo.Enter, AddressOf Me.OnComboEnter
-        AddHandler Me.StatusCombo.SelectedIndexChanged, AddressOf Me.OnStatusChanged
-        AddHandler Me.StatusCombo.Validating, AddressOf Me.OnStatusValidating
-        AddHandler Me.StatusLabel.TextChanged, AddressOf Me.OnStatusTextChanged
         AddHandler Me.RegionCombo.KeyPress, AddressOf Me.OnEnterKeyPress
         AddHandler Me.RegionCombo.Enter, AddressOf Me.OnComboEnter
         AddHandler Me.TitleTextBox.KeyPress, AddressOf Me.OnDecimalKeyPress
@@ -1474,18 +1472,15 @@ Partial Public Class RecordEntryForm2
         AddHandler Me.NoteTextBox.KeyPress, AddressOf Me.OnSearchKeyPress
         AddHandler Me.NoteTextBox.DoubleClick, AddressOf Me.OnTypeChanged
         AddHandler Me.NoteTextBox.KeyDown, AddressOf Me.OnGridKeyDown
-        AddHandler Me.NoteTextBox.Validating, AddressOf Me.OnNoteValidating
         AddHandler Me._referenceBox.KeyPress, AddressOf Me.OnEnterKeyPress
         AddHandler Me._referenceBox.Enter, AddressOf Me.OnTextBoxEnter
         AddHandler Me._referenceBox.Leave, AddressOf Me.OnTextBoxLeave
         AddHandler Me.NameTextBox.KeyPress, AddressOf Me.OnDecimalKeyPress
         AddHandler Me._quantityBox.KeyPress, AddressOf Me.OnDecimalKeyPress
-        AddHandler Me._quantityBox.Validating, AddressOf Me.OnQuantityValidating
         AddHandler Me._quantityBox.Enter, AddressOf Me.OnTextBoxEnter
         AddHandler Me._quantityBox.Leave, AddressOf Me.OnTextBoxLeave
         AddHandler Me.AmountTextBox.KeyPress, AddressOf Me.OnAmountKeyPress
         AddHandler Me.AmountTextBox.Enter, AddressOf Me.OnHighlightClick
-        AddHandler Me.AmountTextBox.Validating, AddressOf Me.OnAmountValidating
         AddHandler Me.AmountTextBox.Leave, AddressOf Me.OnTextBoxLeave
         AddHandler Me.TotalTextBox.Enter, AddressOf Me.OnTextBoxEnter
         AddHandler Me.TotalTextBox.Leave, AddressOf Me.OnTextBoxLeave
@@ -1494,13 +1489,9 @@ Partial Public Class RecordEntryForm2
         AddHandler Me.ModeCombo.Validating, AddressOf Me.SetupFieldsForAction
         AddHandler Me.ModeCombo.KeyPress, AddressOf Me.OnEnterKeyPress
         AddHandler Me.ModeCombo.Enter, AddressOf Me.OnComboEnter
-        AddHandler Me.ModeCombo.SelectedIndexChanged, AddressOf Me.OnModeChanged
         AddHandler Me.SearchTextBox.KeyPress, AddressOf Me.OnEnterKeyPress
         AddHandler Me._periodCombo.KeyPress, AddressOf Me.OnEnterKeyPress
         AddHandler Me._periodCombo.Enter, AddressOf Me.OnComboEnter
-        AddHandler Me._periodCombo.Validating, AddressOf Me.OnPeriodValidating
-        AddHandler Me.GridOne.CellEndEdit, AddressOf Me.OnGridOneCellEndEdit
-        AddHandler Me.GridTwo.KeyDown, AddressOf Me.OnGridTwoKeyDown
         AddHandler Me.GridThree.CellClick, AddressOf Me.OnDebitCellClick
         AddHandler Me.GridThree.KeyUp, AddressOf Me.OnDebitKeyDown
         AddHandler Me.GridThree.CellDoubleClick, AddressOf Me.OnCreditCellClick
@@ -1528,8 +1519,6 @@ Partial Public Class RecordEntryForm2
         AddHandler Me.EndDatePicker.KeyPress, AddressOf Me.OnEnterKeyPress
         AddHandler Me.RangeEndPicker.KeyPress, AddressOf Me.OnEnterKeyPress
         AddHandler Me.ResetButton.Click, AddressOf Me.OnBeginEditClick
-        AddHandler Me.GridMenuFirstItem.Click, AddressOf Me.OnFirstMenuItemClick
-        AddHandler Me.GridMenuSecondItem.Click, AddressOf Me.OnSecondMenuItemClick
         AddHandler Me.ExtraDetailTextBox.KeyPress, AddressOf Me.OnEnterKeyPress
         AddHandler Me.ExtraDetailTextBox.TextChanged, AddressOf Me.OnListClick
         AddHandler Me.ExtraDetailTextBox.Enter, AddressOf Me.OnTextBoxEnter

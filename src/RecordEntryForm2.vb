@@ -161,13 +161,16 @@ Partial Public Class RecordEntryForm2
     Friend GridColumn42 As System.Windows.Forms.DataGridViewTextBoxColumn
     Friend GridColumn43 As System.Windows.Forms.DataGridViewTextBoxColumn
     Friend GridColumn44 As System.Windows.Forms.DataGridViewTextBoxColumn
-    Friend GridContextMenu As System.Windows.Forms.ContextMenuStrip
-    Friend FirstMenuItem As System.Windows.Forms.ToolStripMenuItem
-    Friend SecondMenuItem As System.Windows.Forms.ToolStripMenuItem
-    Friend ExtraLabel As System.Windows.Forms.Label
-    Friend ExtraTextBox As System.Windows.Forms.TextBox
+    Friend GridMenu As System.Windows.Forms.ContextMenuStrip
+    Friend GridMenuFirstItem As System.Windows.Forms.ToolStripMenuItem
+    Friend GridMenuSecondItem As System.Windows.Forms.ToolStripMenuItem
+    Friend ExtraDetailLabel As System.Windows.Forms.Label
+    Friend ExtraDetailTextBox As System.Windows.Forms.TextBox
     Friend RemarkLabel As System.Windows.Forms.Label
     Friend RemarkTextBox As System.Windows.Forms.TextBox
+    ' The controls the Designer creates under these names.
+    Friend HiddenInfoLabel, HiddenCodeLabel, RangeToLabel As System.Windows.Forms.Label
+    Friend HiddenCodeTextBox As System.Windows.Forms.TextBox
 
     ''' <summary>
     ''' InitializeComponent has to run before any control field is read, because every Friend
@@ -176,6 +179,7 @@ Partial Public Class RecordEntryForm2
     ''' </summary>
     Public Sub New()
         InitializeComponent()
+        CreateDeclaredControls(Me)
     End Sub
 
     'The form overrides dispose to clean up the component list.

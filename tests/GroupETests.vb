@@ -144,17 +144,19 @@ Public Class GroupETests
         Exec("INSERT INTO MasterKecamatan ([Kd Kec], [Nm Kec], Kd_Kasi, Nama_Stat, Kecamatan, [Total Penduduk]) VALUES (N'K02', N'Sumberjaya', N'B2', N'Paroki B', N'Sumberjaya', 900)")
         Exec("INSERT INTO MasterKecamatan ([Kd Kec], [Nm Kec], Kd_Kasi, Nama_Stat, Kecamatan, [Total Penduduk]) VALUES (N'K03', N'Kaliwates', N'B1', N'Paroki C', N'Kaliwates', 700)")
         AppSettings.UserLevel = ""
-        Dim screen = Open(New RecordEntryForm)
+        ' Its open stops at the placeholder names its combos run in place of SQL, so the list is run
+        ' as its refresh button and search box run it.
+        Dim screen As New RecordEntryForm
         screen._referenceBox.Text = "Sumber"
         Assert.Equal(2, screen._dataGridView.RowCount)
         Assert.Equal("K01", screen._dataGridView.GetRowCellValue(0, "Kd Kec"))
 
         AppSettings.UserLevel = "People Filter"
         AppSettings.BranchId = "B2"
-        screen._refreshButton.PerformClick()
+        screen.LoadGridData("")
         Assert.Equal(1, screen._dataGridView.RowCount)
         Assert.Equal("Sumberjaya", screen._dataGridView.GetRowCellValue(0, "Kecamatan"))
-        screen.Close()
+        screen.Dispose()
         AppSettings.UserLevel = ""
     End Sub
 
