@@ -1750,6 +1750,30 @@ Partial Friend Module Helpers
         options.ExportMode = mode
     End Sub
 
+    Public Function CreatePrintingSystem() As DevExpress.XtraPrinting.PrintingSystemBase
+        Return New DevExpress.XtraPrinting.PrintingSystemBase()
+    End Function
+
+    Public Function CreateCompositeLink() As DevExpress.XtraPrintingLinks.CompositeLinkBase
+        Return New DevExpress.XtraPrintingLinks.CompositeLinkBase()
+    End Function
+
+    Public Function GetLinks(link As Object) As Object
+        Return link.Links
+    End Function
+
+    Public Sub AddLink(links As Object, link As Object)
+        links.Add(link)
+    End Sub
+
+    Public Sub ExportLinkToXlsx(link As Object, fileName As String, options As Object)
+        link.ExportToXlsx(fileName, options)
+    End Sub
+
+    Public Sub PrepareLocalReport(report As Object)
+        report.Refresh()
+    End Sub
+
 #End Region
 
 #Region "Reports (reached late-bound)"
@@ -2180,6 +2204,14 @@ Partial Friend Module Helpers
 
 #End Region
 
+#Region "Modes"
+
+    ' The screens GridForm2 serves, by AppSettings.currentMode: the conveyance request, the facilitator,
+    ' the team leader and the monitoring screen.
+    Public Const WRDkonv As String = "konv", WRDfasilitator As String = "fasilitator", WRDtl As String = "tl", WRDMonitoring As String = "Monitoring"
+
+#End Region
+
 #Region "Wrappers that no class holds, and the row and text wrappers ReportForm2 and ReportForm3 reach before MainForm is in the build"
 
     ' MainForm (SharedHelpers.vb) holds typed forms of GetRows, GetRowAt, GetRowValue, SetFocusedRow,
@@ -2216,14 +2248,6 @@ Partial Friend Module Helpers
     Public Sub SetCellValue(cell As Object, value As Object)
         cell.Value = value
     End Sub
-
-    Public Sub SendKeyStrokes(keys As String)
-        SendKeys.Send(keys)
-    End Sub
-
-    Public Function ParseDouble(value As Object) As Double
-        Return Conversions.ToDouble(value)
-    End Function
 
     Public Function IsChecked(box As CheckBox) As Boolean
         Return box.Checked

@@ -659,6 +659,10 @@ Partial Friend Module Helpers
         Return MainForm.ShowMessage(text, caption)
     End Function
 
+    Public Function ShowMessage(text As String, caption As String, buttons As MessageBoxButtons, icon As MessageBoxIcon, defaultButton As MessageBoxDefaultButton) As System.Windows.Forms.DialogResult
+        Return DataEntryForm5.ShowMessage(text, caption, buttons, icon, defaultButton)
+    End Function
+
     Public Function ShowMessageBox(prompt As Object, style As MsgBoxStyle, title As Object) As MsgBoxResult
         Return MainForm.ShowMessageBox(prompt, style, title)
     End Function
@@ -767,6 +771,14 @@ Partial Friend Module Helpers
 
     Public Function ShowMessage(prompt As String, buttons As MsgBoxStyle, title As Object) As MsgBoxResult
         Return Interaction.MsgBox(prompt, buttons, title)
+    End Function
+
+    Public Sub SetDiscreteParameterValue(parameter As CrystalDecisions.Shared.ParameterDiscreteValue, value As Object)
+        MainForm.SetDiscreteParameterValue(parameter, value)
+    End Sub
+
+    Public Function GetParameterFieldDefinitions(definition As CrystalDecisions.CrystalReports.Engine.DataDefinition) As CrystalDecisions.CrystalReports.Engine.ParameterFieldDefinitions
+        Return MainForm.GetParameterFieldDefinitions(definition)
     End Function
 
 End Module
