@@ -335,3 +335,14 @@ UPDATE 支出表 SET 发票号 = @税控发票号, 发票附件名 = @发票附�
     发票附件 = @发票附件, 备注 = @备注, 上传时间 = GETDATE()
 WHERE id = @id
 GO
+
+-- RecordEditorForm8: the item types its type list shows (typeName, by typeID).
+CREATE TABLE Stock_ItemType (
+    typeID int IDENTITY(1,1) PRIMARY KEY,
+    typeCode nvarchar(20) NULL,
+    typeName nvarchar(100) NULL,
+    accHeadName nvarchar(100) NULL,
+    accHeadID int NULL,
+    accSubCSID int NULL
+)
+GO

@@ -2066,6 +2066,7 @@ Partial Class RecordEditorForm8
         ' Handlers are attached only after every property is set and both grids finish
         ' initialization, so nothing above raises them. Attaching one earlier would run it during
         ' construction against a half-built form.
+        AddHandler Me.Load, AddressOf Me.OnNewClick
         AddHandler Me.TextBox1.KeyPress, AddressOf Me.OnCodeKeyPress
         ' KeyDown runs before KeyPress for the same keystroke. OnGridKeyUp therefore sees the key
         ' first, and setting SuppressKeyPress there stops OnCodeKeyPress from running.

@@ -43,6 +43,10 @@ Partial Public Class RecordEditorForm8
 #End Region
 
     Friend TextBox2 As TextBox
+    ' The boxes and values its save reads and nothing declares.
+    Friend AdjustmentBox, RemarkBox As TextBox
+    Dim _documentNo, _documentType As String
+    Dim _entryId As Integer
 
     ''' <summary>
     ''' Every control field stays Nothing until BuildLayout returns, so nothing may touch a control
@@ -50,6 +54,7 @@ Partial Public Class RecordEditorForm8
     ''' </summary>
     Public Sub New()
         BuildLayout()
+        CreateDeclaredControls(Me)
     End Sub
 
     ''' <summary>
