@@ -985,6 +985,7 @@ Partial Class RecordEditorForm2
         CType(Me.StartDate.Properties, System.ComponentModel.ISupportInitialize).EndInit()
         CType(Me.EndDate.Properties.CalendarTimeProperties, System.ComponentModel.ISupportInitialize).EndInit()
         CType(Me.EndDate.Properties, System.ComponentModel.ISupportInitialize).EndInit()
+        AddHandler Me.Load, AddressOf Me.OnFormLoad
         AddHandler Me.ActionCombo.KeyPress, AddressOf Me.OnNameKeyPress
         AddHandler Me.ActionCombo.Enter, AddressOf Me.InitializeSelection
         AddHandler Me.ActionCombo.SelectedIndexChanged, AddressOf Me.ApplyTypeDefaults

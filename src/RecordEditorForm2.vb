@@ -116,6 +116,10 @@ Partial Public Class RecordEditorForm2
     Friend _detailContextMenu As System.Windows.Forms.ContextMenuStrip
     Friend _detailCopyMenuItem As System.Windows.Forms.ToolStripMenuItem
     Friend _detailExportMenuItem As System.Windows.Forms.ToolStripMenuItem
+    ' The controls the Designer creates under these names, and the boxes the code uses that no one declares.
+    Friend DeliveryModeLabel, MobileLabel, PartNoLabel, PhoneLabel, RegNoLabel, RemarksLabel As System.Windows.Forms.Label
+    Friend MobileBox, RegNoBox, TotalBox, ExtraInputBox, ExtraOptionBox As System.Windows.Forms.TextBox
+    Friend _deleteMenuItem As System.Windows.Forms.ToolStripMenuItem
 
     ''' <summary>
     ''' The control fields declared above are Nothing until assigned. Any code added to this
@@ -123,6 +127,7 @@ Partial Public Class RecordEditorForm2
     ''' </summary>
     Public Sub New()
         InitializeComponent()
+        CreateDeclaredControls(Me)
     End Sub
 
     'Form overrides dispose to clean up the component list.
