@@ -2259,4 +2259,18 @@ Partial Friend Module Helpers
 
 #End Region
 
+    ' A row added from its values, a row's value by column index, and a report parameter's values
+    ' emptied (RecordEntryForm4.7 copies its data sets into the report's tables so).
+    Public Sub AddDataRow(rows As DataRowCollection, values As Object())
+        rows.Add(values)
+    End Sub
+
+    Public Function GetRowValue(row As Object, index As Integer) As Object
+        Return row(index)
+    End Function
+
+    Public Sub ClearArrayList(list As CrystalDecisions.Shared.ParameterValues)
+        list.Clear()
+    End Sub
+
 End Module
