@@ -2337,36 +2337,26 @@ Partial Class RecordEntryForm6
         Me.ItemGridMenu.ResumeLayout(False)
         CType(Me._devGrid, System.ComponentModel.ISupportInitialize).EndInit()
         CType(Me.MainGridView, System.ComponentModel.ISupportInitialize).EndInit()
+        AddHandler Me.Load, AddressOf Me.OnFormLoad
         AddHandler Me.RemarksTextBox.KeyPress, AddressOf Me.HandleEnterSubmit
-        AddHandler Me.RemarksTextBox.KeyDown, AddressOf Me.HandleRemarksKeyDown
-        AddHandler Me.RemarksTextBox.DoubleClick, AddressOf Me.HandleRemarksDoubleClick
         AddHandler Me.RemarksTextBox.Enter, AddressOf Me.HighlightAquamarine
         AddHandler Me.RemarksTextBox.Leave, AddressOf Me.HighlightWhite
         AddHandler Me.CodeTextBox.KeyPress, AddressOf Me.HandleEnterSubmit
         AddHandler Me.CodeTextBox.Enter, AddressOf Me.HighlightAquamarine
         AddHandler Me.CodeTextBox.Leave, AddressOf Me.HighlightWhite
-        AddHandler Me.SecondLookupTextBox.KeyPress, AddressOf Me.HandleLookupKeyPress
-        AddHandler Me.SecondLookupTextBox.KeyDown, AddressOf Me.HandleSecondLookupKeyDown
-        AddHandler Me.SecondLookupTextBox.DoubleClick, AddressOf Me.HandleSecondLookupDoubleClick
-        AddHandler Me.SecondLookupTextBox.Enter, AddressOf Me.HandleSecondLookupEnter
         AddHandler Me.TermDaysTextBox.KeyPress, AddressOf Me.HandleEnterSubmit
         AddHandler Me.TermDaysTextBox.TextChanged, AddressOf Me.UpdateDueDate
         AddHandler Me.TermDaysTextBox.Enter, AddressOf Me.HighlightAquamarine
         AddHandler Me.TermDaysTextBox.Leave, AddressOf Me.HighlightWhite
         AddHandler Me.StartDatePicker.KeyPress, AddressOf Me.HandleEnterSubmit
         AddHandler Me.EntryDatePicker.KeyPress, AddressOf Me.HandleEnterSubmit
-        AddHandler Me.EntryDatePicker.ValueChanged, AddressOf Me.HandleEntryDateChanged
         AddHandler Me.NumberTextBox.KeyPress, AddressOf Me.HandleEnterSubmit
-        AddHandler Me.NumberTextBox.DoubleClick, AddressOf Me.HandleNumberDoubleClick
-        AddHandler Me.NumberTextBox.KeyDown, AddressOf Me.HandleNumberKeyDown
         AddHandler Me.NumberTextBox.Enter, AddressOf Me.HighlightAquamarine
         AddHandler Me.NumberTextBox.Leave, AddressOf Me.HighlightWhite
         AddHandler Me.DueDatePicker.KeyPress, AddressOf Me.HandleEnterSubmit
         AddHandler Me.DueDatePicker.Validating, AddressOf Me.ValidateDateRange
-        AddHandler Me._barcodeBox.KeyPress, AddressOf Me.HandleLookupKeyPress
         AddHandler Me._barcodeBox.KeyDown, AddressOf Me.HandleQuantityKeyDown
         AddHandler Me._barcodeBox.DoubleClick, AddressOf Me.HandleBarcodeEnter
-        AddHandler Me._barcodeBox.Enter, AddressOf Me.HandleBarcodeBoxEnter
         AddHandler Me._barcodeBox.Validating, AddressOf Me.HandleFormValidating
         AddHandler Me.AddressTextBox.KeyPress, AddressOf Me.HandleEnterSubmit
         AddHandler Me.DriverCodeTextBox.KeyPress, AddressOf Me.HandleEnterSubmit
@@ -2401,9 +2391,7 @@ Partial Class RecordEntryForm6
         AddHandler Me.AdminFeeTextBox.Enter, AddressOf Me.HighlightAquamarine
         AddHandler Me.AdminFeeTextBox.Leave, AddressOf Me.HighlightWhite
         AddHandler Me.OffsetTextBox.KeyPress, AddressOf Me.HandleNumericKeyPress
-        AddHandler Me._filterInput.KeyPress, AddressOf Me.HandleLookupKeyPress
         AddHandler Me._filterInput.KeyDown, AddressOf Me.HandleLineKeyDown
-        AddHandler Me._filterInput.DoubleClick, AddressOf Me.HandleFilterDoubleClick
         AddHandler Me._filterInput.Enter, AddressOf Me.HandleFilterEnter
         AddHandler Me.BaseAmountTextBox.KeyPress, AddressOf Me.HandleNumericKeyPress
         AddHandler Me.BaseAmountTextBox.Validating, AddressOf Me.HandleTotalsValidating
@@ -2445,7 +2433,6 @@ Partial Class RecordEntryForm6
         AddHandler Me.ReturnComboBox.KeyPress, AddressOf Me.HandleEnterSubmit
         AddHandler Me.ReferenceTextBox.KeyPress, AddressOf Me.HandleCodeKeyPress
         AddHandler Me.ReferenceTextBox.KeyDown, AddressOf Me.HandleCodeKeyDown
-        AddHandler Me.ReferenceTextBox.DoubleClick, AddressOf Me.HandleReferenceDoubleClick
         AddHandler Me.ReferenceTextBox.Enter, AddressOf Me.HandleCustomerEnter
         AddHandler Me.AddRowButton.Click, AddressOf Me.OnAddRowClick
         AddHandler Me.RateTextBox.KeyPress, AddressOf Me.HandleRateKeyPress

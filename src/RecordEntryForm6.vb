@@ -170,11 +170,11 @@ Partial Public Class RecordEntryForm6
     Friend _reportFooterLabel As System.Windows.Forms.Label
     Friend _reportButton As System.Windows.Forms.Button
     ''' <summary>
-    ''' The DevExpress grid is separate from ItemGrid. GridView1 is its view, and row-level work on
-    ''' this grid goes through GridView1, not through _devGrid itself.
+    ''' The DevExpress grid is separate from ItemGrid. MainGridView is its view, and row-level work on
+    ''' this grid goes through MainGridView, not through _devGrid itself.
     ''' </summary>
     Friend _devGrid As DevExpress.XtraGrid.GridControl
-    Friend GridView1 As DevExpress.XtraGrid.Views.Grid.GridView
+    Friend MainGridView As DevExpress.XtraGrid.Views.Grid.GridView
     Friend _devFilterInput As System.Windows.Forms.TextBox
     Friend _devFilterLabel As System.Windows.Forms.Label
     Friend TextBox21 As System.Windows.Forms.TextBox
@@ -253,12 +253,57 @@ Partial Public Class RecordEntryForm6
     Friend Label46 As System.Windows.Forms.Label
     Friend Label47 As System.Windows.Forms.Label
 
+    ' The controls its Designer creates and the pieces use that none declares (_gridView and _headerView are
+    ' the Designer's MainGridView under the names RecordEntryForm6.2 and .6 give it).
+    Friend _adjustDatePicker, _fromDatePicker, _untilDatePicker, DueDatePicker, EndDatePicker As System.Windows.Forms.DateTimePicker
+    Friend _adjustDateTextBox, _adjustNameBox, _adjustNoBox, _amountTextBox, _cbmTextBox, _containerBox, _depthTextBox, _descriptionTextBox As System.Windows.Forms.TextBox
+    Friend _expDateTextBox, _extraFeeTextBox, _handlingFeeTextBox, _heightTextBox, _lotNoTextBox, _lotTextBox, _manuDateTextBox, _markBox As System.Windows.Forms.TextBox
+    Friend _noteBox, _objectNameBox, _otherFeeTextBox, _priceBox, _quantityBox, _rateTextBox, _referenceTextBox, _referentCodeTextBox As System.Windows.Forms.TextBox
+    Friend _remarkTextBox, _sizeTextBox, _subjectBox, _surplusTextBox, _unitsTextBox, _volumeTextBox, _weightTextBox, _widthTextBox As System.Windows.Forms.TextBox
+    Friend AddressTextBox, AdminFeeTextBox, Amount1TextBox, Amount3TextBox, Amount4TextBox, AreaTextBox, BasePriceTextBox, CardTextBox As System.Windows.Forms.TextBox
+    Friend CashTextBox, CategoryTextBox, Charge1TextBox, Charge4TextBox, ContactTextBox, Cost1TextBox, CustomerNameTextBox, Deduction2TextBox As System.Windows.Forms.TextBox
+    Friend DriverCodeTextBox, ExtraChargeTextBox, Factor2TextBox, GroupTextBox, IdTextBox, KeyTextBox, NameTextBox, NetTextBox As System.Windows.Forms.TextBox
+    Friend NoteTextBox, NumberTextBox, Price1TextBox, Rate1TextBox, Rate4TextBox, ReceivedTextBox, RefIdTextBox, RemarksTextBox As System.Windows.Forms.TextBox
+    Friend SearchTextBox, SecondLookupTextBox, SizeTextBox, TermDaysTextBox, TypeTextBox, Value1TextBox, Value2TextBox, ValueTextBox As System.Windows.Forms.TextBox
+    Friend _batchCombo, _palletCombo, _typeCombo, _warehouseCombo, BranchComboBox, ItemComboBox, ReturnComboBox, StatusComboBox As System.Windows.Forms.ComboBox
+    Friend VehicleTypeComboBox As System.Windows.Forms.ComboBox
+    Friend _exportButton, _lotDateButton, _noAccessButton, AddRowButton, EditButton, ExitButton As System.Windows.Forms.Button
+    Friend _gridView, _headerView As DevExpress.XtraGrid.Views.Grid.GridView
+    Friend _packingPanel, _palletPanel, _stockPanel As System.Windows.Forms.Panel
+    Friend AddressLabel, AdministrationLabel, AllowanceLabel, AmountHintLabel, BranchTitleLabel, CardLabel, CommissionLabel, Cost1Label As System.Windows.Forms.Label
+    Friend CourierLabel, CourierNameLabel, CourierNameLabel2, CourierTypeLabel, CustomerLabel, CustomerNameLabel, DateHintLabel, DayCheckLabel As System.Windows.Forms.Label
+    Friend Deduction1Label, Deduction2Label, DestinationLabel, DocumentLabel, DriverLabel, DueDateLabel, EntryDateLabel, ExtraChargeLabel As System.Windows.Forms.Label
+    Friend FeeLabel, FindLabel, FuelLabel, GrandLabel, HiddenDateLabel, HiddenNoteLabel, InfoLabel, InsuranceNoteLabel As System.Windows.Forms.Label
+    Friend ItemLabel, KindLabel, NetLabel, NppLabel, NumberLabel, OperatorLabel, OrderNumberLabel, OtherLabel As System.Windows.Forms.Label
+    Friend PackageLabel, PremiumLabel, ReceivedLabel, RecipientLabel, RemarkLabel, RemarksLabel, SecondDateLabel, TermLabel As System.Windows.Forms.Label
+    Friend UnitLabel, VehicleTypeLabel, WeightLabel As System.Windows.Forms.Label
+    Friend BranchColumn, ChargeColumn, CodeColumn, CostPerKgColumn, CourierColumn, CourierNameColumn, DestinationColumn, DiscountPercentColumn As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend ExtraColumn, GrossWeightColumn, ItemColumn, ItemNameColumn, OrderNumberColumn, PackageColumn, PackingColumn, QuantityColumn As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend SlipNumberColumn, StatusColumn, SubtotalColumn, VolumeColumn As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend CostGroupBox, DetailGroupBox, HeaderGroupBox As System.Windows.Forms.GroupBox
+    Friend GridContextMenu, ItemGridMenu As System.Windows.Forms.ContextMenuStrip
+    Friend ViewInventoryMenuItem As System.Windows.Forms.ToolStripMenuItem
+    ' The data, counters and filters the pieces use and none declares.
+    Dim _database As New DataAccess3
+    Dim _listData, _lotData, _statusData, _detailData, _headerData As New DataSet
+    Dim _schemaTable As DataTable
+    Dim _countFirst, _countSecond, _countThird, _countFourth, _countFifth, _resultCount1, _resultCount2, _resultCount3, _rowState, _bindingOrder, _reportCount, _reportIdCount As Integer
+    Dim _gridConfigured As Boolean
+    Dim _costCenterMode, _groupFilter, _itemFilter, _reportText, _reportQuery As String
+
     ''' <summary>
     ''' InitializeComponent creates every control declared below. Any constructor code that touches
     ''' a control must come after this call, or it will hit Nothing.
     ''' </summary>
     Public Sub New()
         InitializeComponent()
+        CreateDeclaredControls(Me)
+        dbCmd = New DataAccess3
+        sc = New DataAccess3
+        _db = New DataAccess3
+        cn2 = New DataAccess3
+        _gridView = MainGridView
+        _headerView = MainGridView
     End Sub
 
     ''' <summary>
