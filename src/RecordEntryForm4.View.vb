@@ -80,7 +80,7 @@ Partial Public Class RecordEntryForm4
         AddHandler SaveButton.Click, AddressOf HandleSaveClick
         AddHandler DeleteButton.Click, AddressOf HandleDeleteClick
         AddHandler UndoButton.Click, AddressOf HandleCancelClick
-        AddHandler RecordGridView.Click, AddressOf HandleGridFocusedRowChanged
+        AddHandler RecordGridView.FocusedRowChanged, AddressOf HandleGridFocusedRowChanged
         AddHandler RecordGridView.DoubleClick, AddressOf HandleGridDoubleClick
         AddHandler RecordGridView.KeyDown, AddressOf HandleGridKeyDown
     End Sub
