@@ -46,11 +46,6 @@ Partial Public Class GroupATests
         t.Start()
     End Sub
 
-    ''' <summary>Raises a control's event (OnClick, OnDoubleClick, ...) as the user's action would.</summary>
-    Private Shared Sub Raise(c As Control, method As String, e As EventArgs)
-        c.GetType().GetMethod(method, Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance, Nothing, {e.GetType()}, Nothing).Invoke(c, {e})
-    End Sub
-
     ' ---- CodeMaintenanceForm: the units ----
 
     <Fact>

@@ -43,11 +43,6 @@ Public Class GroupDTests
         t.Start()
     End Sub
 
-    ''' <summary>Raises a control's event (OnClick, OnDoubleClick, ...) as the user's action would.</summary>
-    Private Shared Sub Raise(c As Control, method As String, e As EventArgs)
-        c.GetType().GetMethod(method, Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance, Nothing, {e.GetType()}, Nothing).Invoke(c, {e})
-    End Sub
-
     ''' <summary>
     ''' Picks the main window's first site, the role the settings tables are indexed by (index 0, the
     ''' unrestricted role), as the user does there; its list comes from a query the first commit blanks.

@@ -4,26 +4,10 @@
 <Collection("Database")>
 Public Class GroupETests
 
-    ' Runs a SQL text with its values as parameters @p0, @p1, ...
-    Private Shared Sub Exec(sql As String, ParamArray values As Object())
-        Dim db As New DataAccess3
-        db.SetCommand(sql, CType(CommandType.Text, CommandKind))
-        For i As Integer = 0 To values.Length - 1
-            db.AddParameter("@p" & i, SqlDataType.NVarChar, values(i), ParamDirection.Input, True)
-        Next
-        db.ExecuteCommand()
-    End Sub
-
     Private Shared Function Rows(sql As String) As DataRowCollection
         Dim ds As New DataSet
         Call New DataAccess3().FillDataSet(sql, ds)
         Return ds.Tables(0).Rows
-    End Function
-
-    Private Shared Function Open(Of T As Form)(screen As T) As T
-        screen.Show()
-        Application.DoEvents()
-        Return screen
     End Function
 
     ' Answers each message box or dialog the action shows with answer.

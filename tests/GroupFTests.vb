@@ -4,28 +4,6 @@
 <Collection("Database")>
 Public Class GroupFTests
 
-    ' Runs a SQL text with its values as parameters @p0, @p1, ...
-    Private Shared Sub Exec(sql As String, ParamArray values As Object())
-        Dim db As New DataAccess3
-        db.SetCommand(sql, CType(CommandType.Text, CommandKind))
-        For i As Integer = 0 To values.Length - 1
-            db.AddParameter("@p" & i, SqlDataType.NVarChar, values(i), ParamDirection.Input, True)
-        Next
-        db.ExecuteCommand()
-    End Sub
-
-    Private Shared Function Query(sql As String) As DataTable
-        Dim ds As New DataSet
-        Call New DataAccess3().FillDataSet(sql, ds)
-        Return ds.Tables(0)
-    End Function
-
-    Private Shared Function Open(Of T As Form)(screen As T) As T
-        screen.Show()
-        Application.DoEvents()
-        Return screen
-    End Function
-
     ' Clicks a DevExpress grid as the mouse would: its view raises Click.
     Private Shared Sub ClickOn(grid As Control)
         Dim inner As Control = grid.Controls.OfType(Of DataGridView)().First()
@@ -37,22 +15,6 @@ Public Class GroupFTests
         AppSettings.UserId = "1"
         Exec("DELETE FROM UserRights WHERE UserId = N'1' AND RightCode = @p0", code)
         Exec("INSERT INTO UserRights (UserId, RightCode, CanOpen, CanAdd, CanEdit, CanDelete) VALUES (N'1', @p0, 1, 1, 1, 1)", code)
-    End Sub
-
-    ' Answers each message box the action shows with answer.
-    Private Shared Sub Answering(answer As DialogResult, action As Action)
-        Dim timer As New Timer With {.Interval = 100}
-        AddHandler timer.Tick, Sub()
-                                   For Each box As Form In Application.OpenForms.Cast(Of Form)().Where(Function(f) f.GetType().Name = "MessageBoxForm").ToList()
-                                       box.DialogResult = answer
-                                   Next
-                               End Sub
-        timer.Start()
-        Try
-            action()
-        Finally
-            timer.Stop()
-        End Try
     End Sub
 
     <Fact>

@@ -4,22 +4,6 @@
 <Collection("Database")>
 Public Class GroupGTests
 
-    ' Runs a SQL text with its values as parameters @p0, @p1, ...
-    Private Shared Sub Exec(sql As String, ParamArray values As Object())
-        Dim db As New DataAccess3
-        db.SetCommand(sql, CType(CommandType.Text, CommandKind))
-        For i As Integer = 0 To values.Length - 1
-            db.AddParameter("@p" & i, SqlDataType.NVarChar, values(i), ParamDirection.Input, True)
-        Next
-        db.ExecuteCommand()
-    End Sub
-
-    Private Shared Function Open(Of T As Form)(screen As T) As T
-        screen.Show()
-        Application.DoEvents()
-        Return screen
-    End Function
-
     Private Shared Function Cell(view As DevExpress.XtraGrid.Views.Grid.GridView, row As Integer, column As String) As Object
         Return view.GetRowCellValue(row, column)
     End Function

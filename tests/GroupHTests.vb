@@ -10,38 +10,6 @@ Public Class GroupHTests
         AppSettings.bvza = #1/31/2024#
     End Sub
 
-    ' Runs a SQL text with its values as parameters @p0, @p1, ...
-    Private Shared Sub Exec(sql As String, ParamArray values As Object())
-        Dim db As New DataAccess3
-        db.SetCommand(sql, CType(CommandType.Text, CommandKind))
-        For i As Integer = 0 To values.Length - 1
-            db.AddParameter("@p" & i, SqlDataType.NVarChar, values(i), ParamDirection.Input, True)
-        Next
-        db.ExecuteCommand()
-    End Sub
-
-    Private Shared Function Open(Of T As Form)(screen As T) As T
-        screen.Show()
-        Application.DoEvents()
-        Return screen
-    End Function
-
-    ' Answers each message box the action shows with answer.
-    Private Shared Sub Answering(answer As DialogResult, action As Action)
-        Dim timer As New Timer With {.Interval = 100}
-        AddHandler timer.Tick, Sub()
-                                   For Each box As Form In Application.OpenForms.Cast(Of Form)().Where(Function(f) f.GetType().Name = "MessageBoxForm").ToList()
-                                       box.DialogResult = answer
-                                   Next
-                               End Sub
-        timer.Start()
-        Try
-            action()
-        Finally
-            timer.Stop()
-        End Try
-    End Sub
-
     <Fact>
     Public Sub ReportForm9_ShowsTheGoodsIssuesInItsPivot()
         Exec("DELETE FROM daruiden")

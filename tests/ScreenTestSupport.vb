@@ -1,0 +1,49 @@
+' What the screen tests share: reaching the database the way the program does, showing a screen,
+' answering its message boxes and raising its controls' events.
+Friend Module ScreenTestSupport
+
+    ' Runs a SQL text with its values as parameters @p0, @p1, ...
+    Friend Sub Exec(sql As String, ParamArray values As Object())
+        Dim db As New DataAccess3
+        db.SetCommand(sql, CType(CommandType.Text, CommandKind))
+        For i As Integer = 0 To values.Length - 1
+            db.AddParameter("@p" & i, SqlDataType.NVarChar, values(i), ParamDirection.Input, True)
+        Next
+        db.ExecuteCommand()
+    End Sub
+
+    ' The first table a SQL text returns.
+    Friend Function Query(sql As String) As DataTable
+        Dim data As New DataSet
+        Call New DataAccess3().FillDataSet(sql, data)
+        Return data.Tables(0)
+    End Function
+
+    ' Shows a screen and lets it finish loading.
+    Friend Function Open(Of T As Form)(screen As T) As T
+        screen.Show()
+        Application.DoEvents()
+        Return screen
+    End Function
+
+    ' Answers each message box the action shows with answer.
+    Friend Sub Answering(answer As DialogResult, action As Action)
+        Dim timer As New Timer With {.Interval = 100}
+        AddHandler timer.Tick, Sub()
+                                   For Each box As Form In Application.OpenForms.Cast(Of Form)().Where(Function(f) f.GetType().Name = "MessageBoxForm").ToList()
+                                       box.DialogResult = answer
+                                   Next
+                               End Sub
+        timer.Start()
+        Try
+            action()
+        Finally
+            timer.Stop()
+        End Try
+    End Sub
+
+    ' Calls a control's protected event method (OnClick, OnKeyDown, ...) as the control would.
+    Friend Sub Raise(c As Control, method As String, e As EventArgs)
+        c.GetType().GetMethod(method, Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance, Nothing, {e.GetType()}, Nothing).Invoke(c, {e})
+    End Sub
+End Module
