@@ -235,7 +235,9 @@ Public NotInheritable Class AppSettings
     Public Shared bwbm, bwcb, bwcm, bwcn, bwco, bwcp, bwcq, bwcr, bwcs, bwct, bwcu, bwdb, bwdp, bweh, bwei, bwej As String
     Public Shared bwen, bweo, bwep, bweq, bwer, bwes, bwet, bweu, bwev, bwey, bwfa, bwfb, bwfc, bwfd, bwfe, bwff As String
     Public Shared bwfg, bwfh, bwfi, bwfj, bwfk, bwfn, bwfx, bwfz, bwgh, bwgj, bwgw, bwgx, bwhj, bwhp, bwhr, bwib As String
-    Public Shared bwie, bwih, bwii, bwij, bwim, bwip, bwir, bwit, bwje, bwjj, bwjq, bwjs, bwjt, bwju, bwjv, bwjx As String
+    Public Shared bwie, bwih, bwii, bwij, bwim, bwip, bwit, bwje, bwjj, bwjq, bwjs, bwjt, bwju, bwjv, bwjx As String
+    ' The folder DocumentEntryForm copies its proof files into.
+    Public Shared bwir As String = Application.StartupPath
     Public Shared bwjy, bwkc, CalculationMode, CallerForm, CallerFormName, CallerMode, CallerName, CariWord As String
     Public Shared CashAccount, CashAccountId, CashLedgerId, CashMode, CategoryCode, CategoryFilter, CategoryId As String
     Public Shared CategoryMode, CategoryRestriction, CategoryRestrictionValue, CategorySetting, CategorySource, cbc As String

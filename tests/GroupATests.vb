@@ -1,49 +1,15 @@
-' Group A's screens against the SQL Server stand-in (db/A_group.sql): each screen is opened under Xvfb,
-' filled in and its buttons pressed as a user would, and the result read back from the screen or the database.
+' Group A's screens against the SQL Server stand-in (db/A_group.sql, db/MsStore.sql): each screen is opened
+' under Xvfb, filled in and its buttons pressed as a user would, and the result read back from the screen or
+' the database.
 <Collection("Database")>
-Partial Public Class GroupATests
-    Private ReadOnly _db As SqlServerFixture
+Public Class GroupATests
 
-    Public Sub New(db As SqlServerFixture)
-        _db = db
+    Public Sub New()
         AppSettings.UserId = "A1"
     End Sub
 
-    Private Function Query(sql As String) As DataTable
-        Dim t As New DataTable
-        Using a As New SqlClient.SqlDataAdapter(sql, _db.ConnectionString)
-            a.Fill(t)
-        End Using
-        Return t
-    End Function
-
-    Private Sub Run(sql As String)
-        Using c As New SqlClient.SqlConnection(_db.ConnectionString)
-            c.Open()
-            Call New SqlClient.SqlCommand(sql, c).ExecuteNonQuery()
-        End Using
-    End Sub
-
-    Private Sub Grant(code As String)
-        Run("DELETE FROM UserRights WHERE UserId = 'A1' AND RightCode = '" & code & "'; INSERT INTO UserRights (UserId, RightCode, CanOpen, CanAdd, CanEdit, CanDelete) VALUES ('A1', '" & code & "', 1, 1, 1, 1)")
-    End Sub
-
-    ''' <summary>Answers the next message box with the button whose text holds answer, as a user would.</summary>
-    Private Shared Sub Answer(answer As String)
-        Dim t As New Timer With {.Interval = 100}
-        Dim left = 50
-        AddHandler t.Tick, Sub()
-                               left -= 1
-                               If left = 0 Then t.Stop()
-                               For Each f As Form In Application.OpenForms
-                                   If f.Modal Then
-                                       For Each b In f.Controls.OfType(Of Button)()
-                                           If b.Text.Replace("&", "") = answer Then t.Stop() : b.PerformClick() : Return
-                                       Next
-                                   End If
-                               Next
-                           End Sub
-        t.Start()
+    Private Shared Sub Grant(code As String)
+        Exec("DELETE FROM UserRights WHERE UserId = 'A1' AND RightCode = @p0; INSERT INTO UserRights (UserId, RightCode, CanOpen, CanAdd, CanEdit, CanDelete) VALUES ('A1', @p0, 1, 1, 1, 1)", code)
     End Sub
 
     ' ---- CodeMaintenanceForm: the units ----
@@ -78,8 +44,7 @@ Partial Public Class GroupATests
             Assert.Equal("Kilogram AR", Query("SELECT NameArab FROM Units WHERE ID = " & unit("ID")).Rows(0)(0))
             f._gridView.FocusedRowHandle = row
             Raise(f._gridControl.Controls(0), "OnClick", EventArgs.Empty)
-            Answer("Yes")
-            f._deleteButton.PerformClick()
+            Answering(DialogResult.Yes, Sub() f._deleteButton.PerformClick())
             Assert.Equal(0, Query("SELECT ID FROM Units WHERE ID = " & unit("ID")).Rows.Count)
         End Using
     End Sub
@@ -87,12 +52,187 @@ Partial Public Class GroupATests
     <Fact>
     Public Sub CodeMaintenanceFormRefusesAnAddWithoutTheRight()
         AppSettings.FOUND = "5"
-        Run("DELETE FROM UserRights WHERE UserId = 'A1'")
+        Exec("DELETE FROM UserRights WHERE UserId = 'A1'")
         Using f As New CodeMaintenanceForm
             f.Show()
-            Answer("OK")
-            f._addButton.PerformClick()
+            Answering(DialogResult.OK, Sub() f._addButton.PerformClick())
             Assert.False(f._detailsGroupBox.Enabled)
         End Using
+    End Sub
+
+    ' ---- CodeMaintenanceForm2: the stores ----
+
+    Private Sub SeedStoreLists()
+        AppSettings.ModuleID = "1"
+        Exec("DELETE FROM MsCity; DELETE FROM MsZipcode; DELETE FROM PostScenary; DELETE FROM MsDepartment;" &
+            " INSERT INTO MsCity (Name, ModuleID) VALUES ('Bandung', 1);" &
+            " INSERT INTO MsZipcode (Zipcode, CityID) SELECT '40111', CityID FROM MsCity WHERE Name = 'Bandung';" &
+            " INSERT INTO PostScenary (Scenary, ModuleID) VALUES ('CASH', 1); INSERT INTO PostScenary (Scenary, ModuleID) VALUES ('CREDIT 30', 1);" &
+            " INSERT INTO MsDepartment (Name) VALUES ('Food'); INSERT INTO MsDepartment (Name) VALUES ('Toys')")
+        Grant("MsStore")
+    End Sub
+
+    <Fact>
+    Public Sub CodeMaintenanceForm2AddsListsEditsAndDeletesAStore()
+        SeedStoreLists()
+        Using f As New CodeMaintenanceForm2
+            f.Show()
+            f._newButton.PerformClick()
+            f._codeTextBox.Text = "TK-01"
+            f._passwordTextBox.Text = "pw"
+            f._nameTextBox.Text = "Jl. Braga 5"
+            f._codeCombo.SelectedIndex = 0
+            f._checkedComboBox.EditValue = Query("SELECT PostScenaryID FROM PostScenary WHERE Scenary = 'CREDIT 30'").Rows(0)(0).ToString()
+            f._saveButton.PerformClick()
+            Dim store = Query("SELECT RecordID, Address FROM MsStore WHERE StoreID = 'TK-01'").Rows(0)
+            Assert.Equal("Jl. Braga 5", store("Address"))
+            Assert.Equal(2, Query("SELECT * FROM StoreDepartment WHERE RecordID = " & store("RecordID")).Rows.Count)
+            ' The list shows it under its credit scenario, and the search box filters it.
+            f._searchTextBox.Text = "TK-0"
+            Assert.Equal(1, f._gridView.RowCount)
+            Assert.Equal("CREDIT 30", f._gridView.GetRowCellValue(0, "Scenary"))
+            f._gridView.FocusedRowHandle = 0
+            Raise(f._dataGrid.Controls(0), "OnClick", EventArgs.Empty)
+            f._editButton.PerformClick()
+            f._nameTextBox.Text = "Jl. Asia Afrika 1"
+            f._saveButton.PerformClick()
+            Assert.Equal("Jl. Asia Afrika 1", Query("SELECT Address FROM MsStore WHERE RecordID = " & store("RecordID")).Rows(0)(0))
+            f._gridView.FocusedRowHandle = 0
+            Raise(f._dataGrid.Controls(0), "OnClick", EventArgs.Empty)
+            Answering(DialogResult.Yes, Sub() f._deleteButton.PerformClick())
+            Assert.Equal(0, Query("SELECT * FROM MsStore WHERE RecordID = " & store("RecordID")).Rows.Count)
+            Assert.Equal(0, Query("SELECT * FROM StoreDepartment WHERE RecordID = " & store("RecordID")).Rows.Count)
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub CodeMaintenanceForm2RefusesAStoreCodeTwice()
+        SeedStoreLists()
+        Exec("INSERT INTO MsStore (StoreID, Password) VALUES ('TK-02', 'x')")
+        Using f As New CodeMaintenanceForm2
+            f.Show()
+            f._newButton.PerformClick()
+            f._codeTextBox.Text = "TK-02"
+            f._passwordTextBox.Text = "pw"
+            f._codeCombo.SelectedIndex = 0
+            Answering(DialogResult.OK, Sub() f._saveButton.PerformClick())
+            Assert.Equal(1, Query("SELECT * FROM MsStore WHERE StoreID = 'TK-02'").Rows.Count)
+        End Using
+    End Sub
+
+    ' ---- CustomerForm: the fishermen ----
+
+    Private Function OpenCustomerForm() As CustomerForm
+        AppSettings.bvzq = "1"
+        Grant("CustomerForm")
+        Dim f As New CustomerForm
+        f.Show()
+        ' F8 in the list shows the New and delete buttons.
+        Raise(f.ItemsGrid.Controls(0), "OnKeyDown", New KeyEventArgs(Keys.F8))
+        Return f
+    End Function
+
+    Private Sub AddFisherman(f As CustomerForm, fwing As String, code As String)
+        f.NewButton.PerformClick()
+        f.CodeBox.Text = fwing
+        f.NameBox.Text = "Abdul Karim"
+        f.AddressBox.Text = code
+        f.PhoneBox.Text = "Ghat Road"
+        f.SaveButton.PerformClick()
+    End Sub
+
+    Private Sub SelectRow(f As CustomerForm, code As String)
+        Dim v = f.ItemsGridView
+        v.FocusedRowHandle = Enumerable.Range(0, v.RowCount).First(Function(h) CStr(v.GetRowCellValue(h, "agnt_Code")) = code)
+        Raise(f.ItemsGrid.Controls(0), "OnClick", EventArgs.Empty)
+    End Sub
+
+    <Fact>
+    Public Sub CustomerFormAddsAFishermanWithHisLedgerSetUp()
+        Using f = OpenCustomerForm()
+            AddFisherman(f, "FW-1", "C-100")
+            Dim id = CInt(Query("SELECT ID FROM CustomerInfo WHERE Code = 'C-100'").Rows(0)(0))
+            Assert.Equal("FW-1", Query("SELECT Fwing FROM CustomerInfo WHERE ID = " & id).Rows(0)(0))
+            Assert.Equal(1, Query("SELECT * FROM CustomerGroup WHERE CustomerID = " & id).Rows.Count)
+            Assert.Equal(10, Query("SELECT * FROM CustomerLedger WHERE CustomerID = " & id).Rows.Count)
+            Dim map = Query("SELECT Payable, Sales FROM CustomerLedgerMap WHERE CustomerID = " & id).Rows(0)
+            Assert.StartsWith("Payable-", CStr(map("Payable")))
+            Assert.StartsWith("Sales-", CStr(map("Sales")))
+            Assert.Equal("Customer Added", My.Forms.SessionInfo.bdas.Text)
+            ' The list shows the new fisherman.
+            SelectRow(f, "C-100")
+            Assert.Equal("Ghat Road", f.PhoneBox.Text)
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub CustomerFormEditsAFishermanAndAddsHisDetails()
+        Using f = OpenCustomerForm()
+            AddFisherman(f, "FW-2", "C-200")
+            SelectRow(f, "C-200")
+            f.EditButton.PerformClick()
+            f.NameBox.Text = "Rahim Uddin"
+            f.SaveButton.PerformClick()
+            Dim id = Query("SELECT ID FROM CustomerInfo WHERE Code = 'C-200'").Rows(0)(0)
+            Assert.Equal("Rahim Uddin", Query("SELECT AWing FROM CustomerInfo WHERE ID = " & id).Rows(0)(0))
+            Dim details = Query("SELECT CompanyID, AWing FROM CustomerDetails WHERE CustomerID = " & id).Rows(0)
+            Assert.Equal(1, CInt(details("CompanyID")))
+            Assert.Equal("Rahim Uddin", details("AWing"))
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub CustomerFormDeletesAFisherman()
+        Using f = OpenCustomerForm()
+            AddFisherman(f, "FW-3", "C-300")
+            SelectRow(f, "C-300")
+            Answering(DialogResult.Yes, Sub() f.ConfirmButton.PerformClick())
+            Assert.Equal(0, Query("SELECT * FROM CustomerInfo WHERE Code = 'C-300'").Rows.Count)
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub CustomerFormRefusesACodeTheCompanyHasAlready()
+        Exec("INSERT INTO CustomerInfo (CompanyID, Code, Fwing) VALUES (1, 'C-400', 'FW-4')")
+        Using f = OpenCustomerForm()
+            Answering(DialogResult.OK, Sub() AddFisherman(f, "FW-5", "C-400"))
+            Assert.Equal(1, Query("SELECT * FROM CustomerInfo WHERE Code = 'C-400'").Rows.Count)
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub CustomerFormAddsALookupValueWithF2()
+        Using f = OpenCustomerForm()
+            f.NewButton.PerformClick()
+            f.StatusBox.Text = "CHILLED"
+            Answering(DialogResult.OK, Sub() Raise(f.StatusBox, "OnKeyDown", New KeyEventArgs(Keys.F2)))
+            Assert.Equal(1, Query("SELECT * FROM LookupData WHERE Code = 'CHILLED' AND Category = 'POPUP' AND CompanyID = 1").Rows.Count)
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub CustomerFormExportsItsListToTheFileTheUserNames()
+        Dim file = IO.Path.Combine(IO.Path.GetTempPath(), "fishermen" & Guid.NewGuid().ToString("N"))
+        Using f = OpenCustomerForm()
+            AddFisherman(f, "FW-6", "C-600")
+            ' The user types the name in the save dialog and saves.
+            Dim t As New Timer With {.Interval = 100}
+            AddHandler t.Tick, Sub()
+                                   For Each dialog In Application.OpenForms.Cast(Of Form)().Where(Function(x) x.Modal).ToList()
+                                       t.Stop()
+                                       dialog.Controls.OfType(Of ComboBox)().First(Function(c) c.DropDownStyle = ComboBoxStyle.DropDown).Text = file
+                                       dialog.Controls.OfType(Of Button)().First(Function(b) b.Text = "Save").PerformClick()
+                                   Next
+                               End Sub
+            t.Start()
+            f.ExportMenuItem.PerformClick()
+        End Using
+        Using stream = IO.File.OpenRead(file & ".xls")
+            Dim sheet = New NPOI.HSSF.UserModel.HSSFWorkbook(stream).GetSheetAt(0)
+            Dim cells = Enumerable.Range(1, sheet.LastRowNum).SelectMany(Function(r) sheet.GetRow(r).Cells.Select(Function(c) c.ToString())).ToList()
+            Assert.Contains("C-600", cells)
+            Assert.Contains("Ghat Road", cells)
+        End Using
+        IO.File.Delete(file & ".xls")
     End Sub
 End Class

@@ -55,6 +55,58 @@ Public Class GroupBTests
     End Sub
 
     <Fact>
+    Public Sub DocumentEntryForm_RecomputesTheLineWhenACellIsEdited()
+        Dim screen = OpenReimburse(9, 5)
+        Dim view = screen.Dgb_View
+        view.SetRowCellValue(0, "Colv2", 500)
+        view.SetRowCellValue(0, "Cola2", 120)
+        view.SetRowCellValue(0, "Colz4", 0.1)
+        ' The user types 30 into the line's Colw4 (price a kg) cell and presses Enter.
+        view.FocusedRowHandle = 0
+        view.FocusedColumn = view.Columns("Colw4")
+        view.ShowEditor()
+        view.ActiveEditor.EditValue = 30
+        Raise(view.ActiveEditor, "OnKeyDown", New KeyEventArgs(Keys.Enter))
+        Assert.Equal(380.0, CDbl(view.GetRowCellValue(0, "Colx2")))
+        Assert.Equal(38.0, CDbl(view.GetRowCellValue(0, "Colv1")))
+        screen.Close()
+    End Sub
+
+    <Fact>
+    Public Sub DocumentEntryForm_AttachesAProofFileOncePerTransaction()
+        Dim folder = IO.Path.Combine(IO.Path.GetTempPath(), "proofs" & Guid.NewGuid().ToString("N"))
+        IO.Directory.CreateDirectory(folder)
+        Dim proof = IO.Path.Combine(folder, "nota.txt")
+        IO.File.WriteAllText(proof, "receipt")
+        AppSettings.bwir = folder
+        Dim screen = OpenReimburse(10, 6)
+        ' The user names the file in the open dialog and confirms the message that follows.
+        Dim timer As New Timer With {.Interval = 100}
+        AddHandler timer.Tick, Sub()
+                                   For Each dialog In Application.OpenForms.Cast(Of Form)().Where(Function(x) x.Modal).ToList()
+                                       If dialog.GetType().Name = "MessageBoxForm" Then
+                                           dialog.DialogResult = DialogResult.OK
+                                       Else
+                                           dialog.Controls.OfType(Of ComboBox)().First(Function(c) c.DropDownStyle = ComboBoxStyle.DropDown).Text = proof
+                                           dialog.Controls.OfType(Of Button)().First(Function(b) b.Text = "Open").PerformClick()
+                                       End If
+                                   Next
+                               End Sub
+        timer.Start()
+        screen.BtBrowsBukti.PerformClick()
+        timer.Stop()
+        Dim row = Query("SELECT ajenis, apath, anama, aket FROM tbbukti WHERE aid = 10").Rows(0)
+        Assert.Equal("nota.txt", row("anama"))
+        Assert.Equal("Bukti Budi / TR-7", row("aket"))
+        Assert.Equal("receipt", IO.File.ReadAllText(CStr(row("apath"))))
+        ' A second proof of the same kind is refused.
+        Answering(DialogResult.OK, Sub() screen.BtBrowsBukti.PerformClick())
+        Assert.Equal(1, CInt(Query("SELECT COUNT(*) FROM tbbukti WHERE aid = 10").Rows(0)(0)))
+        screen.Close()
+        IO.Directory.Delete(folder, True)
+    End Sub
+
+    <Fact>
     Public Sub DateLookupForm_ListsTheBuyersAndTakesTheWorkOrderOfTheSession()
         Exec("DELETE FROM Cust")
         Exec("INSERT INTO Cust (Cust_ID, Cust_Name) VALUES (1, N'PT Maju'), (2, N'CV Jaya')")
@@ -115,6 +167,42 @@ Public Class GroupBTests
         Assert.Equal("ACME", screen.cmbOwner.Text)
         Answering(DialogResult.Yes, Sub() screen._btnDelete.PerformClick())
         Assert.Equal(0, CInt(Query("SELECT COUNT(*) FROM tbl_Person_Master").Rows(0)(0)))
+        screen.Close()
+    End Sub
+
+    <Fact>
+    Public Sub EntryEditorForm_AddsAContactAndSavesAnEdit()
+        Dim screen = OpenContacts("Add new customer contact(customerperson)", "Edit customer contact(customerperson)", "btnnew")
+        screen.btnNew.PerformClick()
+        screen._txtTitle.Text = "Niran"
+        screen.cmbSex.SelectedIndex = 2
+        screen.txtTeaL.Text = "053-1"
+        screen.cmbCntPer.SelectedIndex = 1
+        screen.cmbOwner.SelectedIndex = 0
+        screen.btnSave.PerformClick()
+        Dim added = Query("SELECT p_id, Contact, Tel, Product, Type FROM tbl_Person_Master WHERE Name = 'Niran'").Rows(0)
+        Assert.Equal("Manager", added("Contact"))
+        Assert.Equal("International", added("Product"))
+        Assert.Equal(3, CInt(added("Type")))
+        ' The list shows the new contact; picking it and Edit saves the changed phone.
+        screen.GridView.FocusedRowHandle = Enumerable.Range(0, screen.GridView.RowCount).First(Function(h) CStr(screen.GridView.GetRowCellValue(h, "Name")) = "Niran")
+        ClickGrid(screen._gridMain)
+        screen._btnEdit.PerformClick()
+        screen.txtTeaL.Text = "053-2"
+        screen.btnSave.PerformClick()
+        Assert.Equal("053-2", Query("SELECT Tel FROM tbl_Person_Master WHERE p_id = " & CStr(added("p_id"))).Rows(0)(0))
+        screen.Close()
+    End Sub
+
+    <Fact>
+    Public Sub EntryEditorForm_RefusesANameItHasAlready()
+        Dim screen = OpenContacts("Add new customer contact(customerperson)", "btnnew")
+        screen.btnNew.PerformClick()
+        screen._txtTitle.Text = "Somchai"
+        screen.cmbSex.SelectedIndex = 0
+        screen.cmbCntPer.SelectedIndex = 0
+        Answering(DialogResult.OK, Sub() screen.btnSave.PerformClick())
+        Assert.Equal(1, CInt(Query("SELECT COUNT(*) FROM tbl_Person_Master").Rows(0)(0)))
         screen.Close()
     End Sub
 
