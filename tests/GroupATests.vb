@@ -60,6 +60,22 @@ Public Class GroupATests
         End Using
     End Sub
 
+    <Fact>
+    Public Sub CodeMaintenanceFormEditsOnDoubleClickWithTheEditRightAndNeedsAName()
+        AppSettings.FOUND = "6"
+        Exec("DELETE FROM UserRights WHERE UserId = 'A1'; DELETE FROM Units WHERE Founder = 6; INSERT INTO Units (NameArab, NameEng, Code, Type, Founder, Active) VALUES (N'Metre AR', N'Metre', N'M', 1, 6, 1)")
+        Grant("btnEdit")
+        Using f As New CodeMaintenanceForm
+            f.Show()
+            f._gridView.FocusedRowHandle = 0
+            Raise(f._gridControl.Controls(0), "OnDoubleClick", EventArgs.Empty)
+            Assert.True(f._detailsGroupBox.Enabled)
+            f._itemTextBox.Text = " "
+            Answering(DialogResult.OK, Sub() f._saveButton.PerformClick())
+            Assert.Equal("Metre AR", Query("SELECT NameArab FROM Units WHERE Founder = 6").Rows(0)(0))
+        End Using
+    End Sub
+
     ' ---- CodeMaintenanceForm2: the stores ----
 
     Private Sub SeedStoreLists()
