@@ -231,7 +231,8 @@ CREATE TABLE TRANS_PERMOHONAN (
     no_kontrak nvarchar(30),
     jumlah_pemb float DEFAULT 0,
     jumlah_pemb_terima float DEFAULT 0,
-    sisa_pemb float DEFAULT 0
+    sisa_pemb float DEFAULT 0,
+    no_segel nvarchar(30)
 )
 GO
 CREATE TABLE TRANS_DETPEMBERANGKATAN (
