@@ -117,6 +117,36 @@ Public Class GroupDTests
         End Using
     End Sub
 
+    <Fact>
+    Public Sub PageEditorForm2OpenedWithADateAndACodeSavesThatRateAndCloses()
+        Grant("RoadToll")
+        Run("DELETE FROM spd_Core_CurrencyRate; INSERT INTO spd_Core_CurrencyRate (NgayCapID, NgayUpdate, MaNgoaiTe, TyGiaBan, TyGiaMua, CorporationID, Active) VALUES " &
+            "('2024-01-02', '2024-01-02', 'USD', '24000', '23800', 1, 1), ('2024-03-04', '2024-03-04', 'USD', '24500', '24300', 1, 1)")
+        Using f As New PageEditorForm2("2024-03-04", "JPY")
+            f.Show()
+            Assert.Equal("JPY", f.txtMC.Text)
+            f._titleTextBox.Text = "160"
+            f.txtTP.Text = "158"
+            f.btnInactive.PerformClick()
+            Assert.False(f.Visible)
+        End Using
+        Dim jpy = Query("SELECT NgayUpdate, TyGiaBan FROM spd_Core_CurrencyRate WHERE MaNgoaiTe = 'JPY'").Rows(0)
+        Assert.Equal("2024-03-04", jpy("NgayUpdate"))
+        Assert.Equal("160", jpy("TyGiaBan"))
+    End Sub
+
+    <Fact>
+    Public Sub PageEditorForm2ExportsItsRateDates()
+        Run("DELETE FROM spd_Core_CurrencyRate; INSERT INTO spd_Core_CurrencyRate (NgayCapID, NgayUpdate, MaNgoaiTe, TyGiaBan, TyGiaMua, CorporationID, Active) VALUES ('2024-05-06', '2024-05-06', 'USD', '24000', '23800', 1, 1)")
+        Dim file = IO.Path.Combine(IO.Path.GetTempPath(), "rates" & Guid.NewGuid().ToString("N"))
+        Using f As New PageEditorForm2
+            f.Show()
+            SavingAs(file, Sub() f._exportMenuItem.PerformClick())
+        End Using
+        Assert.Contains("2024-05-06", SheetCells(file & ".xls"))
+        IO.File.Delete(file & ".xls")
+    End Sub
+
     ' ---- PivotReportForm: the hidden and shown orders ----
 
     <Fact>
@@ -136,6 +166,21 @@ Public Class GroupDTests
             rows = DirectCast(f.pgc.DataSource, DataSet).Tables("StockOut_Data").Rows
             Assert.Equal(3, rows.Count)
         End Using
+    End Sub
+
+    <Fact>
+    Public Sub PivotReportFormExportsThePivot()
+        Run("DELETE FROM OrderHistoryChange; INSERT INTO OrderHistoryChange (oName, TrackingCode, WayName, LastStateId, WayId, oId, LastStateName, Date, Kind) VALUES " &
+            "('A', 'T1', 'North', 2, 1, 10, 'Hidden', '2024-03-05', 'dellevery')")
+        AppSettings.FromDate = #3/1/2024#
+        AppSettings.ToDate = #3/31/2024#
+        Dim file = IO.Path.Combine(IO.Path.GetTempPath(), "pivot" & Guid.NewGuid().ToString("N") & ".xlsx")
+        Using f As New PivotReportForm
+            f.Show()
+            SavingAs(file, Sub() f.btn_excel_dung_so.PerformClick())
+        End Using
+        Assert.Contains("Hidden", SheetCells(file))
+        IO.File.Delete(file)
     End Sub
 
     ' ---- MainForm2: the equipment of a machine or train ----
@@ -162,6 +207,24 @@ Public Class GroupDTests
             Assert.Equal({"Nasos"}, Query("SELECT asbob_nomi FROM asbob_ruyhatlari").Rows.Cast(Of DataRow).Select(Function(r) CStr(r(0))).ToArray())
             Assert.Equal(0, Query("SELECT stanokTarif_id FROM stanok_tarif").Rows.Count)
             Assert.False(f.Visible)
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub MainForm2ListsTheEquipmentOfTheTariffChosenOnTheMachineScreen()
+        Run("DELETE FROM asbob_ruyhatlari; DELETE FROM stanok_tarif; INSERT INTO stanok_tarif (stanok_nomi) VALUES ('T1'), ('T2')")
+        Dim tariffs = Query("SELECT stanokTarif_id FROM stanok_tarif ORDER BY stanok_nomi")
+        Run("INSERT INTO asbob_ruyhatlari (asbob_nomi, flag, asbob_prise, stanokTarif_id, asbob_idFK, isDeleted) VALUES " &
+            "('Kran', 2, 100, " & tariffs.Rows(0)(0) & ", 0, 'no'), ('Nasos', 2, 50, " & tariffs.Rows(1)(0) & ", 0, 'no')")
+        AppSettings.FormName_flag = "StanokFrm"
+        My.Forms.StanokFrm.Stanoklar_Header.Text = "Stanok 2"
+        My.Forms.StanokFrm.StanokGrid.DataSource = tariffs
+        My.Forms.StanokFrm.GridView1.FocusedRowHandle = 1
+        Using f As New MainForm2
+            f.Show()
+            Assert.Equal("Stanok 2", f._codeTextBox.Text)
+            Assert.Equal(1, f._gridView.RowCount)
+            Assert.Equal("Nasos", f._gridView.GetRowCellValue(0, "asbob_nomi"))
         End Using
     End Sub
 
@@ -301,6 +364,26 @@ Public Class GroupDTests
     End Sub
 
     <Fact>
+    Public Sub RecordEditFormListsTheDefaultCodesAndSearchesAllOrTheAdminsBranch()
+        TractorSetUp()
+        Run("INSERT INTO ct_btxk (STT, MaTX, SoXe, SoNamSD, ID_TT) VALUES (1, 'TX00001', '51C-1', 1, 1), (2, 'TX00002', '51C-2', 1, 2)")
+        AppSettings.DefaultFilter = "TX00002"
+        AppSettings.UserName = "u1"
+        Using f As New RecordEditForm
+            f.Show()
+            Assert.Equal(1, f._gridView.RowCount)
+            f._searchButton.PerformClick()
+            Assert.Equal(2, f._gridView.RowCount)
+            ' The user Admin lists his branch's units only.
+            AppSettings.UserName = "Admin"
+            f._searchButton.PerformClick()
+            Assert.Equal("51C-1", f._gridView.GetRowCellValue(0, "SoXe"))
+            Assert.Equal(1, f._gridView.RowCount)
+        End Using
+        AppSettings.UserName = ""
+    End Sub
+
+    <Fact>
     Public Sub RecordEditFormRefusesACodeAVehicleHas()
         TractorSetUp()
         Run("INSERT INTO xe_kh (makh, mask, mapb) VALUES ('K1', 'TX00001', 1)")
@@ -375,6 +458,19 @@ Public Class GroupDTests
             Answer("OK")
             f._saveButton.PerformClick()
             Assert.Equal(1, Query("SELECT id FROM tub_cntr").Rows.Count)
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub ProductMaintenanceFormNarrowsAListToTheTypedTextWithF5()
+        ContainerSetUp()
+        Using f As New ProductMaintenanceForm
+            f.Show()
+            f._addButton.PerformClick()
+            f._typeComboBox.Text = "40"
+            Raise(f._typeComboBox, "OnKeyDown", New KeyEventArgs(Keys.F5))
+            Assert.Equal(1, f._typeComboBox.Items.Count)
+            Assert.Equal("40 FT", f._typeComboBox.Text)
         End Using
     End Sub
 
@@ -458,6 +554,19 @@ Public Class GroupDTests
             f.UpdateButton.PerformClick()
             Assert.Equal(0, Query("SELECT Id FROM MsBarang").Rows.Count)
         End Using
+    End Sub
+
+    <Fact>
+    Public Sub ProductEntryFormExportsItsCustomers()
+        CustomerSetUp()
+        Run("INSERT INTO MsBarang (Kode, Nama, IdCabang) VALUES ('P009', 'Toko Z', 1)")
+        Dim file = IO.Path.Combine(IO.Path.GetTempPath(), "customers" & Guid.NewGuid().ToString("N") & ".xlsx")
+        Using f As New ProductEntryForm
+            f.Show()
+            SavingAs(file, Sub() f.ExportMenuItem.PerformClick())
+        End Using
+        Assert.Contains("Toko Z", SheetCells(file))
+        IO.File.Delete(file)
     End Sub
 
     <Fact>
