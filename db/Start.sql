@@ -18,3 +18,14 @@ CREATE TABLE Users (
 -- The user that the README's start command signs in with.
 INSERT INTO Users (UserName, Password, UserRole, CompanyId, CompanyCode, CompanyName, CompanyAddress, CompanyPhone, BranchId, BranchCode, FiscalYear)
 VALUES ('admin', 'admin', 'Administrator', 1, 'C01', 'Head Office', '1 Main Street', '555-0100', 1, 'B01', '2024');
+
+-- The main window's menu switches (MainForm3.BuildMenuItems): per company and menu, whether each
+-- item (by its control name) is shown, and its quantity and the quantity used.
+CREATE TABLE ta_Report (
+    rp_colectorid nvarchar(20) NOT NULL,
+    rp_type nvarchar(50) NOT NULL,
+    rp_ctrl nvarchar(100) NOT NULL,
+    rp_visible bit NOT NULL DEFAULT 0,
+    rp_Qty int NULL,
+    rp_qty_used int NULL
+);
