@@ -220,3 +220,54 @@ CREATE TABLE empresas (
     abreviatura nvarchar(20) NULL
 )
 GO
+
+-- ReportForm19: the cash book's account groups, their accounts and the cash entries of each
+-- account (no_urut); opening sums read the same table in the database the role names.
+CREATE TABLE ms_kelompok_akun (
+    id int NOT NULL PRIMARY KEY,
+    kode nvarchar(20) NULL,
+    nama nvarchar(100) NULL,
+    kelompok nvarchar(50) NULL,
+    tanggal datetime NULL
+)
+GO
+
+CREATE TABLE ms_akun (
+    id int NOT NULL PRIMARY KEY,
+    id_perusahaan int NOT NULL,
+    id_kelompok int NOT NULL,
+    no_urut int NOT NULL,
+    kode nvarchar(20) NULL,
+    nama nvarchar(100) NULL,
+    tanggal datetime NULL,
+    jam nvarchar(8) NULL
+)
+GO
+
+CREATE TABLE tb_kas (
+    id_kas int IDENTITY(1,1) PRIMARY KEY,
+    id_perusahaan int NOT NULL,
+    id_kelompok int NOT NULL,
+    no_urut int NOT NULL,
+    tanggal datetime NOT NULL,
+    masuk decimal(18, 2) NOT NULL DEFAULT 0,
+    keluar decimal(18, 2) NOT NULL DEFAULT 0
+)
+GO
+
+-- One account's cash in and out before the period (awal_) and within it.
+CREATE PROCEDURE sp_saldo_akun
+    @id_perusahaan int,
+    @id_akun int,
+    @tanggal_awal varchar(10),
+    @tanggal varchar(10),
+    @id_role int
+AS
+SELECT ISNULL(SUM(CASE WHEN k.tanggal < @tanggal_awal THEN k.masuk ELSE 0 END), 0) AS awal_masuk,
+    ISNULL(SUM(CASE WHEN k.tanggal < @tanggal_awal THEN k.keluar ELSE 0 END), 0) AS awal_keluar,
+    ISNULL(SUM(CASE WHEN k.tanggal >= @tanggal_awal AND k.tanggal <= @tanggal THEN k.masuk ELSE 0 END), 0) AS masuk,
+    ISNULL(SUM(CASE WHEN k.tanggal >= @tanggal_awal AND k.tanggal <= @tanggal THEN k.keluar ELSE 0 END), 0) AS keluar
+FROM ms_akun a
+INNER JOIN tb_kas k ON k.id_perusahaan = a.id_perusahaan AND k.no_urut = a.no_urut
+WHERE a.id = @id_akun AND a.id_perusahaan = @id_perusahaan
+GO

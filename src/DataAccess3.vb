@@ -712,11 +712,12 @@ Public Class DataAccess3
     Public Sub execute_query_ds(sql As String, ds As DataSet)
         FillDataSet(sql, ds)
     End Sub
+    ''' <summary>Fills ds with the rows of a SQL text, or, given a bare table name after a command was set, with that command's rows (byod).</summary>
     Public Sub ExecuteDataSet(sql As String, ds As DataSet)
-        FillDataSet(sql, ds)
+        If sql.Contains(" ") Then FillDataSet(sql, ds) Else byod(sql, ds)
     End Sub
-    Public Sub ExecuteDs(sql As String, ds As DataSet)
-        FillDataSet(sql, ds)
+    Public Sub ExecuteDs(tableName As String, ds As DataSet)
+        byod(tableName, ds)
     End Sub
     Public Sub FetchDs(sql As String, ds As DataSet)
         FillDataSet(sql, ds)

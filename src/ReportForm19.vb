@@ -364,7 +364,7 @@ Partial Class ReportForm19
         PrintLine(fileNo, AppSettings.PadText("Tanggal : " & DatePicker.Text, 50, False) & Space(10) & "Dicetak : " & Format(Today, "dd-MM-yyyy") & AppSettings.PadText("Halaman : " & CStr(page), 47, True))
         PrintLine(fileNo, StrDup(156, "-"))
         PrintLine(fileNo, AppSettings.PadText("Akun", 48, False) & " " & Space(10) & "Saldo Awal" & Space(27) & "Periode Ini" & Space(24) & "Saldo Akhir")
-        PrintLine(fileNo, Space(58) & "Lebih" & Space(15) & "Keluar" & Space(17) & "Masuk" & Space(16) & "Kurang" & Space(15) & "Masuk" & Space(17) & "Keluar")
+        PrintLine(fileNo, Space(58) & "Masuk" & Space(15) & "Keluar" & Space(17) & "Masuk" & Space(16) & "Keluar" & Space(15) & "Lebih" & Space(17) & "Kurang")
         PrintLine(fileNo, StrDup(156, "="))
     End Sub
 

@@ -148,4 +148,80 @@ Public Class GroupGTests
         screen.Close()
     End Sub
 
+    ' The cash book of company 1: two account groups (kode orders them), three accounts and their
+    ' cash entries, one before the period, one after it; the role's list names its database.
+    Private Shared Function OpenCashBook() As ReportForm19
+        For Each table In {"ms_kelompok_akun", "ms_akun", "tb_kas"}
+            Exec("DELETE FROM " & table)
+        Next
+        Exec("INSERT INTO ms_kelompok_akun (id, kode, nama, kelompok) VALUES (8, N'A1', N'KAS', N'MASUK')")
+        Exec("INSERT INTO ms_kelompok_akun (id, kode, nama, kelompok) VALUES (3, N'B1', N'BEBAN', N'BEBAN')")
+        For Each account In {New Object() {100, 8, 1, "Kas Besar"}, New Object() {101, 8, 2, "Kas Kecil"}, New Object() {102, 3, 3, "Tol"}}
+            Exec("INSERT INTO ms_akun (id, id_perusahaan, id_kelompok, no_urut, nama) VALUES (@p0, 1, @p1, @p2, @p3)", account)
+        Next
+        For Each entry In {New Object() {8, 1, #12/20/2023#, 500, 0}, New Object() {8, 1, #1/10/2024#, 300, 0}, New Object() {8, 2, #1/15/2024#, 0, 200},
+                           New Object() {3, 3, #1/5/2024#, 0, 50}, New Object() {8, 1, #2/10/2024#, 1000, 0}}
+            Exec("INSERT INTO tb_kas (id_perusahaan, id_kelompok, no_urut, tanggal, masuk, keluar) VALUES (1, @p0, @p1, @p2, @p3, @p4)", entry)
+        Next
+        AppSettings.CompanyId = "1"
+        AppSettings.StartDate = #1/1/2024#
+        AppSettings.CompanyData = New DataSet
+        AppSettings.CompanyData.Tables.Add().Columns.Add("nama_db")
+        AppSettings.CompanyData.Tables(0).Rows.Add("App")
+        MyServices2.Forms.SessionInfo.CurrentRole.Items.Clear()
+        MyServices2.Forms.SessionInfo.CurrentRole.Items.Add("HO")
+        MyServices2.Forms.SessionInfo.CurrentRole.SelectedIndex = 0
+        Dim screen = Open(New ReportForm19)
+        screen.DatePicker.Value = #1/31/2024#
+        Return screen
+    End Function
+
+    Private Shared Function Row(grid As DataGridView, index As Integer, ParamArray columns As String()) As String()
+        Return columns.Select(Function(c) CStr(grid.Rows(index).Cells(c).Value)).ToArray()
+    End Function
+
+    <Fact>
+    Public Sub ReportForm19_ShowsTheCashBookByGroupThenByAccount()
+        Dim screen = OpenCashBook()
+        ' Opening in and out (the role's database, undated), in and out of the period, over or short.
+        screen.ForwardButton.PerformClick()
+        Assert.Equal(3, screen.MainGrid.Rows.Count)
+        Assert.Equal({"KAS", "1800", "200", "300", "200", "1700", "0"}, Row(screen.MainGrid, 0, "Column34", "Column37", "Column38", "Column39", "Column40", "Column42", "Column43"))
+        Assert.Equal({"300", "250", "1700", "100"}, Row(screen.MainGrid, 2, "Column39", "Column40", "Column42", "Column43"))
+
+        ' Every group with its accounts' balances from sp_saldo_akun: each account keeps its side.
+        screen.ShowButton.PerformClick()
+        Assert.True(screen.DetailGrid.Visible)
+        Assert.Equal({"800", "200"}, Row(screen.DetailGrid, 0, "Column18", "Column19"))
+        Assert.Equal("Saldo : 550", screen.DetailGrid.Rows(2).Cells("Column12").Value)
+
+        ' A group opened: its accounts by number.
+        screen.DetailGrid.CurrentCell = screen.DetailGrid.Rows(0).Cells("Column12")
+        Raise(screen.DetailGrid, "OnCellDoubleClick", New DataGridViewCellEventArgs(0, 0))
+        Assert.Equal(3, screen.SummaryGrid.Rows.Count)
+        Assert.Equal({"Kas Kecil", "0", "200", "0", "400"}, Row(screen.SummaryGrid, 1, "Column25", "Column28", "Column29", "Column31", "Column32"))
+
+        ' An account opened: its listing, told the account.
+        screen.SummaryGrid.CurrentCell = screen.SummaryGrid.Rows(0).Cells("Column25")
+        Raise(screen.SummaryGrid, "OnCellDoubleClick", New DataGridViewCellEventArgs(0, 0))
+        Assert.Contains(MyServices2.Forms.ListingForm, MyServices2.Forms.SessionInfo.MdiChildren)
+        Assert.Equal({"1", "Kas Besar"}, {AppSettings.ListingId, AppSettings.ListingText})
+        MyServices2.Forms.ListingForm.Close()
+        screen.Close()
+    End Sub
+
+    <Fact>
+    Public Sub ReportForm19_WritesTheCashBookToItsTextFile()
+        Dim screen = OpenCashBook()
+        Dim file = IO.Path.Combine(Application.StartupPath, "Buku Kas.txt")
+        ' Asked whether to show or print it, the user cancels.
+        OnDialog(Sub(box) box.DialogResult = DialogResult.Cancel, Sub() screen.ExportButton.PerformClick())
+        Dim lines = IO.File.ReadAllLines(file)
+        IO.File.Delete(file)
+        Dim account = lines.Single(Function(l) l.Contains("Kas Besar"))
+        Assert.Equal({"1800", "300", "0", "2100"}, account.Split({" "c}, StringSplitOptions.RemoveEmptyEntries).Skip(3).ToArray())
+        Assert.Contains(lines, Function(l) l.Trim() = "BEBAN POTONGAN MAKAN")
+        screen.Close()
+    End Sub
+
 End Class

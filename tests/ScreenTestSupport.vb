@@ -46,4 +46,29 @@ Friend Module ScreenTestSupport
     Friend Sub Raise(c As Control, method As String, e As EventArgs)
         c.GetType().GetMethod(method, Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance, Nothing, {e.GetType()}, Nothing).Invoke(c, {e})
     End Sub
+
+    ' Hands the first modal window the action opens (a file dialog, a preview, an input box) to handle.
+    Friend Sub OnDialog(handle As Action(Of Form), action As Action)
+        Dim timer As New Timer With {.Interval = 100}
+        AddHandler timer.Tick, Sub()
+                                   Dim dialog = Application.OpenForms.Cast(Of Form)().FirstOrDefault(Function(f) f.Modal)
+                                   If dialog Is Nothing Then Return
+                                   timer.Stop()
+                                   handle(dialog)
+                               End Sub
+        timer.Start()
+        Try
+            action()
+        Finally
+            timer.Stop()
+        End Try
+    End Sub
+
+    ' Types file into the save dialog the action opens and saves.
+    Friend Sub SavingAs(file As String, action As Action)
+        OnDialog(Sub(dialog)
+                     dialog.Controls.OfType(Of ComboBox)().First(Function(c) c.DropDownStyle = ComboBoxStyle.DropDown).Text = file
+                     dialog.Controls.OfType(Of Button)().First(Function(b) b.Text = "Save").PerformClick()
+                 End Sub, action)
+    End Sub
 End Module
