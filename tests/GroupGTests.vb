@@ -8,8 +8,8 @@ Public Class GroupGTests
         Return view.GetRowCellValue(row, column)
     End Function
 
-    <Fact>
-    Public Sub ReportForm14_ListsTheTripSheetsOfTheDepartmentWithWhatIsLeftToPay()
+    ' The trip sheets of department 2 for March, listed for the truck plate "1234".
+    Private Shared Function SearchTripSheets() As ReportForm14
         For Each table In {"tora_eksternal", "sj", "vendor", "truck_external", "bayar_tora"}
             Exec("DELETE FROM " & table)
         Next
@@ -29,7 +29,12 @@ Public Class GroupGTests
         screen._toDatePicker.Value = #3/31/2024#
         screen._nameBox.Text = "1234"
         screen._searchButton.PerformClick()
+        Return screen
+    End Function
 
+    <Fact>
+    Public Sub ReportForm14_ListsTheTripSheetsOfTheDepartmentWithWhatIsLeftToPay()
+        Dim screen = SearchTripSheets()
         Assert.Equal(1, screen._reportView.RowCount)
         Assert.Equal("PT Angkut", Cell(screen._reportView, 0, "vendor_nama"))
         Assert.Equal("77", Cell(screen._reportView, 0, "sj_nomor"))
@@ -40,6 +45,17 @@ Public Class GroupGTests
         screen._secondCodeBox.Text = "78"
         screen._searchButton.PerformClick()
         Assert.Equal(0, screen._reportView.RowCount)
+        screen.Close()
+    End Sub
+
+    <Fact>
+    Public Sub ReportForm14_ExportsTheListToTheWorkbookTheUserNames()
+        Dim screen = SearchTripSheets()
+        Dim file = IO.Path.Combine(IO.Path.GetTempPath(), "tora" & Guid.NewGuid().ToString("N"))
+        SavingAs(file, Sub() screen._exportButton.PerformClick())
+        Dim cells = WorkbookCells(file & ".xls")
+        Assert.Contains("PT Angkut", cells)
+        Assert.Contains("900", cells)
         screen.Close()
     End Sub
 
@@ -103,8 +119,8 @@ Public Class GroupGTests
         screen.Close()
     End Sub
 
-    <Fact>
-    Public Sub ReportForm18_FindsTheDispatchedOrdersOfThePeriodWithTheirTotals()
+    ' The June dispatches of company 3's two customers, searched.
+    Private Shared Function FindDispatches() As ReportForm18
         For Each table In {"Zentaza_Salidas", "Empresas_Clientes", "Zentaza_Pedidos", "Fennelix_UsuariosWeb", "Ubicaciones", "empresas"}
             Exec("DELETE FROM " & table)
         Next
@@ -126,7 +142,12 @@ Public Class GroupGTests
         screen.DateFromPicker.Value = #6/1/2024#
         screen.DateToPicker.Value = #6/30/2024#
         screen.SearchButton.PerformClick()
+        Return screen
+    End Function
 
+    <Fact>
+    Public Sub ReportForm18_FindsTheDispatchedOrdersOfThePeriodWithTheirTotals()
+        Dim screen = FindDispatches()
         Dim rows = screen.ResultsGrid.Rows
         Assert.Equal(3, rows.Count)
         Assert.Equal(9001, CInt(rows(0).Cells("Pedido").Value))
@@ -145,6 +166,18 @@ Public Class GroupGTests
         screen.SearchButton.PerformClick()
         Assert.Equal(2, screen.ResultsGrid.Rows.Count)
         Assert.Equal("Mercado Norte", screen.ResultsGrid.Rows(0).Cells("RazonSocial").Value)
+        screen.Close()
+    End Sub
+
+    <Fact>
+    Public Sub ReportForm18_PrintsTheListToTheWorkbookTheUserNames()
+        Dim screen = FindDispatches()
+        ' The rows shown and the totals row.
+        Dim file = IO.Path.Combine(IO.Path.GetTempPath(), "pedidos" & Guid.NewGuid().ToString("N"))
+        SavingAs(file, Sub() screen.ExportButton.PerformClick())
+        Dim cells = WorkbookCells(file & ".xls")
+        Assert.Contains("HR-2", cells)
+        Assert.Equal({"150", "30", "230", "10", "230"}, cells.Skip(cells.Count - 5))
         screen.Close()
     End Sub
 
