@@ -82,6 +82,13 @@ Public Class GroupGTests
         ' Each row counts the employee's E01/E02 days and sums his late minutes over all his rows.
         Assert.Equal(1.0, CDbl(Cell(screen._gridView, 0, "DEDUCTION")))
         Assert.Equal(45.0, CDbl(Cell(screen._gridView, 2, "DEDUCTION_H")))
+
+        ' An employee picked from the list the screen loads instead.
+        screen.txt_id.Text = ""
+        screen.LUE_EMP_ID.EditValue = 8
+        screen._btnRun.PerformClick()
+        Assert.Equal(1, screen._gridView.RowCount)
+        Assert.Equal("Omar", Cell(screen._gridView, 0, "EMP_NAME"))
         screen.Close()
     End Sub
 

@@ -10,16 +10,37 @@ Public Class GroupHTests
         AppSettings.bvza = #1/31/2024#
     End Sub
 
-    <Fact>
-    Public Sub ReportForm9_ShowsTheGoodsIssuesInItsPivot()
+    Private Shared Function OpenGoodsIssues() As ReportForm9
         Exec("DELETE FROM daruiden")
         Exec("INSERT INTO daruiden (NGAY_N_X, THANG, NGAY, NAME, Ma_DV, SLDN, ma_sanpham) VALUES (@p0, 1, 5, N'Rice', N'KHO1', 12.5, N'SP1')", #1/5/2024#)
         Exec("INSERT INTO daruiden (NGAY_N_X, THANG, NGAY, NAME, Ma_DV, SLDN, ma_sanpham) VALUES (@p0, 1, 9, N'Salt', N'KHO1', 7.5, N'SP2')", #1/9/2024#)
-        Dim screen = Open(New ReportForm9)
+        Return Open(New ReportForm9)
+    End Function
+
+    ' A file name in the temporary folder that no other test uses.
+    Private Shared Function NewFile(name As String) As String
+        Return IO.Path.Combine(IO.Path.GetTempPath(), name & Guid.NewGuid().ToString("N"))
+    End Function
+
+    <Fact>
+    Public Sub ReportForm9_ShowsTheGoodsIssuesInItsPivot()
+        Dim screen = OpenGoodsIssues()
         Dim shown = CType(screen.PivotGrid.DataSource, TypedDataSet).Tables(screen.PivotGrid.DataMember)
         Assert.Equal(2, shown.Rows.Count)
         Assert.Equal(20.0, shown.Rows.Cast(Of DataRow)().Sum(Function(r) CDbl(r("SLDN"))))
         Assert.Equal("SP2", shown.Rows(1)("ma_sanpham"))
+        screen.Close()
+    End Sub
+
+    <Fact>
+    Public Sub ReportForm9_ExportsItsPivotToTheWorkbookTheUserNames()
+        Dim screen = OpenGoodsIssues()
+        Dim file = NewFile("pivot") & ".xlsx"
+        ' The button captioned "Exit" exports.
+        SavingAs(file, Sub() screen.ExportButton.PerformClick())
+        Dim cells = WorkbookCells(file)
+        ' By unit, the largest quantity issued.
+        Assert.Equal({"KHO1", "12.5"}, cells.Skip(cells.Count - 2))
         screen.Close()
     End Sub
 
@@ -37,11 +58,17 @@ Public Class GroupHTests
         screen.btnShow.PerformClick()
         shown = CType(screen.PivotGridControl1.DataSource, TypedDataSet).Tables("DoanhSo")
         Assert.Equal(350.0, shown.Rows.Cast(Of DataRow)().Sum(Function(r) CDbl(r("DoanhSo"))))
+
+        ' Exported: the pivot of the customers' orders.
+        Dim file = NewFile("doanhso") & ".xlsx"
+        SavingAs(file, Sub() screen.btnExport.PerformClick())
+        Dim cells = WorkbookCells(file)
+        Assert.Contains("Binh | Si MaKH", cells)
+        Assert.Contains("B", cells)
         screen.Close()
     End Sub
 
-    <Fact>
-    Public Sub ReportForm8_MergesTheDiaryWithTheFuelFilledAndUsed()
+    Private Shared Function ShowFuelHistory() As ReportForm8
         For Each table In {"FuelDiary", "FuelFill", "FuelUse"}
             Exec("DELETE FROM " & table)
         Next
@@ -51,6 +78,12 @@ Public Class GroupHTests
         Exec("INSERT INTO FuelUse (VehicleCode, UseDate, UsedFuel) VALUES (N'V1', @p0, 30)", #1/7/2024#)
         Dim screen = Open(New ReportForm8)
         screen.RefreshButton.PerformClick()
+        Return screen
+    End Function
+
+    <Fact>
+    Public Sub ReportForm8_MergesTheDiaryWithTheFuelFilledAndUsed()
+        Dim screen = ShowFuelHistory()
         Dim shown = CType(screen.dgv.DataSource, DataTable)
         Assert.Equal(2, shown.Rows.Count)
         Dim v1 = shown.Rows(0)
@@ -60,6 +93,27 @@ Public Class GroupHTests
         Assert.Equal(65.0, CDbl(v1("FinalTime")))
         ' A vehicle with no fuel rows keeps its diary line with the fuel columns empty.
         Assert.True(IsDBNull(shown.Rows(1)("TotalFuel")))
+        screen.Close()
+    End Sub
+
+    <Fact>
+    Public Sub ReportForm8_PreviewsAndExportsTheHistory()
+        Dim screen = ShowFuelHistory()
+        AppSettings.bvzs = "ACME "
+        Dim title As String = Nothing, rows As DataTable = Nothing
+        OnDialog(Sub(preview)
+                     title = preview.Controls.OfType(Of Label)().Single().Text
+                     rows = CType(preview.Controls.OfType(Of DataGridView)().Single().DataSource, DataTable)
+                     preview.Close()
+                 End Sub, Sub() screen.btn_Prive.PerformClick())
+        Assert.Equal("ACME BÁO CÁONhật ký", title)
+        Assert.Equal(2, rows.Rows.Count)
+
+        Dim file = NewFile("nhatky") & ".xlsx"
+        SavingAs(file, Sub() screen.ExportButton.PerformClick())
+        Dim cells = WorkbookCells(file)
+        Assert.Contains("V2", cells)
+        Assert.Contains("65", cells)
         screen.Close()
     End Sub
 
