@@ -213,9 +213,14 @@ Public Class GroupHTests
         Assert.True(screen.IsDisposed)
     End Sub
 
-    <Fact>
-    Public Sub Transport_Information_AddsACodeOnceForItsCompany()
+    ' The transport codes of company 5 (the rows given: code, name), opened by a user with the
+    ' rights the screen checks and the duplicate check on.
+    Private Shared Function OpenTransportCodes(ParamArray rows As String()()) As Transport_Information
         Exec("DELETE FROM T_Master_Detail")
+        Exec("DELETE FROM T_Transport_Place")
+        For Each row In rows
+            Exec("INSERT INTO T_Master_Detail (Master_Detail_Code, Master_Detail_Name, Master_Detail_Kini_name, Master_Detail_Remark, Master_Detail_EN2) VALUES (@p0, @p1, N'KANA', N'', 5)", row)
+        Next
         Exec("DELETE FROM UserRights WHERE UserId = N'tester'")
         For Each code In {"Master Detail_Insert", "Master Detail_Update"}
             Exec("INSERT INTO UserRights (UserId, RightCode, CanOpen, CanAdd, CanEdit, CanDelete) VALUES (N'tester', @p0, 1, 1, 1, 1)", code)
@@ -226,7 +231,22 @@ Public Class GroupHTests
         AppSettings.bwie = ""
         AppSettings.bvzv = "KANA"
         AppSettings.DefaultFilter = ""
-        Dim screen = Open(New Transport_Information)
+        Return Open(New Transport_Information)
+    End Function
+
+    ' Clicks the listed row of a code, as the user does to load it.
+    Private Shared Sub ClickCode(screen As Transport_Information, code As String)
+        screen.GridView.FocusedRowHandle = Enumerable.Range(0, screen.GridView.RowCount).First(Function(r) CStr(screen.GridView.GetRowCellValue(r, "Master_Detail_Code")) = code)
+        Raise(screen.DataGrid.Controls.OfType(Of DataGridView)().Single(), "OnClick", EventArgs.Empty)
+    End Sub
+
+    Private Shared Function Codes() As String()
+        Return Query("SELECT Master_Detail_Code, Master_Detail_Name FROM T_Master_Detail ORDER BY Master_Detail_Code").Rows.Cast(Of DataRow)().Select(Function(r) CStr(r(0)) & " " & CStr(r(1))).ToArray()
+    End Function
+
+    <Fact>
+    Public Sub Transport_Information_AddsACodeOnceForItsCompany()
+        Dim screen = OpenTransportCodes()
         Assert.Equal(0, screen.GridView.DataRowCount)
 
         For Each attempt In {1, 2}
@@ -245,6 +265,41 @@ Public Class GroupHTests
         screen.CancelButton.PerformClick()
         screen.KeyFilterBox.Text = ""
         Assert.Equal(1, screen.GridView.DataRowCount)
+        screen.Close()
+    End Sub
+
+    <Fact>
+    Public Sub Transport_Information_ChangesACodeAndDeletesOnlyOneNotInUse()
+        Dim screen = OpenTransportCodes({"TR01", "TRUCK"}, {"TR02", "VAN"})
+        Exec("INSERT INTO T_Transport_Place (Master_Detail_FK) SELECT Master_Detail_PK FROM T_Master_Detail WHERE Master_Detail_Code = N'TR02'")
+        ClickCode(screen, "TR01")
+        screen.EditButton.PerformClick()
+        screen.CodeTextBox.Text = "LORRY"
+        screen.SaveButton.PerformClick()
+        Assert.Equal({"TR01 LORRY", "TR02 VAN"}, Codes())
+
+        ' A code a transport place refers to stays, whatever the user answers.
+        ClickCode(screen, "TR02")
+        Answering(DialogResult.Yes, Sub() screen.DeleteButton.PerformClick())
+        ClickCode(screen, "TR01")
+        Answering(DialogResult.Yes, Sub() screen.DeleteButton.PerformClick())
+        Assert.Equal({"TR02 VAN"}, Codes())
+        screen.Close()
+    End Sub
+
+    <Fact>
+    Public Sub Transport_Information_RegistersAPlaceWithF2AndExportsTheList()
+        Dim screen = OpenTransportCodes({"TR01", "TRUCK"})
+        Exec("DELETE FROM T_Code_Master")
+        screen.NewButton.PerformClick()
+        screen.SourceTextBox.Text = "Medan"
+        Answering(DialogResult.OK, Sub() Raise(screen.SourceTextBox, "OnKeyDown", New KeyEventArgs(Keys.F2)))
+        Assert.Equal(CStr(screen.SourceTextBox.Tag) & " Medan", String.Join(" ", Query("SELECT Code_Type, Code_Name FROM T_Code_Master").Rows(0).ItemArray))
+
+        screen.CancelButton.PerformClick()
+        Dim file = NewFile("codes") & ".xlsx"
+        SavingAs(file, Sub() screen.ExportExcelItem.PerformClick())
+        Assert.Contains("TRUCK", WorkbookCells(file))
         screen.Close()
     End Sub
 
