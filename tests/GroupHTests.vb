@@ -134,8 +134,8 @@ Public Class GroupHTests
         screen.Close()
     End Sub
 
-    <Fact>
-    Public Sub SearchForm_FindsTheDeliveriesOfTheChosenCustomer()
+    ' The delivery list of January, opened: two customers' deliveries and one of December.
+    Private Shared Function OpenDeliveries() As SearchForm
         Exec("DELETE FROM rpDelivery")
         Exec("DELETE FROM OrtherCompany")
         For Each customer In {"Alpha", "Beta"}
@@ -146,7 +146,12 @@ Public Class GroupHTests
         Exec("INSERT INTO rpDelivery (RequestDeliveryID, ConfirmedOn, CustomerName, CustomerID, OrderNo, MoveDate, VehicleType, SystemID, CategoryName) VALUES (N'D-Old', @p0, N'Alpha', N'Alpha', N'D-Old', @p0, N'Internal', 0, N'Delivery')", #12/15/2023#)
         AppSettings.StartAppDate = "2024-01-01"
         AppSettings.EndAppDate = "2024-01-31"
-        Dim screen = Open(New SearchForm)
+        Return Open(New SearchForm)
+    End Function
+
+    <Fact>
+    Public Sub SearchForm_FindsTheDeliveriesOfTheChosenCustomer()
+        Dim screen = OpenDeliveries()
         Assert.Equal({"All", "Alpha", "Beta"}, screen.FieldSelector.Items.Cast(Of Object)().Select(Function(i) CStr(i)).ToArray())
 
         screen.SearchButton.PerformClick()
@@ -156,6 +161,19 @@ Public Class GroupHTests
         Assert.Equal(1, screen.ResultsGrid.Rows.Count)
         Assert.Equal("D-Beta", screen.ResultsGrid.Rows(0).Cells("Delivery Note").Value)
         Assert.Equal("Total count  : 1", screen.StatusLabel.Text)
+        screen.Close()
+    End Sub
+
+    <Fact>
+    Public Sub SearchForm_ExportsTheDeliveriesFoundUnderTheirHeaders()
+        Dim screen = OpenDeliveries()
+        screen.SearchButton.PerformClick()
+        Dim file = NewFile("delivery") & ".xlsx"
+        SavingAs(file, Sub() screen.ActionButton.PerformClick())
+        Dim cells = WorkbookCells(file)
+        Assert.Equal("Delivery request ID", cells(0))
+        Assert.Contains("D-Beta", cells)
+        Assert.DoesNotContain("D-Old", cells)
         screen.Close()
     End Sub
 
@@ -191,7 +209,8 @@ Public Class GroupHTests
         Assert.Equal("Single", rows.Rows(0)("Name"))
         Assert.Equal(11, rows.Rows.Count)
 
-        ' A name typed into a blank row is saved; rows left blank are not.
+        ' A listed row changed is updated, a name typed into a blank row is saved; rows left blank are not.
+        screen.qqqGridView.SetRowCellValue(0, screen.qqqColumnName, "Single Deluxe")
         screen.qqqGridView.SetRowCellValue(1, screen.qqqColumnName, "Double")
         screen.qqqGridView.SetRowCellValue(1, screen.qqqHiddenIdOfTypeAccommodation1, "room")
         rows.Rows(1)("FromDate") = #2/1/2024#
@@ -199,7 +218,7 @@ Public Class GroupHTests
         screen.qqqOK.PerformClick()
         Dim saved As New DataSet
         Call New DataAccess3().FillDataSet("SELECT Name, Unit, idHotel, idTypeAccommodation FROM HotelAccommodations ORDER BY ID", saved)
-        Assert.Equal({"Single", "Double"}, saved.Tables(0).Rows.Cast(Of DataRow)().Select(Function(r) CStr(r("Name"))).ToArray())
+        Assert.Equal({"Single Deluxe", "Double"}, saved.Tables(0).Rows.Cast(Of DataRow)().Select(Function(r) CStr(r("Name"))).ToArray())
         Assert.Equal("room", saved.Tables(0).Rows(1)("Unit"))
         Assert.Equal(7, CInt(saved.Tables(0).Rows(1)("idHotel")))
         Assert.Equal("", AppSettings.pPK_CodeOfSubSubSubClassificationOfTheAmount)
@@ -307,9 +326,12 @@ Public Class GroupHTests
     Public Sub ReportSelectionForm_ListsTheProductsSearchedAndPrintsThem()
         Exec("DELETE FROM Product")
         Exec("DELETE FROM NhomKho")
+        Exec("DELETE FROM NhomKhoLKNhomHang")
         Exec("INSERT INTO Product (proRelease, nameSearch, proNameVi, proPrice, phieuNum, phieXuatDonGiaVND) VALUES (N'1', N'ao thun', N'Áo thun', 50, 4, 60)")
         Exec("INSERT INTO Product (proRelease, nameSearch, proNameVi, proPrice, phieuNum, phieXuatDonGiaVND) VALUES (N'1', N'quan jean', N'Quần jean', 90, 2, 120)")
         Exec("INSERT INTO Product (proRelease, nameSearch, proNameVi, proPrice, phieuNum, phieXuatDonGiaVND) VALUES (N'2', N'quan tay', N'Quần tây', 70, 1, 80)")
+        Exec("INSERT INTO NhomKho (nkName) VALUES (N'Kho A')")
+        Exec("INSERT INTO NhomKhoLKNhomHang (nklknhkho, nklknhPro) SELECT (SELECT MAX(nkId) FROM NhomKho), propid FROM Product WHERE nameSearch = N'ao thun'")
         AppSettings.ClientID = "1"
         AppSettings.InitYear = "2024-01-01"
         Dim screen As New ReportSelectionForm
@@ -327,6 +349,18 @@ Public Class GroupHTests
         Dim rows = CType(printed.Single(Function(p) p.Text = "reduceInput").Controls.OfType(Of DataGridView)().Single().DataSource, DataTable)
         Assert.Equal("Quần jean", rows.Rows(0)("proNameVi"))
         My.Forms.ReportConfig.Close()
+
+        ' A warehouse group chosen lists its products alone.
+        screen._branchCombo.SelectedIndex = 0
+        Answering(DialogResult.Yes, Sub() screen.txtSearch.Text = "")
+        Assert.Equal("Áo thun", Assert.Single(screen.datagrid.Rows.Cast(Of DataGridViewRow)()).Cells("tenhang").Value)
+
+        ' A product in stock opened: its listing.
+        screen.datagrid.CurrentCell = screen.datagrid.Rows(0).Cells("tenhang")
+        Raise(screen.datagrid, "OnCellDoubleClick", New DataGridViewCellEventArgs(0, 0))
+        Assert.Contains(My.Forms.ListingForm, My.Forms.SessionInfo.MdiChildren)
+        Assert.Equal("database", AppSettings.reduceProductCode)
+        My.Forms.ListingForm.Close()
         screen.Close()
     End Sub
 End Class
