@@ -291,6 +291,10 @@ Public Class GroupHTests
     Public Sub Transport_Information_ChangesACodeAndDeletesOnlyOneNotInUse()
         Dim screen = OpenTransportCodes({"TR01", "TRUCK"}, {"TR02", "VAN"})
         Exec("INSERT INTO T_Transport_Place (Master_Detail_FK) SELECT Master_Detail_PK FROM T_Master_Detail WHERE Master_Detail_Code = N'TR02'")
+        ' The name typed in the filter narrows the list.
+        screen.CodeFilterBox.Text = "VA"
+        Assert.Equal(1, screen.GridView.DataRowCount)
+        screen.CodeFilterBox.Text = ""
         ClickCode(screen, "TR01")
         screen.EditButton.PerformClick()
         screen.CodeTextBox.Text = "LORRY"
