@@ -1,5 +1,5 @@
 -- The tables of the group G screens (ReportForm14, ReportForm16, ReportForm18, ReportForm19,
--- ReportForm22, ReportForm23, ...): only the columns their queries name.
+-- ReportForm23): only the columns their queries name.
 
 -- ReportForm14: the cost sheets of trips by external trucks, with their delivery notes, vendors,
 -- trucks and the payments made against each sheet.
