@@ -56,6 +56,10 @@ Public Class GroupGTests
         Dim cells = WorkbookCells(file & ".xls")
         Assert.Contains("PT Angkut", cells)
         Assert.Contains("900", cells)
+
+        ' The grid's menu exports it too, as a workbook of the new kind.
+        SavingAs(file, Sub() screen._exportMenuItem.PerformClick())
+        Assert.Contains("PT Angkut", WorkbookCells(file & ".xlsx"))
         screen.Close()
     End Sub
 
