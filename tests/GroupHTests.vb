@@ -311,6 +311,18 @@ Public Class GroupHTests
     End Sub
 
     <Fact>
+    Public Sub Transport_Information_RefusesNewAndDeleteWithoutTheRights()
+        Dim screen = OpenTransportCodes({"TR01", "TRUCK"})
+        Exec("UPDATE UserRights SET CanAdd = 0, CanEdit = 0, CanDelete = 0 WHERE UserId = N'tester'")
+        Answering(DialogResult.OK, Sub() screen.NewButton.PerformClick())
+        Assert.False(screen.SearchGroup.Enabled)
+        ClickCode(screen, "TR01")
+        Answering(DialogResult.Yes, Sub() screen.DeleteButton.PerformClick())
+        Assert.Equal({"TR01 TRUCK"}, Codes())
+        screen.Close()
+    End Sub
+
+    <Fact>
     Public Sub Transport_Information_RegistersAPlaceWithF2AndExportsTheList()
         Dim screen = OpenTransportCodes({"TR01", "TRUCK"})
         Exec("DELETE FROM T_Code_Master")
