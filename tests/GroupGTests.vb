@@ -53,13 +53,15 @@ Public Class GroupGTests
         Dim screen = SearchTripSheets()
         Dim file = IO.Path.Combine(IO.Path.GetTempPath(), "tora" & Guid.NewGuid().ToString("N"))
         SavingAs(file, Sub() screen._exportButton.PerformClick())
-        Dim cells = WorkbookCells(file & ".xls")
+        Dim cells = SheetCells(file & ".xls")
         Assert.Contains("PT Angkut", cells)
         Assert.Contains("900", cells)
 
         ' The grid's menu exports it too, as a workbook of the new kind.
         SavingAs(file, Sub() screen._exportMenuItem.PerformClick())
-        Assert.Contains("PT Angkut", WorkbookCells(file & ".xlsx"))
+        Assert.Contains("PT Angkut", SheetCells(file & ".xlsx"))
+        IO.File.Delete(file & ".xls")
+        IO.File.Delete(file & ".xlsx")
         screen.Close()
     End Sub
 
@@ -186,7 +188,8 @@ Public Class GroupGTests
         ' The rows shown and the totals row.
         Dim file = IO.Path.Combine(IO.Path.GetTempPath(), "pedidos" & Guid.NewGuid().ToString("N"))
         SavingAs(file, Sub() screen.ExportButton.PerformClick())
-        Dim cells = WorkbookCells(file & ".xls")
+        Dim cells = SheetCells(file & ".xls")
+        IO.File.Delete(file & ".xls")
         Assert.Contains("HR-2", cells)
         Assert.Equal({"150", "30", "230", "10", "230"}, cells.Skip(cells.Count - 5))
         screen.Close()

@@ -38,7 +38,8 @@ Public Class GroupHTests
         Dim file = NewFile("pivot") & ".xlsx"
         ' The button captioned "Exit" exports.
         SavingAs(file, Sub() screen.ExportButton.PerformClick())
-        Dim cells = WorkbookCells(file)
+        Dim cells = SheetCells(file)
+        IO.File.Delete(file)
         ' By unit, the largest quantity issued.
         Assert.Equal({"KHO1", "12.5"}, cells.Skip(cells.Count - 2))
         screen.Close()
@@ -62,7 +63,8 @@ Public Class GroupHTests
         ' Exported: the pivot of the customers' orders.
         Dim file = NewFile("doanhso") & ".xlsx"
         SavingAs(file, Sub() screen.btnExport.PerformClick())
-        Dim cells = WorkbookCells(file)
+        Dim cells = SheetCells(file)
+        IO.File.Delete(file)
         Assert.Contains("Binh | Si MaKH", cells)
         Assert.Contains("B", cells)
         screen.Close()
@@ -111,7 +113,8 @@ Public Class GroupHTests
 
         Dim file = NewFile("nhatky") & ".xlsx"
         SavingAs(file, Sub() screen.ExportButton.PerformClick())
-        Dim cells = WorkbookCells(file)
+        Dim cells = SheetCells(file)
+        IO.File.Delete(file)
         Assert.Contains("V2", cells)
         Assert.Contains("65", cells)
         screen.Close()
@@ -170,7 +173,8 @@ Public Class GroupHTests
         screen.SearchButton.PerformClick()
         Dim file = NewFile("delivery") & ".xlsx"
         SavingAs(file, Sub() screen.ActionButton.PerformClick())
-        Dim cells = WorkbookCells(file)
+        Dim cells = SheetCells(file)
+        IO.File.Delete(file)
         Assert.Equal("Delivery request ID", cells(0))
         Assert.Contains("D-Beta", cells)
         Assert.DoesNotContain("D-Old", cells)
@@ -334,7 +338,8 @@ Public Class GroupHTests
         screen.CancelButton.PerformClick()
         Dim file = NewFile("codes") & ".xlsx"
         SavingAs(file, Sub() screen.ExportExcelItem.PerformClick())
-        Assert.Contains("TRUCK", WorkbookCells(file))
+        Assert.Contains("TRUCK", SheetCells(file))
+        IO.File.Delete(file)
         screen.Close()
     End Sub
 

@@ -63,27 +63,4 @@ Friend Module ScreenTestSupport
             timer.Stop()
         End Try
     End Sub
-
-    ' Types file into the save dialog the action opens and saves.
-    Friend Sub SavingAs(file As String, action As Action)
-        OnDialog(Sub(dialog)
-                     dialog.Controls.OfType(Of ComboBox)().First(Function(c) c.DropDownStyle = ComboBoxStyle.DropDown).Text = file
-                     dialog.Controls.OfType(Of Button)().First(Function(b) b.Text = "Save").PerformClick()
-                 End Sub, action)
-    End Sub
-
-    ' The texts of a workbook's cells (.xls or .xlsx), sheet by sheet, row by row; the file is deleted.
-    Friend Function WorkbookCells(file As String) As List(Of String)
-        Dim cells As New List(Of String)
-        Using stream = IO.File.OpenRead(file)
-            Dim book = NPOI.SS.UserModel.WorkbookFactory.Create(stream)
-            For s As Integer = 0 To book.NumberOfSheets - 1
-                For Each line As NPOI.SS.UserModel.IRow In book.GetSheetAt(s)
-                    cells.AddRange(line.Cells.Select(Function(c) c.ToString()))
-                Next
-            Next
-        End Using
-        IO.File.Delete(file)
-        Return cells
-    End Function
 End Module
