@@ -28,18 +28,11 @@ Friend Module ScreenTestSupport
 
     ' Answers each message box the action shows with answer.
     Friend Sub Answering(answer As DialogResult, action As Action)
-        Dim timer As New Timer With {.Interval = 100}
-        AddHandler timer.Tick, Sub()
-                                   For Each box As Form In Application.OpenForms.Cast(Of Form)().Where(Function(f) f.GetType().Name = "MessageBoxForm").ToList()
-                                       box.DialogResult = answer
-                                   Next
-                               End Sub
-        timer.Start()
-        Try
-            action()
-        Finally
-            timer.Stop()
-        End Try
+        WhileRunning(Sub(timer)
+                         For Each box As Form In Application.OpenForms.Cast(Of Form)().Where(Function(f) f.GetType().Name = "MessageBoxForm").ToList()
+                             box.DialogResult = answer
+                         Next
+                     End Sub, action)
     End Sub
 
     ' Calls a control's protected event method (OnClick, OnKeyDown, ...) as the control would.
@@ -47,15 +40,20 @@ Friend Module ScreenTestSupport
         c.GetType().GetMethod(method, Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance, Nothing, {e.GetType()}, Nothing).Invoke(c, {e})
     End Sub
 
-    ' Hands the first modal window the action opens (a file dialog, a preview, an input box) to handle.
+    ' Hands the first modal window the action opens (a preview, an input box, a dialog) to handle.
     Friend Sub OnDialog(handle As Action(Of Form), action As Action)
+        WhileRunning(Sub(timer)
+                         Dim dialog = Application.OpenForms.Cast(Of Form)().FirstOrDefault(Function(f) f.Modal)
+                         If dialog Is Nothing Then Return
+                         timer.Stop()
+                         handle(dialog)
+                     End Sub, action)
+    End Sub
+
+    ' Runs tick every tenth of a second while the action runs (and waits in its modal windows).
+    Private Sub WhileRunning(tick As Action(Of Timer), action As Action)
         Dim timer As New Timer With {.Interval = 100}
-        AddHandler timer.Tick, Sub()
-                                   Dim dialog = Application.OpenForms.Cast(Of Form)().FirstOrDefault(Function(f) f.Modal)
-                                   If dialog Is Nothing Then Return
-                                   timer.Stop()
-                                   handle(dialog)
-                               End Sub
+        AddHandler timer.Tick, Sub() tick(timer)
         timer.Start()
         Try
             action()
