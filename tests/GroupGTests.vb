@@ -8,8 +8,8 @@ Public Class GroupGTests
         Return view.GetRowCellValue(row, column)
     End Function
 
-    <Fact>
-    Public Sub ReportForm14_ListsTheTripSheetsOfTheDepartmentWithWhatIsLeftToPay()
+    ' The trip sheets of department 2 for March, listed for the truck plate "1234".
+    Private Shared Function SearchTripSheets() As ReportForm14
         For Each table In {"tora_eksternal", "sj", "vendor", "truck_external", "bayar_tora"}
             Exec("DELETE FROM " & table)
         Next
@@ -29,7 +29,12 @@ Public Class GroupGTests
         screen._toDatePicker.Value = #3/31/2024#
         screen._nameBox.Text = "1234"
         screen._searchButton.PerformClick()
+        Return screen
+    End Function
 
+    <Fact>
+    Public Sub ReportForm14_ListsTheTripSheetsOfTheDepartmentWithWhatIsLeftToPay()
+        Dim screen = SearchTripSheets()
         Assert.Equal(1, screen._reportView.RowCount)
         Assert.Equal("PT Angkut", Cell(screen._reportView, 0, "vendor_nama"))
         Assert.Equal("77", Cell(screen._reportView, 0, "sj_nomor"))
@@ -40,6 +45,23 @@ Public Class GroupGTests
         screen._secondCodeBox.Text = "78"
         screen._searchButton.PerformClick()
         Assert.Equal(0, screen._reportView.RowCount)
+        screen.Close()
+    End Sub
+
+    <Fact>
+    Public Sub ReportForm14_ExportsTheListToTheWorkbookTheUserNames()
+        Dim screen = SearchTripSheets()
+        Dim file = IO.Path.Combine(IO.Path.GetTempPath(), "tora" & Guid.NewGuid().ToString("N"))
+        SavingAs(file, Sub() screen._exportButton.PerformClick())
+        Dim cells = SheetCells(file & ".xls")
+        Assert.Contains("PT Angkut", cells)
+        Assert.Contains("900", cells)
+
+        ' The grid's menu exports it too, as a workbook of the new kind.
+        SavingAs(file, Sub() screen._exportMenuItem.PerformClick())
+        Assert.Contains("PT Angkut", SheetCells(file & ".xlsx"))
+        IO.File.Delete(file & ".xls")
+        IO.File.Delete(file & ".xlsx")
         screen.Close()
     End Sub
 
@@ -66,6 +88,13 @@ Public Class GroupGTests
         ' Each row counts the employee's E01/E02 days and sums his late minutes over all his rows.
         Assert.Equal(1.0, CDbl(Cell(screen._gridView, 0, "DEDUCTION")))
         Assert.Equal(45.0, CDbl(Cell(screen._gridView, 2, "DEDUCTION_H")))
+
+        ' An employee picked from the list the screen loads instead.
+        screen.txt_id.Text = ""
+        screen.LUE_EMP_ID.EditValue = 8
+        screen._btnRun.PerformClick()
+        Assert.Equal(1, screen._gridView.RowCount)
+        Assert.Equal("Omar", Cell(screen._gridView, 0, "EMP_NAME"))
         screen.Close()
     End Sub
 
@@ -103,8 +132,8 @@ Public Class GroupGTests
         screen.Close()
     End Sub
 
-    <Fact>
-    Public Sub ReportForm18_FindsTheDispatchedOrdersOfThePeriodWithTheirTotals()
+    ' The June dispatches of company 3's two customers, searched.
+    Private Shared Function FindDispatches() As ReportForm18
         For Each table In {"Zentaza_Salidas", "Empresas_Clientes", "Zentaza_Pedidos", "Fennelix_UsuariosWeb", "Ubicaciones", "empresas"}
             Exec("DELETE FROM " & table)
         Next
@@ -126,7 +155,12 @@ Public Class GroupGTests
         screen.DateFromPicker.Value = #6/1/2024#
         screen.DateToPicker.Value = #6/30/2024#
         screen.SearchButton.PerformClick()
+        Return screen
+    End Function
 
+    <Fact>
+    Public Sub ReportForm18_FindsTheDispatchedOrdersOfThePeriodWithTheirTotals()
+        Dim screen = FindDispatches()
         Dim rows = screen.ResultsGrid.Rows
         Assert.Equal(3, rows.Count)
         Assert.Equal(9001, CInt(rows(0).Cells("Pedido").Value))
@@ -145,6 +179,95 @@ Public Class GroupGTests
         screen.SearchButton.PerformClick()
         Assert.Equal(2, screen.ResultsGrid.Rows.Count)
         Assert.Equal("Mercado Norte", screen.ResultsGrid.Rows(0).Cells("RazonSocial").Value)
+        screen.Close()
+    End Sub
+
+    <Fact>
+    Public Sub ReportForm18_PrintsTheListToTheWorkbookTheUserNames()
+        Dim screen = FindDispatches()
+        ' The rows shown and the totals row.
+        Dim file = IO.Path.Combine(IO.Path.GetTempPath(), "pedidos" & Guid.NewGuid().ToString("N"))
+        SavingAs(file, Sub() screen.ExportButton.PerformClick())
+        Dim cells = SheetCells(file & ".xls")
+        IO.File.Delete(file & ".xls")
+        Assert.Contains("HR-2", cells)
+        Assert.Equal({"150", "30", "230", "10", "230"}, cells.Skip(cells.Count - 5))
+        screen.Close()
+    End Sub
+
+    ' The cash book of company 1: two account groups (kode orders them), three accounts and their
+    ' cash entries, one before the period, one after it; the role's list names its database.
+    Private Shared Function OpenCashBook() As ReportForm19
+        For Each table In {"ms_kelompok_akun", "ms_akun", "tb_kas"}
+            Exec("DELETE FROM " & table)
+        Next
+        Exec("INSERT INTO ms_kelompok_akun (id, kode, nama, kelompok) VALUES (8, N'A1', N'KAS', N'MASUK')")
+        Exec("INSERT INTO ms_kelompok_akun (id, kode, nama, kelompok) VALUES (3, N'B1', N'BEBAN', N'BEBAN')")
+        For Each account In {New Object() {100, 8, 1, "Kas Besar"}, New Object() {101, 8, 2, "Kas Kecil"}, New Object() {102, 3, 3, "Tol"}}
+            Exec("INSERT INTO ms_akun (id, id_perusahaan, id_kelompok, no_urut, nama) VALUES (@p0, 1, @p1, @p2, @p3)", account)
+        Next
+        For Each entry In {New Object() {8, 1, #12/20/2023#, 500, 0}, New Object() {8, 1, #1/10/2024#, 300, 0}, New Object() {8, 2, #1/15/2024#, 0, 200},
+                           New Object() {3, 3, #1/5/2024#, 0, 50}, New Object() {8, 1, #2/10/2024#, 1000, 0}}
+            Exec("INSERT INTO tb_kas (id_perusahaan, id_kelompok, no_urut, tanggal, masuk, keluar) VALUES (1, @p0, @p1, @p2, @p3, @p4)", entry)
+        Next
+        AppSettings.CompanyId = "1"
+        AppSettings.StartDate = #1/1/2024#
+        AppSettings.CompanyData = New DataSet
+        AppSettings.CompanyData.Tables.Add().Columns.Add("nama_db")
+        AppSettings.CompanyData.Tables(0).Rows.Add("App")
+        MyServices2.Forms.SessionInfo.CurrentRole.Items.Clear()
+        MyServices2.Forms.SessionInfo.CurrentRole.Items.Add("HO")
+        MyServices2.Forms.SessionInfo.CurrentRole.SelectedIndex = 0
+        Dim screen = Open(New ReportForm19)
+        screen.DatePicker.Value = #1/31/2024#
+        Return screen
+    End Function
+
+    Private Shared Function Row(grid As DataGridView, index As Integer, ParamArray columns As String()) As String()
+        Return columns.Select(Function(c) CStr(grid.Rows(index).Cells(c).Value)).ToArray()
+    End Function
+
+    <Fact>
+    Public Sub ReportForm19_ShowsTheCashBookByGroupThenByAccount()
+        Dim screen = OpenCashBook()
+        ' Opening in and out (the role's database, undated), in and out of the period, over or short.
+        screen.ForwardButton.PerformClick()
+        Assert.Equal(3, screen.MainGrid.Rows.Count)
+        Assert.Equal({"KAS", "1800", "200", "300", "200", "1700", "0"}, Row(screen.MainGrid, 0, "Column34", "Column37", "Column38", "Column39", "Column40", "Column42", "Column43"))
+        Assert.Equal({"300", "250", "1700", "100"}, Row(screen.MainGrid, 2, "Column39", "Column40", "Column42", "Column43"))
+
+        ' Every group with its accounts' balances from sp_saldo_akun: each account keeps its side.
+        screen.ShowButton.PerformClick()
+        Assert.True(screen.DetailGrid.Visible)
+        Assert.Equal({"800", "200"}, Row(screen.DetailGrid, 0, "Column18", "Column19"))
+        Assert.Equal("Saldo : 550", screen.DetailGrid.Rows(2).Cells("Column12").Value)
+
+        ' A group opened: its accounts by number.
+        screen.DetailGrid.CurrentCell = screen.DetailGrid.Rows(0).Cells("Column12")
+        Raise(screen.DetailGrid, "OnCellDoubleClick", New DataGridViewCellEventArgs(0, 0))
+        Assert.Equal(3, screen.SummaryGrid.Rows.Count)
+        Assert.Equal({"Kas Kecil", "0", "200", "0", "400"}, Row(screen.SummaryGrid, 1, "Column25", "Column28", "Column29", "Column31", "Column32"))
+
+        ' An account opened: its listing, told the account.
+        screen.SummaryGrid.CurrentCell = screen.SummaryGrid.Rows(0).Cells("Column25")
+        Raise(screen.SummaryGrid, "OnCellDoubleClick", New DataGridViewCellEventArgs(0, 0))
+        Assert.Contains(MyServices2.Forms.ListingForm, MyServices2.Forms.SessionInfo.MdiChildren)
+        Assert.Equal({"1", "Kas Besar"}, {AppSettings.ListingId, AppSettings.ListingText})
+        MyServices2.Forms.ListingForm.Close()
+        screen.Close()
+    End Sub
+
+    <Fact>
+    Public Sub ReportForm19_WritesTheCashBookToItsTextFile()
+        Dim screen = OpenCashBook()
+        Dim file = IO.Path.Combine(Application.StartupPath, "Buku Kas.txt")
+        ' Asked whether to show or print it, the user cancels.
+        OnDialog(Sub(box) box.DialogResult = DialogResult.Cancel, Sub() screen.ExportButton.PerformClick())
+        Dim lines = IO.File.ReadAllLines(file)
+        IO.File.Delete(file)
+        Dim account = lines.Single(Function(l) l.Contains("Kas Besar"))
+        Assert.Equal({"1800", "300", "0", "2100"}, account.Split({" "c}, StringSplitOptions.RemoveEmptyEntries).Skip(3).ToArray())
+        Assert.Contains(lines, Function(l) l.Trim() = "BEBAN POTONGAN MAKAN")
         screen.Close()
     End Sub
 

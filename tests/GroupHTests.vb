@@ -10,16 +10,38 @@ Public Class GroupHTests
         AppSettings.bvza = #1/31/2024#
     End Sub
 
-    <Fact>
-    Public Sub ReportForm9_ShowsTheGoodsIssuesInItsPivot()
+    Private Shared Function OpenGoodsIssues() As ReportForm9
         Exec("DELETE FROM daruiden")
         Exec("INSERT INTO daruiden (NGAY_N_X, THANG, NGAY, NAME, Ma_DV, SLDN, ma_sanpham) VALUES (@p0, 1, 5, N'Rice', N'KHO1', 12.5, N'SP1')", #1/5/2024#)
         Exec("INSERT INTO daruiden (NGAY_N_X, THANG, NGAY, NAME, Ma_DV, SLDN, ma_sanpham) VALUES (@p0, 1, 9, N'Salt', N'KHO1', 7.5, N'SP2')", #1/9/2024#)
-        Dim screen = Open(New ReportForm9)
+        Return Open(New ReportForm9)
+    End Function
+
+    ' A file name in the temporary folder that no other test uses.
+    Private Shared Function NewFile(name As String) As String
+        Return IO.Path.Combine(IO.Path.GetTempPath(), name & Guid.NewGuid().ToString("N"))
+    End Function
+
+    <Fact>
+    Public Sub ReportForm9_ShowsTheGoodsIssuesInItsPivot()
+        Dim screen = OpenGoodsIssues()
         Dim shown = CType(screen.PivotGrid.DataSource, TypedDataSet).Tables(screen.PivotGrid.DataMember)
         Assert.Equal(2, shown.Rows.Count)
         Assert.Equal(20.0, shown.Rows.Cast(Of DataRow)().Sum(Function(r) CDbl(r("SLDN"))))
         Assert.Equal("SP2", shown.Rows(1)("ma_sanpham"))
+        screen.Close()
+    End Sub
+
+    <Fact>
+    Public Sub ReportForm9_ExportsItsPivotToTheWorkbookTheUserNames()
+        Dim screen = OpenGoodsIssues()
+        Dim file = NewFile("pivot") & ".xlsx"
+        ' The button captioned "Exit" exports.
+        SavingAs(file, Sub() screen.ExportButton.PerformClick())
+        Dim cells = SheetCells(file)
+        IO.File.Delete(file)
+        ' By unit, the largest quantity issued.
+        Assert.Equal({"KHO1", "12.5"}, cells.Skip(cells.Count - 2))
         screen.Close()
     End Sub
 
@@ -37,11 +59,18 @@ Public Class GroupHTests
         screen.btnShow.PerformClick()
         shown = CType(screen.PivotGridControl1.DataSource, TypedDataSet).Tables("DoanhSo")
         Assert.Equal(350.0, shown.Rows.Cast(Of DataRow)().Sum(Function(r) CDbl(r("DoanhSo"))))
+
+        ' Exported: the pivot of the customers' orders.
+        Dim file = NewFile("doanhso") & ".xlsx"
+        SavingAs(file, Sub() screen.btnExport.PerformClick())
+        Dim cells = SheetCells(file)
+        IO.File.Delete(file)
+        Assert.Contains("Binh | Si MaKH", cells)
+        Assert.Contains("B", cells)
         screen.Close()
     End Sub
 
-    <Fact>
-    Public Sub ReportForm8_MergesTheDiaryWithTheFuelFilledAndUsed()
+    Private Shared Function ShowFuelHistory() As ReportForm8
         For Each table In {"FuelDiary", "FuelFill", "FuelUse"}
             Exec("DELETE FROM " & table)
         Next
@@ -51,6 +80,12 @@ Public Class GroupHTests
         Exec("INSERT INTO FuelUse (VehicleCode, UseDate, UsedFuel) VALUES (N'V1', @p0, 30)", #1/7/2024#)
         Dim screen = Open(New ReportForm8)
         screen.RefreshButton.PerformClick()
+        Return screen
+    End Function
+
+    <Fact>
+    Public Sub ReportForm8_MergesTheDiaryWithTheFuelFilledAndUsed()
+        Dim screen = ShowFuelHistory()
         Dim shown = CType(screen.dgv.DataSource, DataTable)
         Assert.Equal(2, shown.Rows.Count)
         Dim v1 = shown.Rows(0)
@@ -60,6 +95,28 @@ Public Class GroupHTests
         Assert.Equal(65.0, CDbl(v1("FinalTime")))
         ' A vehicle with no fuel rows keeps its diary line with the fuel columns empty.
         Assert.True(IsDBNull(shown.Rows(1)("TotalFuel")))
+        screen.Close()
+    End Sub
+
+    <Fact>
+    Public Sub ReportForm8_PreviewsAndExportsTheHistory()
+        Dim screen = ShowFuelHistory()
+        AppSettings.bvzs = "ACME "
+        Dim title As String = Nothing, rows As DataTable = Nothing
+        OnDialog(Sub(preview)
+                     title = preview.Controls.OfType(Of Label)().Single().Text
+                     rows = CType(preview.Controls.OfType(Of DataGridView)().Single().DataSource, DataTable)
+                     preview.Close()
+                 End Sub, Sub() screen.btn_Prive.PerformClick())
+        Assert.Equal("ACME BÁO CÁONhật ký", title)
+        Assert.Equal(2, rows.Rows.Count)
+
+        Dim file = NewFile("nhatky") & ".xlsx"
+        SavingAs(file, Sub() screen.ExportButton.PerformClick())
+        Dim cells = SheetCells(file)
+        IO.File.Delete(file)
+        Assert.Contains("V2", cells)
+        Assert.Contains("65", cells)
         screen.Close()
     End Sub
 
@@ -80,8 +137,8 @@ Public Class GroupHTests
         screen.Close()
     End Sub
 
-    <Fact>
-    Public Sub SearchForm_FindsTheDeliveriesOfTheChosenCustomer()
+    ' The delivery list of January, opened: two customers' deliveries and one of December.
+    Private Shared Function OpenDeliveries() As SearchForm
         Exec("DELETE FROM rpDelivery")
         Exec("DELETE FROM OrtherCompany")
         For Each customer In {"Alpha", "Beta"}
@@ -92,7 +149,12 @@ Public Class GroupHTests
         Exec("INSERT INTO rpDelivery (RequestDeliveryID, ConfirmedOn, CustomerName, CustomerID, OrderNo, MoveDate, VehicleType, SystemID, CategoryName) VALUES (N'D-Old', @p0, N'Alpha', N'Alpha', N'D-Old', @p0, N'Internal', 0, N'Delivery')", #12/15/2023#)
         AppSettings.StartAppDate = "2024-01-01"
         AppSettings.EndAppDate = "2024-01-31"
-        Dim screen = Open(New SearchForm)
+        Return Open(New SearchForm)
+    End Function
+
+    <Fact>
+    Public Sub SearchForm_FindsTheDeliveriesOfTheChosenCustomer()
+        Dim screen = OpenDeliveries()
         Assert.Equal({"All", "Alpha", "Beta"}, screen.FieldSelector.Items.Cast(Of Object)().Select(Function(i) CStr(i)).ToArray())
 
         screen.SearchButton.PerformClick()
@@ -102,6 +164,20 @@ Public Class GroupHTests
         Assert.Equal(1, screen.ResultsGrid.Rows.Count)
         Assert.Equal("D-Beta", screen.ResultsGrid.Rows(0).Cells("Delivery Note").Value)
         Assert.Equal("Total count  : 1", screen.StatusLabel.Text)
+        screen.Close()
+    End Sub
+
+    <Fact>
+    Public Sub SearchForm_ExportsTheDeliveriesFoundUnderTheirHeaders()
+        Dim screen = OpenDeliveries()
+        screen.SearchButton.PerformClick()
+        Dim file = NewFile("delivery") & ".xlsx"
+        SavingAs(file, Sub() screen.ActionButton.PerformClick())
+        Dim cells = SheetCells(file)
+        IO.File.Delete(file)
+        Assert.Equal("Delivery request ID", cells(0))
+        Assert.Contains("D-Beta", cells)
+        Assert.DoesNotContain("D-Old", cells)
         screen.Close()
     End Sub
 
@@ -137,7 +213,8 @@ Public Class GroupHTests
         Assert.Equal("Single", rows.Rows(0)("Name"))
         Assert.Equal(11, rows.Rows.Count)
 
-        ' A name typed into a blank row is saved; rows left blank are not.
+        ' A listed row changed is updated, a name typed into a blank row is saved; rows left blank are not.
+        screen.qqqGridView.SetRowCellValue(0, screen.qqqColumnName, "Single Deluxe")
         screen.qqqGridView.SetRowCellValue(1, screen.qqqColumnName, "Double")
         screen.qqqGridView.SetRowCellValue(1, screen.qqqHiddenIdOfTypeAccommodation1, "room")
         rows.Rows(1)("FromDate") = #2/1/2024#
@@ -145,7 +222,7 @@ Public Class GroupHTests
         screen.qqqOK.PerformClick()
         Dim saved As New DataSet
         Call New DataAccess3().FillDataSet("SELECT Name, Unit, idHotel, idTypeAccommodation FROM HotelAccommodations ORDER BY ID", saved)
-        Assert.Equal({"Single", "Double"}, saved.Tables(0).Rows.Cast(Of DataRow)().Select(Function(r) CStr(r("Name"))).ToArray())
+        Assert.Equal({"Single Deluxe", "Double"}, saved.Tables(0).Rows.Cast(Of DataRow)().Select(Function(r) CStr(r("Name"))).ToArray())
         Assert.Equal("room", saved.Tables(0).Rows(1)("Unit"))
         Assert.Equal(7, CInt(saved.Tables(0).Rows(1)("idHotel")))
         Assert.Equal("", AppSettings.pPK_CodeOfSubSubSubClassificationOfTheAmount)
@@ -159,9 +236,14 @@ Public Class GroupHTests
         Assert.True(screen.IsDisposed)
     End Sub
 
-    <Fact>
-    Public Sub Transport_Information_AddsACodeOnceForItsCompany()
+    ' The transport codes of company 5 (the rows given: code, name), opened by a user with the
+    ' rights the screen checks and the duplicate check on.
+    Private Shared Function OpenTransportCodes(ParamArray rows As String()()) As Transport_Information
         Exec("DELETE FROM T_Master_Detail")
+        Exec("DELETE FROM T_Transport_Place")
+        For Each row In rows
+            Exec("INSERT INTO T_Master_Detail (Master_Detail_Code, Master_Detail_Name, Master_Detail_Kini_name, Master_Detail_Remark, Master_Detail_EN2) VALUES (@p0, @p1, N'KANA', N'', 5)", row)
+        Next
         Exec("DELETE FROM UserRights WHERE UserId = N'tester'")
         For Each code In {"Master Detail_Insert", "Master Detail_Update"}
             Exec("INSERT INTO UserRights (UserId, RightCode, CanOpen, CanAdd, CanEdit, CanDelete) VALUES (N'tester', @p0, 1, 1, 1, 1)", code)
@@ -172,7 +254,22 @@ Public Class GroupHTests
         AppSettings.bwie = ""
         AppSettings.bvzv = "KANA"
         AppSettings.DefaultFilter = ""
-        Dim screen = Open(New Transport_Information)
+        Return Open(New Transport_Information)
+    End Function
+
+    ' Clicks the listed row of a code, as the user does to load it.
+    Private Shared Sub ClickCode(screen As Transport_Information, code As String)
+        screen.GridView.FocusedRowHandle = Enumerable.Range(0, screen.GridView.RowCount).First(Function(r) CStr(screen.GridView.GetRowCellValue(r, "Master_Detail_Code")) = code)
+        Raise(screen.DataGrid.Controls.OfType(Of DataGridView)().Single(), "OnClick", EventArgs.Empty)
+    End Sub
+
+    Private Shared Function Codes() As String()
+        Return Query("SELECT Master_Detail_Code, Master_Detail_Name FROM T_Master_Detail ORDER BY Master_Detail_Code").Rows.Cast(Of DataRow)().Select(Function(r) CStr(r(0)) & " " & CStr(r(1))).ToArray()
+    End Function
+
+    <Fact>
+    Public Sub Transport_Information_AddsACodeOnceForItsCompany()
+        Dim screen = OpenTransportCodes()
         Assert.Equal(0, screen.GridView.DataRowCount)
 
         For Each attempt In {1, 2}
@@ -195,12 +292,67 @@ Public Class GroupHTests
     End Sub
 
     <Fact>
+    Public Sub Transport_Information_ChangesACodeAndDeletesOnlyOneNotInUse()
+        Dim screen = OpenTransportCodes({"TR01", "TRUCK"}, {"TR02", "VAN"})
+        Exec("INSERT INTO T_Transport_Place (Master_Detail_FK) SELECT Master_Detail_PK FROM T_Master_Detail WHERE Master_Detail_Code = N'TR02'")
+        ' The name typed in the filter narrows the list.
+        screen.CodeFilterBox.Text = "VA"
+        Assert.Equal(1, screen.GridView.DataRowCount)
+        screen.CodeFilterBox.Text = ""
+        ClickCode(screen, "TR01")
+        screen.EditButton.PerformClick()
+        screen.CodeTextBox.Text = "LORRY"
+        screen.SaveButton.PerformClick()
+        Assert.Equal({"TR01 LORRY", "TR02 VAN"}, Codes())
+
+        ' A code a transport place refers to stays, whatever the user answers.
+        ClickCode(screen, "TR02")
+        Answering(DialogResult.Yes, Sub() screen.DeleteButton.PerformClick())
+        ClickCode(screen, "TR01")
+        Answering(DialogResult.Yes, Sub() screen.DeleteButton.PerformClick())
+        Assert.Equal({"TR02 VAN"}, Codes())
+        screen.Close()
+    End Sub
+
+    <Fact>
+    Public Sub Transport_Information_RefusesNewAndDeleteWithoutTheRights()
+        Dim screen = OpenTransportCodes({"TR01", "TRUCK"})
+        Exec("UPDATE UserRights SET CanAdd = 0, CanEdit = 0, CanDelete = 0 WHERE UserId = N'tester'")
+        Answering(DialogResult.OK, Sub() screen.NewButton.PerformClick())
+        Assert.False(screen.SearchGroup.Enabled)
+        ClickCode(screen, "TR01")
+        Answering(DialogResult.Yes, Sub() screen.DeleteButton.PerformClick())
+        Assert.Equal({"TR01 TRUCK"}, Codes())
+        screen.Close()
+    End Sub
+
+    <Fact>
+    Public Sub Transport_Information_RegistersAPlaceWithF2AndExportsTheList()
+        Dim screen = OpenTransportCodes({"TR01", "TRUCK"})
+        Exec("DELETE FROM T_Code_Master")
+        screen.NewButton.PerformClick()
+        screen.SourceTextBox.Text = "Medan"
+        Answering(DialogResult.OK, Sub() Raise(screen.SourceTextBox, "OnKeyDown", New KeyEventArgs(Keys.F2)))
+        Assert.Equal(CStr(screen.SourceTextBox.Tag) & " Medan", String.Join(" ", Query("SELECT Code_Type, Code_Name FROM T_Code_Master").Rows(0).ItemArray))
+
+        screen.CancelButton.PerformClick()
+        Dim file = NewFile("codes") & ".xlsx"
+        SavingAs(file, Sub() screen.ExportExcelItem.PerformClick())
+        Assert.Contains("TRUCK", SheetCells(file))
+        IO.File.Delete(file)
+        screen.Close()
+    End Sub
+
+    <Fact>
     Public Sub ReportSelectionForm_ListsTheProductsSearchedAndPrintsThem()
         Exec("DELETE FROM Product")
         Exec("DELETE FROM NhomKho")
+        Exec("DELETE FROM NhomKhoLKNhomHang")
         Exec("INSERT INTO Product (proRelease, nameSearch, proNameVi, proPrice, phieuNum, phieXuatDonGiaVND) VALUES (N'1', N'ao thun', N'Áo thun', 50, 4, 60)")
         Exec("INSERT INTO Product (proRelease, nameSearch, proNameVi, proPrice, phieuNum, phieXuatDonGiaVND) VALUES (N'1', N'quan jean', N'Quần jean', 90, 2, 120)")
         Exec("INSERT INTO Product (proRelease, nameSearch, proNameVi, proPrice, phieuNum, phieXuatDonGiaVND) VALUES (N'2', N'quan tay', N'Quần tây', 70, 1, 80)")
+        Exec("INSERT INTO NhomKho (nkName) VALUES (N'Kho A')")
+        Exec("INSERT INTO NhomKhoLKNhomHang (nklknhkho, nklknhPro) SELECT (SELECT MAX(nkId) FROM NhomKho), propid FROM Product WHERE nameSearch = N'ao thun'")
         AppSettings.ClientID = "1"
         AppSettings.InitYear = "2024-01-01"
         Dim screen As New ReportSelectionForm
@@ -218,6 +370,18 @@ Public Class GroupHTests
         Dim rows = CType(printed.Single(Function(p) p.Text = "reduceInput").Controls.OfType(Of DataGridView)().Single().DataSource, DataTable)
         Assert.Equal("Quần jean", rows.Rows(0)("proNameVi"))
         My.Forms.ReportConfig.Close()
+
+        ' A warehouse group chosen lists its products alone.
+        screen._branchCombo.SelectedIndex = 0
+        Answering(DialogResult.Yes, Sub() screen.txtSearch.Text = "")
+        Assert.Equal("Áo thun", Assert.Single(screen.datagrid.Rows.Cast(Of DataGridViewRow)()).Cells("tenhang").Value)
+
+        ' A product in stock opened: its listing.
+        screen.datagrid.CurrentCell = screen.datagrid.Rows(0).Cells("tenhang")
+        Raise(screen.datagrid, "OnCellDoubleClick", New DataGridViewCellEventArgs(0, 0))
+        Assert.Contains(My.Forms.ListingForm, My.Forms.SessionInfo.MdiChildren)
+        Assert.Equal("database", AppSettings.reduceProductCode)
+        My.Forms.ListingForm.Close()
         screen.Close()
     End Sub
 End Class
