@@ -153,7 +153,7 @@ Public Class RecordEditorForm4
         End If
     End Sub
 
-    Private Sub RecordEditorForm4_FormClosing(sender As Object, e As System.ComponentModel.CancelEventArgs)
+    Private Sub RecordEditorForm4_FormClosing(sender As Object, e As System.ComponentModel.CancelEventArgs) Handles Me.FormClosing
         LoadData()
     End Sub
 

@@ -4,33 +4,6 @@
 <Collection("Database")>
 Public Class GroupETests
 
-    Private Shared Function Rows(sql As String) As DataRowCollection
-        Dim ds As New DataSet
-        Call New DataAccess3().FillDataSet(sql, ds)
-        Return ds.Tables(0).Rows
-    End Function
-
-    ' Answers each message box or dialog the action shows with answer.
-    Private Shared Sub Answering(answer As DialogResult, action As Action)
-        Dim timer As New Timer With {.Interval = 100}
-        AddHandler timer.Tick, Sub()
-                                   For Each box As Form In Application.OpenForms.Cast(Of Form)().Where(Function(f) f.Modal).ToList()
-                                       box.DialogResult = answer
-                                   Next
-                               End Sub
-        timer.Start()
-        Try
-            action()
-        Finally
-            timer.Stop()
-        End Try
-    End Sub
-
-    ' Raises a control's own event as a user's action would (OnDoubleClick, OnKeyDown, ...).
-    Private Shared Sub Raise(target As Control, handler As String, e As EventArgs)
-        GetType(Control).GetMethod(handler, Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).Invoke(target, {e})
-    End Sub
-
     ' The plain grid inside a grid control.
     Private Shared Function Inner(grid As Control) As DataGridView
         Return grid.Controls.OfType(Of DataGridView)().Single()
@@ -82,18 +55,18 @@ Public Class GroupETests
         screen._amountTextBox.Text = "12.5"
         screen._saveButton.PerformClick()
         Assert.Equal(3, screen._dataGridView.RowCount)
-        Dim id = CInt(Rows("SELECT ID FROM tbl_Vehicles WHERE VehicleName = 'New lorry'")(0)(0))
-        Assert.Equal(2, CInt(Rows("SELECT TRNo FROM tbl_Vehicles WHERE ID = " & id)(0)(0)))
-        Assert.Equal("Fuel", Rows("SELECT AccountType FROM tbl_VehicleAccounts WHERE VehicleID = " & id)(0)(0))
-        Assert.Equal(1, Rows("SELECT CostName FROM tbl_VehicleCosts WHERE VehicleID = " & id).Count)
-        Assert.Equal(12.5, CDbl(Rows("SELECT Capacity FROM tbl_VehicleCapacity WHERE VehicleID = " & id)(0)(0)))
+        Dim id = CInt(Query("SELECT ID FROM tbl_Vehicles WHERE VehicleName = 'New lorry'").Rows(0)(0))
+        Assert.Equal(2, CInt(Query("SELECT TRNo FROM tbl_Vehicles WHERE ID = " & id).Rows(0)(0)))
+        Assert.Equal("Fuel", Query("SELECT AccountType FROM tbl_VehicleAccounts WHERE VehicleID = " & id).Rows(0)(0))
+        Assert.Equal(1, Query("SELECT CostName FROM tbl_VehicleCosts WHERE VehicleID = " & id).Rows.Count)
+        Assert.Equal(12.5, CDbl(Query("SELECT Capacity FROM tbl_VehicleCapacity WHERE VehicleID = " & id).Rows(0)(0)))
 
         ' The same TR number is refused.
         screen._addButton.PerformClick()
         screen._codeTextBox.Text = "TR00001"
         screen._nameTextBox.Text = "Copy"
         Answering(DialogResult.OK, Sub() screen._saveButton.PerformClick())
-        Assert.Equal(0, Rows("SELECT ID FROM tbl_Vehicles WHERE VehicleName = 'Copy'").Count)
+        Assert.Equal(0, Query("SELECT ID FROM tbl_Vehicles WHERE VehicleName = 'Copy'").Rows.Count)
         screen._clearButton.PerformClick()
 
         ' Double-clicking the newest row opens it for editing with its capacity; the save updates it.
@@ -103,20 +76,20 @@ Public Class GroupETests
         screen._nameTextBox.Text = "Renamed lorry"
         screen._amountTextBox.Text = "20"
         screen._saveButton.PerformClick()
-        Assert.Equal("Renamed lorry", Rows("SELECT VehicleName FROM tbl_Vehicles WHERE ID = " & id)(0)(0))
-        Assert.Equal(20.0, CDbl(Rows("SELECT Capacity FROM tbl_VehicleCapacity WHERE VehicleID = " & id)(0)(0)))
-        Assert.Equal(1, Rows("SELECT ID FROM tbl_VehicleAccounts WHERE VehicleID = " & id).Count)
+        Assert.Equal("Renamed lorry", Query("SELECT VehicleName FROM tbl_Vehicles WHERE ID = " & id).Rows(0)(0))
+        Assert.Equal(20.0, CDbl(Query("SELECT Capacity FROM tbl_VehicleCapacity WHERE VehicleID = " & id).Rows(0)(0)))
+        Assert.Equal(1, Query("SELECT ID FROM tbl_VehicleAccounts WHERE VehicleID = " & id).Rows.Count)
 
         ' A vehicle that a trip names is kept; once the trip is gone it is deleted with its accounts.
         Exec("INSERT INTO tbl_Trips (VehicleID) VALUES (" & id & ")")
         screen._dataGridView.FocusedRowHandle = 0
         Raise(Inner(screen._dataGrid), "OnClick", EventArgs.Empty)
         Answering(DialogResult.Yes, Sub() screen._deleteButton.PerformClick())
-        Assert.Equal(1, Rows("SELECT ID FROM tbl_Vehicles WHERE ID = " & id).Count)
+        Assert.Equal(1, Query("SELECT ID FROM tbl_Vehicles WHERE ID = " & id).Rows.Count)
         Exec("DELETE FROM tbl_Trips")
         Answering(DialogResult.Yes, Sub() screen._deleteButton.PerformClick())
-        Assert.Equal(0, Rows("SELECT ID FROM tbl_Vehicles WHERE ID = " & id).Count)
-        Assert.Equal(0, Rows("SELECT ID FROM tbl_VehicleAccounts WHERE VehicleID = " & id).Count)
+        Assert.Equal(0, Query("SELECT ID FROM tbl_Vehicles WHERE ID = " & id).Rows.Count)
+        Assert.Equal(0, Query("SELECT ID FROM tbl_VehicleAccounts WHERE VehicleID = " & id).Rows.Count)
         Assert.Equal(2, screen._dataGridView.RowCount)
         screen.Close()
     End Sub
@@ -144,8 +117,9 @@ Public Class GroupETests
         AppSettings.UserLevel = ""
     End Sub
 
-    <Fact>
-    Public Sub RecordEntryForm5_ImportsAnInvoiceFileOntoTheCallersRecordAndDeletesARecord()
+    ' RecordEntryForm5 opened for the payments of a department (the caller's id label) that has two
+    ' expense records, beside a record of another department, with the invoice rights.
+    Private Shared Function OpenInvoiceImport(ByRef first As Integer) As RecordEntryForm5
         For Each table In {"支出表", "供应商表", "第三方公司协议"}
             Exec("DELETE FROM " & table)
         Next
@@ -153,42 +127,90 @@ Public Class GroupETests
         For Each dept In {5, 5, 9}
             Exec("INSERT INTO 支出表 (部门id, 发票号, 发票附件名, 发票日期, 收到日期, 发票格式) VALUES (@p0, N'', N'', @p1, @p1, N'')", dept, #3/1/2024#)
         Next
-        Dim first = CInt(Rows("SELECT MIN(id) FROM 支出表")(0)(0))
+        first = CInt(Query("SELECT MIN(id) FROM 支出表").Rows(0)(0))
+        Exec("UPDATE 支出表 SET 部门id = @p0 WHERE 部门id = 5", first)
         AppSettings.FuncName = "付款登记"
         MyServices2.Forms.AltLabelSet.IdLabel.Text = CStr(first)
-        Exec("UPDATE 支出表 SET 部门id = @p0 WHERE 部门id = 5", first)
-        Allow("发票管理")
-        Allow("发票引入-修改")
+        For Each code In {"发票管理", "发票引入", "发票引入-修改"}
+            Allow(code)
+        Next
         FirstRole()
+        Return Open(New RecordEntryForm5)
+    End Function
+
+    <Fact>
+    Public Sub RecordEntryForm5_ImportsAnInvoiceFileOntoTheCallersRecordAndDeletesARecord()
         Dim folder = IO.Path.Combine(IO.Path.GetTempPath(), "groupE-" & Guid.NewGuid().ToString("N"))
         IO.Directory.CreateDirectory(IO.Path.Combine(folder, "发票引入"))
         Dim scan = IO.Path.Combine(folder, "scan.jpg")
         IO.File.WriteAllBytes(scan, {1, 2, 3})
         AppSettings.FileFolder = folder
-
-        Dim screen = Open(New RecordEntryForm5)
+        Dim first As Integer
+        Dim screen = OpenInvoiceImport(first)
         Assert.Equal(2, screen.GridView1.RowCount)
 
-        ' Add opens the file picker; the file chosen is sent with the record and copied beside the others.
-        Answering(DialogResult.Cancel, Sub() screen._addButton.PerformClick())
-        screen.TextEdit7.Text = scan
-        screen.TextEdit8.Text = "scan.jpg"
+        ' Add opens the file picker; the file picked is sent with the record and copied beside the others.
+        OnDialog(Sub(picker)
+                     picker.Controls.OfType(Of ComboBox)().First(Function(c) c.DropDownStyle = ComboBoxStyle.DropDown).Text = scan
+                     picker.Controls.OfType(Of Button)().First(Function(b) b.Text = "Open").PerformClick()
+                 End Sub, Sub() screen._addButton.PerformClick())
+        Assert.Equal("scan.jpg", screen.TextEdit8.Text)
         Answering(DialogResult.OK, Sub() screen.BtnSearch.PerformClick())
-        Dim row = Rows("SELECT 发票附件名, 发票附件 FROM 支出表 WHERE id = " & first)(0)
+        Dim row = Query("SELECT 发票附件名, 发票附件 FROM 支出表 WHERE id = " & first).Rows(0)
         Assert.EndsWith("_scan.jpg", CStr(row(0)))
         Assert.Single(IO.Directory.GetFiles(IO.Path.Combine(folder, "发票引入"), "*_scan.jpg"))
         Assert.Equal(New Byte() {1, 2, 3}, CType(row(1), Byte()))
         Assert.False(screen.Visible)
 
         ' A record picked in the list is deleted by its id.
-        AppSettings.FuncName = "付款登记"
-        screen = Open(New RecordEntryForm5)
+        screen = OpenInvoiceImport(first)
         screen.GridView1.FocusedRowHandle = 1
         Raise(Inner(screen.GridControl1), "OnClick", EventArgs.Empty)
         Answering(DialogResult.Yes, Sub() screen.BtnFirst.PerformClick())
-        Assert.Equal(2, Rows("SELECT id FROM 支出表").Count)
-        Assert.Equal(1, Rows("SELECT id FROM 支出表 WHERE id = " & first).Count)
+        Assert.Equal(2, Query("SELECT id FROM 支出表").Rows.Count)
+        Assert.Equal(1, Query("SELECT id FROM 支出表 WHERE id = " & first).Rows.Count)
         IO.Directory.Delete(folder, True)
+    End Sub
+
+    <Fact>
+    Public Sub RecordEntryForm5_OpensARecordsAttachmentAndExportsTheList()
+        ' The attachment is a program here, so opening it runs it.
+        Dim folder = IO.Path.Combine(IO.Path.GetTempPath(), "groupE-" & Guid.NewGuid().ToString("N"))
+        IO.Directory.CreateDirectory(folder)
+        Dim attachment = IO.Path.Combine(folder, "open.sh")
+        IO.File.WriteAllText(attachment, "#!/bin/sh" & vbLf & "touch """ & folder & "/opened""" & vbLf)
+        Process.Start("chmod", "+x """ & attachment & """").WaitForExit()
+        Dim first As Integer
+        Dim screen = OpenInvoiceImport(first)
+        Exec("UPDATE 支出表 SET 发票附件名 = @p0 WHERE id = @p1", attachment, first)
+        screen.BtnLast.PerformClick()
+        screen.GridView1.FocusedRowHandle = 0
+        Raise(Inner(screen.GridControl1), "OnClick", EventArgs.Empty)
+        Raise(Inner(screen.GridControl1), "OnDoubleClick", EventArgs.Empty)
+        Dim until = DateTime.Now.AddSeconds(10)
+        While Not IO.File.Exists(IO.Path.Combine(folder, "opened")) AndAlso DateTime.Now < until
+            Threading.Thread.Sleep(100)
+        End While
+        Assert.True(IO.File.Exists(IO.Path.Combine(folder, "opened")))
+
+        Dim sheet = IO.Path.Combine(folder, "invoices.xlsx")
+        SavingAs(sheet, Sub() screen.新建保单ToolStripMenuItem.PerformClick())
+        Assert.Contains(attachment, SheetCells(sheet))
+        screen.Close()
+        IO.Directory.Delete(folder, True)
+    End Sub
+
+    <Fact>
+    Public Sub RecordEntryForm5_RegistersASuppliersAgreementOnce()
+        Dim first As Integer
+        Dim screen = OpenInvoiceImport(first)
+        screen.LookUpEdit2.EditValue = CInt(Query("SELECT id FROM 供应商表").Rows(0)(0))
+        Answering(DialogResult.OK, Sub() Raise(screen.LookUpEdit2, "OnKeyDown", New KeyEventArgs(Keys.F2)))
+        Assert.Equal({"华东物流"}, Query("SELECT 供应商id FROM 第三方公司协议").Rows.Cast(Of DataRow)().Select(Function(r) CStr(r(0))).ToArray())
+        screen.LookUpEdit2.EditValue = CInt(Query("SELECT id FROM 供应商表").Rows(0)(0))
+        Answering(DialogResult.OK, Sub() Raise(screen.LookUpEdit2, "OnKeyDown", New KeyEventArgs(Keys.F2)))
+        Assert.Equal(1, Query("SELECT id FROM 第三方公司协议").Rows.Count)
+        screen.Close()
     End Sub
 
     <Fact>
@@ -200,21 +222,21 @@ Public Class GroupETests
         Assert.Equal(1, screen._recordsGrid.Rows.Count)
         Assert.Equal("K1 Paracetamol", screen._recordsGrid.Rows(0).Cells("icol_amopro_rQ").Value)
 
-        ' A row added and saved is inserted; the loaded row, once edited, is updated.
+        ' A row added and saved is inserted; edited and saved again, it is updated.
         screen._addButton.PerformClick()
         Dim added = screen._recordsGrid.Rows(1)
         added.Cells("ikey").Value = "K3"
         added.Cells("itenSP").Value = "Aspirin"
         added.Cells("ido_rate").Value = "10"
-        screen._recordsGrid.Rows(0).Cells("itenSP").Value = "Paracetamol 500"
-        screen._recordsGrid.Rows(0).Cells("iindex_rQ").Value = "update"
         Answering(DialogResult.OK, Sub() screen._saveButton.PerformClick())
-
-        Assert.Equal("Paracetamol 500", Rows("SELECT itenSP FROM utl_codeTable WHERE ikey = 'K1'")(0)(0))
-        Dim row = Rows("SELECT itenSP, ido_rate, iorder, idrug FROM utl_codeTable WHERE ikey = 'K3'")(0)
+        Dim row = Query("SELECT itenSP, ido_rate, iorder, idrug FROM utl_codeTable WHERE ikey = 'K3'").Rows(0)
         Assert.Equal("Aspirin", row("itenSP"))
         Assert.Equal(2, CInt(row("iorder")))
         Assert.Equal(1, CInt(row("idrug")))
+        added.Cells("itenSP").Value = "Aspirin 100"
+        Answering(DialogResult.OK, Sub() screen._saveButton.PerformClick())
+        Assert.Equal({"Aspirin 100"}, Query("SELECT itenSP FROM utl_codeTable WHERE ikey = 'K3'").Rows.Cast(Of DataRow)().Select(Function(r) CStr(r(0))).ToArray())
+        Assert.Equal("Paracetamol", Query("SELECT itenSP FROM utl_codeTable WHERE ikey = 'K1'").Rows(0)(0))
         screen._searchBox.Text = "K3"
         Assert.Equal(1, screen._recordsGrid.Rows.Count)
         screen.Close()
@@ -244,13 +266,13 @@ Public Class GroupETests
         screen._nameTextBox.Text = "Secunderabad"
         screen._saveButton.PerformClick()
         Assert.Equal("Secunderabad", screen._gridView.GetRowCellValue(0, "ఇంగ్లీష్ పేరు"))
-        Assert.Equal(2, Rows("SELECT Id FROM CityMaster").Count)
+        Assert.Equal(2, Query("SELECT Id FROM CityMaster").Rows.Count)
 
         screen._gridView.FocusedRowHandle = 0
         Raise(Inner(screen._dataGrid), "OnClick", EventArgs.Empty)
         Answering(DialogResult.Yes, Sub() screen._deleteButton.PerformClick())
         Assert.Equal(0, screen._gridView.RowCount)
-        Assert.Equal(1, Rows("SELECT Id FROM CityMaster").Count)
+        Assert.Equal(1, Query("SELECT Id FROM CityMaster").Rows.Count)
         screen.Close()
     End Sub
 
@@ -277,8 +299,8 @@ Public Class GroupETests
 
         screen.datagrid.Rows(0).Cells("spec").Value = "Sales invoice"
         Answering(DialogResult.OK, Sub() screen._saveButton.PerformClick())
-        Assert.Equal("Sales invoice", Rows("SELECT spec FROM master_forms WHERE mcode = 'F01'")(0)(0))
-        Assert.Equal("", Rows("SELECT spec FROM master_forms WHERE mcode = 'F03'")(0)(0))
+        Assert.Equal("Sales invoice", Query("SELECT spec FROM master_forms WHERE mcode = 'F01'").Rows(0)(0))
+        Assert.Equal("", Query("SELECT spec FROM master_forms WHERE mcode = 'F03'").Rows(0)(0))
         screen.Close()
     End Sub
 End Class
