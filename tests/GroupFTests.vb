@@ -146,15 +146,118 @@ Public Class GroupFTests
         screen.Close()
     End Sub
 
+    ' A vehicle's record of March 2024 in the list of the year, with the rights on records.
+    Private Shared Function OpenVehicleRecords() As RecordsForm3
+        For Each table In {"Records", "RecordTypes", "RecordStatuses", "Objects", "Balances", "Branches", "Vehicles"}
+            Exec("DELETE FROM " & table)
+        Next
+        Exec("INSERT INTO RecordTypes (ID, Name) VALUES (1, N'CA018 - CCC')")
+        Exec("INSERT INTO RecordTypes (ID, Name) VALUES (2, N'VINAXE-LONG BINH')")
+        Exec("INSERT INTO RecordStatuses (ID, Name) VALUES (1, N'Open')")
+        Exec("INSERT INTO Vehicles (ID, InUse) VALUES (7, 1)")
+        Exec("INSERT INTO Objects (ID, Code, FullName, RecordType, BalanceID, Status) VALUES (7, N'51C-123', N'Truck', N'VINAXE-LONG BINH', 0, N'Open')")
+        Exec("INSERT INTO Records (RecordDate, RecordType, KeyID, RefID, MiddleID, BottomID, BalanceID, Amount, Status, Description) VALUES (@p0, N'VINAXE-LONG BINH', 7, 0, 0, 0, 0, 90, N'Open', N'')", #3/1/2024#)
+        Grant("RECORDS")
+        AppSettings.FromDate = #1/1/2024#
+        AppSettings.ToDate = #12/31/2024#
+        Return Open(New RecordsForm3)
+    End Function
+
     <Fact>
-    Public Sub AssetPurchaseForm_AddsAReceiptAndEndsThePaymentOfAnother()
+    Public Sub RecordsForm3_EditsAPickedRecordAndStartsANewOneForItsObjectsType()
+        Dim screen = OpenVehicleRecords()
+        screen._recordsView.FocusedRowHandle = 0
+        Raise(screen._recordsGrid.Controls.OfType(Of DataGridView)().First(), "OnDoubleClick", EventArgs.Empty)
+        Assert.Equal("90", screen._amountTextBox.Text)
+        screen._amountTextBox.Text = "120"
+        screen._saveButton.PerformClick()
+        Dim saved = Query("SELECT KeyID, Amount, RecordType FROM Records")
+        Assert.Equal(1, saved.Rows.Count)
+        Assert.Equal(120.0, CDbl(saved.Rows(0)("Amount")))
+        Assert.Equal(7, CInt(saved.Rows(0)("KeyID")))
+        Assert.Equal(120.0, CDbl(screen._recordsView.GetRowCellValue(0, "Amount")))
+
+        ' The menu's action starts a new record when the picked record's object is of the type it expects.
+        screen._recordsView.FocusedRowHandle = 0
+        ClickOn(screen._recordsGrid)
+        Answering(DialogResult.Yes, Sub() screen._refreshMenuItem.PerformClick())
+        Assert.True(screen._saveButton.Enabled)
+        Assert.Equal(0, screen._typeCombo.SelectedIndex)
+        screen.Close()
+    End Sub
+
+    <Fact>
+    Public Sub RecordsForm3_ExportsTheRecordsShown()
+        Dim file = IO.Path.Combine(IO.Path.GetTempPath(), "records" & Guid.NewGuid().ToString("N") & ".xlsx")
+        Dim screen = OpenVehicleRecords()
+        SavingAs(file, Sub() screen._exportButton.PerformClick())
+        Assert.Contains("51C-123", SheetCells(file))
+        IO.File.Delete(file)
+        screen.Close()
+    End Sub
+
+    ' The receipts of two regions, one of them listed, with the rights of the screen.
+    Private Shared Function OpenAssetPurchases() As AssetPurchaseForm
         Exec("DELETE FROM SC_Wilayah")
         Exec("DELETE FROM SC_TransPembelian")
         Exec("INSERT INTO SC_Wilayah (Id, NamaWilayah, IdLokasi) VALUES (1, N'Jambi', N'L01')")
         Exec("INSERT INTO SC_Wilayah (Id, NamaWilayah, IdLokasi) VALUES (2, N'Medan', N'L02')")
         Exec("INSERT INTO SC_TransPembelian (NoInventarisasiAset, IdWilayah, IdLokasi, TanggalPenerimaan, NoBukti, NamaPerusahaan, Tarif, PPH) VALUES (10, N'Jambi', N'', @p0, N'BK-1', N'PT Lama', N'900', N'')", #2/1/2024#)
         Grant("ADD")
-        Dim screen = Open(New AssetPurchaseForm)
+        Grant("UPDATE")
+        Return Open(New AssetPurchaseForm)
+    End Function
+
+    <Fact>
+    Public Sub AssetPurchaseForm_EditsAReceiptAndAddsItsPaymentDateRowWhenAsked()
+        Dim screen = OpenAssetPurchases()
+        screen.ViewResults.FocusedRowHandle = 0
+        ClickOn(screen.GridResults)
+        screen.ButtonEdit.PerformClick()
+        screen.TextDescription.Text = "PT Baru"
+        ' The location is empty, so the save asks whether to add a row with a payment date.
+        Answering(DialogResult.No, Sub() screen.ButtonSave.PerformClick())
+        Assert.Equal({"PT Baru"}, Query("SELECT NamaPerusahaan FROM SC_TransPembelian").Rows.Cast(Of DataRow)().Select(Function(r) CStr(r(0))).ToArray())
+        Assert.Equal("PT Baru", screen.ViewResults.GetRowCellValue(0, "NamaPerusahaan"))
+
+        screen.ViewResults.FocusedRowHandle = 0
+        ClickOn(screen.GridResults)
+        screen.ButtonEdit.PerformClick()
+        Dim timer As New Timer With {.Interval = 100}
+        AddHandler timer.Tick, Sub()
+                                   For Each dialog In Application.OpenForms.Cast(Of Form)().Where(Function(f) f.Modal).ToList()
+                                       If dialog.GetType().Name = "MessageBoxForm" Then
+                                           dialog.DialogResult = DialogResult.Yes
+                                       Else
+                                           dialog.Controls.OfType(Of TextBox)().First().Text = "2024-03-05"
+                                           dialog.AcceptButton.PerformClick()
+                                       End If
+                                   Next
+                               End Sub
+        timer.Start()
+        screen.ButtonSave.PerformClick()
+        timer.Stop()
+        Dim rows = Query("SELECT NoInventarisasiAset, IdLokasi FROM SC_TransPembelian WHERE TanggalPenerimaan = '2024-03-05'")
+        Assert.Equal(1, rows.Rows.Count)
+        Assert.Equal(10, CInt(rows.Rows(0)(0)))
+        Assert.Equal("U00", rows.Rows(0)(1))
+        Assert.Equal(2, screen.ViewResults.RowCount)
+        screen.Close()
+    End Sub
+
+    <Fact>
+    Public Sub AssetPurchaseForm_ExportsTheReceiptsShown()
+        Dim file = IO.Path.Combine(IO.Path.GetTempPath(), "receipts" & Guid.NewGuid().ToString("N") & ".xlsx")
+        Dim screen = OpenAssetPurchases()
+        SavingAs(file, Sub() screen.ButtonExport.PerformClick())
+        Assert.Contains("PT Lama", SheetCells(file))
+        IO.File.Delete(file)
+        screen.Close()
+    End Sub
+
+    <Fact>
+    Public Sub AssetPurchaseForm_AddsAReceiptAndEndsThePaymentOfAnother()
+        Dim screen = OpenAssetPurchases()
         Assert.Equal(1, screen.ViewResults.RowCount)
 
         screen.ButtonAdd.PerformClick()
