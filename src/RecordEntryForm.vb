@@ -582,6 +582,7 @@ Public Class RecordEntryForm
     Private Sub _exportMenuItem_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles _exportMenuItem.Click
         Dim save As New SaveFileDialog
         save.Filter = ""
+        If save.ShowDialog() <> DialogResult.OK Then Exit Sub
         Dim options As New DevExpress.XtraPrinting.XlsxExportOptions
         options.ExportMode = DevExpress.XtraPrinting.XlsxExportMode.SingleFilePageByPage
         _dataGridView.ExportToXlsx(save.FileName, options)
@@ -602,7 +603,7 @@ Public Class RecordEntryForm
         db.ImportQuery("", item, "" & _importDialog.FileName & "")
         Dim inserted As Integer = 0
         Dim updated As Integer = 0
-        For i As Integer = 1 To item.Tables(0).Rows.Count - 1
+        For i As Integer = 0 To item.Tables(0).Rows.Count - 1
             For j As Integer = 0 To item.Tables(0).Columns.Count - 1
                 If IsDBNull(item.Tables(0).Rows(i)(j)) Then
                     item.Tables(0).Rows(i)(j) = ""

@@ -440,7 +440,7 @@ Partial Public Class RecordEntryForm9
 #Region "Load Default "
     Sub InitializeForm()
         _currentKey = CountByCode("SELECT ID_get_last_entitas")
-        FillComboFromColumns(DetailTypeCombo, ConcatThree("SELECT ms_user.ID_karyawan, ms_karyawan.nama_karyawan FROM ms_karyawan INNER JOIN " & "ms_karyawan.ID_karyawan = ms_user.ID_karyawan WHERE ms_karyawan.is_cancel = '0' and ms_user.is_cancel = '0'  and ms_karyawan.ID_entitas = ",
+        FillComboFromColumns(DetailTypeCombo, ConcatThree("SELECT ms_user.ID_karyawan, ms_karyawan.nama_karyawan FROM ms_karyawan INNER JOIN " & "ms_user ON ms_karyawan.ID_karyawan = ms_user.ID_karyawan WHERE ms_karyawan.is_cancel = '0' and ms_user.is_cancel = '0'  and ms_karyawan.ID_entitas = ",
                                             IntToString(AppSettings.EntityId), " ORDER BY ms_karyawan.nama_karyawan"))
         FillComboFromColumns(FilterCombo, ConcatThree("SELECT * FROM ms_karyawan WHERE is_cancel = '0' and is_supir ='1' and ID_entitas = ", IntToString(AppSettings.EntityId), " ORDER BY nama_karyawan"))
         SetSelectedIndex(DetailTypeCombo, -1)

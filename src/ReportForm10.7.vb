@@ -113,7 +113,7 @@ Partial Public Class ReportForm10
             Dim rowLoop As Integer
 
             For rowLoop = 0 To ResultGrid2.Rows.Count - 1
-                ResultGrid2.Rows(rowLoop).Cells("Tên Phương Tiện").Value = True
+                ResultGrid2.Rows(rowLoop).Cells("tichokhiin").Value = True
             Next rowLoop
         Else
             Dim rowLoop As Integer
