@@ -1,5 +1,5 @@
--- The tables and procedures of the group F screens (RecordsForm2, RecordGridForm, RecordsForm3,
--- RecordManagerForm, ...): only the columns their queries name.
+-- The tables and procedures of the group F screens whose SQL is in plain view (RecordsForm2,
+-- RecordGridForm, RecordsForm3, AssetPurchaseForm, RecordForm2): only the columns their queries name.
 
 -- RecordsForm2: the position levels.
 CREATE TABLE tblPosLevel (

@@ -95,7 +95,7 @@ Public Class GroupETests
     End Sub
 
     <Fact>
-    Public Sub RecordEntryForm_ListsTheSubDistrictsFoundAndOnlyTheBranchsForAPeopleFilterUser()
+    Public Sub RecordEntryForm_ListsTheSubDistrictsFoundOnlyTheBranchsForAPeopleFilterUserAndExportsThem()
         Exec("DELETE FROM MasterKecamatan")
         Exec("INSERT INTO MasterKecamatan ([Kd Kec], [Nm Kec], Kd_Kasi, Nama_Stat, Kecamatan, [Total Penduduk]) VALUES (N'K01', N'Sumbersari', N'B1', N'Paroki A', N'Sumbersari', 1200)")
         Exec("INSERT INTO MasterKecamatan ([Kd Kec], [Nm Kec], Kd_Kasi, Nama_Stat, Kecamatan, [Total Penduduk]) VALUES (N'K02', N'Sumberjaya', N'B2', N'Paroki B', N'Sumberjaya', 900)")
@@ -110,9 +110,15 @@ Public Class GroupETests
 
         AppSettings.UserLevel = "People Filter"
         AppSettings.BranchId = "B2"
-        screen.LoadGridData("")
+        Raise(screen._refreshButton, "OnClick", EventArgs.Empty)
         Assert.Equal(1, screen._dataGridView.RowCount)
         Assert.Equal("Sumberjaya", screen._dataGridView.GetRowCellValue(0, "Kecamatan"))
+
+        ' The export writes the list to the file the user names.
+        Dim file = IO.Path.Combine(IO.Path.GetTempPath(), "kecamatan" & Guid.NewGuid().ToString("N") & ".xlsx")
+        SavingAs(file, Sub() screen._exportMenuItem.PerformClick())
+        Assert.Contains("Sumberjaya", SheetCells(file))
+        IO.File.Delete(file)
         screen.Dispose()
         AppSettings.UserLevel = ""
     End Sub
