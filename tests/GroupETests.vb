@@ -95,6 +95,28 @@ Public Class GroupETests
     End Sub
 
     <Fact>
+    Public Sub RecordEditorForm_OpensAnAddInAnotherBranchsRoleOnlyWithTheCrossBranchRight()
+        Exec("DELETE FROM tbl_Zones")
+        Exec("INSERT INTO tbl_Zones (ZoneName) VALUES (N'Internal')")
+        AppSettings.bvzq = "1"
+        AppSettings.bwie = ""
+        Allow("suwadqfjer")
+        Exec("DELETE FROM UserRights WHERE UserId = N'tester' AND RightCode = N'rjwsdmcyway'")
+        FirstRole()
+        My.Forms.SessionInfo.CurrentRole.Items.Add("Branch")
+        My.Forms.SessionInfo.CurrentRole.SelectedIndex = 1
+        Dim screen = Open(New RecordEditorForm)
+        Answering(DialogResult.OK, Sub() screen._addButton.PerformClick())
+        Assert.False(screen._saveButton.Enabled)
+        Allow("rjwsdmcyway")
+        screen._addButton.PerformClick()
+        Assert.True(screen._saveButton.Enabled)
+        Answering(DialogResult.Yes, Sub() screen._closeButton.PerformClick())
+        Assert.False(screen.Visible)
+        FirstRole()
+    End Sub
+
+    <Fact>
     Public Sub RecordEntryForm_ListsTheSubDistrictsFoundOnlyTheBranchsForAPeopleFilterUserAndExportsThem()
         Exec("DELETE FROM MasterKecamatan")
         Exec("INSERT INTO MasterKecamatan ([Kd Kec], [Nm Kec], Kd_Kasi, Nama_Stat, Kecamatan, [Total Penduduk]) VALUES (N'K01', N'Sumbersari', N'B1', N'Paroki A', N'Sumbersari', 1200)")
