@@ -800,7 +800,7 @@ Public Class RecordEditForm4
         sq.importQuery("", dsImport, "" & ImportFileDialog.FileName & "")
         Dim inserted As Integer = 0
         Dim updated As Integer = 0
-        For row As Integer = 1 To dsImport.Tables(0).Rows.Count - 1
+        For row As Integer = 0 To dsImport.Tables(0).Rows.Count - 1
             For col As Integer = 0 To dsImport.Tables(0).Columns.Count - 1
                 If IsDBNull(dsImport.Tables(0).Rows(row)(col)) Then
                     dsImport.Tables(0).Rows(row)(col) = ""

@@ -61,4 +61,20 @@ Friend Module ScreenTestSupport
             timer.Stop()
         End Try
     End Sub
+
+    ' Runs an action that opens a save dialog, types file into it and saves.
+    Friend Sub SavingAs(file As String, action As Action)
+        OnDialog(Sub(dialog)
+                     dialog.Controls.OfType(Of ComboBox)().First(Function(c) c.DropDownStyle = ComboBoxStyle.DropDown).Text = file
+                     dialog.Controls.OfType(Of Button)().First(Function(b) b.Text = "Save").PerformClick()
+                 End Sub, action)
+    End Sub
+
+    ' The texts of the cells of a workbook's first sheet.
+    Friend Function SheetCells(file As String) As List(Of String)
+        Using stream = IO.File.OpenRead(file)
+            Dim sheet = NPOI.SS.UserModel.WorkbookFactory.Create(stream).GetSheetAt(0)
+            Return Enumerable.Range(0, sheet.LastRowNum + 1).Select(Function(r) sheet.GetRow(r)).Where(Function(r) r IsNot Nothing).SelectMany(Function(r) r.Cells.Select(Function(c) c.ToString())).ToList()
+        End Using
+    End Function
 End Module
