@@ -3,13 +3,22 @@ Partial Public Class DataEntryForm2
 
     ''' <summary>Fills a lookup with the company's rows of a table, shown by displayMember and valued by the first column.</summary>
     Public Sub FillCustomerLookUp(ByVal lookup As DevExpress.XtraEditors.LookUpEdit, ByVal table As String, ByVal displayMember As String)
-        FillSupplierLookUp(lookup, "SELECT * FROM " & table & " WHERE CompanyID = " & CStr(AppSettings.CurrentId) & " ORDER BY " & displayMember, displayMember)
+        _db.SetCommand("SELECT * FROM " & table & " WHERE CompanyID = @CompanyID ORDER BY " & displayMember, CType(CommandType.Text, CommandKind))
+        _db.AddParameter("@CompanyID", SqlDataType.varchar, AppSettings.CurrentId, ParamDirection.Input, True)
+        Dim ds As New DataSet()
+        _db.byod(table, ds)
+        BindLookUp(lookup, ds, displayMember)
     End Sub
 
     ''' <summary>Fills a lookup with the rows of a query, shown by displayMember and valued by the first column.</summary>
     Public Sub FillSupplierLookUp(ByVal lookup As DevExpress.XtraEditors.LookUpEdit, ByVal sql As String, ByVal displayMember As String)
         Dim ds As New DataSet()
         _db.FillDataSet(sql, ds)
+        BindLookUp(lookup, ds, displayMember)
+    End Sub
+
+    Private Sub BindLookUp(ByVal lookup As DevExpress.XtraEditors.LookUpEdit, ByVal ds As DataSet, ByVal displayMember As String)
+        If ds.Tables.Count = 0 Then ds.Tables.Add()
         lookup.Properties.DataSource = ds.Tables(0)
         lookup.Properties.DisplayMember = displayMember
         lookup.Properties.ValueMember = If(ds.Tables(0).Columns.Count > 0, ds.Tables(0).Columns(0).ColumnName, "")
