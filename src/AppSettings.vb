@@ -179,7 +179,7 @@ Public NotInheritable Class AppSettings
     Public Shared bwjh As String = "yyyy-MM-dd", bwji As String = "yyyy-MM-dd", bwjk As String = "yyyy-MM-dd"
     Public Shared cFormatoFechaMy As String = "yyyy-MM-dd", Date_Format As String = "yyyy-MM-dd"
     Public Shared DateFormat As String = "yyyy-MM-dd", DateFormatSql As String = "yyyy-MM-dd"
-    Public Shared DateParamFormat As String = "yyyy-MM-dd", DbDateFormat As String = "yyyy-MM-dd"
+    Public Shared DbDateFormat As String = "yyyy-MM-dd"
     Public Shared DBDateStyle As String = "yyyy-MM-dd", DisplayDateFormat As String = "yyyy-MM-dd"
     Public Shared DisplayFormat As String = "yyyy-MM-dd", FDate As String = "yyyy-MM-dd"
     Public Shared FORMAT_DATE_SQL As String = "yyyy-MM-dd", formato_data As String = "yyyy-MM-dd"
@@ -220,7 +220,7 @@ Public NotInheritable Class AppSettings
     Public Shared UserDataSet As New DataSet
     Public Shared userTable As New DataSet
     Public Shared AccountCode, AccountCode1, AccountCode2, AccountCode3, AccountCodeA, AccountCodeB, AccountCodeC As String
-    Public Shared AccountCodeOne, AccountCodeThree, AccountCodeTwo, AccountingLink, AccountingMode, AccountOne As String
+    Public Shared AccountingLink, AccountingMode, AccountOne As String
     Public Shared AccountThree, AccountTwo, AcOpen, ActionMode, ActiveClient, ActiveStatus, AddSource, adjcopy As String
     Public Shared AllowExcessQuantity, AllowPriceEdit, AmountColumn, ApprovalMode, ApprovalSource, AskToContinue As String
     Public Shared Auto_Approve, AutoCostSetting, AutoDateMode, AutoFillByCategory, AutoFillByTotal, AutoFillOnEdit As String

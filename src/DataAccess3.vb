@@ -485,9 +485,6 @@ Public Class DataAccess3
     Public Sub GetCapNhatHeThong(sql As String)
         ExecuteNonQuery(sql)
     End Sub
-    Public Sub Load(sql As String)
-        ExecuteNonQuery(sql)
-    End Sub
     Public Sub NoSelect(sql As String)
         ExecuteNonQuery(sql)
     End Sub

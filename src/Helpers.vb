@@ -1222,14 +1222,6 @@ Partial Friend Module Helpers
         Return table.Columns
     End Function
 
-    Public Function CreateColumn(columnName As String, dataType As Type, expression As String, mapping As MappingType) As DataColumn
-        Return New DataColumn(columnName, dataType, expression, mapping)
-    End Function
-
-    Public Sub SetMaxLength(column As DataColumn, maxLength As Integer)
-        column.MaxLength = maxLength
-    End Sub
-
     Public Function GetEnumerator(items As IEnumerable) As IEnumerator
         Return items.GetEnumerator()
     End Function
@@ -2212,14 +2204,10 @@ Partial Friend Module Helpers
 
 #End Region
 
-#Region "Wrappers that no class holds, and the row and text wrappers ReportForm2 and ReportForm3 reach before MainForm is in the build"
+#Region "Row, cell and control wrappers"
 
-    ' MainForm (SharedHelpers.vb) holds typed forms of GetRows, GetRowAt, GetRowValue, SetFocusedRow,
-    ' ConcatStrings and SetColumnVisible; these take any argument late-bound.
-
-    Public Function GetRows(table As Object) As Object
-        Return table.Rows
-    End Function
+    ' MainForm (SharedHelpers.vb) holds typed forms of GetRowAt, GetRowValue and SetColumnVisible;
+    ' these take any argument late-bound.
 
     Public Function GetRowAt(rows As Object, index As Integer) As Object
         Return rows(index)
@@ -2229,21 +2217,9 @@ Partial Friend Module Helpers
         Return row(columnName)
     End Function
 
-    Public Sub SetFocusedRow(view As Object, rowHandle As Integer)
-        view.FocusedRowHandle = rowHandle
-    End Sub
-
-    Public Function ConcatStrings(parts As Object()) As String
-        Return String.Concat(parts)
-    End Function
-
     Public Sub SetColumnVisible(column As Object, visible As Boolean)
         column.Visible = visible
     End Sub
-
-    Public Function AddRow(rows As Object) As Object
-        Return rows.Add()
-    End Function
 
     Public Sub SetCellValue(cell As Object, value As Object)
         cell.Value = value

@@ -15,8 +15,4 @@ Partial Friend Module Helpers
         RecordEditForm2.EndRowEdit(row)
     End Sub
 
-    Public Sub SetCellValue(view As DevExpress.XtraGrid.Views.Base.ColumnView, rowHandle As Integer, fieldName As String, value As Object)
-        RecordEditForm2.SetCellValue(view, rowHandle, fieldName, value)
-    End Sub
-
 End Module

@@ -19,10 +19,6 @@ Partial Friend Module Helpers
         Return ReportForm2.CreateTextColumn()
     End Function
 
-    Public Function GetCellValue(row As DataRow, columnName As String) As Object
-        Return ReportForm2.GetCellValue(row, columnName)
-    End Function
-
     Public Function GetControlColor() As Color
         Return ReportForm2.GetControlColor()
     End Function

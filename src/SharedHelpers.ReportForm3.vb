@@ -11,10 +11,6 @@ Partial Friend Module Helpers
         Return ReportForm3.ConcatObjects(left, right)
     End Function
 
-    Public Function ConcatStrings(Value1 As String, Value2 As String, Value3 As String) As String
-        Return ReportForm3.ConcatStrings(Value1, Value2, Value3)
-    End Function
-
     Public Sub DisposeObject(target As System.IDisposable)
         ReportForm3.DisposeObject(target)
     End Sub

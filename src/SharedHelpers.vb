@@ -3,17 +3,9 @@
 ' still goes to its own member. This file enters the build with MainForm.
 Partial Friend Module Helpers
 
-    Public Function AddColumn(columns As DataColumnCollection, columnName As String, columnType As Type) As DataColumn
-        Return MainForm.AddColumn(columns, columnName, columnType)
-    End Function
-
     Public Function AddComboItem(items As System.Windows.Forms.ComboBox.ObjectCollection, item As Object) As Integer
         Return MainForm.AddComboItem(items, item)
     End Function
-
-    Public Sub AddDataRow(rows As System.Data.DataRowCollection, row As System.Data.DataRow)
-        MainForm.AddDataRow(rows, row)
-    End Sub
 
     Public Sub AddKeyDownHandler(ctl As System.Windows.Forms.Control, handler As System.Windows.Forms.KeyEventHandler)
         MainForm.AddKeyDownHandler(ctl, handler)
@@ -31,10 +23,6 @@ Partial Friend Module Helpers
         Return MainForm.AddParameterValue(values, value)
     End Function
 
-    Public Function AddRow(rows As DataRowCollection, values As Object()) As DataRow
-        Return MainForm.AddRow(rows, values)
-    End Function
-
     Public Sub AddShownHandler(form As System.Windows.Forms.Form, handler As EventHandler)
         MainForm.AddShownHandler(form, handler)
     End Sub
@@ -49,10 +37,6 @@ Partial Friend Module Helpers
 
     Public Sub BestFitGridColumns(view As DevExpress.XtraGrid.Views.Grid.GridView)
         MainForm.BestFitGridColumns(view)
-    End Sub
-
-    Public Sub ClearArrayList(list As System.Collections.ArrayList)
-        MainForm.ClearArrayList(list)
     End Sub
 
     Public Sub ClearComboItems(items As System.Windows.Forms.ComboBox.ObjectCollection)
@@ -178,10 +162,6 @@ Partial Friend Module Helpers
     Public Function DoubleToText(value As Double) As String
         Return MainForm.DoubleToText(value)
     End Function
-
-    Public Sub ExportCrystalReport(report As CrystalDecisions.CrystalReports.Engine.ReportDocument, exportFormat As CrystalDecisions.Shared.ExportFormatType, fileName As String)
-        MainForm.ExportCrystalReport(report, exportFormat, fileName)
-    End Sub
 
     Public Sub ExportGridToXls(view As DevExpress.XtraGrid.Views.Base.BaseView, fileName As String)
         MainForm.ExportGridToXls(view, fileName)
@@ -407,10 +387,6 @@ Partial Friend Module Helpers
         Return MainForm.GetTextOptions(appearance)
     End Function
 
-    Public Function GetTypeFromHandle(handle As RuntimeTypeHandle) As Type
-        Return MainForm.GetTypeFromHandle(handle)
-    End Function
-
     Public Function IndexOfText(text As String, part As String) As Integer
         Return MainForm.IndexOfText(text, part)
     End Function
@@ -457,10 +433,6 @@ Partial Friend Module Helpers
 
     Public Sub PopulateLookUpColumns(item As DevExpress.XtraEditors.Repository.RepositoryItemLookUpEdit)
         MainForm.PopulateLookUpColumns(item)
-    End Sub
-
-    Public Sub PrintCrystalReport(report As CrystalDecisions.CrystalReports.Engine.ReportDocument, copies As Integer, collated As Boolean, startPage As Integer, endPage As Integer)
-        MainForm.PrintCrystalReport(report, copies, collated, startPage, endPage)
     End Sub
 
     Public Sub RefreshControl(ctl As System.Windows.Forms.Control)
@@ -655,10 +627,6 @@ Partial Friend Module Helpers
         Return MainForm.ShowInputBox(prompt, title, defaultResponse, xPos, yPos)
     End Function
 
-    Public Function ShowMessage(text As String, caption As String) As System.Windows.Forms.DialogResult
-        Return MainForm.ShowMessage(text, caption)
-    End Function
-
     Public Function ShowMessage(text As String, caption As String, buttons As MessageBoxButtons, icon As MessageBoxIcon, defaultButton As MessageBoxDefaultButton) As System.Windows.Forms.DialogResult
         Return DataEntryForm5.ShowMessage(text, caption, buttons, icon, defaultButton)
     End Function
@@ -771,14 +739,6 @@ Partial Friend Module Helpers
 
     Public Function ShowMessage(prompt As String, buttons As MsgBoxStyle, title As Object) As MsgBoxResult
         Return Interaction.MsgBox(prompt, buttons, title)
-    End Function
-
-    Public Sub SetDiscreteParameterValue(parameter As CrystalDecisions.Shared.ParameterDiscreteValue, value As Object)
-        MainForm.SetDiscreteParameterValue(parameter, value)
-    End Sub
-
-    Public Function GetParameterFieldDefinitions(definition As CrystalDecisions.CrystalReports.Engine.DataDefinition) As CrystalDecisions.CrystalReports.Engine.ParameterFieldDefinitions
-        Return MainForm.GetParameterFieldDefinitions(definition)
     End Function
 
 End Module
