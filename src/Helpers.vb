@@ -1742,26 +1742,6 @@ Partial Friend Module Helpers
         options.ExportMode = mode
     End Sub
 
-    Public Function CreatePrintingSystem() As DevExpress.XtraPrinting.PrintingSystemBase
-        Return New DevExpress.XtraPrinting.PrintingSystemBase()
-    End Function
-
-    Public Function CreateCompositeLink() As DevExpress.XtraPrintingLinks.CompositeLinkBase
-        Return New DevExpress.XtraPrintingLinks.CompositeLinkBase()
-    End Function
-
-    Public Function GetLinks(link As Object) As Object
-        Return link.Links
-    End Function
-
-    Public Sub AddLink(links As Object, link As Object)
-        links.Add(link)
-    End Sub
-
-    Public Sub ExportLinkToXlsx(link As Object, fileName As String, options As Object)
-        link.ExportToXlsx(fileName, options)
-    End Sub
-
     Public Sub PrepareLocalReport(report As Object)
         report.Refresh()
     End Sub

@@ -1,6 +1,6 @@
 ' Forwarders to the helpers that ReportForm3 declares Friend Shared and other classes call unqualified.
 ' Part of the module Helpers, whose members every class reaches unqualified; a call from ReportForm3 itself
-' still goes to its own member. This file enters the build with ReportForm3.
+' still goes to its own member.
 Partial Friend Module Helpers
 
     Public Function ConcatAll(args As String()) As String

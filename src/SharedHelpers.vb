@@ -1,6 +1,6 @@
 ' Forwarders to the helpers that MainForm declares Friend Shared and other classes call unqualified.
 ' Part of the module Helpers, whose members every class reaches unqualified; a call from MainForm itself
-' still goes to its own member. This file enters the build with MainForm.
+' still goes to its own member. The helpers DataEntryForm5 holds as well are reached there (an Import in App.vbproj).
 Partial Friend Module Helpers
 
     Public Function AddComboItem(items As System.Windows.Forms.ComboBox.ObjectCollection, item As Object) As Integer
@@ -17,10 +17,6 @@ Partial Friend Module Helpers
 
     Public Function AddObjects(first As Object, second As Object) As Object
         Return MainForm.AddObjects(first, second)
-    End Function
-
-    Public Function AddParameterValue(values As CrystalDecisions.Shared.ParameterValues, value As CrystalDecisions.Shared.ParameterValue) As Integer
-        Return MainForm.AddParameterValue(values, value)
     End Function
 
     Public Sub AddShownHandler(form As System.Windows.Forms.Form, handler As EventHandler)
@@ -135,14 +131,6 @@ Partial Friend Module Helpers
         Return MainForm.CreatePanel()
     End Function
 
-    Public Function CreateParameterValues() As CrystalDecisions.Shared.ParameterValues
-        Return MainForm.CreateParameterValues()
-    End Function
-
-    Public Function CreateSaveFileDialog() As System.Windows.Forms.SaveFileDialog
-        Return MainForm.CreateSaveFileDialog()
-    End Function
-
     Public Function CreateStiReport() As Stimulsoft.Report.StiReport
         Return MainForm.CreateStiReport()
     End Function
@@ -183,20 +171,8 @@ Partial Friend Module Helpers
         Return MainForm.GetCellAppearance(column)
     End Function
 
-    Public Function GetChangedColumn(args As DevExpress.XtraGrid.Views.Base.CellValueChangedEventArgs) As DevExpress.XtraGrid.Columns.GridColumn
-        Return MainForm.GetChangedColumn(args)
-    End Function
-
     Public Function GetCollectionEnumerator(collection As System.Collections.CollectionBase) As System.Collections.IEnumerator
         Return MainForm.GetCollectionEnumerator(collection)
-    End Function
-
-    Public Function GetColumnFieldName(column As DevExpress.XtraGrid.Columns.GridColumn) As String
-        Return MainForm.GetColumnFieldName(column)
-    End Function
-
-    Public Function GetColumnName(column As DevExpress.XtraGrid.Columns.GridColumn) As String
-        Return MainForm.GetColumnName(column)
     End Function
 
     Public Function GetColumnOptions(column As DevExpress.XtraGrid.Columns.GridColumn) As DevExpress.XtraGrid.Columns.OptionsColumn
@@ -231,14 +207,6 @@ Partial Friend Module Helpers
         Return MainForm.GetCount(collection)
     End Function
 
-    Public Function GetDataDefinition(report As CrystalDecisions.CrystalReports.Engine.ReportDocument) As CrystalDecisions.CrystalReports.Engine.DataDefinition
-        Return MainForm.GetDataDefinition(report)
-    End Function
-
-    Public Function GetDataRowCount(view As DevExpress.XtraGrid.Views.Base.BaseView) As Integer
-        Return MainForm.GetDataRowCount(view)
-    End Function
-
     Public Function GetDefaultView(table As DataTable) As DataView
         Return MainForm.GetDefaultView(table)
     End Function
@@ -249,10 +217,6 @@ Partial Friend Module Helpers
 
     Public Function GetFocusedCellValue(view As DevExpress.XtraGrid.Views.Base.ColumnView, fieldName As String) As Object
         Return MainForm.GetFocusedCellValue(view, fieldName)
-    End Function
-
-    Public Function GetFocusedColumn(view As DevExpress.XtraGrid.Views.Base.ColumnView) As DevExpress.XtraGrid.Columns.GridColumn
-        Return MainForm.GetFocusedColumn(view)
     End Function
 
     Public Function GetFocusedDataRow(view As DevExpress.XtraGrid.Views.Base.ColumnView) As System.Data.DataRow
@@ -279,20 +243,12 @@ Partial Friend Module Helpers
         Return MainForm.GetGridLookUpView(item)
     End Function
 
-    Public Function GetKeyCode(args As System.Windows.Forms.KeyEventArgs) As Keys
-        Return MainForm.GetKeyCode(args)
-    End Function
-
     Public Function GetLeftText(text As String, length As Integer) As String
         Return MainForm.GetLeftText(text, length)
     End Function
 
     Public Function GetLookUpColumns(item As DevExpress.XtraEditors.Repository.RepositoryItemLookUpEdit) As DevExpress.XtraEditors.Controls.LookUpColumnInfoCollection
         Return MainForm.GetLookUpColumns(item)
-    End Function
-
-    Public Function GetLookUpColumnValue(edit As DevExpress.XtraEditors.LookUpEdit, fieldName As String) As Object
-        Return MainForm.GetLookUpColumnValue(edit, fieldName)
     End Function
 
     Public Function GetLookUpProperties(editor As DevExpress.XtraEditors.LookUpEdit) As DevExpress.XtraEditors.Repository.RepositoryItemLookUpEdit
@@ -355,20 +311,12 @@ Partial Friend Module Helpers
         Return MainForm.GetSelectedRowsCount(view)
     End Function
 
-    Public Function GetSelectedValue(list As System.Windows.Forms.ListControl) As Object
-        Return MainForm.GetSelectedValue(list)
-    End Function
-
     Public Function GetServerName(computer As Microsoft.VisualBasic.Devices.ServerComputer) As String
         Return MainForm.GetServerName(computer)
     End Function
 
     Public Function GetStartupPath() As String
         Return MainForm.GetStartupPath()
-    End Function
-
-    Public Function GetStringLength(text As String) As Integer
-        Return MainForm.GetStringLength(text)
     End Function
 
     Public Function GetTableAt(tables As DataTableCollection, index As Integer) As DataTable
@@ -385,10 +333,6 @@ Partial Friend Module Helpers
 
     Public Function GetTextOptions(appearance As DevExpress.Utils.AppearanceObject) As DevExpress.Utils.TextOptions
         Return MainForm.GetTextOptions(appearance)
-    End Function
-
-    Public Function IndexOfText(text As String, part As String) As Integer
-        Return MainForm.IndexOfText(text, part)
     End Function
 
     Public Function IsObjectGreaterOrEqual(first As Object, second As Object, textCompare As Boolean) As Boolean
@@ -434,18 +378,6 @@ Partial Friend Module Helpers
     Public Sub PopulateLookUpColumns(item As DevExpress.XtraEditors.Repository.RepositoryItemLookUpEdit)
         MainForm.PopulateLookUpColumns(item)
     End Sub
-
-    Public Sub RefreshControl(ctl As System.Windows.Forms.Control)
-        MainForm.RefreshControl(ctl)
-    End Sub
-
-    Public Sub RenderReport(report As Stimulsoft.Report.StiReport, showProgress As Boolean)
-        MainForm.RenderReport(report, showProgress)
-    End Sub
-
-    Public Function ReplaceText(text As String, oldValue As String, newValue As String) As String
-        Return MainForm.ReplaceText(text, oldValue, newValue)
-    End Function
 
     Public Function RoundDouble(value As Double) As Double
         Return MainForm.RoundDouble(value)
@@ -515,10 +447,6 @@ Partial Friend Module Helpers
         MainForm.SetEditValue(edit, value)
     End Sub
 
-    Public Sub SetFocusedCellValue(view As DevExpress.XtraGrid.Views.Base.ColumnView, fieldName As String, value As Object)
-        MainForm.SetFocusedCellValue(view, fieldName, value)
-    End Sub
-
     Public Sub SetFocusedColumn(view As DevExpress.XtraGrid.Views.Base.ColumnView, column As DevExpress.XtraGrid.Columns.GridColumn)
         MainForm.SetFocusedColumn(view, column)
     End Sub
@@ -557,10 +485,6 @@ Partial Friend Module Helpers
 
     Public Sub SetLookUpValueMember(item As DevExpress.XtraEditors.Repository.RepositoryItemLookUpEditBase, member As String)
         MainForm.SetLookUpValueMember(item, member)
-    End Sub
-
-    Public Sub SetMdiParent(child As System.Windows.Forms.Form, parent As System.Windows.Forms.Form)
-        MainForm.SetMdiParent(child, parent)
     End Sub
 
     Public Sub SetPickerChecked(picker As System.Windows.Forms.DateTimePicker, isChecked As Boolean)
@@ -607,21 +531,9 @@ Partial Friend Module Helpers
         MainForm.SetViewerReport(viewer, report)
     End Sub
 
-    Public Function ShowCommonDialog(dialog As System.Windows.Forms.CommonDialog) As System.Windows.Forms.DialogResult
-        Return MainForm.ShowCommonDialog(dialog)
-    End Function
-
-    Public Sub ShowControl(ctl As System.Windows.Forms.Control)
-        MainForm.ShowControl(ctl)
-    End Sub
-
     Public Sub ShowEditPopup(edit As DevExpress.XtraEditors.PopupBaseEdit)
         MainForm.ShowEditPopup(edit)
     End Sub
-
-    Public Function ShowFormDialog(frm As System.Windows.Forms.Form) As System.Windows.Forms.DialogResult
-        Return MainForm.ShowFormDialog(frm)
-    End Function
 
     Public Function ShowInputBox(prompt As String, title As String, defaultResponse As String, xPos As Integer, yPos As Integer) As String
         Return MainForm.ShowInputBox(prompt, title, defaultResponse, xPos, yPos)
@@ -645,10 +557,6 @@ Partial Friend Module Helpers
 
     Public Sub SuspendControlLayout(control As System.Windows.Forms.Control)
         MainForm.SuspendControlLayout(control)
-    End Sub
-
-    Public Sub SynchronizeDictionary(dictionary As Stimulsoft.Report.Dictionary.StiDictionary)
-        MainForm.SynchronizeDictionary(dictionary)
     End Sub
 
     Public Function ToDouble(value As Object) As Double
