@@ -136,6 +136,27 @@ Public Class GroupATests
         End Using
     End Sub
 
+    ' New asks for the menu right, which the user lacks here, in every role but the first (the
+    ' unrestricted one), and then for the add right, which the user holds.
+    <Fact>
+    Public Sub CodeMaintenanceForm2AsksForTheMenuRightInEveryRoleButTheFirst()
+        SeedStoreLists()
+        Exec("UPDATE UserRights SET CanOpen = 0 WHERE UserId = 'A1' AND RightCode = 'MsStore'")
+        Dim role = MyServices2.Forms.SessionInfo.CurrentRole
+        role.Items.Clear()
+        role.Items.AddRange({"HO", "Branch"})
+        Dim addModes As New List(Of Boolean)
+        For Each index In {0, 1}
+            role.SelectedIndex = index
+            Using f = Open(New CodeMaintenanceForm2)
+                Answering(DialogResult.OK, Sub() f._newButton.PerformClick())
+                addModes.Add(f._saveButton.Enabled)
+            End Using
+        Next
+        role.Items.Clear()
+        Assert.Equal({True, False}, addModes)
+    End Sub
+
     ' ---- CustomerForm: the fishermen ----
 
     Private Function OpenCustomerForm() As CustomerForm

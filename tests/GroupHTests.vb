@@ -344,6 +344,23 @@ Public Class GroupHTests
     End Sub
 
     <Fact>
+    Public Sub Transport_Information_HandsThePlacePickedWithF1BackToItsBox()
+        Dim screen = OpenTransportCodes()
+        Exec("DELETE FROM T_Code_Master; INSERT INTO T_Code_Master (Code_Type, Code_Name) VALUES (N'Transport_Place_A3', N'Jakarta'), (N'Transport_Place_A3', N'Surabaya'), (N'Other', N'Bandung')")
+        screen.NewButton.PerformClick()
+        screen.SourceTextBox.Focus()
+        Application.DoEvents()
+        ' F1 in the place box lists the places of its kind; the second is picked.
+        OnDialog(Sub(lookup)
+                     Dim list = lookup.Controls.OfType(Of DataGridView)().Single()
+                     list.CurrentCell = list.Rows(1).Cells(0)
+                     lookup.AcceptButton.PerformClick()
+                 End Sub, Sub() Raise(screen.SourceTextBox, "OnKeyDown", New KeyEventArgs(Keys.F1)))
+        Assert.Equal("Surabaya", screen.SourceTextBox.Text)
+        screen.Close()
+    End Sub
+
+    <Fact>
     Public Sub ReportSelectionForm_ListsTheProductsSearchedAndPrintsThem()
         Exec("DELETE FROM Product")
         Exec("DELETE FROM NhomKho")
