@@ -8,10 +8,6 @@ Public Class GroupATests
         AppSettings.UserId = "A1"
     End Sub
 
-    Private Shared Sub Grant(code As String)
-        Exec("DELETE FROM UserRights WHERE UserId = 'A1' AND RightCode = @p0; INSERT INTO UserRights (UserId, RightCode, CanOpen, CanAdd, CanEdit, CanDelete) VALUES ('A1', @p0, 1, 1, 1, 1)", code)
-    End Sub
-
     ' ---- CodeMaintenanceForm: the units ----
 
     <Fact>
@@ -33,7 +29,7 @@ Public Class GroupATests
             Assert.Equal(2, CInt(unit("Type")))
             Assert.Equal(5, CInt(unit("Founder")))
             ' The list shows the new unit; a click loads it and Edit saves the changed name.
-            Dim row = Enumerable.Range(0, f._gridView.RowCount).First(Function(h) CStr(f._gridView.GetRowCellValue(h, "Code")) = "KG")
+            Dim row = RowOf(f._gridView, "Code", "KG")
             f._gridView.FocusedRowHandle = row
             Raise(f._gridControl.Controls(0), "OnClick", EventArgs.Empty)
             Assert.Equal("Kilogram", f._shortNameTextBox.Text)
@@ -142,18 +138,17 @@ Public Class GroupATests
     Public Sub CodeMaintenanceForm2AsksForTheMenuRightInEveryRoleButTheFirst()
         SeedStoreLists()
         Exec("UPDATE UserRights SET CanOpen = 0 WHERE UserId = 'A1' AND RightCode = 'MsStore'")
-        Dim role = MyServices2.Forms.SessionInfo.CurrentRole
-        role.Items.Clear()
-        role.Items.AddRange({"HO", "Branch"})
+        FirstRole()
+        MyServices2.Forms.SessionInfo.CurrentRole.Items.Add("Branch")
         Dim addModes As New List(Of Boolean)
         For Each index In {0, 1}
-            role.SelectedIndex = index
+            MyServices2.Forms.SessionInfo.CurrentRole.SelectedIndex = index
             Using f = Open(New CodeMaintenanceForm2)
                 Answering(DialogResult.OK, Sub() f._newButton.PerformClick())
                 addModes.Add(f._saveButton.Enabled)
             End Using
         Next
-        role.Items.Clear()
+        FirstRole()
         Assert.Equal({True, False}, addModes)
     End Sub
 
@@ -179,8 +174,7 @@ Public Class GroupATests
     End Sub
 
     Private Sub SelectRow(f As CustomerForm, code As String)
-        Dim v = f.ItemsGridView
-        v.FocusedRowHandle = Enumerable.Range(0, v.RowCount).First(Function(h) CStr(v.GetRowCellValue(h, "agnt_Code")) = code)
+        f.ItemsGridView.FocusedRowHandle = RowOf(f.ItemsGridView, "agnt_Code", code)
         Raise(f.ItemsGrid.Controls(0), "OnClick", EventArgs.Empty)
     End Sub
 
@@ -249,27 +243,14 @@ Public Class GroupATests
 
     <Fact>
     Public Sub CustomerFormExportsItsListToTheFileTheUserNames()
-        Dim file = IO.Path.Combine(IO.Path.GetTempPath(), "fishermen" & Guid.NewGuid().ToString("N"))
+        Dim file = NewFile("fishermen")
         Using f = OpenCustomerForm()
             AddFisherman(f, "FW-6", "C-600")
-            ' The user types the name in the save dialog and saves.
-            Dim t As New Timer With {.Interval = 100}
-            AddHandler t.Tick, Sub()
-                                   For Each dialog In Application.OpenForms.Cast(Of Form)().Where(Function(x) x.Modal).ToList()
-                                       t.Stop()
-                                       dialog.Controls.OfType(Of ComboBox)().First(Function(c) c.DropDownStyle = ComboBoxStyle.DropDown).Text = file
-                                       dialog.Controls.OfType(Of Button)().First(Function(b) b.Text = "Save").PerformClick()
-                                   Next
-                               End Sub
-            t.Start()
-            f.ExportMenuItem.PerformClick()
+            ChoosingFile(file, Sub() f.ExportMenuItem.PerformClick())
         End Using
-        Using stream = IO.File.OpenRead(file & ".xls")
-            Dim sheet = New NPOI.HSSF.UserModel.HSSFWorkbook(stream).GetSheetAt(0)
-            Dim cells = Enumerable.Range(1, sheet.LastRowNum).SelectMany(Function(r) sheet.GetRow(r).Cells.Select(Function(c) c.ToString())).ToList()
-            Assert.Contains("C-600", cells)
-            Assert.Contains("Ghat Road", cells)
-        End Using
+        Dim cells = SheetCells(file & ".xls")
         IO.File.Delete(file & ".xls")
+        Assert.Contains("C-600", cells)
+        Assert.Contains("Ghat Road", cells)
     End Sub
 End Class

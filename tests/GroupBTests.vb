@@ -74,27 +74,14 @@ Public Class GroupBTests
 
     <Fact>
     Public Sub DocumentEntryForm_AttachesAProofFileOncePerTransaction()
-        Dim folder = IO.Path.Combine(IO.Path.GetTempPath(), "proofs" & Guid.NewGuid().ToString("N"))
+        Dim folder = NewFile("proofs")
         IO.Directory.CreateDirectory(folder)
         Dim proof = IO.Path.Combine(folder, "nota.txt")
         IO.File.WriteAllText(proof, "receipt")
         AppSettings.bwir = folder
         Dim screen = OpenReimburse(10, 6)
         ' The user names the file in the open dialog and confirms the message that follows.
-        Dim timer As New Timer With {.Interval = 100}
-        AddHandler timer.Tick, Sub()
-                                   For Each dialog In Application.OpenForms.Cast(Of Form)().Where(Function(x) x.Modal).ToList()
-                                       If dialog.GetType().Name = "MessageBoxForm" Then
-                                           dialog.DialogResult = DialogResult.OK
-                                       Else
-                                           dialog.Controls.OfType(Of ComboBox)().First(Function(c) c.DropDownStyle = ComboBoxStyle.DropDown).Text = proof
-                                           dialog.Controls.OfType(Of Button)().First(Function(b) b.Text = "Open").PerformClick()
-                                       End If
-                                   Next
-                               End Sub
-        timer.Start()
-        screen.BtBrowsBukti.PerformClick()
-        timer.Stop()
+        Answering(DialogResult.OK, Sub() ChoosingFile(proof, Sub() screen.BtBrowsBukti.PerformClick()))
         Dim row = Query("SELECT ajenis, apath, anama, aket FROM tbbukti WHERE aid = 10").Rows(0)
         Assert.Equal("nota.txt", row("anama"))
         Assert.Equal("Bukti Budi / TR-7", row("aket"))
@@ -131,30 +118,21 @@ Public Class GroupBTests
         screen.Dispose()
     End Sub
 
-    ' Clicks the grid of a grid control, as the user picks its focused row.
-    Private Shared Sub ClickGrid(grid As DevExpress.XtraGrid.GridControl)
-        Dim rows = grid.Controls.OfType(Of DataGridView)().First()
-        GetType(Control).GetMethod("OnClick", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).Invoke(rows, {EventArgs.Empty})
-    End Sub
-
     ' EntryEditorForm with one contact of company 3, signed in as u1 with the rights rights gives.
     Private Shared Function OpenContacts(ParamArray rights As String()) As EntryEditorForm
         For Each table In {"tbl_Company", "tbl_Person_Master"}
             Exec("DELETE FROM " & table)
         Next
+        AppSettings.UserId = "u1"
         Exec("DELETE FROM UserRights WHERE UserId = 'u1'")
         For Each code In rights
-            Exec("INSERT INTO UserRights (UserId, RightCode, CanOpen, CanAdd, CanEdit, CanDelete) VALUES ('u1', '" & code & "', 1, 1, 1, 1)")
+            Grant(code)
         Next
         Exec("INSERT INTO tbl_Company (cmp_ID, cmp_Abbr_TH, cmp_Active) VALUES (3, N'ACME', '1')")
         Exec("INSERT INTO tbl_Person_Master (Name, Contact, Tel, Fax, Mobile, email, Product, Type) VALUES (N'Somchai', N'Manager', N'021', N'022', N'081', N's@x.th', N'Rice', 3)")
-        AppSettings.UserId = "u1"
         AppSettings.cmp = "3"
         My.Forms.SessionInfo.CurrentRole.SelectedIndex = -1
-        Dim screen As New EntryEditorForm
-        screen.Show()
-        Application.DoEvents()
-        Return screen
+        Return Open(New EntryEditorForm)
     End Function
 
     <Fact>
@@ -162,7 +140,7 @@ Public Class GroupBTests
         Dim screen = OpenContacts("Delete customer contact(customerperson)", "Add new customer contact(customerperson)")
         Assert.Equal(1, screen.GridView.RowCount)
         screen.GridView.FocusedRowHandle = 0
-        ClickGrid(screen._gridMain)
+        Raise(screen._gridMain.Controls(0), "OnClick", EventArgs.Empty)
         Assert.Equal("Somchai", screen._txtTitle.Text)
         Assert.Equal("ACME", screen.cmbOwner.Text)
         Answering(DialogResult.Yes, Sub() screen._btnDelete.PerformClick())
@@ -185,8 +163,8 @@ Public Class GroupBTests
         Assert.Equal("International", added("Product"))
         Assert.Equal(3, CInt(added("Type")))
         ' The list shows the new contact; picking it and Edit saves the changed phone.
-        screen.GridView.FocusedRowHandle = Enumerable.Range(0, screen.GridView.RowCount).First(Function(h) CStr(screen.GridView.GetRowCellValue(h, "Name")) = "Niran")
-        ClickGrid(screen._gridMain)
+        screen.GridView.FocusedRowHandle = RowOf(screen.GridView, "Name", "Niran")
+        Raise(screen._gridMain.Controls(0), "OnClick", EventArgs.Empty)
         screen._btnEdit.PerformClick()
         screen.txtTeaL.Text = "053-2"
         screen.btnSave.PerformClick()
@@ -210,7 +188,7 @@ Public Class GroupBTests
     Public Sub EntryEditorForm_KeepsTheContactWithoutTheDeleteRight()
         Dim screen = OpenContacts("Add new customer contact(customerperson)")
         screen.GridView.FocusedRowHandle = 0
-        ClickGrid(screen._gridMain)
+        Raise(screen._gridMain.Controls(0), "OnClick", EventArgs.Empty)
         Answering(DialogResult.OK, Sub() screen._btnDelete.PerformClick())
         Assert.Equal(1, CInt(Query("SELECT COUNT(*) FROM tbl_Person_Master").Rows(0)(0)))
         screen.Close()

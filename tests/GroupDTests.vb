@@ -2,68 +2,17 @@
 ' filled in and its buttons pressed as a user would, and the result read back from the screen or the database.
 <Collection("Database")>
 Public Class GroupDTests
-    Private ReadOnly _db As SqlServerFixture
 
-    Public Sub New(db As SqlServerFixture)
-        _db = db
+    Public Sub New()
         AppSettings.UserId = "D1"
     End Sub
-
-    Private Function Query(sql As String) As DataTable
-        Dim t As New DataTable
-        Using a As New SqlClient.SqlDataAdapter(sql, _db.ConnectionString)
-            a.Fill(t)
-        End Using
-        Return t
-    End Function
-
-    Private Sub Run(sql As String)
-        Using c As New SqlClient.SqlConnection(_db.ConnectionString)
-            c.Open()
-            Call New SqlClient.SqlCommand(sql, c).ExecuteNonQuery()
-        End Using
-    End Sub
-
-    Private Sub Grant(code As String)
-        Run("DELETE FROM UserRights WHERE UserId = 'D1' AND RightCode = '" & code & "'; INSERT INTO UserRights (UserId, RightCode, CanOpen, CanAdd, CanEdit, CanDelete) VALUES ('D1', '" & code & "', 1, 1, 1, 1)")
-    End Sub
-
-    ''' <summary>Answers the next message box with the button whose text holds answer, as a user would.</summary>
-    Private Shared Sub Answer(answer As String)
-        Dim t As New Timer With {.Interval = 100}
-        AddHandler t.Tick, Sub()
-                               For Each f As Form In Application.OpenForms
-                                   If f.Modal Then
-                                       For Each b In f.Controls.OfType(Of Button)()
-                                           If b.Text.Replace("&", "") = answer Then t.Stop() : b.PerformClick() : Return
-                                       Next
-                                   End If
-                               Next
-                           End Sub
-        t.Start()
-    End Sub
-
-    ''' <summary>
-    ''' Picks the main window's first site, the role the settings tables are indexed by (index 0, the
-    ''' unrestricted role), as the user does there; its list comes from a query the first commit blanks.
-    ''' </summary>
-    Private Shared Sub ChooseFirstSite()
-        Dim site = My.Forms.SessionInfo.CurrentRole
-        If site.Items.Count = 0 Then site.Items.Add("1")
-        site.SelectedIndex = 0
-    End Sub
-
-    ''' <summary>The handle of the first row of a view whose column holds value.</summary>
-    Private Shared Function RowOf(view As DevExpress.XtraGrid.Views.Grid.GridView, column As String, value As String) As Integer
-        Return Enumerable.Range(0, view.RowCount).First(Function(h) CStr(view.GetRowCellValue(h, column)) = value)
-    End Function
 
     ' ---- PageEditorForm2: the exchange rates ----
 
     <Fact>
     Public Sub PageEditorForm2ListsAddsEditsAndHidesRates()
         Grant("RoadToll")
-        Run("DELETE FROM spd_Core_CurrencyRate; INSERT INTO spd_Core_CurrencyRate (NgayCapID, NgayUpdate, MaNgoaiTe, TyGiaBan, TyGiaMua, CorporationID, Active) VALUES ('2024-01-02', '2024-01-02', 'USD', '24000', '23800', 1, 1)")
+        Exec("DELETE FROM spd_Core_CurrencyRate; INSERT INTO spd_Core_CurrencyRate (NgayCapID, NgayUpdate, MaNgoaiTe, TyGiaBan, TyGiaMua, CorporationID, Active) VALUES ('2024-01-02', '2024-01-02', 'USD', '24000', '23800', 1, 1)")
         Using f As New PageEditorForm2
             f.Show()
             ' The rate dates are listed; a click shows the date's rates.
@@ -95,8 +44,7 @@ Public Class GroupDTests
             ' Hiding a rate keeps its row, inactive.
             f._filesView.FocusedRowHandle = RowOf(f._filesView, "MaNgoaiTe", "EUR")
             Raise(f._filesGrid.Controls(0), "OnClick", EventArgs.Empty)
-            Answer("Yes")
-            f._editButton.PerformClick()
+            Answering(DialogResult.Yes, Sub() f._editButton.PerformClick())
             Assert.False(CBool(Query("SELECT Active FROM spd_Core_CurrencyRate WHERE ID = " & eur("ID")).Rows(0)(0)))
         End Using
     End Sub
@@ -104,15 +52,14 @@ Public Class GroupDTests
     <Fact>
     Public Sub PageEditorForm2RefusesASecondRateOfACodeOnOneDate()
         Grant("RoadToll")
-        Run("DELETE FROM spd_Core_CurrencyRate; INSERT INTO spd_Core_CurrencyRate (NgayCapID, NgayUpdate, MaNgoaiTe, TyGiaBan, TyGiaMua, CorporationID, Active) VALUES ('2024-02-01', '2024-02-01', 'USD', '24000', '23800', 1, 1)")
+        Exec("DELETE FROM spd_Core_CurrencyRate; INSERT INTO spd_Core_CurrencyRate (NgayCapID, NgayUpdate, MaNgoaiTe, TyGiaBan, TyGiaMua, CorporationID, Active) VALUES ('2024-02-01', '2024-02-01', 'USD', '24000', '23800', 1, 1)")
         Using f As New PageEditorForm2
             f.Show()
             f._pagesView.FocusedRowHandle = RowOf(f._pagesView, "NgayCapID", "2024-02-01")
             Raise(f._pagesGrid.Controls(0), "OnClick", EventArgs.Empty)
             f.btnExit.PerformClick()
             f.txtMC.Text = "USD"
-            Answer("OK")
-            f.btnInactive.PerformClick()
+            Answering(DialogResult.OK, Sub() f.btnInactive.PerformClick())
             Assert.Equal(1, Query("SELECT ID FROM spd_Core_CurrencyRate WHERE MaNgoaiTe = 'USD'").Rows.Count)
         End Using
     End Sub
@@ -120,7 +67,7 @@ Public Class GroupDTests
     <Fact>
     Public Sub PageEditorForm2OpenedWithADateAndACodeSavesThatRateAndCloses()
         Grant("RoadToll")
-        Run("DELETE FROM spd_Core_CurrencyRate; INSERT INTO spd_Core_CurrencyRate (NgayCapID, NgayUpdate, MaNgoaiTe, TyGiaBan, TyGiaMua, CorporationID, Active) VALUES " &
+        Exec("DELETE FROM spd_Core_CurrencyRate; INSERT INTO spd_Core_CurrencyRate (NgayCapID, NgayUpdate, MaNgoaiTe, TyGiaBan, TyGiaMua, CorporationID, Active) VALUES " &
             "('2024-01-02', '2024-01-02', 'USD', '24000', '23800', 1, 1), ('2024-03-04', '2024-03-04', 'USD', '24500', '24300', 1, 1)")
         Using f As New PageEditorForm2("2024-03-04", "JPY")
             f.Show()
@@ -137,11 +84,11 @@ Public Class GroupDTests
 
     <Fact>
     Public Sub PageEditorForm2ExportsItsRateDates()
-        Run("DELETE FROM spd_Core_CurrencyRate; INSERT INTO spd_Core_CurrencyRate (NgayCapID, NgayUpdate, MaNgoaiTe, TyGiaBan, TyGiaMua, CorporationID, Active) VALUES ('2024-05-06', '2024-05-06', 'USD', '24000', '23800', 1, 1)")
-        Dim file = IO.Path.Combine(IO.Path.GetTempPath(), "rates" & Guid.NewGuid().ToString("N"))
+        Exec("DELETE FROM spd_Core_CurrencyRate; INSERT INTO spd_Core_CurrencyRate (NgayCapID, NgayUpdate, MaNgoaiTe, TyGiaBan, TyGiaMua, CorporationID, Active) VALUES ('2024-05-06', '2024-05-06', 'USD', '24000', '23800', 1, 1)")
+        Dim file = NewFile("rates")
         Using f As New PageEditorForm2
             f.Show()
-            SavingAs(file, Sub() f._exportMenuItem.PerformClick())
+            ChoosingFile(file, Sub() f._exportMenuItem.PerformClick())
         End Using
         Assert.Contains("2024-05-06", SheetCells(file & ".xls"))
         IO.File.Delete(file & ".xls")
@@ -151,7 +98,7 @@ Public Class GroupDTests
 
     <Fact>
     Public Sub PivotReportFormShowsTheChangesOfTheChosenDates()
-        Run("DELETE FROM OrderHistoryChange; INSERT INTO OrderHistoryChange (oName, TrackingCode, WayName, LastStateId, WayId, oId, LastStateName, Date, Kind) VALUES " &
+        Exec("DELETE FROM OrderHistoryChange; INSERT INTO OrderHistoryChange (oName, TrackingCode, WayName, LastStateId, WayId, oId, LastStateName, Date, Kind) VALUES " &
             "('A', 'T1', 'North', 2, 1, 10, 'Hidden', '2024-03-05', 'dellevery'), ('B', 'T2', 'North', 3, 1, 11, 'Shown', '2024-03-20', 'dellevery'), " &
             "('C', 'T3', 'South', 2, 2, 12, 'Hidden', '2024-04-02', 'dellevery'), ('D', 'T4', 'South', 2, 2, 13, 'Hidden', '2024-03-06', 'other')")
         AppSettings.FromDate = #3/1/2024#
@@ -170,14 +117,14 @@ Public Class GroupDTests
 
     <Fact>
     Public Sub PivotReportFormExportsThePivot()
-        Run("DELETE FROM OrderHistoryChange; INSERT INTO OrderHistoryChange (oName, TrackingCode, WayName, LastStateId, WayId, oId, LastStateName, Date, Kind) VALUES " &
+        Exec("DELETE FROM OrderHistoryChange; INSERT INTO OrderHistoryChange (oName, TrackingCode, WayName, LastStateId, WayId, oId, LastStateName, Date, Kind) VALUES " &
             "('A', 'T1', 'North', 2, 1, 10, 'Hidden', '2024-03-05', 'dellevery')")
         AppSettings.FromDate = #3/1/2024#
         AppSettings.ToDate = #3/31/2024#
-        Dim file = IO.Path.Combine(IO.Path.GetTempPath(), "pivot" & Guid.NewGuid().ToString("N") & ".xlsx")
+        Dim file = NewFile("pivot") & ".xlsx"
         Using f As New PivotReportForm
             f.Show()
-            SavingAs(file, Sub() f.btn_excel_dung_so.PerformClick())
+            ChoosingFile(file, Sub() f.btn_excel_dung_so.PerformClick())
         End Using
         Assert.Contains("Hidden", SheetCells(file))
         IO.File.Delete(file)
@@ -187,10 +134,10 @@ Public Class GroupDTests
 
     <Fact>
     Public Sub MainForm2ListsAndDeletesTheEquipmentOfTheCaller()
-        Run("DELETE FROM asbob_ruyhatlari; DELETE FROM stanok_tarif; INSERT INTO stanok_tarif (stanok_nomi) VALUES ('T1')")
+        Exec("DELETE FROM asbob_ruyhatlari; DELETE FROM stanok_tarif; INSERT INTO stanok_tarif (stanok_nomi) VALUES ('T1')")
         Dim tariff = CInt(Query("SELECT stanokTarif_id FROM stanok_tarif").Rows(0)(0))
         ' The list holds the caller's rows whose flag is the table's row count (2 here).
-        Run("INSERT INTO asbob_ruyhatlari (asbob_nomi, flag, asbob_prise, stanokTarif_id, asbob_idFK, isDeleted) VALUES " &
+        Exec("INSERT INTO asbob_ruyhatlari (asbob_nomi, flag, asbob_prise, stanokTarif_id, asbob_idFK, isDeleted) VALUES " &
             "('Kran', 2, 100, " & tariff & ", 7, 'no'), ('Nasos', 2, 50, 0, 8, 'no')")
         AppSettings.FormName_flag = "MaterialFrm"
         My.Forms.AltLabelSet.KeyLabel.Text = "7"
@@ -202,8 +149,7 @@ Public Class GroupDTests
             Assert.Equal("Kran", f._gridView.GetRowCellValue(0, "asbob_nomi"))
             ' Delete removes the equipment and its tariff and closes the form.
             f._gridView.FocusedRowHandle = 0
-            Answer("Yes")
-            Raise(f._gridControl.Controls(0), "OnKeyDown", New KeyEventArgs(Keys.Delete))
+            Answering(DialogResult.Yes, Sub() Raise(f._gridControl.Controls(0), "OnKeyDown", New KeyEventArgs(Keys.Delete)))
             Assert.Equal({"Nasos"}, Query("SELECT asbob_nomi FROM asbob_ruyhatlari").Rows.Cast(Of DataRow).Select(Function(r) CStr(r(0))).ToArray())
             Assert.Equal(0, Query("SELECT stanokTarif_id FROM stanok_tarif").Rows.Count)
             Assert.False(f.Visible)
@@ -212,9 +158,9 @@ Public Class GroupDTests
 
     <Fact>
     Public Sub MainForm2ListsTheEquipmentOfTheTariffChosenOnTheMachineScreen()
-        Run("DELETE FROM asbob_ruyhatlari; DELETE FROM stanok_tarif; INSERT INTO stanok_tarif (stanok_nomi) VALUES ('T1'), ('T2')")
+        Exec("DELETE FROM asbob_ruyhatlari; DELETE FROM stanok_tarif; INSERT INTO stanok_tarif (stanok_nomi) VALUES ('T1'), ('T2')")
         Dim tariffs = Query("SELECT stanokTarif_id FROM stanok_tarif ORDER BY stanok_nomi")
-        Run("INSERT INTO asbob_ruyhatlari (asbob_nomi, flag, asbob_prise, stanokTarif_id, asbob_idFK, isDeleted) VALUES " &
+        Exec("INSERT INTO asbob_ruyhatlari (asbob_nomi, flag, asbob_prise, stanokTarif_id, asbob_idFK, isDeleted) VALUES " &
             "('Kran', 2, 100, " & tariffs.Rows(0)(0) & ", 0, 'no'), ('Nasos', 2, 50, " & tariffs.Rows(1)(0) & ", 0, 'no')")
         AppSettings.FormName_flag = "StanokFrm"
         My.Forms.StanokFrm.Stanoklar_Header.Text = "Stanok 2"
@@ -233,7 +179,7 @@ Public Class GroupDTests
     Private Sub CarrierSetUp()
         AppSettings.BranchId = "1"
         AppSettings.FormMode = ""
-        Run("DELETE FROM tb_o_h; DELETE FROM tb_t_carrier; DELETE FROM tb_t_carrier_detail; DELETE FROM tb_t_d_order; " &
+        Exec("DELETE FROM tb_o_h; DELETE FROM tb_t_carrier; DELETE FROM tb_t_carrier_detail; DELETE FROM tb_t_d_order; " &
             "INSERT INTO tb_o_h (id_header, id_header_order, o_date, route, tr_total, tax, payment, o_payment_rem, reff_no, m_cus_id) VALUES " &
             "(1, 1, '2024-06-01', 'A-B', 500, 0, 200, 300, 1, 'C1'), (2, 2, '2024-06-02', 'B-C', 400, 0, 200, 200, 1, 'C1'), (3, 3, '2024-06-03', 'C-D', 100, 0, 0, 100, 1, 'C2'); " &
             "INSERT INTO tb_t_carrier (id_header_carrier, m_cus_id) VALUES (10, 'C1'); INSERT INTO tb_t_d_order (id_o_h) VALUES (1), (2)")
@@ -241,7 +187,7 @@ Public Class GroupDTests
         My.Forms.CarrierPaymentForm.HeaderIdText.Text = "10"
     End Sub
 
-    ''' <summary>Types an amount into a row's Received cell and ends the edit, as the user would.</summary>
+    ' Types an amount into a row's Received cell and ends the edit, as the user would.
     Private Shared Sub Receive(f As PageEditorForm, row As Integer, amount As String)
         Dim cell = f.PageGrid.Rows(row).Cells("Received")
         f.PageGrid.CurrentCell = cell
@@ -258,8 +204,7 @@ Public Class GroupDTests
             Assert.Equal(2, f.PageGrid.Rows.Count)
             Assert.Equal("500", f.TotalLabel.Text)
             ' An amount above the order's remainder is refused; one within it counts.
-            Answer("OK")
-            Receive(f, 1, "300")
+            Answering(DialogResult.OK, Sub() Receive(f, 1, "300"))
             Assert.Equal("Amount Invalid", f.PageGrid.Rows(1).Cells("Received").Value)
             Receive(f, 0, "250")
             Assert.Equal("250", f.SelectedTotalLabel.Text)
@@ -269,8 +214,7 @@ Public Class GroupDTests
             f.DevGridView.FocusedRowHandle = RowOf(f.DevGridView, "id_header", "2")
             f.DevGridView.SetRowCellValue(f.DevGridView.FocusedRowHandle, "Chooes", True)
             Assert.False(CBool(f.DevGridView.GetRowCellValue(f.DevGridView.FocusedRowHandle, "Chooes")))
-            Answer("OK")
-            f.PayButton.PerformClick()
+            Answering(DialogResult.OK, Sub() f.PayButton.PerformClick())
         End Using
         Assert.Equal(250.0, CDbl(Query("SELECT amt_pay FROM tb_t_carrier WHERE id_header_carrier = 10").Rows(0)(0)))
         Dim line = Query("SELECT id_o_h, payment_carrier FROM tb_t_carrier_detail").Rows
@@ -289,8 +233,7 @@ Public Class GroupDTests
             Assert.Equal(1, f.DetailGrid.Rows.Count)
             Assert.Equal("250", CStr(f.DetailGrid.Rows(0).Cells("payment_carrier").Value))
             f.DetailGrid.CurrentCell = f.DetailGrid.Rows(0).Cells("id_payment")
-            Answer("Yes") : Answer("OK")
-            Raise(f.DetailGrid, "OnKeyDown", New KeyEventArgs(Keys.Delete))
+            Answering(DialogResult.Yes, Sub() Raise(f.DetailGrid, "OnKeyDown", New KeyEventArgs(Keys.Delete)))
             Assert.Equal(0, Query("SELECT id_payment FROM tb_t_carrier_detail").Rows.Count)
         End Using
     End Sub
@@ -302,8 +245,7 @@ Public Class GroupDTests
         Using f As New PageEditorForm
             f.Show()
             Receive(f, 0, "250")
-            Answer("OK")
-            f.PayButton.PerformClick()
+            Answering(DialogResult.OK, Sub() f.PayButton.PerformClick())
             Assert.Equal(0, Query("SELECT id_payment FROM tb_t_carrier_detail").Rows.Count)
         End Using
     End Sub
@@ -318,8 +260,8 @@ Public Class GroupDTests
         AppSettings.TableConfig = New DataSet
         AppSettings.TableConfig.Tables.Add().Columns.Add("TenBang")
         AppSettings.TableConfig.Tables(0).Rows.Add("ct_btxk_thung")
-        ChooseFirstSite()
-        Run("DELETE FROM ct_btxk; DELETE FROM ct_btxk_thung; DELETE FROM ct_dangkybaoduongxe; DELETE FROM xe_kh; DELETE FROM ct_loaitoathuoc; INSERT INTO ct_loaitoathuoc (ct_hangsanxuat) VALUES ('Hino')")
+        FirstRole()
+        Exec("DELETE FROM ct_btxk; DELETE FROM ct_btxk_thung; DELETE FROM ct_dangkybaoduongxe; DELETE FROM xe_kh; DELETE FROM ct_loaitoathuoc; INSERT INTO ct_loaitoathuoc (ct_hangsanxuat) VALUES ('Hino')")
     End Sub
 
     <Fact>
@@ -350,15 +292,13 @@ Public Class GroupDTests
             Assert.Equal("51C-99999", Query("SELECT SoXe FROM ct_btxk WHERE MaXe = " & unit("MaXe")).Rows(0)(0))
             Assert.Equal(1, Query("SELECT ID FROM ct_btxk_thung WHERE ID = " & unit("MaXe")).Rows.Count)
             ' A unit under maintenance is not deleted; a free one is.
-            Run("INSERT INTO ct_dangkybaoduongxe (MaXe_Dki) VALUES (" & unit("MaXe") & ")")
+            Exec("INSERT INTO ct_dangkybaoduongxe (MaXe_Dki) VALUES (" & unit("MaXe") & ")")
             f._gridView.FocusedRowHandle = RowOf(f._gridView, "MaTX", "TX00001")
             Raise(f._dataGrid.Controls(0), "OnClick", EventArgs.Empty)
-            Answer("OK")
-            f._deleteButton.PerformClick()
+            Answering(DialogResult.OK, Sub() f._deleteButton.PerformClick())
             Assert.Equal(1, Query("SELECT MaXe FROM ct_btxk WHERE MaXe = " & unit("MaXe")).Rows.Count)
-            Run("DELETE FROM ct_dangkybaoduongxe")
-            Answer("Yes")
-            f._deleteButton.PerformClick()
+            Exec("DELETE FROM ct_dangkybaoduongxe")
+            Answering(DialogResult.Yes, Sub() f._deleteButton.PerformClick())
             Assert.Equal(0, Query("SELECT MaXe FROM ct_btxk WHERE MaXe = " & unit("MaXe")).Rows.Count)
         End Using
     End Sub
@@ -366,7 +306,7 @@ Public Class GroupDTests
     <Fact>
     Public Sub RecordEditFormListsTheDefaultCodesAndSearchesAllOrTheAdminsBranch()
         TractorSetUp()
-        Run("INSERT INTO ct_btxk (STT, MaTX, SoXe, SoNamSD, ID_TT) VALUES (1, 'TX00001', '51C-1', 1, 1), (2, 'TX00002', '51C-2', 1, 2)")
+        Exec("INSERT INTO ct_btxk (STT, MaTX, SoXe, SoNamSD, ID_TT) VALUES (1, 'TX00001', '51C-1', 1, 1), (2, 'TX00002', '51C-2', 1, 2)")
         AppSettings.DefaultFilter = "TX00002"
         AppSettings.UserName = "u1"
         Using f As New RecordEditForm
@@ -386,13 +326,12 @@ Public Class GroupDTests
     <Fact>
     Public Sub RecordEditFormRefusesACodeAVehicleHas()
         TractorSetUp()
-        Run("INSERT INTO xe_kh (makh, mask, mapb) VALUES ('K1', 'TX00001', 1)")
+        Exec("INSERT INTO xe_kh (makh, mask, mapb) VALUES ('K1', 'TX00001', 1)")
         Using f As New RecordEditForm
             f.Show()
             f._addButton.PerformClick()
             f._nameTextBox.Text = "51C-12345"
-            Answer("OK")
-            f._saveButton.PerformClick()
+            Answering(DialogResult.OK, Sub() f._saveButton.PerformClick())
             Assert.Equal(0, Query("SELECT MaXe FROM ct_btxk").Rows.Count)
         End Using
     End Sub
@@ -404,7 +343,7 @@ Public Class GroupDTests
         AppSettings.bvzq = "1"
         AppSettings.bwbn = ""
         AppSettings.DefaultFilter = "LO-000"
-        Run("DELETE FROM tub_cntr; DELETE FROM tub_ctr; DELETE FROM tub_brg; INSERT INTO tub_ctr VALUES ('C20', '20 FT'), ('C40', '40 FT'); INSERT INTO tub_brg VALUES ('B1', 'Beras')")
+        Exec("DELETE FROM tub_cntr; DELETE FROM tub_ctr; DELETE FROM tub_brg; INSERT INTO tub_ctr VALUES ('C20', '20 FT'), ('C40', '40 FT'); INSERT INTO tub_brg VALUES ('B1', 'Beras')")
     End Sub
 
     <Fact>
@@ -437,8 +376,7 @@ Public Class GroupDTests
             Assert.Equal("Andi", Query("SELECT nm_supir FROM tub_cntr WHERE id = " & box("id")).Rows(0)(0))
             f._gridView.FocusedRowHandle = RowOf(f._gridView, "No_LO", "LO-00000")
             Raise(f._gridControl.Controls(0), "OnClick", EventArgs.Empty)
-            Answer("Yes")
-            f._deleteButton.PerformClick()
+            Answering(DialogResult.Yes, Sub() f._deleteButton.PerformClick())
             Assert.Equal(0, Query("SELECT id FROM tub_cntr").Rows.Count)
         End Using
     End Sub
@@ -446,7 +384,7 @@ Public Class GroupDTests
     <Fact>
     Public Sub ProductMaintenanceFormRefusesARepeatedCode()
         ContainerSetUp()
-        Run("INSERT INTO tub_cntr (No_LO, nm_supir, kd_cbg) VALUES ('LO-00000', 'Budi', 1)")
+        Exec("INSERT INTO tub_cntr (No_LO, nm_supir, kd_cbg) VALUES ('LO-00000', 'Budi', 1)")
         Using f As New ProductMaintenanceForm
             f.Show()
             f._addButton.PerformClick()
@@ -455,8 +393,7 @@ Public Class GroupDTests
             f._groupComboBox.SelectedIndex = 0
             f._categoryComboBox.SelectedIndex = 0
             f._typeComboBox.SelectedIndex = 0
-            Answer("OK")
-            f._saveButton.PerformClick()
+            Answering(DialogResult.OK, Sub() f._saveButton.PerformClick())
             Assert.Equal(1, Query("SELECT id FROM tub_cntr").Rows.Count)
         End Using
     End Sub
@@ -478,12 +415,12 @@ Public Class GroupDTests
 
     <Fact>
     Public Sub PageExportFormListsTheInvoicesOfTheTickedCars()
-        Run("DELETE FROM Tb_Mobil; DELETE FROM Tb_FKirim; INSERT INTO Tb_Mobil VALUES ('B 1', 'Truk A'), ('B 2', 'Truk B'), ('B 3', 'Truk C'); " &
+        Exec("DELETE FROM Tb_Mobil; DELETE FROM Tb_FKirim; INSERT INTO Tb_Mobil VALUES ('B 1', 'Truk A'), ('B 2', 'Truk B'), ('B 3', 'Truk C'); " &
             "INSERT INTO Tb_FKirim (Faktur, NoPol, Kirim, Harga, Mobil) VALUES ('F1', 'B 1', '2024-05-01', 100, 'Truk A'), ('F2', 'B 2', '2024-05-02', 200, 'Truk B'), ('F3', 'B 3', '2024-05-03', 300, 'Truk C')")
         AppSettings.CarData = New DataSet
         AppSettings.CarData.Tables.Add().Columns.AddRange({New DataColumn("NoPol"), New DataColumn("Mobil")})
         AppSettings.CarData.Tables(0).Rows.Add("B 1", "Truk A")
-        ChooseFirstSite()
+        FirstRole()
         Using f As New PageExportForm
             f.Show()
             Assert.Equal(3, f.DtGridView1.Rows.Count)
@@ -505,7 +442,7 @@ Public Class GroupDTests
         AppSettings.OpenedFromLookup = False
         AppSettings.DefaultLevelOne = "Bandung"
         AppSettings.DefaultLevelTwo = "Jalan"
-        Run("DELETE FROM MsBarang; DELETE FROM TrJual; DELETE FROM TrBeli; DELETE FROM ListProvinsi; DELETE FROM ListKota; DELETE FROM listjenisjalan; " &
+        Exec("DELETE FROM MsBarang; DELETE FROM TrJual; DELETE FROM TrBeli; DELETE FROM ListProvinsi; DELETE FROM ListKota; DELETE FROM listjenisjalan; " &
             "INSERT INTO ListProvinsi VALUES (1, 'Banten'), (2, 'Jawa Barat'); INSERT INTO ListKota VALUES ('Bandung', 'Jawa Barat'), ('Bogor', 'Jawa Barat'); " &
             "INSERT INTO listjenisjalan VALUES ('Jalan', 'Jalan Kota', 'Jawa Barat')")
     End Sub
@@ -543,15 +480,13 @@ Public Class GroupDTests
             Assert.Equal("Toko B", edited("Nama"))
             Assert.Equal("1", edited("JenisStatus"))
             ' A customer with a posted sale stays; without it, it is deleted.
-            Run("INSERT INTO TrJual (IdBarang, StaRecord) VALUES (" & customer("Id") & ", 1)")
+            Exec("INSERT INTO TrJual (IdBarang, StaRecord) VALUES (" & customer("Id") & ", 1)")
             f.GridView1.FocusedRowHandle = RowOf(f.GridView1, "Kode", "P001")
             Raise(f.DataGrid.Controls(0), "OnClick", EventArgs.Empty)
-            Answer("OK")
-            f.UpdateButton.PerformClick()
+            Answering(DialogResult.OK, Sub() f.UpdateButton.PerformClick())
             Assert.Equal(1, Query("SELECT Id FROM MsBarang").Rows.Count)
-            Run("DELETE FROM TrJual")
-            Answer("Yes")
-            f.UpdateButton.PerformClick()
+            Exec("DELETE FROM TrJual")
+            Answering(DialogResult.Yes, Sub() f.UpdateButton.PerformClick())
             Assert.Equal(0, Query("SELECT Id FROM MsBarang").Rows.Count)
         End Using
     End Sub
@@ -559,11 +494,11 @@ Public Class GroupDTests
     <Fact>
     Public Sub ProductEntryFormExportsItsCustomers()
         CustomerSetUp()
-        Run("INSERT INTO MsBarang (Kode, Nama, IdCabang) VALUES ('P009', 'Toko Z', 1)")
-        Dim file = IO.Path.Combine(IO.Path.GetTempPath(), "customers" & Guid.NewGuid().ToString("N") & ".xlsx")
+        Exec("INSERT INTO MsBarang (Kode, Nama, IdCabang) VALUES ('P009', 'Toko Z', 1)")
+        Dim file = NewFile("customers") & ".xlsx"
         Using f As New ProductEntryForm
             f.Show()
-            SavingAs(file, Sub() f.ExportMenuItem.PerformClick())
+            ChoosingFile(file, Sub() f.ExportMenuItem.PerformClick())
         End Using
         Assert.Contains("Toko Z", SheetCells(file))
         IO.File.Delete(file)
@@ -577,8 +512,7 @@ Public Class GroupDTests
             f.AddButton.PerformClick()
             f.CodeBox.Text = "P002"
             f.TaxIdBox.Text = "08123"
-            Answer("OK")
-            f.SaveButton.PerformClick()
+            Answering(DialogResult.OK, Sub() f.SaveButton.PerformClick())
             Assert.Equal(0, Query("SELECT Id FROM MsBarang").Rows.Count)
         End Using
     End Sub

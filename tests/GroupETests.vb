@@ -4,29 +4,18 @@
 <Collection("Database")>
 Public Class GroupETests
 
-    ' The plain grid inside a grid control.
-    Private Shared Function Inner(grid As Control) As DataGridView
-        Return grid.Controls.OfType(Of DataGridView)().Single()
-    End Function
-
-    ' Gives the signed-in user every right on code.
-    Private Shared Sub Allow(code As String)
+    Public Sub New()
         AppSettings.UserId = "tester"
-        Exec("DELETE FROM UserRights WHERE UserId = N'tester' AND RightCode = @p0", code)
-        Exec("INSERT INTO UserRights (UserId, RightCode, CanOpen, CanAdd, CanEdit, CanDelete) VALUES (N'tester', @p0, 1, 1, 1, 1)", code)
     End Sub
 
-    ' The main window's role combo on its first role, the unrestricted one, with the rows that the
-    ' session keeps for it (AppSettings.bvzi: the database each role works in).
-    Private Shared Sub FirstRole()
+    ' The main window's first role, with the database the session keeps for it (AppSettings.bvzi).
+    Private Shared Sub FirstRoleInApp()
         Dim roles As New DataTable
         roles.Columns.Add("DBName")
         roles.Rows.Add("App")
         AppSettings.bvzi = New DataSet
         AppSettings.bvzi.Tables.Add(roles)
-        My.Forms.SessionInfo.CurrentRole.Items.Clear()
-        My.Forms.SessionInfo.CurrentRole.Items.Add("HO")
-        My.Forms.SessionInfo.CurrentRole.SelectedIndex = 0
+        FirstRole()
     End Sub
 
     <Fact>
@@ -42,8 +31,8 @@ Public Class GroupETests
         AppSettings.bvzq = "1"
         AppSettings.bwie = ""
         AppSettings.bwbg = ""
-        Allow("suwadqfjer")
-        FirstRole()
+        Grant("suwadqfjer")
+        FirstRoleInApp()
         Dim screen = Open(New RecordEditorForm)
         Assert.Equal(2, screen._dataGridView.RowCount)
 
@@ -71,7 +60,7 @@ Public Class GroupETests
 
         ' Double-clicking the newest row opens it for editing with its capacity; the save updates it.
         screen._dataGridView.FocusedRowHandle = 0
-        Raise(Inner(screen._dataGrid), "OnDoubleClick", EventArgs.Empty)
+        Raise(screen._dataGrid.Controls(0), "OnDoubleClick", EventArgs.Empty)
         Assert.Equal("12.5", screen._amountTextBox.Text)
         screen._nameTextBox.Text = "Renamed lorry"
         screen._amountTextBox.Text = "20"
@@ -83,7 +72,7 @@ Public Class GroupETests
         ' A vehicle that a trip names is kept; once the trip is gone it is deleted with its accounts.
         Exec("INSERT INTO tbl_Trips (VehicleID) VALUES (" & id & ")")
         screen._dataGridView.FocusedRowHandle = 0
-        Raise(Inner(screen._dataGrid), "OnClick", EventArgs.Empty)
+        Raise(screen._dataGrid.Controls(0), "OnClick", EventArgs.Empty)
         Answering(DialogResult.Yes, Sub() screen._deleteButton.PerformClick())
         Assert.Equal(1, Query("SELECT ID FROM tbl_Vehicles WHERE ID = " & id).Rows.Count)
         Exec("DELETE FROM tbl_Trips")
@@ -100,20 +89,20 @@ Public Class GroupETests
         Exec("INSERT INTO tbl_Zones (ZoneName) VALUES (N'Internal')")
         AppSettings.bvzq = "1"
         AppSettings.bwie = ""
-        Allow("suwadqfjer")
+        Grant("suwadqfjer")
         Exec("DELETE FROM UserRights WHERE UserId = N'tester' AND RightCode = N'rjwsdmcyway'")
-        FirstRole()
+        FirstRoleInApp()
         My.Forms.SessionInfo.CurrentRole.Items.Add("Branch")
         My.Forms.SessionInfo.CurrentRole.SelectedIndex = 1
         Dim screen = Open(New RecordEditorForm)
         Answering(DialogResult.OK, Sub() screen._addButton.PerformClick())
         Assert.False(screen._saveButton.Enabled)
-        Allow("rjwsdmcyway")
+        Grant("rjwsdmcyway")
         screen._addButton.PerformClick()
         Assert.True(screen._saveButton.Enabled)
         Answering(DialogResult.Yes, Sub() screen._closeButton.PerformClick())
         Assert.False(screen.Visible)
-        FirstRole()
+        FirstRoleInApp()
     End Sub
 
     <Fact>
@@ -137,8 +126,8 @@ Public Class GroupETests
         Assert.Equal("Sumberjaya", screen._dataGridView.GetRowCellValue(0, "Kecamatan"))
 
         ' The export writes the list to the file the user names.
-        Dim file = IO.Path.Combine(IO.Path.GetTempPath(), "kecamatan" & Guid.NewGuid().ToString("N") & ".xlsx")
-        SavingAs(file, Sub() screen._exportMenuItem.PerformClick())
+        Dim file = NewFile("kecamatan") & ".xlsx"
+        ChoosingFile(file, Sub() screen._exportMenuItem.PerformClick())
         Assert.Contains("Sumberjaya", SheetCells(file))
         IO.File.Delete(file)
         screen.Dispose()
@@ -160,15 +149,15 @@ Public Class GroupETests
         AppSettings.FuncName = "付款登记"
         MyServices2.Forms.AltLabelSet.IdLabel.Text = CStr(first)
         For Each code In {"发票管理", "发票引入", "发票引入-修改"}
-            Allow(code)
+            Grant(code)
         Next
-        FirstRole()
+        FirstRoleInApp()
         Return Open(New RecordEntryForm5)
     End Function
 
     <Fact>
     Public Sub RecordEntryForm5_ImportsAnInvoiceFileOntoTheCallersRecordAndDeletesARecord()
-        Dim folder = IO.Path.Combine(IO.Path.GetTempPath(), "groupE-" & Guid.NewGuid().ToString("N"))
+        Dim folder = NewFile("groupE-")
         IO.Directory.CreateDirectory(IO.Path.Combine(folder, "发票引入"))
         Dim scan = IO.Path.Combine(folder, "scan.jpg")
         IO.File.WriteAllBytes(scan, {1, 2, 3})
@@ -178,10 +167,7 @@ Public Class GroupETests
         Assert.Equal(2, screen.GridView1.RowCount)
 
         ' Add opens the file picker; the file picked is sent with the record and copied beside the others.
-        OnDialog(Sub(picker)
-                     picker.Controls.OfType(Of ComboBox)().First(Function(c) c.DropDownStyle = ComboBoxStyle.DropDown).Text = scan
-                     picker.Controls.OfType(Of Button)().First(Function(b) b.Text = "Open").PerformClick()
-                 End Sub, Sub() screen._addButton.PerformClick())
+        ChoosingFile(scan, Sub() screen._addButton.PerformClick())
         Assert.Equal("scan.jpg", screen.TextEdit8.Text)
         Answering(DialogResult.OK, Sub() screen.BtnSearch.PerformClick())
         Dim row = Query("SELECT 发票附件名, 发票附件 FROM 支出表 WHERE id = " & first).Rows(0)
@@ -193,7 +179,7 @@ Public Class GroupETests
         ' A record picked in the list is deleted by its id.
         screen = OpenInvoiceImport(first)
         screen.GridView1.FocusedRowHandle = 1
-        Raise(Inner(screen.GridControl1), "OnClick", EventArgs.Empty)
+        Raise(screen.GridControl1.Controls(0), "OnClick", EventArgs.Empty)
         Answering(DialogResult.Yes, Sub() screen.BtnFirst.PerformClick())
         Assert.Equal(2, Query("SELECT id FROM 支出表").Rows.Count)
         Assert.Equal(1, Query("SELECT id FROM 支出表 WHERE id = " & first).Rows.Count)
@@ -203,7 +189,7 @@ Public Class GroupETests
     <Fact>
     Public Sub RecordEntryForm5_OpensARecordsAttachmentAndExportsTheList()
         ' The attachment is a program here, so opening it runs it.
-        Dim folder = IO.Path.Combine(IO.Path.GetTempPath(), "groupE-" & Guid.NewGuid().ToString("N"))
+        Dim folder = NewFile("groupE-")
         IO.Directory.CreateDirectory(folder)
         Dim attachment = IO.Path.Combine(folder, "open.sh")
         IO.File.WriteAllText(attachment, "#!/bin/sh" & vbLf & "touch """ & folder & "/opened""" & vbLf)
@@ -213,8 +199,8 @@ Public Class GroupETests
         Exec("UPDATE 支出表 SET 发票附件名 = @p0 WHERE id = @p1", attachment, first)
         screen.BtnLast.PerformClick()
         screen.GridView1.FocusedRowHandle = 0
-        Raise(Inner(screen.GridControl1), "OnClick", EventArgs.Empty)
-        Raise(Inner(screen.GridControl1), "OnDoubleClick", EventArgs.Empty)
+        Raise(screen.GridControl1.Controls(0), "OnClick", EventArgs.Empty)
+        Raise(screen.GridControl1.Controls(0), "OnDoubleClick", EventArgs.Empty)
         Dim until = DateTime.Now.AddSeconds(10)
         While Not IO.File.Exists(IO.Path.Combine(folder, "opened")) AndAlso DateTime.Now < until
             Threading.Thread.Sleep(100)
@@ -222,7 +208,7 @@ Public Class GroupETests
         Assert.True(IO.File.Exists(IO.Path.Combine(folder, "opened")))
 
         Dim sheet = IO.Path.Combine(folder, "invoices.xlsx")
-        SavingAs(sheet, Sub() screen.新建保单ToolStripMenuItem.PerformClick())
+        ChoosingFile(sheet, Sub() screen.新建保单ToolStripMenuItem.PerformClick())
         Assert.Contains(attachment, SheetCells(sheet))
         screen.Close()
         IO.Directory.Delete(folder, True)
@@ -275,7 +261,7 @@ Public Class GroupETests
         Exec("DELETE FROM CityMaster")
         Exec("INSERT INTO CityMaster (Label1, [ఇంగ్లీష్ పేరు], [స్థితి], Description, [ఈ రోజు], UserId) VALUES (N'', N'Other client', 1, N'', 1, 9)")
         AppSettings.ActiveClient = "4"
-        Allow("Permission")
+        Grant("Permission")
         Dim screen = Open(New RecordEditorForm5)
         Assert.Equal(0, screen._gridView.RowCount)
 
@@ -290,14 +276,14 @@ Public Class GroupETests
 
         ' Double-clicking the row opens it for editing; the save updates it.
         screen._gridView.FocusedRowHandle = 0
-        Raise(Inner(screen._dataGrid), "OnDoubleClick", EventArgs.Empty)
+        Raise(screen._dataGrid.Controls(0), "OnDoubleClick", EventArgs.Empty)
         screen._nameTextBox.Text = "Secunderabad"
         screen._saveButton.PerformClick()
         Assert.Equal("Secunderabad", screen._gridView.GetRowCellValue(0, "ఇంగ్లీష్ పేరు"))
         Assert.Equal(2, Query("SELECT Id FROM CityMaster").Rows.Count)
 
         screen._gridView.FocusedRowHandle = 0
-        Raise(Inner(screen._dataGrid), "OnClick", EventArgs.Empty)
+        Raise(screen._dataGrid.Controls(0), "OnClick", EventArgs.Empty)
         Answering(DialogResult.Yes, Sub() screen._deleteButton.PerformClick())
         Assert.Equal(0, screen._gridView.RowCount)
         Assert.Equal(1, Query("SELECT Id FROM CityMaster").Rows.Count)

@@ -4,17 +4,8 @@
 <Collection("Database")>
 Public Class GroupFTests
 
-    ' Clicks a DevExpress grid as the mouse would: its view raises Click.
-    Private Shared Sub ClickOn(grid As Control)
-        Dim inner As Control = grid.Controls.OfType(Of DataGridView)().First()
-        GetType(Control).GetMethod("OnClick", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).Invoke(inner, {EventArgs.Empty})
-    End Sub
-
-    ' Gives the user the rights on a code.
-    Private Shared Sub Grant(code As String)
+    Public Sub New()
         AppSettings.UserId = "1"
-        Exec("DELETE FROM UserRights WHERE UserId = N'1' AND RightCode = @p0", code)
-        Exec("INSERT INTO UserRights (UserId, RightCode, CanOpen, CanAdd, CanEdit, CanDelete) VALUES (N'1', @p0, 1, 1, 1, 1)", code)
     End Sub
 
     <Fact>
@@ -56,14 +47,13 @@ Public Class GroupFTests
         Dim screen = Open(New RecordsForm2)
         Dim grid = screen.dgvPositionLevels
         grid.CurrentCell = grid.Rows(1).Cells("PosLevelNameLocal")
-        Dim pressDelete = Sub() GetType(DataGridView).GetMethod("OnKeyDown", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).Invoke(grid, {New KeyEventArgs(Keys.Delete)})
+        Dim pressDelete = Sub() Raise(grid, "OnKeyDown", New KeyEventArgs(Keys.Delete))
         Answering(DialogResult.Yes, pressDelete)
         Assert.Equal({"A"}, Query("SELECT PosLevelNameLocal FROM tblPosLevel").Rows.Cast(Of DataRow)().Select(Function(r) CStr(r(0))).ToArray())
 
         ' A level not saved yet leaves only the grid.
         Dim added = grid.Rows.Add()
         grid.Rows(added).Cells("PosLevelNameLocal").Value = "C"
-        Dim before = grid.Rows.Count
         grid.CurrentCell = grid.Rows(added).Cells("PosLevelNameLocal")
         Answering(DialogResult.Yes, pressDelete)
         Assert.Equal(1, Query("SELECT PosLevelID FROM tblPosLevel").Rows.Count)
@@ -137,7 +127,7 @@ Public Class GroupFTests
 
         ' The vehicle's record, picked in the list and deleted, frees the vehicle again.
         screen._recordsView.FocusedRowHandle = 0
-        ClickOn(screen._recordsGrid)
+        Raise(screen._recordsGrid.Controls(0), "OnClick", EventArgs.Empty)
         Assert.True(screen._deleteButton.Enabled)
         Answering(DialogResult.Yes, Sub() screen._deleteButton.PerformClick())
         Assert.Equal({5}, Query("SELECT KeyID FROM Records").Rows.Cast(Of DataRow)().Select(Function(r) CInt(r(0))).ToArray())
@@ -167,7 +157,7 @@ Public Class GroupFTests
     Public Sub RecordsForm3_EditsAPickedRecordAndStartsANewOneForItsObjectsType()
         Dim screen = OpenVehicleRecords()
         screen._recordsView.FocusedRowHandle = 0
-        Raise(screen._recordsGrid.Controls.OfType(Of DataGridView)().First(), "OnDoubleClick", EventArgs.Empty)
+        Raise(screen._recordsGrid.Controls(0), "OnDoubleClick", EventArgs.Empty)
         Assert.Equal("90", screen._amountTextBox.Text)
         screen._amountTextBox.Text = "120"
         screen._saveButton.PerformClick()
@@ -179,7 +169,7 @@ Public Class GroupFTests
 
         ' The menu's action starts a new record when the picked record's object is of the type it expects.
         screen._recordsView.FocusedRowHandle = 0
-        ClickOn(screen._recordsGrid)
+        Raise(screen._recordsGrid.Controls(0), "OnClick", EventArgs.Empty)
         Answering(DialogResult.Yes, Sub() screen._refreshMenuItem.PerformClick())
         Assert.True(screen._saveButton.Enabled)
         Assert.Equal(0, screen._typeCombo.SelectedIndex)
@@ -188,9 +178,9 @@ Public Class GroupFTests
 
     <Fact>
     Public Sub RecordsForm3_ExportsTheRecordsShown()
-        Dim file = IO.Path.Combine(IO.Path.GetTempPath(), "records" & Guid.NewGuid().ToString("N") & ".xlsx")
+        Dim file = NewFile("records") & ".xlsx"
         Dim screen = OpenVehicleRecords()
-        SavingAs(file, Sub() screen._exportButton.PerformClick())
+        ChoosingFile(file, Sub() screen._exportButton.PerformClick())
         Assert.Contains("51C-123", SheetCells(file))
         IO.File.Delete(file)
         screen.Close()
@@ -212,7 +202,7 @@ Public Class GroupFTests
     Public Sub AssetPurchaseForm_EditsAReceiptAndAddsItsPaymentDateRowWhenAsked()
         Dim screen = OpenAssetPurchases()
         screen.ViewResults.FocusedRowHandle = 0
-        ClickOn(screen.GridResults)
+        Raise(screen.GridResults.Controls(0), "OnClick", EventArgs.Empty)
         screen.ButtonEdit.PerformClick()
         screen.TextDescription.Text = "PT Baru"
         ' The location is empty, so the save asks whether to add a row with a payment date.
@@ -221,7 +211,7 @@ Public Class GroupFTests
         Assert.Equal("PT Baru", screen.ViewResults.GetRowCellValue(0, "NamaPerusahaan"))
 
         screen.ViewResults.FocusedRowHandle = 0
-        ClickOn(screen.GridResults)
+        Raise(screen.GridResults.Controls(0), "OnClick", EventArgs.Empty)
         screen.ButtonEdit.PerformClick()
         Dim timer As New Timer With {.Interval = 100}
         AddHandler timer.Tick, Sub()
@@ -247,9 +237,9 @@ Public Class GroupFTests
 
     <Fact>
     Public Sub AssetPurchaseForm_ExportsTheReceiptsShown()
-        Dim file = IO.Path.Combine(IO.Path.GetTempPath(), "receipts" & Guid.NewGuid().ToString("N") & ".xlsx")
+        Dim file = NewFile("receipts") & ".xlsx"
         Dim screen = OpenAssetPurchases()
-        SavingAs(file, Sub() screen.ButtonExport.PerformClick())
+        ChoosingFile(file, Sub() screen.ButtonExport.PerformClick())
         Assert.Contains("PT Lama", SheetCells(file))
         IO.File.Delete(file)
         screen.Close()
@@ -284,7 +274,7 @@ Public Class GroupFTests
 
         ' The older receipt, picked and marked paid, leaves the list.
         screen.ViewResults.FocusedRowHandle = 0
-        ClickOn(screen.GridResults)
+        Raise(screen.GridResults.Controls(0), "OnClick", EventArgs.Empty)
         Answering(DialogResult.Yes, Sub() screen.ButtonDelete.PerformClick())
         Assert.True(CBool(Query("SELECT Selesai FROM SC_TransPembelian WHERE NoInventarisasiAset = 10").Rows(0)(0)))
         Assert.Equal(1, screen.ViewResults.RowCount)
@@ -328,7 +318,7 @@ Public Class GroupFTests
 
         ' Picked and renamed, in both tables.
         screen.GridView1.FocusedRowHandle = 2
-        ClickOn(screen._dataGrid)
+        Raise(screen._dataGrid.Controls(0), "OnClick", EventArgs.Empty)
         screen.btnEdit.PerformClick()
         screen.txtName.Text = "Bungo Kota"
         screen.btnOK.PerformClick()
@@ -337,7 +327,7 @@ Public Class GroupFTests
 
         ' Picked and deleted from both tables.
         screen.GridView1.FocusedRowHandle = 2
-        ClickOn(screen._dataGrid)
+        Raise(screen._dataGrid.Controls(0), "OnClick", EventArgs.Empty)
         Answering(DialogResult.Yes, Sub() screen.btnDelete.PerformClick())
         Assert.Equal(0, Query("SELECT ID FROM au_CB WHERE ID = " & id).Rows.Count)
         Assert.Equal(0, Query("SELECT ID FROM at_CB WHERE ID = " & id).Rows.Count)
@@ -359,7 +349,7 @@ Public Class GroupFTests
 
         screen.btnCANCEL.PerformClick()
         screen.GridView1.FocusedRowHandle = 0
-        ClickOn(screen._dataGrid)
+        Raise(screen._dataGrid.Controls(0), "OnClick", EventArgs.Empty)
         Answering(DialogResult.Yes, Sub() screen.btnDelete.PerformClick())
         Assert.Equal(1, Query("SELECT ID FROM au_CB WHERE ID = " & jambi).Rows.Count)
         screen.Close()

@@ -4,10 +4,6 @@
 <Collection("Database")>
 Public Class GroupGTests
 
-    Private Shared Function Cell(view As DevExpress.XtraGrid.Views.Grid.GridView, row As Integer, column As String) As Object
-        Return view.GetRowCellValue(row, column)
-    End Function
-
     ' The trip sheets of department 2 for March, listed for the truck plate "1234".
     Private Shared Function SearchTripSheets() As ReportForm14
         For Each table In {"tora_eksternal", "sj", "vendor", "truck_external", "bayar_tora"}
@@ -36,10 +32,10 @@ Public Class GroupGTests
     Public Sub ReportForm14_ListsTheTripSheetsOfTheDepartmentWithWhatIsLeftToPay()
         Dim screen = SearchTripSheets()
         Assert.Equal(1, screen._reportView.RowCount)
-        Assert.Equal("PT Angkut", Cell(screen._reportView, 0, "vendor_nama"))
-        Assert.Equal("77", Cell(screen._reportView, 0, "sj_nomor"))
-        Assert.Equal(600D, CDec(Cell(screen._reportView, 0, "terbayar")))
-        Assert.Equal(900D, CDec(Cell(screen._reportView, 0, "sisa")))
+        Assert.Equal("PT Angkut", screen._reportView.GetRowCellValue(0, "vendor_nama"))
+        Assert.Equal("77", screen._reportView.GetRowCellValue(0, "sj_nomor"))
+        Assert.Equal(600D, CDec(screen._reportView.GetRowCellValue(0, "terbayar")))
+        Assert.Equal(900D, CDec(screen._reportView.GetRowCellValue(0, "sisa")))
 
         ' A delivery-note number that no sheet carries leaves the list empty.
         screen._secondCodeBox.Text = "78"
@@ -51,14 +47,14 @@ Public Class GroupGTests
     <Fact>
     Public Sub ReportForm14_ExportsTheListToTheWorkbookTheUserNames()
         Dim screen = SearchTripSheets()
-        Dim file = IO.Path.Combine(IO.Path.GetTempPath(), "tora" & Guid.NewGuid().ToString("N"))
-        SavingAs(file, Sub() screen._exportButton.PerformClick())
+        Dim file = NewFile("tora")
+        ChoosingFile(file, Sub() screen._exportButton.PerformClick())
         Dim cells = SheetCells(file & ".xls")
         Assert.Contains("PT Angkut", cells)
         Assert.Contains("900", cells)
 
         ' The grid's menu exports it too, as a workbook of the new kind.
-        SavingAs(file, Sub() screen._exportMenuItem.PerformClick())
+        ChoosingFile(file, Sub() screen._exportMenuItem.PerformClick())
         Assert.Contains("PT Angkut", SheetCells(file & ".xlsx"))
         IO.File.Delete(file & ".xls")
         IO.File.Delete(file & ".xlsx")
@@ -86,15 +82,15 @@ Public Class GroupGTests
 
         Assert.Equal(3, screen._gridView.RowCount)
         ' Each row counts the employee's E01/E02 days and sums his late minutes over all his rows.
-        Assert.Equal(1.0, CDbl(Cell(screen._gridView, 0, "DEDUCTION")))
-        Assert.Equal(45.0, CDbl(Cell(screen._gridView, 2, "DEDUCTION_H")))
+        Assert.Equal(1.0, CDbl(screen._gridView.GetRowCellValue(0, "DEDUCTION")))
+        Assert.Equal(45.0, CDbl(screen._gridView.GetRowCellValue(2, "DEDUCTION_H")))
 
         ' An employee picked from the list the screen loads instead.
         screen.txt_id.Text = ""
         screen.LUE_EMP_ID.EditValue = 8
         screen._btnRun.PerformClick()
         Assert.Equal(1, screen._gridView.RowCount)
-        Assert.Equal("Omar", Cell(screen._gridView, 0, "EMP_NAME"))
+        Assert.Equal("Omar", screen._gridView.GetRowCellValue(0, "EMP_NAME"))
         screen.Close()
     End Sub
 
@@ -112,7 +108,7 @@ Public Class GroupGTests
 
         Dim screen = Open(New ReportForm16)
         ' Leaving the query's combo lists its fields.
-        GetType(Control).GetMethod("OnValidating", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).Invoke(screen.ComboBox1, {New ComponentModel.CancelEventArgs})
+        Raise(screen.ComboBox1, "OnValidating", New ComponentModel.CancelEventArgs)
         Assert.Contains("AMOUNT", screen.AvailableListBox.Items.Cast(Of Object)().Select(Function(i) CStr(i)))
         screen.SecondaryActionButton.PerformClick()
 
@@ -186,8 +182,8 @@ Public Class GroupGTests
     Public Sub ReportForm18_PrintsTheListToTheWorkbookTheUserNames()
         Dim screen = FindDispatches()
         ' The rows shown and the totals row.
-        Dim file = IO.Path.Combine(IO.Path.GetTempPath(), "pedidos" & Guid.NewGuid().ToString("N"))
-        SavingAs(file, Sub() screen.ExportButton.PerformClick())
+        Dim file = NewFile("pedidos")
+        ChoosingFile(file, Sub() screen.ExportButton.PerformClick())
         Dim cells = SheetCells(file & ".xls")
         IO.File.Delete(file & ".xls")
         Assert.Contains("HR-2", cells)
@@ -215,9 +211,7 @@ Public Class GroupGTests
         AppSettings.CompanyData = New DataSet
         AppSettings.CompanyData.Tables.Add().Columns.Add("nama_db")
         AppSettings.CompanyData.Tables(0).Rows.Add("App")
-        MyServices2.Forms.SessionInfo.CurrentRole.Items.Clear()
-        MyServices2.Forms.SessionInfo.CurrentRole.Items.Add("HO")
-        MyServices2.Forms.SessionInfo.CurrentRole.SelectedIndex = 0
+        FirstRole()
         Dim screen = Open(New ReportForm19)
         screen.DatePicker.Value = #1/31/2024#
         Return screen

@@ -17,11 +17,6 @@ Public Class GroupHTests
         Return Open(New ReportForm9)
     End Function
 
-    ' A file name in the temporary folder that no other test uses.
-    Private Shared Function NewFile(name As String) As String
-        Return IO.Path.Combine(IO.Path.GetTempPath(), name & Guid.NewGuid().ToString("N"))
-    End Function
-
     <Fact>
     Public Sub ReportForm9_ShowsTheGoodsIssuesInItsPivot()
         Dim screen = OpenGoodsIssues()
@@ -37,7 +32,7 @@ Public Class GroupHTests
         Dim screen = OpenGoodsIssues()
         Dim file = NewFile("pivot") & ".xlsx"
         ' The button captioned "Exit" exports.
-        SavingAs(file, Sub() screen.ExportButton.PerformClick())
+        ChoosingFile(file, Sub() screen.ExportButton.PerformClick())
         Dim cells = SheetCells(file)
         IO.File.Delete(file)
         ' By unit, the largest quantity issued.
@@ -62,7 +57,7 @@ Public Class GroupHTests
 
         ' Exported: the pivot of the customers' orders.
         Dim file = NewFile("doanhso") & ".xlsx"
-        SavingAs(file, Sub() screen.btnExport.PerformClick())
+        ChoosingFile(file, Sub() screen.btnExport.PerformClick())
         Dim cells = SheetCells(file)
         IO.File.Delete(file)
         Assert.Contains("Binh | Si MaKH", cells)
@@ -112,7 +107,7 @@ Public Class GroupHTests
         Assert.Equal(2, rows.Rows.Count)
 
         Dim file = NewFile("nhatky") & ".xlsx"
-        SavingAs(file, Sub() screen.ExportButton.PerformClick())
+        ChoosingFile(file, Sub() screen.ExportButton.PerformClick())
         Dim cells = SheetCells(file)
         IO.File.Delete(file)
         Assert.Contains("V2", cells)
@@ -130,10 +125,9 @@ Public Class GroupHTests
         Assert.Equal(2, screen.grvw_main.DataRowCount)
 
         Answering(DialogResult.Yes, Sub() screen._exportButton.PerformClick())
-        Dim sent As New DataSet
-        Call New DataAccess3().FillDataSet("SELECT TransID, [Order] FROM TRPRDTIN_Export ORDER BY TransID", sent)
-        Assert.Equal({"T100", "T200"}, sent.Tables(0).Rows.Cast(Of DataRow)().Select(Function(r) CStr(r("TransID"))).ToArray())
-        Assert.Equal(5, CInt(sent.Tables(0).Rows(1)("Order")))
+        Dim sent = Query("SELECT TransID, [Order] FROM TRPRDTIN_Export ORDER BY TransID")
+        Assert.Equal({"T100", "T200"}, sent.Rows.Cast(Of DataRow)().Select(Function(r) CStr(r("TransID"))).ToArray())
+        Assert.Equal(5, CInt(sent.Rows(1)("Order")))
         screen.Close()
     End Sub
 
@@ -172,7 +166,7 @@ Public Class GroupHTests
         Dim screen = OpenDeliveries()
         screen.SearchButton.PerformClick()
         Dim file = NewFile("delivery") & ".xlsx"
-        SavingAs(file, Sub() screen.ActionButton.PerformClick())
+        ChoosingFile(file, Sub() screen.ActionButton.PerformClick())
         Dim cells = SheetCells(file)
         IO.File.Delete(file)
         Assert.Equal("Delivery request ID", cells(0))
@@ -220,11 +214,10 @@ Public Class GroupHTests
         rows.Rows(1)("FromDate") = #2/1/2024#
         rows.Rows(1)("ToDate") = #2/28/2024#
         screen.qqqOK.PerformClick()
-        Dim saved As New DataSet
-        Call New DataAccess3().FillDataSet("SELECT Name, Unit, idHotel, idTypeAccommodation FROM HotelAccommodations ORDER BY ID", saved)
-        Assert.Equal({"Single Deluxe", "Double"}, saved.Tables(0).Rows.Cast(Of DataRow)().Select(Function(r) CStr(r("Name"))).ToArray())
-        Assert.Equal("room", saved.Tables(0).Rows(1)("Unit"))
-        Assert.Equal(7, CInt(saved.Tables(0).Rows(1)("idHotel")))
+        Dim saved = Query("SELECT Name, Unit, idHotel, idTypeAccommodation FROM HotelAccommodations ORDER BY ID")
+        Assert.Equal({"Single Deluxe", "Double"}, saved.Rows.Cast(Of DataRow)().Select(Function(r) CStr(r("Name"))).ToArray())
+        Assert.Equal("room", saved.Rows(1)("Unit"))
+        Assert.Equal(7, CInt(saved.Rows(1)("idHotel")))
         Assert.Equal("", AppSettings.pPK_CodeOfSubSubSubClassificationOfTheAmount)
     End Sub
 
@@ -244,11 +237,10 @@ Public Class GroupHTests
         For Each row In rows
             Exec("INSERT INTO T_Master_Detail (Master_Detail_Code, Master_Detail_Name, Master_Detail_Kini_name, Master_Detail_Remark, Master_Detail_EN2) VALUES (@p0, @p1, N'KANA', N'', 5)", row)
         Next
-        Exec("DELETE FROM UserRights WHERE UserId = N'tester'")
-        For Each code In {"Master Detail_Insert", "Master Detail_Update"}
-            Exec("INSERT INTO UserRights (UserId, RightCode, CanOpen, CanAdd, CanEdit, CanDelete) VALUES (N'tester', @p0, 1, 1, 1, 1)", code)
-        Next
         AppSettings.UserId = "tester"
+        Exec("DELETE FROM UserRights WHERE UserId = N'tester'")
+        Grant("Master Detail_Insert")
+        Grant("Master Detail_Update")
         AppSettings.bvzq = "5"
         AppSettings.bwbg = "1"
         AppSettings.bwie = ""
@@ -259,8 +251,8 @@ Public Class GroupHTests
 
     ' Clicks the listed row of a code, as the user does to load it.
     Private Shared Sub ClickCode(screen As Transport_Information, code As String)
-        screen.GridView.FocusedRowHandle = Enumerable.Range(0, screen.GridView.RowCount).First(Function(r) CStr(screen.GridView.GetRowCellValue(r, "Master_Detail_Code")) = code)
-        Raise(screen.DataGrid.Controls.OfType(Of DataGridView)().Single(), "OnClick", EventArgs.Empty)
+        screen.GridView.FocusedRowHandle = RowOf(screen.GridView, "Master_Detail_Code", code)
+        Raise(screen.DataGrid.Controls(0), "OnClick", EventArgs.Empty)
     End Sub
 
     Private Shared Function Codes() As String()
@@ -279,12 +271,11 @@ Public Class GroupHTests
             ' The second save of the same code is refused as a duplicate.
             Answering(DialogResult.OK, Sub() screen.SaveButton.PerformClick())
         Next
-        Dim saved As New DataSet
-        Call New DataAccess3().FillDataSet("SELECT Master_Detail_Code, Master_Detail_Name, Master_Detail_Kini_name, Master_Detail_EN2 FROM T_Master_Detail", saved)
-        Assert.Equal(1, saved.Tables(0).Rows.Count)
-        Assert.Equal("TRUCK", saved.Tables(0).Rows(0)("Master_Detail_Name"))
-        Assert.Equal("KANA", saved.Tables(0).Rows(0)("Master_Detail_Kini_name"))
-        Assert.Equal(5, CInt(saved.Tables(0).Rows(0)("Master_Detail_EN2")))
+        Dim saved = Query("SELECT Master_Detail_Code, Master_Detail_Name, Master_Detail_Kini_name, Master_Detail_EN2 FROM T_Master_Detail")
+        Assert.Equal(1, saved.Rows.Count)
+        Assert.Equal("TRUCK", saved.Rows(0)("Master_Detail_Name"))
+        Assert.Equal("KANA", saved.Rows(0)("Master_Detail_Kini_name"))
+        Assert.Equal(5, CInt(saved.Rows(0)("Master_Detail_EN2")))
         screen.CancelButton.PerformClick()
         screen.KeyFilterBox.Text = ""
         Assert.Equal(1, screen.GridView.DataRowCount)
@@ -337,7 +328,7 @@ Public Class GroupHTests
 
         screen.CancelButton.PerformClick()
         Dim file = NewFile("codes") & ".xlsx"
-        SavingAs(file, Sub() screen.ExportExcelItem.PerformClick())
+        ChoosingFile(file, Sub() screen.ExportExcelItem.PerformClick())
         Assert.Contains("TRUCK", SheetCells(file))
         IO.File.Delete(file)
         screen.Close()

@@ -1,5 +1,5 @@
-' What the screen tests share: reaching the database the way the program does, showing a screen,
-' answering its message boxes and raising its controls' events.
+' What the screen tests share: reaching the database the way the program does, the user's rights
+' and role, showing a screen, answering its message boxes and dialogs and raising its controls' events.
 Friend Module ScreenTestSupport
 
     ' Runs a SQL text with its values as parameters @p0, @p1, ...
@@ -17,6 +17,24 @@ Friend Module ScreenTestSupport
         Dim data As New DataSet
         Call New DataAccess3().FillDataSet(sql, data)
         Return data.Tables(0)
+    End Function
+
+    ' Gives the signed-in user (AppSettings.UserId) every right on a code.
+    Friend Sub Grant(code As String)
+        Exec("DELETE FROM UserRights WHERE UserId = @p0 AND RightCode = @p1; INSERT INTO UserRights (UserId, RightCode, CanOpen, CanAdd, CanEdit, CanDelete) VALUES (@p0, @p1, 1, 1, 1, 1)", AppSettings.UserId, code)
+    End Sub
+
+    ' The main window's role combo with one role, the first (unrestricted) one, chosen.
+    Friend Sub FirstRole()
+        Dim role = MyServices2.Forms.SessionInfo.CurrentRole
+        role.Items.Clear()
+        role.Items.Add("HO")
+        role.SelectedIndex = 0
+    End Sub
+
+    ' The handle of the first row of a grid view whose column holds value.
+    Friend Function RowOf(view As DevExpress.XtraGrid.Views.Grid.GridView, column As String, value As String) As Integer
+        Return Enumerable.Range(0, view.RowCount).First(Function(h) CStr(view.GetRowCellValue(h, column)) = value)
     End Function
 
     ' Shows a screen and lets it finish loading.
@@ -62,11 +80,16 @@ Friend Module ScreenTestSupport
         End Try
     End Sub
 
-    ' Runs an action that opens a save dialog, types file into it and saves.
-    Friend Sub SavingAs(file As String, action As Action)
+    ' A file name in the temporary folder that no other test uses.
+    Friend Function NewFile(name As String) As String
+        Return IO.Path.Combine(IO.Path.GetTempPath(), name & Guid.NewGuid().ToString("N"))
+    End Function
+
+    ' Runs an action that opens a save or open dialog, types file into it and presses Save or Open.
+    Friend Sub ChoosingFile(file As String, action As Action)
         OnDialog(Sub(dialog)
                      dialog.Controls.OfType(Of ComboBox)().First(Function(c) c.DropDownStyle = ComboBoxStyle.DropDown).Text = file
-                     dialog.Controls.OfType(Of Button)().First(Function(b) b.Text = "Save").PerformClick()
+                     dialog.Controls.OfType(Of Button)().First(Function(b) b.Text = "Save" OrElse b.Text = "Open").PerformClick()
                  End Sub, action)
     End Sub
 

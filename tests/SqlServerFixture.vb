@@ -8,7 +8,6 @@ Imports System.Net.Sockets
 Public Class SqlServerFixture
     Implements IDisposable
     Private ReadOnly _server As Process
-    Public ReadOnly ConnectionString As String
 
     Public Sub New()
         Dim free As New TcpListener(IPAddress.Loopback, 0)
@@ -16,8 +15,7 @@ Public Class SqlServerFixture
         Dim port = CType(free.LocalEndpoint, IPEndPoint).Port
         free.Stop()
         Dim settings = Reflection.Assembly.Load("App").GetType("My.MySettings").GetProperty("Default").GetValue(Nothing)
-        ConnectionString = New SqlClient.SqlConnectionStringBuilder(CStr(settings("ConnectionString"))) With {.DataSource = "127.0.0.1," & port}.ConnectionString
-        settings("ConnectionString") = ConnectionString
+        settings("ConnectionString") = New SqlClient.SqlConnectionStringBuilder(CStr(settings("ConnectionString"))) With {.DataSource = "127.0.0.1," & port}.ConnectionString
         Dim exe = IO.Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "SqlServer.exe")
         _server = Process.Start(New ProcessStartInfo("mono", """" & exe & """ " & port) With {.UseShellExecute = False})
         Dim until = DateTime.Now.AddSeconds(60)

@@ -2,11 +2,6 @@
 ' main window (SessionInfo, which is MainForm3) opening the screens of its menus as tabs.
 <Collection("Database")>
 Public Class StartTests
-    Private ReadOnly _db As SqlServerFixture
-
-    Public Sub New(db As SqlServerFixture)
-        _db = db
-    End Sub
 
     Private Shared Function SignIn(user As String, password As String) As StartupForm
         Dim form As New StartupForm
@@ -45,11 +40,8 @@ Public Class StartTests
 
     <Fact>
     Public Sub AMenuOpensItsScreenAsATabOfTheMainWindow()
-        Using connection As New SqlClient.SqlConnection(_db.ConnectionString)
-            connection.Open()
-            Call New SqlClient.SqlCommand("DELETE FROM UserRights; INSERT INTO UserRights (UserId, RightCode, CanOpen) VALUES ('5', 'JEDA-010', 1)", connection).ExecuteNonQuery()
-        End Using
         AppSettings.UserId = "5"
+        Grant("JEDA-010")
         AppSettings.UserRole = "Clerk"
         Using main As New SessionInfo
             ' Shown, as after the sign-in, so that its children open as tabs; its Load shows the sign-in too.
