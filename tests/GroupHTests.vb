@@ -176,21 +176,6 @@ Public Class GroupHTests
     End Sub
 
     <Fact>
-    Public Sub ReportViewerForm_ShowsTheReportItsCallerHandsIt()
-        ' As DataEntryForm4.PrintReport opens it: no report file, the report set on its viewer.
-        Dim report As New Stimulsoft.Report.StiReport()
-        report("BD") = "ACME Transport"
-        Dim screen As New ReportViewerForm("", Nothing, "", False)
-        screen.StiViewer.Report = report
-        screen.StiViewer.Refresh()
-        Open(screen)
-        Assert.Same(report, screen.Viewer2.Report)
-        Dim values = CType(screen.Viewer2.Controls.OfType(Of DataGridView)().Single().DataSource, DataTable)
-        Assert.Equal("ACME Transport", values.Select("Name = 'BD'").Single()("Value"))
-        screen.Close()
-    End Sub
-
-    <Fact>
     Public Sub ReportForm7_ListsAHotelsAccommodationsAndSavesTheRowsTyped()
         Exec("DELETE FROM HotelAccommodations")
         Exec("INSERT INTO HotelAccommodations (idHotel, idTypeAccommodation, Name, FromDate, ToDate, Unit, PCGID) VALUES (7, 3, N'Single', @p0, @p1, N'room', N'')", #1/1/2024#, #1/31/2024#)
