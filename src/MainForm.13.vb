@@ -479,4 +479,292 @@ Partial Public Class MainForm
         _commandText = ConcatStrings(New String() {[Module].uq(Of String)(2458403359UI), TrimText(GetControlText(_keyLookUp)), [Module].up(Of String)(1493894673UI), FormatValue(AppSettings.StartDate, AppSettings.DateFormat), [Module].us(Of String)(1398953575UI), FormatValue(AppSettings.EndDate, AppSettings.DateFormat), [Module].uq(Of String)(3655970382UI), IntegerToText(AppSettings.CurrentBranchId)})
         SetControlText(_codeTextBox, ObjectToText(_dataAccess.ExecuteScalar(_commandText)))
     End Sub
+
+    Friend Shared Sub AddShownHandler(form As System.Windows.Forms.Form, handler As EventHandler)
+        AddHandler form.Shown, handler
+    End Sub
+
+    Friend Shared Sub AddLoadHandler(form As System.Windows.Forms.Form, handler As EventHandler)
+        AddHandler form.Load, handler
+    End Sub
+
+    Friend Shared Function CreateDataSet() As DataSet
+        Return New DataSet()
+    End Function
+
+    Friend Shared Sub DisposeComponent(component As IDisposable)
+        component.Dispose()
+    End Sub
+
+    Friend Shared Function CreateContainer() As System.ComponentModel.Container
+        Return New System.ComponentModel.Container()
+    End Function
+
+    Friend Shared Function CreateGridLevelNode() As GridLevelNode
+        Return New GridLevelNode()
+    End Function
+
+    Friend Shared Function CreateButtonImageOptions() As EditorButtonImageOptions
+        Return New EditorButtonImageOptions()
+    End Function
+
+    Friend Shared Function GetTypeFromHandle(handle As RuntimeTypeHandle) As Type
+        Return Type.GetTypeFromHandle(handle)
+    End Function
+
+    Friend Shared Function CreateResourceManager(resourceType As Type) As ComponentResourceManager
+        Return New ComponentResourceManager(resourceType)
+    End Function
+
+    Friend Shared Function CreateGroupBox() As System.Windows.Forms.GroupBox
+        Return New System.Windows.Forms.GroupBox()
+    End Function
+
+    Friend Shared Function CreateLabel() As System.Windows.Forms.Label
+        Return New System.Windows.Forms.Label()
+    End Function
+
+    Friend Shared Function CreateLookUpEdit() As LookUpEdit
+        Return New LookUpEdit()
+    End Function
+
+    Friend Shared Function CreateGridControl() As GridControl
+        Return New GridControl()
+    End Function
+
+    Friend Shared Function CreateContextMenu(container As IContainer) As System.Windows.Forms.ContextMenuStrip
+        Return New System.Windows.Forms.ContextMenuStrip(container)
+    End Function
+
+    Friend Shared Function CreateMenuItem() As System.Windows.Forms.ToolStripMenuItem
+        Return New System.Windows.Forms.ToolStripMenuItem()
+    End Function
+
+    Friend Shared Function CreateGridView() As GridView
+        Return New GridView()
+    End Function
+
+    Friend Shared Function CreateGridColumn() As GridColumn
+        Return New GridColumn()
+    End Function
+
+    Friend Shared Function CreateSearchLookUpEdit() As RepositoryItemSearchLookUpEdit
+        Return New RepositoryItemSearchLookUpEdit()
+    End Function
+
+    Friend Shared Function CreateTextEdit() As RepositoryItemTextEdit
+        Return New RepositoryItemTextEdit()
+    End Function
+
+    Friend Shared Function CreateButtonEdit() As RepositoryItemButtonEdit
+        Return New RepositoryItemButtonEdit()
+    End Function
+
+    Friend Shared Function CreateCheckEdit() As RepositoryItemCheckEdit
+        Return New RepositoryItemCheckEdit()
+    End Function
+
+    Friend Shared Function CreatePanel() As System.Windows.Forms.Panel
+        Return New System.Windows.Forms.Panel()
+    End Function
+
+    Friend Shared Function CreateButton() As System.Windows.Forms.Button
+        Return New System.Windows.Forms.Button()
+    End Function
+
+    Friend Shared Function CreateTextBox() As System.Windows.Forms.TextBox
+        Return New System.Windows.Forms.TextBox()
+    End Function
+
+    Friend Shared Function CreateComboBox() As System.Windows.Forms.ComboBox
+        Return New System.Windows.Forms.ComboBox()
+    End Function
+
+    Friend Shared Function CreateDateTimePicker() As System.Windows.Forms.DateTimePicker
+        Return New System.Windows.Forms.DateTimePicker()
+    End Function
+
+    Friend Shared Function CreateCheckBox() As System.Windows.Forms.CheckBox
+        Return New System.Windows.Forms.CheckBox()
+    End Function
+
+    Friend Shared Function CreateOpenFileDialog() As System.Windows.Forms.OpenFileDialog
+        Return New System.Windows.Forms.OpenFileDialog()
+    End Function
+
+    Friend Shared Function CreateScrollableControl() As XtraScrollableControl
+        Return New XtraScrollableControl()
+    End Function
+
+    Friend Shared Function CreateSplitContainer() As SplitContainerControl
+        Return New SplitContainerControl()
+    End Function
+
+    Friend Shared Sub SuspendControlLayout(control As System.Windows.Forms.Control)
+        control.SuspendLayout()
+    End Sub
+
+    Friend Shared Function GetLookUpProperties(editor As LookUpEdit) As RepositoryItemLookUpEdit
+        Return editor.Properties
+    End Function
+
+    Friend Shared Sub BeginInitialize(component As ISupportInitialize)
+        component.BeginInit()
+    End Sub
+
+    Friend Shared Sub PauseControlLayout(control As System.Windows.Forms.Control)
+        control.SuspendLayout()
+    End Sub
+
+    Friend Shared Sub SetAnchor(control As System.Windows.Forms.Control, anchor As AnchorStyles)
+        control.Anchor = anchor
+    End Sub
+
+    Friend Shared Function GetControls(control As System.Windows.Forms.Control) As System.Windows.Forms.Control.ControlCollection
+        Return control.Controls
+    End Function
+
+    Friend Shared Sub AddControl(controls As System.Windows.Forms.Control.ControlCollection, control As System.Windows.Forms.Control)
+        controls.Add(control)
+    End Sub
+
+    Friend Shared Function CreateFont(familyName As String, emSize As Single, style As FontStyle, unit As GraphicsUnit, charSet As Byte) As System.Drawing.Font
+        Return New System.Drawing.Font(familyName, emSize, style, unit, charSet)
+    End Function
+
+    Friend Shared Sub SetFont(control As System.Windows.Forms.Control, font As System.Drawing.Font)
+        control.Font = font
+    End Sub
+
+    Friend Shared Function ConcatStrings(parts As String()) As String
+        Return String.Concat(parts)
+    End Function
+
+    Friend Shared Function CreateDataTable() As DataTable
+        Return New DataTable()
+    End Function
+
+    Friend Shared Function GetColumns(table As DataTable) As DataColumnCollection
+        Return table.Columns
+    End Function
+
+    Friend Shared Function AddColumn(columns As DataColumnCollection, columnName As String, columnType As Type) As DataColumn
+        Return columns.Add(columnName, columnType)
+    End Function
+
+    Friend Shared Function GetRows(table As DataTable) As DataRowCollection
+        Return table.Rows
+    End Function
+
+    Friend Shared Function AddRow(rows As DataRowCollection, values As Object()) As DataRow
+        Return rows.Add(values)
+    End Function
+
+    Friend Shared Sub SetDataSource(grid As GridControl, source As Object)
+        grid.DataSource = source
+    End Sub
+
+    Friend Shared Function GetGridColumns(view As ColumnView) As GridColumnCollection
+        Return view.Columns
+    End Function
+
+    Friend Shared Function GetGridColumnByName(columns As GridColumnCollection, fieldName As String) As GridColumn
+        Return columns(fieldName)
+    End Function
+
+    Friend Shared Sub SetColumnVisible(column As GridColumn, visible As Boolean)
+        column.Visible = visible
+    End Sub
+
+    Friend Shared Sub SetColumnCaption(column As GridColumn, caption As String)
+        column.Caption = caption
+    End Sub
+
+    Friend Shared Function GetOptionsView(view As GridView) As GridOptionsView
+        Return view.OptionsView
+    End Function
+
+    Friend Shared Sub SetColumnAutoWidth(options As GridOptionsView, autoWidth As Boolean)
+        options.ColumnAutoWidth = autoWidth
+    End Sub
+
+    Friend Shared Sub SetFocusedRow(view As ColumnView, rowHandle As Integer)
+        view.FocusedRowHandle = rowHandle
+    End Sub
+
+    Friend Shared Sub SetDefaultValue(column As DataColumn, value As Object)
+        column.DefaultValue = value
+    End Sub
+
+    Friend Shared Function GetTables(dataSet As DataSet) As DataTableCollection
+        Return dataSet.Tables
+    End Function
+
+    Friend Shared Function GetTableAt(tables As DataTableCollection, index As Integer) As DataTable
+        Return tables(index)
+    End Function
+
+    Friend Shared Function SelectRows(table As DataTable, filter As String) As DataRow()
+        Return table.Select(filter)
+    End Function
+
+    Friend Shared Function GetRowValue(row As DataRow, columnName As String) As Object
+        Return row(columnName)
+    End Function
+
+    Friend Shared Function ToDouble(value As Object) As Double
+        Return CDbl(value)
+    End Function
+
+    Friend Shared Function GetCellAppearance(column As GridColumn) As AppearanceObjectEx
+        Return column.AppearanceCell
+    End Function
+
+    Friend Shared Function GetTextOptions(appearance As AppearanceObject) As TextOptions
+        Return appearance.TextOptions
+    End Function
+
+    Friend Shared Sub SetHorizontalAlignment(options As TextOptions, alignment As HorzAlignment)
+        options.HAlignment = alignment
+    End Sub
+
+    Friend Shared Sub ClearDataSet(dataSet As DataSet)
+        dataSet.Clear()
+    End Sub
+
+    Friend Shared Function GetComboItems(comboBox As System.Windows.Forms.ComboBox) As System.Windows.Forms.ComboBox.ObjectCollection
+        Return comboBox.Items
+    End Function
+
+    Friend Shared Sub ClearComboItems(items As System.Windows.Forms.ComboBox.ObjectCollection)
+        items.Clear()
+    End Sub
+
+    Friend Shared Function AddComboItem(items As System.Windows.Forms.ComboBox.ObjectCollection, item As Object) As Integer
+        Return items.Add(item)
+    End Function
+
+    Friend Shared Function GetCount(collection As InternalDataCollectionBase) As Integer
+        Return collection.Count
+    End Function
+
+    Friend Shared Function GetRowAt(rows As DataRowCollection, index As Integer) As DataRow
+        Return rows(index)
+    End Function
+
+    Friend Shared Function GetRowItem(row As DataRow, index As Integer) As Object
+        Return row(index)
+    End Function
+
+    Friend Shared Function GetObjectValue(value As Object) As Object
+        Return value
+    End Function
+
+    Friend Shared Sub DisposeComponentBase(component As MarshalByValueComponent)
+        component.Dispose()
+    End Sub
+
+    Friend Shared Function GetDefaultView(table As DataTable) As DataView
+        Return table.DefaultView
+    End Function
 End Class
