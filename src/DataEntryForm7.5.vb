@@ -5,6 +5,8 @@ Partial Public Class DataEntryForm7
     Private _branchData As New DataSet
 #End Region
 
+    Friend MasterGridView As DevExpress.XtraGrid.Views.Grid.GridView
+
 #Region "Load and Loaddata"
     ''' <summary>
     ''' Each settings row names a field in RetrieveColumneName. ColumValue sets visibility and
@@ -64,29 +66,29 @@ Partial Public Class DataEntryForm7
                     FieldLabel3.Text = CStr(_filterData.Tables(0).Rows(i)("Message4"))
                     KindComboBox.Visible = CBool(_filterData.Tables(0).Rows(i)("ColumValue"))
                     KindComboBox.TabStop = CBool(_filterData.Tables(0).Rows(i)("TabStopValue"))
-                    MainGridView.Columns("Field15").Visible = CBool(_filterData.Tables(0).Rows(i)("ColumValue"))
-                    MainGridView.Columns("Field15").Caption = CStr(_filterData.Tables(0).Rows(i)("Message4"))
+                    MasterGridView.Columns("Field15").Visible = CBool(_filterData.Tables(0).Rows(i)("ColumValue"))
+                    MasterGridView.Columns("Field15").Caption = CStr(_filterData.Tables(0).Rows(i)("Message4"))
                 Case "Field16"
                     FieldLabel2.Visible = CBool(_filterData.Tables(0).Rows(i)("ColumValue"))
                     FieldLabel2.Text = CStr(_filterData.Tables(0).Rows(i)("Message4"))
                     FirstComboBox.Visible = CBool(_filterData.Tables(0).Rows(i)("ColumValue"))
                     FirstComboBox.TabStop = CBool(_filterData.Tables(0).Rows(i)("TabStopValue"))
-                    MainGridView.Columns("Field16").Visible = CBool(_filterData.Tables(0).Rows(i)("ColumValue"))
-                    MainGridView.Columns("Field16").Caption = CStr(_filterData.Tables(0).Rows(i)("Message4"))
+                    MasterGridView.Columns("Field16").Visible = CBool(_filterData.Tables(0).Rows(i)("ColumValue"))
+                    MasterGridView.Columns("Field16").Caption = CStr(_filterData.Tables(0).Rows(i)("Message4"))
                 Case "Field17"
                     FieldLabel6.Visible = CBool(_filterData.Tables(0).Rows(i)("ColumValue"))
                     FieldLabel6.Text = CStr(_filterData.Tables(0).Rows(i)("Message4"))
                     CodeTextBox.TabStop = CBool(_filterData.Tables(0).Rows(i)("TabStopValue"))
                     CodeTextBox.Visible = CBool(_filterData.Tables(0).Rows(i)("ColumValue"))
-                    MainGridView.Columns("Field17").Visible = CBool(_filterData.Tables(0).Rows(i)("ColumValue"))
-                    MainGridView.Columns("Field17").Caption = CStr(_filterData.Tables(0).Rows(i)("Message4"))
+                    MasterGridView.Columns("Field17").Visible = CBool(_filterData.Tables(0).Rows(i)("ColumValue"))
+                    MasterGridView.Columns("Field17").Caption = CStr(_filterData.Tables(0).Rows(i)("Message4"))
                 Case "Field18"
                     FieldLabel1.Visible = CBool(_filterData.Tables(0).Rows(i)("ColumValue"))
                     FieldLabel1.Text = CStr(_filterData.Tables(0).Rows(i)("Message4"))
                     DateValuePicker.TabStop = CBool(_filterData.Tables(0).Rows(i)("TabStopValue"))
                     DateValuePicker.Visible = CBool(_filterData.Tables(0).Rows(i)("ColumValue"))
-                    MainGridView.Columns("Field18").Visible = CBool(_filterData.Tables(0).Rows(i)("ColumValue"))
-                    MainGridView.Columns("Field18").Caption = CStr(_filterData.Tables(0).Rows(i)("Message4"))
+                    MasterGridView.Columns("Field18").Visible = CBool(_filterData.Tables(0).Rows(i)("ColumValue"))
+                    MasterGridView.Columns("Field18").Caption = CStr(_filterData.Tables(0).Rows(i)("Message4"))
                 Case "Field19"
                     DetailGridView.Columns("Field19").Visible = CBool(_filterData.Tables(0).Rows(i)("ColumValue"))
                     DetailGridView.Columns("Field19").Caption = CStr(_filterData.Tables(0).Rows(i)("Message4"))
@@ -178,7 +180,7 @@ Partial Public Class DataEntryForm7
             _dataAccess.FillDataSet(_commandText, _pendingData)
         End If
         ' Default row filters are applied after all lists are filled.
-        AppSettings.SetDefaultRowFilter(MainGridView, "MasterGridView")
+        AppSettings.SetDefaultRowFilter(MasterGridView, "MasterGridView")
         AppSettings.SetDefaultRowFilter(DetailGridView, "DetailGridView")
     End Sub
 #End Region
@@ -333,7 +335,7 @@ Partial Public Class DataEntryForm7
     Private Sub EnableEditButtons(sender As Object, e As EventArgs)
         ' Selecting a row loads it and sets the same button state as the mouse and key handlers;
         ' keep all three alike.
-        If MainGridView.GetSelectedRows().Length <> 0 Then
+        If MasterGridView.GetSelectedRows().Length <> 0 Then
             LoadSelectedRow()
             SearchButton.Enabled = True
             _editButton.Enabled = True
@@ -346,7 +348,7 @@ Partial Public Class DataEntryForm7
     Private Sub DeleteSelectedRow(sender As Object, e As EventArgs)
         ' With no row selected there is nothing to open. The row is loaded and the buttons set
         ' before the rights checks, so the fields show it even when editing is refused.
-        If MainGridView.GetSelectedRows().Length = 0 Then
+        If MasterGridView.GetSelectedRows().Length = 0 Then
             Return
         End If
         LoadSelectedRow()
@@ -376,7 +378,7 @@ Partial Public Class DataEntryForm7
     End Sub
 
     Private Sub GridKeyUpUpdateButtons(sender As Object, e As KeyEventArgs)
-        If MainGridView.GetSelectedRows().Length <> 0 Then
+        If MasterGridView.GetSelectedRows().Length <> 0 Then
             LoadSelectedRow()
             SearchButton.Enabled = True
             _editButton.Enabled = True

@@ -14,6 +14,8 @@ Partial Public Class DataEntryForm7
 
     Dim _focusedCellValue As Object
 
+    Friend CaptionGridView As GridView
+
 #Region "Customer /ItemMaster"
     ''' <summary>
     ''' Looks inside the popup for a SearchEditLookUpPopup, then for its LayoutControl, and returns
@@ -97,7 +99,7 @@ Partial Public Class DataEntryForm7
         If e.KeyCode = Keys.F2 Then
             ' The field name is offered as the default. Cancelling InputBox returns an empty
             ' string, which then becomes the caption.
-            MainGridView.FocusedColumn.Caption = InputBox("Enter the column caption", "Column Caption", MainGridView.FocusedColumn.FieldName, -1, -1)
+            CaptionGridView.FocusedColumn.Caption = InputBox("Enter the column caption", "Column Caption", CaptionGridView.FocusedColumn.FieldName, -1, -1)
         End If
     End Sub
 #End Region

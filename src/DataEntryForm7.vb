@@ -202,6 +202,9 @@ Partial Public Class DataEntryForm7
     ''' </summary>
     Public Sub New()
         InitializeComponent()
+        ' The list view under the names the other parts of the code use.
+        MasterGridView = MainGridView
+        CaptionGridView = MainGridView
         CreateDeclaredControls(Me)
     End Sub
 
