@@ -184,7 +184,7 @@ Public NotInheritable Class AppSettings
     Public Shared DisplayFormat As String = "yyyy-MM-dd", FDate As String = "yyyy-MM-dd"
     Public Shared FORMAT_DATE_SQL As String = "yyyy-MM-dd", formato_data As String = "yyyy-MM-dd"
     Public Shared g_FormatDate As String = "yyyy-MM-dd", g_FormatDateImport As String = "yyyy-MM-dd"
-    Public Shared GDateFormat As String = "yyyy-MM-dd", LongDateFormat As String = "yyyy-MM-dd"
+    Public Shared GDateFormat As String = "yyyy/MM/dd", LongDateFormat As String = "yyyy-MM-dd"
     Public Shared Ngay_SQL As String = "yyyy-MM-dd", Ngay_Thang_Nam As String = "yyyy-MM-dd"
     Public Shared Period_Format As String = "yyyy-MM-dd", QueryDateFormat As String = "yyyy-MM-dd"
     Public Shared ReportDateFormat As String = "yyyy-MM-dd", SaveDateFormat As String = "yyyy-MM-dd"

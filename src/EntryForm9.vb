@@ -871,7 +871,7 @@ Public Class EntryForm9
     End Sub
 
     Private Sub ExportToXslToolStripMenuItem_Click(ByVal sender As Object, ByVal e As EventArgs) Handles ExportToXslToolStripMenuItem.Click
-        AppSettings.bwmn(DataGridView, "Master PTR", Me)
+        AppSettings.bwmn(DataGridView, "PTR", Me)
     End Sub
 
     Private Sub EntryForm9_FormClosing(ByVal sender As Object, ByVal e As FormClosingEventArgs) Handles MyBase.FormClosing

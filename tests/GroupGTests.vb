@@ -101,8 +101,8 @@ Public Class GroupGTests
         Exec("INSERT INTO FieldList (PK, FIELD, QUERY, ORDERBY, site) VALUES (1, N'ALL FIELDS', N'SELECT ,'') FROM WORKSHEET', N'SERIAL', N'WORKSHEET')")
         Exec("INSERT INTO FieldList (PK, ParentPK, FIELDNAME, CAPTION, VISIBLE, ALIGN) VALUES (2, 1, N'SERIAL', N'Serial', 1, N'LEFT')")
         Exec("INSERT INTO FieldList (PK, ParentPK, FIELDNAME, CAPTION, VISIBLE, ALIGN, FORMAT, TOTAL) VALUES (3, 1, N'AMOUNT', N'Amount', 1, N'RIGHT', N'0.00', N'Y')")
-        For Each ws In {New Object() {"WS-1", 1, "Acme"}, New Object() {"WS-2", 1, "Beta"}, New Object() {"WS-3", 2, "Acme"}}
-            Exec("INSERT INTO WORKSHEET (SERIAL, COMPANY, CUSTOMER, BILLTO, EN_NO, TXTYPINVENTRY, AMOUNT) VALUES (@p0, @p1, @p2, N'', N'', N'', 12.5)", ws)
+        For Each ws In {New Object() {"WS-1", 1, "Acme", #3/31/2024 6:00:00 PM#}, New Object() {"WS-2", 1, "Beta", #4/1/2024#}, New Object() {"WS-3", 2, "Acme", #3/5/2024#}}
+            Exec("INSERT INTO WORKSHEET (SERIAL, COMPANY, CUSTOMER, BILLTO, EN_NO, TXTYPINVENTRY, AMOUNT, STARTED) VALUES (@p0, @p1, @p2, N'', N'', N'', 12.5, @p3)", ws)
         Next
         AppSettings.GCompany = "1"
 
@@ -125,6 +125,16 @@ Public Class GroupGTests
         ' Typing a serial filters the snapshot at once.
         screen.LeftTextBox1.Text = "WS-2"
         Assert.Equal("1 Records", screen.StatusLabel.Text)
+
+        ' With both pickers checked, only the worksheets started in the range are found, its last day whole.
+        screen.LeftTextBox1.Text = ""
+        screen.FromDatePicker.Checked = True
+        screen.FromDatePicker.Value = #3/1/2024#
+        screen.ToDatePicker.Checked = True
+        screen.ToDatePicker.Value = #3/31/2024#
+        screen.SearchButton.PerformClick()
+        Assert.Equal("1 Records", screen.StatusLabel.Text)
+        Assert.Equal("WS-1", screen.ResultsGrid.Rows(0).Cells(0).Value)
         screen.Close()
     End Sub
 
