@@ -204,8 +204,8 @@ INSERT INTO tbbukti (aid, ajenis, apath, aext, anama, afile, aket)
 VALUES (@adt1, @adt2, @adt3, @adt4, @adt5, @adt6, @adt7)
 GO
 
--- EntryEditorForm: the companies it offers and the customer contact persons it keeps (Type holds
--- the contact's company id).
+-- EntryEditorForm: the companies it offers, the customer contact persons it keeps (Type holds
+-- the contact's company id) and the rows its list reads through fn_SL (a company's tbl_SL rows).
 CREATE TABLE tbl_Company (
     cmp_ID int,
     cmp_Abbr_TH nvarchar(50),
@@ -223,4 +223,22 @@ CREATE TABLE tbl_Person_Master (
     Product nvarchar(100),
     Type int
 )
+GO
+CREATE TABLE tbl_SL (
+    SLID int,
+    SLName nvarchar(100),
+    SLAddress nvarchar(200),
+    SLAddress2 nvarchar(200),
+    State nvarchar(50),
+    PostCode nvarchar(20),
+    Tel nvarchar(30),
+    Amendsive nvarchar(50),
+    cmp_ID int
+)
+GO
+CREATE FUNCTION dbo.fn_SL (@cmp int)
+RETURNS TABLE
+AS
+RETURN SELECT s.SLName, s.SLAddress, s.SLAddress2, s.State, s.PostCode, c.cmp_Abbr_TH, s.Tel, s.Amendsive, s.SLID
+FROM tbl_SL s LEFT JOIN tbl_Company c ON c.cmp_ID = s.cmp_ID WHERE s.cmp_ID = @cmp
 GO

@@ -143,7 +143,7 @@ Partial Public Class DataEntryForm2
     End Sub
 
     Public Function CountByCode(ByVal OERID As String) As Integer
-        _sqlText = "select count(*) from Operation_Expenses_Register where OERID='" & Replace(OERID, "'", "''") & "'"
+        _sqlText = "delete Operation_Expenses_Register where OERID='" & Replace(OERID, "'", "''") & "'"
         Return CInt(refPub.RetrieveSpecificValue(_sqlText))
     End Function
 

@@ -19,16 +19,17 @@ Public Class EntryEditorForm
         ' The same DataSet is reused on every refresh; clearing it first means a reload starts
         ' from no rows.
         dtPayment.Clear()
-        gsStrSQL = "SELECT p.p_id AS ID, p.Name, p.Contact, p.Tel, p.Fax, p.Mobile, p.email, p.Product, p.Type, c.cmp_Abbr_TH FROM tbl_Person_Master p LEFT JOIN tbl_Company c ON c.cmp_ID = p.Type ORDER BY p.Name"
+        gsStrSQL = "SELECT SLName, SLAddress, SLAddress2, State, PostCode, cmp_Abbr_TH, Tel, Amendsive, SLID FROM dbo.fn_SL(" & AppSettings.cmp & ") ORDER BY SLAddress"
         cnTools.bsubDataLoad(gsStrSQL, dtPayment)
         Me._gridMain.DataSource = dtPayment.Tables(0).DefaultView
-        Me.GridView.Columns("ID").Visible = False
-        Me.GridView.Columns("Fax").Visible = False
-        Me.GridView.Columns("Mobile").Visible = False
-        Me.GridView.Columns("email").Visible = False
-        Me.GridView.Columns("Type").Visible = False
+        Me.GridView.Columns("SLAddress").Visible = False
+        Me.GridView.Columns("SLAddress2").Visible = False
+        Me.GridView.Columns("State").Visible = False
+        Me.GridView.Columns("PostCode").Visible = False
+        Me.GridView.Columns("Amendsive").Visible = False
         Me.GridView.Columns("Product").Visible = False
-        Me.GridView.Columns("Name").Caption = "Customer"
+        Me.GridView.Columns("SLID").Visible = False
+        Me.GridView.Columns("SLName").Caption = "Customer"
         Me.GridView.Columns("cmp_Abbr_TH").Caption = "Company"
         Me.GridView.Columns("Tel").Caption = "Tel."
         ' Auto width is turned off first so BestFitColumns widths are kept rather than squeezed to
