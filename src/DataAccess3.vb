@@ -6,7 +6,7 @@
 ''' screens call these jobs under many names; each name below the jobs forwards to one of them. A
 ''' failing command never reaches the caller, since the screens do not catch but test for empty
 ''' results: a fill leaves an empty table, a scalar returns Nothing, and the error is written to
-''' the error output.
+''' the error output. ExcuteNonQueryMaster alone hands its error on, as its caller catches it.
 ''' </summary>
 Public Class DataAccess3
 
@@ -70,14 +70,14 @@ Public Class DataAccess3
         Return ExecuteScalar(sql) IsNot Nothing
     End Function
 
-    Private Shared Sub Run(command As SqlClient.SqlCommand, job As Action(Of SqlClient.SqlCommand))
+    Private Shared Sub Run(command As SqlClient.SqlCommand, job As Action(Of SqlClient.SqlCommand), Optional handsOn As Boolean = False)
         Try
             Using connection As New SqlClient.SqlConnection(My.Settings.ConnectionString)
                 connection.Open()
                 command.Connection = connection
                 job(command)
             End Using
-        Catch ex As Exception
+        Catch ex As Exception When Not handsOn
             Console.Error.WriteLine("DataAccess3: " & ex.Message)
         End Try
     End Sub
@@ -441,7 +441,7 @@ Public Class DataAccess3
     End Sub
     ''' <summary>Runs "procedure;value;value…": the procedure with the values in order.</summary>
     Public Sub ExcuteNonQueryMaster(sql As String)
-        Run(ProcedureCall(sql, ";"c), Sub(c) c.ExecuteNonQuery())
+        Run(ProcedureCall(sql, ";"c), Sub(c) c.ExecuteNonQuery(), True)
     End Sub
     Public Sub ExecQuery(sql As String)
         ExecuteNonQuery(sql)

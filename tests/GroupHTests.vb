@@ -131,6 +131,19 @@ Public Class GroupHTests
         screen.Close()
     End Sub
 
+    <Fact>
+    Public Sub RptPrintingSale_History_ReportsTheRefusalOfATransIDHoldingTheSeparator()
+        Exec("DELETE FROM TRPRDTIN")
+        Exec("DELETE FROM TRPRDTIN_Export")
+        Exec("INSERT INTO TRPRDTIN (STT, Name, Description, EmpCode, TransID, [Order]) VALUES (1, N'Sales', N'L1', N'E1', N'T;100', 2)")
+        Dim screen = Open(New RptPrintingSale_History)
+        ' The call is split on ";", so TRPRDTIN gets three values for its two parameters.
+        Dim shown = Answering(DialogResult.Yes, Sub() screen._exportButton.PerformClick())
+        Assert.StartsWith("Procedure or function TRPRDTIN has too many arguments specified.", shown.Last())
+        Assert.Equal(0, Query("SELECT TransID FROM TRPRDTIN_Export").Rows.Count)
+        screen.Close()
+    End Sub
+
     ' The delivery list of January, opened: two customers' deliveries and one of December.
     Private Shared Function OpenDeliveries() As SearchForm
         Exec("DELETE FROM rpDelivery")

@@ -44,14 +44,17 @@ Friend Module ScreenTestSupport
         Return screen
     End Function
 
-    ' Answers each message box the action shows with answer.
-    Friend Sub Answering(answer As DialogResult, action As Action)
+    ' Answers each message box the action shows with answer, and returns their messages.
+    Friend Function Answering(answer As DialogResult, action As Action) As List(Of String)
+        Dim messages As New List(Of String)
         WhileRunning(Sub(timer)
-                         For Each box As Form In Application.OpenForms.Cast(Of Form)().Where(Function(f) f.GetType().Name = "MessageBoxForm").ToList()
+                         For Each box As Form In Application.OpenForms.Cast(Of Form)().Where(Function(f) f.GetType().Name = "MessageBoxForm" AndAlso f.DialogResult = DialogResult.None).ToList()
+                             messages.Add(CStr(box.GetType().GetField("msgbox_text", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(box)))
                              box.DialogResult = answer
                          Next
                      End Sub, action)
-    End Sub
+        Return messages
+    End Function
 
     ' Calls a control's protected event method (OnClick, OnKeyDown, ...) as the control would.
     Friend Sub Raise(c As Control, method As String, e As EventArgs)

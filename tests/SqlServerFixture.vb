@@ -10,6 +10,8 @@ Public Class SqlServerFixture
     Private ReadOnly _server As Process
 
     Public Sub New()
+        ' Mono's save and open dialogs fall back to the home folder's Desktop and, where it is missing, stop on a message.
+        IO.Directory.CreateDirectory(Environment.GetFolderPath(Environment.SpecialFolder.Desktop))
         Dim free As New TcpListener(IPAddress.Loopback, 0)
         free.Start()
         Dim port = CType(free.LocalEndpoint, IPEndPoint).Port

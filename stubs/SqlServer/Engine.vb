@@ -496,6 +496,7 @@ Friend Class Engine
         For Each a In args.Where(Function(x) Not String.IsNullOrEmpty(x.Name))
             If Not ps.Any(Function(p) p.VariableName.Value.Equals(a.Name, StringComparison.OrdinalIgnoreCase)) Then Throw New SqlError(8145, a.Name & " is not a parameter for procedure " & name & ".")
         Next
+        If args.Count > ps.Count Then Throw New SqlError(8144, "Procedure or function " & name & " has too many arguments specified.")
         Dim bound As New Dictionary(Of RpcParam, String)
         For i = 0 To ps.Count - 1
             Dim pn = ps(i).VariableName.Value
