@@ -175,7 +175,6 @@ Partial Public Class ReportForm2
         AddHandler TypeComboBox.SelectedIndexChanged, AddressOf OnTypeComboChanged
         AddHandler CategoryComboBox.SelectedIndexChanged, AddressOf OnCategoryChanged
         AddHandler DatePicker.ValueChanged, Sub(picker, args) UpdateDate(picker)
-        AddHandler FormClosing, AddressOf OnFormClosingSaveSettings
         KeyPreview = True
         AddHandler KeyDown, AddressOf OnCtrlSaveKeyDown
     End Sub

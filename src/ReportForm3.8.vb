@@ -638,10 +638,6 @@ Partial Public Class ReportForm3
         OnKeyPressEnter(sender, e)
     End Sub
 
-    Private Sub OnAmountValidating(sender As Object, e As CancelEventArgs)
-        RecalculateTotals()
-    End Sub
-
     Private Sub OnQuantityValidating(sender As Object, e As CancelEventArgs)
         RecalculateSummary()
     End Sub

@@ -1875,7 +1875,6 @@ Partial Class ReportForm3
         AddHandler Me.FirstCodeTextBox.KeyPress, AddressOf Me.OnNumericKeyPress
         AddHandler Me.FirstCodeTextBox.Enter, AddressOf Me.OnHighlightAquamarine
         AddHandler Me.FirstCodeTextBox.Leave, AddressOf Me.OnHighlightWhite
-        AddHandler Me.FirstAmountTextBox.Validating, AddressOf Me.OnAmountValidating
         AddHandler Me.FirstAmountTextBox.KeyPress, AddressOf Me.OnNumericKeyPress
         AddHandler Me.FirstAmountTextBox.Enter, AddressOf Me.OnHighlightAquamarine
         AddHandler Me.FirstAmountTextBox.Leave, AddressOf Me.OnHighlightWhite
@@ -1883,13 +1882,11 @@ Partial Class ReportForm3
         AddHandler Me.NoteTextBox.KeyPress, AddressOf Me.OnNumericKeyPress
         AddHandler Me.NoteTextBox.Enter, AddressOf Me.OnHighlightAquamarine
         AddHandler Me.NoteTextBox.Leave, AddressOf Me.OnHighlightWhite
-        AddHandler Me.SecondAmountTextBox.Validating, AddressOf Me.OnAmountValidating
         AddHandler Me.SecondAmountTextBox.KeyPress, AddressOf Me.OnNumericKeyPress
         AddHandler Me.SecondAmountTextBox.Enter, AddressOf Me.OnHighlightAquamarine
         AddHandler Me.SecondAmountTextBox.Leave, AddressOf Me.OnHighlightWhite
         AddHandler Me.SummaryTextBox.KeyDown, AddressOf Me.OnShortcutKeyDown
         AddHandler Me.SummaryTextBox.KeyPress, AddressOf Me.OnNumericKeyPress
-        AddHandler Me.EntryAmountTextBox.Validating, AddressOf Me.OnAmountValidating
         AddHandler Me.EntryAmountTextBox.KeyPress, AddressOf Me.OnNumericKeyPress
         AddHandler Me.EntryAmountTextBox.Validating, AddressOf Me.OnNameValidating
         AddHandler Me.EntryAmountTextBox.Enter, AddressOf Me.OnHighlightAquamarine
@@ -1948,7 +1945,6 @@ Partial Class ReportForm3
         AddHandler Me.ListGridView.DoubleClick, AddressOf Me.OnGridDoubleClick
         AddHandler Me.ListGridView.KeyUp, AddressOf Me.OnGridKeyDown
         AddHandler Me.ListGridView.KeyDown, AddressOf Me.OnKeyDownEditRow
-        AddHandler Me.ExtraAmountTextBox.Validating, AddressOf Me.OnAmountValidating
         AddHandler Me.ExtraAmountTextBox.KeyPress, AddressOf Me.OnNumericKeyPress
         AddHandler Me.ExtraAmountTextBox.Enter, AddressOf Me.OnHighlightAquamarine
         AddHandler Me.ExtraAmountTextBox.Leave, AddressOf Me.OnHighlightWhite
@@ -1984,16 +1980,13 @@ Partial Class ReportForm3
         AddHandler Me.GradeTextBox.KeyPress, AddressOf Me.OnNumericKeyPress
         AddHandler Me.LevelTextBox.KeyPress, AddressOf Me.OnNumericKeyPress
         AddHandler Me.ShiftTextBox.KeyPress, AddressOf Me.OnNumericKeyPress
-        AddHandler Me.WeightTextBox.Validating, AddressOf Me.OnAmountValidating
         AddHandler Me.WeightTextBox.KeyPress, AddressOf Me.OnNumericKeyPress2
         AddHandler Me.WeightTextBox.Enter, AddressOf Me.OnHighlightAquamarine
         AddHandler Me.WeightTextBox.Leave, AddressOf Me.OnHighlightWhite
-        AddHandler Me.HeightTextBox.Validating, AddressOf Me.OnAmountValidating
         AddHandler Me.HeightTextBox.KeyPress, AddressOf Me.OnNumericKeyPress2
         AddHandler Me.HeightTextBox.Enter, AddressOf Me.OnHighlightAquamarine
         AddHandler Me.HeightTextBox.Leave, AddressOf Me.OnHighlightWhite
         AddHandler Me.WidthTextBox.KeyPress, AddressOf Me.OnNumericKeyPress
-        AddHandler Me.DepthTextBox.Validating, AddressOf Me.OnAmountValidating
         AddHandler Me.DepthTextBox.KeyPress, AddressOf Me.OnNumericKeyPress2
         AddHandler Me.DepthTextBox.Enter, AddressOf Me.OnHighlightAquamarine
         AddHandler Me.DepthTextBox.Leave, AddressOf Me.OnHighlightWhite

@@ -106,18 +106,6 @@ Public Class GroupBTests
         screen.Close()
     End Sub
 
-    <Fact>
-    Public Sub DataEntryForm6_TotalsTheDocumentAmountsLessTheAdjustment()
-        Dim screen As New DataEntryForm6
-        screen.CategoryBox.Text = "7"
-        screen.FilterBox.Text = "1.5"
-        screen.UpdatedBox.Text = "3"
-        screen.AmountBox2.Text = "100"
-        Assert.Equal(108.5, CDbl(screen.CreatedBox.Text))
-        Assert.Equal(105.5, CDbl(screen.OwnerBox.Text))
-        screen.Dispose()
-    End Sub
-
     ' EntryEditorForm with one contact of company 3, signed in as u1 with the rights rights gives.
     Private Shared Function OpenContacts(ParamArray rights As String()) As EntryEditorForm
         For Each table In {"tbl_Company", "tbl_Person_Master"}

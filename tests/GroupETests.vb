@@ -216,12 +216,15 @@ Public Class GroupETests
 
     <Fact>
     Public Sub RecordEntryForm5_RegistersASuppliersAgreementOnce()
+        AppSettings.EmployeeId = "1"
         Dim first As Integer
         Dim screen = OpenInvoiceImport(first)
         screen.LookUpEdit2.EditValue = CInt(Query("SELECT id FROM 供应商表").Rows(0)(0))
         Answering(DialogResult.OK, Sub() Raise(screen.LookUpEdit2, "OnKeyDown", New KeyEventArgs(Keys.F2)))
         Assert.Equal({"华东物流"}, Query("SELECT 供应商id FROM 第三方公司协议").Rows.Cast(Of DataRow)().Select(Function(r) CStr(r(0))).ToArray())
+        ' The reloaded list still offers the supplier (no agreement of this uploader), so a second F2 reaches the duplicate check.
         screen.LookUpEdit2.EditValue = CInt(Query("SELECT id FROM 供应商表").Rows(0)(0))
+        Assert.Equal("华东物流", screen.LookUpEdit2.Text)
         Answering(DialogResult.OK, Sub() Raise(screen.LookUpEdit2, "OnKeyDown", New KeyEventArgs(Keys.F2)))
         Assert.Equal(1, Query("SELECT id FROM 第三方公司协议").Rows.Count)
         screen.Close()
