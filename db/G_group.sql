@@ -192,8 +192,12 @@ CREATE TABLE Zentaza_Pedidos (
     herramientasid int NULL,
     Hoja_Ruta nvarchar(20) NULL,
     ubicacion nvarchar(100) NULL,
+    Estado nvarchar(20) NULL,
     Peso float NULL,
     Volumen float NULL,
+    Cantidad float NULL,
+    TotalBultos float NULL,
+    Base_imponible float NULL,
     Dto1 float NULL
 )
 GO

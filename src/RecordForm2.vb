@@ -205,7 +205,7 @@ Public Class RecordForm2
         btnExit.Enabled = True
         _dataGrid.Enabled = True
         GroupBox1.Enabled = False
-        LookUp(LookUpEditParent, "au_CB", "Nama")
+        LookUp(LookUpEditParent, "SELECT Nama AS Name FROM au_CB", "Nama")
     End Sub
 
     Public Sub EnableEntry()

@@ -40,7 +40,7 @@ Partial Public Class ReportForm18
         ' Each filter box is trimmed and its single quotes are doubled so the text stays inside
         ' the LIKE literal. An empty box gives LIKE '%%', which matches any text but still drops
         ' rows where that column is NULL.
-        Consulta = "Select c.herramientasid, ub.Id_Ubicacion, a.Ref_DocumentoSalida, c.Hoja_Ruta, a.Ref_GuiaSalida, b.RazonSocial, uub.Id_Ubicacion, uub.Ubicacion, c.Peso, c.Volumen, c.Dto1, e.abreviatura " & _
+        Consulta = "Select c.herramientasid, ub.Id_Ubicacion, a.Ref_DocumentoSalida, c.Hoja_Ruta, a.Ref_GuiaSalida, b.RazonSocial, uub.Id_Ubicacion, uub.Ubicacion, c.Peso, c.Volumen, c.Dto1, e.abreviatura, c.Estado, c.Base_imponible, c.Cantidad, c.TotalBultos " & _
                 " from Zentaza_Salidas a" & _
                 " inner Join Empresas_Clientes b" & _
                 " On a.AuxPedido = b.Coddelcliente And a.Id_Empresa = " & CStr(AppSettings.IdEmpresa) & _

@@ -281,4 +281,79 @@ Public Class GroupFTests
         Assert.Equal("BK-7", screen.ViewResults.GetRowCellValue(0, "NoBukti"))
         screen.Close()
     End Sub
+
+    ' Two branches of company 1 and one of company 2.
+    Private Shared Sub SeedBranches()
+        For Each table In {"au_CB", "at_CB", "AT_Muat"}
+            Exec("DELETE FROM " & table)
+        Next
+        For Each branch In {({"1", "KC00001", "Jambi", "1"}), ({"2", "KC00002", "Bungo", "1"}), ({"1", "KC00001", "Padang", "2"})}
+            Exec("INSERT INTO au_CB (Urut, Kode, Nama, CB, Parent) VALUES (@p0, @p1, @p2, @p3, N'')", branch)
+        Next
+        Exec("INSERT INTO at_CB (ID, Nama) SELECT ID, Nama FROM au_CB")
+        AppSettings.bvzq = "1"
+        AppSettings.bwam = False
+        Grant("Update Kabupaten")
+    End Sub
+
+    <Fact>
+    Public Sub RecordForm2_AddsEditsAndDeletesABranchOfTheCompany()
+        SeedBranches()
+        Dim screen = Open(New RecordForm2)
+        Assert.Equal(2, screen.GridView1.RowCount)
+        ' The parent list offers the branches by name.
+        Assert.Equal({"Jambi", "Bungo", "Padang"}, CType(screen.LookUpEditParent.Properties.DataSource, DataTable).Rows.Cast(Of DataRow)().Select(Function(r) CStr(r("Name"))))
+
+        ' A new branch takes the company's next code.
+        screen.btnAdd.PerformClick()
+        Assert.Equal("KC00003", screen.txtCode.Text)
+        screen.txtName.Text = "Muara Bungo"
+        screen.btnOK.PerformClick()
+        Dim added = Query("SELECT ID, Urut, CB, Parent FROM au_CB WHERE Kode = N'KC00003'")
+        Assert.Equal(1, added.Rows.Count)
+        Assert.Equal(3, CInt(added.Rows(0)("Urut")))
+        Assert.Equal("1", added.Rows(0)("CB"))
+        Assert.Equal("Bungo", added.Rows(0)("Parent"))
+        Dim id = CInt(added.Rows(0)("ID"))
+        Assert.Equal("Muara Bungo", Query("SELECT Nama FROM at_CB WHERE ID = " & id).Rows(0)(0))
+        Assert.Equal(3, screen.GridView1.RowCount)
+
+        ' Picked and renamed, in both tables.
+        screen.GridView1.FocusedRowHandle = 2
+        Raise(screen._dataGrid.Controls(0), "OnClick", EventArgs.Empty)
+        screen.btnEdit.PerformClick()
+        screen.txtName.Text = "Bungo Kota"
+        screen.btnOK.PerformClick()
+        Assert.Equal("Bungo Kota", Query("SELECT Nama FROM au_CB WHERE ID = " & id).Rows(0)(0))
+        Assert.Equal("Bungo Kota", Query("SELECT Nama FROM at_CB WHERE ID = " & id).Rows(0)(0))
+
+        ' Picked and deleted from both tables.
+        screen.GridView1.FocusedRowHandle = 2
+        Raise(screen._dataGrid.Controls(0), "OnClick", EventArgs.Empty)
+        Answering(DialogResult.Yes, Sub() screen.btnDelete.PerformClick())
+        Assert.Equal(0, Query("SELECT ID FROM au_CB WHERE ID = " & id).Rows.Count)
+        Assert.Equal(0, Query("SELECT ID FROM at_CB WHERE ID = " & id).Rows.Count)
+        Assert.Equal(2, screen.GridView1.RowCount)
+        screen.Close()
+    End Sub
+
+    <Fact>
+    Public Sub RecordForm2_RefusesARepeatedCodeAndKeepsABranchThatLoadingsUse()
+        SeedBranches()
+        Dim jambi = CInt(Query("SELECT ID FROM au_CB WHERE Nama = N'Jambi'").Rows(0)(0))
+        Exec("INSERT INTO AT_Muat (CabangID, CabangTujuanID) VALUES (0, @p0)", jambi)
+        Dim screen = Open(New RecordForm2)
+        screen.btnAdd.PerformClick()
+        screen.txtCode.Text = "KC00002"
+        screen.txtName.Text = "Tebo"
+        Answering(DialogResult.OK, Sub() screen.btnOK.PerformClick())
+        Assert.Equal(0, Query("SELECT ID FROM au_CB WHERE Nama = N'Tebo'").Rows.Count)
+
+        screen.btnCANCEL.PerformClick()
+        screen.GridView1.FocusedRowHandle = 0
+        Raise(screen._dataGrid.Controls(0), "OnClick", EventArgs.Empty)
+        Answering(DialogResult.Yes, Sub() screen.btnDelete.PerformClick())
+        Assert.Equal(1, Query("SELECT ID FROM au_CB WHERE ID = " & jambi).Rows.Count)
+        screen.Close()
+    End Sub
 End Class

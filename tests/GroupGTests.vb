@@ -138,22 +138,66 @@ Public Class GroupGTests
         screen.Close()
     End Sub
 
-    ' The list of a period without dispatches holds its totals row alone; a period with one stops
-    ' at its first order, whose state (Estado) the query does not select.
-    <Fact>
-    Public Sub ReportForm18_PrintsTheListToTheWorkbookTheUserNames()
+    ' The June dispatches of company 3's two customers, searched.
+    Private Shared Function FindDispatches() As ReportForm18
         For Each table In {"Zentaza_Salidas", "Empresas_Clientes", "Zentaza_Pedidos", "Fennelix_UsuariosWeb", "Ubicaciones", "empresas"}
             Exec("DELETE FROM " & table)
         Next
+        Exec("INSERT INTO empresas (id_empresa, abreviatura) VALUES (3, N'ZTZ')")
+        Exec("INSERT INTO Fennelix_UsuariosWeb (Id_Usuario, Id_Empresa) VALUES (40, 3)")
+        Exec("INSERT INTO Empresas_Clientes (Coddelcliente, Id_Empresa, RazonSocial) VALUES (501, 3, N'Bodega Sur')")
+        Exec("INSERT INTO Empresas_Clientes (Coddelcliente, Id_Empresa, RazonSocial) VALUES (502, 3, N'Mercado Norte')")
+        Exec("INSERT INTO Ubicaciones (Id_Herramienta, Id_Ubicacion, Ubicacion) VALUES (8, 18, N'Almacen Lima')")
+        For Each order In {New Object() {501, "HR-1", "Enviado", 10, 2, 3, 100, 4, 150}, New Object() {502, "HR-2", "Pendiente", 20, 5, 1, 50, 6, 80}}
+            Exec("INSERT INTO Zentaza_Pedidos (Id_Pedidos, Id_Empresa2, Usuario, herramientasid, ubicacion, Hoja_Ruta, Estado, Peso, Volumen, Cantidad, Base_imponible, TotalBultos, Dto1) " &
+                 "VALUES (@p0, 5, 40, 8, N'Lima', @p1, @p2, @p3, @p4, @p5, @p6, @p7, @p8)", order)
+        Next
+        Exec("INSERT INTO Zentaza_Salidas (Ref_DocumentoSalida, Ref_GuiaSalida, AuxPedido, Id_Empresa, Ref_FechaSalida) VALUES (9001, 71, 501, 3, @p0)", #6/10/2024#)
+        Exec("INSERT INTO Zentaza_Salidas (Ref_DocumentoSalida, Ref_GuiaSalida, AuxPedido, Id_Empresa, Ref_FechaSalida) VALUES (9002, 72, 502, 3, @p0)", #6/12/2024#)
+        Exec("INSERT INTO Zentaza_Salidas (Ref_DocumentoSalida, Ref_GuiaSalida, AuxPedido, Id_Empresa, Ref_FechaSalida) VALUES (9003, 73, 502, 3, @p0)", #7/2/2024#)
         AppSettings.IdEmpresa = "3"
+
         Dim screen = Open(New ReportForm18)
+        screen.DateFromPicker.Value = #6/1/2024#
+        screen.DateToPicker.Value = #6/30/2024#
         screen.SearchButton.PerformClick()
+        Return screen
+    End Function
+
+    <Fact>
+    Public Sub ReportForm18_FindsTheDispatchedOrdersOfThePeriodWithTheirTotals()
+        Dim screen = FindDispatches()
+        Dim rows = screen.ResultsGrid.Rows
+        Assert.Equal(3, rows.Count)
+        Assert.Equal(9001, CInt(rows(0).Cells("Pedido").Value))
+        Assert.Equal("HR-1", rows(0).Cells("HojaRuta").Value)
+        Assert.Equal("Pendiente", rows(1).Cells("Estado").Value)
+        Assert.Equal("Almacen Lima", rows(1).Cells("Ubicacion").Value)
+        ' The totals row sums each amount under its own column.
+        Assert.Equal(150.0, CDbl(rows(2).Cells("Base_imponible").Value))
+        Assert.Equal(30.0, CDbl(rows(2).Cells("Peso").Value))
+        Assert.Equal(230.0, CDbl(rows(2).Cells("TotalCajas").Value))
+        Assert.Equal(10.0, CDbl(rows(2).Cells("TotalBultos").Value))
+        Assert.Equal(230.0, CDbl(rows(2).Cells("TotalHL").Value))
+
+        ' A guide number picks its one dispatch.
+        screen.CodeToTextBox.Text = "72"
+        screen.SearchButton.PerformClick()
+        Assert.Equal(2, screen.ResultsGrid.Rows.Count)
+        Assert.Equal("Mercado Norte", screen.ResultsGrid.Rows(0).Cells("RazonSocial").Value)
+        screen.Close()
+    End Sub
+
+    <Fact>
+    Public Sub ReportForm18_PrintsTheListToTheWorkbookTheUserNames()
+        Dim screen = FindDispatches()
+        ' The rows shown and the totals row.
         Dim file = NewFile("pedidos")
         ChoosingFile(file, Sub() screen.ExportButton.PerformClick())
         Dim cells = SheetCells(file & ".xls")
         IO.File.Delete(file & ".xls")
-        Assert.Equal({"Pedido", "HojaRuta"}, cells.Skip(3).Take(2))
-        Assert.Equal({"0", "0", "0", "0", "0"}, cells.Skip(cells.Count - 5))
+        Assert.Contains("HR-2", cells)
+        Assert.Equal({"150", "30", "230", "10", "230"}, cells.Skip(cells.Count - 5))
         screen.Close()
     End Sub
 
