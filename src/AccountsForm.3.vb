@@ -194,8 +194,8 @@ Partial Public Class AccountsForm
 
         Dim nKho As String = ""
         For i As Integer = 0 To gridView_ins.RowCount - 1
-            If gridView_ins.GetRowCellValue(i, "DonGiaKhac") <> "" Then
-                nKho = If(nKho <> "", nKho & "" & gridView_ins.GetRowCellValue(i, "DonGiaKhac"), CStr(gridView_ins.GetRowCellValue(i, "DonGiaKhac")))
+            If Convert.ToString(gridView_ins.GetRowCellValue(i, "DonGiaKhac")) <> "" Then
+                nKho = If(nKho <> "", nKho & "" & Replace(CStr(gridView_ins.GetRowCellValue(i, "DonGiaKhac")), "'", "''"), Replace(CStr(gridView_ins.GetRowCellValue(i, "DonGiaKhac")), "'", "''"))
             End If
         Next
         strSQL = "" & nKho & "" & Val(lblCreator.Text)
