@@ -317,7 +317,8 @@ Partial Public Class AccountsForm
                     End If
                 End If
             Case Keys.F2
-                SetColumnCaption(GetFocusedColumn(ItemsGridView), ShowInputBox([Module].ur(Of String)(3416151906UI), [Module].us(Of String)(2488350238UI), GetColumnFieldName(GetFocusedColumn(ItemsGridView)), -1, -1))
+                Dim newCaption As String = ShowInputBox([Module].ur(Of String)(3416151906UI), [Module].us(Of String)(2488350238UI), GetColumnFieldName(GetFocusedColumn(ItemsGridView)), -1, -1)
+                If newCaption <> "" Then SetColumnCaption(GetFocusedColumn(ItemsGridView), newCaption)
         End Select
     End Sub
     Private Sub ClearHighlight(ByVal sender As System.Object, ByVal e As System.EventArgs)
@@ -332,7 +333,8 @@ Partial Public Class AccountsForm
     Private Sub OpenDetailOnF2(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyEventArgs)
         Select Case GetKeyCode(e)
             Case Keys.F2
-                SetColumnCaption(GetFocusedColumn(EntryGridView), ShowInputBox([Module].up(Of String)(4246882763UI), [Module].up(Of String)(3991197345UI), GetColumnFieldName(GetFocusedColumn(EntryGridView)), -1, -1))
+                Dim newCaption As String = ShowInputBox([Module].up(Of String)(4246882763UI), [Module].up(Of String)(3991197345UI), GetColumnFieldName(GetFocusedColumn(EntryGridView)), -1, -1)
+                If newCaption <> "" Then SetColumnCaption(GetFocusedColumn(EntryGridView), newCaption)
         End Select
     End Sub
     Private Sub HandleFourthGridKeyDown(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyEventArgs)
@@ -345,7 +347,7 @@ Partial Public Class AccountsForm
         End Select
     End Sub
     Private Sub LoadDefaultAmount(ByVal sender As System.Object, ByVal e As System.ComponentModel.CancelEventArgs)
-        _sql = ConcatenateStrings(New String() {[Module].us(Of String)(1908516467UI), GetControlText(BranchLookup), [Module].uq(Of String)(116704822UI), FormatValue(CObj(AppSettings.PeriodStart), AppSettings.SqlDateFormat), [Module].us(Of String)(1398953575UI), FormatValue(CObj(AppSettings.PeriodEnd), AppSettings.SqlDateFormat), [Module].ur(Of String)(3307091149UI), ConvertIntToString(AppSettings.BranchId), [Module].ur(Of String)(3348596425UI)})
+        _sql = ConcatenateStrings(New String() {[Module].us(Of String)(1908516467UI), GetControlText(BranchLookup).Replace("'", "''"), [Module].uq(Of String)(116704822UI), FormatValue(CObj(AppSettings.PeriodStart), AppSettings.SqlDateFormat), [Module].us(Of String)(1398953575UI), FormatValue(CObj(AppSettings.PeriodEnd), AppSettings.SqlDateFormat), [Module].ur(Of String)(3307091149UI), ConvertIntToString(AppSettings.BranchId), [Module].ur(Of String)(3348596425UI)})
         SetControlText(CountBox, ConvertObjectToString(_dataAccess.ExecuteScalar(_sql)))
     End Sub
     Private Sub HandleFifthGridKeyDown(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyEventArgs)
@@ -454,7 +456,8 @@ Partial Public Class AccountsForm
     End Sub
     Private Sub RefreshFocusedRow(ByVal sender As System.Object, ByVal e As FocusedColumnChangedEventArgs)
         If _editMode = -1 Then Exit Sub
-        RecalculateRow(GetViewDataRow(ItemsGridView, 0))
+        If GetFocusedRowHandle(ItemsGridView) < 0 Then Exit Sub
+        RecalculateRow(GetViewDataRow(ItemsGridView, GetFocusedRowHandle(ItemsGridView)))
     End Sub
     Public Sub RecalculateRow(ByVal dr As DataRow)
         Select Case GetRowFieldValue(dr, [Module].us(Of String)(3004919408UI))
@@ -530,12 +533,15 @@ Partial Public Class AccountsForm
                 SetXlsxExportMode(exo, DevExpress.XtraPrinting.XlsxExportMode.SingleFilePageByPage)
                 CreatePagesForLinks(cl)
                 ExportLinkToXlsx(cl, GetFileName(seve), exo)
+                pcl.Dispose()
+                cl.Dispose()
+                ps.Dispose()
+                ShowMessageBox([Module].ur(Of String)(1838306354UI), MsgBoxStyle.Information, Nothing)
             End If
         Finally
             If seve IsNot Nothing Then
                 DisposeObject(seve)
             End If
         End Try
-        ShowMessageBox([Module].ur(Of String)(1838306354UI), MsgBoxStyle.Information, Nothing)
     End Sub
 End Class

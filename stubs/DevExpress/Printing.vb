@@ -52,6 +52,7 @@ Namespace DevExpress.XtraPrinting
     End Structure
 
     Public Class PrintingSystemBase
+        Inherits System.ComponentModel.Component
     End Class
 
     Public Class PrintingSystem
@@ -73,6 +74,7 @@ Namespace DevExpress.XtraPrinting
     End Class
 
     Public MustInherit Class LinkBase
+        Inherits System.ComponentModel.Component
         Private _pages As List(Of DataTable)
 
         Public Property PrintingSystemBase As PrintingSystemBase
