@@ -157,6 +157,7 @@ Public Class CodeMaintenanceForm2
             _codeTextBox.Text = CStr(_gridView.GetFocusedRowCellValue("KODE TOKO"))
             _nameTextBox.Text = CStr(_gridView.GetFocusedRowCellValue("ALAMAT"))
             _categoryCombo.SelectedValue = _gridView.GetFocusedRowCellValue("CityID")
+            LoadZipcodes()
             _codeCombo.SelectedValue = _gridView.GetFocusedRowCellValue("ZipcodeID")
             _passwordTextBox.Text = CStr(_gridView.GetFocusedRowCellValue("PASSWORD"))
             SQL = "SELECT cast (PostScenaryID as varchar) FROM  StorePostScenary WHERE RecordID = " & Val(_statusLabel.Text)
@@ -171,7 +172,7 @@ Public Class CodeMaintenanceForm2
 
     Public Sub InitializeData()
         FillComboFromQuery(_categoryCombo, "SELECT CityID, Name FROM MsCity WHERE ModuleID = " & AppSettings.ModuleID & " ORDER BY Name")
-        FillComboFromQuery(_codeCombo, "SELECT ZipcodeID, Zipcode FROM MsZipcode WHERE CityID = " & _categoryCombo.SelectedValue & " ORDER BY Zipcode")
+        LoadZipcodes()
         FillComboWithColumns(_filterCombo, "SELECT Scenary FROM PostScenary")
         FillCheckedList(_checkedComboBox, "SELECT Scenary, PostScenaryID FROM PostScenary WHERE ModuleID = " & AppSettings.ModuleID & " ORDER BY Scenary", "Scenary")
         _filterCombo.SelectedIndex = 0
@@ -187,6 +188,14 @@ Public Class CodeMaintenanceForm2
         _closeButton.Enabled = True
         _dataGrid.Enabled = True
         _inputPanel.Enabled = False
+    End Sub
+
+    Private Sub LoadZipcodes()
+        FillComboFromQuery(_codeCombo, "SELECT ZipcodeID, Zipcode FROM MsZipcode WHERE CityID = " & Val(_categoryCombo.SelectedValue) & " ORDER BY Zipcode")
+    End Sub
+
+    Private Sub CategoryCombo_SelectionChangeCommitted(sender As Object, e As System.EventArgs) Handles _categoryCombo.SelectionChangeCommitted
+        LoadZipcodes()
     End Sub
 
     Public Sub SetAddMode()

@@ -132,6 +132,29 @@ Public Class GroupATests
         End Using
     End Sub
 
+    ' The postal codes follow the city: an add lists the chosen city's, a click the store's own.
+    <Fact>
+    Public Sub CodeMaintenanceForm2ListsThePostalCodesOfTheCity()
+        SeedStoreLists()
+        Exec("INSERT INTO MsCity (Name, ModuleID) VALUES ('Jakarta', 1);" &
+            " INSERT INTO MsZipcode (Zipcode, CityID) SELECT '10110', CityID FROM MsCity WHERE Name = 'Jakarta'")
+        Using f As New CodeMaintenanceForm2
+            f.Show()
+            f._newButton.PerformClick()
+            f._categoryCombo.SelectedIndex = 1
+            Raise(f._categoryCombo, "OnSelectionChangeCommitted", EventArgs.Empty)
+            f._codeTextBox.Text = "TK-03"
+            f._passwordTextBox.Text = "pw"
+            f._codeCombo.SelectedIndex = 0
+            f._saveButton.PerformClick()
+            Assert.Equal("10110", Query("SELECT z.Zipcode FROM MsStore s JOIN MsZipcode z ON z.ZipcodeID = s.ZipcodeID WHERE s.StoreID = 'TK-03'").Rows(0)(0))
+            f._categoryCombo.SelectedIndex = 0
+            f._gridView.FocusedRowHandle = RowOf(f._gridView, "KODE TOKO", "TK-03")
+            Raise(f._dataGrid.Controls(0), "OnClick", EventArgs.Empty)
+            Assert.Equal("10110", f._codeCombo.GetItemText(f._codeCombo.SelectedItem))
+        End Using
+    End Sub
+
     ' New asks for the menu right, which the user lacks here, in every role but the first (the
     ' unrestricted one), and then for the add right, which the user holds.
     <Fact>
