@@ -171,7 +171,7 @@ Partial Public Class DataEntryForm
         End If
     End Sub
     Private Sub OnNumericKeyPress(sender As System.Object, e As System.Windows.Forms.KeyPressEventArgs)
-        If e.KeyChar = ChrW(13) And CDbl(Me.BarcodeTextBox.Text) Then
+        If e.KeyChar = ChrW(13) AndAlso IsNumeric(Me.BarcodeTextBox.Text) AndAlso CBool(CDbl(Me.BarcodeTextBox.Text)) Then
             SendKeys.Send("")
         End If
         If e.KeyChar <> ChrW(8) AndAlso Not AppSettings.IsNumberKey(Asc(e.KeyChar)) Then
@@ -255,7 +255,8 @@ Partial Public Class DataEntryForm
             Dim detail As New DataSet
             str = "" & CDbl(Me.CodeLabel.Text)
             Me.dataAccess.FillDataSet(str, detail)
-            For i As Integer = 0 To detail.Tables(0).Rows.Count - 1
+            Call ClearGridRows()
+            For i As Integer = 0 To Math.Min(detail.Tables(0).Rows.Count, Me.DetailGridView.Rows.Count) - 1
                 Me.DetailGridView.Rows(i).Cells("").Value = detail.Tables(0).Rows(i).Item("")
                 Me.DetailGridView.Rows(i).Cells("").Value = detail.Tables(0).Rows(i).Item("")
                 Me.DetailGridView.Rows(i).Cells("").Value = detail.Tables(0).Rows(i).Item("")
@@ -298,7 +299,7 @@ Partial Public Class DataEntryForm
             Me.CategoryComboBox.Focus()
             Exit Sub
         End If
-        If CDbl(Me.AmountTextBox.Text) = 0 Then
+        If Not IsNumeric(Me.AmountTextBox.Text) OrElse CDbl(Me.AmountTextBox.Text) = 0 Then
             MsgBox("", MsgBoxStyle.Information)
             Me.AmountTextBox.Focus()
             Exit Sub
@@ -348,6 +349,13 @@ Partial Public Class DataEntryForm
 #End Region
 
 #Region "Reports"
+    Private Sub ReleaseViewerReport()
+        Dim previous As ReportDocument = TryCast(MyServices2.Forms.ReportConfig.ReportViewer.ReportSource, ReportDocument)
+        If previous IsNot Nothing Then
+            previous.Close()
+            previous.Dispose()
+        End If
+    End Sub
     Public Sub ShowInvoiceReport(id As Integer, reportFile As String)
         Dim headerData As New DataSet
         Dim detailData As New DataSet
@@ -379,6 +387,7 @@ Partial Public Class DataEntryForm
         paramValues.Clear()
         paramValues.Add(discreteValue)
         paramField.ApplyCurrentValues(paramValues)
+        Call ReleaseViewerReport()
         MyServices2.Forms.ReportConfig.ReportViewer.ReportSource = report
         MyServices2.Forms.ReportConfig.ReportViewer.Refresh()
         MyServices2.Forms.ReportConfig.Show()
@@ -406,6 +415,7 @@ Partial Public Class DataEntryForm
         Dim report As New ReportDocument
         report.Load(Strings.Left(Application.StartupPath, Len(Application.StartupPath) - 9) & "" & reportFile)
         report.SetDataSource(reportData)
+        Call ReleaseViewerReport()
         MyServices2.Forms.ReportConfig.ReportViewer.ReportSource = report
         MyServices2.Forms.ReportConfig.ReportViewer.Refresh()
         MyServices2.Forms.ReportConfig.Show()
@@ -442,6 +452,7 @@ Partial Public Class DataEntryForm
         Dim report As New ReportDocument
         report.Load(Strings.Left(Application.StartupPath, Len(Application.StartupPath) - 9) & "" & reportFile)
         report.SetDataSource(reportData)
+        Call ReleaseViewerReport()
         MyServices2.Forms.ReportConfig.ReportViewer.ReportSource = report
         MyServices2.Forms.ReportConfig.ReportViewer.Refresh()
         MyServices2.Forms.ReportConfig.Show()

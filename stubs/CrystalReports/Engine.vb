@@ -29,6 +29,12 @@ Namespace CrystalDecisions.CrystalReports.Engine
         Public Sub Refresh()
         End Sub
 
+        ''' <summary>Unloads the report: its layout name and bound data go.</summary>
+        Public Sub Close()
+            _fileName = ""
+            _data.Tables.Clear()
+        End Sub
+
         Public Sub ExportToDisk(ByVal formatType As ExportFormatType, ByVal fileName As String)
             Render().WriteText(fileName)
         End Sub
