@@ -204,8 +204,8 @@ Partial Public Class DataEntryForm
             If Val(StatusTextBox.Text) > 0 And Val(CityTextBox.Text) > 0 Then
                 whePart = " AND Person_Number =" & Val(StatusTextBox.Text) & " AND Movement_Number =" & Val(CityTextBox.Text)
             End If
-            If Val(txtNote.Text) > 0 Then
-                whePart = whePart & " AND Note= N'" & Val(txtNote.Text) & "'"
+            If Trim(txtNote.Text) <> "" Then
+                whePart = whePart & " AND Note= N'" & Replace(Trim(txtNote.Text), "'", "''") & "'"
             End If
             If Val(DriverTextBox.Text) > 0 Then
                 whePart = whePart & " AND Driver_Acc_IDX =" & Val(DriverTextBox.Text)
