@@ -119,7 +119,7 @@ Partial Public Class DataEntryForm2
         _dataAccess.AddParameter("@documentnumber", SqlDataType.varchar, "", ParamDirection.Input, True)
         _dataAccess.ExecuteNonQuery()
 
-        _sqlText = "exec [_update_stock_quantity] " & Val(QuantityBox.Text) & "," & Val(QuantityBox.Text) & "," & recordId
+        _sqlText = "exec [_update_stock_quantity] " & Val(QuantityBox.Text).ToString(System.Globalization.CultureInfo.InvariantCulture) & "," & Val(QuantityBox.Text).ToString(System.Globalization.CultureInfo.InvariantCulture) & "," & recordId
         _dataAccess.ExecuteSql(_sqlText)
 
         _sqlText = "exec [_get_headerid] " & GroupComboBox.SelectedValue & "," & customerId & "," & recordId
@@ -318,13 +318,13 @@ Partial Public Class DataEntryForm2
         _dataAccess.ExecuteNonQuery()
 
         For i As Integer = 0 To DetailsGridView.RowCount - 1
-            _sqlText = "exec [_add_detail_line] " & Val(Label4.Text) & "," & DetailsLookUp.EditValue & ",'" & QuoteSqlText(AppSettings.BranchCode) & "'" & "," & (i + 1) & "" & "," & Val(DetailsGridView.GetRowCellValue(i, "quantity"))
+            _sqlText = "exec [_add_detail_line] " & Val(Label4.Text) & "," & DetailsLookUp.EditValue & ",'" & QuoteSqlText(AppSettings.BranchCode) & "'" & "," & (i + 1) & "" & "," & Val(DetailsGridView.GetRowCellValue(i, "quantity")).ToString(System.Globalization.CultureInfo.InvariantCulture)
             _dataAccess.ExecuteSql(_sqlText)
         Next
 
         Dim codes As String = ""
         For i As Integer = 0 To DetailsGridView.RowCount - 1
-            If DetailsGridView.GetRowCellValue(i, "code") <> "" Then
+            If Convert.ToString(DetailsGridView.GetRowCellValue(i, "code")) <> "" Then
                 If codes <> "" Then
                     codes = codes & "," & DetailsGridView.GetRowCellValue(i, "code")
                 Else
