@@ -313,8 +313,8 @@ Partial Public Class DataEntryForm2
         AddButton.Enabled = True
         CloseButton.Enabled = True
         mnAddNew = 1
-        ' Set when Add starts, so the slip date cannot be later than that moment. Nothing in this
-        ' file lifts the limit again.
+        ' Set when Add starts, so the slip date cannot be later than that moment. ResetForm puts
+        ' back the period's end that the form set on load.
         _datePicker.MaxDate = DateTime.Now
         InitializeGrid()
         DetailsTabPage.Enabled = True
@@ -398,6 +398,7 @@ Partial Public Class DataEntryForm2
         AlternateTabPage.Enabled = False
         DetailsGridControl.DataSource = Nothing
         DetailTabControl.SelectedTab = DetailsTabPage
+        _datePicker.MaxDate = AppSettings.PeriodEnd
         mnAddNew = -1
     End Sub
 
@@ -447,8 +448,8 @@ Partial Public Class DataEntryForm2
         EmailTextBox.Text = CStr(mySqlConnector.ExecuteScalar(_sqlText))
         ItemLookUp.EditValue = id
         ' DateTimePicker.Value throws ArgumentOutOfRangeException for a date past MaxDate.
-        ' BeginAdd sets MaxDate to the moment of the add, so after an add, a slip dated later than
-        ' that cannot be shown.
+        ' BeginAdd sets MaxDate to the moment of the add, and ResetForm puts back the period's end,
+        ' so a slip dated later than that can be shown once the add ends.
         _datePicker.Value = CDate(DetailGridView.GetFocusedRowCellValue(""))
         CategoryLabel.Text = CStr(DetailGridView.GetFocusedRowCellValue(""))
         CustomerLookUp.EditValue = DetailGridView.GetFocusedRowCellValue("")
