@@ -22,7 +22,8 @@ Partial Public Class DataEntryForm2
     ''' </summary>
     Public TDTDetailSnapShot As DataTable
     ''' <summary>
-    ''' These are totals from the last refresh that had rows.
+    ''' These are totals from the last refresh that had rows, except TDT3price, which is 0 after a
+    ''' refresh with none.
     ''' </summary>
     Dim TDT1price As Double
     Dim TDT2price As Double
@@ -113,20 +114,21 @@ Partial Public Class DataEntryForm2
         ' The view is copied to a table so Compute can run on it. CType throws if the grid's
         ' source is not a DataView.
         Dim dtgroupPRDesc As DataTable = CType(DetailsGridView.DataSource, DataView).ToTable()
+        TDT3price = 0
         If dtgroupPRDesc.Rows.Count > 0 Then
-            TDT1price = Convert.ToDouble(dtgroupPRDesc.Compute("OERPriceForCustomer", ""))
-            TDT2price = Convert.ToDouble(dtgroupPRDesc.Compute("OERPriceForPOI", ""))
-            TDT3price = Convert.ToDouble(dtgroupPRDesc.Compute("OERAmount", ""))
-            TDTD1_Count = Convert.ToDouble(dtgroupPRDesc.Compute("TDT1", ""))
-            TDT21_Count = Convert.ToDouble(dtgroupPRDesc.Compute("TDT21", ""))
-            TDT23_Count = Convert.ToDouble(dtgroupPRDesc.Compute("TDT22", ""))
-            TDT31_Count = Convert.ToDouble(dtgroupPRDesc.Compute("TDT23", ""))
-            tdt21m2 = Convert.ToDouble(dtgroupPRDesc.Compute("TDT30", ""))
-            TDT32_Count = Convert.ToDouble(dtgroupPRDesc.Compute("TDT31", ""))
-            TDT30_Count = Convert.ToDouble(dtgroupPRDesc.Compute("TDT32Kg", ""))
-            ' These totals keep their values from the previous refresh when the view has no rows,
+            TDT1price = Convert.ToDouble(dtgroupPRDesc.Compute("Sum(PriceCustomer)", ""))
+            TDT2price = Convert.ToDouble(dtgroupPRDesc.Compute("Sum(PricePOI)", ""))
+            TDT3price = Convert.ToDouble(dtgroupPRDesc.Compute("Sum(Amount)", ""))
+            TDTD1_Count = Convert.ToDouble(dtgroupPRDesc.Compute("Sum(td1)", ""))
+            TDT21_Count = Convert.ToDouble(dtgroupPRDesc.Compute("Sum(td21)", ""))
+            TDT23_Count = Convert.ToDouble(dtgroupPRDesc.Compute("Sum(td21m2)", ""))
+            TDT31_Count = Convert.ToDouble(dtgroupPRDesc.Compute("Sum(td22m2)", ""))
+            tdt21m2 = Convert.ToDouble(dtgroupPRDesc.Compute("Sum(tdt3m2)", ""))
+            TDT32_Count = Convert.ToDouble(dtgroupPRDesc.Compute("Sum(tdt30Int)", ""))
+            TDT30_Count = Convert.ToDouble(dtgroupPRDesc.Compute("Sum(td30Intm2)", ""))
+            ' The other totals keep their values from the previous refresh when the view has no rows,
             ' because they are fields and are only reassigned inside this block.
-            TDT22_Count = Convert.ToDouble(dtgroupPRDesc.Compute("TDT32Ton", ""))
+            TDT22_Count = Convert.ToDouble(dtgroupPRDesc.Compute("Sum(td31m2)", ""))
         End If
         ' The remaining balance is the amount total minus the txtSearch, POI and customer values
         ' plus the extra value. Val reads empty or non-numeric text as 0. For example 1000 - 200 -
@@ -143,7 +145,7 @@ Partial Public Class DataEntryForm2
     End Sub
 
     Public Function CountByCode(ByVal OERID As String) As Integer
-        _sqlText = "delete Operation_Expenses_Register where OERID='" & Replace(OERID, "'", "''") & "'"
+        _sqlText = "select count(*) from Operation_Expenses_Register where OERID='" & Replace(OERID, "'", "''") & "'"
         Return CInt(refPub.RetrieveSpecificValue(_sqlText))
     End Function
 
@@ -215,11 +217,13 @@ Partial Public Class DataEntryForm2
             MsgBox("", MsgBoxStyle.Information)
             Exit Sub
         End If
-        ' Editing is refused when this count for the current operation is above zero.
+        ' When this count for the current operation is above zero, editing goes on only if the
+        ' user answers Yes.
         _sqlText = "" & CStr(Val(_Label16.Text))
         If refPub.RetrieveSpecificValue(_sqlText) > 0 Then
-            MsgBox("", MsgBoxStyle.YesNo)
-            Exit Sub
+            If MsgBox("", MsgBoxStyle.YesNo) <> MsgBoxResult.Yes Then
+                Exit Sub
+            End If
         End If
         BeginEdit()
     End Sub
@@ -393,8 +397,9 @@ Partial Public Class DataEntryForm2
         End If
         _sqlText = "" & CStr(Val(_Label16.Text))
         If refPub.RetrieveSpecificValue(_sqlText) > 0 Then
-            MsgBox("", MsgBoxStyle.YesNo)
-            Exit Sub
+            If MsgBox("", MsgBoxStyle.YesNo) <> MsgBoxResult.Yes Then
+                Exit Sub
+            End If
         End If
         BeginEdit()
     End Sub
