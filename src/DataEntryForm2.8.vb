@@ -106,7 +106,7 @@ Partial Public Class DataEntryForm2
     End Sub
 
     Private Sub OnFocusedColumnChanged(ByVal sender As Object, ByVal e As FocusedColumnChangedEventArgs)
-        If _mode <> -1 Then RecalculateRow(DetailsGridView.GetDataRow(0))
+        If _mode <> -1 AndAlso DetailsGridView.FocusedRowHandle >= 0 Then RecalculateRow(DetailsGridView.GetDataRow(DetailsGridView.FocusedRowHandle))
     End Sub
 
     Private Sub OnCustomerButtonPressed(ByVal sender As System.Object, ByVal e As DevExpress.XtraEditors.Controls.ButtonPressedEventArgs)
@@ -143,7 +143,7 @@ Partial Public Class DataEntryForm2
     End Sub
 
     Private Sub OnInsertClick(ByVal sender As System.Object, ByVal e As System.EventArgs)
-        _sqlText = "SELECT COUNT(*) FROM GoodsReceipt WHERE DetailID = " & CStr(Val(DetailsGridView.GetFocusedRowCellValue("ID")))
+        _sqlText = "SELECT COUNT(*) FROM GoodsReceipt WHERE BillDetailID = " & CStr(Val(DetailsGridView.GetFocusedRowCellValue("ID")))
         ' A detail row that already has received goods is never deleted.
         If _db.ExecuteScalar(_sqlText) > 0 Then
             MsgBox("Some Items Receive Goods", MsgBoxStyle.Information)
@@ -225,6 +225,8 @@ Partial Public Class DataEntryForm2
                 ' rendered pages.
                 compositeLink.CreatePageForEachLink()
                 compositeLink.ExportToXlsx(saveDialog.FileName, xlsxExportOptions)
+                compositeLink.Dispose()
+                printingSystem.Dispose()
                 MsgBox("Excel was Sent Sucessfullay", MsgBoxStyle.Information)
             End If
         Finally
