@@ -1495,7 +1495,7 @@ Partial Class DataEntryForm2
         Me.DetailsColumn19.Caption = "InsurerName"
         Me.DetailsColumn19.FieldName = "InsurerName"
         Me.DetailsColumn19.Name = "DetailsColumn19"
-        Me.DetailsColumn19.Summary.AddRange(New DevExpress.XtraGrid.GridSummaryItem() {New DevExpress.XtraGrid.GridColumnSummaryItem(DevExpress.Data.SummaryItemType.Sum, "InsurerName", "{0:#,#0.00}")})
+        Me.DetailsColumn19.Summary.AddRange(New DevExpress.XtraGrid.GridSummaryItem() {New DevExpress.XtraGrid.GridColumnSummaryItem(DevExpress.Data.SummaryItemType.Count, "InsurerName", "{0}")})
         Me.DetailsColumn19.Visible = True
         Me.DetailsColumn19.VisibleIndex = 13
         Me.DetailsColumn19.Width = 100
