@@ -41,11 +41,13 @@ Partial Public Class DataEntryForm3
         ' AppSettings.DateTimeFormat. Only the values passed through QuoteLiteral have their
         ' quotes doubled.
         sSQL = ConcatStrings(New String() {"uv_5000_View '", QuoteLiteral(e), "','", QuoteLiteral(ToText(AppSettings.UserId)), "','", FormatText(GetPickerValue(dtpThoi_Gian_Den), AppSettings.DateTimeFormat), "','", FormatText(GetPickerValue(dtpThoi_Gian_Khoi_Hanh), AppSettings.DateTimeFormat), "'"})
-        ' The extra argument from ComboBoxFive is added only when this comparison is nonzero. When
-        ' it is skipped, the two text filters that follow move up one position in the argument
-        ' list, so the called query sees them in different slots.
+        ' The argument from ComboBoxFive is passed as typed when this comparison is nonzero, and
+        ' as an empty literal otherwise, so the two text filters that follow always keep their
+        ' positions in the argument list.
         If CompareText(GetText(ComboBoxFive), "", False) <> 0 Then
             sSQL = JoinFour(sSQL, ",'", QuoteLiteral(GetText(ComboBoxFive)), "'")
+        Else
+            sSQL = ConcatText(sSQL, ",''")
         End If
         ' The prefix check uses the untrimmed text, but the first character is cut from the
         ' trimmed text. Leading spaces can therefore change which branch runs.
