@@ -128,6 +128,10 @@ Partial Public Class DataEntryForm3
                         ComboBoxTwo.Focus()
                         Exit Sub
                 End Select
+            Case Else
+                MsgBox("Please select a valid cartage type.", MsgBoxStyle.Information)
+                ComboBoxThree.Focus()
+                Exit Sub
         End Select
 
         ' The row is picked by position, so cbMarketAgent's items must stay in the same order as
