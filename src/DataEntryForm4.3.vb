@@ -257,7 +257,7 @@ Partial Public Class DataEntryForm4
     ''' </summary>
     Public Sub UpdateRow(ByVal rowIndex As Integer)
         DataAdapter.Command("USP_tbl_ReceiptDetails_Update", CommandKind.StoredProcedure)
-        DataAdapter.Parameters("@ReceiptId", SqlDataType.Int, Val(_countLabel.Text), ParamDirection.Input, True)
+        DataAdapter.Parameters("@ReceiptId", SqlDataType.Int, Val(DateRangeLabel.Text), ParamDirection.Input, True)
         ' Trim turns an unset cell into an empty string.
         DataAdapter.Parameters("@ParticularName", SqlDataType.varchar, Trim(CStr(DetailGrid.Rows(rowIndex).Cells("colParticular").Value)), ParamDirection.Input, True)
         DataAdapter.Parameters("@Amount", SqlDataType.Float, Val(DetailGrid.Rows(rowIndex).Cells("colAmount").Value), ParamDirection.Input, True)
@@ -275,7 +275,7 @@ Partial Public Class DataEntryForm4
         ' cell reads always run.
         DataAdapter.Parameters("@InvoiceDate", SqlDataType.DateTime, IIf(DetailGrid.Rows(rowIndex).Cells("colInvoiceDate").Value Is Nothing, DBNull.Value, DetailGrid.Rows(rowIndex).Cells("colInvoiceDate").Value), ParamDirection.Input, True)
         DataAdapter.Parameters("@BlNo", SqlDataType.varchar, Trim(CStr(DetailGrid.Rows(rowIndex).Cells("colBlNo").Value)), ParamDirection.Input, True)
-        DataAdapter.Parameters("@LpoDate", SqlDataType.DateTime, IIf(DetailGrid.Rows(rowIndex).Cells("colDueDate").Value Is Nothing, DBNull.Value, DetailGrid.Rows(rowIndex).Cells("colLpoDate").Value), ParamDirection.Input, True)
+        DataAdapter.Parameters("@LpoDate", SqlDataType.DateTime, IIf(DetailGrid.Rows(rowIndex).Cells("colLpoDate").Value Is Nothing, DBNull.Value, DetailGrid.Rows(rowIndex).Cells("colLpoDate").Value), ParamDirection.Input, True)
         DataAdapter.Parameters("@VesselName", SqlDataType.varchar, Trim(CStr(DetailGrid.Rows(rowIndex).Cells("colVesselName").Value)), ParamDirection.Input, True)
         DataAdapter.Parameters("@CardNo", SqlDataType.varchar, "", ParamDirection.Input, True)
         DataAdapter.Parameters("@CardEmbassy", SqlDataType.varchar, "", ParamDirection.Input, True)
