@@ -134,14 +134,14 @@ Partial Public Class DataEntryForm4
         Dim str2 As String = ""
         Dim j As Integer
         ' Builds a ';'-separated list with no leading or trailing separator. The first non-empty
-        ' row adds its HaiQuan cell, and each later one adds ";" plus its Truong cell. Three such
+        ' row adds its Truong cell, and each later one adds ";" plus its Truong cell. Three such
         ' rows give "a;b;c".
         For j = 0 To DetailGrid.Rows.Count - 1
             If DetailGrid.Rows(j).Cells("Truong").Value <> "" Then
                 If str2 <> "" Then
                     str2 = CStr(str2 & ";" & DetailGrid.Rows(j).Cells("Truong").Value)
                 Else
-                    str2 = CStr(DetailGrid.Rows(j).Cells("HaiQuan").Value)
+                    str2 = CStr(DetailGrid.Rows(j).Cells("Truong").Value)
                 End If
             End If
         Next j
@@ -285,7 +285,8 @@ Partial Public Class DataEntryForm4
         _sqlText = "SELECT Max(InnerServicesiderID) as MaxID FROM InnerServicesiderNewView " & Format(AppSettings.PeriodEnd, AppSettings.SqlDateFormat) & "" & Format(AppSettings.PeriodStart, AppSettings.SqlDateFormat) & "" & AppSettings.BranchId
         ' Shows the current highest number in the period as a starting value for the new order's
         ' number.
-        NumberTextBox.Text = CStr(DataAdapter.ExecuteScalar(_sqlText))
+        Dim maxId As Object = DataAdapter.ExecuteScalar(_sqlText)
+        NumberTextBox.Text = If(IsDBNull(maxId), "", CStr(maxId))
         MainFilterPanel.Enabled = False
         SecondaryFilterPanel.Enabled = False
         ' The empty detail rows are recreated here because ResetView removes every row from
