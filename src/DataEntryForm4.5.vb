@@ -535,7 +535,7 @@ Partial Public Class DataEntryForm4
                 Return True
             End If
         Else
-            _pageCount = ToInt(DataAdapter.ExecuteScalar(ConcatenateStrings(New String() {"", NumberToString(ParseValue(GetControlText(_countLabel))), "", Replace(TrimText(GetControlText(ContactTextBox)), "'", "''"), "", FormatText(AppSettings.StartDate, AppSettings.DateFormat), "", FormatText(AppSettings.EndDate, AppSettings.DateFormat), "", IntToString(AppSettings.CompanyId)})))
+            _pageCount = ToInt(DataAdapter.ExecuteScalar(ConcatenateStrings(New String() {"", NumberToString(ParseValue(GetControlText(DateRangeLabel))), "", Replace(TrimText(GetControlText(ContactTextBox)), "'", "''"), "", FormatText(AppSettings.StartDate, AppSettings.DateFormat), "", FormatText(AppSettings.EndDate, AppSettings.DateFormat), "", IntToString(AppSettings.CompanyId)})))
             If ToDoubleValue(TrimText(GetControlText(ContactTextBox))) = _pageCount Then
                 Return True
             End If
