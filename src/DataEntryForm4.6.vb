@@ -208,6 +208,15 @@ Partial Public Class DataEntryForm4
             ' non-numeric text gives 0, for example "abc" gives handle2=0.
             _sqlText = "select * from skla_now where handle2=" & Val(_countLabel.Text)
             DataAdapter.FillDataSet(_sqlText, ds2)
+            ' The earlier record's detail values are cleared first, so rows beyond ds2's count do
+            ' not keep them.
+            For Each gridRow As DataGridViewRow In DetailGrid.Rows
+                If Not gridRow.IsNewRow Then
+                    For k As Integer = 1 To 16
+                        gridRow.Cells("Column" & k).Value = Nothing
+                    Next
+                End If
+            Next
             ' The detail values go into DetailGrid rows that already exist, by index. No rows are
             ' added here, so the grid needs at least as many rows as ds2 returns.
             For i As Integer = 0 To ds2.Tables(0).Rows.Count - 1
