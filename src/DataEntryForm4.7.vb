@@ -32,7 +32,7 @@ Partial Public Class DataEntryForm4
             ' CategoryLabel and TotalLabel must hold numeric text, or CDbl throws.
             report("CreditAmount") = "Select '1' as SL,OpeningDate as Date,FarmerName as Particulars,'Credit' as Type,'Opening Balance' as Remarks,Amount as Credit,'0' as Debit,'0' as Discount,Amount+Vat-Discount as Net From Customer Where CustomerID=" & id
             report("CreditProduct") = "Select PaymentID,PaymentDate as Date,'' as No,'' as Particulars,'Credit Discount' as Type,'Discount" & CDbl(CategoryLabel.Text) & "' as Remarks,'0' as Credit,'' as Balance From PaymentDetail Where ReceiveID=" & id
-            report("DiscountCreditProduct") = "Select PaymentID,PaymentDate as Date,'' as No,'' as Particulars,'Due Discount' as Credit,'Discount" & CDbl(TotalLabel.Text) & " and CustomerID=" & id
+            report("DiscountCreditProduct") = "Select PaymentID,PaymentDate as Date,'' as No,'' as Particulars,'Due Discount' as Credit,'Discount" & CDbl(TotalLabel.Text) & "' as Remarks,'0' as Debit,'0' as Credit From PaymentDetail Where ReceiveID=" & id
             report("DueAmount") = "Select Date,CrDueNo as No,FarmerName as Particulars,'Credit' as Type,'Credit Amount' as Remarks,ISNULL(TotalCr,0)+ISNULL(TotalCrVat,0)-TotalCrDiscount+ISNULL(TotalCrMovingCharge,0) as Credit From CreditDue Where FarmerName=" & CDbl(CategoryLabel.Text) & " and CustomerID=" & id
             report("DiscountCreditAmount") = "Select Date,DueNo as No,FarmerName as Particulars,'Debit' as Type,'Due Amount' as Remarks,ISNULL(TotalCr,0)-ISNULL(TotalCrDiscount,0)-ISNULL(PayAmount,0)+ISNULL(TotalCrVat,0)+ISNULL(TotalCrMovingCharge,0) as Debit  From Due Where FarmerName='Credit Memo' and Description=" & CDbl(TotalLabel.Text) & " and CustomerID=" & id
             report.Render(False)
@@ -345,30 +345,36 @@ Partial Public Class DataEntryForm4
         ' Reloaded from settings on every call, so each entry starts from the unfilled template
         ' and not from the previous entry's text.
         _template = AppSettings.VoucherTemplate
-        ' The loop ends only when no "{" is left, and a tag is removed only if it is one of the
-        ' five below. So every brace tag in VoucherTemplate must be one of them, and no
-        ' replacement text may contain "{".
-        While _template.Contains("{")
-            _template.Substring(_template.IndexOf("{") + 1, _template.IndexOf("}") - _template.IndexOf("{") - 1)
-            ' Takes the first "{" and the first "}" in the text, so every "{" needs a "}" after it
-            ' and no stray "}" may come earlier. Example: for "Paid {Amount} by {Name}" the first
+        ' The loop ends when no "{" is left after the text already filled in. A tag is filled
+        ' only if it is one of the five below; any other brace tag is left as it is.
+        Dim pos As Integer = 0
+        While _template.IndexOf("{", pos) >= 0
+            Dim start As Integer = _template.IndexOf("{", pos)
+            _template.Substring(start + 1, _template.IndexOf("}", start) - start - 1)
+            ' Takes the first "{" not yet filled and the first "}" after it, so every "{" needs a
+            ' "}" after it. Example: for "Paid {Amount} by {Name}" the first
             ' pass yields "{Amount}".
-            Dim tag As String = _template.Substring(_template.IndexOf("{"), _template.IndexOf("}") - _template.IndexOf("{") + 1)
-            ' Replace swaps every occurrence of the tag, so a tag used twice is filled in one
+            Dim tag As String = _template.Substring(start, _template.IndexOf("}", start) - start + 1)
+            ' Only this occurrence is filled, so a tag used twice is filled on a later
             ' pass.
+            Dim value As String = tag
             If tag.Equals("{Amount}") Then
                 ' Going through CDbl drops grouping and trailing zeros; in a culture with comma
                 ' grouping, "1,500.00" becomes "1500".
-                _template = _template.Replace(tag, CStr(CDbl(ReceivedAmountTextBox.Text)))
+                value = CStr(CDbl(ReceivedAmountTextBox.Text))
             ElseIf tag.Equals("{Contact}") Then
-                _template = _template.Replace(tag, Trim(ContactTextBox.Text))
+                value = Trim(ContactTextBox.Text)
             ElseIf tag.Equals("{Reference}") Then
-                _template = _template.Replace(tag, Trim(ReferenceTextBox.Text))
+                value = Trim(ReferenceTextBox.Text)
             ElseIf tag.Equals("{Name}") Then
-                _template = _template.Replace(tag, Trim(NameBox.Text))
+                value = Trim(NameBox.Text)
             ElseIf tag.Equals("{Discount}") Then
-                _template = _template.Replace(tag, Trim(DiscountBox.Text))
+                value = Trim(DiscountBox.Text)
             End If
+            _template = _template.Substring(0, start) & value & _template.Substring(start + tag.Length)
+            ' Scanning resumes after the inserted text, so braces typed into the boxes stay as
+            ' they are.
+            pos = start + value.Length
         End While
     End Sub
 
