@@ -127,8 +127,8 @@ Partial Public Class DataEntryForm4
             End If
         Else
             ' Val turns empty or non-numeric input into 0, which falls to Case Else and does
-            ' nothing. A number above 255 or below 0 makes CByte raise an OverflowException.
-            Select Case CByte(Val(InputBox("" & AppSettings.PrinterCopies & "", "", "", -1, -1)))
+            ' nothing.
+            Select Case Math.Round(Val(InputBox("" & AppSettings.PrinterCopies & "", "", "", -1, -1)))
                 Case 1
                     rptDoc.PrintToPrinter(CInt(Val(AppSettings.PrinterCopies)), False, 0, 0)
                 Case 2
@@ -154,6 +154,12 @@ Partial Public Class DataEntryForm4
             MyServices2.Forms.ReportConfig.CrystalReportViewer1.Refresh()
             rptDoc.ExportToDisk(ExportFormatType.PortableDocFormat, export_file)
 
+        End If
+
+        ' A document not handed to the viewer is released once printing and export are done.
+        If MyServices2.Forms.ReportConfig.CrystalReportViewer1.ReportSource IsNot rptDoc Then
+            rptDoc.Close()
+            rptDoc.Dispose()
         End If
 
     End Sub
@@ -359,7 +365,7 @@ Partial Public Class DataEntryForm4
 
                         Dim sum As Double = 0
                         For i As Integer = 0 To TotalsGrid.Rows.Count - 1
-                            If DetailGrid.Rows(i).Cells("").Value <> "" Then
+                            If TotalsGrid.Rows(i).Cells("").Value <> "" Then
                                 sum += CDbl(TotalsGrid.Rows(i).Cells("").Value)
                             End If
                         Next
@@ -391,7 +397,7 @@ Partial Public Class DataEntryForm4
 
                         Dim total As Double = 0
                         For i As Integer = 0 To TotalsGrid.Rows.Count - 1
-                            If DetailGrid.Rows(i).Cells("").Value <> "" Then
+                            If TotalsGrid.Rows(i).Cells("").Value <> "" Then
                                 total += CDbl(TotalsGrid.Rows(i).Cells("").Value)
                             End If
                         Next
