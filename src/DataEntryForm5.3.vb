@@ -439,7 +439,7 @@ Partial Public Class DataEntryForm5
         _detailView.Columns("").AppearanceCell.TextOptions.HAlignment = HorzAlignment.Center
         _detailView.Columns("").AppearanceCell.TextOptions.HAlignment = HorzAlignment.Center
         _detailView.Columns("").AppearanceCell.TextOptions.HAlignment = HorzAlignment.Center
-        _detailView.FocusedRowHandle = 1
+        _detailView.FocusedRowHandle = 0
     End Sub
 
     ''' <summary>
