@@ -272,14 +272,14 @@ Partial Public Class DataEntryForm5
 
     Public Function IsDuplicateRecord() As Boolean
         If _entryMode = 1 Then
-            _currentCode = "" & Trim(_numberTextBox.Text) & "" & ProductLookUp.Text & "" & Format(AppSettings.PeriodStart, "") & "" & Format(AppSettings.PeriodEnd, "") & "" & _includeCheckBox.Checked & "" & AppSettings.BranchId
+            _currentCode = "" & Replace(Trim(_numberTextBox.Text), "'", "''") & "" & Replace(ProductLookUp.Text, "'", "''") & "" & Format(AppSettings.PeriodStart, "") & "" & Format(AppSettings.PeriodEnd, "") & "" & _includeCheckBox.Checked & "" & AppSettings.BranchId
             _lastValue = _db.ExecuteScalar(_currentCode)
             If Trim(_numberTextBox.Text) = _lastValue Then
                 Return True
             End If
             Return False
         End If
-        _currentCode = "" & Val(AmountLabel.Text) & "" & Trim(_numberTextBox.Text) & "" & ProductLookUp.Text & "" & Format(AppSettings.PeriodStart, "") & "" & Format(AppSettings.PeriodEnd, "") & "" & _includeCheckBox.Checked & "" & AppSettings.BranchId
+        _currentCode = "" & Val(AmountLabel.Text) & "" & Replace(Trim(_numberTextBox.Text), "'", "''") & "" & Replace(ProductLookUp.Text, "'", "''") & "" & Format(AppSettings.PeriodStart, "") & "" & Format(AppSettings.PeriodEnd, "") & "" & _includeCheckBox.Checked & "" & AppSettings.BranchId
         _lastValue = _db.ExecuteScalar(_currentCode)
         If Trim(_numberTextBox.Text) = _lastValue Then
             Return True
@@ -436,6 +436,8 @@ Partial Public Class DataEntryForm5
         End If
         If Not CallByName(CallByName(sender, "", CallType.Get), "", CallType.Method, "") Then
             _hasDecimalPoint = False
+        Else
+            _hasDecimalPoint = True
         End If
         If e.KeyChar = "."c And Not _hasDecimalPoint Then
             _hasDecimalPoint = True
