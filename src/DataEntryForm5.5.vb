@@ -122,12 +122,12 @@ Partial Public Class DataEntryForm5
         _currentCode = "Update {0} Set CrMny-=" & Val(QuantityBox.Text) & ",DbtMny=" & Val(QuantityBox.Text) & " From {1} Where IdntKy=" & recordKey
         _dataAccess.ExecuteNonQuery(_currentCode)
 
-        _currentCode = "Select Max(LdgCrdtIdnt) From {0} Where LgcTyKy=" & CDbl(ItemLookUp.EditValue) & " and LdgTyKyLnk=" & ledgerType & " and CrprtKy=" & recordKey
+        _currentCode = "Select Max(LdgCrdtIdnt) From {0} Where LgcTyKy=" & CDbl(ItemLookUp.EditValue) & " and LdgTyKyLnk=" & ledgerType & " and CrprtKy=" & AppSettings.CompanyKey
         Dim ledgerKey As Integer = _dataAccess.ExecuteScalar(_currentCode)
 
 
         Dim historyData As New DataSet
-        _currentCode = "Select LdgHDt,sum(UntQty) as UntQty,sum(CrTnsctAmnt) as CrTnsctAmnt from {0} Where LdgCrdtIdnt=" & recordKey & " Group by LdgHDt"
+        _currentCode = "Select LdgHDt,sum(UntQty) as UntQty,sum(CrTnsctAmnt) as CrTnsctAmnt from {0} Where LdgCrdtIdnt=" & ledgerKey & " Group by LdgHDt"
         _dataAccess.FillDataSet(_currentCode, historyData)
         Dim updateText As String = ""
         ' Builds the SET list for the update below, one "LdgHDt=value" fragment per grouped row,
@@ -169,18 +169,29 @@ Partial Public Class DataEntryForm5
         ' product text "Pipe" and NumberBox "17", the result begins "Pipe - 17 ", followed by the
         ' group and unit values.
         _descriptionText = "[Product] [Group] [Unit]"
-        While _descriptionText.Contains("[")
-            ' Takes the text from the first "[" through the first "]". In "[Product] [Group]
+        Dim searchFrom As Integer = 0
+        While _descriptionText.IndexOf("[", searchFrom) >= 0
+            Dim openAt As Integer = _descriptionText.IndexOf("[", searchFrom)
+            Dim closeAt As Integer = _descriptionText.IndexOf("]", openAt)
+            If closeAt < 0 Then Exit While
+            ' Takes the text from the next "[" through the "]" after it. In "[Product] [Group]
             ' [Unit]" that is index 0 and length 8 - 0 + 1 = 9, giving "[Product]".
-            Dim token As String = _descriptionText.Substring(_descriptionText.IndexOf("["), _descriptionText.IndexOf("]") - _descriptionText.IndexOf("[") + 1)
+            Dim token As String = _descriptionText.Substring(openAt, closeAt - openAt + 1)
+            Dim value As String = Nothing
             Select Case token
                 Case "[Product]"
-                    _descriptionText = _descriptionText.Replace(token, Trim(ProductLookUp.Text) & " - " & Val(NumberBox.Text))
+                    value = Trim(ProductLookUp.Text) & " - " & Val(NumberBox.Text)
                 Case "[Group]"
-                    _descriptionText = _descriptionText.Replace(token, Trim(CStr(GroupLookUp.EditValue)))
+                    value = Trim(CStr(GroupLookUp.EditValue))
                 Case "[Unit]"
-                    _descriptionText = _descriptionText.Replace(token, Trim(CStr(UnitLookUp.EditValue)))
+                    value = Trim(CStr(UnitLookUp.EditValue))
             End Select
+            If value Is Nothing Then
+                searchFrom = openAt + 1
+            Else
+                _descriptionText = _descriptionText.Remove(openAt, token.Length).Insert(openAt, value)
+                searchFrom = openAt + value.Length
+            End If
         End While
     End Sub
 
@@ -345,6 +356,9 @@ Partial Public Class DataEntryForm5
                 options.ExportMode = XlsxExportMode.SingleFilePageByPage
                 compositeLink.CreatePageForEachLink()
                 compositeLink.ExportToXlsx(saveDialog.FileName, options)
+                compositeLink.Dispose()
+                gridLink.Dispose()
+                printingSystem.Dispose()
             End If
         End Using
         MsgBox("", MsgBoxStyle.Information)
