@@ -94,7 +94,7 @@ Partial Public Class DataEntryForm5
                     _detailView.SetRowCellValue(0, "value_A", _lookupData.Tables(0).Rows(0)("value_A"))
                     _detailView.SetRowCellValue(0, "value_B", _lookupData.Tables(0).Rows(0)("value_B"))
                     _detailView.SetRowCellValue(0, "name", _lookupData.Tables(0).Rows(0)("name"))
-                    _detailView.SetRowCellValue(0, "value_D", _lookupData.Tables(0).Rows(0)("value_B"))
+                    _detailView.SetRowCellValue(0, "value_D", _lookupData.Tables(0).Rows(0)("value_D"))
                     _detailView.SetRowCellValue(0, "value_E", _lookupData.Tables(0).Rows(0)("value_E"))
                     RecalculateRow(_detailView.GetDataRow(0))
                     ' CStr on a DBNull column throws InvalidCastException, so REGION, LENGTH,
@@ -346,13 +346,13 @@ Partial Public Class DataEntryForm5
         Dim keyCode As Keys = e.KeyCode
         Select Case keyCode
             Case Keys.Back
-                If _detailView.Columns.ColumnByName("CODE").Name = "colCODE" Then
+                If _detailView.FocusedColumn IsNot Nothing AndAlso _detailView.FocusedColumn.Name = "colCODE" Then
                     _detailView.SetFocusedRowCellValue("CODE", "")
                 End If
-                If _detailView.Columns.ColumnByName("START_DATE").Name = "colSTART_DATE" Then
+                If _detailView.FocusedColumn IsNot Nothing AndAlso _detailView.FocusedColumn.Name = "colSTART_DATE" Then
                     _detailView.SetFocusedRowCellValue("START_DATE", DBNull.Value)
                 End If
-                If _detailView.Columns.ColumnByName("END_DATE").Name = "colEND_DATE" Then
+                If _detailView.FocusedColumn IsNot Nothing AndAlso _detailView.FocusedColumn.Name = "colEND_DATE" Then
                     _detailView.SetFocusedRowCellValue("END_DATE", DBNull.Value)
                 End If
             Case Keys.Delete
@@ -390,7 +390,8 @@ Partial Public Class DataEntryForm5
 
     Private Sub OpenEditorOnF2(sender As Object, e As KeyEventArgs)
         If e.KeyCode = Keys.F2 Then
-            _selectionView.FocusedColumn.Caption = InputBox("Enter the new column caption", "Column Caption", _selectionView.FocusedColumn.FieldName, -1, -1)
+            Dim newCaption As String = InputBox("Enter the new column caption", "Column Caption", _selectionView.FocusedColumn.FieldName, -1, -1)
+            If newCaption <> "" Then _selectionView.FocusedColumn.Caption = newCaption
         End If
     End Sub
 
@@ -425,7 +426,7 @@ Partial Public Class DataEntryForm5
     ''' </summary>
     Private Sub ValidateLeaveEditor(sender As Object, e As EventArgs)
         Try
-            If _detailView.GetRowCellValue(_detailView.FocusedRowHandle, "CODE_B") <> "" Then
+            If Convert.ToString(_detailView.GetRowCellValue(_detailView.FocusedRowHandle, "CODE_B")) <> "" Then
                 If Val(TryCast(sender, TextEdit).Text) <= 0 Then
                     MsgBox("Value must be greater than zero", MsgBoxStyle.Information)
                     _detailView.SetFocusedRowCellValue("value_C", 0)
