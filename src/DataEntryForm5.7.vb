@@ -32,6 +32,7 @@ Partial Class DataEntryForm5
                 End If
             End If
         Catch ex As Exception
+            MsgBox(ex.Message, MsgBoxStyle.Exclamation)
         End Try
     End Sub
 
@@ -77,8 +78,9 @@ Partial Class DataEntryForm5
             Exit Sub
         End If
         _messageText = _messageTemplate
-        Do While _messageText.Contains("")
-            Dim tag As String = _messageText.Substring(_messageText.IndexOf(""), _messageText.IndexOf("") - _messageText.IndexOf("") + 1)
+        Dim pendingText As String = _messageTemplate
+        Do While pendingText.Contains("")
+            Dim tag As String = pendingText.Substring(pendingText.IndexOf(""), pendingText.IndexOf("") - pendingText.IndexOf("") + 1)
             Select Case tag
                 Case ""
                     _messageText = _messageText.Replace(tag, AppSettings.CompanyName)
@@ -101,6 +103,7 @@ Partial Class DataEntryForm5
                 Case ""
                     _messageText = _messageText.Replace(tag, CStr(Val(_totalAmount)))
             End Select
+            pendingText = pendingText.Replace(tag, String.Empty)
         Loop
         If AppSettings.SmsConfirmMode = "" Then
             MsgBox("" & _auditLabel.Text & "" & _messageText, MsgBoxStyle.OkOnly)
@@ -160,6 +163,7 @@ Partial Class DataEntryForm5
                 txtGrandTotal.Text = Trim(CStr(grdMatter.GetRowCellValue(0, ""))) & "" & CStr(_totalAmount)
             End If
         Catch ex As Exception
+            MsgBox(ex.Message, MsgBoxStyle.Exclamation)
         End Try
     End Sub
 End Class
