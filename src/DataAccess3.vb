@@ -1038,4 +1038,5 @@ End Enum
 ''' <summary>The direction of a parameter, as a ParameterDirection.</summary>
 Public Enum ParamDirection
     Input = ParameterDirection.Input
+    Output = ParameterDirection.Output
 End Enum

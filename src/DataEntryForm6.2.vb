@@ -275,7 +275,7 @@ Partial Public Class DataEntryForm6
                 _command.AddParameter("", SqlDataType.float, 0, ParamDirection.Input, True)
                 _command.AddParameter("", SqlDataType.float, Val(CreatedBox.Text), ParamDirection.Input, True)
         End Select
-        _command.AddParameter("", SqlDataType.int, 0, ParamDirection.Input, True)
+        _command.AddParameter("", SqlDataType.int, 0, ParamDirection.Output, True)
         _command.ExecuteCommand()
         ' The procedure's output parameter is the header ID. It replaces GroupLabel.Text, so the
         ' statement below and every line saved afterwards use the ID returned by this save.
