@@ -129,7 +129,7 @@ Partial Class DataEntryForm6
         ' An empty date cell is sent as DBNull, so the procedure receives SQL NULL.
         _command.byoh(nc.boqn, SqlDataType.DateTime, IIf(MainGridView.GetRowCellValue(rowIndex, nc.bovh) Is Nothing, DBNull.Value, MainGridView.GetRowCellValue(rowIndex, nc.bovh)), ParamDirection.Input, True)
         _command.byoh(nc.bomg, SqlDataType.varchar, Trim(CStr(MainGridView.GetRowCellValue(rowIndex, nc.bowf))), ParamDirection.Input, True)
-        _command.byoh(nc.bojm, SqlDataType.DateTime, IIf(MainGridView.GetRowCellValue(rowIndex, nc.bovr) Is Nothing, DBNull.Value, MainGridView.GetRowCellValue(rowIndex, nc.bovq)), ParamDirection.Input, True)
+        _command.byoh(nc.bojm, SqlDataType.DateTime, IIf(MainGridView.GetRowCellValue(rowIndex, nc.bovq) Is Nothing, DBNull.Value, MainGridView.GetRowCellValue(rowIndex, nc.bovq)), ParamDirection.Input, True)
         _command.byoh(nc.bonv, SqlDataType.varchar, Trim(CStr(MainGridView.GetRowCellValue(rowIndex, nc.bpb))), ParamDirection.Input, True)
         _command.byoh(nc.boqo, SqlDataType.varchar, Trim(CStr(MainGridView.GetRowCellValue(rowIndex, nc.bpa))), ParamDirection.Input, True)
         _command.byoh(nc.bpe, SqlDataType.varchar, Trim(CStr(MainGridView.GetRowCellValue(rowIndex, nc.bpc))), ParamDirection.Input, True)
@@ -146,7 +146,7 @@ Partial Class DataEntryForm6
         _command.byoh(nc.bfv, SqlDataType.float, CDbl(MainGridView.GetRowCellValue(rowIndex, nc.bpn)), ParamDirection.Input, True)
         _command.byoh(nc.bxe, SqlDataType.float, CDbl(MainGridView.GetRowCellValue(rowIndex, nc.bpo)), ParamDirection.Input, True)
         _command.byoh(nc.bpg, SqlDataType.float, CDbl(MainGridView.GetRowCellValue(rowIndex, nc.bovw)), ParamDirection.Input, True)
-        _command.byoh(nc.bnk, SqlDataType.DateTime, IIf(MainGridView.GetRowCellValue(rowIndex, nc.bpq) Is Nothing, DBNull.Value, MainGridView.GetRowCellValue(rowIndex, nc.bpd)), ParamDirection.Input, True)
+        _command.byoh(nc.bnk, SqlDataType.DateTime, IIf(MainGridView.GetRowCellValue(rowIndex, nc.bpd) Is Nothing, DBNull.Value, MainGridView.GetRowCellValue(rowIndex, nc.bpd)), ParamDirection.Input, True)
         _command.byoh(nc.bmh, SqlDataType.int, CDbl(MainGridView.GetRowCellValue(rowIndex, nc.boxu)), ParamDirection.Input, True)
         _command.byoh(nc.bke, SqlDataType.float, CDbl(MainGridView.GetRowCellValue(rowIndex, nc.bose)), ParamDirection.Input, True)
         _command.byoh(nc.bol, SqlDataType.float, CDbl(MainGridView.GetRowCellValue(rowIndex, nc.bovt)), ParamDirection.Input, True)
@@ -357,7 +357,7 @@ Partial Class DataEntryForm6
         MainGridView.Columns(nc.bsic).AppearanceCell.TextOptions.HAlignment = DevExpress.Utils.HorzAlignment.Center
         MainGridView.Columns(nc.blfo).AppearanceCell.TextOptions.HAlignment = DevExpress.Utils.HorzAlignment.Center
         MainGridView.Columns(nc.bste).AppearanceCell.TextOptions.HAlignment = DevExpress.Utils.HorzAlignment.Center
-        MainGridView.FocusedRowHandle = 1
+        MainGridView.FocusedRowHandle = 0
     End Sub
     Sub ClearInputs()
         FilterGroup.Enabled = False
