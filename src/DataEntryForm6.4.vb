@@ -12,63 +12,63 @@ Partial Public Class DataEntryForm6
     Friend _accountLookUp As LookUpEdit
 
     ''' <summary>
-    ''' Every value goes into OrdersTable.Rows at the list's focused row handle, used directly as
-    ''' the row index. The order list must still be focused on the order being edited when this
+    ''' Every value goes into the OrdersTable row that the list's focused row handle shows. The
+    ''' order list must still be focused on the order being edited when this
     ''' runs, or another order's row is overwritten.
     ''' </summary>
     Public Sub SaveOrder()
-        My.Forms.OrderListForm.OrdersTable.Rows(My.Forms.OrderListForm.OrdersView.FocusedRowHandle)(ProtectedText.ReadE(Of String)(4185947868UI)) = Val(CodeBox.Text)
-        My.Forms.OrderListForm.OrdersTable.Rows(My.Forms.OrderListForm.OrdersView.FocusedRowHandle)(ProtectedText.ReadB(Of String)(3127219152UI)) = Trim(FilterLookUp.Text)
-        My.Forms.OrderListForm.OrdersTable.Rows(My.Forms.OrderListForm.OrdersView.FocusedRowHandle)(ProtectedText.ReadC(Of String)(1327690115UI)) = DatePicker.Text
+        My.Forms.OrderListForm.OrdersView.GetDataRow(My.Forms.OrderListForm.OrdersView.FocusedRowHandle)(ProtectedText.ReadE(Of String)(4185947868UI)) = Val(CodeBox.Text)
+        My.Forms.OrderListForm.OrdersView.GetDataRow(My.Forms.OrderListForm.OrdersView.FocusedRowHandle)(ProtectedText.ReadB(Of String)(3127219152UI)) = Trim(FilterLookUp.Text)
+        My.Forms.OrderListForm.OrdersView.GetDataRow(My.Forms.OrderListForm.OrdersView.FocusedRowHandle)(ProtectedText.ReadC(Of String)(1327690115UI)) = DatePicker.Text
         ' Header columns here come from the first line of the grid only. Later lines never reach
         ' the order list.
-        My.Forms.OrderListForm.OrdersTable.Rows(My.Forms.OrderListForm.OrdersView.FocusedRowHandle)(ProtectedText.ReadE(Of String)(167417966UI)) = MainGridView.GetRowCellValue(0, ProtectedText.ReadA(Of String)(275206629UI))
-        My.Forms.OrderListForm.OrdersTable.Rows(My.Forms.OrderListForm.OrdersView.FocusedRowHandle)(ProtectedText.ReadD(Of String)(2682165728UI)) = MainGridView.GetRowCellValue(0, ProtectedText.ReadE(Of String)(3525470112UI))
-        My.Forms.OrderListForm.OrdersTable.Rows(My.Forms.OrderListForm.OrdersView.FocusedRowHandle)(ProtectedText.ReadC(Of String)(2678339182UI)) = MainGridView.GetRowCellValue(0, ProtectedText.ReadE(Of String)(718430872UI))
-        My.Forms.OrderListForm.OrdersTable.Rows(My.Forms.OrderListForm.OrdersView.FocusedRowHandle)(ProtectedText.ReadE(Of String)(1831610422UI)) = MainGridView.GetRowCellValue(0, ProtectedText.ReadE(Of String)(1831610422UI))
-        My.Forms.OrderListForm.OrdersTable.Rows(My.Forms.OrderListForm.OrdersView.FocusedRowHandle)(ProtectedText.ReadE(Of String)(2206376482UI)) = MainGridView.GetRowCellValue(0, ProtectedText.ReadB(Of String)(1409542244UI))
-        My.Forms.OrderListForm.OrdersTable.Rows(My.Forms.OrderListForm.OrdersView.FocusedRowHandle)(ProtectedText.ReadA(Of String)(595034885UI)) = MainGridView.GetRowCellValue(0, ProtectedText.ReadA(Of String)(595034885UI))
-        My.Forms.OrderListForm.OrdersTable.Rows(My.Forms.OrderListForm.OrdersView.FocusedRowHandle)(ProtectedText.ReadB(Of String)(2464649211UI)) = MainGridView.GetRowCellValue(0, ProtectedText.ReadC(Of String)(2372623543UI))
-        My.Forms.OrderListForm.OrdersTable.Rows(My.Forms.OrderListForm.OrdersView.FocusedRowHandle)(ProtectedText.ReadC(Of String)(2334527132UI)) = Val(CreatedBox.Text)
-        My.Forms.OrderListForm.OrdersTable.Rows(My.Forms.OrderListForm.OrdersView.FocusedRowHandle)(ProtectedText.ReadD(Of String)(2863890983UI)) = MainGridView.GetRowCellValue(0, ProtectedText.ReadE(Of String)(902116469UI))
-        My.Forms.OrderListForm.OrdersTable.Rows(My.Forms.OrderListForm.OrdersView.FocusedRowHandle)(ProtectedText.ReadA(Of String)(3120878179UI)) = MainGridView.GetRowCellValue(0, ProtectedText.ReadC(Of String)(2944507338UI))
-        My.Forms.OrderListForm.OrdersTable.Rows(My.Forms.OrderListForm.OrdersView.FocusedRowHandle)(ProtectedText.ReadE(Of String)(2792633491UI)) = MainGridView.GetRowCellValue(0, ProtectedText.ReadB(Of String)(2832339761UI))
-        My.Forms.OrderListForm.OrdersTable.Rows(My.Forms.OrderListForm.OrdersView.FocusedRowHandle)(ProtectedText.ReadD(Of String)(395471513UI)) = MainGridView.GetRowCellValue(0, ProtectedText.ReadC(Of String)(2921359277UI))
-        My.Forms.OrderListForm.OrdersTable.Rows(My.Forms.OrderListForm.OrdersView.FocusedRowHandle)(ProtectedText.ReadA(Of String)(3438585369UI)) = MainGridView.GetRowCellValue(0, ProtectedText.ReadE(Of String)(4193377842UI))
-        My.Forms.OrderListForm.OrdersTable.Rows(My.Forms.OrderListForm.OrdersView.FocusedRowHandle)(ProtectedText.ReadB(Of String)(3890128240UI)) = MainGridView.GetRowCellValue(0, ProtectedText.ReadE(Of String)(273176606UI))
-        My.Forms.OrderListForm.OrdersTable.Rows(My.Forms.OrderListForm.OrdersView.FocusedRowHandle)(ProtectedText.ReadC(Of String)(781349804UI)) = MainGridView.GetRowCellValue(0, ProtectedText.ReadA(Of String)(657056657UI))
-        My.Forms.OrderListForm.OrdersTable.Rows(My.Forms.OrderListForm.OrdersView.FocusedRowHandle)(ProtectedText.ReadD(Of String)(3574028956UI)) = StatusCombo.Text
-        My.Forms.OrderListForm.OrdersTable.Rows(My.Forms.OrderListForm.OrdersView.FocusedRowHandle)(ProtectedText.ReadD(Of String)(1057173024UI)) = TypeCombo.Text
-        My.Forms.OrderListForm.OrdersTable.Rows(My.Forms.OrderListForm.OrdersView.FocusedRowHandle)(ProtectedText.ReadA(Of String)(3179100786UI)) = _customerLookUp.EditValue
-        My.Forms.OrderListForm.OrdersTable.Rows(My.Forms.OrderListForm.OrdersView.FocusedRowHandle)(ProtectedText.ReadE(Of String)(3189663142UI)) = _accountLookUp.Text
-        My.Forms.OrderListForm.OrdersTable.Rows(My.Forms.OrderListForm.OrdersView.FocusedRowHandle)(ProtectedText.ReadD(Of String)(2534048796UI)) = Val(AmountBox2.Text)
-        My.Forms.OrderListForm.OrdersTable.Rows(My.Forms.OrderListForm.OrdersView.FocusedRowHandle)(ProtectedText.ReadA(Of String)(3114233674UI)) = Val(FilterBox.Text)
-        My.Forms.OrderListForm.OrdersTable.Rows(My.Forms.OrderListForm.OrdersView.FocusedRowHandle)(ProtectedText.ReadE(Of String)(1367789998UI)) = Val(CategoryBox.Text)
-        My.Forms.OrderListForm.OrdersTable.Rows(My.Forms.OrderListForm.OrdersView.FocusedRowHandle)(ProtectedText.ReadB(Of String)(4103385167UI)) = Val(ReferenceBox.Text)
-        My.Forms.OrderListForm.OrdersTable.Rows(My.Forms.OrderListForm.OrdersView.FocusedRowHandle)(ProtectedText.ReadD(Of String)(237894847UI)) = Val(DiscountBox.Text)
-        My.Forms.OrderListForm.OrdersTable.Rows(My.Forms.OrderListForm.OrdersView.FocusedRowHandle)(ProtectedText.ReadB(Of String)(1007240670UI)) = Val(AmountBox.Text)
-        My.Forms.OrderListForm.OrdersTable.Rows(My.Forms.OrderListForm.OrdersView.FocusedRowHandle)(ProtectedText.ReadC(Of String)(3727165112UI)) = Val(QuantityBox.Text)
+        My.Forms.OrderListForm.OrdersView.GetDataRow(My.Forms.OrderListForm.OrdersView.FocusedRowHandle)(ProtectedText.ReadE(Of String)(167417966UI)) = MainGridView.GetRowCellValue(0, ProtectedText.ReadA(Of String)(275206629UI))
+        My.Forms.OrderListForm.OrdersView.GetDataRow(My.Forms.OrderListForm.OrdersView.FocusedRowHandle)(ProtectedText.ReadD(Of String)(2682165728UI)) = MainGridView.GetRowCellValue(0, ProtectedText.ReadE(Of String)(3525470112UI))
+        My.Forms.OrderListForm.OrdersView.GetDataRow(My.Forms.OrderListForm.OrdersView.FocusedRowHandle)(ProtectedText.ReadC(Of String)(2678339182UI)) = MainGridView.GetRowCellValue(0, ProtectedText.ReadE(Of String)(718430872UI))
+        My.Forms.OrderListForm.OrdersView.GetDataRow(My.Forms.OrderListForm.OrdersView.FocusedRowHandle)(ProtectedText.ReadE(Of String)(1831610422UI)) = MainGridView.GetRowCellValue(0, ProtectedText.ReadE(Of String)(1831610422UI))
+        My.Forms.OrderListForm.OrdersView.GetDataRow(My.Forms.OrderListForm.OrdersView.FocusedRowHandle)(ProtectedText.ReadE(Of String)(2206376482UI)) = MainGridView.GetRowCellValue(0, ProtectedText.ReadB(Of String)(1409542244UI))
+        My.Forms.OrderListForm.OrdersView.GetDataRow(My.Forms.OrderListForm.OrdersView.FocusedRowHandle)(ProtectedText.ReadA(Of String)(595034885UI)) = MainGridView.GetRowCellValue(0, ProtectedText.ReadA(Of String)(595034885UI))
+        My.Forms.OrderListForm.OrdersView.GetDataRow(My.Forms.OrderListForm.OrdersView.FocusedRowHandle)(ProtectedText.ReadB(Of String)(2464649211UI)) = MainGridView.GetRowCellValue(0, ProtectedText.ReadC(Of String)(2372623543UI))
+        My.Forms.OrderListForm.OrdersView.GetDataRow(My.Forms.OrderListForm.OrdersView.FocusedRowHandle)(ProtectedText.ReadC(Of String)(2334527132UI)) = Val(CreatedBox.Text)
+        My.Forms.OrderListForm.OrdersView.GetDataRow(My.Forms.OrderListForm.OrdersView.FocusedRowHandle)(ProtectedText.ReadD(Of String)(2863890983UI)) = MainGridView.GetRowCellValue(0, ProtectedText.ReadE(Of String)(902116469UI))
+        My.Forms.OrderListForm.OrdersView.GetDataRow(My.Forms.OrderListForm.OrdersView.FocusedRowHandle)(ProtectedText.ReadA(Of String)(3120878179UI)) = MainGridView.GetRowCellValue(0, ProtectedText.ReadC(Of String)(2944507338UI))
+        My.Forms.OrderListForm.OrdersView.GetDataRow(My.Forms.OrderListForm.OrdersView.FocusedRowHandle)(ProtectedText.ReadE(Of String)(2792633491UI)) = MainGridView.GetRowCellValue(0, ProtectedText.ReadB(Of String)(2832339761UI))
+        My.Forms.OrderListForm.OrdersView.GetDataRow(My.Forms.OrderListForm.OrdersView.FocusedRowHandle)(ProtectedText.ReadD(Of String)(395471513UI)) = MainGridView.GetRowCellValue(0, ProtectedText.ReadC(Of String)(2921359277UI))
+        My.Forms.OrderListForm.OrdersView.GetDataRow(My.Forms.OrderListForm.OrdersView.FocusedRowHandle)(ProtectedText.ReadA(Of String)(3438585369UI)) = MainGridView.GetRowCellValue(0, ProtectedText.ReadE(Of String)(4193377842UI))
+        My.Forms.OrderListForm.OrdersView.GetDataRow(My.Forms.OrderListForm.OrdersView.FocusedRowHandle)(ProtectedText.ReadB(Of String)(3890128240UI)) = MainGridView.GetRowCellValue(0, ProtectedText.ReadE(Of String)(273176606UI))
+        My.Forms.OrderListForm.OrdersView.GetDataRow(My.Forms.OrderListForm.OrdersView.FocusedRowHandle)(ProtectedText.ReadC(Of String)(781349804UI)) = MainGridView.GetRowCellValue(0, ProtectedText.ReadA(Of String)(657056657UI))
+        My.Forms.OrderListForm.OrdersView.GetDataRow(My.Forms.OrderListForm.OrdersView.FocusedRowHandle)(ProtectedText.ReadD(Of String)(3574028956UI)) = StatusCombo.Text
+        My.Forms.OrderListForm.OrdersView.GetDataRow(My.Forms.OrderListForm.OrdersView.FocusedRowHandle)(ProtectedText.ReadD(Of String)(1057173024UI)) = TypeCombo.Text
+        My.Forms.OrderListForm.OrdersView.GetDataRow(My.Forms.OrderListForm.OrdersView.FocusedRowHandle)(ProtectedText.ReadA(Of String)(3179100786UI)) = _customerLookUp.EditValue
+        My.Forms.OrderListForm.OrdersView.GetDataRow(My.Forms.OrderListForm.OrdersView.FocusedRowHandle)(ProtectedText.ReadE(Of String)(3189663142UI)) = _accountLookUp.Text
+        My.Forms.OrderListForm.OrdersView.GetDataRow(My.Forms.OrderListForm.OrdersView.FocusedRowHandle)(ProtectedText.ReadD(Of String)(2534048796UI)) = Val(AmountBox2.Text)
+        My.Forms.OrderListForm.OrdersView.GetDataRow(My.Forms.OrderListForm.OrdersView.FocusedRowHandle)(ProtectedText.ReadA(Of String)(3114233674UI)) = Val(FilterBox.Text)
+        My.Forms.OrderListForm.OrdersView.GetDataRow(My.Forms.OrderListForm.OrdersView.FocusedRowHandle)(ProtectedText.ReadE(Of String)(1367789998UI)) = Val(CategoryBox.Text)
+        My.Forms.OrderListForm.OrdersView.GetDataRow(My.Forms.OrderListForm.OrdersView.FocusedRowHandle)(ProtectedText.ReadB(Of String)(4103385167UI)) = Val(ReferenceBox.Text)
+        My.Forms.OrderListForm.OrdersView.GetDataRow(My.Forms.OrderListForm.OrdersView.FocusedRowHandle)(ProtectedText.ReadD(Of String)(237894847UI)) = Val(DiscountBox.Text)
+        My.Forms.OrderListForm.OrdersView.GetDataRow(My.Forms.OrderListForm.OrdersView.FocusedRowHandle)(ProtectedText.ReadB(Of String)(1007240670UI)) = Val(AmountBox.Text)
+        My.Forms.OrderListForm.OrdersView.GetDataRow(My.Forms.OrderListForm.OrdersView.FocusedRowHandle)(ProtectedText.ReadC(Of String)(3727165112UI)) = Val(QuantityBox.Text)
 
         ' Each recognised type puts the total from CreatedBox into one column and writes 0 into
         ' two others. A type text matching none of the cases leaves all of those columns as they
         ' were.
         Select Case TypeCombo.Text
             Case ProtectedText.ReadD(Of String)(2910854030UI)
-                My.Forms.OrderListForm.OrdersTable.Rows(My.Forms.OrderListForm.OrdersView.FocusedRowHandle)(ProtectedText.ReadC(Of String)(841189211UI)) = Val(CreatedBox.Text)
-                My.Forms.OrderListForm.OrdersTable.Rows(My.Forms.OrderListForm.OrdersView.FocusedRowHandle)(ProtectedText.ReadC(Of String)(2384715756UI)) = 0
-                My.Forms.OrderListForm.OrdersTable.Rows(My.Forms.OrderListForm.OrdersView.FocusedRowHandle)(ProtectedText.ReadC(Of String)(871085911UI)) = 0
+                My.Forms.OrderListForm.OrdersView.GetDataRow(My.Forms.OrderListForm.OrdersView.FocusedRowHandle)(ProtectedText.ReadC(Of String)(841189211UI)) = Val(CreatedBox.Text)
+                My.Forms.OrderListForm.OrdersView.GetDataRow(My.Forms.OrderListForm.OrdersView.FocusedRowHandle)(ProtectedText.ReadC(Of String)(2384715756UI)) = 0
+                My.Forms.OrderListForm.OrdersView.GetDataRow(My.Forms.OrderListForm.OrdersView.FocusedRowHandle)(ProtectedText.ReadC(Of String)(871085911UI)) = 0
             Case ProtectedText.ReadD(Of String)(511314253UI)
-                My.Forms.OrderListForm.OrdersTable.Rows(My.Forms.OrderListForm.OrdersView.FocusedRowHandle)(ProtectedText.ReadD(Of String)(3055373007UI)) = 0
-                My.Forms.OrderListForm.OrdersTable.Rows(My.Forms.OrderListForm.OrdersView.FocusedRowHandle)(ProtectedText.ReadB(Of String)(123555740UI)) = Val(CreatedBox.Text)
-                My.Forms.OrderListForm.OrdersTable.Rows(My.Forms.OrderListForm.OrdersView.FocusedRowHandle)(ProtectedText.ReadB(Of String)(2780151771UI)) = 0
+                My.Forms.OrderListForm.OrdersView.GetDataRow(My.Forms.OrderListForm.OrdersView.FocusedRowHandle)(ProtectedText.ReadD(Of String)(3055373007UI)) = 0
+                My.Forms.OrderListForm.OrdersView.GetDataRow(My.Forms.OrderListForm.OrdersView.FocusedRowHandle)(ProtectedText.ReadB(Of String)(123555740UI)) = Val(CreatedBox.Text)
+                My.Forms.OrderListForm.OrdersView.GetDataRow(My.Forms.OrderListForm.OrdersView.FocusedRowHandle)(ProtectedText.ReadB(Of String)(2780151771UI)) = 0
             Case ProtectedText.ReadD(Of String)(2826792108UI)
-                My.Forms.OrderListForm.OrdersTable.Rows(My.Forms.OrderListForm.OrdersView.FocusedRowHandle)(ProtectedText.ReadB(Of String)(3612237263UI)) = 0
-                My.Forms.OrderListForm.OrdersTable.Rows(My.Forms.OrderListForm.OrdersView.FocusedRowHandle)(ProtectedText.ReadD(Of String)(2610845166UI)) = 0
-                My.Forms.OrderListForm.OrdersTable.Rows(My.Forms.OrderListForm.OrdersView.FocusedRowHandle)(ProtectedText.ReadB(Of String)(2780151771UI)) = Val(CreatedBox.Text)
+                My.Forms.OrderListForm.OrdersView.GetDataRow(My.Forms.OrderListForm.OrdersView.FocusedRowHandle)(ProtectedText.ReadB(Of String)(3612237263UI)) = 0
+                My.Forms.OrderListForm.OrdersView.GetDataRow(My.Forms.OrderListForm.OrdersView.FocusedRowHandle)(ProtectedText.ReadD(Of String)(2610845166UI)) = 0
+                My.Forms.OrderListForm.OrdersView.GetDataRow(My.Forms.OrderListForm.OrdersView.FocusedRowHandle)(ProtectedText.ReadB(Of String)(2780151771UI)) = Val(CreatedBox.Text)
         End Select
 
-        My.Forms.OrderListForm.OrdersTable.Rows(My.Forms.OrderListForm.OrdersView.FocusedRowHandle)(ProtectedText.ReadB(Of String)(108473812UI)) = Val(UpdatedBox.Text)
-        My.Forms.OrderListForm.OrdersTable.Rows(My.Forms.OrderListForm.OrdersView.FocusedRowHandle)(ProtectedText.ReadE(Of String)(1429003902UI)) = Val(OwnerBox.Text)
+        My.Forms.OrderListForm.OrdersView.GetDataRow(My.Forms.OrderListForm.OrdersView.FocusedRowHandle)(ProtectedText.ReadB(Of String)(108473812UI)) = Val(UpdatedBox.Text)
+        My.Forms.OrderListForm.OrdersView.GetDataRow(My.Forms.OrderListForm.OrdersView.FocusedRowHandle)(ProtectedText.ReadE(Of String)(1429003902UI)) = Val(OwnerBox.Text)
         ' The row is fully written before the list accepts and refreshes, so the refreshed list
         ' shows the new values.
         My.Forms.OrderListForm.AcceptEdits()
@@ -276,11 +276,13 @@ Partial Public Class DataEntryForm6
 
         If e.KeyChar = ChrW(Keys.Back) Then Exit Sub
 
-        ' _decimalEntered is one field shared by every box wired to this handler. It is cleared
+        ' _decimalEntered is one field shared by every box wired to this handler. It is set
         ' from the sender's own state on each key, so one box's decimal point is not carried into
         ' another box.
         If Not CallByName(CallByName(sender, ProtectedText.ReadE(Of String)(4141490902UI), CallType.Get), ProtectedText.ReadB(Of String)(1236159820UI), CallType.Get, ProtectedText.ReadB(Of String)(4130494563UI)) Then
             _decimalEntered = False
+        Else
+            _decimalEntered = True
         End If
 
         ' Only one '.' is let through while the flag is clear. Every later '.' falls to the digit
