@@ -154,7 +154,7 @@ Partial Public Class DataEntryForm7
             IIf(DetailGridView.GetRowCellValue(e, "liPayName") Is Nothing, DBNull.Value, DetailGridView.GetRowCellValue(e, "liPayName")), _
             ParamDirection.Input, True)
         _dataAccess.AddProcedureParameters("@liFuelUnitPrice", _
-            SqlDataType.int, _
+            SqlDataType.float, _
             CDbl(DetailGridView.GetRowCellValue(e, "liFuelUnitPrice")), _
             ParamDirection.Input, True)
         _dataAccess.AddProcedureParameters("@liFuelAddTotal2", _
@@ -210,7 +210,7 @@ Partial Public Class DataEntryForm7
             MsgBox("This number already exists.", MsgBoxStyle.Information)
             Return
         End If
-        _commandText = "SELECT * FROM tbLaborUnion WHERE Day(liNumber) = " & CStr(Val(_titleLabel.Text))
+        _commandText = "SELECT * FROM tbLaborUnion WHERE liNumber = " & CStr(Val(_titleLabel.Text))
         _dataAccess.UpdateRow(_commandText)
     End Sub
 
@@ -422,7 +422,7 @@ Partial Public Class DataEntryForm7
         DetailGridView.Columns("liGovCustom").AppearanceCell.TextOptions.HAlignment = HorzAlignment.Center
         DetailGridView.Columns("liLaborPaidCash").AppearanceCell.TextOptions.HAlignment = HorzAlignment.Center
         DetailGridView.Columns("liPayableTotal").AppearanceCell.TextOptions.HAlignment = HorzAlignment.Center
-        DetailGridView.FocusedRowHandle = 1
+        DetailGridView.FocusedRowHandle = 0
     End Sub
 
     ''' <summary>
