@@ -87,11 +87,11 @@ Partial Class DataEntryForm7
         Next
 
         ' These writes go to the focused row of whatever the view holds at this point, because the
-        ' grid is bound to _activeTable only afterwards. The defaults table needs at least two
-        ' rows, since the name comes from row 1.
+        ' grid is bound to _activeTable only afterwards. The item and the name both come from
+        ' row 0 of the defaults table.
         If LcDs.Tables(0).Rows.Count = 0 Then
             DetailGridView.SetRowCellValue(DetailGridView.FocusedRowHandle, "InvId", _defaultsData.Tables(0).Rows(0)("DefaultItemColumn"))
-            DetailGridView.SetRowCellValue(DetailGridView.FocusedRowHandle, "InvNm", _defaultsData.Tables(0).Rows(1)("DefaultNameColumn"))
+            DetailGridView.SetRowCellValue(DetailGridView.FocusedRowHandle, "InvNm", _defaultsData.Tables(0).Rows(0)("DefaultNameColumn"))
         End If
         DetailGrid.DataSource = _activeTable
     End Sub
