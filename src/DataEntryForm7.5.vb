@@ -56,11 +56,11 @@ Partial Public Class DataEntryForm7
                     DetailGridView.Columns("Field12").Visible = CBool(_filterData.Tables(0).Rows(i)("ColumValue"))
                     DetailGridView.Columns("Field12").Caption = CStr(_filterData.Tables(0).Rows(i)("Message4"))
                 Case "Field13"
-                    DetailGridView.Columns("Field28").Visible = CBool(_filterData.Tables(0).Rows(i)("ColumValue"))
-                    DetailGridView.Columns("Field28").Caption = CStr(_filterData.Tables(0).Rows(i)("Message4"))
+                    DetailGridView.Columns("Field13").Visible = CBool(_filterData.Tables(0).Rows(i)("ColumValue"))
+                    DetailGridView.Columns("Field13").Caption = CStr(_filterData.Tables(0).Rows(i)("Message4"))
                 Case "Field14"
                     DetailGridView.Columns("Field14").Visible = CBool(_filterData.Tables(0).Rows(i)("ColumValue"))
-                    DetailGridView.Columns("Field29").Caption = CStr(_filterData.Tables(0).Rows(i)("Message4"))
+                    DetailGridView.Columns("Field14").Caption = CStr(_filterData.Tables(0).Rows(i)("Message4"))
                 Case "Field15"
                     FieldLabel3.Visible = CBool(_filterData.Tables(0).Rows(i)("ColumValue"))
                     FieldLabel3.Text = CStr(_filterData.Tables(0).Rows(i)("Message4"))
