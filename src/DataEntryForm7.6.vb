@@ -250,7 +250,7 @@ Partial Public Class DataEntryForm7
                 If i = 0 Then
                     updateText = dsDetail.Tables(0).Rows(i)("NamaBarang") & " : " & dsDetail.Tables(0).Rows(i)("Satuan") & " (aktif)"
                 Else
-                    updateText = updateText & ", " & dsDetail.Tables(0).Rows(i)("NamaBarang") & " : " & dsDetail.Tables(0).Rows(i)("Harga") & " pcs"
+                    updateText = updateText & ", " & dsDetail.Tables(0).Rows(i)("NamaBarang") & " : " & dsDetail.Tables(0).Rows(i)("Satuan") & " (aktif)"
                 End If
             ElseIf dsDetail.Tables(0).Rows(i)("Quantity") = 0 Then
                 If i = 0 Then
@@ -274,18 +274,27 @@ Partial Public Class DataEntryForm7
 
     Public Sub ReplaceTokens()
         _queryTemplate = AppSettings.Description_Template
-        While _queryTemplate.Contains("{")
-            ' Every "{" in Description_Template must close with "}" and the pair must be {KODE},
-            ' {KELAS} or {CUSTOMER}. The token runs from the first "{" to the first "}", so a "}"
-            ' before the first "{" throws on a negative length, and any other token is never
-            ' replaced, so the loop never ends.
-            Dim token As String = _queryTemplate.Substring(_queryTemplate.IndexOf("{"), _queryTemplate.IndexOf("}") - _queryTemplate.IndexOf("{") + 1)
+        Dim searchFrom As Integer = 0
+        While _queryTemplate.IndexOf("{", searchFrom) >= 0
+            ' The token runs from the next "{" to the "}" after it. {KODE}, {KELAS} and {CUSTOMER}
+            ' are filled in; any other token, and the text filled in, are passed over.
+            Dim openAt As Integer = _queryTemplate.IndexOf("{", searchFrom)
+            Dim closeAt As Integer = _queryTemplate.IndexOf("}", openAt)
+            If closeAt < 0 Then Exit While
+            Dim token As String = _queryTemplate.Substring(openAt, closeAt - openAt + 1)
+            Dim value As String = Nothing
             If token.Equals("{KODE}") Then
-                _queryTemplate = _queryTemplate.Replace(token, Trim(CodeTextBox.Text))
+                value = Trim(CodeTextBox.Text)
             ElseIf token.Equals("{KELAS}") Then
-                _queryTemplate = _queryTemplate.Replace(token, Trim(ClassLookUp.Text))
+                value = Trim(ClassLookUp.Text)
             ElseIf token.Equals("{CUSTOMER}") Then
-                _queryTemplate = _queryTemplate.Replace(token, Trim(CustomerLookup.Text))
+                value = Trim(CustomerLookup.Text)
+            End If
+            If value Is Nothing Then
+                searchFrom = openAt + 1
+            Else
+                _queryTemplate = _queryTemplate.Remove(openAt, token.Length).Insert(openAt, value)
+                searchFrom = openAt + value.Length
             End If
         End While
     End Sub
@@ -463,7 +472,7 @@ Partial Public Class DataEntryForm7
         Else
             _commandText = "select dbo.fn_Terbilang(" & saldoKey & ")"
             ParamDV.Value = _dataAccess.ExecuteScalar(_commandText)
-            If ParamDV.Value = Nothing Then
+            If IsDBNull(ParamDV.Value) OrElse ParamDV.Value = Nothing Then
                 ParamDV.Value = 0
             End If
         End If
@@ -484,9 +493,8 @@ Partial Public Class DataEntryForm7
             End If
         Else
             ' Cancel or empty input gives 0, which matches no case, so nothing is printed or
-            ' shown. Input above 255 or below 0 makes CByte throw. "1" prints Print_Copies copies,
-            ' and "2" opens the preview.
-            Select Case CByte(Val(InputBox("Ketik 1 untuk cetak " & AppSettings.Print_Copies & " rangkap, 2 untuk preview", "Cetak", "1", -1, -1)))
+            ' shown. "1" prints Print_Copies copies, and "2" opens the preview.
+            Select Case Math.Round(Val(InputBox("Ketik 1 untuk cetak " & AppSettings.Print_Copies & " rangkap, 2 untuk preview", "Cetak", "1", -1, -1)))
                 Case 1
                     TheReportV2.PrintToPrinter(CInt(Val(AppSettings.Print_Copies)), False, 0, 0)
                 Case 2
