@@ -67,8 +67,9 @@ Partial Public Class DataEntryForm7
             e("NetValue") = Format(CDbl(e("InvoiceValue")) - CDbl(e("TaxValue")), "#,##0.00")
             e("TotalValue") = Format(CDbl(e("InvoiceValue")) + CDbl(e("TaxAmount")), "#,##0.00")
         Else
-            ' Without tax, NetValue is not touched here and keeps whatever the row already held.
+            ' Without tax, NetValue equals the invoice value.
             e("InvoiceValue") = Format(CDbl(e("InvoiceValue")), "#,##0.00")
+            e("NetValue") = Format(CDbl(e("InvoiceValue")), "#,##0.00")
             e("TotalValue") = Format(CDbl(e("InvoiceValue")), "#,##0.00")
         End If
 
@@ -94,6 +95,7 @@ Partial Public Class DataEntryForm7
 
                 Dim ptls As PrintingSystemBase = New PrintingSystemBase()
                 Dim Link As CompositeLinkBase = New CompositeLinkBase()
+                Try
                 Link.PrintingSystemBase = ptls
                 Dim Link0 As PrintableComponentLinkBase = New PrintableComponentLinkBase()
                 Link0.Component = MainGrid
@@ -105,6 +107,10 @@ Partial Public Class DataEntryForm7
                 ' pages.
                 Link.CreatePageForEachLink()
                 Link.ExportToXlsx(SaveExcel.FileName, Options)
+                Finally
+                    Link.Dispose()
+                    ptls.Dispose()
+                End Try
             Else
                 ' The Finally block still disposes the dialog after this Exit Sub. The success
                 ' message is skipped.
