@@ -923,7 +923,7 @@ Partial Class DataEntryForm7
         '
         'CheckColumn2
         '
-        Me.CheckColumn2.Caption = "Tar.Mois"
+        Me.CheckColumn2.Caption = "Tar.Semaine"
         Me.CheckColumn2.FieldName = "formatedRatePerWeek"
         Me.CheckColumn2.Name = "CheckColumn2"
         Me.CheckColumn2.OptionsColumn.AllowEdit = False
@@ -934,7 +934,7 @@ Partial Class DataEntryForm7
         '
         'LookupColumn9
         '
-        Me.LookupColumn9.Caption = "Quantité"
+        Me.LookupColumn9.Caption = "Tar.Mois"
         Me.LookupColumn9.FieldName = "formatedRatePerMonth"
         Me.LookupColumn9.Name = "LookupColumn9"
         Me.LookupColumn9.OptionsColumn.AllowEdit = False
