@@ -396,7 +396,7 @@ Partial Public Class DataEntryForm8
 
         Dim existingCount = 0
 
-        _sqlText = [Module].us(Of String)(1616152419UI) & Val(_lookupIndex)
+        _sqlText = [Module].us(Of String)(1616152419UI) & Val(_lookupKey)
 
         existingCount = _dataAccess.byob(_sqlText)
 
