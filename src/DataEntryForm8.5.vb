@@ -212,6 +212,7 @@ Partial Public Class DataEntryForm8
         My.Forms.LocalReportForm.MainReportViewer.ProcessingMode = ProcessingMode.Local
         Dim report As LocalReport = My.Forms.LocalReportForm.MainReportViewer.LocalReport
         report.ReportPath = Strings.Left(Application.StartupPath, Len(Application.StartupPath) - 9) & ""
+        report.DataSources.Clear()
         source = New ReportDataSource
         source.Name = ""
         source.Value = reportData.Tables("")
