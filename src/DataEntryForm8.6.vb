@@ -85,7 +85,7 @@ Partial Public Class DataEntryForm8
         Dim ds As DataSet = New DataSet()
         Dim filter As String = ""
         If FilterTextBox.Text <> "" Then
-            filter = filter & "" & FilterTextBox.Text & ""
+            filter = filter & "" & Replace(FilterTextBox.Text, "'", "''") & ""
         End If
         Select Case AppSettings.CurrentScreen
             Case ""
@@ -336,6 +336,8 @@ Partial Public Class DataEntryForm8
         If noPrompt Then
             If toPrinter Then
                 report.PrintToPrinter(1, False, 0, 0)
+                report.Close()
+                report.Dispose()
                 Return
             End If
             MyServices2.Forms.ReportConfig.ReportViewer.ReportSource = report
@@ -343,9 +345,11 @@ Partial Public Class DataEntryForm8
             MyServices2.Forms.ReportConfig.Show()
             Return
         End If
-        Select Case CByte(CDbl(InputBox("" & AppSettings.PrintCopies & "", "", "", -1, -1)))
+        Select Case Math.Round(Val(InputBox("" & AppSettings.PrintCopies & "", "", "", -1, -1)))
             Case 1
                 report.PrintToPrinter(CInt(CDbl(AppSettings.PrintCopies)), False, 0, 0)
+                report.Close()
+                report.Dispose()
             Case 2
                 MyServices2.Forms.ReportConfig.ReportViewer.ReportSource = report
                 MyServices2.Forms.ReportConfig.ReportViewer.Refresh()
@@ -356,7 +360,7 @@ Partial Public Class DataEntryForm8
     Public Sub ExportCrystalReport(recordId As Integer, toPrinter As Boolean, noPrompt As Boolean, reportFile As String, reportTitle As String, keepSql As Boolean)
         Dim ds As DataSet = New DataSet()
         If Not keepSql Then
-            _sqlText = "" & CStr(recordId) & "" & InvoiceNoTextBox.Text & "" & GetCaption() & "" & CStr(recordId) & "" & CStr(_pageNumber) & "" & AppSettings.CurrentUser & ""
+            _sqlText = "" & CStr(recordId) & "" & Replace(InvoiceNoTextBox.Text, "'", "''") & "" & GetCaption() & "" & CStr(recordId) & "" & CStr(_pageNumber) & "" & AppSettings.CurrentUser & ""
         End If
         _dataAccess.FillDataSet(_sqlText, ds)
         Dim reportData As TypedDataSet = New TypedDataSet()
@@ -373,6 +377,8 @@ Partial Public Class DataEntryForm8
         If noPrompt Then
             If toPrinter Then
                 report.PrintToPrinter(1, False, 0, 0)
+                report.Close()
+                report.Dispose()
                 Return
             End If
             MyServices2.Forms.ReportConfig.ReportViewer.ReportSource = report
@@ -380,9 +386,11 @@ Partial Public Class DataEntryForm8
             MyServices2.Forms.ReportConfig.Show()
             Return
         End If
-        Select Case CByte(CDbl(InputBox("" & AppSettings.PrintCopies & "", "", "", -1, -1)))
+        Select Case Math.Round(Val(InputBox("" & AppSettings.PrintCopies & "", "", "", -1, -1)))
             Case 1
                 report.PrintToPrinter(CInt(CDbl(AppSettings.PrintCopies)), False, 0, 0)
+                report.Close()
+                report.Dispose()
             Case 2
                 MyServices2.Forms.ReportConfig.ReportViewer.ReportSource = report
                 MyServices2.Forms.ReportConfig.ReportViewer.Refresh()
