@@ -34,7 +34,7 @@ Partial Public Class DataEntryForm8
         txtTotalAddition.Text = Format(addition_Val, AppSettings.NumberFormat)
         ' The net must be written before the next line, because that line reads it back from the
         ' text box. Example: unit 1000 + allowances 200 + others 0 gives a net of 1200.
-        txtNetRemuneration.Text = Format(Val(UnitTextBox.Text) + Val(txtAllowances.Text) + Val(txtOtherBonus.Text) + Val(txtHousing.Text) + Val(KindValueTextBox.Text) + Val(txtLoans.Text), AppSettings.MoneyFormat)
+        txtNetRemuneration.Text = Format(Val(UnitTextBox.Text) + Val(txtAllowances.Text) + Val(txtOtherBonus.Text) + Val(txtHousing.Text) + Val(KindValueTextBox.Text) + addition_Val - Val(txtLoans.Text), AppSettings.MoneyFormat)
         ' Net minus the three deductions, plus revenues. Example: 1200 - 100 - 50 - 0 + 25 = 1075.
         WeightTextBox.Text = Format(Val(txtNetRemuneration.Text) - Val(txtTotalDiscount.Text) - Val(AdvanceTextBox.Text) - Val(LengthTextBox.Text) + Val(txtFinacialRevenues.Text), AppSettings.MoneyFormat)
         _countLabel.Text = iNumcheck
@@ -68,10 +68,11 @@ Partial Public Class DataEntryForm8
             Case Keys.Escape
                 txtTotalAddition.Focus()
             ' F2 renames the focused column's caption, offering its field name as the default.
-            ' Cancelling InputBox returns an empty string, and that empty string becomes the
-            ' caption.
+            ' Cancelling InputBox returns an empty string, and that empty string leaves the
+            ' caption as it is.
             Case Keys.F2
-                _detailGridView.FocusedColumn.Caption = InputBox("", "", _detailGridView.FocusedColumn.FieldName)
+                Dim newCaption As String = InputBox("", "", _detailGridView.FocusedColumn.FieldName)
+                If newCaption <> "" Then _detailGridView.FocusedColumn.Caption = newCaption
         End Select
     End Sub
 
@@ -110,7 +111,8 @@ Partial Public Class DataEntryForm8
                     MsgBox("", MsgBoxStyle.Information)
                 End If
             Case Keys.F2
-                ItemGridView.FocusedColumn.Caption = InputBox("", "", ItemGridView.FocusedColumn.FieldName)
+                Dim newCaption As String = InputBox("", "", ItemGridView.FocusedColumn.FieldName)
+                If newCaption <> "" Then ItemGridView.FocusedColumn.Caption = newCaption
         End Select
     End Sub
 
@@ -420,6 +422,8 @@ Partial Public Class DataEntryForm8
             If sendToPrinter Then
                 ' One copy, uncollated. Pages 0 to 0 means the whole report.
                 report.PrintToPrinter(1, False, 0, 0)
+                report.Close()
+                report.Dispose()
                 Exit Sub
             End If
             My.Forms.ReportConfig.CrystalViewer.ReportSource = report
@@ -429,14 +433,19 @@ Partial Public Class DataEntryForm8
         End If
 
         ' Blank input or Cancel gives 0, and nothing happens. "1" prints PrintCopies copies and
-        ' "2" opens the preview. Any value above 255 or below 0 makes CByte throw.
-        Select Case CByte(Val(InputBox("" & AppSettings.PrintCopies & "", "", "")))
+        ' "2" opens the preview.
+        Select Case Math.Round(Val(InputBox("" & AppSettings.PrintCopies & "", "", "")))
             Case 1
                 report.PrintToPrinter(CInt(Val(AppSettings.PrintCopies)), False, 0, 0)
+                report.Close()
+                report.Dispose()
             Case 2
                 My.Forms.ReportConfig.CrystalViewer.ReportSource = report
                 DirectCast(My.Forms.ReportConfig.CrystalViewer, Control).Refresh()
                 My.Forms.ReportConfig.Show()
+            Case Else
+                report.Close()
+                report.Dispose()
         End Select
     End Sub
 
