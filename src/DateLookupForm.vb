@@ -35,7 +35,7 @@ Public Class DateLookupForm
         If Val(_hiddenValueLabel.Text) = 0 Then
             MsgBox("Maaf: Tabel Masih Kosong, Periksa Kembali Data Anda !! ", MsgBoxStyle.Information)
         Else
-            MyTable = "" & _lookUpEdit.Text & "" & Format(_dateEdit.EditValue, AppSettings.DateFormat) & "" & CStr(Val(_hiddenValueLabel.Text))
+            MyTable = "" & _lookUpEdit.Text.Replace("'", "''") & "" & Format(_dateEdit.EditValue, AppSettings.DateFormat) & "" & CStr(Val(_hiddenValueLabel.Text))
             myBL.ExecuteQuery(MyTable)
             My.Forms.AppSession.ReloadData()
             My.Forms.AppSession.FillGrid(AppSettings.DefaultFilter, 0)
