@@ -95,7 +95,7 @@ Partial Public Class EntryForm
         _database.TruyenThamSo("@Amount_NK", SqlDataType.Float, Val(Phim_giam_gia), ParamDirection.Input, True)
         _database.TruyenThamSo("@TienThue_NK", SqlDataType.Float, 0, ParamDirection.Input, True)
         _database.TruyenThamSo("@ThanhTien_GiamGia_SauThue_NK", SqlDataType.Float, 0, ParamDirection.Input, True)
-        _database.TruyenThamSo("@ThanhTien_ChietKhau_SauThue", SqlDataType.Float, Val(_volumeBox.Text), ParamDirection.Input, True)
+        _database.TruyenThamSo("@ThanhTien_ChietKhau_SauThue", SqlDataType.Float, Val(Replace(_volumeBox.Text, ",", "")), ParamDirection.Input, True)
         _database.TruyenThamSo("@DonGia_GiamTru_SauThue", SqlDataType.Float, 0, ParamDirection.Input, True)
         _database.TruyenThamSo("@ThanhTien_GiamTru_SauThue", SqlDataType.Float, 0, ParamDirection.Input, True)
         _database.TruyenThamSo("@ThanhTien_NK_ChietKhau_SauThue", SqlDataType.Float, 0, ParamDirection.Input, True)
@@ -223,7 +223,7 @@ Partial Public Class EntryForm
             idKenh = CInt(cbKenh.SelectedValue)
         End If
         Dim idHang As Integer = 0
-        strSQL = "SELECT KeyID FROM dbo.HangHoa WHERE KeyID_Kho = " & idKho & " AND KeyID_Product = " & maHang
+        strSQL = "SELECT KeyID FROM dbo.HangHoa WHERE KeyID_Kho = " & idKho & " AND KeyID_Product = '" & SqlText(maHang) & "'"
         idHang = CInt(_database.ThucThiQuery(strSQL))
         ExecuteSaveProcedure(idKho, idDonVi, idKenh, idHang, idChiTiet, ghiChu, Val(_amountBox.Text))
         strSQL = "SELECT MAX(KeyID) FROM dbo.PhieuKho WHERE KeyID_Kho = " & idKho & " AND KeyID_HangHoa = " & idHang & " AND KeyID_User = " & AppSettings.UserId & " AND Engine_ID = '" & SqlText(My.Computer.Name) & "' AND UserName = '" & SqlText(AppSettings.UserName) & "'"
