@@ -102,7 +102,7 @@ Partial Public Class EntryForm
         _database.AddParameter("", SqlDataType.float, Val(_totalFreight), ParamDirection.Input, True)
         _database.AddParameter("", SqlDataType.float, 0, ParamDirection.Input, True)
         _database.AddParameter("", SqlDataType.float, 0, ParamDirection.Input, True)
-        _database.AddParameter("", SqlDataType.float, Val(_volumeBox.Text), ParamDirection.Input, True)
+        _database.AddParameter("", SqlDataType.float, Val(Replace(_volumeBox.Text, ",", "")), ParamDirection.Input, True)
         _database.AddParameter("", SqlDataType.float, Val(_mainGridView.GetFocusedRowCellValue("")), ParamDirection.Input, True)
         _database.AddParameter("", SqlDataType.float, Val(_mainGridView.GetFocusedRowCellValue("")), ParamDirection.Input, True)
         _database.AddParameter("", SqlDataType.float, 0, ParamDirection.Input, True)
@@ -158,9 +158,9 @@ Partial Public Class EntryForm
         For i As Integer = 0 To _detailGridView.RowCount - 1
             If _detailGridView.GetRowCellValue(i, "") <> "" Then
                 If ids <> "" Then
-                    ids = CStr(ids & "" & _detailGridView.GetRowCellValue(i, ""))
+                    ids = CStr(ids & "" & Replace(CStr(_detailGridView.GetRowCellValue(i, "")), "'", "''"))
                 Else
-                    ids = CStr(_detailGridView.GetRowCellValue(i, ""))
+                    ids = Replace(CStr(_detailGridView.GetRowCellValue(i, "")), "'", "''")
                 End If
             End If
         Next
