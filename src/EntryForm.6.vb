@@ -225,12 +225,12 @@ Partial Public Class EntryForm
         ' branch's units are listed.
         If _categoryLookUp.GetColumnValue("CategoryType") = "Unit" Then
             LoadUnitLookup(_unitLookup, "select UnitID, UnitName from Units where CategoryID=" & Val(_categoryLookUp.GetColumnValue("CategoryID")), "UnitName")
-            ' ItemIndex is zero-based, so this selects the second row of the list.
-            _unitLookup.ItemIndex = 1
+            ' ItemIndex is zero-based, so this selects the first row of the list.
+            _unitLookup.ItemIndex = 0
             Exit Sub
         End If
         LoadUnitLookup(_unitLookup, "select UnitID, UnitName from Units where branchNo like '" & AppSettings.BranchNo & "'", "UnitName")
-        _unitLookup.ItemIndex = 1
+        _unitLookup.ItemIndex = 0
     End Sub
 
     Private Sub OpenGridLayoutDesigner(sender As Object, e As EventArgs)
@@ -322,7 +322,7 @@ Partial Public Class EntryForm
             ' A percent discount is taken from the summed Amount, not the net total, e.g. 2000 × 5
             ' / 100 gives "100.00". The quantity box is zeroed so only one discount mode is in
             ' effect.
-            _discountBox.Text = Format(_amountTotal * Val(_discountPercentBox.Text) / 100, "#,##0.00")
+            _discountBox.Text = Format(_amountTotal * Val(_discountPercentBox.Text) / 100, "0.00")
             _discountQtyBox.Text = CStr(0)
         End If
         _volumeBox.Text = Format(_netTotal - Val(_discountBox.Text), "#,##0.00")
@@ -350,7 +350,8 @@ Partial Public Class EntryForm
                     _summaryGridView.DeleteRow(_summaryGridView.FocusedRowHandle)
                 End If
             Case Keys.F2
-                _summaryGridView.FocusedColumn.Caption = InputBox("ادخل البيان الجديد", "", _summaryGridView.FocusedColumn.Caption)
+                Dim newCaption As String = InputBox("ادخل البيان الجديد", "", _summaryGridView.FocusedColumn.Caption)
+                If newCaption <> "" Then _summaryGridView.FocusedColumn.Caption = newCaption
         End Select
     End Sub
 
@@ -361,7 +362,8 @@ Partial Public Class EntryForm
 
     Private Sub EditGridCell(sender As Object, e As KeyEventArgs)
         If e.KeyCode = Keys.F2 Then
-            _mainGridView.FocusedColumn.Caption = InputBox("ادخل البيان الجديد", "", _mainGridView.FocusedColumn.Caption)
+            Dim newCaption As String = InputBox("ادخل البيان الجديد", "", _mainGridView.FocusedColumn.Caption)
+            If newCaption <> "" Then _mainGridView.FocusedColumn.Caption = newCaption
         End If
     End Sub
 
@@ -377,7 +379,7 @@ Partial Public Class EntryForm
             ' Single quotes are doubled for the SQL literal. Because LIKE is used, any % or _ in
             ' the name act as wildcards.
             _sql = "select max(fishNo) from dccard where CustName like '" & _customerLookUp.Text.Replace("'", "''") & "' and operDate>='" & Format(AppSettings.OpenDate, AppSettings.SqlDateFormat) & "' and operdate<'" & Format(AppSettings.CloseDate, AppSettings.SqlDateFormat) & "' and branchNo like '" & AppSettings.BranchNo & "'"
-            _referenceBox.Text = CStr(_database.ExecuteScalar(_sql))
+            _referenceBox.Text = Convert.ToString(_database.ExecuteScalar(_sql))
         End If
 
     End Sub
@@ -518,10 +520,12 @@ Partial Public Class EntryForm
                 ' The document must be created before it can be exported.
                 compositeLink.CreateDocument()
                 compositeLink.ExportToXlsx(SFD.FileName, options)
+                compositeLink.Dispose()
+                ps.Dispose()
+                MsgBox("تم الحفظ بنجاح", MsgBoxStyle.Information)
 
             End If
         End Using
-        MsgBox("تم الحفظ بنجاح", MsgBoxStyle.Information)
 
     End Sub
 
