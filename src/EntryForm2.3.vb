@@ -26,7 +26,7 @@ Partial Public Class EntryForm2
         ' the four rows ConfigureDetailRows adds, in that order. Resetting the form zeroes these
         ' rows but never removes them.
         _database.AddParameter("@RV_DATE", SqlDataType.float, RoundValue(ObjectToDouble(GetCellValue(GetCell(GetCells(GetRow(GetRows(DetailGrid), 0)), "COLUMN_FLOAT2")))), ParamDirection.Input, True)
-        _database.AddParameter("@IT_TIME", SqlDataType.float, RoundValue(ObjectToDouble(GetCellValue(GetCell(GetCells(GetRow(GetRows(DetailGrid), 1)), "COLUMN_FLOAT3")))), ParamDirection.Input, True)
+        _database.AddParameter("@IT_TIME", SqlDataType.float, RoundValue(ObjectToDouble(GetCellValue(GetCell(GetCells(GetRow(GetRows(DetailGrid), 1)), "COLUMN_FLOAT2")))), ParamDirection.Input, True)
         _database.AddParameter("@ST_TIME", SqlDataType.float, RoundValue(ObjectToDouble(GetCellValue(GetCell(GetCells(GetRow(GetRows(DetailGrid), 2)), "COLUMN_FLOAT2")))), ParamDirection.Input, True)
         _database.AddParameter("@PROD_VOL_m3", SqlDataType.float, 0, ParamDirection.Input, True)
         _database.AddParameter("@QC_TIME", SqlDataType.float, RoundValue(ObjectToDouble(GetCellValue(GetCell(GetCells(GetRow(GetRows(DetailGrid), 3)), "COLUMN_FLOAT2")))), ParamDirection.Input, True)
@@ -101,14 +101,14 @@ Partial Public Class EntryForm2
         ' Compares against _pageSize, which InitializeForm loads from the REF_STATUS 'AKTIF'
         ' lookup. This method must not run before InitializeForm.
         _commandText = ConcatFour("SELECT * FROM TABEL_TRANSPORTORDER WHERE OID_TRANSPORT_ORDER=", NumberToString(ParseNumber(GetText(StatusLabel))), " AND STATUS=", IntToString(_pageSize))
-        If ConvertToInteger(_database.QueryValue(_commandText)) > 0 Then
+        If ConvertToInteger(_database.QueryValue(_commandText)) = 0 Then
             ShowMessage("Status Transport Order Dinonaktifkan..!", MsgBoxStyle.Information, Nothing)
         Else
             _commandText = ConcatTwo("SELECT * FROM TABEL_QC WHERE OID_TRANSPORT_ORDER=", NumberToString(ParseNumber(GetText(StatusLabel))))
             If ConvertToInteger(_database.QueryValue(_commandText)) > 0 Then
                 ShowMessage("Tidak Bisa DiNonAktifkan, Sudah Digunakan Pada Transaksi QC", MsgBoxStyle.Information, Nothing)
             Else
-                ' Reached only when both lookups return 0 or less.
+                ' Reached only when the order is active and has no QC rows.
                 _commandText = ConcatTwo("UPDATE TABEL_TRANSPORTORDER SET STATUS=0 WHERE OID_TRANSPORT_ORDER=", NumberToString(ParseNumber(GetText(StatusLabel))))
                 _database.ExecuteNonQuery(_commandText)
             End If
@@ -192,7 +192,7 @@ Partial Public Class EntryForm2
 
     ''' <summary>
     ''' Rebuilds HistoryGrid with exactly six zeroed rows. LoadDetailRows writes into these by index
-    ''' and adds none, so it relies on this call first.
+    ''' and adds rows only beyond the sixth, so it relies on this call first.
     ''' </summary>
     Sub ClearDetailGrid()
         ClearRows(GetRows(Me.HistoryGrid))
@@ -345,7 +345,7 @@ Partial Public Class EntryForm2
             SetCellValue(GetCell(GetCells(GetRow(GetRows(Me.DetailGrid), 1)), "COLUMN_FLOAT2"), ObjectToDouble(GetCellValue(GetCell(GetCells(GetCurrentRow(Me.ResultsGrid)), "COLUMN_DECIMAL2")))) 'IT TIME
             SetCellValue(GetCell(GetCells(GetRow(GetRows(Me.DetailGrid), 2)), "COLUMN_FLOAT3"), ObjectToDouble(GetCellValue(GetCell(GetCells(GetCurrentRow(Me.ResultsGrid)), "COLUMN_NUMERIC13")))) 'ST TIME
             SetCellValue(GetCell(GetCells(GetRow(GetRows(Me.DetailGrid), 3)), "COLUMN_FLOAT3"), ObjectToDouble(GetCellValue(GetCell(GetCells(GetCurrentRow(Me.ResultsGrid)), "COLUMN_NUMERIC7")))) 'QC TIME
-            SetCellValue(GetCell(GetCells(GetRow(GetRows(Me.SummaryGrid), 0)), "COLUMN_FLOAT5"), ObjectToDouble(GetCellValue(GetCell(GetCells(GetCurrentRow(Me.ResultsGrid)), "COLUMN_NUMERIC61")))) 'PROD VOL
+            SetCellValue(GetCell(GetCells(GetRow(GetRows(Me.SummaryGrid), 0)), "COLUMN_FLOAT6"), ObjectToDouble(GetCellValue(GetCell(GetCells(GetCurrentRow(Me.ResultsGrid)), "COLUMN_NUMERIC61")))) 'PROD VOL
             SetEnabled(Me._panel1, True)
             SetEnabled(Me._panel2, True)
             ' Both loaders read StatusLabel and IdLabel, so they must stay after the labels are
@@ -362,8 +362,12 @@ Partial Public Class EntryForm2
         Dim lsi As DataSet = CreateDataSet()
         _commandText = ConcatTwo("SELECT * FROM TABEL_DETAIL_TRANSPORT_ORDER_PERENCANAAN WHERE OID_HITORY_TRANSPORT_ORDER=", NumberToString(ParseNumber(GetText(IdLabel))))
         _database.FillDataSet(_commandText, lsi)
-        ' Result rows map one-to-one onto the six prepared grid rows, by position.
+        ' Result rows map one-to-one onto the prepared grid rows, by position; a row is added for
+        ' each result beyond the sixth.
         For i As Integer = 0 To CountTableRows(GetTableRows(GetTable(GetTables(lsi), 0))) - 1
+            If i >= CountRows(GetRows(Me.HistoryGrid)) Then
+                AddRow(GetRows(Me.HistoryGrid))
+            End If
             SetCellValue(GetCell(GetCells(GetRow(GetRows(Me.HistoryGrid), i)), "COLUMN_TEXT2"), ObjectToDouble(GetField(GetDataRow(GetTableRows(GetTable(GetTables(lsi), 0)), i), "ROB")))
             SetCellValue(GetCell(GetCells(GetRow(GetRows(Me.HistoryGrid), i)), "AMOUNT"), ObjectToDouble(GetField(GetDataRow(GetTableRows(GetTable(GetTables(lsi), 0)), i), "OIL_SOLT")))
             SetCellValue(GetCell(GetCells(GetRow(GetRows(Me.HistoryGrid), i)), "price"), ObjectToDouble(GetField(GetDataRow(GetTableRows(GetTable(GetTables(lsi), 0)), i), "PRICE")))
