@@ -195,6 +195,11 @@ Partial Public Class EntryForm3
     End Sub
 
     Public Sub SaveRecord()
+        If Val(AmountBox.Text) > 0 AndAlso CboAccount.SelectedIndex = -1 Then
+            MsgBox("Bạn chưa chọn nhà thầu phụ", vbInformation)
+            CboAccount.Focus()
+            Exit Sub
+        End If
         Dim dateRange As String = ""
         dateRange = "" & Format(AppSettings.PeriodStart, "dd/MM/yyyy") & "" & Format(AppSettings.PeriodEnd, "dd/MM/yyyy") & ""
         Dim dateRangeText As String = ""
@@ -347,7 +352,7 @@ Partial Public Class EntryForm3
                             InsertRecord(recordId, CInt(Val(LblAmount.Text)), CInt(AppSettings.PrimaryAccountId), Val(TxtNetAmount.Text), Val(TxtNetAmount.Text), "")
                         End If
                         If LblStatus.Text = "" AndAlso Val(TxtTax.Text) > 0 Then
-                            InsertRecord(recordId, CInt(Val(LblAmount.Text)), CInt(AppSettings.SecondaryAccountId), Val(TxtNetAmount.Text), Val(TxtNetAmount.Text), "")
+                            InsertRecord(recordId, CInt(Val(LblAmount.Text)), CInt(AppSettings.SecondaryAccountId), Val(TxtTax.Text), Val(TxtTax.Text), "")
                         End If
                 End Select
             Case ""
