@@ -396,7 +396,7 @@ Partial Public Class EntryForm3
             ' Each later part is added, with its prefix, only when its trimmed text is not blank,
             ' so empty parts add nothing. A DBNull cell gives empty text and is skipped, but a
             ' cell whose Value is Nothing throws on ToString.
-            _detailBox.Text = Trim(GridItems.CurrentRow.Cells("").Value.ToString()) & IIf(Len(Trim(GridItems.CurrentRow.Cells("").Value.ToString())) > 0, "" & Trim(GridItems.CurrentRow.Cells("").Value), "") & IIf(Len(Trim(GridItems.CurrentRow.Cells("").Value.ToString())) > 0, "" & Trim(GridItems.CurrentRow.Cells("").Value), "") & IIf(Len(Trim(GridItems.CurrentRow.Cells("").Value.ToString())) > 0, "" & Trim(GridItems.CurrentRow.Cells("").Value), "") & IIf(Len(Trim(GridItems.CurrentRow.Cells("").Value.ToString())) > 0, "" & Trim(GridItems.CurrentRow.Cells("").Value), "")
+            _detailBox.Text = Trim(GridItems.CurrentRow.Cells("").Value.ToString()) & If(Len(Trim(GridItems.CurrentRow.Cells("").Value.ToString())) > 0, "" & Trim(GridItems.CurrentRow.Cells("").Value), "") & If(Len(Trim(GridItems.CurrentRow.Cells("").Value.ToString())) > 0, "" & Trim(GridItems.CurrentRow.Cells("").Value), "") & If(Len(Trim(GridItems.CurrentRow.Cells("").Value.ToString())) > 0, "" & Trim(GridItems.CurrentRow.Cells("").Value), "") & If(Len(Trim(GridItems.CurrentRow.Cells("").Value.ToString())) > 0, "" & Trim(GridItems.CurrentRow.Cells("").Value), "")
             ' The date cells must hold dates. A DBNull value cannot be assigned to
             ' DateTimePicker.Value and throws.
             _startDatePicker.Value = GridItems.CurrentRow.Cells("").Value
@@ -422,9 +422,10 @@ Partial Public Class EntryForm3
                     TxtTax.Text = GridItems.CurrentRow.Cells("").Value
                     _statusLabel.Text = ""
                     LblStatus.Text = ""
-                ' The amount boxes are blanked here, but the two status labels keep the text from
-                ' the previous row.
+                ' The amount boxes and the two status labels are blanked here.
                 Case Else
+                    _statusLabel.Text = ""
+                    LblStatus.Text = ""
                     TxtGrossAmount.Text = ""
                     TxtCharge.Text = ""
                     TxtDiscount.Text = ""
