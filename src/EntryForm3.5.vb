@@ -184,9 +184,9 @@ Partial Class EntryForm3
             End If
         Else
             ' Val of a blank or cancelled answer gives 0, which matches no case, so nothing is
-            ' printed or shown. CByte rounds half to even, so "1.5" becomes 2 and opens the
-            ' viewer. Anything outside 0 to 255 throws an OverflowException.
-            Select Case CByte(Val(InputBox("" & AppSettings.PrintCopies & "", "", "")))
+            ' printed or shown. Math.Round rounds half to even, so "1.5" becomes 2 and opens the
+            ' viewer.
+            Select Case Math.Round(Val(InputBox("" & AppSettings.PrintCopies & "", "", "")))
                 Case 1
                     report.PrintToPrinter(CInt(Val(AppSettings.PrintCopies)), False, 0, 0)
                 Case 2
@@ -194,6 +194,10 @@ Partial Class EntryForm3
                     MyServices2.Forms.ReportConfig.CrystalViewer.Refresh()
                     MyServices2.Forms.ReportConfig.Show()
             End Select
+        End If
+        If MyServices2.Forms.ReportConfig.CrystalViewer.ReportSource IsNot report Then
+            report.Close()
+            report.Dispose()
         End If
     End Sub
 
@@ -230,7 +234,7 @@ Partial Class EntryForm3
                 MyServices2.Forms.ReportConfig.Show()
             End If
         Else
-            Select Case CByte(Val(InputBox("" & AppSettings.PrintCopies & "", "", "")))
+            Select Case Math.Round(Val(InputBox("" & AppSettings.PrintCopies & "", "", "")))
                 Case 1
                     report.PrintToPrinter(CInt(Val(AppSettings.PrintCopies)), False, 0, 0)
                 Case 2
@@ -239,17 +243,21 @@ Partial Class EntryForm3
                     MyServices2.Forms.ReportConfig.Show()
             End Select
         End If
+        If MyServices2.Forms.ReportConfig.CrystalViewer.ReportSource IsNot report Then
+            report.Close()
+            report.Dispose()
+        End If
     End Sub
 
     Public Sub SaveRecord(ByVal sender As Object)
         ' All three conditions must hold: _editMode is 0, the value in LblRoundAmount is above 0,
         ' and the call comes from _totalBox.
         If _editMode = 0 And Val(LblRoundAmount.Text) > 0 AndAlso sender Is _totalBox Then
-            _commandText = "" & CStr(Val(TxtTotal.Text)) & "" & CStr(Val(_totalBox.Text)) & "" & _
-                           CStr(Val(_paidBox.Text)) & "" & CStr(Val(_balanceBox.Text)) & "" & CStr(Val(LblRoundAmount.Text))
+            _commandText = "" & Val(TxtTotal.Text).ToString(System.Globalization.CultureInfo.InvariantCulture) & "" & Val(_totalBox.Text).ToString(System.Globalization.CultureInfo.InvariantCulture) & "" & _
+                           Val(_paidBox.Text).ToString(System.Globalization.CultureInfo.InvariantCulture) & "" & Val(_balanceBox.Text).ToString(System.Globalization.CultureInfo.InvariantCulture) & "" & CStr(Val(LblRoundAmount.Text))
             _database.ExecuteNonQuery(_commandText)
             _commandText = "" & Format(_startDatePicker.Value, "") & "" & Format(_startDatePicker.Value, "") & "" & _
-                           CStr(Val(_totalBox.Text)) & "" & CStr(Val(_totalBox.Text)) & "" & _
+                           Val(_totalBox.Text).ToString(System.Globalization.CultureInfo.InvariantCulture) & "" & Val(_totalBox.Text).ToString(System.Globalization.CultureInfo.InvariantCulture) & "" & _
                            CStr(Val(LblRoundAmount.Text)) & "" & NameBox.Text.Replace("'", "''") & ""
             _database.ExecuteNonQuery(_commandText)
             MsgBox("", MsgBoxStyle.Information)
@@ -263,9 +271,9 @@ Partial Class EntryForm3
         ' The dataset is cleared first so rows from an earlier call are not counted. Exactly one
         ' returned row is expected; any other count is shown together with the command text.
         _scratchDataSet.Clear()
-        ' CStr uses the current culture, so a fractional amount is written with that culture's
-        ' decimal separator.
-        _commandText = "" & code.Replace("'", "''") & "" & kind.Replace("'", "''") & "" & CStr(amount) & ""
+        ' The amount is written with the invariant culture, so a fractional amount always uses a
+        ' period as its decimal separator.
+        _commandText = "" & code.Replace("'", "''") & "" & kind.Replace("'", "''") & "" & amount.ToString(System.Globalization.CultureInfo.InvariantCulture) & ""
         _database.FillDataSet(_commandText, _scratchDataSet)
         If _scratchDataSet.Tables(0).Rows.Count <> 1 Then
             MsgBox(CStr(_scratchDataSet.Tables(0).Rows.Count) & "" & _commandText, MsgBoxStyle.Information)
@@ -551,10 +559,12 @@ Partial Class EntryForm3
         If e.KeyChar <> ChrW(8) Then
             If Not CallByName(CallByName(sender, "", CallType.Get), "", CallType.Method, "") Then
                 _hasDecimalPoint = False
+            Else
+                _hasDecimalPoint = True
             End If
             ' Only the first period skips the allowed-key check; later periods go to IsAllowedKey
-            ' like any other character. The flag is form-wide, so the check above clears it before
-            ' each key is judged.
+            ' like any other character. The flag is form-wide, so the check above sets it from this
+            ' box before each key is judged.
             If e.KeyChar = "."c And Not _hasDecimalPoint Then
                 _hasDecimalPoint = True
                 Exit Sub
