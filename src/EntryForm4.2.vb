@@ -318,7 +318,7 @@ Partial Public Class EntryForm4
 
     Public Sub SaveSetting(ByVal name As String, ByVal value As String)
 
-        _sqlText = ConcatStrings(New String() {[Module].up(Of String)(2852815563UI), name, [Module].ut(Of String)(3039403651UI), value, [Module].uq(Of String)(4105648087UI)})
+        _sqlText = ConcatStrings(New String() {[Module].up(Of String)(2852815563UI), name, [Module].ut(Of String)(3039403651UI), Replace(value, "'", "''"), [Module].uq(Of String)(4105648087UI)})
         _dataAccess.ExecuteSql(_sqlText)
 
     End Sub
