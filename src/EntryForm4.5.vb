@@ -16,7 +16,7 @@ Partial Public Class EntryForm4
 
         ' Choosing no contractor sends empty strings for ID, name and TIN. Choosing one always
         ' sends "N/A" as the TIN.
-        If LookUpOne.EditValue.ToString <> "" Then
+        If Convert.ToString(LookUpOne.EditValue) <> "" Then
             StrCntrctrIDs = CStr(LookUpOne.GetColumnValue("Id"))
             StrCntrctrNames = CStr(LookUpOne.GetColumnValue("Name"))
             StrCntrctrTINs = "N/A"
