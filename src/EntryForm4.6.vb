@@ -441,9 +441,10 @@ Partial Public Class EntryForm4
                     System.IO.Directory.CreateDirectory("C:\SoltenorEmail")
                 End If
 
-                ' The PDF is named after the text in DetailTextBox9 and written beside the
-                ' executable, so two bills with the same text overwrite each other.
-                Dim filename As String = Application.StartupPath & "\" & DetailTextBox9.Text & ".pdf"
+                ' The PDF is named after the text in DetailTextBox9, with characters not allowed in
+                ' file names replaced, and written to the email folder, so two bills with the same
+                ' text overwrite each other.
+                Dim filename As String = Path.Combine("C:\SoltenorEmail", String.Join("_", DetailTextBox9.Text.Split(Path.GetInvalidFileNameChars())) & ".pdf")
                 repView.Viewer.Report = report
                 repView.Viewer.Refresh()
                 report.ExportDocument(StiExportFormat.Pdf, filename)
@@ -543,8 +544,8 @@ Partial Public Class EntryForm4
                 End If
             Else
                 ' An empty or cancelled entry gives Val 0, which matches neither case, so nothing
-                ' is printed or shown. An entry above 255 overflows CByte and throws.
-                Select Case CByte(Val(InputBox("Enter Your Option" & vbCrLf & AppSettings.Printer & vbNewLine & "[1] - For Printer" & vbNewLine & "[2]" & " - For Preview")))
+                ' is printed or shown.
+                Select Case Math.Round(Val(InputBox("Enter Your Option" & vbCrLf & AppSettings.Printer & vbNewLine & "[1] - For Printer" & vbNewLine & "[2]" & " - For Preview")))
                     Case 1
                         ' The copy count here comes from the numeric part of AppSettings.Printer.
                         cryRpt.PrintToPrinter(CInt(Val(AppSettings.Printer)), False, 0, 0)
