@@ -12,7 +12,7 @@ Partial Public Class EntryForm4
         If IsSameText(jns_laporan, "Stimulsoft") Then
             Dim report As StiReport
             report = CreateStiReport()
-            LoadReportFile(report, ConcatThree(LeftText(GetStartupPath(), GetTextLength(GetStartupPath()) - 9), "\Report\surat_jalan.mrt", jns_laporan))
+            LoadReportFile(report, ConcatTwo(LeftText(GetStartupPath(), GetTextLength(GetStartupPath()) - 9), "\Report\surat_jalan.mrt"))
             PrepareReport(report)
             For Each sqlDatabase As Stimulsoft.Report.Dictionary.StiSqlDatabase In GetDatabaseList(GetStiDatabases(GetStiDictionary(report)))
                 ApplyConnection(sqlDatabase, AppSettings.ConnectionString)
@@ -25,7 +25,7 @@ Partial Public Class EntryForm4
             AddReportVariable(report, "keterangan", AppSettings.CompanyNote)
             report("btotal") = AppSettings.ToAmountValue(CDec(ObjectToNumber(GetFocusedValue(GridViewTwo, ""))))
             report("jns_acc") = jns_laporan
-            report("footer") = ("Dicetak : " + Format(AppSettings.PeriodStart, "dd/MM/yyyy") + " " + Format(AppSettings.PeriodEnd, "HH:mm:ss") + "")
+            report("footer") = ("Dicetak : " + Format(Now, "dd/MM/yyyy") + " " + Format(Now, "HH:mm:ss") + "")
 
             report.Render(False)
             report.Dictionary.Synchronize()
@@ -86,7 +86,7 @@ Partial Public Class EntryForm4
             myParams.Add(myDiscreteVal)
             Aid.ApplyCurrentValues(myParams)
 
-            myDiscreteVal.Value = "Dicetak : " + Format(AppSettings.PeriodStart, "dd/MM/yyyy") + " " + Format(AppSettings.PeriodEnd, "HH:mm:ss") + ""
+            myDiscreteVal.Value = "Dicetak : " + Format(Now, "dd/MM/yyyy") + " " + Format(Now, "HH:mm:ss") + ""
             Dim Kid As ParameterFieldDefinition = crystalReport.DataDefinition.ParameterFields.Item("footer")
             myParams = Kid.CurrentValues
             myParams.Clear()
@@ -97,19 +97,26 @@ Partial Public Class EntryForm4
             If directPrint = True Then
                 If print = True Then
                     crystalReport.PrintToPrinter(1, False, 0, 0)
+                    crystalReport.Close()
+                    crystalReport.Dispose()
                 Else
                     MyServices2.Forms.ReportConfig.CrystalViewer.ReportSource = crystalReport
                     MyServices2.Forms.ReportConfig.CrystalViewer.Refresh()
                     MyServices2.Forms.ReportConfig.Show()
                 End If
             Else
-                Select Case CByte(Val(InputBox("Preview atau Print? " + AppSettings.DefaultPrinter + "", "Pilihan", "1", -1, -1)))
+                Select Case Math.Round(Val(InputBox("Preview atau Print? " + AppSettings.DefaultPrinter + "", "Pilihan", "1", -1, -1)))
                     Case 1
                         crystalReport.PrintToPrinter(CInt(Val(AppSettings.DefaultPrinter)), False, 0, 0)
+                        crystalReport.Close()
+                        crystalReport.Dispose()
                     Case 2
                         MyServices2.Forms.ReportConfig.CrystalViewer.ReportSource = crystalReport
                         MyServices2.Forms.ReportConfig.CrystalViewer.Refresh()
                         MyServices2.Forms.ReportConfig.Show()
+                    Case Else
+                        crystalReport.Close()
+                        crystalReport.Dispose()
                 End Select
             End If
         End If
@@ -119,7 +126,7 @@ Partial Public Class EntryForm4
         If IsSameText(jns_laporan, "Stimulsoft") Then
             Dim report As StiReport
             report = CreateStiReport()
-            LoadReportFile(report, ConcatThree(LeftText(GetStartupPath(), GetTextLength(GetStartupPath()) - 9), "\Report\surat_jalan_bbm.mrt", jns_laporan))
+            LoadReportFile(report, ConcatTwo(LeftText(GetStartupPath(), GetTextLength(GetStartupPath()) - 9), "\Report\surat_jalan_bbm.mrt"))
             PrepareReport(report)
             For Each sqlDatabase As Stimulsoft.Report.Dictionary.StiSqlDatabase In GetDatabaseList(GetStiDatabases(GetStiDictionary(report)))
                 ApplyConnection(sqlDatabase, AppSettings.ConnectionString)
@@ -132,7 +139,7 @@ Partial Public Class EntryForm4
             AddReportVariable(report, "keterangan", AppSettings.CompanyNote)
             report("total") = AppSettings.ToAmountValue(CDec(ObjectToNumber(GetFocusedValue(GridViewTwo, "id_jual"))))
             report("jns_acc") = jns_laporan
-            report("footer") = ("Dicetak : " + Format(AppSettings.PeriodStart, "dd/MM/yyyy") + " " + Format(AppSettings.PeriodEnd, "HH:mm:ss") + "")
+            report("footer") = ("Dicetak : " + Format(Now, "dd/MM/yyyy") + " " + Format(Now, "HH:mm:ss") + "")
 
             report.Render(False)
             report.Dictionary.Synchronize()
@@ -180,19 +187,26 @@ Partial Public Class EntryForm4
             If directPrint = True Then
                 If print = True Then
                     crystalReport.PrintToPrinter(1, False, 0, 0)
+                    crystalReport.Close()
+                    crystalReport.Dispose()
                 Else
                     MyServices2.Forms.ReportConfig.CrystalViewer.ReportSource = crystalReport
                     MyServices2.Forms.ReportConfig.CrystalViewer.Refresh()
                     MyServices2.Forms.ReportConfig.Show()
                 End If
             Else
-                Select Case CByte(Val(InputBox("Preview atau Print? " + AppSettings.DefaultPrinter + "", "Pilihan", "1", -1, -1)))
+                Select Case Math.Round(Val(InputBox("Preview atau Print? " + AppSettings.DefaultPrinter + "", "Pilihan", "1", -1, -1)))
                     Case 1
                         crystalReport.PrintToPrinter(CInt(Val(AppSettings.DefaultPrinter)), False, 0, 0)
+                        crystalReport.Close()
+                        crystalReport.Dispose()
                     Case 2
                         MyServices2.Forms.ReportConfig.CrystalViewer.ReportSource = crystalReport
                         MyServices2.Forms.ReportConfig.CrystalViewer.Refresh()
                         MyServices2.Forms.ReportConfig.Show()
+                    Case Else
+                        crystalReport.Close()
+                        crystalReport.Dispose()
                 End Select
             End If
         End If
@@ -229,7 +243,7 @@ Partial Public Class EntryForm4
                 Return TextToInteger(TrimText(GetControlText(NameTextBox))) = _foundCount
             End If
         Catch ex As Exception
-            Return False
+            Throw
         End Try
     End Function
 
