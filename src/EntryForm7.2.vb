@@ -235,9 +235,9 @@ Partial Public Class EntryForm7
         _dataGateway.CreateParam("Muahang_cactmuahang", CommandKind.StoredProcedure)
         _dataGateway.AddParam("@FMaMuaHang", SqlDataType.Int, Val(MaMuaHang), ParamDirection.Input, True)
         _dataGateway.AddParam("@FMaMatHang", SqlDataType.VarChar, Trim(CStr(DataGridView1.Rows(i).Cells("FMaMatHang").Value)), ParamDirection.Input, True)
-        _dataGateway.AddParam("@FTenMatHang", SqlDataType.Float, Val(DataGridView1.Rows(i).Cells("FTenMatHang").Value), ParamDirection.Input, True)
+        _dataGateway.AddParam("@FTenMatHang", SqlDataType.VarChar, Trim(CStr(DataGridView1.Rows(i).Cells("FTenMatHang").Value)), ParamDirection.Input, True)
         _dataGateway.AddParam("@FMaDonVi", SqlDataType.VarChar, Trim(CStr(DataGridView1.Rows(i).Cells("FMaDonVi").Value)), ParamDirection.Input, True)
-        _dataGateway.AddParam("@FTenDonVi", SqlDataType.Float, Val(DataGridView1.Rows(i).Cells("FTenDonVi").Value), ParamDirection.Input, True)
+        _dataGateway.AddParam("@FTenDonVi", SqlDataType.VarChar, Trim(CStr(DataGridView1.Rows(i).Cells("FTenDonVi").Value)), ParamDirection.Input, True)
         _dataGateway.AddParam("@Fgia", SqlDataType.Float, Val(DataGridView1.Rows(i).Cells("Fgia").Value), ParamDirection.Input, True)
         _dataGateway.AddParam("@FSoLuong", SqlDataType.Float, Val(DataGridView1.Rows(i).Cells("FSoLuong").Value), ParamDirection.Input, True)
         _dataGateway.AddParam("@FTienhang", SqlDataType.Float, Val(DataGridView1.Rows(i).Cells("FTienhang").Value), ParamDirection.Input, True)
@@ -277,7 +277,7 @@ Partial Public Class EntryForm7
         _dataGateway.AddParam("@FNguoiGui", SqlDataType.VarChar, "", ParamDirection.Input, True)
 
         _dataGateway.AddParam("@FThanhTienSauThue", SqlDataType.Float, Val(DataGridView1.Rows(i).Cells("Fgiasauthue").Value), ParamDirection.Input, True)
-        _dataGateway.AddParam("@FThanhThienTruocThue", SqlDataType.Float, Val(DataGridView1.Rows(i).Cells("FSoluongGiao").Value), ParamDirection.Input, True)
+        _dataGateway.AddParam("@FThanhThienTruocThue", SqlDataType.Float, Val(DataGridView1.Rows(i).Cells("FTienhang").Value), ParamDirection.Input, True)
         _dataGateway.ExecuteProcedure()
     End Sub
     Public Sub ExecuteCommand(ByVal sId As String, ByVal sUpdate As String)
