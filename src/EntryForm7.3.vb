@@ -167,7 +167,7 @@ Partial Public Class EntryForm7
     End Sub
 
     Public Sub LoadRecordList()
-        _commandText = "CP0021" & CStr(Val(Me.CurrentIdLabel.Text))
+        _commandText = "CP0021 " & CStr(Val(Me.CurrentIdLabel.Text))
         _dataGateway.RunQuery(_commandText)
     End Sub
 
