@@ -419,6 +419,9 @@ Partial Public Class EntryForm7
                 viewer.bhad.Refresh()
                 RPT.ExportDocument(StiExportFormat.Pdf, exportPath)
             End If
+            If printDirect Then
+                viewer.Dispose()
+            End If
             ' The Stimulsoft branch ends here. The Crystal Reports code below runs only when the
             ' Contains test on bwjj is false.
             Exit Sub
@@ -519,11 +522,10 @@ Partial Public Class EntryForm7
                 MyServices2.Forms.ReportConfig.Show()
             End If
         Else
-            ' CByte(Val(...)) turns the typed answer into a choice. Text that is not a number, or
-            ' a cancelled box, gives 0 and matches no case, so nothing is printed or shown. Below
-            ' 0 or above 255, CByte throws OverflowException. Fractions are rounded, so 2.6
-            ' becomes 3 and matches nothing.
-            Select Case CByte(Val(InputBox("" & AppSettings.bwat & "", "", "")))
+            ' Math.Round(Val(...)) turns the typed answer into a choice. Text that is not a number,
+            ' or a cancelled box, gives 0 and matches no case, so nothing is printed or shown.
+            ' Fractions are rounded, so 2.6 becomes 3 and matches nothing.
+            Select Case Math.Round(Val(InputBox("" & AppSettings.bwat & "", "", "")))
                 Case 1
                     ' The copy count comes from Val(bwat), the same setting shown in the prompt.
                     ' Text that is not a number gives 0.
