@@ -15,26 +15,26 @@ Partial Public Class EntryForm7
             _commandText = "select * from v_register where doc_type=5"
             _dataGateway.FillDataSet(_commandText, ds)
             ' This reads rows 0 to 3 of the register result, so v_register must return at least
-            ' four rows for doc_type 5. The default answer "1" matches no case below.
+            ' four rows for doc_type 5. The default answer "1" selects document 1.
             Dim choice As String = InputBox(CStr("Document 1: " & ds.Tables(0).Rows(0)("code") & vbCrLf & "Document 2: " & ds.Tables(0).Rows(1)("doc_no") & vbCrLf & "Document 3: " & ds.Tables(0).Rows(2)("doc_date") & vbCrLf & "Document 4: " & ds.Tables(0).Rows(3)("musrif_code") & vbCrLf & "All documents"), "Print", CStr(1), -1, -1)
             Select Case choice
-                Case "L"
+                Case "L", "1"
                     CallReportWithTrnkey(CInt(Val(CurrentIdLabel.Text)), False, False, AppSettings.ReportOpenMode, CStr(ds.Tables(0).Rows(0)("code")), True)
-                Case "LopnsorajoviLei8ioro lhopoPitoji "
+                Case "LopnsorajoviLei8ioro lhopoPitoji ", "2"
                     CallReportWithTrnkey(CInt(Val(CurrentIdLabel.Text)), False, False, AppSettings.ReportOpenMode, CStr(ds.Tables(0).Rows(1)("code")), True)
-                Case "A4"
+                Case "A4", "3"
                     CallReportWithTrnkey(CInt(Val(CurrentIdLabel.Text)), False, False, AppSettings.ReportOpenMode, CStr(ds.Tables(0).Rows(2)("trn_key")), True)
-                Case "Pvoucher"
+                Case "Pvoucher", "4"
                     CallReportWithTrnkey(CInt(Val(CurrentIdLabel.Text)), False, False, AppSettings.ReportOpenMode, CStr(ds.Tables(0).Rows(3)("doc_no")), True)
-                Case "All"
+                Case "All", "All documents"
                     ' "All" prints four reports in row order 0 to 3, each for the same transaction
                     ' id.
                     CallReportWithTrnkey(CInt(Val(CurrentIdLabel.Text)), False, False, AppSettings.ReportOpenMode, CStr(ds.Tables(0).Rows(0)("trn_key")), True)
                     CallReportWithTrnkey(CInt(Val(CurrentIdLabel.Text)), False, False, AppSettings.ReportOpenMode, CStr(ds.Tables(0).Rows(1)("musrif_code")), True)
                     CallReportWithTrnkey(CInt(Val(CurrentIdLabel.Text)), False, False, AppSettings.ReportOpenMode, CStr(ds.Tables(0).Rows(2)("trn_key")), True)
                     CallReportWithTrnkey(CInt(Val(CurrentIdLabel.Text)), False, False, AppSettings.ReportOpenMode, CStr(ds.Tables(0).Rows(3)("musrif_code")), True)
-                ' Any other answer, including the default "1" and the empty string returned on
-                ' Cancel, prints nothing.
+                ' Any other answer, including the empty string returned on Cancel, prints
+                ' nothing.
                 Case Else
                     MsgBox("document is not register ! Please Select document. ", MsgBoxStyle.Information)
             End Select
@@ -214,9 +214,10 @@ Partial Public Class EntryForm7
     End Sub
 
     Private Sub OnCellValueChanged(sender As Object, e As DataGridViewCellEventArgs)
-        ' The column comes from the current cell, not from e, so values this handler writes into
-        ' other cells are dispatched by the column the user is on.
-        Dim columnName As String = DataGridView1.Columns(DataGridView1.CurrentCell.ColumnIndex).Name
+        ' The column comes from e, so values this handler writes into other cells are dispatched
+        ' by the column that changed.
+        If DataGridView1.CurrentRow Is Nothing Then Exit Sub
+        Dim columnName As String = DataGridView1.Columns(e.ColumnIndex).Name
         Select Case columnName
             Case "namekod"
                 DataGridView1.CurrentRow.Cells("name").Value = DataGridView1.CurrentRow.Cells("namekod").Value
@@ -278,11 +279,11 @@ Partial Public Class EntryForm7
     End Sub
 
     Private Sub OnShown(sender As Object, e As EventArgs)
-        ' sender is late-bound and must expose KeyPreview, SelectedIndex and Items. Otherwise this
-        ' fails at run time.
+        ' sender is late-bound and must expose KeyPreview. SelectedIndex and Items are used only
+        ' when sender is a ComboBox.
         sender.KeyPreview = True
         ' The first item is chosen only when nothing is selected and the list is not empty.
-        If sender.SelectedIndex = -1 And sender.Items.Count > 0 Then
+        If TypeOf sender Is ComboBox AndAlso sender.SelectedIndex = -1 AndAlso sender.Items.Count > 0 Then
             sender.SelectedIndex = 0
         End If
     End Sub
