@@ -13,14 +13,14 @@ Partial Public Class EntryForm8
             FilterCodeBox.Focus()
             Exit Sub
         End If
-        ' CDbl raises InvalidCastException on empty or non-numeric text, so this box must already
-        ' hold a number; the check itself only turns away a zero.
-        If CDbl(FilterRefBox.Text) = 0 Then
+        ' Empty or non-numeric text in either numeric box is turned away with the same message as
+        ' a zero, before CDbl reads the box.
+        If Not IsNumeric(FilterRefBox.Text) OrElse CDbl(FilterRefBox.Text) = 0 Then
             MsgBox([Module].ur(Of String)(560349069UI), MsgBoxStyle.Information)
             FilterRefBox.Focus()
             Exit Sub
         End If
-        If CDbl(FilterNotesBox.Text) = 0 Then
+        If Not IsNumeric(FilterNotesBox.Text) OrElse CDbl(FilterNotesBox.Text) = 0 Then
             MsgBox([Module].up(Of String)(239927733UI), MsgBoxStyle.Information)
             FilterNotesBox.Focus()
             Exit Sub
