@@ -188,7 +188,7 @@ Partial Public Class EntryForm8
                             RecalculateTotals()
                             SaveSummary()
 
-                            _sqlText = "Số quyết định : " & Format(DateToPicker.Value, AppSettings.DateFormat) & "Có hiệu lực đến ngày : " & Format(DateToPicker.Value, AppSettings.DateFormat) & "số biên bản : BBGTS-" & Trim(NameTextBox.Text) & "Số lượng hiện có : " & Format(DateFromPicker.Value, AppSettings.DateFormat) & "Giá trị : " & CStr(CDbl(DetailsTextBox19.Text)) & "Giá trị (tính bằng chữ) : " & CStr(CDbl(DetailsTextBox19.Text)) & "Thời gian giảm tài sản : " & CStr(CDbl(VoucherNumberBox.Text)) & "Lý do giảm tài sản : " & HeaderNotesBox.Text & ""
+                            _sqlText = "Số quyết định : " & Format(DateToPicker.Value, AppSettings.DateFormat) & "Có hiệu lực đến ngày : " & Format(DateToPicker.Value, AppSettings.DateFormat) & "số biên bản : BBGTS-" & Replace(Trim(NameTextBox.Text), "'", "''") & "Số lượng hiện có : " & Format(DateFromPicker.Value, AppSettings.DateFormat) & "Giá trị : " & CStr(CDbl(DetailsTextBox19.Text)) & "Giá trị (tính bằng chữ) : " & CStr(CDbl(DetailsTextBox19.Text)) & "Thời gian giảm tài sản : " & CStr(CDbl(VoucherNumberBox.Text)) & "Lý do giảm tài sản : " & Replace(HeaderNotesBox.Text, "'", "''") & ""
                             builder.Execute(_sqlText)
                         End If
                 End Select
@@ -245,7 +245,7 @@ Partial Public Class EntryForm8
 
     Public Sub ExportToExcel()
         Using dialog As New SaveFileDialog()
-            dialog.Filter = "Excel files|*.xls"
+            dialog.Filter = "Excel files|*.xlsx"
             If dialog.ShowDialog() = DialogResult.OK Then
                 Dim ptbl As New PrintingSystemBase()
                 Dim link As New CompositeLinkBase()
@@ -257,9 +257,11 @@ Partial Public Class EntryForm8
                 options.ExportMode = XlsxExportMode.SingleFilePageByPage
                 link.CreatePageForEachLink()
                 link.ExportToXlsx(dialog.FileName, options)
+                link.Dispose()
+                ptbl.Dispose()
+                MsgBox("Bạn đã lưu bảng danh sách tài sản thanh lí thành công ", MsgBoxStyle.Information)
             End If
         End Using
-        MsgBox("Bạn đã lưu bảng danh sách tài sản thanh lí thành công ", MsgBoxStyle.Information)
     End Sub
 
     Private Sub ApplyAquamarineBackground(sender As Object, e As EventArgs)
