@@ -268,7 +268,7 @@ Partial Class ReportForm17
         '
         'FirstCodeTextBox
         '
-        Me.FirstCodeTextBox.Font = New System.Drawing.Font("Wingdings", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.FirstCodeTextBox.Font = New System.Drawing.Font("Tahoma", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.FirstCodeTextBox.Location = New System.Drawing.Point(488, 27)
         Me.FirstCodeTextBox.MaxLength = 20
         Me.FirstCodeTextBox.Name = "TextBox1"
