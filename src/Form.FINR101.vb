@@ -668,10 +668,13 @@ Public Class ReportForm17
 
     Private Sub ReportButton_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ReportButton.Click
         SplashScreenManager.ShowForm(GetType(ProgressWaitForm))
-        ResultGrid.RefreshDataSource()
-        ResultGrid.Refresh()
-        LoadReportData()
-        SplashScreenManager.CloseForm()
+        Try
+            ResultGrid.RefreshDataSource()
+            ResultGrid.Refresh()
+            LoadReportData()
+        Finally
+            SplashScreenManager.CloseForm()
+        End Try
         AppSettings.PrintGrid(ResultView, "RTA Invoice History" & "Branch=" & TypeComboBox.Text & " & " & "Activity=" & StatusComboBox.Text)
     End Sub
 
@@ -684,15 +687,18 @@ Public Class ReportForm17
         Try
             dlg.Filter = "Excel Files|*.xlsx"
             If dlg.ShowDialog() = Windows.Forms.DialogResult.OK Then
-                Dim ps As PrintingSystemBase = New PrintingSystemBase
-                Dim link As CompositeLinkBase = New CompositeLinkBase
-                link.PrintingSystemBase = ps
-                Dim link1 As PrintableComponentLinkBase = New PrintableComponentLinkBase
-                link1.Component = ResultGrid
-                link.Links.Add(link1)
-                Dim Options = New XlsxExportOptions With {.ExportMode = XlsxExportMode.SingleFilePageByPage}
-                link.CreatePageForEachLink()
-                link.ExportToXlsx(dlg.FileName, Options)
+                Using ps As PrintingSystemBase = New PrintingSystemBase
+                    Using link As CompositeLinkBase = New CompositeLinkBase
+                        link.PrintingSystemBase = ps
+                        Using link1 As PrintableComponentLinkBase = New PrintableComponentLinkBase
+                            link1.Component = ResultGrid
+                            link.Links.Add(link1)
+                            Dim Options = New XlsxExportOptions With {.ExportMode = XlsxExportMode.SingleFilePageByPage}
+                            link.CreatePageForEachLink()
+                            link.ExportToXlsx(dlg.FileName, Options)
+                        End Using
+                    End Using
+                End Using
             End If
         Finally
             If dlg IsNot Nothing Then dlg.Dispose()
@@ -725,7 +731,8 @@ Public Class ReportForm17
 
     Private Sub ResultView_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles ResultView.KeyDown
         If (e.KeyCode = Keys.F2) Then
-            ResultView.FocusedColumn.Caption = InputBox("Change field name:", "Rename field", ResultView.FocusedColumn.FieldName)
+            Dim newCaption As String = InputBox("Change field name:", "Rename field", ResultView.FocusedColumn.FieldName)
+            If newCaption <> "" Then ResultView.FocusedColumn.Caption = newCaption
         End If
     End Sub
 End Class
