@@ -86,7 +86,7 @@ Public Class ItemMaintenanceForm
         _gridView.OptionsView.ColumnAutoWidth = False
         _gridView.BestFitColumns()
         _gridView.Columns("COLUMN_41").SummaryItem.SummaryType = DevExpress.Data.SummaryItemType.Count
-        _gridView.Columns("COLUMN_04").SummaryItem.DisplayFormat = "{0}"
+        _gridView.Columns("COLUMN_41").SummaryItem.DisplayFormat = "{0}"
         ConfigureGridColumns()
         ' Loaded last so the saved column layout overrides the defaults set above.
         AppSettings.LoadColumnLayout(_gridView, "<layout key>")
@@ -445,7 +445,7 @@ Public Class ItemMaintenanceForm
             MsgBox("Anda Tidak Di izinkan akses ubah rute po pada menu Klien/PO", MsgBoxStyle.Information)
             Exit Sub
         Else
-            If Not AppSettings.CanUpdate("com_update") Then
+            If Not AppSettings.CanUpdate("lock_row_po_klien") Then
                 MsgBox("Anda Tidak Di izinkan akses ubah rute po pada Lock Row PO Klien", MsgBoxStyle.Information)
                 Exit Sub
             Else
