@@ -482,10 +482,11 @@ Public Class ItemMaintenanceForm2
     Public Sub CloseForm()
         If _mode = -1 Then
             Me.Close()
+            AppSettings.IsFormOpen = False
         ElseIf MsgBox("", MsgBoxStyle.YesNo) = MsgBoxResult.Yes Then
             Me.Close()
+            AppSettings.IsFormOpen = False
         End If
-        AppSettings.IsFormOpen = False
     End Sub
 
     Public Sub LoadSelectedRow()
@@ -762,8 +763,12 @@ Public Class ItemMaintenanceForm2
     Private Sub DataGridView_DoubleClick(sender As Object, e As EventArgs) Handles DataGridView.DoubleClick
         If DataGridView.GetSelectedRows().Length <> 0 Then
             LoadSelectedRow()
-            ' Only CanEdit is checked on double-click; the role and HasAccess check made by the
-            ' Edit button is not repeated. The row is loaded even when the edit is refused.
+            ' The same role, HasAccess and CanEdit checks as the Edit button apply on double-click.
+            ' The row is loaded even when the edit is refused.
+            If MyServices2.Forms.SessionInfo.CurrentRole.SelectedIndex <> 0 And Not AppSettings.HasAccess("") Then
+                MsgBox("", MsgBoxStyle.Information)
+                Exit Sub
+            End If
             If Not AppSettings.CanEdit("") Then
                 MsgBox("", MsgBoxStyle.Information)
                 Exit Sub
