@@ -214,6 +214,7 @@ Public Class ItemMasterForm
                 Dim ms As MemoryStream = New MemoryStream()
                 Dim picture As Bitmap = New Bitmap(Trim(_imagePathTextBox.Text))
                 picture.Save(ms, ImageFormat.Jpeg)
+                picture.Dispose()
                 Dim data As Byte() = ms.ToArray()
                 ms.Close()
                 .byoh("", SqlDataType.img, data, ParamDirection.Input, True)
@@ -281,6 +282,7 @@ Public Class ItemMasterForm
                 Dim ms As MemoryStream = New MemoryStream()
                 Dim picture As Bitmap = New Bitmap(Trim(_imagePathTextBox.Text))
                 picture.Save(ms, ImageFormat.Jpeg)
+                picture.Dispose()
                 Dim data As Byte() = ms.ToArray()
                 ms.Close()
                 .byoh("", SqlDataType.img, data, ParamDirection.Input, True)
@@ -1029,6 +1031,10 @@ Public Class ItemMasterForm
     Private Sub ItemGridView_DoubleClick(sender As Object, e As EventArgs) Handles _itemGridView.DoubleClick
         If _itemGridView.GetSelectedRows().Length <> 0 Then
             LoadFocusedRow()
+            If My.Forms.SessionInfo.CurrentRole.SelectedIndex <> 0 And Not AppSettings.bwlv("POSISI DEMO") Then
+                MsgBox("Maaf, anda tidak dapat melakukan Perubahan data", MsgBoxStyle.Information)
+                Exit Sub
+            End If
             If Not AppSettings.bwlt("") Then
                 MsgBox("", MsgBoxStyle.Information)
                 Exit Sub
