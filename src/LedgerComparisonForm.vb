@@ -28,14 +28,14 @@ Public Class LedgerComparisonForm
         DevExpress.XtraSplashScreen.SplashScreenManager.CloseForm()
         _totalTextBox.Text = Format(gRightTotCredit - gRightTotDebit - (gLeftTotDebit - gLeftTotCredit), "##0.00")
 
-        If gLeftBalance < gRightBalance Then
+        If gLeftBalance < gRightBalance AndAlso _leftGrid.Rows.Count >= 2 Then
             _leftGrid.Rows(_leftGrid.Rows.Count - 2).Cells("").Value = 0
             _leftGrid.Rows(_leftGrid.Rows.Count - 2).Cells("").Value = "Advance"
             _leftGrid.Rows(_leftGrid.Rows.Count - 2).Cells("").Value = Format(gRightBalance - gLeftBalance, "##0.00")
             _leftGrid.Rows(_leftGrid.Rows.Count - 1).Cells("").Value = Format(gRightBalance, "##0.00")
         End If
 
-        If gLeftBalance > gRightBalance Then
+        If gLeftBalance > gRightBalance AndAlso _rightGrid.Rows.Count >= 2 Then
             _rightGrid.Rows(_rightGrid.Rows.Count - 2).Cells(_rightNameColumn.Name).Value = 0
             _rightGrid.Rows(_rightGrid.Rows.Count - 2).Cells(_rightDescriptionColumn.Name).Value = "Due"
             _rightGrid.Rows(_rightGrid.Rows.Count - 2).Cells(_rightBalanceColumn.Name).Value = Format(gLeftBalance - gRightBalance, "##0.00")
@@ -156,6 +156,7 @@ Public Class LedgerComparisonForm
         rds = New ReportDataSource()
         rds.Name = ""
         rds.Value = objPrn.Tables("dt_CurrentStock")
+        localReport.DataSources.Clear()
         localReport.DataSources.Add(rds)
         MyServices2.Forms.LocalReportForm.ReportViewer1.LocalReport.Refresh()
         localReport.SetParameters(New ReportParameter() {New ReportParameter("parCompName", AppSettings.CompanyName)})
@@ -214,6 +215,7 @@ Public Class LedgerComparisonForm
         gLeftSubCredit = 0.0
         gLeftTotDebit = 0.0
         gLeftTotCredit = 0.0
+        gLeftBalance = 0.0
 
         For RowIndex As Integer = 0 To dsLeft.Tables(0).Rows.Count - 1
             Select Case RowIndex
@@ -346,6 +348,7 @@ Public Class LedgerComparisonForm
         gRightSubCredit = 0.0
         gRightTotDebit = 0.0
         gRightTotCredit = 0.0
+        gRightBalance = 0.0
 
         For RowIndex As Integer = 0 To dsRight.Tables(0).Rows.Count - 1
             Select Case RowIndex
