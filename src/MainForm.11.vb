@@ -18,8 +18,9 @@ Partial Public Class MainForm
     ''' </summary>
     Private Sub ImportFile(ByVal sender As Object, ByVal e As System.ComponentModel.CancelEventArgs)
         ' Detail events stay locked while rows are written into the form and grid. The lock is
-        ' cleared only after the last row is saved.
+        ' cleared when the import ends, however it ends.
         LockDetailEvents = True
+        Try
         Dim dt As New DataSet
         dt.Clear()
         _dataAccess.FillFromFile("qlk_dmThuChiTien", dt, "" & FileOpenDialog.FileName & "")
@@ -261,8 +262,8 @@ Partial Public Class MainForm
             ' not depend on sender or e.
             GridCellValueChanged(Nothing, Nothing)
             BaseBox.Text = IIf(IsDBNull(dt.Tables(0).Rows(i)("")), "", dt.Tables(0).Rows(i)(""))
-            ExtraBox.Text = dt.Tables(0).Rows(i)("")
-            BalanceTextBox.Text = dt.Tables(0).Rows(i)("")
+            ExtraBox.Text = IIf(IsDBNull(dt.Tables(0).Rows(i)("")), "", dt.Tables(0).Rows(i)(""))
+            BalanceTextBox.Text = IIf(IsDBNull(dt.Tables(0).Rows(i)("")), "", dt.Tables(0).Rows(i)(""))
             ' Totals are recalculated from the filled grid before saving, so the saved record
             ' matches its detail line.
             RecalculateTotals()
@@ -274,6 +275,9 @@ Partial Public Class MainForm
         MsgBox("" & importedCount, MsgBoxStyle.Information)
         ' The summary is refreshed once, after all rows are imported.
         SaveSummary(AppSettings.DefaultFilter, 0, "")
+        Finally
+            LockDetailEvents = False
+        End Try
     End Sub
 
     Private Sub ApplySelectedRow(ByVal sender As Object, ByVal e As EventArgs)
