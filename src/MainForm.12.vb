@@ -145,7 +145,7 @@ Partial Public Class MainForm
         If cboFrom.EditValue > 0 Then
             ' Rates are listed newest FromDate first.
             FillLookUpEditConditional(RateLookUp, "SELECT * FROM Rate WHERE RouteID = " & CStr(Val(cboFrom.EditValue)) & " ORDER BY FromDate DESC", "Rate")
-            RateLookUp.ItemIndex = 1
+            RateLookUp.ItemIndex = 0
             cboTo.EditValue = RateLookUp.EditValue
             If cboFrom.GetColumnValue("Type") = "Shipment" Then
                 AppSettings.ApplyGridLayout(_itemGridView, "ShipmentLayout")
@@ -347,8 +347,8 @@ Partial Public Class MainForm
                 ' These two totals are rebuilt on every column change in this branch, before the
                 ' per-column cases. For example, Amount 1,000,000 + PayableDifferences 50,000 -
                 ' Advance 200,000 gives TotalPayable 850,000.
-                rowOrder("TotalPayable") = Val(rowOrder("Amount")) + rowOrder("PayableDifferences") - rowOrder("Advance")
-                rowOrder("TotalReceivable") = Val(rowOrder("RouteCost")) + rowOrder("ReceivableDifferences") - rowOrder("Discount")
+                rowOrder("TotalPayable") = Val(rowOrder("Amount")) + Val(rowOrder("PayableDifferences")) - Val(rowOrder("Advance"))
+                rowOrder("TotalReceivable") = Val(rowOrder("RouteCost")) + Val(rowOrder("ReceivableDifferences")) - Val(rowOrder("Discount"))
                 colName = e.Column.FieldName
                 Select Case colName
                     Case "PointCost"
@@ -417,6 +417,7 @@ Partial Public Class MainForm
                 ' BaseBox is cleared and then summed again over all grid rows, so it always holds
                 ' the Amount total of the whole grid.
                 BaseBox.Clear()
+                BalanceTextBox.Clear()
                 For j As Integer = 0 To _itemGridView.RowCount - 1
                     BaseBox.Text = CStr(Val(BaseBox.Text) + Val(_itemGridView.GetRowCellValue(j, "Amount")))
                     _cellEditValueChanged = True
@@ -451,8 +452,8 @@ Partial Public Class MainForm
                 ' columns above.
                 CalculateRow(rowOrder)
             End If
-        Catch
-
+        Catch ex As Exception
+            MsgBox(ex.Message, MsgBoxStyle.Information)
         End Try
         _cellEditValueChanged = False
     End Sub
