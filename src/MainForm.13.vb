@@ -100,7 +100,8 @@ Partial Public Class MainForm
                 FocusGridView(ProductGridView)
 
             Case Keys.F3
-                SetColumnCaption(GetFocusedColumn(_itemGridView), ShowInputBox([Module].us(Of String)(55556228UI), [Module].us(Of String)(2488350238UI), GetColumnFieldName(GetFocusedColumn(_itemGridView)), -1, -1))
+                Dim caption As String = ShowInputBox([Module].us(Of String)(55556228UI), [Module].us(Of String)(2488350238UI), GetColumnFieldName(GetFocusedColumn(_itemGridView)), -1, -1)
+                If caption <> "" Then SetColumnCaption(GetFocusedColumn(_itemGridView), caption)
         End Select
     End Sub
 
@@ -195,13 +196,15 @@ Partial Public Class MainForm
             End If
             _commandText = ConcatTwo([Module].ur(Of String)(2697479482UI), DoubleToText(ObjectValToDouble(GetFocusedCellValue(LookupGridView, [Module].us(Of String)(4267935017UI)))))
             _dataAccess.ExecuteCommand(_commandText)
+            DeleteGridRow(LookupGridView, GetFocusedRowHandle(LookupGridView))
             CancelEdit()
         End If
     End Sub
 
     Private Sub OnDetailKeyDown(sender As Object, e As KeyEventArgs)
         If GetKeyCode(e) = Keys.F2 Then
-            SetColumnCaption(GetFocusedColumn(_recordsGridView), ShowInputBox([Module].us(Of String)(55556228UI), [Module].ut(Of String)(1024798810UI), GetColumnFieldName(GetFocusedColumn(_recordsGridView)), -1, -1))
+            Dim caption As String = ShowInputBox([Module].us(Of String)(55556228UI), [Module].ut(Of String)(1024798810UI), GetColumnFieldName(GetFocusedColumn(_recordsGridView)), -1, -1)
+            If caption <> "" Then SetColumnCaption(GetFocusedColumn(_recordsGridView), caption)
         End If
     End Sub
 
@@ -229,7 +232,7 @@ Partial Public Class MainForm
                 End If
             Else
                 FocusGridView(ProductGridView)
-                SetColumnName(GetFocusedColumn(ProductGridView), [Module].up(Of String)(3421160935UI))
+                SetFocusedColumn(ProductGridView, GetGridColumns(ProductGridView).ColumnByName([Module].up(Of String)(3421160935UI)))
             End If
         Catch ex As Exception
         End Try
@@ -443,7 +446,8 @@ Partial Public Class MainForm
     End Sub
 
     Private Sub OnPreviewClick(sender As Object, e As EventArgs)
-        SetColumnCaption(GetFocusedColumn(_itemGridView), ShowInputBox([Module].up(Of String)(4246882763UI), [Module].uq(Of String)(1675351852UI), GetColumnFieldName(GetFocusedColumn(_itemGridView)), -1, -1))
+        Dim caption As String = ShowInputBox([Module].up(Of String)(4246882763UI), [Module].uq(Of String)(1675351852UI), GetColumnFieldName(GetFocusedColumn(_itemGridView)), -1, -1)
+        If caption <> "" Then SetColumnCaption(GetFocusedColumn(_itemGridView), caption)
     End Sub
 
     Private Sub OnKeyPressFilter(sender As Object, e As KeyPressEventArgs)
