@@ -174,7 +174,7 @@ Partial Public Class MainForm
     ''' operand's type.
     ''' </summary>
     Friend Shared Function AreObjectsEqual(ByVal first As Object, ByVal second As Object, ByVal textCompare As Boolean) As Boolean
-        Return first = second
+        Return Microsoft.VisualBasic.CompilerServices.Operators.ConditionalCompareObjectEqual(first, second, textCompare)
     End Function
 
     ''' <summary>
@@ -228,7 +228,7 @@ Partial Public Class MainForm
     End Function
 
     Friend Shared Function AreObjectsNotEqual(ByVal first As Object, ByVal second As Object, ByVal textCompare As Boolean) As Boolean
-        Return first <> second
+        Return Microsoft.VisualBasic.CompilerServices.Operators.ConditionalCompareObjectNotEqual(first, second, textCompare)
     End Function
 
     ''' <summary>
@@ -438,11 +438,11 @@ Partial Public Class MainForm
     ''' makes the comparison numeric.
     ''' </summary>
     Friend Shared Function IsObjectGreater(ByVal first As Object, ByVal second As Object, ByVal textCompare As Boolean) As Boolean
-        Return first > second
+        Return Microsoft.VisualBasic.CompilerServices.Operators.ConditionalCompareObjectGreater(first, second, textCompare)
     End Function
 
     Friend Shared Function IsObjectLess(ByVal first As Object, ByVal second As Object, ByVal textCompare As Boolean) As Boolean
-        Return first < second
+        Return Microsoft.VisualBasic.CompilerServices.Operators.ConditionalCompareObjectLess(first, second, textCompare)
     End Function
 
     ''' <summary>
@@ -560,11 +560,11 @@ Partial Public Class MainForm
     ''' first being converted to Boolean.
     ''' </summary>
     Friend Shared Function CompareObjectsEqual(ByVal first As Object, ByVal second As Object, ByVal textCompare As Boolean) As Object
-        Return first = second
+        Return Microsoft.VisualBasic.CompilerServices.Operators.CompareObjectEqual(first, second, textCompare)
     End Function
 
     Friend Shared Function CompareObjectsGreater(ByVal first As Object, ByVal second As Object, ByVal textCompare As Boolean) As Object
-        Return first > second
+        Return Microsoft.VisualBasic.CompilerServices.Operators.CompareObjectGreater(first, second, textCompare)
     End Function
 
     ''' <summary>
@@ -983,7 +983,7 @@ Partial Public Class MainForm
     End Function
 
     Friend Shared Function IsObjectGreaterOrEqual(ByVal first As Object, ByVal second As Object, ByVal textCompare As Boolean) As Boolean
-        Return first >= second
+        Return Microsoft.VisualBasic.CompilerServices.Operators.ConditionalCompareObjectGreaterEqual(first, second, textCompare)
     End Function
 
     Friend Shared Function MultiplyObjects(ByVal first As Object, ByVal second As Object) As Object
