@@ -95,10 +95,12 @@ Partial Public Class MainForm
 
         Try
             If UCase(AppSettings.CheckCodeSetting) = "TRUE" Then
-                _commandText = "" & Trim(_branchLookUp.Text) & "" & Format(AppSettings.PeriodStart, AppSettings.DateFormat) & "" & Format(AppSettings.PeriodEnd, AppSettings.DateFormat) & "" & AppSettings.CompanyId
+                _commandText = "" & Replace(Trim(_branchLookUp.Text), "'", "''") & "" & Format(AppSettings.PeriodStart, AppSettings.DateFormat) & "" & Format(AppSettings.PeriodEnd, AppSettings.DateFormat) & "" & AppSettings.CompanyId
                 _codeTextBox.Text = CStr(_dataAccess.tampil_data(_commandText))
             End If
         Catch ex As Exception
+            _codeTextBox.Clear()
+            MsgBox(ex.Message)
         End Try
 
         If UCase(AppSettings.FixSourceSetting) = "TRUE" AndAlso _detailDataSet.Tables(0).Rows.Count = 1 Then
