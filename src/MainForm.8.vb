@@ -94,14 +94,6 @@ Partial Public Class MainForm
             End If
             SetViewState()
         End If
-        _commandText = "" & CStr(Val(_totalLabel.Text))
-        If _dataAccess.ExecuteScalar(_commandText) = 0 Then
-            SetViewState()
-        Else
-            If MsgBox("", MsgBoxStyle.YesNo) = MsgBoxResult.Yes Then
-                SetViewState()
-            End If
-        End If
     End Sub
 
 #End Region
