@@ -70,8 +70,8 @@ Partial Class MainForm
         _commandText = "" & Debit & "" & hid
         lblTPaymentID.Text = CStr(_dataAccess.fnGetSingleValue(_commandText))
 
-        lblHMAmount.Text = Format(Val(lblHMAmount.Text) + Val(TextBox18.Text), "#,###.00##")
-        txtTItemMCode.Text = Format(Val(txtTItemMCode.Text) + Val(AmountTextBox.Text), "#,###.00##")
+        lblHMAmount.Text = Format(Val(Replace(lblHMAmount.Text, ",", "")) + Val(TextBox18.Text), "#,###.00##")
+        txtTItemMCode.Text = Format(Val(Replace(txtTItemMCode.Text, ",", "")) + Val(AmountTextBox.Text), "#,###.00##")
     End Sub
 
     Public Sub PostBatch(ByVal hid As Integer, ByVal sectionID As Integer, ByVal optionParam As String, ByVal accountCode As String, ByVal Entrydate As String)
@@ -120,10 +120,10 @@ Partial Class MainForm
         _commandText = "" & hid & ""
         totalBalance = CDbl(_dataAccess.fnGetSingleValue(_commandText))
 
-        _commandText = "" & totalDebit & "" & totalCredit & "" & totalBalance & "" & hid
+        _commandText = "" & totalDebit.ToString(System.Globalization.CultureInfo.InvariantCulture) & "" & totalCredit.ToString(System.Globalization.CultureInfo.InvariantCulture) & "" & totalBalance.ToString(System.Globalization.CultureInfo.InvariantCulture) & "" & hid
         _dataAccess.fnExecuteSQL(_commandText)
 
-        _commandText = "" & CDbl(TextBox18.Text) & "" & CDbl(TextBox18.Text) & "" & hid
+        _commandText = "" & CDbl(TextBox18.Text).ToString(System.Globalization.CultureInfo.InvariantCulture) & "" & CDbl(TextBox18.Text).ToString(System.Globalization.CultureInfo.InvariantCulture) & "" & hid
         _dataAccess.fnExecuteSQL(_commandText)
 
         _commandText = "" & CDbl(_categoryLookUp.EditValue) & "" & sectionID & "" & hid
@@ -289,7 +289,7 @@ Partial Class MainForm
         _commandText = "" & Debit & "" & hid
         lblTPaymentID.Text = CStr(_dataAccess.fnGetSingleValue(_commandText))
 
-        txtTItemMCode.Text = Format(Val(txtTItemMCode.Text) + Val(AmountTextBox.Text), "#,###.00##")
+        txtTItemMCode.Text = Format(Val(Replace(txtTItemMCode.Text, ",", "")) + Val(AmountTextBox.Text), "#,###.00##")
     End Sub
 
     Public Sub PrintReport(ByVal reportID As Integer, ByVal printDirectly As Boolean, ByVal skipPrompt As Boolean, ByVal reportFileName As String, ByVal documentNo As String, ByVal exportToPdf As Boolean)
@@ -446,7 +446,7 @@ Partial Class MainForm
                 My.Forms.ReportConfig.Show()
             End If
         Else
-            Select Case CByte(CDbl(InputBox("" & AppSettings.PrintCopies & "", "", "", -1, -1)))
+            Select Case Math.Round(Val(InputBox("" & AppSettings.PrintCopies & "", "", "", -1, -1)))
                 Case 1
                     crystalReport.PrintToPrinter(CInt(CDbl(AppSettings.PrintCopies)), False, 0, 0)
                 Case 2
