@@ -74,7 +74,7 @@ Public Class MainForm2
             If cvc = MsgBoxResult.Yes Then
                 ' Every statement below reads the focused row before RefreshGrid rebinds the grid.
                 ' Reading after the refresh could pick up a different row.
-                so = "delete from asbob_ruyhatlari where asbob_id=" & CStr(Val(_gridView.GetFocusedRowCellValue("asbob_id")))
+                so = "update asbob_ruyhatlari set isDeleted='yes' where asbob_id=" & CStr(Val(_gridView.GetFocusedRowCellValue("asbob_id")))
                 sh.ByOnguery(so)
 
                 so = String.Concat(New String() {"update asbob_ruyhatlari set isDeleted='yes' where asbob_id=", _

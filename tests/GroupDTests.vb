@@ -147,10 +147,10 @@ Public Class GroupDTests
             Assert.Equal("Vagon 7", f._codeTextBox.Text)
             Assert.Equal(1, f._gridView.RowCount)
             Assert.Equal("Kran", f._gridView.GetRowCellValue(0, "asbob_nomi"))
-            ' Delete removes the equipment and its tariff and closes the form.
+            ' Delete marks the equipment deleted, removes its tariff and closes the form.
             f._gridView.FocusedRowHandle = 0
             Answering(DialogResult.Yes, Sub() Raise(f._gridControl.Controls(0), "OnKeyDown", New KeyEventArgs(Keys.Delete)))
-            Assert.Equal({"Nasos"}, Query("SELECT asbob_nomi FROM asbob_ruyhatlari").Rows.Cast(Of DataRow).Select(Function(r) CStr(r(0))).ToArray())
+            Assert.Equal({"Kran yes", "Nasos no"}, Query("SELECT asbob_nomi, isDeleted FROM asbob_ruyhatlari ORDER BY asbob_id").Rows.Cast(Of DataRow).Select(Function(r) r(0) & " " & r(1)).ToArray())
             Assert.Equal(0, Query("SELECT stanokTarif_id FROM stanok_tarif").Rows.Count)
             Assert.False(f.Visible)
         End Using
