@@ -96,7 +96,9 @@ Public Class MainForm3
         Try
             ' Image.FromFile keeps the file open while the image is in use, so the file cannot be
             ' replaced while it is shown.
+            Dim oldImage As Image = Me.BackgroundImage
             Me.BackgroundImage = Image.FromFile(CStr(sp.BR_Text("")))
+            If oldImage IsNot Nothing Then oldImage.Dispose()
             Select Case AppSettings.PC_val
                 Case "None"
                     Me.BackgroundImageLayout = ImageLayout.None
@@ -623,9 +625,9 @@ Public Class MainForm3
     End Sub
 
     Private Sub SearchItem12_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles _searchItem12.Click
-        ' Here OrElse lets any role except the one named open the form without a permission check;
-        ' get_Cursor is consulted only for that role.
-        If AppSettings.UserRole <> "" OrElse AppSettings.get_Cursor("") Then
+        ' Any role except the one named may open the form, and only when get_Cursor grants the
+        ' code.
+        If AppSettings.UserRole <> "" AndAlso AppSettings.get_Cursor("") Then
             My.Forms.SearchForm12.MdiParent = Me
             My.Forms.SearchForm12.Show()
             My.Forms.SearchForm12.Activate()

@@ -53,4 +53,15 @@ Public Class StartTests
             Assert.Same(child, tab.Tag)
         End Using
     End Sub
+
+    <Fact>
+    Public Sub AMenuOpensNothingWithoutItsRight()
+        AppSettings.UserId = "6"
+        AppSettings.UserRole = "Clerk"
+        Using main As New SessionInfo
+            main.Show()
+            GetType(MainForm3).GetMethod("SearchItem12_Click", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).Invoke(main, {Nothing, EventArgs.Empty})
+            Assert.Empty(main.MdiChildren)
+        End Using
+    End Sub
 End Class
