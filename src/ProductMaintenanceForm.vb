@@ -39,9 +39,9 @@ Public Class ProductMaintenanceForm
     Public Sub LoadGrid(ByVal filter As String)
         ' Cleared first so repeated loads replace the rows instead of adding to them.
         daSet.Clear()
-        ' Rows are matched on the first six characters of no_lo, so the filter must be exactly six
-        ' characters to match anything.
-        sSql = "SELECT * FROM tub_cntr WHERE LEFT(no_lo ,  6 ) ='" & filter & "'"
+        ' Rows are matched on the first six characters of no_lo, so a non-empty filter must be
+        ' exactly six characters to match anything; an empty filter matches every row.
+        sSql = "SELECT * FROM tub_cntr WHERE ('" & filter & "'='' or LEFT(no_lo ,  6 ) ='" & filter & "')"
         If AppSettings.bwib = "Normal" Then
             sSql = sSql & " and kd_cbg=" & AppSettings.bvzq
         End If
@@ -135,10 +135,10 @@ Public Class ProductMaintenanceForm
 
         ' The new code is built from the last eight characters of an existing no_lo plus one, so
         ' it relies on that part being numeric.
-        _codeTextBox.Text = dcn.byob("select top 1 right(no_lo,8) + 1 from tub_cntr where left(no_lo,6) =" & AppSettings.bvzq)
-        ' Pads to five digits behind the prefix, e.g. 42 becomes "LO-00042"; the padding only
-        ' works for values of up to five digits.
-        _codeTextBox.Text = "LO-" & StrDup(5 - Trim(_codeTextBox.Text).Length, "0") & Trim(_codeTextBox.Text)
+        _codeTextBox.Text = dcn.byob("select top 1 right(no_lo,8) + 1 from tub_cntr where left(no_lo,6) =" & AppSettings.bvzq & " order by right(no_lo,8) desc")
+        ' Pads to five digits behind the prefix, e.g. 42 becomes "LO-00042"; values longer than
+        ' five digits are left unpadded.
+        _codeTextBox.Text = "LO-" & StrDup(Math.Max(0, 5 - Trim(_codeTextBox.Text).Length), "0") & Trim(_codeTextBox.Text)
         _detailsGroup.Enabled = True
         _gridControl.Enabled = False
         _addButton.Enabled = False
@@ -273,8 +273,8 @@ Public Class ProductMaintenanceForm
         dcn.byoh("@kd_kat", SqlDataType.varchar, _categoryComboBox.Text, ParamDirection.Input, True)
         dcn.byoh("@sat1", SqlDataType.varchar, _typeComboBox.Text, ParamDirection.Input, True)
         dcn.byoh("@sat2", SqlDataType.varchar, _typeComboBox.Text, ParamDirection.Input, True)
-        dcn.byoh("@isi1", SqlDataType.float, 0, ParamDirection.Input, True)
-        dcn.byoh("@isi2", SqlDataType.float, 0, ParamDirection.Input, True)
+        dcn.byoh("@isi1", SqlDataType.float, 1, ParamDirection.Input, True)
+        dcn.byoh("@isi2", SqlDataType.float, 1, ParamDirection.Input, True)
         dcn.byoh("@stok_min", SqlDataType.float, Val(_unitTextBox.Text), ParamDirection.Input, True)
         dcn.byoh("@stok_max", SqlDataType.float, Val(_unitTextBox.Text), ParamDirection.Input, True)
         dcn.byoh("@sat3", SqlDataType.varchar, _typeComboBox.Text, ParamDirection.Input, True)
@@ -436,7 +436,7 @@ Public Class ProductMaintenanceForm
 
         ' Deletion is refused when this count is above zero; the count is filtered on the bl
         ' value, not on the row id.
-        sSql = "Select count(*) From tub_cntr where no_lo=" & Val(_hiddenRateLabel.Text)
+        sSql = "Select count(*) From tub_cntr where no_lo='" & Val(_hiddenRateLabel.Text) & "'"
         If dcn.byob(sSql) > 0 Then
             MsgBox("Maaf Barang Tidak Bisa Di Hapus", MsgBoxStyle.Information)
             Exit Sub

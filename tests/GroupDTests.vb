@@ -374,6 +374,9 @@ Public Class GroupDTests
             f._nameTextBox.Text = "Andi"
             f._saveButton.PerformClick()
             Assert.Equal("Andi", Query("SELECT nm_supir FROM tub_cntr WHERE id = " & box("id")).Rows(0)(0))
+            ' Show all lists every container.
+            f._showAllButton.PerformClick()
+            Assert.Equal(1, f._gridView.RowCount)
             f._gridView.FocusedRowHandle = RowOf(f._gridView, "No_LO", "LO-00000")
             Raise(f._gridControl.Controls(0), "OnClick", EventArgs.Empty)
             Answering(DialogResult.Yes, Sub() f._deleteButton.PerformClick())
