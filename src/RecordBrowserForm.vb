@@ -49,7 +49,7 @@ Public Class RecordBrowserForm
         e.Properties.PopulateColumns()
 
         e.Properties.Columns("FCProvinceCode").Visible = False
-        e.Properties.Columns("FNProvince").Visible = False
+        e.Properties.Columns("FNProvince").Visible = True
         e.Properties.PopupWidth = 1000
         e.Properties.Columns("FNProvince").Caption = "Propinsi"
     End Sub
@@ -358,7 +358,7 @@ Public Class RecordBrowserForm
             _gridView.Focus()
         End If
     End Sub
-    Private Sub RecordBrowserForm_FormClosing(sender As Object, e As System.Windows.Forms.FormClosingEventArgs) Handles MyBase.FormClosing
+    Private Sub RecordBrowserForm_FormClosed(sender As Object, e As System.Windows.Forms.FormClosedEventArgs) Handles MyBase.FormClosed
         MyBase.Dispose()
     End Sub
     Private Sub GridView_KeyDown(sender As Object, e As System.Windows.Forms.KeyEventArgs) Handles _gridView.KeyDown
@@ -370,7 +370,10 @@ Public Class RecordBrowserForm
             Case Keys.F2
                 ' F2 renames the focused column's header, offering its field name as the starting
                 ' text.
-                _gridView.FocusedColumn.Caption = InputBox("Isi header baru untuk kolom ", "Formating Tanggal", _gridView.FocusedColumn.FieldName)
+                Dim newCaption As String = InputBox("Isi header baru untuk kolom ", "Formating Tanggal", _gridView.FocusedColumn.FieldName)
+                If newCaption <> "" Then
+                    _gridView.FocusedColumn.Caption = newCaption
+                End If
         End Select
     End Sub
     Private Sub ExportMenuItem_Click(sender As Object, e As System.EventArgs) Handles _exportMenuItem.Click
