@@ -51,10 +51,9 @@ Partial Public Class RecordEditForm2
         End Select
         _database.FillDataSet(_commandText, ds)
 
-        ' New rows are written at index i, which starts at the view's current row count. This
-        ' relies on _resultTable already holding exactly as many rows as the view shows, so that
-        ' each Rows.Add creates the row at index i.
-        Dim i As Integer = ItemsView.RowCount - 1
+        ' New rows are written at index i, which starts at _resultTable's current row count, so
+        ' that each Rows.Add creates the row at index i.
+        Dim i As Integer = _resultTable.Rows.Count - 1
         i = i + 1
         Dim j As Integer
         Dim k As Integer
@@ -388,7 +387,7 @@ Partial Public Class RecordEditForm2
         Dim k As Integer
         ' Answering Yes copies the focused Costo into SalidaAG of every row that shares its sku,
         ' including the focused row. This runs before the focused-row check below.
-        If ItemsView.FocusedColumn.Name = "colCosto" AndAlso MsgBox("Aplicar el valor a todos los registros con " & ItemsView.GetFocusedRowCellValue("sku") & "?", MsgBoxStyle.YesNo) = MsgBoxResult.Yes Then
+        If e.Column.Name = "colCosto" AndAlso MsgBox("Aplicar el valor a todos los registros con " & ItemsView.GetFocusedRowCellValue("sku") & "?", MsgBoxStyle.YesNo) = MsgBoxResult.Yes Then
             For rowIndex As Integer = 0 To ItemsView.RowCount - 1
                 If ItemsView.GetRowCellValue(rowIndex, "sku") = ItemsView.GetFocusedRowCellValue("sku") Then
                     ItemsView.SetRowCellValue(rowIndex, "SalidaAG", ItemsView.GetFocusedRowCellValue("Costo"))
