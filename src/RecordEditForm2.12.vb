@@ -24,11 +24,23 @@ Partial Public Class RecordEditForm2
     Friend aiev As System.Windows.Forms.TextBox
     Friend aiex As System.Windows.Forms.TextBox
 
+    Private ReadOnly splitRates As New System.Collections.Generic.Dictionary(Of System.Windows.Forms.TextBox, System.Collections.Generic.KeyValuePair(Of Double, String))
+
+    Private Function SplitAmount(ByVal box As System.Windows.Forms.TextBox) As String
+        Dim rate As Double = Val(box.Text)
+        Dim saved As System.Collections.Generic.KeyValuePair(Of Double, String)
+        If splitRates.TryGetValue(box, saved) AndAlso saved.Value = box.Text Then rate = saved.Key
+        Dim amount As String = Format(Val(PrimarySplit.Text) * rate / 100, "0")
+        splitRates(box) = New System.Collections.Generic.KeyValuePair(Of Double, String)(rate, amount)
+        Return amount
+    End Function
+
     Private Sub HandleKeyDownShortcuts(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs)
         Select Case e.KeyCode
             Case Keys.Delete
                 AppSettings.bwkd = 0
                 AppSettings.bwke = 0
+                splitRates.Clear()
                 aiea.Text = 0
                 aies.Text = ""
                 aieb.Text = "0"
@@ -54,10 +66,11 @@ Partial Public Class RecordEditForm2
         ' Format "0" rounds to a whole number. For example, 1500000 * 40 / 100 = 600000.
         PrimarySplit.Text = Format(Val(aiep.Text) * Val(aiem.Text) / 100, "0")
         ' Each of these fields is read as a percentage of PrimarySplit and then overwritten with
-        ' the resulting amount. For example, 200000 at 10 gives 20000.
-        aier.Text = Format(Val(PrimarySplit.Text) * Val(aier.Text) / 100, "0")
-        aieh.Text = Format(Val(PrimarySplit.Text) * Val(aieh.Text) / 100, "0")
-        aiee.Text = Format(Val(PrimarySplit.Text) * Val(aiee.Text) / 100, "0")
+        ' the resulting amount. For example, 200000 at 10 gives 20000. While a field still shows
+        ' the amount written here, its remembered percentage is used again.
+        aier.Text = SplitAmount(aier)
+        aieh.Text = SplitAmount(aieh)
+        aiee.Text = SplitAmount(aiee)
         PaidBox.Text = Format(Val(PrimarySplit.Text) + Val(aier.Text) + Val(aieh.Text) + Val(aiee.Text), "0")
         ' Balance is the total less aiet, paid and aiex, plus the adjustment. For example, 1000000
         ' - 0 - 600000 - 0 + 50000 = 450000.
