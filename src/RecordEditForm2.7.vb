@@ -84,7 +84,7 @@ Partial Public Class RecordEditForm2
                 ' The folder is created under the startup path on first use. The file name comes
                 ' from the reference text.
                 If Not Directory.Exists(Application.StartupPath & "\xfdf") Then Directory.CreateDirectory(Application.StartupPath + "\xfdf")
-                Dim Filepath_XFDF As String = Application.StartupPath & "\xfdf\" & Me.ReferenceTextBox.Text & ".xfdf"
+                Dim Filepath_XFDF As String = Application.StartupPath & "\xfdf\" & String.Join("_", Me.ReferenceTextBox.Text.Split(Path.GetInvalidFileNameChars())) & ".xfdf"
 
                 rep.fsdesiner.Report = Report
                 rep.fsdesiner.Refresh()
@@ -199,10 +199,9 @@ Partial Public Class RecordEditForm2
             End If
             ' The typed number chooses an action, not a copy count: 1 prints AppSettings.adjcopy
             ' copies and 2 opens the shared viewer. Val turns text that is not a number, or a
-            ' cancelled box, into 0, and CByte rounds, so "1.4" acts as 1 and "2.5" as 2. A value
-            ' of 0 or 3–255 matches no case and nothing happens. Anything below 0 or above 255
-            ' makes CByte throw OverflowException.
-            Select Case CByte(Val(InputBox("Please Input the number of copies to print (maximum) " & AppSettings.adjcopy & "", "Printing the document", "1", -1, -1)))
+            ' cancelled box, into 0, and Math.Round rounds, so "1.4" acts as 1 and "2.5" as 2. Any
+            ' other value matches no case and nothing happens.
+            Select Case Math.Round(Val(InputBox("Please Input the number of copies to print (maximum) " & AppSettings.adjcopy & "", "Printing the document", "1", -1, -1)))
                 Case 1
                     Report.PrintToPrinter(CInt(Val(AppSettings.adjcopy)), False, 0, 0)
                 Case 2
@@ -331,7 +330,7 @@ Partial Public Class RecordEditForm2
                 MyServices2.Forms.ReportConfig.Show()
                 Exit Sub
             End If
-            Select Case CByte(Val(InputBox("Please Input the number of copies to print (maximum) " & AppSettings.adjcopy & "", "Printing the document", "1", -1, -1)))
+            Select Case Math.Round(Val(InputBox("Please Input the number of copies to print (maximum) " & AppSettings.adjcopy & "", "Printing the document", "1", -1, -1)))
                 Case 1
                     Report.PrintToPrinter(CInt(Val(AppSettings.adjcopy)), False, 0, 0)
                 Case 2
@@ -437,7 +436,7 @@ Partial Public Class RecordEditForm2
                 MyServices2.Forms.ReportConfig.Show()
                 Exit Sub
             End If
-            Select Case CByte(Val(InputBox("Please Input the number of copies to print (maximum) " & AppSettings.adjcopy & "", "Printing the document", "1", -1, -1)))
+            Select Case Math.Round(Val(InputBox("Please Input the number of copies to print (maximum) " & AppSettings.adjcopy & "", "Printing the document", "1", -1, -1)))
                 Case 1
                     Report.PrintToPrinter(CInt(Val(AppSettings.adjcopy)), False, 0, 0)
                 Case 2
