@@ -87,6 +87,7 @@ Partial Public Class RecordEditForm2
         source = New ReportDataSource()
         source.Name = ""
         source.Value = reportData.Tables("")
+        report.DataSources.Clear()
         report.DataSources.Add(source)
         My.Forms.LocalReportForm.ReportViewer1.LocalReport.Refresh()
         ' The dates go through CStr, so they appear in the current culture's format.
@@ -112,6 +113,8 @@ Partial Public Class RecordEditForm2
                 options.ExportMode = XlsxExportMode.SingleFilePageByPage
                 composite.CreatePageForEachLink()
                 composite.ExportToXlsx(dialog.FileName, options)
+                composite.Dispose()
+                printingSystem.Dispose()
             End If
         End Using
     End Sub
