@@ -106,9 +106,9 @@ Partial Public Class RecordEditForm2
             SetRowFieldValue(GetRowByIndex(GetDataRows(_resultTable), GetCollectionCount(GetDataRows(_resultTable)) - 1), StringTable.GetD(Of String)(2817471658UI), 0)
             ' The derived value is the first operand plus the second minus the third, formatted
             ' with the stored format string. For example, 1200 + 300 - 150 gives 1350. The
-            ' operands come from the grid view at row i, not from the row just filled, so the
-            ' result depends on what the view shows before the rebind below.
-            SetRowFieldValue(GetRowByIndex(GetDataRows(_resultTable), GetCollectionCount(GetDataRows(_resultTable)) - 1), StringTable.GetB(Of String)(3694999444UI), FormatValue(ParseObjectDouble(GetObjectValueCopy(GetRowCellValue(grdListView, i, StringTable.GetA(Of String)(3928221748UI)))) + ParseObjectDouble(GetObjectValueCopy(GetRowCellValue(grdListView, i, StringTable.GetE(Of String)(161849874UI)))) - ParseObjectDouble(GetObjectValueCopy(GetRowCellValue(grdListView, i, StringTable.GetB(Of String)(243013648UI)))), StringTable.GetD(Of String)(630989048UI)))
+            ' operands come from the row just filled in _resultTable, so the result does not
+            ' depend on what the view shows before the rebind below.
+            SetRowFieldValue(GetRowByIndex(GetDataRows(_resultTable), GetCollectionCount(GetDataRows(_resultTable)) - 1), StringTable.GetB(Of String)(3694999444UI), FormatValue(ParseObjectDouble(GetObjectValueCopy(GetRowFieldValue(GetRowByIndex(GetDataRows(_resultTable), GetCollectionCount(GetDataRows(_resultTable)) - 1), StringTable.GetA(Of String)(3928221748UI)))) + ParseObjectDouble(GetObjectValueCopy(GetRowFieldValue(GetRowByIndex(GetDataRows(_resultTable), GetCollectionCount(GetDataRows(_resultTable)) - 1), StringTable.GetE(Of String)(161849874UI)))) - ParseObjectDouble(GetObjectValueCopy(GetRowFieldValue(GetRowByIndex(GetDataRows(_resultTable), GetCollectionCount(GetDataRows(_resultTable)) - 1), StringTable.GetB(Of String)(243013648UI)))), StringTable.GetD(Of String)(630989048UI)))
         Next
 
         ' Binding happens after the loop, so all appended rows appear at once. The view's columns
@@ -185,12 +185,12 @@ Partial Public Class RecordEditForm2
     End Sub
 
     ''' <summary>
-    ''' Same flow as LoadRecords, but new rows are written at positions starting at the view's
+    ''' Same flow as LoadRecords, but new rows are written at positions starting at the table's
     ''' current row count. Rows already in _resultTable stay in place and the new ones follow them.
     ''' </summary>
     Public Sub LoadRecordsWithTotals()
         Dim dataSet As DataSet = CreateDataSet()
-        ' Runs before the view's row count is read below, so any rows it brings into the view move
+        ' Runs before the table's row count is read below, so any rows it adds to the table move
         ' the starting position of the new rows.
         LoadPageData()
         Dim filter As String = ""
@@ -214,10 +214,9 @@ Partial Public Class RecordEditForm2
 
         _database.FillDataSet(_commandText, dataSet)
 
-        ' The net effect is rowIndex = the view's row count. For example, with 5 rows shown, the
-        ' first new row is written at index 5, the sixth row. This holds only while _resultTable
-        ' has exactly as many rows as the view shows.
-        Dim rowIndex As Integer = GetRowCount(grdListView) - 1
+        ' The net effect is rowIndex = the table's row count. For example, with 5 rows in the
+        ' table, the first new row is written at index 5, the sixth row.
+        Dim rowIndex As Integer = GetCollectionCount(GetDataRows(_resultTable)) - 1
         rowIndex = rowIndex + 1
 
         ' One appended row per source row. rowIndex advances in step at the end of each pass.
@@ -257,7 +256,7 @@ Partial Public Class RecordEditForm2
                 End If
             Else
                 ' This branch addresses the table's last row instead of rowIndex. The two refer to
-                ' the same row only while the table and view row counts matched at the start.
+                ' the same row, the one just appended.
                 SetRowFieldValue(GetRowByIndex(GetDataRows(_resultTable), GetCollectionCount(GetDataRows(_resultTable)) - 1), StringTable.GetB(Of String)(511140077UI), 0)
                 SetRowFieldValue(GetRowByIndex(GetDataRows(_resultTable), GetCollectionCount(GetDataRows(_resultTable)) - 1), StringTable.GetA(Of String)(3928221748UI), GetObjectValueCopy(GetRowFieldValue(GetRowByIndex(GetDataRows(GetTableByIndex(GetDataTables(dataSet), 0)), i), StringTable.GetD(Of String)(973111102UI))))
                 ' Text fields get an empty string and numeric fields get zero, so this branch
