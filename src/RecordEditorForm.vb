@@ -258,8 +258,13 @@ Public Class RecordEditorForm
     End Sub
 
     Public Sub DeleteRecord()
-        ' Account rows go before the vehicle row they point to.
+        ' Account, cost and capacity rows go before the vehicle row they point to.
         sqlstr = "DELETE FROM tbl_VehicleAccounts WHERE VehicleID = " & Val(_statusLabel.Text)
+        x1.bynx(sqlstr)
+        sqlstr = "DELETE FROM tbl_VehicleCosts WHERE VehicleID = " & Val(_statusLabel.Text)
+        x1.bynx(sqlstr)
+        Dim dbName As String = CStr(pn.bvzi.Tables(0).Rows(My.Forms.SessionInfo.CurrentRole.SelectedIndex)("DBName"))
+        sqlstr = "DELETE FROM " & dbName & ".dbo.tbl_VehicleCapacity WHERE VehicleID = " & Val(_statusLabel.Text)
         x1.bynx(sqlstr)
         sqlstr = "DELETE FROM tbl_Vehicles WHERE ID = " & Val(_statusLabel.Text)
         x1.bynx(sqlstr)

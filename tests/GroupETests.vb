@@ -79,6 +79,8 @@ Public Class GroupETests
         Answering(DialogResult.Yes, Sub() screen._deleteButton.PerformClick())
         Assert.Equal(0, Query("SELECT ID FROM tbl_Vehicles WHERE ID = " & id).Rows.Count)
         Assert.Equal(0, Query("SELECT ID FROM tbl_VehicleAccounts WHERE VehicleID = " & id).Rows.Count)
+        Assert.Equal(0, Query("SELECT CostName FROM tbl_VehicleCosts WHERE VehicleID = " & id).Rows.Count)
+        Assert.Equal(0, Query("SELECT Capacity FROM tbl_VehicleCapacity WHERE VehicleID = " & id).Rows.Count)
         Assert.Equal(2, screen._dataGridView.RowCount)
         screen.Close()
     End Sub
