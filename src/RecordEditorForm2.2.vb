@@ -64,7 +64,7 @@ Partial Public Class RecordEditorForm2
     End Function
     Public Function LoadDisplayText(ByVal ID As Integer) As String
         _categorySet.Clear()
-        _sqlText = "SELECT GOODS.* FROM GOODS inner join NUMBER_NOTE_ITEM on GOODS.ID = NUMBER_NOTE_ITEM.GOODS_ID WHERE " & AppSettings.CompanyId & " AND NUMBER_NOTE_ITEM.ID =" & ID
+        _sqlText = "SELECT GOODS.* FROM GOODS inner join NUMBER_NOTE_ITEM on GOODS.ID = NUMBER_NOTE_ITEM.GOODS_ID WHERE GOODS.COMPANY_ID = " & AppSettings.CompanyId & " AND NUMBER_NOTE_ITEM.ID =" & ID
         _dataGateway.GetData(_sqlText, _categorySet)
         Dim kq As String = ""
         For i As Integer = 0 To _categorySet.Tables(0).Rows.Count - 1
@@ -121,13 +121,13 @@ Partial Public Class RecordEditorForm2
                 _dataGateway.GetData(_sqlText, _lineData)
                 For i As Integer = 0 To _lineData.Tables(0).Rows.Count - 1
                     If _lineData.Tables(0).Rows(i).Item("") <> 0 Then
-                        If (i = 0) Then
+                        If (i = 0) AndAlso kq = "" Then
                             kq = _lineData.Tables(0).Rows(i).Item("") & "" & _lineData.Tables(0).Rows(i).Item("") & "" & _lineData.Tables(0).Rows(i).Item("") & ""
                         Else
                             kq = kq & "" & _lineData.Tables(0).Rows(i).Item("") & "" & _lineData.Tables(0).Rows(i).Item("") & "" & _lineData.Tables(0).Rows(i).Item("") & ""
                         End If
                     Else
-                        If (i = 0) Then
+                        If (i = 0) AndAlso kq = "" Then
                             kq = _lineData.Tables(0).Rows(i).Item("") & "" & _lineData.Tables(0).Rows(i).Item("") & ""
                         Else
                             kq = kq & "" & _lineData.Tables(0).Rows(i).Item("") & "" & _lineData.Tables(0).Rows(i).Item("") & ""
