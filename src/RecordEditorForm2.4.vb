@@ -20,7 +20,7 @@ Partial Public Class RecordEditorForm2
                                 End If
                                 _sqlText = "" & GetCellValue(DetailGrid, i, "") & "" & Val(StatusLabel.Text)
                                 If CInt(_dataGateway.ExecuteScalar(_sqlText)) > 1 Then
-                                    For j = 0 To GetRowCount(DetailGrid) - 1
+                                    For j = i To i
                                         _sqlText = "" & Val(GetCellValue(DetailGrid, j, "")) & "" & Val(GetCellValue(DetailGrid, j, "")) & "" & Val(GetCellValue(DetailGrid, j, ""))
                                         _dataGateway.ExecuteNonQuery(_sqlText)
                                         _sqlText = "" & Val(GetCellValue(DetailGrid, j, "")) & "" & Val(GetCellValue(DetailGrid, j, "")) & "" & Val(StatusLabel.Text) & "" & ActionCombo.Text & ""
@@ -36,7 +36,7 @@ Partial Public Class RecordEditorForm2
                                 End If
                                 _sqlText = "" & GetCellValue(DetailGrid, i, "") & "" & Val(StatusLabel.Text)
                                 If CInt(_dataGateway.ExecuteScalar(_sqlText)) > 1 Then
-                                    For j = 0 To GetRowCount(DetailGrid) - 1
+                                    For j = i To i
                                         _sqlText = "" & Val(GetCellValue(DetailGrid, j, "")) & "" & Val(GetCellValue(DetailGrid, j, "")) & "" & Val(GetCellValue(DetailGrid, j, ""))
                                         _dataGateway.ExecuteNonQuery(_sqlText)
                                         _sqlText = "" & Val(GetCellValue(DetailGrid, j, "")) & "" & Val(GetCellValue(DetailGrid, j, "")) & "" & Val(StatusLabel.Text) & "" & ActionCombo.Text & ""
@@ -77,7 +77,7 @@ Partial Public Class RecordEditorForm2
                             If ActionCombo.Text <> "" Then
                                 _sqlText = "" & Val(GetCellValue(DetailGrid, i, "")) & "" & Val(StatusLabel.Text) & ""
                                 If CInt(_dataGateway.ExecuteScalar(_sqlText)) > 1 Then
-                                    For j = 0 To GetRowCount(DetailGrid) - 1
+                                    For j = i To i
                                         _sqlText = "" & Val(GetCellValue(DetailGrid, j, "")) & "" & Val(GetCellValue(DetailGrid, j, "")) & "" & Val(GetCellValue(DetailGrid, j, ""))
                                         _dataGateway.ExecuteNonQuery(_sqlText)
                                         _sqlText = "" & Val(GetCellValue(DetailGrid, j, "")) & "" & Val(GetCellValue(DetailGrid, j, "")) & "" & Val(StatusLabel.Text) & "" & ActionCombo.Text & ""
@@ -197,11 +197,11 @@ Partial Public Class RecordEditorForm2
                                 _sqlText = "" & BuildDetailText(CInt(Val(GetCellValue(DetailGrid, i, ""))), CInt(Val(GetCellValue(DetailGrid, i, "")))) & "" & AppSettings.CurrentId & "" & Val(GetCellValue(DetailGrid, i, "")) & ""
                                 _dataGateway.ExecuteNonQuery(_sqlText)
                             End If
-                            _sqlText = "" & Val(StatusLabel.Text) & "" & QuantityTextBox.Text
-                            _dataGateway.ExecuteNonQuery(_sqlText)
-                            _sqlText = "" & Val(StatusLabel.Text)
-                            _dataGateway.ExecuteNonQuery(_sqlText)
                         Next
+                        _sqlText = "" & Val(StatusLabel.Text) & "" & Val(QuantityTextBox.Text)
+                        _dataGateway.ExecuteNonQuery(_sqlText)
+                        _sqlText = "" & Val(StatusLabel.Text)
+                        _dataGateway.ExecuteNonQuery(_sqlText)
                     End If
             End Select
         End If
