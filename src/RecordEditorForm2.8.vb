@@ -14,7 +14,7 @@ Partial Public Class RecordEditorForm2
         ' Backspace is always let through.
         If Asc(as1.KeyChar) = 8 Then
         Else
-            If Not e.Text.IndexOf(".") Then
+            If e.Text.IndexOf(".") = -1 Then
                 _isExporting = False
             End If
 
@@ -95,8 +95,8 @@ Partial Public Class RecordEditorForm2
     End Sub
 
     Private Sub OnGridCellValueChanged(ByVal sender As Object, ByVal e As CellValueChangedEventArgs)
-        ListGridView.GetFocusedDataRow().Item("") = Format(CDbl(ListGridView.GetFocusedDataRow().Item("")) - CDbl(ListGridView.GetFocusedDataRow().Item("")), "")
         If ListGridView.FocusedRowHandle >= 0 Then
+            ListGridView.GetFocusedDataRow().Item("") = Format(CDbl(ListGridView.GetFocusedDataRow().Item("")) - CDbl(ListGridView.GetFocusedDataRow().Item("")), "")
             ListGridView.GetFocusedDataRow()
             Dim count As Integer = 0
             Dim total As Double = 0
@@ -170,7 +170,7 @@ Partial Public Class RecordEditorForm2
 
     Private Sub UpdateNextButtonState(ByVal sender As Object, ByVal e As System.EventArgs)
         If ActionCombo2.Text = "" Or ActionCombo2.Text = "" Then
-            ActionCombo.Visible = True
+            ActionCombo.Visible = False
             Exit Sub
         End If
         ActionCombo.Visible = True
@@ -227,7 +227,8 @@ Partial Public Class RecordEditorForm2
 
     Private Sub SetDetailHeader(ByVal sender As Object, ByVal e As CancelEventArgs)
         ' The combo index is used as a row index into table 0, so the combo items must stay in
-        ' that table's row order. With no selection (-1), the row lookup throws.
+        ' that table's row order. With no selection (-1), nothing is updated.
+        If CategoryCombo.SelectedIndex = -1 Then Exit Sub
         _categoryLabel.Text = CStr(_auditSet.Tables(0).Rows(CategoryCombo.SelectedIndex).Item(""))
         AppSettings.LoadNextNumber(CInt(CDbl(CategoryCombo.SelectedValue)), "", CInt(Val(_categoryLabel.Text)), AppSettings.CurrentUnit, _datePicker.Value)
         TitleLabel.Text = CStr(AppSettings.NextNumber) & "" & AppSettings.NumberSuffix
@@ -274,8 +275,9 @@ Partial Public Class RecordEditorForm2
                 ResetView()
                 RefreshGrid(AppSettings.DefaultFilter)
             Case Keys.F2
-                ' A cancelled InputBox returns an empty string, which becomes the caption.
-                DetailGrid.FocusedColumn.Caption = InputBox("", "", DetailGrid.FocusedColumn.Caption, -1, -1)
+                ' A cancelled InputBox returns an empty string, which leaves the caption as it is.
+                Dim newCaption As String = InputBox("", "", DetailGrid.FocusedColumn.Caption, -1, -1)
+                If newCaption <> "" Then DetailGrid.FocusedColumn.Caption = newCaption
         End Select
     End Sub
 
@@ -385,13 +387,15 @@ Partial Public Class RecordEditorForm2
 
     Private Sub EditHeaderOnF2(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs)
         If e.KeyCode = Keys.F2 Then
-            ListGridView.FocusedColumn.Caption = InputBox("", "", ListGridView.FocusedColumn.Caption, -1, -1)
+            Dim newCaption As String = InputBox("", "", ListGridView.FocusedColumn.Caption, -1, -1)
+            If newCaption <> "" Then ListGridView.FocusedColumn.Caption = newCaption
         End If
     End Sub
 
     Private Sub EditItemOnF2(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs)
         If e.KeyCode = Keys.F2 Then
-            MainGrid.FocusedColumn.Caption = InputBox("", "", MainGrid.FocusedColumn.Caption, -1, -1)
+            Dim newCaption As String = InputBox("", "", MainGrid.FocusedColumn.Caption, -1, -1)
+            If newCaption <> "" Then MainGrid.FocusedColumn.Caption = newCaption
         End If
     End Sub
 
@@ -464,6 +468,8 @@ Partial Public Class RecordEditorForm2
                 ' Arguments are one copy, not collated, and start and end pages 0, which prints
                 ' every page.
                 document.PrintToPrinter(1, False, 0, 0)
+                document.Close()
+                document.Dispose()
                 Exit Sub
             End If
             MyServices2.Forms.ReportConfig.CrystalViewer.ReportSource = document
@@ -471,16 +477,20 @@ Partial Public Class RecordEditorForm2
             MyServices2.Forms.ReportConfig.Show()
             Exit Sub
         End If
-        ' CByte throws for answers below 0 or above 255. An empty or non-numeric answer reads as
-        ' 0, so only 1 (print) and 2 (preview) do anything and every other answer closes without
-        ' output.
-        Select Case CByte(Val(InputBox("" & AppSettings.PrintCopies & "", "", "", -1, -1)))
+        ' An empty or non-numeric answer reads as 0, so only 1 (print) and 2 (preview) do anything
+        ' and every other answer closes without output.
+        Select Case Math.Round(Val(InputBox("" & AppSettings.PrintCopies & "", "", "", -1, -1)))
             Case 1
                 document.PrintToPrinter(CInt(Val(AppSettings.PrintCopies)), False, 0, 0)
+                document.Close()
+                document.Dispose()
             Case 2
                 MyServices2.Forms.ReportConfig.CrystalViewer.ReportSource = document
                 MyServices2.Forms.ReportConfig.CrystalViewer.Refresh()
                 MyServices2.Forms.ReportConfig.Show()
+            Case Else
+                document.Close()
+                document.Dispose()
         End Select
     End Sub
 
