@@ -141,8 +141,10 @@ Public Class RecordEditorForm4
     End Sub
 
     Private Sub _recordsGrid_CellEndEdit(sender As Object, e As System.Windows.Forms.DataGridViewCellEventArgs) Handles _recordsGrid.CellEndEdit
-        If (Me._recordsGrid.CurrentRow.Cells("rowID").Value = "begin-push") Then
+        If (CStr(Me._recordsGrid.CurrentRow.Cells("rowID").Value) = "begin-push") Then
             Me._recordsGrid.CurrentRow.Cells("iindex_rQ").Value = "add"
+        Else
+            Me._recordsGrid.CurrentRow.Cells("iindex_rQ").Value = "update"
         End If
     End Sub
 

@@ -256,6 +256,12 @@ Public Class GroupETests
         Answering(DialogResult.OK, Sub() screen._saveButton.PerformClick())
         Assert.Equal({"Aspirin 100"}, Query("SELECT itenSP FROM utl_codeTable WHERE ikey = 'K3'").Rows.Cast(Of DataRow)().Select(Function(r) CStr(r(0))).ToArray())
         Assert.Equal("Paracetamol", Query("SELECT itenSP FROM utl_codeTable WHERE ikey = 'K1'").Rows(0)(0))
+        ' A loaded row edited in the grid is saved too.
+        screen._recordsGrid.CurrentCell = screen._recordsGrid.Rows(0).Cells("itenSP")
+        screen._recordsGrid.CurrentCell.Value = "Paracetamol 500"
+        Raise(screen._recordsGrid, "OnCellEndEdit", New DataGridViewCellEventArgs(screen._recordsGrid.CurrentCell.ColumnIndex, 0))
+        Answering(DialogResult.OK, Sub() screen._saveButton.PerformClick())
+        Assert.Equal("Paracetamol 500", Query("SELECT itenSP FROM utl_codeTable WHERE ikey = 'K1'").Rows(0)(0))
         screen._searchBox.Text = "K3"
         Assert.Equal(1, screen._recordsGrid.Rows.Count)
         screen.Close()
