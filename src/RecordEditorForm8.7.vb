@@ -197,7 +197,7 @@ Partial Public Class RecordEditorForm8
 
         If ReferenceBox.Text = "" Then
             MsgBox("", MsgBoxStyle.Information)
-            TextBox6.Focus()
+            ReferenceBox.Focus()
             Exit Sub
         End If
 
