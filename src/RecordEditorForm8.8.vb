@@ -276,24 +276,30 @@ Partial Class RecordEditorForm8
             If printNow Then
                 ' This prints one copy, not collated. Page numbers 0 and 0 print all pages.
                 rpt.PrintToPrinter(1, False, 0, 0)
+                ReleaseReport(rpt)
                 Exit Sub
             End If
+            ReleaseReport(TryCast(My.Forms.ReportConfig.CrystalReportViewer1.ReportSource, ReportDocument))
             My.Forms.ReportConfig.CrystalReportViewer1.ReportSource = rpt
             My.Forms.ReportConfig.CrystalReportViewer1.Refresh()
             My.Forms.ReportConfig.Show()
             Exit Sub
         End If
         ' A cancelled or blank answer gives 0, so nothing happens. Fractions round, so 1.6 opens
-        ' the preview. Negative answers or answers above 255 make CByte throw.
-        Select Case CByte(Val(InputBox("Str128" & AppSettings.PrintCopies & "Str129", "Str130", "Str131", -1, -1)))
+        ' the preview. Any other answer does nothing.
+        Select Case Math.Round(Val(InputBox("Str128" & AppSettings.PrintCopies & "Str129", "Str130", "Str131", -1, -1)))
             Case 1
                 ' Only this path uses the configured copy count. The skipPrompt path always prints
                 ' one copy.
                 rpt.PrintToPrinter(CInt(Val(AppSettings.PrintCopies)), False, 0, 0)
+                ReleaseReport(rpt)
             Case 2
+                ReleaseReport(TryCast(My.Forms.ReportConfig.CrystalReportViewer1.ReportSource, ReportDocument))
                 My.Forms.ReportConfig.CrystalReportViewer1.ReportSource = rpt
                 My.Forms.ReportConfig.CrystalReportViewer1.Refresh()
                 My.Forms.ReportConfig.Show()
+            Case Else
+                ReleaseReport(rpt)
         End Select
     End Sub
 
@@ -321,21 +327,34 @@ Partial Class RecordEditorForm8
         If skipPrompt Then
             If printNow Then
                 rpt.PrintToPrinter(1, False, 0, 0)
+                ReleaseReport(rpt)
                 Exit Sub
             End If
+            ReleaseReport(TryCast(My.Forms.ReportConfig.CrystalReportViewer1.ReportSource, ReportDocument))
             My.Forms.ReportConfig.CrystalReportViewer1.ReportSource = rpt
             My.Forms.ReportConfig.CrystalReportViewer1.Refresh()
             My.Forms.ReportConfig.Show()
             Exit Sub
         End If
-        Select Case CByte(Val(InputBox("Str142" & AppSettings.PrintCopies & "Str143", "Str144", "Str145", -1, -1)))
+        Select Case Math.Round(Val(InputBox("Str142" & AppSettings.PrintCopies & "Str143", "Str144", "Str145", -1, -1)))
             Case 1
                 rpt.PrintToPrinter(CInt(Val(AppSettings.PrintCopies)), False, 0, 0)
+                ReleaseReport(rpt)
             Case 2
+                ReleaseReport(TryCast(My.Forms.ReportConfig.CrystalReportViewer1.ReportSource, ReportDocument))
                 My.Forms.ReportConfig.CrystalReportViewer1.ReportSource = rpt
                 My.Forms.ReportConfig.CrystalReportViewer1.Refresh()
                 My.Forms.ReportConfig.Show()
+            Case Else
+                ReleaseReport(rpt)
         End Select
+    End Sub
+
+    Private Sub ReleaseReport(ByVal doc As ReportDocument)
+        If doc IsNot Nothing Then
+            doc.Close()
+            doc.Dispose()
+        End If
     End Sub
 
     Private Sub SelectAllRows(ByVal sender As Object, ByVal e As EventArgs)
