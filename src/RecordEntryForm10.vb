@@ -56,7 +56,7 @@ Public Class RecordEntryForm10
             oSql = oSql & "[uq2074739796]" & AppSettings.CompanyId
         End If
 
-        oSql = oSql & "[up3280255571]" & Trim(UiButtonSave.Text) & "[up2386591740]"
+        oSql = oSql & "[up3280255571]" & Replace(Trim(UiButtonSave.Text), "'", "''") & "[up2386591740]"
 
         dt.Clear()
         oField = "[us3468037801]" & oWhere & "[us2600146117]" & oSql & "[ut2375263570]"
@@ -140,10 +140,10 @@ Public Class RecordEntryForm10
         oDb.AddParameter("[uq1282039800]", SqlDataType.int, AppSettings.CompanyId, ParamDirection.Input, True)
         oDb.ExecuteCommand()
 
-        oField = "[uq1737436963]" & Trim(_codeBox.Text) & "[us817279712]" & AppSettings.CompanyId
+        oField = "[uq1737436963]" & Replace(Trim(_codeBox.Text), "'", "''") & "[us817279712]" & AppSettings.CompanyId
         _idLabel.Text = oDb.ExecuteScalar(oField)
 
-        oField = "[up4006474835]" & Trim(txtLastUpdate.Text) & "[up626194492]" & Val(_idLabel.Text)
+        oField = "[up4006474835]" & Replace(Trim(txtLastUpdate.Text), "'", "''") & "[up626194492]" & Val(_idLabel.Text)
         oDb.ExecuteNonQuery(oField)
 
         If Val(txtKOLIPROSENTASE.Text) <> 0 Then
@@ -152,7 +152,7 @@ Public Class RecordEntryForm10
     End Sub
 
     Public Sub LogChange(ByVal oKey As String, ByVal oValue As String)
-        oField = "[us1790397316]" & oKey & "[ur3137016277]" & oValue & "[us36504183]"
+        oField = "[us1790397316]" & Replace(oKey, "'", "''") & "[ur3137016277]" & Replace(oValue, "'", "''") & "[us36504183]"
         oDb.ExecuteNonQuery(oField)
     End Sub
 
@@ -205,7 +205,7 @@ Public Class RecordEntryForm10
         oDb.AddParameter("[ur2920990738]", SqlDataType.int, Val(_idLabel.Text), ParamDirection.Input, True)
         oDb.ExecuteCommand()
 
-        oField = "[us2624364348]" & Trim(txtLastUpdate.Text) & "[ut3956241841]" & Val(_idLabel.Text)
+        oField = "[us2624364348]" & Replace(Trim(txtLastUpdate.Text), "'", "''") & "[ut3956241841]" & Val(_idLabel.Text)
         oDb.ExecuteNonQuery(oField)
 
         SaveReceipt(CInt(Val(_idLabel.Text)))
@@ -437,10 +437,11 @@ Public Class RecordEntryForm10
     Public Sub CloseForm()
         If oState = -1 Then
             Me.Close()
+            AppSettings.IsLookupMode = False
         ElseIf MsgBox("[ur1063548843]", MsgBoxStyle.YesNo) = MsgBoxResult.Yes Then
             Me.Close()
+            AppSettings.IsLookupMode = False
         End If
-        AppSettings.IsLookupMode = False
     End Sub
 
     Public Sub LoadSelectedRow()
@@ -520,14 +521,14 @@ Public Class RecordEntryForm10
         End If
 
         If oState = 1 Then
-            oKode = oDb.ExecuteScalar("[up4055084754]" & Trim(_codeBox.Text) & "[uq3655970382]" & AppSettings.CompanyId)
+            oKode = oDb.ExecuteScalar("[up4055084754]" & Replace(Trim(_codeBox.Text), "'", "''") & "[uq3655970382]" & AppSettings.CompanyId)
             If Trim(_codeBox.Text) = oKode Then
                 Return True
             End If
             Return False
         End If
 
-        oKode = oDb.ExecuteScalar("[up3288028500]" & Val(_idLabel.Text) & "[us2818356883]" & Trim(_codeBox.Text) & "[ut3249050272]" & AppSettings.CompanyId)
+        oKode = oDb.ExecuteScalar("[up3288028500]" & Val(_idLabel.Text) & "[us2818356883]" & Replace(Trim(_codeBox.Text), "'", "''") & "[ut3249050272]" & AppSettings.CompanyId)
         If Trim(_codeBox.Text) = oKode Then
             Return True
         End If
@@ -540,14 +541,14 @@ Public Class RecordEntryForm10
         End If
 
         If oState = 1 Then
-            oNamaGudang = oDb.ExecuteScalar("[up278549888]" & Trim(_nameBox.Text) & "[ur3487576966]" & AppSettings.CompanyId)
+            oNamaGudang = oDb.ExecuteScalar("[up278549888]" & Replace(Trim(_nameBox.Text), "'", "''") & "[ur3487576966]" & AppSettings.CompanyId)
             If Trim(_nameBox.Text) = oNamaGudang Then
                 Return True
             End If
             Return False
         End If
 
-        oNamaGudang = oDb.ExecuteScalar("[uq3359246663]" & Val(_idLabel.Text) & "[us2961566903]" & Trim(_nameBox.Text) & "[up2096096271]" & AppSettings.CompanyId)
+        oNamaGudang = oDb.ExecuteScalar("[uq3359246663]" & Val(_idLabel.Text) & "[us2961566903]" & Replace(Trim(_nameBox.Text), "'", "''") & "[up2096096271]" & AppSettings.CompanyId)
         If Trim(_nameBox.Text) = oNamaGudang Then
             Return True
         End If
@@ -675,70 +676,70 @@ Public Class RecordEntryForm10
             If AppSettings.IsLookupMode Then
                 Select Case AppSettings.CallerFormName
                     Case "[uq3607114614]"
-                        oField = "[ur1417057683]" & _codeBox.Text & "[ur3487576966]" & AppSettings.CompanyId
+                        oField = "[ur1417057683]" & Replace(_codeBox.Text, "'", "''") & "[ur3487576966]" & AppSettings.CompanyId
                         MyServices2.Forms.OrderEntryForm.ShipperIdBox.Text = oDb.ExecuteScalar(oField)
                         MyServices2.Forms.OrderEntryForm.ShipperNameBox.Text = _nameBox.Text
                         MyServices2.Forms.OrderEntryForm.ShipperAddressBox.Text = Trim(_descriptionBox.Text) & IIf(Trim(_addressBox.Text).Length > 0, "[up4206165420]" & Trim(_addressBox.Text), "") & IIf(Trim(_ownerBox.Text).Length > 0, "[up4206165420]" & Trim(_ownerBox.Text), "") & IIf(Trim(_cityBox.Text).Length > 0, "[uq2918504579]" & Trim(_cityBox.Text), "") & IIf(Trim(_postalCodeBox.Text).Length > 0, "[us842111307]" & Trim(_postalCodeBox.Text), "")
                         MyServices2.Forms.OrderEntryForm.ShipperReferenceBox.Text = _referenceBox.Text
                     Case "[uq648904333]"
-                        oField = "[up945055984]" & _codeBox.Text & "[uq3655970382]" & AppSettings.CompanyId
+                        oField = "[up945055984]" & Replace(_codeBox.Text, "'", "''") & "[uq3655970382]" & AppSettings.CompanyId
                         MyServices2.Forms.ContractEntryForm.CustomerIdBox.Text = oDb.ExecuteScalar(oField)
                         MyServices2.Forms.ContractEntryForm.CustomerNameBox.Text = _nameBox.Text
                         MyServices2.Forms.ContractEntryForm.CustomerTypeBox.Text = cmbSatuan.SelectedValue
                     Case "[ut2434738470]"
-                        oField = "[up945055984]" & _codeBox.Text & "[uq3655970382]" & AppSettings.CompanyId
+                        oField = "[up945055984]" & Replace(_codeBox.Text, "'", "''") & "[uq3655970382]" & AppSettings.CompanyId
                         MyServices2.Forms.OrderEntryForm.ConsigneeIdBox.Text = oDb.ExecuteScalar(oField)
                         MyServices2.Forms.OrderEntryForm.ConsigneeNameBox.Text = _nameBox.Text
                         MyServices2.Forms.OrderEntryForm.ConsigneeAddressBox.Text = Trim(_descriptionBox.Text) & IIf(Trim(_addressBox.Text).Length > 0, "[us842111307]" & Trim(_addressBox.Text), "") & IIf(Trim(_ownerBox.Text).Length > 0, "[us842111307]" & Trim(_ownerBox.Text), "") & IIf(Trim(_cityBox.Text).Length > 0, "[ut1224960481]" & Trim(_cityBox.Text), "") & IIf(Trim(_postalCodeBox.Text).Length > 0, "[us842111307]" & Trim(_postalCodeBox.Text), "")
                         MyServices2.Forms.OrderEntryForm.ConsigneeReferenceBox.Text = _referenceBox.Text
                     Case "[uq924718864]"
-                        oField = "[ut1505384949]" & _codeBox.Text & "[ut3249050272]" & AppSettings.CompanyId
+                        oField = "[ut1505384949]" & Replace(_codeBox.Text, "'", "''") & "[ut3249050272]" & AppSettings.CompanyId
                         MyServices2.Forms.OrderEntryForm.PayerIdBox.Text = oDb.ExecuteScalar(oField)
                         MyServices2.Forms.OrderEntryForm.PayerNameBox.Text = _nameBox.Text
                         MyServices2.Forms.OrderEntryForm.PayerAddressBox.Text = Trim(_descriptionBox.Text) & IIf(Trim(_addressBox.Text).Length > 0, "[us842111307]" & Trim(_addressBox.Text), "") & IIf(Trim(_ownerBox.Text).Length > 0, "[us842111307]" & Trim(_ownerBox.Text), "") & IIf(Trim(_cityBox.Text).Length > 0, "[uq2918504579]" & Trim(_cityBox.Text), "") & IIf(Trim(_postalCodeBox.Text).Length > 0, "[ur3998653919]" & Trim(_postalCodeBox.Text), "")
                         MyServices2.Forms.OrderEntryForm.PayerReferenceBox.Text = _referenceBox.Text
                     Case "[up3749903483]"
-                        oField = "[ur1417057683]" & _codeBox.Text & "[up2096096271]" & AppSettings.CompanyId
+                        oField = "[ur1417057683]" & Replace(_codeBox.Text, "'", "''") & "[up2096096271]" & AppSettings.CompanyId
                         MyServices2.Forms.OrderEntryForm.AgentIdBox.Text = oDb.ExecuteScalar(oField)
                         MyServices2.Forms.OrderEntryForm.AgentNameBox.Text = _nameBox.Text
                     Case "[us3958902738]"
-                        oField = "[ut1505384949]" & _codeBox.Text & "[uq3655970382]" & AppSettings.CompanyId
+                        oField = "[ut1505384949]" & Replace(_codeBox.Text, "'", "''") & "[uq3655970382]" & AppSettings.CompanyId
                         MyServices2.Forms.DeliveryEntryForm.ShipperIdBox.Text = oDb.ExecuteScalar(oField)
                         MyServices2.Forms.DeliveryEntryForm.ShipperNameBox.Text = _nameBox.Text
                         MyServices2.Forms.DeliveryEntryForm.ShipperAddressBox.Text = Trim(_descriptionBox.Text) & IIf(Trim(_addressBox.Text).Length > 0, "[up4206165420]" & Trim(_addressBox.Text), "") & IIf(Trim(_ownerBox.Text).Length > 0, "[uq2918504579]" & Trim(_ownerBox.Text), "") & IIf(Trim(_cityBox.Text).Length > 0, "[us842111307]" & Trim(_cityBox.Text), "") & IIf(Trim(_postalCodeBox.Text).Length > 0, "[uq2918504579]" & Trim(_postalCodeBox.Text), "")
                         MyServices2.Forms.DeliveryEntryForm.ShipperReferenceBox.Text = _referenceBox.Text
                     Case "[us637053046]"
-                        oField = "[uq2200468327]" & _codeBox.Text & "[ur3487576966]" & AppSettings.CompanyId
+                        oField = "[uq2200468327]" & Replace(_codeBox.Text, "'", "''") & "[ur3487576966]" & AppSettings.CompanyId
                         MyServices2.Forms.DeliveryEntryForm.ConsigneeIdBox.Text = oDb.ExecuteScalar(oField)
                         MyServices2.Forms.DeliveryEntryForm.ConsigneeNameBox.Text = _nameBox.Text
                         MyServices2.Forms.DeliveryEntryForm.ConsigneeAddressBox.Text = Trim(_descriptionBox.Text) & IIf(Trim(_addressBox.Text).Length > 0, "[ur3998653919]" & Trim(_addressBox.Text), "") & IIf(Trim(_ownerBox.Text).Length > 0, "[ut1224960481]" & Trim(_ownerBox.Text), "") & IIf(Trim(_cityBox.Text).Length > 0, "[ur3998653919]" & Trim(_cityBox.Text), "") & IIf(Trim(_postalCodeBox.Text).Length > 0, "[ur3998653919]" & Trim(_postalCodeBox.Text), "")
                         MyServices2.Forms.DeliveryEntryForm.ConsigneeReferenceBox.Text = _referenceBox.Text
                     Case "[ut1497823320]"
-                        oField = "[uq2200468327]" & _codeBox.Text & "[uq3655970382]" & AppSettings.CompanyId
+                        oField = "[uq2200468327]" & Replace(_codeBox.Text, "'", "''") & "[uq3655970382]" & AppSettings.CompanyId
                         MyServices2.Forms.DeliveryEntryForm.PayerIdBox.Text = oDb.ExecuteScalar(oField)
                         MyServices2.Forms.DeliveryEntryForm.PayerNameBox.Text = _nameBox.Text
                         MyServices2.Forms.DeliveryEntryForm.PayerAddressBox.Text = Trim(_descriptionBox.Text) & IIf(Trim(_addressBox.Text).Length > 0, "[ur3998653919]" & Trim(_addressBox.Text), "") & IIf(Trim(_ownerBox.Text).Length > 0, "[up4206165420]" & Trim(_ownerBox.Text), "") & IIf(Trim(_cityBox.Text).Length > 0, "[ut1224960481]" & Trim(_cityBox.Text), "") & IIf(Trim(_postalCodeBox.Text).Length > 0, "[uq2918504579]" & Trim(_postalCodeBox.Text), "")
                         MyServices2.Forms.DeliveryEntryForm.PayerReferenceBox.Text = _referenceBox.Text
                     Case "[up1607588316]"
-                        oField = "[up945055984]" & _codeBox.Text & "[up2096096271]" & AppSettings.CompanyId
+                        oField = "[up945055984]" & Replace(_codeBox.Text, "'", "''") & "[up2096096271]" & AppSettings.CompanyId
                         MyServices2.Forms.DeliveryEntryForm.AgentIdBox.Text = oDb.ExecuteScalar(oField)
                         MyServices2.Forms.DeliveryEntryForm.AgentNameBox.Text = _nameBox.Text
                     Case "[us360649049]"
-                        oField = "[uq2200468327]" & _codeBox.Text & "[ut3249050272]" & AppSettings.CompanyId
+                        oField = "[uq2200468327]" & Replace(_codeBox.Text, "'", "''") & "[ut3249050272]" & AppSettings.CompanyId
                         MyServices2.Forms.VehicleEntryForm.OwnerIdBox.Text = oDb.ExecuteScalar(oField)
                         MyServices2.Forms.VehicleEntryForm.OwnerNameBox.Text = _nameBox.Text
                         MyServices2.Forms.VehicleEntryForm.OwnerTypeBox.Text = cmbSatuan.SelectedValue
                     Case "[ur503549988]"
-                        oField = "[us414182055]" & _codeBox.Text & "[uq3655970382]" & AppSettings.CompanyId
+                        oField = "[us414182055]" & Replace(_codeBox.Text, "'", "''") & "[uq3655970382]" & AppSettings.CompanyId
                         MyServices2.Forms.VehicleEntryForm.DriverIdBox.Text = oDb.ExecuteScalar(oField)
                         MyServices2.Forms.VehicleEntryForm.DriverNameBox.Text = _nameBox.Text
                         MyServices2.Forms.VehicleEntryForm.DriverTypeBox.Text = cmbSatuan.SelectedValue
                     Case "[uq2499214591]"
-                        oField = "[ur1417057683]" & _codeBox.Text & "[ut3249050272]" & AppSettings.CompanyId
+                        oField = "[ur1417057683]" & Replace(_codeBox.Text, "'", "''") & "[ut3249050272]" & AppSettings.CompanyId
                         MyServices2.Forms.ContractEntryForm.AgentIdBox.Text = oDb.ExecuteScalar(oField)
                         MyServices2.Forms.ContractEntryForm.AgentNameBox.Text = _nameBox.Text
                     Case "[up3799211798]"
-                        oField = "[ut1505384949]" & _codeBox.Text & "[ur3487576966]" & AppSettings.CompanyId
+                        oField = "[ut1505384949]" & Replace(_codeBox.Text, "'", "''") & "[ur3487576966]" & AppSettings.CompanyId
                         MyServices2.Forms.ContractEntryForm.ShipperIdBox.Text = oDb.ExecuteScalar(oField)
                         MyServices2.Forms.ContractEntryForm.ShipperNameBox.Text = _nameBox.Text
                 End Select
@@ -929,7 +930,7 @@ Public Class RecordEntryForm10
     Private Sub _exportMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles _exportMenuItem.Click
         Dim oSave As New SaveFileDialog
         If oSave.ShowDialog = Windows.Forms.DialogResult.OK Then
-            _dataGridView.ExportToXls(oSave.FileName & ".xls")
+            _dataGridView.ExportToXls(If(oSave.FileName.EndsWith(".xls", StringComparison.OrdinalIgnoreCase), oSave.FileName, oSave.FileName & ".xls"))
         End If
     End Sub
 
@@ -981,7 +982,9 @@ Public Class RecordEntryForm10
             _secondaryBox.Text = IIf(IsDBNull(oTable.Tables(0).Rows(i)("[us979706235]")), "", oTable.Tables(0).Rows(i)("[ut4069237361]"))
             _emailBox.Text = IIf(IsDBNull(oTable.Tables(0).Rows(i)("[up2268549257]")), "", oTable.Tables(0).Rows(i)("[uq314701604]"))
             UiButtonEdit_Click(sender, e)
-            oCount = oCount + 1
+            If oState = -1 Then
+                oCount = oCount + 1
+            End If
         Next
         oSearch = False
         MsgBox("[ut2577594318]" & oCount, MsgBoxStyle.Information)
