@@ -200,13 +200,13 @@ Partial Public Class RecordEntryForm2
                 _database.FillDataSet(_sql, _detailData)
                 For i = 0 To _detailData.Tables(0).Rows.Count - 1
                     If _detailData.Tables(0).Rows(i).Item("") = 0 Then
-                        If i = 0 Then
+                        If i = 0 AndAlso detailText = "" Then
                             detailText = _detailData.Tables(0).Rows(i).Item("") & "" & _detailData.Tables(0).Rows(i).Item("") & ""
                         Else
                             detailText = detailText & "" & _detailData.Tables(0).Rows(i).Item("") & "" & _detailData.Tables(0).Rows(i).Item("") & ""
                         End If
                     Else
-                        If i = 0 Then
+                        If i = 0 AndAlso detailText = "" Then
                             detailText = _detailData.Tables(0).Rows(i).Item("") & "" & _detailData.Tables(0).Rows(i).Item("") & "" & _detailData.Tables(0).Rows(i).Item("") & ""
                         Else
                             detailText = detailText & "" & _detailData.Tables(0).Rows(i).Item("") & "" & _detailData.Tables(0).Rows(i).Item("") & "" & _detailData.Tables(0).Rows(i).Item("") & ""
