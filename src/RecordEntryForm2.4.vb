@@ -22,7 +22,7 @@ Partial Public Class RecordEntryForm2
                                 End If
                                 SQL = "" & GridTwo.Rows(i).Cells("").Value & "" & CDate(HintLabel.Text)
                                 If CInt(_database.ExecuteScalar(SQL)) > 1 Then
-                                    For j As Integer = 0 To GridTwo.Rows.Count - 1
+                                    For j As Integer = i To i
                                         SQL = "" & GridTwo.Rows(j).Cells("").Value & "" & GridTwo.Rows(j).Cells("").Value & "" & GridTwo.Rows(j).Cells("").Value
                                         _database.ExecuteNonQuery(SQL)
                                         SQL = "" & GridTwo.Rows(j).Cells("").Value & "" & GridTwo.Rows(j).Cells("").Value & "" & CDate(HintLabel.Text) & "" & StatusCombo.Text & ""
@@ -43,7 +43,7 @@ Partial Public Class RecordEntryForm2
                                 End If
                                 SQL = "" & GridTwo.Rows(i).Cells("").Value & "" & CDate(HintLabel.Text)
                                 If CInt(_database.ExecuteScalar(SQL)) > 1 Then
-                                    For j As Integer = 0 To GridTwo.Rows.Count - 1
+                                    For j As Integer = i To i
                                         SQL = "" & GridTwo.Rows(j).Cells("").Value & "" & GridTwo.Rows(j).Cells("").Value & "" & GridTwo.Rows(j).Cells("").Value
                                         _database.ExecuteNonQuery(SQL)
                                         SQL = "" & GridTwo.Rows(j).Cells("").Value & "" & GridTwo.Rows(j).Cells("").Value & "" & CDate(HintLabel.Text) & "" & StatusCombo.Text & ""
@@ -78,7 +78,7 @@ Partial Public Class RecordEntryForm2
                             End Select
                             SQL = "" & GridTwo.Rows(i).Cells("").Value & "" & CDate(HintLabel.Text) & ""
                             If CInt(_database.ExecuteScalar(SQL)) > 1 Then
-                                For j As Integer = 0 To GridTwo.Rows.Count - 1
+                                For j As Integer = i To i
                                     SQL = "" & GridTwo.Rows(j).Cells("").Value & "" & GridTwo.Rows(j).Cells("").Value & "" & GridTwo.Rows(j).Cells("").Value
                                     _database.ExecuteNonQuery(SQL)
                                     SQL = "" & GridTwo.Rows(j).Cells("").Value & "" & GridTwo.Rows(j).Cells("").Value & "" & CDate(HintLabel.Text) & "" & StatusCombo.Text & ""
@@ -161,11 +161,11 @@ Partial Public Class RecordEntryForm2
                                 SQL = "" & BuildDetailText(CInt(Val(GridTwo.Rows(i).Cells("").Value.ToString)), CInt(Val(GridTwo.Rows(i).Cells("").Value.ToString))) & "" & AppSettings.CompanyId & "" & GridTwo.Rows(i).Cells("").Value & ""
                                 _database.ExecuteNonQuery(SQL)
                             End If
-                            SQL = "" & CDate(HintLabel.Text) & "" & AmountTextBox.Text
-                            _database.ExecuteNonQuery(SQL)
-                            SQL = "" & CDate(HintLabel.Text)
-                            _database.ExecuteNonQuery(SQL)
                         Next
+                        SQL = "" & CDate(HintLabel.Text) & "" & Val(AmountTextBox.Text)
+                        _database.ExecuteNonQuery(SQL)
+                        SQL = "" & CDate(HintLabel.Text)
+                        _database.ExecuteNonQuery(SQL)
                     End If
             End Select
 
