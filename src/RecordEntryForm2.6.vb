@@ -532,9 +532,9 @@ Partial Public Class RecordEntryForm2
         RemoveButton.Enabled = True
         RefreshButton.Enabled = False
         CloseButton.Enabled = False
-        ' The edit starts only when the "Transaksi/Hapus" right is granted. Otherwise only the
+        ' The edit starts only when the "Transaksi/Simpan" right is granted. Otherwise only the
         ' message is shown, and the tab and buttons stay switched.
-        If AppSettings.CanEdit("Transaksi/Hapus") = False Then
+        If AppSettings.CanEdit("Transaksi/Simpan") = False Then
             MsgBox("Maaf, Anda Tidak Mempunyai Akses Untuk Menghapus !!!", MsgBoxStyle.Information)
         Else
             BeginEdit()
