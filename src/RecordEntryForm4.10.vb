@@ -20,7 +20,8 @@ Partial Public Class RecordEntryForm4
 
     Private Sub OnF2RenameColumn(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs)
         If e.KeyCode = Keys.F2 Then
-            Me.MainGridView.FocusedColumn.Caption = InputBox("New Uom :", "Master Barang", Me.MainGridView.FocusedColumn.FieldName, -1, -1)
+            Dim newCaption As String = InputBox("New Uom :", "Master Barang", Me.MainGridView.FocusedColumn.FieldName, -1, -1)
+            If newCaption <> "" Then Me.MainGridView.FocusedColumn.Caption = newCaption
         End If
     End Sub
 
@@ -63,7 +64,7 @@ Partial Public Class RecordEntryForm4
         End If
 
         Dim statz As String = ""
-        statz = " AND yo.modul='" & Format(AppSettings.bvyz, AppSettings.bwjk) & "' AND ( yo.Keterangan LIKE '%" & Format(AppSettings.bvza, AppSettings.bwjk) & "%'"
+        statz = " AND yo.modul='" & Format(AppSettings.bvyz, AppSettings.bwjk) & "' AND ( yo.Keterangan LIKE '%" & Format(AppSettings.bvza, AppSettings.bwjk) & "%')"
 
         Dim jjg As Integer = 0
 
@@ -157,10 +158,10 @@ Partial Public Class RecordEntryForm4
             AppSettings.bwam = True
             AppSettings.bwao = "1"
             MyServices2.Forms.LabelSetB.bnwx.Text = _primaryFilter
+            MyServices2.Forms.LabelSetB.ActiveControl = MyServices2.Forms.LabelSetB.bnwy
             MyServices2.Forms.LabelSetB.ShowDialog()
-            MyServices2.Forms.LabelSetB.bnwy.Focus()
 
-            InitLookUpFull(PrimaryLookup, "MySELECT tipe from groups_user where fullname='Administrator'", "tipe")
+            InitLookUpFull(PrimaryLookup, "SELECT tipe from groups_user where fullname='Administrator'", "tipe")
             _sqlText = "SELECT modul from groups_user where type='MASTER'" & _
             " AND GroupId=" & AppSettings.bvzq
             PrimaryLookup.EditValue = DbHelper.byob(_sqlText)
@@ -173,8 +174,8 @@ Partial Public Class RecordEntryForm4
             AppSettings.bwam = True
             AppSettings.bwao = "2"
             MyServices2.Forms.cirn.ajmy.Text = _codeFilter
+            MyServices2.Forms.cirn.ActiveControl = MyServices2.Forms.cirn.ajmi
             MyServices2.Forms.cirn.ShowDialog()
-            MyServices2.Forms.cirn.ajmi.Focus()
             InitLookUpOptional(SelectionLookup06, "" & AppSettings.bvzq & "", "")
             _sqlText = "SELECT modul from groups_user where type='PRODUK-SC'" & _
             " AND GroupId=" & AppSettings.bvzq
@@ -188,8 +189,8 @@ Partial Public Class RecordEntryForm4
             AppSettings.bwam = True
             AppSettings.bwao = "4"
             MyServices2.Forms.cirn.ajmy.Text = _certificateNumber
+            MyServices2.Forms.cirn.ActiveControl = MyServices2.Forms.cirn.ajmi
             MyServices2.Forms.cirn.ShowDialog()
-            MyServices2.Forms.cirn.ajmi.Focus()
             InitLookUpOptional(ColorLookup, "" & AppSettings.bvzq & "", "")
             _sqlText = "SELECT modul from groups_user where type='PRODUK-SC'" & _
             " AND GroupId=" & AppSettings.bvzq
@@ -203,8 +204,8 @@ Partial Public Class RecordEntryForm4
             AppSettings.bwam = True
             AppSettings.bwao = "3"
             MyServices2.Forms.LabelSetD.arjy.Text = _noteFilter
+            MyServices2.Forms.LabelSetD.ActiveControl = MyServices2.Forms.LabelSetD.arji
             MyServices2.Forms.LabelSetD.ShowDialog()
-            MyServices2.Forms.LabelSetD.arji.Focus()
             InitLookUpBasic(NoteLookup, "" & AppSettings.bvzq & "", "")
             _sqlText = "SELECT modul from groups_user where type='PRODUK-SC'" & _
             " AND GroupId=" & AppSettings.bvzq
@@ -218,8 +219,8 @@ Partial Public Class RecordEntryForm4
             AppSettings.bwam = True
             AppSettings.bwao = "5"
             MyServices2.Forms.cirn.ajmy.Text = _categoryFilter
+            MyServices2.Forms.cirn.ActiveControl = MyServices2.Forms.cirn.ajmi
             MyServices2.Forms.cirn.ShowDialog()
-            MyServices2.Forms.cirn.ajmi.Focus()
             InitLookUpOptional(CategoryLookUp, "" & AppSettings.bvzq & "", "")
             _sqlText = "SELECT modul from groups_user where type='PRODUK-SC'" & _
             " AND GroupId=" & AppSettings.bvzq
@@ -233,8 +234,8 @@ Partial Public Class RecordEntryForm4
             AppSettings.bwam = True
             AppSettings.bwao = "6"
             MyServices2.Forms.LabelSetC.blrt.Text = _billingCode
+            MyServices2.Forms.LabelSetC.ActiveControl = MyServices2.Forms.LabelSetC.blrd
             MyServices2.Forms.LabelSetC.ShowDialog()
-            MyServices2.Forms.LabelSetC.blrd.Focus()
             InitLookUpOptional(AccountLookup, "SELECT FullName FROM groups_user WHERE tipe='Administrator' ORDER BY fullname ASC", "Fullname")
             _sqlText = "" & AppSettings.bvzq
             AccountLookup.EditValue = DbHelper.byob(_sqlText)
