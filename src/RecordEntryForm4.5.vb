@@ -380,10 +380,9 @@ Partial Public Class RecordEntryForm4
         ' ExecuteNonQuery.
         _sqlText = "" & tg & "" & fc
         Caption50.Text = DbHelper.ExecuteScalar(_sqlText)
-        ' This is a running total kept in InputBox29: the saved amount is added to it. Val reads
-        ' '.' as the decimal point whatever the culture. "150" + "25.5" gives 175.5, but "25,5" is
-        ' read as 25.
-        InputBox29.Text = Format(Val(InputBox29.Text) + Val(InputBox28.Text), "")
+        ' This is a running total kept in InputBox29: the saved amount is added to it. Both values
+        ' are parsed the same way as the amount sent to the stored procedure; an empty total is 0.
+        InputBox29.Text = Format(If(GetControlText(InputBox29) = "", 0, ParseDouble(GetControlText(InputBox29))) + ParseDouble(GetControlText(InputBox28)), "")
     End Sub
     Function LookupIdByCode(ByVal tm$) As Integer
         ' The code is embedded in the query with its single quotes doubled, so a code containing
