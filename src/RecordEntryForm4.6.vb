@@ -133,7 +133,7 @@ Partial Public Class RecordEntryForm4
         If Trim(ClassLookup.Text) = "" Then MsgBox("Bạn chưa nhập etd", MsgBoxStyle.Information) : ClassLookup.Focus() : Exit Sub
         If Trim(ProductLookup.Text) = "" Then MsgBox("Bạn chưa nhập eta", MsgBoxStyle.Information) : ProductLookup.Focus() : Exit Sub
         If IsDuplicateRecord() Then MsgBox("Số cont đã tồn tại " & vbLf & "Yêu cầu kiểm tra lại", MsgBoxStyle.Critical) : InputBox17.Focus() : Exit Sub
-        If UCase(AppSettings.bwhj) = "Nhập" Then
+        If UCase(AppSettings.bwhj) = UCase("Nhập") Then
             If CodeExists() Then MsgBox("Số cont đã tồn tại nếu là tạo mới vui lòng kiểm tra lại", MsgBoxStyle.Information) : CodePrefixBox.Focus()
         Else
             If NameExists() Then MsgBox("Số cont đã tồn tại vui lòng kiểm tra lại", MsgBoxStyle.Information) : CodePrefixBox.Focus() : Exit Sub
@@ -165,12 +165,12 @@ Partial Public Class RecordEntryForm4
             ' Doubling single quotes keeps the trimmed text as one SQL literal. Only rows with
             ' type=0 are counted.
             _existingCount = CInt(_dataAccess.byob("SELECT count(ma) FROM hoadon WHERE socont='" & Replace(Trim(CodePrefixBox.Text), "'", "''") & "' AND ngayte>='" & Format(AppSettings.bvyz, AppSettings.bwjk) & "' AND ngayden<='" & Format(AppSettings.bvza, AppSettings.bwjk) & "' AND makho=" & AppSettings.bvzq & " AND type=0"))
-            If CDbl(Trim(CodePrefixBox.Text)) = _existingCount Then Return True
+            If Val(CodePrefixBox.Text) = _existingCount Then Return True
             Return False
         End If
         _sqlText = "SELECT count(ma) FROM hoadon WHERE ma<>" & Val(_idLabel.Text) & " AND socont='" & Replace(Trim(CodePrefixBox.Text), "'", "''") & "' AND ngayden>='" & Format(AppSettings.bvyz, AppSettings.bwjk) & "' AND ngayday>='" & Format(AppSettings.bvza, AppSettings.bwjk) & "' AND makho=" & AppSettings.bvzq & " AND type=0"
         _existingCount = CInt(_dataAccess.byob(_sqlText))
-        If CDbl(Trim(CodePrefixBox.Text)) = _existingCount Then Return True
+        If Val(CodePrefixBox.Text) = _existingCount Then Return True
         Return False
     End Function
 
@@ -184,7 +184,7 @@ Partial Public Class RecordEntryForm4
             Return False
         End If
         _pageSize = CInt(_dataAccess.byob("SELECT count(ma) FROM galy WHERE ma<>" & Val(_idLabel.Text) & " AND socont='" & Val(CodePrefixBox.Text) & "' AND ngay<='" & Format(AppSettings.bvyz, AppSettings.bwjk) & "' AND ngayday='" & Format(AppSettings.bvza, AppSettings.bwjk) & "' AND makho=" & AppSettings.bvzq))
-        If CDbl(Trim(CodePrefixBox.Text)) = _pageSize Then Return True
+        If Val(CodePrefixBox.Text) = _pageSize Then Return True
         Return False
     End Function
 
@@ -294,7 +294,7 @@ Partial Public Class RecordEntryForm4
 
     Private Sub HandleAmountKeyPress(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyPressEventArgs)
         If e.KeyChar = Chr(13) Then
-            If Trim(sender.Text) = "" Then sender.Text = "Bạn chưa nhập số cont"
+            If Trim(sender.Text) = "" Then MsgBox("Bạn chưa nhập số cont", MsgBoxStyle.Information)
             System.Windows.Forms.SendKeys.Send("{TAB}")
         End If
         If e.KeyChar = Chr(8) Then Exit Sub
