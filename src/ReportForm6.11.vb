@@ -331,7 +331,7 @@ Partial Public Class ReportForm6
                 MyServices2.Forms.ReportConfig.Show()
             End If
         Else
-            Select Case CByte(CDbl(InputBox("..." & AppSettings.PrintCopies & "...", "...", "...")))
+            Select Case Math.Round(Val(InputBox("..." & AppSettings.PrintCopies & "...", "...", "...")))
                 Case 1
                     document.PrintToPrinter(CInt(CDbl(AppSettings.PrintCopies)), False, 0, 0)
                 Case 2
