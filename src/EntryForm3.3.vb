@@ -229,7 +229,7 @@ Partial Public Class EntryForm3
         _database.AddParameter("", SqlDataType.VarChar, "", ParamDirection.Input, True)
         _database.ExecuteNonQuery()
 
-        _commandText = "" & Val(AmountBox.Text) & "" & Val(AmountBox.Text) & "" & entryId
+        _commandText = "" & Val(AmountBox.Text).ToString(System.Globalization.CultureInfo.InvariantCulture) & "" & Val(AmountBox.Text).ToString(System.Globalization.CultureInfo.InvariantCulture) & "" & entryId
         _database.ExecuteSql(_commandText)
 
         _commandText = "" & Val(LblAmount.Text) & "" & balanceAccount & "" & entryId
@@ -269,18 +269,18 @@ Partial Public Class EntryForm3
     Public Sub SaveChanges()
         SaveMaster()
         SaveDetails()
-        _commandText = "" & Format(_startDatePicker.Value, "") & "" & Format(_startDatePicker.Value, "") & "" & Replace(Trim(NameBox.Text), "'", "''") & "" & _startDatePicker.Text & "" & Replace(Trim(VoucherBox.Text), "'", "''") & "" & Val(_subtotalBox.Text) & "" & Val(_subtotalBox.Text) & "" & Val(_totalBox.Text) & "" & Val(LblRoundAmount.Text) & "" & Replace(NameBox.Text, "'", "''") & ""
+        _commandText = "" & Format(_startDatePicker.Value, "") & "" & Format(_startDatePicker.Value, "") & "" & Replace(Trim(NameBox.Text), "'", "''") & "" & _startDatePicker.Text & "" & Replace(Trim(VoucherBox.Text), "'", "''") & "" & Val(_subtotalBox.Text).ToString(System.Globalization.CultureInfo.InvariantCulture) & "" & Val(_subtotalBox.Text).ToString(System.Globalization.CultureInfo.InvariantCulture) & "" & Val(_totalBox.Text).ToString(System.Globalization.CultureInfo.InvariantCulture) & "" & Val(LblRoundAmount.Text) & "" & Replace(NameBox.Text, "'", "''") & ""
         _database.ExecuteSql(_commandText)
 
         Dim entryType As Object = LookupData.Tables(0).Rows(CategoryBox.SelectedIndex)("")
         If entryType = "" Then
-            _commandText = "" & Format(_startDatePicker.Value, "") & "" & Format(_startDatePicker.Value, "") & "" & AppSettings.CashAccount & "" & Val(ValueBox.Text) & "" & Val(LblAmount.Text) & "" & Val(ValueBox.Text) & "" & Replace(Trim(NameBox.Text), "'", "''") & " Dated. " & _startDatePicker.Text & "" & _deleteId
+            _commandText = "" & Format(_startDatePicker.Value, "") & "" & Format(_startDatePicker.Value, "") & "" & AppSettings.CashAccount & "" & Val(ValueBox.Text).ToString(System.Globalization.CultureInfo.InvariantCulture) & "" & Val(LblAmount.Text) & "" & Val(ValueBox.Text).ToString(System.Globalization.CultureInfo.InvariantCulture) & "" & Replace(Trim(NameBox.Text), "'", "''") & " Dated. " & _startDatePicker.Text & "" & _deleteId
             _database.ExecuteSql(_commandText)
         ElseIf entryType = "" Then
-            _commandText = "" & Format(_startDatePicker.Value, "") & "" & Format(_startDatePicker.Value, "") & "" & AppSettings.DebitAccount & "" & Val(ValueBox.Text) & "" & Val(LblAmount.Text) & "" & Val(ValueBox.Text) & "" & Replace(Trim(NameBox.Text), "'", "''") & "" & _startDatePicker.Text & "" & _firstId
+            _commandText = "" & Format(_startDatePicker.Value, "") & "" & Format(_startDatePicker.Value, "") & "" & AppSettings.DebitAccount & "" & Val(ValueBox.Text).ToString(System.Globalization.CultureInfo.InvariantCulture) & "" & Val(LblAmount.Text) & "" & Val(ValueBox.Text).ToString(System.Globalization.CultureInfo.InvariantCulture) & "" & Replace(Trim(NameBox.Text), "'", "''") & "" & _startDatePicker.Text & "" & _firstId
             _database.ExecuteSql(_commandText)
 
-            _commandText = "" & Format(_startDatePicker.Value, "") & "" & Format(_startDatePicker.Value, "") & "" & AppSettings.CreditAccount & "" & Val(ValueBox.Text) & "" & Val(LblAmount.Text) & "" & Val(ValueBox.Text) & "" & Replace(Trim(NameBox.Text), "'", "''") & "" & _startDatePicker.Text & "" & _balance
+            _commandText = "" & Format(_startDatePicker.Value, "") & "" & Format(_startDatePicker.Value, "") & "" & AppSettings.CreditAccount & "" & Val(ValueBox.Text).ToString(System.Globalization.CultureInfo.InvariantCulture) & "" & Val(LblAmount.Text) & "" & Val(ValueBox.Text).ToString(System.Globalization.CultureInfo.InvariantCulture) & "" & Replace(Trim(NameBox.Text), "'", "''") & "" & _startDatePicker.Text & "" & _balance
             _database.ExecuteSql(_commandText)
         End If
     End Sub
