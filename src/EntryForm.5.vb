@@ -339,10 +339,12 @@ Partial Class EntryForm
         If e.KeyChar = ChrW(8) Then
             Exit Sub
         End If
-        ' One flag serves every field wired to this handler. It is cleared whenever the late-bound
-        ' check on the sender returns False.
+        ' One flag serves every field wired to this handler. It is set from the late-bound check
+        ' on the sender before each key, so one field's '.' is not carried into another.
         If CBool(Not CallByName(CallByName(sender, "", CallType.Get), "", CallType.Method, "")) Then
             _decimalEntered = False
+        Else
+            _decimalEntered = True
         End If
         ' Only the first '.' is accepted, and it exits before the numeric filter. A later '.'
         ' reaches the filter.
