@@ -463,18 +463,26 @@ Public Class EntryForm6
 
     Public Sub ExpandPlaceholders()
         dspdm = AppSettings.NoteTemplate
-        While dspdm.Contains("[")
-            Dim token As String = dspdm.Substring(dspdm.IndexOf("["), dspdm.IndexOf("]") - dspdm.IndexOf("[") + 1)
+        Dim searchFrom As Integer = 0
+        While dspdm.IndexOf("[", searchFrom) >= 0
+            Dim openAt As Integer = dspdm.IndexOf("[", searchFrom)
+            Dim closeAt As Integer = dspdm.IndexOf("]", openAt)
+            If closeAt < 0 Then Exit While
+            Dim token As String = dspdm.Substring(openAt, closeAt - openAt + 1)
+            Dim value As String
             Select Case token
                 Case "[CODE]"
-                    dspdm = dspdm.Replace(token, Trim(CodeTextBox.Text))
+                    value = Trim(CodeTextBox.Text)
                 Case "[CATEGORY]"
-                    dspdm = dspdm.Replace(token, Trim(CategoryLookUp.Text))
+                    value = Trim(CategoryLookUp.Text)
                 Case "[PRODUCT]"
-                    dspdm = dspdm.Replace(token, Trim(ProductLookUp.Text))
+                    value = Trim(ProductLookUp.Text)
                 Case Else
                     Exit While
             End Select
+            ' Scanning goes on after the text filled in, so a "[" typed in a box is kept as it is.
+            dspdm = dspdm.Remove(openAt, token.Length).Insert(openAt, value)
+            searchFrom = openAt + value.Length
         End While
     End Sub
 
