@@ -179,7 +179,7 @@ Partial Public Class AccountsForm
         ' "X" and "Y" the note becomes "X,Y". The first value is assigned rather than appended, so
         ' there is no leading comma. An empty grid leaves the note as "".
         For c As Integer = 0 To GridView7.RowCount - 1
-            If GridView7.GetRowCellValue(c, "ma_co_dinh") <> "" Then
+            If Convert.ToString(GridView7.GetRowCellValue(c, "ma_co_dinh")) <> "" Then
                 If loaimayin <> "" Then
                     loaimayin = loaimayin & "," & GridView7.GetRowCellValue(c, "loaimayin")
                 Else
