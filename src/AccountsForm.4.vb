@@ -137,12 +137,12 @@ Partial Class AccountsForm
     Public Function CountByCategory(ByVal categoryId As Integer) As Integer
         ' The count is limited to this machine name and user name, as well as the period and
         ' company.
-        Me._sql = "SELECT COUNT(*) FROM AccountEntries WHERE CategoryId = " & categoryId & " AND Computer = '" & MyServices2.Computer.Name & "' AND UserName = '" & AppSettings.UserName & "' AND EntryDate >= '" & Format(AppSettings.PeriodStart, AppSettings.SqlDateFormat) & "' AND EntryDate <= '" & Format(AppSettings.PeriodEnd, AppSettings.SqlDateFormat) & "' AND CompanyId = " & AppSettings.CompanyId
+        Me._sql = "SELECT COUNT(*) FROM AccountEntries WHERE CategoryId = " & categoryId & " AND Computer = '" & MyServices2.Computer.Name & "' AND UserName = '" & QuoteText(AppSettings.UserName) & "' AND EntryDate >= '" & Format(AppSettings.PeriodStart, AppSettings.SqlDateFormat) & "' AND EntryDate <= '" & Format(AppSettings.PeriodEnd, AppSettings.SqlDateFormat) & "' AND CompanyId = " & AppSettings.CompanyId
         Return CInt(Me._dataAccess.ExecuteScalar(Me._sql))
     End Function
 
     Public Function GetCodeByIds(ByVal categoryId As Integer, ByVal typeId As Integer) As String
-        Me._sql = "SELECT Code FROM AccountEntries WHERE CategoryId = " & categoryId & " AND TypeId = " & typeId & " AND Computer = '" & MyServices2.Computer.Name & "' AND UserName = '" & AppSettings.UserName & "'"
+        Me._sql = "SELECT Code FROM AccountEntries WHERE CategoryId = " & categoryId & " AND TypeId = " & typeId & " AND Computer = '" & MyServices2.Computer.Name & "' AND UserName = '" & QuoteText(AppSettings.UserName) & "'"
         Return CStr(Me._dataAccess.ExecuteScalar(Me._sql))
     End Function
 
