@@ -151,7 +151,7 @@ Partial Public Class AccountsForm
         WarehouseLookUp.EditValue = 0
         MainTabs.SelectedTab = HistoryTab
         BranchLookup.Text = AppSettings.BranchCode
-        _sql = "" & BranchLookup.Text & "" & Format(AppSettings.FromDate, AppSettings.DateFormat) & "" & Format(AppSettings.ToDate, AppSettings.DateFormat) & "" & CStr(AppSettings.CompanyId) & ""
+        _sql = "" & QuoteText(BranchLookup.Text) & "" & Format(AppSettings.FromDate, AppSettings.DateFormat) & "" & Format(AppSettings.ToDate, AppSettings.DateFormat) & "" & CStr(AppSettings.CompanyId) & ""
         CountBox.Text = CStr(_dataAccess.ExecuteScalar(_sql))
         AppSettings.FormatGridView(HistoryGridView, "")
     End Sub
