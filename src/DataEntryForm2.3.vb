@@ -168,7 +168,7 @@ Partial Public Class DataEntryForm2
         ' is set to an empty string.
         For ib = 0 To DetailsGridView.RowCount - 1
             ' Rows whose sr_id cell is empty add nothing to the list.
-            If DetailsGridView.GetRowCellValue(ib, "sr_id") <> "" Then
+            If Convert.ToString(DetailsGridView.GetRowCellValue(ib, "sr_id")) <> "" Then
                 If noref <> "" Then
                     noref = noref & "," & DetailsGridView.GetRowCellValue(ib, "sr_id")
                 Else
