@@ -498,23 +498,32 @@ Partial Class AccountsForm
 
     Public Sub ParseTemplate()
         _template = AppSettings.DocumentTemplate
-        ' Each pass takes the first "[" and the first "]" and replaces every copy of that token.
-        ' The loop ends only when no "[" remains, so every bracketed token in the template must be
-        ' one of the four handled below.
-        While _template.Contains("[")
-            _template.Substring(_template.IndexOf("[") + 1, _template.IndexOf("]") - _template.IndexOf("[") - 1)
-            Dim token As String = _template.Substring(_template.IndexOf("["), _template.IndexOf("]") - _template.IndexOf("[") + 1)
+        ' Each pass takes the next "[" and the first "]" after it and fills that token in. Any
+        ' other bracketed token, and the text filled in, are passed over.
+        Dim searchFrom As Integer = 0
+        While _template.IndexOf("[", searchFrom) >= 0
+            Dim openAt As Integer = _template.IndexOf("[", searchFrom)
+            Dim closeAt As Integer = _template.IndexOf("]", openAt)
+            If closeAt < 0 Then Exit While
+            Dim token As String = _template.Substring(openAt, closeAt - openAt + 1)
+            Dim value As String = Nothing
             If String.Equals(token, "[Quantity]") Then
                 ' [Quantity] goes through Val, so leading zeros are dropped: "007" becomes "7".
-                _template = _template.Replace(token, CStr(Val(Me.CountBox.Text)))
+                value = CStr(Val(Me.CountBox.Text))
             ElseIf String.Equals(token, "[Category]") Then
-                _template = _template.Replace(token, Trim(Me.CategoryLookUp.Text))
+                value = Trim(Me.CategoryLookUp.Text)
             ElseIf String.Equals(token, "[Code]") Then
                 ' [Code] joins the branch text and the raw count text with no separator. For
                 ' example, "HN" and "12" give "HN12".
-                _template = _template.Replace(token, Me.BranchLookup.Text & Me.CountBox.Text)
+                value = Me.BranchLookup.Text & Me.CountBox.Text
             ElseIf String.Equals(token, "[Account]") Then
-                _template = _template.Replace(token, Me.AccountLookUp.Text)
+                value = Me.AccountLookUp.Text
+            End If
+            If value Is Nothing Then
+                searchFrom = openAt + 1
+            Else
+                _template = _template.Remove(openAt, token.Length).Insert(openAt, value)
+                searchFrom = openAt + value.Length
             End If
         End While
     End Sub
