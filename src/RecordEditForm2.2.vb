@@ -235,7 +235,7 @@ Partial Public Class RecordEditForm2
         _database.AddParameter("", SqlDataType.int, 0, ParamDirection.Input, True)
         _database.AddParameter("", SqlDataType.varchar, "", ParamDirection.Input, True)
         _database.ExecuteCommand()
-        _commandText = "Select top 1 Transid FROM supplier_contract WHERE pid=" & CStr(AppSettings.ProjectId)
+        _commandText = "Select top 1 Transid FROM supplier_contract WHERE pid=" & CStr(AppSettings.ProjectId) & " order by Transid desc"
 
         ' The label now holds the new contract id. The expense rows, the header, the balance
         ' posting and the counter update all read it back through Val. Whatever this text holds
