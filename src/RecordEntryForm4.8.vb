@@ -189,10 +189,9 @@ Partial Public Class RecordEntryForm4
                 My.Forms.ReportConfig.Show()
             End If
         Else
-            ' The reply goes through Val and then CByte. Non-numeric input or Cancel gives 0,
-            ' which matches no Case, so nothing prints. A value above 255 or below 0 throws
-            ' OverflowException.
-            Select Case CByte(Val(InputBox("" & AppSettings.PrintCopies & "", "", "", -1, -1)))
+            ' The reply goes through Val and is rounded. Non-numeric input or Cancel gives 0,
+            ' which matches no Case, so nothing prints.
+            Select Case Math.Round(Val(InputBox("" & AppSettings.PrintCopies & "", "", "", -1, -1)))
                 Case 1
                     ' The copy count comes from AppSettings.PrintCopies, not from the reply typed
                     ' above.
@@ -212,6 +211,10 @@ Partial Public Class RecordEntryForm4
             My.Forms.ReportConfig.CrystalViewer.Refresh()
             ' The export runs after printing or viewing, for either choice above.
             myReport.ExportToDisk(ExportFormatType.PortableDocFormat, exportFile)
+        End If
+        If My.Forms.ReportConfig.CrystalViewer.ReportSource IsNot myReport Then
+            myReport.Close()
+            myReport.Dispose()
         End If
     End Sub
 
