@@ -294,7 +294,7 @@ Partial Public Class RecordEditorForm2
             InfoLabel.Text = MainGrid.GetFocusedRowCellValue("")
             AddressBox.Text = MainGrid.GetFocusedRowCellValue("")
             _currentValue = MainGrid.GetFocusedRowCellValue("")
-            _sqlText = "" & Val(CategoryCombo.SelectedValue) & "" & QuantityTextBox.Text & ""
+            _sqlText = "" & Val(CategoryCombo.SelectedValue) & "" & Replace(QuantityTextBox.Text, "'", "''") & ""
             _regionLabel.Text = _dataGateway.ExecuteScalar(_sqlText)
 
         End If
