@@ -521,9 +521,10 @@ Partial Public Class DataEntryForm2
                     End If
                 End If
             Case Keys.F2
-                ' Cancelling the input box returns an empty string, which then becomes the
-                ' caption.
-                DetailsGridView.FocusedColumn.Caption = InputBox("Enter the Column Caption", "Caption", DetailsGridView.FocusedColumn.FieldName)
+                ' Cancelling the input box returns an empty string, which leaves the caption as
+                ' it is.
+                Dim newCaption As String = InputBox("Enter the Column Caption", "Caption", DetailsGridView.FocusedColumn.FieldName)
+                If newCaption <> "" Then DetailsGridView.FocusedColumn.Caption = newCaption
         End Select
     End Sub
     Private Sub OnControlLeft(ByVal sender As System.Object, ByVal e As System.EventArgs)
@@ -556,7 +557,8 @@ Partial Public Class DataEntryForm2
     End Sub
     Private Sub OnGridViewKeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs)
         If e.KeyCode = Keys.F2 Then
-            RecordsGridView.FocusedColumn.Caption = InputBox("Enter the Column Caption", "Caption", RecordsGridView.FocusedColumn.FieldName)
+            Dim newCaption As String = InputBox("Enter the Column Caption", "Caption", RecordsGridView.FocusedColumn.FieldName)
+            If newCaption <> "" Then RecordsGridView.FocusedColumn.Caption = newCaption
         End If
     End Sub
     Private Sub OnItemLookUpKeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs)
