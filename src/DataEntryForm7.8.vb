@@ -98,8 +98,9 @@ Partial Public Class DataEntryForm7
     Private Sub OnF2EditCell(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs)
         If e.KeyCode = Keys.F2 Then
             ' The field name is offered as the default. Cancelling InputBox returns an empty
-            ' string, which then becomes the caption.
-            CaptionGridView.FocusedColumn.Caption = InputBox("Enter the column caption", "Column Caption", CaptionGridView.FocusedColumn.FieldName, -1, -1)
+            ' string, which leaves the caption as it is.
+            Dim newCaption As String = InputBox("Enter the column caption", "Column Caption", CaptionGridView.FocusedColumn.FieldName, -1, -1)
+            If newCaption <> "" Then CaptionGridView.FocusedColumn.Caption = newCaption
         End If
     End Sub
 #End Region
