@@ -640,7 +640,7 @@ Public Class DocumentEntryForm
         End If
     End Sub
 
-    Private Sub DocumentEntryForm_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles MyBase.FormClosing
+    Private Sub DocumentEntryForm_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosedEventArgs) Handles MyBase.FormClosed
         MyBase.Dispose()
     End Sub
 
@@ -714,9 +714,10 @@ Public Class DocumentEntryForm
 
     Private Sub Dgb_View_KeyDown(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles Dgb_View.KeyDown
         If e.KeyCode = Keys.F2 Then
-            ' InputBox returns an empty string on Cancel, and that becomes the caption. The
+            ' InputBox returns an empty string on Cancel, which keeps the caption. The
             ' default text is the field name, for example Colv5.
-            Dgb_View.FocusedColumn.Caption = InputBox("Edit Nama yang salah", "Rubah Nama yang salah", Dgb_View.FocusedColumn.FieldName, -1, -1)
+            Dim newCaption As String = InputBox("Edit Nama yang salah", "Rubah Nama yang salah", Dgb_View.FocusedColumn.FieldName, -1, -1)
+            If newCaption <> "" Then Dgb_View.FocusedColumn.Caption = newCaption
         End If
     End Sub
 
