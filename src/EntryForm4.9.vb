@@ -293,7 +293,8 @@ Partial Public Class EntryForm4
                     _database.ExecuteSql(_sqlText)
                 End If
             Case Keys.F2
-                GridViewTwo.FocusedColumn.Caption = InputBox("", "", GridViewTwo.FocusedColumn.Caption, -1, -1)
+                Dim newCaption As String = InputBox("", "", GridViewTwo.FocusedColumn.Caption, -1, -1)
+                If newCaption <> "" Then GridViewTwo.FocusedColumn.Caption = newCaption
         End Select
     End Sub
 
@@ -336,7 +337,8 @@ Partial Public Class EntryForm4
             Case Keys.Escape
                 FieldTextBox30.Focus()
             Case Keys.F2
-                GridViewOne.FocusedColumn.Caption = InputBox("", "", GridViewOne.FocusedColumn.Caption, -1, -1)
+                Dim newCaption As String = InputBox("", "", GridViewOne.FocusedColumn.Caption, -1, -1)
+                If newCaption <> "" Then GridViewOne.FocusedColumn.Caption = newCaption
         End Select
     End Sub
 
