@@ -874,7 +874,7 @@ Public Class EntryForm9
         AppSettings.bwmn(DataGridView, "PTR", Me)
     End Sub
 
-    Private Sub EntryForm9_FormClosing(ByVal sender As Object, ByVal e As FormClosingEventArgs) Handles MyBase.FormClosing
+    Private Sub EntryForm9_FormClosing(ByVal sender As Object, ByVal e As FormClosedEventArgs) Handles MyBase.FormClosed
         ' Clears bwam, which Load reads to open straight into add mode. The next opening starts
         ' idle unless bwam is set again.
         AppSettings.bwam = False
