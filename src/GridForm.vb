@@ -5,7 +5,7 @@ Public Class GridForm
     Dim DS As New DataSet
     Dim trans As New DataAccess3
     Dim Sql As String
-    Private Sub AddEvt_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles MyBase.FormClosing
+    Private Sub AddEvt_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosedEventArgs) Handles MyBase.FormClosed
         Me.Dispose()
     End Sub
     Private Sub STOCK_MANAGEMENT_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
