@@ -6,7 +6,7 @@ Public Class ItemEntryForm
     Dim ds As New DataSet
     Dim dataAccess As New DataAccess3
     Dim StrQuery As String
-    Private Sub ItemEntryForm_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles MyBase.FormClosing
+    Private Sub ItemEntryForm_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosedEventArgs) Handles MyBase.FormClosed
         Dispose()
     End Sub
     Private Sub ItemEntryForm_Load(sender As Object, e As System.EventArgs) Handles MyBase.Load
