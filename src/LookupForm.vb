@@ -139,7 +139,7 @@ Public Class LookupForm
         LoadData()
     End Sub
 
-    Private Sub CustomerFind_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles MyBase.FormClosing
+    Private Sub CustomerFind_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosedEventArgs) Handles MyBase.FormClosed
         Dispose()
     End Sub
 
