@@ -861,7 +861,7 @@ Partial Public Class ProductEntryForm
         AppSettings.SaveGridLayout(Me.GridView1, "LayoutBarang", Me)
     End Sub
 
-    Private Sub ProductEntryForm_FormClosing(sender As Object, e As FormClosingEventArgs) Handles MyBase.FormClosing
+    Private Sub ProductEntryForm_FormClosing(sender As Object, e As FormClosedEventArgs) Handles MyBase.FormClosed
         ' Reset so the next opening of the form starts in normal mode.
         AppSettings.OpenedFromLookup = False
         MyBase.Dispose()
