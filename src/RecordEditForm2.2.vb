@@ -165,7 +165,7 @@ Partial Public Class RecordEditForm2
         _database.AddParameter("", SqlDataType.varchar, "", ParamDirection.Input, True)
         ' The machine name, the current time and the user code are stored with the new row.
         _database.AddParameter("", SqlDataType.varchar, My.Computer.Name, ParamDirection.Input, True)
-        _database.AddParameter("", SqlDataType.DateTime, DateTime.Now.ToString(AppSettings.DateFormat & "yyyy-MM-dd-HH-mm-ss"), ParamDirection.Input, True)
+        _database.AddParameter("", SqlDataType.DateTime, DateTime.Now.ToString("yyyy-MM-dd HH:mm:ss"), ParamDirection.Input, True)
         _database.AddParameter("@user_aud", SqlDataType.varchar, AppSettings.UserCode, ParamDirection.Input, True)
         _database.AddParameter("", SqlDataType.varchar, "", ParamDirection.Input, True)
         _database.AddParameter("", SqlDataType.int, 0, ParamDirection.Input, True)
@@ -360,7 +360,7 @@ Partial Public Class RecordEditForm2
         _database.AddParameter("", SqlDataType.int, 0, ParamDirection.Input, True)
         _database.AddParameter("", SqlDataType.int, 0, ParamDirection.Input, True)
         _database.AddParameter("", SqlDataType.varchar, My.Computer.Name, ParamDirection.Input, True)
-        _database.AddParameter("@cdate", SqlDataType.DateTime, DateTime.Now.ToString(AppSettings.DateFormat & "yyyy-MM-dd-HH-mm-ss"), ParamDirection.Input, True)
+        _database.AddParameter("@cdate", SqlDataType.DateTime, DateTime.Now.ToString("yyyy-MM-dd HH:mm:ss"), ParamDirection.Input, True)
         _database.AddParameter("@user_aud", SqlDataType.varchar, AppSettings.UserCode, ParamDirection.Input, True)
         ' The ledger comment combines the order type and the short-format contract date, so
         ' entries can be traced to the contract.
