@@ -730,7 +730,7 @@ Public Class RecordEntryForm
         AppSettings.ResetGridLayout(_dataGridView, "", Me)
     End Sub
 
-    Private Sub RecordEntryForm_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
+    Private Sub RecordEntryForm_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosedEventArgs) Handles Me.FormClosed
         AppSettings.AddOnOpen = False
         MyBase.Dispose()
     End Sub
