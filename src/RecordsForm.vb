@@ -875,7 +875,7 @@ Public Class RecordsForm
     ''' <summary>
     ''' Clears bwam so that the next time this form opens it starts in view mode.
     ''' </summary>
-    Private Sub frmUsers_Closing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles MyBase.FormClosing
+    Private Sub frmUsers_Closing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosedEventArgs) Handles MyBase.FormClosed
         AppSettings.bwam = False
         MyBase.Dispose()
     End Sub
