@@ -347,7 +347,8 @@ Public Class ReportForm13
     ''' </summary>
     Private Sub MainGridView_KeyDown(sender As Object, e As KeyEventArgs) Handles MainGridView.KeyDown
         If e.KeyCode = Keys.F2 Then
-            MainGridView.FocusedColumn.Caption = InputBox("Novo título da coluna:", "Renomear coluna", MainGridView.FocusedColumn.FieldName)
+            Dim newCaption As String = InputBox("Novo título da coluna:", "Renomear coluna", MainGridView.FocusedColumn.FieldName)
+            If newCaption <> "" Then MainGridView.FocusedColumn.Caption = newCaption
         End If
     End Sub
 
@@ -361,19 +362,22 @@ Public Class ReportForm13
 
     Private Sub SecondaryGridView_KeyDown(sender As Object, e As KeyEventArgs) Handles SecondaryGridView.KeyDown
         If e.KeyCode = Keys.F2 Then
-            SecondaryGridView.FocusedColumn.Caption = InputBox("Novo título da coluna:", "Renomear coluna", SecondaryGridView.FocusedColumn.FieldName)
+            Dim newCaption As String = InputBox("Novo título da coluna:", "Renomear coluna", SecondaryGridView.FocusedColumn.FieldName)
+            If newCaption <> "" Then SecondaryGridView.FocusedColumn.Caption = newCaption
         End If
     End Sub
 
     Private Sub SideGridView_KeyDown(sender As Object, e As KeyEventArgs) Handles SideGridView.KeyDown
         If e.KeyCode = Keys.F2 Then
-            SideGridView.FocusedColumn.Caption = InputBox("Novo título da coluna:", "Renomear coluna", SideGridView.FocusedColumn.FieldName)
+            Dim newCaption As String = InputBox("Novo título da coluna:", "Renomear coluna", SideGridView.FocusedColumn.FieldName)
+            If newCaption <> "" Then SideGridView.FocusedColumn.Caption = newCaption
         End If
     End Sub
 
     Private Sub BottomGridView_KeyDown(sender As Object, e As KeyEventArgs) Handles BottomGridView.KeyDown
         If e.KeyCode = Keys.F2 Then
-            BottomGridView.FocusedColumn.Caption = InputBox("Novo título da coluna:", "Renomear coluna", BottomGridView.FocusedColumn.FieldName)
+            Dim newCaption As String = InputBox("Novo título da coluna:", "Renomear coluna", BottomGridView.FocusedColumn.FieldName)
+            If newCaption <> "" Then BottomGridView.FocusedColumn.Caption = newCaption
         End If
     End Sub
 
