@@ -216,9 +216,10 @@ Public Class ReportForm23
     End Sub
     Private Sub _gridView_KeyDown(sender As Object, e As System.Windows.Forms.KeyEventArgs) Handles _gridView.KeyDown
         ' F2 renames the focused column's caption, with its field name as the default text.
-        ' Cancelling the InputBox returns an empty string, which becomes the caption.
+        ' Cancelling the InputBox returns an empty string, which leaves the caption as it is.
         If e.KeyCode = Keys.F2 Then
-            _gridView.FocusedColumn.Caption = InputBox("الكود موجود بالفعل او جاري تغيير الكود", "Caption", _gridView.FocusedColumn.FieldName)
+            Dim newCaption As String = InputBox("الكود موجود بالفعل او جاري تغيير الكود", "Caption", _gridView.FocusedColumn.FieldName)
+            If newCaption <> "" Then _gridView.FocusedColumn.Caption = newCaption
 
         End If
     End Sub
