@@ -429,7 +429,8 @@ Partial Public Class ReportForm3
                     _database.ExecuteSql(_sqlText)
                 End If
             Case Keys.F2
-                SetColumnCaption(GetFocusedColumn(LineGridView), PromptInput("LINENO", "LINENO", GetColumnCaption(GetFocusedColumn(LineGridView)), -1, -1))
+                Dim newCaption As String = PromptInput("LINENO", "LINENO", GetColumnCaption(GetFocusedColumn(LineGridView)), -1, -1)
+                If newCaption <> "" Then SetColumnCaption(GetFocusedColumn(LineGridView), newCaption)
         End Select
 
     End Sub
@@ -489,7 +490,8 @@ Partial Public Class ReportForm3
 
 
             Case Keys.F2
-                SetColumnCaption(GetFocusedColumn(DetailGridView), PromptInput("LINENO", "NAME", GetColumnCaption(GetFocusedColumn(DetailGridView)), -1, -1))
+                Dim newCaption As String = PromptInput("LINENO", "NAME", GetColumnCaption(GetFocusedColumn(DetailGridView)), -1, -1)
+                If newCaption <> "" Then SetColumnCaption(GetFocusedColumn(DetailGridView), newCaption)
             Case Keys.Escape
                 FocusControl(HeightTextBox)
 
