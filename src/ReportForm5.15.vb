@@ -41,9 +41,10 @@ Partial Public Class ReportForm5
             Case Keys.Escape
                 PaymentView.Focus()
             Case Keys.F3
-                ' Cancelling the InputBox returns an empty string, which then becomes the caption.
+                ' Cancelling the InputBox returns an empty string, which leaves the caption as it is.
                 ' The field name is offered as the default.
-                DetailView.FocusedColumn.Caption = InputBox("", "", DetailView.FocusedColumn.FieldName, -1, -1)
+                Dim newCaption As String = InputBox("", "", DetailView.FocusedColumn.FieldName, -1, -1)
+                If newCaption <> "" Then DetailView.FocusedColumn.Caption = newCaption
 
             ' Text cells are reset to an empty string and numeric cells to DBNull.
             Case Keys.Back
@@ -203,7 +204,8 @@ Partial Public Class ReportForm5
     Private Sub HandleF2KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs)
         Select Case e.KeyCode
             Case Keys.F2
-                HeaderView.FocusedColumn.Caption = InputBox("", "", HeaderView.FocusedColumn.FieldName, -1, -1)
+                Dim newCaption As String = InputBox("", "", HeaderView.FocusedColumn.FieldName, -1, -1)
+                If newCaption <> "" Then HeaderView.FocusedColumn.Caption = newCaption
         End Select
     End Sub
 
