@@ -164,7 +164,8 @@ Partial Public Class ReportForm5
     End Sub
 
     Private Sub HandleGridViewShown(sender As Object, e As EventArgs)
-        detailGridView.FocusedColumn.Caption = InputBox("", "", detailGridView.FocusedColumn.FieldName, -1, -1)
+        Dim newCaption As String = InputBox("", "", detailGridView.FocusedColumn.FieldName, -1, -1)
+        If newCaption <> "" Then detailGridView.FocusedColumn.Caption = newCaption
     End Sub
 
     Private Sub HandleAsyncGridRefresh(sender As Object, e As EventArgs)
