@@ -208,10 +208,11 @@ Partial Public Class ReportForm6
                 Case System.Windows.Forms.Keys.Escape
                     SummaryView.Focus()
                 Case System.Windows.Forms.Keys.F3
-                    ' InputBox returns an empty string on Cancel, which leaves the column with an
-                    ' empty caption. The -1 positions let InputBox choose where the dialog
+                    ' InputBox returns an empty string on Cancel, which leaves the column's caption as
+                    ' it is. The -1 positions let InputBox choose where the dialog
                     ' appears.
-                    DetailGridView.FocusedColumn.Caption = InputBox([Module].up(Of String)(4246882763UI), [Module].ur(Of String)(358995516UI), DetailGridView.FocusedColumn.FieldName, -1, -1)
+                    Dim newCaption As String = InputBox([Module].up(Of String)(4246882763UI), [Module].ur(Of String)(358995516UI), DetailGridView.FocusedColumn.FieldName, -1, -1)
+                    If newCaption <> "" Then DetailGridView.FocusedColumn.Caption = newCaption
                 ' Clears chosen cells of the focused line. The text column gets an empty string,
                 ' the others DBNull.
                 Case System.Windows.Forms.Keys.Back
@@ -340,9 +341,10 @@ Partial Public Class ReportForm6
 
     Private Sub OnItemsKeyDown(sender As Object, e As KeyEventArgs)
         If e.KeyCode = System.Windows.Forms.Keys.F2 Then
-            ' F2 renames the focused column's caption on the items grid. Cancel gives an empty
+            ' F2 renames the focused column's caption on the items grid. Cancel keeps the
             ' caption.
-            ItemGridView.FocusedColumn.Caption = InputBox([Module].uq(Of String)(4120008890UI), [Module].ut(Of String)(1024798810UI), ItemGridView.FocusedColumn.FieldName, -1, -1)
+            Dim newCaption As String = InputBox([Module].uq(Of String)(4120008890UI), [Module].ut(Of String)(1024798810UI), ItemGridView.FocusedColumn.FieldName, -1, -1)
+            If newCaption <> "" Then ItemGridView.FocusedColumn.Caption = newCaption
         End If
     End Sub
 
