@@ -259,7 +259,8 @@ Partial Public Class ReportForm6
     End Sub
 
     Private Sub ApplyColumnCaption(ByVal sender As Object, ByVal e As EventArgs)
-        GetFocusedColumn(DetailGridView).Caption = InputBoxText("", "", GetFieldName(GetFocusedColumn(DetailGridView)), -1, -1)
+        Dim newCaption As String = InputBoxText("", "", GetFieldName(GetFocusedColumn(DetailGridView)), -1, -1)
+        If newCaption <> "" Then GetFocusedColumn(DetailGridView).Caption = newCaption
     End Sub
 
     Private Sub RefreshDataBinding(ByVal sender As Object, ByVal e As EventArgs)
