@@ -748,7 +748,7 @@ Public Class Transport_Information
         AppSettings.bwmn(GridView, "Master Detail", Me)
     End Sub
 
-    Private Sub Form_FormClosing(sender As Object, e As FormClosingEventArgs) Handles Me.FormClosing
+    Private Sub Form_FormClosing(sender As Object, e As FormClosedEventArgs) Handles Me.FormClosed
         ' Also resets bwam when the form is closed without going through CloseForm.
         AppSettings.bwam = False
         Dispose()
