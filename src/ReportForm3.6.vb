@@ -524,10 +524,9 @@ Partial Public Class ReportForm3
             Else
 
                 ' The reply is read with Val, so text that is not a number gives 0. A cancelled
-                ' box gives 0 too, and nothing is printed or shown. CByte rounds half to even, so
-                ' "1.5" becomes 2 and opens the preview. A reply below 0 or above 255 makes CByte
-                ' throw OverflowException.
-                Select Case CByte(Val(InputBox("  ( " & AppSettings.PrintCopies & ") ", "", "1")))
+                ' box gives 0 too, and nothing is printed or shown. Math.Round rounds half to even, so
+                ' "1.5" becomes 2 and opens the preview.
+                Select Case Math.Round(Val(InputBox("  ( " & AppSettings.PrintCopies & ") ", "", "1")))
 
                     Case 1
                         ' Val turns a copy count that is not a number into 0.
