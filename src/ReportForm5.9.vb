@@ -342,10 +342,10 @@ Partial Public Class ReportForm5
                     My.Forms.ReportConfig.Show()
                 End If
             Else
-                ' The typed answer goes through Val and then CByte. Cancel or blank gives 0, and
+                ' The typed answer goes through Val and then Math.Round. Cancel or blank gives 0, and
                 ' anything outside 1 and 2 falls through the Select, so nothing is printed or
-                ' shown. An answer above 255 or below 0 makes CByte throw OverflowException.
-                Select Case CByte(Val(InputBox("Print " & AppSettings.PrintCopies & " copies? (1 = Print, 2 = Preview)", "Print", "1")))
+                ' shown.
+                Select Case Math.Round(Val(InputBox("Print " & AppSettings.PrintCopies & " copies? (1 = Print, 2 = Preview)", "Print", "1")))
                     Case 1
                         rpt.PrintToPrinter(CInt(Val(AppSettings.PrintCopies)), False, 0, 0)
                     Case 2
