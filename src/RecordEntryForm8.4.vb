@@ -410,8 +410,8 @@ Partial Public Class RecordEntryForm8
                 End If
             Else
                 ' Val gives 0 for an empty or non-numeric answer, Cancel included, so nothing
-                ' prints or opens. Answers below 0 or above 255 make CByte throw an overflow.
-                Select Case CByte(Val(InputBox("Prompt1" & AppSettings.PrintCopies & "Prompt2", "Title1", "Default1")))
+                ' prints or opens.
+                Select Case Math.Round(Val(InputBox("Prompt1" & AppSettings.PrintCopies & "Prompt2", "Title1", "Default1")))
                     Case 1
                         ' The copy count comes from AppSettings.PrintCopies, and Val turns a
                         ' non-numeric setting into 0.
