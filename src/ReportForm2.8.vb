@@ -305,9 +305,9 @@ Partial Public Class ReportForm2
             End If
         Else
             ' Cancel or an empty answer gives Val 0, so no case matches and nothing is printed or
-            ' shown. CByte rounds halves to even: "2.5" becomes 2 (screen), "2.6" becomes 3 (no
-            ' action). A negative answer or one above 255 throws an overflow.
-            Select Case CByte(Val(InputBox("1 = Printer (" & AppSettings.PrintCopies & " copies), 2 = Screen", "Print", "2", -1, -1)))
+            ' shown. Math.Round rounds halves to even: "2.5" becomes 2 (screen), "2.6" becomes 3 (no
+            ' action).
+            Select Case Math.Round(Val(InputBox("1 = Printer (" & AppSettings.PrintCopies & " copies), 2 = Screen", "Print", "2", -1, -1)))
                 Case 1
                     ' The copy count comes from the setting through Val, so a non-numeric setting
                     ' such as "two" gives 0.
