@@ -369,9 +369,8 @@ Public Class RecordManagerForm
     Private Sub ExportMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
         Dim SaveDG As SaveFileDialog = New SaveFileDialog
         If SaveDG.ShowDialog = Windows.Forms.DialogResult.OK Then
-            ' ".xls" is always appended: "offices" becomes "offices.xls", and "offices.xls"
-            ' becomes "offices.xls.xls".
-            _gridView.ExportToXls(SaveDG.FileName & ".xls")
+            ' ".xls" is appended: "offices" becomes "offices.xls", and "offices.xls" stays as it is.
+            _gridView.ExportToXls(If(SaveDG.FileName.EndsWith(".xls", StringComparison.OrdinalIgnoreCase), SaveDG.FileName, SaveDG.FileName & ".xls"))
         End If
     End Sub
 
