@@ -189,7 +189,7 @@ Public Class ReportForm14
 
         If save_file_dialog.ShowDialog() = DialogResult.OK Then
 
-            _reportView.ExportToXls(save_file_dialog.FileName & ".xls")
+            _reportView.ExportToXls(If(save_file_dialog.FileName.EndsWith(".xls", StringComparison.OrdinalIgnoreCase), save_file_dialog.FileName, save_file_dialog.FileName & ".xls"))
 
         End If
     End Sub
