@@ -373,12 +373,12 @@ Public Class ReportForm22
 
     ''' <summary>
     ''' Despite the Word name and the "Lihat Preview" caption, this writes an xls file. ".xls" is
-    ''' always appended, even when the chosen name already ends with it. Cancelling writes nothing.
+    ''' appended unless the chosen name already ends with it. Cancelling writes nothing.
     ''' </summary>
     Private Sub WordToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles WordToolStripMenuItem.Click
         Dim sf As SaveFileDialog = New SaveFileDialog()
         If sf.ShowDialog() = DialogResult.OK Then
-            GridView1.ExportToXls(sf.FileName & ".xls")
+            GridView1.ExportToXls(If(sf.FileName.EndsWith(".xls", StringComparison.OrdinalIgnoreCase), sf.FileName, sf.FileName & ".xls"))
         End If
     End Sub
 
