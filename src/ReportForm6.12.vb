@@ -330,8 +330,8 @@ Partial Public Class ReportForm6
         Dim SaveFile As SaveFileDialog = CreateSaveFileDialog()
         If ShowCommonDialog(SaveFile) = Windows.Forms.DialogResult.OK Then
             ' Exports ItemGridView, the record list, not the detail rows. ".xls" is appended to
-            ' the name returned by GetFileName.
-            ExportGridToXls(ItemGridView, ConcatText(GetFileName(SaveFile), ".xls"))
+            ' the name returned by GetFileName unless it already ends with it.
+            ExportGridToXls(ItemGridView, If(GetFileName(SaveFile).EndsWith(".xls", StringComparison.OrdinalIgnoreCase), GetFileName(SaveFile), ConcatText(GetFileName(SaveFile), ".xls")))
         End If
     End Sub
 
