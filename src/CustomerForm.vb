@@ -917,7 +917,8 @@ Public Class CustomerForm
     Private Sub ExportMenuItem_Click(sender As System.Object, e As System.EventArgs) Handles ExportMenuItem.Click
         Dim saveDialog As New SaveFileDialog
         If saveDialog.ShowDialog() = Windows.Forms.DialogResult.OK Then
-            ' ".xls" is appended unless the chosen name ends with it, so picking "list" writes list.xls.
+            ' ".xls" is appended unless the chosen name ends with it, so picking "list" writes
+            ' list.xls.
             Me.ItemsGridView.ExportToXls(If(saveDialog.FileName.EndsWith(".xls", StringComparison.OrdinalIgnoreCase), saveDialog.FileName, saveDialog.FileName & ".xls"))
         End If
     End Sub

@@ -451,7 +451,8 @@ Public Class PageEditorForm2
         Dim sv As New SaveFileDialog
 
         If (sv.ShowDialog() = DialogResult.OK) Then
-            ' ".xls" is appended unless the name ends with it, so a chosen name "list" is written as list.xls.
+            ' ".xls" is appended unless the name ends with it, so a chosen name "list" is written as
+            ' list.xls.
             _pagesView.ExportToXls(If(sv.FileName.EndsWith(".xls", StringComparison.OrdinalIgnoreCase), sv.FileName, sv.FileName + ".xls"))
         End If
     End Sub
