@@ -325,6 +325,8 @@ Partial Public Class RecordEntryForm4
                 _formulaText = ReplaceText(_formulaText, token, TrimText(GetControlText(ClassLookup)))
             ElseIf EqualStrings(token, [Module].up(Of String)(2193358122UI)) Then
                 _formulaText = ReplaceText(_formulaText, token, TrimText(GetControlText(ProductLookup)))
+            Else
+                Exit While
             End If
         End While
     End Sub
