@@ -269,9 +269,9 @@ Partial Public Class RecordEntryForm4
     End Sub
 
     Public Sub PrepareDocumentText()
-        ' Or evaluates all three conditions. A column value of Nothing therefore throws at
-        ' ToString. Sending continues only for a 10-character numeric value.
-        If Not Len(AccountLookup.GetColumnValue("").ToString()) = 10 Or Not IsNumeric(AccountLookup.GetColumnValue("")) Or AccountLookup.GetColumnValue("").ToString().Contains("") Then
+        ' A column value of Nothing ends the method first; otherwise Or evaluates all three
+        ' conditions. Sending continues only for a 10-character numeric value.
+        If AccountLookup.GetColumnValue("") Is Nothing OrElse (Not Len(AccountLookup.GetColumnValue("").ToString()) = 10 Or Not IsNumeric(AccountLookup.GetColumnValue("")) Or AccountLookup.GetColumnValue("").ToString().Contains("")) Then
             Exit Sub
         End If
         ' The template is copied so that _lookupValue keeps its placeholders for the next message.
