@@ -449,7 +449,9 @@ Partial Class RecordEntryForm4
         If e.KeyCode = Keys.Return AndAlso TryCast(sender, TextEdit).Text <> String.Empty Then
             If ActiveSearchLookup.Properties.View.DataRowCount < 1 AndAlso MessageBox.Show("" & TryCast(sender, TextEdit).Text & "", "", MessageBoxButtons.YesNo, MessageBoxIcon.Question, MessageBoxDefaultButton.Button2) = DialogResult.Yes Then
                 AppSettings.EditorKey = ""
-                Call New PageEditorForm2(AppSettings.EditorKey, TryCast(sender, TextEdit).Text).ShowDialog()
+                Using editorForm As New PageEditorForm2(AppSettings.EditorKey, TryCast(sender, TextEdit).Text)
+                    editorForm.ShowDialog()
+                End Using
             End If
             ActiveSearchLookup.Properties.View.FocusedRowHandle = 0
             ActiveSearchLookup.ClosePopup()
