@@ -370,10 +370,10 @@ Partial Public Class RecordEntryForm6
     ''' </summary>
     Public Sub InsertSummaryRow(ByVal intNoBukuStok As Integer, ByVal intBaris As Integer)
 
-        ' When intStatus is 0, existing summary rows for this book and item code are removed
+        ' When intStatus is 0, existing summary rows for this book and item id are removed
         ' first. A repeated save then replaces those rows instead of adding to them.
         If intStatus = 0 Then
-            Sqlstr = "DELETE FROM ringkasanstok WHERE NoBukuStok=" & Val(intNoBukuStok) & " AND IdBarang='" & Replace(Convert.ToString(ItemGrid.Rows(intBaris).Cells("colKodeBarang").Value), "'", "''") & "'"
+            Sqlstr = "DELETE FROM ringkasanstok WHERE NoBukuStok=" & Val(intNoBukuStok) & " AND IdBarang=" & Val(ItemGrid.Rows(intBaris).Cells("colIdBarang").Value)
             dbCmd.fdtmSQL(Sqlstr)
         End If
 
@@ -391,10 +391,9 @@ Partial Public Class RecordEntryForm6
         dbCmd.tambahParameter("@Tanggal", SqlDataType.DateTime, EntryDatePicker.Text, ParamDirection.Input, True)
         dbCmd.tambahParameter("@IdKemasan", SqlDataType.int, Val(ItemGrid.Rows(intBaris).Cells("colIdKemasan").Value), ParamDirection.Input, True)
         dbCmd.tambahParameter("@Jenis", SqlDataType.varchar, "Stok", ParamDirection.Input, True)
-        ' If colBeratNetto is DBNull the weight is 0; otherwise the colBeratKotor value is sent.
-        ' IIf evaluates both branches, so Val on colBeratKotor runs even when the net cell is
-        ' DBNull.
-        dbCmd.tambahParameter("@Berat", SqlDataType.float, IIf(IsDBNull(ItemGrid.Rows(intBaris).Cells("colBeratNetto").Value), 0, Val(ItemGrid.Rows(intBaris).Cells("colBeratKotor").Value)), ParamDirection.Input, True)
+        ' If colBeratNetto is DBNull the weight is 0; otherwise the colBeratNetto value is sent.
+        ' If evaluates only the chosen branch, so Val never runs on a DBNull net cell.
+        dbCmd.tambahParameter("@Berat", SqlDataType.float, If(IsDBNull(ItemGrid.Rows(intBaris).Cells("colBeratNetto").Value), 0, Val(ItemGrid.Rows(intBaris).Cells("colBeratNetto").Value)), ParamDirection.Input, True)
         dbCmd.tambahParameter("@Pallet", SqlDataType.int, Val(ItemGrid.Rows(intBaris).Cells("colPallet").Value), ParamDirection.Input, True)
         dbCmd.tambahParameter("@Colly", SqlDataType.float, Val(ItemGrid.Rows(intBaris).Cells("colColly").Value), ParamDirection.Input, True)
         dbCmd.tambahParameter("@Lokasi", SqlDataType.varchar, Trim(CStr(ItemGrid.Rows(intBaris).Cells("colLokasi").Value)), ParamDirection.Input, True)
