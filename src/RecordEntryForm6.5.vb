@@ -268,7 +268,7 @@ Partial Public Class RecordEntryForm6
 
                     Select Case AppSettings.bwdb
                         Case "b2815902512"
-                            _db.byoh("b13085", SqlDataType.int, CloneObjectValue(GetCellValue(GetCellByName(GetRowCells(GetGridRowAt(GetGridRows(ItemGrid), j)), "b1471163119"))), ParamDirection.Input, True)
+                            _db.byoh("b12426", SqlDataType.int, CloneObjectValue(GetCellValue(GetCellByName(GetRowCells(GetGridRowAt(GetGridRows(ItemGrid), j)), "b1471163119"))), ParamDirection.Input, True)
                             _db.byoh("b54863", SqlDataType.float, CloneObjectValue(GetCellValue(GetCellByName(GetRowCells(GetGridRowAt(GetGridRows(ItemGrid), j)), "b3379460560"))), ParamDirection.Input, True)
                             _db.byoh("b43648", SqlDataType.float, CloneObjectValue(GetCellValue(GetCellByName(GetRowCells(GetGridRowAt(GetGridRows(ItemGrid), j)), "b511278656"))), ParamDirection.Input, True)
                             _db.byoh("b2995078340", SqlDataType.float, CloneObjectValue(GetCellValue(GetCellByName(GetRowCells(GetGridRowAt(GetGridRows(ItemGrid), j)), "b2537460370"))), ParamDirection.Input, True)
