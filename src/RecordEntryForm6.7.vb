@@ -256,7 +256,7 @@ Partial Public Class RecordEntryForm6
             If Not sender.Text.Contains("") Then
                 bhp = False
             End If
-            If e.KeyChar = "-"c And Not bhp Then
+            If e.KeyChar = "-"c And Not bhp And sender.SelectionStart = 0 Then
                 bhp = True
                 Exit Sub
             End If
@@ -265,7 +265,7 @@ Partial Public Class RecordEntryForm6
             If Not sender.Text.Contains("") Then
                 bhp = False
             End If
-            If e.KeyChar = "-"c And Not bhp Then
+            If e.KeyChar = "-"c And Not bhp And sender.SelectionStart = 0 Then
                 bhp = True
                 Exit Sub
             End If
