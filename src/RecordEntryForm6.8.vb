@@ -243,7 +243,10 @@ Partial Public Class RecordEntryForm6
             ' DifferentFiles, each page can be written to its own file.
             cla.CreatePageForEachLink()
             cla.ExportToXlsx(sfdekspor1.FileName, options)
+            cla.Dispose()
+            psa.Dispose()
         End If
+        sfdekspor1.Dispose()
     End Sub
 
     Private Sub HandleExitCheck(ByVal sender As Object, ByVal e As System.ComponentModel.CancelEventArgs)
