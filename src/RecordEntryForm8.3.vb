@@ -53,7 +53,7 @@ Partial Public Class RecordEntryForm8
             .AddParameter("@PiecesOA", SqlDataType.varchar, "", ParamDirection.Input, True)
             .AddParameter("@PiecesOT", SqlDataType.varchar, "", ParamDirection.Input, True)
             .AddParameter("@PR", SqlDataType.float, Val(DetailGrid2.Rows(rowIndex).Cells("PR").Value), ParamDirection.Input, True)
-            .AddParameter("@LW", SqlDataType.float, Val(DetailGrid2.Rows(rowIndex).Cells("Address2").Value), ParamDirection.Input, True)
+            .AddParameter("@LW", SqlDataType.float, Val(DetailGrid2.Rows(rowIndex).Cells("LW").Value), ParamDirection.Input, True)
             .AddParameter("@Capcity", SqlDataType.int, Val(DetailGrid2.Rows(rowIndex).Cells("Capcity").Value), ParamDirection.Input, True)
             .Excute()
         End With
@@ -377,7 +377,7 @@ Partial Public Class RecordEntryForm8
             ' In mode 1 every record in the period counts, including the one with the current Año.
             ' Single quotes are doubled so a code such as O'Hara stays inside its SQL literal.
             _lastQuery = CStr(_command.ExecuteScalar("Select Code from Company WHERE Code = '" & Replace(Trim(AccessCodeTextBox.Text), "'", "''") & "' and NgayBD >= '" & Format(AppSettings.StartDate, "yyyy-MM-dd") & "' and NgayBD <= '" & Format(AppSettings.EndDate, "yyyy-MM-dd") & "' and Category = N'" & Replace(CategoryCombo.Text, "'", "''") & "' and BranchID = " & AppSettings.CompanyId))
-            If Trim(AccessCodeTextBox.Text) = _lastQuery Then
+            If Trim(AccessCodeTextBox.Text) <> "" AndAlso Trim(AccessCodeTextBox.Text) = _lastQuery Then
                 Return True
             End If
             Return False
@@ -385,7 +385,7 @@ Partial Public Class RecordEntryForm8
         ' In other modes the record whose Año equals CountLabel is left out, so keeping its own
         ' code does not count as a duplicate.
         _lastQuery = CStr(_command.ExecuteScalar("Select Code from Company WHERE Año <> " & Val(CountLabel.Text) & " and Code = '" & Replace(Trim(AccessCodeTextBox.Text), "'", "''") & "' and NgayBD >= '" & Format(AppSettings.StartDate, "yyyy-MM-dd") & "' and NgayBD <= '" & Format(AppSettings.EndDate, "yyyy-MM-dd") & "' and Category = N'" & Replace(CategoryCombo.Text, "'", "''") & "' and BranchID = " & AppSettings.CompanyId))
-        If Trim(AccessCodeTextBox.Text) = _lastQuery Then
+        If Trim(AccessCodeTextBox.Text) <> "" AndAlso Trim(AccessCodeTextBox.Text) = _lastQuery Then
             Return True
         End If
         Return False
