@@ -194,8 +194,8 @@ Partial Public Class RecordEntryForm8
                 _commandText = "select lorryno,tollid,qty1 from customercharges where lorryno='" & Replace(AppSettings.CurrentUser, "'", "''") & "' and tollid=" & AppSettings.CompanyId & ""
                 _command.AutoFillds(_commandText, ds)
                 ' Needs at least one matching row; with none, Rows(0) raises an exception.
-                NoteTextBox.Text = CStr(ds.Tables(0).Rows(0).Item("lorryno1"))
-                SerialLabel.Text = CStr(ds.Tables(0).Rows(0).Item("tollid1"))
+                NoteTextBox.Text = CStr(ds.Tables(0).Rows(0).Item("lorryno"))
+                SerialLabel.Text = CStr(ds.Tables(0).Rows(0).Item("tollid"))
                 NoteTextBox.TabStop = False
             Else
                 DiscountBox.ReadOnly = False
