@@ -143,7 +143,7 @@ Partial Public Class RecordEntryForm9
         SetText(AmountTextBox, ObjectToString(GetCellValue(GetCellByName(GetCells(GetCurrentRow(RecordsGrid)), [Module].up(Of String)(4035390533UI)))))
         SetText(_amountBox, ObjectToString(GetCellValue(GetCellByName(GetCells(GetCurrentRow(RecordsGrid)), [Module].up(Of String)(3012648861UI)))))
         SetText(InfoLabel, ObjectToString(GetCellValue(GetCellByName(GetCells(GetCurrentRow(RecordsGrid)), [Module].uq(Of String)(3165419287UI)))))
-        If ParseNumber(GetText(_amountBox)) = 0 Then SetText(AmountNoteTextBox, [Module].ur(Of String)(1515914929UI))
+        If ParseNumber(GetText(_amountBox)) = 0 Then SetText(AmountNoteTextBox, [Module].ur(Of String)(1515914929UI)) Else SetText(AmountNoteTextBox, String.Empty)
         SetText(RemarkLabel, ObjectToString(GetCellValue(GetCellByName(GetCells(GetCurrentRow(RecordsGrid)), [Module].ur(Of String)(1626657115UI)))))
         SetText(DescriptionTextBox, ObjectToString(GetCellValue(GetCellByName(GetCells(GetCurrentRow(RecordsGrid)), [Module].up(Of String)(1243524859UI)))))
 
