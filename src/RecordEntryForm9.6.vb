@@ -35,7 +35,7 @@ Partial Public Class RecordEntryForm9
 
                 ' This runs for every status, after the status-specific handling above, so the row
                 ' is removed even when neither status case matched.
-                DetailGrid.Rows.Remove(DetailGrid.CurrentRow)
+                If DetailGrid.CurrentRow IsNot Nothing Then DetailGrid.Rows.Remove(DetailGrid.CurrentRow)
 
                 total = 0
                 For i = 0 To DetailGrid.Rows.Count - 1
