@@ -243,7 +243,7 @@ Partial Class RecordForm
         Me.LoginNameBox.Name = "TextBox31"
         Me.LoginNameBox.Size = New System.Drawing.Size(140, 26)
         Me.LoginNameBox.TabIndex = 7
-        Me.LoginNameBox.UseSystemPasswordChar = True
+        Me.LoginNameBox.UseSystemPasswordChar = False
         '
         'LoginPasswordLabel
         '
