@@ -45,7 +45,12 @@ Public Class RecordGridForm
                 SplashScreenManager.ShowForm(GetType(ProgressWaitForm))
                 For x As Integer = 0 To _gridView.DataRowCount - 1
                     Dim _IsActive As Double
-                    _IsActive = Val(_gridView.GetRowCellValue(x, "IsActive"))
+                    Dim _IsActiveValue As Object = _gridView.GetRowCellValue(x, "IsActive")
+                    If TypeOf _IsActiveValue Is Boolean Then
+                        _IsActive = If(CBool(_IsActiveValue), 1, 0)
+                    Else
+                        _IsActive = Val(_IsActiveValue)
+                    End If
                     ' Val gives 0 for an IsActive of 0 or a non-numeric value, and such rows go to
                     ' delete. Positive values go to insert or update. Negative values skip the
                     ' row.
