@@ -44,7 +44,7 @@ Public Class RecordsForm2
             dgvPositionLevels.Rows(intRowCount).Cells("LimitFrom").Value = dstPosLevel.Tables(0).Rows(intRowCount).Item("LimitFrom")
             dgvPositionLevels.Rows(intRowCount).Cells("LimitTo").Value = dstPosLevel.Tables(0).Rows(intRowCount).Item("LimitTo")
         Next
-        StatusLabel.Text = "RecordCount:" & dgvPositionLevels.Rows.Count
+        StatusLabel.Text = "RecordCount:" & dstPosLevel.Tables(0).Rows.Count
     End Sub
 
     Public Sub FocusAndRefresh()
@@ -91,10 +91,11 @@ Public Class RecordsForm2
                     ' A row with no ID exists only in the grid, so it is removed there without a
                     ' database call.
                     If Val(dgvPositionLevels.CurrentRow.Cells("PosLevelID").Value) = 0 Then
-                        dgvPositionLevels.Rows.RemoveAt(dgvPositionLevels.CurrentCell.RowIndex)
+                        If Not dgvPositionLevels.CurrentRow.IsNewRow Then dgvPositionLevels.Rows.RemoveAt(dgvPositionLevels.CurrentCell.RowIndex)
                     Else
                         strSQL = "Delete from tblPosLevel Where PosLevelID  =" & Val(dgvPositionLevels.CurrentRow.Cells("PosLevelID").Value)
                         cProcessVariousTable.AddUpdatePositioLevel(strSQL)
+                        ClearAndRefresh()
                     End If
                 End If
         End Select
