@@ -15,6 +15,7 @@ Partial Public Class ReportForm
         fileNumber = xmw()
         reportPath = xmf(xmx(), "\CurrentReport.txt")
         xmy(fileNumber, reportPath, OpenMode.Output, OpenAccess.Default, OpenShare.Default, -1)
+        Try
         xls(SourceDataSet12)
         _commandText = xlj(New String() {"select * from Bank_Entrants b ", xmh(CategoryComboBox), " where b.order_date between ", xli(xlh(FromDatePicker), AppSettings.bwjk), " and ", xli(xlh(ToDatePicker), AppSettings.bwjk), " order by b.account_id, b.order_date"})
         _queryExecutor.byoc(_commandText, SourceDataSet12)
@@ -111,7 +112,9 @@ Partial Public Class ReportForm
         PrintLine(fileNumber, "")
         PrintLine(fileNumber, "" & ToDatePicker.Text & "")
         PrintLine(fileNumber, "")
-        FileClose(fileNumber)
+        Finally
+            FileClose(fileNumber)
+        End Try
         If OpenModeCombo.SelectedIndex = 0 Then
             Shell("" & reportPath, AppWinStyle.MaximizedFocus, False, -1)
         End If
