@@ -16,6 +16,7 @@ Partial Public Class ReportForm
         ' OpenMode.Output creates or overwrites the file, so each run replaces the previous
         ' Report1.txt.
         FileOpen(lnfno, filename, OpenMode.Output)
+        Try
         DataSetKill(SourceDataSet13)
 
         ' Doubling apostrophes keeps the combo text inside the SQL string literal. The account
@@ -110,7 +111,9 @@ Partial Public Class ReportForm
         PrintLine(lnfno, "")
         ' The file must be closed before Notepad opens it, or the last lines may not be on disk
         ' yet.
-        FileClose(lnfno)
+        Finally
+            FileClose(lnfno)
+        End Try
         ' Index 0 opens the report in Notepad. Index 1 prints it through notepad /P. Any other
         ' selection only writes the file.
         If OpenModeCombo.SelectedIndex = 0 Then
@@ -133,6 +136,7 @@ Partial Public Class ReportForm
         lnfno = FreeFile()
         Dim filename As String = CrystalReportAppPath() & "Report2.txt"
         FileOpen(lnfno, filename, OpenMode.Output)
+        Try
         DataSetKill(SourceDataSet14)
 
         ' LEFT OUTER JOIN on the unit master keeps order lines that have no matching unit, with a
@@ -178,7 +182,7 @@ Partial Public Class ReportForm
 
             End If
             lilogic = False
-            PrintLine(lnfno, AppSettings.PadText(I + 1, 3, True) & Chr(179) & AppSettings.PadText(SourceDataSet14.Tables(0).Rows(I)("LedAcc Code"), 10, False) & Chr(179) & AppSettings.PadText(SourceDataSet14.Tables(0).Rows(I)("LedAcc Code"), 10, True) & Chr(179) & _
+            PrintLine(lnfno, AppSettings.PadText(I + 1, 3, True) & Chr(179) & AppSettings.PadText(SourceDataSet14.Tables(0).Rows(I)("Order No"), 10, False) & Chr(179) & AppSettings.PadText(SourceDataSet14.Tables(0).Rows(I)("OrdDate"), 10, True) & Chr(179) & _
                              AppSettings.PadText(Strings.Left(SourceDataSet14.Tables(0).Rows(I)("Led Account"), 40), 40, False) & Chr(179) & AppSettings.PadText(Strings.Left(SourceDataSet14.Tables(0).Rows(I)("Description"), 26), 26, False) & _
                              Space(12) & AppSettings.PadText(Format(Val(SourceDataSet14.Tables(0).Rows(I)("Qty")), "########.#0"), 14, True) & Chr(179) & AppSettings.PadText(Format(Val(SourceDataSet14.Tables(0).Rows(I)("Rate")), "########.#0"), 12, True) & Chr(179) & _
                              AppSettings.PadText(Format(Val(SourceDataSet14.Tables(0).Rows(I)("Amount")), "########.#0"), 12, True) & Chr(179) & AppSettings.PadText(Format(Val(SourceDataSet14.Tables(0).Rows(I)("Amount")), "########.#0"), 12, True))
@@ -187,7 +191,7 @@ Partial Public Class ReportForm
             lnline = lnline + 1
             TQTY = TQTY + Val(SourceDataSet14.Tables(0).Rows(I)("Qty"))
             TAMOUNT = TAMOUNT + Val(SourceDataSet14.Tables(0).Rows(I)("Rate"))
-            TVATAMT = TVATAMT + Val(SourceDataSet14.Tables(0).Rows(I)("Rate"))
+            TVATAMT = TVATAMT + Val(SourceDataSet14.Tables(0).Rows(I)("Amount"))
             TNETAMT = TNETAMT + Val(SourceDataSet14.Tables(0).Rows(I)("Amount"))
 
 
@@ -212,7 +216,9 @@ Partial Public Class ReportForm
         PrintLine(lnfno, "Total Orders : " & ToDatePicker.Text & "")
         PrintLine(lnfno, "")
         ' The file must be closed before Notepad opens or prints it.
-        FileClose(lnfno)
+        Finally
+            FileClose(lnfno)
+        End Try
         If OpenModeCombo.SelectedIndex = 0 Then
             Call Shell("notepad " & filename, vbMaximizedFocus)
 
