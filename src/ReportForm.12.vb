@@ -15,6 +15,7 @@ Partial Public Class ReportForm
         ' Output mode truncates any existing file, so each run replaces the previous export at
         ' this fixed path.
         FileOpen(numberFile, filePath, OpenMode.Output)
+        Try
         Dim numberRecord As Integer
 
         ' Clear empties every table, so rows from an earlier run are gone before the fill.
@@ -138,14 +139,16 @@ Partial Public Class ReportForm
 
         ' The file is closed before the viewer starts, so every line is written and this process
         ' no longer holds the file open.
-        FileClose(numberFile)
+        Finally
+            FileClose(numberFile)
+        End Try
         ' Any index other than 0 or 1, including -1 when nothing is selected, leaves the file
         ' written but not opened.
         Select Case OpenModeCombo.SelectedIndex
             Case 0 'Notepad
                 Shell("notepad.exe " & filePath, AppWinStyle.MaximizedFocus)
             Case 1 'Excel
-                Shell("excel.exe" & filePath & "/eb", AppWinStyle.NormalFocus)
+                Shell("excel.exe " & filePath & " /eb", AppWinStyle.NormalFocus)
         End Select
     End Sub
 
@@ -161,6 +164,7 @@ Partial Public Class ReportForm
         Dim numberFile As Integer = FreeFile()
         Dim filePath As String = AppPath & "Output\Export_CG.txt"
         FileOpen(numberFile, filePath, OpenMode.Output)
+        Try
         Dim numberRecord As Integer
 
         ' Cleared for the same reason as SourceDataSet15 in PrintReport.
@@ -286,12 +290,14 @@ Partial Public Class ReportForm
         PrintLine(numberFile, "Issued in Ninh Binh on " & ToDatePicker.Text & " ")
         PrintLine(numberFile, "")
 
-        FileClose(numberFile)
+        Finally
+            FileClose(numberFile)
+        End Try
         Select Case OpenModeCombo.SelectedIndex
             Case 0 'Notepad
                 Shell("notepad.exe " & filePath, AppWinStyle.MaximizedFocus)
             Case 1 'Excel
-                Shell("excel.exe" & filePath & "/eb", AppWinStyle.NormalFocus)
+                Shell("excel.exe " & filePath & " /eb", AppWinStyle.NormalFocus)
         End Select
     End Sub
 End Class
