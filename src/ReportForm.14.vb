@@ -21,6 +21,7 @@ Partial Public Class ReportForm
         Dim fileNumber As Integer = xmw()
         Dim outputPath As String = xmf(xmx(), "AccountStatement.dat")
         xmy(fileNumber, outputPath, OpenMode.Output, OpenAccess.Default, OpenShare.Default, -1)
+        Try
         If lineCount > 65 Then
             WriteReportHeader2(fileNumber, pageNumber)
             pageNumber = pageNumber + 1
@@ -58,7 +59,7 @@ Partial Public Class ReportForm
             If xll(xlk(xly(xlx(xlv(xlu(xlt(reportData), 0)), rowIndex), "Amount"))) - paidAmount > 0 Then
                 SaveReportRecord(xna(xly(xlx(xlv(xlu(xlt(reportData), 0)), rowIndex), "VoucherNo")), 1, xll(xlk(xly(xlx(xlv(xlu(xlt(reportData), 0)), rowIndex), "amount"))) - paidAmount, postFlag)
             Else
-                SaveReportRecord(1, xna(xly(xlx(xlv(xlu(xlt(reportData), 0)), rowIndex), "VoucherNo")), xll(xlk(xly(xlx(xlv(xlu(xlt(reportData), 0)), rowIndex), "receiver"))) - paidAmount, postFlag)
+                SaveReportRecord(1, xna(xly(xlx(xlv(xlu(xlt(reportData), 0)), rowIndex), "VoucherNo")), xll(xlk(xly(xlx(xlv(xlu(xlt(reportData), 0)), rowIndex), "Amount"))) - paidAmount, postFlag)
             End If
             lineCount = lineCount + 1
             ' The check runs after the row is written, so the header goes after the row that
@@ -120,9 +121,9 @@ Partial Public Class ReportForm
         For rowIndex As Integer = 0 To xlw(xlv(xlu(xlt(reportData), 0))) - 1
             Dim paidAmount As Double = 0.0
             For accountIndex As Integer = 0 To xlw(xlv(xlu(xlt(accountData), 0))) - 1
-                ' Here the travel row's VoucherNo is compared with the account's TravelId, and the
+                ' Here the travel row's TravelId is compared with the account's TravelId, and the
                 ' matched account's Paid is used.
-                If xll(xlk(xly(xlx(xlv(xlu(xlt(reportData), 0)), rowIndex), "VoucherNo"))) = xll(xlk(xly(xlx(xlv(xlu(xlt(accountData), 0)), accountIndex), "TravelId"))) Then
+                If xll(xlk(xly(xlx(xlv(xlu(xlt(reportData), 0)), rowIndex), "TravelId"))) = xll(xlk(xly(xlx(xlv(xlu(xlt(accountData), 0)), accountIndex), "TravelId"))) Then
                     paidAmount = xll(xlk(xly(xlx(xlv(xlu(xlt(accountData), 0)), accountIndex), "Paid")))
                     Exit For
                 End If
@@ -180,7 +181,7 @@ Partial Public Class ReportForm
                 pageNumber = pageNumber + 1
                 lineCount = 13
             End If
-            xoe(fileNumber, New Object() {xlj(New String() {AppSettings.bwlk("", 4, True), "'", AppSettings.bwlk(xno("", 35), 35, False), AppSettings.bwlk(xli(creditTotal, ""), 16, True), "|", AppSettings.bwlk(xli(creditTotal, ""), 16, True)})})
+            xoe(fileNumber, New Object() {xlj(New String() {AppSettings.bwlk("", 4, True), "|", AppSettings.bwlk(xno("", 35), 35, False), AppSettings.bwlk(xli(creditTotal, ""), 16, True), "|", AppSettings.bwlk(xli(creditTotal, ""), 16, True)})})
             lineCount = lineCount + 1
             If lineCount > 65 Then
                 WriteReportHeader2(fileNumber, pageNumber)
@@ -242,8 +243,8 @@ Partial Public Class ReportForm
             pageNumber = pageNumber + 1
             lineCount = 13
         End If
-        ' At most one of debitBalance and creditBalance is nonzero at this point. Whichever side
-        ' it is, after this block debitBalance is 0 and creditBalance holds the carried amount.
+        ' At most one of debitBalance and creditBalance is nonzero at this point. After this
+        ' block a debit balance is carried in creditBalance and a credit balance in debitBalance.
         ' Example: a debit balance of 200 prints as "Bal Plus on behalf of Office Rs." 200, then
         ' becomes creditBalance 200.
         If debitBalance > creditBalance Then
@@ -265,9 +266,8 @@ Partial Public Class ReportForm
                 lineCount = 13
             End If
             debitBalance += creditBalance
-            ' This overwrites the sum just made, so after this branch debitBalance is 0 and
-            ' creditBalance is unchanged.
-            debitBalance = 0
+            ' The carried amount moves to debitBalance, so after this branch creditBalance is 0.
+            creditBalance = 0
         End If
 
         xls(reportData)
@@ -327,7 +327,7 @@ Partial Public Class ReportForm
         xls(accountData)
         _commandText = xlj(New String() {"select * from Accounts where Account_Date Between ", xli(xlh(FromDatePicker), AppSettings.bwjk), " and ", xli(xlh(ToDatePicker), AppSettings.bwjk), " and CompanyID = ", xlc(AppSettings.bvzq), ""})
         _queryExecutor.byoc(_commandText, accountData)
-        ' This pass adds rpTax less Paid for each travel row to debitBalance, which is 0 on entry.
+        ' This pass adds rpTax less Paid for each travel row to debitBalance, which on entry holds any carried credit balance.
         For rowIndex As Integer = 0 To xlw(xlv(xlu(xlt(reportData), 0))) - 1
             Dim paidAmount As Double = 0.0
             For accountIndex As Integer = 0 To xlw(xlv(xlu(xlt(accountData), 0))) - 1
@@ -361,7 +361,7 @@ Partial Public Class ReportForm
                 End If
             Next
             If Not matched Then
-                xoe(fileNumber, New Object() {xlj(New String() {AppSettings.bwlk(xle(xly(xlx(xlv(xlu(xlt(accountData), 0)), accountIndex), "TravelId")), 4, True), "|", AppSettings.bwlk(xno(xle(xly(xlx(xlv(xlu(xlt(accountData), 0)), accountIndex), "Ittaar KhaD Description")), 35), 35, False), AppSettings.bwlk("", 16, True), "|", AppSettings.bwlk(xli(0 - xll(xlk(xly(xlx(xlv(xlu(xlt(accountData), 0)), accountIndex), "Bags"))), ""), 16, True)})})
+                xoe(fileNumber, New Object() {xlj(New String() {AppSettings.bwlk(xle(xly(xlx(xlv(xlu(xlt(accountData), 0)), accountIndex), "TravelId")), 4, True), "|", AppSettings.bwlk(xno(xle(xly(xlx(xlv(xlu(xlt(accountData), 0)), accountIndex), "Ittar Khad Description")), 35), 35, False), AppSettings.bwlk("", 16, True), "|", AppSettings.bwlk(xli(0 - xll(xlk(xly(xlx(xlv(xlu(xlt(accountData), 0)), accountIndex), "Bags"))), ""), 16, True)})})
                 SaveReportRecord(xna(xly(xlx(xlv(xlu(xlt(accountData), 0)), accountIndex), "TravelId")), 1, 0 - xll(xlk(xly(xlx(xlv(xlu(xlt(accountData), 0)), accountIndex), "Bags"))), postFlag)
                 debitBalance -= xll(xlk(xly(xlx(xlv(xlu(xlt(accountData), 0)), accountIndex), "Paid")))
             End If
@@ -444,7 +444,9 @@ Partial Public Class ReportForm
             End If
         End If
         xoe(fileNumber, New Object() {ChrW(18)})
-        xnb(New Integer() {fileNumber})
+        Finally
+            xnb(New Integer() {fileNumber})
+        End Try
         ' Only selections 0 and 1 open a viewer. Any other value leaves the file written with
         ' nothing opened.
         If xnc(OpenModeCombo) = 0 Then
