@@ -154,6 +154,7 @@ Partial Public Class ReportForm
             Case Keys.Left
                 ResultsGrid.Focus()
             Case Keys.Right
+                If _resultGrid.CurrentRow Is Nothing Then Exit Sub
                 If _resultGrid.CurrentRow.Cells([Module].uq(Of String)(1781766891UI)).Value = [Module].up(Of String)(1290081603UI) _
                     Or _resultGrid.CurrentRow.Cells([Module].uq(Of String)(1781766891UI)).Value = [Module].ur(Of String)(2721364621UI) _
                     Or _resultGrid.CurrentRow.Cells([Module].up(Of String)(3773516516UI)).Value = [Module].up(Of String)(2665340516UI) _
@@ -486,6 +487,7 @@ Partial Public Class ReportForm
     End Sub
 
     Private Sub OnRefreshClick(sender As Object, e As EventArgs)
+        If _resultGrid.CurrentRow Is Nothing Then Exit Sub
         Dim Status As Object = _resultGrid.CurrentRow.Cells(0).Value
         If Status = [Module].uq(Of String)(2111621997UI) _
             OrElse Status = [Module].ut(Of String)(3544088932UI) _
