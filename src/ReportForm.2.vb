@@ -19,6 +19,7 @@ Partial Public Class ReportForm
         ' the last run left there. The Report folder must already exist.
         Dim filename = CurDir() & "\Report\lap.txt"
         FileOpen(number, filename, OpenMode.Output)
+        Try
         _commandText = "select nopo,tp,convert(date,tgl) as tgla,  c.nm as nmc,nopl,convert(date,tglb) as tglb,nomb,kdbb,sum(bersih) jmli from pl a" & _
             " join pl1 b on a.id=b.id join pp on b.nopp=pp.nopp join as_customer c on b.kdsp=c.kd where convert(date,tgl) " & _
             "between '" & Format(FromDatePicker.Value, AppSettings.DateFormat) & "' and '" & Format(ToDatePicker.Value, AppSettings.DateFormat) & "' group by nopo,tp,tgl, c.nm, nopl, tglb, nomb, kdbb order by tgl desc"
@@ -26,7 +27,7 @@ Partial Public Class ReportForm
         SourceDataSet06.Clear()
         _queryExecutor.FillDataSet(_commandText, SourceDataSet06)
         Dim ic As Integer = SourceDataSet06.Tables(0).Rows.Count - 1
-        Dim jmlr = 0
+        Dim jmlr As Double = 0
         For a = 0 To ic
             If Starts > 65 Then
                 Call WriteDetailPageHeader(number, no)
@@ -100,7 +101,9 @@ Partial Public Class ReportForm
         End If
         ' Returns the printer to normal pitch after the condensed body.
         Print(number, Chr(18))
-        FileClose(number)
+        Finally
+            FileClose(number)
+        End Try
         ' Index 0 sends the file to the default printer through Notepad and index 1 opens it for
         ' viewing. Any other selection leaves the file written but not opened.
         If OpenModeCombo.SelectedIndex = 0 Then
@@ -234,6 +237,7 @@ Partial Public Class ReportForm
         number = FreeFile()
         Dim filename = CurDir() & "\Report\lap.txt"
         FileOpen(number, filename, OpenMode.Output)
+        Try
         ' shw is in both the select and the group by, so rows that differ only in shw form
         ' separate groups.
         _commandText = "select nopo,tp,convert(date,tgl) as tgla, c.nm as nmc, nopl,convert(date,tglb) as tglb,nomb,kdbb,sum(bersih) jmli,shw from pl a" & _
@@ -309,7 +313,9 @@ Partial Public Class ReportForm
             Starts = 13
         End If
         Print(number, Chr(18))
-        FileClose(number)
+        Finally
+            FileClose(number)
+        End Try
         If OpenModeCombo.SelectedIndex = 0 Then
             Shell("notepad.exe /p " & filename, AppWinStyle.MaximizedFocus)
         End If
