@@ -19,6 +19,7 @@ Partial Public Class ReportForm
         objstreamwriter = FreeFile()
         save_text = Application.StartupPath & "dts_vehicle_dtl"
         FileOpen(objstreamwriter, save_text, OpenMode.Output)
+        Try
         _commandText = "select [dbo].[udf_ddmmyyyy]" & Format(FromDatePicker.Value, AppSettings.DateFormat) & "','+" & Format(ToDatePicker.Value, AppSettings.DateFormat) & "') as date"
         SourceDataSet08.Clear()
         _queryExecutor.FillDataSet(_commandText, SourceDataSet08)
@@ -124,14 +125,16 @@ Partial Public Class ReportForm
         End If
         ' Returns the printer to normal pitch after the condensed body.
         PrintLine(objstreamwriter, Chr(18))
-        FileClose(objstreamwriter)
+        Finally
+            FileClose(objstreamwriter)
+        End Try
         ' Index 0 opens the file for viewing and index 1 prints it. Any other selection leaves
         ' only the written file.
         If OpenModeCombo.SelectedIndex = 0 Then
-            Shell("start ""LIST"" /MAX NOTEPAD.EXE" & save_text, AppWinStyle.MaximizedFocus)
+            Shell("cmd /c start ""LIST"" /MAX NOTEPAD.EXE " & save_text, AppWinStyle.MaximizedFocus)
         End If
         If OpenModeCombo.SelectedIndex = 1 Then
-            Shell("C:\Windows\System32\notepad.exe" & save_text & "/p ""LaserJet 1018""", AppWinStyle.NormalFocus)
+            Shell("C:\Windows\System32\notepad.exe " & save_text & " /p ""LaserJet 1018""", AppWinStyle.NormalFocus)
         End If
     End Sub
 
@@ -204,6 +207,7 @@ Partial Public Class ReportForm
         objstreamwriter = FreeFile()
         save_text = Application.StartupPath & "dts_vehicle_sum"
         FileOpen(objstreamwriter, save_text, OpenMode.Output)
+        Try
         _commandText = "select [dbo].[udf_ddmmyyyy]" & Format(FromDatePicker.Value, AppSettings.DateFormat) & "','+" & Format(ToDatePicker.Value, AppSettings.DateFormat) & "') as date"
         ' Cleared before the fill so rows from an earlier run do not build up.
         SourceDataSet09.Clear()
@@ -304,12 +308,14 @@ Partial Public Class ReportForm
         End If
         ' Resets the printer to normal pitch at the end of the file.
         PrintLine(objstreamwriter, Chr(18))
-        FileClose(objstreamwriter)
+        Finally
+            FileClose(objstreamwriter)
+        End Try
         If OpenModeCombo.SelectedIndex = 0 Then
-            Shell("start ""LIST"" /MAX NOTEPAD.EXE" & save_text, AppWinStyle.MaximizedFocus)
+            Shell("cmd /c start ""LIST"" /MAX NOTEPAD.EXE " & save_text, AppWinStyle.MaximizedFocus)
         End If
         If OpenModeCombo.SelectedIndex = 1 Then
-            Shell("C:\Windows\System32\notepad.exe" & save_text & "/p ""LaserJet 1018""", AppWinStyle.NormalFocus)
+            Shell("C:\Windows\System32\notepad.exe " & save_text & " /p ""LaserJet 1018""", AppWinStyle.NormalFocus)
         End If
     End Sub
 
