@@ -14,6 +14,7 @@ Partial Public Class ReportForm
         ' Both exports write this same path in Output mode, so each run replaces the last report.
         Dim sFileName As String = Application.StartupPath & "\ExcelReport\BaoCaoNhapXuatTon.xls"
         FileOpen(nFile, sFileName, OpenMode.Output)
+        Try
 
         ' This is emptied before each fill so the report holds only this query's rows.
         ExportData.Clear()
@@ -114,7 +115,9 @@ Partial Public Class ReportForm
                  & "" & StrDup(12, "") _
                  & "" & StrDup(8, ""))
         ' The file is closed before it is opened, so every line has been written out first.
-        FileClose(nFile)
+        Finally
+            FileClose(nFile)
+        End Try
 
         ' Index 0 opens the file maximized and index 1 in a normal window. Any other selection,
         ' including none, leaves the file unopened.
@@ -230,6 +233,7 @@ Partial Public Class ReportForm
         Dim nFile As Integer = FreeFile()
         Dim sFileName As String = Application.StartupPath & "\ExcelReport\BaoCaoNhapXuatTon.xls"
         FileOpen(nFile, sFileName, OpenMode.Output)
+        Try
 
         ' Four filter forms are built, chosen by which of the memo and category boxes are filled.
         ' Single quotes in either box are doubled.
@@ -343,7 +347,9 @@ Partial Public Class ReportForm
         WriteDetailLines(nFile)
         WriteSummaryLines(nFile)
         PrintLine(nFile, Chr(&H12))
-        FileClose(nFile)
+        Finally
+            FileClose(nFile)
+        End Try
 
         If OpenModeCombo.SelectedIndex = 0 Then
             Shell("" & sFileName, AppWinStyle.MaximizedFocus)
