@@ -28,11 +28,11 @@ Partial Public Class ReportForm
             ' A category text equal to this value means no branch filter. Any other text adds a
             ' Branch condition to every query.
             If CategoryComboBox.Text = " " Then
-                _commandText = " " & Format(FromDatePicker.Value, AppSettings.bwjk) & "/" & Format(ToDatePicker.Value, AppSettings.bwjk) & " Number='" & groupNumbers(x) & "'"
+                _commandText = " " & Format(FromDatePicker.Value, AppSettings.bwjk) & "/" & Format(ToDatePicker.Value, AppSettings.bwjk) & " And Number='" & groupNumbers(x) & "'"
                 Dim value1 As Double = _queryExecutor.byob(_commandText)
                 total1 += value1
 
-                _commandText = " " & Format(FromDatePicker.Value, AppSettings.bwjk) & "/" & Format(ToDatePicker.Value, AppSettings.bwjk) & " Number='" & groupNumbers(x) & "'"
+                _commandText = " " & Format(FromDatePicker.Value, AppSettings.bwjk) & "/" & Format(ToDatePicker.Value, AppSettings.bwjk) & " And Number='" & groupNumbers(x) & "'"
                 Dim value2 As Double = _queryExecutor.byob(_commandText)
                 total2 += value2
 
@@ -44,7 +44,7 @@ Partial Public Class ReportForm
                 Dim value4 As Double = _queryExecutor.byob(_commandText)
                 total4 += value4
 
-                _commandText = " Month=" & Format(FromDatePicker.Value, AppSettings.bwjk) & "/" & Format(ToDatePicker.Value, AppSettings.bwjk) & " Number='" & groupNumbers(x) & "'"
+                _commandText = " Month=" & Format(FromDatePicker.Value, AppSettings.bwjk) & "/" & Format(ToDatePicker.Value, AppSettings.bwjk) & " And Number='" & groupNumbers(x) & "'"
                 Dim value5 As Double = _queryExecutor.byob(_commandText)
                 total5 += value5
 
@@ -59,7 +59,7 @@ Partial Public Class ReportForm
             Else
                 ' Single quotes in the branch name are doubled so a name containing an apostrophe
                 ' stays inside the quoted literal.
-                _commandText = " Month=" & Format(FromDatePicker.Value, AppSettings.bwjk) & " And Year=" & Format(ToDatePicker.Value, AppSettings.bwjk) & " Number='" & groupNumbers(x) & "' And Branch='" & CategoryComboBox.Text.Replace("'", "''") & "'"
+                _commandText = " Month=" & Format(FromDatePicker.Value, AppSettings.bwjk) & " And Year=" & Format(ToDatePicker.Value, AppSettings.bwjk) & " And Number='" & groupNumbers(x) & "' And Branch='" & CategoryComboBox.Text.Replace("'", "''") & "'"
                 Dim value1 As Double = _queryExecutor.byob(_commandText)
                 total1 += value1
 
@@ -67,15 +67,15 @@ Partial Public Class ReportForm
                 Dim value2 As Double = _queryExecutor.byob(_commandText)
                 total2 += value2
 
-                _commandText = " Month=" & Format(FromDatePicker.Value, AppSettings.bwjk) & "/" & Format(ToDatePicker.Value, AppSettings.bwjk) & " Number='" & groupNumbers(x) & "' And Branch='" & CategoryComboBox.Text.Replace("'", "''") & "'"
+                _commandText = " Month=" & Format(FromDatePicker.Value, AppSettings.bwjk) & "/" & Format(ToDatePicker.Value, AppSettings.bwjk) & " And Number='" & groupNumbers(x) & "' And Branch='" & CategoryComboBox.Text.Replace("'", "''") & "'"
                 Dim value3 As Double = _queryExecutor.byob(_commandText)
                 total3 += value3
 
-                _commandText = " Month=" & Format(FromDatePicker.Value, AppSettings.bwjk) & "/" & Format(ToDatePicker.Value, AppSettings.bwjk) & " Number='" & groupNumbers(x) & "' And Branch='" & CategoryComboBox.Text.Replace("'", "''") & "'"
+                _commandText = " Month=" & Format(FromDatePicker.Value, AppSettings.bwjk) & "/" & Format(ToDatePicker.Value, AppSettings.bwjk) & " And Number='" & groupNumbers(x) & "' And Branch='" & CategoryComboBox.Text.Replace("'", "''") & "'"
                 Dim value4 As Double = _queryExecutor.byob(_commandText)
                 total4 += value4
 
-                _commandText = " Month=" & Format(FromDatePicker.Value, AppSettings.bwjk) & "/" & Format(ToDatePicker.Value, AppSettings.bwjk) & " Number='" & groupNumbers(x) & "' And Branch='" & CategoryComboBox.Text.Replace("'", "''") & "'"
+                _commandText = " Month=" & Format(FromDatePicker.Value, AppSettings.bwjk) & "/" & Format(ToDatePicker.Value, AppSettings.bwjk) & " And Number='" & groupNumbers(x) & "' And Branch='" & CategoryComboBox.Text.Replace("'", "''") & "'"
                 Dim value5 As Double = _queryExecutor.byob(_commandText)
                 total5 += value5
 
@@ -135,21 +135,21 @@ Partial Public Class ReportForm
                 Dim value2 As Double = _queryExecutor.byob(_commandText)
                 total2 += value2
                 ' in aerport
-                _commandText = " Month='" & Format(FromDatePicker.Value, AppSettings.bwjk) & " And Year=" & Format(ToDatePicker.Value, AppSettings.bwjk) & "' And NumberOfField='" & dts.Tables(0).Rows(x).Item(2) & "'"
+                _commandText = " Month=" & Format(FromDatePicker.Value, AppSettings.bwjk) & " And Year=" & Format(ToDatePicker.Value, AppSettings.bwjk) & " And NumberOfField='" & dts.Tables(0).Rows(x).Item(2) & "'"
                 Dim value3 As Double = _queryExecutor.byob(_commandText)
                 total3 += value3
                 ' out  aerport
-                _commandText = " Month='" & Format(FromDatePicker.Value, AppSettings.bwjk) & " And Year=" & Format(ToDatePicker.Value, AppSettings.bwjk) & " And NumberOfField='" & dts.Tables(0).Rows(x).Item(3) & "'"
+                _commandText = " Month=" & Format(FromDatePicker.Value, AppSettings.bwjk) & " And Year=" & Format(ToDatePicker.Value, AppSettings.bwjk) & " And NumberOfField='" & dts.Tables(0).Rows(x).Item(3) & "'"
                 Dim value4 As Double = _queryExecutor.byob(_commandText)
                 total4 += value4
 
 
                 ' in 1
-                _commandText = " Month='" & Format(FromDatePicker.Value, AppSettings.bwjk) & " And Year=" & Format(ToDatePicker.Value, AppSettings.bwjk) & " And NumberOfField='" & dts.Tables(0).Rows(x).Item(2) & "'"
+                _commandText = " Month=" & Format(FromDatePicker.Value, AppSettings.bwjk) & " And Year=" & Format(ToDatePicker.Value, AppSettings.bwjk) & " And NumberOfField='" & dts.Tables(0).Rows(x).Item(2) & "'"
                 Dim value5 As Double = _queryExecutor.byob(_commandText)
                 total5 += value5
                 ' out 1
-                _commandText = " Month='" & Format(FromDatePicker.Value, AppSettings.bwjk) & " And Year=" & Format(ToDatePicker.Value, AppSettings.bwjk) & "' And NumberOfField='" & dts.Tables(0).Rows(x).Item(1) & "'"
+                _commandText = " Month=" & Format(FromDatePicker.Value, AppSettings.bwjk) & " And Year=" & Format(ToDatePicker.Value, AppSettings.bwjk) & " And NumberOfField='" & dts.Tables(0).Rows(x).Item(1) & "'"
                 Dim value6 As Double = _queryExecutor.byob(_commandText)
                 total6 += value6
 
@@ -166,26 +166,26 @@ Partial Public Class ReportForm
                 total1 += value1
 
                 ' out 
-                _commandText = " Month='" & Format(FromDatePicker.Value, AppSettings.bwjk) & " And Year=" & Format(ToDatePicker.Value, AppSettings.bwjk) & "' And NumberOfField='" & dts.Tables(0).Rows(x).Item(1) & "' And Branch='" & CategoryComboBox.Text.Replace("'", "''") & "'"
+                _commandText = " Month=" & Format(FromDatePicker.Value, AppSettings.bwjk) & " And Year=" & Format(ToDatePicker.Value, AppSettings.bwjk) & " And NumberOfField='" & dts.Tables(0).Rows(x).Item(1) & "' And Branch='" & CategoryComboBox.Text.Replace("'", "''") & "'"
                 Dim value2 As Double = _queryExecutor.byob(_commandText)
                 total2 += value2
 
                 ' in aerport
-                _commandText = " Month='" & Format(FromDatePicker.Value, AppSettings.bwjk) & " And Year=" & Format(ToDatePicker.Value, AppSettings.bwjk) & "' And NumberOfField='" & dts.Tables(0).Rows(x).Item(0) & "' And Branch='" & CategoryComboBox.Text.Replace("'", "''") & "'"
+                _commandText = " Month=" & Format(FromDatePicker.Value, AppSettings.bwjk) & " And Year=" & Format(ToDatePicker.Value, AppSettings.bwjk) & " And NumberOfField='" & dts.Tables(0).Rows(x).Item(0) & "' And Branch='" & CategoryComboBox.Text.Replace("'", "''") & "'"
                 Dim value3 As Double = _queryExecutor.byob(_commandText)
                 total3 += value3
                 ' out  aerport
-                _commandText = "Month=" & Format(FromDatePicker.Value, AppSettings.bwjk) & " And Year=" & Format(ToDatePicker.Value, AppSettings.bwjk) & "' And NumberOfField='" & dts.Tables(0).Rows(x).Item(0) & "' And Branch='" & CategoryComboBox.Text.Replace("'", "''") & "'"
+                _commandText = "Month=" & Format(FromDatePicker.Value, AppSettings.bwjk) & " And Year=" & Format(ToDatePicker.Value, AppSettings.bwjk) & " And NumberOfField='" & dts.Tables(0).Rows(x).Item(0) & "' And Branch='" & CategoryComboBox.Text.Replace("'", "''") & "'"
                 Dim value4 As Double = _queryExecutor.byob(_commandText)
                 total4 += value4
 
 
                 ' in 1
-                _commandText = " Month='" & Format(FromDatePicker.Value, AppSettings.bwjk) & "/" & Format(ToDatePicker.Value, AppSettings.bwjk) & " And NumberOfField='" & dts.Tables(0).Rows(x).Item(0) & "' And Branch='" & CategoryComboBox.Text.Replace("'", "''") & "'"
+                _commandText = " Month=" & Format(FromDatePicker.Value, AppSettings.bwjk) & "/" & Format(ToDatePicker.Value, AppSettings.bwjk) & " And NumberOfField='" & dts.Tables(0).Rows(x).Item(0) & "' And Branch='" & CategoryComboBox.Text.Replace("'", "''") & "'"
                 Dim value5 As Double = _queryExecutor.byob(_commandText)
                 total5 += value5
                 ' out 1
-                _commandText = " Month='" & Format(FromDatePicker.Value, AppSettings.bwjk) & " And Year=" & Format(ToDatePicker.Value, AppSettings.bwjk) & "' And NumberOfField='" & dts.Tables(0).Rows(x).Item(0) & "' And Branch='" & CategoryComboBox.Text.Replace("'", "''") & "'"
+                _commandText = " Month=" & Format(FromDatePicker.Value, AppSettings.bwjk) & " And Year=" & Format(ToDatePicker.Value, AppSettings.bwjk) & " And NumberOfField='" & dts.Tables(0).Rows(x).Item(0) & "' And Branch='" & CategoryComboBox.Text.Replace("'", "''") & "'"
                 Dim value6 As Double = _queryExecutor.byob(_commandText)
                 total6 += value6
 
@@ -209,7 +209,7 @@ Partial Public Class ReportForm
         _commandText = "  " & Format(FromDatePicker.Value, AppSettings.bwjk) & "/" & Format(ToDatePicker.Value, AppSettings.bwjk) & "'"
         ' The branch condition is appended only when the category text differs from this value.
         If CategoryComboBox.Text <> "   " Then
-            _commandText = _commandText & "' And Branch='" & CategoryComboBox.Text.Replace("'", "''") & "'"
+            _commandText = _commandText & " And Branch='" & CategoryComboBox.Text.Replace("'", "''") & "'"
         End If
 
         _queryExecutor.byoc(_commandText, dts)
@@ -328,6 +328,7 @@ Partial Public Class ReportForm
         Dim filePath As String = Application.StartupPath & ""
         ' OpenMode.Output creates the file or overwrites an existing one.
         FileOpen(fileNumber, filePath, OpenMode.Output)
+        Try
         PrintLine(fileNumber, AppSettings.bvzs & "")
         PrintLine(fileNumber, "")
         PrintLine(fileNumber, "                          " & FromDatePicker.Text & "/" & ToDatePicker.Text)
@@ -358,12 +359,12 @@ Partial Public Class ReportForm
             PrintLine(fileNumber, "")
             ' CDbl throws InvalidCastException when the formatted cell is not numeric text, so
             ' every summed cell must hold a number.
-            total1 = total1 + CDbl(Format(SourceDataSet01.Tables(0).Rows(x).Item(2), ""))
-            total2 = total2 + CDbl(Format(SourceDataSet01.Tables(0).Rows(x).Item(5), ""))
-            total3 = total3 + CDbl(Format(SourceDataSet01.Tables(0).Rows(x).Item(8), ""))
-            total4 = total4 + CDbl(Format(SourceDataSet01.Tables(0).Rows(x).Item(11), ""))
+            total1 = total1 + CDbl(Format(SourceDataSet01.Tables(0).Rows(x).Item(4), ""))
+            total2 = total2 + CDbl(Format(SourceDataSet01.Tables(0).Rows(x).Item(7), ""))
+            total3 = total3 + CDbl(Format(SourceDataSet01.Tables(0).Rows(x).Item(10), ""))
+            total4 = total4 + CDbl(Format(SourceDataSet01.Tables(0).Rows(x).Item(13), ""))
             total5 = total5 + CDbl(Format(SourceDataSet01.Tables(0).Rows(x).Item(16), ""))
-            total6 = total6 + CDbl(Format(SourceDataSet01.Tables(0).Rows(x).Item(17), ""))
+            total6 = total6 + CDbl(Format(SourceDataSet01.Tables(0).Rows(x).Item(19), ""))
             total7 = total7 + CDbl(Format(SourceDataSet01.Tables(0).Rows(x).Item(22), ""))
             total8 = total8 + CDbl(Format(SourceDataSet01.Tables(0).Rows(x).Item(25), ""))
         Next
@@ -371,7 +372,9 @@ Partial Public Class ReportForm
         PrintLine(fileNumber, AppSettings.bwlk("", 12, False) & "    " & AppSettings.bwlk("", 17, False) & " " & AppSettings.bwlk(Format(total1, ""), 13, True) & "    " & AppSettings.bwlk(Format(total2, ""), 13, True) & "    " & AppSettings.bwlk(Format(total3, ""), 13, True) & "    " & AppSettings.bwlk(Format(total4, ""), 13, True) & "    " & AppSettings.bwlk(Format(total5, ""), 13, True) & "    " & AppSettings.bwlk(Format(total6, ""), 13, True) & "    " & AppSettings.bwlk(Format(total7, ""), 13, True) & "    " & AppSettings.bwlk(Format(total8, ""), 13, True))
         ' The file is closed before Shell so its contents are written out before another program
         ' reads it.
-        FileClose(fileNumber)
+        Finally
+            FileClose(fileNumber)
+        End Try
         ' Index 0 opens the file maximized and index 1 passes -p to print it. Any other selection
         ' leaves the file written but not opened.
         If OpenModeCombo.SelectedIndex = 0 Then
