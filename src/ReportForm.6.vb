@@ -72,6 +72,7 @@ Partial Public Class ReportForm
         Dim fileNo As Integer = FreeFile()
         Dim filePath As String = Application.StartupPath & "" & fileName & ""
         FileOpen(fileNo, filePath, OpenMode.Output)
+        Try
         ' Cleared before filling so rows from an earlier run are not carried into this report.
         SourceDataSet04.Clear()
         _queryExecutor.FillDataSet(sqlText, SourceDataSet04)
@@ -165,7 +166,9 @@ Partial Public Class ReportForm
         PrintLine(fileNo, Space(2))
         PrintLine(fileNo, Space(2) & "")
         PrintLine(fileNo, Space(2) & "")
-        FileClose(fileNo)
+        Finally
+            FileClose(fileNo)
+        End Try
         ' Index 0 opens the file maximized and index 1 in a normal window. With no selection (-1)
         ' the file is written but not opened.
         If OpenModeCombo.SelectedIndex = 0 Then
@@ -221,6 +224,7 @@ Partial Public Class ReportForm
         Dim fileNo As Integer = FreeFile()
         Dim filePath As String = Application.StartupPath & "" & fileName & ""
         FileOpen(fileNo, filePath, OpenMode.Output)
+        Try
         If lineCount > 65 Then
             WritePageHeader3(fileNo, pageNo)
             pageNo = pageNo + 1
@@ -236,13 +240,13 @@ Partial Public Class ReportForm
         Dim extraTotal As Double = 0
         For rowIndex As Integer = 0 To lastRow
             ' Runs three scalar queries for each row, keyed by that row's field and the report
-            ' date. If a query returns DBNull, CDbl throws and the file is left half written.
+            ' date. A query that returns DBNull is taken as 0.
             _commandText = CStr("" & SourceDataSet04.Tables(0).Rows(rowIndex)("") & "" & Format(ReportDatePicker.Value, AppSettings.DateFormat) & "")
-            Dim amount As Double = CDbl(_queryExecutor.ExecuteScalar(_commandText))
+            Dim amount As Double = ScalarToDouble(_queryExecutor.ExecuteScalar(_commandText))
             _commandText = CStr("" & SourceDataSet04.Tables(0).Rows(rowIndex)("") & "" & Format(ReportDatePicker.Value, AppSettings.DateFormat) & "" & Format(ReportDatePicker.Value, AppSettings.DateFormat) & "")
-            Dim value As Double = CDbl(_queryExecutor.ExecuteScalar(_commandText))
+            Dim value As Double = ScalarToDouble(_queryExecutor.ExecuteScalar(_commandText))
             _commandText = CStr("" & SourceDataSet04.Tables(0).Rows(rowIndex)("") & "" & Format(ReportDatePicker.Value, AppSettings.DateFormat) & "" & Format(ReportDatePicker.Value, AppSettings.DateFormat) & "")
-            Dim extra As Double = CDbl(_queryExecutor.ExecuteScalar(_commandText))
+            Dim extra As Double = ScalarToDouble(_queryExecutor.ExecuteScalar(_commandText))
             ' Rows with amount 0 or less are not printed and use no serial number. Their amount,
             ' value and extra still go into the totals below.
             If amount > 0 Then
@@ -318,7 +322,9 @@ Partial Public Class ReportForm
         PrintLine(fileNo, Space(2))
         PrintLine(fileNo, Space(2) & "")
         PrintLine(fileNo, Space(2) & "")
-        FileClose(fileNo)
+        Finally
+            FileClose(fileNo)
+        End Try
         If OpenModeCombo.SelectedIndex = 0 Then
             Shell("" & filePath, AppWinStyle.MaximizedFocus)
         End If
@@ -338,6 +344,7 @@ Partial Public Class ReportForm
         Dim fileNo As Integer = FreeFile()
         Dim filePath As String = Application.StartupPath & ""
         FileOpen(fileNo, filePath, OpenMode.Output)
+        Try
         SourceDataSet17.Clear()
         _commandText = "" & Format(FromDatePicker.Value, AppSettings.DateFormat) & "" & Format(ToDatePicker.Value, AppSettings.DateFormat) & ""
         _queryExecutor.FillDataSet(_commandText, SourceDataSet17)
@@ -369,7 +376,9 @@ Partial Public Class ReportForm
         PrintLine(fileNo, "")
         PrintLine(fileNo, "" & AppSettings.PadText(Format(grandTotal, ""), 21, True))
         PrintLine(fileNo, "")
-        FileClose(fileNo)
+        Finally
+            FileClose(fileNo)
+        End Try
         If OpenModeCombo.SelectedIndex = 0 Then
             Shell("" & filePath, AppWinStyle.MaximizedFocus)
         End If
@@ -459,5 +468,12 @@ Partial Public Class ReportForm
         MyServices2.Forms.ReportConfig.CrViewer.Refresh()
         MyServices2.Forms.ReportConfig.Show()
     End Sub
+
+    Private Shared Function ScalarToDouble(ByVal value As Object) As Double
+        If value Is Nothing OrElse IsDBNull(value) Then
+            Return 0
+        End If
+        Return CDbl(value)
+    End Function
 
 End Class
