@@ -15,10 +15,11 @@ Partial Public Class ReportForm
         Dim intFile As Integer 'Lưu số file output sẽ xuất
         Dim strFileName As String 'Lưu tên và đường dẫn của file output
         intFile = FreeFile()
-        strFileName = Application.StartupPath & "Sap_xep_cong.crp"
+        strFileName = System.IO.Path.Combine(Application.StartupPath, "Sap_xep_cong.crp")
 
         ' OpenMode.Output replaces any existing file of that name.
         FileOpen(intFile, strFileName, OpenMode.Output) '-------Mở file 
+        Try
         ' Cleared before filling so each run, and each group below, starts from an empty set.
         _mainData.Clear()
         ' The dates are embedded as text, so AppSettings.DateFormat must be a format the query
@@ -129,7 +130,9 @@ Partial Public Class ReportForm
         Next
         ' The file is closed before Shell so that everything written is on disk when the viewer
         ' opens it.
-        FileClose(intFile)
+        Finally
+            FileClose(intFile)
+        End Try
         ' Only indexes 0 and 1 open the file; any other selection just leaves it written.
         If OpenModeCombo.SelectedIndex = 0 Then
             Shell("" & strFileName, AppWinStyle.MaximizedFocus)
@@ -159,6 +162,7 @@ Partial Public Class ReportForm
         ' This name must match the dataset name inside SortArrangement.rdlc.
         repsource.Name = "DataSet1"
         repsource.Value = sqlString.Tables("dt_ChiTietChung")
+        ltrString.DataSources.Clear()
         ltrString.DataSources.Add(repsource)
         MyServices2.Forms.LocalReportForm.ReportViewer1.LocalReport.Refresh()
         MyServices2.Forms.LocalReportForm.ReportViewer1.RefreshReport()
@@ -209,6 +213,7 @@ Partial Public Class ReportForm
         parameterValues.Clear()
         parameterValues.Add(tungaykt)
         ParameterFielDef2.ApplyCurrentValues(parameterValues)
+        ReleaseViewerReport()
         MyServices2.Forms.ReportConfig.CrystalReportViewer1.ReportSource = rpt
         MyServices2.Forms.ReportConfig.CrystalReportViewer1.Refresh()
         MyServices2.Forms.ReportConfig.Show()
@@ -334,8 +339,18 @@ Partial Public Class ReportForm
         parameterValues.Clear()
         parameterValues.Add(giatri)
         ParameterFielDef3.ApplyCurrentValues(parameterValues)
+        ReleaseViewerReport()
         MyServices2.Forms.ReportConfig.CrystalReportViewer1.ReportSource = rpt
         MyServices2.Forms.ReportConfig.CrystalReportViewer1.Refresh()
         MyServices2.Forms.ReportConfig.Show()
+    End Sub
+
+    Private Sub ReleaseViewerReport()
+        Dim oldRpt As ReportDocument = TryCast(MyServices2.Forms.ReportConfig.CrystalReportViewer1.ReportSource, ReportDocument)
+        If oldRpt IsNot Nothing Then
+            MyServices2.Forms.ReportConfig.CrystalReportViewer1.ReportSource = Nothing
+            oldRpt.Close()
+            oldRpt.Dispose()
+        End If
     End Sub
 End Class
