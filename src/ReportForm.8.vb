@@ -9,8 +9,9 @@ Partial Public Class ReportForm
         Dim BN As Integer = FreeFile()
         Dim RM As String = Application.StartupPath & "\PK.TXT"
         FileOpen(BN, RM, OpenMode.Output)
+        Try
         _mainData.Clear()
-        _commandText = "Select *From QRY_OP_1_#  Where #=" & typeCode & " And #=" & typeCode & " And BDATE<=#" & Format(FromDatePicker.Value, AppSettings.DateFormat) & "# AND BDATE>=#" & Format(ToDatePicker.Value, AppSettings.DateFormat) & "#"
+        _commandText = "Select *From QRY_OP_1_#  Where #=" & typeCode & " And #=" & typeCode & " And BDATE>=#" & Format(FromDatePicker.Value, AppSettings.DateFormat) & "# AND BDATE<=#" & Format(ToDatePicker.Value, AppSettings.DateFormat) & "#"
         _queryExecutor.Open_DataSet(_commandText, _mainData)
         Dim NB As Double = 0
         Dim NA As Double = 0
@@ -209,7 +210,9 @@ Partial Public Class ReportForm
                 End If
             Next
         Next
-        FileClose(BN)
+        Finally
+            FileClose(BN)
+        End Try
         If OpenModeCombo.SelectedIndex = 0 Then Shell("NOTEPAD.EXE " & RM, AppWinStyle.MaximizedFocus)
         If OpenModeCombo.SelectedIndex = 1 Then Shell("RUNDLL32 C:\WINDOWS\SYSTEM32\SHELL32.DLL,ShellExec_RunDLL " & RM & "", AppWinStyle.NormalFocus)
     End Sub
@@ -220,8 +223,9 @@ Partial Public Class ReportForm
         Dim BN As Integer = FreeFile()
         Dim RM As String = Application.StartupPath & "\PK.TXT"
         FileOpen(BN, RM, OpenMode.Output)
+        Try
         _mainData.Clear()
-        _commandText = "Select *From QRY_OP_1_Q_#  Where #=" & typeCode & " And (Q1=1) And #=" & typeCode & " And BDATE<=#" & Format(FromDatePicker.Value, AppSettings.DateFormat) & "# AND BDATE>=#" & Format(ToDatePicker.Value, AppSettings.DateFormat) & "#"
+        _commandText = "Select *From QRY_OP_1_Q_#  Where #=" & typeCode & " And (Q1=1) And #=" & typeCode & " And BDATE>=#" & Format(FromDatePicker.Value, AppSettings.DateFormat) & "# AND BDATE<=#" & Format(ToDatePicker.Value, AppSettings.DateFormat) & "#"
         _queryExecutor.Open_DataSet(_commandText, _mainData)
         Dim NB As Double = 0
         Dim NA As Double = 0
@@ -314,7 +318,9 @@ Partial Public Class ReportForm
                 PrintLine(BN, Space(5) & "")
             End If
         Next
-        FileClose(BN)
+        Finally
+            FileClose(BN)
+        End Try
         If OpenModeCombo.SelectedIndex = 0 Then Shell("NOTEPAD.EXE " & RM, AppWinStyle.MaximizedFocus)
         If OpenModeCombo.SelectedIndex = 1 Then Shell("RUNDLL32 C:\WINDOWS\SYSTEM32\SHELL32.DLL,ShellExec_RunDLL " & RM & "", AppWinStyle.NormalFocus)
     End Sub
