@@ -15,6 +15,7 @@ Partial Public Class ReportForm
 
         ' Output mode replaces any earlier report at this path in the startup folder.
         FileOpen(fileNo, reportFile, OpenMode.Output)
+        Try
 
         If lineCount > 65 Then
             WritePageHeader4(fileNo, pageNo)
@@ -251,17 +252,19 @@ Partial Public Class ReportForm
 
         ' The file must be closed before it is handed to another program, or buffered lines may
         ' not yet be written.
-        FileClose(fileNo)
+        Finally
+            FileClose(fileNo)
+        End Try
 
         ' Any index other than 0 or 1 leaves the file written but unopened.
         If OpenModeCombo.SelectedIndex = 0 Then
             'dos type
-            Shell("C:\windows\notepad.exe " & reportFile, AppWinStyle.MaximizedFocus)
+            Shell("C:\windows\notepad.exe """ & reportFile & """", AppWinStyle.MaximizedFocus)
         End If
 
         If OpenModeCombo.SelectedIndex = 1 Then
             'ms word type
-            Shell("wordpad.exe " & reportFile & " /t", AppWinStyle.NormalFocus)
+            Shell("wordpad.exe """ & reportFile & """ /t", AppWinStyle.NormalFocus)
         End If
 
     End Sub
