@@ -13,6 +13,7 @@ Partial Public Class ReportForm
         Dim fileNumber As Integer = NextFileNumber()
         Dim filePath As String = JoinText(GetStartupPath(), uq(Of String)(1925482723UI))
         OpenFile(fileNumber, filePath, OpenMode.Output, OpenAccess.Default, OpenShare.Default, -1)
+        Try
         For i = 0 To GetRowCount(GetGridRows(SummaryGrid)) - 1
             If ConditionalEquals(GetCellValue(GetCell(GetRowCells(GetGridRow(GetGridRows(SummaryGrid), i)), us(Of String)(215681166UI))), True, False) Then
                 If ToBool(AndValues(CompareEquals(GetCellValue(GetCell(GetRowCells(GetGridRow(GetGridRows(SummaryGrid), i)), uq(Of String)(1673026774UI))), True, False), CompareEquals(GetCellValue(GetCell(GetRowCells(GetGridRow(GetGridRows(SummaryGrid), i)), up(Of String)(3833860189UI))), us(Of String)(1224424230UI), False))) Then
@@ -31,7 +32,9 @@ Partial Public Class ReportForm
                 End If
             End If
         Next
-        CloseFiles(New Integer() {fileNumber})
+        Finally
+            CloseFiles(New Integer() {fileNumber})
+        End Try
         If GetSelectedIndex(OpenModeCombo) = 0 Then : RunShell(JoinText(up(Of String)(2026126971UI), filePath), AppWinStyle.MaximizedFocus, False, -1) : End If
         If GetSelectedIndex(OpenModeCombo) = 1 Then : RunShell(JoinText3(uq(Of String)(643719526UI), filePath, ur(Of String)(2385752282UI)), AppWinStyle.NormalFocus, False, -1) : End If
     End Sub
