@@ -24,9 +24,9 @@ Partial Public Class ReportForm
         ' CR, both opening amounts stay 0 and only the period totals below count.
         Dim entryKind As String = ObjectText(_queryExecutor.ExecuteScalar(_commandText))
         If TextMatches(entryKind, "DR") Then
-            ' The DR case runs a different command from the first lookup and the CR case, so the
-            ' two sides do not read the same figure.
-            _commandText = JoinFour("01/01/2015", _accountKey, "", IntegerText(e))
+            ' The DR case runs the same command as the CR case, so the two sides read the same
+            ' figure.
+            _commandText = JoinFour("06/01/2010", _accountKey, "", IntegerText(e))
             openingDebit = ObjectToDouble(_queryExecutor.ExecuteScalar(_commandText))
             openingCredit = 0
         ElseIf TextMatches(entryKind, "CR") Then
