@@ -31,9 +31,9 @@ Partial Public Class ReportForm10
         For a As Integer = 0 To GridControl2.Rows.Count - 1
             If a = 0 Then
                 If GridControl2.Rows(a).Cells("coldes").Value = "SALDO AWAL" Then
-                    ' Days run from this row's Column13 date to the next row's. This reads row a +
-                    ' 1, so the grid needs at least two rows here.
-                    cek = CDate(GridControl2.Rows(a + 1).Cells("Column13").Value).Subtract(CDate(GridControl2.Rows(a).Cells("Column13").Value)).Days
+                    ' Days run from this row's Column13 date to the next row's. With no next row
+                    ' the day count is 0.
+                    cek = If(a + 1 < GridControl2.Rows.Count, CDate(GridControl2.Rows(a + 1).Cells("Column13").Value).Subtract(CDate(GridControl2.Rows(a).Cells("Column13").Value)).Days, 0)
                     ' Interest is amount × kurs / 100 / 365 × days, rounded to whole units by
                     ' Format "0". For example, 10,000,000 at 12 for 30 days gives 98,630.1, stored
                     ' as 98630.
@@ -56,7 +56,7 @@ Partial Public Class ReportForm10
                         baris = 7
                     End If
                 Else
-                    cek = CDate(GridControl2.Rows(a + 1).Cells("Column13").Value).Subtract(CDate(GridControl2.Rows(a).Cells("Column13").Value)).Days
+                    cek = If(a + 1 < GridControl2.Rows.Count, CDate(GridControl2.Rows(a + 1).Cells("Column13").Value).Subtract(CDate(GridControl2.Rows(a).Cells("Column13").Value)).Days, 0)
                     n = Format((Val(GridControl2.Rows(a).Cells("Column21").Value) * kurs / 100 / 365 * cek), sDFormat)
                     ppn = Format((n * ttl / 100), sDFormat)
                     jmlhr += n
@@ -179,6 +179,7 @@ Partial Public Class ReportForm10
         Dim sFile As String = Application.StartupPath & "\CetakDP.txt"
         ' OpenMode.Output replaces the file, so each run holds only the current selection.
         FileOpen(file, sFile, OpenMode.Output)
+        Try
         For a As Integer = 0 To ResultGrid2.Rows.Count - 1
             If ResultGrid2.Rows(a).Cells("Column1").Value = True Then
                 ' Only rows with Column3 ticked and Column4 equal to "1" get the interest layout.
@@ -198,8 +199,10 @@ Partial Public Class ReportForm10
                 End If
             End If
         Next
-        ' The file is closed before the external program opens it, so all written lines are in it.
-        FileClose(file)
+        Finally
+            ' The file is closed before the external program opens it, so all written lines are in it.
+            FileClose(file)
+        End Try
         ' 1 prints through Notepad and 2 prints through DOSPRN. Cancel or any other answer prints
         ' nothing but leaves the file on disk.
         Select Case CInt(Val(InputBox("Metode Print DOS", "Informasi", "1")))
