@@ -46,9 +46,11 @@ Partial Public Class ReportForm10
         _commandText = "Select SUM(AmtDb) from AccountsTbl Where COACd=" & e & " And Dt < #" & Format(EndDatePicker.Value, "MM/dd/yyyy") & "# And FinYr='" & EscapeQuotes(_reportDate) & "'"
         ' Rounding goes through the "N2" text and back. For example, 1234.567 becomes "1,234.57"
         ' and then 1234.57.
-        Dim OpBal As Double = CDbl(Format(CDbl(_dataAccess.ExecuteScalar(_commandText)), "N2")) + BalOp
+        Dim SumDb As Object = _dataAccess.ExecuteScalar(_commandText)
+        Dim OpBal As Double = CDbl(Format(If(IsDBNull(SumDb), 0, CDbl(SumDb)), "N2")) + BalOp
         _commandText = "Select SUM(AmtCr) from AccountsTbl Where COACd=" & e & " And Dt < #" & Format(EndDatePicker.Value, "MM/dd/yyyy") & "# And FinYr='" & EscapeQuotes(_reportDate) & "'"
-        Dim ClBal As Double = CDbl(Format(CDbl(_dataAccess.ExecuteScalar(_commandText)), "N2")) + DbBA
+        Dim SumCr As Object = _dataAccess.ExecuteScalar(_commandText)
+        Dim ClBal As Double = CDbl(Format(If(IsDBNull(SumCr), 0, CDbl(SumCr)), "N2")) + DbBA
         ' Only the net of the two sides is shown. For example, debits 6,000 against credits 2,500
         ' give an opening row of 3,500 on the debit side.
         If OpBal > ClBal Then
@@ -57,8 +59,8 @@ Partial Public Class ReportForm10
             dgvPotFBk.Rows(0).Cells("ColVouNoP").Value = Format(EndDatePicker.Value, "")
             dgvPotFBk.Rows(0).Cells("ColVDtP").Value = Format(EndDatePicker.Value, "MM/dd/yyyy")
             dgvPotFBk.Rows(0).Cells("ColVChqNoP").Value = "OPENING BALANCE"
-            dgvPotFBk.Rows(0).Cells("ColVAmtP").Value = Format(OpBal, "N2")
-            dgvPotFBk.Rows(0).Cells("ColVAmtD").Value = "-"
+            dgvPotFBk.Rows(0).Cells("ColAmtP").Value = Format(OpBal, "N2")
+            dgvPotFBk.Rows(0).Cells("ColAmtR").Value = "-"
             RId = RId + 1
         ElseIf ClBal > OpBal Then
             ClBal = ClBal - OpBal
@@ -66,8 +68,8 @@ Partial Public Class ReportForm10
             dgvPotFBk.Rows(0).Cells("ColVouNoP").Value = Format(EndDatePicker.Value, "")
             dgvPotFBk.Rows(0).Cells("ColVDtR").Value = Format(EndDatePicker.Value, "MM/dd/yyyy")
             dgvPotFBk.Rows(0).Cells("ColVChqNoP").Value = "OPENING BALANCE"
-            dgvPotFBk.Rows(0).Cells("ColVAmtR").Value = Format(ClBal, "N2")
-            dgvPotFBk.Rows(0).Cells("ColVAmtP").Value = "-"
+            dgvPotFBk.Rows(0).Cells("ColAmtR").Value = Format(ClBal, "N2")
+            dgvPotFBk.Rows(0).Cells("ColAmtP").Value = "-"
             RId = RId + 1
         Else
 
@@ -100,14 +102,15 @@ Partial Public Class ReportForm10
             dgvPotFBk.Rows(I + RId).Cells("ColUser").Value = DtSet.Tables(0).Rows(I)("UserNm")
             ' Rows whose ColContraCd cell equals the account fill the payment columns. Every other
             ' row fills the receipt columns. The empty side is marked "-".
+            dgvPotFBk.Rows(I + RId).Cells("ColContraCd").Value = DtSet.Tables(0).Rows(I)("ContraCd")
             If dgvPotFBk.Rows(I + RId).Cells("ColContraCd").Value = e Then
                 dgvPotFBk.Rows(I + RId).Cells("ColNarnP").Value = DtSet.Tables(0).Rows(I)("NarnP")
                 dgvPotFBk.Rows(I + RId).Cells("ColAmtP").Value = Format(CDbl(DtSet.Tables(0).Rows(I)("AmtDb")), "N2")
                 dgvPotFBk.Rows(I + RId).Cells("ColAmtR").Value = "-"
             Else
                 dgvPotFBk.Rows(I + RId).Cells("ColNarnR").Value = DtSet.Tables(0).Rows(I)("NarnR")
-                dgvPotFBk.Rows(I + RId).Cells("ColVAmtD").Value = Format(CDbl(DtSet.Tables(0).Rows(I)("AmtCr")), "N2")
-                dgvPotFBk.Rows(I + RId).Cells("ColAmtD").Value = "-"
+                dgvPotFBk.Rows(I + RId).Cells("ColAmtR").Value = Format(CDbl(DtSet.Tables(0).Rows(I)("AmtCr")), "N2")
+                dgvPotFBk.Rows(I + RId).Cells("ColAmtP").Value = "-"
             End If
             dgvPotFBk.Rows(I + RId).Cells("ColRemarks").Value = DtSet.Tables(0).Rows(I)("Remarks")
             dgvPotFBk.Rows(I + RId).Cells("ColEntBy").Value = DtSet.Tables(0).Rows(I)("EntBy")
@@ -118,10 +121,10 @@ Partial Public Class ReportForm10
         ' "-" marks an empty side and is left out of the totals. For example, after a payment of
         ' 500 and a receipt of 200, the row shows "300.00 Dr".
         For I = 0 To dgvPotFBk.Rows.Count - 1
-            If Not dgvPotFBk.Rows(I).Cells("ColVAmtPS").Value = "-" Then
-                TAmtP = TAmtP + CDbl(dgvPotFBk.Rows(I).Cells("ColVAmtPN").Value)
+            If Not dgvPotFBk.Rows(I).Cells("ColAmtP").Value = "-" Then
+                TAmtP = TAmtP + CDbl(dgvPotFBk.Rows(I).Cells("ColAmtP").Value)
             End If
-            If Not dgvPotFBk.Rows(I).Cells("ColVAmtR").Value = "-" Then
+            If Not dgvPotFBk.Rows(I).Cells("ColAmtR").Value = "-" Then
                 TAmtR = TAmtR + CDbl(dgvPotFBk.Rows(I).Cells("ColAmtR").Value)
             End If
             If TAmtP > TAmtR Then
