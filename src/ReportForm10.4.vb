@@ -15,6 +15,7 @@ Partial Public Class ReportForm10
         ' OpenMode.Output creates the file or truncates it, so each run replaces the previous
         ' report at this fixed path.
         FileOpen(nFileNum, sFilePath, OpenMode.Output, OpenAccess.Default)
+        Try
 
         _filterDataSet.Clear()
         _commandText = "Select * from SoaSum where [Datetime] Between '" & Format(EndDatePicker.Value, "") & "' And '" & Format(StartDatePicker.Value, "") & "' order by id ASC "
@@ -140,9 +141,11 @@ Partial Public Class ReportForm10
             Next
 
         Next
-        ' The file is closed before the prompt so the complete report is on disk before anything
-        ' opens or prints it.
-        FileClose(nFileNum)
+        Finally
+            ' The file is closed before the prompt so the complete report is on disk before anything
+            ' opens or prints it.
+            FileClose(nFileNum)
+        End Try
 
         ' Val reads only leading digits, so a blank, cancelled or non-numeric reply gives 0 and
         ' the file is just left on disk. A reply of 1 opens the file and 2 runs it with " /p".
@@ -167,6 +170,7 @@ Partial Public Class ReportForm10
         Dim sFilePath As String = Application.StartupPath & "\SoaCont.xls"
 
         FileOpen(nFileNum, sFilePath, OpenMode.Output, OpenAccess.Default)
+        Try
 
 
         _filterDataSet.Clear()
@@ -415,7 +419,9 @@ Partial Public Class ReportForm10
             Next
         Next
 
-        FileClose(nFileNum)
+        Finally
+            FileClose(nFileNum)
+        End Try
 
         Select Case CInt(Val(InputBox("", "", "")))
             Case 1
@@ -473,6 +479,7 @@ Partial Public Class ReportForm10
         Dim nFileNum As Integer = FreeFile()
         Dim sFilePath As String = Application.StartupPath & ""
         FileOpen(nFileNum, sFilePath, OpenMode.Output, OpenAccess.Default)
+        Try
 
         _filterDataSet.Clear()
         _commandText = "" & ID & "" & ID & "" & Format(EndDatePicker.Value, "") & "" & Format(StartDatePicker.Value, "") & ""
@@ -597,7 +604,9 @@ Partial Public Class ReportForm10
             End If
         Next
 
-        FileClose(nFileNum)
+        Finally
+            FileClose(nFileNum)
+        End Try
 
         Select Case CInt(Val(InputBox("", "", "")))
             Case 1
