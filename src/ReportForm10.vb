@@ -228,6 +228,7 @@ Partial Public Class ReportForm10
             FirstTextBox.Enabled = True
             SecondTextBox.Enabled = True
             OptionsPanel.Enabled = False
+            DetailGrid.Enabled = True
             DetailGrid.Rows.Add()
             DetailGrid.Rows(DetailGrid.Rows.Count - 1).Cells(0).Value = "Filter Option 11"
         ElseIf reportType = "Report Type 15" Then
