@@ -33,7 +33,7 @@ Partial Public Class ReportForm11
                 entryNo = CInt(Val(KeyBox.Text))
             Case 1
                 _commandText = "Select max(cast(PurOrdId as int)) from T_PurOrdHdr where PurOrdId like '" & _recordId & "%'" & periodFilter & "" & AppSettings.BranchId
-                entryNo = CInt(_queryRunner.funcExecuteScalar(_commandText))
+                entryNo = CInt(Val(Convert.ToString(_queryRunner.funcExecuteScalar(_commandText))))
                 entryNo = entryNo + 1
         End Select
         InsertRecord(_recordId, firstId, secondId, entryNo)
@@ -108,8 +108,8 @@ Partial Public Class ReportForm11
 
     Public Sub SaveEditedRows()
         _commandText = "" & Val(RateBox.Text) & "" & Val(RateBox.Text) & "" & Val(AmountTextBox.Text) & "" & Val(CodeBox.Text) & "" & Val(TotalLabel.Text) & _
-            "" & Format(EntryDatePicker.Value, "") & "" & Format(EntryDatePicker.Value, "") & "" & Trim(ReferenceTextBox.Text) & _
-            "" & Trim(CodeBox2.Text) & "" & Trim(FromBox.Text) & "" & IIf(DatePicker.Checked, DatePicker.Text, "") & "" & "" & Val(_totalLabel.Text) & ""
+            "" & Format(EntryDatePicker.Value, "") & "" & Format(EntryDatePicker.Value, "") & "" & Replace(Trim(ReferenceTextBox.Text), "'", "''") & _
+            "" & Replace(Trim(CodeBox2.Text), "'", "''") & "" & Replace(Trim(FromBox.Text), "'", "''") & "" & IIf(DatePicker.Checked, DatePicker.Text, "") & "" & "" & Val(_totalLabel.Text) & ""
         _queryRunner.funcExecute(_commandText)
         If ItemsGridView.RowCount <= 0 Then
             Exit Sub
@@ -326,7 +326,7 @@ Partial Public Class ReportForm11
                                     AppSettings.BranchId & "" & DetailGridView.GetRowCellValue(i, "") & ""
                                 _queryRunner.funcExecute(_commandText)
                             End If
-                            _commandText = "" & Val(_totalLabel.Text) & "" & QuantityBox.Text
+                            _commandText = "" & Val(_totalLabel.Text) & "" & Val(QuantityBox.Text)
                             _queryRunner.funcExecute(_commandText)
                             _commandText = "" & Val(_totalLabel.Text)
                             _queryRunner.funcExecute(_commandText)
