@@ -135,7 +135,7 @@ Partial Public Class ReportForm11
                                     "tblAssortmentList.width ,tblAssortmentList.Total ,TicketNo,MaterialCode,Department  FROM    tstTicket" &
                                      " JOIN tblAssortmentList  ON tstTicket.MaterialCode =tblAssortmentList.Packaging" &
                                      " AND CAST(tstTicket.Quantity AS INT)  =tblAssortmentList.Count" &
-                                    " WHERE VehicleRegistration  ='" & Me._summaryGridView.GetFocusedRowCellValue("Registration No") & "' "
+                                    " WHERE VehicleRegistration  ='" & Convert.ToString(Me._summaryGridView.GetFocusedRowCellValue("Registration No")).Replace("'", "''") & "' "
                             Me._queryRunner.sbLoadCustomerSearchData(Me._commandText, Me._customerData)
                             For Counter = 0 To Me._customerData.Tables(0).Rows.Count - 1
                                 Dim row As DataRow = Me._gridTable2.NewRow()
