@@ -294,7 +294,7 @@ Partial Public Class ReportForm11
         If Me.ModeCombo.Text = "" Or Me.ModeCombo.Text = "" Then
             Call SetControlEnabled(Me.FilterBox, True)
         Else
-            Call SetControlEnabled(Me.FilterBox, True)
+            Call SetControlEnabled(Me.FilterBox, False)
         End If
     End Sub
 
