@@ -776,7 +776,7 @@ Partial Class ReportForm11
         Me.StartDate.Properties.CalendarTimeProperties.Buttons.AddRange(New DevExpress.XtraEditors.Controls.EditorButton() {New DevExpress.XtraEditors.Controls.EditorButton(DevExpress.XtraEditors.Controls.ButtonPredefines.Combo)})
         Me.StartDate.Properties.LookAndFeel.SkinName = "Office 2007 Blue"
         Me.StartDate.Properties.LookAndFeel.UseDefaultLookAndFeel = False
-        Me.StartDate.Properties.Mask.EditMask = "0000-00-00 [0-2][0-9]:[0-5][0-9]"
+        Me.StartDate.Properties.Mask.EditMask = "yyyy-MM-dd HH:mm"
         Me.StartDate.Properties.Mask.MaskType = DevExpress.XtraEditors.Mask.MaskType.DateTimeAdvancingCaret
         Me.StartDate.Properties.Mask.UseMaskAsDisplayFormat = True
         Me.StartDate.Size = New System.Drawing.Size(94, 22)
