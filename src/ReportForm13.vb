@@ -23,13 +23,14 @@ Public Class ReportForm13
         EndDatePicker.Value = AppSettings.PeriodEnd
         ' The grids are not loaded on open. With focus on the refresh button, pressing Enter runs
         ' the report for the preset period.
-        RefreshButton.Focus()
+        Me.ActiveControl = RefreshButton
     End Sub
 
     Private Sub RefreshButton_Click(sender As Object, e As EventArgs) Handles RefreshButton.Click
-        ' The wait form covers all four loads and the layout restores. CloseForm is not in a
-        ' Finally block, so it runs only when every step before it completes.
+        ' The wait form covers all four loads and the layout restores. CloseForm is in a
+        ' Finally block, so it runs even when a step before it fails.
         SplashScreenManager.ShowForm(GetType(ProgressWaitForm))
+        Try
 
         LoadMainGrid()
         LoadSecondaryGrid()
@@ -42,7 +43,9 @@ Public Class ReportForm13
         AppSettings.LoadGridLayout(SecondaryGridView, "layout_secundaria")
         AppSettings.LoadGridLayout(SideGridView, "layout_lateral")
         AppSettings.LoadGridLayout(BottomGridView, "layout_inferior")
-        SplashScreenManager.CloseForm()
+        Finally
+            SplashScreenManager.CloseForm()
+        End Try
     End Sub
 
     Public Sub LoadMainGrid()
@@ -328,6 +331,8 @@ Public Class ReportForm13
                 ' The links print the grid controls as they stand, so hidden columns and renamed
                 ' captions are exported as shown.
                 compositeLink.ExportToXlsx(SaveDialog.FileName, options)
+                compositeLink.Dispose()
+                printingSystem.Dispose()
             End If
         End Using
     End Sub
