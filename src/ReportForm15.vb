@@ -8,6 +8,7 @@ Public Class ReportForm15
     Dim s As String
     Dim s1 As String
     Dim str As String = ""
+    Private LastReport As ReportDocument
 
     Public Sub New()
         ' This call is required by the Windows Form Designer.
@@ -251,7 +252,7 @@ Public Class ReportForm15
         Dim currentParameterValues As New ParameterValues
         Dim currentParameterDiscreteValue As New ParameterDiscreteValue
 
-        currentParameterDiscreteValue.Value = Me.dtp_To_Date.Value
+        currentParameterDiscreteValue.Value = Me.FromDatePicker.Value
         Dim parameterFieldDefinition As ParameterFieldDefinition = Report.DataDefinition.ParameterFields("From_Date")
         currentParameterValues = parameterFieldDefinition.CurrentValues
         currentParameterValues.Clear()
@@ -259,6 +260,11 @@ Public Class ReportForm15
         parameterFieldDefinition.ApplyCurrentValues(currentParameterValues)
 
         My.Forms.ReportConfig.CrystalReportViewer1.ReportSource = Report
+        If LastReport IsNot Nothing Then
+            LastReport.Close()
+            LastReport.Dispose()
+        End If
+        LastReport = Report
         My.Forms.ReportConfig.CrystalReportViewer1.Refresh()
         My.Forms.ReportConfig.Show()
     End Sub
