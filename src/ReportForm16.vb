@@ -156,14 +156,14 @@ Public Class ReportForm16
                         If Trim(dash1.Tables(0).Rows(f)("FORMAT")) <> "" Then
                             For r As Integer = 0 To ResultsGrid.Rows.Count - 2
                                 ' This replaces each cell with formatted text, so the total below
-                                ' adds the formatted strings read back through Val.
+                                ' adds the unformatted values from the result set.
                                 ResultsGrid.Rows(r).Cells(c).Value = Format(Val(ResultsGrid.Rows(r).Cells(c).Value), Trim(dash1.Tables(0).Rows(f)("FORMAT")))
                             Next
                         End If
                         If UCase(dash1.Tables(0).Rows(f)("TOTAL")) = "Y" Then
                             Dim columnTotal As Double = 0
                             For r As Integer = 0 To ResultsGrid.Rows.Count - 2
-                                columnTotal += Val(ResultsGrid.Rows(r).Cells(c).Value)
+                                columnTotal += Val(dash.Tables(0).Rows(r)(c))
                             Next
                             ResultsGrid.Rows(ResultsGrid.Rows.Count - 1).Cells(c).Value = columnTotal
                         End If
@@ -238,6 +238,9 @@ Public Class ReportForm16
 
     Private Sub LeftTextBox_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles LeftTextBox2.TextChanged, LeftTextBox1.TextChanged
         ' Each keystroke in either box runs the whole query again.
+        If SelectedListBox.Items.Count = 0 Then
+            Exit Sub
+        End If
         RunSearch()
     End Sub
 
