@@ -186,13 +186,13 @@ Partial Public Class ReportForm2
                         If i <> 0 Then
                             detail = detail & uq(690196315) & _detailsData.Tables(0).Rows(i).Item(up(1392041492)) & us(2772386464) & _detailsData.Tables(0).Rows(i).Item(ut(1093196932)) & uq(2897114641) & _detailsData.Tables(0).Rows(i).Item(us(3291219458)) & uq(3253722709)
                         Else
-                            detail = _detailsData.Tables(0).Rows(i).Item(us(2125759779)) & uq(4178877838) & _detailsData.Tables(0).Rows(i).Item(ur(3901201738)) & us(2814417425) & _detailsData.Tables(0).Rows(i).Item(uq(1369025288)) & uq(3253722709)
+                            detail = detail & _detailsData.Tables(0).Rows(i).Item(us(2125759779)) & uq(4178877838) & _detailsData.Tables(0).Rows(i).Item(ur(3901201738)) & us(2814417425) & _detailsData.Tables(0).Rows(i).Item(uq(1369025288)) & uq(3253722709)
                         End If
                     Else
                         If i <> 0 Then
                             detail = detail & uq(690196315) & _detailsData.Tables(0).Rows(i).Item(uq(1513694363)) & us(2772386464) & _detailsData.Tables(0).Rows(i).Item(us(1026549292)) & us(1841299821)
                         Else
-                            detail = _detailsData.Tables(0).Rows(i).Item(us(2125759779)) & up(943028687) & _detailsData.Tables(0).Rows(i).Item(uq(1539494082)) & us(1841299821)
+                            detail = detail & _detailsData.Tables(0).Rows(i).Item(us(2125759779)) & up(943028687) & _detailsData.Tables(0).Rows(i).Item(uq(1539494082)) & us(1841299821)
                         End If
                     End If
                 Next
