@@ -68,6 +68,9 @@ Partial Class ReportForm2
         If DetailGrid.Rows.Count <> 0 Then
             Exit Sub
         End If
+        If ListGrid.CurrentRow Is Nothing Then
+            Exit Sub
+        End If
 
         _query = CStr("SELECT * FROM [Table_LEVEL_2] WHERE [Table_LEVEL_2].[MONEY_TRANSACTION] IN ('TIEN MAT','LK-TONG IN GOC','LAI','LK-ROUND IN','KHUYEN MAI (BAO GOM)','KHUYEN MAI (RO RANG)','KHUYEN MAI DAP UNG/ CAM KET') AND [Table_LEVEL_2].[MATHUOC]='" & Replace(Convert.ToString(ListGrid.CurrentRow.Cells("colMaNhanHang").Value), "'", "''") & "'")
         Dim trangThaiNhap As String = CStr(_dataAccess.ExecuteScalar(_query))

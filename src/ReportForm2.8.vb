@@ -391,6 +391,10 @@ Partial Public Class ReportForm2
             DiscountTextBox.Focus()
             Exit Sub
         End If
+        If Not IsNumeric(AddressTextBox.Text) Or Not IsNumeric(CountryTextBox.Text) Or Not IsNumeric(DiscountTextBox.Text) Then
+            MsgBox("Amounts must be numbers", MsgBoxStyle.Information)
+            Exit Sub
+        End If
         If CategoryComboBox.SelectedIndex = -1 Or Trim(CategoryComboBox.Text = "") Then
             MsgBox("Select a category", MsgBoxStyle.Information)
             CategoryComboBox.Focus()
