@@ -55,7 +55,7 @@ Partial Public Class ReportForm2
         CancelButton.Enabled = False
         AddButton.Enabled = True
         ActionButton.Enabled = True
-        LockControl(CancelButton2)
+        LockControl(CodeTextBox2)
         ClearControl(CodeTextBox2)
         ClearControl(NotesTextBox)
         ClearControl(EmailTextBox)
