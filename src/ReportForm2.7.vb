@@ -85,17 +85,17 @@ Partial Public Class ReportForm2
 
                             For i = 0 To _filterData.Tables(0).Rows.Count - 1
                                 DetailGrid.Rows.Add()
-                                DetailGrid.Rows(j).Cells([Module].us(Of String)(1057716746UI)).Value = _filterData.Tables(0).Rows(j)([Module].us(Of String)(4151055181UI))
-                                DetailGrid.Rows(j).Cells([Module].us(Of String)(1904741467UI)).Value = _filterData.Tables(0).Rows(j)([Module].up(Of String)(2325549671UI))
-                                DetailGrid.Rows(j).Cells([Module].ut(Of String)(772486889UI)).Value = _filterData.Tables(0).Rows(j)([Module].uq(Of String)(3673601249UI))
-                                DetailGrid.Rows(j).Cells([Module].uq(Of String)(85720296UI)).Value = _filterData.Tables(0).Rows(j)([Module].uq(Of String)(1147910299UI))
-                                DetailGrid.Rows(j).Cells([Module].ut(Of String)(1304951191UI)).Value = _filterData.Tables(0).Rows(j)([Module].ur(Of String)(3289770460UI))
-                                DetailGrid.Rows(j).Cells([Module].us(Of String)(2541611383UI)).Value = _filterData.Tables(0).Rows(j)([Module].us(Of String)(1063578525UI))
-                                DetailGrid.Rows(j).Cells([Module].ur(Of String)(519074150UI)).Value = _filterData.Tables(0).Rows(j)([Module].ut(Of String)(2193378416UI))
-                                DetailGrid.Rows(j).Cells([Module].ut(Of String)(368036041UI)).Value = _filterData.Tables(0).Rows(j)([Module].ur(Of String)(504079793UI))
-                                DetailGrid.Rows(j).Cells([Module].up(Of String)(4272416385UI)).Value = _filterData.Tables(0).Rows(j)([Module].up(Of String)(4029913269UI))
-                                DetailGrid.Rows(j).Cells([Module].ut(Of String)(2249287538UI)).Value = _filterData.Tables(0).Rows(j)([Module].us(Of String)(3057636831UI))
-                                DetailGrid.Rows(j).Cells([Module].uq(Of String)(3427407666UI)).Value = _filterData.Tables(0).Rows(j)([Module].up(Of String)(2760762608UI))
+                                DetailGrid.Rows(j + i).Cells([Module].us(Of String)(1057716746UI)).Value = _filterData.Tables(0).Rows(i)([Module].us(Of String)(4151055181UI))
+                                DetailGrid.Rows(j + i).Cells([Module].us(Of String)(1904741467UI)).Value = _filterData.Tables(0).Rows(i)([Module].up(Of String)(2325549671UI))
+                                DetailGrid.Rows(j + i).Cells([Module].ut(Of String)(772486889UI)).Value = _filterData.Tables(0).Rows(i)([Module].uq(Of String)(3673601249UI))
+                                DetailGrid.Rows(j + i).Cells([Module].uq(Of String)(85720296UI)).Value = _filterData.Tables(0).Rows(i)([Module].uq(Of String)(1147910299UI))
+                                DetailGrid.Rows(j + i).Cells([Module].ut(Of String)(1304951191UI)).Value = _filterData.Tables(0).Rows(i)([Module].ur(Of String)(3289770460UI))
+                                DetailGrid.Rows(j + i).Cells([Module].us(Of String)(2541611383UI)).Value = _filterData.Tables(0).Rows(i)([Module].us(Of String)(1063578525UI))
+                                DetailGrid.Rows(j + i).Cells([Module].ur(Of String)(519074150UI)).Value = _filterData.Tables(0).Rows(i)([Module].ut(Of String)(2193378416UI))
+                                DetailGrid.Rows(j + i).Cells([Module].ut(Of String)(368036041UI)).Value = _filterData.Tables(0).Rows(i)([Module].ur(Of String)(504079793UI))
+                                DetailGrid.Rows(j + i).Cells([Module].up(Of String)(4272416385UI)).Value = _filterData.Tables(0).Rows(i)([Module].up(Of String)(4029913269UI))
+                                DetailGrid.Rows(j + i).Cells([Module].ut(Of String)(2249287538UI)).Value = _filterData.Tables(0).Rows(i)([Module].us(Of String)(3057636831UI))
+                                DetailGrid.Rows(j + i).Cells([Module].uq(Of String)(3427407666UI)).Value = _filterData.Tables(0).Rows(i)([Module].up(Of String)(2760762608UI))
                             Next
 
                         Case [Module].up(Of String)(4228329905UI)
