@@ -74,6 +74,7 @@ Partial Public Class ReportForm2
         Dim lastItem As Integer = CountRows(GridRows(ItemGrid)) - 1
         Dim extraAmount As Double = 0
         For i As Integer = 0 To lastItem
+            extraAmount = 0
             ' Only rows whose flag cell compares equal to True are copied.
             If IsEqualObject(CellValue(CellNamed(CellsOf(RowAt(GridRows(ItemGrid), i)), "")), True, False) Then
                 AddRow(GridRows(DetailGrid))
