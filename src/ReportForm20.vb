@@ -68,6 +68,8 @@ Public Class ReportForm20
                 exportOptions.ExportMode = DevExpress.XtraPrinting.XlsxExportMode.SingleFilePageByPage
                 compositeLink.CreatePageForEachLink()
                 compositeLink.ExportToXlsx(saveDialog.FileName, exportOptions)
+                compositeLink.Dispose()
+                printingSystem.Dispose()
             End If
         End Using
     End Sub
@@ -90,11 +92,11 @@ Public Class ReportForm20
 
         GridControl1.DataSource = pdaCc
         _gridView.Columns("CcNo").Visible = False
-        _gridView.Columns("Transport Name").Visible = False
+        _gridView.Columns("ToName").Visible = False
         _gridView.Columns("").Visible = False
         _gridView.Columns("").Visible = False
 
-        _gridView.Columns("CC Date").Caption = ""
+        _gridView.Columns("CcDate").Caption = ""
         _gridView.Columns("CcModeName").Caption = ""
         _gridView.Columns("").Caption = ""
         _gridView.Columns("").Caption = "Grade"
@@ -107,6 +109,7 @@ Public Class ReportForm20
 
     Public Sub RefreshReport()
         _gridView.Columns.Clear()
+        _gridView.GroupSummary.Clear()
         BindGridColumns()
         tStaf.Clear()
         vStafQuery = "" & AppSettings.CompanyCode & ""
@@ -542,8 +545,11 @@ Public Class ReportForm20
     End Sub
     Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
         DevExpress.XtraSplashScreen.SplashScreenManager.ShowForm(GetType(ProgressWaitForm))
-        RefreshReport()
-        DevExpress.XtraSplashScreen.SplashScreenManager.CloseForm()
+        Try
+            RefreshReport()
+        Finally
+            DevExpress.XtraSplashScreen.SplashScreenManager.CloseForm()
+        End Try
     End Sub
     Private Sub Button4_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
         PrintReport()
