@@ -128,7 +128,7 @@ Partial Public Class ReportForm21
                     SetCellValue(GetCellByName(GetRowCells(GetGridRowAt(GetGridRows(DetailsGrid), gridRow)), [Module].ur(Of String)(3278069870UI)), FormatValue(ParseVal(GetObjectValue(GetCellValue(GetCellByName(GetRowCells(GetGridRowAt(GetGridRows(DetailsGrid), gridRow)), [Module].us(Of String)(3172992904UI))))) + (ParseVal(GetObjectValue(GetDataRowValue(GetDataRowAt(GetTableRows(GetTableAt(GetDataSetTables(accountData), 0)), itemIndex), [Module].uq(Of String)(3534473415UI)))) + creditAmount) - (ParseVal(GetObjectValue(GetDataRowValue(GetDataRowAt(GetTableRows(GetTableAt(GetDataSetTables(accountData), 0)), itemIndex), [Module].uq(Of String)(3415604059UI)))) + debitAmount), [Module].us(Of String)(630989048UI)))
                 End If
                 SetProgressValue(ProcessProgressBar, GetProgressValue(ProcessProgressBar) + 1)
-                If GetCollectionCount(GetTableRows(GetTableAt(GetDataSetTables(accountData), 0))) - 1 = gridRow Then
+                If GetCollectionCount(GetTableRows(GetTableAt(GetDataSetTables(accountData), 0))) - 1 = itemIndex Then
                     SetProgressValue(ProcessProgressBar, 0)
                 End If
                 SetCellValue(GetCellByName(GetRowCells(GetGridRowAt(GetGridRows(DetailsGrid), gridRow)), [Module].ur(Of String)(2040258964UI)), debitAmount + ParseVal(GetObjectValue(GetDataRowValue(GetDataRowAt(GetTableRows(GetTableAt(GetDataSetTables(accountData), 0)), itemIndex), [Module].uq(Of String)(3415604059UI)))) - creditAmount - ParseVal(GetObjectValue(GetDataRowValue(GetDataRowAt(GetTableRows(GetTableAt(GetDataSetTables(accountData), 0)), itemIndex), [Module].ur(Of String)(3830306483UI)))))
