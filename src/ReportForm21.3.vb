@@ -4,6 +4,7 @@ Partial Public Class ReportForm21
     Friend prbStatus As System.Windows.Forms.ProgressBar
 
     Public Sub RefreshReport()
+        DetailsGrid.Rows.Clear()
         _ordersData.Clear()
         _currentQuery = "SqlText1" & _dateColumn & "SqlText2" & _dateColumn & "SqlText3" & _dateColumn & "SqlText4" & _dateColumn & "SqlText5"
         _queryExecutor.SQLExec(_currentQuery, _ordersData)
@@ -60,7 +61,7 @@ Partial Public Class ReportForm21
                     DetailsGrid.Rows(i).Cells("GridColumn8").Value = Format(Val(DetailsGrid.Rows(i).Cells("GridColumn13").Value) + (Val(detailData.Tables(0).Rows(j)("DataField14")) + creditAmount) - (Val(detailData.Tables(0).Rows(j)("DataField13")) + debitAmount), "Format2")
                 End If
                 prbStatus.Value += 1
-                If detailData.Tables(0).Rows.Count - 1 = i Then
+                If detailData.Tables(0).Rows.Count - 1 = j Then
                     prbStatus.Value = 0
                 End If
                 DetailsGrid.Rows(i).Cells("GridColumn14").Value = debitAmount + Val(detailData.Tables(0).Rows(j)("DataField15")) - creditAmount - Val(detailData.Tables(0).Rows(j)("DataField4"))
@@ -76,12 +77,12 @@ Partial Public Class ReportForm21
         DetailsGrid.Rows(DetailsGrid.Rows.Count - 1).Cells("GridColumn18").Value = 0
         DetailsGrid.Rows(DetailsGrid.Rows.Count - 1).Cells("GridColumn19").Value = 0
         For i As Integer = 0 To DetailsGrid.Rows.Count - 2
-            DetailsGrid.Rows(DetailsGrid.Rows.Count - 1).Cells("GridColumn20").Value = Val(DetailsGrid.Rows(DetailsGrid.Rows.Count - 1).Cells("GridColumn3").Value) + Val(DetailsGrid.Rows(i).Cells("GridColumn3").Value)
-            DetailsGrid.Rows(DetailsGrid.Rows.Count - 1).Cells("GridColumn21").Value = Val(DetailsGrid.Rows(DetailsGrid.Rows.Count - 1).Cells("GridColumn22").Value) + Val(DetailsGrid.Rows(i).Cells("GridColumn22").Value)
-            DetailsGrid.Rows(DetailsGrid.Rows.Count - 1).Cells("GridColumn23").Value = Val(DetailsGrid.Rows(DetailsGrid.Rows.Count - 1).Cells("GridColumn5").Value) + Val(DetailsGrid.Rows(i).Cells("GridColumn24").Value)
-            DetailsGrid.Rows(DetailsGrid.Rows.Count - 1).Cells("GridColumn25").Value = Val(DetailsGrid.Rows(DetailsGrid.Rows.Count - 1).Cells("GridColumn11").Value) + Val(DetailsGrid.Rows(i).Cells("GridColumn11").Value)
+            DetailsGrid.Rows(DetailsGrid.Rows.Count - 1).Cells("GridColumn20").Value = Val(DetailsGrid.Rows(DetailsGrid.Rows.Count - 1).Cells("GridColumn20").Value) + Val(DetailsGrid.Rows(i).Cells("GridColumn3").Value)
+            DetailsGrid.Rows(DetailsGrid.Rows.Count - 1).Cells("GridColumn21").Value = Val(DetailsGrid.Rows(DetailsGrid.Rows.Count - 1).Cells("GridColumn21").Value) + Val(DetailsGrid.Rows(i).Cells("GridColumn22").Value)
+            DetailsGrid.Rows(DetailsGrid.Rows.Count - 1).Cells("GridColumn23").Value = Val(DetailsGrid.Rows(DetailsGrid.Rows.Count - 1).Cells("GridColumn23").Value) + Val(DetailsGrid.Rows(i).Cells("GridColumn24").Value)
+            DetailsGrid.Rows(DetailsGrid.Rows.Count - 1).Cells("GridColumn25").Value = Val(DetailsGrid.Rows(DetailsGrid.Rows.Count - 1).Cells("GridColumn25").Value) + Val(DetailsGrid.Rows(i).Cells("GridColumn11").Value)
             DetailsGrid.Rows(DetailsGrid.Rows.Count - 1).Cells("GridColumn26").Value = Val(DetailsGrid.Rows(DetailsGrid.Rows.Count - 1).Cells("GridColumn26").Value) + Val(DetailsGrid.Rows(i).Cells("GridColumn12").Value)
-            DetailsGrid.Rows(DetailsGrid.Rows.Count - 1).Cells("GridColumn8").Value = Val(DetailsGrid.Rows(DetailsGrid.Rows.Count - 1).Cells("GridColumn27").Value) + Val(DetailsGrid.Rows(i).Cells("GridColumn19").Value)
+            DetailsGrid.Rows(DetailsGrid.Rows.Count - 1).Cells("GridColumn8").Value = Val(DetailsGrid.Rows(DetailsGrid.Rows.Count - 1).Cells("GridColumn8").Value) + Val(DetailsGrid.Rows(i).Cells("GridColumn19").Value)
         Next
         DetailsGrid.Rows(DetailsGrid.Rows.Count - 1).Cells("GridColumn28").Value = "LabelText1" & Format(Val(DetailsGrid.Rows(DetailsGrid.Rows.Count - 1).Cells("GridColumn7").Value) - Val(DetailsGrid.Rows(DetailsGrid.Rows.Count - 1).Cells("GridColumn8").Value), "Format2")
     End Sub
@@ -119,8 +120,8 @@ Partial Public Class ReportForm21
             thirdTotal = CDbl(Format(thirdTotal + Val(DetailsGrid.Rows(i).Cells("GridColumn17").Value), "Format1"))
             fourthTotal = CDbl(Format(fourthTotal + Val(DetailsGrid.Rows(i).Cells("GridColumn6").Value), "Format5"))
             ComputeRowBalance(i)
-            fifthTotal = CDbl(Format(fifthTotal + Val(DetailsGrid.Rows(i).Cells("GridColumn12").Value), "Format5"))
-            sixthTotal = CDbl(Format(sixthTotal + Val(DetailsGrid.Rows(i).Cells("GridColumn27").Value), "Format1"))
+            fifthTotal = CDbl(Format(fifthTotal + Val(DetailsGrid.Rows(i).Cells("GridColumn26").Value), "Format5"))
+            sixthTotal = CDbl(Format(sixthTotal + Val(DetailsGrid.Rows(i).Cells("GridColumn36").Value), "Format1"))
             DetailsGrid.Refresh()
         Next
         DetailsGrid.Rows.Add()
