@@ -16,8 +16,9 @@ Partial Public Class ReportForm21
         ResultGrid.Rows.Clear()
         ' Emptied first so rows from the previous drill-down do not mix into table 0.
         ds.Clear()
-        ' Requires a current row in DetailsGrid. Its V_STT value is the only variable part of the
-        ' key passed to LoadHoSo.
+        ' Without a current row in DetailsGrid nothing is built. Its V_STT value is the only
+        ' variable part of the key passed to LoadHoSo.
+        If DetailsGrid.CurrentRow Is Nothing Then Return
         _currentQuery = "c11" & DetailsGrid.CurrentRow.Cells("V_STT").Value & "v69"
         _queryExecutor.LoadHoSo(_currentQuery, ds)
         ' Grid row i is filled from table row i. This holds only because the grid was cleared
@@ -47,7 +48,7 @@ Partial Public Class ReportForm21
             ResultGrid.Rows(i).Cells("C122").Value = Format(Val(_queryExecutor.GetValue(_currentQuery)), "#,##0")
             ' Each running total is rounded to a whole number at every step. For example, 10.4 +
             ' 2.3 gives 13, not 12.7.
-            dbC111 = CDbl(Format(dbC111 + Val(ResultGrid.Rows(i).Cells("C121").Value), "0"))
+            dbC111 = CDbl(Format(dbC111 + CDbl(ResultGrid.Rows(i).Cells("C121").Value), "0"))
             dbC112 = CDbl(Format(dbC112 + Val(ResultGrid.Rows(i).Cells("C123").Value), "0"))
             ' Codes 6, 11 and 46 to 51 fill C124/C125 from keys 83/84. Every other code fills
             ' C126/C127 from keys 85/86, so each row has only one of the two pairs set.
@@ -69,15 +70,15 @@ Partial Public Class ReportForm21
             dbC114 = CDbl(Format(dbC114 + Val(ResultGrid.Rows(i).Cells("C129").Value), "0"))
             ' The cells in this block change only when the condition holds. Otherwise they keep
             ' what the new row had.
-            If Val(ResultGrid.Rows(i).Cells("C130").Value) + Val(ResultGrid.Rows(i).Cells("C125").Value) > Val(ResultGrid.Rows(i).Cells("C131").Value) + Val(ResultGrid.Rows(i).Cells("C127").Value) Then
-                ResultGrid.Rows(i).Cells("u10").Value = Format(Val(ResultGrid.Rows(i).Cells("C132").Value) + Val(ResultGrid.Rows(i).Cells("C124").Value) - (Val(ResultGrid.Rows(i).Cells("C133").Value) + Val(ResultGrid.Rows(i).Cells("C134").Value)), "0")
+            If Val(ResultGrid.Rows(i).Cells("C130").Value) + CDbl(ResultGrid.Rows(i).Cells("C125").Value) > Val(ResultGrid.Rows(i).Cells("C131").Value) + Val(ResultGrid.Rows(i).Cells("C127").Value) Then
+                ResultGrid.Rows(i).Cells("u10").Value = Format(Val(ResultGrid.Rows(i).Cells("C132").Value) + CDbl(ResultGrid.Rows(i).Cells("C124").Value) - (Val(ResultGrid.Rows(i).Cells("C133").Value) + Val(ResultGrid.Rows(i).Cells("C134").Value)), "0")
                 ResultGrid.Rows(i).Cells("v86").Value = "0"
             End If
-            If Val(ResultGrid.Rows(i).Cells("C122").Value) + Val(ResultGrid.Rows(i).Cells("C135").Value) > Val(ResultGrid.Rows(i).Cells("C136").Value) + Val(ResultGrid.Rows(i).Cells("C137").Value) Then
+            If CDbl(ResultGrid.Rows(i).Cells("C122").Value) + Val(ResultGrid.Rows(i).Cells("C135").Value) > Val(ResultGrid.Rows(i).Cells("C136").Value) + Val(ResultGrid.Rows(i).Cells("C137").Value) Then
                 ResultGrid.Rows(i).Cells("v88").Value = "0"
                 ResultGrid.Rows(i).Cells("v87").Value = Format(Val(ResultGrid.Rows(i).Cells("C131").Value) + Val(ResultGrid.Rows(i).Cells("C127").Value) - (Val(ResultGrid.Rows(i).Cells("C136").Value) + Val(ResultGrid.Rows(i).Cells("C126").Value)), "#,##0")
             End If
-            If Val(ResultGrid.Rows(i).Cells("C136").Value) + Val(ResultGrid.Rows(i).Cells("C124").Value) = Val(ResultGrid.Rows(i).Cells("v83").Value) + Val(ResultGrid.Rows(i).Cells("C127").Value) Then
+            If Val(ResultGrid.Rows(i).Cells("C136").Value) + CDbl(ResultGrid.Rows(i).Cells("C124").Value) = Val(ResultGrid.Rows(i).Cells("v83").Value) + Val(ResultGrid.Rows(i).Cells("C127").Value) Then
                 ResultGrid.Rows(i).Cells("v84").Value = "0"
                 ResultGrid.Rows(i).Cells("v85").Value = "0"
             End If
