@@ -461,7 +461,6 @@ Partial Public Class ReportForm21
         group_title = ""
         section_title = ""
         For i = 0 To _customersData.Tables(0).Rows.Count - 1
-            index = index + 1
             If index > 65 Then
                 WriteSheet(fileNum, page_no)
                 page_no += 1
@@ -3896,14 +3895,14 @@ Partial Public Class ReportForm21
                 index = 13
             End If
             If group_title <> "" Then
-                PrintLine(fileNum, Space(5) & group_title)
+                PrintLine(fileNum, Space(30) & group_title)
                 index = index + 1
                 If index > 65 Then
                     WriteSheet(fileNum, page_no)
                     page_no += 1
                     index = 13
                 End If
-                PrintLine(fileNum, Space(5) & StrDup(Len(group_title), ""))
+                PrintLine(fileNum, Space(30) & StrDup(Len(group_title), ""))
                 index = index + 1
                 If index > 65 Then
                     WriteSheet(fileNum, page_no)
@@ -4806,11 +4805,11 @@ Partial Public Class ReportForm21
         Select Case CInt(Val(InputBox("", "", "")))
             Case 1
                 ' 1 opens the report in Notepad, maximized and focused.
-                Shell("notepad " & filename, AppWinStyle.MaximizedFocus)
+                Shell("notepad """ & filename & """", AppWinStyle.MaximizedFocus)
                 Return
             Case 2
                 ' 2 sends the report to the printer through Notepad's /p switch.
-                Shell("notepad /p " & filename & "", AppWinStyle.NormalFocus)
+                Shell("notepad /p """ & filename & """", AppWinStyle.NormalFocus)
                 Return
         End Select
     End Sub
