@@ -7,9 +7,10 @@ Partial Public Class ReportForm21
     Inherits System.Windows.Forms.Form
 
     Private Sub HandleCellClick(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs)
+        If ResultGrid.CurrentRow Is Nothing Then Exit Sub
         AppSettings.OpenedFromReport = True
         ' The Object cell values go into Text by implicit conversion, which Option Strict Off
-        ' allows, and the grid must have a current row.
+        ' allows.
         MyServices2.Forms.ListingForm.IdTextBox.Text = ResultGrid.CurrentRow.Cells("ID").Value
         MyServices2.Forms.ListingForm.TyreCodeTextBox.Text = ResultGrid.CurrentRow.Cells("Tyre_code").Value
         ' MdiParent is set before Show so the listing opens inside the main window.
@@ -19,7 +20,7 @@ Partial Public Class ReportForm21
 
     Private Sub HandleKeyShortcut(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs)
         ' Only L acts; every other key is ignored.
-        If e.KeyCode = Keys.L Then
+        If e.KeyCode = Keys.L AndAlso ResultGrid.CurrentRow IsNot Nothing Then
             AppSettings.OpenedFromReport = True
             MyServices2.Forms.ListingForm.IdTextBox.Text = ResultGrid.CurrentRow.Cells("ID").Value
             MyServices2.Forms.ListingForm.TyreCodeTextBox.Text = ResultGrid.CurrentRow.Cells("Tyre_code").Value
