@@ -169,7 +169,7 @@ Public Class ReportForm22
             "            Left Join request_ritasi_tr on request_ritasi_tr.no_spbm = improve_tr.no_spbm" &
             "            left join cbbh_detail_tr on cbbh_detail_tr.no_transaksi = request_ritasi_tr.no_nota" &
             ") as C on C.no_transaksi = b.no_transaksi" &
-            " WHERE c.rata_konsig = b.rata_konsig AND b.no_transaksi IS NOT NULL OR b.no_transaksi <> ''" &
+            " WHERE c.rata_konsig = b.rata_konsig AND (b.no_transaksi IS NOT NULL OR b.no_transaksi <> '')" &
             ") AS CBBH On CBBH.""No_Transaksi"" = SURAT.""No. Transaksi""" &
             " Left Join" &
             " (SELECT ISI.NO_TRANSAKSI, '' AS NAMA_DRIVER, ISI.TANGGAL_BERANGKAT, ISI.TANGGAL_kembali" &
@@ -228,7 +228,10 @@ Public Class ReportForm22
         ' Columns(name) returns Nothing for a name not in the bound table, so every name looked up
         ' from here on must be a column of the result, or the call throws.
         GridView1.Columns("potutang1").Summary.Add(DevExpress.Data.SummaryItemType.Sum, "potutang1", "{0:n0}")
-        GridView1.Columns("nominal").Summary.Add(DevExpress.Data.SummaryItemType.Sum, "nominal", "{0:n0}")
+        If GridView1.Columns("nominal") IsNot Nothing Then
+            GridView1.Columns("nominal").Summary.Add(DevExpress.Data.SummaryItemType.Sum, "nominal", "{0:n0}")
+        End If
+        GridView1.GroupSummary.Clear()
         groupSummary = New GridGroupSummaryItem
         GridView1.Columns("nmdrv").Summary.Add(DevExpress.Data.SummaryItemType.Custom, "", "{0:n0}")
         AddGroupSummary("nmkom", groupSummary, True)
@@ -270,9 +273,12 @@ Public Class ReportForm22
             Exit Sub
         Else
             SplashScreenManager.ShowForm(GetType(ProgressWaitForm))
-            BuildReport()
-            GridView1.Focus()
-            SplashScreenManager.CloseForm()
+            Try
+                BuildReport()
+                GridView1.Focus()
+            Finally
+                SplashScreenManager.CloseForm()
+            End Try
         End If
 
     End Sub
