@@ -256,7 +256,7 @@ Partial Public Class ReportForm3
     End Sub
 
     Public Sub RunUpdateQuery(ByVal newValue As String, ByVal itemKey As String)
-        _sqlText = "" & newValue & "" & itemKey & ""
+        _sqlText = "" & newValue.Replace("'", "''") & "" & itemKey & ""
         _database.ExcuteCommand(_sqlText)
     End Sub
 
