@@ -254,7 +254,7 @@ Partial Public Class ReportForm3
                             _entryId3 = CInt(_database.ExecuteScalar(_sqlText))
                         End If
                         If TaxModeLabel.Text = "" AndAlso Val(TaxAmountTextBox.Text) > 0 Then
-                            InsertDetailRecord(orderId, CInt(AppSettings.TaxAccountId), CInt(Val(PartyLookUp.EditValue)), Val(PaidAmountTextBox.Text), Val(PaidAmountTextBox.Text), "")
+                            InsertDetailRecord(orderId, CInt(AppSettings.TaxAccountId), CInt(Val(PartyLookUp.EditValue)), Val(TaxAmountTextBox.Text), Val(TaxAmountTextBox.Text), "")
                             _sqlText = "" & AppSettings.CompanyId & "" & _currentId & "" & AppSettings.UserName & ""
                             _entryId4 = CInt(_database.ExecuteScalar(_sqlText))
                         End If
