@@ -93,8 +93,8 @@ Partial Public Class ReportForm3
                 _database.DBParamAdd("@CusLNCode", SqlDataType.varchar, "", ParamDirection.Input, True)
                 _database.DBParamAdd("@CusCht", SqlDataType.varchar, "", ParamDirection.Input, True)
                 _database.DBParamAdd("@CusRMK", SqlDataType.varchar, "", ParamDirection.Input, True)
-                _database.DBParamAdd("@Length", SqlDataType.float, CDbl(CStr(grdDet.GetRowCellValue(intCount, "fld_Length"))), ParamDirection.Input, True)
-                _database.DBParamAdd("@Breadth", SqlDataType.float, CDbl(CStr(grdDet.GetRowCellValue(intCount, "fld_Breadth"))), ParamDirection.Input, True)
+                _database.DBParamAdd("@Length", SqlDataType.float, CellToDouble(intCount, "fld_Length"), ParamDirection.Input, True)
+                _database.DBParamAdd("@Breadth", SqlDataType.float, CellToDouble(intCount, "fld_Breadth"), ParamDirection.Input, True)
                 ' Missing measurement and count cells are sent as "0", and these values reach the
                 ' float parameters as strings.
                 _database.DBParamAdd("@Height", SqlDataType.float, CStr(IIf(grdDet.GetRowCellValue(intCount, "fld_Hight") Is Nothing, 0, CStr(grdDet.GetRowCellValue(intCount, "fld_Hight")))), ParamDirection.Input, True)
@@ -125,6 +125,12 @@ Partial Public Class ReportForm3
             End If
         Next
     End Sub
+
+    Private Function CellToDouble(ByVal rowHandle As Integer, ByVal fieldName As String) As Double
+        Dim cellValue As Object = grdDet.GetRowCellValue(rowHandle, fieldName)
+        If cellValue Is Nothing OrElse IsDBNull(cellValue) OrElse Trim(CStr(cellValue)) = "" Then Return 0
+        Return CDbl(CStr(cellValue))
+    End Function
 
     ''' <summary>
     ''' Creates one reference row of type refType for the master through spGVT_170, numbered within
@@ -169,9 +175,9 @@ Partial Public Class ReportForm3
 
         _database.DBProcCommExec()
 
-        ' Reads back the highest fld_No this user has for the type and company, with no period
-        ' filter. SaveEntry later deletes by that number and stores it on the master row.
-        _sqlText = "Select max(fld_No) from tblGVT_170 Where fld_Sin_n = " & AppSettings.CompanyId & " and fld_DType_n = " & refType & " and fld_EntryUser_v = '" & AppSettings.UserName & "'"
+        ' Reads back the highest fld_No this user has for the type and company within the period.
+        ' SaveEntry later deletes by that number and stores it on the master row.
+        _sqlText = "Select max(fld_No) from tblGVT_170 Where fld_Sin_n = " & AppSettings.CompanyId & " and fld_DType_n = " & refType & " and fld_EntryUser_v = '" & AppSettings.UserName & "'" & dateFilter
         _entryNo = CInt(_database.ExecuteScaler(_sqlText))
 
     End Sub
@@ -300,7 +306,7 @@ Partial Public Class ReportForm3
                 _database.Execute(_sqlText)
                 InsertRecord(CInt(Val(_idLabel.Text)), CInt(Val(SerialLabel.Text)), Trim(txtNewRefNo.Text), dateFilter)
             Else
-                _sqlText = "Delete from tblGVT_170 Where fld_No = " & _entryNo
+                _sqlText = "Delete from tblGVT_170 Where fld_No = " & _entryNo & " and fld_RType_n = " & Val(_idLabel.Text) & " and fld_DType_n = " & Val(SerialLabel.Text) & " and fld_Sin_n = " & AppSettings.CompanyId
                 _database.Execute(_sqlText)
                 InsertRecord(CInt(Val(_idLabel.Text)), CInt(Val(SerialLabel.Text)), Trim(txtNewRefNo.Text), dateFilter)
             End If
