@@ -13,8 +13,12 @@ Partial Public Class ReportForm3
             Exit Sub
         ElseIf (GridUpdate.GetFocusedRowCellValue("Fund_ID") = Val(_idLabel.Text)) Then
             Dim ds As DataSet = New DataSet()
-            _sqlText = "Select * From IMEX_vw_Submission_Payment_Noms"
+            _sqlText = "Select * From IMEX_vw_Submission_Payment_Noms Where Fund_ID = " & Val(_idLabel.Text)
             _database.MySQLcommand(_sqlText, ds)
+            If ds.Tables(0).Rows.Count < 3 Then
+                MsgBox("There is no Data ,Please check the Voucher name", MsgBoxStyle.Information)
+                Exit Sub
+            End If
             Dim tabcode As String = LookupFieldValue("Select Data_Type.Tab_Code from Data_Type inner join Data_Values on Data_Type.Code_Type = Data_Values.Code_Type and Data_Type.Code_Value = '" _
                                      & ds.Tables(0).Rows(0).Item("Voucher_Name") & "'" _
                                      & " And Data_Values.Code_Type = '" & ds.Tables(0).Rows(1).Item("Voucher_Name") & "'" _
@@ -50,8 +54,12 @@ Partial Public Class ReportForm3
             Exit Sub
         ElseIf (GridUpdate.GetFocusedRowCellValue("Fund_ID") = Val(_idLabel.Text)) Then
             Dim ds As DataSet = New DataSet()
-            _sqlText = "Select * From IMEX_vw_Payment_Noms"
+            _sqlText = "Select * From IMEX_vw_Payment_Noms Where Fund_ID = " & Val(_idLabel.Text)
             _database.MySQLcommand(_sqlText, ds)
+            If ds.Tables(0).Rows.Count < 3 Then
+                MsgBox("There is no Data ,Please check the Voucher name", MsgBoxStyle.Information)
+                Exit Sub
+            End If
 
             Dim tabcode As String = LookupFieldValue("Select Data_Type.Tab_Code from Data_Type inner join Data_Values on Data_Type.Code_Type = Data_Values.Code_Type and Data_Type.Code_Value = '" _
                                                    & ds.Tables(0).Rows(0).Item("Voucher_Name") & "'" _
@@ -90,8 +98,12 @@ Partial Public Class ReportForm3
             Exit Sub
         ElseIf (GridUpdate.GetFocusedRowCellValue("Fund_ID") = Val(_idLabel.Text)) Then
             Dim ds As DataSet = New DataSet()
-            _sqlText = "Select * From IMEX_vw_Receipt_Noms"
+            _sqlText = "Select * From IMEX_vw_Receipt_Noms Where Fund_ID = " & Val(_idLabel.Text)
             _database.MySQLcommand(_sqlText, ds)
+            If ds.Tables(0).Rows.Count < 3 Then
+                MsgBox("There is no Data ,Please check the Voucher name", MsgBoxStyle.Information)
+                Exit Sub
+            End If
             Dim tabcode As String = LookupFieldValue("Select Data_Type.Tab_Code from Data_Type inner join Data_Values on Data_Type.Code_Type = Data_Values.Code_Type and Data_Type.Code_Value = '" _
                                      & ds.Tables(0).Rows(0).Item("Voucher_Name") & "'" _
                                      & " And Data_Values.Code_Type = '" & ds.Tables(0).Rows(1).Item("Voucher_Name") & "'" _
