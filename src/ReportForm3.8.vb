@@ -163,6 +163,11 @@ Partial Public Class ReportForm3
     Public Sub RecalculateTotals2()
         Dim rowCount As Integer
         rowCount = CInt(0)
+        For i As Integer = 0 To GetRowCount(DetailGridView) - 1
+            If ObjectEquals(GetRowCellValue(DetailGridView, i, "DSELECT"), True, False) Then
+                rowCount = rowCount + 1
+            End If
+        Next
 
         ' Type "3" leaves ChargeTextBox1 and ChargeTextBox2 out of the total. Each figure is read
         ' back from text, so it carries only the precision that AmountFormat wrote.
@@ -174,7 +179,7 @@ Partial Public Class ReportForm3
 
         ' Example: Total 1000 - Section 50 - Review 30 - Level 20 + Shift 10 = 910.
         SetControlText(GradeTextBox, FormatValue(ToNumber(GetControlText(TotalTextBox)) - ToNumber(GetControlText(SectionTextBox)) - ToNumber(GetControlText(ReviewTextBox)) - ToNumber(GetControlText(LevelTextBox)) + ToNumber(GetControlText(ShiftTextBox)), AppSettings.AmountFormat))
-        ' rowCount is never changed in this method, so AddressLabel always shows 0 after this
+        ' rowCount holds the number of ticked lines, so AddressLabel shows that count after this
         ' call.
         SetControlText(AddressLabel, IntToString(rowCount))
     End Sub
@@ -276,7 +281,7 @@ Partial Public Class ReportForm3
         If _editMode = 0 Then
 
             If ObjectEquals(GetFocusedCellValue(DetailGridView, "POSTED"), False, False) Then
-                _sqlText = ConcatTwo("Delete From TM_DELIVER where CODE='", DoubleToString(ConvertToDouble(ConvertObject(GetFocusedCellValue(DetailGridView, "CODE")))))
+                _sqlText = ConcatAll(New String() {"Delete From TM_DELIVER where CODE='", DoubleToString(ConvertToDouble(ConvertObject(GetFocusedCellValue(DetailGridView, "CODE")))), "'"})
                 _database.ExecuteSql(_sqlText)
             End If
         End If
@@ -320,7 +325,7 @@ Partial Public Class ReportForm3
         ' sums use the rounded values.
         SetControlText(WidthTextBox, FormatValue(Miktar, AppSettings.QuantityFormat))
         SetControlText(UnitTextBox, FormatValue(ToNumber(GetControlText(WidthTextBox)) + ToNumber(GetControlText(HeightTextBox)) + ToNumber(GetControlText(WeightTextBox)), AppSettings.QuantityFormat))
-        SetControlText(TotalTextBox, FormatValue(ToNumber(GetControlText(UnitTextBox)) + ToNumber(GetControlText(ChargeTextBox1)) + ToNumber(GetControlText(ChargeTextBox2)) + ToNumber(GetControlText(ChargeTextBox3)) + ToNumber(GetControlText(DepthTextBox)), AppSettings.AmountFormat))
+        SetControlText(TotalTextBox, FormatValue(ToNumber(GetControlText(UnitTextBox)) + ToNumber(GetControlText(ChargeTextBox1)) + ToNumber(GetControlText(ChargeTextBox2)) + ToNumber(GetControlText(ChargeTextBox3)) + ToNumber(GetControlText(ChargeTextBox4)) + ToNumber(GetControlText(DepthTextBox)), AppSettings.AmountFormat))
 
         SetControlText(SectionTextBox, DoubleToString(IskontoToplami))
         SetControlText(GradeTextBox, FormatValue(ToNumber(GetControlText(TotalTextBox)) - ToNumber(GetControlText(SectionTextBox)) - ToNumber(GetControlText(ReviewTextBox)) - ToNumber(GetControlText(LevelTextBox)) + ToNumber(GetControlText(ShiftTextBox)), AppSettings.AmountFormat))
@@ -535,7 +540,7 @@ Partial Public Class ReportForm3
         ' gives 3.00 and the next gives 0.90. ReasonTextBox and TaxTextBox behave the same way.
         SetControlText(LocationTextBox, FormatValue(ToNumber(GetControlText(CommentTextBox)) * ToNumber(GetControlText(LocationTextBox)) / 100, "0.00"))
         SetControlText(ReasonTextBox, FormatValue(ToNumber(GetControlText(CommentTextBox)) * ToNumber(GetControlText(ReasonTextBox)) / 100, "0"))
-        SetControlText(TaxTextBox, FormatValue(ToNumber(GetControlText(CommentTextBox)) * ToNumber(GetControlText(TaxTextBox)) / 100, "PCS"))
+        SetControlText(TaxTextBox, FormatValue(ToNumber(GetControlText(CommentTextBox)) * ToNumber(GetControlText(TaxTextBox)) / 100, "0.00"))
         SetControlText(ReviewTextBox, FormatValue(ToNumber(GetControlText(CommentTextBox)) + ToNumber(GetControlText(LocationTextBox)) + ToNumber(GetControlText(ReasonTextBox)) + ToNumber(GetControlText(TaxTextBox)), "0"))
 
         SetControlText(GradeTextBox, FormatValue(ToNumber(GetControlText(TotalTextBox)) - ToNumber(GetControlText(SectionTextBox)) - ToNumber(GetControlText(ReviewTextBox)) - ToNumber(GetControlText(LevelTextBox)) + ToNumber(GetControlText(ShiftTextBox)), AppSettings.AmountFormat))
