@@ -24,6 +24,7 @@ Public Class ReportForm4
     Dim fields As String
     Dim criteria As String
     Dim ds As New DataSet
+    Dim lastReport As CrystalDecisions.CrystalReports.Engine.ReportDocument
 
     ''' <summary>
     ''' Fills the engine list for the MiddleStartDate to MiddleEndDate range. It runs again whenever
@@ -214,6 +215,7 @@ Public Class ReportForm4
         ' These loads run even when a preset left the dates unchanged and so raised no
         ' ValueChanged, which guarantees every grid is filled on open.
         LoadHeaderLeftGrid()
+        LoadHeaderGrid()
         LoadMiddleLeftGrid()
         LoadTopLeftGrid()
         LoadBottomGrid()
@@ -453,6 +455,11 @@ Public Class ReportForm4
 
         ' The source is set before Refresh and Show, so the viewer opens on this report.
         MyServices2.Forms.ReportConfig.bhgc.ReportSource = RepDate
+        If lastReport IsNot Nothing Then
+            lastReport.Close()
+            lastReport.Dispose()
+        End If
+        lastReport = RepDate
         MyServices2.Forms.ReportConfig.bhgc.Refresh()
         MyServices2.Forms.ReportConfig.Show()
 
