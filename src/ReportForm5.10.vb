@@ -200,16 +200,16 @@ Partial Public Class ReportForm5
         End If
         ' Clearing first restarts the sum instead of adding to the previous total.
         CityTextBox.Clear()
-        ' The running total is kept in the box text. Each pass turns it into text with CStr and
-        ' reads it back with Val, so it follows Val's parsing rules. The loop covers every row the
-        ' view counts in RowCount, not only row e.
+        ' The running total is kept in the box text. Each pass writes it as invariant text and
+        ' reads it back with Val, so it keeps its fraction for Val here and in the recalculations
+        ' below. The loop covers every row the view counts in RowCount, not only row e.
         For i As Integer = 0 To DetailGridView.RowCount - 1
-            CityTextBox.Text = CStr(Val(CityTextBox.Text) + CDbl(DetailGridView.GetRowCellValue(i, StringPool.Text4(Of String)(2930753539UI))))
+            CityTextBox.Text = (Val(CityTextBox.Text) + CDbl(DetailGridView.GetRowCellValue(i, StringPool.Text4(Of String)(2930753539UI)))).ToString(System.Globalization.CultureInfo.InvariantCulture)
         Next
         ' Same running sum as above, over a second column.
         TotalTextBox.Clear()
         For j As Integer = 0 To DetailGridView.RowCount - 1
-            TotalTextBox.Text = CStr(Val(TotalTextBox.Text) + CDbl(DetailGridView.GetRowCellValue(j, StringPool.Text5(Of String)(2499509375UI))))
+            TotalTextBox.Text = (Val(TotalTextBox.Text) + CDbl(DetailGridView.GetRowCellValue(j, StringPool.Text5(Of String)(2499509375UI)))).ToString(System.Globalization.CultureInfo.InvariantCulture)
         Next
         ' Called last so both recalculations see the values just written to the row.
         RecalculateTotalsPrimary()
@@ -262,6 +262,7 @@ Partial Public Class ReportForm5
             ' ends with it.
             Me.MainGridView.ExportToXls(sfd.FileName & StringPool.Text2(Of String)(4081220203UI))
         End If
+        sfd.Dispose()
     End Sub
 
     ''' <summary>
