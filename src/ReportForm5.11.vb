@@ -126,7 +126,7 @@ Partial Public Class ReportForm5
                 If ShowMessageBox("Bạn có chắc muốn xóa dữ liệu?", MsgBoxStyle.YesNo, Nothing) = MsgBoxResult.Yes Then
                     ' The id goes through ParseNumber and NumberToText before it is appended, so
                     ' the label text reaches the command only in numeric form.
-                    sqlText = ConcatText("deArrangeWH", NumberToText(ParseNumber(GetControlText(ArrangeIdLabel))))
+                    sqlText = ConcatText("deArrangeWH ", NumberToText(ParseNumber(GetControlText(ArrangeIdLabel))))
                     dataAccess.ExecuteNonQuery(sqlText)
                     ' The tabs are cleared before the report reruns with the default filter, so
                     ' the deleted rows are not left on screen.
@@ -159,7 +159,7 @@ Partial Public Class ReportForm5
         Dim currentAction As String = ToUpperText(AppSettings.CurrentAction)
         ' Edit mode checks HasMatchingEntry. Every mode other than "them" checks
         ' HasMatchingAlternate instead.
-        If CompareStrings(currentAction, "sua", False) = 0 Then
+        If CompareStrings(currentAction, "SUA", False) = 0 Then
             If HasMatchingEntry() Then
                 ShowMessageBox("Không tìm thấy số phiếu trùng! Vui lòng chọn chức năng thêm phiếu mới!", MsgBoxStyle.Information, Nothing)
                 Return
@@ -243,7 +243,7 @@ Partial Public Class ReportForm5
     Private Sub BrowseFile(sender As Object, e As EventArgs)
         ' The filter and the cleared file name are reapplied on every browse, so an earlier pick
         ' is never preselected.
-        SetDialogFilter(ImportFileDialog, "*.xlsx")
+        SetDialogFilter(ImportFileDialog, "Excel (*.xlsx)|*.xlsx")
         SetDialogFileName(ImportFileDialog, "")
         ShowCommonDialog(ImportFileDialog)
 
