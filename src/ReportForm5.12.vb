@@ -55,6 +55,7 @@ Partial Public Class ReportForm5
             Next
             If found1 = False Then
                 ShowMessageBox(ConcatObjects(ConcatObjects("", GetRowValueByName(GetDataRow(GetRows(GetDataTable(GetDataTables(importSet), 0)), l), "")), ""), MsgBoxStyle.Information, Nothing)
+                isImporting = False
                 Exit Sub
             End If
         Next
@@ -75,6 +76,7 @@ Partial Public Class ReportForm5
             Next
             If found2 = False Then
                 ShowMessageBox(ConcatObjects(ConcatObjects("", GetRowValueByName(GetDataRow(GetRows(GetDataTable(GetDataTables(importSet), 0)), l), "")), ""), MsgBoxStyle.Information, Nothing)
+                isImporting = False
                 Exit Sub
             End If
         Next
@@ -91,6 +93,7 @@ Partial Public Class ReportForm5
             Next
             If found3 = False Then
                 ShowMessageBox(ConcatObjects(ConcatObjects("", GetRowValueByName(GetDataRow(GetRows(GetDataTable(GetDataTables(importSet), 0)), l), "")), ""), MsgBoxStyle.Information, Nothing)
+                isImporting = False
                 Exit Sub
             End If
         Next
@@ -106,6 +109,7 @@ Partial Public Class ReportForm5
             Next
             If found4 = False Then
                 ShowMessageBox(ConcatObjects(ConcatObjects("", GetRowValueByName(GetDataRow(GetRows(GetDataTable(GetDataTables(importSet), 0)), l), "")), ""), MsgBoxStyle.Information, Nothing)
+                isImporting = False
                 Exit Sub
             End If
         Next
@@ -121,6 +125,7 @@ Partial Public Class ReportForm5
             Next
             If found5 = False Then
                 ShowMessageBox(ConcatObjects(ConcatObjects("", GetRowValueByName(GetDataRow(GetRows(GetDataTable(GetDataTables(importSet), 0)), l), "")), ""), MsgBoxStyle.Information, Nothing)
+                isImporting = False
                 Exit Sub
             End If
         Next
@@ -136,6 +141,7 @@ Partial Public Class ReportForm5
             Next
             If found6 = False Then
                 ShowMessageBox(ConcatObjects(ConcatObjects("", GetRowValueByName(GetDataRow(GetRows(GetDataTable(GetDataTables(importSet), 0)), l), "")), ""), MsgBoxStyle.Information, Nothing)
+                isImporting = False
                 Exit Sub
             End If
         Next
@@ -151,6 +157,7 @@ Partial Public Class ReportForm5
             Next
             If found7 = False Then
                 ShowMessageBox(ConcatObjects(ConcatObjects("", GetRowValueByName(GetDataRow(GetRows(GetDataTable(GetDataTables(importSet), 0)), l), "")), ""), MsgBoxStyle.Information, Nothing)
+                isImporting = False
                 Exit Sub
             End If
         Next
@@ -165,14 +172,14 @@ Partial Public Class ReportForm5
             sqlText = JoinStrings("", NumberToString(AppSettings.CurrentCompanyId), "")
             dataAccess.FillDataSet(sqlText, extraSet)
             For a As Integer = 0 To GetCount(GetRows(GetDataTable(GetDataTables(extraSet), 0))) - 1 Step 1
-                If IsEqualObject(GetRowValueByName(GetDataRow(GetRows(GetDataTable(GetDataTables(extraSet), 0)), a), ""), GetRowValueByName(GetDataRow(GetRows(GetDataTable(GetDataTables(importSet), 0)), l), ""), False) Then
+                If IsEqualObject(GetRowValueByName(GetDataRow(GetRows(GetDataTable(GetDataTables(extraSet), 0)), a), ""), TrimText(ToStringValue(GetRowValueByName(GetDataRow(GetRows(GetDataTable(GetDataTables(importSet), 0)), l), ""))), False) Then
                     found8 = True
                     Exit For
                 End If
             Next
             If found8 = False Then
-                ' The trimmed value is what gets created, while the match above compares the
-                ' untrimmed imported value against the stored one.
+                ' The trimmed value is what gets created, and the match above compares the
+                ' trimmed imported value against the stored one.
                 RunNamedQuery("", TrimText(ToStringValue(GetRowValueByName(GetDataRow(GetRows(GetDataTable(GetDataTables(importSet), 0)), l), ""))))
             End If
         Next
@@ -186,7 +193,7 @@ Partial Public Class ReportForm5
             sqlText = JoinStrings("", NumberToString(AppSettings.CurrentCompanyId), "")
             dataAccess.FillDataSet(sqlText, extraSet2)
             For a As Integer = 0 To GetCount(GetRows(GetDataTable(GetDataTables(extraSet2), 0))) - 1 Step 1
-                If IsEqualObject(GetRowValueByName(GetDataRow(GetRows(GetDataTable(GetDataTables(extraSet2), 0)), a), ""), GetRowValueByName(GetDataRow(GetRows(GetDataTable(GetDataTables(importSet), 0)), l), ""), False) Then
+                If IsEqualObject(GetRowValueByName(GetDataRow(GetRows(GetDataTable(GetDataTables(extraSet2), 0)), a), ""), TrimText(ToStringValue(GetRowValueByName(GetDataRow(GetRows(GetDataTable(GetDataTables(importSet), 0)), l), ""))), False) Then
                     found9 = True
                     Exit For
                 End If
@@ -204,7 +211,7 @@ Partial Public Class ReportForm5
             sqlText = JoinStrings("", NumberToString(AppSettings.CurrentCompanyId), "")
             dataAccess.FillDataSet(sqlText, extraSet2)
             For a As Integer = 0 To GetCount(GetRows(GetDataTable(GetDataTables(extraSet2), 0))) - 1 Step 1
-                If IsEqualObject(GetRowValueByName(GetDataRow(GetRows(GetDataTable(GetDataTables(extraSet2), 0)), a), ""), GetRowValueByName(GetDataRow(GetRows(GetDataTable(GetDataTables(importSet), 0)), l), ""), False) Then
+                If IsEqualObject(GetRowValueByName(GetDataRow(GetRows(GetDataTable(GetDataTables(extraSet2), 0)), a), ""), TrimText(ToStringValue(GetRowValueByName(GetDataRow(GetRows(GetDataTable(GetDataTables(importSet), 0)), l), ""))), False) Then
                     found10 = True
                     Exit For
                 End If
@@ -292,10 +299,10 @@ Partial Public Class ReportForm5
             OnItemsCellValueChanged(Nothing, Nothing)
             SetControlText(CityTextBox, ToStringValue(IfValue(IsDbNull(GetObjectValue(GetRowValueByName(GetDataRow(GetRows(GetDataTable(GetDataTables(importSet), 0)), l), ""))), "", GetObjectValue(GetRowValueByName(GetDataRow(GetRows(GetDataTable(GetDataTables(importSet), 0)), l), "")))))
             SetControlText(AddressTextBox, ToStringValue(IfValue(IsDbNull(GetObjectValue(GetRowValueByName(GetDataRow(GetRows(GetDataTable(GetDataTables(importSet), 0)), l), ""))), "", GetObjectValue(GetRowValueByName(GetDataRow(GetRows(GetDataTable(GetDataTables(importSet), 0)), l), "")))))
-            SetControlText(CreatedTextBox, ToStringValue(GetRowValueByName(GetDataRow(GetRows(GetDataTable(GetDataTables(importSet), 0)), l), "")))
-            SetControlText(EmailTextBox, ToStringValue(GetRowValueByName(GetDataRow(GetRows(GetDataTable(GetDataTables(importSet), 0)), l), "")))
-            SetControlText(ExtraTextBox1, ToStringValue(GetRowValueByName(GetDataRow(GetRows(GetDataTable(GetDataTables(importSet), 0)), l), "")))
-            SetControlText(ExtraTextBox2, ToStringValue(GetRowValueByName(GetDataRow(GetRows(GetDataTable(GetDataTables(importSet), 0)), l), "")))
+            SetControlText(CreatedTextBox, ToStringValue(IfValue(IsDbNull(GetObjectValue(GetRowValueByName(GetDataRow(GetRows(GetDataTable(GetDataTables(importSet), 0)), l), ""))), "", GetObjectValue(GetRowValueByName(GetDataRow(GetRows(GetDataTable(GetDataTables(importSet), 0)), l), "")))))
+            SetControlText(EmailTextBox, ToStringValue(IfValue(IsDbNull(GetObjectValue(GetRowValueByName(GetDataRow(GetRows(GetDataTable(GetDataTables(importSet), 0)), l), ""))), "", GetObjectValue(GetRowValueByName(GetDataRow(GetRows(GetDataTable(GetDataTables(importSet), 0)), l), "")))))
+            SetControlText(ExtraTextBox1, ToStringValue(IfValue(IsDbNull(GetObjectValue(GetRowValueByName(GetDataRow(GetRows(GetDataTable(GetDataTables(importSet), 0)), l), ""))), "", GetObjectValue(GetRowValueByName(GetDataRow(GetRows(GetDataTable(GetDataTables(importSet), 0)), l), "")))))
+            SetControlText(ExtraTextBox2, ToStringValue(IfValue(IsDbNull(GetObjectValue(GetRowValueByName(GetDataRow(GetRows(GetDataTable(GetDataTables(importSet), 0)), l), ""))), "", GetObjectValue(GetRowValueByName(GetDataRow(GetRows(GetDataTable(GetDataTables(importSet), 0)), l), "")))))
             ' Totals are worked out after both the header and the grid are filled and before
             ' submitting, so the saved record carries totals for this row's values.
             RecalculateTotalsPrimary()
