@@ -115,7 +115,7 @@ Partial Public Class ReportForm5
         ' cost below goes into CHIVT.
         sSQL = "SELECT SOKM FROM TBLTUYEN WHERE NOIDI = N'" & Replace(Trim(LookUpEdit4.Text), "'", "''") & "' AND NOIDEN = N'" & Replace(Trim(BranchLookUp.Text), "'", "''") & "'"
         Label2.Text = CStr(CDbl(iSQL.SQLExcuteScalar(sSQL)))
-        sSQL = "SELECT CHIPHI FROM TBLTUYEN WHERE NOIDI = N'" & Replace(LookUpEdit4.Text, "'", "''") & "' AND NOIDEN = N'" & Replace(BranchLookUp.Text, "'", "''") & "'"
+        sSQL = "SELECT CHIPHI FROM TBLTUYEN WHERE NOIDI = N'" & Replace(Trim(LookUpEdit4.Text), "'", "''") & "' AND NOIDEN = N'" & Replace(Trim(BranchLookUp.Text), "'", "''") & "'"
         GridView1.SetFocusedRowCellValue("CHIVT", CDbl(iSQL.SQLExcuteScalar(sSQL)))
     End Sub
 
@@ -183,6 +183,7 @@ Partial Public Class ReportForm5
         If TextEditObj IsNot Nothing Then
             ' The handler goes on the popup's search box, found by walking the popup controls.
             ' When that box is not found, Enter gets no special handling.
+            RemoveHandler TextEditObj.KeyDown, AddressOf HandleSearchKeyDown
             AddHandler TextEditObj.KeyDown, AddressOf HandleSearchKeyDown
         End If
     End Sub
