@@ -171,7 +171,7 @@ Partial Public Class ReportForm5
                     If Val(anfn.GetRowCellValue(rowIndex, Constants.ur(4264729900))) <> 0 Then
                         ' The running total is kept as the text of CityTextBox and read back with
                         ' Val. Val accepts only "." as a decimal separator.
-                        CityTextBox.Text = Val(CityTextBox.Text) + Val(anfn.GetRowCellValue(rowIndex, Constants.uq(1052934176)))
+                        CityTextBox.Text = (Val(CityTextBox.Text) + Val(anfn.GetRowCellValue(rowIndex, Constants.uq(1052934176)))).ToString(System.Globalization.CultureInfo.InvariantCulture)
                         andn = True
                         ' Row 4 of ankl is overwritten for each matching row. It ends with the
                         ' last matching row's difference, not a sum over rows.
@@ -183,7 +183,7 @@ Partial Public Class ReportForm5
                 anjo.Clear()
                 For rowIndex As Integer = 0 To anfn.RowCount - 1
                     If Val(anfn.GetRowCellValue(rowIndex, Constants.ur(4264729900))) <> 0 Then
-                        anjo.Text = Val(anjo.Text) + Val(anfn.GetRowCellValue(rowIndex, Constants.us(1158434312)))
+                        anjo.Text = (Val(anjo.Text) + Val(anfn.GetRowCellValue(rowIndex, Constants.us(1158434312)))).ToString(System.Globalization.CultureInfo.InvariantCulture)
                         andn = True
                         ankl.SetRowCellValue(4, Constants.ur(906072905), Val(anfn.GetRowCellValue(rowIndex, Constants.ur(3683195322))) - Val(anfn.GetRowCellValue(rowIndex, Constants.ur(2169565477))))
                     End If
