@@ -85,10 +85,9 @@ Partial Public Class ReportForm5
                         ' When KeyColumn matches this name, the key is tested as non-blank text.
                         ' Otherwise it must parse to a number above 0.
                         If AppSettings.KeyColumn = "" Then
-                            ' CStr raises InvalidCastException on a DBNull cell, and this handler
-                            ' has no Try. The key cell must hold a value before Enter is pressed
-                            ' here.
-                            If Trim(CStr(DetailView.GetRowCellValue(DetailView.FocusedRowHandle, AppSettings.KeyColumn))) <> "" Then
+                            ' Convert.ToString turns a DBNull key cell into an empty string, so an
+                            ' empty key cell adds no row.
+                            If Trim(Convert.ToString(DetailView.GetRowCellValue(DetailView.FocusedRowHandle, AppSettings.KeyColumn))) <> "" Then
                                 Dim table As DataTable = CType(DetailGrid.DataSource, DataTable)
                                 table.Rows.Add(New Object() {})
                                 ' The new row is addressed as handle Rows.Count - 1. This holds
@@ -241,7 +240,7 @@ Partial Public Class ReportForm5
                 End If
             Else
                 PaymentView.Focus()
-                PaymentView.FocusedColumn.Name = ""
+                PaymentView.FocusedColumn = PaymentView.Columns.ColumnByName("")
             End If
 
         Catch ex As Exception
@@ -432,10 +431,9 @@ Partial Public Class ReportForm5
         Dim condition As String = ""
         condition = "" & Format(AppSettings.FromDate, "") & "" & Format(AppSettings.ToDate, "") & ""
         _existingEntryNo = CInt(db.ExecuteScalar("" & CStr(Val(EntryNoTextBox.Text)) & condition & ""))
-        ' CDbl needs the whole trimmed text to be numeric, while the earlier Val check accepts a
-        ' numeric prefix such as "12a". The result is true only when the stored number equals the
-        ' typed one.
-        If CDbl(Trim(EntryNoTextBox.Text)) = _existingEntryNo Then
+        ' Val reads the numeric prefix, as the earlier Val check and the query above do. The
+        ' result is true only when the stored number equals the typed one.
+        If Val(Trim(EntryNoTextBox.Text)) = _existingEntryNo Then
             Return True
         End If
         Return False
