@@ -186,7 +186,7 @@ Partial Public Class ReportForm5
     End Sub
 
     Private Sub HandleSummaryRefresh(sender As Object, e As CancelEventArgs)
-        query = "" & Trim(ledgerLookUp.Text) & "" & Format(AppSettings.FromDate, AppSettings.DateFormat) & "" & Format(AppSettings.ToDate, AppSettings.DateFormat) & "" & AppSettings.BranchCode
+        query = "" & Replace(Trim(ledgerLookUp.Text), "'", "''") & "" & Format(AppSettings.FromDate, AppSettings.DateFormat) & "" & Format(AppSettings.ToDate, AppSettings.DateFormat) & "" & AppSettings.BranchCode
         balanceTextBox.Text = CStr(conn.ExecuteScalar(query))
     End Sub
 
