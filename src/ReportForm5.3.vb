@@ -38,7 +38,7 @@ Partial Public Class ReportForm5
             strBRNCH = "filter_1"
 
         ElseIf sbrnc Is Nothing OrElse sbrnc = "" Then
-            strBRNCH = "ما لم يتم اختيار فرع ماذا سأفعل ؟؟؟؟"
+            strBRNCH = ""
 
         End If
 
@@ -131,7 +131,7 @@ Partial Public Class ReportForm5
                     End If
                 ElseIf lookupValue = "value_5" Then
                     If AppSettings.ExpenseColumn = "value_6" Then
-                        If Trim(CStr(GridView2.GetRowCellValue(v, AppSettings.ExpenseColumn))) <> "" Then
+                        If Trim(Convert.ToString(GridView2.GetRowCellValue(v, AppSettings.ExpenseColumn))) <> "" Then
                             SaveRow(v, CInt(Label3.Text))
                         End If
                     ElseIf Val(GridView2.GetRowCellValue(v, AppSettings.ExpenseColumn)) > 0 Then
@@ -160,9 +160,9 @@ Partial Public Class ReportForm5
         myTrans.SetCommand("MRR_EXPENSE_UPDATE", CommandKind.StoredProcedure)
 
         myTrans.Equip("mrr_id", SqlDataType.int, Val(mrr_ID), ParamDirection.Input, True)
-        myTrans.Equip("exPenseName", SqlDataType.varchar, Trim(CStr(GridView2.GetRowCellValue(e, "fees_name"))), ParamDirection.Input, True)
+        myTrans.Equip("exPenseName", SqlDataType.varchar, Trim(Convert.ToString(GridView2.GetRowCellValue(e, "fees_name"))), ParamDirection.Input, True)
         myTrans.Equip("expen_no", SqlDataType.float, Val(GridView2.GetRowCellValue(e, "loaded")), ParamDirection.Input, True)
-        myTrans.Equip("Mazbotat1_Date", SqlDataType.varchar, Trim(CStr(GridView2.GetRowCellValue(e, "fees_date"))), ParamDirection.Input, True)
+        myTrans.Equip("Mazbotat1_Date", SqlDataType.varchar, Trim(Convert.ToString(GridView2.GetRowCellValue(e, "fees_date"))), ParamDirection.Input, True)
         myTrans.Equip("work_km_Comm", SqlDataType.float, Val(GridView2.GetRowCellValue(e, "no_2_money")), ParamDirection.Input, True)
         myTrans.Equip("km_comm", SqlDataType.float, Val(GridView2.GetRowCellValue(e, "no_3")), ParamDirection.Input, True)
         myTrans.Equip("tariff", SqlDataType.float, Val(GridView2.GetRowCellValue(e, "no_3_money")), ParamDirection.Input, True)
@@ -170,18 +170,18 @@ Partial Public Class ReportForm5
         myTrans.Equip("pass_km_tariff", SqlDataType.float, Val(GridView2.GetRowCellValue(e, "no_4_money")), ParamDirection.Input, True)
         myTrans.Equip("work_time_comm", SqlDataType.float, Val(GridView2.GetRowCellValue(e, "no_5")), ParamDirection.Input, True)
         myTrans.Equip("work_time_tariff", SqlDataType.float, Val(GridView2.GetRowCellValue(e, "no_5_money")), ParamDirection.Input, True)
-        myTrans.Equip("tow", SqlDataType.varchar, Trim(CStr(GridView2.GetRowCellValue(e, "no_6"))), ParamDirection.Input, True)
-        myTrans.Equip("tow_tariff", SqlDataType.varchar, Trim(CStr(GridView2.GetRowCellValue(e, "no_6_money"))), ParamDirection.Input, True)
+        myTrans.Equip("tow", SqlDataType.varchar, Trim(Convert.ToString(GridView2.GetRowCellValue(e, "no_6"))), ParamDirection.Input, True)
+        myTrans.Equip("tow_tariff", SqlDataType.varchar, Trim(Convert.ToString(GridView2.GetRowCellValue(e, "no_6_money"))), ParamDirection.Input, True)
         myTrans.Equip("mNo1", SqlDataType.DateTime, IIf(GridView2.GetRowCellValue(e, "mno1") Is Nothing, DBNull.Value, GridView2.GetRowCellValue(e, "mno1")), ParamDirection.Input, True)
-        myTrans.Equip("mNo1_date", SqlDataType.varchar, Trim(CStr(GridView2.GetRowCellValue(e, "mno1_date"))), ParamDirection.Input, True)
+        myTrans.Equip("mNo1_date", SqlDataType.varchar, Trim(Convert.ToString(GridView2.GetRowCellValue(e, "mno1_date"))), ParamDirection.Input, True)
         myTrans.Equip("mNo2", SqlDataType.DateTime, IIf(GridView2.GetRowCellValue(e, "mno2") Is Nothing, DBNull.Value, GridView2.GetRowCellValue(e, "mno2")), ParamDirection.Input, True)
         myTrans.Equip("mNo2_date", SqlDataType.DateTime, IIf(GridView2.GetRowCellValue(e, "mno2_date") Is Nothing, DBNull.Value, GridView2.GetRowCellValue(e, "mno2_date")), ParamDirection.Input, True)
-        myTrans.Equip("mNo3", SqlDataType.varchar, Trim(CStr(GridView2.GetRowCellValue(e, "mno3"))), ParamDirection.Input, True)
-        myTrans.Equip("mNo3_date", SqlDataType.varchar, Trim(CStr(GridView2.GetRowCellValue(e, "mno3_date"))), ParamDirection.Input, True)
-        myTrans.Equip("ex_no_exp", SqlDataType.varchar, Trim(CStr(GridView2.GetRowCellValue(e, "no_exp"))), ParamDirection.Input, True)
-        myTrans.Equip("ex_date_exp", SqlDataType.varchar, Trim(CStr(GridView2.GetRowCellValue(e, "date_exp"))), ParamDirection.Input, True)
-        myTrans.Equip("body_value", SqlDataType.varchar, Trim(CStr(GridView2.GetRowCellValue(e, "body_value"))), ParamDirection.Input, True)
-        myTrans.Equip("extra_value", SqlDataType.varchar, Trim(CStr(GridView2.GetRowCellValue(e, "extra_value"))), ParamDirection.Input, True)
+        myTrans.Equip("mNo3", SqlDataType.varchar, Trim(Convert.ToString(GridView2.GetRowCellValue(e, "mno3"))), ParamDirection.Input, True)
+        myTrans.Equip("mNo3_date", SqlDataType.varchar, Trim(Convert.ToString(GridView2.GetRowCellValue(e, "mno3_date"))), ParamDirection.Input, True)
+        myTrans.Equip("ex_no_exp", SqlDataType.varchar, Trim(Convert.ToString(GridView2.GetRowCellValue(e, "no_exp"))), ParamDirection.Input, True)
+        myTrans.Equip("ex_date_exp", SqlDataType.varchar, Trim(Convert.ToString(GridView2.GetRowCellValue(e, "date_exp"))), ParamDirection.Input, True)
+        myTrans.Equip("body_value", SqlDataType.varchar, Trim(Convert.ToString(GridView2.GetRowCellValue(e, "body_value"))), ParamDirection.Input, True)
+        myTrans.Equip("extra_value", SqlDataType.varchar, Trim(Convert.ToString(GridView2.GetRowCellValue(e, "extra_value"))), ParamDirection.Input, True)
         myTrans.Equip("extra_tariff", SqlDataType.float, Val(GridView2.GetRowCellValue(e, "extra_tariff")), ParamDirection.Input, True)
         myTrans.Equip("ev_value", SqlDataType.float, Val(GridView2.GetRowCellValue(e, "ev_value")), ParamDirection.Input, True)
         myTrans.Equip("ev_tariff", SqlDataType.float, Val(GridView2.GetRowCellValue(e, "ev_tariff")), ParamDirection.Input, True)
@@ -192,15 +192,15 @@ Partial Public Class ReportForm5
         myTrans.Equip("expense_total_value_watermelon", SqlDataType.float, Val(GridView2.GetRowCellValue(e, "column_31")), ParamDirection.Input, True)
         myTrans.Equip("expense_total_value_watermelon_10", SqlDataType.float, Val(GridView2.GetRowCellValue(e, "column_32")), ParamDirection.Input, True)
         myTrans.Equip("fees_date_copy", SqlDataType.float, Val(GridView2.GetRowCellValue(e, "fees_date")), ParamDirection.Input, True)
-        myTrans.Equip("actual_outsourcing_cost", SqlDataType.DateTime, IIf(GridView2.GetRowCellValue(e, "outsourcing_cost") Is Nothing, DBNull.Value, GridView2.GetRowCellValue(e, "outsourcing_cost")), ParamDirection.Input, True)
+        myTrans.Equip("actual_outsourcing_cost", SqlDataType.float, IIf(GridView2.GetRowCellValue(e, "outsourcing_cost") Is Nothing, DBNull.Value, GridView2.GetRowCellValue(e, "outsourcing_cost")), ParamDirection.Input, True)
         myTrans.Equip("allowed_outsourcing_cost", SqlDataType.int, Val(GridView2.GetRowCellValue(e, "column_35")), ParamDirection.Input, True)
-        myTrans.Equip("outsourcing_note", SqlDataType.float, Val(GridView2.GetRowCellValue(e, "fees_note")), ParamDirection.Input, True)
+        myTrans.Equip("outsourcing_note", SqlDataType.varchar, Trim(Convert.ToString(GridView2.GetRowCellValue(e, "fees_note"))), ParamDirection.Input, True)
         myTrans.Equip("destination_ID", SqlDataType.float, Val(GridView2.GetRowCellValue(e, "destination_ID")), ParamDirection.Input, True)
         myTrans.Equip("quatity", SqlDataType.float, Val(GridView2.GetRowCellValue(e, "column_38")), ParamDirection.Input, True)
         myTrans.Equip("d_n_t", SqlDataType.float, Val(GridView2.GetRowCellValue(e, "column_39")), ParamDirection.Input, True)
         myTrans.Equip("param_40", SqlDataType.float, Val(GridView2.GetRowCellValue(e, "column_40")), ParamDirection.Input, True)
-        myTrans.Equip("param_41", SqlDataType.varchar, Trim(CStr(GridView2.GetRowCellValue(e, "column_41"))), ParamDirection.Input, True)
-        myTrans.Equip("param_42", SqlDataType.varchar, Trim(CStr(GridView2.GetRowCellValue(e, "column_42"))), ParamDirection.Input, True)
+        myTrans.Equip("param_41", SqlDataType.varchar, Trim(Convert.ToString(GridView2.GetRowCellValue(e, "column_41"))), ParamDirection.Input, True)
+        myTrans.Equip("param_42", SqlDataType.varchar, Trim(Convert.ToString(GridView2.GetRowCellValue(e, "column_42"))), ParamDirection.Input, True)
         myTrans.Equip("param_43", SqlDataType.float, Val(GridView2.GetRowCellValue(e, "column_43")), ParamDirection.Input, True)
         myTrans.Equip("param_44", SqlDataType.float, Val(GridView2.GetRowCellValue(e, "column_44")), ParamDirection.Input, True)
         myTrans.Equip("param_45", SqlDataType.float, Val(GridView2.GetRowCellValue(e, "column_45")), ParamDirection.Input, True)
