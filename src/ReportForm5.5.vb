@@ -53,7 +53,7 @@ Partial Public Class ReportForm5
     ''' </summary>
     Public Sub SaveRecord()
         clsDM.BeginStoreProcedure("sp_TranhGiaoVien_Nhom", CommandKind.StoredProcedure)
-        clsDM.AddParameter("@BookingCode", SqlDataType.int, ParseNumber(GetControlText(tblDeliveryAddress)), ParamDirection.Input, True)
+        clsDM.AddParameter("@BookingCode", SqlDataType.int, ParseNumber(GetControlText(Label78)), ParamDirection.Input, True)
         clsDM.AddParameter("@CusName", SqlDataType.varchar, TrimText(GetControlText(tblDeliveryAddress)), ParamDirection.Input, True)
         ' The picker value is formatted with AppSettings.DateFormat before it is bound to a
         ' DateTime parameter, so that setting decides how the date reaches the procedure.
