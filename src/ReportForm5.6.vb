@@ -453,7 +453,7 @@ Partial Public Class ReportForm5
         Me.GridView2.Columns("").AppearanceCell.TextOptions.HAlignment = HorzAlignment.Center
         Me.GridView2.Columns("").AppearanceCell.TextOptions.HAlignment = HorzAlignment.Center
         Me.GridView2.Columns("").AppearanceCell.TextOptions.HAlignment = HorzAlignment.Center
-        Me.GridView2.FocusedRowHandle = 1
+        Me.GridView2.FocusedRowHandle = 0
     End Sub
 
     Public Sub PrepareDetailView()
