@@ -361,7 +361,7 @@ Partial Public Class ReportForm5
     Public Function HasMatchingEntry() As Boolean
         If EditMode = 1 Then
             EntryCount = ToIntegerValue(DataAccess.ExecuteScalar(InputbyVal(4155019813) & Replace(TrimText(GetControlText(ReferenceTextBox)), "'", "''") & InputbyVal(3013574282) & FormatValue(AppSettings.PeriodStart, AppSettings.DateFormat) & InputbyVal(2165616949) & FormatValue(AppSettings.PeriodEnd, AppSettings.DateFormat) & InputbyVal(3655970382) & NumberToString(AppSettings.BranchId) & InputbyVal(363984216)))
-            If ParseDouble(TrimText(GetControlText(ReferenceTextBox))) = EntryCount Then
+            If IsNumeric(TrimText(GetControlText(ReferenceTextBox))) AndAlso ParseDouble(TrimText(GetControlText(ReferenceTextBox))) = EntryCount Then
                 Return (True)
             Else
                 Return (False)
@@ -370,7 +370,7 @@ Partial Public Class ReportForm5
         SqlText = InputbyVal(1139743982) & NumberToText(ParseNumber(GetControlText(EntryIdTextBox))) & InputbyVal(1412428103) & Replace(TrimText(GetControlText(ReferenceTextBox)), "'", "''") & InputbyVal(3744301612) & FormatValue(AppSettings.PeriodStart, AppSettings.DateFormat) & InputbyVal(2165616949) & FormatValue(AppSettings.PeriodEnd, AppSettings.DateFormat) & InputbyVal(3249050272) & NumberToString(AppSettings.BranchId) & InputbyVal(1604292139)
 
         EntryCount = ToIntegerValue(DataAccess.ExecuteScalar(SqlText))
-        If ParseDouble(TrimText(GetControlText(ReferenceTextBox))) = EntryCount Then
+        If IsNumeric(TrimText(GetControlText(ReferenceTextBox))) AndAlso ParseDouble(TrimText(GetControlText(ReferenceTextBox))) = EntryCount Then
             Return (True)
         Else
             Return (False)
@@ -382,14 +382,14 @@ Partial Public Class ReportForm5
         If CompareStrings(AppSettings.DuplicateCheckMode, InputbyVal(2456966953), False) = 0 Then
             If EditMode = 1 Then
                 AlternateCount = ToIntegerValue(DataAccess.ExecuteScalar(ToStringValue(ConcatObjects(ConcatObjects(ConcatObjects(InputbyVal(821163554) & Replace(GetControlText(TypeTextBox), "'", "''") & InputbyVal(3180179898) & Replace(TrimText(GetControlText(ReferenceTextBox)), "'", "''") & InputbyVal(3744301612) & FormatValue(AppSettings.PeriodStart, AppSettings.DateFormat) & InputbyVal(1949969072) & FormatValue(AppSettings.PeriodEnd, AppSettings.DateFormat) & InputbyVal(1505209409), GetEditValue(CompanyLookUp)), InputbyVal(2829619209)), AppSettings.BranchId))))
-                If ParseDouble(TrimText(GetControlText(ReferenceTextBox))) = AlternateCount Then
+                If IsNumeric(TrimText(GetControlText(ReferenceTextBox))) AndAlso ParseDouble(TrimText(GetControlText(ReferenceTextBox))) = AlternateCount Then
                     Return (True)
                 Else
                     Return (False)
                 End If
             End If
             AlternateCount = ToIntegerValue(DataAccess.ExecuteScalar(ToStringValue(ConcatObjects(ConcatObjects(ConcatObjects(InputbyVal(1924956128) & NumberToText(ParseNumber(GetControlText(EntryIdTextBox))) & InputbyVal(2442124559) & Replace(GetControlText(TypeTextBox), "'", "''") & InputbyVal(3374244284) & Replace(TrimText(GetControlText(ReferenceTextBox)), "'", "''") & InputbyVal(3013574282) & FormatValue(AppSettings.PeriodStart, AppSettings.DateFormat) & InputbyVal(1790942887) & FormatValue(AppSettings.PeriodEnd, AppSettings.DateFormat) & InputbyVal(3870296611), GetEditValue(CompanyLookUp)), InputbyVal(1692592439)), AppSettings.BranchId))))
-            If ParseDouble(TrimText(GetControlText(ReferenceTextBox))) = AlternateCount Then
+            If IsNumeric(TrimText(GetControlText(ReferenceTextBox))) AndAlso ParseDouble(TrimText(GetControlText(ReferenceTextBox))) = AlternateCount Then
                 Return (True)
             Else
                 Return (False)
