@@ -289,7 +289,7 @@ Partial Public Class ReportForm5
             myReport("Param") = "VMTVehicleCatalogSelectByID " & e
             myReport("Param1") = "VMTPhieuChiSelectByID " & Val(CustomerLookup.EditValue) & "," & e
             myReport("Param2") = "VMTIncurrenceInfoSelectByID " & Val(_lookupCategory.EditValue) & "," & e
-            myReport("Param3") = "VMTPhieuChiSelectByID " & Val(CustomerLookup.EditValue) & "," & e
+            myReport("Param3") = "VMTPhieuChiSelectByAll " & Val(CustomerLookup.EditValue) & "," & e
             myReport("Param4") = "VMTGETWAREHOUSE2 " & Val(_lookupCategory.EditValue) & "," & e
             myReport.Render(False)
             myReport.Dictionary.Synchronize()
