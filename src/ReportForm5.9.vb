@@ -22,23 +22,24 @@ Partial Public Class ReportForm5
 
     Public Sub ResolveTokens()
         s1 = AppSettings.ReportCompanyAd
-        ' The loop ends only when no " \Accx:" marker is left in s1. Each marker therefore has to
-        ' be replaced by one of the cases below.
+        ' The loop ends when no " \Accx:" marker is left in s1, or at a marker no case below handles.
         While s1.Contains(" \Accx:")
-            ' sKey runs from the start of the marker to the start of "[AccxEnd]". With the marker
-            ' at position 5 and "[AccxEnd]" at 20, sKey is the 16 characters from 5 through 20.
-            Dim sKey As String = Mid(s1, InStr(s1, " \Accx:"), InStr(s1, "[AccxEnd]") - InStr(s1, " \Accx:") + 1)
+            ' sKey runs from the start of the marker to the end of "[AccxEnd]". With the marker
+            ' at position 5 and "[AccxEnd]" at 20, sKey is the 24 characters from 5 through 28.
+            Dim sKey As String = Mid(s1, InStr(s1, " \Accx:"), InStr(s1, "[AccxEnd]") - InStr(s1, " \Accx:") + Len("[AccxEnd]"))
             Select Case sKey
-                Case " \AccxPetStationx[AccxEnd]"
+                Case " \Accx:PetStationx[AccxEnd]"
                     s1 = Replace(s1, sKey, CStr(Val(NameTextBox.Text)))
-                Case " \AccxCompletedx[AccxEnd]"
+                Case " \Accx:Completedx[AccxEnd]"
                     s1 = Replace(s1, sKey, Trim(TextBox14.Text))
-                Case " \AccxReceivex[AccxEnd]"
+                Case " \Accx:Receivex[AccxEnd]"
                     s1 = Replace(s1, sKey, Trim(LookUpEdit7.Text))
-                Case " \AccxLoadingx[AccxEnd]"
+                Case " \Accx:Loadingx[AccxEnd]"
                     s1 = Replace(s1, sKey, Trim(LookUpEdit3.Text))
-                Case " \AccxUnLoadingx[AccxEnd]"
+                Case " \Accx:UnLoadingx[AccxEnd]"
                     s1 = Replace(s1, sKey, Trim(BranchLookUp.Text))
+                Case Else
+                    Exit While
             End Select
         End While
 
@@ -89,7 +90,7 @@ Partial Public Class ReportForm5
             var.AddParameter("@TCSCH1_Weight", SqlDataType.DateTime, DBNull.Value, ParamDirection.Input, True)
         End If
         var.AddParameter("@Mr_User", SqlDataType.varchar, My.Computer.Name, ParamDirection.Input, True)
-        var.AddParameter("@CreateDate", SqlDataType.DateTime, Date.Now.ToString(AppSettings.DateFormat & "36"), ParamDirection.Input, True)
+        var.AddParameter("@CreateDate", SqlDataType.DateTime, Date.Now.ToString(AppSettings.DateFormat), ParamDirection.Input, True)
         var.AddParameter("@Edit_User", SqlDataType.varchar, AppSettings.UserName, ParamDirection.Input, True)
         ' Only the checkbox state changes @DetailPiR. An unchecked box sends an empty string.
         If ArchivedCheckBox.Checked = True Then
@@ -143,7 +144,7 @@ Partial Public Class ReportForm5
             var.AddParameter("@TCSCH1_Weight", SqlDataType.DateTime, DBNull.Value, ParamDirection.Input, True)
         End If
         var.AddParameter("@Mr_User", SqlDataType.varchar, My.Computer.Name, ParamDirection.Input, True)
-        var.AddParameter("@CreateDate", SqlDataType.DateTime, Date.Now.ToString(AppSettings.DateFormat & "36"), ParamDirection.Input, True)
+        var.AddParameter("@CreateDate", SqlDataType.DateTime, Date.Now.ToString(AppSettings.DateFormat), ParamDirection.Input, True)
         var.AddParameter("@Edit_User", SqlDataType.varchar, AppSettings.UserName, ParamDirection.Input, True)
         If CheckBox5.Checked = True Then
             var.AddParameter("@DetailPiR", SqlDataType.varchar, "Ua์ !", ParamDirection.Input, True)
@@ -185,7 +186,7 @@ Partial Public Class ReportForm5
                 database.ConnectionString = AppSettings.ConnectionString
             Next
 
-            sSQL = "{TCScha3.CarryID}=" & Val(Label36.Text)
+            sSQL = "SELECT CarryID FROM TCScha3 WHERE CarryID=" & Val(Label36.Text)
             Carryid = CInt(var.ExecuteReader(sSQL))
 
             Property1 = ">>"
@@ -232,7 +233,7 @@ Partial Public Class ReportForm5
                 If Not Directory.Exists("Export") Then
                     Directory.CreateDirectory(Application.StartupPath & "\Export")
                 End If
-                Dim path As String = Application.StartupPath & "\Export\" & TextBox14.Text & " " & sTitle & ".doc"
+                Dim path As String = Application.StartupPath & "\Export\" & TextBox14.Text & " " & sTitle & ".pdf"
                 viewer.StiViewerControl1.Report = st
                 viewer.StiViewerControl1.Refresh()
                 st.ExportDocument(StiExportFormat.Pdf, path)
@@ -310,7 +311,7 @@ Partial Public Class ReportForm5
             crParameterValues.Add(crParameterDiscreteValue)
             crParameterFieldDefinition.ApplyCurrentValues(crParameterValues)
 
-            sSQL = "{TCScha3.CarryID}=" & Val(Label36.Text)
+            sSQL = "SELECT CarryID FROM TCScha3 WHERE CarryID=" & Val(Label36.Text)
             ch2 = CInt(var.ExecuteReader(sSQL))
 
             ' A zero carry ID, or a query that returns Nothing, puts 0 into TCScha3CarryID.
@@ -358,7 +359,7 @@ Partial Public Class ReportForm5
                 If Not Directory.Exists("Export") Then
                     Directory.CreateDirectory(Application.StartupPath & "\Export")
                 End If
-                Dim path As String = Application.StartupPath & "\Export\" & TextBox14.Text & " " & sTitle & ".doc"
+                Dim path As String = Application.StartupPath & "\Export\" & TextBox14.Text & " " & sTitle & ".pdf"
                 My.Forms.ReportConfig.CrystalReportViewer1.ReportSource = rpt
                 My.Forms.ReportConfig.CrystalReportViewer1.Refresh()
                 rpt.ExportToDisk(ExportFormatType.PortableDocFormat, path)
@@ -436,9 +437,9 @@ Partial Public Class ReportForm5
         End If
         s = sUnEditor
         While s.Contains(" \Accx:")
-            Dim sName As String = Mid(s, InStr(s, ":") + 1, InStr(s, "[AccxEnd]") - InStr(s, ":") - 1)
-            Dim sKey As String = Mid(s, InStr(s, " \Accx:"), InStr(s, "[AccxEnd]") - InStr(s, " \Accx:") + 1)
-            Select Case sKey
+            Dim sName As String = Mid(s, InStr(s, " \Accx:") + 7, InStr(s, "[AccxEnd]") - InStr(s, " \Accx:") - 7)
+            Dim sKey As String = Mid(s, InStr(s, " \Accx:"), InStr(s, "[AccxEnd]") - InStr(s, " \Accx:") + Len("[AccxEnd]"))
+            Select Case "[" & sName & "]"
                 Case "[Company]"
                     s = Replace(s, sKey, AppSettings.CompanyName)
                 Case "[Name]"
@@ -455,6 +456,8 @@ Partial Public Class ReportForm5
                     s = Replace(s, sKey, DeliveryDatePicker.Text)
                 Case "[Category]"
                     s = Replace(s, sKey, _lookupCategory.Text)
+                Case Else
+                    Exit While
             End Select
         End While
         ' Only the value "1" shows the phone and message and asks first. Any other value sends
