@@ -97,7 +97,12 @@ Partial Public Class ReportForm6
         acl1.ApplyCurrentValues(pvc)
         ' ReportConfig is the shared default instance, so each call replaces the report it was
         ' showing.
+        Dim oldReport As ReportDocument = TryCast(My.Forms.ReportConfig.CrystalReportViewer1.ReportSource, ReportDocument)
         My.Forms.ReportConfig.CrystalReportViewer1.ReportSource = crR
+        If oldReport IsNot Nothing Then
+            oldReport.Close()
+            oldReport.Dispose()
+        End If
         My.Forms.ReportConfig.CrystalReportViewer1.Refresh()
         My.Forms.ReportConfig.Show()
     End Sub
@@ -145,7 +150,7 @@ Partial Public Class ReportForm6
             viewer.MdiParent = My.Forms.SessionInfo
             viewer.Show()
             If outlook And outlook Then
-                If Not IO.Directory.Exists("\MR") Then
+                If Not IO.Directory.Exists(Application.StartupPath & "\MR") Then
                     IO.Directory.CreateDirectory(Application.StartupPath & "\MR")
                 End If
                 ' The file name comes from QuantityTextBox. For example, "7" gives
@@ -197,7 +202,12 @@ Partial Public Class ReportForm6
         pvc.Clear()
         pvc.Add(pdvc)
         acl1.ApplyCurrentValues(pvc)
+        Dim oldReport As ReportDocument = TryCast(My.Forms.ReportConfig.CrystalReportViewer1.ReportSource, ReportDocument)
         My.Forms.ReportConfig.CrystalReportViewer1.ReportSource = crR
+        If oldReport IsNot Nothing Then
+            oldReport.Close()
+            oldReport.Dispose()
+        End If
         My.Forms.ReportConfig.CrystalReportViewer1.Refresh()
         My.Forms.ReportConfig.Show()
     End Sub
@@ -292,7 +302,12 @@ Partial Public Class ReportForm6
         pvc.Clear()
         pvc.Add(pdvc)
         acl1.ApplyCurrentValues(pvc)
+        Dim oldReport As ReportDocument = TryCast(My.Forms.ReportConfig.CrystalReportViewer1.ReportSource, ReportDocument)
         My.Forms.ReportConfig.CrystalReportViewer1.ReportSource = crR
+        If oldReport IsNot Nothing Then
+            oldReport.Close()
+            oldReport.Dispose()
+        End If
         My.Forms.ReportConfig.CrystalReportViewer1.Refresh()
         My.Forms.ReportConfig.Show()
     End Sub
@@ -320,7 +335,7 @@ Partial Public Class ReportForm6
             ' literal. For example, A'B is sent as 'A''B'.
             mrd("Detail") = "select * from AcJobJVTruck where Acid=" & CStr(Ma) & " and Branch='" & Replace(AppSettings.BranchCode, "'", "''") & "'"
             ' Both dates are written day first as dd/MM/yyyy, whatever the machine's culture.
-            mrd("Range") = "From " & Format(AppSettings.FromDate, "dd/MM/yyyy") & " " & Format(AppSettings.ToDate, "dd/MM/yyyy") & " "
+            mrd("Range") = "From " & Format(AppSettings.FromDate, "dd/MM/yyyy") & " To " & Format(AppSettings.ToDate, "dd/MM/yyyy") & " "
             mrd.Render(False)
             mrd.Dictionary.Synchronize()
             Dim viewer As ReportViewerForm = New ReportViewerForm("", Nothing, "", outlook)
@@ -368,7 +383,12 @@ Partial Public Class ReportForm6
         pvc.Clear()
         pvc.Add(pdvc)
         acl2.ApplyCurrentValues(pvc)
+        Dim oldReport As ReportDocument = TryCast(My.Forms.ReportConfig.CrystalReportViewer1.ReportSource, ReportDocument)
         My.Forms.ReportConfig.CrystalReportViewer1.ReportSource = crR
+        If oldReport IsNot Nothing Then
+            oldReport.Close()
+            oldReport.Dispose()
+        End If
         My.Forms.ReportConfig.CrystalReportViewer1.Refresh()
         My.Forms.ReportConfig.Show()
     End Sub
@@ -453,7 +473,7 @@ Partial Public Class ReportForm6
         End If
         ' CInt throws OverflowException if the label's number is outside the Integer range, and it
         ' rounds any fraction to the nearest even number.
-        SaveEntry(CInt(Val(AmountLabel.Text)), count, PriceTextBox.Text, b, Format(DocumentDateEdit.Text, AppSettings.DateFormat))
+        SaveEntry(CInt(Val(AmountLabel.Text)), count, PriceTextBox.Text, b, Format(CDate(DocumentDateEdit.Text), AppSettings.DateFormat))
         MsgBox("Action Completed", MsgBoxStyle.Information)
         ' The amount and code boxes are cleared only after SaveEntry returns. SaveRecord and
         ' ConfigureControls then run against the cleared form.
