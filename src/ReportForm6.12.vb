@@ -13,7 +13,7 @@ Partial Public Class ReportForm6
         _sourceName = _searchText
         While StringContains(_sourceName, "@")
             Substring(_sourceName, IndexOfText(_sourceName, "(") + 1, IndexOfText(_sourceName, ")") - IndexOfText(_sourceName, "(") - 1)
-            Dim placeholder As String = Substring(_sourceName, IndexOfText(_sourceName, "@"), ((IndexOfText(_sourceName, "@") - IndexOfText(_sourceName, "@")) + 1))
+            Dim placeholder As String = Substring(_sourceName, IndexOfText(_sourceName, "@"), (IndexOfText(_sourceName, ")") - IndexOfText(_sourceName, "@")))
             ' Each token maps to the current text of one field, except @TENSOF, which takes
             ' AppSettings.UnitName instead of a control.
             Select Case placeholder
@@ -192,7 +192,7 @@ Partial Public Class ReportForm6
             ' Rate is scaled by 1/10000, so 150 means 1.5%. Example: 2 trips at 500,000 with Rate
             ' 150 give 2 × 500,000 × 150 / 10000 = 15,000.
             SetRowValue(e, "Owned", FormatValue(ValueToNumber(GetObjectValue(GetRowValue(e, "Trips"))) * ValueToNumber(GetObjectValue(GetRowValue(e, "TripPrice"))) * ValueToNumber(GetObjectValue(GetRowValue(e, "Rate"))) / 10000, AppSettings.NumberFormat))
-            SetRowValue(e, "Owned", FormatValue(ValueToNumber(GetObjectValue(GetRowValue(e, "Completed"))) + ValueToNumber(GetObjectValue(GetRowValue(e, "Plus"))), AppSettings.NumberFormat))
+            SetRowValue(e, "Owned", FormatValue(ValueToNumber(GetObjectValue(GetRowValue(e, "Owned"))) + ValueToNumber(GetObjectValue(GetRowValue(e, "Plus"))), AppSettings.NumberFormat))
             SetRowValue(e, "Revenue", FormatValue(ValueToNumber(GetObjectValue(GetRowValue(e, "Owned"))) - ValueToNumber(GetObjectValue(GetRowValue(e, "Discount"))), AppSettings.NumberFormat))
             SetRowValue(e, "ModeType", "MDI")
         End If
