@@ -94,10 +94,10 @@ Partial Public Class ReportForm6
         End If
     End Sub
     Private Sub ApplyAquamarineHighlight(sender As Object, e As EventArgs)
-        Call LateSetMember(sender, Nothing, "Aquamarine", New Object() {Color.Aquamarine}, Nothing, Nothing)
+        Call LateSetMember(sender, Nothing, "BackColor", New Object() {Color.Aquamarine}, Nothing, Nothing)
     End Sub
     Private Sub ApplyWhiteHighlight(sender As Object, e As EventArgs)
-        Call LateSetMember(sender, Nothing, "White", New Object() {Color.White}, Nothing, Nothing)
+        Call LateSetMember(sender, Nothing, "BackColor", New Object() {Color.White}, Nothing, Nothing)
     End Sub
     Private Sub ValidateCodeText(sender As Object, e As System.ComponentModel.CancelEventArgs)
         ' Both checks run only when TotalLabel reads zero; any other value skips validation
