@@ -217,13 +217,14 @@ Partial Public Class ReportForm6
         Dim popupForm As PopupBaseForm = TryCast(GetPopupWindow(TryCast(sender, IPopupControl)), PopupBaseForm)
         Dim searchTextEdit As TextEdit = FindSearchTextEdit(popupForm)
         If searchTextEdit IsNot Nothing Then
+            RemoveHandler searchTextEdit.KeyDown, AddressOf HandleSearchKeyDown
             AddKeyDownHandler(searchTextEdit, New KeyEventHandler(AddressOf HandleSearchKeyDown))
         End If
     End Sub
 
     Private Sub HandleSearchValueChanged(sender As Object, e As EventArgs)
-        ' Any exception is swallowed. If the second write fails after the first one succeeded, the
-        ' first column keeps its new value.
+        ' Any exception is reported to the user. If the second write fails after the first one
+        ' succeeded, the first column keeps its new value.
         Try
             Dim searchEdit As SearchLookUpEdit = TryCast(sender, SearchLookUpEdit)
             ' The first and second values come from two columns of the focused row in the lookup's
@@ -234,6 +235,7 @@ Partial Public Class ReportForm6
             SetRowCellValue3(DetailGridView, GetFocusedRowHandle(DetailGridView), "", GetObjectValue(secondValue))
             SendKeys.Send("")
         Catch ex As Exception
+            MessageBox.Show(ex.Message, "", MessageBoxButtons.OK, MessageBoxIcon.Error)
         End Try
     End Sub
 End Class
