@@ -110,7 +110,7 @@ Partial Public Class ReportForm6
         ' 4. Sorting or reordering that grid changes which value goes to which parameter.
         _command.AddParameter("@Extra1FromDate", SqlDataType.float, Val(SummaryView.GetRowCellValue(0, "Extra1_from")), ParamDirection.Input, True)
         _command.AddParameter("@Extra2FromDate", SqlDataType.float, Val(SummaryView.GetRowCellValue(1, "Extra2_from")), ParamDirection.Input, True)
-        _command.AddParameter("@Extra3FromDate", SqlDataType.float, Val(SummaryView.GetRowCellValue(2, "Extra2_from")), ParamDirection.Input, True)
+        _command.AddParameter("@Extra3FromDate", SqlDataType.float, Val(SummaryView.GetRowCellValue(2, "Extra3_from")), ParamDirection.Input, True)
 
         _command.AddParameter("@TotalSurChargeAmount", SqlDataType.float, 0, ParamDirection.Input, True)
 
@@ -129,7 +129,7 @@ Partial Public Class ReportForm6
         _command.AddParameter("@Extra3ToDate", SqlDataType.float, Val(SummaryView.GetRowCellValue(2, "Extra3_to")), ParamDirection.Input, True)
         _command.AddParameter("@SurChargeAmount", SqlDataType.float, 0, ParamDirection.Input, True)
         _command.AddParameter("@Extra4ToDate", SqlDataType.float, Val(SummaryView.GetRowCellValue(3, "Extra4_to")), ParamDirection.Input, True)
-        _command.AddParameter("@Extra5ToDate", SqlDataType.float, Val(SummaryView.GetRowCellValue(4, "Extra2_to")), ParamDirection.Input, True)
+        _command.AddParameter("@Extra5ToDate", SqlDataType.float, Val(SummaryView.GetRowCellValue(4, "Extra5_to")), ParamDirection.Input, True)
 
         _command.AddParameter("@AFFFrom", SqlDataType.float, 0, ParamDirection.Input, True)
         _command.AddParameter("@AFFTo", SqlDataType.float, 0, ParamDirection.Input, True)
