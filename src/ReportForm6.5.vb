@@ -126,9 +126,9 @@ Partial Public Class ReportForm6
         creditTotal = CDbl(_command.ExecuteScalar(_sqlText))
         _sqlText = "" & documentId & ""
         balance = CDbl(_command.ExecuteScalar(_sqlText))
-        _sqlText = "" & debitTotal & "" & creditTotal & "" & balance & "" & documentId
+        _sqlText = "" & debitTotal.ToString(System.Globalization.CultureInfo.InvariantCulture) & "" & creditTotal.ToString(System.Globalization.CultureInfo.InvariantCulture) & "" & balance.ToString(System.Globalization.CultureInfo.InvariantCulture) & "" & documentId
         _command.ExecuteNonQuery(_sqlText)
-        _sqlText = "" & amount & "" & amount & "" & documentId
+        _sqlText = "" & amount.ToString(System.Globalization.CultureInfo.InvariantCulture) & "" & amount.ToString(System.Globalization.CultureInfo.InvariantCulture) & "" & documentId
         _command.ExecuteNonQuery(_sqlText)
         _sqlText = "" & itemId & "" & rowNumber & "" & documentId
         Dim lineId As Integer = CInt(_command.ExecuteScalar(_sqlText))
@@ -151,7 +151,7 @@ Partial Public Class ReportForm6
                 End If
             End If
         Next
-        _sqlText = "" & summary & "" & lineId
+        _sqlText = "" & summary.Replace("'", "''") & "" & lineId
         _command.ExecuteNonQuery(_sqlText)
     End Sub
 
