@@ -157,7 +157,7 @@ Partial Class ReportForm6
         _command.AddParam([Module].us(Of String)(4035686521UI), SqlDataType.int, Val(AmountLabel.Text), ParamDirection.Input, True)
         _command.RunParam()
 
-        _sqlText = [Module].ut(Of String)(3002508314UI) & Val(PriceTextBox2.Text) & [Module].ut(Of String)(1668563513UI) & Val(DiscountTextBox.Text) & [Module].ur(Of String)(525615516UI) & Val(TaxTextBox.Text) & [Module].ur(Of String)(1888448971UI) & Val(CustomerEdit.EditValue) & [Module].up(Of String)(2798822149UI) & Val(CategoryEdit.EditValue) & [Module].us(Of String)(3097581013UI) & Val(PeriodLookUp.EditValue) & [Module].us(Of String)(874941808UI) & Val(CustomerLookUp.EditValue) & [Module].up(Of String)(3289519061UI) & Replace(Trim(CurrencyLookup.Text), "'", "''") & [Module].uq(Of String)(1262974940UI) & Replace(Trim(CodeEdit.Text), "'", "''") & [Module].uq(Of String)(3113285198UI) & AppSettings.UserId & [Module].ut(Of String)(3167627753UI) & Val(TotalLabel.Text)
+        _sqlText = [Module].ut(Of String)(3002508314UI) & Val(PriceTextBox2.Text).ToString(System.Globalization.CultureInfo.InvariantCulture) & [Module].ut(Of String)(1668563513UI) & Val(DiscountTextBox.Text).ToString(System.Globalization.CultureInfo.InvariantCulture) & [Module].ur(Of String)(525615516UI) & Val(TaxTextBox.Text).ToString(System.Globalization.CultureInfo.InvariantCulture) & [Module].ur(Of String)(1888448971UI) & Val(CustomerEdit.EditValue) & [Module].up(Of String)(2798822149UI) & Val(CategoryEdit.EditValue) & [Module].us(Of String)(3097581013UI) & Val(PeriodLookUp.EditValue) & [Module].us(Of String)(874941808UI) & Val(CustomerLookUp.EditValue) & [Module].up(Of String)(3289519061UI) & Replace(Trim(CurrencyLookup.Text), "'", "''") & [Module].uq(Of String)(1262974940UI) & Replace(Trim(CodeEdit.Text), "'", "''") & [Module].uq(Of String)(3113285198UI) & AppSettings.UserId & [Module].ut(Of String)(3167627753UI) & Val(TotalLabel.Text)
         _command.Execute(_sqlText)
 
         Dim joined As String
@@ -182,7 +182,7 @@ Partial Class ReportForm6
             End If
         Next
 
-        _sqlText = [Module].us(Of String)(2658668264UI) & joined & [Module].uq(Of String)(250353573UI) & sumA & [Module].ut(Of String)(154806088UI) & sumB & [Module].ut(Of String)(147384891UI) & sumC & [Module].ur(Of String)(2316492288UI) & sumD & [Module].ur(Of String)(1134351923UI) & Val(AmountLabel.Text)
+        _sqlText = [Module].us(Of String)(2658668264UI) & joined & [Module].uq(Of String)(250353573UI) & sumA.ToString(System.Globalization.CultureInfo.InvariantCulture) & [Module].ut(Of String)(154806088UI) & sumB.ToString(System.Globalization.CultureInfo.InvariantCulture) & [Module].ut(Of String)(147384891UI) & sumC.ToString(System.Globalization.CultureInfo.InvariantCulture) & [Module].ur(Of String)(2316492288UI) & sumD.ToString(System.Globalization.CultureInfo.InvariantCulture) & [Module].ur(Of String)(1134351923UI) & Val(AmountLabel.Text)
         _command.Execute(_sqlText)
     End Sub
 
