@@ -407,7 +407,7 @@ Partial Public Class ReportForm6
         DetailGridView.Columns("").AppearanceCell.TextOptions.HAlignment = HorzAlignment.Center
         DetailGridView.Columns("").AppearanceCell.TextOptions.HAlignment = HorzAlignment.Center
 
-        DetailGridView.FocusedRowHandle = 1
+        DetailGridView.FocusedRowHandle = 0
 
     End Sub
 
