@@ -150,6 +150,7 @@ Partial Public Class ReportForm6
             Else
                 _gridTable.Rows(_gridTable.Rows.Count - 1)("#407010163") = False
             End If
+            _gridTable.Rows.Add()
         Next
         If ds.Tables(0).Rows.Count = 0 Then
             DetailGridView.SetRowCellValue(DetailGridView.FocusedRowHandle, "#3004919408", _dataSetGroups.Tables(0).Rows(0)("#3551836045"))
@@ -248,11 +249,11 @@ Partial Public Class ReportForm6
     Public Sub UpdateBalance()
         If Trim(CStr(DetailGridView.GetRowCellValue(0, "#2221159166"))) <> "" Then
             Dim balance As Double = 0
-            _sqlText = "#3836870772" & Trim(CStr(DetailGridView.GetRowCellValue(0, "#3380980584"))) & "#1356145030"
+            _sqlText = "#3836870772" & Trim(CStr(DetailGridView.GetRowCellValue(0, "#3380980584"))).Replace("'", "''") & "#1356145030"
             balance = CDbl(_command.ExecuteScalar(_sqlText))
-            _sqlText = "#3806974072" & balance & "#3508797159" & Trim(CStr(DetailGridView.GetRowCellValue(0, "#2221159166"))) & "#1982146832"
+            _sqlText = "#3806974072" & balance & "#3508797159" & Trim(CStr(DetailGridView.GetRowCellValue(0, "#2221159166"))).Replace("'", "''") & "#1982146832"
             _command.ExecuteNonQuery(_sqlText)
-            _sqlText = "#1301455560" & Trim(CStr(DetailGridView.GetRowCellValue(0, "#1814898278"))) & "#4205212208"
+            _sqlText = "#1301455560" & Trim(CStr(DetailGridView.GetRowCellValue(0, "#1814898278"))).Replace("'", "''") & "#4205212208"
             _command.ExecuteNonQuery(_sqlText)
         End If
     End Sub
