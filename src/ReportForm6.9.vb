@@ -308,13 +308,13 @@ Partial Public Class ReportForm6
 
     Public Function HasDuplicateCode() As Boolean
         If _currentRecordIndex = 1 Then
-            _currentFilter = CStr(_command.ExecuteScalar("" & Trim(ResultCodeBox.Text) & "" & Format(AppSettings.PeriodStart, AppSettings.DateFormat) & "" & Format(AppSettings.PeriodEnd, AppSettings.DateFormat) & "" & CStr(AppSettings.PeriodId) & "" & BranchLookup.EditValue))
+            _currentFilter = CStr(_command.ExecuteScalar("" & Replace(Trim(ResultCodeBox.Text), "'", "''") & "" & Format(AppSettings.PeriodStart, AppSettings.DateFormat) & "" & Format(AppSettings.PeriodEnd, AppSettings.DateFormat) & "" & CStr(AppSettings.PeriodId) & "" & BranchLookup.EditValue))
             If Trim(ResultCodeBox.Text) = _currentFilter Then
                 Return True
             End If
             Return False
         End If
-        _currentFilter = CStr(_command.ExecuteScalar("" & CStr(Val(AmountLabel.Text)) & "" & Trim(ResultCodeBox.Text) & "" & Format(AppSettings.PeriodStart, AppSettings.DateFormat) & "" & Format(AppSettings.PeriodEnd, AppSettings.DateFormat) & "" & CStr(AppSettings.PeriodId) & "" & BranchLookup.EditValue))
+        _currentFilter = CStr(_command.ExecuteScalar("" & CStr(Val(AmountLabel.Text)) & "" & Replace(Trim(ResultCodeBox.Text), "'", "''") & "" & Format(AppSettings.PeriodStart, AppSettings.DateFormat) & "" & Format(AppSettings.PeriodEnd, AppSettings.DateFormat) & "" & CStr(AppSettings.PeriodId) & "" & BranchLookup.EditValue))
         If Trim(ResultCodeBox.Text) = _currentFilter Then
             Return True
         End If
@@ -324,26 +324,26 @@ Partial Public Class ReportForm6
     Public Function HasMatchingEntry() As Boolean
         If AppSettings.EntryMode = "" Then
             If _currentRecordIndex = 1 Then
-                _pageIndex = CInt(_command.ExecuteScalar("" & Trim(QuantityTextBox.Text) & "" & Format(AppSettings.PeriodStart, AppSettings.DateFormat) & "" & Format(AppSettings.PeriodEnd, AppSettings.DateFormat) & "" & CustomerEdit.EditValue & "" & AppSettings.PeriodId))
+                _pageIndex = CInt(_command.ExecuteScalar("" & CStr(Val(QuantityTextBox.Text)) & "" & Format(AppSettings.PeriodStart, AppSettings.DateFormat) & "" & Format(AppSettings.PeriodEnd, AppSettings.DateFormat) & "" & CustomerEdit.EditValue & "" & AppSettings.PeriodId))
                 If CDbl(Trim(QuantityTextBox.Text)) = _pageIndex Then
                     Return True
                 End If
                 Return False
             End If
-            _pageIndex = CInt(_command.ExecuteScalar("" & CStr(Val(TotalLabel.Text)) & "" & Trim(QuantityTextBox.Text) & "" & Format(AppSettings.PeriodStart, AppSettings.DateFormat) & "" & Format(AppSettings.PeriodEnd, AppSettings.DateFormat) & "" & CustomerEdit.EditValue & "" & AppSettings.PeriodId))
+            _pageIndex = CInt(_command.ExecuteScalar("" & CStr(Val(TotalLabel.Text)) & "" & CStr(Val(QuantityTextBox.Text)) & "" & Format(AppSettings.PeriodStart, AppSettings.DateFormat) & "" & Format(AppSettings.PeriodEnd, AppSettings.DateFormat) & "" & CustomerEdit.EditValue & "" & AppSettings.PeriodId))
             If CDbl(Trim(QuantityTextBox.Text)) = _pageIndex Then
                 Return True
             End If
             Return False
         End If
         If _currentRecordIndex = 1 Then
-            _pageIndex = CInt(_command.ExecuteScalar("" & Trim(QuantityTextBox.Text) & "" & Format(AppSettings.PeriodStart, AppSettings.DateFormat) & "" & Format(AppSettings.PeriodEnd, AppSettings.DateFormat) & "" & CStr(AppSettings.PeriodId)))
+            _pageIndex = CInt(_command.ExecuteScalar("" & CStr(Val(QuantityTextBox.Text)) & "" & Format(AppSettings.PeriodStart, AppSettings.DateFormat) & "" & Format(AppSettings.PeriodEnd, AppSettings.DateFormat) & "" & CStr(AppSettings.PeriodId)))
             If CDbl(Trim(QuantityTextBox.Text)) = _pageIndex Then
                 Return True
             End If
             Return False
         End If
-        _pageIndex = CInt(_command.ExecuteScalar("" & CStr(Val(TotalLabel.Text)) & "" & Trim(QuantityTextBox.Text) & "" & Format(AppSettings.PeriodStart, AppSettings.DateFormat) & "" & Format(AppSettings.PeriodEnd, AppSettings.DateFormat) & "" & CStr(AppSettings.PeriodId)))
+        _pageIndex = CInt(_command.ExecuteScalar("" & CStr(Val(TotalLabel.Text)) & "" & CStr(Val(QuantityTextBox.Text)) & "" & Format(AppSettings.PeriodStart, AppSettings.DateFormat) & "" & Format(AppSettings.PeriodEnd, AppSettings.DateFormat) & "" & CStr(AppSettings.PeriodId)))
         If CDbl(Trim(QuantityTextBox.Text)) = _pageIndex Then
             Return True
         End If
