@@ -69,7 +69,7 @@ Public Class ReportForm8
             myDS.Tables(0).Columns.Add("UsedFuel", GetType(Double))
             myDS.Tables(0).Columns.Add("RemainFuel", GetType(Double))
             For i As Integer = 0 To myDS.Tables(0).Rows.Count - 1
-                Dim detailRow As DataRow = dsDetail.Tables(0).Select("VehicleCode = '" & Trim(CStr(myDS.Tables(0).Rows(i)("VehicleCode"))) & "'", "").FirstOrDefault()
+                Dim detailRow As DataRow = If(dsDetail.Tables.Count > 0, dsDetail.Tables(0).Select("VehicleCode = '" & Trim(CStr(myDS.Tables(0).Rows(i)("VehicleCode"))) & "'", "").FirstOrDefault(), Nothing)
                 If detailRow IsNot Nothing Then
                     Dim detailTotal As Double = 0
                     ' Detail columns start after the diary's first three columns, the summary
@@ -159,6 +159,9 @@ Public Class ReportForm8
                 options.ExportMode = XlsxExportMode.SingleFilePageByPage
                 link.CreatePageForEachLink()
                 link.ExportToXlsx(file.FileName, options)
+                link1.Dispose()
+                link.Dispose()
+                ps.Dispose()
             End If
         Finally
             ' This runs whether or not the export throws.
