@@ -152,7 +152,7 @@ Partial Class ReportForm9
         Me.DataField.AreaIndex = 0
         Me.DataField.FieldName = "SLDN"
         Me.DataField.Name = "fieldSoLuongXuat"
-        Me.DataField.SummaryType = DevExpress.Data.PivotGrid.PivotSummaryType.Max
+        Me.DataField.SummaryType = DevExpress.Data.PivotGrid.PivotSummaryType.Sum
         '
         'EleventhField
         '
