@@ -70,6 +70,8 @@ Public Class ReportForm9
             ' The document must be built before export, or there is nothing to write.
             compositeLink.CreatePageForEachLink()
             compositeLink.ExportToXlsx(saveFileDialog1.FileName, options)
+            compositeLink.Dispose()
+            ps.Dispose()
 
         Finally
             If saveFileDialog1 IsNot Nothing Then
