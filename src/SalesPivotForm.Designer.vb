@@ -191,8 +191,8 @@ Partial Class SalesPivotForm
         '
         'fNgay_DoanhSo
         '
-        Me.fNgay_DoanhSo.Area = DevExpress.XtraPivotGrid.PivotArea.DataArea
-        Me.fNgay_DoanhSo.AreaIndex = 1
+        Me.fNgay_DoanhSo.Area = DevExpress.XtraPivotGrid.PivotArea.FilterArea
+        Me.fNgay_DoanhSo.AreaIndex = 2
         Me.fNgay_DoanhSo.FieldName = "Ngay_DoanhSo"
         Me.fNgay_DoanhSo.Name = "fNgay_DoanhSo"
         '
@@ -224,7 +224,8 @@ Partial Class SalesPivotForm
         '
         'fDoanhSo
         '
-        Me.fDoanhSo.AreaIndex = 2
+        Me.fDoanhSo.Area = DevExpress.XtraPivotGrid.PivotArea.DataArea
+        Me.fDoanhSo.AreaIndex = 1
         Me.fDoanhSo.FieldName = "DoanhSo"
         Me.fDoanhSo.Name = "fDoanhSo"
         '
