@@ -387,6 +387,7 @@ Partial Public Class RecordEntryForm4
         If saveDialog.ShowDialog() = DialogResult.OK Then
             GridView2.ExportToXls(saveDialog.FileName & "")
         End If
+        saveDialog.Dispose()
     End Sub
 
     Private Sub OnPrintMainClick(ByVal sender As Object, ByVal e As EventArgs)
