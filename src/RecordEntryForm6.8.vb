@@ -120,6 +120,7 @@ Partial Public Class RecordEntryForm6
     Private Sub HandleGridKeyDown2(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs)
         Select Case e.KeyCode
             Case Keys.Delete
+                If ItemGrid.CurrentRow Is Nothing Then Exit Sub
                 ' Column53 = 0 removes the row from the grid only. A value above 0 also deletes
                 ' the stored record and rewrites the stored totals. A negative value matches
                 ' neither case, so nothing happens.
