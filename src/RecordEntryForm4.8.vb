@@ -277,8 +277,8 @@ Partial Public Class RecordEntryForm4
         ' The template is copied so that _lookupValue keeps its placeholders for the next message.
         _messageText = _lookupValue
         ' Each pass resolves the first marker, and Replace substitutes every occurrence of it, so
-        ' a repeated placeholder costs one pass. The loop ends only when no marker remains, so
-        ' every marker in the template must match a Case below.
+        ' a repeated placeholder costs one pass. The loop ends when no marker remains, or at a
+        ' marker that matches no Case below.
         Do While _messageText.Contains("")
             Dim fieldName As String = _messageText.Substring(_messageText.IndexOf("") + 1, _messageText.IndexOf("") - _messageText.IndexOf("") - 1)
             Dim placeholder As String = _messageText.Substring(_messageText.IndexOf(""), _messageText.IndexOf("") - _messageText.IndexOf("") + 1)
@@ -299,6 +299,8 @@ Partial Public Class RecordEntryForm4
                     _messageText = _messageText.Replace(placeholder, DatePicker08.Text)
                 Case ""
                     _messageText = _messageText.Replace(placeholder, AccountLookup.Text)
+                Case Else
+                    Exit Do
             End Select
         Loop
         ' In this mode the text is shown and sending waits for Yes. Otherwise it is sent without
