@@ -60,6 +60,8 @@ Public Class SalesPivotForm
                 options.ExportMode = XlsxExportMode.SingleFilePageByPage
                 link.CreatePageForEachLink()
                 link.ExportToXlsx(file.FileName, options)
+                link.Dispose()
+                printSystem.Dispose()
             End If
         Finally
 
