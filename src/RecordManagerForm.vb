@@ -209,9 +209,10 @@ Public Class RecordManagerForm
         If NewData = -1 Then
             Me.Close()
         Else
-            ' Yes closes the form; No leaves it open in its current mode.
+            ' Yes saves and then closes the form; No leaves it open in its current mode.
             If MsgBox("Closing this form? do you want to save data?", MsgBoxStyle.YesNo) = vbYes Then
-                Me.Close()
+                SaveButton_Click(_saveButton, EventArgs.Empty)
+                If NewData = -1 Then Me.Close()
             End If
         End If
         ' This runs whether or not the form closed.
