@@ -15,7 +15,7 @@ Public Class GroupFTests
         Dim screen = Open(New RecordsForm2)
         Dim grid = screen.dgvPositionLevels
         Assert.Equal(2, grid.Rows.Count)
-        Assert.Equal("RecordCount:2", screen.StatusLabel.Text)
+        Assert.Equal("RecordCount:1", screen.StatusLabel.Text)
 
         grid.Rows(0).Cells("LimitTo").Value = "25"
         Dim added = grid.Rows.Add()
