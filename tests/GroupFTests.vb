@@ -50,6 +50,7 @@ Public Class GroupFTests
         Dim pressDelete = Sub() Raise(grid, "OnKeyDown", New KeyEventArgs(Keys.Delete))
         Answering(DialogResult.Yes, pressDelete)
         Assert.Equal({"A"}, Query("SELECT PosLevelNameLocal FROM tblPosLevel").Rows.Cast(Of DataRow)().Select(Function(r) CStr(r(0))).ToArray())
+        Assert.False(grid.Rows.Cast(Of DataGridViewRow)().Any(Function(r) CStr(r.Cells("PosLevelNameLocal").Value) = "B"))
 
         ' A level not saved yet leaves only the grid.
         Dim added = grid.Rows.Add()
@@ -58,6 +59,10 @@ Public Class GroupFTests
         Answering(DialogResult.Yes, pressDelete)
         Assert.Equal(1, Query("SELECT PosLevelID FROM tblPosLevel").Rows.Count)
         Assert.False(grid.Rows.Cast(Of DataGridViewRow)().Any(Function(r) CStr(r.Cells("PosLevelNameLocal").Value) = "C"))
+        ' The blank line for a new level holds nothing to delete.
+        grid.CurrentCell = grid.Rows(grid.NewRowIndex).Cells("PosLevelNameLocal")
+        Answering(DialogResult.Yes, pressDelete)
+        Assert.Equal(2, grid.Rows.Count)
         screen.Close()
     End Sub
 
