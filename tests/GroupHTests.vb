@@ -35,8 +35,8 @@ Public Class GroupHTests
         ChoosingFile(file, Sub() screen.ExportButton.PerformClick())
         Dim cells = SheetCells(file)
         IO.File.Delete(file)
-        ' By unit, the largest quantity issued.
-        Assert.Equal({"KHO1", "12.5"}, cells.Skip(cells.Count - 2))
+        ' By unit, the quantity issued in all.
+        Assert.Equal({"KHO1", "20"}, cells.Skip(cells.Count - 2))
         screen.Close()
     End Sub
 
