@@ -62,6 +62,7 @@ Public Class GroupHTests
         IO.File.Delete(file)
         Assert.Contains("Binh | Si MaKH", cells)
         Assert.Contains("B", cells)
+        Assert.Contains("250", cells)
         screen.Close()
     End Sub
 
