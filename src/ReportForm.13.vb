@@ -121,6 +121,7 @@ Partial Public Class ReportForm
         Dim sFname As Integer = FreeFile()
         Dim filePath As String = Application.StartupPath & "\Reports\Bil1.txt"
         FileOpen(sFname, filePath, OpenMode.Output)
+        Try
         ' inte starts at 66, so the first-page header is always written before any rows.
         If inte > 65 Then
             WritoFile(sFname, Select_street)
@@ -243,7 +244,9 @@ Partial Public Class ReportForm
 
         ' The file must be closed before Notepad starts so that Notepad reads the finished
         ' content.
-        FileClose(sFname)
+        Finally
+            FileClose(sFname)
+        End Try
         'Print Text File
         If OpenModeCombo.SelectedIndex = 0 Then
             Shell("NOTEPAD.EXE /P " & filePath, AppWinStyle.MaximizedFocus)
