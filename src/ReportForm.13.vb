@@ -106,6 +106,7 @@ Partial Public Class ReportForm
         crParameterValues.Add(crParameterDiscreteValue)
         crParameterFieldTo.ApplyCurrentValues(crParameterValues)
 
+        ReleaseViewerReport()
         MyServices2.Forms.ReportConfig.CrystalReportViewer1.ReportSource = rptDocument
         MyServices2.Forms.ReportConfig.CrystalReportViewer1.Refresh()
         MyServices2.Forms.ReportConfig.Show()
