@@ -17,7 +17,7 @@ Partial Public Class ReportForm
         ' FreeFile returns the next unused file number. FileOpen in Output mode replaces any
         ' earlier file of the same name.
         objstreamwriter = FreeFile()
-        save_text = Application.StartupPath & "dts_vehicle_dtl"
+        save_text = Application.StartupPath & "\dts_vehicle_dtl"
         FileOpen(objstreamwriter, save_text, OpenMode.Output)
         Try
         _commandText = "select [dbo].[udf_ddmmyyyy]" & Format(FromDatePicker.Value, AppSettings.DateFormat) & "','+" & Format(ToDatePicker.Value, AppSettings.DateFormat) & "') as date"
@@ -205,7 +205,7 @@ Partial Public Class ReportForm
         Dim save_text As String
         Dim objstreamwriter As Integer
         objstreamwriter = FreeFile()
-        save_text = Application.StartupPath & "dts_vehicle_sum"
+        save_text = Application.StartupPath & "\dts_vehicle_sum"
         FileOpen(objstreamwriter, save_text, OpenMode.Output)
         Try
         _commandText = "select [dbo].[udf_ddmmyyyy]" & Format(FromDatePicker.Value, AppSettings.DateFormat) & "','+" & Format(ToDatePicker.Value, AppSettings.DateFormat) & "') as date"
@@ -463,6 +463,7 @@ Partial Public Class ReportForm
         rightsField.ApplyCurrentValues(paramValues)
         ' Uses the default instance of the form, so repeated calls reuse one viewer window and
         ' replace its report.
+        ReleaseViewerReport()
         My.Forms.ReportConfig.CrystalReportViewer1.ReportSource = visit_rep
         My.Forms.ReportConfig.CrystalReportViewer1.Refresh()
         My.Forms.ReportConfig.Show()
