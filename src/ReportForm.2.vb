@@ -220,6 +220,7 @@ Partial Public Class ReportForm
         paramValues.Add(paramValue)
         customerField.ApplyCurrentValues(paramValues)
 
+        ReleaseViewerReport()
         ReportConfig.ReportViewer.ReportSource = do2
         ReportConfig.ReportViewer.Refresh()
         ' Modal, so this method returns only after the viewer is closed.
