@@ -185,6 +185,7 @@ Partial Public Class ReportForm
         prmParams.Add(pdvType)
         prdDateOut.ApplyCurrentValues(prmParams)
 
+        ReleaseViewerReport()
         MyServices2.Forms.ReportConfig.ReportViewer.ReportSource = report
         MyServices2.Forms.ReportConfig.ReportViewer.Refresh()
         MyServices2.Forms.ReportConfig.Show()
