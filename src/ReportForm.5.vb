@@ -260,6 +260,7 @@ Partial Public Class ReportForm
         ParamField2.ApplyCurrentValues(parameterValues)
 
         ' The viewer receives the new document and is refreshed before the form is shown.
+        ReleaseViewerReport()
         MyServices2.Forms.ReportConfig.bhgc.ReportSource = rp1
         MyServices2.Forms.ReportConfig.bhgc.Refresh()
         MyServices2.Forms.ReportConfig.Show()
@@ -313,6 +314,7 @@ Partial Public Class ReportForm
         parameterValues.Add(TmpdiscreteValue)
         ParamField2.ApplyCurrentValues(parameterValues)
 
+        ReleaseViewerReport()
         MyServices2.Forms.ReportConfig.bhgc.ReportSource = rp1
         MyServices2.Forms.ReportConfig.bhgc.Refresh()
         MyServices2.Forms.ReportConfig.Show()
