@@ -60,6 +60,7 @@ Partial Public Class ReportForm
         paramValues.Clear()
         paramValues.Add(discreteValue)
         toParam.ApplyCurrentValues(paramValues)
+        ReleaseViewerReport()
         MyServices2.Forms.ReportConfig.CrViewer.ReportSource = report
         MyServices2.Forms.ReportConfig.CrViewer.Refresh()
         MyServices2.Forms.ReportConfig.Show()
@@ -464,6 +465,7 @@ Partial Public Class ReportForm
         paramValues.Clear()
         paramValues.Add(discreteValue)
         toParam.ApplyCurrentValues(paramValues)
+        ReleaseViewerReport()
         MyServices2.Forms.ReportConfig.CrViewer.ReportSource = report
         MyServices2.Forms.ReportConfig.CrViewer.Refresh()
         MyServices2.Forms.ReportConfig.Show()
