@@ -50,6 +50,7 @@ Partial Public Class ReportForm
         ParamValues.Add(DiscreteValue)
         UserField.ApplyCurrentValues(ParamValues)
         'Hiện Form lên
+        ReleaseViewerReport()
         My.Forms.ReportConfig.CrystalViewer.ReportSource = Report
         My.Forms.ReportConfig.CrystalViewer.Refresh()
         My.Forms.ReportConfig.CrystalViewer.ParameterFieldInfo = ParamFields
@@ -102,6 +103,7 @@ Partial Public Class ReportForm
         ParamValues.Add(DiscreteValue)
         UserField.ApplyCurrentValues(ParamValues)
         'Hiện Form lên
+        ReleaseViewerReport()
         My.Forms.ReportConfig.CrystalViewer.ReportSource = Report
         My.Forms.ReportConfig.CrystalViewer.Refresh()
         My.Forms.ReportConfig.CrystalViewer.ParameterFieldInfo = ParamFields
