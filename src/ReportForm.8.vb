@@ -73,9 +73,9 @@ Partial Public Class ReportForm
                                 NB = 0
                         End Select
                         _commandText = "Select  SUM(NAB)  From QRY_OPENING_#  Where (JWEIGH ='" & typeCode & "') And (BDATE<=#" & Format(FromDatePicker.Value, AppSettings.DateFormat) & "#) And (ACODE =" & _customerKey & ") "
-                        SUM_NoD = CDbl(Format(CDbl(_queryExecutor.Scalar_Data(_commandText)), "")) + NB
+                        SUM_NoD = CDbl(Format(ScalarToDouble(_queryExecutor.Scalar_Data(_commandText)), "")) + NB
                         _commandText = "Select  SUM(NAA)  From QRY_OPENING_#  Where (JWEIGH ='" & typeCode & "') And (BDATE<=#" & Format(FromDatePicker.Value, AppSettings.DateFormat) & "#) And (ACODE =" & _customerKey & ") "
-                        SUM_NoC = CDbl(Format(CDbl(_queryExecutor.Scalar_Data(_commandText)), "")) + NA
+                        SUM_NoC = CDbl(Format(ScalarToDouble(_queryExecutor.Scalar_Data(_commandText)), "")) + NA
                     End If
                     If SUM_NoD > SUM_NoC Then
                         SUM_NoD = SUM_NoD - SUM_NoC
@@ -256,9 +256,9 @@ Partial Public Class ReportForm
                         NB = 0
                 End Select
                 _commandText = "Select  SUM(NAB)  From QRY_OPENING_#  Where (JWEIGH ='" & typeCode & "') And (BDATE<=#" & Format(FromDatePicker.Value, AppSettings.DateFormat) & "#) And (ACODE =" & _customerKey & ") "
-                SUM_NoD = CDbl(Format(CDbl(_queryExecutor.Scalar_Data(_commandText)), "")) + NB
+                SUM_NoD = CDbl(Format(ScalarToDouble(_queryExecutor.Scalar_Data(_commandText)), "")) + NB
                 _commandText = "Select  SUM(NAA)  From QRY_OPENING_#  Where (JWEIGH ='" & typeCode & "') And (BDATE<=#" & Format(FromDatePicker.Value, AppSettings.DateFormat) & "#) And (ACODE =" & _customerKey & ") "
-                SUM_NoC = CDbl(Format(CDbl(_queryExecutor.Scalar_Data(_commandText)), "")) + NA
+                SUM_NoC = CDbl(Format(ScalarToDouble(_queryExecutor.Scalar_Data(_commandText)), "")) + NA
                 If SUM_NoD > SUM_NoC Then
                     SUM_NoD = SUM_NoD - SUM_NoC
                     SUM_NoC = 0
