@@ -135,6 +135,18 @@ Public Class GroupGTests
         screen.SearchButton.PerformClick()
         Assert.Equal("1 Records", screen.StatusLabel.Text)
         Assert.Equal("WS-1", screen.ResultsGrid.Rows(0).Cells(0).Value)
+
+        ' A format with thousands separators totals the amounts, not the text shown.
+        Exec("UPDATE FieldList SET FORMAT = N'#,##0.00' WHERE PK = 3")
+        Exec("UPDATE WORKSHEET SET AMOUNT = 1234.5 WHERE SERIAL = N'WS-2'")
+        screen.FromDatePicker.Checked = False
+        screen.SearchButton.PerformClick()
+        Assert.Equal(1247.0, CDbl(screen.ResultsGrid.Rows(2).Cells(amount).Value))
+
+        ' With no field chosen, typing a serial runs no query.
+        screen.ClearSelectedButton.PerformClick()
+        screen.LeftTextBox1.Text = "WS-1"
+        Assert.Equal("2 Records", screen.StatusLabel.Text)
         screen.Close()
     End Sub
 
