@@ -15,6 +15,7 @@ Partial Public Class ReportForm10
     Private _reportDate As String
     Friend dgvPotFBk As System.Windows.Forms.DataGridView
     Friend cmbCOA As System.Windows.Forms.ComboBox
+    Private _lastReport As ReportDocument
 
     ''' <summary>
     ''' Builds the ledger for account code e. Row order is the netted opening row (if any), the
@@ -238,6 +239,11 @@ Partial Public Class ReportForm10
         PFD3.ApplyCurrentValues(PV)
 
         MyServices2.Forms.ReportConfig.CrystalReportViewer1.ReportSource = cr2
+        If _lastReport IsNot Nothing Then
+            _lastReport.Close()
+            _lastReport.Dispose()
+        End If
+        _lastReport = cr2
         MyServices2.Forms.ReportConfig.CrystalReportViewer1.Refresh()
         MyServices2.Forms.ReportConfig.CrystalReportViewer1.ParameterFieldInfo = PFields
         MyServices2.Forms.ReportConfig.Show()
@@ -300,6 +306,11 @@ Partial Public Class ReportForm10
         PFD3.ApplyCurrentValues(PV)
 
         MyServices2.Forms.ReportConfig.CrystalReportViewer1.ReportSource = cr2
+        If _lastReport IsNot Nothing Then
+            _lastReport.Close()
+            _lastReport.Dispose()
+        End If
+        _lastReport = cr2
         MyServices2.Forms.ReportConfig.CrystalReportViewer1.Refresh()
         MyServices2.Forms.ReportConfig.CrystalReportViewer1.ParameterFieldInfo = PFields
         MyServices2.Forms.ReportConfig.Show()
