@@ -190,7 +190,7 @@ Partial Public Class ReportForm2
                         Else
                             ' In mode 1 this range reads the cost table sorted by entry date
                             ' rather than by account.
-                            _query = "SELECT * FROM relation_cost WHERE id=" & Val(QuantityLabel.Text) & " AND kode_cabang='xyz' ORDER BY tgl_masuk ASC"
+                            _query = "SELECT * FROM relation_cost WHERE id=" & Val(QuantityLabel.Text) & " AND kode_cabang='xyz' AND f_tmp=0 ORDER BY tgl_masuk ASC"
                         End If
                         _dataAccess.Fill(_query, _groupData)
                         For i = 0 To (_groupData.Tables(0).Rows.Count - 1)
@@ -319,6 +319,8 @@ Partial Public Class ReportForm2
             End Select
 
         End If
+        r.Close()
+        r.Dispose()
     End Sub
 
     Private Sub ReportForm2_Load(ByVal sender As System.Object, ByVal e As System.EventArgs)
