@@ -87,8 +87,11 @@ Partial Public Class ReportForm6
 
     Public Sub ParseFormula()
         _currentFormula = AppSettings.FormulaTemplate
+        Dim doneTokens As New List(Of String)
         Do While _currentFormula.Contains("...")
             Dim token As String = _currentFormula.Substring(_currentFormula.IndexOf("..."), _currentFormula.IndexOf("...") - _currentFormula.IndexOf("...") + 1)
+            If doneTokens.Contains(token) Then Exit Do
+            doneTokens.Add(token)
             Select Case token
                 Case "...1"
                     _currentFormula = _currentFormula.Replace(token, ResultCodeBox.Text.Trim)
@@ -207,6 +210,7 @@ Partial Public Class ReportForm6
         Dim values As ParameterValues
         Dim discreteValue As ParameterDiscreteValue
         Dim linkId As Integer
+        Dim inViewer As Boolean = False
         If reportName.Contains("...") Then
             Dim report As StiReport = New StiReport
             report.Load(Strings.Left(Application.StartupPath, Len(Application.StartupPath) - 9) & "..." & reportName)
@@ -327,6 +331,7 @@ Partial Public Class ReportForm6
                 document.PrintToPrinter(1, False, 0, 0)
             Else
                 MyServices2.Forms.ReportConfig.CrystalViewer.ReportSource = document
+                inViewer = True
                 MyServices2.Forms.ReportConfig.CrystalViewer.Refresh()
                 MyServices2.Forms.ReportConfig.Show()
             End If
@@ -336,6 +341,7 @@ Partial Public Class ReportForm6
                     document.PrintToPrinter(CInt(CDbl(AppSettings.PrintCopies)), False, 0, 0)
                 Case 2
                     MyServices2.Forms.ReportConfig.CrystalViewer.ReportSource = document
+                    inViewer = True
                     MyServices2.Forms.ReportConfig.CrystalViewer.Refresh()
                     MyServices2.Forms.ReportConfig.Show()
             End Select
@@ -346,8 +352,13 @@ Partial Public Class ReportForm6
             End If
             Dim savePath As String = Application.StartupPath & "..." & QuantityTextBox.Text & "..." & documentNo & "..."
             MyServices2.Forms.ReportConfig.CrystalViewer.ReportSource = document
+            inViewer = True
             MyServices2.Forms.ReportConfig.CrystalViewer.Refresh()
             document.ExportToDisk(ExportFormatType.PortableDocFormat, savePath)
+        End If
+        If Not inViewer Then
+            document.Close()
+            document.Dispose()
         End If
     End Sub
 
