@@ -112,6 +112,7 @@ Partial Public Class ReportForm6
                     ' The box is cleared first so Val reads it as 0, then each line with a
                     ' non-zero value in the tested column adds its amount.
                     TaxTextBox.Clear()
+                    Dim chargeTotal As Double = 0
                     For i As Integer = 0 To DetailGridView.RowCount - 1
                         If Val(DetailGridView.GetRowCellValue(i, [Module].ur(Of String)(4264729900UI))) <> 0 Then
                             TaxTextBox.Text = Val(TaxTextBox.Text) + Val(DetailGridView.GetRowCellValue(i, [Module].ur(Of String)(1110213504UI)))
@@ -120,19 +121,22 @@ Partial Public Class ReportForm6
                             ' it when done, so each write is recalculated into the charge totals.
                             _isCalculating = True
                             ' Row handle 4 is the fifth row of the charges grid. Every qualifying
-                            ' line writes to that same cell, so the last one written stands.
-                            DetailGridView2.SetRowCellValue(4, [Module].us(Of String)(2888829981UI), Val(DetailGridView.GetRowCellValue(i, [Module].ut(Of String)(161849874UI))) - Val(DetailGridView.GetRowCellValue(i, [Module].uq(Of String)(243013648UI))))
+                            ' line adds its amount, so the cell holds the running sum.
+                            chargeTotal += Val(DetailGridView.GetRowCellValue(i, [Module].ut(Of String)(161849874UI))) - Val(DetailGridView.GetRowCellValue(i, [Module].uq(Of String)(243013648UI)))
+                            DetailGridView2.SetRowCellValue(4, [Module].us(Of String)(2888829981UI), chargeTotal)
                         End If
                     Next
 
                     ' Same accumulate-from-zero pattern as the loop above, over a different test
                     ' column and target cell.
                     DiscountTextBox.Clear()
+                    chargeTotal = 0
                     For i As Integer = 0 To DetailGridView.RowCount - 1
                         If Val(DetailGridView.GetRowCellValue(i, [Module].us(Of String)(3195857710UI))) <> 0 Then
                             DiscountTextBox.Text = Val(DiscountTextBox.Text) + Val(DetailGridView.GetRowCellValue(i, [Module].up(Of String)(1178764455UI)))
                             _isCalculating = True
-                            DetailGridView2.SetRowCellValue(4, [Module].ut(Of String)(1390211575UI), Val(DetailGridView.GetRowCellValue(i, [Module].ut(Of String)(3351295796UI))) - Val(DetailGridView.GetRowCellValue(i, [Module].ur(Of String)(2169565477UI))))
+                            chargeTotal += Val(DetailGridView.GetRowCellValue(i, [Module].ut(Of String)(3351295796UI))) - Val(DetailGridView.GetRowCellValue(i, [Module].ur(Of String)(2169565477UI)))
+                            DetailGridView2.SetRowCellValue(4, [Module].ut(Of String)(1390211575UI), chargeTotal)
                         End If
                     Next
 
@@ -366,7 +370,7 @@ Partial Public Class ReportForm6
     ''' </summary>
     Private Sub OnQuantityLeave(sender As Object, e As EventArgs)
         Try
-            If DetailGridView.GetRowCellValue(DetailGridView.FocusedRowHandle, [Module].up(Of String)(275206629UI)) <> "" Then
+            If Convert.ToString(DetailGridView.GetRowCellValue(DetailGridView.FocusedRowHandle, [Module].up(Of String)(275206629UI))) <> "" Then
                 If Val(TryCast(sender, DevExpress.XtraEditors.TextEdit).Text) = 0 Then
                     MsgBox([Module].ut(Of String)(451425766UI), MsgBoxStyle.Information)
                     DetailGridView.SetFocusedRowCellValue([Module].ut(Of String)(4178535448UI), 0)
@@ -374,7 +378,7 @@ Partial Public Class ReportForm6
                 End If
             Else
                 SummaryView.Focus()
-                SummaryView.FocusedColumn.Name = [Module].uq(Of String)(3398035350UI)
+                SummaryView.FocusedColumn = SummaryView.Columns.ColumnByName([Module].uq(Of String)(3398035350UI))
             End If
         Catch ex As Exception
         End Try
