@@ -11,9 +11,12 @@ Partial Public Class ReportForm6
         If GetStringLength(ToText(GetLookUpColumnValue(CustomerLookUp, "Code"))) <> 10 Or Not IsNumeric(GetObjectValue(GetLookUpColumnValue(CustomerLookUp, "ID"))) Or StringContains(ToText(GetLookUpColumnValue(CustomerLookUp, "Name")), "'") Then Exit Sub
         ' Placeholders are replaced in a copy, so _searchText keeps its tokens for the next call.
         _sourceName = _searchText
+        Dim doneTokens As New List(Of String)
         While StringContains(_sourceName, "@")
             Substring(_sourceName, IndexOfText(_sourceName, "(") + 1, IndexOfText(_sourceName, ")") - IndexOfText(_sourceName, "(") - 1)
             Dim placeholder As String = Substring(_sourceName, IndexOfText(_sourceName, "@"), (IndexOfText(_sourceName, ")") - IndexOfText(_sourceName, "@")))
+            If doneTokens.Contains(placeholder) Then Exit While
+            doneTokens.Add(placeholder)
             ' Each token maps to the current text of one field, except @TENSOF, which takes
             ' AppSettings.UnitName instead of a control.
             Select Case placeholder
