@@ -49,9 +49,9 @@ Partial Public Class ReportForm6
         secondTotal = CDbl(_command.funExeScr(_sqlText))
         _sqlText = "..." & recordId & "..."
         thirdTotal = CDbl(_command.funExeScr(_sqlText))
-        _sqlText = "..." & firstTotal & "..." & secondTotal & "..." & thirdTotal & "..." & recordId
+        _sqlText = "..." & firstTotal.ToString(System.Globalization.CultureInfo.InvariantCulture) & "..." & secondTotal.ToString(System.Globalization.CultureInfo.InvariantCulture) & "..." & thirdTotal.ToString(System.Globalization.CultureInfo.InvariantCulture) & "..." & recordId
         _command.ExecuteSql(_sqlText)
-        _sqlText = "..." & CDbl(QuantityBox.Text) & "..." & CDbl(QuantityBox.Text) & "..." & recordId
+        _sqlText = "..." & CDbl(QuantityBox.Text).ToString(System.Globalization.CultureInfo.InvariantCulture) & "..." & CDbl(QuantityBox.Text).ToString(System.Globalization.CultureInfo.InvariantCulture) & "..." & recordId
         _command.ExecuteSql(_sqlText)
         _sqlText = "..." & Val(PeriodLookUp.EditValue) & "..." & partyId & "..." & recordId
         Dim lineId As Integer = CInt(_command.funExeScr(_sqlText))
