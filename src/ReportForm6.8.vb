@@ -251,7 +251,7 @@ Partial Public Class ReportForm6
             Dim balance As Double = 0
             _sqlText = "#3836870772" & Trim(CStr(DetailGridView.GetRowCellValue(0, "#3380980584"))).Replace("'", "''") & "#1356145030"
             balance = CDbl(_command.ExecuteScalar(_sqlText))
-            _sqlText = "#3806974072" & balance & "#3508797159" & Trim(CStr(DetailGridView.GetRowCellValue(0, "#2221159166"))).Replace("'", "''") & "#1982146832"
+            _sqlText = "#3806974072" & balance.ToString(System.Globalization.CultureInfo.InvariantCulture) & "#3508797159" & Trim(CStr(DetailGridView.GetRowCellValue(0, "#2221159166"))).Replace("'", "''") & "#1982146832"
             _command.ExecuteNonQuery(_sqlText)
             _sqlText = "#1301455560" & Trim(CStr(DetailGridView.GetRowCellValue(0, "#1814898278"))).Replace("'", "''") & "#4205212208"
             _command.ExecuteNonQuery(_sqlText)
