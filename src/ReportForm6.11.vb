@@ -252,7 +252,7 @@ Partial Public Class ReportForm6
             viewer.MdiParent = MyServices2.Forms.SessionInfo
             viewer.Show()
             If saveCopy And saveCopy Then
-                If Not IO.Directory.Exists("...") Then
+                If Not IO.Directory.Exists(Application.StartupPath & "...") Then
                     IO.Directory.CreateDirectory(Application.StartupPath & "...")
                 End If
                 Dim exportPath As String = Application.StartupPath & "..." & QuantityTextBox.Text & "..." & documentNo & "..."
@@ -347,7 +347,7 @@ Partial Public Class ReportForm6
             End Select
         End If
         If saveCopy And saveCopy Then
-            If Not IO.Directory.Exists("...") Then
+            If Not IO.Directory.Exists(Application.StartupPath & "...") Then
                 IO.Directory.CreateDirectory(Application.StartupPath & "...")
             End If
             Dim savePath As String = Application.StartupPath & "..." & QuantityTextBox.Text & "..." & documentNo & "..."
