@@ -48,13 +48,13 @@ Partial Public Class ReportForm6
         _sqlText = "" & CStr(_monthFilterId) & "" & filterText & "" & CStr(AppSettings.CompanyId)
         recordNo = ToInt(_command.GetScalar(_sqlText))
         If Not GetSelectedIndex(StateCombo) = -1 And Not GetSelectedIndex(CountryCombo) = -1 And Val(_textFile.Text) > 0 Then
-            SaveRecord(_monthFilterId, ToInt(GetSelectedValue(CountryCombo)), ToInt(GetSelectedValue(StateCombo)), recordNo, CInt(RoundValue(Val(AmountLabel.Text))), Format(EndDateEdit.Text, AppSettings.ShortDateFormat), Val(_textFile.Text), Trim(_textFolder.Text))
+            SaveRecord(_monthFilterId, ToInt(GetSelectedValue(CountryCombo)), ToInt(GetSelectedValue(StateCombo)), recordNo, CInt(RoundValue(Val(AmountLabel.Text))), Format(CDate(EndDateEdit.Text), AppSettings.ShortDateFormat), Val(_textFile.Text), Trim(_textFolder.Text))
         End If
         If Not GetSelectedIndex(TerritoryCombo) = -1 And Not GetSelectedIndex(RoleCombo) = -1 And Val(_textBand.Text) > 0 Then
-            SaveRecord(_monthFilterId, ToInt(GetSelectedValue(RoleCombo)), ToInt(GetSelectedValue(TerritoryCombo)), recordNo, CInt(RoundValue(Val(AmountLabel.Text))), Format(EndDateEdit.Text, AppSettings.ShortDateFormat), Val(_textBand.Text), Trim(_textTier.Text))
+            SaveRecord(_monthFilterId, ToInt(GetSelectedValue(RoleCombo)), ToInt(GetSelectedValue(TerritoryCombo)), recordNo, CInt(RoundValue(Val(AmountLabel.Text))), Format(CDate(EndDateEdit.Text), AppSettings.ShortDateFormat), Val(_textBand.Text), Trim(_textTier.Text))
         End If
         If Not GetSelectedIndex(LanguageCombo) = -1 And Not GetSelectedIndex(CurrencyCombo) = -1 And Val(_textOrder.Text) > 0 Then
-            SaveRecord(_monthFilterId, ToInt(GetSelectedValue(CurrencyCombo)), ToInt(GetSelectedValue(LanguageCombo)), recordNo, CInt(RoundValue(Val(AmountLabel.Text))), Format(EndDateEdit.Text, AppSettings.ShortDateFormat), Val(_textOrder.Text), Trim(_textSequence.Text))
+            SaveRecord(_monthFilterId, ToInt(GetSelectedValue(CurrencyCombo)), ToInt(GetSelectedValue(LanguageCombo)), recordNo, CInt(RoundValue(Val(AmountLabel.Text))), Format(CDate(EndDateEdit.Text), AppSettings.ShortDateFormat), Val(_textOrder.Text), Trim(_textSequence.Text))
         End If
         ShowMessageBox("", MsgBoxStyle.Information, Nothing)
         If GetSelectedValue(CountryCombo) = AppSettings.DefaultCountryValue AndAlso ToUpperText(AppSettings.PrintOnSave) = "" Then
