@@ -163,7 +163,9 @@ Partial Public Class ReportForm5
             ' button is the second one, so pressing Enter again declines.
             If SearchLookUpEdit1.Properties.View.DataRowCount < 1 AndAlso XtraMessageBox.Show("Không tìm thấy """ & TryCast(sender, TextEdit).Text & """. Bạn có muốn thêm mới không?", "Thông báo", MessageBoxButtons.YesNo, MessageBoxIcon.Question, MessageBoxDefaultButton.Button2) = DialogResult.Yes Then
                 AppSettings.EditorKey = "KHACHHANG"
-                Call New PageEditorForm2(AppSettings.EditorKey, TryCast(sender, TextEdit).Text).ShowDialog()
+                Using editorForm As New PageEditorForm2(AppSettings.EditorKey, TryCast(sender, TextEdit).Text)
+                    editorForm.ShowDialog()
+                End Using
                 ' Rebinds so a customer just added in the editor appears in the list.
                 BindCustomerSearch()
             End If
