@@ -250,6 +250,7 @@ Partial Public Class MainForm
                 AppSettings.NewCustomerType = "Customer"
                 Dim editor As New PageEditorForm2(AppSettings.NewCustomerType, TryCast(sender, DevExpress.XtraEditors.TextEdit).Text)
                 editor.ShowDialog()
+                editor.Dispose()
                 ' The primary grid is rebound so that the new customer can be found.
                 BindPrimaryGrid()
             End If
