@@ -418,11 +418,9 @@ Public Class Transport_Information
             Exit Sub
         End If
 
-        ' SourceTextBox is read-only in the designer, so its text is set by code, such as the
-        ' default in EnterNewMode or a loaded row, and not by typing.
-        If Trim(SourceTextBox.Text) = "" Then
+        If Trim(CodeTextBox.Text) = "" Then
             MsgBox("Please Enter Name", MsgBoxStyle.Information)
-            SourceTextBox.Focus()
+            CodeTextBox.Focus()
             Exit Sub
         End If
 
@@ -498,6 +496,10 @@ Public Class Transport_Information
             ' the row's values.
             If AppSettings.bwlt("Master Detail_Insert") = False Then
                 MsgBox("You do not have access to add new data. Contact administrator to grant permission", MsgBoxStyle.Information)
+                Exit Sub
+            End If
+            If MyServices2.Forms.SessionInfo.CurrentRole.SelectedIndex <> 0 And AppSettings.bwlv("Master Detail_Update") = False Then
+                MsgBox("You do not have access to modify data. Contact administrator to grant permission.", MsgBoxStyle.Information)
                 Exit Sub
             End If
             EnterEditMode()
@@ -613,9 +615,9 @@ Public Class Transport_Information
         Dim updateCount As Integer = 0
         For rowIndex As Integer = 0 To importData.Tables(0).Rows.Count - 1
             For colIndex As Integer = 0 To importData.Tables(0).Columns.Count - 1
-                ' Null cells are replaced with empty text so the date checks below can compare
-                ' with "" instead of meeting DBNull.
-                If IsDBNull(importData.Tables(0).Rows(rowIndex).Item(colIndex)) Then
+                ' Null cells in text columns are replaced with empty text. Typed columns keep
+                ' DBNull, which the date checks below read as empty text.
+                If IsDBNull(importData.Tables(0).Rows(rowIndex).Item(colIndex)) AndAlso importData.Tables(0).Columns(colIndex).DataType Is GetType(String) Then
                     importData.Tables(0).Rows(rowIndex).Item(colIndex) = ""
                 End If
             Next
@@ -645,12 +647,12 @@ Public Class Transport_Information
                 db.byoh("@Master_Detail_PC", SqlDataType.varchar, importData.Tables(0).Rows(rowIndex).Item(14), ParamDirection.Input, True)
                 db.byoh("@Master_Detail_UC", SqlDataType.varchar, importData.Tables(0).Rows(rowIndex).Item(15), ParamDirection.Input, True)
                 ' An empty date cell is sent as NULL rather than as empty text.
-                If importData.Tables(0).Rows(rowIndex).Item(16) = "" Then
+                If Convert.ToString(importData.Tables(0).Rows(rowIndex).Item(16)) = "" Then
                     db.byoh("@CR_DT", SqlDataType.DateTime, DBNull.Value, ParamDirection.Input, True)
                 Else
                     db.byoh("@CR_DT", SqlDataType.DateTime, importData.Tables(0).Rows(rowIndex).Item(16), ParamDirection.Input, True)
                 End If
-                If importData.Tables(0).Rows(rowIndex).Item(17) = "" Then
+                If Convert.ToString(importData.Tables(0).Rows(rowIndex).Item(17)) = "" Then
                     db.byoh("@UP_DT", SqlDataType.DateTime, DBNull.Value, ParamDirection.Input, True)
                 Else
                     db.byoh("@UP_DT", SqlDataType.DateTime, importData.Tables(0).Rows(rowIndex).Item(17), ParamDirection.Input, True)
@@ -694,12 +696,12 @@ Public Class Transport_Information
                 db.byoh("@Master_Detail_AC", SqlDataType.varchar, importData.Tables(0).Rows(rowIndex).Item(13), ParamDirection.Input, True)
                 db.byoh("@Master_Detail_PC", SqlDataType.varchar, importData.Tables(0).Rows(rowIndex).Item(14), ParamDirection.Input, True)
                 db.byoh("@Master_Detail_UC", SqlDataType.varchar, importData.Tables(0).Rows(rowIndex).Item(15), ParamDirection.Input, True)
-                If importData.Tables(0).Rows(rowIndex).Item(16) = "" Then
+                If Convert.ToString(importData.Tables(0).Rows(rowIndex).Item(16)) = "" Then
                     db.byoh("@CR_DT", SqlDataType.DateTime, DBNull.Value, ParamDirection.Input, True)
                 Else
                     db.byoh("@CR_DT", SqlDataType.DateTime, importData.Tables(0).Rows(rowIndex).Item(16), ParamDirection.Input, True)
                 End If
-                If importData.Tables(0).Rows(rowIndex).Item(17) = "" Then
+                If Convert.ToString(importData.Tables(0).Rows(rowIndex).Item(17)) = "" Then
                     db.byoh("@UP_DT", SqlDataType.DateTime, DBNull.Value, ParamDirection.Input, True)
                 Else
                     db.byoh("@UP_DT", SqlDataType.DateTime, importData.Tables(0).Rows(rowIndex).Item(17), ParamDirection.Input, True)
