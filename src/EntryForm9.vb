@@ -734,11 +734,11 @@ Public Class EntryForm9
         cn.byoe("select * from [Sheet1$]", data, "Provider=Microsoft.ACE.OLEDB.12.0;Data Source=" & OpenFileDialog1.FileName & ";Extended Properties=Excel 12.0;")
         Dim jumlahBaru As Integer = 0
         Dim jumlahUbah As Integer = 0
-        ' Empty cells become empty strings, so the date checks and varchar parameters below
-        ' compare against "" instead of DBNull.
+        ' Empty cells of text columns become empty strings. Typed columns keep DBNull, which the
+        ' date checks below read as empty text.
         For baris As Integer = 0 To data.Tables(0).Rows.Count - 1
             For kolom As Integer = 0 To data.Tables(0).Columns.Count - 1
-                If IsDBNull(data.Tables(0).Rows(baris).Item(kolom)) Then
+                If IsDBNull(data.Tables(0).Rows(baris).Item(kolom)) AndAlso data.Tables(0).Columns(kolom).DataType Is GetType(String) Then
                     data.Tables(0).Rows(baris).Item(kolom) = ""
                 End If
             Next
@@ -766,12 +766,12 @@ Public Class EntryForm9
                 cn.byoh("@profile_center", SqlDataType.varchar, data.Tables(0).Rows(baris).Item(15), ParamDirection.Input, True)
                 ' An empty date cell is sent as NULL. Anything else is passed as it is for the
                 ' DateTime parameter.
-                If data.Tables(0).Rows(baris).Item(16) = "" Then
+                If Convert.ToString(data.Tables(0).Rows(baris).Item(16)) = "" Then
                     cn.byoh("@tgl_awal", SqlDataType.DateTime, DBNull.Value, ParamDirection.Input, True)
                 Else
                     cn.byoh("@tgl_awal", SqlDataType.DateTime, data.Tables(0).Rows(baris).Item(16), ParamDirection.Input, True)
                 End If
-                If data.Tables(0).Rows(baris).Item(17) = "" Then
+                If Convert.ToString(data.Tables(0).Rows(baris).Item(17)) = "" Then
                     cn.byoh("@tgl_akhir", SqlDataType.DateTime, DBNull.Value, ParamDirection.Input, True)
                 Else
                     cn.byoh("@tgl_akhir", SqlDataType.DateTime, data.Tables(0).Rows(baris).Item(17), ParamDirection.Input, True)
@@ -815,12 +815,12 @@ Public Class EntryForm9
                 cn.byoh("@vendor_no", SqlDataType.varchar, data.Tables(0).Rows(baris).Item(13), ParamDirection.Input, True)
                 cn.byoh("@no_article", SqlDataType.varchar, data.Tables(0).Rows(baris).Item(14), ParamDirection.Input, True)
                 cn.byoh("@profile_center", SqlDataType.varchar, data.Tables(0).Rows(baris).Item(15), ParamDirection.Input, True)
-                If data.Tables(0).Rows(baris).Item(16) = "" Then
+                If Convert.ToString(data.Tables(0).Rows(baris).Item(16)) = "" Then
                     cn.byoh("@tgl_awal", SqlDataType.DateTime, DBNull.Value, ParamDirection.Input, True)
                 Else
                     cn.byoh("@tgl_awal", SqlDataType.DateTime, data.Tables(0).Rows(baris).Item(16), ParamDirection.Input, True)
                 End If
-                If data.Tables(0).Rows(baris).Item(17) = "" Then
+                If Convert.ToString(data.Tables(0).Rows(baris).Item(17)) = "" Then
                     cn.byoh("@tgl_akhir", SqlDataType.DateTime, DBNull.Value, ParamDirection.Input, True)
                 Else
                     cn.byoh("@tgl_akhir", SqlDataType.DateTime, data.Tables(0).Rows(baris).Item(17), ParamDirection.Input, True)
