@@ -917,10 +917,10 @@ Public Class ItemMaintenanceForm2
         Dim addedCount As Integer = 0
         Dim updatedCount As Integer = 0
         For rowIndex As Integer = 0 To importData.Tables(0).Rows.Count - 1
-            ' Every null cell becomes an empty string first, so the date checks below never meet
-            ' DBNull.
+            ' Null cells of text columns become empty strings first. Typed columns keep DBNull,
+            ' which the date checks below read as empty text.
             For columnIndex As Integer = 0 To importData.Tables(0).Columns.Count - 1
-                If IsDBNull(importData.Tables(0).Rows(rowIndex).Item(columnIndex)) Then
+                If IsDBNull(importData.Tables(0).Rows(rowIndex).Item(columnIndex)) AndAlso importData.Tables(0).Columns(columnIndex).DataType Is GetType(String) Then
                     importData.Tables(0).Rows(rowIndex).Item(columnIndex) = ""
                 End If
             Next
@@ -946,12 +946,12 @@ Public Class ItemMaintenanceForm2
                 _db.AddParameter("", SqlDataType.varchar, importData.Tables(0).Rows(rowIndex).Item(14), ParamDirection.Input, True)
                 _db.AddParameter("", SqlDataType.varchar, importData.Tables(0).Rows(rowIndex).Item(15), ParamDirection.Input, True)
                 ' An empty date cell is sent as DBNull; anything else is sent as the cell value.
-                If importData.Tables(0).Rows(rowIndex).Item(16) = "" Then
+                If Convert.ToString(importData.Tables(0).Rows(rowIndex).Item(16)) = "" Then
                     _db.AddParameter("", SqlDataType.DateTime, DBNull.Value, ParamDirection.Input, True)
                 Else
                     _db.AddParameter("", SqlDataType.DateTime, importData.Tables(0).Rows(rowIndex).Item(16), ParamDirection.Input, True)
                 End If
-                If importData.Tables(0).Rows(rowIndex).Item(17) = "" Then
+                If Convert.ToString(importData.Tables(0).Rows(rowIndex).Item(17)) = "" Then
                     _db.AddParameter("", SqlDataType.DateTime, DBNull.Value, ParamDirection.Input, True)
                 Else
                     _db.AddParameter("", SqlDataType.DateTime, importData.Tables(0).Rows(rowIndex).Item(17), ParamDirection.Input, True)
@@ -993,12 +993,12 @@ Public Class ItemMaintenanceForm2
                 _db.AddParameter("", SqlDataType.varchar, importData.Tables(0).Rows(rowIndex).Item(13), ParamDirection.Input, True)
                 _db.AddParameter("", SqlDataType.varchar, importData.Tables(0).Rows(rowIndex).Item(14), ParamDirection.Input, True)
                 _db.AddParameter("", SqlDataType.varchar, importData.Tables(0).Rows(rowIndex).Item(15), ParamDirection.Input, True)
-                If importData.Tables(0).Rows(rowIndex).Item(16) = "" Then
+                If Convert.ToString(importData.Tables(0).Rows(rowIndex).Item(16)) = "" Then
                     _db.AddParameter("", SqlDataType.DateTime, DBNull.Value, ParamDirection.Input, True)
                 Else
                     _db.AddParameter("", SqlDataType.DateTime, importData.Tables(0).Rows(rowIndex).Item(16), ParamDirection.Input, True)
                 End If
-                If importData.Tables(0).Rows(rowIndex).Item(17) = "" Then
+                If Convert.ToString(importData.Tables(0).Rows(rowIndex).Item(17)) = "" Then
                     _db.AddParameter("", SqlDataType.DateTime, DBNull.Value, ParamDirection.Input, True)
                 Else
                     _db.AddParameter("", SqlDataType.DateTime, importData.Tables(0).Rows(rowIndex).Item(17), ParamDirection.Input, True)
