@@ -973,7 +973,7 @@ Public Class RecordEntryForm7
 
         For baris = 0 To dsImport.Tables(0).Rows.Count - 1
             For kolom = 0 To dsImport.Tables(0).Columns.Count - 1
-                If IsDBNull(dsImport.Tables(0).Rows(baris).Item(kolom)) Then
+                If IsDBNull(dsImport.Tables(0).Rows(baris).Item(kolom)) AndAlso dsImport.Tables(0).Columns(kolom).DataType Is GetType(String) Then
                     dsImport.Tables(0).Rows(baris).Item(kolom) = ""
                 End If
             Next
@@ -997,12 +997,12 @@ Public Class RecordEntryForm7
                 EU.byoh("", SqlDataType.VarChar, dsImport.Tables(0).Rows(baris).Item(13), ParamDirection.Input, True)
                 EU.byoh("", SqlDataType.VarChar, dsImport.Tables(0).Rows(baris).Item(14), ParamDirection.Input, True)
                 EU.byoh("", SqlDataType.VarChar, dsImport.Tables(0).Rows(baris).Item(15), ParamDirection.Input, True)
-                If dsImport.Tables(0).Rows(baris).Item(16) = "" Then
+                If Convert.ToString(dsImport.Tables(0).Rows(baris).Item(16)) = "" Then
                     EU.byoh("", SqlDataType.DateTime, DBNull.Value, ParamDirection.Input, True)
                 Else
                     EU.byoh("", SqlDataType.DateTime, dsImport.Tables(0).Rows(baris).Item(16), ParamDirection.Input, True)
                 End If
-                If dsImport.Tables(0).Rows(baris).Item(17) = "" Then
+                If Convert.ToString(dsImport.Tables(0).Rows(baris).Item(17)) = "" Then
                     EU.byoh("", SqlDataType.DateTime, DBNull.Value, ParamDirection.Input, True)
                 Else
                     EU.byoh("", SqlDataType.DateTime, dsImport.Tables(0).Rows(baris).Item(17), ParamDirection.Input, True)
@@ -1046,12 +1046,12 @@ Public Class RecordEntryForm7
                 EU.byoh("", SqlDataType.VarChar, dsImport.Tables(0).Rows(baris).Item(13), ParamDirection.Input, True)
                 EU.byoh("", SqlDataType.VarChar, dsImport.Tables(0).Rows(baris).Item(14), ParamDirection.Input, True)
                 EU.byoh("", SqlDataType.VarChar, dsImport.Tables(0).Rows(baris).Item(15), ParamDirection.Input, True)
-                If dsImport.Tables(0).Rows(baris).Item(16) = "" Then
+                If Convert.ToString(dsImport.Tables(0).Rows(baris).Item(16)) = "" Then
                     EU.byoh("", SqlDataType.DateTime, DBNull.Value, ParamDirection.Input, True)
                 Else
                     EU.byoh("", SqlDataType.DateTime, dsImport.Tables(0).Rows(baris).Item(16), ParamDirection.Input, True)
                 End If
-                If dsImport.Tables(0).Rows(baris).Item(17) = "" Then
+                If Convert.ToString(dsImport.Tables(0).Rows(baris).Item(17)) = "" Then
                     EU.byoh("", SqlDataType.DateTime, DBNull.Value, ParamDirection.Input, True)
                 Else
                     EU.byoh("", SqlDataType.DateTime, dsImport.Tables(0).Rows(baris).Item(17), ParamDirection.Input, True)
