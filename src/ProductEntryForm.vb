@@ -721,9 +721,9 @@ Partial Public Class ProductEntryForm
         Dim baris2 As Integer = 0
         For j As Integer = 0 To ds.Tables(0).Rows.Count - 1
             For k As Integer = 0 To ds.Tables(0).Columns.Count - 1
-                ' Empty cells arrive as DBNull. They are replaced by "" so the date checks below
-                ' can compare with "".
-                If IsDBNull(ds.Tables(0).Rows(j).Item(k)) = True Then   'untuk mengecek datanya ada data kosong
+                ' Empty cells arrive as DBNull. In text columns they are replaced by ""; typed
+                ' columns keep DBNull, which the date checks below read as empty text.
+                If IsDBNull(ds.Tables(0).Rows(j).Item(k)) = True AndAlso ds.Tables(0).Columns(k).DataType Is GetType(String) Then   'untuk mengecek datanya ada data kosong
                     ds.Tables(0).Rows(j).Item(k) = ""
                 End If
             Next
@@ -753,12 +753,12 @@ Partial Public Class ProductEntryForm
                 clscn.AddParameter("@Kontak", SqlDataType.varchar, ds.Tables(0).Rows(a).Item(15), ParamDirection.Input, True)
                 ' A blank start or end date (columns 16 and 17) is sent as DBNull. Any other value
                 ' goes to the DateTime parameter as it stands.
-                If ds.Tables(0).Rows(a).Item(16) = "" Then
+                If Convert.ToString(ds.Tables(0).Rows(a).Item(16)) = "" Then
                     clscn.AddParameter("@TglMulai", SqlDataType.DateTime, DBNull.Value, ParamDirection.Input, True)
                 Else
                     clscn.AddParameter("@TglMulai", SqlDataType.DateTime, ds.Tables(0).Rows(a).Item(16), ParamDirection.Input, True)
                 End If
-                If ds.Tables(0).Rows(a).Item(17) = "" Then
+                If Convert.ToString(ds.Tables(0).Rows(a).Item(17)) = "" Then
                     clscn.AddParameter("@TglAkhir", SqlDataType.DateTime, DBNull.Value, ParamDirection.Input, True)
                 Else
                     clscn.AddParameter("@TglAkhir", SqlDataType.DateTime, ds.Tables(0).Rows(a).Item(17), ParamDirection.Input, True)
@@ -802,12 +802,12 @@ Partial Public Class ProductEntryForm
                 clscn.AddParameter("@NPWP", SqlDataType.varchar, ds.Tables(0).Rows(a).Item(13), ParamDirection.Input, True)
                 clscn.AddParameter("@Ekstra2", SqlDataType.varchar, ds.Tables(0).Rows(a).Item(14), ParamDirection.Input, True)
                 clscn.AddParameter("@Kontak", SqlDataType.varchar, ds.Tables(0).Rows(a).Item(15), ParamDirection.Input, True)
-                If ds.Tables(0).Rows(a).Item(16) = "" Then
+                If Convert.ToString(ds.Tables(0).Rows(a).Item(16)) = "" Then
                     clscn.AddParameter("@TglMulai", SqlDataType.DateTime, DBNull.Value, ParamDirection.Input, True)
                 Else
                     clscn.AddParameter("@TglMulai", SqlDataType.DateTime, ds.Tables(0).Rows(a).Item(16), ParamDirection.Input, True)
                 End If
-                If ds.Tables(0).Rows(a).Item(17) = "" Then
+                If Convert.ToString(ds.Tables(0).Rows(a).Item(17)) = "" Then
                     clscn.AddParameter("@TglAkhir", SqlDataType.DateTime, DBNull.Value, ParamDirection.Input, True)
                 Else
                     clscn.AddParameter("@TglAkhir", SqlDataType.DateTime, ds.Tables(0).Rows(a).Item(17), ParamDirection.Input, True)
