@@ -651,6 +651,10 @@ Public Class EntryForm9
             ' The row is loaded before the rights check, so a user without edit rights still sees
             ' its values but stays in idle mode.
             LoadSelectedRow()
+            If My.Forms.SessionInfo.CurrentRole.SelectedIndex <> 0 And Not AppSettings.bwlv("PTR") Then
+                MsgBox("You have no access to this menu.", MsgBoxStyle.Information)
+                Exit Sub
+            End If
             If Not AppSettings.bwlt("PTR") Then
                 MsgBox("You are not allowed to edit data.", MsgBoxStyle.Information)
                 Exit Sub
