@@ -570,6 +570,10 @@ Partial Public Class ProductEntryForm
     Private Sub GridView1_DoubleClick(sender As Object, e As EventArgs)
         If Me.GridView1.GetSelectedRows.Length <> 0 Then
             Call LoadSelectedRow()
+            If MyServices2.Forms.SessionInfo.CurrentRole.SelectedIndex <> 0 And AppSettings.HasRoleAccess("tambah") = False Then
+                MsgBox("Anda tidak punya akses mengubah Pelanggan", MsgBoxStyle.Information)
+                Exit Sub
+            End If
             If AppSettings.AllowEdit("Tambah") = False Then
                 MsgBox("Akun anda tidak diijinkan untuk mengakses menu ini", MsgBoxStyle.Information)
                 Exit Sub
