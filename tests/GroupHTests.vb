@@ -262,6 +262,10 @@ Public Class GroupHTests
     Public Sub Transport_Information_AddsACodeOnceForItsCompany()
         Dim screen = OpenTransportCodes()
         Assert.Equal(0, screen.GridView.DataRowCount)
+        ' A code with no name is refused.
+        screen.NewButton.PerformClick()
+        screen.SearchTextBox.Text = "TR02"
+        Answering(DialogResult.OK, Sub() screen.SaveButton.PerformClick())
 
         For Each attempt In {1, 2}
             screen.NewButton.PerformClick()
