@@ -33,7 +33,7 @@ Partial Public Class AccountsForm
 
     Public Sub InsertHeader(ByVal tu As Integer, ByVal sobill As Integer, ByVal bill As Integer, ByVal vaoL As Integer, ByVal thuCuoc As Integer, ByVal ngaythang As String)
         ParseTemplate()
-        _dataAccess.byof("[proc_InsertVanTai]", CommandKind.StoredProcedure)
+        _dataAccess.SetCommand("[proc_InsertVanTai]", CommandKind.StoredProcedure)
         _dataAccess.byoh("@NgayTau", SqlDataType.DateTime, ngaythang, ParamDirection.Input, True)
         _dataAccess.byoh("@NgayXuat", SqlDataType.DateTime, ngaythang, ParamDirection.Input, True)
         _dataAccess.byoh("@TuMauSo", SqlDataType.int, tu, ParamDirection.Input, True)
@@ -76,7 +76,7 @@ Partial Public Class AccountsForm
     End Sub
 
     Public Sub SaveAll()
-        _dataAccess.byof("[proc_UpdateHDTT]", CommandKind.StoredProcedure)
+        _dataAccess.SetCommand("[proc_UpdateHDTT]", CommandKind.StoredProcedure)
         _dataAccess.byoh("@mahoadon", SqlDataType.int, Val(CountBox.Text), ParamDirection.Input, True)
         _dataAccess.byoh("@ngaygiohd", SqlDataType.DateTime, Format(BirthDatePicker.Value, AppSettings.bwjh), ParamDirection.Input, True)
         _dataAccess.byoh("@solenhdieuhanh", SqlDataType.int, 0, ParamDirection.Input, True)
@@ -211,7 +211,7 @@ Partial Public Class AccountsForm
     End Sub
 
     Public Sub SaveRowRates(ByVal rowIndex As Integer)
-        _dataAccess.byof("[proc_InserthoadoncuoiKH]", CommandKind.StoredProcedure)
+        _dataAccess.SetCommand("[proc_InserthoadoncuoiKH]", CommandKind.StoredProcedure)
         _dataAccess.byoh("@idhoadon", SqlDataType.int, Val(gridView_ins.GetRowCellValue(rowIndex, "SoHD")), ParamDirection.Input, True)
         _dataAccess.byoh("@SoHoaDon", SqlDataType.varchar, Trim(CStr(gridView_ins.GetRowCellValue(rowIndex, "SoHD"))), ParamDirection.Input, True)
         _dataAccess.byoh("@NgayHoaDon", SqlDataType.DateTime, Format(gridView_ins.GetRowCellValue(rowIndex, "thangtiep1"), ""), ParamDirection.Input, True)
@@ -246,7 +246,7 @@ Partial Public Class AccountsForm
     End Sub
 
     Public Sub SaveRowDetails(ByVal rowIndex As Integer)
-        _dataAccess.byof("", CommandKind.StoredProcedure)
+        _dataAccess.SetCommand("", CommandKind.StoredProcedure)
         _dataAccess.byoh("", SqlDataType.int, Val(gridView_ins.GetRowCellValue(rowIndex, "")), ParamDirection.Input, True)
         _dataAccess.byoh("", SqlDataType.varchar, Trim(CStr(gridView_ins.GetRowCellValue(rowIndex, ""))), ParamDirection.Input, True)
         _dataAccess.byoh("", SqlDataType.float, Val(gridView_ins.GetRowCellValue(rowIndex, "")), ParamDirection.Input, True)

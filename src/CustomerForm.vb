@@ -88,7 +88,7 @@ Public Class CustomerForm
     ''' links, all keyed by the ID found after the insert.
     ''' </summary>
     Public Sub PersistRecordDetails()
-        slExecuteQuery.byof("spForeignFishermanInfo", CommandKind.StoredProcedure)
+        slExecuteQuery.SetCommand("spForeignFishermanInfo", CommandKind.StoredProcedure)
         ' Each value goes to the parameter for its box's caption: CodeBox (F.Wing) to Fwing,
         ' NameBox (A.Wing) to AWing, AddressBox (Code) to Code.
         slExecuteQuery.byoh("Fwing", SqlDataType.varchar, Trim(CodeBox.Text), ParamDirection.Input, True)
@@ -203,7 +203,7 @@ Public Class CustomerForm
 
     Public Sub SaveRecord()
         ' Edit path. It updates the base record, then inserts or updates the matching details row.
-        slExecuteQuery.byof("spForeignFishermanInfoEdit", CommandKind.StoredProcedure)
+        slExecuteQuery.SetCommand("spForeignFishermanInfoEdit", CommandKind.StoredProcedure)
         slExecuteQuery.byoh("Fwing", SqlDataType.varchar, Trim(CodeBox.Text), ParamDirection.Input, True)
         slExecuteQuery.byoh("AWing", SqlDataType.varchar, Trim(NameBox.Text), ParamDirection.Input, True)
         slExecuteQuery.byoh("Code", SqlDataType.varchar, Trim(AddressBox.Text), ParamDirection.Input, True)
@@ -259,7 +259,7 @@ Public Class CustomerForm
     ''' Inserts the details row for the company in bvzq, using the same values as the base record.
     ''' </summary>
     Public Sub InsertRecord()
-        slExecuteQuery.byof("spForeignFishermanDetailsAdd", CommandKind.StoredProcedure)
+        slExecuteQuery.SetCommand("spForeignFishermanDetailsAdd", CommandKind.StoredProcedure)
         slExecuteQuery.byoh("CompanyID", SqlDataType.int, AppSettings.bvzq, ParamDirection.Input, True)
         slExecuteQuery.byoh("Fwing", SqlDataType.varchar, Trim(CodeBox.Text), ParamDirection.Input, True)
         slExecuteQuery.byoh("AWing", SqlDataType.varchar, Trim(NameBox.Text), ParamDirection.Input, True)
@@ -304,7 +304,7 @@ Public Class CustomerForm
     ''' Sends the same values as InsertRecord, plus the record ID as an int.
     ''' </summary>
     Public Sub UpdateRecord()
-        slExecuteQuery.byof("spForeignFishermanDetailsEdit", CommandKind.StoredProcedure)
+        slExecuteQuery.SetCommand("spForeignFishermanDetailsEdit", CommandKind.StoredProcedure)
         slExecuteQuery.byoh("CompanyID", SqlDataType.int, AppSettings.bvzq, ParamDirection.Input, True)
         slExecuteQuery.byoh("Fwing", SqlDataType.varchar, Trim(CodeBox.Text), ParamDirection.Input, True)
         slExecuteQuery.byoh("AWing", SqlDataType.varchar, Trim(NameBox.Text), ParamDirection.Input, True)
@@ -858,7 +858,7 @@ Public Class CustomerForm
     ''' recordId becomes the ID parameter; the caller passes the current NoticeLabel value.
     ''' </summary>
     Public Sub SavePhoto(ByVal recordId As Integer)
-        slExecuteQuery.byof("spCustomerPhotoSave", CommandKind.StoredProcedure)
+        slExecuteQuery.SetCommand("spCustomerPhotoSave", CommandKind.StoredProcedure)
         slExecuteQuery.byoh("PhotoOwner", SqlDataType.varchar, "Customer", ParamDirection.Input, True)
         slExecuteQuery.byoh("ID", SqlDataType.int, recordId, ParamDirection.Input, True)
         ' An empty picture box stores a null photo.

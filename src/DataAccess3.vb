@@ -116,9 +116,6 @@ Public Class DataAccess3
     Public Sub bylx(commandText As String, kind As CommandKind)
         SetCommand(commandText, kind)
     End Sub
-    Public Sub byof(commandText As String, kind As CommandKind)
-        SetCommand(commandText, kind)
-    End Sub
     Public Sub Command(commandText As String, kind As CommandKind)
         SetCommand(commandText, kind)
     End Sub

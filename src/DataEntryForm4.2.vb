@@ -227,7 +227,7 @@ Partial Public Class DataEntryForm4
     End Sub
 
     Public Sub ExecuteInsertRecord(ByVal rowIndex As Integer, ByVal recordId As Int32)
-        DataAdapter.byof([Module].uq(Of String)(4267421635UI), CommandKind.StoredProcedure)
+        DataAdapter.SetCommand([Module].uq(Of String)(4267421635UI), CommandKind.StoredProcedure)
         DataAdapter.byoh([Module].ur(Of String)(3094036845UI), SqlDataType.int, Val(recordId), ParamDirection.Input, True)
         DataAdapter.byoh([Module].ut(Of String)(585024866UI), SqlDataType.varchar, Trim(CStr(DetailGrid.Rows(rowIndex).Cells([Module].us(Of String)(819992442UI)).Value)), ParamDirection.Input, True)
         DataAdapter.byoh([Module].ut(Of String)(2713064077UI), SqlDataType.float, Val(DetailGrid.Rows(rowIndex).Cells([Module].uq(Of String)(832772430UI)).Value), ParamDirection.Input, True)

@@ -15,7 +15,7 @@ Partial Class DataEntryForm6
     ''' procedure is sent, and then no line is saved.
     ''' </summary>
     Sub SaveLines()
-        _command.byof(nc.bucu, CommandKind.StoredProcedure)
+        _command.SetCommand(nc.bucu, CommandKind.StoredProcedure)
         ' CodeBox text goes through CDbl into an int parameter, so it must be numeric.
         _command.byoh(nc.bouy, SqlDataType.int, CDbl(CodeBox.Text), ParamDirection.Input, True)
         _command.byoh(nc.boux, SqlDataType.varchar, Trim(FilterLookUp.Text), ParamDirection.Input, True)
@@ -111,7 +111,7 @@ Partial Class DataEntryForm6
     ''' the loop in SaveLines.
     ''' </summary>
     Sub SaveRow(ByVal rowIndex As Integer)
-        _command.byof(nc.bshg, CommandKind.StoredProcedure)
+        _command.SetCommand(nc.bshg, CommandKind.StoredProcedure)
         _command.byoh(nc.bout, SqlDataType.int, CDbl(GroupLabel.Text), ParamDirection.Input, True)
         _command.byoh(nc.boty, SqlDataType.varchar, Trim(CStr(MainGridView.GetRowCellValue(rowIndex, nc.bovk))), ParamDirection.Input, True)
         _command.byoh(nc.bown, SqlDataType.float, CDbl(MainGridView.GetRowCellValue(rowIndex, nc.bovo)), ParamDirection.Input, True)

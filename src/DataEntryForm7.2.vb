@@ -191,7 +191,7 @@ Partial Public Class DataEntryForm7
     Public Sub SaveEntries()
         ' Parameter names must match those of the stored procedure. Fields this screen does not
         ' use are still sent, as 0, "" or DBNull, so every parameter receives a value.
-        _dataAccess.byof([Module].ut(Of String)(2997071877UI), CommandKind.StoredProcedure)
+        _dataAccess.SetCommand([Module].ut(Of String)(2997071877UI), CommandKind.StoredProcedure)
         ' The same text box feeds an int parameter through Val and a varchar through Trim. For
         ' example, "12A " sends 12 and "12A".
         _dataAccess.byoh([Module].uq(Of String)(3895918113UI), SqlDataType.int, Val(CodeTextBox.Text), ParamDirection.Input, True)
@@ -285,7 +285,7 @@ Partial Public Class DataEntryForm7
     ''' must match the stored procedure's.
     ''' </summary>
     Public Sub SaveGridRow(ByVal rowIndex As Integer, ByVal entryId As Integer)
-        _dataAccess.byof([Module].ut(Of String)(3668475169UI), CommandKind.StoredProcedure)
+        _dataAccess.SetCommand([Module].ut(Of String)(3668475169UI), CommandKind.StoredProcedure)
         ' Val of an Integer returns the same number as a Double, e.g. 57 stays 57.
         _dataAccess.byoh([Module].uq(Of String)(4226842521UI), SqlDataType.int, Val(entryId), ParamDirection.Input, True)
         ' Trim(CStr(Nothing)) gives "", so a cell with no value sends an empty string. A cell
@@ -342,7 +342,7 @@ Partial Public Class DataEntryForm7
     ''' hold the loaded record's id before this is called; an empty label sends 0.
     ''' </summary>
     Public Sub UpdateEntries()
-        _dataAccess.byof([Module].uq(Of String)(1282520550UI), CommandKind.StoredProcedure)
+        _dataAccess.SetCommand([Module].uq(Of String)(1282520550UI), CommandKind.StoredProcedure)
         _dataAccess.byoh([Module].us(Of String)(2608828029UI), SqlDataType.int, Val(CodeTextBox.Text), ParamDirection.Input, True)
         _dataAccess.byoh([Module].up(Of String)(1403949845UI), SqlDataType.varchar, Trim(CodeTextBox.Text), ParamDirection.Input, True)
         _dataAccess.byoh([Module].ur(Of String)(922103788UI), SqlDataType.DateTime, Format(DateValuePicker.Value, AppSettings.bwjh), ParamDirection.Input, True)

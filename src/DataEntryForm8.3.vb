@@ -88,7 +88,7 @@ Partial Public Class DataEntryForm8
 
         End If
 
-        _dataAccess.byof([Module].up(Of String)(3228651591UI), CommandKind.StoredProcedure)
+        _dataAccess.SetCommand([Module].up(Of String)(3228651591UI), CommandKind.StoredProcedure)
         _dataAccess.byoh([Module].up(Of String)(1020515487UI), SqlDataType.int, ParseDouble(GetText(OutputTextBox)), ParamDirection.Input, True)
         _dataAccess.byoh([Module].up(Of String)(764830069UI), SqlDataType.varchar, [Module].us(Of String)(2911644439UI), ParamDirection.Input, True)
         _dataAccess.byoh([Module].uq(Of String)(1401924557UI), SqlDataType.varchar, [Module].uq(Of String)(341748842UI), ParamDirection.Input, True)
@@ -292,7 +292,7 @@ Partial Public Class DataEntryForm8
 
         Dim stockAmount = GetStockAmount(_pageNumber)
 
-        _dataAccess.byof([Module].up(Of String)(84792473UI), CommandKind.StoredProcedure)
+        _dataAccess.SetCommand([Module].up(Of String)(84792473UI), CommandKind.StoredProcedure)
         _dataAccess.byoh([Module].uq(Of String)(2498083131UI), SqlDataType.DateTime, FormatText(GetPickerValue(UntilDatePicker), AppSettings.bwjh), ParamDirection.Input, True)
         _dataAccess.byoh([Module].up(Of String)(1094283952UI), SqlDataType.DateTime, FormatText(GetPickerValue(UntilDatePicker), AppSettings.bwjh), ParamDirection.Input, True)
         _dataAccess.byoh([Module].uq(Of String)(1568340004UI), SqlDataType.int, _pageNumber, ParamDirection.Input, True)
@@ -364,7 +364,7 @@ Partial Public Class DataEntryForm8
 
         Dim statusText = GetStatusText(entryNumber, orderNumber)
 
-        _dataAccess.byof([Module].ut(Of String)(2551668402UI), CommandKind.StoredProcedure)
+        _dataAccess.SetCommand([Module].ut(Of String)(2551668402UI), CommandKind.StoredProcedure)
         _dataAccess.byoh([Module].ut(Of String)(4104560457UI), SqlDataType.DateTime, FormatText(GetPickerValue(FromDatePicker), AppSettings.bwjh), ParamDirection.Input, True)
         _dataAccess.byoh([Module].up(Of String)(1094283952UI), SqlDataType.DateTime, FormatText(GetPickerValue(UntilDatePicker), AppSettings.bwjh), ParamDirection.Input, True)
         _dataAccess.byoh([Module].ut(Of String)(2214034658UI), SqlDataType.int, entryNumber, ParamDirection.Input, True)

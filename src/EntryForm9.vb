@@ -105,7 +105,7 @@ Public Class EntryForm9
     Sub SaveRecord()
         ' Inserts a new route. Fields with no input on this form go as empty strings, null dates,
         ' balance 0 and fl False. jenis_rute is always "T. Rute", and CBy is bvzq.
-        cn.byof("sp_Save_PTR", CommandKind.StoredProcedure)
+        cn.SetCommand("sp_Save_PTR", CommandKind.StoredProcedure)
         cn.byoh("@no_urut", SqlDataType.int, 0, ParamDirection.Input, True)
         cn.byoh("@koderute", SqlDataType.varchar, Trim(txt_koderute.Text), ParamDirection.Input, True)
         cn.byoh("@customer", SqlDataType.varchar, Trim(txt_namalokasi.Text), ParamDirection.Input, True)
@@ -161,7 +161,7 @@ Public Class EntryForm9
 
     Sub UpdateRecord()
         ' Sends the same values as SaveRecord, plus @id of the loaded record, to sp_Update_PTR.
-        cn.byof("sp_Update_PTR", CommandKind.StoredProcedure)
+        cn.SetCommand("sp_Update_PTR", CommandKind.StoredProcedure)
         cn.byoh("@no_urut", SqlDataType.int, 0, ParamDirection.Input, True)
         cn.byoh("@koderute", SqlDataType.varchar, Trim(txt_koderute.Text), ParamDirection.Input, True)
         cn.byoh("@customer", SqlDataType.varchar, Trim(txt_namalokasi.Text), ParamDirection.Input, True)
@@ -753,7 +753,7 @@ Public Class EntryForm9
         For baris As Integer = 0 To data.Tables(0).Rows.Count - 1
             Dim flag As Object = data.Tables(0).Rows(baris).Item(0)
             If flag = 0 Then
-                cn.byof("sp_Import_PTR", CommandKind.StoredProcedure)
+                cn.SetCommand("sp_Import_PTR", CommandKind.StoredProcedure)
                 cn.byoh("@no_urut", SqlDataType.int, data.Tables(0).Rows(baris).Item(1), ParamDirection.Input, True)
                 cn.byoh("@koderute", SqlDataType.varchar, data.Tables(0).Rows(baris).Item(2), ParamDirection.Input, True)
                 cn.byoh("@customer", SqlDataType.varchar, data.Tables(0).Rows(baris).Item(3), ParamDirection.Input, True)
@@ -804,7 +804,7 @@ Public Class EntryForm9
                 cn.byoi()
                 jumlahBaru += 1
             ElseIf flag > 0 Then
-                cn.byof("sp_ImportUpdate_PTR", CommandKind.StoredProcedure)
+                cn.SetCommand("sp_ImportUpdate_PTR", CommandKind.StoredProcedure)
                 cn.byoh("@no_urut", SqlDataType.int, data.Tables(0).Rows(baris).Item(1), ParamDirection.Input, True)
                 cn.byoh("@koderute", SqlDataType.varchar, data.Tables(0).Rows(baris).Item(2), ParamDirection.Input, True)
                 cn.byoh("@customer", SqlDataType.varchar, data.Tables(0).Rows(baris).Item(3), ParamDirection.Input, True)

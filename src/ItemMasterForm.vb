@@ -183,7 +183,7 @@ Public Class ItemMasterForm
 
     Public Sub InsertItem()
         With koneksi
-            .byof("", CommandKind.StoredProcedure)
+            .SetCommand("", CommandKind.StoredProcedure)
             ' Text fields are trimmed, but combo values are sent as their displayed text. Val
             ' reads the leading number and always uses '.', so "12.5 KG" gives 12.5 and a blank
             ' box gives 0.
@@ -257,7 +257,7 @@ Public Class ItemMasterForm
     ''' </summary>
     Public Sub UpdateItem()
         With koneksi
-            .byof("", CommandKind.StoredProcedure)
+            .SetCommand("", CommandKind.StoredProcedure)
             .byoh("", SqlDataType.varchar, Trim(_codeTextBox.Text), ParamDirection.Input, True)
             .byoh("", SqlDataType.varchar, Trim(_barcodeTextBox.Text), ParamDirection.Input, True)
             .byoh("", SqlDataType.varchar, Trim(_nameTextBox.Text), ParamDirection.Input, True)

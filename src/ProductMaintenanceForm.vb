@@ -205,7 +205,7 @@ Public Class ProductMaintenanceForm
 #End Region
 #Region "Proses Simpan"
     Public Sub SaveNewRecord()
-        dcn.byof("sp_tub_brg_insert", CommandKind.StoredProcedure)
+        dcn.SetCommand("sp_tub_brg_insert", CommandKind.StoredProcedure)
         dcn.byoh("@kd_brg", SqlDataType.varchar, Trim(_codeTextBox.Text), ParamDirection.Input, True)
         dcn.byoh("@barcode", SqlDataType.varchar, "", ParamDirection.Input, True)
         dcn.byoh("@nm_brg", SqlDataType.varchar, Trim(_nameTextBox.Text), ParamDirection.Input, True)
@@ -260,7 +260,7 @@ Public Class ProductMaintenanceForm
         dcn.byoi()
     End Sub
     Public Sub UpdateRecord()
-        dcn.byof("sp_tub_brg_update", CommandKind.StoredProcedure)
+        dcn.SetCommand("sp_tub_brg_update", CommandKind.StoredProcedure)
         dcn.byoh("@kd_brg", SqlDataType.varchar, Trim(_codeTextBox.Text), ParamDirection.Input, True)
         dcn.byoh("@barcode", SqlDataType.varchar, "", ParamDirection.Input, True)
         dcn.byoh("@nm_brg", SqlDataType.varchar, Trim(_nameTextBox.Text), ParamDirection.Input, True)

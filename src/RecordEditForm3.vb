@@ -108,7 +108,7 @@ Public Class RecordEditForm3
     End Sub
 
     Public Sub SaveRecord()
-        db.byof("Download.strjurnalothernew", CommandKind.StoredProcedure)
+        db.SetCommand("Download.strjurnalothernew", CommandKind.StoredProcedure)
         db.byoh("@tgl_trans", SqlDataType.varchar, Trim(_txtCode.Text), ParamDirection.Input, True)
         db.byoh("@jenis", SqlDataType.varchar, _cboType.Text, ParamDirection.Input, True)
         db.byoh("@kredit", SqlDataType.varchar, Trim(_txtAmountFrom.Text), ParamDirection.Input, True)
@@ -193,7 +193,7 @@ Public Class RecordEditForm3
     End Sub
 
     Public Sub LogChange()
-        db.byof("Download.strrekappenerimaankas", CommandKind.StoredProcedure)
+        db.SetCommand("Download.strrekappenerimaankas", CommandKind.StoredProcedure)
         db.byoh("@Tanggal", SqlDataType.DateTime, DateTime.Now.ToString(AppSettings.bwjh + ""), ParamDirection.Input, True)
         db.byoh("@Cnt", SqlDataType.int, Val(_lblRecordId.Text), ParamDirection.Input, True)
         db.byoh("@Kas", SqlDataType.int, 0, ParamDirection.Input, True)
@@ -212,7 +212,7 @@ Public Class RecordEditForm3
     End Sub
 
     Public Sub UpdateRecord()
-        db.byof("Download.strjurnalothernewFull", CommandKind.StoredProcedure)
+        db.SetCommand("Download.strjurnalothernewFull", CommandKind.StoredProcedure)
         db.byoh("@tgl_trans", SqlDataType.varchar, Trim(_txtCode.Text), ParamDirection.Input, True)
         db.byoh("@jenis", SqlDataType.varchar, _cboType.Text, ParamDirection.Input, True)
         db.byoh("@kredit", SqlDataType.varchar, Trim(_txtAmountFrom.Text), ParamDirection.Input, True)
@@ -297,7 +297,7 @@ Public Class RecordEditForm3
     End Sub
 
     Public Sub LogChangeDetail()
-        db.byof("", CommandKind.StoredProcedure)
+        db.SetCommand("", CommandKind.StoredProcedure)
         db.byoh("@Tanggal", SqlDataType.DateTime, DateTime.Now.ToString(AppSettings.bwjh + ""), ParamDirection.Input, True)
         db.byoh("@Cnt", SqlDataType.int, Val(_lblRecordId.Text), ParamDirection.Input, True)
         db.byoh("@Kas", SqlDataType.int, 0, ParamDirection.Input, True)

@@ -108,7 +108,7 @@ Public Class RecordEditorForm
     End Sub
 
     Public Sub InsertRecord()
-        x1.byof("sp_InsertVehicle", CommandKind.StoredProcedure)
+        x1.SetCommand("sp_InsertVehicle", CommandKind.StoredProcedure)
         ' TRNo comes from the hidden label filled by UpdateCodeSequence. Val gives 0 if the label
         ' holds no number.
         x1.byoh("@TRNo", SqlDataType.int, Val(_recordIdLabel.Text), ParamDirection.Input, True)
@@ -205,7 +205,7 @@ Public Class RecordEditorForm
     End Sub
 
     Public Sub UpdateRecord()
-        x1.byof("sp_UpdateVehicle", CommandKind.StoredProcedure)
+        x1.SetCommand("sp_UpdateVehicle", CommandKind.StoredProcedure)
         x1.byoh("@TRNo", SqlDataType.int, Val(_recordIdLabel.Text), ParamDirection.Input, True)
         x1.byoh("@No", SqlDataType.varchar, Trim(_codeTextBox.Text), ParamDirection.Input, True)
         x1.byoh("@VehicleName", SqlDataType.varchar, Trim(_nameTextBox.Text), ParamDirection.Input, True)

@@ -160,7 +160,7 @@ Partial Public Class RecordEntryForm6
             insuranceCost = 0
             insuranceVat = 0
         End If
-        _db.byof("b8203", CommandKind.StoredProcedure)
+        _db.SetCommand("b8203", CommandKind.StoredProcedure)
         _db.byoh("b56289", SqlDataType.varchar, GetControlText(TypeComboBox), ParamDirection.Input, True)
         _db.byoh("b76085", SqlDataType.DateTime, FormatValue(GetPickerValue(DocumentDatePicker), AppSettings.bwjh), ParamDirection.Input, True)
         _db.byoh("b13517", SqlDataType.int, ParseNumber(GetControlText(CountLabel)), ParamDirection.Input, True)
@@ -245,7 +245,7 @@ Partial Public Class RecordEntryForm6
                     SaveGridRow(CInt(RoundNumber(ParseNumber(GetControlText(RecordIdLabel)))), j)
                 Case 1
                 Case Is > 1
-                    _db.byof("b37257", CommandKind.StoredProcedure)
+                    _db.SetCommand("b37257", CommandKind.StoredProcedure)
                     _db.byoh("b93995", SqlDataType.int, ParseNumber(GetControlText(RecordIdLabel)), ParamDirection.Input, True)
                     _db.byoh("b13085", SqlDataType.int, CloneObjectValue(GetCellValue(GetCellByName(GetRowCells(GetGridRowAt(GetGridRows(ItemGrid), j)), "b1052384737"))), ParamDirection.Input, True)
                     _db.byoh("b39310", SqlDataType.float, CloneObjectValue(GetCellValue(GetCellByName(GetRowCells(GetGridRowAt(GetGridRows(ItemGrid), j)), "b832772430"))), ParamDirection.Input, True)

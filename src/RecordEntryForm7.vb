@@ -105,7 +105,7 @@ Public Class RecordEntryForm7
     End Sub
 
     Public Sub SaveRecord()
-        EU.byof("", CommandKind.StoredProcedure)
+        EU.SetCommand("", CommandKind.StoredProcedure)
         EU.byoh("", SqlDataType.Int, Val(Label28.Text), ParamDirection.Input, True)
         EU.byoh("", SqlDataType.VarChar, Trim(TextBox22.Text), ParamDirection.Input, True)
         EU.byoh("", SqlDataType.VarChar, Trim(TextBox42.Text), ParamDirection.Input, True)
@@ -165,7 +165,7 @@ Public Class RecordEntryForm7
     End Sub
 
     Public Sub UpdateRecord()
-        EU.byof("", CommandKind.StoredProcedure)
+        EU.SetCommand("", CommandKind.StoredProcedure)
         EU.byoh("", SqlDataType.Int, Val(Label28.Text), ParamDirection.Input, True)
         EU.byoh("", SqlDataType.VarChar, Trim(TextBox22.Text), ParamDirection.Input, True)
         EU.byoh("", SqlDataType.VarChar, Trim(TextBox42.Text), ParamDirection.Input, True)
@@ -982,7 +982,7 @@ Public Class RecordEntryForm7
         For baris = 0 To dsImport.Tables(0).Rows.Count - 1
             Dim x = dsImport.Tables(0).Rows(baris).Item(0)
             If x = 0 Then
-                EU.byof("", CommandKind.StoredProcedure)
+                EU.SetCommand("", CommandKind.StoredProcedure)
                 EU.byoh("", SqlDataType.Int, dsImport.Tables(0).Rows(baris).Item(1), ParamDirection.Input, True)
                 EU.byoh("", SqlDataType.VarChar, dsImport.Tables(0).Rows(baris).Item(2), ParamDirection.Input, True)
                 EU.byoh("", SqlDataType.VarChar, dsImport.Tables(0).Rows(baris).Item(3), ParamDirection.Input, True)
@@ -1031,7 +1031,7 @@ Public Class RecordEntryForm7
                 deltiga = deltiga + 1
 
             ElseIf x > 0 Then
-                EU.byof("", CommandKind.StoredProcedure)
+                EU.SetCommand("", CommandKind.StoredProcedure)
                 EU.byoh("", SqlDataType.Int, dsImport.Tables(0).Rows(baris).Item(1), ParamDirection.Input, True)
                 EU.byoh("", SqlDataType.VarChar, dsImport.Tables(0).Rows(baris).Item(2), ParamDirection.Input, True)
                 EU.byoh("", SqlDataType.VarChar, dsImport.Tables(0).Rows(baris).Item(3), ParamDirection.Input, True)

@@ -86,7 +86,7 @@ Public Class RecordForm2
     End Sub
 
     Sub SaveAdd()
-        conn.byof("AT_Add", CommandKind.StoredProcedure)
+        conn.SetCommand("AT_Add", CommandKind.StoredProcedure)
         conn.byoh("@id", SqlDataType.int, Val(Label4.Text), ParamDirection.Input, True)
         conn.byoh("@Kode", SqlDataType.varchar, Trim(txtCode.Text), ParamDirection.Input, True)
         conn.byoh("@Nama", SqlDataType.varchar, Trim(txtName.Text), ParamDirection.Input, True)
@@ -138,7 +138,7 @@ Public Class RecordForm2
     End Sub
 
     Sub SaveEdit()
-        conn.byof("AT_Edit", CommandKind.StoredProcedure)
+        conn.SetCommand("AT_Edit", CommandKind.StoredProcedure)
         conn.byoh("@Kode", SqlDataType.varchar, Trim(txtCode.Text), ParamDirection.Input, True)
         conn.byoh("@Nama", SqlDataType.varchar, Trim(txtName.Text), ParamDirection.Input, True)
         conn.byoh("@Biaya", SqlDataType.int, 12, ParamDirection.Input, True)

@@ -89,7 +89,7 @@ Public Class RecordsForm
     End Sub
 
     Public Sub InsertRecord()
-        myCon.byof("savtbProduksiMixing", CommandKind.StoredProcedure)
+        myCon.SetCommand("savtbProduksiMixing", CommandKind.StoredProcedure)
         myCon.byoh("@IDX", SqlDataType.int, 0, ParamDirection.Input, True)
         myCon.byoh("@code", SqlDataType.varchar, "", ParamDirection.Input, True)
         myCon.byoh("@Production_Code", SqlDataType.varchar, Trim(txtProductionCode.Text), ParamDirection.Input, True)
@@ -142,7 +142,7 @@ Public Class RecordsForm
     End Sub
 
     Public Sub UpdateRecord()
-        myCon.byof("savtbProduksiMixing", CommandKind.StoredProcedure)
+        myCon.SetCommand("savtbProduksiMixing", CommandKind.StoredProcedure)
         myCon.byoh("@IDX", SqlDataType.int, 0, ParamDirection.Input, True)
         myCon.byoh("@code", SqlDataType.varchar, "", ParamDirection.Input, True)
         myCon.byoh("@Production_Code", SqlDataType.varchar, Trim(txtProductionCode.Text), ParamDirection.Input, True)
@@ -744,7 +744,7 @@ Public Class RecordsForm
         For r As Integer = 0 To ImportSet.Tables(0).Rows.Count - 1
             Dim RowId As Object = ImportSet.Tables(0).Rows(r)(0)
             If RowId = 0 Then
-                myCon.byof("savtbProduksiMixing", CommandKind.StoredProcedure)
+                myCon.SetCommand("savtbProduksiMixing", CommandKind.StoredProcedure)
                 myCon.byoh("@IDX", SqlDataType.int, ImportSet.Tables(0).Rows(r)(1), ParamDirection.Input, True)
                 myCon.byoh("@code", SqlDataType.varchar, ImportSet.Tables(0).Rows(r)(2), ParamDirection.Input, True)
                 myCon.byoh("@Production_Code", SqlDataType.varchar, ImportSet.Tables(0).Rows(r)(3), ParamDirection.Input, True)
@@ -795,7 +795,7 @@ Public Class RecordsForm
                 myCon.byoi()
                 InsertCount = InsertCount + 1
             ElseIf RowId > 0 Then
-                myCon.byof("savtbProduksiMixing", CommandKind.StoredProcedure)
+                myCon.SetCommand("savtbProduksiMixing", CommandKind.StoredProcedure)
                 myCon.byoh("@IDX", SqlDataType.int, ImportSet.Tables(0).Rows(r)(1), ParamDirection.Input, True)
                 myCon.byoh("@code", SqlDataType.varchar, ImportSet.Tables(0).Rows(r)(2), ParamDirection.Input, True)
                 myCon.byoh("@Production_Code", SqlDataType.varchar, ImportSet.Tables(0).Rows(r)(3), ParamDirection.Input, True)

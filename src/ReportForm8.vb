@@ -21,12 +21,12 @@ Public Class ReportForm8
         mySQL = "exec spGetDiary " & strWhere & ",''"
         myAdapter.byoc(mySQL, myDS)
         Dim dsSummary As DataSet = New DataSet
-        myAdapter.byof("spGetFuelSummary", CommandKind.StoredProcedure)
+        myAdapter.SetCommand("spGetFuelSummary", CommandKind.StoredProcedure)
         myAdapter.byoh("@FromDate", SqlDataType.DateTime, FromPicker.Value, ParamDirection.Input, True)
         myAdapter.byoh("@ToDate", SqlDataType.DateTime, dtp_end.Value, ParamDirection.Input, True)
         myAdapter.byod("FuelSummary", dsSummary)
         Dim dsDetail As DataSet = New DataSet
-        myAdapter.byof("spGetFuelDetail", CommandKind.StoredProcedure)
+        myAdapter.SetCommand("spGetFuelDetail", CommandKind.StoredProcedure)
         myAdapter.byoh("@FromDate", SqlDataType.DateTime, FromPicker.Value, ParamDirection.Input, True)
         myAdapter.byoh("@ToDate", SqlDataType.DateTime, dtp_end.Value, ParamDirection.Input, True)
         myAdapter.byod("FuelDetail", dsDetail)

@@ -91,7 +91,7 @@ Public Class Transport_Information
     ''' and DetailTextBox the remark. Every other column is sent as a fixed value.
     ''' </summary>
     Public Sub InsertRecord()
-        db.byof("[MD].[T_Master_Detail_Save]", CommandKind.StoredProcedure)
+        db.SetCommand("[MD].[T_Master_Detail_Save]", CommandKind.StoredProcedure)
         db.byoh("@Master_Detail_No", SqlDataType.int, 0, ParamDirection.Input, True)
         db.byoh("@Master_Detail_Code", SqlDataType.varchar, Trim(SearchTextBox.Text), ParamDirection.Input, True)
         db.byoh("@Master_Detail_SN", SqlDataType.varchar, "", ParamDirection.Input, True)
@@ -146,7 +146,7 @@ Public Class Transport_Information
     ''' knows which record to change.
     ''' </summary>
     Public Sub UpdateRecord()
-        db.byof("[MD].[T_Master_Detail_Update_Private]", CommandKind.StoredProcedure)
+        db.SetCommand("[MD].[T_Master_Detail_Update_Private]", CommandKind.StoredProcedure)
         db.byoh("@Master_Detail_No", SqlDataType.int, 0, ParamDirection.Input, True)
         db.byoh("@Master_Detail_Code", SqlDataType.varchar, Trim(SearchTextBox.Text), ParamDirection.Input, True)
         db.byoh("@Master_Detail_SN", SqlDataType.varchar, "", ParamDirection.Input, True)
@@ -631,7 +631,7 @@ Public Class Transport_Information
             If rowKey = 0 Then
                 ' Each row is sent as its own procedure call, so rows before a failing one have
                 ' already been written.
-                db.byof("[MD].[T_Master_Detail_Save]", CommandKind.StoredProcedure)
+                db.SetCommand("[MD].[T_Master_Detail_Save]", CommandKind.StoredProcedure)
                 db.byoh("@Master_Detail_No", SqlDataType.int, importData.Tables(0).Rows(rowIndex).Item(1), ParamDirection.Input, True)
                 db.byoh("@Master_Detail_Code", SqlDataType.varchar, importData.Tables(0).Rows(rowIndex).Item(2), ParamDirection.Input, True)
                 db.byoh("@Master_Detail_SN", SqlDataType.varchar, importData.Tables(0).Rows(rowIndex).Item(3), ParamDirection.Input, True)
@@ -681,7 +681,7 @@ Public Class Transport_Information
                 db.byoi()
                 insertCount += 1
             ElseIf rowKey > 0 Then
-                db.byof("[MD].[T_Master_Detail_Update_Private]", CommandKind.StoredProcedure)
+                db.SetCommand("[MD].[T_Master_Detail_Update_Private]", CommandKind.StoredProcedure)
                 db.byoh("@Master_Detail_No", SqlDataType.int, importData.Tables(0).Rows(rowIndex).Item(1), ParamDirection.Input, True)
                 db.byoh("@Master_Detail_Code", SqlDataType.varchar, importData.Tables(0).Rows(rowIndex).Item(2), ParamDirection.Input, True)
                 db.byoh("@Master_Detail_SN", SqlDataType.varchar, importData.Tables(0).Rows(rowIndex).Item(3), ParamDirection.Input, True)
