@@ -109,77 +109,77 @@ Public Class RecordEditForm3
 
     Public Sub SaveRecord()
         db.SetCommand("Download.strjurnalothernew", CommandKind.StoredProcedure)
-        db.byoh("@tgl_trans", SqlDataType.varchar, Trim(_txtCode.Text), ParamDirection.Input, True)
-        db.byoh("@jenis", SqlDataType.varchar, _cboType.Text, ParamDirection.Input, True)
-        db.byoh("@kredit", SqlDataType.varchar, Trim(_txtAmountFrom.Text), ParamDirection.Input, True)
-        db.byoh("@no_bukti", SqlDataType.varchar, Trim(_txtAmountTo.Text), ParamDirection.Input, True)
-        db.byoh("@tgl_jatuh_tempo", SqlDataType.DateTime, DBNull.Value, ParamDirection.Input, True)
-        db.byoh("@tgl_kas_masuk", SqlDataType.DateTime, DBNull.Value, ParamDirection.Input, True)
-        db.byoh("@tgl_proses", SqlDataType.DateTime, DBNull.Value, ParamDirection.Input, True)
-        db.byoh("@tgl_input", SqlDataType.DateTime, DBNull.Value, ParamDirection.Input, True)
-        db.byoh("@foto_perjalanan", SqlDataType.varbinary, DBNull.Value, ParamDirection.Input, True)
-        db.byoh("@foto_tujuan", SqlDataType.varbinary, DBNull.Value, ParamDirection.Input, True)
-        db.byoh("@kode_pilot", SqlDataType.int, _cboCategory.SelectedValue, ParamDirection.Input, True)
-        db.byoh("@jabatan_pilot", SqlDataType.int, AppSettings.bvzq, ParamDirection.Input, True)
-        db.byoh("@aktiv", SqlDataType.Bit, _chkActive.Checked, ParamDirection.Input, True)
-        db.byoh("@nama", SqlDataType.varchar, Trim(_txtRatioC.Text), ParamDirection.Input, True)
-        db.byoh("@no_sertifikat", SqlDataType.varchar, Trim(_txtRatioB.Text), ParamDirection.Input, True)
-        db.byoh("@pendapatan", SqlDataType.varchar, Trim(_txtRatioA.Text), ParamDirection.Input, True)
-        db.byoh("@pendapatan_service", SqlDataType.varchar, Trim(_txtRemark.Text), ParamDirection.Input, True)
-        db.byoh("@kode_service", SqlDataType.varchar, Trim(_txtAlias.Text), ParamDirection.Input, True)
-        db.byoh("@kd_sertifikat", SqlDataType.varchar, Trim(_txtExternalId.Text), ParamDirection.Input, True)
-        db.byoh("@no_rekening", SqlDataType.varchar, Trim(_txtReference.Text), ParamDirection.Input, True)
+        db.AddParameter("@tgl_trans", SqlDataType.varchar, Trim(_txtCode.Text), ParamDirection.Input, True)
+        db.AddParameter("@jenis", SqlDataType.varchar, _cboType.Text, ParamDirection.Input, True)
+        db.AddParameter("@kredit", SqlDataType.varchar, Trim(_txtAmountFrom.Text), ParamDirection.Input, True)
+        db.AddParameter("@no_bukti", SqlDataType.varchar, Trim(_txtAmountTo.Text), ParamDirection.Input, True)
+        db.AddParameter("@tgl_jatuh_tempo", SqlDataType.DateTime, DBNull.Value, ParamDirection.Input, True)
+        db.AddParameter("@tgl_kas_masuk", SqlDataType.DateTime, DBNull.Value, ParamDirection.Input, True)
+        db.AddParameter("@tgl_proses", SqlDataType.DateTime, DBNull.Value, ParamDirection.Input, True)
+        db.AddParameter("@tgl_input", SqlDataType.DateTime, DBNull.Value, ParamDirection.Input, True)
+        db.AddParameter("@foto_perjalanan", SqlDataType.varbinary, DBNull.Value, ParamDirection.Input, True)
+        db.AddParameter("@foto_tujuan", SqlDataType.varbinary, DBNull.Value, ParamDirection.Input, True)
+        db.AddParameter("@kode_pilot", SqlDataType.int, _cboCategory.SelectedValue, ParamDirection.Input, True)
+        db.AddParameter("@jabatan_pilot", SqlDataType.int, AppSettings.bvzq, ParamDirection.Input, True)
+        db.AddParameter("@aktiv", SqlDataType.Bit, _chkActive.Checked, ParamDirection.Input, True)
+        db.AddParameter("@nama", SqlDataType.varchar, Trim(_txtRatioC.Text), ParamDirection.Input, True)
+        db.AddParameter("@no_sertifikat", SqlDataType.varchar, Trim(_txtRatioB.Text), ParamDirection.Input, True)
+        db.AddParameter("@pendapatan", SqlDataType.varchar, Trim(_txtRatioA.Text), ParamDirection.Input, True)
+        db.AddParameter("@pendapatan_service", SqlDataType.varchar, Trim(_txtRemark.Text), ParamDirection.Input, True)
+        db.AddParameter("@kode_service", SqlDataType.varchar, Trim(_txtAlias.Text), ParamDirection.Input, True)
+        db.AddParameter("@kd_sertifikat", SqlDataType.varchar, Trim(_txtExternalId.Text), ParamDirection.Input, True)
+        db.AddParameter("@no_rekening", SqlDataType.varchar, Trim(_txtReference.Text), ParamDirection.Input, True)
         If _dtpReceived.Checked Then
-            db.byoh("@tgl_oj", SqlDataType.DateTime, _dtpReceived.Text, ParamDirection.Input, True)
+            db.AddParameter("@tgl_oj", SqlDataType.DateTime, _dtpReceived.Text, ParamDirection.Input, True)
         Else
-            db.byoh("@tgl_oj", SqlDataType.DateTime, DBNull.Value, ParamDirection.Input, True)
+            db.AddParameter("@tgl_oj", SqlDataType.DateTime, DBNull.Value, ParamDirection.Input, True)
         End If
         If _dtpOpened.Checked Then
-            db.byoh("@tgl_service", SqlDataType.DateTime, _dtpOpened.Value, ParamDirection.Input, True)
+            db.AddParameter("@tgl_service", SqlDataType.DateTime, _dtpOpened.Value, ParamDirection.Input, True)
         Else
-            db.byoh("@tgl_service", SqlDataType.DateTime, DBNull.Value, ParamDirection.Input, True)
+            db.AddParameter("@tgl_service", SqlDataType.DateTime, DBNull.Value, ParamDirection.Input, True)
         End If
-        db.byoh("@angsuran_mobil", SqlDataType.varchar, Trim(_txtLot.Text), ParamDirection.Input, True)
-        db.byoh("@angsuran_mesin", SqlDataType.varchar, Trim(_txtBatch.Text), ParamDirection.Input, True)
-        db.byoh("@expired_disc", SqlDataType.varchar, Trim(_txtSerial.Text), ParamDirection.Input, True)
+        db.AddParameter("@angsuran_mobil", SqlDataType.varchar, Trim(_txtLot.Text), ParamDirection.Input, True)
+        db.AddParameter("@angsuran_mesin", SqlDataType.varchar, Trim(_txtBatch.Text), ParamDirection.Input, True)
+        db.AddParameter("@expired_disc", SqlDataType.varchar, Trim(_txtSerial.Text), ParamDirection.Input, True)
         If _dtpEndDate.Checked Then
-            db.byoh("@tgl_kilometer", SqlDataType.DateTime, _dtpEndDate.Text, ParamDirection.Input, True)
+            db.AddParameter("@tgl_kilometer", SqlDataType.DateTime, _dtpEndDate.Text, ParamDirection.Input, True)
         Else
-            db.byoh("@tgl_kilometer", SqlDataType.DateTime, DBNull.Value, ParamDirection.Input, True)
+            db.AddParameter("@tgl_kilometer", SqlDataType.DateTime, DBNull.Value, ParamDirection.Input, True)
         End If
         If _dtpStartDate.Checked Then
-            db.byoh("@tgl_expired_sertifikat", SqlDataType.DateTime, _dtpStartDate.Text, ParamDirection.Input, True)
+            db.AddParameter("@tgl_expired_sertifikat", SqlDataType.DateTime, _dtpStartDate.Text, ParamDirection.Input, True)
         Else
-            db.byoh("@tgl_expired_sertifikat", SqlDataType.DateTime, DBNull.Value, ParamDirection.Input, True)
+            db.AddParameter("@tgl_expired_sertifikat", SqlDataType.DateTime, DBNull.Value, ParamDirection.Input, True)
         End If
         If _dtpDueDate.Checked Then
-            db.byoh("@tgl_last_km_mesin", SqlDataType.DateTime, _dtpDueDate.Text, ParamDirection.Input, True)
+            db.AddParameter("@tgl_last_km_mesin", SqlDataType.DateTime, _dtpDueDate.Text, ParamDirection.Input, True)
         Else
-            db.byoh("@tgl_last_km_mesin", SqlDataType.DateTime, DBNull.Value, ParamDirection.Input, True)
+            db.AddParameter("@tgl_last_km_mesin", SqlDataType.DateTime, DBNull.Value, ParamDirection.Input, True)
         End If
         If _dtpExpiry.Checked Then
-            db.byoh("@tgl_mu_lagi", SqlDataType.DateTime, _dtpExpiry.Text, ParamDirection.Input, True)
+            db.AddParameter("@tgl_mu_lagi", SqlDataType.DateTime, _dtpExpiry.Text, ParamDirection.Input, True)
         Else
-            db.byoh("@tgl_mu_lagi", SqlDataType.DateTime, DBNull.Value, ParamDirection.Input, True)
+            db.AddParameter("@tgl_mu_lagi", SqlDataType.DateTime, DBNull.Value, ParamDirection.Input, True)
         End If
         If _dtpClosed.Checked Then
-            db.byoh("@tgl_last_service", SqlDataType.DateTime, _dtpClosed.Text, ParamDirection.Input, True)
+            db.AddParameter("@tgl_last_service", SqlDataType.DateTime, _dtpClosed.Text, ParamDirection.Input, True)
         Else
-            db.byoh("@tgl_last_service", SqlDataType.DateTime, DBNull.Value, ParamDirection.Input, True)
+            db.AddParameter("@tgl_last_service", SqlDataType.DateTime, DBNull.Value, ParamDirection.Input, True)
         End If
         If _dtpModified.Checked Then
-            db.byoh("@tgl_oil_change", SqlDataType.DateTime, _dtpModified.Text, ParamDirection.Input, True)
+            db.AddParameter("@tgl_oil_change", SqlDataType.DateTime, _dtpModified.Text, ParamDirection.Input, True)
         Else
-            db.byoh("@tgl_oil_change", SqlDataType.DateTime, DBNull.Value, ParamDirection.Input, True)
+            db.AddParameter("@tgl_oil_change", SqlDataType.DateTime, DBNull.Value, ParamDirection.Input, True)
         End If
         If _dtpCreated.Checked Then
-            db.byoh("@tgl_kir", SqlDataType.DateTime, _dtpCreated.Text, ParamDirection.Input, True)
+            db.AddParameter("@tgl_kir", SqlDataType.DateTime, _dtpCreated.Text, ParamDirection.Input, True)
         Else
-            db.byoh("@tgl_kir", SqlDataType.DateTime, DBNull.Value, ParamDirection.Input, True)
+            db.AddParameter("@tgl_kir", SqlDataType.DateTime, DBNull.Value, ParamDirection.Input, True)
         End If
-        db.byoh("@nama_disc", SqlDataType.varchar, Trim(_txtContact.Text), ParamDirection.Input, True)
-        db.byoh("@kode_disc", SqlDataType.varchar, Trim(_txtOwnerName.Text), ParamDirection.Input, True)
-        db.byoh("@cab", SqlDataType.varchar, Trim(_txtOwnerCode.Text), ParamDirection.Input, True)
+        db.AddParameter("@nama_disc", SqlDataType.varchar, Trim(_txtContact.Text), ParamDirection.Input, True)
+        db.AddParameter("@kode_disc", SqlDataType.varchar, Trim(_txtOwnerName.Text), ParamDirection.Input, True)
+        db.AddParameter("@cab", SqlDataType.varchar, Trim(_txtOwnerCode.Text), ParamDirection.Input, True)
 
         db.byoi()
 
@@ -194,97 +194,97 @@ Public Class RecordEditForm3
 
     Public Sub LogChange()
         db.SetCommand("Download.strrekappenerimaankas", CommandKind.StoredProcedure)
-        db.byoh("@Tanggal", SqlDataType.DateTime, DateTime.Now.ToString(AppSettings.bwjh + ""), ParamDirection.Input, True)
-        db.byoh("@Cnt", SqlDataType.int, Val(_lblRecordId.Text), ParamDirection.Input, True)
-        db.byoh("@Kas", SqlDataType.int, 0, ParamDirection.Input, True)
-        db.byoh("@Cicilan", SqlDataType.int, Val(_txtWidth.Text), ParamDirection.Input, True)
-        db.byoh("@Mandan_C", SqlDataType.float, Val(_txtLength.Text), ParamDirection.Input, True)
-        db.byoh("@Pendapatan_R", SqlDataType.float, Val(_txtVolume.Text), ParamDirection.Input, True)
-        db.byoh("@Pendapatan_K", SqlDataType.float, Val(_txtWeight.Text), ParamDirection.Input, True)
-        db.byoh("@Makan", SqlDataType.float, Val(_txtQuantity.Text), ParamDirection.Input, True)
-        db.byoh("@Jabatan_Pk", SqlDataType.int, Val(_txtCost.Text), ParamDirection.Input, True)
-        db.byoh("@Mandan_K", SqlDataType.float, Val(_txtPrice.Text), ParamDirection.Input, True)
-        db.byoh("@Mandan_KD", SqlDataType.float, Val(_txtMargin.Text), ParamDirection.Input, True)
-        db.byoh("@Mandan_P", SqlDataType.float, Val(_txtDepth.Text), ParamDirection.Input, True)
-        db.byoh("@Mandan_D", SqlDataType.float, Val(_txtHeightRatio.Text), ParamDirection.Input, True)
-        db.byoh("@Aktiv", SqlDataType.Bit, _chkActive.Checked, ParamDirection.Input, True)
+        db.AddParameter("@Tanggal", SqlDataType.DateTime, DateTime.Now.ToString(AppSettings.bwjh + ""), ParamDirection.Input, True)
+        db.AddParameter("@Cnt", SqlDataType.int, Val(_lblRecordId.Text), ParamDirection.Input, True)
+        db.AddParameter("@Kas", SqlDataType.int, 0, ParamDirection.Input, True)
+        db.AddParameter("@Cicilan", SqlDataType.int, Val(_txtWidth.Text), ParamDirection.Input, True)
+        db.AddParameter("@Mandan_C", SqlDataType.float, Val(_txtLength.Text), ParamDirection.Input, True)
+        db.AddParameter("@Pendapatan_R", SqlDataType.float, Val(_txtVolume.Text), ParamDirection.Input, True)
+        db.AddParameter("@Pendapatan_K", SqlDataType.float, Val(_txtWeight.Text), ParamDirection.Input, True)
+        db.AddParameter("@Makan", SqlDataType.float, Val(_txtQuantity.Text), ParamDirection.Input, True)
+        db.AddParameter("@Jabatan_Pk", SqlDataType.int, Val(_txtCost.Text), ParamDirection.Input, True)
+        db.AddParameter("@Mandan_K", SqlDataType.float, Val(_txtPrice.Text), ParamDirection.Input, True)
+        db.AddParameter("@Mandan_KD", SqlDataType.float, Val(_txtMargin.Text), ParamDirection.Input, True)
+        db.AddParameter("@Mandan_P", SqlDataType.float, Val(_txtDepth.Text), ParamDirection.Input, True)
+        db.AddParameter("@Mandan_D", SqlDataType.float, Val(_txtHeightRatio.Text), ParamDirection.Input, True)
+        db.AddParameter("@Aktiv", SqlDataType.Bit, _chkActive.Checked, ParamDirection.Input, True)
         db.byoi()
     End Sub
 
     Public Sub UpdateRecord()
         db.SetCommand("Download.strjurnalothernewFull", CommandKind.StoredProcedure)
-        db.byoh("@tgl_trans", SqlDataType.varchar, Trim(_txtCode.Text), ParamDirection.Input, True)
-        db.byoh("@jenis", SqlDataType.varchar, _cboType.Text, ParamDirection.Input, True)
-        db.byoh("@kredit", SqlDataType.varchar, Trim(_txtAmountFrom.Text), ParamDirection.Input, True)
-        db.byoh("@no_bukti", SqlDataType.varchar, Trim(_txtAmountTo.Text), ParamDirection.Input, True)
-        db.byoh("@tgl_jatuh_tempo", SqlDataType.DateTime, DBNull.Value, ParamDirection.Input, True)
-        db.byoh("@tgl_kas_masuk", SqlDataType.DateTime, DBNull.Value, ParamDirection.Input, True)
-        db.byoh("@tgl_proses", SqlDataType.DateTime, DBNull.Value, ParamDirection.Input, True)
-        db.byoh("@tgl_input", SqlDataType.DateTime, DBNull.Value, ParamDirection.Input, True)
-        db.byoh("@foto_perjalanan", SqlDataType.varbinary, DBNull.Value, ParamDirection.Input, True)
-        db.byoh("@foto_tujuan", SqlDataType.varbinary, DBNull.Value, ParamDirection.Input, True)
-        db.byoh("@kode_pilot", SqlDataType.int, _cboCategory.SelectedValue, ParamDirection.Input, True)
-        db.byoh("@jabatan_pilot", SqlDataType.int, AppSettings.bvzq, ParamDirection.Input, True)
-        db.byoh("@aktiv", SqlDataType.Bit, _chkActive.Checked, ParamDirection.Input, True)
-        db.byoh("@nama", SqlDataType.varchar, Trim(_txtRatioC.Text), ParamDirection.Input, True)
-        db.byoh("@no_sertifikat", SqlDataType.varchar, Trim(_txtRatioB.Text), ParamDirection.Input, True)
-        db.byoh("@pendapatan", SqlDataType.varchar, Trim(_txtRatioA.Text), ParamDirection.Input, True)
-        db.byoh("@pendapatan_service", SqlDataType.varchar, Trim(_txtRemark.Text), ParamDirection.Input, True)
-        db.byoh("@kode_service", SqlDataType.varchar, Trim(_txtAlias.Text), ParamDirection.Input, True)
-        db.byoh("@kd_sertifikat", SqlDataType.varchar, Trim(_txtExternalId.Text), ParamDirection.Input, True)
-        db.byoh("@no_rekening", SqlDataType.varchar, Trim(_txtReference.Text), ParamDirection.Input, True)
+        db.AddParameter("@tgl_trans", SqlDataType.varchar, Trim(_txtCode.Text), ParamDirection.Input, True)
+        db.AddParameter("@jenis", SqlDataType.varchar, _cboType.Text, ParamDirection.Input, True)
+        db.AddParameter("@kredit", SqlDataType.varchar, Trim(_txtAmountFrom.Text), ParamDirection.Input, True)
+        db.AddParameter("@no_bukti", SqlDataType.varchar, Trim(_txtAmountTo.Text), ParamDirection.Input, True)
+        db.AddParameter("@tgl_jatuh_tempo", SqlDataType.DateTime, DBNull.Value, ParamDirection.Input, True)
+        db.AddParameter("@tgl_kas_masuk", SqlDataType.DateTime, DBNull.Value, ParamDirection.Input, True)
+        db.AddParameter("@tgl_proses", SqlDataType.DateTime, DBNull.Value, ParamDirection.Input, True)
+        db.AddParameter("@tgl_input", SqlDataType.DateTime, DBNull.Value, ParamDirection.Input, True)
+        db.AddParameter("@foto_perjalanan", SqlDataType.varbinary, DBNull.Value, ParamDirection.Input, True)
+        db.AddParameter("@foto_tujuan", SqlDataType.varbinary, DBNull.Value, ParamDirection.Input, True)
+        db.AddParameter("@kode_pilot", SqlDataType.int, _cboCategory.SelectedValue, ParamDirection.Input, True)
+        db.AddParameter("@jabatan_pilot", SqlDataType.int, AppSettings.bvzq, ParamDirection.Input, True)
+        db.AddParameter("@aktiv", SqlDataType.Bit, _chkActive.Checked, ParamDirection.Input, True)
+        db.AddParameter("@nama", SqlDataType.varchar, Trim(_txtRatioC.Text), ParamDirection.Input, True)
+        db.AddParameter("@no_sertifikat", SqlDataType.varchar, Trim(_txtRatioB.Text), ParamDirection.Input, True)
+        db.AddParameter("@pendapatan", SqlDataType.varchar, Trim(_txtRatioA.Text), ParamDirection.Input, True)
+        db.AddParameter("@pendapatan_service", SqlDataType.varchar, Trim(_txtRemark.Text), ParamDirection.Input, True)
+        db.AddParameter("@kode_service", SqlDataType.varchar, Trim(_txtAlias.Text), ParamDirection.Input, True)
+        db.AddParameter("@kd_sertifikat", SqlDataType.varchar, Trim(_txtExternalId.Text), ParamDirection.Input, True)
+        db.AddParameter("@no_rekening", SqlDataType.varchar, Trim(_txtReference.Text), ParamDirection.Input, True)
         If _dtpReceived.Checked Then
-            db.byoh("@tgl_oj", SqlDataType.DateTime, _dtpReceived.Text, ParamDirection.Input, True)
+            db.AddParameter("@tgl_oj", SqlDataType.DateTime, _dtpReceived.Text, ParamDirection.Input, True)
         Else
-            db.byoh("@tgl_oj", SqlDataType.DateTime, DBNull.Value, ParamDirection.Input, True)
+            db.AddParameter("@tgl_oj", SqlDataType.DateTime, DBNull.Value, ParamDirection.Input, True)
         End If
         If _dtpOpened.Checked Then
-            db.byoh("@tgl_service", SqlDataType.DateTime, _dtpOpened.Value, ParamDirection.Input, True)
+            db.AddParameter("@tgl_service", SqlDataType.DateTime, _dtpOpened.Value, ParamDirection.Input, True)
         Else
-            db.byoh("@tgl_service", SqlDataType.DateTime, DBNull.Value, ParamDirection.Input, True)
+            db.AddParameter("@tgl_service", SqlDataType.DateTime, DBNull.Value, ParamDirection.Input, True)
         End If
-        db.byoh("@angsuran_mobil", SqlDataType.varchar, Trim(_txtLot.Text), ParamDirection.Input, True)
-        db.byoh("@angsuran_mesin", SqlDataType.varchar, Trim(_txtBatch.Text), ParamDirection.Input, True)
-        db.byoh("@expired_disc", SqlDataType.varchar, Trim(_txtSerial.Text), ParamDirection.Input, True)
+        db.AddParameter("@angsuran_mobil", SqlDataType.varchar, Trim(_txtLot.Text), ParamDirection.Input, True)
+        db.AddParameter("@angsuran_mesin", SqlDataType.varchar, Trim(_txtBatch.Text), ParamDirection.Input, True)
+        db.AddParameter("@expired_disc", SqlDataType.varchar, Trim(_txtSerial.Text), ParamDirection.Input, True)
         If _dtpEndDate.Checked Then
-            db.byoh("@tgl_kilometer", SqlDataType.DateTime, _dtpEndDate.Text, ParamDirection.Input, True)
+            db.AddParameter("@tgl_kilometer", SqlDataType.DateTime, _dtpEndDate.Text, ParamDirection.Input, True)
         Else
-            db.byoh("@tgl_kilometer", SqlDataType.DateTime, DBNull.Value, ParamDirection.Input, True)
+            db.AddParameter("@tgl_kilometer", SqlDataType.DateTime, DBNull.Value, ParamDirection.Input, True)
         End If
         If _dtpStartDate.Checked Then
-            db.byoh("@tgl_expired_sertifikat", SqlDataType.DateTime, _dtpStartDate.Text, ParamDirection.Input, True)
+            db.AddParameter("@tgl_expired_sertifikat", SqlDataType.DateTime, _dtpStartDate.Text, ParamDirection.Input, True)
         Else
-            db.byoh("@tgl_expired_sertifikat", SqlDataType.DateTime, DBNull.Value, ParamDirection.Input, True)
+            db.AddParameter("@tgl_expired_sertifikat", SqlDataType.DateTime, DBNull.Value, ParamDirection.Input, True)
         End If
         If _dtpDueDate.Checked Then
-            db.byoh("@tgl_last_km_mesin", SqlDataType.DateTime, _dtpDueDate.Text, ParamDirection.Input, True)
+            db.AddParameter("@tgl_last_km_mesin", SqlDataType.DateTime, _dtpDueDate.Text, ParamDirection.Input, True)
         Else
-            db.byoh("@tgl_last_km_mesin", SqlDataType.DateTime, DBNull.Value, ParamDirection.Input, True)
+            db.AddParameter("@tgl_last_km_mesin", SqlDataType.DateTime, DBNull.Value, ParamDirection.Input, True)
         End If
         If _dtpExpiry.Checked Then
-            db.byoh("@tgl_mu_lagi", SqlDataType.DateTime, _dtpExpiry.Text, ParamDirection.Input, True)
+            db.AddParameter("@tgl_mu_lagi", SqlDataType.DateTime, _dtpExpiry.Text, ParamDirection.Input, True)
         Else
-            db.byoh("@tgl_mu_lagi", SqlDataType.DateTime, DBNull.Value, ParamDirection.Input, True)
+            db.AddParameter("@tgl_mu_lagi", SqlDataType.DateTime, DBNull.Value, ParamDirection.Input, True)
         End If
         If _dtpClosed.Checked Then
-            db.byoh("@tgl_last_service", SqlDataType.DateTime, _dtpClosed.Text, ParamDirection.Input, True)
+            db.AddParameter("@tgl_last_service", SqlDataType.DateTime, _dtpClosed.Text, ParamDirection.Input, True)
         Else
-            db.byoh("@tgl_last_service", SqlDataType.DateTime, DBNull.Value, ParamDirection.Input, True)
+            db.AddParameter("@tgl_last_service", SqlDataType.DateTime, DBNull.Value, ParamDirection.Input, True)
         End If
         If _dtpModified.Checked Then
-            db.byoh("@tgl_oil_change", SqlDataType.DateTime, _dtpModified.Text, ParamDirection.Input, True)
+            db.AddParameter("@tgl_oil_change", SqlDataType.DateTime, _dtpModified.Text, ParamDirection.Input, True)
         Else
-            db.byoh("@tgl_oil_change", SqlDataType.DateTime, DBNull.Value, ParamDirection.Input, True)
+            db.AddParameter("@tgl_oil_change", SqlDataType.DateTime, DBNull.Value, ParamDirection.Input, True)
         End If
         If _dtpCreated.Checked Then
-            db.byoh("@tgl_kir", SqlDataType.DateTime, _dtpCreated.Text, ParamDirection.Input, True)
+            db.AddParameter("@tgl_kir", SqlDataType.DateTime, _dtpCreated.Text, ParamDirection.Input, True)
         Else
-            db.byoh("@tgl_kir", SqlDataType.DateTime, DBNull.Value, ParamDirection.Input, True)
+            db.AddParameter("@tgl_kir", SqlDataType.DateTime, DBNull.Value, ParamDirection.Input, True)
         End If
-        db.byoh("@nama_disc", SqlDataType.varchar, Trim(_txtContact.Text), ParamDirection.Input, True)
-        db.byoh("@kode_disc", SqlDataType.varchar, Trim(_txtOwnerName.Text), ParamDirection.Input, True)
-        db.byoh("@cab", SqlDataType.varchar, Trim(_txtOwnerCode.Text), ParamDirection.Input, True)
-        db.byoh("", SqlDataType.int, Val(_lblRecordId.Text), ParamDirection.Input, True)
+        db.AddParameter("@nama_disc", SqlDataType.varchar, Trim(_txtContact.Text), ParamDirection.Input, True)
+        db.AddParameter("@kode_disc", SqlDataType.varchar, Trim(_txtOwnerName.Text), ParamDirection.Input, True)
+        db.AddParameter("@cab", SqlDataType.varchar, Trim(_txtOwnerCode.Text), ParamDirection.Input, True)
+        db.AddParameter("", SqlDataType.int, Val(_lblRecordId.Text), ParamDirection.Input, True)
 
         db.byoi()
 
@@ -298,21 +298,21 @@ Public Class RecordEditForm3
 
     Public Sub LogChangeDetail()
         db.SetCommand("", CommandKind.StoredProcedure)
-        db.byoh("@Tanggal", SqlDataType.DateTime, DateTime.Now.ToString(AppSettings.bwjh + ""), ParamDirection.Input, True)
-        db.byoh("@Cnt", SqlDataType.int, Val(_lblRecordId.Text), ParamDirection.Input, True)
-        db.byoh("@Kas", SqlDataType.int, 0, ParamDirection.Input, True)
-        db.byoh("@Cicilan", SqlDataType.int, Val(_txtWidth.Text), ParamDirection.Input, True)
-        db.byoh("@Mandan_C", SqlDataType.float, Val(_txtLength.Text), ParamDirection.Input, True)
-        db.byoh("@Pendapatan_R", SqlDataType.float, Val(_txtVolume.Text), ParamDirection.Input, True)
-        db.byoh("@Pendapatan_K", SqlDataType.float, Val(_txtWeight.Text), ParamDirection.Input, True)
-        db.byoh("@Makan", SqlDataType.float, Val(_txtQuantity.Text), ParamDirection.Input, True)
-        db.byoh("@Jabatan_Pk", SqlDataType.int, Val(_txtCost.Text), ParamDirection.Input, True)
-        db.byoh("@Mandan_K", SqlDataType.float, Val(_txtPrice.Text), ParamDirection.Input, True)
-        db.byoh("@Mandan_KD", SqlDataType.float, Val(_txtMargin.Text), ParamDirection.Input, True)
-        db.byoh("@Mandan_P", SqlDataType.float, Val(_txtDepth.Text), ParamDirection.Input, True)
-        db.byoh("@Mandan_D", SqlDataType.float, Val(_txtHeightRatio.Text), ParamDirection.Input, True)
-        db.byoh("@aktiv", SqlDataType.Bit, _chkActive.Checked, ParamDirection.Input, True)
-        db.byoh("@Sisa_Angsuran", SqlDataType.int, Val(_lblPieces.Text), ParamDirection.Input, True)
+        db.AddParameter("@Tanggal", SqlDataType.DateTime, DateTime.Now.ToString(AppSettings.bwjh + ""), ParamDirection.Input, True)
+        db.AddParameter("@Cnt", SqlDataType.int, Val(_lblRecordId.Text), ParamDirection.Input, True)
+        db.AddParameter("@Kas", SqlDataType.int, 0, ParamDirection.Input, True)
+        db.AddParameter("@Cicilan", SqlDataType.int, Val(_txtWidth.Text), ParamDirection.Input, True)
+        db.AddParameter("@Mandan_C", SqlDataType.float, Val(_txtLength.Text), ParamDirection.Input, True)
+        db.AddParameter("@Pendapatan_R", SqlDataType.float, Val(_txtVolume.Text), ParamDirection.Input, True)
+        db.AddParameter("@Pendapatan_K", SqlDataType.float, Val(_txtWeight.Text), ParamDirection.Input, True)
+        db.AddParameter("@Makan", SqlDataType.float, Val(_txtQuantity.Text), ParamDirection.Input, True)
+        db.AddParameter("@Jabatan_Pk", SqlDataType.int, Val(_txtCost.Text), ParamDirection.Input, True)
+        db.AddParameter("@Mandan_K", SqlDataType.float, Val(_txtPrice.Text), ParamDirection.Input, True)
+        db.AddParameter("@Mandan_KD", SqlDataType.float, Val(_txtMargin.Text), ParamDirection.Input, True)
+        db.AddParameter("@Mandan_P", SqlDataType.float, Val(_txtDepth.Text), ParamDirection.Input, True)
+        db.AddParameter("@Mandan_D", SqlDataType.float, Val(_txtHeightRatio.Text), ParamDirection.Input, True)
+        db.AddParameter("@aktiv", SqlDataType.Bit, _chkActive.Checked, ParamDirection.Input, True)
+        db.AddParameter("@Sisa_Angsuran", SqlDataType.int, Val(_lblPieces.Text), ParamDirection.Input, True)
         db.byoi()
     End Sub
 

@@ -22,13 +22,13 @@ Public Class ReportForm8
         myAdapter.byoc(mySQL, myDS)
         Dim dsSummary As DataSet = New DataSet
         myAdapter.SetCommand("spGetFuelSummary", CommandKind.StoredProcedure)
-        myAdapter.byoh("@FromDate", SqlDataType.DateTime, FromPicker.Value, ParamDirection.Input, True)
-        myAdapter.byoh("@ToDate", SqlDataType.DateTime, dtp_end.Value, ParamDirection.Input, True)
+        myAdapter.AddParameter("@FromDate", SqlDataType.DateTime, FromPicker.Value, ParamDirection.Input, True)
+        myAdapter.AddParameter("@ToDate", SqlDataType.DateTime, dtp_end.Value, ParamDirection.Input, True)
         myAdapter.byod("FuelSummary", dsSummary)
         Dim dsDetail As DataSet = New DataSet
         myAdapter.SetCommand("spGetFuelDetail", CommandKind.StoredProcedure)
-        myAdapter.byoh("@FromDate", SqlDataType.DateTime, FromPicker.Value, ParamDirection.Input, True)
-        myAdapter.byoh("@ToDate", SqlDataType.DateTime, dtp_end.Value, ParamDirection.Input, True)
+        myAdapter.AddParameter("@FromDate", SqlDataType.DateTime, FromPicker.Value, ParamDirection.Input, True)
+        myAdapter.AddParameter("@ToDate", SqlDataType.DateTime, dtp_end.Value, ParamDirection.Input, True)
         myAdapter.byod("FuelDetail", dsDetail)
         ' Without a summary result nothing is merged or rebound.
         If dsSummary.Tables.Count > 0 Then
