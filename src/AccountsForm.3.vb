@@ -72,7 +72,7 @@ Partial Public Class AccountsForm
         _dataAccess.AddParameter("@Dichvu", SqlDataType.varchar, "BATCHUYEN", ParamDirection.Input, True)
         _dataAccess.AddParameter("@Sl2", SqlDataType.float, 0, ParamDirection.Input, True)
         _dataAccess.AddParameter("@GhiChu1", SqlDataType.varchar, "", ParamDirection.Input, True)
-        _dataAccess.byoi()
+        _dataAccess.ExecuteCommand()
     End Sub
 
     Public Sub SaveAll()
@@ -178,7 +178,7 @@ Partial Public Class AccountsForm
         _dataAccess.AddParameter("@ChiPhiPer_Plus_R", SqlDataType.float, Val(HistoryStatusTextBox.Text), ParamDirection.Input, True)
         _dataAccess.AddParameter("@ChiPhiPer_R", SqlDataType.float, 0, ParamDirection.Input, True)
         _dataAccess.AddParameter("@DoanhThuPer_Plus_Plus_R", SqlDataType.int, Val(lblCreator.Text), ParamDirection.Input, True)
-        _dataAccess.byoi()
+        _dataAccess.ExecuteCommand()
 
         For i As Integer = 0 To gridView_ins.RowCount - 1
             If gridView_ins.GetRowCellValue(i, "") > 0 Then
@@ -242,7 +242,7 @@ Partial Public Class AccountsForm
                 _dataAccess.AddParameter("@HeSo", SqlDataType.float, Val(gridView_ins.GetRowCellValue(rowIndex, "soti10")), ParamDirection.Input, True)
         End Select
         _dataAccess.AddParameter("", SqlDataType.int, Val(gridView_ins.GetRowCellValue(rowIndex, "")), ParamDirection.Input, True)
-        _dataAccess.byoi()
+        _dataAccess.ExecuteCommand()
     End Sub
 
     Public Sub SaveRowDetails(ByVal rowIndex As Integer)
@@ -291,7 +291,7 @@ Partial Public Class AccountsForm
         _dataAccess.AddParameter("", SqlDataType.float, Val(gridView_ins.GetRowCellValue(rowIndex, "")), ParamDirection.Input, True)
         _dataAccess.AddParameter("", SqlDataType.float, Val(gridView_ins.GetRowCellValue(rowIndex, "")), ParamDirection.Input, True)
         _dataAccess.AddParameter("", SqlDataType.int, Val(gridView_ins.GetRowCellValue(rowIndex, "")), ParamDirection.Input, True)
-        _dataAccess.byoi()
+        _dataAccess.ExecuteCommand()
     End Sub
 
     Public Sub ExecuteRowScripts()

@@ -128,7 +128,7 @@ Public Class CustomerForm
         slExecuteQuery.AddParameter("Fishing", SqlDataType.varchar, Trim(PasswordBox.Text), ParamDirection.Input, True)
         slExecuteQuery.AddParameter("OfficeAdd3", SqlDataType.varchar, Trim(ExtraBox2.Text), ParamDirection.Input, True)
         slExecuteQuery.AddParameter("AccoutNoOrgInea", SqlDataType.varchar, Trim(ExtraBox.Text), ParamDirection.Input, True)
-        slExecuteQuery.byoi()
+        slExecuteQuery.ExecuteCommand()
 
         ' The new row's ID is read back by Code and kept in NoticeLabel. Every later account step
         ' takes the ID from there through Val, so an empty label gives 0.
@@ -242,7 +242,7 @@ Public Class CustomerForm
         slExecuteQuery.AddParameter("Fishing", SqlDataType.varchar, Trim(PasswordBox.Text), ParamDirection.Input, True)
         slExecuteQuery.AddParameter("OfficeAdd3", SqlDataType.varchar, Trim(ExtraBox2.Text), ParamDirection.Input, True)
         slExecuteQuery.AddParameter("AccoutNoOrgInea", SqlDataType.varchar, Trim(ExtraBox.Text), ParamDirection.Input, True)
-        slExecuteQuery.byoi()
+        slExecuteQuery.ExecuteCommand()
         ' Details live in a separate CustomerDetails row. With none yet they are inserted;
         ' otherwise the user must confirm before they are overwritten.
         strQuery = "SELECT COUNT(*) FROM CustomerDetails WHERE CustomerID = " & CStr(Val(NoticeLabel.Text))
@@ -297,7 +297,7 @@ Public Class CustomerForm
         slExecuteQuery.AddParameter("Fishing", SqlDataType.varchar, Trim(PasswordBox.Text), ParamDirection.Input, True)
         slExecuteQuery.AddParameter("OfficeAdd3", SqlDataType.varchar, Trim(ExtraBox2.Text), ParamDirection.Input, True)
         slExecuteQuery.AddParameter("AccoutNoOrgInea", SqlDataType.varchar, Trim(ExtraBox.Text), ParamDirection.Input, True)
-        slExecuteQuery.byoi()
+        slExecuteQuery.ExecuteCommand()
     End Sub
 
     ''' <summary>
@@ -343,7 +343,7 @@ Public Class CustomerForm
         slExecuteQuery.AddParameter("OfficeAdd3", SqlDataType.varchar, Trim(ExtraBox2.Text), ParamDirection.Input, True)
         slExecuteQuery.AddParameter("AccoutNoOrgInea", SqlDataType.varchar, Trim(ExtraBox.Text), ParamDirection.Input, True)
         slExecuteQuery.AddParameter("ID", SqlDataType.int, Val(NoticeLabel.Text), ParamDirection.Input, True)
-        slExecuteQuery.byoi()
+        slExecuteQuery.ExecuteCommand()
     End Sub
 
     Public Sub DeleteRecord()
@@ -877,7 +877,7 @@ Public Class CustomerForm
         ' Only the first photo slot is filled here; the other two are always sent as null.
         slExecuteQuery.AddParameter("Photo2", SqlDataType.img, DBNull.Value, ParamDirection.Input, True)
         slExecuteQuery.AddParameter("Photo3", SqlDataType.img, DBNull.Value, ParamDirection.Input, True)
-        slExecuteQuery.byoi()
+        slExecuteQuery.ExecuteCommand()
     End Sub
 
     Private Sub PhotoUploadButton_Click(sender As System.Object, e As System.EventArgs) Handles PhotoUploadButton.Click

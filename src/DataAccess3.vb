@@ -302,9 +302,6 @@ Public Class DataAccess3
     Public Sub byma()
         ExecuteCommand()
     End Sub
-    Public Sub byoi()
-        ExecuteCommand()
-    End Sub
     Public Sub Chay()
         ExecuteCommand()
     End Sub

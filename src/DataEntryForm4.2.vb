@@ -271,6 +271,6 @@ Partial Public Class DataEntryForm4
         DataAdapter.AddParameter([Module].uq(Of String)(3627969901UI), SqlDataType.varchar, "", ParamDirection.Input, True)
         DataAdapter.AddParameter([Module].us(Of String)(2438155913UI), SqlDataType.float, Val(DetailGrid.Rows(rowIndex).Cells([Module].ur(Of String)(2372623543UI)).Value), ParamDirection.Input, True)
         DataAdapter.AddParameter([Module].ut(Of String)(918943623UI), SqlDataType.float, Val(DetailGrid.Rows(rowIndex).Cells([Module].us(Of String)(227347669UI)).Value), ParamDirection.Input, True)
-        DataAdapter.byoi()
+        DataAdapter.ExecuteCommand()
     End Sub
 End Class

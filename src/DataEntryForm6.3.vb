@@ -91,7 +91,7 @@ Partial Class DataEntryForm6
         _command.AddParameter(nc.bovc, SqlDataType.int, CDbl(GroupLabel.Text), ParamDirection.Input, True)
         ' The header is sent first. Only then does the detail loop run, saving each line against
         ' the group number in GroupLabel.
-        _command.byoi()
+        _command.ExecuteCommand()
         ' Rows whose bovg cell is empty are skipped, such as the blank starter row. A row with a
         ' positive bovo goes to SaveDetailRow with the header's group number. Every other row goes
         ' to SaveRow.
@@ -158,7 +158,7 @@ Partial Class DataEntryForm6
         _command.AddParameter(nc.bol, SqlDataType.float, CDbl(MainGridView.GetRowCellValue(rowIndex, nc.boqk)), ParamDirection.Input, True)
         _command.AddParameter(nc.boxz, SqlDataType.float, CDbl(MainGridView.GetRowCellValue(rowIndex, nc.boyr)), ParamDirection.Input, True)
         _command.AddParameter(nc.bpr, SqlDataType.int, CDbl(MainGridView.GetRowCellValue(rowIndex, nc.boyr)), ParamDirection.Input, True)
-        _command.byoi()
+        _command.ExecuteCommand()
     End Sub
 #End Region
 

@@ -253,7 +253,7 @@ Partial Public Class DataEntryForm7
         _dataAccess.AddParameter([Module].uq(Of String)(392278978UI), SqlDataType.float, 0, ParamDirection.Input, True)
         _dataAccess.AddParameter([Module].up(Of String)(385624904UI), SqlDataType.float, Val(SeventhDetailTextBox.Text), ParamDirection.Input, True)
         ' The header must be written before its id can be read on the next line.
-        _dataAccess.byoi()
+        _dataAccess.ExecuteCommand()
         ' The rest of this method, UpdateEntries and the reports all rely on this text being the
         ' numeric id.
         _titleLabel.Text = CStr(_dataAccess.byob([Module].up(Of String)(4212341080UI)))
@@ -334,7 +334,7 @@ Partial Public Class DataEntryForm7
         _dataAccess.AddParameter([Module].up(Of String)(884188514UI), SqlDataType.varchar, Trim(CStr(DetailGridView.GetRowCellValue(rowIndex, [Module].ur(Of String)(1423599049UI)))), ParamDirection.Input, True)
         _dataAccess.AddParameter([Module].ut(Of String)(544177563UI), SqlDataType.float, Val(DetailGridView.GetRowCellValue(rowIndex, [Module].up(Of String)(975274705UI))), ParamDirection.Input, True)
         _dataAccess.AddParameter([Module].ut(Of String)(918943623UI), SqlDataType.float, Val(DetailGridView.GetRowCellValue(rowIndex, [Module].uq(Of String)(2248905503UI))), ParamDirection.Input, True)
-        _dataAccess.byoi()
+        _dataAccess.ExecuteCommand()
     End Sub
 
     ''' <summary>
@@ -396,7 +396,7 @@ Partial Public Class DataEntryForm7
         _dataAccess.AddParameter([Module].ut(Of String)(2223282629UI), SqlDataType.float, 0, ParamDirection.Input, True)
         _dataAccess.AddParameter([Module].ur(Of String)(1557189848UI), SqlDataType.float, Val(SeventhDetailTextBox.Text), ParamDirection.Input, True)
         _dataAccess.AddParameter([Module].uq(Of String)(4232027328UI), SqlDataType.int, Val(_titleLabel.Text), ParamDirection.Input, True)
-        _dataAccess.byoi()
+        _dataAccess.ExecuteCommand()
         ' Rows with an empty first checked cell are skipped. For the rest, the second cell decides
         ' the action: 0 means the row is not stored yet, so it is inserted under the header id;
         ' any other value is passed to SaveEntryRow.

@@ -186,7 +186,7 @@ Partial Public Class DataEntryForm8
         _dataAccess.AddParameter([Module].us(Of String)(2024700710UI), SqlDataType.varchar, "", ParamDirection.Input, True)
         _dataAccess.AddParameter([Module].uq(Of String)(2072120442UI), SqlDataType.int, AppSettings.bvzr, ParamDirection.Input, True)
 
-        _dataAccess.byoi()
+        _dataAccess.ExecuteCommand()
 
         CodeLabel.Text = SumItemQuantity(Val(NoteLabel.Text))
 
@@ -316,7 +316,7 @@ Partial Public Class DataEntryForm8
         _dataAccess.AddParameter([Module].uq(Of String)(1282039800UI), SqlDataType.int, AppSettings.bvzq, ParamDirection.Input, True)
         _dataAccess.AddParameter([Module].ut(Of String)(677838102UI), SqlDataType.varchar, "", ParamDirection.Input, True)
 
-        _dataAccess.byoi()
+        _dataAccess.ExecuteCommand()
 
         MsgBox([Module].ut(Of String)(2360561608UI) & description & [Module].up(Of String)(1531349587UI) & stockAmount, MsgBoxStyle.Information)
 
@@ -388,7 +388,7 @@ Partial Public Class DataEntryForm8
         _dataAccess.AddParameter([Module].up(Of String)(2433242253UI), SqlDataType.int, AppSettings.bvzq, ParamDirection.Input, True)
         _dataAccess.AddParameter([Module].us(Of String)(2808979378UI), SqlDataType.varchar, "", ParamDirection.Input, True)
 
-        _dataAccess.byoi()
+        _dataAccess.ExecuteCommand()
 
         _sqlText = [Module].us(Of String)(2647438080UI) & AppSettings.bvzq & [Module].us(Of String)(1527866591UI) & entryNumber & [Module].us(Of String)(1817340864UI) & AppSettings.bvyg & [Module].up(Of String)(644330261UI)
 

@@ -142,7 +142,7 @@ Public Class EntryForm9
         cn.AddParameter("@balance", SqlDataType.int, 0, ParamDirection.Input, True)
         cn.AddParameter("@fl", SqlDataType.Bit, False, ParamDirection.Input, True)
         cn.AddParameter("@CBy", SqlDataType.int, AppSettings.bvzq, ParamDirection.Input, True)
-        cn.byoi()
+        cn.ExecuteCommand()
         ' The amount is not stored in sapptr, where lokasitbm is sent as "". It goes to the role's
         ' status table only when Val gives a non-zero number. Val reads a leading number, so "12x"
         ' gives 12, while "x12" or blank gives 0 and nothing is written.
@@ -201,7 +201,7 @@ Public Class EntryForm9
         ' Label2 is a hidden label holding the id (the "No." column) of the row last loaded by
         ' LoadSelectedRow. Val of an empty label gives 0.
         cn.AddParameter("@id", SqlDataType.int, Val(Label2.Text), ParamDirection.Input, True)
-        cn.byoi()
+        cn.ExecuteCommand()
         ' Unlike SaveRecord, this is called even when the amount is zero. In edit mode the old
         ' rows are deleted first, so a blank amount with status IN still writes a row with jumlah
         ' 0.
@@ -801,7 +801,7 @@ Public Class EntryForm9
                 cn.AddParameter("@CBy", SqlDataType.int, AppSettings.bvzq, ParamDirection.Input, True)
                 ' Each row is sent on its own. If a call throws, rows already sent stay written
                 ' and the summary below is not shown.
-                cn.byoi()
+                cn.ExecuteCommand()
                 jumlahBaru += 1
             ElseIf flag > 0 Then
                 cn.SetCommand("sp_ImportUpdate_PTR", CommandKind.StoredProcedure)
@@ -850,7 +850,7 @@ Public Class EntryForm9
                 cn.AddParameter("@CBy", SqlDataType.int, AppSettings.bvzq, ParamDirection.Input, True)
                 ' The id to update is the flag value from column 0.
                 cn.AddParameter("@id", SqlDataType.int, data.Tables(0).Rows(baris).Item(0), ParamDirection.Input, True)
-                cn.byoi()
+                cn.ExecuteCommand()
                 jumlahUbah += 1
             End If
         Next

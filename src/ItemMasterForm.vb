@@ -242,7 +242,7 @@ Public Class ItemMasterForm
             .AddParameter("", SqlDataType.DateTime, DBNull.Value, ParamDirection.Input, True)
             .AddParameter("", SqlDataType.varchar, "", ParamDirection.Input, True)
 
-            .byoi()
+            .ExecuteCommand()
         End With
         ' The new item's id is looked up by its code, so codes must be unique within
         ' AppSettings.bvzq; CodeExists enforces this before saving. CInt fails if the lookup
@@ -311,7 +311,7 @@ Public Class ItemMasterForm
             .AddParameter("", SqlDataType.varchar, "", ParamDirection.Input, True)
             .AddParameter("", SqlDataType.int, Val(_itemIdLabel.Text), ParamDirection.Input, True)
 
-            .byoi()
+            .ExecuteCommand()
         End With
         ' Val gives 0 when the label holds no number, for example its designer text.
         SaveOpeningStock(CInt(Val(_itemIdLabel.Text)))

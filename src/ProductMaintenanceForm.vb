@@ -257,7 +257,7 @@ Public Class ProductMaintenanceForm
             dcn.AddParameter("@tgl_exp", SqlDataType.DateTime, DBNull.Value, ParamDirection.Input, True)
         End If
         dcn.AddParameter("@kawasan", SqlDataType.varchar, Trim(_remarksTextBox.Text), ParamDirection.Input, True)
-        dcn.byoi()
+        dcn.ExecuteCommand()
     End Sub
     Public Sub UpdateRecord()
         dcn.SetCommand("sp_tub_brg_update", CommandKind.StoredProcedure)
@@ -309,7 +309,7 @@ Public Class ProductMaintenanceForm
         ' The row is identified by the id held in _hiddenTotalLabel, which comes from the grid row
         ' that was loaded last.
         dcn.AddParameter("@id", SqlDataType.int, Val(_hiddenTotalLabel.Text), ParamDirection.Input, True)
-        dcn.byoi()
+        dcn.ExecuteCommand()
     End Sub
     Public Sub DeleteRecord()
         sSql = "DELETE FROM tub_cntr WHERE id=" & Val(_hiddenTotalLabel.Text)

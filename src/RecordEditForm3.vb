@@ -181,7 +181,7 @@ Public Class RecordEditForm3
         db.AddParameter("@kode_disc", SqlDataType.varchar, Trim(_txtOwnerName.Text), ParamDirection.Input, True)
         db.AddParameter("@cab", SqlDataType.varchar, Trim(_txtOwnerCode.Text), ParamDirection.Input, True)
 
-        db.byoi()
+        db.ExecuteCommand()
 
         _lblRecordId.Text = CStr(db.byob("SELECT max(Cnt) 'max' FROM Download.strjurnalothernew where [No. BukTran] = '" + SqlText(Trim(_txtCode.Text)) + "'"))
 
@@ -208,7 +208,7 @@ Public Class RecordEditForm3
         db.AddParameter("@Mandan_P", SqlDataType.float, Val(_txtDepth.Text), ParamDirection.Input, True)
         db.AddParameter("@Mandan_D", SqlDataType.float, Val(_txtHeightRatio.Text), ParamDirection.Input, True)
         db.AddParameter("@Aktiv", SqlDataType.Bit, _chkActive.Checked, ParamDirection.Input, True)
-        db.byoi()
+        db.ExecuteCommand()
     End Sub
 
     Public Sub UpdateRecord()
@@ -286,7 +286,7 @@ Public Class RecordEditForm3
         db.AddParameter("@cab", SqlDataType.varchar, Trim(_txtOwnerCode.Text), ParamDirection.Input, True)
         db.AddParameter("", SqlDataType.int, Val(_lblRecordId.Text), ParamDirection.Input, True)
 
-        db.byoi()
+        db.ExecuteCommand()
 
         sql = "" + CStr(Val(_lblRecordId.Text))
         If db.byob(sql) = 0 Then
@@ -313,7 +313,7 @@ Public Class RecordEditForm3
         db.AddParameter("@Mandan_D", SqlDataType.float, Val(_txtHeightRatio.Text), ParamDirection.Input, True)
         db.AddParameter("@aktiv", SqlDataType.Bit, _chkActive.Checked, ParamDirection.Input, True)
         db.AddParameter("@Sisa_Angsuran", SqlDataType.int, Val(_lblPieces.Text), ParamDirection.Input, True)
-        db.byoi()
+        db.ExecuteCommand()
     End Sub
 
     Public Sub DeleteRecord()

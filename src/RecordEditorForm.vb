@@ -147,7 +147,7 @@ Public Class RecordEditorForm
         x1.AddParameter("@Completed", SqlDataType.int, 0, ParamDirection.Input, True)
         x1.AddParameter("@BranchNo", SqlDataType.int, pn.bvzq, ParamDirection.Input, True)
         x1.AddParameter("@Active", SqlDataType.Bit, True, ParamDirection.Input, True)
-        x1.byoi()
+        x1.ExecuteCommand()
 
         ' The new vehicle's ID is taken as the highest ID carrying this name. The capacity lookup
         ' below goes by TR No instead.
@@ -244,7 +244,7 @@ Public Class RecordEditorForm
         x1.AddParameter("@Active", SqlDataType.Bit, True, ParamDirection.Input, True)
         ' @ID comes from the hidden _statusLabel set when a grid row was loaded.
         x1.AddParameter("@ID", SqlDataType.int, Val(_statusLabel.Text), ParamDirection.Input, True)
-        x1.byoi()
+        x1.ExecuteCommand()
 
         ' Account rows are added only when the vehicle has none, so repeated edits do not
         ' duplicate them.

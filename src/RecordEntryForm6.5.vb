@@ -235,7 +235,7 @@ Partial Public Class RecordEntryForm6
         _db.AddParameter("b59337", SqlDataType.float, ParseNumber(GetControlText(Fee4TextBox)), ParamDirection.Input, True)
         _db.AddParameter("b52520", SqlDataType.float, ParseNumber(GetControlText(Fee1TextBox)), ParamDirection.Input, True)
         _db.AddParameter("b93995", SqlDataType.int, ParseNumber(GetControlText(RecordIdLabel)), ParamDirection.Input, True)
-        _db.byoi()
+        _db.ExecuteCommand()
     End Sub
     ''*************************************************************
     Public Sub SaveDetailRows()
@@ -295,7 +295,7 @@ Partial Public Class RecordEntryForm6
                     _db.AddParameter("b26084", SqlDataType.float, 0, ParamDirection.Input, True)
                     _db.AddParameter("b50480", SqlDataType.float, 0, ParamDirection.Input, True)
                     _db.AddParameter("b59237", SqlDataType.float, CloneObjectValue(GetCellValue(GetCellByName(GetRowCells(GetGridRowAt(GetGridRows(ItemGrid), j)), "b535140240"))), ParamDirection.Input, True)
-                    _db.byoi()
+                    _db.ExecuteCommand()
 
             End Select
 

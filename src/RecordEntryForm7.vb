@@ -150,7 +150,7 @@ Public Class RecordEntryForm7
         EU.AddParameter("", SqlDataType.Int, 0, ParamDirection.Input, True)
         EU.AddParameter("", SqlDataType.Bit, CheckBox1.Checked, ParamDirection.Input, True)
         EU.AddParameter("", SqlDataType.Int, AppSettings.bvzq, ParamDirection.Input, True)
-        EU.byoi()
+        EU.ExecuteCommand()
         If Val(TextBox25.Text) <> 0 Then
             Query = "" + QuoteSql(Trim(TextBox22.Text)) + "" + CStr(AppSettings.bvzq)
             CommitRecord(CInt(EU.byob(Query)))
@@ -211,7 +211,7 @@ Public Class RecordEntryForm7
         EU.AddParameter("", SqlDataType.Int, AppSettings.bvzq, ParamDirection.Input, True)
         EU.AddParameter("", SqlDataType.Bit, CheckBox1.Checked, ParamDirection.Input, True)
         EU.AddParameter("", SqlDataType.Int, Val(RecordIdLabel.Text), ParamDirection.Input, True)
-        EU.byoi()
+        EU.ExecuteCommand()
         CommitRecord(CInt(Val(RecordIdLabel.Text)))
     End Sub
 
@@ -1026,7 +1026,7 @@ Public Class RecordEntryForm7
                 EU.AddParameter("", SqlDataType.VarChar, dsImport.Tables(0).Rows(baris).Item(34), ParamDirection.Input, True)
                 EU.AddParameter("", SqlDataType.Int, dsImport.Tables(0).Rows(baris).Item(35), ParamDirection.Input, True)
                 EU.AddParameter("", SqlDataType.Int, AppSettings.bvzq, ParamDirection.Input, True)
-                EU.byoi()
+                EU.ExecuteCommand()
 
                 deltiga = deltiga + 1
 
@@ -1076,7 +1076,7 @@ Public Class RecordEntryForm7
                 EU.AddParameter("", SqlDataType.Int, dsImport.Tables(0).Rows(baris).Item(35), ParamDirection.Input, True)
                 EU.AddParameter("", SqlDataType.Int, AppSettings.bvzq, ParamDirection.Input, True)
                 EU.AddParameter("", SqlDataType.Int, dsImport.Tables(0).Rows(baris).Item(0), ParamDirection.Input, True)
-                EU.byoi()
+                EU.ExecuteCommand()
 
                 deltiga2 = deltiga2 + 1
 

@@ -123,7 +123,7 @@ Public Class RecordForm2
         conn.AddParameter("@EntryTglJam", SqlDataType.int, 0, ParamDirection.Input, True)
         conn.AddParameter("@UpdTglJam", SqlDataType.int, AppSettings.bvzq, ParamDirection.Input, True)
         conn.AddParameter("@EntryStatus", SqlDataType.Bit, True, ParamDirection.Input, True)
-        conn.byoi()
+        conn.ExecuteCommand()
 
         tableLookupTable = "select ID from au_CB where Nama = '" & Replace(Trim(txtName.Text), "'", "''") & "'"
         Dim newId As Integer = CInt(conn.byob(tableLookupTable))
@@ -175,7 +175,7 @@ Public Class RecordForm2
         conn.AddParameter("@UpdTglJam", SqlDataType.int, AppSettings.bvzq, ParamDirection.Input, True)
         conn.AddParameter("@EntryStatus", SqlDataType.Bit, True, ParamDirection.Input, True)
         conn.AddParameter("@ID", SqlDataType.int, Val(LabelID.Text), ParamDirection.Input, True)
-        conn.byoi()
+        conn.ExecuteCommand()
 
         EditRecord(CInt(Val(LabelID.Text)))
     End Sub

@@ -130,7 +130,7 @@ Public Class RecordsForm
         myCon.AddParameter("@Unit_Code1", SqlDataType.int, 0, ParamDirection.Input, True)
         myCon.AddParameter("@Rev", SqlDataType.Bit, False, ParamDirection.Input, True)
         myCon.AddParameter("@kdblk", SqlDataType.int, AppSettings.bvzq, ParamDirection.Input, True)
-        myCon.byoi()
+        myCon.ExecuteCommand()
     End Sub
 
     ''' <summary>
@@ -180,7 +180,7 @@ Public Class RecordsForm
         myCon.AddParameter("@kdblk", SqlDataType.int, AppSettings.bvzq, ParamDirection.Input, True)
         myCon.AddParameter("@Rev", SqlDataType.Bit, False, ParamDirection.Input, True)
         myCon.AddParameter("", SqlDataType.int, Val(RecordIdLabel.Text), ParamDirection.Input, True)
-        myCon.byoi()
+        myCon.ExecuteCommand()
     End Sub
 
     ''' <summary>
@@ -792,7 +792,7 @@ Public Class RecordsForm
                 myCon.AddParameter("@MixingMethod", SqlDataType.varchar, ImportSet.Tables(0).Rows(r)(34), ParamDirection.Input, True)
                 myCon.AddParameter("@Unit_Code1", SqlDataType.int, ImportSet.Tables(0).Rows(r)(35), ParamDirection.Input, True)
                 myCon.AddParameter("@kdblk", SqlDataType.int, AppSettings.bvzq, ParamDirection.Input, True)
-                myCon.byoi()
+                myCon.ExecuteCommand()
                 InsertCount = InsertCount + 1
             ElseIf RowId > 0 Then
                 myCon.SetCommand("savtbProduksiMixing", CommandKind.StoredProcedure)
@@ -842,7 +842,7 @@ Public Class RecordsForm
                 ' The update branch adds the row's own column 0 as its last parameter. This is the
                 ' same way UpdateRecord passes the record ID from the label.
                 myCon.AddParameter("", SqlDataType.int, ImportSet.Tables(0).Rows(r)(0), ParamDirection.Input, True)
-                myCon.byoi()
+                myCon.ExecuteCommand()
                 UpdateCount = UpdateCount + 1
             End If
         Next

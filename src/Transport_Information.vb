@@ -132,7 +132,7 @@ Public Class Transport_Information
         ' Rows are stamped with bvzq in Master_Detail_EN2. LoadRecords joins T_Company on this
         ' column, and IsDuplicateCode looks for the code among rows of the same value.
         db.AddParameter("@Master_Detail_EN2", SqlDataType.int, AppSettings.bvzq, ParamDirection.Input, True)
-        db.byoi()
+        db.ExecuteCommand()
     End Sub
 
     Public Sub ExecuteTextCommand(ByVal codeType As String, ByVal codeName As String)
@@ -186,7 +186,7 @@ Public Class Transport_Information
         ' Val returns 0 when the label does not start with a number, for example its designer text
         ' "TextBox1" before any row has been loaded.
         db.AddParameter("@Master_Detail_PK", SqlDataType.int, Val(SelectedIdLabel.Text), ParamDirection.Input, True)
-        db.byoi()
+        db.ExecuteCommand()
     End Sub
 
     Public Sub DeleteRecord()
@@ -678,7 +678,7 @@ Public Class Transport_Information
                 ' The sheet's value is not used for EN2; every imported row is stamped with bvzq,
                 ' as InsertRecord does.
                 db.AddParameter("@Master_Detail_EN2", SqlDataType.int, AppSettings.bvzq, ParamDirection.Input, True)
-                db.byoi()
+                db.ExecuteCommand()
                 insertCount += 1
             ElseIf rowKey > 0 Then
                 db.SetCommand("[MD].[T_Master_Detail_Update_Private]", CommandKind.StoredProcedure)
@@ -726,7 +726,7 @@ Public Class Transport_Information
                 db.AddParameter("@Master_Detail_EN1", SqlDataType.int, importData.Tables(0).Rows(rowIndex).Item(35), ParamDirection.Input, True)
                 db.AddParameter("@Master_Detail_EN2", SqlDataType.int, AppSettings.bvzq, ParamDirection.Input, True)
                 db.AddParameter("@Master_Detail_PK", SqlDataType.int, importData.Tables(0).Rows(rowIndex).Item(0), ParamDirection.Input, True)
-                db.byoi()
+                db.ExecuteCommand()
                 updateCount += 1
             End If
         Next
