@@ -184,10 +184,10 @@ Partial Public Class AccountsForm
             If gridView_ins.GetRowCellValue(i, "") > 0 Then
                 If gridView_ins.GetRowCellValue(i, "") = AppSettings.bvzr Then
                     strSQL = "" & Val(lblCreator.Text) & "" & lueNhaXe.EditValue & "" & AppSettings.bwaj & "" & "" & (i + 1) & "" & "" & Val(gridView_ins.GetRowCellValue(i, ""))
-                    _dataAccess.bynx(strSQL)
+                    _dataAccess.ExecuteNonQuery(strSQL)
                 Else
                     strSQL = "" & Val(lblCreator.Text) & "" & lueNhaXe.EditValue & "" & AppSettings.bwaj & "" & "" & (i + 1) & "" & "" & Val(gridView_ins.GetRowCellValue(i, ""))
-                    _dataAccess.bynx(strSQL)
+                    _dataAccess.ExecuteNonQuery(strSQL)
                 End If
             End If
         Next
@@ -199,7 +199,7 @@ Partial Public Class AccountsForm
             End If
         Next
         strSQL = "" & nKho & "" & Val(lblCreator.Text)
-        _dataAccess.bynx(strSQL)
+        _dataAccess.ExecuteNonQuery(strSQL)
 
         For i As Integer = 0 To gridView_ins.RowCount - 1
             SaveRowRates(i)
@@ -297,12 +297,12 @@ Partial Public Class AccountsForm
     Public Sub ExecuteRowScripts()
         For i As Integer = 0 To gridView_ins.RowCount - 1
             strSQL = "UPDATE tblVanTai SET vd_Seri = " & Val(gridView_ins.GetRowCellValue(i, "tiep1")) & " WHERE vd_NgayTau = " & Val(lblCreator.Text)
-            _dataAccess.bynx(strSQL)
+            _dataAccess.ExecuteNonQuery(strSQL)
             strSQL = "UPDATE tblVanTai SET vd_Seri2 = " & Val(gridView_ins.GetRowCellValue(i, "tiep1")) & " WHERE vd_NgayTau = " & Val(lblCreator.Text)
-            _dataAccess.bynx(strSQL)
+            _dataAccess.ExecuteNonQuery(strSQL)
         Next
         strSQL = "DELETE FROM tblVanTai WHERE vd_NgayTau > " & Val(lblCreator.Text)
-        _dataAccess.bynx(strSQL)
+        _dataAccess.ExecuteNonQuery(strSQL)
         BuildSaveQueries()
     End Sub
 

@@ -139,58 +139,58 @@ Public Class CustomerForm
         strQuery = "SELECT ISNULL(MAX(GroupID), 0) + 1 FROM CustomerGroup"
         Dim groupId As Integer = CInt(slExecuteQuery.byob(strQuery))
         strQuery = "EXEC spCustomerGroupAdd " & CStr(Val(NoticeLabel.Text)) & ", " & CStr(groupId)
-        slExecuteQuery.bynx(strQuery)
+        slExecuteQuery.ExecuteNonQuery(strQuery)
         strQuery = "EXEC spCustomerAccountAdd " & CStr(Val(NoticeLabel.Text)) & ", " & CStr(groupId)
-        slExecuteQuery.bynx(strQuery)
+        slExecuteQuery.ExecuteNonQuery(strQuery)
 
         ' Each ledger code is fetched just before the link call that uses it, because that
         ' statement embeds the code text.
         strQuery = "EXEC spNextLedgerCode 'Receivable', " & CStr(Val(NoticeLabel.Text))
         Dim ledgerCode As String = CStr(slExecuteQuery.byob(strQuery))
         strQuery = "EXEC spCustomerLedgerLink '" & ledgerCode & "', 'Receivable', " & CStr(Val(NoticeLabel.Text))
-        slExecuteQuery.bynx(strQuery)
+        slExecuteQuery.ExecuteNonQuery(strQuery)
         strQuery = "EXEC spNextLedgerCode 'Advance', " & CStr(Val(NoticeLabel.Text))
         ledgerCode = CStr(slExecuteQuery.byob(strQuery))
         strQuery = "EXEC spCustomerHeadLink '" & ledgerCode & "', 'Advance', " & CStr(Val(NoticeLabel.Text))
-        slExecuteQuery.bynx(strQuery)
+        slExecuteQuery.ExecuteNonQuery(strQuery)
         strQuery = "EXEC spNextLedgerCode 'Discount', " & CStr(Val(NoticeLabel.Text))
         ledgerCode = CStr(slExecuteQuery.byob(strQuery))
         strQuery = "EXEC spCustomerGroupLink '" & ledgerCode & "', 'Discount', " & CStr(Val(NoticeLabel.Text))
-        slExecuteQuery.bynx(strQuery)
+        slExecuteQuery.ExecuteNonQuery(strQuery)
         strQuery = "EXEC spNextLedgerCode 'Deposit', " & CStr(Val(NoticeLabel.Text))
         ledgerCode = CStr(slExecuteQuery.byob(strQuery))
         strQuery = "EXEC spCustomerAccountLink '" & ledgerCode & "', 'Deposit', " & CStr(Val(NoticeLabel.Text))
-        slExecuteQuery.bynx(strQuery)
+        slExecuteQuery.ExecuteNonQuery(strQuery)
         strQuery = "EXEC spNextLedgerCode 'Sales', " & CStr(Val(NoticeLabel.Text))
         Dim salesCode As String = CStr(slExecuteQuery.byob(strQuery))
         strQuery = "EXEC spCustomerAccountLink '" & salesCode & "', 'Sales', " & CStr(Val(NoticeLabel.Text))
-        slExecuteQuery.bynx(strQuery)
+        slExecuteQuery.ExecuteNonQuery(strQuery)
         strQuery = "EXEC spNextLedgerCode 'Return', " & CStr(Val(NoticeLabel.Text))
         Dim returnCode As String = CStr(slExecuteQuery.byob(strQuery))
         strQuery = "EXEC spCustomerGroupLink '" & returnCode & "', 'Return', " & CStr(Val(NoticeLabel.Text))
-        slExecuteQuery.bynx(strQuery)
+        slExecuteQuery.ExecuteNonQuery(strQuery)
         strQuery = "EXEC spNextLedgerCode 'Payable', " & CStr(Val(NoticeLabel.Text))
         Dim payableCode As String = CStr(slExecuteQuery.byob(strQuery))
         strQuery = "EXEC spCustomerLedgerLink '" & payableCode & "', 'Payable', " & CStr(Val(NoticeLabel.Text))
-        slExecuteQuery.bynx(strQuery)
+        slExecuteQuery.ExecuteNonQuery(strQuery)
         strQuery = "EXEC spNextLedgerCode 'Commission', " & CStr(Val(NoticeLabel.Text))
         Dim commissionCode As String = CStr(slExecuteQuery.byob(strQuery))
         strQuery = "EXEC spCustomerCostLink '" & commissionCode & "', 'Commission', " & CStr(Val(NoticeLabel.Text))
-        slExecuteQuery.bynx(strQuery)
+        slExecuteQuery.ExecuteNonQuery(strQuery)
         strQuery = "EXEC spNextLedgerCode 'Charges', " & CStr(Val(NoticeLabel.Text))
         Dim chargesCode As String = CStr(slExecuteQuery.byob(strQuery))
         strQuery = "EXEC spCustomerAccountLink '" & chargesCode & "', 'Charges', " & CStr(Val(NoticeLabel.Text))
-        slExecuteQuery.bynx(strQuery)
+        slExecuteQuery.ExecuteNonQuery(strQuery)
         strQuery = "EXEC spNextLedgerCode 'Rebate', " & CStr(Val(NoticeLabel.Text))
         Dim rebateCode As String = CStr(slExecuteQuery.byob(strQuery))
         strQuery = "EXEC spCustomerHeadLink '" & rebateCode & "', 'Rebate', " & CStr(Val(NoticeLabel.Text))
-        slExecuteQuery.bynx(strQuery)
+        slExecuteQuery.ExecuteNonQuery(strQuery)
 
         ' The six codes kept in their own variables are passed here together, so every
         ' spNextLedgerCode call that fills them must run before this map. The four codes read into
         ' ledgerCode are linked to the customer but not mapped.
         strQuery = "EXEC spCustomerLedgerMap '" & payableCode & "', '" & salesCode & "', '" & returnCode & "', '" & rebateCode & "', '" & commissionCode & "', '" & chargesCode & "', " & CStr(Val(NoticeLabel.Text))
-        slExecuteQuery.bynx(strQuery)
+        slExecuteQuery.ExecuteNonQuery(strQuery)
         MyServices2.Forms.SessionInfo.bdfa(MyServices2.Forms.SessionInfo.bdas, "Customer Added")
     End Sub
 
@@ -198,7 +198,7 @@ Public Class CustomerForm
         ' Single quotes are doubled so the values fit inside the SQL literals; O'Neil is sent as
         ' 'O''Neil'. CompanyID comes from bvzq.
         strQuery = "INSERT INTO LookupData (Code, Category, CompanyID) VALUES ('" & Replace(value, "'", "''") & "', '" & Replace(category, "'", "''") & "', " & CStr(AppSettings.bvzq) & ")"
-        slExecuteQuery.bynx(strQuery)
+        slExecuteQuery.ExecuteNonQuery(strQuery)
     End Sub
 
     Public Sub SaveRecord()
@@ -349,7 +349,7 @@ Public Class CustomerForm
     Public Sub DeleteRecord()
         ' Removes only the CustomerInfo row for the current ID; an empty label gives ID 0.
         strQuery = "DELETE FROM CustomerInfo WHERE ID = " & CStr(Val(NoticeLabel.Text))
-        slExecuteQuery.bynx(strQuery)
+        slExecuteQuery.ExecuteNonQuery(strQuery)
     End Sub
 
     ''' <summary>
@@ -845,7 +845,7 @@ Public Class CustomerForm
                     ' Removes the stored face photo for the current ID, then clears the whole
                     ' form.
                     strQuery = "DELETE FROM CustomerPhoto WHERE CustomerID = " & CStr(Val(NoticeLabel.Text)) & " AND PhotoType = 'Face'"
-                    slExecuteQuery.bynx(strQuery)
+                    slExecuteQuery.ExecuteNonQuery(strQuery)
                     ClearInputs()
                 End If
             Case Keys.F1
@@ -885,9 +885,9 @@ Public Class CustomerForm
             ' The existing face photo is removed first, so the customer keeps a single one.
             ' NoticeLabel must hold the ID of a loaded record.
             strQuery = "DELETE FROM CustomerPhoto WHERE CustomerID = " & CStr(Val(NoticeLabel.Text)) & " AND PhotoType = 'Face'"
-            slExecuteQuery.bynx(strQuery)
+            slExecuteQuery.ExecuteNonQuery(strQuery)
             SavePhoto(CInt(Val(NoticeLabel.Text)))
-            slExecuteQuery.bynx("UPDATE CustomerInfo SET PhotoPath = '" & Replace(PhotoPathBox.Text, "'", "''") & "' WHERE ID = " & NoticeLabel.Text)
+            slExecuteQuery.ExecuteNonQuery("UPDATE CustomerInfo SET PhotoPath = '" & Replace(PhotoPathBox.Text, "'", "''") & "' WHERE ID = " & NoticeLabel.Text)
             MsgBox("Photo saved", MsgBoxStyle.Information)
             Exit Sub
         End If

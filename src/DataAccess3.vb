@@ -403,9 +403,6 @@ Public Class DataAccess3
     Public Sub bylp(sql As String)
         ExecuteNonQuery(sql)
     End Sub
-    Public Sub bynx(sql As String)
-        ExecuteNonQuery(sql)
-    End Sub
     Public Sub ByOnguery(sql As String)
         ExecuteNonQuery(sql)
     End Sub

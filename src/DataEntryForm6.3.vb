@@ -170,9 +170,9 @@ Partial Class DataEntryForm6
         ' CStr(CDbl(...)) turns the label text into a plain number before it is appended, so
         ' "0012" becomes "12". Text that is not a number throws before either command runs.
         _commandText = nc.bcnm & CStr(CDbl(GroupLabel.Text))
-        _command.bynx(_commandText)
+        _command.ExecuteNonQuery(_commandText)
         _commandText = nc.bahj & CStr(CDbl(GroupLabel.Text))
-        _command.bynx(_commandText)
+        _command.ExecuteNonQuery(_commandText)
     End Sub
     ''' <summary>
     ''' Binds a lookup that shows nc.bftw and stores nc.bftp, with a 500-pixel popup.

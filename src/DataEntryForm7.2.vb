@@ -9,7 +9,7 @@ Partial Public Class DataEntryForm7
     ''' </summary>
     Public Sub RunQuery(ByVal fieldName As String, ByVal tableName As String)
         _commandText = [Module].ut(Of String)(2687050391UI) & fieldName & [Module].uq(Of String)(1898729761UI) & tableName & [Module].up(Of String)(1178926115UI)
-        _dataAccess.bynx(_commandText)
+        _dataAccess.ExecuteNonQuery(_commandText)
     End Sub
 
     ''' <summary>
@@ -260,7 +260,7 @@ Partial Public Class DataEntryForm7
         ' This follow-up command uses the new id, so it must run after the header exists and
         ' before the detail rows are written.
         _commandText = [Module].ut(Of String)(3147348922UI) & Val(_titleLabel.Text)
-        _dataAccess.bynx(_commandText)
+        _dataAccess.ExecuteNonQuery(_commandText)
         ' With no rows the loop does not run. Rows whose checked cell is empty are skipped, and a
         ' cell holding Nothing also compares equal to "" in this comparison.
         For row As Integer = 0 To DetailGridView.RowCount - 1

@@ -202,7 +202,7 @@ Partial Public Class DataEntryForm8
 
         _sqlText = [Module].ur(Of String)(479089037UI) & selectedTotal & [Module].up(Of String)(2361219778UI) & Val(CodeLabel.Text)
 
-        _dataAccess.bynx(_sqlText)
+        _dataAccess.ExecuteNonQuery(_sqlText)
 
         SaveGridRows(Val(CodeLabel.Text))
 
@@ -221,7 +221,7 @@ Partial Public Class DataEntryForm8
         _sqlText = [Module].ut(Of String)(3256831326UI) & _lookupKey & [Module].up(Of String)(2865260652UI) & _lookupIndex & [Module].ut(Of String)(1820676109UI) &
             _balanceAmount & [Module].us(Of String)(382767914UI) & _maxValue & [Module].uq(Of String)(4181381133UI) & _defaultValue & [Module].us(Of String)(2924891760UI) & Val(CodeLabel.Text)
 
-        _dataAccess.bynx(_sqlText)
+        _dataAccess.ExecuteNonQuery(_sqlText)
 
 
     End Sub
@@ -328,7 +328,7 @@ Partial Public Class DataEntryForm8
 
             _sqlText = ConcatTwoStrings([Module].ur(Of String)(2181104962UI), IntToString(orderNumber))
 
-            _dataAccess.bynx(_sqlText)
+            _dataAccess.ExecuteNonQuery(_sqlText)
 
         End If
 
@@ -343,7 +343,7 @@ Partial Public Class DataEntryForm8
                 0, GetObjectValue(GetRowCellValue7(_detailGridView, rowIndex, [Module].uq(Of String)(1409542244UI))))),
                 [Module].us(Of String)(209275665UI)))
 
-                _dataAccess.bynx(_sqlText)
+                _dataAccess.ExecuteNonQuery(_sqlText)
 
             End If
 
@@ -413,7 +413,7 @@ Partial Public Class DataEntryForm8
                         [Module].up(Of String)(2357608151UI) & QuoteSqlText(Trim(RemarkTextBox.Text)) & [Module].uq(Of String)(2860472815UI) & Format(FromDatePicker.Value, AppSettings.bwji) & [Module].uq(Of String)(1025182327UI) &
                         Val(CodeLabel.Text) & [Module].ut(Of String)(1497840874UI) & _pageNumber & [Module].up(Of String)(703868830UI) & AppSettings.bwgj
 
-                    _dataAccess.bynx(_sqlText)
+                    _dataAccess.ExecuteNonQuery(_sqlText)
 
             End Select
 

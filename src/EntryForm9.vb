@@ -156,7 +156,7 @@ Public Class EntryForm9
 
     Sub RunUpdate(ByVal kolom As String, ByVal nilai As String)
         SQL = "update sapptr set " & kolom & " = '" & nilai.Replace("'", "''") & "'"
-        cn.bynx(SQL)
+        cn.ExecuteNonQuery(SQL)
     End Sub
 
     Sub UpdateRecord()
@@ -216,23 +216,23 @@ Public Class EntryForm9
         ' below replaces them instead of adding a second entry.
         If GateridChange = 0 Then
             SQL = "delete from " & tabel & " where id_ptr = " & id
-            cn.bynx(SQL)
+            cn.ExecuteNonQuery(SQL)
         End If
         ' The sign comes from the status, not from the typed value. Typing "-5" or "5" stores 5
         ' with IN and -5 with OUT. Any other status text inserts nothing.
         Select Case cb_status.Text
             Case "IN"
                 SQL = "insert into " & tabel & " (id_ptr, jenis, jumlah) values (" & id & ", 'IN', " & Math.Abs(Val(txt_lokasitbm.Text)) & ")"
-                cn.bynx(SQL)
+                cn.ExecuteNonQuery(SQL)
             Case "OUT"
                 SQL = "insert into " & tabel & " (id_ptr, jenis, jumlah) values (" & id & ", 'OUT', -" & Math.Abs(Val(txt_lokasitbm.Text)) & ")"
-                cn.bynx(SQL)
+                cn.ExecuteNonQuery(SQL)
         End Select
     End Sub
 
     Sub DeleteEntry()
         SQL = "delete from sapptr where id = " & Val(Label2.Text)
-        cn.bynx(SQL)
+        cn.ExecuteNonQuery(SQL)
     End Sub
 
     ''' <summary>

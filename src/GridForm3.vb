@@ -154,7 +154,7 @@ Public Class GridForm3
                     & "'" _
                     & SqlText(Me.ResultView.GetRowCellValue(index, "Summa")) _
                     & "')"
-        _loader.bynx(_sql)
+        _loader.ExecuteNonQuery(_sql)
     End Sub
 
     Public Sub UpdateResult(ByVal index As Integer)
@@ -178,7 +178,7 @@ Public Class GridForm3
                     & SqlText(Me.TopicView.GetFocusedRowCellValue("Reg_Id")) _
                     & " AND Reg_Id=" _
                     & SqlText(Me.ResultView.GetRowCellValue(index, "Reg_Id"))
-        _loader.bynx(_sql)
+        _loader.ExecuteNonQuery(_sql)
     End Sub
 
     ''' <summary>
@@ -238,11 +238,11 @@ Public Class GridForm3
                     If DetailView.IsRowSelected(i) Then
                         Dim rowId As Integer = CInt(Me.DetailView.GetFocusedRowCellValue("CarName"))
                         _sql = "DELETE FROM SubFind WHERE Reg_Id=" & SqlText(Me.DetailView.GetRowCellValue(i, "Reg_Id"))
-                        _loader.bynx(_sql)
+                        _loader.ExecuteNonQuery(_sql)
                         ' The target Reg_Id comes from CountLabel, i.e. the material copied with
                         ' Ctrl+C, not the focused one.
                         _sql = "UPDATE SubsContain SET Subs_Id=" & SqlText(Me.DetailView.GetRowCellValue(i, "Subs_Id")) & " WHERE Reg_Id=" & Val(CountLabel.Text)
-                        _loader.bynx(_sql)
+                        _loader.ExecuteNonQuery(_sql)
                         count += 1
                     End If
                 Next

@@ -176,7 +176,7 @@ Public Class ItemMasterForm
     ''' </summary>
     Public Sub WriteAuditLog(ByVal identity As String, ByVal Parameter2 As String)
         strSQL = "[INSERT_UPDATE_DELETE]" & "'" & SqlSafe(identity) & "','" & SqlSafe(Parameter2) & "'"
-        koneksi.bynx(strSQL)
+        koneksi.ExecuteNonQuery(strSQL)
     End Sub
 
 #End Region
@@ -323,18 +323,18 @@ Public Class ItemMasterForm
     ''' </summary>
     Public Sub SaveOpeningStock(ByVal itemId As Integer)
         strSQL = "" & AppSettings.bvzq & "" & itemId & "" & My.Forms.SessionInfo.CurrentRole.SelectedValue
-        koneksi.bynx(strSQL)
+        koneksi.ExecuteNonQuery(strSQL)
         strSQL = "" & itemId & "" & My.Forms.SessionInfo.CurrentRole.SelectedValue & "" & Val(_priceTextBox.Text) & "" & AppSettings.bvzq & ""
-        koneksi.bynx(strSQL)
+        koneksi.ExecuteNonQuery(strSQL)
     End Sub
 
     Public Sub DeleteItem()
         ' The item id comes from the hidden label that LoadFocusedRow fills, so a row must be
         ' loaded before deleting.
         strSQL = "" & Val(_itemIdLabel.Text)
-        koneksi.bynx(strSQL)
+        koneksi.ExecuteNonQuery(strSQL)
         strSQL = "" & AppSettings.bvzq & "" & Val(_itemIdLabel.Text) & "" & My.Forms.SessionInfo.CurrentRole.SelectedValue
-        koneksi.bynx(strSQL)
+        koneksi.ExecuteNonQuery(strSQL)
     End Sub
 
     ''' <summary>
@@ -975,7 +975,7 @@ Public Class ItemMasterForm
                 Next
                 values = values & "" & AppSettings.bvzq
                 strSQL = "" & columns & "" & values & ""
-                koneksi.bynx(strSQL)
+                koneksi.ExecuteNonQuery(strSQL)
                 inserted = inserted + 1
             ElseIf key > 0 Then
                 setList = ""
@@ -991,7 +991,7 @@ Public Class ItemMasterForm
                     End If
                 Next
                 strSQL = "" & setList & "" & dsColumns.Tables(0).Rows(0)("") & "" & dsColumns.Tables(0).Rows(0)("") & SqlValue(dsColumns.Tables(0).Rows(0)(""), ds1.Tables(0).Rows(r)(0)) & dsColumns.Tables(0).Rows(0)("")
-                koneksi.bynx(strSQL)
+                koneksi.ExecuteNonQuery(strSQL)
                 updated = updated + 1
             End If
         Next

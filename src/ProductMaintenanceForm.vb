@@ -75,7 +75,7 @@ Public Class ProductMaintenanceForm
     Public Sub ExecuteSqlText(ByVal code As String, ByVal nameText As String)
 
         sSql = "Select * from br where kd_brg like '%" & Replace(code, "'", "''") & "%' or nm_brg like '%" & Replace(nameText, "'", "''") & "%'"
-        dcn.bynx(sSql)
+        dcn.ExecuteNonQuery(sSql)
 
     End Sub
     Public Sub ApplyInitialState()
@@ -313,7 +313,7 @@ Public Class ProductMaintenanceForm
     End Sub
     Public Sub DeleteRecord()
         sSql = "DELETE FROM tub_cntr WHERE id=" & Val(_hiddenTotalLabel.Text)
-        dcn.bynx(sSql)
+        dcn.ExecuteNonQuery(sSql)
     End Sub
     Public Sub AfterSave()
         LoadGrid(AppSettings.DefaultFilter)

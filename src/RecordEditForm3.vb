@@ -318,9 +318,9 @@ Public Class RecordEditForm3
 
     Public Sub DeleteRecord()
         sql = "" + _lblRecordId.Text
-        db.bynx(sql)
+        db.ExecuteNonQuery(sql)
         sql = "" + _lblRecordId.Text
-        db.bynx(sql)
+        db.ExecuteNonQuery(sql)
     End Sub
 
     Public Sub LoadScreen()

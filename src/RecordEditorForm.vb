@@ -169,14 +169,14 @@ Public Class RecordEditorForm
             Case "Internal"
                 ' Doubling apostrophes keeps a name that contains one inside the quoted literal.
                 sqlstr = "INSERT INTO tbl_VehicleCosts (CostName, VehicleID) VALUES (N'" & Replace(Trim(_nameTextBox.Text), "'", "''") & "', " & vehicleId & ")"
-                x1.bynx(sqlstr)
+                x1.ExecuteNonQuery(sqlstr)
                 sqlstr = "INSERT INTO tbl_VehicleAccounts (AccountName, VehicleID, AccountType) VALUES (N'" & Replace(Trim(_nameTextBox.Text), "'", "''") & "', " & vehicleId & ", 'Fuel')"
-                x1.bynx(sqlstr)
+                x1.ExecuteNonQuery(sqlstr)
             Case "External"
                 sqlstr = "INSERT INTO tbl_VehicleAccounts (AccountName, VehicleID, AccountType) VALUES (N'" & Replace(Trim(_nameTextBox.Text), "'", "''") & "', " & vehicleId & ", 'Rent')"
-                x1.bynx(sqlstr)
+                x1.ExecuteNonQuery(sqlstr)
                 sqlstr = "INSERT INTO tbl_VehicleAccounts (AccountName, VehicleID, AccountType) VALUES (N'" & Replace(Trim(_nameTextBox.Text), "'", "''") & "', " & vehicleId & ", 'Income')"
-                x1.bynx(sqlstr)
+                x1.ExecuteNonQuery(sqlstr)
         End Select
     End Sub
 
@@ -188,7 +188,7 @@ Public Class RecordEditorForm
         ' vehicle is kept. Add mode skips the delete.
         If newMode = 0 Then
             sqlstr = "DELETE FROM " & dbName & ".dbo.tbl_VehicleCapacity WHERE VehicleID = " & vehicleId
-            x1.bynx(sqlstr)
+            x1.ExecuteNonQuery(sqlstr)
         End If
         ' Any UOM text other than these two inserts nothing, yet in edit mode the old row has
         ' already been deleted.
@@ -197,10 +197,10 @@ Public Class RecordEditorForm
                 ' Val reads the leading number and Math.Abs drops the sign, e.g. "-12.5 t" is
                 ' stored as 12.5.
                 sqlstr = "INSERT INTO " & dbName & ".dbo.tbl_VehicleCapacity (VehicleID, Capacity, UOM) VALUES (" & vehicleId & ", " & Math.Abs(Val(_amountTextBox.Text)) & ", 'Number')"
-                x1.bynx(sqlstr)
+                x1.ExecuteNonQuery(sqlstr)
             Case "M.Ton"
                 sqlstr = "INSERT INTO " & dbName & ".dbo.tbl_VehicleCapacity (VehicleID, Capacity, UOM) VALUES (" & vehicleId & ", " & Math.Abs(Val(_amountTextBox.Text)) & ", 'M.Ton')"
-                x1.bynx(sqlstr)
+                x1.ExecuteNonQuery(sqlstr)
         End Select
     End Sub
 
@@ -260,14 +260,14 @@ Public Class RecordEditorForm
     Public Sub DeleteRecord()
         ' Account, cost and capacity rows go before the vehicle row they point to.
         sqlstr = "DELETE FROM tbl_VehicleAccounts WHERE VehicleID = " & Val(_statusLabel.Text)
-        x1.bynx(sqlstr)
+        x1.ExecuteNonQuery(sqlstr)
         sqlstr = "DELETE FROM tbl_VehicleCosts WHERE VehicleID = " & Val(_statusLabel.Text)
-        x1.bynx(sqlstr)
+        x1.ExecuteNonQuery(sqlstr)
         Dim dbName As String = CStr(pn.bvzi.Tables(0).Rows(My.Forms.SessionInfo.CurrentRole.SelectedIndex)("DBName"))
         sqlstr = "DELETE FROM " & dbName & ".dbo.tbl_VehicleCapacity WHERE VehicleID = " & Val(_statusLabel.Text)
-        x1.bynx(sqlstr)
+        x1.ExecuteNonQuery(sqlstr)
         sqlstr = "DELETE FROM tbl_Vehicles WHERE ID = " & Val(_statusLabel.Text)
-        x1.bynx(sqlstr)
+        x1.ExecuteNonQuery(sqlstr)
     End Sub
 
     Public Sub UpdateCodeSequence()

@@ -268,7 +268,7 @@ Partial Public Class RecordEntryForm4
                 Dim postCount As Integer = CInt(DbHelper.byob(_sqlText))
                 If MsgBox("" & postCount & "", MsgBoxStyle.YesNo) = MsgBoxResult.Yes Then
                     _sqlText = "" & postCount & "" & Val(RecordIdLabel.Text)
-                    DbHelper.bynx(_sqlText)
+                    DbHelper.ExecuteNonQuery(_sqlText)
                 End If
             End If
         ElseIf result > 0 Then

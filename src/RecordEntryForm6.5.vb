@@ -62,17 +62,17 @@ Partial Public Class RecordEntryForm6
         If CompareText(AppSettings.bwag, "b3146573461", False) = 0 Then
             If _recordId = 0 Then
                 _sql = ConcatStrings(New String() {"b5009", FormatValue(GetPickerValue(EntryDatePicker), AppSettings.bwjk), "hy", FormatValue(GetPickerValue(DocumentDatePicker), AppSettings.bwjk), "b1789", DoubleToText(ParseNumber(GetControlText(BaseAmountTextBox))), "b15734", DoubleToText(ParseNumber(GetControlText(CountLabel))), "b1670", DoubleToText(ParseNumber(GetControlText(BaseAmountTextBox))), "b92566", DoubleToText(ParseNumber(GetControlText(PartnerIdLabel))), "b95768", DoubleToText(ParseNumber(GetControlText(MarginTextBox))), "b8002", SqlText(TrimText(GetControlText(RemarkTextBox))), "b92996", SqlText(TrimText(GetControlText(DescriptionTextBox))), "b94258", FormatValue(GetPickerValue(EntryDatePicker), AppSettings.bwjk), "b7335", DoubleToText(ParseNumber(GetControlText(RecordIdLabel))), "b649", SqlText(GetControlText(DocumentNoTextBox)), "b18665", GetCategoryLabel()})
-                _db.bynx(_sql)
+                _db.ExecuteNonQuery(_sql)
             Else
                 _sql = ConcatStrings(New String() {"b57275", FormatValue(GetPickerValue(EntryDatePicker), AppSettings.bwjk), "hy", FormatValue(GetPickerValue(DocumentDatePicker), AppSettings.bwjk), "b13039", DoubleToText(ParseNumber(GetControlText(BaseAmountTextBox))), "b34525", DoubleToText(ParseNumber(GetControlText(CountLabel))), "b92525", DoubleToText(ParseNumber(GetControlText(BaseAmountTextBox))), "b27405", DoubleToText(ParseNumber(GetControlText(PartnerIdLabel))), "b68022", DoubleToText(ParseNumber(GetControlText(MarginTextBox))), "b8002", SqlText(TrimText(GetControlText(RemarkTextBox))), "b92996", SqlText(TrimText(GetControlText(DescriptionTextBox))), "b25236", FormatValue(GetPickerValue(EntryDatePicker), AppSettings.bwjk), "b36346", IntToText(_recordId)})
-                _db.bynx(_sql)
+                _db.ExecuteNonQuery(_sql)
             End If
         ElseIf _recordId = 0 Then
             _sql = ConcatStrings(New String() {"b68588", FormatValue(GetPickerValue(EntryDatePicker), AppSettings.bwjk), "hy", FormatValue(GetPickerValue(DocumentDatePicker), AppSettings.bwjk), "b28480", DoubleToText(ParseNumber(GetControlText(MarginTextBox))), "b21200", DoubleToText(ParseNumber(GetControlText(CountLabel))), "b88302", DoubleToText(ParseNumber(GetControlText(MarginTextBox))), "b97975", DoubleToText(ParseNumber(GetControlText(PartnerIdLabel))), "b54027", DoubleToText(ParseNumber(GetControlText(MarginTextBox))), "b1179", SqlText(TrimText(GetControlText(RemarkTextBox))), "b28193", SqlText(TrimText(GetControlText(DescriptionTextBox))), "b25236", FormatValue(GetPickerValue(EntryDatePicker), AppSettings.bwjk), "b1662", DoubleToText(ParseNumber(GetControlText(RecordIdLabel))), "b649", SqlText(GetControlText(DocumentNoTextBox)), "b13747", GetCategoryLabel()})
-            _db.bynx(_sql)
+            _db.ExecuteNonQuery(_sql)
         Else
             _sql = ConcatStrings(New String() {"b11970", FormatValue(GetPickerValue(EntryDatePicker), AppSettings.bwjk), "hy", FormatValue(GetPickerValue(DocumentDatePicker), AppSettings.bwjk), "b1789", DoubleToText(ParseNumber(GetControlText(MarginTextBox))), "b15734", DoubleToText(ParseNumber(GetControlText(CountLabel))), "b1670", DoubleToText(ParseNumber(GetControlText(MarginTextBox))), "b1860", DoubleToText(ParseNumber(GetControlText(PartnerIdLabel))), "b54027", DoubleToText(ParseNumber(GetControlText(MarginTextBox))), "b8002", SqlText(TrimText(GetControlText(RemarkTextBox))), "b28193", SqlText(TrimText(GetControlText(DescriptionTextBox))), "b4860", FormatValue(GetPickerValue(EntryDatePicker), AppSettings.bwjk), "b435", IntToText(_recordId)})
-            _db.bynx(_sql)
+            _db.ExecuteNonQuery(_sql)
         End If
 
         If ParseNumber(GetControlText(QuantityTextBox)) > 0 Then
@@ -81,14 +81,14 @@ Partial Public Class RecordEntryForm6
                     InsertDetail(CInt(RoundNumber(ParseNumber(GetControlText(RecordIdLabel)))), "", _detailText)
                 Case 1
                     _sql = ConcatStrings(New String() {"b1514", FormatValue(GetPickerValue(EntryDatePicker), AppSettings.bwjk), "b2606", FormatValue(GetPickerValue(DocumentDatePicker), AppSettings.bwjk), "b76696", IntToText(_unitId), "b59613", SqlText(GetControlText(QuantityTextBox)), "b26659", DoubleToText(ParseNumber(GetControlText(PartnerIdLabel))), "b25584", SqlText(GetControlText(QuantityTextBox)), "b89970", DoubleToText(ParseNumber(GetControlText(UnitIdLabel))), "b31797", SqlText(GetControlText(MarginTextBox)), "b85801", SqlText(GetControlText(PriceTextBox)), "b4350", DoubleToText(ParseNumber(GetControlText(PriceTextBox))), "b28193", SqlText(TrimText(GetControlText(DescriptionTextBox))), "b57631", FormatValue(GetPickerValue(EntryDatePicker), AppSettings.bwjk), "b62210", DoubleToText(ParseNumber(GetControlText(RecordIdLabel))), "b39213", IntToText(_unitId), "b1090", AppSettings.bwgj})
-                    _db.bynx(_sql)
+                    _db.ExecuteNonQuery(_sql)
             End Select
 
         End If
         If ParseNumber(GetControlText(QuantityTextBox)) = 0 AndAlso existingCount <> 0 Then
             If existingCount = 1 Then
                 _sql = ConcatStrings(New String() {"b5072", DoubleToText(ParseNumber(GetControlText(RecordIdLabel))), "b4810", IntToText(_unitId), "b669051", AppSettings.bwgj})
-                _db.bynx(_sql)
+                _db.ExecuteNonQuery(_sql)
             End If
 
         End If
@@ -96,19 +96,19 @@ Partial Public Class RecordEntryForm6
             Dim typeValue As Object = GetDataRowValue(GetDataRowAt(GetRows(GetTableAt(GetTables(_typeData), 0)), GetSelectedIndex(CategoryComboBox)), "token")
             If ConditionalEquals(typeValue, "b2339", False) Then
                 _sql = ConcatStrings(New String() {"b68588", FormatValue(GetPickerValue(DocumentDatePicker), AppSettings.bwjk), "b172327", FormatValue(GetPickerValue(DocumentDatePicker), AppSettings.bwjk), "b175036", AppSettings.bwcr, "b40912", DoubleToText(ParseNumber(GetControlText(TaxTextBox))), "b27405", DoubleToText(ParseNumber(GetControlText(PartnerIdLabel))), "b1670", DoubleToText(ParseNumber(GetControlText(TaxTextBox))), "b4190", SqlText(TrimText(GetControlText(DescriptionTextBox))), "b84156", FormatValue(GetPickerValue(EntryDatePicker), AppSettings.bwjk), "b265515", IntToText(_linkId1)})
-                _db.bynx(_sql)
+                _db.ExecuteNonQuery(_sql)
             ElseIf ConditionalEquals(typeValue, "b2094", False) Then
                 _sql = ConcatStrings(New String() {"b11970", FormatValue(GetPickerValue(DocumentDatePicker), AppSettings.bwjk), "b172327", FormatValue(GetPickerValue(DocumentDatePicker), AppSettings.bwjk), "b64043", AppSettings.bwcp, "b49904", DoubleToText(ParseNumber(GetControlText(TaxTextBox))), "b92566", DoubleToText(ParseNumber(GetControlText(PartnerIdLabel))), "b92525", DoubleToText(ParseNumber(GetControlText(TaxTextBox))), "b20686", SqlText(TrimText(GetControlText(DescriptionTextBox))), "b25236", FormatValue(GetPickerValue(EntryDatePicker), AppSettings.bwjk), "b237636", IntToText(_linkId2)})
-                _db.bynx(_sql)
+                _db.ExecuteNonQuery(_sql)
 
                 _sql = ConcatStrings(New String() {"b11970", FormatValue(GetPickerValue(DocumentDatePicker), AppSettings.bwjk), "b172327", FormatValue(GetPickerValue(DocumentDatePicker), AppSettings.bwjk), "b11775", AppSettings.bwcq, "b40912", DoubleToText(ParseNumber(GetControlText(DiscountBox))), "b20725", DoubleToText(ParseNumber(GetControlText(PartnerIdLabel))), "b85943", DoubleToText(ParseNumber(GetControlText(DiscountBox))), "b36043", SqlText(TrimText(GetControlText(DescriptionTextBox))), "b4860", FormatValue(GetPickerValue(EntryDatePicker), AppSettings.bwjk), "b265515", IntToText(_linkId3)})
-                _db.bynx(_sql)
+                _db.ExecuteNonQuery(_sql)
             End If
 
         End If
 
         _sql = ConcatStrings(New String() {"b17446", IntToText(_recordId), "b88207", IntToText(_count1), "b66925", IntToText(_count2), "b60673", IntToText(_count3), "b43727", IntToText(_countExtra), "b34149", DoubleToText(ParseNumber(GetControlText(RecordIdLabel)))})
-        _db.bynx(_sql)
+        _db.ExecuteNonQuery(_sql)
     End Sub
     '*********************************************************************************************************
     Public Sub ExecuteSaveProcedure()
@@ -330,21 +330,21 @@ Partial Public Class RecordEntryForm6
 
         If _recordId = 0 Then
             _sql = ConcatenateStrings("b24754", DoubleToText(ParseNumber(GetControlText(RecordIdLabel))), GetCategoryLabel())
-            _db.bynx(_sql)
+            _db.ExecuteNonQuery(_sql)
         Else
             _sql = JoinStrings("b84918", IntToText(_recordId))
-            _db.bynx(_sql)
+            _db.ExecuteNonQuery(_sql)
         End If
 
         _sql = ConcatStrings(New String() {"b92308", DoubleToText(ParseNumber(GetControlText(RecordIdLabel))), "b4810", IntToText(_unitId), "b33238"})
-        _db.bynx(_sql)
+        _db.ExecuteNonQuery(_sql)
 
         _sql = JoinStrings("b7402", DoubleToText(ParseNumber(GetControlText(RecordIdLabel))))
-        _db.bynx(_sql)
+        _db.ExecuteNonQuery(_sql)
 
         If CompareText(AppSettings.bwag, "b99667", False) = 0 Then
             _sql = ConcatStrings(New String() {"b67987", IntToText(_linkId1), "b193681", IntToText(_linkId2), "b76719", IntToText(_linkId3), "b33238"})
-            _db.bynx(_sql)
+            _db.ExecuteNonQuery(_sql)
         End If
 
 

@@ -160,7 +160,7 @@ Public Class RecordEntryForm7
     Public Sub RunCommand(ByVal nm As String, ByVal nm2 As String)
 
         Query = "INSERT INTO AUDIT_MASTER (Kode_Perubahan_Data,NM_Vend,New_Data,Old_Data,Catatan) VALUES( 1 , '" + QuoteSql(nm) + "','" + QuoteSql(nm2) + "','-','-')"
-        EU.bynx(Query)
+        EU.ExecuteNonQuery(Query)
 
     End Sub
 
@@ -219,21 +219,21 @@ Public Class RecordEntryForm7
         Dim kode As String = CStr(AppSettings.bvzi.Tables(0).Rows(MyServices2.Forms.SessionInfo.CurrentRole.SelectedIndex)(""))
         If Edit = 0 Then
             Query = "" + kode + "" + CStr(recordId)
-            EU.bynx(Query)
+            EU.ExecuteNonQuery(Query)
         End If
         Select Case ComboBox2.Text
             Case "DO & BKP BIODIESEL"
                 Query = "" + kode + "" + CStr(recordId) + "" + CStr(Math.Abs(Val(TextBox25.Text))) + ""
-                EU.bynx(Query)
+                EU.ExecuteNonQuery(Query)
             Case "DO & BKP FPU"
                 Query = "" + kode + "" + CStr(recordId) + "" + CStr(Math.Abs(Val(TextBox25.Text))) + ""
-                EU.bynx(Query)
+                EU.ExecuteNonQuery(Query)
         End Select
     End Sub
 
     Public Sub DeleteCurrentRecord()
         Query = "" + CStr(Val(RecordIdLabel.Text))
-        EU.bynx(Query)
+        EU.ExecuteNonQuery(Query)
     End Sub
 
     Public Sub BindLookupCombo(ByVal n As System.Windows.Forms.ComboBox, ByVal qin As String)

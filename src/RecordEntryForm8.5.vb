@@ -11,7 +11,7 @@ Partial Class RecordEntryForm8
                         DetailGrid2.Rows.RemoveAt(DetailGrid2.CurrentCell.RowIndex)
                     Else
                         _commandText = "" & Val(DetailGrid2.CurrentRow.Cells("").Value)
-                        _command.bynx(_commandText)
+                        _command.ExecuteNonQuery(_commandText)
                         ResetInputs()
                     End If
                 End If

@@ -132,9 +132,9 @@ Public Class RecordForm2
 
     Public Sub AddRecord(recordId As Integer)
         tableLookupTable = "Update au_CB set Nama = '" & Replace(Trim(txtName.Text), "'", "''") & "' where ID = " & recordId & ""
-        conn.bynx(tableLookupTable)
+        conn.ExecuteNonQuery(tableLookupTable)
         tableLookupTable = "Update at_CB set Nama = '" & Replace(Trim(txtName.Text), "'", "''") & "' where ID = " & recordId & ""
-        conn.bynx(tableLookupTable)
+        conn.ExecuteNonQuery(tableLookupTable)
     End Sub
 
     Sub SaveEdit()
@@ -182,16 +182,16 @@ Public Class RecordForm2
 
     Public Sub EditRecord(recordId As Integer)
         tableLookupTable = "Update au_CB set Nama = '" & Replace(Trim(txtName.Text), "'", "''") & "' where ID = " & recordId & ""
-        conn.bynx(tableLookupTable)
+        conn.ExecuteNonQuery(tableLookupTable)
         tableLookupTable = "Update at_CB set Nama = '" & Replace(Trim(txtName.Text), "'", "''") & "' where ID = " & recordId & ""
-        conn.bynx(tableLookupTable)
+        conn.ExecuteNonQuery(tableLookupTable)
     End Sub
 
     Public Sub DeleteRecord()
         tableLookupTable = "Delete From au_CB where ID = " & Val(LabelID.Text)
-        conn.bynx(tableLookupTable)
+        conn.ExecuteNonQuery(tableLookupTable)
         tableLookupTable = "Delete From at_CB where ID = " & Val(LabelID.Text)
-        conn.bynx(tableLookupTable)
+        conn.ExecuteNonQuery(tableLookupTable)
     End Sub
 
     Public Sub Reset()

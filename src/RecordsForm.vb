@@ -138,7 +138,7 @@ Public Class RecordsForm
     ''' </summary>
     Public Sub LogChange(ByVal IDXPB As String, ByVal Kons As String)
         sqlSta = "EXEC updtbProduksi '" & Replace(IDXPB, "'", "''") & "', '" & Replace(Kons, "'", "''") & "'"
-        myCon.bynx(sqlSta)
+        myCon.ExecuteNonQuery(sqlSta)
     End Sub
 
     Public Sub UpdateRecord()
@@ -189,7 +189,7 @@ Public Class RecordsForm
     ''' </summary>
     Public Sub DeleteRecord()
         sqlSta = "Delete from tbProduksi where [Prodn_Type] = 'Mixing' AND [ID] = " & CStr(Val(RecordIdLabel.Text))
-        myCon.bynx(sqlSta)
+        myCon.ExecuteNonQuery(sqlSta)
     End Sub
 
     ''' <summary>

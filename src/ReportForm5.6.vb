@@ -86,19 +86,19 @@ Partial Public Class ReportForm5
         If Trim(Label2.Text) = "" Then
             stSQL = "Update XN_VanChuyen set Sohieu = N'' + Cast(ID as nvarchar) " _
                    & "where ID = " & CDbl(Label4.Text) & ""
-            clsFunc.bynx(stSQL)
+            clsFunc.ExecuteNonQuery(stSQL)
         End If
         If Trim(PhoneCaptionLabel.Text) = "" Then
             stSQL = "Update XN_VanChuyen set Sohieu = N'' + Cast(ID as nvarchar) " _
                    & "where ID = " & CDbl(Label4.Text) & ""
-            clsFunc.bynx(stSQL)
+            clsFunc.ExecuteNonQuery(stSQL)
         End If
 
         stSQL = "" & CDbl(Label3.Text)
-        clsFunc.bynx(stSQL)
+        clsFunc.ExecuteNonQuery(stSQL)
 
         stSQL = "" & CDbl(Label4.Text)
-        clsFunc.bynx(stSQL)
+        clsFunc.ExecuteNonQuery(stSQL)
 
     End Sub
 

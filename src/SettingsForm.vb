@@ -47,7 +47,7 @@ Partial Public Class SettingsForm
                 Replace(nombcliente, "'", "''") & "','" & Replace(fecha, "'", "''") & "','" &
                 Replace(Trim(_resultGrid.Rows(fila).Cells("Numpedido1").Value), "'", "''") & "','0')"
 
-        Cls_Conexion.bynx(sSql)
+        Cls_Conexion.ExecuteNonQuery(sSql)
 
     End Sub
 
@@ -58,7 +58,7 @@ Partial Public Class SettingsForm
                 " Values('" & Replace(Trim(_resultGrid.Rows(fila).Cells("Numpedido1").Value), "'", "''") & "','" &
                 Val(_resultGrid.Rows(fila).Cells("codcliente").Value)
 
-        Cls_Conexion.bynx(sSql)
+        Cls_Conexion.ExecuteNonQuery(sSql)
 
     End Sub
 

@@ -138,7 +138,7 @@ Public Class Transport_Information
     Public Sub ExecuteTextCommand(ByVal codeType As String, ByVal codeName As String)
         ' Quotes in both values are doubled, and the N'' literals keep non-ASCII text intact.
         sqlText = "INSERT INTO T_Code_Master (Code_Type, Code_Name) VALUES (N'" & Replace(codeType, "'", "''") & "', N'" & Replace(codeName, "'", "''") & "')"
-        db.bynx(sqlText)
+        db.ExecuteNonQuery(sqlText)
     End Sub
 
     ''' <summary>
@@ -193,7 +193,7 @@ Public Class Transport_Information
         ' The key comes from the last row loaded by LoadSelectedRowIntoFields, and Val turns it
         ' into a number before it goes into the statement.
         sqlText = "DELETE T_Master_Detail WHERE T_Master_Detail.Master_Detail_PK = " & Val(SelectedIdLabel.Text)
-        db.bynx(sqlText)
+        db.ExecuteNonQuery(sqlText)
     End Sub
 
     ''' <summary>
