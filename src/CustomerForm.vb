@@ -66,7 +66,7 @@ Public Class CustomerForm
         ' The shared DataSet is cleared so the refill starts from empty tables.
         ds.Clear()
         strQuery = "exec spd_OLBASICINFORPT'fisherman' "
-        slExecuteQuery.byoc(strQuery, ds)
+        slExecuteQuery.FillDataSet(strQuery, ds)
         ' The grid binds to the table's default view, so ConfigureGridColumns can only run after
         ' this line, once the columns exist. Every column name it uses must be in the procedure's
         ' result.

@@ -660,9 +660,6 @@ Public Class DataAccess3
     Public Sub ByOadapter(sql As String, ds As DataSet)
         FillDataSet(sql, ds)
     End Sub
-    Public Sub byoc(sql As String, ds As DataSet)
-        FillDataSet(sql, ds)
-    End Sub
     ''' <summary>Fills ds with the rows of the command set last, in a table of the given name.</summary>
     Public Sub byod(tableName As String, ds As DataSet)
         Run(_command, Sub(c) Call New SqlClient.SqlDataAdapter(c).Fill(ds, tableName))

@@ -8,7 +8,7 @@ Partial Public Class DataEntryForm4
         Dim lookup As DataSet = New DataSet()
         lookup.Clear()
         _sqlText = sql
-        DataAdapter.byoc(_sqlText, lookup)
+        DataAdapter.FillDataSet(_sqlText, lookup)
 
         combo.Items.Clear()
 
@@ -23,7 +23,7 @@ Partial Public Class DataEntryForm4
                    ByVal sql As String)
         _orgLookupData.Clear()
         _sqlText = sql
-        DataAdapter.byoc(_sqlText, _orgLookupData)
+        DataAdapter.FillDataSet(_sqlText, _orgLookupData)
         combo.DataSource = _orgLookupData.Tables(0).DefaultView
         combo.ValueMember = _orgLookupData.Tables(0).Columns(0).ToString()
         combo.DisplayMember = _orgLookupData.Tables(0).Columns(1).ToString()
@@ -33,7 +33,7 @@ Partial Public Class DataEntryForm4
                    ByVal sql As String)
         _summaryDataSet.Clear()
         _sqlText = sql
-        DataAdapter.byoc(_sqlText, _summaryDataSet)
+        DataAdapter.FillDataSet(_sqlText, _summaryDataSet)
         combo.DataSource = _summaryDataSet.Tables(0).DefaultView
         combo.ValueMember = _summaryDataSet.Tables(0).Columns(0).ToString()
         combo.DisplayMember = _summaryDataSet.Tables(0).Columns(1).ToString()
@@ -42,7 +42,7 @@ Partial Public Class DataEntryForm4
     Public Sub FillTypeCombo()
         SourceData.Clear()
         _sqlText = [Module].us(Of String)(2711316045UI) & AppSettings.bwip & [Module].ur(Of String)(3057391506UI) & AppSettings.bwjx & [Module].uq(Of String)(3927375132UI) & AppSettings.bwjy & [Module].up(Of String)(2976054003UI)
-        DataAdapter.byoc(_sqlText, SourceData)
+        DataAdapter.FillDataSet(_sqlText, SourceData)
 
         _typeComboBox.DataSource = SourceData.Tables(0).DefaultView
         _typeComboBox.DisplayMember = [Module].ur(Of String)(3239627843UI)
@@ -52,7 +52,7 @@ Partial Public Class DataEntryForm4
     Public Sub FillStatusCombo()
         _detailDataSet.Clear()
         _sqlText = [Module].us(Of String)(2711316045UI) & AppSettings.bwii & [Module].up(Of String)(1462615419UI) & AppSettings.bwjx & [Module].us(Of String)(1545856366UI) & AppSettings.bwjy & [Module].ur(Of String)(611666394UI)
-        DataAdapter.byoc(_sqlText, _detailDataSet)
+        DataAdapter.FillDataSet(_sqlText, _detailDataSet)
         FilterComboBox.DataSource = _detailDataSet.Tables(0).DefaultView
         FilterComboBox.DisplayMember = [Module].up(Of String)(638060832UI)
         FilterComboBox.ValueMember = [Module].ut(Of String)(4247170549UI)
@@ -208,7 +208,7 @@ Partial Public Class DataEntryForm4
         _sqlText = [Module].us(Of String)(3468037801UI) & condition & [Module].ut(Of String)(3885542987UI) &
                   Format(ToDatePicker.Value, AppSettings.bwjk) &
                   [Module].uq(Of String)(1790942887UI) & Format(FromDatePicker.Value, AppSettings.bwjk) & [Module].uq(Of String)(2654850089UI)
-        DataAdapter.byoc(_sqlText, _editDataSet)
+        DataAdapter.FillDataSet(_sqlText, _editDataSet)
         _gridControl.DataSource = _editDataSet.Tables(0).DefaultView
 
         _gridView.OptionsView.ColumnAutoWidth = False

@@ -180,7 +180,7 @@ Partial Class DataEntryForm6
     Sub SetupLookUp(ByVal lookUp As DevExpress.XtraEditors.LookUpEdit, ByVal query As String, ByVal caption As String)
         Dim data As DataSet = New DataSet()
         _commandText = query
-        _command.byoc(_commandText, data)
+        _command.FillDataSet(_commandText, data)
         lookUp.Properties.DataSource = data.Tables(0)
         lookUp.Properties.DisplayMember = nc.bftw
         lookUp.Properties.ValueMember = nc.bftp
@@ -197,7 +197,7 @@ Partial Class DataEntryForm6
     Sub SetupSecondaryLookUp(ByVal lookUp As DevExpress.XtraEditors.LookUpEdit, ByVal query As String, ByVal caption As String)
         Dim data As DataSet = New DataSet()
         _commandText = query
-        _command.byoc(_commandText, data)
+        _command.FillDataSet(_commandText, data)
         lookUp.Properties.DataSource = data.Tables(0)
         lookUp.Properties.DisplayMember = nc.bbzb
         lookUp.Properties.ValueMember = nc.boyl
@@ -212,7 +212,7 @@ Partial Class DataEntryForm6
     Sub SetupGridLookUp()
         Dim data As DataSet = New DataSet()
         _commandText = nc.bcnm
-        _command.byoc(_commandText, data)
+        _command.FillDataSet(_commandText, data)
         LookUpRepository.DataSource = data.Tables(0)
         LookUpRepository.ValueMember = nc.bofa
         LookUpRepository.DisplayMember = nc.bbzb
@@ -289,7 +289,7 @@ Partial Class DataEntryForm6
         _commandText = nc.bcox
         ' Loaded before the Select below, because the bwva branch clicks ResetButton and ResetForm
         ' seeds the grid from row 0 of this cache.
-        _command.byoc(_commandText, _cacheDataSet)
+        _command.FillDataSet(_commandText, _cacheDataSet)
         Select Case AppSettings.bwap
             Case nc.bwva
                 ResetButton.PerformClick()
@@ -316,7 +316,7 @@ Partial Class DataEntryForm6
         Dim suggestions As AutoCompleteStringCollection = New AutoCompleteStringCollection()
         Dim data As DataSet = New DataSet()
         _commandText = query
-        _command.byoc(_commandText, data)
+        _command.FillDataSet(_commandText, data)
         For rowIndex = 0 To data.Tables(0).Rows.Count - 1
             ' Only the first column of each row is used. A DBNull value there makes CStr throw.
             suggestions.Add(CStr(data.Tables(0).Rows(rowIndex)(0)))

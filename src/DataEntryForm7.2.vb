@@ -24,7 +24,7 @@ Partial Public Class DataEntryForm7
         Dim K As Integer
         ds.Clear()
         _commandText = query
-        _dataAccess.byoc(_commandText, ds)
+        _dataAccess.FillDataSet(_commandText, ds)
         ctrl.Items.Clear()
         ctrl.Items.Add([Module].uq(Of String)(2184433156UI))
         For K = 0 To ds.Tables(0).Rows.Count - 1
@@ -42,7 +42,7 @@ Partial Public Class DataEntryForm7
         ' empties the rows that earlier-bound lists show.
         _comboDataSet.Clear()
         _commandText = query
-        _dataAccess.byoc(_commandText, _comboDataSet)
+        _dataAccess.FillDataSet(_commandText, _comboDataSet)
         ctrl.DataSource = _comboDataSet.Tables(0).DefaultView
         ctrl.ValueMember = _comboDataSet.Tables(0).Columns(0).ToString()
         ctrl.DisplayMember = _comboDataSet.Tables(0).Columns(1).ToString()
@@ -57,7 +57,7 @@ Partial Public Class DataEntryForm7
         ' The command is built from three settings values, so changing those settings changes
         ' which rows the list offers.
         _commandText = [Module].up(Of String)(87356506UI) & AppSettings.bwii & [Module].us(Of String)(3408029652UI) & AppSettings.bwjx & [Module].us(Of String)(1545856366UI) & AppSettings.bwjy & [Module].ur(Of String)(611666394UI)
-        _dataAccess.byoc(_commandText, _lookupData)
+        _dataAccess.FillDataSet(_commandText, _lookupData)
         StatusComboBox.DataSource = _lookupData.Tables(0).DefaultView
         ' Both member names must be columns returned by the query above. A value member that names
         ' no such column makes the setter throw.
@@ -165,7 +165,7 @@ Partial Public Class DataEntryForm7
         ' The end date is inserted before the start date. The surrounding pieces decide which
         ' bound each date becomes, so swapping the pickers means swapping those pieces as well.
         _commandText = [Module].ur(Of String)(3552667933UI) & query & [Module].us(Of String)(1190132901UI) & Format(EndDatePicker.Value, [Module].uq(Of String)(1992396207UI)) & [Module].us(Of String)(1398953575UI) & Format(StartDatePicker.Value, [Module].ur(Of String)(3951897083UI)) & [Module].up(Of String)(2735820674UI) & filter & [Module].us(Of String)(807997023UI)
-        _dataAccess.byoc(_commandText, _mainDataSet)
+        _dataAccess.FillDataSet(_commandText, _mainDataSet)
         MainGrid.DataSource = _mainDataSet.Tables(0).DefaultView
         ' Auto width is turned off before BestFitColumns so each column takes the width of its
         ' content. Otherwise all columns are squeezed to fit the visible area.

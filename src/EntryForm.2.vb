@@ -85,7 +85,7 @@ Partial Public Class EntryForm
         Dim ds As New DataSet
         ds.Clear()
         _sql = query
-        _database.byoc(_sql, ds)
+        _database.FillDataSet(_sql, ds)
         combo.Items.Clear()
         combo.Items.Add("Tất cả")
         For i = 0 To ds.Tables(0).Rows.Count - 1
@@ -97,7 +97,7 @@ Partial Public Class EntryForm
     Public Sub FillSourceCombo(combo As ComboBox, query As String)
         _sourceDataSet.Clear()
         _sql = query
-        _database.byoc(_sql, _sourceDataSet)
+        _database.FillDataSet(_sql, _sourceDataSet)
         combo.DataSource = _sourceDataSet.Tables(0).DefaultView
         combo.ValueMember = _sourceDataSet.Tables(0).Columns(0).ToString()
         combo.DisplayMember = _sourceDataSet.Tables(0).Columns(1).ToString()
@@ -106,7 +106,7 @@ Partial Public Class EntryForm
     Public Sub FillTargetCombo(combo As ComboBox, query As String)
         _resultDataSet.Clear()
         _sql = query
-        _database.byoc(_sql, _resultDataSet)
+        _database.FillDataSet(_sql, _resultDataSet)
         combo.DataSource = _resultDataSet.Tables(0).DefaultView
         combo.ValueMember = _resultDataSet.Tables(0).Columns(0).ToString()
         combo.DisplayMember = _resultDataSet.Tables(0).Columns(1).ToString()
@@ -115,7 +115,7 @@ Partial Public Class EntryForm
     Public Sub LoadLineCombo()
         _lineDataSet.Clear()
         _sql = DataAccess3.bqjx & AppSettings.bwip & DataAccess3.bqjy & AppSettings.bwjx & DataAccess3.bqjz & AppSettings.bwjy & DataAccess3.bqka
-        _database.byoc(_sql, _lineDataSet)
+        _database.FillDataSet(_sql, _lineDataSet)
         _lineCombo.DataSource = _lineDataSet.Tables(0).DefaultView
         _lineCombo.DisplayMember = DataAccess3.bqgq
         _lineCombo.ValueMember = DataAccess3.bqir
@@ -124,7 +124,7 @@ Partial Public Class EntryForm
     Public Sub LoadStopCombo()
         _stopDataSet.Clear()
         _sql = DataAccess3.bqkb & AppSettings.bwij & DataAccess3.bqff & AppSettings.bwjx & DataAccess3.bqfg & AppSettings.bwjy & DataAccess3.bqfh
-        _database.byoc(_sql, _stopDataSet)
+        _database.FillDataSet(_sql, _stopDataSet)
         _stopCombo.DataSource = _stopDataSet.Tables(0).DefaultView
         _stopCombo.DisplayMember = DataAccess3.bqfl
         _stopCombo.ValueMember = DataAccess3.bqir
@@ -133,7 +133,7 @@ Partial Public Class EntryForm
     Public Sub LoadTripCombo(condition As String)
         _summaryDataSet.Clear()
         _sql = DataAccess3.bqkb & AppSettings.bwim & DataAccess3.bqgu & AppSettings.bwjx & DataAccess3.bqgv & AppSettings.bwjy & condition & DataAccess3.bqia
-        _database.byoc(_sql, _summaryDataSet)
+        _database.FillDataSet(_sql, _summaryDataSet)
         _fromCombo.DataSource = _summaryDataSet.Tables(0).DefaultView
         _fromCombo.DisplayMember = DataAccess3.bqjh
         _fromCombo.ValueMember = DataAccess3.bqir
@@ -253,7 +253,7 @@ Partial Public Class EntryForm
             filter = CStr(filter & DataAccess3.bqjk & _secondaryFilterLookUp.GetColumnValue(DataAccess3.bqkb) & DataAccess3.bqkb)
         End If
         _sql = DataAccess3.bqjg & condition & DataAccess3.bqik & Format(_fromDatePicker.Value, AppSettings.bwjk) & DataAccess3.bqim & Format(_toDatePicker.Value, AppSettings.bwjk) & DataAccess3.bqjg & filter & DataAccess3.bqjy
-        _database.byoc(_sql, _searchDataSet)
+        _database.FillDataSet(_sql, _searchDataSet)
         _mainGrid.DataSource = _searchDataSet.Tables(0).DefaultView
         _mainGridView.OptionsView.ColumnAutoWidth = False
         _mainGridView.BestFitColumns()

@@ -225,7 +225,7 @@ Partial Public Class EntryForm7
                 StatusBox.TabStop = False
                 Dim dsext As DataSet = New DataSet
                 _commandText = "" & AppSettings.bwit & "" & AppSettings.bvzq & ""
-                _dataGateway.byoc(_commandText, dsext)
+                _dataGateway.FillDataSet(_commandText, dsext)
                 ' This assumes the query returns at least one row. With an empty result this line
                 ' throws inside the Validating handler.
                 AmountBox.Text = CStr(dsext.Tables(0).Rows(0)(""))
@@ -429,7 +429,7 @@ Partial Public Class EntryForm7
 
         ds = New DataSet
         _commandText = "" & recordId
-        _dataGateway.byoc(_commandText, ds)
+        _dataGateway.FillDataSet(_commandText, ds)
         reportData = New TypedDataSet()
 
         ' The rows are copied by column position. The typed table must have at least as many
@@ -561,7 +561,7 @@ Partial Public Class EntryForm7
         If _gridView.GetFocusedRowCellValue("") = Val(CurrentIdLabel.Text) Then
             Dim ds As DataSet = New DataSet
             _commandText = ""
-            _dataGateway.byoc(_commandText, ds)
+            _dataGateway.FillDataSet(_commandText, ds)
             ' The prompt reads rows 0 to 3, so the query must return at least four rows or this
             ' line throws.
             Dim choice As String = InputBox(CStr("" & ds.Tables(0).Rows(0)("") & "" & "" & ds.Tables(0).Rows(1)("") & "" & "" & ds.Tables(0).Rows(2)("") & "" & "" & ds.Tables(0).Rows(3)("") & "" & ""), "", 1)
@@ -603,7 +603,7 @@ Partial Public Class EntryForm7
         If _gridView.GetFocusedRowCellValue("") = Val(CurrentIdLabel.Text) Then
             Dim ds As DataSet = New DataSet
             _commandText = ""
-            _dataGateway.byoc(_commandText, ds)
+            _dataGateway.FillDataSet(_commandText, ds)
             Dim choice As String = InputBox(CStr("" & ds.Tables(0).Rows(0)("") & "" & "" & ds.Tables(0).Rows(1)("") & "" & "" & ds.Tables(0).Rows(2)("") & "" & "" & ds.Tables(0).Rows(3)("") & "" & ""), "", 1)
 
             Select Case choice

@@ -63,7 +63,7 @@ Public Class EntryForm9
                a.balance, a.fl, a.CBy from sapptr a
                left join mst_pelabuhan b on b.kode_pelabuhan = a.kode_pelabuhan
                where 1 = 1 and a.customer like '%" & cari & "%'" & klausa & " order by a.koderute asc"
-        cn.byoc(SQL, da)
+        cn.FillDataSet(SQL, da)
         DataGrid.DataSource = da.Tables(0).DefaultView
         ' Auto width is turned off first, so the best-fit widths are kept instead of being
         ' squeezed to the grid width.
@@ -78,7 +78,7 @@ Public Class EntryForm9
     Sub LoadOwnerList()
         ds.Clear()
         SQL = "select kode_pelabuhan, nama_pelabuhan from mst_pelabuhan"
-        cn.byoc(SQL, ds)
+        cn.FillDataSet(SQL, ds)
         ' The list is bound with kode_pelabuhan as the value. SaveRecord and UpdateRecord send
         ' SelectedValue as an int, and LoadSelectedRow selects by the same code.
         cb_caritarif.DataSource = ds.Tables(0).DefaultView
@@ -94,7 +94,7 @@ Public Class EntryForm9
         Dim datax As New DataSet
         datax.Clear()
         Me.SQL = SQL
-        cn.byoc(Me.SQL, datax)
+        cn.FillDataSet(Me.SQL, datax)
         box.Items.Add("")
         For i As Integer = 0 To datax.Tables(0).Rows.Count - 1
             box.Items.Add(datax.Tables(0).Rows(i).Item(1))
@@ -449,7 +449,7 @@ Public Class EntryForm9
         Dim datax As New DataSet
         datax.Clear()
         Me.SQL = SQL
-        cn.byoc(Me.SQL, datax)
+        cn.FillDataSet(Me.SQL, datax)
         box.DataSource = datax.Tables(0).DefaultView
         box.ValueMember = datax.Tables(0).Columns(0).ToString
         box.DisplayMember = datax.Tables(0).Columns(1).ToString

@@ -40,7 +40,7 @@ Public Class GridForm3
 
         'выполнение выборки
         _sql = "SELECT * FROM Subs_MatFind WHERE Marka='" & SqlText(Me.TopicView.GetFocusedRowCellValue("Marka")) & "" & "' ORDER BY Reg_Id"
-        _loader.byoc(_sql, _resultSet)
+        _loader.FillDataSet(_sql, _resultSet)
 
         ' Needs the load at 413 to have filled at least one table in _resultSet.
         ResultGrid.DataSource = _resultSet.Tables(0).DefaultView
@@ -67,7 +67,7 @@ Public Class GridForm3
         Else
             _sql = "SELECT * FROM Register_Mat ORDER BY Reg_Id"
         End If
-        _loader.byoc(_sql, _topicSet)
+        _loader.FillDataSet(_sql, _topicSet)
 
         'обработка данных
         For i As Integer = 0 To Me._topicSet.Tables(0).Rows.Count - 1
@@ -105,7 +105,7 @@ Public Class GridForm3
         Else
             _sql = "SELECT * FROM SubsContain WHERE Marka='" & SqlText(Me.TopicView.GetFocusedRowCellValue("Marka")) & "' ORDER BY Reg_Id"
         End If
-        _loader.byoc(_sql, _detailSet)
+        _loader.FillDataSet(_sql, _detailSet)
 
         'обработка данных
         For i As Integer = 0 To Me._detailSet.Tables(0).Rows.Count - 1
@@ -129,7 +129,7 @@ Public Class GridForm3
 
                 'выполнение выборки
                 _sql = "SELECT * FROM Subs_MatFind WHERE Subs_Id=" & CStr(Val(Me.TopicView.GetRowCellValue(i, "Reg_Id"))) & " AND Reg_Id=" & CStr(Val(Me.ResultView.GetFocusedRowCellValue("Reg_Id")))
-                _loader.byoc(_sql, _selectionSet)
+                _loader.FillDataSet(_sql, _selectionSet)
             End If
         Next
     End Sub

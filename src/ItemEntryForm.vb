@@ -34,7 +34,7 @@ Public Class ItemEntryForm
             ' Single quotes are doubled so the typed text stays inside its string literals. Val
             ' gives 0 for blank or non-numeric text, and "12abc" gives 12.
             StrQuery = "" & Replace(TextBox5.Text, "'", "''") & "" & Replace(_nameTextBox.Text, "'", "''") & "" & CStr(Val(MyServices2.Forms.ReceiptFields.bfsy.Text)) & ""
-            dataAccess.byoc(StrQuery, ds)
+            dataAccess.FillDataSet(StrQuery, ds)
         End If
         ' Every cell name used here must match a grid column Name, because DataGridView throws on
         ' an unknown name.

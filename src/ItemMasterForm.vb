@@ -120,7 +120,7 @@ Public Class ItemMasterForm
         End If
         ' The highest id_masterspj is listed first.
         strSQL = strSQL & " order by id_masterspj DESC"
-        koneksi.byoc(strSQL, ds)
+        koneksi.FillDataSet(strSQL, ds)
         _itemGrid.DataSource = ds.Tables(0).DefaultView
 
         ' Auto width is turned off before BestFitColumns so the fitted widths are kept and the
@@ -146,7 +146,7 @@ Public Class ItemMasterForm
 
         ds1.Clear()
         strSQL = as1
-        koneksi.byoc(strSQL, ds1)
+        koneksi.FillDataSet(strSQL, ds1)
         cb.DataSource = ds1.Tables(0).DefaultView
         cb.ValueMember = ds1.Tables(0).Columns(0).ToString()
         cb.DisplayMember = ds1.Tables(0).Columns(1).ToString()
@@ -159,7 +159,7 @@ Public Class ItemMasterForm
 
         ds1.Clear()
         strSQL = as1
-        koneksi.byoc(strSQL, ds1)
+        koneksi.FillDataSet(strSQL, ds1)
         cb.Items.Add("")
         For i As Integer = 0 To ds1.Tables(0).Rows.Count - 1
             cb.Items.Add(ds1.Tables(0).Rows(i).Item(1))
@@ -590,7 +590,7 @@ Public Class ItemMasterForm
         ' override whatever LoadLookups set.
         LoadLookups()
         strSQL = ""
-        koneksi.byoc(strSQL, ds_detil)
+        koneksi.FillDataSet(strSQL, ds_detil)
         For i As Integer = 0 To ds_detil.Tables(0).Rows.Count - 1
             Dim fieldName As Object = ds_detil.Tables(0).Rows(i)("")
             If fieldName = "" Then
@@ -944,10 +944,10 @@ Public Class ItemMasterForm
         Dim updated As Integer = 0
         Dim dsColumns As New DataSet
         strSQL = ""
-        koneksi.byoc(strSQL, dsColumns)
+        koneksi.FillDataSet(strSQL, dsColumns)
         Dim dsFixed As New DataSet
         strSQL = ""
-        koneksi.byoc(strSQL, dsFixed)
+        koneksi.FillDataSet(strSQL, dsFixed)
         Dim columns As String = ""
         ' Starts at 1 so the key column is left out of the insert column list.
         For i As Integer = 1 To dsColumns.Tables(0).Rows.Count - 1

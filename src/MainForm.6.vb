@@ -22,7 +22,7 @@ Partial Public Class MainForm
         ' Val then CStr turns the label text into a plain number, so only digits reach the command
         ' text; text that does not start with a number becomes 0.
         _commandText = "" & CStr(Val(_totalLabel.Text)) & "" & CStr(RecordId) & ""
-        _dataAccess.byoc(_commandText, ds)
+        _dataAccess.FillDataSet(_commandText, ds)
         apjd()
         ' Each source row fills the last row of _detailTable and then a new blank row is added.
         ' The table must already hold at least one row, or the index is -1 and the first

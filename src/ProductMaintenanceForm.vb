@@ -46,7 +46,7 @@ Public Class ProductMaintenanceForm
             sSql = sSql & " and kd_cbg=" & AppSettings.bvzq
         End If
         sSql = sSql & " order by tgl_byr desc"
-        dcn.byoc(sSql, daSet)
+        dcn.FillDataSet(sSql, daSet)
         _gridControl.DataSource = daSet.Tables(0).DefaultView
         ' Auto width is turned off first so that BestFitColumns sizes columns to their content
         ' instead of to the grid width.
@@ -65,7 +65,7 @@ Public Class ProductMaintenanceForm
         Dim StrData As New DataSet
         StrData.Clear()
         sSql = query
-        dcn.byoc(sSql, StrData)
+        dcn.FillDataSet(sSql, StrData)
         combo.DataSource = StrData.Tables(0).DefaultView
         combo.ValueMember = StrData.Tables(0).Columns(0).ToString
         combo.DisplayMember = StrData.Tables(0).Columns(1).ToString

@@ -130,7 +130,7 @@ Partial Public Class RecordEditForm2
             ' reload.
             _detailDataSet.Clear()
             _commandText = [Module].ur(Of String)(3479653619UI) & GridView2.GetFocusedRowCellValue([Module].ur(Of String)(1510916810UI))
-            _database.byoc(_commandText, _detailDataSet)
+            _database.FillDataSet(_commandText, _detailDataSet)
             ' Rows(0) assumes the detail query returned at least one row; an empty result throws
             ' IndexOutOfRangeException.
             TextBox25.Text = _detailDataSet.Tables(0).Rows(0)([Module].uq(Of String)(1282450135UI))
@@ -208,7 +208,7 @@ Partial Public Class RecordEditForm2
             Case [Module].up(Of String)(1333094611UI)
                 _commandText = [Module].us(Of String)(3364677147UI) & CDbl(Label2.Text)
         End Select
-        _database.byoc(_commandText, ds)
+        _database.FillDataSet(_commandText, ds)
         ' The loop writes into _resultTable by column name, so those columns must exist before the
         ' first row is added.
         BuildDetailColumns()

@@ -67,7 +67,7 @@ Public Class RecordEditForm3
         End If
         dsRecords.Clear()
         sql = "SELECT * FROM [" + SqlName(SqlText(Trim(_txtNote.Text))) + "] where Angsuran = '" + CStr(AppSettings.bvzq) + kondisi
-        db.byoc(sql, dsRecords)
+        db.FillDataSet(sql, dsRecords)
         _gridRecords.DataSource = dsRecords.Tables(0).DefaultView
         _gridViewRecords.OptionsView.ColumnAutoWidth = False
         _gridViewRecords.BestFitColumns()
@@ -78,7 +78,7 @@ Public Class RecordEditForm3
     Public Sub LoadLookupLists()
         dsLookup.Clear()
         sql = "SELECT * FROM [" + AppSettings.bwih + "] where [Kd. Kendaraan] = '" + CStr(AppSettings.bvzq) + "'"
-        db.byoc(sql, dsLookup)
+        db.FillDataSet(sql, dsLookup)
         _cboCategory.DataSource = dsLookup.Tables(0).DefaultView
         _cboCategory.DisplayMember = ""
         _cboCategory.ValueMember = "Antar Jemput"
@@ -88,7 +88,7 @@ Public Class RecordEditForm3
         Dim dtFokus As System.Data.DataSet = New System.Data.DataSet
         dtFokus.Clear()
         sql = query
-        db.byoc(sql, dtFokus)
+        db.FillDataSet(sql, dtFokus)
         combo.DataSource = dtFokus.Tables(0).DefaultView
         combo.ValueMember = dtFokus.Tables(0).Columns(0).ToString
         combo.DisplayMember = dtFokus.Tables(0).Columns(1).ToString
@@ -99,7 +99,7 @@ Public Class RecordEditForm3
         Dim dtFokus As System.Data.DataSet = New System.Data.DataSet
         dtFokus.Clear()
         sql = query
-        db.byoc(sql, dtFokus)
+        db.FillDataSet(sql, dtFokus)
         combo.Items.Add("----- Pilih Status -----")
         For ax = 0 To dtFokus.Tables(0).Rows.Count - 1
             combo.Items.Add(dtFokus.Tables(0).Rows(ax).Item(1))
@@ -564,7 +564,7 @@ Public Class RecordEditForm3
             _txtOwnerCode.Text = CStr(_gridViewRecords.GetFocusedRowCellValue(""))
             Dim dtFokus As System.Data.DataSet = New System.Data.DataSet
             sql = "" + CStr(Val(_lblRecordId.Text))
-            db.byoc(sql, dtFokus)
+            db.FillDataSet(sql, dtFokus)
             If dtFokus.Tables(0).Rows.Count > 0 Then
                 _lblPieces.Text = CStr(dtFokus.Tables(0).Rows(0)("Tahoma"))
                 _txtLength.Text = CStr(dtFokus.Tables(0).Rows(0)(""))
@@ -948,7 +948,7 @@ Public Class RecordEditForm3
         Dim found As Boolean = False
         Dim dsKat As System.Data.DataSet = New System.Data.DataSet
         sql = "" + CStr(AppSettings.bvzq) + ""
-        db.byoc(sql, dsKat)
+        db.FillDataSet(sql, dsKat)
         Dim imported As Integer
         For i = 0 To dsFile.Tables(0).Rows.Count - 1
             found = False

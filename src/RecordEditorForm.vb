@@ -79,7 +79,7 @@ Public Class RecordEditorForm
         ' Newest records first, by descending ID.
         sqlstr = "SELECT * FROM vw_Vehicles WHERE (BranchNo = " & pn.bvzq & " OR Shared = 1)" & v & " ORDER BY ID DESC"
 
-        x1.byoc(sqlstr, ds)
+        x1.FillDataSet(sqlstr, ds)
         _dataGrid.DataSource = ds.Tables(0).DefaultView
         _dataGridView.OptionsView.ColumnAutoWidth = False
         _dataGridView.BestFitColumns()
@@ -99,7 +99,7 @@ Public Class RecordEditorForm
         ds2.Clear()
 
         sqlstr = "SELECT ID, ZoneName FROM tbl_Zones"
-        x1.byoc(sqlstr, ds2)
+        x1.FillDataSet(sqlstr, ds2)
         ' With ValueMember set to ID, SelectedValue yields the zone ID passed as @ZoneID.
         _categoryComboBox.DataSource = ds2.Tables(0).DefaultView
 

@@ -47,8 +47,8 @@ Partial Public Class RecordEntryForm4
         If UCase(AppSettings.bweo) = "IMP" Then
             SelectionLookup06.TabStop = False
             _sqlText = "SELECT ajax FROM hanghoa WHERE mahangoc=" & AppSettings.bwep
-            _dataAccess.byoc(_sqlText, _firstLookupData)
-            ' Tables(0) assumes byoc always adds at least one table to the DataSet.
+            _dataAccess.FillDataSet(_sqlText, _firstLookupData)
+            ' Tables(0) assumes FillDataSet always adds at least one table to the DataSet.
             If _firstLookupData.Tables(0).Rows.Count = 0 Then
                 MsgBox("Chưa có dữ liệu hàng hóa", MsgBoxStyle.Information)
             End If
@@ -56,24 +56,24 @@ Partial Public Class RecordEntryForm4
         If UCase(AppSettings.bweq) = "VH" Then
             ColorLookup.TabStop = False
             _sqlText = "SELECT ajax FROM ctiet WHERE macongty=" & AppSettings.bwer
-            _dataAccess.byoc(_sqlText, _secondLookupData)
+            _dataAccess.FillDataSet(_sqlText, _secondLookupData)
             If _secondLookupData.Tables(0).Rows.Count = 0 Then MsgBox("Chưa có dữ liệu công ty", MsgBoxStyle.Information)
         End If
         If UCase(AppSettings.bweh) = "VH" Then
             CategoryLookUp.TabStop = False
             _sqlText = "SELECT ajax FROM ctiet WHERE macongty=" & AppSettings.bwen
-            _dataAccess.byoc(_sqlText, _tempData)
+            _dataAccess.FillDataSet(_sqlText, _tempData)
             If _tempData.Tables(0).Rows.Count = 0 Then MsgBox("Chưa có dữ liệu công ty", MsgBoxStyle.Information)
         End If
         If UCase(AppSettings.bwgw) = "VH" Then
             CustomerLookup.TabStop = False
             _sqlText = "SELECT ajax FROM hanghoa WHERE mahangoc=" & AppSettings.bwgx
-            _dataAccess.byoc(_sqlText, _fourthLookupData)
+            _dataAccess.FillDataSet(_sqlText, _fourthLookupData)
             If _fourthLookupData.Tables(0).Rows.Count = 0 Then MsgBox("Chưa có dữ liệu khách hàng", MsgBoxStyle.Information)
         End If
         ' In a single-line If, every colon-joined statement belongs to the condition, so the query
         ' runs only when bwei is "QUOC".
-        If UCase(AppSettings.bwei) = "QUOC" Then _sqlText = "SELECT top 30 socont FROM galy WHERE khachhang=" & AppSettings.bwej : _dataAccess.byoc(_sqlText, _fifthLookupData)
+        If UCase(AppSettings.bwei) = "QUOC" Then _sqlText = "SELECT top 30 socont FROM galy WHERE khachhang=" & AppSettings.bwej : _dataAccess.FillDataSet(_sqlText, _fifthLookupData)
         AppSettings.bwmo(RecordGridView, "RecordGrid")
     End Sub
 
@@ -343,11 +343,11 @@ Partial Public Class RecordEntryForm4
         dsct = New DataSet
         dshd = New DataSet
         _sqlText = "SELECT * FROM loaiph_ WHERE makho=" & recordId
-        _dataAccess.byoc(_sqlText, ds)
+        _dataAccess.FillDataSet(_sqlText, ds)
         _sqlText = "SELECT * FROM loaiph_va WHERE type=0 AND ct1=" & CDbl(CategoryLookUp.EditValue) & " AND makho=" & recordId
-        _dataAccess.byoc(_sqlText, dsct)
+        _dataAccess.FillDataSet(_sqlText, dsct)
         _sqlText = "SELECT * FROM loaiph_va WHERE type=1 AND hd1=" & CDbl(CategoryLookUp.EditValue) & " AND makho=" & recordId
-        _dataAccess.byoc(_sqlText, dshd)
+        _dataAccess.FillDataSet(_sqlText, dshd)
         Dim reportData As New TypedDataSet
         ' Cells are copied by column position, so the query's column order must match the typed
         ' table. Rows(i) is the row just added only because each typed table starts empty. A
@@ -407,7 +407,7 @@ Partial Public Class RecordEntryForm4
             ' Only the first returned row is read. Rows(0) throws when the query returns nothing.
             If AppSettings.bvzs.Contains("TR2") Then
                 _sqlText = "SELECT xe FROM lenhlay WHERE ma=" & Val(_idLabel.Text)
-                _dataAccess.byoc(_sqlText, ds)
+                _dataAccess.FillDataSet(_sqlText, ds)
                 report("xe1") = ds.Tables(0).Rows(0).Item("HO")
                 report("xe2") = ds.Tables(0).Rows(0).Item("TEN")
             End If
@@ -441,7 +441,7 @@ Partial Public Class RecordEntryForm4
         Dim dshd As DataSet
         dshd = New DataSet
         _sqlText = "SELECT * FROM campkro WHERE type=0 AND makho=" & recordId
-        _dataAccess.byoc(_sqlText, dshd)
+        _dataAccess.FillDataSet(_sqlText, dshd)
         Dim reportData As New TypedDataSet
         For i As Integer = 0 To dshd.Tables(0).Rows.Count - 1
             reportData.bzxt("Table").Rows.Add()

@@ -72,7 +72,7 @@ Public Class RecordEntryForm7
             Query = "SELECT Kode_Vend as 'Kode',Nm_Vend as 'Nama',MAHA, COA, ProvinsiKPT as 'Lokasi',AreaPhone as 'PROVINSI',OwnerName as 'Owner',Area as 'Region' FROM TM0027  WHERE Kode_Vend In (" + s + ")" + where + ""
         End If
 
-        EU.byoc(Query, ds)
+        EU.FillDataSet(Query, ds)
         GridControl1.DataSource = ds.Tables(0).DefaultView
 
         GridView1.OptionsView.ColumnAutoWidth = False
@@ -85,7 +85,7 @@ Public Class RecordEntryForm7
     Public Sub LoadCityList()
         ds2.Clear()
         Query = "SELECT '1' AS Exp,'1' as 'Kode'union all SELECT '2' AS EXP,'2' as Iss"
-        EU.byoc(Query, ds2)
+        EU.FillDataSet(Query, ds2)
         ComboBox5.DataSource = ds2.Tables(0).DefaultView
         ComboBox5.DisplayMember = "Kode"
         ComboBox5.ValueMember = "Exp"
@@ -95,7 +95,7 @@ Public Class RecordEntryForm7
         Dim ds2 As DataSet = New DataSet
         ds2.Clear()
         Query = qin
-        EU.byoc(Query, ds2)
+        EU.FillDataSet(Query, ds2)
         n.Items.Add("")
         For c = 0 To ds2.Tables(0).Rows.Count - 1
             n.Items.Add(ds2.Tables(0).Rows(c).Item(1))
@@ -240,7 +240,7 @@ Public Class RecordEntryForm7
         Dim lookup As DataSet = New DataSet
         lookup.Clear()
         Query = qin
-        EU.byoc(Query, lookup)
+        EU.FillDataSet(Query, lookup)
         n.DataSource = lookup.Tables(0).DefaultView
         n.ValueMember = lookup.Tables(0).Columns(0).ToString()
         n.DisplayMember = lookup.Tables(0).Columns(0).ToString()

@@ -42,7 +42,7 @@ Partial Public Class RecordEntryForm9
                     ClearGridRows(GetGridRows(DetailGrid))
                     _sqlText = ObjectToString(ConcatObjects(ConcatObjects([Module].up(Of String)(3561461672UI), GetCellValue(GetCellByName(GetCells(GetCurrentRow(RecordsGrid)), [Module].us(Of String)(4267935017UI)))), [Module].uq(Of String)(2060984059UI)))
                     Dim i As Integer = 0
-                    _dataAccess.byoc(_sqlText, _dataSetDetails)
+                    _dataAccess.FillDataSet(_sqlText, _dataSetDetails)
                     For i = 0 To GetCollectionCount(GetDataRows(GetTableAt(GetTables(_dataSetDetails), 0))) - 1
                         AddGridRow(GetGridRows(DetailGrid))
                         SetCellValue(GetCellByName(GetCells(GetRowAtIndex(GetGridRows(DetailGrid), i)), [Module].uq(Of String)(2979280013UI)), GetRowValue(GetRowAt(GetDataRows(GetTableAt(GetTables(_dataSetDetails), 0)), i), [Module].ut(Of String)(2644209551UI)))
@@ -80,7 +80,7 @@ Partial Public Class RecordEntryForm9
                         ClearGridRows(GetGridRows(DetailGrid))
                         Dim i As Integer = 0
                         _sqlText = ObjectToString(ConcatObjects(ConcatObjects([Module].us(Of String)(1220225498UI), GetCellValue(GetCellByName(GetCells(GetCurrentRow(RecordsGrid)), [Module].uq(Of String)(3623908297UI)))), [Module].up(Of String)(2542425396UI)))
-                        _dataAccess.byoc(_sqlText, _dataSetInvoices)
+                        _dataAccess.FillDataSet(_sqlText, _dataSetInvoices)
                         For i = 0 To GetCollectionCount(GetDataRows(GetTableAt(GetTables(_dataSetInvoices), 0))) - 1
                             AddGridRow(GetGridRows(DetailGrid))
                             SetCellValue(GetCellByName(GetCells(GetRowAtIndex(GetGridRows(DetailGrid), i)), [Module].up(Of String)(1810272962UI)), GetRowValue(GetRowAt(GetDataRows(GetTableAt(GetTables(_dataSetInvoices), 0)), i), [Module].us(Of String)(3284813957UI)))
@@ -112,7 +112,7 @@ Partial Public Class RecordEntryForm9
                         Dim i As Integer = 0
                         ClearDataSet(_dataSetPayments)
                         _sqlText = ObjectToString(ConcatObjects(ConcatObjects([Module].us(Of String)(499293660UI), GetCellValue(GetCellByName(GetCells(GetCurrentRow(RecordsGrid)), [Module].up(Of String)(4145297950UI)))), [Module].us(Of String)(3649339324UI)))
-                        _dataAccess.byoc(_sqlText, _dataSetPayments)
+                        _dataAccess.FillDataSet(_sqlText, _dataSetPayments)
                         For i = 0 To GetCollectionCount(GetDataRows(GetTableAt(GetTables(_dataSetPayments), 0))) - 1
                             AddGridRow(GetGridRows(DetailGrid))
                             SetCellValue(GetCellByName(GetCells(GetRowAtIndex(GetGridRows(DetailGrid), i)), [Module].ut(Of String)(2330903151UI)), GetRowValue(GetRowAt(GetDataRows(GetTableAt(GetTables(_dataSetPayments), 0)), i), [Module].up(Of String)(684268378UI)))

@@ -13,7 +13,7 @@ Public Class RecordForm2
         Dim dsLookUp As DataSet = New DataSet
 
         tableLookupTable = tableName
-        conn.byoc(tableLookupTable, dsLookUp)
+        conn.FillDataSet(tableLookupTable, dsLookUp)
         controlName.Properties.DataSource = (dsLookUp.Tables(0))
         controlName.Properties.DisplayMember = "Name"
         controlName.Properties.ValueMember = "Name"
@@ -75,7 +75,7 @@ Public Class RecordForm2
     Public Sub VResetGrid()
         dsLookupTable.Clear()
         tableLookupTable = "Exec LP_CabangMuatViewAll '" & AppSettings.bvzq & "'"
-        conn.byoc(tableLookupTable, dsLookupTable)
+        conn.FillDataSet(tableLookupTable, dsLookupTable)
         _dataGrid.DataSource = dsLookupTable.Tables(0).DefaultView
         Me.GridView1.OptionsView.ColumnAutoWidth = False
         Me.GridView1.BestFitColumns()

@@ -58,7 +58,7 @@ Public Class RecordsForm
         ' dsTmp is reused on every load, so it is cleared first to keep old rows from piling up.
         dsTmp.Clear()
         sqlSta = "EXEC LoadtbProduksi '" & Replace(Xcode, "'", "''") & "', ' Mixing ', '" & WWhsCodeFrom & "'"
-        myCon.byoc(sqlSta, dsTmp)
+        myCon.FillDataSet(sqlSta, dsTmp)
         RecordsGrid.DataSource = dsTmp.Tables(0).DefaultView
         ' Auto width is turned off so the widths from BestFitColumns stay, and wide results scroll
         ' sideways instead of being squeezed.
@@ -79,7 +79,7 @@ Public Class RecordsForm
         Dim cariDs As New DataSet
         cariDs.Clear()
         sqlSta = Query
-        myCon.byoc(sqlSta, cariDs)
+        myCon.FillDataSet(sqlSta, cariDs)
 
         CBBX.Items.Add("")
         For i As Integer = 0 To cariDs.Tables(0).Rows.Count - 1
@@ -390,7 +390,7 @@ Public Class RecordsForm
         Dim cariDs As New DataSet
         cariDs.Clear()
         sqlSta = Query
-        myCon.byoc(sqlSta, cariDs)
+        myCon.FillDataSet(sqlSta, cariDs)
         CBBX.DataSource = cariDs.Tables(0).DefaultView
         CBBX.ValueMember = cariDs.Tables(0).Columns(0).ToString()
         CBBX.DisplayMember = cariDs.Tables(0).Columns(1).ToString()

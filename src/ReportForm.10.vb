@@ -18,7 +18,7 @@ Partial Public Class ReportForm
         Try
         xls(SourceDataSet12)
         _commandText = xlj(New String() {"select * from Bank_Entrants b ", xmh(CategoryComboBox), " where b.order_date between ", xli(xlh(FromDatePicker), AppSettings.bwjk), " and ", xli(xlh(ToDatePicker), AppSettings.bwjk), " order by b.account_id, b.order_date"})
-        _queryExecutor.byoc(_commandText, SourceDataSet12)
+        _queryExecutor.FillDataSet(_commandText, SourceDataSet12)
         Dim lastRowIndex As Integer = xlw(xlv(xlu(xlt(SourceDataSet12), 0))) - 1
         For rowIndex As Integer = 0 To lastRowIndex
             If printHeader = True Then

@@ -31,10 +31,10 @@ Partial Public Class ReportForm
         ' Both queries in a pass share the same date range and CompanyID, so travel rows and
         ' account rows come from the same window.
         _commandText = xlj(New String() {"select * from Travel_Reports where DECLARATION_DATE Between ", xli(xlh(FromDatePicker), AppSettings.bwjk), " and ", xli(xlh(ToDatePicker), AppSettings.bwjk), " and CompanyID = ", xlc(AppSettings.bvzq), ""})
-        _queryExecutor.byoc(_commandText, reportData)
+        _queryExecutor.FillDataSet(_commandText, reportData)
         xls(accountData)
         _commandText = xlj(New String() {"select * from Accounts where Account_Date Between ", xli(xlh(FromDatePicker), AppSettings.bwjk), " and ", xli(xlh(ToDatePicker), AppSettings.bwjk), " and CompanyID = ", xlc(AppSettings.bvzq), ""})
-        _queryExecutor.byoc(_commandText, accountData)
+        _queryExecutor.FillDataSet(_commandText, accountData)
         ' When the upper bound works out to -1, the For body never runs and nothing is added to
         ' debitTotal.
         Dim lastRow As Integer = xlw(xlv(xlu(xlt(reportData), 0))) - 1
@@ -114,10 +114,10 @@ Partial Public Class ReportForm
         ' as the first pass.
         xls(reportData)
         _commandText = xlj(New String() {"select * from Travel_Reports where DECLARATION_DATE Between ", xli(xlh(FromDatePicker), AppSettings.bwjk), " and ", xli(xlh(ToDatePicker), AppSettings.bwjk), " and CompanyID = ", xlc(AppSettings.bvzq), ""})
-        _queryExecutor.byoc(_commandText, reportData)
+        _queryExecutor.FillDataSet(_commandText, reportData)
         xls(accountData)
         _commandText = xlj(New String() {"select * from Accounts where Account_Date Between ", xli(xlh(FromDatePicker), AppSettings.bwjk), " and ", xli(xlh(ToDatePicker), AppSettings.bwjk), " and CompanyID = ", xlc(AppSettings.bvzq), ""})
-        _queryExecutor.byoc(_commandText, accountData)
+        _queryExecutor.FillDataSet(_commandText, accountData)
         For rowIndex As Integer = 0 To xlw(xlv(xlu(xlt(reportData), 0))) - 1
             Dim paidAmount As Double = 0.0
             For accountIndex As Integer = 0 To xlw(xlv(xlu(xlt(accountData), 0))) - 1
@@ -274,10 +274,10 @@ Partial Public Class ReportForm
         ' The last two passes filter travel rows on Travel_Reports_Date, while the first two
         ' filter on DECLARATION_DATE. A row can therefore appear in one section and not the other.
         _commandText = xlj(New String() {"select * from Travel_Reports where Travel_Reports_Date Between ", xli(xlh(FromDatePicker), AppSettings.bwjk), " and ", xli(xlh(ToDatePicker), AppSettings.bwjk), " and CompanyID = ", xlc(AppSettings.bvzq), ""})
-        _queryExecutor.byoc(_commandText, reportData)
+        _queryExecutor.FillDataSet(_commandText, reportData)
         xls(accountData)
         _commandText = xlj(New String() {"select * from Accounts where Account_Date Between ", xli(xlh(FromDatePicker), AppSettings.bwjk), " and ", xli(xlh(ToDatePicker), AppSettings.bwjk), " and CompanyID = ", xlc(AppSettings.bvzq), ""})
-        _queryExecutor.byoc(_commandText, accountData)
+        _queryExecutor.FillDataSet(_commandText, accountData)
 
         For rowIndex As Integer = 0 To xlw(xlv(xlu(xlt(reportData), 0))) - 1
             Dim paidAmount As Double = 0.0
@@ -323,10 +323,10 @@ Partial Public Class ReportForm
 
         xls(reportData)
         _commandText = xlj(New String() {"select * from Travel_Reports where Travel_Reports_Date Between ", xli(xlh(FromDatePicker), AppSettings.bwjk), " and ", xli(xlh(ToDatePicker), AppSettings.bwjk), " and CompanyID = ", xlc(AppSettings.bvzq), ""})
-        _queryExecutor.byoc(_commandText, reportData)
+        _queryExecutor.FillDataSet(_commandText, reportData)
         xls(accountData)
         _commandText = xlj(New String() {"select * from Accounts where Account_Date Between ", xli(xlh(FromDatePicker), AppSettings.bwjk), " and ", xli(xlh(ToDatePicker), AppSettings.bwjk), " and CompanyID = ", xlc(AppSettings.bvzq), ""})
-        _queryExecutor.byoc(_commandText, accountData)
+        _queryExecutor.FillDataSet(_commandText, accountData)
         ' This pass adds rpTax less Paid for each travel row to debitBalance, which on entry holds any carried credit balance.
         For rowIndex As Integer = 0 To xlw(xlv(xlu(xlt(reportData), 0))) - 1
             Dim paidAmount As Double = 0.0

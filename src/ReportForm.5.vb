@@ -110,7 +110,7 @@ Partial Public Class ReportForm
         ' Emptied before the fill so only rows from this query are printed.
         dts.Clear()
         _commandText = " "
-        _queryExecutor.byoc(_commandText, dts)
+        _queryExecutor.FillDataSet(_commandText, dts)
         ' With no rows lastIndex is -1, the loop is skipped, and the totals row prints six zeros.
         Dim lastIndex As Integer = dts.Tables(0).Rows.Count - 1
         Dim total1 As Double = 0
@@ -212,7 +212,7 @@ Partial Public Class ReportForm
             _commandText = _commandText & " And Branch='" & CategoryComboBox.Text.Replace("'", "''") & "'"
         End If
 
-        _queryExecutor.byoc(_commandText, dts)
+        _queryExecutor.FillDataSet(_commandText, dts)
         Dim reportData As New TypedDataSet
         Dim lastIndex As Integer = dts.Tables(0).Rows.Count - 1
         ' reportData is new and empty, so each Rows.Add creates row index x and Rows(x) addresses
@@ -272,7 +272,7 @@ Partial Public Class ReportForm
     Public Sub ShowSecondaryReport()
         Dim dts As DataSet = CreateDataSet()
         _commandText = " " & Format(FromDatePicker.Value, AppSettings.bwjk) & "/" & Format(ToDatePicker.Value, AppSettings.bwjk) & "'"
-        _queryExecutor.byoc(_commandText, dts)
+        _queryExecutor.FillDataSet(_commandText, dts)
         Dim reportData As New TypedDataSet
         Dim lastIndex As Integer = dts.Tables(0).Rows.Count - 1
         For x = 0 To lastIndex
@@ -341,7 +341,7 @@ Partial Public Class ReportForm
         ' Emptied before the fill so rows from an earlier export are not printed again.
         SourceDataSet01.Clear()
         _commandText = " " & Format(FromDatePicker.Value, AppSettings.bwjk) & "/" & Format(ToDatePicker.Value, AppSettings.bwjk) & ""
-        _queryExecutor.byoc(_commandText, SourceDataSet01)
+        _queryExecutor.FillDataSet(_commandText, SourceDataSet01)
 
 
         ' With no rows lastIndex is -1 and only the header and a totals row of zeros are written.

@@ -57,7 +57,7 @@ Partial Public Class ReportForm10
         ' changes which value lands in which parameter. Both dates are formatted as dd/MM/yyyy:
         ' zero-padded day, then zero-padded month, then four-digit year.
         _commandText = ConcatAll(New String() {"EXEC WH_CumulativeReport_Insert '", FormatText(GetPickerValue(EndDatePicker), "dd/MM/yyyy"), "','", FormatText(GetPickerValue(StartDatePicker), "dd/MM/yyyy"), "','", IntToString(pageValue), "','", IntToString(pageValue), "'"})
-        _dataAccess.byoc(_commandText, _lookupDataSet)
+        _dataAccess.FillDataSet(_commandText, _lookupDataSet)
 
         ' The opening totals come from the two text boxes. The running totals carry across every
         ' day and every detail row, and they are never reset inside the loops.
@@ -119,7 +119,7 @@ Partial Public Class ReportForm10
             ' Only the day, month and year of modifydate reach the select, so any time part in the
             ' stored value does not narrow the query.
             _commandText = JoinThree("EXEC WH_CumulativeReport_Select '", FormatText(GetObjectCopy(GetRowField(GetDataRow(GetDataRows(GetTable(GetTables(_lookupDataSet), 0)), rowIndex), "modifydate")), "dd/MM/yyyy"), "'")
-            _dataAccess.byoc(_commandText, _exportDataSet)
+            _dataAccess.FillDataSet(_commandText, _exportDataSet)
 
             For detailIndex As Integer = 0 To GetRowTotal(GetDataRows(GetTable(GetTables(_exportDataSet), 0))) - 1
                 ' The band of the grid's current row picks which pair of TTYPE codes counts as Out

@@ -40,7 +40,7 @@ Partial Public Class ReportForm2
                             Dim i As Integer = 0
 
                             _query = [Module].uq(Of String)(330728518UI) & ListGrid.CurrentRow.Cells([Module].up(Of String)(4145297950UI)).Value & [Module].us(Of String)(2444738459UI)
-                            _dataAccess.byoc(_query, _summaryData)
+                            _dataAccess.FillDataSet(_query, _summaryData)
 
                             For i = 0 To _summaryData.Tables(0).Rows.Count - 1
                                 DetailGrid.Rows.Add()
@@ -61,7 +61,7 @@ Partial Public Class ReportForm2
                             Dim j As Integer = 0
 
                             _query = [Module].up(Of String)(2962360843UI) & ListGrid.CurrentRow.Cells([Module].ut(Of String)(174839163UI)).Value & [Module].uq(Of String)(3419184913UI)
-                            _dataAccess.byoc(_query, _summaryData)
+                            _dataAccess.FillDataSet(_query, _summaryData)
 
                             For j = 0 To _summaryData.Tables(0).Rows.Count - 1
                                 DetailGrid.Rows.Add()
@@ -81,7 +81,7 @@ Partial Public Class ReportForm2
                             Dim i As Integer = j
                             _filterData.Clear()
                             _query = [Module].up(Of String)(2385169070UI) & ListGrid.CurrentRow.Cells([Module].ut(Of String)(174839163UI)).Value & [Module].up(Of String)(3166374390UI)
-                            _dataAccess.byoc(_query, _filterData)
+                            _dataAccess.FillDataSet(_query, _filterData)
 
                             For i = 0 To _filterData.Tables(0).Rows.Count - 1
                                 DetailGrid.Rows.Add()
@@ -106,7 +106,7 @@ Partial Public Class ReportForm2
                             _filterData.Clear()
 
                             _query = [Module].up(Of String)(2119146690UI) & ListGrid.CurrentRow.Cells([Module].us(Of String)(4267935017UI)).Value & [Module].us(Of String)(4257071510UI)
-                            _dataAccess.byoc(_query, _filterData)
+                            _dataAccess.FillDataSet(_query, _filterData)
 
                             For i = 0 To _filterData.Tables(0).Rows.Count - 1
                                 DetailGrid.Rows.Add()
@@ -130,7 +130,7 @@ Partial Public Class ReportForm2
                             _lookupData.Clear()
 
                             _query = [Module].up(Of String)(1925483044UI) & ListGrid.CurrentRow.Cells([Module].up(Of String)(4145297950UI)).Value & [Module].ut(Of String)(963584906UI)
-                            _dataAccess.byoc(_query, _lookupData)
+                            _dataAccess.FillDataSet(_query, _lookupData)
 
                             For i = 0 To _lookupData.Tables(0).Rows.Count - 1
                                 DetailGrid.Rows.Add()
@@ -168,7 +168,7 @@ Partial Public Class ReportForm2
                             DetailGrid.Rows.Clear()
                             _query = [Module].up(Of String)(2917213830UI) & ListGrid.CurrentRow.Cells([Module].ut(Of String)(174839163UI)).Value & [Module].uq(Of String)(186059443UI)
                             Dim i As Integer = 0
-                            _dataAccess.byoc(_query, _historyData)
+                            _dataAccess.FillDataSet(_query, _historyData)
 
                             For i = 0 To _historyData.Tables(0).Rows.Count - 1
                                 DetailGrid.Rows.Add()
@@ -188,7 +188,7 @@ Partial Public Class ReportForm2
                             DetailGrid.Rows.Clear()
                             _query = [Module].ut(Of String)(941321315UI) & ListGrid.CurrentRow.Cells([Module].up(Of String)(4145297950UI)).Value & [Module].ur(Of String)(3434440030UI)
                             Dim i As Integer = 0
-                            _dataAccess.byoc(_query, _historyData)
+                            _dataAccess.FillDataSet(_query, _historyData)
 
                             For i = 0 To _historyData.Tables(0).Rows.Count - 1
                                 DetailGrid.Rows.Add()
@@ -207,7 +207,7 @@ Partial Public Class ReportForm2
                             DetailGrid.Rows.Clear()
                             _query = [Module].ut(Of String)(3332773523UI) & ListGrid.CurrentRow.Cells([Module].ut(Of String)(174839163UI)).Value & [Module].ur(Of String)(4030922958UI)
                             Dim i As Integer = 0
-                            _dataAccess.byoc(_query, _historyData)
+                            _dataAccess.FillDataSet(_query, _historyData)
 
                             For i = 0 To _historyData.Tables(0).Rows.Count - 1
                                 DetailGrid.Rows.Add()
@@ -229,7 +229,7 @@ Partial Public Class ReportForm2
                             DetailGrid.Rows.Clear()
                             _query = [Module].us(Of String)(4179415089UI) & ListGrid.CurrentRow.Cells([Module].ur(Of String)(3046750365UI)).Value & [Module].ur(Of String)(3359698280UI)
                             Dim i As Integer = 0
-                            _dataAccess.byoc(_query, _historyData)
+                            _dataAccess.FillDataSet(_query, _historyData)
 
                             For i = 0 To _historyData.Tables(0).Rows.Count - 1
                                 DetailGrid.Rows.Add()
@@ -251,7 +251,7 @@ Partial Public Class ReportForm2
                             DetailGrid.Rows.Clear()
                             _query = [Module].uq(Of String)(4196276587UI) & ListGrid.CurrentRow.Cells([Module].up(Of String)(4145297950UI)).Value & [Module].up(Of String)(2820382007UI)
                             Dim i As Integer = 0
-                            _dataAccess.byoc(_query, _historyData)
+                            _dataAccess.FillDataSet(_query, _historyData)
 
                             For i = 0 To _historyData.Tables(0).Rows.Count - 1
                                 DetailGrid.Rows.Add()
@@ -273,7 +273,7 @@ Partial Public Class ReportForm2
                             DetailGrid.Rows.Clear()
                             _query = [Module].up(Of String)(2575033551UI) & ListGrid.CurrentRow.Cells([Module].up(Of String)(4145297950UI)).Value & [Module].ur(Of String)(1123250068UI)
                             Dim i As Integer = 0
-                            _dataAccess.byoc(_query, _historyData)
+                            _dataAccess.FillDataSet(_query, _historyData)
 
                             For i = 0 To _historyData.Tables(0).Rows.Count - 1
                                 DetailGrid.Rows.Add()
@@ -292,7 +292,7 @@ Partial Public Class ReportForm2
                             DetailGrid.Rows.Clear()
                             _query = [Module].us(Of String)(4245664281UI) & ListGrid.CurrentRow.Cells([Module].us(Of String)(4267935017UI)).Value & [Module].us(Of String)(2365678265UI)
                             Dim i As Integer = 0
-                            _dataAccess.byoc(_query, _historyData)
+                            _dataAccess.FillDataSet(_query, _historyData)
 
                             For i = 0 To _historyData.Tables(0).Rows.Count - 1
                                 DetailGrid.Rows.Add()

@@ -7,7 +7,7 @@ Partial Public Class ReportForm21
         ClearGridRows(GetGridRows(MainGrid))
         ClearDataSet(_accountsData)
         _currentQuery = [Module].ur(Of String)(2591896842UI)
-        _queryExecutor.byoc(_currentQuery, _accountsData)
+        _queryExecutor.FillDataSet(_currentQuery, _accountsData)
         Dim lastRow As Integer
         Dim lastGridRow As Integer
         Dim totalA, totalB, totalC, totalD, totalE, totalF As Double
@@ -66,7 +66,7 @@ Partial Public Class ReportForm21
     Public Sub FillSummaryGrid()
         ClearDataSet(_ordersData)
         _currentQuery = ConcatStringArray(New String() {[Module].up(Of String)(518663570UI), _dateColumn, [Module].us(Of String)(940350243UI), _dateColumn, [Module].ut(Of String)(657682149UI), _dateColumn, [Module].up(Of String)(4025900688UI), _dateColumn, [Module].uq(Of String)(2070400430UI)})
-        _queryExecutor.byoc(_currentQuery, _ordersData)
+        _queryExecutor.FillDataSet(_currentQuery, _ordersData)
         Dim lastRow As Integer
         Dim balanceData As DataSet
         Dim lastBalanceRow As Integer
@@ -88,7 +88,7 @@ Partial Public Class ReportForm21
         Next
         balanceData = CreateDataSet()
         _currentQuery = ConcatStringArray(New String() {[Module].ut(Of String)(2134482798UI), _errorMessage, [Module].uq(Of String)(2346322763UI), FormatValue(GetPickerValue(DatePicker), [Module].uq(Of String)(1992396207UI)), [Module].up(Of String)(1669247951UI)})
-        _queryExecutor.byoc(_currentQuery, balanceData)
+        _queryExecutor.FillDataSet(_currentQuery, balanceData)
         lastBalanceRow = GetCollectionCount(GetTableRows(GetTableAt(GetDataSetTables(balanceData), 0))) - 1
         For balanceIndex As Integer = 0 To lastBalanceRow
             For gridIndex As Integer = 0 To GetGridRowCount(GetGridRows(DetailsGrid)) - 1
@@ -99,7 +99,7 @@ Partial Public Class ReportForm21
         Next
         movementData = CreateDataSet()
         _currentQuery = ConcatStringArray(New String() {[Module].ut(Of String)(3019449569UI), _errorMessage, [Module].ut(Of String)(343708697UI), FormatValue(GetPickerValue(DatePicker), [Module].up(Of String)(3114851240UI)), [Module].ur(Of String)(2143446342UI)})
-        _queryExecutor.byoc(_currentQuery, movementData)
+        _queryExecutor.FillDataSet(_currentQuery, movementData)
         lastMovementRow = GetCollectionCount(GetTableRows(GetTableAt(GetDataSetTables(movementData), 0))) - 1
         For movementIndex As Integer = 0 To lastMovementRow
             For gridIndex As Integer = 0 To GetGridRowCount(GetGridRows(DetailsGrid)) - 1
@@ -113,7 +113,7 @@ Partial Public Class ReportForm21
         For gridRow As Integer = 0 To lastGridRow
             ClearDataSet(accountData)
             _currentQuery = ConcatStringArray(New String() {[Module].us(Of String)(2608777681UI), _dateColumn, [Module].uq(Of String)(1077975383UI), _dateColumn, [Module].ut(Of String)(943393845UI), _dateColumn, [Module].uq(Of String)(4184249119UI), _dateColumn, [Module].ur(Of String)(114823958UI), DoubleToString(ParseVal(GetObjectValue(GetCellValue(GetCellByName(GetRowCells(GetGridRowAt(GetGridRows(DetailsGrid), gridRow)), [Module].ur(Of String)(3263121520UI)))))), [Module].ut(Of String)(553785391UI)})
-            _queryExecutor.byoc(_currentQuery, accountData)
+            _queryExecutor.FillDataSet(_currentQuery, accountData)
             SetProgressMaximum(ProcessProgressBar, GetCollectionCount(GetTableRows(GetTableAt(GetDataSetTables(accountData), 0))))
             SetProgressValue(ProcessProgressBar, 0)
             For itemIndex As Integer = 0 To GetCollectionCount(GetTableRows(GetTableAt(GetDataSetTables(accountData), 0))) - 1

@@ -32,7 +32,7 @@ Public Class ReportForm22
     Public Sub ConfigureCompanyLookUp(ByVal lookUp As DevExpress.XtraEditors.LookUpEdit, ByVal query As String, ByVal caption As String)
         Dim _do As DataSet = New DataSet
         msg = query
-        _dataAccess.byoc(msg, _do)
+        _dataAccess.FillDataSet(msg, _do)
         lookUp.Properties.DataSource = _do.Tables(0)
         lookUp.Properties.DisplayMember = "name"
         lookUp.Properties.ValueMember = "code"
@@ -181,7 +181,7 @@ Public Class ReportForm22
             " As ISI" &
             " ) AS DRIVERS ON DRIVERS.NO_TRANSAKSI = CBBH.""No_Transaksi"""
 
-        _dataAccess.byoc(msg, _dataSet)
+        _dataAccess.FillDataSet(msg, _dataSet)
         ' Clone copies only the schema, so the added row is empty and sits at index 0 ahead of
         ' every imported trip row. The assignments to Rows(0) below depend on it being added
         ' before the import loop.

@@ -35,8 +35,8 @@ Public Class ReportForm4
         ' up under the new ones.
         dsSeat.Clear()
         strsqlqurey = "" & Format(MiddleStartDate.Value, "") & "" & Format(MiddleEndDate.Value, "") & ""
-        objclsCommand.byoc(strsqlqurey, dsSeat)
-        ' byoc must leave at least one table in dsSeat. Otherwise Tables(0) throws before the grid
+        objclsCommand.FillDataSet(strsqlqurey, dsSeat)
+        ' FillDataSet must leave at least one table in dsSeat. Otherwise Tables(0) throws before the grid
         ' is bound.
         MiddleLeftGrid.DataSource = dsSeat.Tables(0).DefaultView
         ' Each column named here must be in the query result. Otherwise Columns returns Nothing
@@ -58,7 +58,7 @@ Public Class ReportForm4
     Public Sub LoadReceiptsGrid()
         dsExpense.Clear()
         strsqlqurey = "" & MiddleLeftGrid.CurrentRow.Cells("").Value & "" & Format(MiddleStartDate.Value, "") & "" & Format(MiddleEndDate.Value, "") & ""
-        objclsCommand.byoc(strsqlqurey, dsExpense)
+        objclsCommand.FillDataSet(strsqlqurey, dsExpense)
         MiddleRightGrid.DataSource = dsExpense.Tables(0).DefaultView
         MiddleRightGrid.Columns("").Visible = False
         MiddleRightGrid.Columns("").Visible = False
@@ -79,7 +79,7 @@ Public Class ReportForm4
     Public Sub LoadTopLeftGrid()
         dsRoyalty.Clear()
         strsqlqurey = "" & Format(TopEndDate.Value, "") & "" & Format(TopStartDate.Value, "") & ""
-        objclsCommand.byoc(strsqlqurey, dsRoyalty)
+        objclsCommand.FillDataSet(strsqlqurey, dsRoyalty)
         dgwdriver.DataSource = dsRoyalty.Tables(0).DefaultView
         dgwdriver.Columns("").Visible = False
         dgwdriver.Columns("").HeaderText = ""
@@ -96,7 +96,7 @@ Public Class ReportForm4
     Public Sub LoadTopMiddleGrid()
         dsRevenue.Clear()
         strsqlqurey = "" & dgwdriver.CurrentRow.Cells("").Value & "" & Format(TopEndDate.Value, "") & "" & Format(TopStartDate.Value, "") & ""
-        objclsCommand.byoc(strsqlqurey, dsRevenue)
+        objclsCommand.FillDataSet(strsqlqurey, dsRevenue)
         dgwwagondriver.DataSource = dsRevenue.Tables(0).DefaultView
         dgwwagondriver.Columns("").Visible = False
         dgwwagondriver.Columns("").Visible = False
@@ -116,7 +116,7 @@ Public Class ReportForm4
     Public Sub LoadBottomGrid()
         ds.Clear()
         strsqlqurey = "" & Format(BottomDateThree.Value, "") & "" & Format(BottomEndDate.Value, "") & ""
-        objclsCommand.byoc(strsqlqurey, ds)
+        objclsCommand.FillDataSet(strsqlqurey, ds)
         BottomGrid.DataSource = ds.Tables(0).DefaultView
         BottomGrid.Columns("").Visible = False
         BottomGrid.Columns("").Visible = False
@@ -134,7 +134,7 @@ Public Class ReportForm4
     Public Sub LoadHeaderGrid()
         dsCarDelivery.Clear()
         strsqlqurey = "" & Format(txtStn.Value, "") & "" & Format(HeaderEndDate.Value, "") & ""
-        objclsCommand.byoc(strsqlqurey, dsCarDelivery)
+        objclsCommand.FillDataSet(strsqlqurey, dsCarDelivery)
         dgwwagon.DataSource = dsCarDelivery.Tables(0).DefaultView
         dgwwagon.Columns("").HeaderText = ""
         dgwwagon.Columns("").DefaultCellStyle.Alignment = DataGridViewContentAlignment.MiddleRight
@@ -164,7 +164,7 @@ Public Class ReportForm4
     Public Sub LoadHeaderLeftGrid()
         dsCarRevenue.Clear()
         strsqlqurey = "" & Format(txtStn.Value, "") & "" & Format(HeaderEndDate.Value, "") & ""
-        objclsCommand.byoc(strsqlqurey, dsCarRevenue)
+        objclsCommand.FillDataSet(strsqlqurey, dsCarRevenue)
         HeaderLeftGrid.DataSource = dsCarRevenue.Tables(0).DefaultView
         HeaderLeftGrid.Columns("").Visible = False
         HeaderLeftGrid.Columns("").DefaultCellStyle.Alignment = DataGridViewContentAlignment.MiddleRight
@@ -415,7 +415,7 @@ Public Class ReportForm4
         Dim dsgrid As New DataSet
         dsgrid.Clear()
         strsqlqurey = "txtStn2" & Format(RightDateTwo.Value, AppSettings.bwjk) & "txtcBnk" & Format(RightDateOne.Value, AppSettings.bwjk) & "and ((transactions.tripno=) <> 0"
-        objclsCommand.byoc(strsqlqurey, dsgrid)
+        objclsCommand.FillDataSet(strsqlqurey, dsgrid)
 
         Dim objds As New TypedDataSet
         Dim RepDate As CrystalDecisions.CrystalReports.Engine.ReportDocument

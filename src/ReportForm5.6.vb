@@ -110,7 +110,7 @@ Partial Public Class ReportForm5
     Public Sub BindLookUpBasic(ByVal e As LookUpEdit, ByVal sqlstring As String, ByVal Value As String)
         Dim ds As New DataSet
         stSQL = sqlstring
-        clsFunc.byoc(stSQL, ds)
+        clsFunc.FillDataSet(stSQL, ds)
         e.Properties.DataSource = ds.Tables(0)
         e.Properties.DisplayMember = ""
         e.Properties.ValueMember = ""
@@ -126,7 +126,7 @@ Partial Public Class ReportForm5
     Public Sub BindLookUpWide(ByVal e As LookUpEdit, ByVal sqlstring As String, ByVal Value As String)
         Dim ds As New DataSet
         stSQL = sqlstring
-        clsFunc.byoc(stSQL, ds)
+        clsFunc.FillDataSet(stSQL, ds)
         e.Properties.DataSource = ds.Tables(0)
         e.Properties.DisplayMember = ""
         e.Properties.ValueMember = ""
@@ -155,7 +155,7 @@ Partial Public Class ReportForm5
     Public Sub BindLookUpWithFilter(ByVal e As LookUpEdit, ByVal sqlstring As String, ByVal Value As String)
         Dim ds As New DataSet
         stSQL = sqlstring
-        clsFunc.byoc(stSQL, ds)
+        clsFunc.FillDataSet(stSQL, ds)
         e.Properties.DataSource = ds.Tables(0)
         If UCase(AppSettings.bwbm) = "" Then
             e.Properties.DisplayMember = ""
@@ -185,7 +185,7 @@ Partial Public Class ReportForm5
     Public Sub BindLookUpShort(ByVal e As LookUpEdit, ByVal sqlstring As String, ByVal Value As String)
         Dim ds As New DataSet
         stSQL = sqlstring
-        clsFunc.byoc(stSQL, ds)
+        clsFunc.FillDataSet(stSQL, ds)
         e.Properties.DataSource = ds.Tables(0)
         e.Properties.DisplayMember = ""
         e.Properties.ValueMember = ""
@@ -197,7 +197,7 @@ Partial Public Class ReportForm5
     Public Sub BindLookUpMedium(ByVal e As LookUpEdit, ByVal sqlstring As String, ByVal Value As String)
         Dim ds As New DataSet
         stSQL = sqlstring
-        clsFunc.byoc(stSQL, ds)
+        clsFunc.FillDataSet(stSQL, ds)
         e.Properties.DataSource = ds.Tables(0)
         e.Properties.DisplayMember = ""
         e.Properties.ValueMember = ""
@@ -213,7 +213,7 @@ Partial Public Class ReportForm5
     Public Sub BindCustomerSearch()
         Dim ds As New DataSet
         stSQL = ""
-        clsFunc.byoc(stSQL, ds)
+        clsFunc.FillDataSet(stSQL, ds)
         Me.RepositoryItemSearchLookUpEdit3.DataSource = ds.Tables(0)
         Me.RepositoryItemSearchLookUpEdit3.ValueMember = ""
         Me.RepositoryItemSearchLookUpEdit3.DisplayMember = ""
@@ -224,7 +224,7 @@ Partial Public Class ReportForm5
     Public Sub BindProductSearch()
         Dim ds As New DataSet
         stSQL = ""
-        clsFunc.byoc(stSQL, ds)
+        clsFunc.FillDataSet(stSQL, ds)
         Me.ResultLookUpRepository.DataSource = ds.Tables(0)
         Me.ResultLookUpRepository.ValueMember = ""
         Me.ResultLookUpRepository.DisplayMember = ""
@@ -236,7 +236,7 @@ Partial Public Class ReportForm5
     Public Sub BindSupplierSearch()
         Dim ds As New DataSet
         stSQL = ""
-        clsFunc.byoc(stSQL, ds)
+        clsFunc.FillDataSet(stSQL, ds)
         Me.RepositoryItemSearchLookUpEdit2.DataSource = ds.Tables(0)
         Me.RepositoryItemSearchLookUpEdit2.ValueMember = ""
         Me.RepositoryItemSearchLookUpEdit2.DisplayMember = ""
@@ -250,7 +250,7 @@ Partial Public Class ReportForm5
         ' must already be created.
         dsData.Clear()
         stSQL = "" & AppSettings.bwim & "" & AppSettings.bwjx & "" & AppSettings.bwjy & ""
-        clsFunc.byoc(stSQL, dsData)
+        clsFunc.FillDataSet(stSQL, dsData)
         Me.ComboBox2.DataSource = dsData.Tables(0).DefaultView
         Me.ComboBox2.DisplayMember = ""
         Me.ComboBox2.ValueMember = ""

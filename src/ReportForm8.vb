@@ -19,7 +19,7 @@ Public Class ReportForm8
         ReportView.Columns.Clear()
         Dim strWhere As String = "'" & Format(FromPicker.Value, AppSettings.bwjk) & "','" & Format(dtp_end.Value, AppSettings.bwjk) & "'"
         mySQL = "exec spGetDiary " & strWhere & ",''"
-        myAdapter.byoc(mySQL, myDS)
+        myAdapter.FillDataSet(mySQL, myDS)
         Dim dsSummary As DataSet = New DataSet
         myAdapter.SetCommand("spGetFuelSummary", CommandKind.StoredProcedure)
         myAdapter.AddParameter("@FromDate", SqlDataType.DateTime, FromPicker.Value, ParamDirection.Input, True)

@@ -10,7 +10,7 @@ Public Class ReportForm9
     Public Sub LoadPivotData()
         sourceData.Clear()
         sqlString = "select * from daruiden"
-        dataAccess.byoc(sqlString, sourceData)
+        dataAccess.FillDataSet(sqlString, sourceData)
         Dim test As TypedDataSet = New TypedDataSet
         For t = 0 To sourceData.Tables(0).Rows.Count - 1
             test.bzxt("daruiden").Rows.Add()

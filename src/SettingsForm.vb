@@ -26,7 +26,7 @@ Partial Public Class SettingsForm
         dsLista.Clear()
 
         sSql = "Select top 1 * from XMLRecepcion Where Numxml = " & Val(fecha) & "" & Replace(codcliente, "'", "''")
-        Cls_Conexion.byoc(sSql, dsLista)
+        Cls_Conexion.FillDataSet(sSql, dsLista)
 
         For i As Integer = 0 To dsLista.Tables(0).Rows.Count - 1
             _resultGrid.Rows.Add()

@@ -74,7 +74,7 @@ Public Class Transport_Information
         ' filter is appended as is after WHERE 1 = 1, so callers pass either "" or text that
         ' starts with AND.
         sqlText = "SELECT T_Master_Detail.* FROM T_Master_Detail LEFT JOIN T_Company ON T_Company.Company_Type = T_Master_Detail.Master_Detail_EN2 WHERE 1 = 1 " & filter & " " & extra & " ORDER BY T_Master_Detail.Master_Detail_Code"
-        db.byoc(sqlText, recordsData)
+        db.FillDataSet(sqlText, recordsData)
         DataGrid.DataSource = recordsData.Tables(0).DefaultView
         ' Auto width is turned off so BestFitColumns can size columns to their content and the
         ' grid scrolls horizontally instead of squeezing them.
