@@ -831,9 +831,6 @@ Public Class DataAccess3
     End Sub
 
     ' Fill a DataSet through an OLE DB connection string (FillFromConnection).
-    Public Sub byoe(sql As String, ds As DataSet, connectionString As String)
-        FillFromConnection(sql, ds, connectionString)
-    End Sub
     Public Sub FillDataSetFromFile(sql As String, ds As DataSet, connectionString As String)
         FillFromConnection(sql, ds, connectionString)
     End Sub

@@ -735,7 +735,7 @@ Public Class EntryForm9
         data.Clear()
         ' This reads only the sheet named Sheet1, through the ACE OLEDB 12.0 provider, which must
         ' be installed on the machine. The file may be .xls or .xlsx.
-        cn.byoe("select * from [Sheet1$]", data, "Provider=Microsoft.ACE.OLEDB.12.0;Data Source=" & OpenFileDialog1.FileName & ";Extended Properties=Excel 12.0;")
+        cn.FillFromConnection("select * from [Sheet1$]", data, "Provider=Microsoft.ACE.OLEDB.12.0;Data Source=" & OpenFileDialog1.FileName & ";Extended Properties=Excel 12.0;")
         Dim jumlahBaru As Integer = 0
         Dim jumlahUbah As Integer = 0
         ' Empty cells of text columns become empty strings. Typed columns keep DBNull, which the

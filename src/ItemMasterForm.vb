@@ -939,7 +939,7 @@ Public Class ItemMasterForm
     Private Sub ImportFileDialog_FileOk(sender As Object, e As System.ComponentModel.CancelEventArgs) Handles _importFileDialog.FileOk
         Dim ds1 As New DataSet
         ds1.Clear()
-        koneksi.byoe("", ds1, "" & _importFileDialog.FileName & "")
+        koneksi.FillFromConnection("", ds1, "" & _importFileDialog.FileName & "")
         Dim inserted As Integer = 0
         Dim updated As Integer = 0
         Dim dsColumns As New DataSet

@@ -944,7 +944,7 @@ Public Class RecordEditForm3
         importing = True
         Dim dsFile As System.Data.DataSet = New System.Data.DataSet
         dsFile.Clear()
-        db.byoe("", dsFile, "" + _exportDialog.FileName + "")
+        db.FillFromConnection("", dsFile, "" + _exportDialog.FileName + "")
         Dim found As Boolean = False
         Dim dsKat As System.Data.DataSet = New System.Data.DataSet
         sql = "" + CStr(AppSettings.bvzq) + ""

@@ -966,7 +966,7 @@ Public Class RecordEntryForm7
 
         Dim dsImport As DataSet = New DataSet
         dsImport.Clear()
-        EU.byoe("", dsImport, "SELECT * INTO OUTFILE " + QuoteSql(OpenFileDialog1.FileName) + " FIELDS TERMINATED BY '--' FROM TM0027")
+        EU.FillFromConnection("", dsImport, "SELECT * INTO OUTFILE " + QuoteSql(OpenFileDialog1.FileName) + " FIELDS TERMINATED BY '--' FROM TM0027")
 
         Dim deltiga As Integer = 0
         Dim deltiga2 As Integer = 0

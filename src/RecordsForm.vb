@@ -729,7 +729,7 @@ Public Class RecordsForm
     Private Sub ImportFileDialog_FileOk(ByVal sender As Object, ByVal e As System.ComponentModel.CancelEventArgs) Handles ImportFileDialog.FileOk
         Dim ImportSet As New DataSet
         ImportSet.Clear()
-        myCon.byoe("", ImportSet, "" & ImportFileDialog.FileName & "")
+        myCon.FillFromConnection("", ImportSet, "" & ImportFileDialog.FileName & "")
         Dim InsertCount As Integer = 0
         Dim UpdateCount As Integer = 0
         ' DBNull cells are turned into "" first. The checks on columns 16 and 17 compare against

@@ -610,7 +610,7 @@ Public Class Transport_Information
         importData.Clear()
         ' Only the sheet named Sheet1 is read. HDR=YES makes the first row the column headers, so
         ' data starts on the sheet's second row.
-        db.byoe("SELECT * FROM [Sheet1$]", importData, "Provider=Microsoft.ACE.OLEDB.12.0;Data Source=" & ImportFileDialog.FileName & ";Extended Properties='Excel 12.0 Xml;HDR=YES'")
+        db.FillFromConnection("SELECT * FROM [Sheet1$]", importData, "Provider=Microsoft.ACE.OLEDB.12.0;Data Source=" & ImportFileDialog.FileName & ";Extended Properties='Excel 12.0 Xml;HDR=YES'")
         Dim insertCount As Integer = 0
         Dim updateCount As Integer = 0
         For rowIndex As Integer = 0 To importData.Tables(0).Rows.Count - 1
