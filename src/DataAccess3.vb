@@ -113,9 +113,6 @@ Public Class DataAccess3
     Public Sub BW_Cmd(commandText As String, kind As CommandKind)
         SetCommand(commandText, kind)
     End Sub
-    Public Sub bylx(commandText As String, kind As CommandKind)
-        SetCommand(commandText, kind)
-    End Sub
     Public Sub Command(commandText As String, kind As CommandKind)
         SetCommand(commandText, kind)
     End Sub

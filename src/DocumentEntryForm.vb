@@ -308,7 +308,7 @@ Public Class DocumentEntryForm
     ''' Strings pass through CStr, which throws on DBNull.
     ''' </summary>
     Public Sub SaveDetailRow(ByVal i As Integer)
-        BC.bylx("btSaverevh", CommandKind.StoredProcedure)
+        BC.SetCommand("btSaverevh", CommandKind.StoredProcedure)
         BC.bylz("@aidh", SqlColumnType.int, Val(RecordIdLabel.Text), ParamDirection.Input, True)
         BC.bylz("@ad2", SqlColumnType.varchar, Trim(CStr(Dgb_View.GetRowCellValue(i, "Coln1"))), ParamDirection.Input, True)
         BC.bylz("@ad3", SqlColumnType.float, Val(Dgb_View.GetRowCellValue(i, "Cole1")), ParamDirection.Input, True)
@@ -428,7 +428,7 @@ Public Class DocumentEntryForm
     Public Sub SaveDocument()
         ComputeTotals()
 
-        BC.bylx("backHADD", CommandKind.StoredProcedure)
+        BC.SetCommand("backHADD", CommandKind.StoredProcedure)
         BC.bylz("@aidh", SqlColumnType.int, Val(RecordIdLabel.Text), ParamDirection.Input, True)
         BC.bylz("@ah2", SqlColumnType.float, Val(PaymentAmountTextBox.Text), ParamDirection.Input, True)
         BC.bylz("@ah3", SqlColumnType.float, Val(ExpenseAmountTextBox.Text), ParamDirection.Input, True)
@@ -652,7 +652,7 @@ Public Class DocumentEntryForm
         ' name, under AppConfig.bwir. File.Copy below does not overwrite an existing target.
         Dim targetPath As String = AppConfig.bwir & "\" & Trim(RecordIdLabel.Text).ToString() & "_" & DateTime.Now.ToString("yyyyMMddHHmmss") & "_" & nmubh_bukti
 
-        BC.bylx("btbukti_iden", CommandKind.StoredProcedure)
+        BC.SetCommand("btbukti_iden", CommandKind.StoredProcedure)
         BC.bylz("@adt1", SqlColumnType.int, Val(RecordIdLabel.Text), ParamDirection.Input, True)
         BC.bylz("@adt2", SqlColumnType.varchar, proofKind, ParamDirection.Input, True)
         BC.bylz("@adt3", SqlColumnType.varchar, targetPath, ParamDirection.Input, True)
