@@ -249,9 +249,6 @@ Public Class DataAccess3
     Public Sub BW_Para(name As String, type As SqlDataType, value As Object, direction As ParamDirection, isNullable As Boolean)
         AddParameter(name, type, value, direction, isNullable)
     End Sub
-    Public Sub bylz(name As String, type As SqlDataType, value As Object, direction As ParamDirection, isNullable As Boolean)
-        AddParameter(name, type, value, direction, isNullable)
-    End Sub
     Public Sub DBParamAdd(name As String, type As SqlDataType, value As Object, direction As ParamDirection, isNullable As Boolean)
         AddParameter(name, type, value, direction, isNullable)
     End Sub
