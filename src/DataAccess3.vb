@@ -293,9 +293,6 @@ Public Class DataAccess3
     Public Sub BW_Exec()
         ExecuteCommand()
     End Sub
-    Public Sub byma()
-        ExecuteCommand()
-    End Sub
     Public Sub Chay()
         ExecuteCommand()
     End Sub

@@ -356,7 +356,7 @@ Public Class DocumentEntryForm
         BC.AddParameter("@ad43", SqlColumnType.float, Val(Dgb_View.GetRowCellValue(i, "Colc2")), ParamDirection.Input, True)
         ' Cols1 carries IdDetail from loading, and 0 for the trailing blank row.
         BC.AddParameter("@ad44", SqlColumnType.int, Val(Dgb_View.GetRowCellValue(i, "Cols1")), ParamDirection.Input, True)
-        BC.byma()
+        BC.ExecuteCommand()
     End Sub
 
     ''' <summary>
@@ -453,7 +453,7 @@ Public Class DocumentEntryForm
         BC.AddParameter("@ah20", SqlColumnType.DateTime, Format(DocumentDateEdit.EditValue, AppConfig.bwgz), ParamDirection.Input, True)
         BC.AddParameter("@ah21", SqlColumnType.DateTime, Format(EntryDateEdit.EditValue, AppConfig.bwgz), ParamDirection.Input, True)
         BC.AddParameter("@ah22", SqlColumnType.int, Val(SummaryHintLabel.Text), ParamDirection.Input, True)
-        BC.byma()
+        BC.ExecuteCommand()
 
         ' Amounts and the record id pass through Val before entering the SQL text. CStr writes the
         ' current culture's decimal separator, and the statement parses only when that separator
@@ -660,7 +660,7 @@ Public Class DocumentEntryForm
         BC.AddParameter("@adt5", SqlColumnType.varchar, nmubh_bukti, ParamDirection.Input, True)
         BC.AddParameter("@adt6", SqlColumnType.varbinary, fileBytes, ParamDirection.Input, True)
         BC.AddParameter("@adt7", SqlColumnType.varchar, "Bukti " & Trim(HeaderNameTextBox.Text) & " / " & Trim(TrNoTextBox.Text), ParamDirection.Input, True)
-        BC.byma()
+        BC.ExecuteCommand()
 
         MsgBox("Bukti berhasil disimpan", MsgBoxStyle.OkOnly)
         ' The copy runs after the database call and the success message, so if it fails the
