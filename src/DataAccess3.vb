@@ -391,9 +391,6 @@ Public Class DataAccess3
     Public Sub BW_ExecSql(sql As String)
         ExecuteNonQuery(sql)
     End Sub
-    Public Sub bylp(sql As String)
-        ExecuteNonQuery(sql)
-    End Sub
     Public Sub ByOnguery(sql As String)
         ExecuteNonQuery(sql)
     End Sub

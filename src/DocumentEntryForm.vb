@@ -459,7 +459,7 @@ Public Class DocumentEntryForm
         ' current culture's decimal separator, and the statement parses only when that separator
         ' is '.'.
         TheSQL = "update trheader set atotal = " & CStr(Val(PaymentTotalTextBox.Text)) & ", abeban = " & CStr(Val(ExpenseAmountTextBox.Text)) & ", abayar = " & CStr(Val(PaymentAmountTextBox.Text)) & ", auser = " & CStr(AppConfig.bvxi) & " where aid = " & CStr(Val(RecordIdLabel.Text))
-        BC.bylp(TheSQL)
+        BC.ExecuteNonQuery(TheSQL)
     End Sub
 
     ''' <summary>
