@@ -496,9 +496,6 @@ Public Class DataAccess3
     Public Function BR_Text(sql As String) As Object
         Return ExecuteScalar(sql)
     End Function
-    Public Function bylt(sql As String) As Object
-        Return ExecuteScalar(sql)
-    End Function
     Public Function byob(sql As String) As Object
         Return ExecuteScalar(sql)
     End Function

@@ -625,7 +625,7 @@ Public Class DocumentEntryForm
         TheSQL = "select count(*) from tbbukti where aid = " & CStr(Val(RecordIdLabel.Text)) & " and ajenis = '" & proofKind & "'"
         ' One proof per record and kind: when a row already exists, the dialog never opens. A
         ' cancelled dialog does nothing.
-        If BC.bylt(TheSQL) = 0 Then
+        If BC.ExecuteScalar(TheSQL) = 0 Then
             Dim dialog As New OpenFileDialog
             dialog.Filter = "All Files|*.*"
             If dialog.ShowDialog(Me) = DialogResult.OK Then
@@ -676,7 +676,7 @@ Public Class DocumentEntryForm
         TheSQL = "select apath from tbbukti where aid = " & CStr(Val(RecordIdLabel.Text)) & " and ajenis = '" & proofKind & "'"
         ' ProcessStartInfo opens the stored path with the program associated with its extension,
         ' since UseShellExecute defaults to True on .NET Framework.
-        Process.Start(New ProcessStartInfo(CStr(BC.bylt(TheSQL))))
+        Process.Start(New ProcessStartInfo(CStr(BC.ExecuteScalar(TheSQL))))
     End Sub
 
     Private Sub GridLayoutMenuItem_Click(sender As Object, e As EventArgs) Handles GridLayoutMenuItem.Click
