@@ -639,9 +639,6 @@ Public Class DataAccess3
     Public Sub BW_Qry(sql As String, ds As DataSet)
         FillDataSet(sql, ds)
     End Sub
-    Public Sub bylu(sql As String, ds As DataSet)
-        FillDataSet(sql, ds)
-    End Sub
     Public Sub ByOadapter(sql As String, ds As DataSet)
         FillDataSet(sql, ds)
     End Sub

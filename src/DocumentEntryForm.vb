@@ -44,7 +44,7 @@ Public Class DocumentEntryForm
     Public Sub LoadProductLookup()
         Dim dt As New DataSet
         TheSQL = "select * from tbsid order by Csid asc"
-        BC.bylu(TheSQL, dt)
+        BC.FillDataSet(TheSQL, dt)
 
         ProductLookupEdit.DataSource = dt.Tables(0)
         ProductLookupEdit.ValueMember = "Kode"
@@ -60,7 +60,7 @@ Public Class DocumentEntryForm
     Public Sub LoadOwnerLookup()
         Dim dt As New DataSet
         TheSQL = "select * from tbhead order by Chead asc"
-        BC.bylu(TheSQL, dt)
+        BC.FillDataSet(TheSQL, dt)
 
         OwnerLookupEdit.DataSource = dt.Tables(0)
         OwnerLookupEdit.ValueMember = "Nama"
@@ -76,7 +76,7 @@ Public Class DocumentEntryForm
     Public Sub LoadProductLookupByCategory()
         Dim dt As New DataSet
         TheSQL = "select * from tbVia order by Cvia asc"
-        BC.bylu(TheSQL, dt)
+        BC.FillDataSet(TheSQL, dt)
 
         ProductLookupEdit.DataSource = dt.Tables(0)
         ProductLookupEdit.ValueMember = "Uraian"
@@ -92,7 +92,7 @@ Public Class DocumentEntryForm
     Public Sub LoadOwnerLookupByCategory()
         Dim dt As New DataSet
         TheSQL = "select * from tbMBid order by Cmbid asc"
-        BC.bylu(TheSQL, dt)
+        BC.FillDataSet(TheSQL, dt)
 
         OwnerLookupEdit.DataSource = dt.Tables(0)
         OwnerLookupEdit.ValueMember = "Jenis"
@@ -188,7 +188,7 @@ Public Class DocumentEntryForm
         ds3.Clear()
         ' Val keeps only a leading number from the label text, so non-numeric text becomes 0.
         TheSQL = "exec sp_vtrheader '" & CStr(Val(SummaryHintLabel.Text)) & "'"
-        BC.bylu(TheSQL, ds3)
+        BC.FillDataSet(TheSQL, ds3)
 
         HeaderNameTextBox.Text = CStr(ds3.Tables(0).Rows(0).Item("Nama"))
         TrNoTextBox.Text = CStr(ds3.Tables(0).Rows(0).Item("NoTr"))
@@ -220,7 +220,7 @@ Public Class DocumentEntryForm
     Public Sub BuildCalculatedRows()
         Dim detailData As New DataSet
         TheSQL = "exec btha_vtransl " & CStr(Val(RecordIdLabel.Text))
-        BC.bylu(TheSQL, detailData)
+        BC.FillDataSet(TheSQL, detailData)
         Dim productTable As DataTable = CType(ProductLookupEdit.DataSource, DataTable)
         Dim ownerTable As DataTable = CType(OwnerLookupEdit.DataSource, DataTable)
 
