@@ -643,7 +643,7 @@ Public Class DataAccess3
         FillDataSet(sql, ds)
     End Sub
     ''' <summary>Fills ds with the rows of the command set last, in a table of the given name.</summary>
-    Public Sub byod(tableName As String, ds As DataSet)
+    Public Sub FillFromCommand(tableName As String, ds As DataSet)
         Run(_command, Sub(c) Call New SqlClient.SqlDataAdapter(c).Fill(ds, tableName))
     End Sub
     Public Sub CallSPParam(sql As String, ds As DataSet)
@@ -676,12 +676,12 @@ Public Class DataAccess3
     Public Sub execute_query_ds(sql As String, ds As DataSet)
         FillDataSet(sql, ds)
     End Sub
-    ''' <summary>Fills ds with the rows of a SQL text, or, given a bare table name after a command was set, with that command's rows (byod).</summary>
+    ''' <summary>Fills ds with the rows of a SQL text, or, given a bare table name after a command was set, with that command's rows (FillFromCommand).</summary>
     Public Sub ExecuteDataSet(sql As String, ds As DataSet)
-        If sql.Contains(" ") Then FillDataSet(sql, ds) Else byod(sql, ds)
+        If sql.Contains(" ") Then FillDataSet(sql, ds) Else FillFromCommand(sql, ds)
     End Sub
     Public Sub ExecuteDs(tableName As String, ds As DataSet)
-        byod(tableName, ds)
+        FillFromCommand(tableName, ds)
     End Sub
     Public Sub FetchDs(sql As String, ds As DataSet)
         FillDataSet(sql, ds)

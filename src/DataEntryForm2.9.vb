@@ -6,7 +6,7 @@ Partial Public Class DataEntryForm2
         _db.SetCommand("SELECT * FROM " & table & " WHERE CompanyID = @CompanyID ORDER BY " & displayMember, CType(CommandType.Text, CommandKind))
         _db.AddParameter("@CompanyID", SqlDataType.varchar, AppSettings.CurrentId, ParamDirection.Input, True)
         Dim ds As New DataSet()
-        _db.byod(table, ds)
+        _db.FillFromCommand(table, ds)
         BindLookUp(lookup, ds, displayMember)
     End Sub
 

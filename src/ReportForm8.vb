@@ -24,12 +24,12 @@ Public Class ReportForm8
         myAdapter.SetCommand("spGetFuelSummary", CommandKind.StoredProcedure)
         myAdapter.AddParameter("@FromDate", SqlDataType.DateTime, FromPicker.Value, ParamDirection.Input, True)
         myAdapter.AddParameter("@ToDate", SqlDataType.DateTime, dtp_end.Value, ParamDirection.Input, True)
-        myAdapter.byod("FuelSummary", dsSummary)
+        myAdapter.FillFromCommand("FuelSummary", dsSummary)
         Dim dsDetail As DataSet = New DataSet
         myAdapter.SetCommand("spGetFuelDetail", CommandKind.StoredProcedure)
         myAdapter.AddParameter("@FromDate", SqlDataType.DateTime, FromPicker.Value, ParamDirection.Input, True)
         myAdapter.AddParameter("@ToDate", SqlDataType.DateTime, dtp_end.Value, ParamDirection.Input, True)
-        myAdapter.byod("FuelDetail", dsDetail)
+        myAdapter.FillFromCommand("FuelDetail", dsDetail)
         ' Without a summary result nothing is merged or rebound.
         If dsSummary.Tables.Count > 0 Then
             For Each col As DataColumn In dsSummary.Tables(0).Columns
