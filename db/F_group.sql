@@ -150,7 +150,7 @@ UPDATE Records SET RecordDate = @RecordDate, RecordType = @RecordType, KeyID = @
 WHERE ID = @ID
 GO
 
--- AssetPurchaseForm (ReportForm.18.vb): the receipt and payment of purchased assets by region
+-- AssetPurchaseForm: the receipt and payment of purchased assets by region
 -- and location. The screen keys a row by its IdWilayah column.
 CREATE TABLE SC_Wilayah (Id int NOT NULL PRIMARY KEY, NamaWilayah nvarchar(100) NOT NULL, IdLokasi nvarchar(20) NULL)
 GO

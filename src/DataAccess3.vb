@@ -829,7 +829,7 @@ Public Class DataAccess3
         FillFromConnection(sql, ds, connectionString)
     End Sub
 
-    ' Column names used by EntryForm.2. Their text is hidden in the first commit, so each holds its
+    ' Column names used by EntryForm.SearchGrid. Their text is hidden in the first commit, so each holds its
     ' own name as a placeholder.
     Public Const bqff As String = "bqff"
     Public Const bqfg As String = "bqfg"

@@ -2216,7 +2216,7 @@ Partial Friend Module Helpers
 #End Region
 
     ' A row added from its values, a row's value by column index, and a report parameter's values
-    ' emptied (RecordEntryForm4.7 copies its data sets into the report's tables so).
+    ' emptied (RecordEntryForm4.PaymentPosting copies its data sets into the report's tables so).
     Public Sub AddDataRow(rows As DataRowCollection, values As Object())
         rows.Add(values)
     End Sub

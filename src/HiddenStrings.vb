@@ -233,7 +233,7 @@ Friend NotInheritable Class Constants
     End Function
 End Class
 
-' nc.* (DataEntryForm6.3.vb).
+' nc.* (DataEntryForm6.UpdateAndSetup.vb).
 Friend NotInheritable Class nc
 
     Private Sub New()
@@ -385,7 +385,7 @@ Friend NotInheritable Class nc
     Public Const bxel As String = "bxel"
 End Class
 
-' sq.* (ReportForm5.4.vb).
+' sq.* (ReportForm5.FreightVoucher.vb).
 Friend NotInheritable Class sq
 
     Private Sub New()
@@ -496,7 +496,7 @@ Friend NotInheritable Class sq
     Public Const xet As String = "xet"
 End Class
 
-' vw.* (TypedDataSet.10.Designer.vb): 137 columns of one table take their names from these 13, so each
+' vw.* (TypedDataSet.LorryReceiptColumns.Designer.vb): 137 columns of one table take their names from these 13, so each
 ' is empty and the table names its columns itself (Column1, Column2, ...).
 Friend NotInheritable Class vw
 

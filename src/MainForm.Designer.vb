@@ -89,7 +89,7 @@ Partial Public Class MainForm
         LinesGrid = CreateGridControl()
         _itemGridView = CreateGridView()
         LinesQtyColumn = CreateGridColumn()
-        ' MainForm.2 to .6 and the controls above that no piece declares
+        ' MainForm's pieces ImportPurchase, SalesOrder, HeaderDetailSave, FormState, FreightCalculation and the controls above that no piece declares
         txtNGAYCHUNGTU = CreateDateTimePicker()
         btnChapNhan = CreateButton()
         txtTyGiaTrans = CreateTextBox()
@@ -162,7 +162,7 @@ Partial Public Class MainForm
         ItemRepositoryLookUp = CreateSearchLookUpEdit()
         UnitRepositoryLookUp = CreateSearchLookUpEdit()
         StoreRepositoryLookUp = CreateSearchLookUpEdit()
-        ' MainForm.7 to .13
+        ' MainForm's pieces SetupAndSave, CommandsAndReports, JournalPosting, CashVouchers, FileImport, TruckOrder and LookupsAndFactories
         Button1 = CreateButton()
         Button3 = CreateButton()
         AddItemButton = CreateButton()

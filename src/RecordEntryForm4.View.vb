@@ -4,7 +4,7 @@ Imports DevExpress.XtraGrid.Views.Grid
 ' RecordEntryForm4's view. Its pieces declare the controls and call InitializeComponent, which the first
 ' commit does not hold; this one creates the controls the code uses in the plainest layout
 ' (CreateDeclaredControls), creates its data access objects and wires the load, buttons and list of the
-' piece that names them (RecordEntryForm4.6: the container voucher list).
+' piece that names them (RecordEntryForm4.ContainerInvoice: the container voucher list).
 Partial Public Class RecordEntryForm4
     Inherits System.Windows.Forms.Form
 

@@ -254,7 +254,7 @@ Partial Public Class RecordEntryForm6
     Friend Label47 As System.Windows.Forms.Label
 
     ' The controls its Designer creates and the pieces use that none declares (_gridView and _headerView are
-    ' the Designer's MainGridView under the names RecordEntryForm6.2 and .6 give it).
+    ' the Designer's MainGridView under the names RecordEntryForm6.RecordList and .InventoryAdjustment give it).
     Friend _adjustDatePicker, _fromDatePicker, _untilDatePicker, DueDatePicker, EndDatePicker As System.Windows.Forms.DateTimePicker
     Friend _adjustDateTextBox, _adjustNameBox, _adjustNoBox, _amountTextBox, _cbmTextBox, _containerBox, _depthTextBox, _descriptionTextBox As System.Windows.Forms.TextBox
     Friend _expDateTextBox, _extraFeeTextBox, _handlingFeeTextBox, _heightTextBox, _lotNoTextBox, _lotTextBox, _manuDateTextBox, _markBox As System.Windows.Forms.TextBox

@@ -42,7 +42,7 @@ Friend Class ActiveEditorPopupHelper
 
 End Class
 
-' The row tests of EntryForm4.9's selection list: whether a row is ticked, and its key. The form's
+' The row tests of EntryForm4.GridEditing's selection list: whether a row is ticked, and its key. The form's
 ' code blanks the names of the tick and key columns, so they stay blank here too (see the README).
 Friend NotInheritable Class RowSelectors
 
