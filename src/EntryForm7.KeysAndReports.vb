@@ -517,8 +517,8 @@ Partial Public Class EntryForm7
                 ' When the prompt is skipped, a direct print is always one copy of all pages.
                 reportDoc.PrintToPrinter(1, False, 0, 0)
             Else
-                MyServices2.Forms.ReportConfig.bhgc.ReportSource = reportDoc
-                MyServices2.Forms.ReportConfig.bhgc.Refresh()
+                MyServices2.Forms.ReportConfig.CrystalViewer.ReportSource = reportDoc
+                MyServices2.Forms.ReportConfig.CrystalViewer.Refresh()
                 MyServices2.Forms.ReportConfig.Show()
             End If
         Else
@@ -531,8 +531,8 @@ Partial Public Class EntryForm7
                     ' Text that is not a number gives 0.
                     reportDoc.PrintToPrinter(CInt(Val(AppSettings.bwat)), False, 0, 0)
                 Case 2
-                    MyServices2.Forms.ReportConfig.bhgc.ReportSource = reportDoc
-                    MyServices2.Forms.ReportConfig.bhgc.Refresh()
+                    MyServices2.Forms.ReportConfig.CrystalViewer.ReportSource = reportDoc
+                    MyServices2.Forms.ReportConfig.CrystalViewer.Refresh()
                     MyServices2.Forms.ReportConfig.Show()
             End Select
         End If
@@ -542,8 +542,8 @@ Partial Public Class EntryForm7
                 Directory.CreateDirectory(Application.StartupPath & "")
             End If
             Dim exportPath As String = Application.StartupPath & "" & FilePathBox.Text & "" & documentName & ""
-            MyServices2.Forms.ReportConfig.bhgc.ReportSource = reportDoc
-            MyServices2.Forms.ReportConfig.bhgc.Refresh()
+            MyServices2.Forms.ReportConfig.CrystalViewer.ReportSource = reportDoc
+            MyServices2.Forms.ReportConfig.CrystalViewer.Refresh()
             reportDoc.ExportToDisk(ExportFormatType.PortableDocFormat, exportPath)
         End If
     End Sub

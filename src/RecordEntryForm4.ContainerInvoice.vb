@@ -385,8 +385,8 @@ Partial Public Class RecordEntryForm4
         fv.Add(dv)
         f_.ApplyCurrentValues(fv)
         ' The shared ReportConfig form is reused, so each call replaces the report it is showing.
-        My.Forms.ReportConfig.bhgc.ReportSource = rpt
-        My.Forms.ReportConfig.bhgc.Refresh()
+        My.Forms.ReportConfig.CrystalViewer.ReportSource = rpt
+        My.Forms.ReportConfig.CrystalViewer.Refresh()
         My.Forms.ReportConfig.Show()
     End Sub
 
@@ -462,8 +462,8 @@ Partial Public Class RecordEntryForm4
         fv.Add(dv)
         f_.ApplyCurrentValues(fv)
 
-        My.Forms.ReportConfig.bhgc.ReportSource = rpt
-        My.Forms.ReportConfig.bhgc.Refresh()
+        My.Forms.ReportConfig.CrystalViewer.ReportSource = rpt
+        My.Forms.ReportConfig.CrystalViewer.Refresh()
         My.Forms.ReportConfig.Show()
     End Sub
 #End Region

@@ -261,8 +261,8 @@ Partial Public Class ReportForm
 
         ' The viewer receives the new document and is refreshed before the form is shown.
         ReleaseViewerReport()
-        MyServices2.Forms.ReportConfig.bhgc.ReportSource = rp1
-        MyServices2.Forms.ReportConfig.bhgc.Refresh()
+        MyServices2.Forms.ReportConfig.CrystalViewer.ReportSource = rp1
+        MyServices2.Forms.ReportConfig.CrystalViewer.Refresh()
         MyServices2.Forms.ReportConfig.Show()
     End Sub
 
@@ -315,8 +315,8 @@ Partial Public Class ReportForm
         ParamField2.ApplyCurrentValues(parameterValues)
 
         ReleaseViewerReport()
-        MyServices2.Forms.ReportConfig.bhgc.ReportSource = rp1
-        MyServices2.Forms.ReportConfig.bhgc.Refresh()
+        MyServices2.Forms.ReportConfig.CrystalViewer.ReportSource = rp1
+        MyServices2.Forms.ReportConfig.CrystalViewer.Refresh()
         MyServices2.Forms.ReportConfig.Show()
     End Sub
 

@@ -33,12 +33,6 @@ Public Class ReportConfig
             Return CrystalViewer
         End Get
     End Property
-
-    Friend ReadOnly Property bhgc As CrystalDecisions.Windows.Forms.CrystalReportViewer
-        Get
-            Return CrystalViewer
-        End Get
-    End Property
 End Class
 
 Public Class LocalReportForm
