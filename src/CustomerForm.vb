@@ -191,7 +191,7 @@ Public Class CustomerForm
         ' ledgerCode are linked to the customer but not mapped.
         strQuery = "EXEC spCustomerLedgerMap '" & payableCode & "', '" & salesCode & "', '" & returnCode & "', '" & rebateCode & "', '" & commissionCode & "', '" & chargesCode & "', " & CStr(Val(NoticeLabel.Text))
         slExecuteQuery.ExecuteNonQuery(strQuery)
-        MyServices2.Forms.SessionInfo.bdfa(MyServices2.Forms.SessionInfo.bdas, "Customer Added")
+        MyServices2.Forms.SessionInfo.ShowStatus(MyServices2.Forms.SessionInfo.StatusBarLabel, "Customer Added")
     End Sub
 
     Public Sub WriteAuditLog(ByVal value As String, ByVal category As String)

@@ -13,16 +13,16 @@ Public Class SessionInfo
     End Property
 
     ''' <summary>The status line at the foot of the window, where a screen tells what it has done (CustomerForm: "Customer Added").</summary>
-    Friend ReadOnly bdas As New ToolStripStatusLabel
+    Friend ReadOnly StatusBarLabel As New ToolStripStatusLabel
 
     Public Sub New()
         Dim strip As New StatusStrip
-        strip.Items.Add(bdas)
+        strip.Items.Add(StatusBarLabel)
         Controls.Add(strip)
     End Sub
 
     ''' <summary>Shows a text in a status label of the window.</summary>
-    Friend Sub bdfa(label As ToolStripStatusLabel, text As String)
+    Friend Sub ShowStatus(label As ToolStripStatusLabel, text As String)
         label.Text = text
     End Sub
 End Class

@@ -212,7 +212,7 @@ Public Class GroupATests
             Dim map = Query("SELECT Payable, Sales FROM CustomerLedgerMap WHERE CustomerID = " & id).Rows(0)
             Assert.StartsWith("Payable-", CStr(map("Payable")))
             Assert.StartsWith("Sales-", CStr(map("Sales")))
-            Assert.Equal("Customer Added", My.Forms.SessionInfo.bdas.Text)
+            Assert.Equal("Customer Added", My.Forms.SessionInfo.StatusBarLabel.Text)
             ' The list shows the new fisherman.
             SelectRow(f, "C-100")
             Assert.Equal("Ghat Road", f.PhoneBox.Text)
