@@ -476,12 +476,6 @@ Public NotInheritable Class AppSettings
     Public Shared Function CheckPermission(code As String) As Boolean
         Return HasAccess(code)
     End Function
-    Public Shared Function bwlv(code As String) As Boolean
-        Return HasAccess(code)
-    End Function
-    Public Shared Function bwlr(code As String) As Boolean
-        Return HasAccess(code)
-    End Function
     ' Other names of CanAdd.
     Public Shared Function CanInsert(code As String) As Boolean
         Return CanAdd(code)
@@ -505,9 +499,6 @@ Public NotInheritable Class AppSettings
         Return CanAdd(code)
     End Function
     Public Shared Function IsAddAllowed(code As String) As Boolean
-        Return CanAdd(code)
-    End Function
-    Public Shared Function bwls(code As String) As Boolean
         Return CanAdd(code)
     End Function
     ' Other names of CanEdit.
@@ -544,9 +535,6 @@ Public NotInheritable Class AppSettings
     Public Shared Function CheckEdit(code As String) As Boolean
         Return CanEdit(code)
     End Function
-    Public Shared Function bwlt(code As String) As Boolean
-        Return CanEdit(code)
-    End Function
     ' Other names of CanDelete.
     Public Shared Function CanRemove(code As String) As Boolean
         Return CanDelete(code)
@@ -573,9 +561,6 @@ Public NotInheritable Class AppSettings
         Return CanDelete(code)
     End Function
     Public Shared Function CheckDelete(code As String) As Boolean
-        Return CanDelete(code)
-    End Function
-    Public Shared Function bwlu(code As String) As Boolean
         Return CanDelete(code)
     End Function
 

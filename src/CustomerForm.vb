@@ -645,7 +645,7 @@ Public Class CustomerForm
     End Sub
 
     Private Sub NewButton_Click(sender As System.Object, e As System.EventArgs) Handles NewButton.Click
-        If Not AppSettings.bwls("CustomerForm") Then
+        If Not AppSettings.CanAdd("CustomerForm") Then
             MsgBox("No permission for add", MsgBoxStyle.Information)
             Exit Sub
         End If
@@ -653,7 +653,7 @@ Public Class CustomerForm
     End Sub
 
     Private Sub EditButton_Click(sender As System.Object, e As System.EventArgs) Handles EditButton.Click
-        If Not AppSettings.bwlt("CustomerForm") Then
+        If Not AppSettings.CanEdit("CustomerForm") Then
             MsgBox("No permission for edit", MsgBoxStyle.Information)
             Exit Sub
         End If
@@ -695,7 +695,7 @@ Public Class CustomerForm
     End Sub
 
     Private Sub ConfirmButton_Click(sender As System.Object, e As System.EventArgs) Handles ConfirmButton.Click
-        If Not AppSettings.bwlu("CustomerForm") Then
+        If Not AppSettings.CanDelete("CustomerForm") Then
             MsgBox("No permission for delete", MsgBoxStyle.Information)
             Exit Sub
         End If
@@ -731,11 +731,11 @@ Public Class CustomerForm
             LoadSelectedRow()
             ' Role index 0 skips the view permission check; edit permission is still required
             ' below.
-            If MyServices2.Forms.SessionInfo.CurrentRole.SelectedIndex <> 0 And Not AppSettings.bwlv("CustomerForm") Then
+            If MyServices2.Forms.SessionInfo.CurrentRole.SelectedIndex <> 0 And Not AppSettings.HasAccess("CustomerForm") Then
                 MsgBox("No permission for view", MsgBoxStyle.Information)
                 Exit Sub
             End If
-            If Not AppSettings.bwlt("CustomerForm") Then
+            If Not AppSettings.CanEdit("CustomerForm") Then
                 MsgBox("No permission for edit", MsgBoxStyle.Information)
                 Exit Sub
             End If

@@ -517,11 +517,11 @@ Public Class EntryForm9
     Private Sub btn_tambahdata_Click(ByVal sender As Object, ByVal e As EventArgs) Handles btn_tambahdata.Click
         ' Role index 0 skips the menu-access check, but every role still needs the add right
         ' below.
-        If My.Forms.SessionInfo.CurrentRole.SelectedIndex <> 0 And Not AppSettings.bwlv("PTR") Then
+        If My.Forms.SessionInfo.CurrentRole.SelectedIndex <> 0 And Not AppSettings.HasAccess("PTR") Then
             MsgBox("You have no access to this menu.", MsgBoxStyle.Information)
             Exit Sub
         End If
-        If Not AppSettings.bwls("PTR") Then
+        If Not AppSettings.CanAdd("PTR") Then
             MsgBox("You are not allowed to add data.", MsgBoxStyle.Information)
             Exit Sub
         End If
@@ -529,11 +529,11 @@ Public Class EntryForm9
     End Sub
 
     Private Sub btn_ubahdata_Click(ByVal sender As Object, ByVal e As EventArgs) Handles btn_ubahdata.Click
-        If My.Forms.SessionInfo.CurrentRole.SelectedIndex <> 0 And Not AppSettings.bwlv("PTR") Then
+        If My.Forms.SessionInfo.CurrentRole.SelectedIndex <> 0 And Not AppSettings.HasAccess("PTR") Then
             MsgBox("You have no access to this menu.", MsgBoxStyle.Information)
             Exit Sub
         End If
-        If Not AppSettings.bwlt("PTR") Then
+        If Not AppSettings.CanEdit("PTR") Then
             MsgBox("You are not allowed to edit data.", MsgBoxStyle.Information)
             Exit Sub
         End If
@@ -592,11 +592,11 @@ Public Class EntryForm9
     End Sub
 
     Private Sub btn_hapusdata_Click(ByVal sender As Object, ByVal e As EventArgs) Handles btn_hapusdata.Click
-        If My.Forms.SessionInfo.CurrentRole.SelectedIndex <> 0 And Not AppSettings.bwlv("PTR") Then
+        If My.Forms.SessionInfo.CurrentRole.SelectedIndex <> 0 And Not AppSettings.HasAccess("PTR") Then
             MsgBox("You have no access to this menu.", MsgBoxStyle.Information)
             Exit Sub
         End If
-        If Not AppSettings.bwlu("PTR") Then
+        If Not AppSettings.CanDelete("PTR") Then
             MsgBox("You are not allowed to delete data.", MsgBoxStyle.Information)
             Exit Sub
         End If
@@ -651,11 +651,11 @@ Public Class EntryForm9
             ' The row is loaded before the rights check, so a user without edit rights still sees
             ' its values but stays in idle mode.
             LoadSelectedRow()
-            If My.Forms.SessionInfo.CurrentRole.SelectedIndex <> 0 And Not AppSettings.bwlv("PTR") Then
+            If My.Forms.SessionInfo.CurrentRole.SelectedIndex <> 0 And Not AppSettings.HasAccess("PTR") Then
                 MsgBox("You have no access to this menu.", MsgBoxStyle.Information)
                 Exit Sub
             End If
-            If Not AppSettings.bwlt("PTR") Then
+            If Not AppSettings.CanEdit("PTR") Then
                 MsgBox("You are not allowed to edit data.", MsgBoxStyle.Information)
                 Exit Sub
             End If

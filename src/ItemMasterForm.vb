@@ -621,12 +621,12 @@ Public Class ItemMasterForm
     End Sub
 
     Private Sub AddButton_Click(sender As Object, e As EventArgs) Handles _addButton.Click
-        ' Only role index 0 passes this check unless bwlv allows it.
-        If My.Forms.SessionInfo.CurrentRole.SelectedIndex <> 0 And Not AppSettings.bwlv("POSISI DEMO") Then
+        ' Only role index 0 passes this check unless HasAccess allows it.
+        If My.Forms.SessionInfo.CurrentRole.SelectedIndex <> 0 And Not AppSettings.HasAccess("POSISI DEMO") Then
             MsgBox("Maaf, anda tidak dapat melakukan penambahan data", MsgBoxStyle.Information)
             Exit Sub
         End If
-        If Not AppSettings.bwls("komposisi") Then
+        If Not AppSettings.CanAdd("komposisi") Then
             MsgBox("Maaf, anda tidak dapat melakukan penambahan data, cek id kendaraan di settiingan", MsgBoxStyle.Information)
             Exit Sub
         End If
@@ -634,11 +634,11 @@ Public Class ItemMasterForm
     End Sub
 
     Private Sub EditButton_Click(sender As Object, e As EventArgs) Handles _editButton.Click
-        If My.Forms.SessionInfo.CurrentRole.SelectedIndex <> 0 And Not AppSettings.bwlv("POSISI DEMO") Then
+        If My.Forms.SessionInfo.CurrentRole.SelectedIndex <> 0 And Not AppSettings.HasAccess("POSISI DEMO") Then
             MsgBox("Maaf, anda tidak dapat melakukan Perubahan data", MsgBoxStyle.Information)
             Exit Sub
         End If
-        If Not AppSettings.bwlt("") Then
+        If Not AppSettings.CanEdit("") Then
             MsgBox("Maaf, anda tidak dapat melakukan Perubahan data, 'pelajari job desc anda'", MsgBoxStyle.Information)
             Exit Sub
         End If
@@ -741,16 +741,16 @@ Public Class ItemMasterForm
     End Sub
 
     ''' <summary>
-    ''' Despite the button's name, this deletes the loaded item. It requires the role check, bwlu,
+    ''' Despite the button's name, this deletes the loaded item. It requires the role check, CanDelete,
     ''' and two usage lookups on the item id, either of which blocks deletion when above zero, and
     ''' then asks for confirmation.
     ''' </summary>
     Private Sub CopyButton_Click(sender As Object, e As EventArgs) Handles _copyButton.Click
-        If My.Forms.SessionInfo.CurrentRole.SelectedIndex <> 0 And Not AppSettings.bwlv("POSISI DEMO") Then
+        If My.Forms.SessionInfo.CurrentRole.SelectedIndex <> 0 And Not AppSettings.HasAccess("POSISI DEMO") Then
             MsgBox("Maaf, anda tidak dapat melakukan Penghapusan data", MsgBoxStyle.Information)
             Exit Sub
         End If
-        If Not AppSettings.bwlu("POSISI DEMO") Then
+        If Not AppSettings.CanDelete("POSISI DEMO") Then
             MsgBox("Maaf, anda tidak dapat melakukan Penghapusan data, 'pelajari job desc anda'", MsgBoxStyle.Information)
             Exit Sub
         End If
@@ -1026,16 +1026,16 @@ Public Class ItemMasterForm
     End Sub
 
     ''' <summary>
-    ''' Loads the row and enters edit mode after the bwlt check.
+    ''' Loads the row and enters edit mode after the CanEdit check.
     ''' </summary>
     Private Sub ItemGridView_DoubleClick(sender As Object, e As EventArgs) Handles _itemGridView.DoubleClick
         If _itemGridView.GetSelectedRows().Length <> 0 Then
             LoadFocusedRow()
-            If My.Forms.SessionInfo.CurrentRole.SelectedIndex <> 0 And Not AppSettings.bwlv("POSISI DEMO") Then
+            If My.Forms.SessionInfo.CurrentRole.SelectedIndex <> 0 And Not AppSettings.HasAccess("POSISI DEMO") Then
                 MsgBox("Maaf, anda tidak dapat melakukan Perubahan data", MsgBoxStyle.Information)
                 Exit Sub
             End If
-            If Not AppSettings.bwlt("") Then
+            If Not AppSettings.CanEdit("") Then
                 MsgBox("", MsgBoxStyle.Information)
                 Exit Sub
             End If

@@ -347,13 +347,13 @@ Public Class ProductMaintenanceForm
 #End Region
 #Region "Tombol"
     Private Sub _addButton_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles _addButton.Click
-        ' Both checks must pass: the first passes for role index 0 or when bwlv grants the right,
-        ' the second needs bwls.
-        If MyServices2.Forms.SessionInfo.CurrentRole.SelectedIndex <> 0 And Not AppSettings.bwlv("B_Barn") Then
+        ' Both checks must pass: the first passes for role index 0 or when HasAccess grants the right,
+        ' the second needs CanAdd.
+        If MyServices2.Forms.SessionInfo.CurrentRole.SelectedIndex <> 0 And Not AppSettings.HasAccess("B_Barn") Then
             MsgBox("Maaf anda tidak bisa menambah data", MsgBoxStyle.Information)
             Exit Sub
         End If
-        If Not AppSettings.bwls("Master_Van") Then
+        If Not AppSettings.CanAdd("Master_Van") Then
             MsgBox("Maaf anda tidak bisa menambah data ini", MsgBoxStyle.Information)
             Exit Sub
         End If
@@ -361,11 +361,11 @@ Public Class ProductMaintenanceForm
     End Sub
 
     Private Sub _editButton_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles _editButton.Click
-        If MyServices2.Forms.SessionInfo.CurrentRole.SelectedIndex <> 0 And Not AppSettings.bwlv("Master_Van") Then
+        If MyServices2.Forms.SessionInfo.CurrentRole.SelectedIndex <> 0 And Not AppSettings.HasAccess("Master_Van") Then
             MsgBox("Maaf anda tidak bisa mengubah data ini", MsgBoxStyle.Information)
             Exit Sub
         End If
-        If Not AppSettings.bwlt("Master_Van") Then
+        If Not AppSettings.CanEdit("Master_Van") Then
             MsgBox("Maaf anda tidak bisa mengubah data ini", MsgBoxStyle.Information)
             Exit Sub
         End If
@@ -425,11 +425,11 @@ Public Class ProductMaintenanceForm
     End Sub
 
     Private Sub _deleteButton_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles _deleteButton.Click
-        If MyServices2.Forms.SessionInfo.CurrentRole.SelectedIndex <> 0 And Not AppSettings.bwlv("B_Barn") Then
+        If MyServices2.Forms.SessionInfo.CurrentRole.SelectedIndex <> 0 And Not AppSettings.HasAccess("B_Barn") Then
             MsgBox("Maaf anda tidak bisa menghapus", MsgBoxStyle.Information)
             Exit Sub
         End If
-        If Not AppSettings.bwlu("Master_Van") Then
+        If Not AppSettings.CanDelete("Master_Van") Then
             MsgBox("Maaf anda tidak bisa menghapus data ini", MsgBoxStyle.Information)
             Exit Sub
         End If
@@ -551,8 +551,8 @@ Public Class ProductMaintenanceForm
         If _gridView.GetSelectedRows.Length = 0 Then Exit Sub
 
         Call LoadSelectedRow()
-        ' Double-click goes straight to edit mode, so only bwlt is checked here.
-        If Not AppSettings.bwlt("Master_Van") = True Then
+        ' Double-click goes straight to edit mode, so only CanEdit is checked here.
+        If Not AppSettings.CanEdit("Master_Van") = True Then
             MsgBox("Maaf anda tidak bisa menghapus data ini", MsgBoxStyle.Information)
             Exit Sub
         Else

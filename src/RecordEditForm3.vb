@@ -614,11 +614,11 @@ Public Class RecordEditForm3
     End Sub
 
     Private Sub _btnAdd_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles _btnAdd.Click
-        If MyServices2.Forms.SessionInfo.CurrentRole.SelectedIndex <> 0 And Not AppSettings.bwlv("WagePayment") Then
+        If MyServices2.Forms.SessionInfo.CurrentRole.SelectedIndex <> 0 And Not AppSettings.HasAccess("WagePayment") Then
             MsgBox("Anda Tidak Berhak Menambah" + vbCrLf + "Data Transaksi Kas Masuk", MsgBoxStyle.Information)
             Exit Sub
         End If
-        If Not AppSettings.bwls("WagePayment") Then
+        If Not AppSettings.CanAdd("WagePayment") Then
             MsgBox("Izin Tambah Data Belum Dibuka " + vbCrLf + "Oleh Supervisor anda !", MsgBoxStyle.Information)
             Exit Sub
         End If
@@ -626,11 +626,11 @@ Public Class RecordEditForm3
     End Sub
 
     Private Sub _btnEdit_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles _btnEdit.Click
-        If MyServices2.Forms.SessionInfo.CurrentRole.SelectedIndex <> 0 And Not AppSettings.bwlv("WagePayment") Then
+        If MyServices2.Forms.SessionInfo.CurrentRole.SelectedIndex <> 0 And Not AppSettings.HasAccess("WagePayment") Then
             MsgBox("Anda Tidak Berhak Ubah" + vbCrLf + "Data Transaksi Kas Masuk", MsgBoxStyle.Information)
             Exit Sub
         End If
-        If Not AppSettings.bwlt("WagePayment") Then
+        If Not AppSettings.CanEdit("WagePayment") Then
             MsgBox("Izin Ubah Data Belum Dibuka " + vbCrLf + "Oleh Supervisor anda !", MsgBoxStyle.Information)
             Exit Sub
         End If
@@ -693,11 +693,11 @@ Public Class RecordEditForm3
     End Sub
 
     Private Sub _btnDelete_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles _btnDelete.Click
-        If MyServices2.Forms.SessionInfo.CurrentRole.SelectedIndex <> 0 And Not AppSettings.bwlv("WagePayment") Then
+        If MyServices2.Forms.SessionInfo.CurrentRole.SelectedIndex <> 0 And Not AppSettings.HasAccess("WagePayment") Then
             MsgBox("Anda Tidak Berhak Menghapus" + vbCrLf + "Data Transaksi Kas Masuk", MsgBoxStyle.Information)
             Exit Sub
         End If
-        If Not AppSettings.bwlu("JurnalKasMasuk") Then
+        If Not AppSettings.CanDelete("JurnalKasMasuk") Then
             MsgBox("Izin Hapus Data Belum Dibuka " + vbCrLf + "Oleh Supervisor anda !", MsgBoxStyle.Information)
             Exit Sub
         End If
@@ -779,12 +779,12 @@ Public Class RecordEditForm3
     Private Sub _gridViewRecords_DoubleClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles _gridViewRecords.DoubleClick
         If _gridViewRecords.GetSelectedRows().Length <> 0 Then
             LoadSelectedRow()
-            If MyServices2.Forms.SessionInfo.CurrentRole.SelectedIndex <> 0 And Not AppSettings.bwlv("WagePayment") Then
+            If MyServices2.Forms.SessionInfo.CurrentRole.SelectedIndex <> 0 And Not AppSettings.HasAccess("WagePayment") Then
                 MsgBox("Anda Tidak Berhak Lihat" + Chr(13) + _
                   "Data Transaksi Jurnal Kas Masuk", MsgBoxStyle.Information)
                 Exit Sub
             End If
-            If Not AppSettings.bwlt("WagePayment") Then
+            If Not AppSettings.CanEdit("WagePayment") Then
                 MsgBox("Izin Lihat Data Belum Dibuka " + vbCrLf + "Oleh Supervisor anda !", MsgBoxStyle.Information)
                 Exit Sub
             End If

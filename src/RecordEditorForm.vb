@@ -361,12 +361,12 @@ Public Class RecordEditorForm
 #Region "BUTTONS"
 
     Private Sub _addButton_Click(sender As Object, e As EventArgs) Handles _addButton.Click
-        ' Roles other than the first need the pn.bwlv grant before the add permission is even
+        ' Roles other than the first need the pn.HasAccess grant before the add permission is even
         ' checked.
-        If My.Forms.SessionInfo.CurrentRole.SelectedIndex <> 0 And pn.bwlv("rjwsdmcyway") = False Then
+        If My.Forms.SessionInfo.CurrentRole.SelectedIndex <> 0 And pn.HasAccess("rjwsdmcyway") = False Then
             MsgBox("Sorry You Can Not Call Driver from other Branch", MsgBoxStyle.Information)
         Else
-            If pn.bwls("suwadqfjer") = False Then
+            If pn.CanAdd("suwadqfjer") = False Then
                 MsgBox("Sorry You Do not Have Pemission To Add !", MsgBoxStyle.Information)
             Else
                 EnterAddMode()
@@ -376,10 +376,10 @@ Public Class RecordEditorForm
 
     Private Sub _editButton_Click(sender As Object, e As EventArgs) Handles _editButton.Click
 
-        If (My.Forms.SessionInfo.CurrentRole.SelectedIndex <> 0) And (pn.bwlv("rjwsdmcyway") = False) Then
+        If (My.Forms.SessionInfo.CurrentRole.SelectedIndex <> 0) And (pn.HasAccess("rjwsdmcyway") = False) Then
             MsgBox("Sorry You Can Not Call Driver from other Branch", MsgBoxStyle.Information)
         Else
-            If (pn.bwlt("suwadqfjer") = False) Then
+            If (pn.CanEdit("suwadqfjer") = False) Then
                 MsgBox("Sorry You Do not Have Pemission To Edit !", MsgBoxStyle.Information)
             Else
                 EnterEditMode()
@@ -416,10 +416,10 @@ Public Class RecordEditorForm
 
     Private Sub _deleteButton_Click(sender As Object, e As EventArgs) Handles _deleteButton.Click
 
-        If (My.Forms.SessionInfo.CurrentRole.SelectedIndex <> 0) And (pn.bwlv("rjwsdmcyway") = False) Then
+        If (My.Forms.SessionInfo.CurrentRole.SelectedIndex <> 0) And (pn.HasAccess("rjwsdmcyway") = False) Then
             MsgBox("Sorry You Can Not Call Driver from other Branch", MsgBoxStyle.Information)
         Else
-            If (pn.bwlu("suwadqfjer") = False) Then
+            If (pn.CanDelete("suwadqfjer") = False) Then
                 MsgBox("Sorry You Do not Have Permission To Print TR !", MsgBoxStyle.Information)
             Else
                 If MsgBox("Do you Want To Print This TR ?", MsgBoxStyle.YesNo) = MsgBoxResult.Yes Then
@@ -640,9 +640,9 @@ Public Class RecordEditorForm
     Private Sub _dataGridView_DoubleClick(sender As Object, e As EventArgs) Handles _dataGridView.DoubleClick
         If _dataGridView.GetSelectedRows().Length <> 0 Then
             PopulateFieldsFromGrid()
-            If My.Forms.SessionInfo.CurrentRole.SelectedIndex <> 0 And pn.bwlv("rjwsdmcyway") = False Then
+            If My.Forms.SessionInfo.CurrentRole.SelectedIndex <> 0 And pn.HasAccess("rjwsdmcyway") = False Then
                 MsgBox("Sorry You Can Not Call Driver from other Branch", MsgBoxStyle.Information)
-            ElseIf pn.bwlt("suwadqfjer") = False Then
+            ElseIf pn.CanEdit("suwadqfjer") = False Then
                 MsgBox("Sorry You Do not Have Pemission To Edit !", MsgBoxStyle.Information)
             Else
                 EnterEditMode()

@@ -78,14 +78,14 @@ Partial Public Class RecordEntryForm4
     End Sub
 
     Private Sub HandleAddClick(ByVal sender As System.Object, ByVal e As System.EventArgs)
-        ' "And" does not short-circuit, so bwlv is called even for role index 0. Role index 0
-        ' passes this gate whatever bwlv returns.
-        If My.Forms.SessionInfo.CurrentRole.SelectedIndex <> 0 And Not AppSettings.bwlv("HOADON") Then
+        ' "And" does not short-circuit, so HasAccess is called even for role index 0. Role index 0
+        ' passes this gate whatever HasAccess returns.
+        If My.Forms.SessionInfo.CurrentRole.SelectedIndex <> 0 And Not AppSettings.HasAccess("HOADON") Then
             MsgBox("Không có quyền thêm", MsgBoxStyle.Information)
             Exit Sub
         End If
         ' This second gate applies to every role, including index 0.
-        If Not AppSettings.bwls("HOADON") Then
+        If Not AppSettings.CanAdd("HOADON") Then
             MsgBox("Đã có lệnh điều chuyển không thêm được hóa đơn", MsgBoxStyle.Information)
             Exit Sub
         End If
@@ -94,11 +94,11 @@ Partial Public Class RecordEntryForm4
 
     Private Sub HandleEditClick(ByVal sender As System.Object, ByVal e As System.EventArgs)
         ' Editing checks the "TIENLUONG" right, while adding and deleting check "HOADON".
-        If My.Forms.SessionInfo.CurrentRole.SelectedIndex <> 0 And Not AppSettings.bwlv("TIENLUONG") Then
+        If My.Forms.SessionInfo.CurrentRole.SelectedIndex <> 0 And Not AppSettings.HasAccess("TIENLUONG") Then
             MsgBox("Không có quyền sửa", MsgBoxStyle.Information)
             Exit Sub
         End If
-        If Not AppSettings.bwlt("HOADON") Then
+        If Not AppSettings.CanEdit("HOADON") Then
             MsgBox("Đã tạo hóa đơn không sửa được", MsgBoxStyle.Information)
             Exit Sub
         End If
@@ -189,11 +189,11 @@ Partial Public Class RecordEntryForm4
     End Function
 
     Private Sub HandleDeleteClick(ByVal sender As System.Object, ByVal e As System.EventArgs)
-        If My.Forms.SessionInfo.CurrentRole.SelectedIndex <> 0 And Not AppSettings.bwlv("HOADON") Then
+        If My.Forms.SessionInfo.CurrentRole.SelectedIndex <> 0 And Not AppSettings.HasAccess("HOADON") Then
             MsgBox("Không có quyền xóa", MsgBoxStyle.Information)
             Exit Sub
         End If
-        If Not AppSettings.bwlu("HOADON") Then
+        If Not AppSettings.CanDelete("HOADON") Then
             MsgBox("Đã đóng tiền không thể xóa", MsgBoxStyle.Information)
             Exit Sub
         End If
@@ -240,11 +240,11 @@ Partial Public Class RecordEntryForm4
         UndoButton.Enabled = False
         ' The button states above are already set. Refusing the edit therefore leaves the form in
         ' view mode with the record loaded.
-        If My.Forms.SessionInfo.CurrentRole.SelectedIndex <> 0 And Not AppSettings.bwlv("TIENLUONG") Then
+        If My.Forms.SessionInfo.CurrentRole.SelectedIndex <> 0 And Not AppSettings.HasAccess("TIENLUONG") Then
             MsgBox("Không có quyền sửa", MsgBoxStyle.Information)
             Exit Sub
         End If
-        If Not AppSettings.bwlt("HOADON") Then
+        If Not AppSettings.CanEdit("HOADON") Then
             MsgBox("Tiền đã thu tiền không sửa được", MsgBoxStyle.Information)
             Exit Sub
         End If

@@ -567,11 +567,11 @@ Public Class RecordEntryForm7
     End Sub
 
     Private Sub SimpleButton5_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
-        If MyServices2.Forms.SessionInfo.CurrentRole.SelectedIndex <> 0 And Not AppSettings.bwlv("") Then
+        If MyServices2.Forms.SessionInfo.CurrentRole.SelectedIndex <> 0 And Not AppSettings.HasAccess("") Then
             MsgBox("", MsgBoxStyle.Information)
             Return
         End If
-        If Not AppSettings.bwls("") Then
+        If Not AppSettings.CanAdd("") Then
             MsgBox("", MsgBoxStyle.Information)
             Return
         End If
@@ -579,11 +579,11 @@ Public Class RecordEntryForm7
     End Sub
 
     Private Sub SimpleButton7_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
-        If MyServices2.Forms.SessionInfo.CurrentRole.SelectedIndex <> 0 And Not AppSettings.bwlv("") Then
+        If MyServices2.Forms.SessionInfo.CurrentRole.SelectedIndex <> 0 And Not AppSettings.HasAccess("") Then
             MsgBox("", MsgBoxStyle.Information)
             Return
         End If
-        If Not AppSettings.bwlt("") Then
+        If Not AppSettings.CanEdit("") Then
             MsgBox("", MsgBoxStyle.Information)
             Return
         End If
@@ -764,11 +764,11 @@ Public Class RecordEntryForm7
     End Sub
 
     Private Sub SimpleButton6_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
-        If MyServices2.Forms.SessionInfo.CurrentRole.SelectedIndex <> 0 And Not AppSettings.bwlv("") Then
+        If MyServices2.Forms.SessionInfo.CurrentRole.SelectedIndex <> 0 And Not AppSettings.HasAccess("") Then
             MsgBox("", MsgBoxStyle.Information)
             Return
         End If
-        If Not AppSettings.bwlu("") Then
+        If Not AppSettings.CanDelete("") Then
             MsgBox("", MsgBoxStyle.Information)
             Return
         End If
@@ -815,11 +815,11 @@ Public Class RecordEntryForm7
     Private Sub GridView1_DoubleClick(ByVal sender As Object, ByVal e As System.EventArgs)
         If GridView1.GetSelectedRows.Length <> 0 Then
             LoadSelectedRow()
-            If MyServices2.Forms.SessionInfo.CurrentRole.SelectedIndex <> 0 And Not AppSettings.bwlv("") Then
+            If MyServices2.Forms.SessionInfo.CurrentRole.SelectedIndex <> 0 And Not AppSettings.HasAccess("") Then
                 MsgBox("", MsgBoxStyle.Information)
                 Return
             End If
-            If Not AppSettings.bwlt("") Then
+            If Not AppSettings.CanEdit("") Then
                 MsgBox("", MsgBoxStyle.Information)
                 Return
             End If

@@ -335,11 +335,11 @@ Public Class RecordForm2
     End Function
 
     Private Sub btnAdd_Click(sender As Object, e As EventArgs) Handles btnAdd.Click
-        If My.Forms.SessionInfo.CurrentRole.SelectedIndex <> 0 And Not AppSettings.bwlv("Update Kabupaten") Then
+        If My.Forms.SessionInfo.CurrentRole.SelectedIndex <> 0 And Not AppSettings.HasAccess("Update Kabupaten") Then
             MsgBox("Anda tidak berhak akses.", MsgBoxStyle.Information)
             Exit Sub
         End If
-        If Not AppSettings.bwls("Update Kabupaten") Then
+        If Not AppSettings.CanAdd("Update Kabupaten") Then
             MsgBox("Anda tidak berhak Tambah.", MsgBoxStyle.Information)
             Exit Sub
         End If
@@ -347,11 +347,11 @@ Public Class RecordForm2
     End Sub
 
     Private Sub btnEdit_Click(sender As Object, e As EventArgs) Handles btnEdit.Click
-        If My.Forms.SessionInfo.CurrentRole.SelectedIndex <> 0 And Not AppSettings.bwlv("Update Kabupaten") Then
+        If My.Forms.SessionInfo.CurrentRole.SelectedIndex <> 0 And Not AppSettings.HasAccess("Update Kabupaten") Then
             MsgBox("Anda tidak berhak akses.", MsgBoxStyle.Information)
             Exit Sub
         End If
-        If Not AppSettings.bwlt("Update Kabupaten") Then
+        If Not AppSettings.CanEdit("Update Kabupaten") Then
             MsgBox("Anda tidak berhak Update.", MsgBoxStyle.Information)
             Exit Sub
         End If
@@ -384,11 +384,11 @@ Public Class RecordForm2
     End Sub
 
     Private Sub btnDelete_Click(sender As Object, e As EventArgs) Handles btnDelete.Click
-        If My.Forms.SessionInfo.CurrentRole.SelectedIndex <> 0 And Not AppSettings.bwlv("Update Kabupaten") Then
+        If My.Forms.SessionInfo.CurrentRole.SelectedIndex <> 0 And Not AppSettings.HasAccess("Update Kabupaten") Then
             MsgBox("Anda tidak berhak akses.", MsgBoxStyle.Information)
             Exit Sub
         End If
-        If Not AppSettings.bwlu("Update Kabupaten") Then
+        If Not AppSettings.CanDelete("Update Kabupaten") Then
             MsgBox("Anda tidak berhak Hapus.", MsgBoxStyle.Information)
             Exit Sub
         End If
@@ -428,7 +428,7 @@ Public Class RecordForm2
             Exit Sub
         End If
         Me.LoadSource()
-        If Not AppSettings.bwlt("Update Kabupaten") Then
+        If Not AppSettings.CanEdit("Update Kabupaten") Then
             MsgBox("Anda tidak berhak Update.", MsgBoxStyle.Information)
         Else
             Call EditState()

@@ -431,12 +431,12 @@ Public Class RecordsForm
     ''' A role at index 0 skips the first check. The ADD permission is checked for every role.
     ''' </summary>
     Private Sub cmdNew_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnAdd.Click
-        If MyServices2.Forms.SessionInfo.CurrentRole.SelectedIndex <> 0 And Not AppSettings.bwlv("ADDTbJobOrderMixing") Then
+        If MyServices2.Forms.SessionInfo.CurrentRole.SelectedIndex <> 0 And Not AppSettings.HasAccess("ADDTbJobOrderMixing") Then
             MsgBox("User Access Code Hasn't Been Registed", MsgBoxStyle.Information)
             Exit Sub
         End If
 
-        If AppSettings.bwls("ADDTbJobOrderMixing") = False Then
+        If AppSettings.CanAdd("ADDTbJobOrderMixing") = False Then
             MsgBox("User Access Has Been limited!", MsgBoxStyle.Information)
             Exit Sub
         End If
@@ -444,12 +444,12 @@ Public Class RecordsForm
     End Sub
 
     Private Sub cmdEdit_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles EditButton.Click
-        If MyServices2.Forms.SessionInfo.CurrentRole.SelectedIndex <> 0 And Not AppSettings.bwlv("") Then
+        If MyServices2.Forms.SessionInfo.CurrentRole.SelectedIndex <> 0 And Not AppSettings.HasAccess("") Then
             MsgBox("User Access Code Hasn't Been Registed", MsgBoxStyle.Information)
             Exit Sub
         End If
 
-        If AppSettings.bwlt("EDTbJobOrderMixing") = False Then
+        If AppSettings.CanEdit("EDTbJobOrderMixing") = False Then
             MsgBox("User Access Has Been limited!", MsgBoxStyle.Information)
             Exit Sub
         End If
@@ -517,12 +517,12 @@ Public Class RecordsForm
     ''' also refused. Both checks run before the user is asked to confirm.
     ''' </summary>
     Private Sub cmdDelete_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles DeleteButton.Click
-        If MyServices2.Forms.SessionInfo.CurrentRole.SelectedIndex <> 0 And Not AppSettings.bwlv("DELTbJobOrderMixing") Then
+        If MyServices2.Forms.SessionInfo.CurrentRole.SelectedIndex <> 0 And Not AppSettings.HasAccess("DELTbJobOrderMixing") Then
             MsgBox("User Access Code Hasn't Been Registed", MsgBoxStyle.Information)
             Exit Sub
         End If
 
-        If AppSettings.bwlu("DELTbJobOrderMixing") = False Then
+        If AppSettings.CanDelete("DELTbJobOrderMixing") = False Then
             MsgBox("User Access Has Been limited!", MsgBoxStyle.Information)
             Exit Sub
         End If
@@ -585,7 +585,7 @@ Public Class RecordsForm
     Private Sub GridView1_DoubleClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles RecordsView.DoubleClick
         If RecordsView.GetSelectedRows.Length <> 0 Then
             FillFieldsFromRow()
-            If AppSettings.bwlt("") = False Then
+            If AppSettings.CanEdit("") = False Then
                 MsgBox("", MsgBoxStyle.Information)
                 Exit Sub
             End If

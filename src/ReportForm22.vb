@@ -341,16 +341,16 @@ Public Class ReportForm22
         If cashcredit = "C" Then
             Dim jenis_bayar As Object = GridView1.GetFocusedRowCellValue("Jenis Bayar")
             If jenis_bayar = "Barang" Then
-                ' The form opens only when pn.bwlr returns True for the key; otherwise the
+                ' The form opens only when pn.HasAccess returns True for the key; otherwise the
                 ' double-click does nothing.
-                If pn.bwlr("CASH_BARANG") = True Then
+                If pn.HasAccess("CASH_BARANG") = True Then
                     pn.bwhr = "R"
                     MyServices2.Forms.BaseLabelSet.MdiParent = MyServices2.Forms.SessionInfo
                     MyServices2.Forms.BaseLabelSet.Show()
                     MyServices2.Forms.BaseLabelSet.Activate()
                 End If
             ElseIf jenis_bayar = "Angkutan" Then
-                If pn.bwlr("CASH_ANGKUTAN") = True Then
+                If pn.HasAccess("CASH_ANGKUTAN") = True Then
                     pn.bwhr = "P"
                     MyServices2.Forms.AltLabelSet.MdiParent = MyServices2.Forms.SessionInfo
                     MyServices2.Forms.AltLabelSet.Show()
@@ -360,14 +360,14 @@ Public Class ReportForm22
         ElseIf cashcredit = "K" Then
             Dim jenis_bayar As Object = GridView1.GetFocusedRowCellValue("Jenis Bayar")
             If jenis_bayar = "Barang" Then
-                If pn.bwlr("KREDIT_BARANG") = True Then
+                If pn.HasAccess("KREDIT_BARANG") = True Then
                     pn.bwhp = "R"
                     MyServices2.Forms.cisj.MdiParent = MyServices2.Forms.SessionInfo
                     MyServices2.Forms.cisj.Show()
                     MyServices2.Forms.cisj.Activate()
                 End If
             ElseIf jenis_bayar = "Angkutan" Then
-                If pn.bwlr("KREDIT_ANGKUTAN") = True Then
+                If pn.HasAccess("KREDIT_ANGKUTAN") = True Then
                     pn.bwhp = "P"
                     MyServices2.Forms.cisf.MdiParent = MyServices2.Forms.SessionInfo
                     MyServices2.Forms.cisf.Show()

@@ -376,11 +376,11 @@ Public Class Transport_Information
     Private Sub NewButton_Click(sender As Object, e As EventArgs) Handles NewButton.Click
 
         ' Role index 0 bypasses only this first check; the ElseIf check applies to every role. And
-        ' does not short-circuit, so bwlv is evaluated for index 0 as well.
-        If MyServices2.Forms.SessionInfo.CurrentRole.SelectedIndex <> 0 And AppSettings.bwlv("Master Detail_Insert") = False Then
+        ' does not short-circuit, so HasAccess is evaluated for index 0 as well.
+        If MyServices2.Forms.SessionInfo.CurrentRole.SelectedIndex <> 0 And AppSettings.HasAccess("Master Detail_Insert") = False Then
             MsgBox("You do not have access to add new data. Contact administrator to grant permission.", MsgBoxStyle.Information)
             Exit Sub
-        ElseIf AppSettings.bwls("Master Detail_Update") = False Then
+        ElseIf AppSettings.CanAdd("Master Detail_Update") = False Then
             MsgBox("You do not have access to modify data. Contact administrator to grant permission", MsgBoxStyle.Information)
             Exit Sub
         Else
@@ -391,10 +391,10 @@ Public Class Transport_Information
     Private Sub EditButton_Click(sender As Object, e As EventArgs) Handles EditButton.Click
 
         ' Same permission pattern as NewButton_Click.
-        If MyServices2.Forms.SessionInfo.CurrentRole.SelectedIndex <> 0 And AppSettings.bwlv("Master Detail_Update") = False Then
+        If MyServices2.Forms.SessionInfo.CurrentRole.SelectedIndex <> 0 And AppSettings.HasAccess("Master Detail_Update") = False Then
             MsgBox("You do not have access to modify data. Contact administrator to grant permission.", MsgBoxStyle.Information)
             Exit Sub
-        ElseIf AppSettings.bwlt("Master Detail_Insert") = False Then
+        ElseIf AppSettings.CanEdit("Master Detail_Insert") = False Then
             MsgBox("You do not have access to add new data. Contact administrator to grant permission", MsgBoxStyle.Information)
             Exit Sub
         Else
@@ -435,10 +435,10 @@ Public Class Transport_Information
 
     Private Sub DeleteButton_Click(sender As Object, e As EventArgs) Handles DeleteButton.Click
         ' Same permission pattern as NewButton_Click, run before any database work.
-        If MyServices2.Forms.SessionInfo.CurrentRole.SelectedIndex <> 0 And AppSettings.bwlv("Master Detail_Update") = False Then
+        If MyServices2.Forms.SessionInfo.CurrentRole.SelectedIndex <> 0 And AppSettings.HasAccess("Master Detail_Update") = False Then
             MsgBox("You do not have access to delete data. Contact administrator to grant permission.", MsgBoxStyle.Information)
             Exit Sub
-        ElseIf AppSettings.bwlu("Master Detail_Insert") = False Then
+        ElseIf AppSettings.CanDelete("Master Detail_Insert") = False Then
             MsgBox("You do not have access to add new data. Contact administrator to grant permission", MsgBoxStyle.Information)
             Exit Sub
         End If
@@ -494,11 +494,11 @@ Public Class Transport_Information
             LoadSelectedRowIntoFields()
             ' Fields are filled before the permission check, so a refused double-click still shows
             ' the row's values.
-            If AppSettings.bwlt("Master Detail_Insert") = False Then
+            If AppSettings.CanEdit("Master Detail_Insert") = False Then
                 MsgBox("You do not have access to add new data. Contact administrator to grant permission", MsgBoxStyle.Information)
                 Exit Sub
             End If
-            If MyServices2.Forms.SessionInfo.CurrentRole.SelectedIndex <> 0 And AppSettings.bwlv("Master Detail_Update") = False Then
+            If MyServices2.Forms.SessionInfo.CurrentRole.SelectedIndex <> 0 And AppSettings.HasAccess("Master Detail_Update") = False Then
                 MsgBox("You do not have access to modify data. Contact administrator to grant permission.", MsgBoxStyle.Information)
                 Exit Sub
             End If
