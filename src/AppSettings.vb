@@ -596,9 +596,6 @@ Public NotInheritable Class AppSettings
     Public Shared Function PadColumn(text As String, width As Integer, Optional alignRight As Boolean = False) As String
         Return PadText(text, width, alignRight)
     End Function
-    Public Shared Function bwlk(text As String, width As Integer, Optional alignRight As Boolean = False) As String
-        Return PadText(text, width, alignRight)
-    End Function
     Public Shared Function FixLen(text As String, width As Integer, Optional alignRight As Boolean = False) As String
         Return PadText(text, width, alignRight)
     End Function
@@ -616,9 +613,6 @@ Public NotInheritable Class AppSettings
     End Function
     ' Other names of CenterText.
     Public Shared Function rptline(text As String, width As Integer) As String
-        Return CenterText(text, width)
-    End Function
-    Public Shared Function bwlj(text As String, width As Integer) As String
         Return CenterText(text, width)
     End Function
 

@@ -54,7 +54,7 @@ Partial Public Class ReportForm
 
                 ' Column widths 20, 18, 15, 14, 15, 17 and 17 add up to 116 characters. The totals
                 ' row uses the same widths so its figures line up under these columns.
-                PrintLine(fileNumber, AppSettings.bwlk(groupNumbers(x), 20, False) & AppSettings.bwlk(Format(value1, ""), 18, True) & AppSettings.bwlk(Format(value2, ""), 15, True) & AppSettings.bwlk(Format(value3, ""), 14, True) & AppSettings.bwlk(Format(value4, ""), 15, True) & AppSettings.bwlk(Format(value5, ""), 17, True) & AppSettings.bwlk(Format(value6, ""), 17, True))
+                PrintLine(fileNumber, AppSettings.PadText(groupNumbers(x), 20, False) & AppSettings.PadText(Format(value1, ""), 18, True) & AppSettings.PadText(Format(value2, ""), 15, True) & AppSettings.PadText(Format(value3, ""), 14, True) & AppSettings.PadText(Format(value4, ""), 15, True) & AppSettings.PadText(Format(value5, ""), 17, True) & AppSettings.PadText(Format(value6, ""), 17, True))
                 PrintLine(fileNumber, "")
             Else
                 ' Single quotes in the branch name are doubled so a name containing an apostrophe
@@ -83,7 +83,7 @@ Partial Public Class ReportForm
                 Dim value6 As Double = _queryExecutor.byob(_commandText)
                 total6 += value6
 
-                PrintLine(fileNumber, AppSettings.bwlk(groupNumbers(x), 20, False) & AppSettings.bwlk(Format(value1, ""), 18, True) & AppSettings.bwlk(Format(value2, ""), 15, True) & AppSettings.bwlk(Format(value3, ""), 14, True) & AppSettings.bwlk(Format(value4, ""), 15, True) & AppSettings.bwlk(Format(value5, ""), 17, True) & AppSettings.bwlk(Format(value6, ""), 17, True))
+                PrintLine(fileNumber, AppSettings.PadText(groupNumbers(x), 20, False) & AppSettings.PadText(Format(value1, ""), 18, True) & AppSettings.PadText(Format(value2, ""), 15, True) & AppSettings.PadText(Format(value3, ""), 14, True) & AppSettings.PadText(Format(value4, ""), 15, True) & AppSettings.PadText(Format(value5, ""), 17, True) & AppSettings.PadText(Format(value6, ""), 17, True))
                 PrintLine(fileNumber, "")
             End If
         Next
@@ -91,7 +91,7 @@ Partial Public Class ReportForm
         ' Each total is the sum of its column over all printed rows, so the totals row matches the
         ' values above it.
         PrintLine(fileNumber, StrDup(118, ""))
-        PrintLine(fileNumber, AppSettings.bwlk("", 20, False) & AppSettings.bwlk(Format(total1, ""), 18, True) & AppSettings.bwlk(Format(total2, ""), 15, True) & AppSettings.bwlk(Format(total3, ""), 14, True) & AppSettings.bwlk(Format(total4, ""), 15, True) & AppSettings.bwlk(Format(total5, ""), 17, True) & AppSettings.bwlk(Format(total6, ""), 17, True))
+        PrintLine(fileNumber, AppSettings.PadText("", 20, False) & AppSettings.PadText(Format(total1, ""), 18, True) & AppSettings.PadText(Format(total2, ""), 15, True) & AppSettings.PadText(Format(total3, ""), 14, True) & AppSettings.PadText(Format(total4, ""), 15, True) & AppSettings.PadText(Format(total5, ""), 17, True) & AppSettings.PadText(Format(total6, ""), 17, True))
         PrintLine(fileNumber, StrDup(118, ""))
     End Sub
 
@@ -155,7 +155,7 @@ Partial Public Class ReportForm
 
                 ' Uses the same column widths as the summary table, so both tables share one
                 ' layout.
-                PrintLine(fileNumber, AppSettings.bwlk(dts.Tables(0).Rows(x).Item(0), 20, False) & AppSettings.bwlk(Format(value1, ""), 18, True) & AppSettings.bwlk(Format(value2, ""), 15, True) & AppSettings.bwlk(Format(value3, ""), 14, True) & AppSettings.bwlk(Format(value4, ""), 15, True) & AppSettings.bwlk(Format(value5, ""), 17, True) & AppSettings.bwlk(Format(value6, ""), 17, True))
+                PrintLine(fileNumber, AppSettings.PadText(dts.Tables(0).Rows(x).Item(0), 20, False) & AppSettings.PadText(Format(value1, ""), 18, True) & AppSettings.PadText(Format(value2, ""), 15, True) & AppSettings.PadText(Format(value3, ""), 14, True) & AppSettings.PadText(Format(value4, ""), 15, True) & AppSettings.PadText(Format(value5, ""), 17, True) & AppSettings.PadText(Format(value6, ""), 17, True))
                 PrintLine(fileNumber, "")
 
             Else
@@ -189,13 +189,13 @@ Partial Public Class ReportForm
                 Dim value6 As Double = _queryExecutor.byob(_commandText)
                 total6 += value6
 
-                PrintLine(fileNumber, AppSettings.bwlk(dts.Tables(0).Rows(x).Item(0), 20, False) & AppSettings.bwlk(Format(value1, ""), 18, True) & AppSettings.bwlk(Format(value2, ""), 15, True) & AppSettings.bwlk(Format(value3, ""), 14, True) & AppSettings.bwlk(Format(value4, ""), 15, True) & AppSettings.bwlk(Format(value5, ""), 17, True) & AppSettings.bwlk(Format(value6, ""), 17, True))
+                PrintLine(fileNumber, AppSettings.PadText(dts.Tables(0).Rows(x).Item(0), 20, False) & AppSettings.PadText(Format(value1, ""), 18, True) & AppSettings.PadText(Format(value2, ""), 15, True) & AppSettings.PadText(Format(value3, ""), 14, True) & AppSettings.PadText(Format(value4, ""), 15, True) & AppSettings.PadText(Format(value5, ""), 17, True) & AppSettings.PadText(Format(value6, ""), 17, True))
                 PrintLine(fileNumber, "")
             End If
         Next
 
         PrintLine(fileNumber, StrDup(118, ""))
-        PrintLine(fileNumber, AppSettings.bwlk("   ", 20, False) & AppSettings.bwlk(Format(total1, ""), 18, True) & AppSettings.bwlk(Format(total2, ""), 15, True) & AppSettings.bwlk(Format(total3, ""), 14, True) & AppSettings.bwlk(Format(total4, ""), 15, True) & AppSettings.bwlk(Format(total5, ""), 17, True) & AppSettings.bwlk(Format(total6, ""), 17, True))
+        PrintLine(fileNumber, AppSettings.PadText("   ", 20, False) & AppSettings.PadText(Format(total1, ""), 18, True) & AppSettings.PadText(Format(total2, ""), 15, True) & AppSettings.PadText(Format(total3, ""), 14, True) & AppSettings.PadText(Format(total4, ""), 15, True) & AppSettings.PadText(Format(total5, ""), 17, True) & AppSettings.PadText(Format(total6, ""), 17, True))
         PrintLine(fileNumber, StrDup(118, ""))
 
     End Sub
@@ -357,7 +357,7 @@ Partial Public Class ReportForm
         For x = 0 To lastIndex
             ' Prints the first two columns as labels, then every third column from index 4 (4, 7,
             ' 10, ... 25). The query result needs at least 26 columns.
-            PrintLine(fileNumber, AppSettings.bwlk(SourceDataSet01.Tables(0).Rows(x).Item(0), 12, False) & " " & AppSettings.bwlk(SourceDataSet01.Tables(0).Rows(x).Item(1), 17, False) & " " & AppSettings.bwlk(Format(SourceDataSet01.Tables(0).Rows(x).Item(4), ""), 13, True) & "    " & AppSettings.bwlk(Format(SourceDataSet01.Tables(0).Rows(x).Item(7), ""), 13, True) & "   " & AppSettings.bwlk(Format(SourceDataSet01.Tables(0).Rows(x).Item(10), ""), 13, True) & "    " & AppSettings.bwlk(Format(SourceDataSet01.Tables(0).Rows(x).Item(13), ""), 13, True) & "    " & AppSettings.bwlk(Format(SourceDataSet01.Tables(0).Rows(x).Item(16), ""), 13, True) & " " & AppSettings.bwlk(Format(SourceDataSet01.Tables(0).Rows(x).Item(19), ""), 13, True) & "   " & AppSettings.bwlk(Format(SourceDataSet01.Tables(0).Rows(x).Item(22), ""), 13, True) & " " & AppSettings.bwlk(Format(SourceDataSet01.Tables(0).Rows(x).Item(25), ""), 13, True))
+            PrintLine(fileNumber, AppSettings.PadText(SourceDataSet01.Tables(0).Rows(x).Item(0), 12, False) & " " & AppSettings.PadText(SourceDataSet01.Tables(0).Rows(x).Item(1), 17, False) & " " & AppSettings.PadText(Format(SourceDataSet01.Tables(0).Rows(x).Item(4), ""), 13, True) & "    " & AppSettings.PadText(Format(SourceDataSet01.Tables(0).Rows(x).Item(7), ""), 13, True) & "   " & AppSettings.PadText(Format(SourceDataSet01.Tables(0).Rows(x).Item(10), ""), 13, True) & "    " & AppSettings.PadText(Format(SourceDataSet01.Tables(0).Rows(x).Item(13), ""), 13, True) & "    " & AppSettings.PadText(Format(SourceDataSet01.Tables(0).Rows(x).Item(16), ""), 13, True) & " " & AppSettings.PadText(Format(SourceDataSet01.Tables(0).Rows(x).Item(19), ""), 13, True) & "   " & AppSettings.PadText(Format(SourceDataSet01.Tables(0).Rows(x).Item(22), ""), 13, True) & " " & AppSettings.PadText(Format(SourceDataSet01.Tables(0).Rows(x).Item(25), ""), 13, True))
             PrintLine(fileNumber, "")
             ' CDbl throws InvalidCastException when the formatted cell is not numeric text, so
             ' every summed cell must hold a number.
@@ -371,7 +371,7 @@ Partial Public Class ReportForm
             total8 = total8 + CDbl(Format(SourceDataSet01.Tables(0).Rows(x).Item(25), ""))
         Next
         PrintLine(fileNumber, "")
-        PrintLine(fileNumber, AppSettings.bwlk("", 12, False) & "    " & AppSettings.bwlk("", 17, False) & " " & AppSettings.bwlk(Format(total1, ""), 13, True) & "    " & AppSettings.bwlk(Format(total2, ""), 13, True) & "    " & AppSettings.bwlk(Format(total3, ""), 13, True) & "    " & AppSettings.bwlk(Format(total4, ""), 13, True) & "    " & AppSettings.bwlk(Format(total5, ""), 13, True) & "    " & AppSettings.bwlk(Format(total6, ""), 13, True) & "    " & AppSettings.bwlk(Format(total7, ""), 13, True) & "    " & AppSettings.bwlk(Format(total8, ""), 13, True))
+        PrintLine(fileNumber, AppSettings.PadText("", 12, False) & "    " & AppSettings.PadText("", 17, False) & " " & AppSettings.PadText(Format(total1, ""), 13, True) & "    " & AppSettings.PadText(Format(total2, ""), 13, True) & "    " & AppSettings.PadText(Format(total3, ""), 13, True) & "    " & AppSettings.PadText(Format(total4, ""), 13, True) & "    " & AppSettings.PadText(Format(total5, ""), 13, True) & "    " & AppSettings.PadText(Format(total6, ""), 13, True) & "    " & AppSettings.PadText(Format(total7, ""), 13, True) & "    " & AppSettings.PadText(Format(total8, ""), 13, True))
         ' The file is closed before Shell so its contents are written out before another program
         ' reads it.
         Finally

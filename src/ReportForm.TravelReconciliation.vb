@@ -53,7 +53,7 @@ Partial Public Class ReportForm
                     Exit For
                 End If
             Next
-            xoe(fileNumber, New Object() {xlj(New String() {AppSettings.bwlk(xle(xly(xlx(xlv(xlu(xlt(reportData), 0)), rowIndex), "TravelId")), 4, True), "|", AppSettings.bwlk(xno(xle(xly(xlx(xlv(xlu(xlt(reportData), 0)), rowIndex), "Declaration for")), 35), 35, False), AppSettings.bwlk("", 16, True), "|", AppSettings.bwlk(xli(xll(xlk(xly(xlx(xlv(xlu(xlt(reportData), 0)), rowIndex), "Amount"))) - paidAmount, ""), 16, True)})})
+            xoe(fileNumber, New Object() {xlj(New String() {AppSettings.PadText(xle(xly(xlx(xlv(xlu(xlt(reportData), 0)), rowIndex), "TravelId")), 4, True), "|", AppSettings.PadText(xno(xle(xly(xlx(xlv(xlu(xlt(reportData), 0)), rowIndex), "Declaration for")), 35), 35, False), AppSettings.PadText("", 16, True), "|", AppSettings.PadText(xli(xll(xlk(xly(xlx(xlv(xlu(xlt(reportData), 0)), rowIndex), "Amount"))) - paidAmount, ""), 16, True)})})
             ' A positive open amount calls SaveReportRecord with VoucherNo first and 1 second.
             ' Zero or negative amounts swap those two arguments.
             If xll(xlk(xly(xlx(xlv(xlu(xlt(reportData), 0)), rowIndex), "Amount"))) - paidAmount > 0 Then
@@ -83,7 +83,7 @@ Partial Public Class ReportForm
                 End If
             Next
             If Not matched Then
-                xoe(fileNumber, New Object() {xlj(New String() {AppSettings.bwlk(xle(xly(xlx(xlv(xlu(xlt(accountData), 0)), accountIndex), "TravelId")), 4, True), "|", AppSettings.bwlk(xno(xle(xly(xlx(xlv(xlu(xlt(accountData), 0)), accountIndex), "Declaration for")), 35), 35, False), AppSettings.bwlk("", 16, True), "|", AppSettings.bwlk(xli(0 - xll(xlk(xly(xlx(xlv(xlu(xlt(accountData), 0)), accountIndex), "Paid"))), ""), 16, True)})})
+                xoe(fileNumber, New Object() {xlj(New String() {AppSettings.PadText(xle(xly(xlx(xlv(xlu(xlt(accountData), 0)), accountIndex), "TravelId")), 4, True), "|", AppSettings.PadText(xno(xle(xly(xlx(xlv(xlu(xlt(accountData), 0)), accountIndex), "Declaration for")), 35), 35, False), AppSettings.PadText("", 16, True), "|", AppSettings.PadText(xli(0 - xll(xlk(xly(xlx(xlv(xlu(xlt(accountData), 0)), accountIndex), "Paid"))), ""), 16, True)})})
                 SaveReportRecord(1, xna(xly(xlx(xlv(xlu(xlt(accountData), 0)), accountIndex), "VoucherNo")), 0 - xll(xlk(xly(xlx(xlv(xlu(xlt(accountData), 0)), accountIndex), "Paid"))), postFlag)
                 ' An unmatched row prints and saves Paid but subtracts Amount from debitTotal.
                 debitTotal -= xll(xlk(xly(xlx(xlv(xlu(xlt(accountData), 0)), accountIndex), "Amount")))
@@ -91,7 +91,7 @@ Partial Public Class ReportForm
             ' Resetting here keeps a match on one account row from hiding the next account row.
             matched = False
         Next
-        xoe(fileNumber, New Object() {xlj(New String() {AppSettings.bwlk("", 4, True), "|", AppSettings.bwlk(xno("N-T ", 35), 35, False), AppSettings.bwlk("", 16, True), "|", AppSettings.bwlk(xli(xpe(xmh(DebitTextBox)), ""), 16, True)})})
+        xoe(fileNumber, New Object() {xlj(New String() {AppSettings.PadText("", 4, True), "|", AppSettings.PadText(xno("N-T ", 35), 35, False), AppSettings.PadText("", 16, True), "|", AppSettings.PadText(xli(xpe(xmh(DebitTextBox)), ""), 16, True)})})
         lineCount = lineCount + 1
         If lineCount > 65 Then
             WriteReportHeader2(fileNumber, pageNumber)
@@ -101,7 +101,7 @@ Partial Public Class ReportForm
         ' DebitTextBox is added after its row is printed, so the printed figure and the total use
         ' the same value.
         debitTotal = debitTotal + xpe(xmh(DebitTextBox))
-        xoe(fileNumber, New Object() {xlj(New String() {AppSettings.bwlk("", 4, True), "|", AppSettings.bwlk(xno("Commission", 35), 35, False), AppSettings.bwlk(xli(xpe(xmh(AmountTextBox)), ""), 16, True), "|", AppSettings.bwlk("", 16, True)})})
+        xoe(fileNumber, New Object() {xlj(New String() {AppSettings.PadText("", 4, True), "|", AppSettings.PadText(xno("Commission", 35), 35, False), AppSettings.PadText(xli(xpe(xmh(AmountTextBox)), ""), 16, True), "|", AppSettings.PadText("", 16, True)})})
         lineCount = lineCount + 1
         If lineCount > 65 Then
             WriteReportHeader2(fileNumber, pageNumber)
@@ -128,7 +128,7 @@ Partial Public Class ReportForm
                     Exit For
                 End If
             Next
-            xoe(fileNumber, New Object() {xlj(New String() {AppSettings.bwlk(xle(xly(xlx(xlv(xlu(xlt(reportData), 0)), rowIndex), "TravelId")), 4, True), "|", AppSettings.bwlk(xno(xle(xly(xlx(xlv(xlu(xlt(reportData), 0)), rowIndex), "Declaration for")), 35), 35, False), AppSettings.bwlk(xli(xll(xlk(xly(xlx(xlv(xlu(xlt(reportData), 0)), rowIndex), "Amount"))) - paidAmount, ""), 16, True), "|", AppSettings.bwlk("", 16, True)})})
+            xoe(fileNumber, New Object() {xlj(New String() {AppSettings.PadText(xle(xly(xlx(xlv(xlu(xlt(reportData), 0)), rowIndex), "TravelId")), 4, True), "|", AppSettings.PadText(xno(xle(xly(xlx(xlv(xlu(xlt(reportData), 0)), rowIndex), "Declaration for")), 35), 35, False), AppSettings.PadText(xli(xll(xlk(xly(xlx(xlv(xlu(xlt(reportData), 0)), rowIndex), "Amount"))) - paidAmount, ""), 16, True), "|", AppSettings.PadText("", 16, True)})})
             If xll(xlk(xly(xlx(xlv(xlu(xlt(reportData), 0)), rowIndex), "Amount"))) - paidAmount > 0 Then
                 SaveReportRecord(1, xna(xly(xlx(xlv(xlu(xlt(reportData), 0)), rowIndex), "TravelId")), xll(xlk(xly(xlx(xlv(xlu(xlt(reportData), 0)), rowIndex), "Amount"))) - paidAmount, postFlag)
             Else
@@ -153,7 +153,7 @@ Partial Public Class ReportForm
             ' Unmatched rows print and save the negated Commission but subtract Paid from
             ' creditTotal.
             If Not matched Then
-                xoe(fileNumber, New Object() {xlj(New String() {AppSettings.bwlk(xle(xly(xlx(xlv(xlu(xlt(accountData), 0)), accountIndex), "TravelId")), 4, True), "|", AppSettings.bwlk(xno(xle(xly(xlx(xlv(xlu(xlt(accountData), 0)), accountIndex), "Declaration for")), 35), 35, False), AppSettings.bwlk("", 16, True), "|", AppSettings.bwlk(xli(0 - xll(xlk(xly(xlx(xlv(xlu(xlt(accountData), 0)), accountIndex), "Commission"))), ""), 16, True)})})
+                xoe(fileNumber, New Object() {xlj(New String() {AppSettings.PadText(xle(xly(xlx(xlv(xlu(xlt(accountData), 0)), accountIndex), "TravelId")), 4, True), "|", AppSettings.PadText(xno(xle(xly(xlx(xlv(xlu(xlt(accountData), 0)), accountIndex), "Declaration for")), 35), 35, False), AppSettings.PadText("", 16, True), "|", AppSettings.PadText(xli(0 - xll(xlk(xly(xlx(xlv(xlu(xlt(accountData), 0)), accountIndex), "Commission"))), ""), 16, True)})})
                 SaveReportRecord(xna(xly(xlx(xlv(xlu(xlt(accountData), 0)), accountIndex), "TravelId")), 1, 0 - xll(xlk(xly(xlx(xlv(xlu(xlt(accountData), 0)), accountIndex), "Commission"))), postFlag)
                 creditTotal -= xll(xlk(xly(xlx(xlv(xlu(xlt(accountData), 0)), accountIndex), "Paid")))
             End If
@@ -167,7 +167,7 @@ Partial Public Class ReportForm
         If creditTotal > debitTotal Then
             Dim difference As Double = creditTotal - debitTotal
             creditBalance += difference
-            xoe(fileNumber, New Object() {xlj(New String() {AppSettings.bwlk("", 4, True), "|", AppSettings.bwlk(xno("Plus on behalf of Truck", 35), 35, False), AppSettings.bwlk("", 16, True), "|", AppSettings.bwlk(xli(difference, ""), 16, True)})})
+            xoe(fileNumber, New Object() {xlj(New String() {AppSettings.PadText("", 4, True), "|", AppSettings.PadText(xno("Plus on behalf of Truck", 35), 35, False), AppSettings.PadText("", 16, True), "|", AppSettings.PadText(xli(difference, ""), 16, True)})})
             lineCount = lineCount + 1
             If lineCount > 65 Then
                 WriteReportHeader2(fileNumber, pageNumber)
@@ -181,7 +181,7 @@ Partial Public Class ReportForm
                 pageNumber = pageNumber + 1
                 lineCount = 13
             End If
-            xoe(fileNumber, New Object() {xlj(New String() {AppSettings.bwlk("", 4, True), "|", AppSettings.bwlk(xno("", 35), 35, False), AppSettings.bwlk(xli(creditTotal, ""), 16, True), "|", AppSettings.bwlk(xli(creditTotal, ""), 16, True)})})
+            xoe(fileNumber, New Object() {xlj(New String() {AppSettings.PadText("", 4, True), "|", AppSettings.PadText(xno("", 35), 35, False), AppSettings.PadText(xli(creditTotal, ""), 16, True), "|", AppSettings.PadText(xli(creditTotal, ""), 16, True)})})
             lineCount = lineCount + 1
             If lineCount > 65 Then
                 WriteReportHeader2(fileNumber, pageNumber)
@@ -202,7 +202,7 @@ Partial Public Class ReportForm
         If debitTotal > creditTotal Then
             Dim difference As Double = debitTotal - creditTotal
             debitBalance += difference
-            xoe(fileNumber, New Object() {xlj(New String() {AppSettings.bwlk("", 4, True), "|", AppSettings.bwlk(xno("Plus on behalf of office", 35), 35, False), AppSettings.bwlk(xli(difference, ""), 16, True), "|", AppSettings.bwlk("", 16, True)})})
+            xoe(fileNumber, New Object() {xlj(New String() {AppSettings.PadText("", 4, True), "|", AppSettings.PadText(xno("Plus on behalf of office", 35), 35, False), AppSettings.PadText(xli(difference, ""), 16, True), "|", AppSettings.PadText("", 16, True)})})
             lineCount = lineCount + 1
             If lineCount > 65 Then
                 WriteReportHeader2(fileNumber, pageNumber)
@@ -216,7 +216,7 @@ Partial Public Class ReportForm
                 pageNumber = pageNumber + 1
                 lineCount = 13
             End If
-            xoe(fileNumber, New Object() {xlj(New String() {AppSettings.bwlk("", 4, True), "|", AppSettings.bwlk(xno("", 35), 35, False), AppSettings.bwlk(xli(debitTotal, ""), 16, True), "|", AppSettings.bwlk(xli(debitTotal, ""), 16, True)})})
+            xoe(fileNumber, New Object() {xlj(New String() {AppSettings.PadText("", 4, True), "|", AppSettings.PadText(xno("", 35), 35, False), AppSettings.PadText(xli(debitTotal, ""), 16, True), "|", AppSettings.PadText(xli(debitTotal, ""), 16, True)})})
             lineCount = lineCount + 1
             If lineCount > 65 Then
                 WriteReportHeader2(fileNumber, pageNumber)
@@ -248,7 +248,7 @@ Partial Public Class ReportForm
         ' Example: a debit balance of 200 prints as "Bal Plus on behalf of Office Rs." 200, then
         ' becomes creditBalance 200.
         If debitBalance > creditBalance Then
-            xoe(fileNumber, New Object() {xld(AppSettings.bwlj("Bal Plus on behalf of Office Rs.", 40), AppSettings.bwlk("", 16, True), "|", AppSettings.bwlk(xli(debitBalance, ""), 16, True))})
+            xoe(fileNumber, New Object() {xld(AppSettings.CenterText("Bal Plus on behalf of Office Rs.", 40), AppSettings.PadText("", 16, True), "|", AppSettings.PadText(xli(debitBalance, ""), 16, True))})
             lineCount = lineCount + 1
             If lineCount > 65 Then
                 PrintSummaryHeader(fileNumber, pageNumber)
@@ -258,7 +258,7 @@ Partial Public Class ReportForm
             creditBalance += debitBalance
             debitBalance = 0
         ElseIf creditBalance > debitBalance Then
-            xoe(fileNumber, New Object() {xld(AppSettings.bwlj("On behalf of Rs.", 40), AppSettings.bwlk(xli(creditBalance, ""), 16, True), "|", AppSettings.bwlk("", 16, True))})
+            xoe(fileNumber, New Object() {xld(AppSettings.CenterText("On behalf of Rs.", 40), AppSettings.PadText(xli(creditBalance, ""), 16, True), "|", AppSettings.PadText("", 16, True))})
             lineCount = lineCount + 1
             If lineCount > 65 Then
                 PrintSummaryHeader(fileNumber, pageNumber)
@@ -289,7 +289,7 @@ Partial Public Class ReportForm
             Next
             ' This row shows Commission less Paid, while creditBalance below grows by rpTax less
             ' Paid. The printed figure and the running balance can differ.
-            xoe(fileNumber, New Object() {xlj(New String() {AppSettings.bwlk(xle(xly(xlx(xlv(xlu(xlt(reportData), 0)), rowIndex), "VoucherNo")), 4, True), "|", AppSettings.bwlk(xno(xle(xly(xlx(xlv(xlu(xlt(reportData), 0)), rowIndex), "Declaration for")), 35), 35, False), AppSettings.bwlk("", 16, True), "|", AppSettings.bwlk(xli(xll(xlk(xly(xlx(xlv(xlu(xlt(reportData), 0)), rowIndex), "Commission"))) - paidAmount, ""), 16, True)})})
+            xoe(fileNumber, New Object() {xlj(New String() {AppSettings.PadText(xle(xly(xlx(xlv(xlu(xlt(reportData), 0)), rowIndex), "VoucherNo")), 4, True), "|", AppSettings.PadText(xno(xle(xly(xlx(xlv(xlu(xlt(reportData), 0)), rowIndex), "Declaration for")), 35), 35, False), AppSettings.PadText("", 16, True), "|", AppSettings.PadText(xli(xll(xlk(xly(xlx(xlv(xlu(xlt(reportData), 0)), rowIndex), "Commission"))) - paidAmount, ""), 16, True)})})
             If xll(xlk(xly(xlx(xlv(xlu(xlt(reportData), 0)), rowIndex), "Commission"))) - paidAmount > 0 Then
                 SaveReportRecord(xna(xly(xlx(xlv(xlu(xlt(reportData), 0)), rowIndex), "TravelId")), 1, xll(xlk(xly(xlx(xlv(xlu(xlt(reportData), 0)), rowIndex), "Commission"))) - paidAmount, postFlag)
             Else
@@ -314,7 +314,7 @@ Partial Public Class ReportForm
             If Not matched Then
                 ' Unmatched rows print and save the negated Bags value, while Paid is what is
                 ' taken off creditBalance.
-                xoe(fileNumber, New Object() {xlj(New String() {AppSettings.bwlk(xle(xly(xlx(xlv(xlu(xlt(accountData), 0)), accountIndex), "TravelId")), 4, True), "|", AppSettings.bwlk(xno(xle(xly(xlx(xlv(xlu(xlt(accountData), 0)), accountIndex), "Ittar Khad Description")), 35), 35, False), AppSettings.bwlk("", 16, True), "|", AppSettings.bwlk(xli(0 - xll(xlk(xly(xlx(xlv(xlu(xlt(accountData), 0)), accountIndex), "Bags"))), ""), 16, True)})})
+                xoe(fileNumber, New Object() {xlj(New String() {AppSettings.PadText(xle(xly(xlx(xlv(xlu(xlt(accountData), 0)), accountIndex), "TravelId")), 4, True), "|", AppSettings.PadText(xno(xle(xly(xlx(xlv(xlu(xlt(accountData), 0)), accountIndex), "Ittar Khad Description")), 35), 35, False), AppSettings.PadText("", 16, True), "|", AppSettings.PadText(xli(0 - xll(xlk(xly(xlx(xlv(xlu(xlt(accountData), 0)), accountIndex), "Bags"))), ""), 16, True)})})
                 SaveReportRecord(1, xna(xly(xlx(xlv(xlu(xlt(accountData), 0)), accountIndex), "TravelId")), 0 - xll(xlk(xly(xlx(xlv(xlu(xlt(accountData), 0)), accountIndex), "Bags"))), postFlag)
                 creditBalance -= xll(xlk(xly(xlx(xlv(xlu(xlt(accountData), 0)), accountIndex), "Paid")))
             End If
@@ -336,7 +336,7 @@ Partial Public Class ReportForm
                     Exit For
                 End If
             Next
-            xoe(fileNumber, New Object() {xlj(New String() {AppSettings.bwlk(xle(xly(xlx(xlv(xlu(xlt(reportData), 0)), rowIndex), "TravelId")), 4, True), "|", AppSettings.bwlk(xno(xle(xly(xlx(xlv(xlu(xlt(reportData), 0)), rowIndex), "Ittar Khad Description")), 35), 35, False), AppSettings.bwlk(xli(xll(xlk(xly(xlx(xlv(xlu(xlt(reportData), 0)), rowIndex), "rpTax"))) - paidAmount, ""), 16, True), "|", AppSettings.bwlk("", 16, True)})})
+            xoe(fileNumber, New Object() {xlj(New String() {AppSettings.PadText(xle(xly(xlx(xlv(xlu(xlt(reportData), 0)), rowIndex), "TravelId")), 4, True), "|", AppSettings.PadText(xno(xle(xly(xlx(xlv(xlu(xlt(reportData), 0)), rowIndex), "Ittar Khad Description")), 35), 35, False), AppSettings.PadText(xli(xll(xlk(xly(xlx(xlv(xlu(xlt(reportData), 0)), rowIndex), "rpTax"))) - paidAmount, ""), 16, True), "|", AppSettings.PadText("", 16, True)})})
             If xll(xlk(xly(xlx(xlv(xlu(xlt(reportData), 0)), rowIndex), "rpTax"))) - paidAmount > 0 Then
                 SaveReportRecord(1, xna(xly(xlx(xlv(xlu(xlt(reportData), 0)), rowIndex), "TravelId")), xll(xlk(xly(xlx(xlv(xlu(xlt(reportData), 0)), rowIndex), "rpTax"))) - paidAmount, postFlag)
             Else
@@ -361,14 +361,14 @@ Partial Public Class ReportForm
                 End If
             Next
             If Not matched Then
-                xoe(fileNumber, New Object() {xlj(New String() {AppSettings.bwlk(xle(xly(xlx(xlv(xlu(xlt(accountData), 0)), accountIndex), "TravelId")), 4, True), "|", AppSettings.bwlk(xno(xle(xly(xlx(xlv(xlu(xlt(accountData), 0)), accountIndex), "Ittar Khad Description")), 35), 35, False), AppSettings.bwlk("", 16, True), "|", AppSettings.bwlk(xli(0 - xll(xlk(xly(xlx(xlv(xlu(xlt(accountData), 0)), accountIndex), "Bags"))), ""), 16, True)})})
+                xoe(fileNumber, New Object() {xlj(New String() {AppSettings.PadText(xle(xly(xlx(xlv(xlu(xlt(accountData), 0)), accountIndex), "TravelId")), 4, True), "|", AppSettings.PadText(xno(xle(xly(xlx(xlv(xlu(xlt(accountData), 0)), accountIndex), "Ittar Khad Description")), 35), 35, False), AppSettings.PadText("", 16, True), "|", AppSettings.PadText(xli(0 - xll(xlk(xly(xlx(xlv(xlu(xlt(accountData), 0)), accountIndex), "Bags"))), ""), 16, True)})})
                 SaveReportRecord(xna(xly(xlx(xlv(xlu(xlt(accountData), 0)), accountIndex), "TravelId")), 1, 0 - xll(xlk(xly(xlx(xlv(xlu(xlt(accountData), 0)), accountIndex), "Bags"))), postFlag)
                 debitBalance -= xll(xlk(xly(xlx(xlv(xlu(xlt(accountData), 0)), accountIndex), "Paid")))
             End If
             matched = False
         Next
 
-        xoe(fileNumber, New Object() {xlj(New String() {AppSettings.bwlk("", 4, True), "|", AppSettings.bwlk("Commission", 35, False), AppSettings.bwlk(xli(xpe(xmh(BalanceTextBox)), ""), 16, True), "|", AppSettings.bwlk("", 16, True)})})
+        xoe(fileNumber, New Object() {xlj(New String() {AppSettings.PadText("", 4, True), "|", AppSettings.PadText("Commission", 35, False), AppSettings.PadText(xli(xpe(xmh(BalanceTextBox)), ""), 16, True), "|", AppSettings.PadText("", 16, True)})})
         lineCount = lineCount + 1
         If lineCount > 65 Then
             PrintSummaryHeader(fileNumber, pageNumber)
@@ -383,7 +383,7 @@ Partial Public Class ReportForm
         ' of office", then 500 twice.
         If debitBalance > creditBalance Then
             Dim difference As Double = debitBalance - creditBalance
-            xoe(fileNumber, New Object() {xlj(New String() {AppSettings.bwlk("", 4, True), "|", AppSettings.bwlk(xno("Plus on behalf of office", 35), 35, False), AppSettings.bwlk("", 16, True), "|", AppSettings.bwlk(xli(difference, ""), 16, True)})})
+            xoe(fileNumber, New Object() {xlj(New String() {AppSettings.PadText("", 4, True), "|", AppSettings.PadText(xno("Plus on behalf of office", 35), 35, False), AppSettings.PadText("", 16, True), "|", AppSettings.PadText(xli(difference, ""), 16, True)})})
             lineCount = lineCount + 1
             If lineCount > 65 Then
                 PrintSummaryHeader(fileNumber, pageNumber)
@@ -397,7 +397,7 @@ Partial Public Class ReportForm
                 pageNumber = pageNumber + 1
                 lineCount = 13
             End If
-            xoe(fileNumber, New Object() {xlj(New String() {AppSettings.bwlk("", 4, True), "|", AppSettings.bwlk(xno("", 35), 35, False), AppSettings.bwlk(xli(debitBalance, ""), 16, True), "|", AppSettings.bwlk(xli(debitBalance, ""), 16, True)})})
+            xoe(fileNumber, New Object() {xlj(New String() {AppSettings.PadText("", 4, True), "|", AppSettings.PadText(xno("", 35), 35, False), AppSettings.PadText(xli(debitBalance, ""), 16, True), "|", AppSettings.PadText(xli(debitBalance, ""), 16, True)})})
             lineCount = lineCount + 1
             If lineCount > 65 Then
                 PrintSummaryHeader(fileNumber, pageNumber)
@@ -414,7 +414,7 @@ Partial Public Class ReportForm
         End If
         If creditBalance > debitBalance Then
             Dim difference As Double = creditBalance - debitBalance
-            xoe(fileNumber, New Object() {xlj(New String() {AppSettings.bwlk("", 4, True), "|", AppSettings.bwlk(xno("Plus on behalf of Truck", 35), 35, False), AppSettings.bwlk(xli(difference, ""), 16, True), "|", AppSettings.bwlk("", 16, True)})})
+            xoe(fileNumber, New Object() {xlj(New String() {AppSettings.PadText("", 4, True), "|", AppSettings.PadText(xno("Plus on behalf of Truck", 35), 35, False), AppSettings.PadText(xli(difference, ""), 16, True), "|", AppSettings.PadText("", 16, True)})})
             lineCount = lineCount + 1
             If lineCount > 65 Then
                 PrintSummaryHeader(fileNumber, pageNumber)
@@ -428,7 +428,7 @@ Partial Public Class ReportForm
                 pageNumber = pageNumber + 1
                 lineCount = 13
             End If
-            xoe(fileNumber, New Object() {xlj(New String() {AppSettings.bwlk("", 4, True), "|", AppSettings.bwlk(xno("", 35), 35, False), AppSettings.bwlk(xli(creditBalance, ""), 16, True), "|", AppSettings.bwlk(xli(creditBalance, ""), 16, True)})})
+            xoe(fileNumber, New Object() {xlj(New String() {AppSettings.PadText("", 4, True), "|", AppSettings.PadText(xno("", 35), 35, False), AppSettings.PadText(xli(creditBalance, ""), 16, True), "|", AppSettings.PadText(xli(creditBalance, ""), 16, True)})})
             lineCount = lineCount + 1
             If lineCount > 65 Then
                 PrintSummaryHeader(fileNumber, pageNumber)

@@ -10,7 +10,7 @@ Public Class AppSettingsTests
 
     <Fact>
     Public Sub PadTextRightAlignsNumbers()
-        Assert.Equal("  1.5", AppSettings.bwlk("1.5", 5, True))
+        Assert.Equal("  1.5", AppSettings.PadText("1.5", 5, True))
     End Sub
 
     <Fact>
