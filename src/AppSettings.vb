@@ -631,9 +631,6 @@ Public NotInheritable Class AppSettings
     Public Shared Function IsNumberKey(key As Object) As Boolean
         Return IsNumericKey(key)
     End Function
-    Public Shared Function bwlh(key As Object) As Boolean
-        Return IsNumericKey(key)
-    End Function
     Public Shared Function IsDigitChar(key As Object) As Boolean
         Return IsNumericKey(key)
     End Function
@@ -653,9 +650,6 @@ Public NotInheritable Class AppSettings
         Return IsNumericKey(key)
     End Function
     Public Shared Function IsNumericText(key As Object) As Boolean
-        Return IsNumericKey(key)
-    End Function
-    Public Shared Function bwiz(key As Object) As Boolean
         Return IsNumericKey(key)
     End Function
 

@@ -594,17 +594,17 @@ Public Class DocumentEntryForm
             DotEntered = False
         End If
 
-        ' Only the first dot skips the AppConfig.bwiz test; a second dot goes through it.
+        ' Only the first dot skips the AppConfig.IsNumericKey test; a second dot goes through it.
         If e.KeyChar = "."c And Not DotEntered Then
             DotEntered = True
             Exit Sub
         End If
 
-        If Not AppConfig.bwiz(Asc(e.KeyChar)) Then
+        If Not AppConfig.IsNumericKey(Asc(e.KeyChar)) Then
             e.KeyChar = ChrW(0)
         End If
 
-        If Not AppConfig.bwiz(Asc(e.KeyChar)) Then
+        If Not AppConfig.IsNumericKey(Asc(e.KeyChar)) Then
             e.KeyChar = ChrW(0)
         End If
     End Sub

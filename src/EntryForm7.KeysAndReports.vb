@@ -296,14 +296,14 @@ Partial Public Class EntryForm7
             If Not CallByName(CallByName(e, "", CallType.Get), "", CallType.Method, "") Then
                 _decimalEntered = False
             End If
-            ' The first point typed returns before the bwlh check, so it is always accepted. Any
-            ' later point goes through bwlh like any other key until _decimalEntered is cleared
+            ' The first point typed returns before the IsNumericKey check, so it is always accepted. Any
+            ' later point goes through IsNumericKey like any other key until _decimalEntered is cleared
             ' again.
             If as1.KeyChar = "."c And Not _decimalEntered Then
                 _decimalEntered = True
                 Exit Sub
             End If
-            If Not AppSettings.bwlh(AscW(as1.KeyChar)) Then
+            If Not AppSettings.IsNumericKey(AscW(as1.KeyChar)) Then
                 as1.KeyChar = ChrW(0)
             End If
         End If

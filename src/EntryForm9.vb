@@ -696,9 +696,9 @@ Public Class EntryForm9
         If e.KeyChar = Chr(13) Then
             SendKeys.Send("{TAB}")
         End If
-        ' Backspace is always let through. Every other key, Enter included, must pass bwlh, or it
+        ' Backspace is always let through. Every other key, Enter included, must pass IsNumericKey, or it
         ' is replaced by Chr(0), which the text box does not insert.
-        If e.KeyChar <> Chr(8) AndAlso Not AppSettings.bwlh(Asc(e.KeyChar)) Then
+        If e.KeyChar <> Chr(8) AndAlso Not AppSettings.IsNumericKey(Asc(e.KeyChar)) Then
             e.KeyChar = Chr(0)
         End If
     End Sub

@@ -855,25 +855,25 @@ Public Class ItemMasterForm
             If Not sender.Text.Contains("") Then
                 IZIN_pack = False
             End If
-            ' Only one '.' is accepted. Every other character must pass bwlh, and a rejected key
+            ' Only one '.' is accepted. Every other character must pass IsNumericKey, and a rejected key
             ' is replaced by a null character, so nothing is inserted.
             If e.KeyChar = "."c And Not IZIN_pack Then
                 IZIN_pack = True
-            ElseIf Not AppSettings.bwlh(Asc(e.KeyChar)) Then
+            ElseIf Not AppSettings.IsNumericKey(Asc(e.KeyChar)) Then
                 e.KeyChar = ChrW(0)
             End If
         End If
     End Sub
 
     ''' <summary>
-    ''' There is no '.' branch here, so only characters that bwlh accepts reach the box.
+    ''' There is no '.' branch here, so only characters that IsNumericKey accepts reach the box.
     ''' </summary>
     Private Sub DigitsOnly_KeyPress(sender As Object, e As KeyPressEventArgs) Handles _minStockTextBox.KeyPress
         If e.KeyChar = ChrW(Keys.Return) Then
             SendKeys.Send("{tab}")
         End If
         If e.KeyChar <> ChrW(Keys.Back) Then
-            If Not AppSettings.bwlh(Asc(e.KeyChar)) Then
+            If Not AppSettings.IsNumericKey(Asc(e.KeyChar)) Then
                 e.KeyChar = ChrW(0)
             End If
         End If

@@ -507,12 +507,12 @@ Public Class ProductMaintenanceForm
             ' tutf records whether a decimal point has already been typed; it is cleared once the
             ' text no longer contains one, for example after the point is deleted.
             If Not sender.Text.Contains(".") Then tutf = False
-            ' The first point is accepted without the bwlh filter; a second point falls through to
+            ' The first point is accepted without the IsNumericKey filter; a second point falls through to
             ' the filter below.
             If e.KeyChar = "."c And tutf = False Then tutf = True : Exit Sub
             ' Setting KeyChar to Chr(0) drops the key. Backspace skips this block so it always
             ' works.
-            If Not AppSettings.bwlh(Asc(e.KeyChar)) Then e.KeyChar = Chr(0)
+            If Not AppSettings.IsNumericKey(Asc(e.KeyChar)) Then e.KeyChar = Chr(0)
         End If
 
     End Sub

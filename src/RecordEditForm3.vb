@@ -888,10 +888,10 @@ Public Class RecordEditForm3
             dotEntered = True
             Return
         End If
-        If Not AppSettings.bwlh(Asc(e.KeyChar)) Then
+        If Not AppSettings.IsNumericKey(Asc(e.KeyChar)) Then
             e.KeyChar = Chr(0)
         End If
-        If Not AppSettings.bwlh(Asc(e.KeyChar)) Then
+        If Not AppSettings.IsNumericKey(Asc(e.KeyChar)) Then
             e.KeyChar = Chr(0)
         End If
     End Sub
@@ -900,7 +900,7 @@ Public Class RecordEditForm3
         If e.KeyChar = Chr(13) And Val(_txtWidth.Text) Then
             SendKeys.Send("")
         End If
-        If e.KeyChar <> ChrW(Keys.Back) AndAlso Not AppSettings.bwlh(Asc(e.KeyChar)) Then
+        If e.KeyChar <> ChrW(Keys.Back) AndAlso Not AppSettings.IsNumericKey(Asc(e.KeyChar)) Then
             e.KeyChar = Chr(0)
         End If
     End Sub
@@ -909,7 +909,7 @@ Public Class RecordEditForm3
         If e.KeyChar = Chr(13) And Val(_txtCost.Text) Then
             SendKeys.Send("{TAB}")
         End If
-        If e.KeyChar <> ChrW(Keys.Back) AndAlso Not AppSettings.bwlh(Asc(e.KeyChar)) Then
+        If e.KeyChar <> ChrW(Keys.Back) AndAlso Not AppSettings.IsNumericKey(Asc(e.KeyChar)) Then
             e.KeyChar = Chr(0)
         End If
     End Sub

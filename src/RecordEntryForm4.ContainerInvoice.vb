@@ -279,9 +279,9 @@ Partial Public Class RecordEntryForm4
 
     Private Sub HandleCodeKeyPress(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyPressEventArgs)
         If e.KeyChar = Chr(13) And Val(InputBox17.Text) Then System.Windows.Forms.SendKeys.Send("{TAB}")
-        ' Backspace always passes. Any other key is kept only if bwlh accepts its character code,
+        ' Backspace always passes. Any other key is kept only if IsNumericKey accepts its character code,
         ' and Chr(0) discards the keystroke.
-        If e.KeyChar <> Chr(8) Then If Not AppSettings.bwlh(Asc(e.KeyChar)) Then e.KeyChar = Chr(0)
+        If e.KeyChar <> Chr(8) Then If Not AppSettings.IsNumericKey(Asc(e.KeyChar)) Then e.KeyChar = Chr(0)
     End Sub
 
     Private Sub HandleBranchEnter(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyPressEventArgs)
@@ -299,11 +299,11 @@ Partial Public Class RecordEntryForm4
         End If
         If e.KeyChar = Chr(8) Then Exit Sub
         ' The flag is cleared once the text holds no "." again, so a deleted point can be typed
-        ' back. One "." is accepted without the bwlh check. Any later "." must pass bwlh.
+        ' back. One "." is accepted without the IsNumericKey check. Any later "." must pass IsNumericKey.
         If Not sender.Text.Contains(".") Then _dotEntered = False
         If e.KeyChar = "."c And Not _dotEntered Then _dotEntered = True : Exit Sub
-        If Not AppSettings.bwlh(Asc(e.KeyChar)) Then e.KeyChar = Chr(0)
-        If Not AppSettings.bwlh(Asc(e.KeyChar)) Then e.KeyChar = Chr(0)
+        If Not AppSettings.IsNumericKey(Asc(e.KeyChar)) Then e.KeyChar = Chr(0)
+        If Not AppSettings.IsNumericKey(Asc(e.KeyChar)) Then e.KeyChar = Chr(0)
     End Sub
 
 #Region " ReportEditor"

@@ -883,7 +883,7 @@ Public Class RecordEntryForm7
             SendKeys.Send("{TAB}")
         End If
         If e.KeyChar <> Chr(8) Then
-            If AppSettings.bwlh(Asc(e.KeyChar)) = False Then
+            If AppSettings.IsNumericKey(Asc(e.KeyChar)) = False Then
                 e.KeyChar = ChrW(0)
             End If
         End If
@@ -913,10 +913,10 @@ Public Class RecordEntryForm7
             dot = True
             Exit Sub
         End If
-        If Not AppSettings.bwlh(Asc(e.KeyChar)) Then
+        If Not AppSettings.IsNumericKey(Asc(e.KeyChar)) Then
             e.KeyChar = ChrW(0)
         End If
-        If Not AppSettings.bwlh(Asc(e.KeyChar)) Then
+        If Not AppSettings.IsNumericKey(Asc(e.KeyChar)) Then
             e.KeyChar = ChrW(0)
         End If
     End Sub

@@ -655,7 +655,7 @@ Public Class RecordsForm
 
     ''' <summary>
     ''' Backspace (8) always goes through. Every other key, including Enter after it has sent the
-    ''' Tab, is checked by bwlh, and a refused key is swallowed by replacing it with character 0.
+    ''' Tab, is checked by IsNumericKey, and a refused key is swallowed by replacing it with character 0.
     ''' </summary>
     Private Sub txtFOC_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txtLotStart.KeyPress, FaxBox.KeyPress
         If e.KeyChar = Microsoft.VisualBasic.ChrW(Keys.Enter) Then
@@ -663,7 +663,7 @@ Public Class RecordsForm
         End If
 
         If AscW(e.KeyChar) <> 8 Then
-            If AppSettings.bwlh(Asc(e.KeyChar)) = False Then
+            If AppSettings.IsNumericKey(Asc(e.KeyChar)) = False Then
                 e.KeyChar = ChrW(0)
             End If
         End If
