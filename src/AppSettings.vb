@@ -721,12 +721,6 @@ Public NotInheritable Class AppSettings
     Public Shared Sub ApplyGridLayout(view As Object, key As String, Optional owner As Form = Nothing)
         LoadGridLayout(view, key)
     End Sub
-    Public Shared Sub bwmo(view As Object, key As String, Optional owner As Form = Nothing)
-        LoadGridLayout(view, key)
-    End Sub
-    Public Shared Sub bwkg(view As Object, key As String, Optional owner As Form = Nothing)
-        LoadGridLayout(view, key)
-    End Sub
     Public Shared Sub RestoreGridLayout(view As Object, key As String, Optional owner As Form = Nothing)
         LoadGridLayout(view, key)
     End Sub
@@ -787,12 +781,6 @@ Public NotInheritable Class AppSettings
     End Sub
     Public Shared Sub Application_ExportToExcell(view As Object, key As String, Optional owner As Form = Nothing)
         ExportGrid(view, key, owner)
-    End Sub
-    Public Shared Sub bwmn(view As Object, key As String, Optional owner As Form = Nothing)
-        ShowGridMenu(view, key, owner)
-    End Sub
-    Public Shared Sub bwkf(view As Object, key As String, Optional owner As Form = Nothing)
-        ShowGridMenu(view, key, owner)
     End Sub
     Public Shared Sub ShowGridOptions(view As Object, key As String, Optional owner As Form = Nothing)
         ShowGridMenu(view, key, owner)

@@ -80,7 +80,7 @@ Public Class CustomerForm
         ' comma grouping and two decimals, 1234 rows show as 1,234.00.
         ItemsGridView.Columns("Price").SummaryItem.DisplayFormat = "{0:n}"
         ConfigureGridColumns()
-        AppSettings.bwmo(ItemsGridView, "Customer List")
+        AppSettings.LoadGridLayout(ItemsGridView, "Customer List")
     End Sub
 
     ''' <summary>
@@ -924,6 +924,6 @@ Public Class CustomerForm
     End Sub
 
     Private Sub PrintMenuItem_Click(sender As System.Object, e As System.EventArgs) Handles PrintMenuItem.Click
-        AppSettings.bwmn(ItemsGridView, "Customer List", Me)
+        AppSettings.ShowGridMenu(ItemsGridView, "Customer List", Me)
     End Sub
 End Class

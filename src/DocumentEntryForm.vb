@@ -519,15 +519,15 @@ Public Class DocumentEntryForm
 
         DocumentDateEdit.Focus()
 
-        ' These layout names must match the ones GridLayoutMenuItem_Click passes to AppConfig.bwkf
+        ' These layout names must match the ones GridLayoutMenuItem_Click passes to AppConfig.ShowGridMenu
         ' for the same mode.
         Select Case AppConfig.bvwh
             Case "FORM REIMBURSE"
-                AppConfig.bwkg(Dgb_View, "LayoutReimburse")
+                AppConfig.LoadGridLayout(Dgb_View, "LayoutReimburse")
             Case "FORM BARANG MASUK"
-                AppConfig.bwkg(Dgb_View, "LayoutMasuk")
+                AppConfig.LoadGridLayout(Dgb_View, "LayoutMasuk")
             Case "FORM BARANG KELUAR"
-                AppConfig.bwkg(Dgb_View, "LayoutKeluar")
+                AppConfig.LoadGridLayout(Dgb_View, "LayoutKeluar")
         End Select
     End Sub
 
@@ -682,11 +682,11 @@ Public Class DocumentEntryForm
     Private Sub GridLayoutMenuItem_Click(sender As Object, e As EventArgs) Handles GridLayoutMenuItem.Click
         Select Case AppConfig.bvwh
             Case "FORM REIMBURSE"
-                AppConfig.bwkf(Dgb_View, "LayoutReimburse", Me)
+                AppConfig.ShowGridMenu(Dgb_View, "LayoutReimburse", Me)
             Case "FORM BARANG MASUK"
-                AppConfig.bwkf(Dgb_View, "LayoutMasuk", Me)
+                AppConfig.ShowGridMenu(Dgb_View, "LayoutMasuk", Me)
             Case "FORM BARANG KELUAR"
-                AppConfig.bwkf(Dgb_View, "LayoutKeluar", Me)
+                AppConfig.ShowGridMenu(Dgb_View, "LayoutKeluar", Me)
         End Select
     End Sub
 

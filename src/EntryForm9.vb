@@ -253,7 +253,7 @@ Public Class EntryForm9
         btn_tutup.Enabled = True
         DataGrid.Enabled = True
         GroupBox1.Enabled = False
-        AppSettings.bwmo(DataGridView, "PTR")
+        AppSettings.LoadGridLayout(DataGridView, "PTR")
     End Sub
 
     Sub EnterAddMode()
@@ -511,7 +511,7 @@ Public Class EntryForm9
         cb_namapt.Text = ""
         ' Route codes are always typed in upper case, whatever bwcm sets for the name box.
         txt_koderute.CharacterCasing = CharacterCasing.Upper
-        AppSettings.bwmo(DataGridView, "PTR")
+        AppSettings.LoadGridLayout(DataGridView, "PTR")
     End Sub
 
     Private Sub btn_tambahdata_Click(ByVal sender As Object, ByVal e As EventArgs) Handles btn_tambahdata.Click
@@ -875,7 +875,7 @@ Public Class EntryForm9
     End Sub
 
     Private Sub ExportToXslToolStripMenuItem_Click(ByVal sender As Object, ByVal e As EventArgs) Handles ExportToXslToolStripMenuItem.Click
-        AppSettings.bwmn(DataGridView, "PTR", Me)
+        AppSettings.ShowGridMenu(DataGridView, "PTR", Me)
     End Sub
 
     Private Sub EntryForm9_FormClosing(ByVal sender As Object, ByVal e As FormClosedEventArgs) Handles MyBase.FormClosed

@@ -131,7 +131,7 @@ Public Class ItemMasterForm
         ' This formats a count, so 12 rows show as "12.00".
         _itemGridView.Columns("kapasitas").SummaryItem.DisplayFormat = "{0:#.00}"
         ' The same layout key is used by GridOptionsMenuItem_Click.
-        AppSettings.bwmo(_itemGridView, "Tgl_assessment1")
+        AppSettings.LoadGridLayout(_itemGridView, "Tgl_assessment1")
     End Sub
 #End Region
 #Region "Combo"
@@ -1068,7 +1068,7 @@ Public Class ItemMasterForm
     End Sub
 
     Private Sub GridOptionsMenuItem_Click(sender As Object, e As EventArgs) Handles _gridOptionsMenuItem.Click
-        AppSettings.bwmn(_itemGridView, "Tgl_assessment1", Me)
+        AppSettings.ShowGridMenu(_itemGridView, "Tgl_assessment1", Me)
     End Sub
 
     Private Sub ExportMenuItem_Click(sender As Object, e As EventArgs) Handles _exportMenuItem.Click

@@ -332,7 +332,7 @@ Partial Public Class RecordEditForm2
         GridView1.Columns([Module].up(Of String)(134288326UI)).Caption = AppSettings.bwfj
         GridView1.Columns([Module].ut(Of String)(538469039UI)).Caption = AppSettings.bwfk
         ' Runs last, after every width, visibility and caption change above.
-        AppSettings.bwmo(GridView1, [Module].ut(Of String)(3048853493UI))
+        AppSettings.LoadGridLayout(GridView1, [Module].ut(Of String)(3048853493UI))
     End Sub
 
 End Class

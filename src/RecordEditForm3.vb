@@ -610,7 +610,7 @@ Public Class RecordEditForm3
         Else
             LoadScreen()
         End If
-        AppSettings.bwmo(_gridViewRecords, "Filters")
+        AppSettings.LoadGridLayout(_gridViewRecords, "Filters")
     End Sub
 
     Private Sub _btnAdd_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles _btnAdd.Click
@@ -930,7 +930,7 @@ Public Class RecordEditForm3
     End Sub
 
     Private Sub _menuItemCopy_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles _menuItemCopy.Click
-        AppSettings.bwmn(_gridViewRecords, "Filters", Me)
+        AppSettings.ShowGridMenu(_gridViewRecords, "Filters", Me)
     End Sub
 
     Private Sub _menuItemExport_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles _menuItemExport.Click

@@ -91,7 +91,7 @@ Public Class RecordEditorForm
         ' Runs after binding, because the grid's columns are created from the bound table.
         Call ConfigureGridColumns()
         ' Uses the same key as the context-menu call in _showDetailsMenuItem_Click.
-        pn.bwmo(_dataGridView, "GALTALIN_JL")
+        pn.LoadGridLayout(_dataGridView, "GALTALIN_JL")
 
     End Sub
 
@@ -737,7 +737,7 @@ Public Class RecordEditorForm
     End Sub
 
     Private Sub _showDetailsMenuItem_Click(sender As Object, e As EventArgs) Handles _showDetailsMenuItem.Click
-        pn.bwmn(_dataGridView, "GALTALIN_JL", Me)
+        pn.ShowGridMenu(_dataGridView, "GALTALIN_JL", Me)
     End Sub
 
 End Class

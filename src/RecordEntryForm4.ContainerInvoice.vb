@@ -74,7 +74,7 @@ Partial Public Class RecordEntryForm4
         ' In a single-line If, every colon-joined statement belongs to the condition, so the query
         ' runs only when bwei is "QUOC".
         If UCase(AppSettings.bwei) = "QUOC" Then _sqlText = "SELECT top 30 socont FROM galy WHERE khachhang=" & AppSettings.bwej : _dataAccess.FillDataSet(_sqlText, _fifthLookupData)
-        AppSettings.bwmo(RecordGridView, "RecordGrid")
+        AppSettings.LoadGridLayout(RecordGridView, "RecordGrid")
     End Sub
 
     Private Sub HandleAddClick(ByVal sender As System.Object, ByVal e As System.EventArgs)

@@ -82,7 +82,7 @@ Public Class RecordForm2
         GridView1.Columns("Nama").SummaryItem.SummaryType = DevExpress.Data.SummaryItemType.Count
         GridView1.Columns("Nama").SummaryItem.DisplayFormat = "{0:n0}"
         Call InitGrid()
-        AppSettings.bwmo(GridView1, "appXMTMTugu")
+        AppSettings.LoadGridLayout(GridView1, "appXMTMTugu")
     End Sub
 
     Sub SaveAdd()
@@ -478,7 +478,7 @@ Public Class RecordForm2
     End Sub
 
     Private Sub cmdcopy(sender As Object, e As EventArgs) Handles CopyStripMenuItem.Click
-        AppSettings.bwmn(GridView1, "appXMTMTugu", Me)
+        AppSettings.ShowGridMenu(GridView1, "appXMTMTugu", Me)
     End Sub
 
 End Class

@@ -207,7 +207,7 @@ Public Class RecordsForm
         ExitButton.Enabled = True
         RecordsGrid.Enabled = True
         InputGroup.Enabled = False
-        AppSettings.bwmo(RecordsView, "")
+        AppSettings.LoadGridLayout(RecordsView, "")
     End Sub
 
     ''' <summary>
@@ -869,7 +869,7 @@ Public Class RecordsForm
     End Sub
 
     Private Sub CustomizationFormToolStripMenuItem_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles CustomizationFormToolStripMenuItem.Click
-        AppSettings.bwmn(RecordsView, "", Me)
+        AppSettings.ShowGridMenu(RecordsView, "", Me)
     End Sub
 
     ''' <summary>

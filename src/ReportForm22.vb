@@ -223,7 +223,7 @@ Public Class ReportForm22
         table.Rows(0)("potparkir1") = voucherCount
 
         _reportGrid.DataSource = table
-        pn.bwmo(GridView1, "PreviewGrid")
+        pn.LoadGridLayout(GridView1, "PreviewGrid")
 
         ' Columns(name) returns Nothing for a name not in the bound table, so every name looked up
         ' from here on must be a column of the result, or the call throws.
@@ -305,10 +305,10 @@ Public Class ReportForm22
     End Sub
 
     ''' <summary>
-    ''' Runs pn.bwmn on the grid; the save-to-xls export is on the other menu item.
+    ''' Runs pn.ShowGridMenu on the grid; the save-to-xls export is on the other menu item.
     ''' </summary>
     Private Sub ExcelToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ExcelToolStripMenuItem.Click
-        pn.bwmn(GridView1, "Preview Grid Summary", Me)
+        pn.ShowGridMenu(GridView1, "Preview Grid Summary", Me)
     End Sub
 
     ''' <summary>

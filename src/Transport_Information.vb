@@ -211,7 +211,7 @@ Public Class Transport_Information
         CloseButton.Enabled = True
         DataGrid.Enabled = True
         SearchGroup.Enabled = False
-        AppSettings.bwmo(GridView, "Master Detail")
+        AppSettings.LoadGridLayout(GridView, "Master Detail")
     End Sub
 
     Public Sub EnterNewMode()
@@ -370,7 +370,7 @@ Public Class Transport_Information
         ' Letters typed in the code and name boxes are converted to upper case.
         CodeTextBox.CharacterCasing = CharacterCasing.Upper
         SearchTextBox.CharacterCasing = CharacterCasing.Upper
-        AppSettings.bwmo(GridView, "Master Detail")
+        AppSettings.LoadGridLayout(GridView, "Master Detail")
     End Sub
 
     Private Sub NewButton_Click(sender As Object, e As EventArgs) Handles NewButton.Click
@@ -747,7 +747,7 @@ Public Class Transport_Information
     End Sub
 
     Private Sub ColumnsItem_Click(sender As Object, e As EventArgs) Handles ColumnsItem.Click
-        AppSettings.bwmn(GridView, "Master Detail", Me)
+        AppSettings.ShowGridMenu(GridView, "Master Detail", Me)
     End Sub
 
     Private Sub Form_FormClosing(sender As Object, e As FormClosedEventArgs) Handles Me.FormClosed
