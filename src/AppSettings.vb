@@ -114,11 +114,6 @@ Public NotInheritable Class AppSettings
             Return ConnectionString
         End Get
     End Property
-    Public Shared ReadOnly Property bwkx As String
-        Get
-            Return ConnectionString
-        End Get
-    End Property
     Public Shared ReadOnly Property pbWebAppConStr As String
         Get
             Return ConnectionString
@@ -873,9 +868,6 @@ Public NotInheritable Class AppSettings
     Public Shared Sub ReloadMasterForms()
         LoadParameters()
     End Sub
-    Public Shared Sub bwlz()
-        LoadParameters()
-    End Sub
 
     ''' <summary>Hands the period picked in the main window on to the screens' other names for it.</summary>
     Public Shared Sub ApplyPeriod()
@@ -993,9 +985,6 @@ Public NotInheritable Class AppSettings
         Using dialog As New OpenFileDialog With {.Filter = "Images|*.jpg;*.jpeg;*.png;*.bmp;*.gif|All files|*.*"}
             Return If(dialog.ShowDialog(owner) = DialogResult.OK, dialog.FileName, "")
         End Using
-    End Function
-    Public Shared Function bwlw(owner As Form) As String
-        Return BrowseImage(owner)
     End Function
 
     ' ---- Text messages: queued in SmsOutbox for the SMS gateway that sends them ----

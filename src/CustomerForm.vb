@@ -824,7 +824,7 @@ Public Class CustomerForm
     End Sub
 
     Private Sub PhotoPathBox_DoubleClick(sender As Object, e As System.EventArgs) Handles PhotoPathBox.DoubleClick
-        PhotoPathBox.Text = AppSettings.bwlw(Me)
+        PhotoPathBox.Text = AppSettings.BrowseImage(Me)
         ' The picture box loads from the chosen path. The path box is read-only, so a double-click
         ' or F1 are the ways to set it.
         PhotoBox.ImageLocation = PhotoPathBox.Text
@@ -849,7 +849,7 @@ Public Class CustomerForm
                     ClearInputs()
                 End If
             Case Keys.F1
-                PhotoPathBox.Text = AppSettings.bwlw(Me)
+                PhotoPathBox.Text = AppSettings.BrowseImage(Me)
                 PhotoBox.ImageLocation = PhotoPathBox.Text
         End Select
     End Sub

@@ -368,10 +368,10 @@ Partial Public Class EntryForm7
             Dim viewer As ReportViewerForm
 
             ' CompiledReport is only filled by Compile, so this loop must stay after it. Every SQL
-            ' database in the compiled report is pointed at AppSettings.bwkx instead of the
+            ' database in the compiled report is pointed at AppSettings.ConnectionString instead of the
             ' connection saved in the file.
             For Each database As StiSqlDatabase In RPT.CompiledReport.Dictionary.Databases
-                database.ConnectionString = AppSettings.bwkx
+                database.ConnectionString = AppSettings.ConnectionString
             Next
 
             _commandText = "" & Val(CurrentIdLabel.Text)

@@ -280,7 +280,7 @@ Public Class GridForm3
             End If
         Next
         MsgBox("Данные сохранены", MsgBoxStyle.Information)
-        AppSettings.bwlz()
+        AppSettings.LoadParameters()
         ' Reloads the grid so the saved rows show their stored values.
         RefreshResults()
     End Sub

@@ -790,7 +790,7 @@ Public Class ItemMasterForm
 
 #Region "open Picture"
     Private Sub ImagePathTextBox_DoubleClick(sender As Object, e As EventArgs) Handles _imagePathTextBox.DoubleClick
-        _imagePathTextBox.Text = AppSettings.bwlw(Me)
+        _imagePathTextBox.Text = AppSettings.BrowseImage(Me)
         _itemPictureBox.ImageLocation = _imagePathTextBox.Text
     End Sub
 
@@ -802,7 +802,7 @@ Public Class ItemMasterForm
                 _itemPictureBox.Image = Nothing
                 _imagePathTextBox.Clear()
             Case Keys.F1
-                _imagePathTextBox.Text = AppSettings.bwlw(Me)
+                _imagePathTextBox.Text = AppSettings.BrowseImage(Me)
                 _itemPictureBox.ImageLocation = _imagePathTextBox.Text
         End Select
     End Sub

@@ -319,9 +319,9 @@ Partial Public Class RecordEntryForm4
             ' Compile must come before the loop, because the connection string is set on the
             ' compiled report's databases and those are what Render uses.
             report.Compile()
-            ' Every SQL database in the compiled report is pointed at bwkx.
+            ' Every SQL database in the compiled report is pointed at ConnectionString.
             For Each db As Stimulsoft.Report.Dictionary.StiSqlDatabase In report.CompiledReport.Dictionary.Databases
-                db.ConnectionString = AppSettings.bwkx
+                db.ConnectionString = AppSettings.ConnectionString
             Next
             report("FromDate") = AppSettings.bvzs
             report("ToDate") = "makho=" & AppSettings.bvzq
@@ -400,7 +400,7 @@ Partial Public Class RecordEntryForm4
             Dim ds As DataSet
             Dim viewer As ReportViewerForm
             For Each db As Stimulsoft.Report.Dictionary.StiSqlDatabase In report.CompiledReport.Dictionary.Databases
-                db.ConnectionString = AppSettings.bwkx
+                db.ConnectionString = AppSettings.ConnectionString
             Next
             ds = New DataSet
 
