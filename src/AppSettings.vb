@@ -976,7 +976,7 @@ Public NotInheritable Class AppSettings
         Return RecordExists(category, code)
     End Function
     ' CustomerForm passes the code first (its WriteAuditLog inserts into LookupData the same way).
-    Public Shared Function bwlx(code As String, category As String) As Boolean
+    Public Shared Function LookupEntryExists(code As String, category As String) As Boolean
         Return RecordExists(category, code)
     End Function
 

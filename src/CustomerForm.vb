@@ -808,8 +808,8 @@ Public Class CustomerForm
                     Exit Sub
                 End If
                 ' F2 adds the typed text as a new lookup value, with the box's Tag as its
-                ' category, unless bwlx reports that the value already exists.
-                If Not AppSettings.bwlx(CStr(sender.Text), Trim(CStr(sender.Tag))) Then
+                ' category, unless LookupEntryExists reports that the value already exists.
+                If Not AppSettings.LookupEntryExists(CStr(sender.Text), Trim(CStr(sender.Tag))) Then
                     WriteAuditLog(CStr(sender.Text), Trim(CStr(sender.Tag)))
                     MsgBox(sender.Tag & " Saved Data", MsgBoxStyle.Information)
                     Exit Sub

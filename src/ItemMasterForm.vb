@@ -810,7 +810,7 @@ Public Class ItemMasterForm
 
 #Region "combo popup"
     ''' <summary>
-    ''' F2 adds the typed text as a new list entry when bwlx returns False, then rebinds and opens
+    ''' F2 adds the typed text as a new list entry when LookupEntryExists returns False, then rebinds and opens
     ''' the list. F5 only rebinds. The combo's designer Tag and Name are passed through, so renaming
     ''' or retagging a combo changes what is sent.
     ''' </summary>
@@ -821,7 +821,7 @@ Public Class ItemMasterForm
                     MsgBox("Maaf,cek dulu dalam daftar, jika belum ada tambahkan" & sender.Name, MsgBoxStyle.Information)
                     Exit Sub
                 End If
-                If Not AppSettings.bwlx(sender.Tag, Trim(sender.Text)) Then
+                If Not AppSettings.LookupEntryExists(sender.Tag, Trim(sender.Text)) Then
                     WriteAuditLog(sender.Tag, Trim(sender.Text))
                     MsgBox(sender.Text & "berhasil dimasukkan.", MsgBoxStyle.Information)
                     BindLookupCombo(CType(sender, ComboBox), "" & sender.Name & "")

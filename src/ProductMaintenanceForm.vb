@@ -468,7 +468,7 @@ Public Class ProductMaintenanceForm
                     Exit Sub
                 End If
 
-                If Not AppSettings.bwlx(sender.Text, Trim(sender.Text)) Then
+                If Not AppSettings.LookupEntryExists(sender.Text, Trim(sender.Text)) Then
                     Call ExecuteSqlText(sender.Text, Trim(sender.Text))
                     MsgBox(sender.Text & " yang anda cari tidak ada", MsgBoxStyle.Information)
                     Call BindLookup(CType(sender, ComboBox), "select * from tub_ctr  where    nm_ctr like '%" & Replace(sender.Text, "'", "''") & "%'")

@@ -939,7 +939,7 @@ Public Class RecordEntryForm7
                     MsgBox("field " & sender.Name, MsgBoxStyle.Information)
                     Return
                 End If
-                If Not AppSettings.bwlx(sender.Name, Trim(CallByName(sender, "", CallType.Get))) Then
+                If Not AppSettings.LookupEntryExists(sender.Name, Trim(CallByName(sender, "", CallType.Get))) Then
                     RunCommand(sender.Name, Trim(CallByName(sender, "", CallType.Get)))
                     MsgBox(sender.Name & " belum ada!", MsgBoxStyle.Information)
                     Return

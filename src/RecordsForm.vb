@@ -690,7 +690,7 @@ Public Class RecordsForm
                     MsgBox("" & sender.Name, MsgBoxStyle.Information)
                     Exit Sub
                 End If
-                If Not AppSettings.bwlx(CStr(sender.Name), Trim(CStr(sender.Tag))) Then
+                If Not AppSettings.LookupEntryExists(CStr(sender.Name), Trim(CStr(sender.Tag))) Then
                     LogChange(CStr(sender.Tag), Trim(CStr(sender.Text)))
                     MsgBox(sender.Name & "", MsgBoxStyle.Information)
                     Exit Sub

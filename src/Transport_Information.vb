@@ -560,7 +560,7 @@ Public Class Transport_Information
     Private Sub Field_KeyDown(sender As Object, e As KeyEventArgs) Handles DetailTextBox.KeyDown, SourceTextBox.KeyDown, CodeTextBox.KeyDown
         Select Case e.KeyCode
             ' F1 opens the lookup for this field's Tag. F2 registers the typed text under that Tag
-            ' in T_Code_Master unless bwlx reports it as already present.
+            ' in T_Code_Master unless LookupEntryExists reports it as already present.
             Case Keys.F1
                 AppSettings.bvyi = "SELECT * FROM V_Lookup WHERE Lookup_Type = N'" & sender.Tag & "'"
                 MyServices2.Forms.citf.ShowDialog()
@@ -570,7 +570,7 @@ Public Class Transport_Information
                     MsgBox("Please enter " & sender.Tag, MsgBoxStyle.Information)
                     Exit Sub
                 End If
-                If Not AppSettings.bwlx(sender.Tag, Trim(sender.Text)) Then
+                If Not AppSettings.LookupEntryExists(sender.Tag, Trim(sender.Text)) Then
                     ExecuteTextCommand(sender.Tag, Trim(sender.Text))
                     MsgBox(sender.Tag & " has been registered.", MsgBoxStyle.Information)
                     Exit Sub
