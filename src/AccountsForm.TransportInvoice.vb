@@ -64,7 +64,7 @@ Partial Public Class AccountsForm
             _dataAccess.AddParameter("@NgayHoaDonVAT", SqlDataType.DateTime, DBNull.Value, ParamDirection.Input, True)
         End If
         _dataAccess.AddParameter("@IDHang", SqlDataType.varchar, My.Computer.Name, ParamDirection.Input, True)
-        _dataAccess.AddParameter("@ngaytaohd", SqlDataType.DateTime, Date.Now.ToString(AppSettings.bwjh & ""), ParamDirection.Input, True)
+        _dataAccess.AddParameter("@ngaytaohd", SqlDataType.DateTime, Date.Now.ToString(AppSettings.DbDateFormat & ""), ParamDirection.Input, True)
         _dataAccess.AddParameter("@Makhach", SqlDataType.varchar, AppSettings.bvyg, ParamDirection.Input, True)
         _dataAccess.AddParameter("@Thue", SqlDataType.varchar, "", ParamDirection.Input, True)
         _dataAccess.AddParameter("@Diengiai", SqlDataType.varchar, "", ParamDirection.Input, True)
@@ -78,7 +78,7 @@ Partial Public Class AccountsForm
     Public Sub SaveAll()
         _dataAccess.SetCommand("[proc_UpdateHDTT]", CommandKind.StoredProcedure)
         _dataAccess.AddParameter("@mahoadon", SqlDataType.int, Val(CountBox.Text), ParamDirection.Input, True)
-        _dataAccess.AddParameter("@ngaygiohd", SqlDataType.DateTime, Format(BirthDatePicker.Value, AppSettings.bwjh), ParamDirection.Input, True)
+        _dataAccess.AddParameter("@ngaygiohd", SqlDataType.DateTime, Format(BirthDatePicker.Value, AppSettings.DbDateFormat), ParamDirection.Input, True)
         _dataAccess.AddParameter("@solenhdieuhanh", SqlDataType.int, 0, ParamDirection.Input, True)
         _dataAccess.AddParameter("@makhachhang", SqlDataType.int, Val(CategoryLookUp.EditValue), ParamDirection.Input, True)
         _dataAccess.AddParameter("@mahoadonkhach", SqlDataType.int, 0, ParamDirection.Input, True)

@@ -163,15 +163,15 @@ Public NotInheritable Class AppSettings
     Public Shared HomeAccess, HomeSetting, BackgroundSetting, PC_val, CompanyProfile As String
 
     ' ---- Shared lists, formats and the values the screens hand to each other ----
-    Public Shared AllocationFormat As String = "0.00", AmountFormat As String = "0.00", bwbd As String = "0.00"
-    Public Shared bwbn As String = "0.00", bwdl As String = "0.00", bwdv As String = "0.00", bwef As String = "0.00"
+    Public Shared AllocationFormat As String = "0.00", AmountFormat As String = "0.00"
+    Public Shared bwbn As String = "0.00"
     Public Shared cFormatoNumerico2 As String = "0.00", CurrencyFormat As String = "0.00"
     Public Shared DecimalPlace As String = "0.00", DepreciationFormat As String = "0.00"
     Public Shared LineFormat As String = "0.00", MoneyFormat As String = "0.00", NumberFormat As String = "0.00"
     Public Shared PercentFormat As String = "0.00", QuantityFormat As String = "0.00", RateFormat As String = "0.00"
     Public Shared SubtotalFormat As String = "0.00", TaxFormat As String = "0.00", TotalFormat As String = "0.00"
-    Public Shared BillDateFormat As String = "yyyy-MM-dd", bwgz As String = "yyyy-MM-dd"
-    Public Shared bwjh As String = "yyyy-MM-dd", bwji As String = "yyyy-MM-dd", bwjk As String = "yyyy-MM-dd"
+    Public Shared BillDateFormat As String = "yyyy-MM-dd"
+    Public Shared bwji As String = "yyyy-MM-dd"
     Public Shared cFormatoFechaMy As String = "yyyy-MM-dd", Date_Format As String = "yyyy-MM-dd"
     Public Shared DateFormat As String = "yyyy-MM-dd", DateFormatSql As String = "yyyy-MM-dd"
     Public Shared DbDateFormat As String = "yyyy-MM-dd"

@@ -206,8 +206,8 @@ Partial Public Class DataEntryForm4
     Public Sub SaveRecord(ByVal condition As String, ByVal mode As Int32)
         _editDataSet.Clear()
         _sqlText = [Module].us(Of String)(3468037801UI) & condition & [Module].ut(Of String)(3885542987UI) &
-                  Format(ToDatePicker.Value, AppSettings.bwjk) &
-                  [Module].uq(Of String)(1790942887UI) & Format(FromDatePicker.Value, AppSettings.bwjk) & [Module].uq(Of String)(2654850089UI)
+                  Format(ToDatePicker.Value, AppSettings.SqlDateFormat) &
+                  [Module].uq(Of String)(1790942887UI) & Format(FromDatePicker.Value, AppSettings.SqlDateFormat) & [Module].uq(Of String)(2654850089UI)
         DataAdapter.FillDataSet(_sqlText, _editDataSet)
         _gridControl.DataSource = _editDataSet.Tables(0).DefaultView
 

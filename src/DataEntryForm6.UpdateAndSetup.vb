@@ -19,9 +19,9 @@ Partial Class DataEntryForm6
         ' CodeBox text goes through CDbl into an int parameter, so it must be numeric.
         _command.AddParameter(nc.bouy, SqlDataType.int, CDbl(CodeBox.Text), ParamDirection.Input, True)
         _command.AddParameter(nc.boux, SqlDataType.varchar, Trim(FilterLookUp.Text), ParamDirection.Input, True)
-        ' The date is passed as text in the AppSettings.bwjh format, even though the parameter
+        ' The date is passed as text in the AppSettings.DbDateFormat format, even though the parameter
         ' type is DateTime.
-        _command.AddParameter(nc.bouw, SqlDataType.DateTime, Format(DatePicker.Value, AppSettings.bwjh), ParamDirection.Input, True)
+        _command.AddParameter(nc.bouw, SqlDataType.DateTime, Format(DatePicker.Value, AppSettings.DbDateFormat), ParamDirection.Input, True)
         _command.AddParameter(nc.bouv, SqlDataType.varchar, 0, ParamDirection.Input, True)
         _command.AddParameter(nc.bouu, SqlDataType.varchar, nc.boud, ParamDirection.Input, True)
         _command.AddParameter(nc.bout, SqlDataType.varchar, "", ParamDirection.Input, True)

@@ -198,7 +198,7 @@ Partial Public Class DataEntryForm7
         _dataAccess.AddParameter([Module].ur(Of String)(1598994572UI), SqlDataType.varchar, Trim(CodeTextBox.Text), ParamDirection.Input, True)
         ' The date goes out as text in the format from settings while the parameter is typed
         ' DateTime. That format must therefore be one the conversion to DateTime can read.
-        _dataAccess.AddParameter([Module].ur(Of String)(2225374200UI), SqlDataType.DateTime, Format(DateValuePicker.Value, AppSettings.bwjh), ParamDirection.Input, True)
+        _dataAccess.AddParameter([Module].ur(Of String)(2225374200UI), SqlDataType.DateTime, Format(DateValuePicker.Value, AppSettings.DbDateFormat), ParamDirection.Input, True)
         _dataAccess.AddParameter([Module].up(Of String)(2803064281UI), SqlDataType.int, 0, ParamDirection.Input, True)
         _dataAccess.AddParameter([Module].us(Of String)(2837054838UI), SqlDataType.varchar, "", ParamDirection.Input, True)
         _dataAccess.AddParameter([Module].ut(Of String)(3909677237UI), SqlDataType.varchar, "", ParamDirection.Input, True)
@@ -345,7 +345,7 @@ Partial Public Class DataEntryForm7
         _dataAccess.SetCommand([Module].uq(Of String)(1282520550UI), CommandKind.StoredProcedure)
         _dataAccess.AddParameter([Module].us(Of String)(2608828029UI), SqlDataType.int, Val(CodeTextBox.Text), ParamDirection.Input, True)
         _dataAccess.AddParameter([Module].up(Of String)(1403949845UI), SqlDataType.varchar, Trim(CodeTextBox.Text), ParamDirection.Input, True)
-        _dataAccess.AddParameter([Module].ur(Of String)(922103788UI), SqlDataType.DateTime, Format(DateValuePicker.Value, AppSettings.bwjh), ParamDirection.Input, True)
+        _dataAccess.AddParameter([Module].ur(Of String)(922103788UI), SqlDataType.DateTime, Format(DateValuePicker.Value, AppSettings.DbDateFormat), ParamDirection.Input, True)
         _dataAccess.AddParameter([Module].us(Of String)(2492997876UI), SqlDataType.varchar, 0, ParamDirection.Input, True)
         _dataAccess.AddParameter([Module].ut(Of String)(1796515528UI), SqlDataType.varchar, "", ParamDirection.Input, True)
         _dataAccess.AddParameter([Module].uq(Of String)(1683458546UI), SqlDataType.varchar, "", ParamDirection.Input, True)

@@ -95,15 +95,15 @@ Partial Public Class DataEntryForm8
         _dataAccess.AddParameter([Module].uq(Of String)(2089340974UI), SqlDataType.varchar, GetText(CategoryComboBox), ParamDirection.Input, True)
         _dataAccess.AddParameter([Module].uq(Of String)(3592575594UI), SqlDataType.int, openCount, ParamDirection.Input, True)
         _dataAccess.AddParameter([Module].ut(Of String)(1789138216UI), SqlDataType.varchar, referenceText, ParamDirection.Input, True)
-        _dataAccess.AddParameter([Module].us(Of String)(1075175386UI), SqlDataType.DateTime, FormatText(GetPickerValue(UntilDatePicker), AppSettings.bwjh), ParamDirection.Input, True)
+        _dataAccess.AddParameter([Module].us(Of String)(1075175386UI), SqlDataType.DateTime, FormatText(GetPickerValue(UntilDatePicker), AppSettings.DbDateFormat), ParamDirection.Input, True)
         _dataAccess.AddParameter([Module].ur(Of String)(2574691090UI), SqlDataType.int, GetObjectValue(GetEditValue(blco)), ParamDirection.Input, True)
         _dataAccess.AddParameter([Module].us(Of String)(2429733275UI), SqlDataType.int, GetObjectValue(GetEditValue(PrimaryLookUp)), ParamDirection.Input, True)
         _dataAccess.AddParameter([Module].ut(Of String)(24737658UI), SqlDataType.varchar, TrimText(GetText(RemarkTextBox)), ParamDirection.Input, True)
-        _dataAccess.AddParameter([Module].us(Of String)(1729858032UI), SqlDataType.DateTime, FormatText(GetPickerValue(FromDatePicker), AppSettings.bwjh), ParamDirection.Input, True)
+        _dataAccess.AddParameter([Module].us(Of String)(1729858032UI), SqlDataType.DateTime, FormatText(GetPickerValue(FromDatePicker), AppSettings.DbDateFormat), ParamDirection.Input, True)
 
         _dataAccess.AddParameter([Module].ut(Of String)(2531249139UI), SqlDataType.float, ParseDouble(GetText(NameTextBox)), ParamDirection.Input, True)
 
-        _dataAccess.AddParameter([Module].uq(Of String)(3464173808UI), SqlDataType.DateTime, FormatText(GetPickerValue(ToDatePicker), AppSettings.bwjh), ParamDirection.Input, True)
+        _dataAccess.AddParameter([Module].uq(Of String)(3464173808UI), SqlDataType.DateTime, FormatText(GetPickerValue(ToDatePicker), AppSettings.DbDateFormat), ParamDirection.Input, True)
         _dataAccess.AddParameter([Module].ut(Of String)(108285369UI), SqlDataType.int, GetObjectValue(GetSelectedValue(ItemComboBox)), ParamDirection.Input, True)
         _dataAccess.AddParameter([Module].ut(Of String)(39580052UI), SqlDataType.float, ParseDouble(GetText(blak)), ParamDirection.Input, True)
         _dataAccess.AddParameter([Module].up(Of String)(2251580729UI), SqlDataType.float, secondRateA, ParamDirection.Input, True)
@@ -164,7 +164,7 @@ Partial Public Class DataEntryForm8
         _dataAccess.AddParameter([Module].ur(Of String)(1003087456UI), SqlDataType.varchar, "", ParamDirection.Input, True)
         _dataAccess.AddParameter([Module].us(Of String)(3986718924UI), SqlDataType.int, 0, ParamDirection.Input, True)
         _dataAccess.AddParameter([Module].uq(Of String)(171760798UI), SqlDataType.varchar, GetComputerName(MyServices2.Computer), ParamDirection.Input, True)
-        _dataAccess.AddParameter([Module].ur(Of String)(3098251879UI), SqlDataType.DateTime, DateTime.Now.ToString(ConcatTwoStrings(AppSettings.bwjh, [Module].ur(Of String)(1748708429UI))), ParamDirection.Input, True)
+        _dataAccess.AddParameter([Module].ur(Of String)(3098251879UI), SqlDataType.DateTime, DateTime.Now.ToString(ConcatTwoStrings(AppSettings.DbDateFormat, [Module].ur(Of String)(1748708429UI))), ParamDirection.Input, True)
         _dataAccess.AddParameter([Module].us(Of String)(2190794830UI), SqlDataType.varchar, AppSettings.bvyg, ParamDirection.Input, True)
         _dataAccess.AddParameter([Module].uq(Of String)(1282039800UI), SqlDataType.int, AppSettings.bvzq, ParamDirection.Input, True)
 
@@ -293,8 +293,8 @@ Partial Public Class DataEntryForm8
         Dim stockAmount = GetStockAmount(_pageNumber)
 
         _dataAccess.SetCommand([Module].up(Of String)(84792473UI), CommandKind.StoredProcedure)
-        _dataAccess.AddParameter([Module].uq(Of String)(2498083131UI), SqlDataType.DateTime, FormatText(GetPickerValue(UntilDatePicker), AppSettings.bwjh), ParamDirection.Input, True)
-        _dataAccess.AddParameter([Module].up(Of String)(1094283952UI), SqlDataType.DateTime, FormatText(GetPickerValue(UntilDatePicker), AppSettings.bwjh), ParamDirection.Input, True)
+        _dataAccess.AddParameter([Module].uq(Of String)(2498083131UI), SqlDataType.DateTime, FormatText(GetPickerValue(UntilDatePicker), AppSettings.DbDateFormat), ParamDirection.Input, True)
+        _dataAccess.AddParameter([Module].up(Of String)(1094283952UI), SqlDataType.DateTime, FormatText(GetPickerValue(UntilDatePicker), AppSettings.DbDateFormat), ParamDirection.Input, True)
         _dataAccess.AddParameter([Module].uq(Of String)(1568340004UI), SqlDataType.int, _pageNumber, ParamDirection.Input, True)
         _dataAccess.AddParameter([Module].ur(Of String)(1046112895UI), SqlDataType.int, stockAmount, ParamDirection.Input, True)
         _dataAccess.AddParameter([Module].ur(Of String)(3435476556UI), SqlDataType.int, orderNumber, ParamDirection.Input, True)
@@ -309,7 +309,7 @@ Partial Public Class DataEntryForm8
         _dataAccess.AddParameter([Module].uq(Of String)(3578036574UI), SqlDataType.int, 0, ParamDirection.Input, True)
         _dataAccess.AddParameter([Module].up(Of String)(4191841755UI), SqlDataType.int, 0, ParamDirection.Input, True)
         _dataAccess.AddParameter([Module].ur(Of String)(1780977468UI), SqlDataType.varchar, GetComputerName(MyServices2.Computer), ParamDirection.Input, True)
-        _dataAccess.AddParameter([Module].ur(Of String)(498321512UI), SqlDataType.DateTime, DateTime.Now.ToString(ConcatTwoStrings(AppSettings.bwjh, [Module].uq(Of String)(3411558969UI))), ParamDirection.Input, True)
+        _dataAccess.AddParameter([Module].ur(Of String)(498321512UI), SqlDataType.DateTime, DateTime.Now.ToString(ConcatTwoStrings(AppSettings.DbDateFormat, [Module].uq(Of String)(3411558969UI))), ParamDirection.Input, True)
         _dataAccess.AddParameter([Module].up(Of String)(1645324537UI), SqlDataType.varchar, AppSettings.bvyg, ParamDirection.Input, True)
         _dataAccess.AddParameter([Module].us(Of String)(2895222895UI), SqlDataType.varchar, [Module].ut(Of String)(579483105UI) & Trim(RemarkTextBox.Text) & [Module].uq(Of String)(2860472815UI) & Format(FromDatePicker.Value, AppSettings.bwji), ParamDirection.Input, True)
         _dataAccess.AddParameter([Module].up(Of String)(1604164227UI), SqlDataType.varchar, "", ParamDirection.Input, True)
@@ -365,8 +365,8 @@ Partial Public Class DataEntryForm8
         Dim statusText = GetStatusText(entryNumber, orderNumber)
 
         _dataAccess.SetCommand([Module].ut(Of String)(2551668402UI), CommandKind.StoredProcedure)
-        _dataAccess.AddParameter([Module].ut(Of String)(4104560457UI), SqlDataType.DateTime, FormatText(GetPickerValue(FromDatePicker), AppSettings.bwjh), ParamDirection.Input, True)
-        _dataAccess.AddParameter([Module].up(Of String)(1094283952UI), SqlDataType.DateTime, FormatText(GetPickerValue(UntilDatePicker), AppSettings.bwjh), ParamDirection.Input, True)
+        _dataAccess.AddParameter([Module].ut(Of String)(4104560457UI), SqlDataType.DateTime, FormatText(GetPickerValue(FromDatePicker), AppSettings.DbDateFormat), ParamDirection.Input, True)
+        _dataAccess.AddParameter([Module].up(Of String)(1094283952UI), SqlDataType.DateTime, FormatText(GetPickerValue(UntilDatePicker), AppSettings.DbDateFormat), ParamDirection.Input, True)
         _dataAccess.AddParameter([Module].ut(Of String)(2214034658UI), SqlDataType.int, entryNumber, ParamDirection.Input, True)
         _dataAccess.AddParameter([Module].ur(Of String)(1046112895UI), SqlDataType.int, nextSerial, ParamDirection.Input, True)
         _dataAccess.AddParameter([Module].uq(Of String)(3362819260UI), SqlDataType.int, orderNumber, ParamDirection.Input, True)
@@ -381,7 +381,7 @@ Partial Public Class DataEntryForm8
         _dataAccess.AddParameter([Module].ur(Of String)(3018788374UI), SqlDataType.int, 0, ParamDirection.Input, True)
         _dataAccess.AddParameter([Module].up(Of String)(4191841755UI), SqlDataType.int, 0, ParamDirection.Input, True)
         _dataAccess.AddParameter([Module].us(Of String)(303353630UI), SqlDataType.varchar, GetComputerName(MyServices2.Computer), ParamDirection.Input, True)
-        _dataAccess.AddParameter([Module].up(Of String)(888605245UI), SqlDataType.DateTime, DateTime.Now.ToString(ConcatTwoStrings(AppSettings.bwjh, [Module].ur(Of String)(1748708429UI))), ParamDirection.Input, True)
+        _dataAccess.AddParameter([Module].up(Of String)(888605245UI), SqlDataType.DateTime, DateTime.Now.ToString(ConcatTwoStrings(AppSettings.DbDateFormat, [Module].ur(Of String)(1748708429UI))), ParamDirection.Input, True)
         _dataAccess.AddParameter([Module].uq(Of String)(3883045204UI), SqlDataType.varchar, AppSettings.bvyg, ParamDirection.Input, True)
         _dataAccess.AddParameter([Module].ur(Of String)(3790828091UI), SqlDataType.varchar, [Module].up(Of String)(1630839212UI) & Trim(RemarkTextBox.Text) & [Module].uq(Of String)(2860472815UI) & Format(FromDatePicker.Value, AppSettings.bwji), ParamDirection.Input, True)
         _dataAccess.AddParameter([Module].ur(Of String)(3202544874UI), SqlDataType.varchar, "", ParamDirection.Input, True)
@@ -408,7 +408,7 @@ Partial Public Class DataEntryForm8
                     SaveNewEntry(Val(CodeLabel.Text), statusText, partyName)
 
                 Case 1
-                    _sqlText = [Module].uq(Of String)(3956034580UI) & Format(FromDatePicker.Value, AppSettings.bwjk) & [Module].us(Of String)(2550211066UI) & Format(UntilDatePicker.Value, AppSettings.bwjk) & [Module].ut(Of String)(3926399067UI) &
+                    _sqlText = [Module].uq(Of String)(3956034580UI) & Format(FromDatePicker.Value, AppSettings.SqlDateFormat) & [Module].us(Of String)(2550211066UI) & Format(UntilDatePicker.Value, AppSettings.SqlDateFormat) & [Module].ut(Of String)(3926399067UI) &
                         _pageNumber & [Module].ut(Of String)(6197831UI) & Val(AdvanceTextBox.Text) & [Module].ur(Of String)(2161434857UI) & Val(PrimaryLookUp.EditValue) & [Module].ut(Of String)(3664874283UI) & Val(AdvanceTextBox.Text) & [Module].us(Of String)(2724740411UI) & Val(TotalLabel.Text) & [Module].uq(Of String)(947240262UI) & QuoteSqlText(Trim(ReportTextBox.Text)) & [Module].ut(Of String)(2540576103UI) & Val(blae.Text) &
                         [Module].up(Of String)(2357608151UI) & QuoteSqlText(Trim(RemarkTextBox.Text)) & [Module].uq(Of String)(2860472815UI) & Format(FromDatePicker.Value, AppSettings.bwji) & [Module].uq(Of String)(1025182327UI) &
                         Val(CodeLabel.Text) & [Module].ut(Of String)(1497840874UI) & _pageNumber & [Module].up(Of String)(703868830UI) & AppSettings.bwgj

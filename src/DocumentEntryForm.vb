@@ -377,9 +377,9 @@ Public Class DocumentEntryForm
                 End If
             End If
         Next
-        PaymentTotalTextBox.Text = Format(Val(PaymentSubtotalTextBox.Text) + Val(PaymentTaxTextBox.Text), AppConfig.bwbd)
+        PaymentTotalTextBox.Text = Format(Val(PaymentSubtotalTextBox.Text) + Val(PaymentTaxTextBox.Text), AppConfig.TotalFormat)
         ' Val stops at the first character it cannot read, so this balance holds only while the
-        ' AppConfig.bwbd format writes no group separators.
+        ' AppConfig.TotalFormat format writes no group separators.
         PaymentBalanceTextBox.Text = CStr(Val(PaymentTotalTextBox.Text) - Val(PaymentPaidTextBox.Text))
     End Sub
 
@@ -396,7 +396,7 @@ Public Class DocumentEntryForm
                 End If
             End If
         Next
-        ExpenseTotalTextBox.Text = Format(Val(ExpenseSubtotalTextBox.Text) + Val(ExpenseTaxTextBox.Text), AppConfig.bwbd)
+        ExpenseTotalTextBox.Text = Format(Val(ExpenseSubtotalTextBox.Text) + Val(ExpenseTaxTextBox.Text), AppConfig.TotalFormat)
         ExpenseBalanceTextBox.Text = CStr(Val(ExpenseTotalTextBox.Text) - Val(ExpensePaidTextBox.Text))
     End Sub
 
@@ -450,8 +450,8 @@ Public Class DocumentEntryForm
         BC.AddParameter("@ah19", SqlColumnType.int, AppConfig.bvxi, ParamDirection.Input, True)
         ' BtSave_Click rejects an empty document date before this runs. The entry date is set to
         ' the current time on load.
-        BC.AddParameter("@ah20", SqlColumnType.DateTime, Format(DocumentDateEdit.EditValue, AppConfig.bwgz), ParamDirection.Input, True)
-        BC.AddParameter("@ah21", SqlColumnType.DateTime, Format(EntryDateEdit.EditValue, AppConfig.bwgz), ParamDirection.Input, True)
+        BC.AddParameter("@ah20", SqlColumnType.DateTime, Format(DocumentDateEdit.EditValue, AppConfig.DbDateFormat), ParamDirection.Input, True)
+        BC.AddParameter("@ah21", SqlColumnType.DateTime, Format(EntryDateEdit.EditValue, AppConfig.DbDateFormat), ParamDirection.Input, True)
         BC.AddParameter("@ah22", SqlColumnType.int, Val(SummaryHintLabel.Text), ParamDirection.Input, True)
         BC.ExecuteCommand()
 

@@ -252,7 +252,7 @@ Partial Public Class EntryForm
         If _secondaryFilterLookUp.Text <> "" Then
             filter = CStr(filter & DataAccess3.bqjk & _secondaryFilterLookUp.GetColumnValue(DataAccess3.bqkb) & DataAccess3.bqkb)
         End If
-        _sql = DataAccess3.bqjg & condition & DataAccess3.bqik & Format(_fromDatePicker.Value, AppSettings.bwjk) & DataAccess3.bqim & Format(_toDatePicker.Value, AppSettings.bwjk) & DataAccess3.bqjg & filter & DataAccess3.bqjy
+        _sql = DataAccess3.bqjg & condition & DataAccess3.bqik & Format(_fromDatePicker.Value, AppSettings.SqlDateFormat) & DataAccess3.bqim & Format(_toDatePicker.Value, AppSettings.SqlDateFormat) & DataAccess3.bqjg & filter & DataAccess3.bqjy
         _database.FillDataSet(_sql, _searchDataSet)
         _mainGrid.DataSource = _searchDataSet.Tables(0).DefaultView
         _mainGridView.OptionsView.ColumnAutoWidth = False

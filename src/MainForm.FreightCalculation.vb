@@ -59,77 +59,77 @@ Partial Public Class MainForm
     Public Sub CalculateRow(ByVal row As DataRow)
         Dim hinhthuc As Object = _itemGridView.GetFocusedRowCellValue("Hinhthuc")
         If hinhthuc = "" Then
-            row("DoanhThu") = Format(Val(row("So_cont")) * Val(row("Don_gia")), AppSettings.bwdv)
+            row("DoanhThu") = Format(Val(row("So_cont")) * Val(row("Don_gia")), AppSettings.AmountFormat)
             ' Order matters here. The total uses the freight before the discount, and only then is
             ' the freight reduced. For example, freight 1000, cash charge 200 and discount 50 give
             ' a total of 1200 and a freight of 950.
-            row("ThanhTien") = Format(Val(row("Cuoc_van_chuyen")) + Val(row("Chi_bang_tien")), AppSettings.bwdv)
-            row("Cuoc_van_chuyen") = Format(Val(row("Cuoc_van_chuyen")) - Val(row("Chiet_khau")), AppSettings.bwdv)
+            row("ThanhTien") = Format(Val(row("Cuoc_van_chuyen")) + Val(row("Chi_bang_tien")), AppSettings.AmountFormat)
+            row("Cuoc_van_chuyen") = Format(Val(row("Cuoc_van_chuyen")) - Val(row("Chiet_khau")), AppSettings.AmountFormat)
             row("Hinhthuc") = ""
 
         ElseIf hinhthuc = "" Then
-            row("DoanhThu") = Format(Val(row("So_cont")) * Val(row("Don_gia")), AppSettings.bwdv)
-            row("Cuoc_van_chuyen") = Format(Val(row("ThanhTien")) + Val(row("Chi_bang_tien")), AppSettings.bwdv)
-            row("ThanhTien") = Format(Val(row("ThanhTien")) - Val(row("Chiet_khau")), AppSettings.bwdv)
+            row("DoanhThu") = Format(Val(row("So_cont")) * Val(row("Don_gia")), AppSettings.AmountFormat)
+            row("Cuoc_van_chuyen") = Format(Val(row("ThanhTien")) + Val(row("Chi_bang_tien")), AppSettings.AmountFormat)
+            row("ThanhTien") = Format(Val(row("ThanhTien")) - Val(row("Chiet_khau")), AppSettings.AmountFormat)
             row("Hinhthuc") = ""
 
         ElseIf hinhthuc = "" Then
-            row("ThanhTien") = Format(Val(row("So_cont")) * Val(row("Don_gia")), AppSettings.bwdv)
-            row("ThanhTien") = Format(Val(row("Cuoc_van_chuyen")) + Val(row("Chi_bang_tien")), AppSettings.bwdv)
-            row("ThanhTien") = Format(Val(row("Cuoc_van_chuyen")) - Val(row("Chiet_khau")), AppSettings.bwdv)
+            row("ThanhTien") = Format(Val(row("So_cont")) * Val(row("Don_gia")), AppSettings.AmountFormat)
+            row("ThanhTien") = Format(Val(row("Cuoc_van_chuyen")) + Val(row("Chi_bang_tien")), AppSettings.AmountFormat)
+            row("ThanhTien") = Format(Val(row("Cuoc_van_chuyen")) - Val(row("Chiet_khau")), AppSettings.AmountFormat)
             row("Hinhthuc") = ""
 
         ElseIf hinhthuc = "" Then
-            row("DoanhThu") = Format(Val(row("SoCont")) * Val(row("Don_gia")), AppSettings.bwdv)
-            row("ThanhTien") = Format(Val(row("Cuoc_van_chuyen")) + Val(row("Chi_bang_tien")), AppSettings.bwdv)
-            row("DoanhThu") = Format(Val(row("ThanhTien")) - Val(row("Chiet_khau")), AppSettings.bwdv)
+            row("DoanhThu") = Format(Val(row("SoCont")) * Val(row("Don_gia")), AppSettings.AmountFormat)
+            row("ThanhTien") = Format(Val(row("Cuoc_van_chuyen")) + Val(row("Chi_bang_tien")), AppSettings.AmountFormat)
+            row("DoanhThu") = Format(Val(row("ThanhTien")) - Val(row("Chiet_khau")), AppSettings.AmountFormat)
             row("Hinhthuc") = ""
 
         ElseIf hinhthuc = "" Then
-            row("DoanhThu") = Format(1 * Val(row("Gia_khoan")), AppSettings.bwdv)
-            row("DoanhThu") = Format(Val(row("ThanhTien")) + Val(row("Chi_bang_tien")), AppSettings.bwdv)
-            row("Cuoc_van_chuyen") = Format(Val(row("ThanhTien")) - Val(row("Chiet_khau")), AppSettings.bwdv)
+            row("DoanhThu") = Format(1 * Val(row("Gia_khoan")), AppSettings.AmountFormat)
+            row("DoanhThu") = Format(Val(row("ThanhTien")) + Val(row("Chi_bang_tien")), AppSettings.AmountFormat)
+            row("Cuoc_van_chuyen") = Format(Val(row("ThanhTien")) - Val(row("Chiet_khau")), AppSettings.AmountFormat)
             row("Hinhthuc") = ""
 
         ElseIf hinhthuc = "" Then
             If _itemGridView.GetFocusedRowCellValue("Gia2T") <> _itemGridView.GetFocusedRowCellValue("So_cont") Then
                 If _itemGridView.GetFocusedRowCellValue("SoLuong") > _itemGridView.GetFocusedRowCellValue("GiacX4") Then
-                    row("Cuoc_van_chuyen") = Format(Val(row("Don_vi_tinh")) * Val(row("Don_gia")), AppSettings.bwdv)
+                    row("Cuoc_van_chuyen") = Format(Val(row("Don_vi_tinh")) * Val(row("Don_gia")), AppSettings.AmountFormat)
                 Else
-                    row("Cuoc_van_chuyen") = Format(Val(row("SoLuong")) * Val(row("Gia_khoan")), AppSettings.bwdv)
+                    row("Cuoc_van_chuyen") = Format(Val(row("SoLuong")) * Val(row("Gia_khoan")), AppSettings.AmountFormat)
                 End If
             Else
-                row("Cuoc_van_chuyen") = Format(Val(row("So_cont")) * Val(row("Gia_khoan")), AppSettings.bwdv)
+                row("Cuoc_van_chuyen") = Format(Val(row("So_cont")) * Val(row("Gia_khoan")), AppSettings.AmountFormat)
             End If
-            row("Cuoc_van_chuyen") = Format(Val(row("ThanhTien")) + Val(row("Chi_bang_tien")), AppSettings.bwdv)
-            row("ThanhTien") = Format(Val(row("ThanhTien")) - Val(row("Chiet_khau")), AppSettings.bwdv)
+            row("Cuoc_van_chuyen") = Format(Val(row("ThanhTien")) + Val(row("Chi_bang_tien")), AppSettings.AmountFormat)
+            row("ThanhTien") = Format(Val(row("ThanhTien")) - Val(row("Chiet_khau")), AppSettings.AmountFormat)
             row("Hinhthuc") = ""
 
         ElseIf hinhthuc = "" Then
             If _itemGridView.GetFocusedRowCellValue("SoCont") <> _itemGridView.GetFocusedRowCellValue("So_cont") Then
                 If _itemGridView.GetFocusedRowCellValue("SoLuong") < _itemGridView.GetFocusedRowCellValue("Gia4X") Then
-                    row("ThanhTien") = Format(Val(row("So_cont")) * Val(row("Don_gia")), AppSettings.bwdv)
+                    row("ThanhTien") = Format(Val(row("So_cont")) * Val(row("Don_gia")), AppSettings.AmountFormat)
                 Else
-                    row("Cuoc_van_chuyen") = Format(Val(row("SoLuong")) * Val(row("Don_gia")), AppSettings.bwdv)
+                    row("Cuoc_van_chuyen") = Format(Val(row("SoLuong")) * Val(row("Don_gia")), AppSettings.AmountFormat)
                 End If
             Else
-                row("DoanhThu") = Format(Val(row("So_cont")) * Val(row("Don_gia")), AppSettings.bwdv)
+                row("DoanhThu") = Format(Val(row("So_cont")) * Val(row("Don_gia")), AppSettings.AmountFormat)
             End If
-            row("ThanhTien") = Format(Val(row("ThanhTien")) + Val(row("Chi_bang_tien")), AppSettings.bwdv)
-            row("ThanhTien") = Format(Val(row("Cuoc_van_chuyen")) - Val(row("Chiet_khau")), AppSettings.bwdv)
+            row("ThanhTien") = Format(Val(row("ThanhTien")) + Val(row("Chi_bang_tien")), AppSettings.AmountFormat)
+            row("ThanhTien") = Format(Val(row("Cuoc_van_chuyen")) - Val(row("Chiet_khau")), AppSettings.AmountFormat)
             row("Hinhthuc") = ""
 
         ElseIf hinhthuc = "" Then
             ' The product is scaled down by 10000; for example 2 × 5000 × 300 / 10000 = 300.
-            row("DoanhThu") = Format(Val(row("So_cont")) * Val(row("Do_xang_dau")) * Val(row("Don_gia")) / 10000, AppSettings.bwdv)
-            row("ThanhTien") = Format(Val(row("Cuoc_van_chuyen")) + Val(row("Chi_bang_tien")), AppSettings.bwdv)
-            row("DoanhThu") = Format(Val(row("DoanhThu")) - Val(row("Chiet_khau")), AppSettings.bwdv)
+            row("DoanhThu") = Format(Val(row("So_cont")) * Val(row("Do_xang_dau")) * Val(row("Don_gia")) / 10000, AppSettings.AmountFormat)
+            row("ThanhTien") = Format(Val(row("Cuoc_van_chuyen")) + Val(row("Chi_bang_tien")), AppSettings.AmountFormat)
+            row("DoanhThu") = Format(Val(row("DoanhThu")) - Val(row("Chiet_khau")), AppSettings.AmountFormat)
             row("Hinhthuc") = ""
 
         ElseIf hinhthuc = "" Then
-            row("ThanhTien") = Format(Val(row("So_cont")) * Val(row("Gia_khoan")) * Val(row("Don_vi_tinh")), AppSettings.bwdv)
-            row("Cuoc_van_chuyen") = Format(Val(row("ThanhTien")) + Val(row("Chi_bang_tien")), AppSettings.bwdv)
-            row("Cuoc_van_chuyen") = Format(Val(row("Cuoc_van_chuyen")) - Val(row("Chiet_khau")), AppSettings.bwdv)
+            row("ThanhTien") = Format(Val(row("So_cont")) * Val(row("Gia_khoan")) * Val(row("Don_vi_tinh")), AppSettings.AmountFormat)
+            row("Cuoc_van_chuyen") = Format(Val(row("ThanhTien")) + Val(row("Chi_bang_tien")), AppSettings.AmountFormat)
+            row("Cuoc_van_chuyen") = Format(Val(row("Cuoc_van_chuyen")) - Val(row("Chiet_khau")), AppSettings.AmountFormat)
             row("Hinhthuc") = ""
         End If
 
@@ -145,74 +145,74 @@ Partial Public Class MainForm
 
         Dim soKm As Object = _itemGridView.GetFocusedRowCellValue("So_km")
         If soKm = "" Then
-            row("Khe") = Format(Val(row("Don_vi_tinh")) * Val(row("Alpha")), AppSettings.bwdv)
-            row("s_b") = Format(Val(row("Gia_khoan")) + Val(row("Gia")), AppSettings.bwdv)
-            row("s_x") = Format(Val(row("Cuoc_co_gio_cho")) - Val(row("Cuoc_khac")), AppSettings.bwdv)
+            row("Khe") = Format(Val(row("Don_vi_tinh")) * Val(row("Alpha")), AppSettings.AmountFormat)
+            row("s_b") = Format(Val(row("Gia_khoan")) + Val(row("Gia")), AppSettings.AmountFormat)
+            row("s_x") = Format(Val(row("Cuoc_co_gio_cho")) - Val(row("Cuoc_khac")), AppSettings.AmountFormat)
             row("So_km") = ""
 
         ElseIf soKm = "" Then
-            row("Cuoc_co_gio_cho") = Format(Val(row("So_phieu")) * Val(row("Ton_kho_binh_quan")), AppSettings.bwdv)
-            row("Gia_khoan") = Format(Val(row("s_x")) + Val(row("Gia")), AppSettings.bwdv)
-            row("s_x") = Format(Val(row("s_b")) - Val(row("Chiet_khau")), AppSettings.bwdv)
+            row("Cuoc_co_gio_cho") = Format(Val(row("So_phieu")) * Val(row("Ton_kho_binh_quan")), AppSettings.AmountFormat)
+            row("Gia_khoan") = Format(Val(row("s_x")) + Val(row("Gia")), AppSettings.AmountFormat)
+            row("s_x") = Format(Val(row("s_b")) - Val(row("Chiet_khau")), AppSettings.AmountFormat)
             row("So_km") = ""
 
         ElseIf soKm = "" Then
-            row("s_x") = Format(Val(row("Don_vi_tinh")) * Val(row("Alpha")), AppSettings.bwdv)
-            row("Cuoc_co_gio_cho") = Format(Val(row("Gia_khoan")) + Val(row("Cuoc_bao_hiem")), AppSettings.bwdv)
-            row("Khe") = Format(Val(row("s_x")) - Val(row("Chiet_khau")), AppSettings.bwdv)
+            row("s_x") = Format(Val(row("Don_vi_tinh")) * Val(row("Alpha")), AppSettings.AmountFormat)
+            row("Cuoc_co_gio_cho") = Format(Val(row("Gia_khoan")) + Val(row("Cuoc_bao_hiem")), AppSettings.AmountFormat)
+            row("Khe") = Format(Val(row("s_x")) - Val(row("Chiet_khau")), AppSettings.AmountFormat)
             row("So_km") = ""
 
         ElseIf soKm = "" Then
-            row("Gia_khoan") = Format(Val(row("Gia2T")) * Val(row("Alpha")), AppSettings.bwdv)
-            row("s_b") = Format(Val(row("Gia_khoan")) + Val(row("Cuoc_bao_hiem")), AppSettings.bwdv)
-            row("Gia_khoan") = Format(Val(row("Gia_khoan")) - Val(row("Cuoc_khac")), AppSettings.bwdv)
+            row("Gia_khoan") = Format(Val(row("Gia2T")) * Val(row("Alpha")), AppSettings.AmountFormat)
+            row("s_b") = Format(Val(row("Gia_khoan")) + Val(row("Cuoc_bao_hiem")), AppSettings.AmountFormat)
+            row("Gia_khoan") = Format(Val(row("Gia_khoan")) - Val(row("Cuoc_khac")), AppSettings.AmountFormat)
             row("So_km") = ""
 
         ElseIf soKm = "" Then
-            row("Gia_khoan") = Format(1 * Val(row("Alpha")), AppSettings.bwdv)
-            row("Khe") = Format(Val(row("Cuoc_co_gio_cho")) + Val(row("Cuoc_bao_hiem")), AppSettings.bwdv)
-            row("Gia_khoan") = Format(Val(row("s_b")) - Val(row("Chiet_khau")), AppSettings.bwdv)
+            row("Gia_khoan") = Format(1 * Val(row("Alpha")), AppSettings.AmountFormat)
+            row("Khe") = Format(Val(row("Cuoc_co_gio_cho")) + Val(row("Cuoc_bao_hiem")), AppSettings.AmountFormat)
+            row("Gia_khoan") = Format(Val(row("s_b")) - Val(row("Chiet_khau")), AppSettings.AmountFormat)
             row("So_km") = ""
 
         ElseIf soKm = "" Then
-            row("s_b") = Format(Val(row("So_phieu")) * Val(row("Ton_kho_binh_quan")), AppSettings.bwdv)
+            row("s_b") = Format(Val(row("So_phieu")) * Val(row("Ton_kho_binh_quan")), AppSettings.AmountFormat)
             If _itemGridView.GetFocusedRowCellValue("SoLuong") <> _itemGridView.GetFocusedRowCellValue("So_cont") Then
                 If _itemGridView.GetFocusedRowCellValue("SoCont") > _itemGridView.GetFocusedRowCellValue("So_cont") Then
-                    row("Khe") = Format(Val(row("Don_vi_tinh")) * Val(row("Alpha")), AppSettings.bwdv)
+                    row("Khe") = Format(Val(row("Don_vi_tinh")) * Val(row("Alpha")), AppSettings.AmountFormat)
                 Else
-                    row("s_b") = Format(Val(row("SoLuong")) * Val(row("Ton_kho_binh_quan")), AppSettings.bwdv)
+                    row("s_b") = Format(Val(row("SoLuong")) * Val(row("Ton_kho_binh_quan")), AppSettings.AmountFormat)
                 End If
             Else
-                row("Khe") = Format(Val(row("So_cont")) * Val(row("Alpha")), AppSettings.bwdv)
+                row("Khe") = Format(Val(row("So_cont")) * Val(row("Alpha")), AppSettings.AmountFormat)
             End If
-            row("Cuoc_co_gio_cho") = Format(Val(row("Khe")) + Val(row("Cuoc_khac")), AppSettings.bwdv)
-            row("Cuoc_co_gio_cho") = Format(Val(row("Cuoc_co_gio_cho")) - Val(row("Chiet_khau")), AppSettings.bwdv)
+            row("Cuoc_co_gio_cho") = Format(Val(row("Khe")) + Val(row("Cuoc_khac")), AppSettings.AmountFormat)
+            row("Cuoc_co_gio_cho") = Format(Val(row("Cuoc_co_gio_cho")) - Val(row("Chiet_khau")), AppSettings.AmountFormat)
             row("So_km") = ""
 
         ElseIf soKm = "" Then
             If _itemGridView.GetFocusedRowCellValue("Gia2T") <> _itemGridView.GetFocusedRowCellValue("So_cont") Then
                 If _itemGridView.GetFocusedRowCellValue("SoCont") < _itemGridView.GetFocusedRowCellValue("So_cont") Then
-                    row("Gia_khoan") = Format(Val(row("So_cont")) * Val(row("Alpha")), AppSettings.bwdv)
+                    row("Gia_khoan") = Format(Val(row("So_cont")) * Val(row("Alpha")), AppSettings.AmountFormat)
                 Else
-                    row("Gia_khoan") = Format(Val(row("SoLuong")) * Val(row("Ton_kho_binh_quan")), AppSettings.bwdv)
+                    row("Gia_khoan") = Format(Val(row("SoLuong")) * Val(row("Ton_kho_binh_quan")), AppSettings.AmountFormat)
                 End If
             Else
-                row("s_x") = Format(Val(row("Gia4X")) * Val(row("Ton_kho_binh_quan")), AppSettings.bwdv)
+                row("s_x") = Format(Val(row("Gia4X")) * Val(row("Ton_kho_binh_quan")), AppSettings.AmountFormat)
             End If
-            row("s_b") = Format(Val(row("Gia_khoan")) + Val(row("Cuoc_bao_hiem")), AppSettings.bwdv)
-            row("s_x") = Format(Val(row("Khe")) - Val(row("Chiet_khau")), AppSettings.bwdv)
+            row("s_b") = Format(Val(row("Gia_khoan")) + Val(row("Cuoc_bao_hiem")), AppSettings.AmountFormat)
+            row("s_x") = Format(Val(row("Khe")) - Val(row("Chiet_khau")), AppSettings.AmountFormat)
             row("So_km") = ""
 
         ElseIf soKm = "" Then
-            row("Gia_khoan") = Format(Val(row("Ngay_khac")) * Val(row("Binh_quan")) * Val(row("Alpha")) / 10000, AppSettings.bwdv)
-            row("Gia_khoan") = Format(Val(row("s_b")) + Val(row("Cuoc_bao_hiem")), AppSettings.bwdv)
-            row("Gia_khoan") = Format(Val(row("s_x")) - Val(row("Du_thu")), AppSettings.bwdv)
+            row("Gia_khoan") = Format(Val(row("Ngay_khac")) * Val(row("Binh_quan")) * Val(row("Alpha")) / 10000, AppSettings.AmountFormat)
+            row("Gia_khoan") = Format(Val(row("s_b")) + Val(row("Cuoc_bao_hiem")), AppSettings.AmountFormat)
+            row("Gia_khoan") = Format(Val(row("s_x")) - Val(row("Du_thu")), AppSettings.AmountFormat)
             row("So_km") = ""
 
         ElseIf soKm = "" Then
-            row("Khe") = Format(Val(row("So_cont")) * Val(row("Ton_kho_binh_quan")) * Val(row("Do_xang_dau")), AppSettings.bwdv)
-            row("Khe") = Format(Val(row("s_b")) + Val(row("Cuoc_bao_hiem")), AppSettings.bwdv)
-            row("Cuoc_co_gio_cho") = Format(Val(row("s_x")) - Val(row("Du_thu")), AppSettings.bwdv)
+            row("Khe") = Format(Val(row("So_cont")) * Val(row("Ton_kho_binh_quan")) * Val(row("Do_xang_dau")), AppSettings.AmountFormat)
+            row("Khe") = Format(Val(row("s_b")) + Val(row("Cuoc_bao_hiem")), AppSettings.AmountFormat)
+            row("Cuoc_co_gio_cho") = Format(Val(row("s_x")) - Val(row("Du_thu")), AppSettings.AmountFormat)
             row("So_km") = ""
         End If
 
@@ -227,14 +227,14 @@ Partial Public Class MainForm
         ' When Tong_chi is not above zero, Cuoc_khac is forced to 0 and the line total falls back
         ' to the revenue.
         If row("Tong_chi") > 0 Then
-            row("Tong_cuoc") = Format(Val(row("Gia4X")) * Val(row("Gia")), AppSettings.bwdv)
+            row("Tong_cuoc") = Format(Val(row("Gia4X")) * Val(row("Gia")), AppSettings.AmountFormat)
             ' The multiplier comes from NotesLabel through Val, so label text that does not start
             ' with a number gives 0.
-            row("Tong_nhan") = Format(Val(row("Tong_cuoc")) * Val(NotesLabel.Text), AppSettings.bwdv)
-            row("ThanhTien") = Format(Val(row("Dc1")) + Val(row("Cuoc_khac")), AppSettings.bwdv)
+            row("Tong_nhan") = Format(Val(row("Tong_cuoc")) * Val(NotesLabel.Text), AppSettings.AmountFormat)
+            row("ThanhTien") = Format(Val(row("Dc1")) + Val(row("Cuoc_khac")), AppSettings.AmountFormat)
         Else
             row("Cuoc_khac") = 0
-            row("ThanhTien") = Format(Val(row("DoanhThu")), AppSettings.bwdv)
+            row("ThanhTien") = Format(Val(row("DoanhThu")), AppSettings.AmountFormat)
         End If
 
         ' Clearing first stops the previous sum from being added in again. The loop covers every
@@ -242,7 +242,7 @@ Partial Public Class MainForm
         BaseBox.Clear()
         For i As Integer = 0 To _itemGridView.RowCount - 1
             ' The running sum is stored as formatted text and parsed again with Val on each pass.
-            BaseBox.Text = Format(Val(BaseBox.Text) + Val(_itemGridView.GetRowCellValue(i, "Cuoc_van_chuyen")), AppSettings.bwef)
+            BaseBox.Text = Format(Val(BaseBox.Text) + Val(_itemGridView.GetRowCellValue(i, "Cuoc_van_chuyen")), AppSettings.AmountFormat)
         Next
         ' Runs last, so it sees this row's new values and the rebuilt BaseBox sum.
         RecalculateTotals()
@@ -276,7 +276,7 @@ Partial Public Class MainForm
 
     Public Function CountByKey(ByVal key As Integer) As Integer
         ' The key is an Integer, so CStr yields only digits and needs no quoting.
-        _commandText = "" & CStr(key) & "" & Format(AppSettings.bvyz, AppSettings.bwjk) & "" & Format(AppSettings.bvza, AppSettings.bwjk) & "" & CStr(AppSettings.bvzq)
+        _commandText = "" & CStr(key) & "" & Format(AppSettings.bvyz, AppSettings.SqlDateFormat) & "" & Format(AppSettings.bvza, AppSettings.SqlDateFormat) & "" & CStr(AppSettings.bvzq)
         ' The result is one more than the value byob returns; for example 4 matching records give
         ' 5.
         Return CInt(_dataAccess.byob(_commandText) + 1)

@@ -194,7 +194,7 @@ Public Class RecordEditForm3
 
     Public Sub LogChange()
         db.SetCommand("Download.strrekappenerimaankas", CommandKind.StoredProcedure)
-        db.AddParameter("@Tanggal", SqlDataType.DateTime, DateTime.Now.ToString(AppSettings.bwjh + ""), ParamDirection.Input, True)
+        db.AddParameter("@Tanggal", SqlDataType.DateTime, DateTime.Now.ToString(AppSettings.DbDateFormat + ""), ParamDirection.Input, True)
         db.AddParameter("@Cnt", SqlDataType.int, Val(_lblRecordId.Text), ParamDirection.Input, True)
         db.AddParameter("@Kas", SqlDataType.int, 0, ParamDirection.Input, True)
         db.AddParameter("@Cicilan", SqlDataType.int, Val(_txtWidth.Text), ParamDirection.Input, True)
@@ -298,7 +298,7 @@ Public Class RecordEditForm3
 
     Public Sub LogChangeDetail()
         db.SetCommand("", CommandKind.StoredProcedure)
-        db.AddParameter("@Tanggal", SqlDataType.DateTime, DateTime.Now.ToString(AppSettings.bwjh + ""), ParamDirection.Input, True)
+        db.AddParameter("@Tanggal", SqlDataType.DateTime, DateTime.Now.ToString(AppSettings.DbDateFormat + ""), ParamDirection.Input, True)
         db.AddParameter("@Cnt", SqlDataType.int, Val(_lblRecordId.Text), ParamDirection.Input, True)
         db.AddParameter("@Kas", SqlDataType.int, 0, ParamDirection.Input, True)
         db.AddParameter("@Cicilan", SqlDataType.int, Val(_txtWidth.Text), ParamDirection.Input, True)

@@ -64,14 +64,14 @@ Partial Public Class RecordEntryForm4
         End If
 
         Dim statz As String = ""
-        statz = " AND yo.modul='" & Format(AppSettings.bvyz, AppSettings.bwjk) & "' AND ( yo.Keterangan LIKE '%" & Format(AppSettings.bvza, AppSettings.bwjk) & "%')"
+        statz = " AND yo.modul='" & Format(AppSettings.bvyz, AppSettings.SqlDateFormat) & "' AND ( yo.Keterangan LIKE '%" & Format(AppSettings.bvza, AppSettings.SqlDateFormat) & "%')"
 
         Dim jjg As Integer = 0
 
         _sqlText = "SELECT count(*) AS AdaData FROM products_product WHERE  BrgName='" & _codeLength & "' " & statz & " AND  productsId !=" & AppSettings.bvzq
         jjg = CInt(DbHelper.byob(_sqlText))
 
-        SaveRecord(_codeLength, CInt(ChoiceBox05.SelectedValue), CInt(ChoiceBox04.SelectedValue), jjg, CInt(Val(RecordIdLabel.Text)), Format(DatePicker11.Value, AppSettings.bwjh))
+        SaveRecord(_codeLength, CInt(ChoiceBox05.SelectedValue), CInt(ChoiceBox04.SelectedValue), jjg, CInt(Val(RecordIdLabel.Text)), Format(DatePicker11.Value, AppSettings.DbDateFormat))
 
         MsgBox("Tambah Barang Sukses ", MsgBoxStyle.Information)
         If ChoiceBox05.SelectedValue = AppSettings.bwjv AndAlso UCase(AppSettings.bwju) = "E" Then
@@ -312,7 +312,7 @@ Partial Public Class RecordEntryForm4
     End Sub
 
     Private Sub RefreshNotesText(ByVal sender As Object, ByVal e As System.ComponentModel.CancelEventArgs)
-        _sqlText = "" & Trim(SelectionLookup11.Text).Replace("'", "''") & "" & Format(AppSettings.bvyz, AppSettings.bwjk) & "" & Format(AppSettings.bvza, AppSettings.bwjk) & "" & AppSettings.bvzq
+        _sqlText = "" & Trim(SelectionLookup11.Text).Replace("'", "''") & "" & Format(AppSettings.bvyz, AppSettings.SqlDateFormat) & "" & Format(AppSettings.bvza, AppSettings.SqlDateFormat) & "" & AppSettings.bvzq
         CodePrefixBox.Text = DbHelper.byob(_sqlText)
     End Sub
 End Class

@@ -325,10 +325,10 @@ Partial Public Class RecordEntryForm4
         End If
         _reportDataSet.Clear()
         If AppSettings.bwhr = "" Then
-            _sqlText = "" & source & "" & Format(StartDatePicker.Value, AppSettings.bwjk) & "" & Format(EndDatePicker.Value, AppSettings.bwjk) & "" & CStr(CDbl(My.Forms.civx.busy.GetFocusedRowCellValue(""))) & filter & ""
+            _sqlText = "" & source & "" & Format(StartDatePicker.Value, AppSettings.SqlDateFormat) & "" & Format(EndDatePicker.Value, AppSettings.SqlDateFormat) & "" & CStr(CDbl(My.Forms.civx.busy.GetFocusedRowCellValue(""))) & filter & ""
             AppSettings.bwhr = ""
         Else
-            _sqlText = "" & source & "" & Format(StartDatePicker.Value, AppSettings.bwjk) & "" & Format(EndDatePicker.Value, AppSettings.bwjk) & "" & filter & ""
+            _sqlText = "" & source & "" & Format(StartDatePicker.Value, AppSettings.SqlDateFormat) & "" & Format(EndDatePicker.Value, AppSettings.SqlDateFormat) & "" & filter & ""
         End If
         DbHelper.Load_Data(_sqlText, _reportDataSet)
         ReportGrid.DataSource = _reportDataSet.Tables(0).DefaultView
@@ -347,7 +347,7 @@ Partial Public Class RecordEntryForm4
             DbHelper.CreateCommand("", CommandKind.StoredProcedure)
             DbHelper.AddParameter("", SqlDataType.int, CDbl(CodePrefixBox.Text), ParamDirection.Input, True)
             DbHelper.AddParameter("", SqlDataType.varchar, Trim(CodePrefixBox.Text), ParamDirection.Input, True)
-            DbHelper.AddParameter("", SqlDataType.DateTime, Format(_orderDatePicker.Value, AppSettings.bwjh), ParamDirection.Input, True)
+            DbHelper.AddParameter("", SqlDataType.DateTime, Format(_orderDatePicker.Value, AppSettings.DbDateFormat), ParamDirection.Input, True)
             DbHelper.AddParameter("", SqlDataType.int, CDbl(CodeLookup.EditValue), ParamDirection.Input, True)
             DbHelper.AddParameter("", SqlDataType.varchar, "", ParamDirection.Input, True)
             DbHelper.AddParameter("", SqlDataType.varchar, "", ParamDirection.Input, True)

@@ -47,7 +47,7 @@ Partial Class RecordEntryForm8
         Dim columnName As String = DetailGrid2.Columns(DetailGrid2.CurrentCell.ColumnIndex).Name
         If columnName = "" OrElse columnName = "" Then
             ' Amount is quantity times price, e.g. 3 × 12.5 = 37.5, with blanks counted as 0.
-            DetailGrid2.CurrentRow.Cells("").Value = Format(Val(DetailGrid2.CurrentRow.Cells("").Value) * Val(DetailGrid2.CurrentRow.Cells("").Value), AppSettings.bwdl)
+            DetailGrid2.CurrentRow.Cells("").Value = Format(Val(DetailGrid2.CurrentRow.Cells("").Value) * Val(DetailGrid2.CurrentRow.Cells("").Value), AppSettings.AmountFormat)
             UpdateTotal()
         End If
     End Sub

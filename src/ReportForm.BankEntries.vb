@@ -17,7 +17,7 @@ Partial Public Class ReportForm
         xmy(fileNumber, reportPath, OpenMode.Output, OpenAccess.Default, OpenShare.Default, -1)
         Try
         xls(SourceDataSet12)
-        _commandText = xlj(New String() {"select * from Bank_Entrants b ", xmh(CategoryComboBox), " where b.order_date between ", xli(xlh(FromDatePicker), AppSettings.bwjk), " and ", xli(xlh(ToDatePicker), AppSettings.bwjk), " order by b.account_id, b.order_date"})
+        _commandText = xlj(New String() {"select * from Bank_Entrants b ", xmh(CategoryComboBox), " where b.order_date between ", xli(xlh(FromDatePicker), AppSettings.SqlDateFormat), " and ", xli(xlh(ToDatePicker), AppSettings.SqlDateFormat), " order by b.account_id, b.order_date"})
         _queryExecutor.FillDataSet(_commandText, SourceDataSet12)
         Dim lastRowIndex As Integer = xlw(xlv(xlu(xlt(SourceDataSet12), 0))) - 1
         For rowIndex As Integer = 0 To lastRowIndex
@@ -33,7 +33,7 @@ Partial Public Class ReportForm
                 xoe(fileNumber, xne("", AppSettings.bvzs, ""))
                 xoe(fileNumber, xld(" PER PERIDHEN E DATAVE ", xmh(FromDatePicker), " DERI ", xmh(ToDatePicker)))
                 xoe(fileNumber, "")
-                PrintLine(fileNumber, "" & Format(xpg().Date, AppSettings.bwjk))
+                PrintLine(fileNumber, "" & Format(xpg().Date, AppSettings.SqlDateFormat))
                 PrintLine(fileNumber, StrDup(166, ""))
                 PrintLine(fileNumber, "")
                 PrintLine(fileNumber, "")

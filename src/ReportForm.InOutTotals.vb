@@ -28,27 +28,27 @@ Partial Public Class ReportForm
             ' A category text equal to this value means no branch filter. Any other text adds a
             ' Branch condition to every query.
             If CategoryComboBox.Text = " " Then
-                _commandText = " " & Format(FromDatePicker.Value, AppSettings.bwjk) & "/" & Format(ToDatePicker.Value, AppSettings.bwjk) & " And Number='" & groupNumbers(x) & "'"
+                _commandText = " " & Format(FromDatePicker.Value, AppSettings.SqlDateFormat) & "/" & Format(ToDatePicker.Value, AppSettings.SqlDateFormat) & " And Number='" & groupNumbers(x) & "'"
                 Dim value1 As Double = _queryExecutor.byob(_commandText)
                 total1 += value1
 
-                _commandText = " " & Format(FromDatePicker.Value, AppSettings.bwjk) & "/" & Format(ToDatePicker.Value, AppSettings.bwjk) & " And Number='" & groupNumbers(x) & "'"
+                _commandText = " " & Format(FromDatePicker.Value, AppSettings.SqlDateFormat) & "/" & Format(ToDatePicker.Value, AppSettings.SqlDateFormat) & " And Number='" & groupNumbers(x) & "'"
                 Dim value2 As Double = _queryExecutor.byob(_commandText)
                 total2 += value2
 
-                _commandText = " Month=" & Format(FromDatePicker.Value, AppSettings.bwjk) & " And Year=" & Format(ToDatePicker.Value, AppSettings.bwjk) & " And Number='" & groupNumbers(x) & "'"
+                _commandText = " Month=" & Format(FromDatePicker.Value, AppSettings.SqlDateFormat) & " And Year=" & Format(ToDatePicker.Value, AppSettings.SqlDateFormat) & " And Number='" & groupNumbers(x) & "'"
                 Dim value3 As Double = _queryExecutor.byob(_commandText)
                 total3 += value3
 
-                _commandText = "Month=" & Format(FromDatePicker.Value, AppSettings.bwjk) & " And Year=" & Format(ToDatePicker.Value, AppSettings.bwjk) & " And Number='" & groupNumbers(x) & "'"
+                _commandText = "Month=" & Format(FromDatePicker.Value, AppSettings.SqlDateFormat) & " And Year=" & Format(ToDatePicker.Value, AppSettings.SqlDateFormat) & " And Number='" & groupNumbers(x) & "'"
                 Dim value4 As Double = _queryExecutor.byob(_commandText)
                 total4 += value4
 
-                _commandText = " Month=" & Format(FromDatePicker.Value, AppSettings.bwjk) & "/" & Format(ToDatePicker.Value, AppSettings.bwjk) & " And Number='" & groupNumbers(x) & "'"
+                _commandText = " Month=" & Format(FromDatePicker.Value, AppSettings.SqlDateFormat) & "/" & Format(ToDatePicker.Value, AppSettings.SqlDateFormat) & " And Number='" & groupNumbers(x) & "'"
                 Dim value5 As Double = _queryExecutor.byob(_commandText)
                 total5 += value5
 
-                _commandText = "Month=" & Format(FromDatePicker.Value, AppSettings.bwjk) & " And Year=" & Format(ToDatePicker.Value, AppSettings.bwjk) & " And Number='" & groupNumbers(x) & "'"
+                _commandText = "Month=" & Format(FromDatePicker.Value, AppSettings.SqlDateFormat) & " And Year=" & Format(ToDatePicker.Value, AppSettings.SqlDateFormat) & " And Number='" & groupNumbers(x) & "'"
                 Dim value6 As Double = _queryExecutor.byob(_commandText)
                 total6 += value6
 
@@ -59,27 +59,27 @@ Partial Public Class ReportForm
             Else
                 ' Single quotes in the branch name are doubled so a name containing an apostrophe
                 ' stays inside the quoted literal.
-                _commandText = " Month=" & Format(FromDatePicker.Value, AppSettings.bwjk) & " And Year=" & Format(ToDatePicker.Value, AppSettings.bwjk) & " And Number='" & groupNumbers(x) & "' And Branch='" & CategoryComboBox.Text.Replace("'", "''") & "'"
+                _commandText = " Month=" & Format(FromDatePicker.Value, AppSettings.SqlDateFormat) & " And Year=" & Format(ToDatePicker.Value, AppSettings.SqlDateFormat) & " And Number='" & groupNumbers(x) & "' And Branch='" & CategoryComboBox.Text.Replace("'", "''") & "'"
                 Dim value1 As Double = _queryExecutor.byob(_commandText)
                 total1 += value1
 
-                _commandText = " " & Format(FromDatePicker.Value, AppSettings.bwjk) & "/" & Format(ToDatePicker.Value, AppSettings.bwjk) & " And Number='" & groupNumbers(x) & "' And Branch='" & CategoryComboBox.Text.Replace("'", "''") & "'"
+                _commandText = " " & Format(FromDatePicker.Value, AppSettings.SqlDateFormat) & "/" & Format(ToDatePicker.Value, AppSettings.SqlDateFormat) & " And Number='" & groupNumbers(x) & "' And Branch='" & CategoryComboBox.Text.Replace("'", "''") & "'"
                 Dim value2 As Double = _queryExecutor.byob(_commandText)
                 total2 += value2
 
-                _commandText = " Month=" & Format(FromDatePicker.Value, AppSettings.bwjk) & "/" & Format(ToDatePicker.Value, AppSettings.bwjk) & " And Number='" & groupNumbers(x) & "' And Branch='" & CategoryComboBox.Text.Replace("'", "''") & "'"
+                _commandText = " Month=" & Format(FromDatePicker.Value, AppSettings.SqlDateFormat) & "/" & Format(ToDatePicker.Value, AppSettings.SqlDateFormat) & " And Number='" & groupNumbers(x) & "' And Branch='" & CategoryComboBox.Text.Replace("'", "''") & "'"
                 Dim value3 As Double = _queryExecutor.byob(_commandText)
                 total3 += value3
 
-                _commandText = " Month=" & Format(FromDatePicker.Value, AppSettings.bwjk) & "/" & Format(ToDatePicker.Value, AppSettings.bwjk) & " And Number='" & groupNumbers(x) & "' And Branch='" & CategoryComboBox.Text.Replace("'", "''") & "'"
+                _commandText = " Month=" & Format(FromDatePicker.Value, AppSettings.SqlDateFormat) & "/" & Format(ToDatePicker.Value, AppSettings.SqlDateFormat) & " And Number='" & groupNumbers(x) & "' And Branch='" & CategoryComboBox.Text.Replace("'", "''") & "'"
                 Dim value4 As Double = _queryExecutor.byob(_commandText)
                 total4 += value4
 
-                _commandText = " Month=" & Format(FromDatePicker.Value, AppSettings.bwjk) & "/" & Format(ToDatePicker.Value, AppSettings.bwjk) & " And Number='" & groupNumbers(x) & "' And Branch='" & CategoryComboBox.Text.Replace("'", "''") & "'"
+                _commandText = " Month=" & Format(FromDatePicker.Value, AppSettings.SqlDateFormat) & "/" & Format(ToDatePicker.Value, AppSettings.SqlDateFormat) & " And Number='" & groupNumbers(x) & "' And Branch='" & CategoryComboBox.Text.Replace("'", "''") & "'"
                 Dim value5 As Double = _queryExecutor.byob(_commandText)
                 total5 += value5
 
-                _commandText = "Month=" & Format(FromDatePicker.Value, AppSettings.bwjk) & " And Year=" & Format(ToDatePicker.Value, AppSettings.bwjk) & " And Number='" & groupNumbers(x) & "' And Branch='" & CategoryComboBox.Text.Replace("'", "''") & "'"
+                _commandText = "Month=" & Format(FromDatePicker.Value, AppSettings.SqlDateFormat) & " And Year=" & Format(ToDatePicker.Value, AppSettings.SqlDateFormat) & " And Number='" & groupNumbers(x) & "' And Branch='" & CategoryComboBox.Text.Replace("'", "''") & "'"
                 Dim value6 As Double = _queryExecutor.byob(_commandText)
                 total6 += value6
 
@@ -126,30 +126,30 @@ Partial Public Class ReportForm
 
                 'in
 
-                _commandText = " Month=" & Format(FromDatePicker.Value, AppSettings.bwjk) & "/" & Format(ToDatePicker.Value, AppSettings.bwjk) & " And NumberOfField='" & dts.Tables(0).Rows(x).Item(0) & "'"
+                _commandText = " Month=" & Format(FromDatePicker.Value, AppSettings.SqlDateFormat) & "/" & Format(ToDatePicker.Value, AppSettings.SqlDateFormat) & " And NumberOfField='" & dts.Tables(0).Rows(x).Item(0) & "'"
                 Dim value1 As Double = _queryExecutor.byob(_commandText)
                 total1 += value1
 
                 '  out 
-                _commandText = " Month=" & Format(FromDatePicker.Value, AppSettings.bwjk) & "/" & Format(ToDatePicker.Value, AppSettings.bwjk) & " And NumberOfField='" & dts.Tables(0).Rows(x).Item(1) & "'"
+                _commandText = " Month=" & Format(FromDatePicker.Value, AppSettings.SqlDateFormat) & "/" & Format(ToDatePicker.Value, AppSettings.SqlDateFormat) & " And NumberOfField='" & dts.Tables(0).Rows(x).Item(1) & "'"
                 Dim value2 As Double = _queryExecutor.byob(_commandText)
                 total2 += value2
                 ' in aerport
-                _commandText = " Month=" & Format(FromDatePicker.Value, AppSettings.bwjk) & " And Year=" & Format(ToDatePicker.Value, AppSettings.bwjk) & " And NumberOfField='" & dts.Tables(0).Rows(x).Item(2) & "'"
+                _commandText = " Month=" & Format(FromDatePicker.Value, AppSettings.SqlDateFormat) & " And Year=" & Format(ToDatePicker.Value, AppSettings.SqlDateFormat) & " And NumberOfField='" & dts.Tables(0).Rows(x).Item(2) & "'"
                 Dim value3 As Double = _queryExecutor.byob(_commandText)
                 total3 += value3
                 ' out  aerport
-                _commandText = " Month=" & Format(FromDatePicker.Value, AppSettings.bwjk) & " And Year=" & Format(ToDatePicker.Value, AppSettings.bwjk) & " And NumberOfField='" & dts.Tables(0).Rows(x).Item(3) & "'"
+                _commandText = " Month=" & Format(FromDatePicker.Value, AppSettings.SqlDateFormat) & " And Year=" & Format(ToDatePicker.Value, AppSettings.SqlDateFormat) & " And NumberOfField='" & dts.Tables(0).Rows(x).Item(3) & "'"
                 Dim value4 As Double = _queryExecutor.byob(_commandText)
                 total4 += value4
 
 
                 ' in 1
-                _commandText = " Month=" & Format(FromDatePicker.Value, AppSettings.bwjk) & " And Year=" & Format(ToDatePicker.Value, AppSettings.bwjk) & " And NumberOfField='" & dts.Tables(0).Rows(x).Item(2) & "'"
+                _commandText = " Month=" & Format(FromDatePicker.Value, AppSettings.SqlDateFormat) & " And Year=" & Format(ToDatePicker.Value, AppSettings.SqlDateFormat) & " And NumberOfField='" & dts.Tables(0).Rows(x).Item(2) & "'"
                 Dim value5 As Double = _queryExecutor.byob(_commandText)
                 total5 += value5
                 ' out 1
-                _commandText = " Month=" & Format(FromDatePicker.Value, AppSettings.bwjk) & " And Year=" & Format(ToDatePicker.Value, AppSettings.bwjk) & " And NumberOfField='" & dts.Tables(0).Rows(x).Item(1) & "'"
+                _commandText = " Month=" & Format(FromDatePicker.Value, AppSettings.SqlDateFormat) & " And Year=" & Format(ToDatePicker.Value, AppSettings.SqlDateFormat) & " And NumberOfField='" & dts.Tables(0).Rows(x).Item(1) & "'"
                 Dim value6 As Double = _queryExecutor.byob(_commandText)
                 total6 += value6
 
@@ -161,31 +161,31 @@ Partial Public Class ReportForm
             Else
 
                 ' in
-                _commandText = " Month=" & Format(FromDatePicker.Value, AppSettings.bwjk) & "/" & Format(ToDatePicker.Value, AppSettings.bwjk) & " And NumberOfField='" & dts.Tables(0).Rows(x).Item(0) & "' And Branch='" & CategoryComboBox.Text.Replace("'", "''") & "'"
+                _commandText = " Month=" & Format(FromDatePicker.Value, AppSettings.SqlDateFormat) & "/" & Format(ToDatePicker.Value, AppSettings.SqlDateFormat) & " And NumberOfField='" & dts.Tables(0).Rows(x).Item(0) & "' And Branch='" & CategoryComboBox.Text.Replace("'", "''") & "'"
                 Dim value1 As Double = _queryExecutor.byob(_commandText)
                 total1 += value1
 
                 ' out 
-                _commandText = " Month=" & Format(FromDatePicker.Value, AppSettings.bwjk) & " And Year=" & Format(ToDatePicker.Value, AppSettings.bwjk) & " And NumberOfField='" & dts.Tables(0).Rows(x).Item(1) & "' And Branch='" & CategoryComboBox.Text.Replace("'", "''") & "'"
+                _commandText = " Month=" & Format(FromDatePicker.Value, AppSettings.SqlDateFormat) & " And Year=" & Format(ToDatePicker.Value, AppSettings.SqlDateFormat) & " And NumberOfField='" & dts.Tables(0).Rows(x).Item(1) & "' And Branch='" & CategoryComboBox.Text.Replace("'", "''") & "'"
                 Dim value2 As Double = _queryExecutor.byob(_commandText)
                 total2 += value2
 
                 ' in aerport
-                _commandText = " Month=" & Format(FromDatePicker.Value, AppSettings.bwjk) & " And Year=" & Format(ToDatePicker.Value, AppSettings.bwjk) & " And NumberOfField='" & dts.Tables(0).Rows(x).Item(0) & "' And Branch='" & CategoryComboBox.Text.Replace("'", "''") & "'"
+                _commandText = " Month=" & Format(FromDatePicker.Value, AppSettings.SqlDateFormat) & " And Year=" & Format(ToDatePicker.Value, AppSettings.SqlDateFormat) & " And NumberOfField='" & dts.Tables(0).Rows(x).Item(0) & "' And Branch='" & CategoryComboBox.Text.Replace("'", "''") & "'"
                 Dim value3 As Double = _queryExecutor.byob(_commandText)
                 total3 += value3
                 ' out  aerport
-                _commandText = "Month=" & Format(FromDatePicker.Value, AppSettings.bwjk) & " And Year=" & Format(ToDatePicker.Value, AppSettings.bwjk) & " And NumberOfField='" & dts.Tables(0).Rows(x).Item(0) & "' And Branch='" & CategoryComboBox.Text.Replace("'", "''") & "'"
+                _commandText = "Month=" & Format(FromDatePicker.Value, AppSettings.SqlDateFormat) & " And Year=" & Format(ToDatePicker.Value, AppSettings.SqlDateFormat) & " And NumberOfField='" & dts.Tables(0).Rows(x).Item(0) & "' And Branch='" & CategoryComboBox.Text.Replace("'", "''") & "'"
                 Dim value4 As Double = _queryExecutor.byob(_commandText)
                 total4 += value4
 
 
                 ' in 1
-                _commandText = " Month=" & Format(FromDatePicker.Value, AppSettings.bwjk) & "/" & Format(ToDatePicker.Value, AppSettings.bwjk) & " And NumberOfField='" & dts.Tables(0).Rows(x).Item(0) & "' And Branch='" & CategoryComboBox.Text.Replace("'", "''") & "'"
+                _commandText = " Month=" & Format(FromDatePicker.Value, AppSettings.SqlDateFormat) & "/" & Format(ToDatePicker.Value, AppSettings.SqlDateFormat) & " And NumberOfField='" & dts.Tables(0).Rows(x).Item(0) & "' And Branch='" & CategoryComboBox.Text.Replace("'", "''") & "'"
                 Dim value5 As Double = _queryExecutor.byob(_commandText)
                 total5 += value5
                 ' out 1
-                _commandText = " Month=" & Format(FromDatePicker.Value, AppSettings.bwjk) & " And Year=" & Format(ToDatePicker.Value, AppSettings.bwjk) & " And NumberOfField='" & dts.Tables(0).Rows(x).Item(0) & "' And Branch='" & CategoryComboBox.Text.Replace("'", "''") & "'"
+                _commandText = " Month=" & Format(FromDatePicker.Value, AppSettings.SqlDateFormat) & " And Year=" & Format(ToDatePicker.Value, AppSettings.SqlDateFormat) & " And NumberOfField='" & dts.Tables(0).Rows(x).Item(0) & "' And Branch='" & CategoryComboBox.Text.Replace("'", "''") & "'"
                 Dim value6 As Double = _queryExecutor.byob(_commandText)
                 total6 += value6
 
@@ -206,7 +206,7 @@ Partial Public Class ReportForm
     ''' </summary>
     Public Sub ShowPrimaryReport()
         Dim dts As DataSet = CreateDataSet()
-        _commandText = "  " & Format(FromDatePicker.Value, AppSettings.bwjk) & "/" & Format(ToDatePicker.Value, AppSettings.bwjk) & "'"
+        _commandText = "  " & Format(FromDatePicker.Value, AppSettings.SqlDateFormat) & "/" & Format(ToDatePicker.Value, AppSettings.SqlDateFormat) & "'"
         ' The branch condition is appended only when the category text differs from this value.
         If CategoryComboBox.Text <> "   " Then
             _commandText = _commandText & " And Branch='" & CategoryComboBox.Text.Replace("'", "''") & "'"
@@ -271,7 +271,7 @@ Partial Public Class ReportForm
     ''' </summary>
     Public Sub ShowSecondaryReport()
         Dim dts As DataSet = CreateDataSet()
-        _commandText = " " & Format(FromDatePicker.Value, AppSettings.bwjk) & "/" & Format(ToDatePicker.Value, AppSettings.bwjk) & "'"
+        _commandText = " " & Format(FromDatePicker.Value, AppSettings.SqlDateFormat) & "/" & Format(ToDatePicker.Value, AppSettings.SqlDateFormat) & "'"
         _queryExecutor.FillDataSet(_commandText, dts)
         Dim reportData As New TypedDataSet
         Dim lastIndex As Integer = dts.Tables(0).Rows.Count - 1
@@ -340,7 +340,7 @@ Partial Public Class ReportForm
         PrintLine(fileNumber, "     ")
         ' Emptied before the fill so rows from an earlier export are not printed again.
         SourceDataSet01.Clear()
-        _commandText = " " & Format(FromDatePicker.Value, AppSettings.bwjk) & "/" & Format(ToDatePicker.Value, AppSettings.bwjk) & ""
+        _commandText = " " & Format(FromDatePicker.Value, AppSettings.SqlDateFormat) & "/" & Format(ToDatePicker.Value, AppSettings.SqlDateFormat) & ""
         _queryExecutor.FillDataSet(_commandText, SourceDataSet01)
 
 

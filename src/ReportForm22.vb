@@ -286,7 +286,7 @@ Public Class ReportForm22
     Private Sub ReportForm22_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         ConfigureCompanyLookUp(Dpkod, "select * from DRIVER_tr", "name")
         [from] = CStr(pn.bvzi.Tables(0).Rows(MyServices2.Forms.SessionInfo.CurrentRole.SelectedIndex)("name"))
-        to_ = Format(pn.bvyz, pn.bwjk)
+        to_ = Format(pn.bvyz, pn.SqlDateFormat)
         dtStart.Value = pn.bvyz
         dtSum.Value = pn.bvza
     End Sub

@@ -147,11 +147,11 @@ Public Class ReportForm4
         dgwwagon.Columns("").HeaderText = ""
         dgwwagon.Columns("").HeaderText = ""
         dgwwagon.Columns("").HeaderText = ""
-        ' The totals use the AppSettings.bwjk date format, while the grid query uses its own. byob
+        ' The totals use the AppSettings.SqlDateFormat date format, while the grid query uses its own. byob
         ' returns the text shown in the box.
-        strsqlqurey = "" & Format(txtStn.Value, AppSettings.bwjk) & "" & Format(HeaderEndDate.Value, AppSettings.bwjk) & ""
+        strsqlqurey = "" & Format(txtStn.Value, AppSettings.SqlDateFormat) & "" & Format(HeaderEndDate.Value, AppSettings.SqlDateFormat) & ""
         HeaderTextBoxTwo.Text = objclsCommand.byob(strsqlqurey)
-        strsqlqurey = "" & Format(txtStn.Value, AppSettings.bwjk) & "" & Format(HeaderEndDate.Value, AppSettings.bwjk) & ""
+        strsqlqurey = "" & Format(txtStn.Value, AppSettings.SqlDateFormat) & "" & Format(HeaderEndDate.Value, AppSettings.SqlDateFormat) & ""
         txtTunTons.Text = objclsCommand.byob(strsqlqurey)
         dgwwagon.AutoResizeColumns()
         dgwwagon.AutoSizeColumnsMode = DataGridViewAutoSizeColumnsMode.AllCells
@@ -186,17 +186,17 @@ Public Class ReportForm4
     ''' handler in this class re-runs it when those dates change.
     ''' </summary>
     Public Sub UpdateTotals()
-        strsqlqurey = "" & Format(RightDateTwo.Value, AppSettings.bwjk) & "" & Format(RightDateOne.Value, AppSettings.bwjk) & ""
+        strsqlqurey = "" & Format(RightDateTwo.Value, AppSettings.SqlDateFormat) & "" & Format(RightDateOne.Value, AppSettings.SqlDateFormat) & ""
         RightSubtotalTextBox.Text = objclsCommand.byob(strsqlqurey)
-        strsqlqurey = "" & Format(RightDateTwo.Value, AppSettings.bwjk) & "" & Format(RightDateOne.Value, AppSettings.bwjk) & ""
+        strsqlqurey = "" & Format(RightDateTwo.Value, AppSettings.SqlDateFormat) & "" & Format(RightDateOne.Value, AppSettings.SqlDateFormat) & ""
         RightTaxTextBox.Text = objclsCommand.byob(strsqlqurey)
         ' Val reads the leading number and gives 0 for empty or non-numeric text. For example,
         ' "120" and "30" give 150, and "" and "30" give 30. Both boxes must be filled before this
         ' line runs.
         txtEnginesTransfers.Text = Val(RightSubtotalTextBox.Text) + Val(RightTaxTextBox.Text)
-        strsqlqurey = "" & Format(RightDateTwo.Value, AppSettings.bwjk) & "" & Format(RightDateOne.Value, AppSettings.bwjk) & ""
+        strsqlqurey = "" & Format(RightDateTwo.Value, AppSettings.SqlDateFormat) & "" & Format(RightDateOne.Value, AppSettings.SqlDateFormat) & ""
         RightPaidTextBox.Text = objclsCommand.byob(strsqlqurey)
-        strsqlqurey = "" & Format(RightDateTwo.Value, AppSettings.bwjk) & "" & Format(RightDateOne.Value, AppSettings.bwjk) & ""
+        strsqlqurey = "" & Format(RightDateTwo.Value, AppSettings.SqlDateFormat) & "" & Format(RightDateOne.Value, AppSettings.SqlDateFormat) & ""
         txtDriftBalance.Text = objclsCommand.byob(strsqlqurey)
         ' Same rule as above. For example, "45" and "5" give 50.
         txtDriftChanges.Text = Val(RightPaidTextBox.Text) + Val(txtDriftBalance.Text)
@@ -414,7 +414,7 @@ Public Class ReportForm4
     Private Sub expnse(ByVal sender As Object, ByVal e As System.EventArgs) Handles RightSubtotalTextBox.DoubleClick
         Dim dsgrid As New DataSet
         dsgrid.Clear()
-        strsqlqurey = "txtStn2" & Format(RightDateTwo.Value, AppSettings.bwjk) & "txtcBnk" & Format(RightDateOne.Value, AppSettings.bwjk) & "and ((transactions.tripno=) <> 0"
+        strsqlqurey = "txtStn2" & Format(RightDateTwo.Value, AppSettings.SqlDateFormat) & "txtcBnk" & Format(RightDateOne.Value, AppSettings.SqlDateFormat) & "and ((transactions.tripno=) <> 0"
         objclsCommand.FillDataSet(strsqlqurey, dsgrid)
 
         Dim objds As New TypedDataSet

@@ -32,15 +32,15 @@ Partial Public Class ReportForm5
             ' These rules run in every mode, before the mode check below.
             Select Case fieldName
                 Case Constants.uq(1290672888)
-                    SetRowValue(row, Constants.us(2821860022), FormatValue(ToNumber(GetObjectValue(GetRowValueByName(row, Constants.uq(1290672888)))), AppSettings.bwdv))
-                    SetRowValue(row, Constants.ut(2792633491), FormatValue(ToNumber(GetObjectValue(GetRowValueByName(row, Constants.ur(3555938616)))), AppSettings.bwdv))
+                    SetRowValue(row, Constants.us(2821860022), FormatValue(ToNumber(GetObjectValue(GetRowValueByName(row, Constants.uq(1290672888)))), AppSettings.AmountFormat))
+                    SetRowValue(row, Constants.ut(2792633491), FormatValue(ToNumber(GetObjectValue(GetRowValueByName(row, Constants.ur(3555938616)))), AppSettings.AmountFormat))
                     Exit Select
                 Case Constants.uq(1409542244), Constants.ur(1073568165), Constants.ur(1110213504), Constants.uq(2277556694), Constants.uq(832772430)
                     ' The copy happens only while the checked column of the focused row is zero.
                     ' Once that column is nonzero, edits to these columns leave the target
                     ' unchanged.
                     If ToNumber(GetObjectValue(GetFocusedCellValue(anfn, Constants.uq(2832339761)))) = 0 Then
-                        SetRowValue(row, Constants.us(3514185265), FormatValue(ToNumber(GetObjectValue(GetRowValueByName(row, Constants.uq(1409542244)))), AppSettings.bwdv))
+                        SetRowValue(row, Constants.us(3514185265), FormatValue(ToNumber(GetObjectValue(GetRowValueByName(row, Constants.uq(1409542244)))), AppSettings.AmountFormat))
                     End If
             End Select
             ' The mode-specific rules apply only when the selected calculation mode matches. Every
@@ -60,8 +60,8 @@ Partial Public Class ReportForm5
                             ' These four values are recomputed only when this column is positive.
                             ' Otherwise they keep their previous values.
                             If IsGreater(GetRowValueByName(row, Constants.ur(1110213504)), 0, False) Then
-                                SetRowValue(row, Constants.ur(3056815694), FormatValue(ToNumber(GetObjectValue(GetRowValueByName(row, Constants.up(622757464)))) - ToNumber(GetObjectValue(GetRowValueByName(row, Constants.up(1752667921)))), AppSettings.bwdv))
-                                SetRowValue(row, Constants.ut(180626680), FormatValue(ToNumber(GetObjectValue(GetRowValueByName(row, Constants.up(4033162759)))) - ToNumber(GetObjectValue(GetRowValueByName(row, Constants.up(3388740318)))), AppSettings.bwdv))
+                                SetRowValue(row, Constants.ur(3056815694), FormatValue(ToNumber(GetObjectValue(GetRowValueByName(row, Constants.up(622757464)))) - ToNumber(GetObjectValue(GetRowValueByName(row, Constants.up(1752667921)))), AppSettings.AmountFormat))
+                                SetRowValue(row, Constants.ut(180626680), FormatValue(ToNumber(GetObjectValue(GetRowValueByName(row, Constants.up(4033162759)))) - ToNumber(GetObjectValue(GetRowValueByName(row, Constants.up(3388740318)))), AppSettings.AmountFormat))
                                 ' The rate comes from the row currently selected in anhn, not from
                                 ' the grid row.
                                 SetRowValue(row, Constants.us(1844354054), MultiplyObjects(ToNumber(GetObjectValue(GetRowValueByName(row, Constants.up(4033162759)))), GetLookUpColumnValue(anhn, Constants.up(2695103331))))
@@ -70,8 +70,8 @@ Partial Public Class ReportForm5
                             ' Order matters here. The next line reads the value written on this
                             ' line, and the multiplication below reads the value written by the
                             ' next line.
-                            SetRowValue(row, Constants.up(2125859086), FormatValue(ToNumber(GetObjectValue(GetRowValueByName(row, Constants.ut(2234418813)))) - ToNumber(GetObjectValue(GetRowValueByName(row, Constants.uq(1137611100)))), AppSettings.bwdv))
-                            SetRowValue(row, Constants.ut(2766883115), FormatValue(ToNumber(GetObjectValue(GetRowValueByName(row, Constants.up(2125859086)))) - ToNumber(GetObjectValue(GetRowValueByName(row, Constants.us(2175176282)))), AppSettings.bwdv))
+                            SetRowValue(row, Constants.up(2125859086), FormatValue(ToNumber(GetObjectValue(GetRowValueByName(row, Constants.ut(2234418813)))) - ToNumber(GetObjectValue(GetRowValueByName(row, Constants.uq(1137611100)))), AppSettings.AmountFormat))
+                            SetRowValue(row, Constants.ut(2766883115), FormatValue(ToNumber(GetObjectValue(GetRowValueByName(row, Constants.up(2125859086)))) - ToNumber(GetObjectValue(GetRowValueByName(row, Constants.us(2175176282)))), AppSettings.AmountFormat))
                             ' When the difference is at or below the limit, both amounts are set
                             ' to zero. This overrides any value the positive branch above just
                             ' wrote.
@@ -103,7 +103,7 @@ Partial Public Class ReportForm5
                     Case Constants.ut(2499509375)
                         If row IsNot Nothing Then
                             SetRowValue(row, Constants.ut(2499509375), ToNumber(GetObjectValue(GetRowValueByName(row, Constants.us(1158434312)))) + ToNumber(GetObjectValue(GetRowValueByName(row, Constants.uq(516978)))) - ToNumber(GetObjectValue(GetRowValueByName(row, Constants.uq(2657113009)))))
-                            SetRowValue(row, Constants.ut(2212085006), FormatValue(ToNumber(GetObjectValue(GetRowValueByName(row, Constants.ur(260898432)))) / ToNumber(GetObjectValue(GetRowValueByName(row, Constants.uq(4125015480)))) * ToNumber(GetObjectValue(GetRowValueByName(row, Constants.uq(755203313)))), AppSettings.bwdv))
+                            SetRowValue(row, Constants.ut(2212085006), FormatValue(ToNumber(GetObjectValue(GetRowValueByName(row, Constants.ur(260898432)))) / ToNumber(GetObjectValue(GetRowValueByName(row, Constants.uq(4125015480)))) * ToNumber(GetObjectValue(GetRowValueByName(row, Constants.uq(755203313)))), AppSettings.AmountFormat))
                         End If
                     Case Constants.up(3639297670)
                         Dim monthDate As Date = ToDate(GetRowValueByName(row, Constants.ur(857012821)))
@@ -119,46 +119,46 @@ Partial Public Class ReportForm5
                         ' back with Val. Val stops at the first character it cannot parse, so the
                         ' format must not produce digit grouping or a comma decimal.
                         Dim deduction As String = Format(Val(row(Constants.up(612420502))) * Val(row(Constants.up(2867032520))), Constants.up(857781897))
-                        row(Constants.uq(2657113009)) = Format(Val(row(Constants.ut(4178535448))) - Val(deduction), AppSettings.bwdv)
+                        row(Constants.uq(2657113009)) = Format(Val(row(Constants.ut(4178535448))) - Val(deduction), AppSettings.AmountFormat)
                         row(Constants.us(227347669)) = Val(row(Constants.us(1158434312))) + Val(row(Constants.us(3514292668))) - Val(row(Constants.ut(3718640659)))
                         ' Val returns Double, so a zero divisor gives Infinity or NaN here instead
                         ' of an exception. That value is then written to the row.
-                        row(Constants.uq(1829080864)) = Format(Val(row(Constants.ur(260898432))) / Val(row(Constants.up(2509387213))) * Val(row(Constants.ur(260529893))), AppSettings.bwdv)
+                        row(Constants.uq(1829080864)) = Format(Val(row(Constants.ur(260898432))) / Val(row(Constants.up(2509387213))) * Val(row(Constants.ur(260529893))), AppSettings.AmountFormat)
                     Case Constants.up(612420502)
                         Dim deduction As String = Format(Val(row(Constants.ur(260529893))) * Val(row(Constants.up(2867032520))), Constants.ur(3843872852))
-                        row(Constants.ur(2169565477)) = Format(Val(row(Constants.up(1178764455))) - Val(deduction), AppSettings.bwdv)
+                        row(Constants.ur(2169565477)) = Format(Val(row(Constants.up(1178764455))) - Val(deduction), AppSettings.AmountFormat)
                         row(Constants.up(1050921746)) = Val(row(Constants.us(1158434312))) + Val(row(Constants.uq(516978))) - Val(row(Constants.up(1389813718)))
-                        row(Constants.uq(1829080864)) = Format(Val(row(Constants.ur(260898432))) / Val(row(Constants.up(2509387213))) * Val(row(Constants.up(612420502))), AppSettings.bwdv)
+                        row(Constants.uq(1829080864)) = Format(Val(row(Constants.ur(260898432))) / Val(row(Constants.up(2509387213))) * Val(row(Constants.up(612420502))), AppSettings.AmountFormat)
                     Case Constants.us(2175176282)
                         If row IsNot Nothing Then
                             If row(Constants.us(3195857710)) >= Val(row(Constants.up(622757464))) Then
                                 row(Constants.ur(2124720427)) = 0
                             End If
                             If row(Constants.uq(1052934176)) > 0 Then
-                                row(Constants.ur(3056815694)) = Format(Val(row(Constants.us(4042882431))) - Val(row(Constants.uq(1137611100))), AppSettings.bwdv)
-                                row(Constants.ut(180626680)) = Format(Val(row(Constants.us(2138678184))) - Val(row(Constants.ut(3516345019))), AppSettings.bwdv)
+                                row(Constants.ur(3056815694)) = Format(Val(row(Constants.us(4042882431))) - Val(row(Constants.uq(1137611100))), AppSettings.AmountFormat)
+                                row(Constants.ut(180626680)) = Format(Val(row(Constants.us(2138678184))) - Val(row(Constants.ut(3516345019))), AppSettings.AmountFormat)
                                 row(Constants.us(1844354054)) = Val(row(Constants.ur(3056815694))) * anhn.GetColumnValue(Constants.ur(1615393994))
                                 row(Constants.ur(2372623543)) = Val(row(Constants.ur(1110213504))) + Val(row(Constants.up(2826583545))) - Val(row(Constants.ut(536615934)))
                             End If
-                            row(Constants.up(2125859086)) = Format(Val(row(Constants.ut(2234418813))) - Val(row(Constants.ut(2241840010))), AppSettings.bwdv)
-                            row(Constants.us(300723129)) = Format(Val(row(Constants.uq(1468419449))) - Val(row(Constants.uq(1829080864))), AppSettings.bwdv)
+                            row(Constants.up(2125859086)) = Format(Val(row(Constants.ut(2234418813))) - Val(row(Constants.ut(2241840010))), AppSettings.AmountFormat)
+                            row(Constants.us(300723129)) = Format(Val(row(Constants.uq(1468419449))) - Val(row(Constants.uq(1829080864))), AppSettings.AmountFormat)
                             If Val(row(Constants.ur(2124720427))) - Val(row(Constants.up(1752667921))) <= Val(row(Constants.up(4017616901))) Then
                                 row(Constants.uq(2750182646)) = 0
                                 row(Constants.us(300723129)) = 0
                             End If
                             row(Constants.ur(3683195322)) = Val(row(Constants.ur(3302737933))) * anhn.GetColumnValue(Constants.up(1416676241))
                             row(Constants.ur(4204015233)) = Val(row(Constants.ut(4178535448))) + Val(row(Constants.us(3514292668))) - Val(row(Constants.us(1039467697)))
-                            row(Constants.up(4017616901)) = Format(Val(row(Constants.ut(2212085006))) / Val(row(Constants.ur(1789108088))) * Val(row(Constants.ut(2017350995))), AppSettings.bwdv)
+                            row(Constants.up(4017616901)) = Format(Val(row(Constants.ut(2212085006))) / Val(row(Constants.ur(1789108088))) * Val(row(Constants.ut(2017350995))), AppSettings.AmountFormat)
                         End If
                     Case Constants.uq(2277556694)
                         Dim deduction As String = Format(Val(row(Constants.ut(2017350995))) * Val(row(Constants.ut(4280719533))), Constants.ur(3843872852))
-                        row(Constants.us(1039467697)) = Format(Val(row(Constants.ut(4178535448))) - Val(deduction), AppSettings.bwdv)
+                        row(Constants.us(1039467697)) = Format(Val(row(Constants.ut(4178535448))) - Val(deduction), AppSettings.AmountFormat)
                         row(Constants.ur(4204015233)) = Val(row(Constants.ut(4178535448))) + Val(row(Constants.ur(3683195322))) - Val(row(Constants.ur(2169565477)))
                         row(Constants.up(1763004883)) = Val(row(Constants.ut(2766883115))) * anhn.GetColumnValue(Constants.uq(1838256860))
                         row(Constants.uq(1352401565)) = Val(row(Constants.us(1158434312))) + Val(row(Constants.ut(3351295796))) - Val(row(Constants.ur(2169565477)))
                     Case Constants.uq(666187023)
                         Dim deduction As String = Format(Val(row(Constants.ur(260529893))) * Val(row(Constants.ur(1729683227))), Constants.ut(844635106))
-                        row(Constants.ut(3718640659)) = Format(Val(row(Constants.us(1158434312))) - Val(deduction), AppSettings.bwdv)
+                        row(Constants.ut(3718640659)) = Format(Val(row(Constants.us(1158434312))) - Val(deduction), AppSettings.AmountFormat)
                         row(Constants.uq(1352401565)) = Val(row(Constants.ur(2675437038))) + Val(row(Constants.uq(516978))) - Val(row(Constants.ur(2169565477)))
                         row(Constants.uq(516978)) = Val(row(Constants.ur(3302737933))) * anhn.GetColumnValue(Constants.ur(2793411500))
                         row(Constants.ut(2499509375)) = Val(row(Constants.us(1158434312))) + Val(row(Constants.uq(516978))) - Val(row(Constants.uq(2657113009)))

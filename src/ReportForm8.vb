@@ -17,7 +17,7 @@ Public Class ReportForm8
         ' same columns twice, which Columns.Add would reject.
         myDS = New DataSet
         ReportView.Columns.Clear()
-        Dim strWhere As String = "'" & Format(FromPicker.Value, AppSettings.bwjk) & "','" & Format(dtp_end.Value, AppSettings.bwjk) & "'"
+        Dim strWhere As String = "'" & Format(FromPicker.Value, AppSettings.SqlDateFormat) & "','" & Format(dtp_end.Value, AppSettings.SqlDateFormat) & "'"
         mySQL = "exec spGetDiary " & strWhere & ",''"
         myAdapter.FillDataSet(mySQL, myDS)
         Dim dsSummary As DataSet = New DataSet

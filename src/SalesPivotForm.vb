@@ -16,8 +16,8 @@ Public Class SalesPivotForm
         ' Clears the rows from the previous load. The tables themselves stay in ds.
         ds.Clear()
 
-        strSql = "SP_DOANHSO" & "," & Format(dtpBC_TuNgay.Value, AppSettings.bwjk) & _
-                                 "," & Format(dtpBC_DenNgay.Value, AppSettings.bwjk)
+        strSql = "SP_DOANHSO" & "," & Format(dtpBC_TuNgay.Value, AppSettings.SqlDateFormat) & _
+                                 "," & Format(dtpBC_DenNgay.Value, AppSettings.SqlDateFormat)
         clsTable.LoadDs(strSql, ds)
 
         ' Rows are copied into a new typed set by column position, so the procedure's columns must
