@@ -199,7 +199,7 @@ Public NotInheritable Class AppSettings
     Public Shared DiscountTotal, LastDiscount, LastPrice, Limit1, Limit2, Limit3, Limit4, Limit5, Limit6, Limit7 As Integer
     Public Shared ReferenceValue1, ReferenceValue2, RunningBalance, RunningTotal, SelectedPrice, SelectedQuantity As Integer
     Public Shared sub01CMD, sub02CMD, TaxTotal As Integer
-    Public Shared bvyz, bvza, bwki, CloseDate, EndDate, FiscalYearEnd, FiscalYearStart, OpenDate, Start_Date As Date
+    Public Shared bwki, CloseDate, EndDate, FiscalYearEnd, FiscalYearStart, OpenDate, Start_Date As Date
     Public Shared WarrantyEndDate, WarrantyStartDate, YearEnd, YearEndDate, YearStart, YearStartDate As Date
     Public Shared bvze As New DataSet
     Public Shared bvzi As New DataSet
@@ -881,7 +881,6 @@ Public NotInheritable Class AppSettings
         MinimumDate = PeriodStart : MaximumDate = PeriodEnd
         StartAppDate = PeriodStart : EndAppDate = PeriodEnd : RangeEndDate = PeriodEnd
         ReportDate = PeriodEnd : InitYear = PeriodStart
-        bvyz = PeriodStart : bvza = PeriodEnd
     End Sub
 
     ''' <summary>

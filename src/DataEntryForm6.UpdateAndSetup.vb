@@ -264,8 +264,8 @@ Partial Class DataEntryForm6
         DatePicker.Enabled = True
     End Sub
     Sub SaveRecord2()
-        FromDatePicker2.CustomFormat = AppSettings.bvyz
-        FromDatePicker.CustomFormat = AppSettings.bvza
+        FromDatePicker2.CustomFormat = AppSettings.PeriodStartDate
+        FromDatePicker.CustomFormat = AppSettings.PeriodEndDate
         SetupGridLookUp()
         ' The second set of assignments below overrides these. Ok ends disabled and Cancel
         ' enabled.

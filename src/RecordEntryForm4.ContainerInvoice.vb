@@ -25,10 +25,10 @@ Partial Public Class RecordEntryForm4
     Private Sub HandleFormLoad(ByVal sender As System.Object, ByVal e As System.EventArgs)
         ' MinDate and MaxDate are set in this order. Assigning a MinDate later than the current
         ' MaxDate, or a MaxDate earlier than MinDate, throws ArgumentOutOfRangeException.
-        DatePicker08.MinDate = AppSettings.bvyz
-        DatePicker08.MaxDate = AppSettings.bvza
-        _orderDatePicker.MinDate = AppSettings.bvyz
-        _orderDatePicker.MaxDate = AppSettings.bvza
+        DatePicker08.MinDate = AppSettings.PeriodStartDate
+        DatePicker08.MaxDate = AppSettings.PeriodEndDate
+        _orderDatePicker.MinDate = AppSettings.PeriodStartDate
+        _orderDatePicker.MaxDate = AppSettings.PeriodEndDate
         ' This is an exact, case-sensitive match. The settings tested below go through UCase
         ' first.
         If AppSettings.bwje = "TR1" Then
@@ -149,13 +149,13 @@ Partial Public Class RecordEntryForm4
             ' The record counts as a duplicate when the number of matching rows equals the number
             ' typed. For example, "3" with 3 matching rows returns True. CDbl throws on blank or
             ' non-numeric text, while Val in the query treats such text as 0.
-            _recordCount = CInt(_dataAccess.byob("SELECT count(ma) FROM gay WHERE socont=" & Val(InputBox17.Text) & " AND ngay='" & Format(AppSettings.bvyz, AppSettings.SqlDateFormat) & "' AND ngayday='" & Format(AppSettings.bvza, AppSettings.SqlDateFormat) & "' AND makho=" & AppSettings.bvzq))
+            _recordCount = CInt(_dataAccess.byob("SELECT count(ma) FROM gay WHERE socont=" & Val(InputBox17.Text) & " AND ngay='" & Format(AppSettings.PeriodStartDate, AppSettings.SqlDateFormat) & "' AND ngayday='" & Format(AppSettings.PeriodEndDate, AppSettings.SqlDateFormat) & "' AND makho=" & AppSettings.bvzq))
             If CDbl(Trim(InputBox17.Text)) = _recordCount Then Return True
             Return False
         End If
         ' Outside mode 1, the row whose ma equals KeyLabel is left out, so an edited record does
         ' not count against itself.
-        _recordCount = CInt(_dataAccess.byob("SELECT count(ma) FROM gay WHERE ma<>" & Val(KeyLabel.Text) & " AND socont=" & Val(InputBox17.Text) & " AND ngay='" & Format(AppSettings.bvyz, AppSettings.SqlDateFormat) & "' AND ngayday='" & Format(AppSettings.bvza, AppSettings.SqlDateFormat) & "' AND makho=" & AppSettings.bvzq))
+        _recordCount = CInt(_dataAccess.byob("SELECT count(ma) FROM gay WHERE ma<>" & Val(KeyLabel.Text) & " AND socont=" & Val(InputBox17.Text) & " AND ngay='" & Format(AppSettings.PeriodStartDate, AppSettings.SqlDateFormat) & "' AND ngayday='" & Format(AppSettings.PeriodEndDate, AppSettings.SqlDateFormat) & "' AND makho=" & AppSettings.bvzq))
         If CDbl(Trim(InputBox17.Text)) = _recordCount Then Return True
         Return False
     End Function
@@ -164,11 +164,11 @@ Partial Public Class RecordEntryForm4
         If _mode = 1 Then
             ' Doubling single quotes keeps the trimmed text as one SQL literal. Only rows with
             ' type=0 are counted.
-            _existingCount = CInt(_dataAccess.byob("SELECT count(ma) FROM hoadon WHERE socont='" & Replace(Trim(CodePrefixBox.Text), "'", "''") & "' AND ngayte>='" & Format(AppSettings.bvyz, AppSettings.SqlDateFormat) & "' AND ngayden<='" & Format(AppSettings.bvza, AppSettings.SqlDateFormat) & "' AND makho=" & AppSettings.bvzq & " AND type=0"))
+            _existingCount = CInt(_dataAccess.byob("SELECT count(ma) FROM hoadon WHERE socont='" & Replace(Trim(CodePrefixBox.Text), "'", "''") & "' AND ngayte>='" & Format(AppSettings.PeriodStartDate, AppSettings.SqlDateFormat) & "' AND ngayden<='" & Format(AppSettings.PeriodEndDate, AppSettings.SqlDateFormat) & "' AND makho=" & AppSettings.bvzq & " AND type=0"))
             If Val(CodePrefixBox.Text) = _existingCount Then Return True
             Return False
         End If
-        _sqlText = "SELECT count(ma) FROM hoadon WHERE ma<>" & Val(_idLabel.Text) & " AND socont='" & Replace(Trim(CodePrefixBox.Text), "'", "''") & "' AND ngayden>='" & Format(AppSettings.bvyz, AppSettings.SqlDateFormat) & "' AND ngayday>='" & Format(AppSettings.bvza, AppSettings.SqlDateFormat) & "' AND makho=" & AppSettings.bvzq & " AND type=0"
+        _sqlText = "SELECT count(ma) FROM hoadon WHERE ma<>" & Val(_idLabel.Text) & " AND socont='" & Replace(Trim(CodePrefixBox.Text), "'", "''") & "' AND ngayden>='" & Format(AppSettings.PeriodStartDate, AppSettings.SqlDateFormat) & "' AND ngayday>='" & Format(AppSettings.PeriodEndDate, AppSettings.SqlDateFormat) & "' AND makho=" & AppSettings.bvzq & " AND type=0"
         _existingCount = CInt(_dataAccess.byob(_sqlText))
         If Val(CodePrefixBox.Text) = _existingCount Then Return True
         Return False
@@ -178,12 +178,12 @@ Partial Public Class RecordEntryForm4
         If _mode = 1 Then
             ' Val reduces the text to its leading number before quoting. For example, "12AB" is
             ' searched as '12'.
-            _sqlText = "SELECT count(ma) FROM galy WHERE socont='" & Val(CodePrefixBox.Text) & "' AND ngay<='" & Format(AppSettings.bvyz, AppSettings.SqlDateFormat) & "' AND ngayday>='" & Format(AppSettings.bvza, AppSettings.SqlDateFormat) & "' AND makho=" & AppSettings.bvzq
+            _sqlText = "SELECT count(ma) FROM galy WHERE socont='" & Val(CodePrefixBox.Text) & "' AND ngay<='" & Format(AppSettings.PeriodStartDate, AppSettings.SqlDateFormat) & "' AND ngayday>='" & Format(AppSettings.PeriodEndDate, AppSettings.SqlDateFormat) & "' AND makho=" & AppSettings.bvzq
             _pageSize = CInt(_dataAccess.byob(_sqlText))
             If Val(CodePrefixBox.Text) = _pageSize Then Return True
             Return False
         End If
-        _pageSize = CInt(_dataAccess.byob("SELECT count(ma) FROM galy WHERE ma<>" & Val(_idLabel.Text) & " AND socont='" & Val(CodePrefixBox.Text) & "' AND ngay<='" & Format(AppSettings.bvyz, AppSettings.SqlDateFormat) & "' AND ngayday='" & Format(AppSettings.bvza, AppSettings.SqlDateFormat) & "' AND makho=" & AppSettings.bvzq))
+        _pageSize = CInt(_dataAccess.byob("SELECT count(ma) FROM galy WHERE ma<>" & Val(_idLabel.Text) & " AND socont='" & Val(CodePrefixBox.Text) & "' AND ngay<='" & Format(AppSettings.PeriodStartDate, AppSettings.SqlDateFormat) & "' AND ngayday='" & Format(AppSettings.PeriodEndDate, AppSettings.SqlDateFormat) & "' AND makho=" & AppSettings.bvzq))
         If Val(CodePrefixBox.Text) = _pageSize Then Return True
         Return False
     End Function

@@ -64,7 +64,7 @@ Partial Public Class RecordEntryForm4
         End If
 
         Dim statz As String = ""
-        statz = " AND yo.modul='" & Format(AppSettings.bvyz, AppSettings.SqlDateFormat) & "' AND ( yo.Keterangan LIKE '%" & Format(AppSettings.bvza, AppSettings.SqlDateFormat) & "%')"
+        statz = " AND yo.modul='" & Format(AppSettings.PeriodStartDate, AppSettings.SqlDateFormat) & "' AND ( yo.Keterangan LIKE '%" & Format(AppSettings.PeriodEndDate, AppSettings.SqlDateFormat) & "%')"
 
         Dim jjg As Integer = 0
 
@@ -312,7 +312,7 @@ Partial Public Class RecordEntryForm4
     End Sub
 
     Private Sub RefreshNotesText(ByVal sender As Object, ByVal e As System.ComponentModel.CancelEventArgs)
-        _sqlText = "" & Trim(SelectionLookup11.Text).Replace("'", "''") & "" & Format(AppSettings.bvyz, AppSettings.SqlDateFormat) & "" & Format(AppSettings.bvza, AppSettings.SqlDateFormat) & "" & AppSettings.bvzq
+        _sqlText = "" & Trim(SelectionLookup11.Text).Replace("'", "''") & "" & Format(AppSettings.PeriodStartDate, AppSettings.SqlDateFormat) & "" & Format(AppSettings.PeriodEndDate, AppSettings.SqlDateFormat) & "" & AppSettings.bvzq
         CodePrefixBox.Text = DbHelper.byob(_sqlText)
     End Sub
 End Class

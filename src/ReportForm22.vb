@@ -189,11 +189,11 @@ Public Class ReportForm22
         table.Rows.Add()
 
         Dim allowance As Double = 0
-        ' The "yyyy-MM-01" format pins the start to the first day of pn.bvyz's month, and the
+        ' The "yyyy-MM-01" format pins the start to the first day of pn.PeriodStartDate's month, and the
         ' range ends at dtStart. isnull returns 0 when nothing matches, so CDbl never receives a
         ' null.
         msg = "Select isnull((Select sum(nominal) from tunjangan_pengaturan_tr where tunjangan_pengaturan_code like '%JPK%' and driver_code = '" & SqlValue(Dpkod.EditValue) &
-            "' and tanggal between '" & Format(pn.bvyz, "yyyy-MM-01") &
+            "' and tanggal between '" & Format(pn.PeriodStartDate, "yyyy-MM-01") &
             "' and '" & Format(dtStart.Value, "yyyy-MM-dd") &
             "'),0) as nnl"
         allowance = CDbl(_dataAccess.byob(msg))
@@ -202,7 +202,7 @@ Public Class ReportForm22
         ' Count(*) always returns a number. Because the date filter is on VOUCHER_tr, requests
         ' without a matching voucher are not counted.
         msg = "select Count(*) From CASH_REQUEST_VOUCHER_tr As Req Left Join VOUCHER_tr On VOUCHER_tr.vch_num_reff = Req.CRJ_NUM Where CRJ_DRIVER = '" & SqlValue(Dpkod.EditValue) &
-            "' and VOUCHER_tr.vch_created_date between '" & Format(pn.bvyz, "yyyy-MM-01") &
+            "' and VOUCHER_tr.vch_created_date between '" & Format(pn.PeriodStartDate, "yyyy-MM-01") &
             "' and '" & Format(dtStart.Value, "yyyy-MM-dd") &
             "'"
         voucherCount = CDbl(_dataAccess.byob(msg))
@@ -286,9 +286,9 @@ Public Class ReportForm22
     Private Sub ReportForm22_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         ConfigureCompanyLookUp(Dpkod, "select * from DRIVER_tr", "name")
         [from] = CStr(pn.bvzi.Tables(0).Rows(MyServices2.Forms.SessionInfo.CurrentRole.SelectedIndex)("name"))
-        to_ = Format(pn.bvyz, pn.SqlDateFormat)
-        dtStart.Value = pn.bvyz
-        dtSum.Value = pn.bvza
+        to_ = Format(pn.PeriodStartDate, pn.SqlDateFormat)
+        dtStart.Value = pn.PeriodStartDate
+        dtSum.Value = pn.PeriodEndDate
     End Sub
 
     Private Sub btn_close_Click(sender As Object, e As EventArgs) Handles Btnok.Click

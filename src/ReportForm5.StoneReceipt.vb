@@ -261,8 +261,8 @@ Partial Public Class ReportForm5
     ''' starting state: only Preview and Print enabled, entry group and tabs disabled.
     ''' </summary>
     Public Sub InitializeForm()
-        Me.dtpFromDate.Value = AppSettings.bvyz
-        Me.dtpToDate.Value = AppSettings.bvza
+        Me.dtpFromDate.Value = AppSettings.PeriodStartDate
+        Me.dtpToDate.Value = AppSettings.PeriodEndDate
         ConfigureSummaryGridAlt()
         ConfigureDetailGridAlt()
         BindLookupGroup()
@@ -317,12 +317,12 @@ Partial Public Class ReportForm5
         Me.btnFinish.Enabled = True
         Me.btnPrint.Enabled = True
         intStatus = 1
-        stSQL = "" & Format(AppSettings.bvyz, AppSettings.SqlDateFormat) & "" & Format(AppSettings.bvza, AppSettings.SqlDateFormat) & "" & AppSettings.bvzq & ""
+        stSQL = "" & Format(AppSettings.PeriodStartDate, AppSettings.SqlDateFormat) & "" & Format(AppSettings.PeriodEndDate, AppSettings.SqlDateFormat) & "" & AppSettings.bvzq & ""
         Me.NameTextBox.Text = CStr(clsFunc.byob(stSQL))
         If UCase(AppSettings.bwey) = "" Then
             ' Doubling single quotes keeps the typed text inside its quoted literal: it's is sent
             ' as it''s.
-            stSQL = "" & Replace(Trim(Me.LookUpEdit1.Text), "'", "''") & "" & Format(AppSettings.bvyz, AppSettings.SqlDateFormat) & "" & Format(AppSettings.bvza, AppSettings.SqlDateFormat) & "" & AppSettings.bvzq & ""
+            stSQL = "" & Replace(Trim(Me.LookUpEdit1.Text), "'", "''") & "" & Format(AppSettings.PeriodStartDate, AppSettings.SqlDateFormat) & "" & Format(AppSettings.PeriodEndDate, AppSettings.SqlDateFormat) & "" & AppSettings.bvzq & ""
             Me.TextBox27.Text = CStr(clsFunc.byob(stSQL))
         End If
         ' Each lookup is preset only when its list holds exactly one row. With zero or several

@@ -8,8 +8,8 @@ Public Class ReportForm8
     Private myDS As DataSet = New DataSet
 
     Private Sub ReportForm8_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
-        FromPicker.Value = AppSettings.bvyz
-        dtp_end.Value = AppSettings.bvza
+        FromPicker.Value = AppSettings.PeriodStartDate
+        dtp_end.Value = AppSettings.PeriodEndDate
     End Sub
 
     Public Sub RunReport()

@@ -27,8 +27,8 @@ Public Class ReportForm9
     End Sub
 
     Private Sub ReportForm9_Load(sender As Object, e As EventArgs) Handles MyBase.Load
-        Me.FromDatePicker.Value = AppSettings.bvyz
-        Me.ToDatePicker.Value = AppSettings.bvza
+        Me.FromDatePicker.Value = AppSettings.PeriodStartDate
+        Me.ToDatePicker.Value = AppSettings.PeriodEndDate
         Me.LoadPivotData()
         PivotGrid.OptionsView.ShowColumnGrandTotals = False
         PivotGrid.OptionsView.ShowRowGrandTotals = False

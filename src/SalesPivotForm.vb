@@ -6,8 +6,8 @@ Public Class SalesPivotForm
     Dim strSql As String
 
     Private Sub rptDoanhSo_Load(sender As Object, e As EventArgs) Handles MyBase.Load
-        dtpBC_TuNgay.Value = AppSettings.bvyz
-        dtpBC_DenNgay.Value = AppSettings.bvza
+        dtpBC_TuNgay.Value = AppSettings.PeriodStartDate
+        dtpBC_DenNgay.Value = AppSettings.PeriodEndDate
 
         Call RefreshPivotData()
     End Sub

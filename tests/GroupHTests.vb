@@ -6,8 +6,8 @@ Public Class GroupHTests
 
     Public Sub New()
         ' The period a sign-in leaves behind, which the report screens take as their default dates.
-        AppSettings.bvyz = #1/1/2024#
-        AppSettings.bvza = #1/31/2024#
+        AppSettings.PeriodStartDate = #1/1/2024#
+        AppSettings.PeriodEndDate = #1/31/2024#
     End Sub
 
     Private Shared Function OpenGoodsIssues() As ReportForm9
