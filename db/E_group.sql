@@ -89,7 +89,7 @@ AS
 UPDATE master_forms SET name = @code, spec = @name WHERE mcode = @remark AND category = @category
 GO
 
--- RecordEditorForm: the vehicles of each branch (BranchNo = AppSettings.bvzq, or Shared = 1)
+-- RecordEditorForm: the vehicles of each branch (BranchNo = AppSettings.BranchNo, or Shared = 1)
 -- with their zone, the cost and account rows it opens for them, their capacity, and the trips
 -- that keep a vehicle from being deleted.
 CREATE TABLE tbl_Zones (

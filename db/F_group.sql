@@ -226,7 +226,7 @@ ELSE
 GO
 
 -- RecordForm2: the branches (au_CB, with their names in at_CB) of each company (CB, the screen's
--- AppSettings.bvzq, which it sends as @UpdTglJam), and the loadings (AT_Muat) that use them.
+-- AppSettings.BranchNo, which it sends as @UpdTglJam), and the loadings (AT_Muat) that use them.
 CREATE TABLE au_CB (
     ID int IDENTITY(1, 1) NOT NULL PRIMARY KEY,
     Urut int NULL, Kode nvarchar(20) NULL, Nama nvarchar(100) NULL, Biaya int NULL, CB nvarchar(20) NULL, Parent nvarchar(100) NULL,

@@ -9,7 +9,7 @@ Public NotInheritable Class AppSettings
     ' ---- The session: set by the sign-in (StartupForm) ----
     Public Shared UserId, UserName, UserRole, Password, UserCode, UserLevel, UserGroup, UserType As String
     Public Shared CompanyId, CompanyCode, CompanyName, CompanyAddress, CompanyPhone, CompanyEmail As String
-    Public Shared BranchId, BranchCode, Branch_Name, FiscalYear, PeriodId, UnitID, bvzq As String
+    Public Shared BranchId, BranchCode, Branch_Name, FiscalYear, PeriodId, UnitID, BranchNo As String
 
     ' Other names of the session values.
     Public Shared ReadOnly Property CurrentUserId As String
@@ -223,7 +223,7 @@ Public NotInheritable Class AppSettings
     Public Shared AutoPriceByCustomerDestination, AutoPriceByCustomerRoute, AutoPriceSetting, AutoPrint As String
     Public Shared AutoPrintOption, AutoQuantityOption, AutoSelectBranch, AutoSelectCategory, AutoSelectItem As String
     Public Shared AutoSelectRegion, AutoSelectSite, AutoSelectUnit, AutoSendSms, BalanceCheckMode, BalanceOption As String
-    Public Shared BarcodeMode, BarcodePrefix, blankValue, BranchFilter, BranchFilterMode, BranchNo As String
+    Public Shared BarcodeMode, BarcodePrefix, blankValue, BranchFilter, BranchFilterMode As String
     Public Shared BranchRestriction, BranchRestrictionValue, BranchSetting, BusinessType, BusinessUnitId, bvwh, bvxi As String
     Public Shared bvxy, bvya, bvyf, bvyg, bvyi, bvyj, bvyk, bvyo, bvyr, bvys, bvyv, bvyx, bvyy, bvzr, bvzs, bvzt As String
     Public Shared bvzv, bvzw, bvzx, bwag, bwaj, bwal, bwao, bwap, bwar, bwat, bwau, bway, bwbe, bwbg, bwbh, bwbi As String

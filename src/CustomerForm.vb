@@ -196,8 +196,8 @@ Public Class CustomerForm
 
     Public Sub WriteAuditLog(ByVal value As String, ByVal category As String)
         ' Single quotes are doubled so the values fit inside the SQL literals; O'Neil is sent as
-        ' 'O''Neil'. CompanyID comes from bvzq.
-        strQuery = "INSERT INTO LookupData (Code, Category, CompanyID) VALUES ('" & Replace(value, "'", "''") & "', '" & Replace(category, "'", "''") & "', " & CStr(AppSettings.bvzq) & ")"
+        ' 'O''Neil'. CompanyID comes from BranchNo.
+        strQuery = "INSERT INTO LookupData (Code, Category, CompanyID) VALUES ('" & Replace(value, "'", "''") & "', '" & Replace(category, "'", "''") & "', " & CStr(AppSettings.BranchNo) & ")"
         slExecuteQuery.ExecuteNonQuery(strQuery)
     End Sub
 
@@ -256,11 +256,11 @@ Public Class CustomerForm
     End Sub
 
     ''' <summary>
-    ''' Inserts the details row for the company in bvzq, using the same values as the base record.
+    ''' Inserts the details row for the company in BranchNo, using the same values as the base record.
     ''' </summary>
     Public Sub InsertRecord()
         slExecuteQuery.SetCommand("spForeignFishermanDetailsAdd", CommandKind.StoredProcedure)
-        slExecuteQuery.AddParameter("CompanyID", SqlDataType.int, AppSettings.bvzq, ParamDirection.Input, True)
+        slExecuteQuery.AddParameter("CompanyID", SqlDataType.int, AppSettings.BranchNo, ParamDirection.Input, True)
         slExecuteQuery.AddParameter("Fwing", SqlDataType.varchar, Trim(CodeBox.Text), ParamDirection.Input, True)
         slExecuteQuery.AddParameter("AWing", SqlDataType.varchar, Trim(NameBox.Text), ParamDirection.Input, True)
         slExecuteQuery.AddParameter("Code", SqlDataType.varchar, Trim(AddressBox.Text), ParamDirection.Input, True)
@@ -305,7 +305,7 @@ Public Class CustomerForm
     ''' </summary>
     Public Sub UpdateRecord()
         slExecuteQuery.SetCommand("spForeignFishermanDetailsEdit", CommandKind.StoredProcedure)
-        slExecuteQuery.AddParameter("CompanyID", SqlDataType.int, AppSettings.bvzq, ParamDirection.Input, True)
+        slExecuteQuery.AddParameter("CompanyID", SqlDataType.int, AppSettings.BranchNo, ParamDirection.Input, True)
         slExecuteQuery.AddParameter("Fwing", SqlDataType.varchar, Trim(CodeBox.Text), ParamDirection.Input, True)
         slExecuteQuery.AddParameter("AWing", SqlDataType.varchar, Trim(NameBox.Text), ParamDirection.Input, True)
         slExecuteQuery.AddParameter("Code", SqlDataType.varchar, Trim(AddressBox.Text), ParamDirection.Input, True)
@@ -615,7 +615,7 @@ Public Class CustomerForm
         If intValue = 1 Then
             ' In add mode, any row in the company with this code counts as a duplicate. In edit
             ' mode the record's own ID is excluded, so it can keep its code.
-            strValue = CStr(slExecuteQuery.byob("SELECT Code FROM CustomerInfo WHERE CompanyID = " & CStr(AppSettings.bvzq) & " AND Code = '" & Replace(Trim(AddressBox.Text), "'", "''") & "'"))
+            strValue = CStr(slExecuteQuery.byob("SELECT Code FROM CustomerInfo WHERE CompanyID = " & CStr(AppSettings.BranchNo) & " AND Code = '" & Replace(Trim(AddressBox.Text), "'", "''") & "'"))
             ' Only an exact match with the trimmed input counts: AddressBox holds the Code that
             ' PersistRecordDetails saves.
             If Trim(AddressBox.Text) = strValue Then
@@ -623,7 +623,7 @@ Public Class CustomerForm
             End If
             Return False
         End If
-        strValue = CStr(slExecuteQuery.byob("SELECT Code FROM CustomerInfo WHERE CompanyID = " & CStr(AppSettings.bvzq) & " AND ID <> " & CStr(Val(NoticeLabel.Text)) & " AND Code = '" & Replace(Trim(AddressBox.Text), "'", "''") & "'"))
+        strValue = CStr(slExecuteQuery.byob("SELECT Code FROM CustomerInfo WHERE CompanyID = " & CStr(AppSettings.BranchNo) & " AND ID <> " & CStr(Val(NoticeLabel.Text)) & " AND Code = '" & Replace(Trim(AddressBox.Text), "'", "''") & "'"))
         If Trim(AddressBox.Text) = strValue Then
             Return True
         End If

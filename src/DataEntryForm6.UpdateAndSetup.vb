@@ -47,7 +47,7 @@ Partial Class DataEntryForm6
         _command.AddParameter(nc.bouy, SqlDataType.varchar, "", ParamDirection.Input, True)
         _command.AddParameter(nc.bouw, SqlDataType.varchar, "", ParamDirection.Input, True)
         _command.AddParameter(nc.bouv, SqlDataType.varchar, "", ParamDirection.Input, True)
-        _command.AddParameter(nc.bout, SqlDataType.int, AppSettings.bvzq, ParamDirection.Input, True)
+        _command.AddParameter(nc.bout, SqlDataType.int, AppSettings.BranchNo, ParamDirection.Input, True)
         _command.AddParameter(nc.bous, SqlDataType.varchar, "", ParamDirection.Input, True)
         _command.AddParameter(nc.bour, SqlDataType.varchar, "", ParamDirection.Input, True)
         _command.AddParameter(nc.bouq, SqlDataType.float, 0, ParamDirection.Input, True)

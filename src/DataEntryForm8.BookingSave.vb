@@ -166,7 +166,7 @@ Partial Public Class DataEntryForm8
         _dataAccess.AddParameter([Module].uq(Of String)(171760798UI), SqlDataType.varchar, GetComputerName(MyServices2.Computer), ParamDirection.Input, True)
         _dataAccess.AddParameter([Module].ur(Of String)(3098251879UI), SqlDataType.DateTime, DateTime.Now.ToString(ConcatTwoStrings(AppSettings.DbDateFormat, [Module].ur(Of String)(1748708429UI))), ParamDirection.Input, True)
         _dataAccess.AddParameter([Module].us(Of String)(2190794830UI), SqlDataType.varchar, AppSettings.bvyg, ParamDirection.Input, True)
-        _dataAccess.AddParameter([Module].uq(Of String)(1282039800UI), SqlDataType.int, AppSettings.bvzq, ParamDirection.Input, True)
+        _dataAccess.AddParameter([Module].uq(Of String)(1282039800UI), SqlDataType.int, AppSettings.BranchNo, ParamDirection.Input, True)
 
         _dataAccess.AddParameter([Module].ut(Of String)(1772469048UI), SqlDataType.float, Val(UnitTextBox.Text), ParamDirection.Input, True)
         _dataAccess.AddParameter([Module].ur(Of String)(2626722409UI), SqlDataType.float, Val(KindCodeTextBox.Text), ParamDirection.Input, True)
@@ -245,7 +245,7 @@ Partial Public Class DataEntryForm8
                         InsertOrderHeader(orderNumber, ToInteger(AppSettings.bwcp), RoundDouble(ObjectToDouble(GetObjectValue(GetEditValue(PrimaryLookUp)))),
                              ParseDouble(GetText(blao)), ParseDouble(GetText(blao)), [Module].up(Of String)(2363166245UI))
 
-                        _sqlText = ConcatStrings({[Module].up(Of String)(2492069487UI), IntToString(AppSettings.bvzq), [Module].ut(Of String)(2753920157UI),
+                        _sqlText = ConcatStrings({[Module].up(Of String)(2492069487UI), IntToString(AppSettings.BranchNo), [Module].ut(Of String)(2753920157UI),
                                      IntToString(_pageNumber), [Module].uq(Of String)(3349295641UI), AppSettings.bvyg, [Module].uq(Of String)(4205212208UI)})
 
                         _maxValue = ObjectToInt(_dataAccess.byob(_sqlText))
@@ -258,7 +258,7 @@ Partial Public Class DataEntryForm8
                             InsertOrderHeader(orderNumber, ToInteger(AppSettings.bwcq), RoundDouble(ObjectToDouble(GetObjectValue(GetEditValue(PrimaryLookUp)))),
                                        ParseDouble(GetText(blam)), ParseDouble(GetText(blam)), [Module].us(Of String)(1648698472UI))
 
-                            _sqlText = ConcatStrings({[Module].ut(Of String)(1813254912UI), IntToString(AppSettings.bvzq), [Module].ut(Of String)(2753920157UI),
+                            _sqlText = ConcatStrings({[Module].ut(Of String)(1813254912UI), IntToString(AppSettings.BranchNo), [Module].ut(Of String)(2753920157UI),
                                          IntToString(_pageNumber), [Module].us(Of String)(550891758UI), AppSettings.bvyg, [Module].uq(Of String)(4205212208UI)})
 
                             _defaultValue = ObjectToInt(_dataAccess.byob(_sqlText))
@@ -274,7 +274,7 @@ Partial Public Class DataEntryForm8
                     InsertOrderHeader(orderNumber, ToInteger(AppSettings.bwcr), RoundDouble(ObjectToDouble(GetObjectValue(GetEditValue(PrimaryLookUp)))),
                                ParseDouble(GetText(blao)), ParseDouble(GetText(blao)), [Module].ur(Of String)(2613824027UI))
 
-                    _sqlText = ConcatStrings({[Module].up(Of String)(2492069487UI), IntToString(AppSettings.bvzq), [Module].us(Of String)(1527866591UI),
+                    _sqlText = ConcatStrings({[Module].up(Of String)(2492069487UI), IntToString(AppSettings.BranchNo), [Module].us(Of String)(1527866591UI),
                                  IntToString(_pageNumber), [Module].ut(Of String)(3694506409UI), AppSettings.bvyg, [Module].uq(Of String)(4205212208UI)})
 
                     _balanceAmount = ObjectToInt(_dataAccess.byob(_sqlText))
@@ -313,7 +313,7 @@ Partial Public Class DataEntryForm8
         _dataAccess.AddParameter([Module].up(Of String)(1645324537UI), SqlDataType.varchar, AppSettings.bvyg, ParamDirection.Input, True)
         _dataAccess.AddParameter([Module].us(Of String)(2895222895UI), SqlDataType.varchar, [Module].ut(Of String)(579483105UI) & Trim(RemarkTextBox.Text) & [Module].uq(Of String)(2860472815UI) & Format(FromDatePicker.Value, AppSettings.bwji), ParamDirection.Input, True)
         _dataAccess.AddParameter([Module].up(Of String)(1604164227UI), SqlDataType.varchar, "", ParamDirection.Input, True)
-        _dataAccess.AddParameter([Module].uq(Of String)(1282039800UI), SqlDataType.int, AppSettings.bvzq, ParamDirection.Input, True)
+        _dataAccess.AddParameter([Module].uq(Of String)(1282039800UI), SqlDataType.int, AppSettings.BranchNo, ParamDirection.Input, True)
         _dataAccess.AddParameter([Module].ut(Of String)(677838102UI), SqlDataType.varchar, "", ParamDirection.Input, True)
 
         _dataAccess.ExecuteCommand()
@@ -356,7 +356,7 @@ Partial Public Class DataEntryForm8
         Dim nextSerial As Integer = 0
 
         _sqlText = ConcatStrings({[Module].ut(Of String)(2453366067UI), IntToString(entryNumber), [Module].up(Of String)(2974375904UI), QuoteSqlText(partyName), [Module].ut(Of String)(3121036818UI),
-                     IntToString(AppSettings.bvzq)})
+                     IntToString(AppSettings.BranchNo)})
 
         nextSerial = ObjectToInt(_dataAccess.byob(_sqlText))
 
@@ -385,12 +385,12 @@ Partial Public Class DataEntryForm8
         _dataAccess.AddParameter([Module].uq(Of String)(3883045204UI), SqlDataType.varchar, AppSettings.bvyg, ParamDirection.Input, True)
         _dataAccess.AddParameter([Module].ur(Of String)(3790828091UI), SqlDataType.varchar, [Module].up(Of String)(1630839212UI) & Trim(RemarkTextBox.Text) & [Module].uq(Of String)(2860472815UI) & Format(FromDatePicker.Value, AppSettings.bwji), ParamDirection.Input, True)
         _dataAccess.AddParameter([Module].ur(Of String)(3202544874UI), SqlDataType.varchar, "", ParamDirection.Input, True)
-        _dataAccess.AddParameter([Module].up(Of String)(2433242253UI), SqlDataType.int, AppSettings.bvzq, ParamDirection.Input, True)
+        _dataAccess.AddParameter([Module].up(Of String)(2433242253UI), SqlDataType.int, AppSettings.BranchNo, ParamDirection.Input, True)
         _dataAccess.AddParameter([Module].us(Of String)(2808979378UI), SqlDataType.varchar, "", ParamDirection.Input, True)
 
         _dataAccess.ExecuteCommand()
 
-        _sqlText = [Module].us(Of String)(2647438080UI) & AppSettings.bvzq & [Module].us(Of String)(1527866591UI) & entryNumber & [Module].us(Of String)(1817340864UI) & AppSettings.bvyg & [Module].up(Of String)(644330261UI)
+        _sqlText = [Module].us(Of String)(2647438080UI) & AppSettings.BranchNo & [Module].us(Of String)(1527866591UI) & entryNumber & [Module].us(Of String)(1817340864UI) & AppSettings.bvyg & [Module].up(Of String)(644330261UI)
 
         _lookupKey = _dataAccess.byob(_sqlText)
 

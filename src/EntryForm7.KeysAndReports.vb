@@ -224,7 +224,7 @@ Partial Public Class EntryForm7
                 StatusBox.ReadOnly = True
                 StatusBox.TabStop = False
                 Dim dsext As DataSet = New DataSet
-                _commandText = "" & AppSettings.bwit & "" & AppSettings.bvzq & ""
+                _commandText = "" & AppSettings.bwit & "" & AppSettings.BranchNo & ""
                 _dataGateway.FillDataSet(_commandText, dsext)
                 ' This assumes the query returns at least one row. With an empty result this line
                 ' throws inside the Validating handler.
@@ -387,7 +387,7 @@ Partial Public Class EntryForm7
             End If
 
             RPT("") = AppSettings.bvzs
-            RPT("") = "" & AppSettings.bvzq
+            RPT("") = "" & AppSettings.BranchNo
             RPT("") = "" & recordId
             RPT("") = documentName
             RPT("") = AppSettings.bvzt

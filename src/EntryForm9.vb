@@ -47,8 +47,8 @@ Public Class EntryForm9
 
     Sub LoadGrid(ByVal cari As String)
         Dim klausa As String = ""
-        ' When bwie is "USER", only rows whose CBy equals bvzq are listed.
-        If AppSettings.bwie = "USER" Then klausa &= " and a.CBy = " & AppSettings.bvzq
+        ' When bwie is "USER", only rows whose CBy equals BranchNo are listed.
+        If AppSettings.bwie = "USER" Then klausa &= " and a.CBy = " & AppSettings.BranchNo
         ' The search box filter always applies. When it is empty it becomes like '%%', which
         ' matches every non-null code. Single quotes are doubled so that they match literally.
         klausa &= " and a.koderute like '%" & Trim(txt_cari.Text).Replace("'", "''") & "%'"
@@ -104,7 +104,7 @@ Public Class EntryForm9
 
     Sub SaveRecord()
         ' Inserts a new route. Fields with no input on this form go as empty strings, null dates,
-        ' balance 0 and fl False. jenis_rute is always "T. Rute", and CBy is bvzq.
+        ' balance 0 and fl False. jenis_rute is always "T. Rute", and CBy is BranchNo.
         cn.SetCommand("sp_Save_PTR", CommandKind.StoredProcedure)
         cn.AddParameter("@no_urut", SqlDataType.int, 0, ParamDirection.Input, True)
         cn.AddParameter("@koderute", SqlDataType.varchar, Trim(txt_koderute.Text), ParamDirection.Input, True)
@@ -141,7 +141,7 @@ Public Class EntryForm9
         cn.AddParameter("@ownership", SqlDataType.varchar, cb_ownership.Text, ParamDirection.Input, True)
         cn.AddParameter("@balance", SqlDataType.int, 0, ParamDirection.Input, True)
         cn.AddParameter("@fl", SqlDataType.Bit, False, ParamDirection.Input, True)
-        cn.AddParameter("@CBy", SqlDataType.int, AppSettings.bvzq, ParamDirection.Input, True)
+        cn.AddParameter("@CBy", SqlDataType.int, AppSettings.BranchNo, ParamDirection.Input, True)
         cn.ExecuteCommand()
         ' The amount is not stored in sapptr, where lokasitbm is sent as "". It goes to the role's
         ' status table only when Val gives a non-zero number. Val reads a leading number, so "12x"
@@ -149,7 +149,7 @@ Public Class EntryForm9
         If Val(txt_lokasitbm.Text) <> 0 Then
             ' The insert does not return the new id here, so it is looked up again by customer and
             ' owner, and the highest matching id is taken.
-            SQL = "select max(id) from sapptr where customer = '" & Trim(txt_namalokasi.Text).Replace("'", "''") & "' and CBy = " & AppSettings.bvzq
+            SQL = "select max(id) from sapptr where customer = '" & Trim(txt_namalokasi.Text).Replace("'", "''") & "' and CBy = " & AppSettings.BranchNo
             ApplyStatusChange(CInt(cn.byob(SQL)))
         End If
     End Sub
@@ -196,7 +196,7 @@ Public Class EntryForm9
         cn.AddParameter("@perkiraan", SqlDataType.varchar, Trim(txt_perkiraan.Text), ParamDirection.Input, True)
         cn.AddParameter("@ownership", SqlDataType.varchar, cb_ownership.Text, ParamDirection.Input, True)
         cn.AddParameter("@balance", SqlDataType.int, 0, ParamDirection.Input, True)
-        cn.AddParameter("@CBy", SqlDataType.int, AppSettings.bvzq, ParamDirection.Input, True)
+        cn.AddParameter("@CBy", SqlDataType.int, AppSettings.BranchNo, ParamDirection.Input, True)
         cn.AddParameter("@fl", SqlDataType.Bit, False, ParamDirection.Input, True)
         ' Label2 is a hidden label holding the id (the "No." column) of the row last loaded by
         ' LoadSelectedRow. Val of an empty label gives 0.
@@ -464,12 +464,12 @@ Public Class EntryForm9
     Function IsCodeUnique() As Boolean
         If AppSettings.bwbg = "Y" Then Return False
         If GateridChange = 1 Then
-            SQL = "select koderute from sapptr where koderute = '" & Trim(txt_koderute.Text).Replace("'", "''") & "' and CBy = " & AppSettings.bvzq
+            SQL = "select koderute from sapptr where koderute = '" & Trim(txt_koderute.Text).Replace("'", "''") & "' and CBy = " & AppSettings.BranchNo
             existingCode = CStr(cn.byob(SQL))
             If Trim(txt_koderute.Text) = existingCode Then Return True
             Return False
         End If
-        existingCode = CStr(cn.byob("select koderute from sapptr where id <> " & Val(Label2.Text) & " and koderute = '" & Trim(txt_koderute.Text).Replace("'", "''") & "' and CBy = " & AppSettings.bvzq))
+        existingCode = CStr(cn.byob("select koderute from sapptr where id <> " & Val(Label2.Text) & " and koderute = '" & Trim(txt_koderute.Text).Replace("'", "''") & "' and CBy = " & AppSettings.BranchNo))
         If Trim(txt_koderute.Text) = existingCode Then Return True
         Return False
     End Function
@@ -480,12 +480,12 @@ Public Class EntryForm9
     ''' </summary>
     Function IsNameUnique() As Boolean
         If GateridChange = 1 Then
-            SQL = "select customer from sapptr where customer = '" & Trim(txt_namalokasi.Text).Replace("'", "''") & "' and CBy = " & AppSettings.bvzq
+            SQL = "select customer from sapptr where customer = '" & Trim(txt_namalokasi.Text).Replace("'", "''") & "' and CBy = " & AppSettings.BranchNo
             existingName = CStr(cn.byob(SQL))
             If Trim(txt_namalokasi.Text) = existingName Then Return True
             Return False
         End If
-        existingName = CStr(cn.byob("select customer from sapptr where id <> " & Val(Label2.Text) & " and customer = '" & Trim(txt_namalokasi.Text).Replace("'", "''") & "' and CBy = " & AppSettings.bvzq))
+        existingName = CStr(cn.byob("select customer from sapptr where id <> " & Val(Label2.Text) & " and customer = '" & Trim(txt_namalokasi.Text).Replace("'", "''") & "' and CBy = " & AppSettings.BranchNo))
         If Trim(txt_namalokasi.Text) = existingName Then Return True
         Return False
     End Function
@@ -798,7 +798,7 @@ Public Class EntryForm9
                 cn.AddParameter("@perkiraan", SqlDataType.varchar, data.Tables(0).Rows(baris).Item(33), ParamDirection.Input, True)
                 cn.AddParameter("@ownership", SqlDataType.varchar, data.Tables(0).Rows(baris).Item(34), ParamDirection.Input, True)
                 cn.AddParameter("@balance", SqlDataType.int, data.Tables(0).Rows(baris).Item(35), ParamDirection.Input, True)
-                cn.AddParameter("@CBy", SqlDataType.int, AppSettings.bvzq, ParamDirection.Input, True)
+                cn.AddParameter("@CBy", SqlDataType.int, AppSettings.BranchNo, ParamDirection.Input, True)
                 ' Each row is sent on its own. If a call throws, rows already sent stay written
                 ' and the summary below is not shown.
                 cn.ExecuteCommand()
@@ -847,7 +847,7 @@ Public Class EntryForm9
                 cn.AddParameter("@perkiraan", SqlDataType.varchar, data.Tables(0).Rows(baris).Item(33), ParamDirection.Input, True)
                 cn.AddParameter("@ownership", SqlDataType.varchar, data.Tables(0).Rows(baris).Item(34), ParamDirection.Input, True)
                 cn.AddParameter("@balance", SqlDataType.int, data.Tables(0).Rows(baris).Item(35), ParamDirection.Input, True)
-                cn.AddParameter("@CBy", SqlDataType.int, AppSettings.bvzq, ParamDirection.Input, True)
+                cn.AddParameter("@CBy", SqlDataType.int, AppSettings.BranchNo, ParamDirection.Input, True)
                 ' The id to update is the flag value from column 0.
                 cn.AddParameter("@id", SqlDataType.int, data.Tables(0).Rows(baris).Item(0), ParamDirection.Input, True)
                 cn.ExecuteCommand()

@@ -116,7 +116,7 @@ Public Class ItemMasterForm
         ' that start with their own AND.
         strSQL = "select * from v_klaim_spj where 1=1 " & as1 & "" & AppSettings.bwjs
         If AppSettings.bwib = "" Then
-            strSQL = strSQL & "" & AppSettings.bvzq
+            strSQL = strSQL & "" & AppSettings.BranchNo
         End If
         ' The highest id_masterspj is listed first.
         strSQL = strSQL & " order by id_masterspj DESC"
@@ -237,7 +237,7 @@ Public Class ItemMasterForm
             .AddParameter("", SqlDataType.float, 0, ParamDirection.Input, True)
             .AddParameter("", SqlDataType.float, 0, ParamDirection.Input, True)
             .AddParameter("", SqlDataType.float, 0, ParamDirection.Input, True)
-            .AddParameter("", SqlDataType.int, AppSettings.bvzq, ParamDirection.Input, True)
+            .AddParameter("", SqlDataType.int, AppSettings.BranchNo, ParamDirection.Input, True)
             .AddParameter("", SqlDataType.varchar, "", ParamDirection.Input, True)
             .AddParameter("", SqlDataType.DateTime, DBNull.Value, ParamDirection.Input, True)
             .AddParameter("", SqlDataType.varchar, "", ParamDirection.Input, True)
@@ -245,9 +245,9 @@ Public Class ItemMasterForm
             .ExecuteCommand()
         End With
         ' The new item's id is looked up by its code, so codes must be unique within
-        ' AppSettings.bvzq; CodeExists enforces this before saving. CInt fails if the lookup
+        ' AppSettings.BranchNo; CodeExists enforces this before saving. CInt fails if the lookup
         ' returns no value.
-        strSQL = "" & SqlSafe(Trim(_codeTextBox.Text)) & "" & AppSettings.bvzq
+        strSQL = "" & SqlSafe(Trim(_codeTextBox.Text)) & "" & AppSettings.BranchNo
         SaveOpeningStock(CInt(koneksi.byob(strSQL)))
     End Sub
 
@@ -305,7 +305,7 @@ Public Class ItemMasterForm
             .AddParameter("", SqlDataType.float, 0, ParamDirection.Input, True)
             .AddParameter("", SqlDataType.float, 0, ParamDirection.Input, True)
             .AddParameter("", SqlDataType.float, 0, ParamDirection.Input, True)
-            .AddParameter("", SqlDataType.int, AppSettings.bvzq, ParamDirection.Input, True)
+            .AddParameter("", SqlDataType.int, AppSettings.BranchNo, ParamDirection.Input, True)
             .AddParameter("", SqlDataType.varchar, "", ParamDirection.Input, True)
             .AddParameter("", SqlDataType.DateTime, DBNull.Value, ParamDirection.Input, True)
             .AddParameter("", SqlDataType.varchar, "", ParamDirection.Input, True)
@@ -322,9 +322,9 @@ Public Class ItemMasterForm
     ''' and update. LoadFocusedRow reads it back the same way.
     ''' </summary>
     Public Sub SaveOpeningStock(ByVal itemId As Integer)
-        strSQL = "" & AppSettings.bvzq & "" & itemId & "" & My.Forms.SessionInfo.CurrentRole.SelectedValue
+        strSQL = "" & AppSettings.BranchNo & "" & itemId & "" & My.Forms.SessionInfo.CurrentRole.SelectedValue
         koneksi.ExecuteNonQuery(strSQL)
-        strSQL = "" & itemId & "" & My.Forms.SessionInfo.CurrentRole.SelectedValue & "" & Val(_priceTextBox.Text) & "" & AppSettings.bvzq & ""
+        strSQL = "" & itemId & "" & My.Forms.SessionInfo.CurrentRole.SelectedValue & "" & Val(_priceTextBox.Text) & "" & AppSettings.BranchNo & ""
         koneksi.ExecuteNonQuery(strSQL)
     End Sub
 
@@ -333,7 +333,7 @@ Public Class ItemMasterForm
         ' loaded before deleting.
         strSQL = "" & Val(_itemIdLabel.Text)
         koneksi.ExecuteNonQuery(strSQL)
-        strSQL = "" & AppSettings.bvzq & "" & Val(_itemIdLabel.Text) & "" & My.Forms.SessionInfo.CurrentRole.SelectedValue
+        strSQL = "" & AppSettings.BranchNo & "" & Val(_itemIdLabel.Text) & "" & My.Forms.SessionInfo.CurrentRole.SelectedValue
         koneksi.ExecuteNonQuery(strSQL)
     End Sub
 
@@ -368,7 +368,7 @@ Public Class ItemMasterForm
 
     Public Sub BeginAddItem()
         If AppSettings.bwcb <> "" Then
-            _codeTextBox.Text = CStr(koneksi.byob("" & AppSettings.bvzq))
+            _codeTextBox.Text = CStr(koneksi.byob("" & AppSettings.BranchNo))
             _codeTextBox.Text = "" & StrDup(5 - Trim(_codeTextBox.Text).Length, "") & Trim(_codeTextBox.Text)
         End If
         _detailsGroupBox.Enabled = True
@@ -533,7 +533,7 @@ Public Class ItemMasterForm
             _minStockTextBox.Text = CStr(_itemGridView.GetFocusedRowCellValue(""))
             _maxStockTextBox.Text = CStr(_itemGridView.GetFocusedRowCellValue(""))
             ' The price is not in the grid view; it is fetched for the current role.
-            strSQL = "" & AppSettings.bvzq & "" & Val(_itemIdLabel.Text) & "" & My.Forms.SessionInfo.CurrentRole.SelectedValue
+            strSQL = "" & AppSettings.BranchNo & "" & Val(_itemIdLabel.Text) & "" & My.Forms.SessionInfo.CurrentRole.SelectedValue
             _priceTextBox.Text = CStr(koneksi.byob(strSQL))
         End If
     End Sub
@@ -548,13 +548,13 @@ Public Class ItemMasterForm
             Return False
         End If
         If statusSimpan = 1 Then
-            ID = CStr(koneksi.byob("" & SqlSafe(Trim(_codeTextBox.Text)) & "" & AppSettings.bvzq))
+            ID = CStr(koneksi.byob("" & SqlSafe(Trim(_codeTextBox.Text)) & "" & AppSettings.BranchNo))
             If Trim(_codeTextBox.Text) = ID Then
                 Return True
             End If
             Return False
         End If
-        ID = CStr(koneksi.byob("" & Val(_itemIdLabel.Text) & "" & SqlSafe(Trim(_codeTextBox.Text)) & "" & AppSettings.bvzq))
+        ID = CStr(koneksi.byob("" & Val(_itemIdLabel.Text) & "" & SqlSafe(Trim(_codeTextBox.Text)) & "" & AppSettings.BranchNo))
         If Trim(_codeTextBox.Text) = ID Then
             Return True
         End If
@@ -713,13 +713,13 @@ Public Class ItemMasterForm
             If AppSettings.bwaq Then
                 Select Case AppSettings.bwar
                     Case ""
-                        strSQL = "" & SqlSafe(_codeTextBox.Text) & "" & AppSettings.bvzq
+                        strSQL = "" & SqlSafe(_codeTextBox.Text) & "" & AppSettings.BranchNo
                         My.Forms.LabelSetE.atwp.Text = CStr(koneksi.byob(strSQL))
                         My.Forms.LabelSetE.atwr.Text = _nameTextBox.Text
                         My.Forms.LabelSetE.atwo.Text = _barcodeTextBox.Text
                         My.Forms.LabelSetE.atwl.Text = _maxStockTextBox.Text
                     Case ""
-                        strSQL = "" & SqlSafe(_codeTextBox.Text) & "" & AppSettings.bvzq
+                        strSQL = "" & SqlSafe(_codeTextBox.Text) & "" & AppSettings.BranchNo
                         My.Forms.ReceiptFields.bfvh.Text = CStr(koneksi.byob(strSQL))
                         My.Forms.ReceiptFields.bfvj.Text = _nameTextBox.Text
                         My.Forms.ReceiptFields.bfvg.Text = _barcodeTextBox.Text
@@ -973,7 +973,7 @@ Public Class ItemMasterForm
                 For f As Integer = 0 To dsFixed.Tables(0).Rows.Count - 1
                     values = values & dsFixed.Tables(0).Rows(f)("") & ""
                 Next
-                values = values & "" & AppSettings.bvzq
+                values = values & "" & AppSettings.BranchNo
                 strSQL = "" & columns & "" & values & ""
                 koneksi.ExecuteNonQuery(strSQL)
                 inserted = inserted + 1

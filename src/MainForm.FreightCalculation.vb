@@ -276,7 +276,7 @@ Partial Public Class MainForm
 
     Public Function CountByKey(ByVal key As Integer) As Integer
         ' The key is an Integer, so CStr yields only digits and needs no quoting.
-        _commandText = "" & CStr(key) & "" & Format(AppSettings.PeriodStartDate, AppSettings.SqlDateFormat) & "" & Format(AppSettings.PeriodEndDate, AppSettings.SqlDateFormat) & "" & CStr(AppSettings.bvzq)
+        _commandText = "" & CStr(key) & "" & Format(AppSettings.PeriodStartDate, AppSettings.SqlDateFormat) & "" & Format(AppSettings.PeriodEndDate, AppSettings.SqlDateFormat) & "" & CStr(AppSettings.BranchNo)
         ' The result is one more than the value byob returns; for example 4 matching records give
         ' 5.
         Return CInt(_dataAccess.byob(_commandText) + 1)

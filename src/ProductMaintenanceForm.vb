@@ -43,7 +43,7 @@ Public Class ProductMaintenanceForm
         ' exactly six characters to match anything; an empty filter matches every row.
         sSql = "SELECT * FROM tub_cntr WHERE ('" & filter & "'='' or LEFT(no_lo ,  6 ) ='" & filter & "')"
         If AppSettings.bwib = "Normal" Then
-            sSql = sSql & " and kd_cbg=" & AppSettings.bvzq
+            sSql = sSql & " and kd_cbg=" & AppSettings.BranchNo
         End If
         sSql = sSql & " order by tgl_byr desc"
         dcn.FillDataSet(sSql, daSet)
@@ -135,7 +135,7 @@ Public Class ProductMaintenanceForm
 
         ' The new code is built from the last eight characters of an existing no_lo plus one, so
         ' it relies on that part being numeric.
-        _codeTextBox.Text = dcn.byob("select top 1 right(no_lo,8) + 1 from tub_cntr where left(no_lo,6) =" & AppSettings.bvzq & " order by right(no_lo,8) desc")
+        _codeTextBox.Text = dcn.byob("select top 1 right(no_lo,8) + 1 from tub_cntr where left(no_lo,6) =" & AppSettings.BranchNo & " order by right(no_lo,8) desc")
         ' Pads to five digits behind the prefix, e.g. 42 becomes "LO-00042"; values longer than
         ' five digits are left unpadded.
         _codeTextBox.Text = "LO-" & StrDup(Math.Max(0, 5 - Trim(_codeTextBox.Text).Length), "0") & Trim(_codeTextBox.Text)
@@ -247,7 +247,7 @@ Public Class ProductMaintenanceForm
         dcn.AddParameter("@nilai7", SqlDataType.float, 0, ParamDirection.Input, True)
         dcn.AddParameter("@nilai8", SqlDataType.float, 0, ParamDirection.Input, True)
         dcn.AddParameter("@nilai9", SqlDataType.float, 0, ParamDirection.Input, True)
-        dcn.AddParameter("@kd_cbg", SqlDataType.int, AppSettings.bvzq, ParamDirection.Input, True)
+        dcn.AddParameter("@kd_cbg", SqlDataType.int, AppSettings.BranchNo, ParamDirection.Input, True)
         dcn.AddParameter("@deskripsi", SqlDataType.varchar, Trim(_descriptionTextBox.Text), ParamDirection.Input, True)
         If _expiryPicker.Checked Then
             ' The picker text is in dd/MM/yyyy, so the DateTime parameter is built from text in
@@ -298,7 +298,7 @@ Public Class ProductMaintenanceForm
         dcn.AddParameter("@nilai7", SqlDataType.float, 0, ParamDirection.Input, True)
         dcn.AddParameter("@nilai8", SqlDataType.float, 0, ParamDirection.Input, True)
         dcn.AddParameter("@nilai9", SqlDataType.float, 0, ParamDirection.Input, True)
-        dcn.AddParameter("@kd_cbg", SqlDataType.int, AppSettings.bvzq, ParamDirection.Input, True)
+        dcn.AddParameter("@kd_cbg", SqlDataType.int, AppSettings.BranchNo, ParamDirection.Input, True)
         dcn.AddParameter("@deskripsi", SqlDataType.varchar, Trim(_descriptionTextBox.Text), ParamDirection.Input, True)
         If _expiryPicker.Checked Then
             dcn.AddParameter("@tgl_exp", SqlDataType.DateTime, _expiryPicker.Text, ParamDirection.Input, True)
@@ -330,7 +330,7 @@ Public Class ProductMaintenanceForm
         End If
         ' In add mode any row in the branch with the same code counts as a duplicate.
         If iSm = 1 Then
-            kdkt = dcn.byob("select No_LO from tub_cntr where No_LO='" & Replace(Trim(_codeTextBox.Text), "'", "''") & "' and kd_cbg=" & AppSettings.bvzq)
+            kdkt = dcn.byob("select No_LO from tub_cntr where No_LO='" & Replace(Trim(_codeTextBox.Text), "'", "''") & "' and kd_cbg=" & AppSettings.BranchNo)
             If Trim(_codeTextBox.Text) = kdkt Then
                 Return True
             End If
@@ -338,7 +338,7 @@ Public Class ProductMaintenanceForm
         End If
         ' In edit mode the row being edited is left out by id, so saving a record under its own
         ' code is not reported as a duplicate.
-        kdkt = dcn.byob("select No_LO from tub_cntr where id<>" & Val(_hiddenTotalLabel.Text) & " and No_LO='" & Replace(Trim(_codeTextBox.Text), "'", "''") & "' and kd_cbg=" & AppSettings.bvzq)
+        kdkt = dcn.byob("select No_LO from tub_cntr where id<>" & Val(_hiddenTotalLabel.Text) & " and No_LO='" & Replace(Trim(_codeTextBox.Text), "'", "''") & "' and kd_cbg=" & AppSettings.BranchNo)
         If Trim(_codeTextBox.Text) = kdkt Then
             Return True
         End If

@@ -66,7 +66,7 @@ Public Class RecordEditForm3
             kondisi = kondisi + ""
         End If
         dsRecords.Clear()
-        sql = "SELECT * FROM [" + SqlName(SqlText(Trim(_txtNote.Text))) + "] where Angsuran = '" + CStr(AppSettings.bvzq) + kondisi
+        sql = "SELECT * FROM [" + SqlName(SqlText(Trim(_txtNote.Text))) + "] where Angsuran = '" + CStr(AppSettings.BranchNo) + kondisi
         db.FillDataSet(sql, dsRecords)
         _gridRecords.DataSource = dsRecords.Tables(0).DefaultView
         _gridViewRecords.OptionsView.ColumnAutoWidth = False
@@ -77,7 +77,7 @@ Public Class RecordEditForm3
 
     Public Sub LoadLookupLists()
         dsLookup.Clear()
-        sql = "SELECT * FROM [" + AppSettings.bwih + "] where [Kd. Kendaraan] = '" + CStr(AppSettings.bvzq) + "'"
+        sql = "SELECT * FROM [" + AppSettings.bwih + "] where [Kd. Kendaraan] = '" + CStr(AppSettings.BranchNo) + "'"
         db.FillDataSet(sql, dsLookup)
         _cboCategory.DataSource = dsLookup.Tables(0).DefaultView
         _cboCategory.DisplayMember = ""
@@ -120,7 +120,7 @@ Public Class RecordEditForm3
         db.AddParameter("@foto_perjalanan", SqlDataType.varbinary, DBNull.Value, ParamDirection.Input, True)
         db.AddParameter("@foto_tujuan", SqlDataType.varbinary, DBNull.Value, ParamDirection.Input, True)
         db.AddParameter("@kode_pilot", SqlDataType.int, _cboCategory.SelectedValue, ParamDirection.Input, True)
-        db.AddParameter("@jabatan_pilot", SqlDataType.int, AppSettings.bvzq, ParamDirection.Input, True)
+        db.AddParameter("@jabatan_pilot", SqlDataType.int, AppSettings.BranchNo, ParamDirection.Input, True)
         db.AddParameter("@aktiv", SqlDataType.Bit, _chkActive.Checked, ParamDirection.Input, True)
         db.AddParameter("@nama", SqlDataType.varchar, Trim(_txtRatioC.Text), ParamDirection.Input, True)
         db.AddParameter("@no_sertifikat", SqlDataType.varchar, Trim(_txtRatioB.Text), ParamDirection.Input, True)
@@ -224,7 +224,7 @@ Public Class RecordEditForm3
         db.AddParameter("@foto_perjalanan", SqlDataType.varbinary, DBNull.Value, ParamDirection.Input, True)
         db.AddParameter("@foto_tujuan", SqlDataType.varbinary, DBNull.Value, ParamDirection.Input, True)
         db.AddParameter("@kode_pilot", SqlDataType.int, _cboCategory.SelectedValue, ParamDirection.Input, True)
-        db.AddParameter("@jabatan_pilot", SqlDataType.int, AppSettings.bvzq, ParamDirection.Input, True)
+        db.AddParameter("@jabatan_pilot", SqlDataType.int, AppSettings.BranchNo, ParamDirection.Input, True)
         db.AddParameter("@aktiv", SqlDataType.Bit, _chkActive.Checked, ParamDirection.Input, True)
         db.AddParameter("@nama", SqlDataType.varchar, Trim(_txtRatioC.Text), ParamDirection.Input, True)
         db.AddParameter("@no_sertifikat", SqlDataType.varchar, Trim(_txtRatioB.Text), ParamDirection.Input, True)
@@ -324,9 +324,9 @@ Public Class RecordEditForm3
     End Sub
 
     Public Sub LoadScreen()
-        FillComboItems(_cboSubcategoryB, "" + AppSettings.bwih + "" + CStr(AppSettings.bvzq) + "")
-        FillComboItems(_cboSubcategoryA, "" + CStr(AppSettings.bvzq) + "")
-        BindComboBox(_cboType, "" + CStr(AppSettings.bvzq) + "")
+        FillComboItems(_cboSubcategoryB, "" + AppSettings.bwih + "" + CStr(AppSettings.BranchNo) + "")
+        FillComboItems(_cboSubcategoryA, "" + CStr(AppSettings.BranchNo) + "")
+        BindComboBox(_cboType, "" + CStr(AppSettings.BranchNo) + "")
         _cboSubcategoryA.SelectedIndex = 0
         _cboSubcategoryB.SelectedIndex = 0
         ApplyFilter(AppSettings.DefaultFilter)
@@ -587,14 +587,14 @@ Public Class RecordEditForm3
         End If
 
         If mode = 1 Then
-            resultText = CStr(db.byob("select [kode pelanggan] from Download.strrekappelanggan where [kode pelanggan] = '" + SqlText(Trim(_txtCode.Text)) + "' and kode_admin = '" + CStr(AppSettings.bvzq) + "'"))
+            resultText = CStr(db.byob("select [kode pelanggan] from Download.strrekappelanggan where [kode pelanggan] = '" + SqlText(Trim(_txtCode.Text)) + "' and kode_admin = '" + CStr(AppSettings.BranchNo) + "'"))
             If Trim(_txtCode.Text) = resultText Then
                 Return True
             Else
                 Return False
             End If
         Else
-            resultText = CStr(db.byob("select [kode pelanggan] from Download.strrekappelanggan where  [Cnt] <> '" + CStr(Val(_lblRecordId.Text)) + "' and [kode pelanggan] = '" + SqlText(Trim(_txtCode.Text)) + "' and kode_admin = '" + CStr(AppSettings.bvzq) + "'"))
+            resultText = CStr(db.byob("select [kode pelanggan] from Download.strrekappelanggan where  [Cnt] <> '" + CStr(Val(_lblRecordId.Text)) + "' and [kode pelanggan] = '" + SqlText(Trim(_txtCode.Text)) + "' and kode_admin = '" + CStr(AppSettings.BranchNo) + "'"))
             If Trim(_txtCode.Text) = resultText Then
                 Return True
             Else
@@ -669,12 +669,12 @@ Public Class RecordEditForm3
             If AppSettings.bwam Then
                 Select Case AppSettings.bwao
                     Case "Jurnal Tambah Data Kas Masuk"
-                        sql = "strRekapKasMasukNoARQu '" + SqlText(_txtCode.Text) + "" + CStr(AppSettings.bvzq)
+                        sql = "strRekapKasMasukNoARQu '" + SqlText(_txtCode.Text) + "" + CStr(AppSettings.BranchNo)
                         MyServices2.Forms.citp.bbyw.Text = CStr(db.byob(sql))
                         MyServices2.Forms.citp.bbws.Text = _txtCode.Text
 
                     Case "Jurnal Tambah Data Pelunasan Cicilan"
-                        sql = "strRekapKasMasukNoARQu '" + SqlText(_txtCode.Text) + "" + CStr(AppSettings.bvzq)
+                        sql = "strRekapKasMasukNoARQu '" + SqlText(_txtCode.Text) + "" + CStr(AppSettings.BranchNo)
                         MyServices2.Forms.citq.bclp.Text = CStr(db.byob(sql))
                         MyServices2.Forms.citq.bcjx.Text = _txtCode.Text
                 End Select
@@ -827,7 +827,7 @@ Public Class RecordEditForm3
 
     Private Sub _cboCategory_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles _cboCategory.KeyDown
         If e.KeyCode = Keys.F5 Then
-            FillComboItems(_cboSubcategoryB, "" + AppSettings.bwih + "" + CStr(AppSettings.bvzq) + "' order by [Jenis Transaksi] asc")
+            FillComboItems(_cboSubcategoryB, "" + AppSettings.bwih + "" + CStr(AppSettings.BranchNo) + "' order by [Jenis Transaksi] asc")
         End If
     End Sub
 
@@ -839,19 +839,19 @@ Public Class RecordEditForm3
     Public Sub UpdateTypeCombo()
         Select Case _cboType.Text
             Case "B.Bantu"
-                BindComboBox(_cboCategory, "SELECT distinct [Jenis Transaksi] from Download.strjurnalothernew where angsuran = '" + CStr(AppSettings.bvzq) + "' order by [Jenis Transaksi] asc")
+                BindComboBox(_cboCategory, "SELECT distinct [Jenis Transaksi] from Download.strjurnalothernew where angsuran = '" + CStr(AppSettings.BranchNo) + "' order by [Jenis Transaksi] asc")
                 _grpDetailsRight.Visible = False
                 _grpDetailsLeft.Visible = False
             Case "Perawatan"
-                BindComboBox(_cboCategory, "SELECT distinct [Jenis Transaksi] from Download.strjurnalothernew where angsuran = '" + CStr(AppSettings.bvzq) + "' order by [Jenis Transaksi] asc")
+                BindComboBox(_cboCategory, "SELECT distinct [Jenis Transaksi] from Download.strjurnalothernew where angsuran = '" + CStr(AppSettings.BranchNo) + "' order by [Jenis Transaksi] asc")
                 _grpDetailsRight.Visible = False
                 _grpDetailsLeft.Visible = False
             Case "Cicilan"
-                BindComboBox(_cboCategory, "SELECT distinct [Jenis Transaksi] from Download.strjurnalothernew where angsuran = '" + CStr(AppSettings.bvzq) + "' order by [Jenis Transaksi] asc")
+                BindComboBox(_cboCategory, "SELECT distinct [Jenis Transaksi] from Download.strjurnalothernew where angsuran = '" + CStr(AppSettings.BranchNo) + "' order by [Jenis Transaksi] asc")
                 _grpDetailsLeft.Visible = True
                 _grpDetailsRight.Visible = False
             Case ""
-                BindComboBox(_cboCategory, "" + CStr(AppSettings.bvzq) + "")
+                BindComboBox(_cboCategory, "" + CStr(AppSettings.BranchNo) + "")
                 _grpDetailsLeft.Visible = True
                 _grpDetailsRight.Visible = True
         End Select
@@ -947,7 +947,7 @@ Public Class RecordEditForm3
         db.FillFromConnection("", dsFile, "" + _exportDialog.FileName + "")
         Dim found As Boolean = False
         Dim dsKat As System.Data.DataSet = New System.Data.DataSet
-        sql = "" + CStr(AppSettings.bvzq) + ""
+        sql = "" + CStr(AppSettings.BranchNo) + ""
         db.FillDataSet(sql, dsKat)
         Dim imported As Integer
         For i = 0 To dsFile.Tables(0).Rows.Count - 1

@@ -71,13 +71,13 @@ Public Class RecordEditorForm
         Dim v As String = ""
 
         ' When pn.bwie is "No" this clause is ANDed on. Together with the OR below it keeps only
-        ' rows of branch pn.bvzq, so shared rows from other branches drop out.
+        ' rows of branch pn.BranchNo, so shared rows from other branches drop out.
         If pn.bwie = "No" Then
-            v = v & " And vw_Vehicles.BranchNo = " & pn.bvzq
+            v = v & " And vw_Vehicles.BranchNo = " & pn.BranchNo
         End If
 
         ' Newest records first, by descending ID.
-        sqlstr = "SELECT * FROM vw_Vehicles WHERE (BranchNo = " & pn.bvzq & " OR Shared = 1)" & v & " ORDER BY ID DESC"
+        sqlstr = "SELECT * FROM vw_Vehicles WHERE (BranchNo = " & pn.BranchNo & " OR Shared = 1)" & v & " ORDER BY ID DESC"
 
         x1.FillDataSet(sqlstr, ds)
         _dataGrid.DataSource = ds.Tables(0).DefaultView
@@ -145,7 +145,7 @@ Public Class RecordEditorForm
         x1.AddParameter("@Note5", SqlDataType.varchar, "", ParamDirection.Input, True)
         x1.AddParameter("@Note6", SqlDataType.varchar, "", ParamDirection.Input, True)
         x1.AddParameter("@Completed", SqlDataType.int, 0, ParamDirection.Input, True)
-        x1.AddParameter("@BranchNo", SqlDataType.int, pn.bvzq, ParamDirection.Input, True)
+        x1.AddParameter("@BranchNo", SqlDataType.int, pn.BranchNo, ParamDirection.Input, True)
         x1.AddParameter("@Active", SqlDataType.Bit, True, ParamDirection.Input, True)
         x1.ExecuteCommand()
 
@@ -240,7 +240,7 @@ Public Class RecordEditorForm
         x1.AddParameter("@Note5", SqlDataType.varchar, "", ParamDirection.Input, True)
         x1.AddParameter("@Note6", SqlDataType.varchar, "", ParamDirection.Input, True)
         x1.AddParameter("@Completed", SqlDataType.int, 0, ParamDirection.Input, True)
-        x1.AddParameter("@BranchNo", SqlDataType.int, pn.bvzq, ParamDirection.Input, True)
+        x1.AddParameter("@BranchNo", SqlDataType.int, pn.BranchNo, ParamDirection.Input, True)
         x1.AddParameter("@Active", SqlDataType.Bit, True, ParamDirection.Input, True)
         ' @ID comes from the hidden _statusLabel set when a grid row was loaded.
         x1.AddParameter("@ID", SqlDataType.int, Val(_statusLabel.Text), ParamDirection.Input, True)
@@ -274,7 +274,7 @@ Public Class RecordEditorForm
 
         ' The next TRNo is one above the branch's highest. ISNULL turns an empty MAX into 0, so a
         ' branch with no vehicles starts at 1.
-        _recordIdLabel.Text = CStr(x1.byob("SELECT ISNULL(MAX(TRNo), 0) + 1 FROM tbl_Vehicles WHERE BranchNo = " & pn.bvzq))
+        _recordIdLabel.Text = CStr(x1.byob("SELECT ISNULL(MAX(TRNo), 0) + 1 FROM tbl_Vehicles WHERE BranchNo = " & pn.BranchNo))
         ' Pads the number to five digits after the prefix, e.g. TRNo 42 gives "TR00042". A TRNo of
         ' 100000 or more makes the StrDup count negative, which throws.
         _codeTextBox.Text = codePrefix & StrDup(5 - Trim(_recordIdLabel.Text).Length, "0") & Trim(_recordIdLabel.Text)
@@ -289,7 +289,7 @@ Public Class RecordEditorForm
 
         If newMode = 1 Then
             ' In add mode any row in the branch with the same TR No counts as a duplicate.
-            currentRowId = CStr(x1.byob("SELECT No FROM tbl_Vehicles WHERE BranchNo = " & pn.bvzq & " AND No = '" & Replace(Trim(_codeTextBox.Text), "'", "''") & "'"))
+            currentRowId = CStr(x1.byob("SELECT No FROM tbl_Vehicles WHERE BranchNo = " & pn.BranchNo & " AND No = '" & Replace(Trim(_codeTextBox.Text), "'", "''") & "'"))
             ' A missing row comes back as an empty string. It cannot match because save rejects an
             ' empty TR No before calling this.
             If Trim(_codeTextBox.Text) = currentRowId Then
@@ -300,7 +300,7 @@ Public Class RecordEditorForm
         Else
             ' In edit mode the record's own row (ID in _statusLabel) is excluded, so saving it
             ' unchanged is not a duplicate.
-            currentRowId = CStr(x1.byob("SELECT No FROM tbl_Vehicles WHERE BranchNo = " & pn.bvzq & " AND ID <> " & Val(_statusLabel.Text) & " AND No = '" & Replace(Trim(_codeTextBox.Text), "'", "''") & "'"))
+            currentRowId = CStr(x1.byob("SELECT No FROM tbl_Vehicles WHERE BranchNo = " & pn.BranchNo & " AND ID <> " & Val(_statusLabel.Text) & " AND No = '" & Replace(Trim(_codeTextBox.Text), "'", "''") & "'"))
             If Trim(_codeTextBox.Text) = currentRowId Then
                 Return True
             Else

@@ -40,7 +40,7 @@ Partial Public Class RecordEntryForm4
         End If
         ' _lookupValue is assigned only when bwbe is "kh". Otherwise it keeps whatever value it
         ' already had.
-        If AppSettings.bwbe = "kh" Then _lookupValue = CStr(_dataAccess.byob("SELECT makho FROM kho WHERE quyen LIKE '%" & AppSettings.bvzq & "%'"))
+        If AppSettings.bwbe = "kh" Then _lookupValue = CStr(_dataAccess.byob("SELECT makho FROM kho WHERE quyen LIKE '%" & AppSettings.BranchNo & "%'"))
         LoadFormDefaults()
         ' Each block fills its DataSet only when its setting matches. Otherwise that DataSet stays
         ' Nothing. An empty result only shows a message and does not stop the load.
@@ -149,13 +149,13 @@ Partial Public Class RecordEntryForm4
             ' The record counts as a duplicate when the number of matching rows equals the number
             ' typed. For example, "3" with 3 matching rows returns True. CDbl throws on blank or
             ' non-numeric text, while Val in the query treats such text as 0.
-            _recordCount = CInt(_dataAccess.byob("SELECT count(ma) FROM gay WHERE socont=" & Val(InputBox17.Text) & " AND ngay='" & Format(AppSettings.PeriodStartDate, AppSettings.SqlDateFormat) & "' AND ngayday='" & Format(AppSettings.PeriodEndDate, AppSettings.SqlDateFormat) & "' AND makho=" & AppSettings.bvzq))
+            _recordCount = CInt(_dataAccess.byob("SELECT count(ma) FROM gay WHERE socont=" & Val(InputBox17.Text) & " AND ngay='" & Format(AppSettings.PeriodStartDate, AppSettings.SqlDateFormat) & "' AND ngayday='" & Format(AppSettings.PeriodEndDate, AppSettings.SqlDateFormat) & "' AND makho=" & AppSettings.BranchNo))
             If CDbl(Trim(InputBox17.Text)) = _recordCount Then Return True
             Return False
         End If
         ' Outside mode 1, the row whose ma equals KeyLabel is left out, so an edited record does
         ' not count against itself.
-        _recordCount = CInt(_dataAccess.byob("SELECT count(ma) FROM gay WHERE ma<>" & Val(KeyLabel.Text) & " AND socont=" & Val(InputBox17.Text) & " AND ngay='" & Format(AppSettings.PeriodStartDate, AppSettings.SqlDateFormat) & "' AND ngayday='" & Format(AppSettings.PeriodEndDate, AppSettings.SqlDateFormat) & "' AND makho=" & AppSettings.bvzq))
+        _recordCount = CInt(_dataAccess.byob("SELECT count(ma) FROM gay WHERE ma<>" & Val(KeyLabel.Text) & " AND socont=" & Val(InputBox17.Text) & " AND ngay='" & Format(AppSettings.PeriodStartDate, AppSettings.SqlDateFormat) & "' AND ngayday='" & Format(AppSettings.PeriodEndDate, AppSettings.SqlDateFormat) & "' AND makho=" & AppSettings.BranchNo))
         If CDbl(Trim(InputBox17.Text)) = _recordCount Then Return True
         Return False
     End Function
@@ -164,11 +164,11 @@ Partial Public Class RecordEntryForm4
         If _mode = 1 Then
             ' Doubling single quotes keeps the trimmed text as one SQL literal. Only rows with
             ' type=0 are counted.
-            _existingCount = CInt(_dataAccess.byob("SELECT count(ma) FROM hoadon WHERE socont='" & Replace(Trim(CodePrefixBox.Text), "'", "''") & "' AND ngayte>='" & Format(AppSettings.PeriodStartDate, AppSettings.SqlDateFormat) & "' AND ngayden<='" & Format(AppSettings.PeriodEndDate, AppSettings.SqlDateFormat) & "' AND makho=" & AppSettings.bvzq & " AND type=0"))
+            _existingCount = CInt(_dataAccess.byob("SELECT count(ma) FROM hoadon WHERE socont='" & Replace(Trim(CodePrefixBox.Text), "'", "''") & "' AND ngayte>='" & Format(AppSettings.PeriodStartDate, AppSettings.SqlDateFormat) & "' AND ngayden<='" & Format(AppSettings.PeriodEndDate, AppSettings.SqlDateFormat) & "' AND makho=" & AppSettings.BranchNo & " AND type=0"))
             If Val(CodePrefixBox.Text) = _existingCount Then Return True
             Return False
         End If
-        _sqlText = "SELECT count(ma) FROM hoadon WHERE ma<>" & Val(_idLabel.Text) & " AND socont='" & Replace(Trim(CodePrefixBox.Text), "'", "''") & "' AND ngayden>='" & Format(AppSettings.PeriodStartDate, AppSettings.SqlDateFormat) & "' AND ngayday>='" & Format(AppSettings.PeriodEndDate, AppSettings.SqlDateFormat) & "' AND makho=" & AppSettings.bvzq & " AND type=0"
+        _sqlText = "SELECT count(ma) FROM hoadon WHERE ma<>" & Val(_idLabel.Text) & " AND socont='" & Replace(Trim(CodePrefixBox.Text), "'", "''") & "' AND ngayden>='" & Format(AppSettings.PeriodStartDate, AppSettings.SqlDateFormat) & "' AND ngayday>='" & Format(AppSettings.PeriodEndDate, AppSettings.SqlDateFormat) & "' AND makho=" & AppSettings.BranchNo & " AND type=0"
         _existingCount = CInt(_dataAccess.byob(_sqlText))
         If Val(CodePrefixBox.Text) = _existingCount Then Return True
         Return False
@@ -178,12 +178,12 @@ Partial Public Class RecordEntryForm4
         If _mode = 1 Then
             ' Val reduces the text to its leading number before quoting. For example, "12AB" is
             ' searched as '12'.
-            _sqlText = "SELECT count(ma) FROM galy WHERE socont='" & Val(CodePrefixBox.Text) & "' AND ngay<='" & Format(AppSettings.PeriodStartDate, AppSettings.SqlDateFormat) & "' AND ngayday>='" & Format(AppSettings.PeriodEndDate, AppSettings.SqlDateFormat) & "' AND makho=" & AppSettings.bvzq
+            _sqlText = "SELECT count(ma) FROM galy WHERE socont='" & Val(CodePrefixBox.Text) & "' AND ngay<='" & Format(AppSettings.PeriodStartDate, AppSettings.SqlDateFormat) & "' AND ngayday>='" & Format(AppSettings.PeriodEndDate, AppSettings.SqlDateFormat) & "' AND makho=" & AppSettings.BranchNo
             _pageSize = CInt(_dataAccess.byob(_sqlText))
             If Val(CodePrefixBox.Text) = _pageSize Then Return True
             Return False
         End If
-        _pageSize = CInt(_dataAccess.byob("SELECT count(ma) FROM galy WHERE ma<>" & Val(_idLabel.Text) & " AND socont='" & Val(CodePrefixBox.Text) & "' AND ngay<='" & Format(AppSettings.PeriodStartDate, AppSettings.SqlDateFormat) & "' AND ngayday='" & Format(AppSettings.PeriodEndDate, AppSettings.SqlDateFormat) & "' AND makho=" & AppSettings.bvzq))
+        _pageSize = CInt(_dataAccess.byob("SELECT count(ma) FROM galy WHERE ma<>" & Val(_idLabel.Text) & " AND socont='" & Val(CodePrefixBox.Text) & "' AND ngay<='" & Format(AppSettings.PeriodStartDate, AppSettings.SqlDateFormat) & "' AND ngayday='" & Format(AppSettings.PeriodEndDate, AppSettings.SqlDateFormat) & "' AND makho=" & AppSettings.BranchNo))
         If Val(CodePrefixBox.Text) = _pageSize Then Return True
         Return False
     End Function
@@ -324,7 +324,7 @@ Partial Public Class RecordEntryForm4
                 db.ConnectionString = AppSettings.ConnectionString
             Next
             report("FromDate") = AppSettings.bvzs
-            report("ToDate") = "makho=" & AppSettings.bvzq
+            report("ToDate") = "makho=" & AppSettings.BranchNo
             report("ma") = "ma=" & recordId
             report("Level") = "type=0 AND ct1=" & CDbl(CategoryLookUp.EditValue) & " AND makho=" & recordId
             report("cty") = "type=1 AND hd1=" & CDbl(CategoryLookUp.EditValue) & " AND makho=" & recordId
@@ -414,7 +414,7 @@ Partial Public Class RecordEntryForm4
             report("Level") = AppSettings.bvzs
             report("ten") = AppSettings.bvzt
             report("tenkh") = AppSettings.bvzx
-            report("FromDate") = "makho=" & AppSettings.bvzq
+            report("FromDate") = "makho=" & AppSettings.BranchNo
             report("ma") = "ma=" & recordId
             report("nhakho") = "type=0 AND ct1=" & CDbl(AccountLookup.EditValue) & " AND makho=" & recordId
             report("dichvu") = "type=1 AND hd1=" & CDbl(AccountLookup.EditValue) & " AND makho=" & recordId

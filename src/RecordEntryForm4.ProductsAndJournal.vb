@@ -68,7 +68,7 @@ Partial Public Class RecordEntryForm4
 
         Dim jjg As Integer = 0
 
-        _sqlText = "SELECT count(*) AS AdaData FROM products_product WHERE  BrgName='" & _codeLength & "' " & statz & " AND  productsId !=" & AppSettings.bvzq
+        _sqlText = "SELECT count(*) AS AdaData FROM products_product WHERE  BrgName='" & _codeLength & "' " & statz & " AND  productsId !=" & AppSettings.BranchNo
         jjg = CInt(DbHelper.byob(_sqlText))
 
         SaveRecord(_codeLength, CInt(ChoiceBox05.SelectedValue), CInt(ChoiceBox04.SelectedValue), jjg, CInt(Val(RecordIdLabel.Text)), Format(DatePicker11.Value, AppSettings.DbDateFormat))
@@ -163,7 +163,7 @@ Partial Public Class RecordEntryForm4
 
             InitLookUpFull(PrimaryLookup, "SELECT tipe from groups_user where fullname='Administrator'", "tipe")
             _sqlText = "SELECT modul from groups_user where type='MASTER'" & _
-            " AND GroupId=" & AppSettings.bvzq
+            " AND GroupId=" & AppSettings.BranchNo
             PrimaryLookup.EditValue = DbHelper.byob(_sqlText)
         End If
     End Sub
@@ -176,9 +176,9 @@ Partial Public Class RecordEntryForm4
             MyServices2.Forms.cirn.ajmy.Text = _codeFilter
             MyServices2.Forms.cirn.ActiveControl = MyServices2.Forms.cirn.ajmi
             MyServices2.Forms.cirn.ShowDialog()
-            InitLookUpOptional(SelectionLookup06, "" & AppSettings.bvzq & "", "")
+            InitLookUpOptional(SelectionLookup06, "" & AppSettings.BranchNo & "", "")
             _sqlText = "SELECT modul from groups_user where type='PRODUK-SC'" & _
-            " AND GroupId=" & AppSettings.bvzq
+            " AND GroupId=" & AppSettings.BranchNo
             SelectionLookup06.EditValue = DbHelper.byob(_sqlText)
         End If
     End Sub
@@ -191,9 +191,9 @@ Partial Public Class RecordEntryForm4
             MyServices2.Forms.cirn.ajmy.Text = _certificateNumber
             MyServices2.Forms.cirn.ActiveControl = MyServices2.Forms.cirn.ajmi
             MyServices2.Forms.cirn.ShowDialog()
-            InitLookUpOptional(ColorLookup, "" & AppSettings.bvzq & "", "")
+            InitLookUpOptional(ColorLookup, "" & AppSettings.BranchNo & "", "")
             _sqlText = "SELECT modul from groups_user where type='PRODUK-SC'" & _
-            " AND GroupId=" & AppSettings.bvzq
+            " AND GroupId=" & AppSettings.BranchNo
             ColorLookup.EditValue = DbHelper.byob(_sqlText)
         End If
     End Sub
@@ -206,9 +206,9 @@ Partial Public Class RecordEntryForm4
             MyServices2.Forms.LabelSetD.arjy.Text = _noteFilter
             MyServices2.Forms.LabelSetD.ActiveControl = MyServices2.Forms.LabelSetD.arji
             MyServices2.Forms.LabelSetD.ShowDialog()
-            InitLookUpBasic(NoteLookup, "" & AppSettings.bvzq & "", "")
+            InitLookUpBasic(NoteLookup, "" & AppSettings.BranchNo & "", "")
             _sqlText = "SELECT modul from groups_user where type='PRODUK-SC'" & _
-            " AND GroupId=" & AppSettings.bvzq
+            " AND GroupId=" & AppSettings.BranchNo
             NoteLookup.EditValue = DbHelper.byob(_sqlText)
         End If
     End Sub
@@ -221,9 +221,9 @@ Partial Public Class RecordEntryForm4
             MyServices2.Forms.cirn.ajmy.Text = _categoryFilter
             MyServices2.Forms.cirn.ActiveControl = MyServices2.Forms.cirn.ajmi
             MyServices2.Forms.cirn.ShowDialog()
-            InitLookUpOptional(CategoryLookUp, "" & AppSettings.bvzq & "", "")
+            InitLookUpOptional(CategoryLookUp, "" & AppSettings.BranchNo & "", "")
             _sqlText = "SELECT modul from groups_user where type='PRODUK-SC'" & _
-            " AND GroupId=" & AppSettings.bvzq
+            " AND GroupId=" & AppSettings.BranchNo
             CategoryLookUp.EditValue = DbHelper.byob(_sqlText)
         End If
     End Sub
@@ -237,7 +237,7 @@ Partial Public Class RecordEntryForm4
             MyServices2.Forms.LabelSetC.ActiveControl = MyServices2.Forms.LabelSetC.blrd
             MyServices2.Forms.LabelSetC.ShowDialog()
             InitLookUpOptional(AccountLookup, "SELECT FullName FROM groups_user WHERE tipe='Administrator' ORDER BY fullname ASC", "Fullname")
-            _sqlText = "" & AppSettings.bvzq
+            _sqlText = "" & AppSettings.BranchNo
             AccountLookup.EditValue = DbHelper.byob(_sqlText)
         End If
     End Sub
@@ -312,7 +312,7 @@ Partial Public Class RecordEntryForm4
     End Sub
 
     Private Sub RefreshNotesText(ByVal sender As Object, ByVal e As System.ComponentModel.CancelEventArgs)
-        _sqlText = "" & Trim(SelectionLookup11.Text).Replace("'", "''") & "" & Format(AppSettings.PeriodStartDate, AppSettings.SqlDateFormat) & "" & Format(AppSettings.PeriodEndDate, AppSettings.SqlDateFormat) & "" & AppSettings.bvzq
+        _sqlText = "" & Trim(SelectionLookup11.Text).Replace("'", "''") & "" & Format(AppSettings.PeriodStartDate, AppSettings.SqlDateFormat) & "" & Format(AppSettings.PeriodEndDate, AppSettings.SqlDateFormat) & "" & AppSettings.BranchNo
         CodePrefixBox.Text = DbHelper.byob(_sqlText)
     End Sub
 End Class

@@ -373,7 +373,7 @@ Partial Public Class RecordEntryForm4
             DbHelper.AddParameter("", SqlDataType.varchar, "", ParamDirection.Input, True)
             DbHelper.AddParameter("", SqlDataType.varchar, "", ParamDirection.Input, True)
             DbHelper.AddParameter("", SqlDataType.varchar, "", ParamDirection.Input, True)
-            DbHelper.AddParameter("", SqlDataType.int, AppSettings.bvzq, ParamDirection.Input, True)
+            DbHelper.AddParameter("", SqlDataType.int, AppSettings.BranchNo, ParamDirection.Input, True)
             DbHelper.AddParameter("", SqlDataType.varchar, "", ParamDirection.Input, True)
             DbHelper.AddParameter("", SqlDataType.varchar, "", ParamDirection.Input, True)
             DbHelper.AddParameter("", SqlDataType.float, 0, ParamDirection.Input, True)

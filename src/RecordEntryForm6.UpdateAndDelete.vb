@@ -226,7 +226,7 @@ Partial Public Class RecordEntryForm6
         _db.AddParameter("b73984", SqlDataType.float, 0, ParamDirection.Input, True)
         _db.AddParameter("b60040", SqlDataType.float, 0, ParamDirection.Input, True)
         _db.AddParameter("b6480", SqlDataType.varchar, "", ParamDirection.Input, True)
-        _db.AddParameter("b72774", SqlDataType.int, AppSettings.bvzq, ParamDirection.Input, True)
+        _db.AddParameter("b72774", SqlDataType.int, AppSettings.BranchNo, ParamDirection.Input, True)
         _db.AddParameter("b88528", SqlDataType.float, ParseNumber(GetControlText(BaseAmountTextBox)), ParamDirection.Input, True)
         _db.AddParameter("b56495", SqlDataType.float, ParseNumber(GetControlText(Adjust2TextBox)), ParamDirection.Input, True)
         _db.AddParameter("b48732", SqlDataType.float, ParseNumber(GetControlText(Adjust1TextBox)), ParamDirection.Input, True)

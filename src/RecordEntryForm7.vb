@@ -61,7 +61,7 @@ Public Class RecordEntryForm7
         Dim where As String = ""
 
         If AppSettings.bwie = "Simpan" Then
-            where = where + " AND (TM0027.Aktif_TM0027 = " + CStr(AppSettings.bvzq) + ")"
+            where = where + " AND (TM0027.Aktif_TM0027 = " + CStr(AppSettings.BranchNo) + ")"
         End If
 
         ds.Clear()
@@ -149,10 +149,10 @@ Public Class RecordEntryForm7
         EU.AddParameter("", SqlDataType.VarChar, ComboBox9.Text, ParamDirection.Input, True)
         EU.AddParameter("", SqlDataType.Int, 0, ParamDirection.Input, True)
         EU.AddParameter("", SqlDataType.Bit, CheckBox1.Checked, ParamDirection.Input, True)
-        EU.AddParameter("", SqlDataType.Int, AppSettings.bvzq, ParamDirection.Input, True)
+        EU.AddParameter("", SqlDataType.Int, AppSettings.BranchNo, ParamDirection.Input, True)
         EU.ExecuteCommand()
         If Val(TextBox25.Text) <> 0 Then
-            Query = "" + QuoteSql(Trim(TextBox22.Text)) + "" + CStr(AppSettings.bvzq)
+            Query = "" + QuoteSql(Trim(TextBox22.Text)) + "" + CStr(AppSettings.BranchNo)
             CommitRecord(CInt(EU.byob(Query)))
         End If
     End Sub
@@ -208,7 +208,7 @@ Public Class RecordEntryForm7
         EU.AddParameter("", SqlDataType.VarChar, Trim(CountryBox.Text), ParamDirection.Input, True)
         EU.AddParameter("", SqlDataType.VarChar, ComboBox9.Text, ParamDirection.Input, True)
         EU.AddParameter("", SqlDataType.Int, 0, ParamDirection.Input, True)
-        EU.AddParameter("", SqlDataType.Int, AppSettings.bvzq, ParamDirection.Input, True)
+        EU.AddParameter("", SqlDataType.Int, AppSettings.BranchNo, ParamDirection.Input, True)
         EU.AddParameter("", SqlDataType.Bit, CheckBox1.Checked, ParamDirection.Input, True)
         EU.AddParameter("", SqlDataType.Int, Val(RecordIdLabel.Text), ParamDirection.Input, True)
         EU.ExecuteCommand()
@@ -490,7 +490,7 @@ Public Class RecordEntryForm7
     End Sub
 
     Public Sub UpdateIdPreview()
-        Label28.Text = CStr(EU.byob("" + CStr(AppSettings.bvzq)))
+        Label28.Text = CStr(EU.byob("" + CStr(AppSettings.BranchNo)))
         TextBox22.Text = transtp + StrDup(5 - Trim(Label28.Text).Length, "") + Trim(Label28.Text)
     End Sub
 
@@ -507,13 +507,13 @@ Public Class RecordEntryForm7
             Return False
         End If
         If Edit = 1 Then
-            OldData = CStr(EU.byob("" + QuoteSql(Trim(TextBox22.Text)) + "" + CStr(AppSettings.bvzq)))
+            OldData = CStr(EU.byob("" + QuoteSql(Trim(TextBox22.Text)) + "" + CStr(AppSettings.BranchNo)))
             If Trim(TextBox22.Text) = OldData Then
                 Return True
             End If
             Return False
         End If
-        OldData = CStr(EU.byob("" + CStr(Val(RecordIdLabel.Text)) + "" + QuoteSql(Trim(TextBox22.Text)) + "" + CStr(AppSettings.bvzq)))
+        OldData = CStr(EU.byob("" + CStr(Val(RecordIdLabel.Text)) + "" + QuoteSql(Trim(TextBox22.Text)) + "" + CStr(AppSettings.BranchNo)))
         If Trim(TextBox22.Text) = OldData Then
             Return True
         End If
@@ -525,13 +525,13 @@ Public Class RecordEntryForm7
             Return False
         End If
         If Edit = 1 Then
-            OldData2 = CStr(EU.byob("" + QuoteSql(Trim(TextBox42.Text)) + "" + CStr(AppSettings.bvzq)))
+            OldData2 = CStr(EU.byob("" + QuoteSql(Trim(TextBox42.Text)) + "" + CStr(AppSettings.BranchNo)))
             If Trim(TextBox42.Text) = OldData2 Then
                 Return True
             End If
             Return False
         End If
-        OldData2 = CStr(EU.byob("" + CStr(Val(RecordIdLabel.Text)) + "" + QuoteSql(Trim(TextBox42.Text)) + "" + CStr(AppSettings.bvzq)))
+        OldData2 = CStr(EU.byob("" + CStr(Val(RecordIdLabel.Text)) + "" + QuoteSql(Trim(TextBox42.Text)) + "" + CStr(AppSettings.BranchNo)))
         If Trim(TextBox42.Text) = OldData2 Then
             Return True
         End If
@@ -651,104 +651,104 @@ Public Class RecordEntryForm7
             If AppSettings.bwam Then
                 Select Case AppSettings.bwao
                     Case ""
-                        Query = "" + QuoteSql(TextBox22.Text) + "" + CStr(AppSettings.bvzq)
+                        Query = "" + QuoteSql(TextBox22.Text) + "" + CStr(AppSettings.BranchNo)
                         MyServices2.Forms.citp.bbwh.Text = CStr(EU.byob(Query))
                         MyServices2.Forms.citp.bbwi.Text = TextBox42.Text
                         MyServices2.Forms.citp.bbww.Text = Trim(TextBox7.Text) & IIf(Trim(AddressBox.Text).Length > 0, "" + Trim(AddressBox.Text), "") & IIf(Trim(OwnerBox.Text).Length > 0, "" + Trim(OwnerBox.Text), "") & IIf(Trim(TextBox30.Text).Length > 0, "" + Trim(TextBox30.Text), "") & IIf(Trim(TextBox41.Text).Length > 0, "" + Trim(TextBox41.Text), "")
                         MyServices2.Forms.citp.bbwu.Text = RegisterNumberBox.Text
                     Case ""
-                        Query = "" + QuoteSql(TextBox22.Text) + "" + CStr(AppSettings.bvzq)
+                        Query = "" + QuoteSql(TextBox22.Text) + "" + CStr(AppSettings.BranchNo)
                         MyServices2.Forms.citp.bbxf.Text = CStr(EU.byob(Query))
                         MyServices2.Forms.citp.bbxg.Text = TextBox42.Text
                         MyServices2.Forms.citp.bbxd.Text = Trim(TextBox7.Text) & IIf(Trim(AddressBox.Text).Length > 0, "" + Trim(AddressBox.Text), "") & IIf(Trim(OwnerBox.Text).Length > 0, "" + Trim(OwnerBox.Text), "") & IIf(Trim(TextBox30.Text).Length > 0, "" + Trim(TextBox30.Text), "") & IIf(Trim(TextBox41.Text).Length > 0, "" + Trim(TextBox41.Text), "")
                         MyServices2.Forms.citp.bbxh.Text = RegisterNumberBox.Text
                     Case ""
-                        Query = "" + QuoteSql(TextBox22.Text) + "" + CStr(AppSettings.bvzq)
+                        Query = "" + QuoteSql(TextBox22.Text) + "" + CStr(AppSettings.BranchNo)
                         MyServices2.Forms.citp.bbxa.Text = CStr(EU.byob(Query))
                         MyServices2.Forms.citp.bbxb.Text = TextBox42.Text
                         MyServices2.Forms.citp.bbwy.Text = Trim(TextBox7.Text) & IIf(Trim(AddressBox.Text).Length > 0, "" + Trim(AddressBox.Text), "") & IIf(Trim(OwnerBox.Text).Length > 0, "" + Trim(OwnerBox.Text), "") & IIf(Trim(TextBox30.Text).Length > 0, "" + Trim(TextBox30.Text), "") & IIf(Trim(TextBox41.Text).Length > 0, "" + Trim(TextBox41.Text), "")
                         MyServices2.Forms.citp.bbxi.Text = RegisterNumberBox.Text
                     Case ""
-                        Query = "" + QuoteSql(TextBox22.Text) + "" + CStr(AppSettings.bvzq)
+                        Query = "" + QuoteSql(TextBox22.Text) + "" + CStr(AppSettings.BranchNo)
                         MyServices2.Forms.citp.bbxw.Text = CStr(EU.byob(Query))
                         MyServices2.Forms.citp.bbxo.Text = TextBox42.Text
                     Case ""
-                        Query = "" + QuoteSql(TextBox22.Text) + "" + CStr(AppSettings.bvzq)
+                        Query = "" + QuoteSql(TextBox22.Text) + "" + CStr(AppSettings.BranchNo)
                         MyServices2.Forms.citq.bcjp.Text = CStr(EU.byob(Query))
                         MyServices2.Forms.citq.bcjq.Text = TextBox42.Text
                         MyServices2.Forms.citq.bckb.Text = Trim(TextBox7.Text) & IIf(Trim(AddressBox.Text).Length > 0, "" + Trim(AddressBox.Text), "") & IIf(Trim(OwnerBox.Text).Length > 0, "" + Trim(OwnerBox.Text), "") & IIf(Trim(TextBox30.Text).Length > 0, "" + Trim(TextBox30.Text), "") & IIf(Trim(TextBox41.Text).Length > 0, "" + Trim(TextBox41.Text), "")
                         MyServices2.Forms.citq.bcjz.Text = RegisterNumberBox.Text
                     Case ""
-                        Query = "" + QuoteSql(TextBox22.Text) + "" + CStr(AppSettings.bvzq)
+                        Query = "" + QuoteSql(TextBox22.Text) + "" + CStr(AppSettings.BranchNo)
                         MyServices2.Forms.citq.bckk.Text = CStr(EU.byob(Query))
                         MyServices2.Forms.citq.bckl.Text = TextBox42.Text
                         MyServices2.Forms.citq.bcki.Text = Trim(TextBox7.Text) & IIf(Trim(AddressBox.Text).Length > 0, "" + Trim(AddressBox.Text), "") & IIf(Trim(OwnerBox.Text).Length > 0, "" + Trim(OwnerBox.Text), "") & IIf(Trim(TextBox30.Text).Length > 0, "" + Trim(TextBox30.Text), "") & IIf(Trim(TextBox41.Text).Length > 0, "" + Trim(TextBox41.Text), "")
                         MyServices2.Forms.citq.bckm.Text = RegisterNumberBox.Text
                     Case ""
-                        Query = "" + QuoteSql(TextBox22.Text) + "" + CStr(AppSettings.bvzq)
+                        Query = "" + QuoteSql(TextBox22.Text) + "" + CStr(AppSettings.BranchNo)
                         MyServices2.Forms.citq.bckf.Text = CStr(EU.byob(Query))
                         MyServices2.Forms.citq.bckg.Text = TextBox42.Text
                         MyServices2.Forms.citq.bckd.Text = Trim(TextBox7.Text) & IIf(Trim(AddressBox.Text).Length > 0, "" + Trim(AddressBox.Text), "") & IIf(Trim(OwnerBox.Text).Length > 0, "" + Trim(OwnerBox.Text), "") & IIf(Trim(TextBox30.Text).Length > 0, "" + Trim(TextBox30.Text), "") & IIf(Trim(TextBox41.Text).Length > 0, "" + Trim(TextBox41.Text), "")
                         MyServices2.Forms.citq.bckn.Text = RegisterNumberBox.Text
                     Case ""
-                        Query = "" + QuoteSql(TextBox22.Text) + "" + CStr(AppSettings.bvzq)
+                        Query = "" + QuoteSql(TextBox22.Text) + "" + CStr(AppSettings.BranchNo)
                         MyServices2.Forms.citq.bckw.Text = CStr(EU.byob(Query))
                         MyServices2.Forms.citq.bckt.Text = TextBox42.Text
                     Case ""
-                        Query = "" + QuoteSql(TextBox22.Text) + "" + CStr(AppSettings.bvzq)
+                        Query = "" + QuoteSql(TextBox22.Text) + "" + CStr(AppSettings.BranchNo)
                         MyServices2.Forms.cito.bblv.Text = CStr(EU.byob(Query))
                         MyServices2.Forms.cito.bblw.Text = TextBox42.Text
                         MyServices2.Forms.cito.bbmp.Text = Trim(TextBox7.Text) & IIf(Trim(AddressBox.Text).Length > 0, "" + Trim(AddressBox.Text), "") & IIf(Trim(OwnerBox.Text).Length > 0, "" + Trim(OwnerBox.Text), "") & IIf(Trim(TextBox30.Text).Length > 0, "" + Trim(TextBox30.Text), "") & IIf(Trim(TextBox41.Text).Length > 0, "" + Trim(TextBox41.Text), "")
                         MyServices2.Forms.cito.bbmn.Text = RegisterNumberBox.Text
                     Case ""
-                        Query = "" + QuoteSql(TextBox22.Text) + "" + CStr(AppSettings.bvzq)
+                        Query = "" + QuoteSql(TextBox22.Text) + "" + CStr(AppSettings.BranchNo)
                         MyServices2.Forms.cito.bbmy.Text = CStr(EU.byob(Query))
                         MyServices2.Forms.cito.bbmz.Text = TextBox42.Text
                         MyServices2.Forms.cito.bbmw.Text = Trim(TextBox7.Text) & IIf(Trim(AddressBox.Text).Length > 0, "" + Trim(AddressBox.Text), "") & IIf(Trim(OwnerBox.Text).Length > 0, "" + Trim(OwnerBox.Text), "") & IIf(Trim(TextBox30.Text).Length > 0, "" + Trim(TextBox30.Text), "") & IIf(Trim(TextBox41.Text).Length > 0, "" + Trim(TextBox41.Text), "")
                         MyServices2.Forms.cito.bbna.Text = RegisterNumberBox.Text
                     Case ""
-                        Query = "" + QuoteSql(TextBox22.Text) + "" + CStr(AppSettings.bvzq)
+                        Query = "" + QuoteSql(TextBox22.Text) + "" + CStr(AppSettings.BranchNo)
                         MyServices2.Forms.cito.bbmt.Text = CStr(EU.byob(Query))
                         MyServices2.Forms.cito.bbmu.Text = TextBox42.Text
                         MyServices2.Forms.cito.bbmr.Text = Trim(TextBox7.Text) & IIf(Trim(AddressBox.Text).Length > 0, "" + Trim(AddressBox.Text), "") & IIf(Trim(OwnerBox.Text).Length > 0, "" + Trim(OwnerBox.Text), "") & IIf(Trim(TextBox30.Text).Length > 0, "" + Trim(TextBox30.Text), "") & IIf(Trim(TextBox41.Text).Length > 0, "" + Trim(TextBox41.Text), "")
                         MyServices2.Forms.cito.bbnb.Text = RegisterNumberBox.Text
                     Case ""
-                        Query = "" + QuoteSql(TextBox22.Text) + "" + CStr(AppSettings.bvzq)
+                        Query = "" + QuoteSql(TextBox22.Text) + "" + CStr(AppSettings.BranchNo)
                         MyServices2.Forms.cito.bbny.Text = CStr(EU.byob(Query))
                         MyServices2.Forms.cito.bbnh.Text = TextBox42.Text
                     Case ""
-                        Query = "" + QuoteSql(TextBox22.Text) + "" + CStr(AppSettings.bvzq)
+                        Query = "" + QuoteSql(TextBox22.Text) + "" + CStr(AppSettings.BranchNo)
                         MyServices2.Forms.citk.babb.Text = CStr(EU.byob(Query))
                         MyServices2.Forms.citk.babi.Text = TextBox42.Text
                         MyServices2.Forms.citk.babs.Text = CStr(ComboBox5.SelectedValue)
                     Case ""
-                        Query = "" + QuoteSql(TextBox22.Text) + "" + CStr(AppSettings.bvzq)
+                        Query = "" + QuoteSql(TextBox22.Text) + "" + CStr(AppSettings.BranchNo)
                         MyServices2.Forms.citk.baad.Text = CStr(EU.byob(Query))
                         MyServices2.Forms.citk.babg.Text = TextBox42.Text
                         MyServices2.Forms.citk.babr.Text = CStr(ComboBox5.SelectedValue)
                     Case ""
-                        Query = "" + QuoteSql(TextBox22.Text) + "" + CStr(AppSettings.bvzq)
+                        Query = "" + QuoteSql(TextBox22.Text) + "" + CStr(AppSettings.BranchNo)
                         MyServices2.Forms.ciqt.zwd.Text = CStr(EU.byob(Query))
                         MyServices2.Forms.ciqt.zvw.Text = TextBox42.Text
                         MyServices2.Forms.ciqt.zxc.Text = CStr(ComboBox5.SelectedValue)
                     Case ""
-                        Query = "" + QuoteSql(TextBox22.Text) + "" + CStr(AppSettings.bvzq)
+                        Query = "" + QuoteSql(TextBox22.Text) + "" + CStr(AppSettings.BranchNo)
                         MyServices2.Forms.ciqu.aaik.Text = CStr(EU.byob(Query))
                         MyServices2.Forms.ciqu.aaio.Text = TextBox42.Text
                     Case ""
-                        Query = "" + QuoteSql(TextBox22.Text) + "" + CStr(AppSettings.bvzq)
+                        Query = "" + QuoteSql(TextBox22.Text) + "" + CStr(AppSettings.BranchNo)
                         MyServices2.Forms.ciqt.zwf.Text = CStr(EU.byob(Query))
                         MyServices2.Forms.ciqt.zwj.Text = TextBox42.Text
                     Case ""
-                        Query = "" + QuoteSql(TextBox22.Text) + "" + CStr(AppSettings.bvzq)
+                        Query = "" + QuoteSql(TextBox22.Text) + "" + CStr(AppSettings.BranchNo)
                         MyServices2.Forms.ciqu.aaid.Text = CStr(EU.byob(Query))
                         MyServices2.Forms.ciqu.aaim.Text = TextBox42.Text
                     Case ""
-                        Query = "" + QuoteSql(TextBox22.Text) + "" + CStr(AppSettings.bvzq)
+                        Query = "" + QuoteSql(TextBox22.Text) + "" + CStr(AppSettings.BranchNo)
                         MyServices2.Forms.ciqt.zwx.Text = CStr(EU.byob(Query))
                         MyServices2.Forms.ciqt.zwh.Text = TextBox42.Text
                     Case ""
-                        Query = "" + QuoteSql(TextBox22.Text) + "" + CStr(AppSettings.bvzq)
+                        Query = "" + QuoteSql(TextBox22.Text) + "" + CStr(AppSettings.BranchNo)
                         MyServices2.Forms.ciqv.aawf.Text = CStr(EU.byob(Query))
                         MyServices2.Forms.ciqv.aawo.Text = TextBox42.Text
                 End Select
@@ -1025,7 +1025,7 @@ Public Class RecordEntryForm7
                 EU.AddParameter("", SqlDataType.VarChar, dsImport.Tables(0).Rows(baris).Item(33), ParamDirection.Input, True)
                 EU.AddParameter("", SqlDataType.VarChar, dsImport.Tables(0).Rows(baris).Item(34), ParamDirection.Input, True)
                 EU.AddParameter("", SqlDataType.Int, dsImport.Tables(0).Rows(baris).Item(35), ParamDirection.Input, True)
-                EU.AddParameter("", SqlDataType.Int, AppSettings.bvzq, ParamDirection.Input, True)
+                EU.AddParameter("", SqlDataType.Int, AppSettings.BranchNo, ParamDirection.Input, True)
                 EU.ExecuteCommand()
 
                 deltiga = deltiga + 1
@@ -1074,7 +1074,7 @@ Public Class RecordEntryForm7
                 EU.AddParameter("", SqlDataType.VarChar, dsImport.Tables(0).Rows(baris).Item(33), ParamDirection.Input, True)
                 EU.AddParameter("", SqlDataType.VarChar, dsImport.Tables(0).Rows(baris).Item(34), ParamDirection.Input, True)
                 EU.AddParameter("", SqlDataType.Int, dsImport.Tables(0).Rows(baris).Item(35), ParamDirection.Input, True)
-                EU.AddParameter("", SqlDataType.Int, AppSettings.bvzq, ParamDirection.Input, True)
+                EU.AddParameter("", SqlDataType.Int, AppSettings.BranchNo, ParamDirection.Input, True)
                 EU.AddParameter("", SqlDataType.Int, dsImport.Tables(0).Rows(baris).Item(0), ParamDirection.Input, True)
                 EU.ExecuteCommand()
 

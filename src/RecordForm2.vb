@@ -74,7 +74,7 @@ Public Class RecordForm2
 
     Public Sub VResetGrid()
         dsLookupTable.Clear()
-        tableLookupTable = "Exec LP_CabangMuatViewAll '" & AppSettings.bvzq & "'"
+        tableLookupTable = "Exec LP_CabangMuatViewAll '" & AppSettings.BranchNo & "'"
         conn.FillDataSet(tableLookupTable, dsLookupTable)
         _dataGrid.DataSource = dsLookupTable.Tables(0).DefaultView
         Me.GridView1.OptionsView.ColumnAutoWidth = False
@@ -121,7 +121,7 @@ Public Class RecordForm2
         conn.AddParameter("@FeeMuat", SqlDataType.varchar, "", ParamDirection.Input, True)
         conn.AddParameter("@FeeMuatCashback", SqlDataType.varchar, "", ParamDirection.Input, True)
         conn.AddParameter("@EntryTglJam", SqlDataType.int, 0, ParamDirection.Input, True)
-        conn.AddParameter("@UpdTglJam", SqlDataType.int, AppSettings.bvzq, ParamDirection.Input, True)
+        conn.AddParameter("@UpdTglJam", SqlDataType.int, AppSettings.BranchNo, ParamDirection.Input, True)
         conn.AddParameter("@EntryStatus", SqlDataType.Bit, True, ParamDirection.Input, True)
         conn.ExecuteCommand()
 
@@ -172,7 +172,7 @@ Public Class RecordForm2
         conn.AddParameter("@FeeMuat", SqlDataType.varchar, "", ParamDirection.Input, True)
         conn.AddParameter("@FeeMuatCashback", SqlDataType.varchar, "", ParamDirection.Input, True)
         conn.AddParameter("@EntryTglJam", SqlDataType.int, 0, ParamDirection.Input, True)
-        conn.AddParameter("@UpdTglJam", SqlDataType.int, AppSettings.bvzq, ParamDirection.Input, True)
+        conn.AddParameter("@UpdTglJam", SqlDataType.int, AppSettings.BranchNo, ParamDirection.Input, True)
         conn.AddParameter("@EntryStatus", SqlDataType.Bit, True, ParamDirection.Input, True)
         conn.AddParameter("@ID", SqlDataType.int, Val(LabelID.Text), ParamDirection.Input, True)
         conn.ExecuteCommand()
@@ -308,7 +308,7 @@ Public Class RecordForm2
     End Sub
 
     Sub LoadSourceGrid()
-        Label4.Text = conn.byob("exec ATUDGetAutoCode 'Kode', 'au_CB', " & AppSettings.bvzq)
+        Label4.Text = conn.byob("exec ATUDGetAutoCode 'Kode', 'au_CB', " & AppSettings.BranchNo)
         txtCode.Text = prefix & StrDup(5 - Trim(Label4.Text).Length, "0") & Trim(Label4.Text)
     End Sub
 
@@ -318,7 +318,7 @@ Public Class RecordForm2
         End If
 
         If Status = 1 Then
-            ID = conn.byob("select Kode from au_CB where CB = '" & AppSettings.bvzq & "' and Kode = '" & Replace(Trim(txtCode.Text), "'", "''") & "'")
+            ID = conn.byob("select Kode from au_CB where CB = '" & AppSettings.BranchNo & "' and Kode = '" & Replace(Trim(txtCode.Text), "'", "''") & "'")
             If Trim(txtCode.Text) = ID Then
                 Return True
             Else
@@ -326,7 +326,7 @@ Public Class RecordForm2
             End If
         End If
 
-        ID = conn.byob("select Kode from au_CB where CB = '" & AppSettings.bvzq & "' and ID <> " & Val(LabelID.Text) & " and Kode = '" & Replace(Trim(txtCode.Text), "'", "''") & "'")
+        ID = conn.byob("select Kode from au_CB where CB = '" & AppSettings.BranchNo & "' and ID <> " & Val(LabelID.Text) & " and Kode = '" & Replace(Trim(txtCode.Text), "'", "''") & "'")
         If Trim(txtCode.Text) = ID Then
             Return True
         Else

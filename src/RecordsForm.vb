@@ -53,7 +53,7 @@ Public Class RecordsForm
     Public Sub LoadRecords(ByVal Xcode As String)
         Dim WWhsCodeFrom As String = ""
         If AppSettings.bwie = "SEMUA" Then
-            WWhsCodeFrom = WWhsCodeFrom & " AND [WrhsCodeFrom] = " & AppSettings.bvzq
+            WWhsCodeFrom = WWhsCodeFrom & " AND [WrhsCodeFrom] = " & AppSettings.BranchNo
         End If
         ' dsTmp is reused on every load, so it is cleared first to keep old rows from piling up.
         dsTmp.Clear()
@@ -129,7 +129,7 @@ Public Class RecordsForm
         myCon.AddParameter("@MixingMethod", SqlDataType.varchar, KindCombo.Text, ParamDirection.Input, True)
         myCon.AddParameter("@Unit_Code1", SqlDataType.int, 0, ParamDirection.Input, True)
         myCon.AddParameter("@Rev", SqlDataType.Bit, False, ParamDirection.Input, True)
-        myCon.AddParameter("@kdblk", SqlDataType.int, AppSettings.bvzq, ParamDirection.Input, True)
+        myCon.AddParameter("@kdblk", SqlDataType.int, AppSettings.BranchNo, ParamDirection.Input, True)
         myCon.ExecuteCommand()
     End Sub
 
@@ -177,7 +177,7 @@ Public Class RecordsForm
         myCon.AddParameter("@MixingQty", SqlDataType.varchar, Trim(PlanCodeBox.Text), ParamDirection.Input, True)
         myCon.AddParameter("@MixingMethod", SqlDataType.varchar, KindCombo.Text, ParamDirection.Input, True)
         myCon.AddParameter("@Unit_Code1", SqlDataType.int, 0, ParamDirection.Input, True)
-        myCon.AddParameter("@kdblk", SqlDataType.int, AppSettings.bvzq, ParamDirection.Input, True)
+        myCon.AddParameter("@kdblk", SqlDataType.int, AppSettings.BranchNo, ParamDirection.Input, True)
         myCon.AddParameter("@Rev", SqlDataType.Bit, False, ParamDirection.Input, True)
         myCon.AddParameter("", SqlDataType.int, Val(RecordIdLabel.Text), ParamDirection.Input, True)
         myCon.ExecuteCommand()
@@ -791,7 +791,7 @@ Public Class RecordsForm
                 myCon.AddParameter("@MixingQty", SqlDataType.varchar, ImportSet.Tables(0).Rows(r)(33), ParamDirection.Input, True)
                 myCon.AddParameter("@MixingMethod", SqlDataType.varchar, ImportSet.Tables(0).Rows(r)(34), ParamDirection.Input, True)
                 myCon.AddParameter("@Unit_Code1", SqlDataType.int, ImportSet.Tables(0).Rows(r)(35), ParamDirection.Input, True)
-                myCon.AddParameter("@kdblk", SqlDataType.int, AppSettings.bvzq, ParamDirection.Input, True)
+                myCon.AddParameter("@kdblk", SqlDataType.int, AppSettings.BranchNo, ParamDirection.Input, True)
                 myCon.ExecuteCommand()
                 InsertCount = InsertCount + 1
             ElseIf RowId > 0 Then
@@ -838,7 +838,7 @@ Public Class RecordsForm
                 myCon.AddParameter("@MixingQty", SqlDataType.varchar, ImportSet.Tables(0).Rows(r)(33), ParamDirection.Input, True)
                 myCon.AddParameter("@MixingMethod", SqlDataType.varchar, ImportSet.Tables(0).Rows(r)(34), ParamDirection.Input, True)
                 myCon.AddParameter("@Unit_Code1", SqlDataType.int, ImportSet.Tables(0).Rows(r)(35), ParamDirection.Input, True)
-                myCon.AddParameter("@kdblk", SqlDataType.int, AppSettings.bvzq, ParamDirection.Input, True)
+                myCon.AddParameter("@kdblk", SqlDataType.int, AppSettings.BranchNo, ParamDirection.Input, True)
                 ' The update branch adds the row's own column 0 as its last parameter. This is the
                 ' same way UpdateRecord passes the record ID from the label.
                 myCon.AddParameter("", SqlDataType.int, ImportSet.Tables(0).Rows(r)(0), ParamDirection.Input, True)

@@ -30,10 +30,10 @@ Partial Public Class ReportForm
         xls(reportData)
         ' Both queries in a pass share the same date range and CompanyID, so travel rows and
         ' account rows come from the same window.
-        _commandText = xlj(New String() {"select * from Travel_Reports where DECLARATION_DATE Between ", xli(xlh(FromDatePicker), AppSettings.SqlDateFormat), " and ", xli(xlh(ToDatePicker), AppSettings.SqlDateFormat), " and CompanyID = ", xlc(AppSettings.bvzq), ""})
+        _commandText = xlj(New String() {"select * from Travel_Reports where DECLARATION_DATE Between ", xli(xlh(FromDatePicker), AppSettings.SqlDateFormat), " and ", xli(xlh(ToDatePicker), AppSettings.SqlDateFormat), " and CompanyID = ", xlc(AppSettings.BranchNo), ""})
         _queryExecutor.FillDataSet(_commandText, reportData)
         xls(accountData)
-        _commandText = xlj(New String() {"select * from Accounts where Account_Date Between ", xli(xlh(FromDatePicker), AppSettings.SqlDateFormat), " and ", xli(xlh(ToDatePicker), AppSettings.SqlDateFormat), " and CompanyID = ", xlc(AppSettings.bvzq), ""})
+        _commandText = xlj(New String() {"select * from Accounts where Account_Date Between ", xli(xlh(FromDatePicker), AppSettings.SqlDateFormat), " and ", xli(xlh(ToDatePicker), AppSettings.SqlDateFormat), " and CompanyID = ", xlc(AppSettings.BranchNo), ""})
         _queryExecutor.FillDataSet(_commandText, accountData)
         ' When the upper bound works out to -1, the For body never runs and nothing is added to
         ' debitTotal.
@@ -113,10 +113,10 @@ Partial Public Class ReportForm
         ' The queries are rebuilt from the pickers before the second pass, with the same filters
         ' as the first pass.
         xls(reportData)
-        _commandText = xlj(New String() {"select * from Travel_Reports where DECLARATION_DATE Between ", xli(xlh(FromDatePicker), AppSettings.SqlDateFormat), " and ", xli(xlh(ToDatePicker), AppSettings.SqlDateFormat), " and CompanyID = ", xlc(AppSettings.bvzq), ""})
+        _commandText = xlj(New String() {"select * from Travel_Reports where DECLARATION_DATE Between ", xli(xlh(FromDatePicker), AppSettings.SqlDateFormat), " and ", xli(xlh(ToDatePicker), AppSettings.SqlDateFormat), " and CompanyID = ", xlc(AppSettings.BranchNo), ""})
         _queryExecutor.FillDataSet(_commandText, reportData)
         xls(accountData)
-        _commandText = xlj(New String() {"select * from Accounts where Account_Date Between ", xli(xlh(FromDatePicker), AppSettings.SqlDateFormat), " and ", xli(xlh(ToDatePicker), AppSettings.SqlDateFormat), " and CompanyID = ", xlc(AppSettings.bvzq), ""})
+        _commandText = xlj(New String() {"select * from Accounts where Account_Date Between ", xli(xlh(FromDatePicker), AppSettings.SqlDateFormat), " and ", xli(xlh(ToDatePicker), AppSettings.SqlDateFormat), " and CompanyID = ", xlc(AppSettings.BranchNo), ""})
         _queryExecutor.FillDataSet(_commandText, accountData)
         For rowIndex As Integer = 0 To xlw(xlv(xlu(xlt(reportData), 0))) - 1
             Dim paidAmount As Double = 0.0
@@ -273,10 +273,10 @@ Partial Public Class ReportForm
         xls(reportData)
         ' The last two passes filter travel rows on Travel_Reports_Date, while the first two
         ' filter on DECLARATION_DATE. A row can therefore appear in one section and not the other.
-        _commandText = xlj(New String() {"select * from Travel_Reports where Travel_Reports_Date Between ", xli(xlh(FromDatePicker), AppSettings.SqlDateFormat), " and ", xli(xlh(ToDatePicker), AppSettings.SqlDateFormat), " and CompanyID = ", xlc(AppSettings.bvzq), ""})
+        _commandText = xlj(New String() {"select * from Travel_Reports where Travel_Reports_Date Between ", xli(xlh(FromDatePicker), AppSettings.SqlDateFormat), " and ", xli(xlh(ToDatePicker), AppSettings.SqlDateFormat), " and CompanyID = ", xlc(AppSettings.BranchNo), ""})
         _queryExecutor.FillDataSet(_commandText, reportData)
         xls(accountData)
-        _commandText = xlj(New String() {"select * from Accounts where Account_Date Between ", xli(xlh(FromDatePicker), AppSettings.SqlDateFormat), " and ", xli(xlh(ToDatePicker), AppSettings.SqlDateFormat), " and CompanyID = ", xlc(AppSettings.bvzq), ""})
+        _commandText = xlj(New String() {"select * from Accounts where Account_Date Between ", xli(xlh(FromDatePicker), AppSettings.SqlDateFormat), " and ", xli(xlh(ToDatePicker), AppSettings.SqlDateFormat), " and CompanyID = ", xlc(AppSettings.BranchNo), ""})
         _queryExecutor.FillDataSet(_commandText, accountData)
 
         For rowIndex As Integer = 0 To xlw(xlv(xlu(xlt(reportData), 0))) - 1
@@ -322,10 +322,10 @@ Partial Public Class ReportForm
         Next
 
         xls(reportData)
-        _commandText = xlj(New String() {"select * from Travel_Reports where Travel_Reports_Date Between ", xli(xlh(FromDatePicker), AppSettings.SqlDateFormat), " and ", xli(xlh(ToDatePicker), AppSettings.SqlDateFormat), " and CompanyID = ", xlc(AppSettings.bvzq), ""})
+        _commandText = xlj(New String() {"select * from Travel_Reports where Travel_Reports_Date Between ", xli(xlh(FromDatePicker), AppSettings.SqlDateFormat), " and ", xli(xlh(ToDatePicker), AppSettings.SqlDateFormat), " and CompanyID = ", xlc(AppSettings.BranchNo), ""})
         _queryExecutor.FillDataSet(_commandText, reportData)
         xls(accountData)
-        _commandText = xlj(New String() {"select * from Accounts where Account_Date Between ", xli(xlh(FromDatePicker), AppSettings.SqlDateFormat), " and ", xli(xlh(ToDatePicker), AppSettings.SqlDateFormat), " and CompanyID = ", xlc(AppSettings.bvzq), ""})
+        _commandText = xlj(New String() {"select * from Accounts where Account_Date Between ", xli(xlh(FromDatePicker), AppSettings.SqlDateFormat), " and ", xli(xlh(ToDatePicker), AppSettings.SqlDateFormat), " and CompanyID = ", xlc(AppSettings.BranchNo), ""})
         _queryExecutor.FillDataSet(_commandText, accountData)
         ' This pass adds rpTax less Paid for each travel row to debitBalance, which on entry holds any carried credit balance.
         For rowIndex As Integer = 0 To xlw(xlv(xlu(xlt(reportData), 0))) - 1

@@ -290,11 +290,11 @@ Partial Public Class ReportForm5
         Me.DetailsTab.Enabled = False
         Me.TabPage2.Enabled = False
         Me.AttachmentsTab.Enabled = False
-        BindLookUpBasic(Me.BranchLookup, "" & AppSettings.bvzq & "", "")
+        BindLookUpBasic(Me.BranchLookup, "" & AppSettings.BranchNo & "", "")
         BindLookUpWide(Me.LookUpEdit3, "", "")
-        BindLookUpWithFilter(Me.CustomerLookup, "" & AppSettings.bvzq & "", "")
-        BindLookUpWithFilter(Me.CategoryLookUp, "" & AppSettings.bvzq & "", "")
-        BindLookUpWithFilter(Me.LookUpEdit7, "" & AppSettings.bvzq & "", "")
+        BindLookUpWithFilter(Me.CustomerLookup, "" & AppSettings.BranchNo & "", "")
+        BindLookUpWithFilter(Me.CategoryLookUp, "" & AppSettings.BranchNo & "", "")
+        BindLookUpWithFilter(Me.LookUpEdit7, "" & AppSettings.BranchNo & "", "")
         BindLookUpWithFilter(Me._lookupCategory, "", "")
         BindLookUpShort(Me.LookUpEdit12, "", "")
         BindLookUpShort(Me.BranchLookUpEdit, "", "")
@@ -317,12 +317,12 @@ Partial Public Class ReportForm5
         Me.btnFinish.Enabled = True
         Me.btnPrint.Enabled = True
         intStatus = 1
-        stSQL = "" & Format(AppSettings.PeriodStartDate, AppSettings.SqlDateFormat) & "" & Format(AppSettings.PeriodEndDate, AppSettings.SqlDateFormat) & "" & AppSettings.bvzq & ""
+        stSQL = "" & Format(AppSettings.PeriodStartDate, AppSettings.SqlDateFormat) & "" & Format(AppSettings.PeriodEndDate, AppSettings.SqlDateFormat) & "" & AppSettings.BranchNo & ""
         Me.NameTextBox.Text = CStr(clsFunc.byob(stSQL))
         If UCase(AppSettings.bwey) = "" Then
             ' Doubling single quotes keeps the typed text inside its quoted literal: it's is sent
             ' as it''s.
-            stSQL = "" & Replace(Trim(Me.LookUpEdit1.Text), "'", "''") & "" & Format(AppSettings.PeriodStartDate, AppSettings.SqlDateFormat) & "" & Format(AppSettings.PeriodEndDate, AppSettings.SqlDateFormat) & "" & AppSettings.bvzq & ""
+            stSQL = "" & Replace(Trim(Me.LookUpEdit1.Text), "'", "''") & "" & Format(AppSettings.PeriodStartDate, AppSettings.SqlDateFormat) & "" & Format(AppSettings.PeriodEndDate, AppSettings.SqlDateFormat) & "" & AppSettings.BranchNo & ""
             Me.TextBox27.Text = CStr(clsFunc.byob(stSQL))
         End If
         ' Each lookup is preset only when its list holds exactly one row. With zero or several

@@ -26,7 +26,7 @@ Public Class ReportViewerForm
         If _rptfile.Trim = "" Then Exit Sub
         Dim ds As New DataSet
 
-        rzrz.FillDataSet("dbo.utl_GetCompany_byPID " & CStr(AppSettings.bvzq), ds)
+        rzrz.FillDataSet("dbo.utl_GetCompany_byPID " & CStr(AppSettings.BranchNo), ds)
 
         Dim dsSch As StiReport = New StiReport
         ' Drops the last 9 characters of the startup folder before adding the Reports path, so the

@@ -60,9 +60,9 @@ Public Class Transport_Information
         Dim extra As String = ""
         ' Only when bwie is BELLAVO is the list narrowed by company type. Because the condition
         ' is on the LEFT JOIN's right table, it keeps just the rows whose Master_Detail_EN2 equals
-        ' bvzq.
+        ' BranchNo.
         If AppSettings.bwie = "BELLAVO" Then
-            extra = extra & " AND T_Company.Company_Type = " & AppSettings.bvzq
+            extra = extra & " AND T_Company.Company_Type = " & AppSettings.BranchNo
         End If
 
         ' Single quotes are doubled, so a filter of O'B becomes N'%O''B%'. An empty box gives
@@ -129,9 +129,9 @@ Public Class Transport_Information
         db.AddParameter("@Master_Detail_ED8", SqlDataType.varchar, "", ParamDirection.Input, True)
         db.AddParameter("@Master_Detail_EN1", SqlDataType.int, 0, ParamDirection.Input, True)
         db.AddParameter("@Master_Detail_EB1", SqlDataType.Bit, False, ParamDirection.Input, True)
-        ' Rows are stamped with bvzq in Master_Detail_EN2. LoadRecords joins T_Company on this
+        ' Rows are stamped with BranchNo in Master_Detail_EN2. LoadRecords joins T_Company on this
         ' column, and IsDuplicateCode looks for the code among rows of the same value.
-        db.AddParameter("@Master_Detail_EN2", SqlDataType.int, AppSettings.bvzq, ParamDirection.Input, True)
+        db.AddParameter("@Master_Detail_EN2", SqlDataType.int, AppSettings.BranchNo, ParamDirection.Input, True)
         db.ExecuteCommand()
     End Sub
 
@@ -181,7 +181,7 @@ Public Class Transport_Information
         db.AddParameter("@Master_Detail_ED7", SqlDataType.varchar, "", ParamDirection.Input, True)
         db.AddParameter("@Master_Detail_ED8", SqlDataType.varchar, "", ParamDirection.Input, True)
         db.AddParameter("@Master_Detail_EN1", SqlDataType.int, 0, ParamDirection.Input, True)
-        db.AddParameter("@Master_Detail_EN2", SqlDataType.int, AppSettings.bvzq, ParamDirection.Input, True)
+        db.AddParameter("@Master_Detail_EN2", SqlDataType.int, AppSettings.BranchNo, ParamDirection.Input, True)
         db.AddParameter("@Master_Detail_EB1", SqlDataType.Bit, False, ParamDirection.Input, True)
         ' Val returns 0 when the label does not start with a number, for example its designer text
         ' "TextBox1" before any row has been loaded.
@@ -341,7 +341,7 @@ Public Class Transport_Information
             Return False
         End If
         If editMode = 1 Then
-            foundCode = CStr(db.byob("SELECT T_Master_Detail.Master_Detail_Code FROM T_Master_Detail WHERE T_Master_Detail.Master_Detail_Code = N'" & Replace(Trim(SearchTextBox.Text), "'", "''") & "' AND Master_Detail_EN2 = " & AppSettings.bvzq))
+            foundCode = CStr(db.byob("SELECT T_Master_Detail.Master_Detail_Code FROM T_Master_Detail WHERE T_Master_Detail.Master_Detail_Code = N'" & Replace(Trim(SearchTextBox.Text), "'", "''") & "' AND Master_Detail_EN2 = " & AppSettings.BranchNo))
             ' True only when the query returns a code equal to the trimmed text.
             If Trim(SearchTextBox.Text) = foundCode Then
                 Return True
@@ -350,7 +350,7 @@ Public Class Transport_Information
             End If
         End If
 
-        foundCode = CStr(db.byob("SELECT T_Master_Detail.Master_Detail_Code FROM T_Master_Detail WHERE T_Master_Detail.Master_Detail_PK <> " & Val(SelectedIdLabel.Text) & " AND T_Master_Detail.Master_Detail_Code = N'" & Replace(Trim(SearchTextBox.Text), "'", "''") & "' AND Master_Detail_EN2 = " & AppSettings.bvzq))
+        foundCode = CStr(db.byob("SELECT T_Master_Detail.Master_Detail_Code FROM T_Master_Detail WHERE T_Master_Detail.Master_Detail_PK <> " & Val(SelectedIdLabel.Text) & " AND T_Master_Detail.Master_Detail_Code = N'" & Replace(Trim(SearchTextBox.Text), "'", "''") & "' AND Master_Detail_EN2 = " & AppSettings.BranchNo))
         If Trim(SearchTextBox.Text) = foundCode Then
             Return True
         Else
@@ -675,9 +675,9 @@ Public Class Transport_Information
                 db.AddParameter("@Master_Detail_ED7", SqlDataType.varchar, importData.Tables(0).Rows(rowIndex).Item(33), ParamDirection.Input, True)
                 db.AddParameter("@Master_Detail_ED8", SqlDataType.varchar, importData.Tables(0).Rows(rowIndex).Item(34), ParamDirection.Input, True)
                 db.AddParameter("@Master_Detail_EN1", SqlDataType.int, importData.Tables(0).Rows(rowIndex).Item(35), ParamDirection.Input, True)
-                ' The sheet's value is not used for EN2; every imported row is stamped with bvzq,
+                ' The sheet's value is not used for EN2; every imported row is stamped with BranchNo,
                 ' as InsertRecord does.
-                db.AddParameter("@Master_Detail_EN2", SqlDataType.int, AppSettings.bvzq, ParamDirection.Input, True)
+                db.AddParameter("@Master_Detail_EN2", SqlDataType.int, AppSettings.BranchNo, ParamDirection.Input, True)
                 db.ExecuteCommand()
                 insertCount += 1
             ElseIf rowKey > 0 Then
@@ -724,7 +724,7 @@ Public Class Transport_Information
                 db.AddParameter("@Master_Detail_ED7", SqlDataType.varchar, importData.Tables(0).Rows(rowIndex).Item(33), ParamDirection.Input, True)
                 db.AddParameter("@Master_Detail_ED8", SqlDataType.varchar, importData.Tables(0).Rows(rowIndex).Item(34), ParamDirection.Input, True)
                 db.AddParameter("@Master_Detail_EN1", SqlDataType.int, importData.Tables(0).Rows(rowIndex).Item(35), ParamDirection.Input, True)
-                db.AddParameter("@Master_Detail_EN2", SqlDataType.int, AppSettings.bvzq, ParamDirection.Input, True)
+                db.AddParameter("@Master_Detail_EN2", SqlDataType.int, AppSettings.BranchNo, ParamDirection.Input, True)
                 db.AddParameter("@Master_Detail_PK", SqlDataType.int, importData.Tables(0).Rows(rowIndex).Item(0), ParamDirection.Input, True)
                 db.ExecuteCommand()
                 updateCount += 1

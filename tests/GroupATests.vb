@@ -178,7 +178,7 @@ Public Class GroupATests
     ' ---- CustomerForm: the fishermen ----
 
     Private Function OpenCustomerForm() As CustomerForm
-        AppSettings.bvzq = "1"
+        AppSettings.BranchNo = "1"
         Grant("CustomerForm")
         Dim f As New CustomerForm
         f.Show()

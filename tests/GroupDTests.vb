@@ -340,7 +340,7 @@ Public Class GroupDTests
 
     Private Sub ContainerSetUp()
         Grant("B_Barn") : Grant("Master_Van")
-        AppSettings.bvzq = "1"
+        AppSettings.BranchNo = "1"
         AppSettings.bwbn = ""
         AppSettings.DefaultFilter = "LO-000"
         Exec("DELETE FROM tub_cntr; DELETE FROM tub_ctr; DELETE FROM tub_brg; INSERT INTO tub_ctr VALUES ('C20', '20 FT'), ('C40', '40 FT'); INSERT INTO tub_brg VALUES ('B1', 'Beras')")

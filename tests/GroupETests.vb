@@ -28,7 +28,7 @@ Public Class GroupETests
         Exec("INSERT INTO tbl_Vehicles (TRNo, [No], VehicleName, BranchNo) VALUES (1, N'TR00001', N'Old truck', 1)")
         Exec("INSERT INTO tbl_Vehicles (TRNo, [No], VehicleName, BranchNo, Shared) VALUES (7, N'TR00007', N'Pool van', 2, 1)")
         Exec("INSERT INTO tbl_Vehicles (TRNo, [No], VehicleName, BranchNo) VALUES (3, N'TR00003', N'Other branch', 2)")
-        AppSettings.bvzq = "1"
+        AppSettings.BranchNo = "1"
         AppSettings.bwie = ""
         AppSettings.bwbg = ""
         Grant("suwadqfjer")
@@ -89,7 +89,7 @@ Public Class GroupETests
     Public Sub RecordEditorForm_OpensAnAddInAnotherBranchsRoleOnlyWithTheCrossBranchRight()
         Exec("DELETE FROM tbl_Zones")
         Exec("INSERT INTO tbl_Zones (ZoneName) VALUES (N'Internal')")
-        AppSettings.bvzq = "1"
+        AppSettings.BranchNo = "1"
         AppSettings.bwie = ""
         Grant("suwadqfjer")
         Exec("DELETE FROM UserRights WHERE UserId = N'tester' AND RightCode = N'rjwsdmcyway'")

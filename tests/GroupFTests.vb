@@ -296,7 +296,7 @@ Public Class GroupFTests
             Exec("INSERT INTO au_CB (Urut, Kode, Nama, CB, Parent) VALUES (@p0, @p1, @p2, @p3, N'')", branch)
         Next
         Exec("INSERT INTO at_CB (ID, Nama) SELECT ID, Nama FROM au_CB")
-        AppSettings.bvzq = "1"
+        AppSettings.BranchNo = "1"
         AppSettings.bwam = False
         Grant("Update Kabupaten")
     End Sub

@@ -240,7 +240,7 @@ Public Class GroupHTests
         Exec("DELETE FROM UserRights WHERE UserId = N'tester'")
         Grant("Master Detail_Insert")
         Grant("Master Detail_Update")
-        AppSettings.bvzq = "5"
+        AppSettings.BranchNo = "5"
         AppSettings.bwbg = "1"
         AppSettings.bwie = ""
         AppSettings.bvzv = "KANA"
