@@ -189,7 +189,7 @@ Public NotInheritable Class AppSettings
     Public Shared DateTimeFormat As String = "yyyy-MM-dd HH:mm:ss", Ngay_Gio As String = "yyyy-MM-dd HH:mm:ss"
     Public Shared SqlDateTimeFormat As String = "yyyy-MM-dd HH:mm:ss"
     Public Shared VoucherFormat As String = "0"
-    Public Shared Add, AddOnOpen, br4brwise, buttonEvent, bwam, bwaq, bwld, com, IsAdd, IsAddingNew, IsCopy As Boolean
+    Public Shared Add, AddOnOpen, br4brwise, buttonEvent, StartInAddMode, bwaq, bwld, com, IsAdd, IsAddingNew, IsCopy As Boolean
     Public Shared IsDeleteMode, IsEditing, IsEditMode, IsEntryMode, IsFormOpen, IsLookupActive, IsLookupMode As Boolean
     Public Shared IsNewEntry, IsNewRecord, IsPicking, IsPickMode, IsPopupSearch, IsQuickAdd, ListingFlag As Boolean
     Public Shared MasterOpenedFromForm, MultiHelpFlag, newb, OpenedFromLookup, OpenedFromReport, OpenForNew As Boolean
@@ -226,7 +226,7 @@ Public NotInheritable Class AppSettings
     Public Shared BarcodeMode, BarcodePrefix, blankValue, BranchFilter, BranchFilterMode As String
     Public Shared BranchRestriction, BranchRestrictionValue, BranchSetting, BusinessType, BusinessUnitId, bvwh, bvxi As String
     Public Shared bvxy, bvya, bvyf, bvyg, bvyi, bvyj, bvyk, bvyo, bvyr, bvys, bvyv, bvyx, bvyy, bvzr, bvzs, bvzt As String
-    Public Shared bvzv, bvzw, bvzx, bwag, bwaj, bwal, bwao, bwap, bwar, bwat, bwau, bway, bwbe, bwbg, bwbh, bwbi As String
+    Public Shared bvzv, bvzw, bvzx, bwag, bwaj, bwal, AddCaller, bwap, bwar, bwat, bwau, bway, bwbe, bwbg, bwbh, bwbi As String
     Public Shared bwbm, bwcb, bwcm, bwcn, bwco, bwcp, bwcq, bwcr, bwcs, bwct, bwcu, bwdb, bwdp, bweh, bwei, bwej As String
     Public Shared bwen, bweo, bwep, bweq, bwer, bwes, bwet, bweu, bwev, bwey, bwfa, bwfb, bwfc, bwfd, bwfe, bwff As String
     Public Shared bwfg, bwfh, bwfi, bwfj, bwfk, bwfn, bwfx, bwfz, bwgh, bwgj, bwgw, bwgx, bwhj, bwhp, bwhr, bwib As String

@@ -561,9 +561,9 @@ Public Class CustomerForm
         ElseIf MsgBox("Do you want to close without saving?", MsgBoxStyle.YesNo) = MsgBoxResult.Yes Then
             Me.Close()
         End If
-        ' bwam is cleared even when the user chooses to stay, so a later load opens in browse
+        ' StartInAddMode is cleared even when the user chooses to stay, so a later load opens in browse
         ' state rather than add mode.
-        AppSettings.bwam = False
+        AppSettings.StartInAddMode = False
     End Sub
 
     Public Sub LoadSelectedRow()
@@ -631,9 +631,9 @@ Public Class CustomerForm
     End Function
 
     Private Sub CustomerForm_Load(sender As System.Object, e As System.EventArgs) Handles MyBase.Load
-        ' If bwam is set before opening, the form goes straight to add mode once the grid has
+        ' If StartInAddMode is set before opening, the form goes straight to add mode once the grid has
         ' loaded.
-        If AppSettings.bwam Then
+        If AppSettings.StartInAddMode Then
             ApplyBrowseState()
             EnterAddMode()
         Else

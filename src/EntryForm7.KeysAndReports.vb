@@ -47,25 +47,25 @@ Partial Public Class EntryForm7
             Case Keys.F2
                 Select Case True
                     Case e Is ItemCodeBox
-                        AppSettings.bwam = True
-                        AppSettings.bwao = ""
+                        AppSettings.StartInAddMode = True
+                        AppSettings.AddCaller = ""
                         ' MdiParent is set before Show so the window opens inside SessionInfo
                         ' instead of as a separate top-level form.
                         MyServices2.Forms.citm.MdiParent = MyServices2.Forms.SessionInfo
                         MyServices2.Forms.citm.Show()
                     Case e Is NameBox
-                        AppSettings.bwam = True
-                        AppSettings.bwao = ""
+                        AppSettings.StartInAddMode = True
+                        AppSettings.AddCaller = ""
                         MyServices2.Forms.citm.MdiParent = MyServices2.Forms.SessionInfo
                         MyServices2.Forms.citm.Show()
                     Case e Is DescriptionBox
-                        AppSettings.bwam = True
-                        AppSettings.bwao = ""
+                        AppSettings.StartInAddMode = True
+                        AppSettings.AddCaller = ""
                         MyServices2.Forms.citm.MdiParent = MyServices2.Forms.SessionInfo
                         MyServices2.Forms.citm.Show()
                     Case e Is AmountBox
-                        AppSettings.bwam = True
-                        AppSettings.bwao = ""
+                        AppSettings.StartInAddMode = True
+                        AppSettings.AddCaller = ""
                         MyServices2.Forms.citm.MdiParent = MyServices2.Forms.SessionInfo
                         MyServices2.Forms.citm.Show()
 
@@ -255,8 +255,8 @@ Partial Public Class EntryForm7
             Case Keys.F2
                 Select Case True
                     Case e Is QuantityBox
-                        AppSettings.bwam = True
-                        AppSettings.bwao = ""
+                        AppSettings.StartInAddMode = True
+                        AppSettings.AddCaller = ""
                         MyServices2.Forms.LabelSetB.MdiParent = MyServices2.Forms.SessionInfo
                         MyServices2.Forms.LabelSetB.Show()
                 End Select

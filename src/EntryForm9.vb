@@ -400,7 +400,7 @@ Public Class EntryForm9
         ElseIf MsgBox("Data has not been saved. Close this form?", MsgBoxStyle.YesNo) = MsgBoxResult.Yes Then
             Me.Close()
         End If
-        AppSettings.bwam = False
+        AppSettings.StartInAddMode = False
     End Sub
 
     Sub LoadSelectedRow()
@@ -496,7 +496,7 @@ Public Class EntryForm9
         FillComboFromQuery(cb_gate, "select kode_ptr, nama_ptr from mst_ptr")
         cb_caritarif.AutoCompleteMode = AutoCompleteMode.SuggestAppend
         cb_caritarif.AutoCompleteSource = AutoCompleteSource.ListItems
-        If AppSettings.bwam Then
+        If AppSettings.StartInAddMode Then
             ResetForm()
             EnterAddMode()
         Else
@@ -879,9 +879,9 @@ Public Class EntryForm9
     End Sub
 
     Private Sub EntryForm9_FormClosing(ByVal sender As Object, ByVal e As FormClosedEventArgs) Handles MyBase.FormClosed
-        ' Clears bwam, which Load reads to open straight into add mode. The next opening starts
-        ' idle unless bwam is set again.
-        AppSettings.bwam = False
+        ' Clears StartInAddMode, which Load reads to open straight into add mode. The next opening starts
+        ' idle unless StartInAddMode is set again.
+        AppSettings.StartInAddMode = False
         MyBase.Dispose()
     End Sub
 

@@ -604,7 +604,7 @@ Public Class RecordEditForm3
     End Function
 
     Private Sub RecordEditForm3_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
-        If AppSettings.bwam = True Then
+        If AppSettings.StartInAddMode = True Then
             LoadScreen()
             EnterAddMode()
         Else
@@ -666,8 +666,8 @@ Public Class RecordEditForm3
 
             SaveRecord()
 
-            If AppSettings.bwam Then
-                Select Case AppSettings.bwao
+            If AppSettings.StartInAddMode Then
+                Select Case AppSettings.AddCaller
                     Case "Jurnal Tambah Data Kas Masuk"
                         sql = "strRekapKasMasukNoARQu '" + SqlText(_txtCode.Text) + "" + CStr(AppSettings.BranchNo)
                         MyServices2.Forms.citp.bbyw.Text = CStr(db.byob(sql))
@@ -678,7 +678,7 @@ Public Class RecordEditForm3
                         MyServices2.Forms.citq.bclp.Text = CStr(db.byob(sql))
                         MyServices2.Forms.citq.bcjx.Text = _txtCode.Text
                 End Select
-                AppSettings.bwam = False
+                AppSettings.StartInAddMode = False
                 mode = -1
                 CloseForm()
                 Exit Sub

@@ -341,9 +341,9 @@ Public Class RecordEditorForm
         _categoryComboBox.AutoCompleteMode = AutoCompleteMode.SuggestAppend
         _categoryComboBox.AutoCompleteSource = AutoCompleteSource.ListItems
 
-        ' When pn.bwam is set the form opens straight in add mode. The browse reset runs first so
+        ' When pn.StartInAddMode is set the form opens straight in add mode. The browse reset runs first so
         ' the grid, zone list and code prefix are loaded.
-        If pn.bwam Then
+        If pn.StartInAddMode Then
             ResetToBrowseMode()
 
             EnterAddMode()
@@ -463,7 +463,7 @@ Public Class RecordEditorForm
         End Select
 
         ' This is cleared whether or not the user confirmed the exit.
-        pn.bwam = False
+        pn.StartInAddMode = False
     End Sub
 
     Public Sub ResetToBrowseMode()

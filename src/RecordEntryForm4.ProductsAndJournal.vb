@@ -155,8 +155,8 @@ Partial Public Class RecordEntryForm4
     Private Sub OnAddFirstButtonPressed(ByVal sender As Object, ByVal e As DevExpress.XtraEditors.Controls.ButtonPressedEventArgs)
         If e.Button.Index = 1 Then
             MyServices2.Forms.LabelSetB.Close()
-            AppSettings.bwam = True
-            AppSettings.bwao = "1"
+            AppSettings.StartInAddMode = True
+            AppSettings.AddCaller = "1"
             MyServices2.Forms.LabelSetB.bnwx.Text = _primaryFilter
             MyServices2.Forms.LabelSetB.ActiveControl = MyServices2.Forms.LabelSetB.bnwy
             MyServices2.Forms.LabelSetB.ShowDialog()
@@ -171,8 +171,8 @@ Partial Public Class RecordEntryForm4
     Private Sub OnAddSecondButtonPressed(ByVal sender As Object, ByVal e As DevExpress.XtraEditors.Controls.ButtonPressedEventArgs)
         If e.Button.Index = 2 Then
             MyServices2.Forms.cirn.Close()
-            AppSettings.bwam = True
-            AppSettings.bwao = "2"
+            AppSettings.StartInAddMode = True
+            AppSettings.AddCaller = "2"
             MyServices2.Forms.cirn.ajmy.Text = _codeFilter
             MyServices2.Forms.cirn.ActiveControl = MyServices2.Forms.cirn.ajmi
             MyServices2.Forms.cirn.ShowDialog()
@@ -186,8 +186,8 @@ Partial Public Class RecordEntryForm4
     Private Sub OnEditSecondButtonPressed(ByVal sender As Object, ByVal e As DevExpress.XtraEditors.Controls.ButtonPressedEventArgs)
         If e.Button.Index = 2 Then
             MyServices2.Forms.cirn.Close()
-            AppSettings.bwam = True
-            AppSettings.bwao = "4"
+            AppSettings.StartInAddMode = True
+            AppSettings.AddCaller = "4"
             MyServices2.Forms.cirn.ajmy.Text = _certificateNumber
             MyServices2.Forms.cirn.ActiveControl = MyServices2.Forms.cirn.ajmi
             MyServices2.Forms.cirn.ShowDialog()
@@ -201,8 +201,8 @@ Partial Public Class RecordEntryForm4
     Private Sub OnEditFirstButtonPressed(ByVal sender As Object, ByVal e As DevExpress.XtraEditors.Controls.ButtonPressedEventArgs)
         If e.Button.Index = 1 Then
             MyServices2.Forms.LabelSetD.Close()
-            AppSettings.bwam = True
-            AppSettings.bwao = "3"
+            AppSettings.StartInAddMode = True
+            AppSettings.AddCaller = "3"
             MyServices2.Forms.LabelSetD.arjy.Text = _noteFilter
             MyServices2.Forms.LabelSetD.ActiveControl = MyServices2.Forms.LabelSetD.arji
             MyServices2.Forms.LabelSetD.ShowDialog()
@@ -216,8 +216,8 @@ Partial Public Class RecordEntryForm4
     Private Sub OnEditThirdButtonPressed(ByVal sender As Object, ByVal e As DevExpress.XtraEditors.Controls.ButtonPressedEventArgs)
         If e.Button.Index = 1 Then
             MyServices2.Forms.cirn.Close()
-            AppSettings.bwam = True
-            AppSettings.bwao = "5"
+            AppSettings.StartInAddMode = True
+            AppSettings.AddCaller = "5"
             MyServices2.Forms.cirn.ajmy.Text = _categoryFilter
             MyServices2.Forms.cirn.ActiveControl = MyServices2.Forms.cirn.ajmi
             MyServices2.Forms.cirn.ShowDialog()
@@ -231,8 +231,8 @@ Partial Public Class RecordEntryForm4
     Private Sub OnDeleteButtonPressed(ByVal sender As Object, ByVal e As DevExpress.XtraEditors.Controls.ButtonPressedEventArgs)
         If e.Button.Index = 1 Then
             MyServices2.Forms.LabelSetC.Close()
-            AppSettings.bwam = True
-            AppSettings.bwao = "6"
+            AppSettings.StartInAddMode = True
+            AppSettings.AddCaller = "6"
             MyServices2.Forms.LabelSetC.blrt.Text = _billingCode
             MyServices2.Forms.LabelSetC.ActiveControl = MyServices2.Forms.LabelSetC.blrd
             MyServices2.Forms.LabelSetC.ShowDialog()

@@ -432,7 +432,7 @@ Public Class RecordEntryForm7
         ElseIf MsgBox("", MsgBoxStyle.YesNo) = MsgBoxResult.Yes Then
             Close()
         End If
-        AppSettings.bwam = False
+        AppSettings.StartInAddMode = False
     End Sub
 
     Public Sub LoadSelectedRow()
@@ -542,10 +542,10 @@ Public Class RecordEntryForm7
         ComboBox5.AutoCompleteMode = AutoCompleteMode.SuggestAppend
         ComboBox5.AutoCompleteSource = AutoCompleteSource.ListItems
 
-        If AppSettings.bwam Then
+        If AppSettings.StartInAddMode Then
             LoadDefaults()
             EnterAddMode()
-            Select Case AppSettings.bwao
+            Select Case AppSettings.AddCaller
                 Case "", "", "", "", "", "", "", "", ""
                     ComboBox5.SelectedValue = 11
                 Case "", "", ""
@@ -648,8 +648,8 @@ Public Class RecordEntryForm7
         If Edit = 1 Then
 
             SaveRecord()
-            If AppSettings.bwam Then
-                Select Case AppSettings.bwao
+            If AppSettings.StartInAddMode Then
+                Select Case AppSettings.AddCaller
                     Case ""
                         Query = "" + QuoteSql(TextBox22.Text) + "" + CStr(AppSettings.BranchNo)
                         MyServices2.Forms.citp.bbwh.Text = CStr(EU.byob(Query))

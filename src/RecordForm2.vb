@@ -23,7 +23,7 @@ Public Class RecordForm2
     End Sub
 
     Private Sub RecordForm2_Load(sender As Object, e As EventArgs) Handles MyBase.Load
-        If AppSettings.bwam = True Then
+        If AppSettings.StartInAddMode = True Then
             Reset()
             EnableEntry()
         Else
@@ -294,7 +294,7 @@ Public Class RecordForm2
         ElseIf MsgBox("Data belum disimpan. Keluar?", MsgBoxStyle.YesNo) = MsgBoxResult.Yes Then
             Me.Close()
         End If
-        AppSettings.bwam = False
+        AppSettings.StartInAddMode = False
     End Sub
 
     Public Sub LoadSource()

@@ -335,7 +335,7 @@ Public Class RecordsForm
 
     ''' <summary>
     ''' With nothing being added or edited (crud = -1) the form closes at once, otherwise the user
-    ''' is asked first. bwam is cleared whatever the answer.
+    ''' is asked first. StartInAddMode is cleared whatever the answer.
     ''' </summary>
     Public Sub CloseForm()
         If crud = -1 Then
@@ -343,7 +343,7 @@ Public Class RecordsForm
         ElseIf MsgBox("", MsgBoxStyle.YesNo) = MsgBoxResult.Yes Then
             Me.Close()
         End If
-        AppSettings.bwam = False
+        AppSettings.StartInAddMode = False
     End Sub
 
     ''' <summary>
@@ -405,12 +405,12 @@ Public Class RecordsForm
 
         FillLookupCombo(cbbWarehouse, "SELECT '' + [Code] + ''  FROM [Laman Lookup] WHERE [No] = 190 ORDER BY [Number]")
 
-        ' When bwam is set, the grid is loaded and then add mode opens right away. Save will then
+        ' When StartInAddMode is set, the grid is loaded and then add mode opens right away. Save will then
         ' close the form after one insert.
-        If AppSettings.bwam = True Then
+        If AppSettings.StartInAddMode = True Then
             Call SetViewMode()
             Call SetNewMode()
-            If AppSettings.bwao = "Y" Then
+            If AppSettings.AddCaller = "Y" Then
                 txtLotStart.Focus()
             End If
         Else
@@ -497,8 +497,8 @@ Public Class RecordsForm
             ' When the form was opened straight into add mode, one insert finishes the job. crud
             ' is set to -1 first so that CloseForm closes without asking, and the grid is not
             ' reloaded.
-            If AppSettings.bwam = True Then
-                AppSettings.bwam = False
+            If AppSettings.StartInAddMode = True Then
+                AppSettings.StartInAddMode = False
                 crud = -1
                 Call CloseForm()
                 Exit Sub
@@ -873,10 +873,10 @@ Public Class RecordsForm
     End Sub
 
     ''' <summary>
-    ''' Clears bwam so that the next time this form opens it starts in view mode.
+    ''' Clears StartInAddMode so that the next time this form opens it starts in view mode.
     ''' </summary>
     Private Sub frmUsers_Closing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosedEventArgs) Handles MyBase.FormClosed
-        AppSettings.bwam = False
+        AppSettings.StartInAddMode = False
         MyBase.Dispose()
     End Sub
 

@@ -316,7 +316,7 @@ Public Class Transport_Information
             Me.Close()
         End If
         ' Runs on both paths, including when the user answers No and the form stays open.
-        AppSettings.bwam = False
+        AppSettings.StartInAddMode = False
     End Sub
 
     Public Sub LoadSelectedRowIntoFields()
@@ -359,8 +359,8 @@ Public Class Transport_Information
     End Function
 
     Private Sub Form_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
-        ' When bwam is set on entry, the form opens directly in new-record mode.
-        If AppSettings.bwam = True Then
+        ' When StartInAddMode is set on entry, the form opens directly in new-record mode.
+        If AppSettings.StartInAddMode = True Then
             ResetForm()
             EnterNewMode()
         Else
@@ -751,8 +751,8 @@ Public Class Transport_Information
     End Sub
 
     Private Sub Form_FormClosing(sender As Object, e As FormClosedEventArgs) Handles Me.FormClosed
-        ' Also resets bwam when the form is closed without going through CloseForm.
-        AppSettings.bwam = False
+        ' Also resets StartInAddMode when the form is closed without going through CloseForm.
+        AppSettings.StartInAddMode = False
         Dispose()
     End Sub
 

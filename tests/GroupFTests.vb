@@ -297,7 +297,7 @@ Public Class GroupFTests
         Next
         Exec("INSERT INTO at_CB (ID, Nama) SELECT ID, Nama FROM au_CB")
         AppSettings.BranchNo = "1"
-        AppSettings.bwam = False
+        AppSettings.StartInAddMode = False
         Grant("Update Kabupaten")
     End Sub
 
