@@ -391,9 +391,9 @@ Public Class CustomerForm
         ExitButton.Enabled = True
         OnNothing()
         CodeBox.Focus()
-        ' The read-only AmountBox starts with the value of bvzv, and only the lookup changes it
+        ' The read-only AmountBox starts with the value of HomeLocation, and only the lookup changes it
         ' afterwards.
-        AmountBox.Text = AppSettings.bvzv
+        AmountBox.Text = AppSettings.HomeLocation
         intValue = 1
     End Sub
 

@@ -386,13 +386,13 @@ Partial Public Class EntryForm7
                 senderText = CStr(_dataGateway.byob(_commandText))
             End If
 
-            RPT("") = AppSettings.bvzs
+            RPT("") = AppSettings.ReportCompName
             RPT("") = "" & AppSettings.BranchNo
             RPT("") = "" & recordId
             RPT("") = documentName
             RPT("") = AppSettings.bvzt
             RPT("") = AppSettings.bvzx
-            RPT("") = AppSettings.bvzv
+            RPT("") = AppSettings.HomeLocation
             RPT("") = senderText
             RPT.Render(False)
             RPT.Dictionary.Synchronize()
@@ -464,7 +464,7 @@ Partial Public Class EntryForm7
         paramValues.Add(discreteValue)
         titleField.ApplyCurrentValues(paramValues)
 
-        discreteValue.Value = AppSettings.bvzs
+        discreteValue.Value = AppSettings.ReportCompName
         Dim companyField As ParameterFieldDefinition = reportDoc.DataDefinition.ParameterFields("")
         paramValues = companyField.CurrentValues
         paramValues.Clear()
@@ -485,7 +485,7 @@ Partial Public Class EntryForm7
         paramValues.Add(discreteValue)
         consigneeField.ApplyCurrentValues(paramValues)
 
-        discreteValue.Value = AppSettings.bvzv
+        discreteValue.Value = AppSettings.HomeLocation
         Dim userField As ParameterFieldDefinition = reportDoc.DataDefinition.ParameterFields("")
         paramValues = userField.CurrentValues
         paramValues.Clear()

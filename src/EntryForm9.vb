@@ -269,7 +269,7 @@ Public Class EntryForm9
         btn_tutup.Enabled = True
         txt_koderute.Focus()
         cb_namapt.Text = AppSettings.bvzw
-        cb_plant.Text = AppSettings.bvzv
+        cb_plant.Text = AppSettings.HomeLocation
         ' This runs after cb_plant gets the default plant, so ownership starts as OWN.
         RefreshCategory()
         ' The port list needs at least one entry, because setting SelectedIndex 0 on an empty list
@@ -434,7 +434,7 @@ Public Class EntryForm9
     Sub RefreshCategory()
         ' The comparison ignores case, so a default plant "p01" against "P01" gives OWN. Any other
         ' plant gives RENT.
-        If UCase(AppSettings.bvzv) = UCase(cb_plant.Text) Then
+        If UCase(AppSettings.HomeLocation) = UCase(cb_plant.Text) Then
             cb_ownership.Text = "OWN"
         Else
             cb_ownership.Text = "RENT"

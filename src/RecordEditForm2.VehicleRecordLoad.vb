@@ -104,7 +104,7 @@ Partial Public Class RecordEditForm2
             _countSixth = CInt(GridView2.GetFocusedRowCellValue([Module].uq(Of String)(584912736UI)))
             ' A setting decides which grid loader runs. Either one runs before LoadCounts and
             ' LoadDetails.
-            If AppSettings.bvzs = [Module].ur(Of String)(3631532542UI) Then
+            If AppSettings.ReportCompName = [Module].ur(Of String)(3631532542UI) Then
                 LoadPageData()
             Else
                 BindReport()

@@ -323,7 +323,7 @@ Partial Public Class RecordEntryForm4
             For Each db As Stimulsoft.Report.Dictionary.StiSqlDatabase In report.CompiledReport.Dictionary.Databases
                 db.ConnectionString = AppSettings.ConnectionString
             Next
-            report("FromDate") = AppSettings.bvzs
+            report("FromDate") = AppSettings.ReportCompName
             report("ToDate") = "makho=" & AppSettings.BranchNo
             report("ma") = "ma=" & recordId
             report("Level") = "type=0 AND ct1=" & CDbl(CategoryLookUp.EditValue) & " AND makho=" & recordId
@@ -376,7 +376,7 @@ Partial Public Class RecordEntryForm4
         rpt.SetDataSource(reportData)
         Dim fv As New CrystalDecisions.Shared.ParameterValues
         Dim dv As New CrystalDecisions.Shared.ParameterDiscreteValue
-        dv.Value = AppSettings.bvzs
+        dv.Value = AppSettings.ReportCompName
         ' Clear runs before Add, so the "Level" parameter ends up holding only this one discrete
         ' value.
         Dim f_ As CrystalDecisions.CrystalReports.Engine.ParameterFieldDefinition = rpt.DataDefinition.ParameterFields("Level")
@@ -405,13 +405,13 @@ Partial Public Class RecordEntryForm4
             ds = New DataSet
 
             ' Only the first returned row is read. Rows(0) throws when the query returns nothing.
-            If AppSettings.bvzs.Contains("TR2") Then
+            If AppSettings.ReportCompName.Contains("TR2") Then
                 _sqlText = "SELECT xe FROM lenhlay WHERE ma=" & Val(_idLabel.Text)
                 _dataAccess.FillDataSet(_sqlText, ds)
                 report("xe1") = ds.Tables(0).Rows(0).Item("HO")
                 report("xe2") = ds.Tables(0).Rows(0).Item("TEN")
             End If
-            report("Level") = AppSettings.bvzs
+            report("Level") = AppSettings.ReportCompName
             report("ten") = AppSettings.bvzt
             report("tenkh") = AppSettings.bvzx
             report("FromDate") = "makho=" & AppSettings.BranchNo
@@ -455,7 +455,7 @@ Partial Public Class RecordEntryForm4
         rpt.SetDataSource(reportData)
         Dim fv As New CrystalDecisions.Shared.ParameterValues
         Dim dv As New CrystalDecisions.Shared.ParameterDiscreteValue
-        dv.Value = AppSettings.bvzs
+        dv.Value = AppSettings.ReportCompName
         Dim f_ As CrystalDecisions.CrystalReports.Engine.ParameterFieldDefinition = rpt.DataDefinition.ParameterFields("Level")
         fv = f_.CurrentValues
         fv.Clear()

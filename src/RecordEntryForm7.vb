@@ -278,7 +278,7 @@ Public Class RecordEntryForm7
         DateTimePicker2.Checked = False
         DateTimePicker1.Checked = False
         TextBox31.Text = AppSettings.bvzw
-        RegisterNumberBox.Text = AppSettings.bvzv
+        RegisterNumberBox.Text = AppSettings.HomeLocation
         UpdateProvinceFromCode()
         ComboBox5.SelectedIndex = 0
         Edit = 1
@@ -495,7 +495,7 @@ Public Class RecordEntryForm7
     End Sub
 
     Public Sub UpdateProvinceFromCode()
-        If UCase(AppSettings.bvzv) = UCase(RegisterNumberBox.Text) Then
+        If UCase(AppSettings.HomeLocation) = UCase(RegisterNumberBox.Text) Then
             ComboBox9.Text = ""
         Else
             ComboBox9.Text = ""

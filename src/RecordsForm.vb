@@ -226,7 +226,7 @@ Public Class RecordsForm
         ' The default warehouse texts must be written before UpdateKindOptions, because that
         ' method reads cbbWrhsTo.Text.
         cbbWrhsFrom.Text = AppSettings.bvzw
-        cbbWrhsTo.Text = AppSettings.bvzv
+        cbbWrhsTo.Text = AppSettings.HomeLocation
         UpdateKindOptions()
         crud = 1
     End Sub
@@ -375,7 +375,7 @@ Public Class RecordsForm
     ''' anything else clears the kind.
     ''' </summary>
     Public Sub UpdateKindOptions()
-        If UCase(AppSettings.bvzv) = UCase(cbbWrhsTo.Text) Then
+        If UCase(AppSettings.HomeLocation) = UCase(cbbWrhsTo.Text) Then
             KindCombo.Text = "EXTERNAL"
         Else
             KindCombo.Text = ""

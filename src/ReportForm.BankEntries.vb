@@ -30,7 +30,7 @@ Partial Public Class ReportForm
                 xoe(fileNumber, xne("", xmh(CategoryComboBox), "BORDERO NR.     : "))
                 xoe(fileNumber, "")
                 xoe(fileNumber, "")
-                xoe(fileNumber, xne("", AppSettings.bvzs, ""))
+                xoe(fileNumber, xne("", AppSettings.ReportCompName, ""))
                 xoe(fileNumber, xld(" PER PERIDHEN E DATAVE ", xmh(FromDatePicker), " DERI ", xmh(ToDatePicker)))
                 xoe(fileNumber, "")
                 PrintLine(fileNumber, "" & Format(xpg().Date, AppSettings.SqlDateFormat))

@@ -237,7 +237,7 @@ Partial Public Class ReportForm
         ' One discrete value object serves all three parameters. Its Value is set right before
         ' each ApplyCurrentValues, so keep each assignment directly above its own parameter block.
         Dim TmpdiscreteValue As CrystalDecisions.Shared.ParameterDiscreteValue = New CrystalDecisions.Shared.ParameterDiscreteValue
-        TmpdiscreteValue.Value = AppSettings.bvzs
+        TmpdiscreteValue.Value = AppSettings.ReportCompName
         Dim ParamField As CrystalDecisions.CrystalReports.Engine.ParameterFieldDefinition = rp1.DataDefinition.ParameterFields(" ")
         parameterValues = ParamField.CurrentValues
         ' Clearing first leaves exactly one current value per parameter after the Add.
@@ -293,7 +293,7 @@ Partial Public Class ReportForm
         parameterValues = New CrystalDecisions.Shared.ParameterValues
         Dim TmpdiscreteValue As CrystalDecisions.Shared.ParameterDiscreteValue = New CrystalDecisions.Shared.ParameterDiscreteValue
         TmpdiscreteValue.Value = FromDatePicker.Value
-        TmpdiscreteValue.Value = AppSettings.bvzs
+        TmpdiscreteValue.Value = AppSettings.ReportCompName
         Dim ParamField As CrystalDecisions.CrystalReports.Engine.ParameterFieldDefinition = rp1.DataDefinition.ParameterFields(" ")
         parameterValues = ParamField.CurrentValues
         parameterValues.Clear()
@@ -331,7 +331,7 @@ Partial Public Class ReportForm
         ' OpenMode.Output creates the file or overwrites an existing one.
         FileOpen(fileNumber, filePath, OpenMode.Output)
         Try
-        PrintLine(fileNumber, AppSettings.bvzs & "")
+        PrintLine(fileNumber, AppSettings.ReportCompName & "")
         PrintLine(fileNumber, "")
         PrintLine(fileNumber, "                          " & FromDatePicker.Text & "/" & ToDatePicker.Text)
         PrintLine(fileNumber, "")

@@ -394,7 +394,7 @@ Public Class ReportForm22
 
     Sub Print_Preview(ByVal component As DevExpress.XtraPrinting.IPrintable, ByVal lnf As DevExpress.LookAndFeel.UserLookAndFeel)
         Dim phfa As PageHeaderArea = New PageHeaderArea()
-        phfa.Content.AddRange(New String() {pn.bvzs & " Name Driver : " & Dpkod.Text})
+        phfa.Content.AddRange(New String() {pn.ReportCompName & " Name Driver : " & Dpkod.Text})
 
         ' A new PrintingSystem is created on each call, A4 landscape with zero margins, so content
         ' runs to the paper edge.

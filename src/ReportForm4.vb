@@ -439,14 +439,14 @@ Public Class ReportForm4
         rptValues = New CrystalDecisions.Shared.ParameterValues
         rptDiscreteValue = New CrystalDecisions.Shared.ParameterDiscreteValue
 
-        rptDiscreteValue.Value = AppSettings.bvzs
+        rptDiscreteValue.Value = AppSettings.ReportCompName
 
 
         Dim rptParameter As CrystalDecisions.CrystalReports.Engine.ParameterFieldDefinition
         ' "expenses" must match a parameter defined in rep2.rpt, or Item fails.
         rptParameter = RepDate.DataDefinition.ParameterFields.Item("expenses")
         rptValues = rptParameter.CurrentValues
-        ' Existing values are cleared first, so exactly one value, AppSettings.bvzs, is applied.
+        ' Existing values are cleared first, so exactly one value, AppSettings.ReportCompName, is applied.
         rptValues.Clear()
 
         rptValues.Add(rptDiscreteValue)

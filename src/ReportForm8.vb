@@ -130,7 +130,7 @@ Public Class ReportForm8
 
     Private Sub PrintReportGrid(ByVal component As IPrintable, ByVal userLookAndFeel As UserLookAndFeel, ByVal txtTitle As String)
         Dim header As New PageHeaderArea()
-        header.Content.AddRange(New String() {AppSettings.bvzs & "BÁO CÁO" & txtTitle})
+        header.Content.AddRange(New String() {AppSettings.ReportCompName & "BÁO CÁO" & txtTitle})
         Dim link1 As New PrintableComponentLink
         link1.PrintingSystemBase = New PrintingSystem()
         link1.Component = component

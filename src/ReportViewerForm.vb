@@ -51,7 +51,7 @@ Public Class ReportViewerForm
             dsSch("VariableFija") = Val(MyServices2.Forms.ListingForm.SessionInfo.Rows(MyServices2.Forms.ListingForm.SessionInfo.Rows.Count - 1).Cells("Column_1").Value)
             dsSch("VariableTa") = Val(MyServices2.Forms.ListingForm.SessionInfo.Rows(MyServices2.Forms.ListingForm.SessionInfo.Rows.Count - 1).Cells("Column_1").Value)
             dsSch("VariableFjat") = MyServices2.Forms.ListingForm.SessionInfo.Rows(MyServices2.Forms.ListingForm.SessionInfo.Rows.Count - 1).Cells("Column_1").Value
-            dsSch("VariableSubdiv") = AppSettings.bvzs
+            dsSch("VariableSubdiv") = AppSettings.ReportCompName
 
             ' "00" pads to two digits, e.g. 5 becomes "05".
             dsSch("VariableNr") = MyServices2.Forms.ListingForm.bqzd.Value.ToString("00")

@@ -227,7 +227,7 @@ Public Class Transport_Information
         ' Defaults for a new record. Form_Load sets DetailTextBox again after calling this, so on
         ' first open its text ends up as "Master Detail".
         DetailTextBox.Text = AppSettings.bvzw
-        SourceTextBox.Text = AppSettings.bvzv
+        SourceTextBox.Text = AppSettings.HomeLocation
         editMode = 1
     End Sub
 

@@ -97,7 +97,7 @@ Public Class GroupHTests
     <Fact>
     Public Sub ReportForm8_PreviewsAndExportsTheHistory()
         Dim screen = ShowFuelHistory()
-        AppSettings.bvzs = "ACME "
+        AppSettings.ReportCompName = "ACME "
         Dim title As String = Nothing, rows As DataTable = Nothing
         OnDialog(Sub(preview)
                      title = preview.Controls.OfType(Of Label)().Single().Text
@@ -243,7 +243,7 @@ Public Class GroupHTests
         AppSettings.BranchNo = "5"
         AppSettings.bwbg = "1"
         AppSettings.bwie = ""
-        AppSettings.bvzv = "KANA"
+        AppSettings.HomeLocation = "KANA"
         AppSettings.DefaultFilter = ""
         Return Open(New Transport_Information)
     End Function
