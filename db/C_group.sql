@@ -290,7 +290,7 @@ SELECT id_kendaraan, kode_mobil, nama_mobil, jenis_mobil, jumlah AS code FROM it
 GO
 
 -- EntryForm9: the PTR routes, their ports, gates, plants and companies, the transactions that use
--- a route, and the amounts a role's table (named by AppSettings.bvzi's nama_tabel) keeps per route.
+-- a route, and the amounts a role's table (named by AppSettings.RoleDatabases's nama_tabel) keeps per route.
 CREATE TABLE sapptr (
     id int IDENTITY(1,1) PRIMARY KEY,
     no_urut int, koderute varchar(50), customer varchar(100), kode_pelabuhan int, plant varchar(50),

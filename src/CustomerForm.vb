@@ -783,10 +783,10 @@ Public Class CustomerForm
             SendKeys.Send("{TAB}")
         End If
         ' AmountBox is read-only, so a typed ASCII letter or digit (65-90, 97-122, 48-57) is not
-        ' entered. It is handed through bwal to the lookup as its starting search text, while
+        ' entered. It is handed through LookupStartText to the lookup as its starting search text, while
         ' Enter still moves focus.
         If (Asc(e.KeyChar) >= 65 And Asc(e.KeyChar) <= 90) Or (Asc(e.KeyChar) >= 97 And Asc(e.KeyChar) <= 122) Or (Asc(e.KeyChar) >= 48 And Asc(e.KeyChar) <= 57) Then
-            AppSettings.bwal = CStr(e.KeyChar)
+            AppSettings.LookupStartText = CStr(e.KeyChar)
             AppSettings.bvyi = CStr("Search For " & sender.Tag & " ")
             MyServices2.Forms.LookupForm.ShowDialog()
         End If

@@ -150,10 +150,10 @@ Partial Public Class EntryForm7
         End If
 
         ' And binds tighter than Or, so this tests three code ranges: 65-90, 97-122 and 48-57. For
-        ' example 'b' (98) passes and '-' (45) does not. The key is stored in bwal before the
+        ' example 'b' (98) passes and '-' (45) does not. The key is stored in LookupStartText before the
         ' dialog opens and is not suppressed.
         If AscW(as1.KeyChar) >= 65 And AscW(as1.KeyChar) <= 90 Or AscW(as1.KeyChar) >= 97 And AscW(as1.KeyChar) <= 122 Or AscW(as1.KeyChar) >= 48 And AscW(as1.KeyChar) <= 57 Then
-            AppSettings.bwal = CStr(as1.KeyChar)
+            AppSettings.LookupStartText = CStr(as1.KeyChar)
             Select Case True
                 Case e Is ItemCodeBox
                     AppSettings.bvyj = ""
@@ -193,7 +193,7 @@ Partial Public Class EntryForm7
         End If
 
         If AscW(as1.KeyChar) >= 65 And AscW(as1.KeyChar) <= 90 Or AscW(as1.KeyChar) >= 97 And AscW(as1.KeyChar) <= 122 Or AscW(as1.KeyChar) >= 48 And AscW(as1.KeyChar) <= 57 Then
-            AppSettings.bwal = CStr(as1.KeyChar)
+            AppSettings.LookupStartText = CStr(as1.KeyChar)
             Select Case True
                 Case e Is QuantityBox
                     AppSettings.bvyi = ""

@@ -209,9 +209,9 @@ Public Class EntryForm9
     End Sub
 
     Sub ApplyStatusChange(ByVal id As Integer)
-        ' Each role index selects its own table from row SelectedIndex of bvzi. The index must lie
+        ' Each role index selects its own table from row SelectedIndex of RoleDatabases. The index must lie
         ' within that table's rows, or the row lookup throws.
-        Dim tabel As String = CStr(AppSettings.bvzi.Tables(0).Rows(My.Forms.SessionInfo.CurrentRole.SelectedIndex)("nama_tabel"))
+        Dim tabel As String = CStr(AppSettings.RoleDatabases.Tables(0).Rows(My.Forms.SessionInfo.CurrentRole.SelectedIndex)("nama_tabel"))
         ' This only runs in edit mode. The record's old status rows are removed so the insert
         ' below replaces them instead of adding a second entry.
         If GateridChange = 0 Then
@@ -423,7 +423,7 @@ Public Class EntryForm9
             txt_luas.Text = CStr(DataGridView.GetFocusedRowCellValue("Jarak"))
             ' This uses the same per-role table as ApplyStatusChange. The amount and the status
             ' are read back from it by two separate lookups on id_ptr.
-            Dim tabel As String = CStr(AppSettings.bvzi.Tables(0).Rows(My.Forms.SessionInfo.CurrentRole.SelectedIndex)("nama_tabel"))
+            Dim tabel As String = CStr(AppSettings.RoleDatabases.Tables(0).Rows(My.Forms.SessionInfo.CurrentRole.SelectedIndex)("nama_tabel"))
             SQL = "select jumlah from " & tabel & " where id_ptr = " & Val(Label2.Text)
             txt_lokasitbm.Text = CStr(cn.byob(SQL))
             SQL = "select jenis from " & tabel & " where id_ptr = " & Val(Label2.Text)

@@ -18,11 +18,11 @@ Public Class ItemEntryForm
             Case "KET2"
                 TextBox5.CharacterCasing = CharacterCasing.Lower
         End Select
-        TextBox5.Text = AppSettings.bwal
+        TextBox5.Text = AppSettings.LookupStartText
         ' Puts the caret after the prefilled text so typing adds to it instead of replacing it.
         TextBox5.Select(TextBox5.Text.Length, 0)
         ' Cleared so the prefill is used for this opening only.
-        AppSettings.bwal = ""
+        AppSettings.LookupStartText = ""
         RefreshGrid()
     End Sub
     Public Sub RefreshGrid()

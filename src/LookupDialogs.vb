@@ -232,14 +232,14 @@ End Class
 Public Class cisv
     Inherits LookupScreen
     Public Sub New()
-        MyBase.New(Function() AppSettings.bvyj, Function() AppSettings.bwal)
+        MyBase.New(Function() AppSettings.bvyj, Function() AppSettings.LookupStartText)
     End Sub
 End Class
 
 Public Class citf
     Inherits LookupScreen
     Public Sub New()
-        MyBase.New(Function() AppSettings.bvyi, Function() AppSettings.bwal)
+        MyBase.New(Function() AppSettings.bvyi, Function() AppSettings.LookupStartText)
     End Sub
 End Class
 

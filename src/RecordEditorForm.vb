@@ -181,9 +181,9 @@ Public Class RecordEditorForm
     End Sub
 
     Public Sub SaveDetailRecords(ByVal vehicleId As Integer)
-        ' The capacity table lives in the database named in the pn.bvzi row at the current role's
+        ' The capacity table lives in the database named in the pn.RoleDatabases row at the current role's
         ' index. PopulateFieldsFromGrid reads it through the same row.
-        Dim dbName As String = CStr(pn.bvzi.Tables(0).Rows(My.Forms.SessionInfo.CurrentRole.SelectedIndex)("DBName"))
+        Dim dbName As String = CStr(pn.RoleDatabases.Tables(0).Rows(My.Forms.SessionInfo.CurrentRole.SelectedIndex)("DBName"))
         ' Edit mode removes the vehicle's existing capacity rows before inserting, so one row per
         ' vehicle is kept. Add mode skips the delete.
         If newMode = 0 Then
@@ -263,7 +263,7 @@ Public Class RecordEditorForm
         x1.ExecuteNonQuery(sqlstr)
         sqlstr = "DELETE FROM tbl_VehicleCosts WHERE VehicleID = " & Val(_statusLabel.Text)
         x1.ExecuteNonQuery(sqlstr)
-        Dim dbName As String = CStr(pn.bvzi.Tables(0).Rows(My.Forms.SessionInfo.CurrentRole.SelectedIndex)("DBName"))
+        Dim dbName As String = CStr(pn.RoleDatabases.Tables(0).Rows(My.Forms.SessionInfo.CurrentRole.SelectedIndex)("DBName"))
         sqlstr = "DELETE FROM " & dbName & ".dbo.tbl_VehicleCapacity WHERE VehicleID = " & Val(_statusLabel.Text)
         x1.ExecuteNonQuery(sqlstr)
         sqlstr = "DELETE FROM tbl_Vehicles WHERE ID = " & Val(_statusLabel.Text)
@@ -328,7 +328,7 @@ Public Class RecordEditorForm
             _titleTextBox.Text = CStr(_dataGridView.GetFocusedRowCellValue("FinishKPM"))
             _ownerTextBox.Text = CStr(_dataGridView.GetFocusedRowCellValue("DriverPostName"))
             _remarksTextBox.Text = CStr(_dataGridView.GetFocusedRowCellValue("FinishIdle"))
-            Dim dbName As String = CStr(pn.bvzi.Tables(0).Rows(My.Forms.SessionInfo.CurrentRole.SelectedIndex)("DBName"))
+            Dim dbName As String = CStr(pn.RoleDatabases.Tables(0).Rows(My.Forms.SessionInfo.CurrentRole.SelectedIndex)("DBName"))
             sqlstr = "SELECT Capacity FROM " & dbName & ".dbo.tbl_VehicleCapacity WHERE VehicleID = " & Val(_statusLabel.Text)
             _amountTextBox.Text = CStr(x1.byob(sqlstr))
             sqlstr = "SELECT UOM FROM " & dbName & ".dbo.tbl_VehicleCapacity WHERE VehicleID = " & Val(_statusLabel.Text)

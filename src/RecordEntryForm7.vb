@@ -216,7 +216,7 @@ Public Class RecordEntryForm7
     End Sub
 
     Public Sub CommitRecord(ByVal recordId As Integer)
-        Dim kode As String = CStr(AppSettings.bvzi.Tables(0).Rows(MyServices2.Forms.SessionInfo.CurrentRole.SelectedIndex)(""))
+        Dim kode As String = CStr(AppSettings.RoleDatabases.Tables(0).Rows(MyServices2.Forms.SessionInfo.CurrentRole.SelectedIndex)(""))
         If Edit = 0 Then
             Query = "" + kode + "" + CStr(recordId)
             EU.ExecuteNonQuery(Query)
@@ -481,7 +481,7 @@ Public Class RecordEntryForm7
             TextBox36.Text = CStr(GridView1.GetFocusedRowCellValue(""))
             ComboBox8.Text = CStr(GridView1.GetFocusedRowCellValue(""))
             CheckBox1.Checked = CBool(GridView1.GetFocusedRowCellValue(""))
-            Dim kode As String = CStr(AppSettings.bvzi.Tables(0).Rows(MyServices2.Forms.SessionInfo.CurrentRole.SelectedIndex)(""))
+            Dim kode As String = CStr(AppSettings.RoleDatabases.Tables(0).Rows(MyServices2.Forms.SessionInfo.CurrentRole.SelectedIndex)(""))
             Query = "" + kode + "" + CStr(Val(RecordIdLabel.Text))
             TextBox25.Text = CStr(EU.byob(Query))
             Query = "" + kode + "" + CStr(Val(RecordIdLabel.Text))
@@ -870,7 +870,7 @@ Public Class RecordEntryForm7
             SendKeys.Send("{TAB}")
         End If
         If Asc(e.KeyChar) >= 65 And Asc(e.KeyChar) <= 90 Or Asc(e.KeyChar) >= 97 And Asc(e.KeyChar) <= 122 Or Asc(e.KeyChar) >= 48 And Asc(e.KeyChar) <= 57 Then
-            AppSettings.bwal = CStr(e.KeyChar)
+            AppSettings.LookupStartText = CStr(e.KeyChar)
             If sender.Equals(RegisterNumberBox) Then
                 AppSettings.bvyi = sender.Text & "*"
                 MyServices2.Forms.LookupForm.ShowDialog()

@@ -645,7 +645,7 @@ Public Class RecordsForm
             SendKeys.Send("{TAB}") ' Enter Sub Focus
         End If
         If Asc(e.KeyChar) >= 65 And Asc(e.KeyChar) <= 90 Or Asc(e.KeyChar) >= 97 And Asc(e.KeyChar) <= 122 Or Asc(e.KeyChar) >= 48 And Asc(e.KeyChar) <= 57 Then
-            AppSettings.bwal = CStr(e.KeyChar)
+            AppSettings.LookupStartText = CStr(e.KeyChar)
             If sender.Equals(cbbWrhsTo) Then
                 AppSettings.bvyi = "SELECT Code, Description FROM [Laman Lookup] WHERE [No] = 32 AND Code Like '" & Replace(CStr(sender.Text), "'", "''") & "%'"
                 MyServices2.Forms.LookupForm.ShowDialog()

@@ -285,7 +285,7 @@ Public Class ReportForm22
 
     Private Sub ReportForm22_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         ConfigureCompanyLookUp(Dpkod, "select * from DRIVER_tr", "name")
-        [from] = CStr(pn.bvzi.Tables(0).Rows(MyServices2.Forms.SessionInfo.CurrentRole.SelectedIndex)("name"))
+        [from] = CStr(pn.RoleDatabases.Tables(0).Rows(MyServices2.Forms.SessionInfo.CurrentRole.SelectedIndex)("name"))
         to_ = Format(pn.PeriodStartDate, pn.SqlDateFormat)
         dtStart.Value = pn.PeriodStartDate
         dtSum.Value = pn.PeriodEndDate

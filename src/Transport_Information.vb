@@ -546,8 +546,8 @@ Public Class Transport_Information
         ' And binds tighter than Or, so this is three ranges: A–Z (65–90), a–z (97–122) and 0–9
         ' (48–57). Any other key, such as space or punctuation, does not open the lookup.
         If Asc(e.KeyChar) >= 65 And Asc(e.KeyChar) <= 90 Or Asc(e.KeyChar) >= 97 And Asc(e.KeyChar) <= 122 Or Asc(e.KeyChar) >= 48 And Asc(e.KeyChar) <= 57 Then
-            ' The pressed character is stored in bwal before the dialog opens.
-            AppSettings.bwal = CStr(e.KeyChar)
+            ' The pressed character is stored in LookupStartText before the dialog opens.
+            AppSettings.LookupStartText = CStr(e.KeyChar)
             If sender.Equals(SourceTextBox) Then
                 ' Lookup_Type is the control's Tag, so changing a Tag in the designer changes
                 ' which lookup list opens.

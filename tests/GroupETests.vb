@@ -8,13 +8,13 @@ Public Class GroupETests
         AppSettings.UserId = "tester"
     End Sub
 
-    ' The main window's first role, with the database the session keeps for it (AppSettings.bvzi).
+    ' The main window's first role, with the database the session keeps for it (AppSettings.RoleDatabases).
     Private Shared Sub FirstRoleInApp()
         Dim roles As New DataTable
         roles.Columns.Add("DBName")
         roles.Rows.Add("App")
-        AppSettings.bvzi = New DataSet
-        AppSettings.bvzi.Tables.Add(roles)
+        AppSettings.RoleDatabases = New DataSet
+        AppSettings.RoleDatabases.Tables.Add(roles)
         FirstRole()
     End Sub
 
