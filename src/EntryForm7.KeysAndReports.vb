@@ -525,11 +525,11 @@ Partial Public Class EntryForm7
             ' Math.Round(Val(...)) turns the typed answer into a choice. Text that is not a number,
             ' or a cancelled box, gives 0 and matches no case, so nothing is printed or shown.
             ' Fractions are rounded, so 2.6 becomes 3 and matches nothing.
-            Select Case Math.Round(Val(InputBox("" & AppSettings.bwat & "", "", "")))
+            Select Case Math.Round(Val(InputBox("" & AppSettings.PrinterCopies & "", "", "")))
                 Case 1
-                    ' The copy count comes from Val(bwat), the same setting shown in the prompt.
+                    ' The copy count comes from Val(PrinterCopies), the same setting shown in the prompt.
                     ' Text that is not a number gives 0.
-                    reportDoc.PrintToPrinter(CInt(Val(AppSettings.bwat)), False, 0, 0)
+                    reportDoc.PrintToPrinter(CInt(Val(AppSettings.PrinterCopies)), False, 0, 0)
                 Case 2
                     MyServices2.Forms.ReportConfig.CrystalViewer.ReportSource = reportDoc
                     MyServices2.Forms.ReportConfig.CrystalViewer.Refresh()

@@ -502,14 +502,14 @@ Public Class EntryForm9
         Else
             ResetForm()
         End If
-        Select Case UCase(AppSettings.bwcm)
+        Select Case UCase(AppSettings.NameCasing)
             Case "UPPER"
                 txt_namalokasi.CharacterCasing = CharacterCasing.Upper
             Case "LOWER"
                 txt_namalokasi.CharacterCasing = CharacterCasing.Lower
         End Select
         cb_namapt.Text = ""
-        ' Route codes are always typed in upper case, whatever bwcm sets for the name box.
+        ' Route codes are always typed in upper case, whatever NameCasing sets for the name box.
         txt_koderute.CharacterCasing = CharacterCasing.Upper
         AppSettings.LoadGridLayout(DataGridView, "PTR")
     End Sub

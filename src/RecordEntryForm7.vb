@@ -555,7 +555,7 @@ Public Class RecordEntryForm7
             LoadDefaults()
         End If
 
-        Select Case UCase(AppSettings.bwcm)
+        Select Case UCase(AppSettings.NameCasing)
             Case ""
                 TextBox42.CharacterCasing = CharacterCasing.Upper
             Case ""

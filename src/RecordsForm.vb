@@ -419,7 +419,7 @@ Public Class RecordsForm
 
         ' The configured casing only applies to txtProductionCode. The other boxes keep the casing
         ' set in the designer.
-        Select Case UCase(AppSettings.bwcm)
+        Select Case UCase(AppSettings.NameCasing)
             Case "UPPER"
                 txtProductionCode.CharacterCasing = CharacterCasing.Upper
             Case "LOWER"
