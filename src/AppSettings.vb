@@ -224,15 +224,15 @@ Public NotInheritable Class AppSettings
     Public Shared AutoPrintOption, AutoQuantityOption, AutoSelectBranch, AutoSelectCategory, AutoSelectItem As String
     Public Shared AutoSelectRegion, AutoSelectSite, AutoSelectUnit, AutoSendSms, BalanceCheckMode, BalanceOption As String
     Public Shared BarcodeMode, BarcodePrefix, blankValue, BranchFilter, BranchFilterMode As String
-    Public Shared BranchRestriction, BranchRestrictionValue, BranchSetting, BusinessType, BusinessUnitId, bvwh, bvxi As String
+    Public Shared BranchRestriction, BranchRestrictionValue, BranchSetting, BusinessType, BusinessUnitId, DocumentEntryMode, bvxi As String
     Public Shared bvxy, bvya, bvyf, bvyg, bvyi, bvyj, bvyk, bvyo, bvyr, bvys, bvyv, bvyx, bvyy, bvzr, bvzt As String
-    Public Shared bvzw, bvzx, bwag, bwaj, LookupStartText, AddCaller, bwap, bwar, bwau, bway, bwbe, bwbg, bwbh, bwbi As String
+    Public Shared bvzw, bvzx, bwag, bwaj, LookupStartText, AddCaller, bwap, NewItemTarget, bwau, bway, bwbe, bwbg, bwbh, bwbi As String
     Public Shared bwbm, bwcb, bwcn, bwco, bwcp, bwcq, bwcr, bwcs, bwct, bwcu, bwdb, bwdp, bweh, bwei, bwej As String
     Public Shared bwen, bweo, bwep, bweq, bwer, bwes, bwet, bweu, bwev, bwey, bwfa, bwfb, bwfc, bwfd, bwfe, bwff As String
     Public Shared bwfg, bwfh, bwfi, bwfj, bwfk, bwfn, bwfx, bwfz, bwgh, bwgj, bwgw, bwgx, bwhj, bwhp, bwhr, bwib As String
     Public Shared bwie, bwih, bwii, bwij, bwim, bwip, bwit, bwje, bwjj, bwjq, bwjs, bwjt, bwju, bwjv, bwjx As String
     ' The folder DocumentEntryForm copies its proof files into.
-    Public Shared bwir As String = Application.StartupPath
+    Public Shared ProofFileFolder As String = Application.StartupPath
     Public Shared bwjy, bwkc, CalculationMode, CallerForm, CallerFormName, CallerMode, CallerName, CariWord As String
     Public Shared CashAccount, CashAccountId, CashLedgerId, CashMode, CategoryCode, CategoryFilter, CategoryId As String
     Public Shared CategoryMode, CategoryRestriction, CategoryRestrictionValue, CategorySetting, CategorySource, cbc As String

@@ -1,7 +1,7 @@
 Imports System.IO
 
 ''' <summary>
-''' Edit form for one record, shared by three modes chosen by AppConfig.bvwh: FORM REIMBURSE, FORM
+''' Edit form for one record, shared by three modes chosen by AppConfig.DocumentEntryMode: FORM REIMBURSE, FORM
 ''' BARANG MASUK and FORM BARANG KELUAR. The mode decides where the ids come from, which lookup
 ''' tables load, which list refreshes after saving and which layout name is used.
 ''' </summary>
@@ -468,12 +468,12 @@ Public Class DocumentEntryForm
     ''' once the rows exist, and the layout is applied last.
     ''' </summary>
     Private Sub DocumentEntryForm_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
-        ' Stays 0 when bvwh matches none of the three modes. Then no lookups load and BtSave_Click
+        ' Stays 0 when DocumentEntryMode matches none of the three modes. Then no lookups load and BtSave_Click
         ' refuses to save.
         RecordIdLabel.Text = CStr(0)
         EntryDateEdit.EditValue = DateTime.Now
 
-        Select Case AppConfig.bvwh
+        Select Case AppConfig.DocumentEntryMode
             Case "FORM REIMBURSE"
                 RecordIdLabel.Text = RouteHost.RouteGroup.PrimaryRoutes.angs.Text
                 SummaryHintLabel.Text = RouteHost.RouteGroup.PrimaryRoutes.anbz.Text
@@ -521,7 +521,7 @@ Public Class DocumentEntryForm
 
         ' These layout names must match the ones GridLayoutMenuItem_Click passes to AppConfig.ShowGridMenu
         ' for the same mode.
-        Select Case AppConfig.bvwh
+        Select Case AppConfig.DocumentEntryMode
             Case "FORM REIMBURSE"
                 AppConfig.LoadGridLayout(Dgb_View, "LayoutReimburse")
             Case "FORM BARANG MASUK"
@@ -553,7 +553,7 @@ Public Class DocumentEntryForm
 
         SaveDocument()
 
-        Select Case AppConfig.bvwh
+        Select Case AppConfig.DocumentEntryMode
             Case "FORM REIMBURSE"
                 RouteHost.RouteGroup.PrimaryRoutes.anmz()
                 RouteHost.RouteGroup.PrimaryRoutes.anlx("", CInt(SummaryHintLabel.Text))
@@ -565,9 +565,9 @@ Public Class DocumentEntryForm
                 RouteHost.RouteGroup.TertiaryRoutes.aqjy("", CInt(SummaryHintLabel.Text))
         End Select
 
-        ' Clears the mode, so a later load of this form without setting bvwh falls through every
+        ' Clears the mode, so a later load of this form without setting DocumentEntryMode falls through every
         ' Select Case.
-        AppConfig.bvwh = ""
+        AppConfig.DocumentEntryMode = ""
         Me.Close()
     End Sub
 
@@ -649,8 +649,8 @@ Public Class DocumentEntryForm
         ' targetPath.
         Dim fileBytes() As Byte = File.ReadAllBytes(file_bukti)
         ' The target name is record id, a 14-digit timestamp to the second, and the original file
-        ' name, under AppConfig.bwir. File.Copy below does not overwrite an existing target.
-        Dim targetPath As String = AppConfig.bwir & "\" & Trim(RecordIdLabel.Text).ToString() & "_" & DateTime.Now.ToString("yyyyMMddHHmmss") & "_" & nmubh_bukti
+        ' name, under AppConfig.ProofFileFolder. File.Copy below does not overwrite an existing target.
+        Dim targetPath As String = AppConfig.ProofFileFolder & "\" & Trim(RecordIdLabel.Text).ToString() & "_" & DateTime.Now.ToString("yyyyMMddHHmmss") & "_" & nmubh_bukti
 
         BC.SetCommand("btbukti_iden", CommandKind.StoredProcedure)
         BC.AddParameter("@adt1", SqlColumnType.int, Val(RecordIdLabel.Text), ParamDirection.Input, True)
@@ -680,7 +680,7 @@ Public Class DocumentEntryForm
     End Sub
 
     Private Sub GridLayoutMenuItem_Click(sender As Object, e As EventArgs) Handles GridLayoutMenuItem.Click
-        Select Case AppConfig.bvwh
+        Select Case AppConfig.DocumentEntryMode
             Case "FORM REIMBURSE"
                 AppConfig.ShowGridMenu(Dgb_View, "LayoutReimburse", Me)
             Case "FORM BARANG MASUK"

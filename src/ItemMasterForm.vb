@@ -708,10 +708,10 @@ Public Class ItemMasterForm
         If statusSimpan = 1 Then
             InsertItem()
             ' When AppSettings.bwaq is set, the new item's id, name, barcode and _maxStockTextBox
-            ' value are copied to the form chosen by AppSettings.bwar. This form then closes
+            ' value are copied to the form chosen by AppSettings.NewItemTarget. This form then closes
             ' without reloading the grid.
             If AppSettings.bwaq Then
-                Select Case AppSettings.bwar
+                Select Case AppSettings.NewItemTarget
                     Case ""
                         strSQL = "" & SqlSafe(_codeTextBox.Text) & "" & AppSettings.BranchNo
                         My.Forms.LabelSetE.atwp.Text = CStr(koneksi.byob(strSQL))
@@ -734,8 +734,8 @@ Public Class ItemMasterForm
             UpdateItem()
         End If
         RefreshAfterSave()
-        If AppSettings.bwar = "" Then
-            AppSettings.bwar = ""
+        If AppSettings.NewItemTarget = "" Then
+            AppSettings.NewItemTarget = ""
             Me.Close()
         End If
     End Sub

@@ -14,7 +14,7 @@ Public Class GroupBTests
         Exec("INSERT INTO trheader (aid, aref, Nama, NoTr, Tgl, Colj1, Ket, TotalBayar, PphBayar, PpnBayar) VALUES (@p0, @p1, N'Budi', N'TR-7', @p2, N'ADV1', N'note', 1000, 50, 110)", recordId, summaryId, #3/1/2024#)
         Exec("INSERT INTO trdetail (aidh, NoBukti, Colu3, Cole3, Coly4, Coly2, Colv1, Colv5, Colv6) VALUES (@p0, N'B1', 1, 5, 10, 3, 2, N'K1', N'H1')", recordId)
         Exec("INSERT INTO trdetail (aidh, NoBukti, Colu3, Cole3, Coly4, Coly2, Colv1, Colv5, Colv6) VALUES (@p0, N'B2', 1, 7, 20, 4, 6, N'K1', N'H1')", recordId)
-        AppSettings.bvwh = "FORM REIMBURSE"
+        AppSettings.DocumentEntryMode = "FORM REIMBURSE"
         AppSettings.bvxi = "1"
         My.Forms.PrimaryRoutes.angs.Text = CStr(recordId)
         My.Forms.PrimaryRoutes.anbz.Text = CStr(summaryId)
@@ -41,7 +41,7 @@ Public Class GroupBTests
         Assert.Equal(8.0, CDbl(header("TotalPotong")))
         Assert.Equal(1000.0, CDbl(header("abayar")))
         Assert.Equal(3, CInt(header("aref")))
-        Assert.Equal("", AppSettings.bvwh)
+        Assert.Equal("", AppSettings.DocumentEntryMode)
     End Sub
 
     <Fact>
@@ -78,7 +78,7 @@ Public Class GroupBTests
         IO.Directory.CreateDirectory(folder)
         Dim proof = IO.Path.Combine(folder, "nota.txt")
         IO.File.WriteAllText(proof, "receipt")
-        AppSettings.bwir = folder
+        AppSettings.ProofFileFolder = folder
         Dim screen = OpenReimburse(10, 6)
         ' The user names the file in the open dialog and confirms the message that follows.
         Answering(DialogResult.OK, Sub() ChoosingFile(proof, Sub() screen.BtBrowsBukti.PerformClick()))
