@@ -89,14 +89,6 @@ Partial Friend Module Helpers
         Return Conversions.ToDouble(value)
     End Function
 
-    Public Function xpe(value As Object) As Double
-        Return Conversions.ToDouble(value)
-    End Function
-
-    Public Function xll(value As Object) As Double
-        Return Conversions.ToDouble(value)
-    End Function
-
     Public Function ToAmount(value As Object) As Decimal
         Return Conversions.ToDecimal(value)
     End Function
@@ -147,10 +139,6 @@ Partial Friend Module Helpers
         Return Conversions.ToInteger(value)
     End Function
 
-    Public Function xna(value As Object) As Integer
-        Return Conversions.ToInteger(value)
-    End Function
-
     Public Function ObjectToString(value As Object) As String
         Return Conversions.ToString(value)
     End Function
@@ -178,10 +166,6 @@ Partial Friend Module Helpers
     End Function
 
     Public Function ConvertToString(value As Object) As String
-        Return Conversions.ToString(value)
-    End Function
-
-    Public Function xle(value As Object) As String
         Return Conversions.ToString(value)
     End Function
 
@@ -219,10 +203,6 @@ Partial Friend Module Helpers
     End Function
 
     Public Function NumberText(value As Integer) As String
-        Return Conversions.ToString(value)
-    End Function
-
-    Public Function xlc(value As Integer) As String
         Return Conversions.ToString(value)
     End Function
 
@@ -332,10 +312,6 @@ Partial Friend Module Helpers
     End Function
 
     Public Function ConvertObject(value As Object) As Object
-        Return RuntimeHelpers.GetObjectValue(value)
-    End Function
-
-    Public Function xlk(value As Object) As Object
         Return RuntimeHelpers.GetObjectValue(value)
     End Function
 
@@ -575,10 +551,6 @@ Partial Friend Module Helpers
         Return first & second
     End Function
 
-    Public Function xmf(first As String, second As String) As String
-        Return first & second
-    End Function
-
     Public Function JoinThree(first As String, second As String, third As String) As String
         Return first & second & third
     End Function
@@ -600,10 +572,6 @@ Partial Friend Module Helpers
     End Function
 
     Public Function Concat3(first As String, second As String, third As String) As String
-        Return first & second & third
-    End Function
-
-    Public Function xne(first As String, second As String, third As String) As String
         Return first & second & third
     End Function
 
@@ -631,10 +599,6 @@ Partial Friend Module Helpers
         Return first & second & third & fourth
     End Function
 
-    Public Function xld(first As String, second As String, third As String, fourth As String) As String
-        Return first & second & third & fourth
-    End Function
-
     Public Function JoinStrings(ParamArray parts As String()) As String
         Return String.Concat(parts)
     End Function
@@ -659,19 +623,11 @@ Partial Friend Module Helpers
         Return String.Concat(parts)
     End Function
 
-    Public Function xlj(ParamArray parts As String()) As String
-        Return String.Concat(parts)
-    End Function
-
     Public Function JoinStrings(separator As String, values As String()) As String
         Return String.Join(separator, values)
     End Function
 
     Public Function Spaces(count As Integer) As String
-        Return Strings.Space(count)
-    End Function
-
-    Public Function xop(count As Integer) As String
         Return Strings.Space(count)
     End Function
 
@@ -688,10 +644,6 @@ Partial Friend Module Helpers
     End Function
 
     Public Function ClipText(text As String, length As Integer) As String
-        Return Strings.Left(text, length)
-    End Function
-
-    Public Function xno(text As String, length As Integer) As String
         Return Strings.Left(text, length)
     End Function
 
@@ -752,10 +704,6 @@ Partial Friend Module Helpers
         Return Strings.Format(value, style)
     End Function
 
-    Public Function xli(value As Object, style As String) As String
-        Return Strings.Format(value, style)
-    End Function
-
     Public Function FormatFilter(value As Object, style As String) As String
         Return Strings.Format(value, style)
     End Function
@@ -804,15 +752,7 @@ Partial Friend Module Helpers
         Return FileSystem.FreeFile()
     End Function
 
-    Public Function xmw() As Integer
-        Return FileSystem.FreeFile()
-    End Function
-
     Public Sub OpenFile(fileNumber As Integer, fileName As String, mode As OpenMode, access As OpenAccess, share As OpenShare, recordLength As Integer)
-        FileSystem.FileOpen(fileNumber, fileName, mode, access, share, recordLength)
-    End Sub
-
-    Public Sub xmy(fileNumber As Integer, fileName As String, mode As OpenMode, access As OpenAccess, share As OpenShare, recordLength As Integer)
         FileSystem.FileOpen(fileNumber, fileName, mode, access, share, recordLength)
     End Sub
 
@@ -820,23 +760,11 @@ Partial Friend Module Helpers
         FileSystem.PrintLine(fileNumber, output)
     End Sub
 
-    Public Sub xoe(fileNumber As Integer, ParamArray output As Object())
-        FileSystem.PrintLine(fileNumber, output)
-    End Sub
-
     Public Sub CloseFiles(ParamArray fileNumbers As Integer())
         FileSystem.FileClose(fileNumbers)
     End Sub
 
-    Public Sub xnb(ParamArray fileNumbers As Integer())
-        FileSystem.FileClose(fileNumbers)
-    End Sub
-
     Public Function RunShell(pathName As String, style As AppWinStyle, wait As Boolean, timeout As Integer) As Integer
-        Return Interaction.Shell(pathName, style, wait, timeout)
-    End Function
-
-    Public Function xnd(pathName As String, style As AppWinStyle, wait As Boolean, timeout As Integer) As Integer
         Return Interaction.Shell(pathName, style, wait, timeout)
     End Function
 
@@ -872,16 +800,8 @@ Partial Friend Module Helpers
         MessageBox.Show(text, caption)
     End Sub
 
-    Public Function xmx() As String
-        Return Application.StartupPath
-    End Function
-
     Public Function CrystalReportAppPath() As String
         Return Application.StartupPath
-    End Function
-
-    Public Function xpg() As Date
-        Return DateAndTime.Now
     End Function
 
     Public Function CurrentDate() As Date
@@ -948,10 +868,6 @@ Partial Friend Module Helpers
         Return data.Tables
     End Function
 
-    Public Function xlt(data As DataSet) As DataTableCollection
-        Return data.Tables
-    End Function
-
     Public Function GetDataTable(tables As DataTableCollection, index As Integer) As DataTable
         Return tables(index)
     End Function
@@ -965,10 +881,6 @@ Partial Friend Module Helpers
     End Function
 
     Public Function GetDataTableAt(tables As DataTableCollection, index As Integer) As DataTable
-        Return tables(index)
-    End Function
-
-    Public Function xlu(tables As DataTableCollection, index As Integer) As DataTable
         Return tables(index)
     End Function
 
@@ -989,10 +901,6 @@ Partial Friend Module Helpers
         Return source.Rows
     End Function
 
-    Public Function xlv(source As Object) As Object
-        Return source.Rows
-    End Function
-
     ' The item at a zero-based index of any indexed list: rows, cells, columns, tables.
     Public Function GetDataRow(items As Object, index As Integer) As Object
         Return items(index)
@@ -1007,10 +915,6 @@ Partial Friend Module Helpers
     End Function
 
     Public Function TableRowAt(items As Object, index As Integer) As Object
-        Return items(index)
-    End Function
-
-    Public Function xlx(items As Object, index As Integer) As Object
         Return items(index)
     End Function
 
@@ -1088,10 +992,6 @@ Partial Friend Module Helpers
     End Function
 
     Public Function FieldValue(items As Object, name As String) As Object
-        Return items(name)
-    End Function
-
-    Public Function xly(items As Object, name As String) As Object
         Return items(name)
     End Function
 
@@ -1201,10 +1101,6 @@ Partial Friend Module Helpers
         Return CountOf(items)
     End Function
 
-    Public Function xlw(items As Object) As Integer
-        Return CountOf(items)
-    End Function
-
     Private Function CountOf(items As Object) As Integer
         If TypeOf items Is ICollection Then Return DirectCast(items, ICollection).Count
         Return items.RowCount
@@ -1261,10 +1157,6 @@ Partial Friend Module Helpers
     Public Function AsRowEnumerable(table As DataTable) As EnumerableRowCollection(Of DataRow)
         Return table.AsEnumerable()
     End Function
-
-    Public Sub xls(data As DataSet)
-        data.Clear()
-    End Sub
 
     Public Sub ResetDataSet(data As DataSet)
         data.Reset()
@@ -1886,10 +1778,6 @@ Partial Friend Module Helpers
         Return control.Text
     End Function
 
-    Public Function xmh(control As Object) As String
-        Return control.Text
-    End Function
-
     Public Sub SetText(control As Object, text As String)
         control.Text = text
     End Sub
@@ -1974,10 +1862,6 @@ Partial Friend Module Helpers
         Return combo.SelectedIndex
     End Function
 
-    Public Function xnc(combo As Object) As Integer
-        Return combo.SelectedIndex
-    End Function
-
     Public Sub SetValueComboBox(combo As Object, index As Integer)
         combo.SelectedIndex = index
     End Sub
@@ -2023,10 +1907,6 @@ Partial Friend Module Helpers
     End Function
 
     Public Function GetDateValue(picker As Object) As Date
-        Return picker.Value
-    End Function
-
-    Public Function xlh(picker As Object) As Date
         Return picker.Value
     End Function
 

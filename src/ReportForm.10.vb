@@ -12,28 +12,28 @@ Partial Public Class ReportForm
         lineCount = 0
         pageNumber = 0
         printHeader = True
-        fileNumber = xmw()
-        reportPath = xmf(xmx(), "\CurrentReport.txt")
-        xmy(fileNumber, reportPath, OpenMode.Output, OpenAccess.Default, OpenShare.Default, -1)
+        fileNumber = FreeFile()
+        reportPath = Application.StartupPath & "\CurrentReport.txt"
+        FileOpen(fileNumber, reportPath, OpenMode.Output, OpenAccess.Default, OpenShare.Default, -1)
         Try
-        xls(SourceDataSet12)
-        _commandText = xlj(New String() {"select * from Bank_Entrants b ", xmh(CategoryComboBox), " where b.order_date between ", xli(xlh(FromDatePicker), AppSettings.bwjk), " and ", xli(xlh(ToDatePicker), AppSettings.bwjk), " order by b.account_id, b.order_date"})
+        SourceDataSet12.Clear()
+        _commandText = String.Concat(New String() {"select * from Bank_Entrants b ", CategoryComboBox.Text, " where b.order_date between ", Format(FromDatePicker.Value, AppSettings.bwjk), " and ", Format(ToDatePicker.Value, AppSettings.bwjk), " order by b.account_id, b.order_date"})
         _queryExecutor.byoc(_commandText, SourceDataSet12)
-        Dim lastRowIndex As Integer = xlw(xlv(xlu(xlt(SourceDataSet12), 0))) - 1
+        Dim lastRowIndex As Integer = SourceDataSet12.Tables(0).Rows.Count - 1
         For rowIndex As Integer = 0 To lastRowIndex
             If printHeader = True Then
                 pageNumber += 1
-                xoe(fileNumber, Chr(18))
-                xoe(fileNumber, AppSettings.bwlj("", 166))
-                xoe(fileNumber, xne(xop(15), AppSettings.bwlj("PRISHJET E IMPORTUAR===>", 136), AppSettings.bwlk(xmf("DATE:", xlc(pageNumber)), 15, True)))
-                xoe(fileNumber, AppSettings.bwlj("", 166))
-                xoe(fileNumber, xne("", xmh(CategoryComboBox), "BORDERO NR.     : "))
-                xoe(fileNumber, "")
-                xoe(fileNumber, "")
-                xoe(fileNumber, xne("", AppSettings.bvzs, ""))
-                xoe(fileNumber, xld(" PER PERIDHEN E DATAVE ", xmh(FromDatePicker), " DERI ", xmh(ToDatePicker)))
-                xoe(fileNumber, "")
-                PrintLine(fileNumber, "" & Format(xpg().Date, AppSettings.bwjk))
+                PrintLine(fileNumber, Chr(18))
+                PrintLine(fileNumber, AppSettings.bwlj("", 166))
+                PrintLine(fileNumber, Space(15) & AppSettings.bwlj("PRISHJET E IMPORTUAR===>", 136) & AppSettings.bwlk("DATE:" & CStr(pageNumber), 15, True))
+                PrintLine(fileNumber, AppSettings.bwlj("", 166))
+                PrintLine(fileNumber, "" & CategoryComboBox.Text & "BORDERO NR.     : ")
+                PrintLine(fileNumber, "")
+                PrintLine(fileNumber, "")
+                PrintLine(fileNumber, "" & AppSettings.bvzs & "")
+                PrintLine(fileNumber, " PER PERIDHEN E DATAVE " & FromDatePicker.Text & " DERI " & ToDatePicker.Text)
+                PrintLine(fileNumber, "")
+                PrintLine(fileNumber, "" & Format(Now.Date, AppSettings.bwjk))
                 PrintLine(fileNumber, StrDup(166, ""))
                 PrintLine(fileNumber, "")
                 PrintLine(fileNumber, "")

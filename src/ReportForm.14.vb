@@ -18,26 +18,26 @@ Partial Public Class ReportForm
         lineCount = 66
         pageNumber = 0
         Dim postFlag As Boolean = False
-        Dim fileNumber As Integer = xmw()
-        Dim outputPath As String = xmf(xmx(), "AccountStatement.dat")
-        xmy(fileNumber, outputPath, OpenMode.Output, OpenAccess.Default, OpenShare.Default, -1)
+        Dim fileNumber As Integer = FreeFile()
+        Dim outputPath As String = Application.StartupPath & "AccountStatement.dat"
+        FileOpen(fileNumber, outputPath, OpenMode.Output, OpenAccess.Default, OpenShare.Default, -1)
         Try
         If lineCount > 65 Then
             WriteReportHeader2(fileNumber, pageNumber)
             pageNumber = pageNumber + 1
             lineCount = 13
         End If
-        xls(reportData)
+        reportData.Clear()
         ' Both queries in a pass share the same date range and CompanyID, so travel rows and
         ' account rows come from the same window.
-        _commandText = xlj(New String() {"select * from Travel_Reports where DECLARATION_DATE Between ", xli(xlh(FromDatePicker), AppSettings.bwjk), " and ", xli(xlh(ToDatePicker), AppSettings.bwjk), " and CompanyID = ", xlc(AppSettings.bvzq), ""})
+        _commandText = String.Concat(New String() {"select * from Travel_Reports where DECLARATION_DATE Between ", Format(FromDatePicker.Value, AppSettings.bwjk), " and ", Format(ToDatePicker.Value, AppSettings.bwjk), " and CompanyID = ", CStr(CInt(AppSettings.bvzq)), ""})
         _queryExecutor.byoc(_commandText, reportData)
-        xls(accountData)
-        _commandText = xlj(New String() {"select * from Accounts where Account_Date Between ", xli(xlh(FromDatePicker), AppSettings.bwjk), " and ", xli(xlh(ToDatePicker), AppSettings.bwjk), " and CompanyID = ", xlc(AppSettings.bvzq), ""})
+        accountData.Clear()
+        _commandText = String.Concat(New String() {"select * from Accounts where Account_Date Between ", Format(FromDatePicker.Value, AppSettings.bwjk), " and ", Format(ToDatePicker.Value, AppSettings.bwjk), " and CompanyID = ", CStr(CInt(AppSettings.bvzq)), ""})
         _queryExecutor.byoc(_commandText, accountData)
         ' When the upper bound works out to -1, the For body never runs and nothing is added to
         ' debitTotal.
-        Dim lastRow As Integer = xlw(xlv(xlu(xlt(reportData), 0))) - 1
+        Dim lastRow As Integer = reportData.Tables(0).Rows.Count - 1
         Dim debitTotal As Double = 0.0
         ' The first pass sets debitTotal to the sum of open travel amounts, less unmatched account
         ' amounts, plus the value in DebitTextBox.
@@ -45,21 +45,21 @@ Partial Public Class ReportForm
             ' If no account row has the same TravelId, paidAmount stays 0 and the whole Amount
             ' counts as open.
             Dim paidAmount As Double = 0.0
-            For accountIndex As Integer = 0 To xlw(xlv(xlu(xlt(accountData), 0))) - 1
-                If xll(xlk(xly(xlx(xlv(xlu(xlt(reportData), 0)), rowIndex), "TravelId"))) = xll(xlk(xly(xlx(xlv(xlu(xlt(accountData), 0)), accountIndex), "TravelId"))) Then
-                    paidAmount = xll(xlk(xly(xlx(xlv(xlu(xlt(accountData), 0)), accountIndex), "Amount")))
+            For accountIndex As Integer = 0 To accountData.Tables(0).Rows.Count - 1
+                If CDbl(reportData.Tables(0).Rows(rowIndex).Item("TravelId")) = CDbl(accountData.Tables(0).Rows(accountIndex).Item("TravelId")) Then
+                    paidAmount = CDbl(accountData.Tables(0).Rows(accountIndex).Item("Amount"))
                     ' Only the first account row with a matching TravelId is used. Any later rows
                     ' with the same TravelId are ignored.
                     Exit For
                 End If
             Next
-            xoe(fileNumber, New Object() {xlj(New String() {AppSettings.bwlk(xle(xly(xlx(xlv(xlu(xlt(reportData), 0)), rowIndex), "TravelId")), 4, True), "|", AppSettings.bwlk(xno(xle(xly(xlx(xlv(xlu(xlt(reportData), 0)), rowIndex), "Declaration for")), 35), 35, False), AppSettings.bwlk("", 16, True), "|", AppSettings.bwlk(xli(xll(xlk(xly(xlx(xlv(xlu(xlt(reportData), 0)), rowIndex), "Amount"))) - paidAmount, ""), 16, True)})})
+            PrintLine(fileNumber, String.Concat(New String() {AppSettings.bwlk(CStr(reportData.Tables(0).Rows(rowIndex).Item("TravelId")), 4, True), "|", AppSettings.bwlk(Strings.Left(CStr(reportData.Tables(0).Rows(rowIndex).Item("Declaration for")), 35), 35, False), AppSettings.bwlk("", 16, True), "|", AppSettings.bwlk(Format(CDbl(reportData.Tables(0).Rows(rowIndex).Item("Amount")) - paidAmount, ""), 16, True)}))
             ' A positive open amount calls SaveReportRecord with VoucherNo first and 1 second.
             ' Zero or negative amounts swap those two arguments.
-            If xll(xlk(xly(xlx(xlv(xlu(xlt(reportData), 0)), rowIndex), "Amount"))) - paidAmount > 0 Then
-                SaveReportRecord(xna(xly(xlx(xlv(xlu(xlt(reportData), 0)), rowIndex), "VoucherNo")), 1, xll(xlk(xly(xlx(xlv(xlu(xlt(reportData), 0)), rowIndex), "amount"))) - paidAmount, postFlag)
+            If CDbl(reportData.Tables(0).Rows(rowIndex).Item("Amount")) - paidAmount > 0 Then
+                SaveReportRecord(CInt(reportData.Tables(0).Rows(rowIndex).Item("VoucherNo")), 1, CDbl(reportData.Tables(0).Rows(rowIndex).Item("amount")) - paidAmount, postFlag)
             Else
-                SaveReportRecord(1, xna(xly(xlx(xlv(xlu(xlt(reportData), 0)), rowIndex), "VoucherNo")), xll(xlk(xly(xlx(xlv(xlu(xlt(reportData), 0)), rowIndex), "Amount"))) - paidAmount, postFlag)
+                SaveReportRecord(1, CInt(reportData.Tables(0).Rows(rowIndex).Item("VoucherNo")), CDbl(reportData.Tables(0).Rows(rowIndex).Item("Amount")) - paidAmount, postFlag)
             End If
             lineCount = lineCount + 1
             ' The check runs after the row is written, so the header goes after the row that
@@ -69,29 +69,29 @@ Partial Public Class ReportForm
                 pageNumber = pageNumber + 1
                 lineCount = 13
             End If
-            debitTotal += (xll(xlk(xly(xlx(xlv(xlu(xlt(reportData), 0)), rowIndex), "Amount"))) - paidAmount)
+            debitTotal += (CDbl(reportData.Tables(0).Rows(rowIndex).Item("Amount")) - paidAmount)
         Next
 
         ' This pass finds account rows whose TravelId matches no travel row in the range. Those
         ' rows are printed and saved with the negated Paid value.
         Dim matched As Boolean = False
-        For accountIndex As Integer = 0 To xlw(xlv(xlu(xlt(accountData), 0))) - 1
-            For rowIndex As Integer = 0 To xlw(xlv(xlu(xlt(reportData), 0))) - 1
-                If xll(xlk(xly(xlx(xlv(xlu(xlt(accountData), 0)), accountIndex), "TravelId"))) = xll(xlk(xly(xlx(xlv(xlu(xlt(reportData), 0)), rowIndex), "TravelId"))) Then
+        For accountIndex As Integer = 0 To accountData.Tables(0).Rows.Count - 1
+            For rowIndex As Integer = 0 To reportData.Tables(0).Rows.Count - 1
+                If CDbl(accountData.Tables(0).Rows(accountIndex).Item("TravelId")) = CDbl(reportData.Tables(0).Rows(rowIndex).Item("TravelId")) Then
                     matched = True
                     Exit For
                 End If
             Next
             If Not matched Then
-                xoe(fileNumber, New Object() {xlj(New String() {AppSettings.bwlk(xle(xly(xlx(xlv(xlu(xlt(accountData), 0)), accountIndex), "TravelId")), 4, True), "|", AppSettings.bwlk(xno(xle(xly(xlx(xlv(xlu(xlt(accountData), 0)), accountIndex), "Declaration for")), 35), 35, False), AppSettings.bwlk("", 16, True), "|", AppSettings.bwlk(xli(0 - xll(xlk(xly(xlx(xlv(xlu(xlt(accountData), 0)), accountIndex), "Paid"))), ""), 16, True)})})
-                SaveReportRecord(1, xna(xly(xlx(xlv(xlu(xlt(accountData), 0)), accountIndex), "VoucherNo")), 0 - xll(xlk(xly(xlx(xlv(xlu(xlt(accountData), 0)), accountIndex), "Paid"))), postFlag)
+                PrintLine(fileNumber, String.Concat(New String() {AppSettings.bwlk(CStr(accountData.Tables(0).Rows(accountIndex).Item("TravelId")), 4, True), "|", AppSettings.bwlk(Strings.Left(CStr(accountData.Tables(0).Rows(accountIndex).Item("Declaration for")), 35), 35, False), AppSettings.bwlk("", 16, True), "|", AppSettings.bwlk(Format(0 - CDbl(accountData.Tables(0).Rows(accountIndex).Item("Paid")), ""), 16, True)}))
+                SaveReportRecord(1, CInt(accountData.Tables(0).Rows(accountIndex).Item("VoucherNo")), 0 - CDbl(accountData.Tables(0).Rows(accountIndex).Item("Paid")), postFlag)
                 ' An unmatched row prints and saves Paid but subtracts Amount from debitTotal.
-                debitTotal -= xll(xlk(xly(xlx(xlv(xlu(xlt(accountData), 0)), accountIndex), "Amount")))
+                debitTotal -= CDbl(accountData.Tables(0).Rows(accountIndex).Item("Amount"))
             End If
             ' Resetting here keeps a match on one account row from hiding the next account row.
             matched = False
         Next
-        xoe(fileNumber, New Object() {xlj(New String() {AppSettings.bwlk("", 4, True), "|", AppSettings.bwlk(xno("N-T ", 35), 35, False), AppSettings.bwlk("", 16, True), "|", AppSettings.bwlk(xli(xpe(xmh(DebitTextBox)), ""), 16, True)})})
+        PrintLine(fileNumber, String.Concat(New String() {AppSettings.bwlk("", 4, True), "|", AppSettings.bwlk(Strings.Left("N-T ", 35), 35, False), AppSettings.bwlk("", 16, True), "|", AppSettings.bwlk(Format(CDbl(DebitTextBox.Text), ""), 16, True)}))
         lineCount = lineCount + 1
         If lineCount > 65 Then
             WriteReportHeader2(fileNumber, pageNumber)
@@ -100,8 +100,8 @@ Partial Public Class ReportForm
         End If
         ' DebitTextBox is added after its row is printed, so the printed figure and the total use
         ' the same value.
-        debitTotal = debitTotal + xpe(xmh(DebitTextBox))
-        xoe(fileNumber, New Object() {xlj(New String() {AppSettings.bwlk("", 4, True), "|", AppSettings.bwlk(xno("Commission", 35), 35, False), AppSettings.bwlk(xli(xpe(xmh(AmountTextBox)), ""), 16, True), "|", AppSettings.bwlk("", 16, True)})})
+        debitTotal = debitTotal + CDbl(DebitTextBox.Text)
+        PrintLine(fileNumber, String.Concat(New String() {AppSettings.bwlk("", 4, True), "|", AppSettings.bwlk(Strings.Left("Commission", 35), 35, False), AppSettings.bwlk(Format(CDbl(AmountTextBox.Text), ""), 16, True), "|", AppSettings.bwlk("", 16, True)}))
         lineCount = lineCount + 1
         If lineCount > 65 Then
             WriteReportHeader2(fileNumber, pageNumber)
@@ -109,30 +109,30 @@ Partial Public Class ReportForm
             lineCount = 13
         End If
         ' The credit side starts from the commission value in AmountTextBox, not from zero.
-        Dim creditTotal As Double = xpe(xmh(AmountTextBox))
+        Dim creditTotal As Double = CDbl(AmountTextBox.Text)
         ' The queries are rebuilt from the pickers before the second pass, with the same filters
         ' as the first pass.
-        xls(reportData)
-        _commandText = xlj(New String() {"select * from Travel_Reports where DECLARATION_DATE Between ", xli(xlh(FromDatePicker), AppSettings.bwjk), " and ", xli(xlh(ToDatePicker), AppSettings.bwjk), " and CompanyID = ", xlc(AppSettings.bvzq), ""})
+        reportData.Clear()
+        _commandText = String.Concat(New String() {"select * from Travel_Reports where DECLARATION_DATE Between ", Format(FromDatePicker.Value, AppSettings.bwjk), " and ", Format(ToDatePicker.Value, AppSettings.bwjk), " and CompanyID = ", CStr(CInt(AppSettings.bvzq)), ""})
         _queryExecutor.byoc(_commandText, reportData)
-        xls(accountData)
-        _commandText = xlj(New String() {"select * from Accounts where Account_Date Between ", xli(xlh(FromDatePicker), AppSettings.bwjk), " and ", xli(xlh(ToDatePicker), AppSettings.bwjk), " and CompanyID = ", xlc(AppSettings.bvzq), ""})
+        accountData.Clear()
+        _commandText = String.Concat(New String() {"select * from Accounts where Account_Date Between ", Format(FromDatePicker.Value, AppSettings.bwjk), " and ", Format(ToDatePicker.Value, AppSettings.bwjk), " and CompanyID = ", CStr(CInt(AppSettings.bvzq)), ""})
         _queryExecutor.byoc(_commandText, accountData)
-        For rowIndex As Integer = 0 To xlw(xlv(xlu(xlt(reportData), 0))) - 1
+        For rowIndex As Integer = 0 To reportData.Tables(0).Rows.Count - 1
             Dim paidAmount As Double = 0.0
-            For accountIndex As Integer = 0 To xlw(xlv(xlu(xlt(accountData), 0))) - 1
+            For accountIndex As Integer = 0 To accountData.Tables(0).Rows.Count - 1
                 ' Here the travel row's TravelId is compared with the account's TravelId, and the
                 ' matched account's Paid is used.
-                If xll(xlk(xly(xlx(xlv(xlu(xlt(reportData), 0)), rowIndex), "TravelId"))) = xll(xlk(xly(xlx(xlv(xlu(xlt(accountData), 0)), accountIndex), "TravelId"))) Then
-                    paidAmount = xll(xlk(xly(xlx(xlv(xlu(xlt(accountData), 0)), accountIndex), "Paid")))
+                If CDbl(reportData.Tables(0).Rows(rowIndex).Item("TravelId")) = CDbl(accountData.Tables(0).Rows(accountIndex).Item("TravelId")) Then
+                    paidAmount = CDbl(accountData.Tables(0).Rows(accountIndex).Item("Paid"))
                     Exit For
                 End If
             Next
-            xoe(fileNumber, New Object() {xlj(New String() {AppSettings.bwlk(xle(xly(xlx(xlv(xlu(xlt(reportData), 0)), rowIndex), "TravelId")), 4, True), "|", AppSettings.bwlk(xno(xle(xly(xlx(xlv(xlu(xlt(reportData), 0)), rowIndex), "Declaration for")), 35), 35, False), AppSettings.bwlk(xli(xll(xlk(xly(xlx(xlv(xlu(xlt(reportData), 0)), rowIndex), "Amount"))) - paidAmount, ""), 16, True), "|", AppSettings.bwlk("", 16, True)})})
-            If xll(xlk(xly(xlx(xlv(xlu(xlt(reportData), 0)), rowIndex), "Amount"))) - paidAmount > 0 Then
-                SaveReportRecord(1, xna(xly(xlx(xlv(xlu(xlt(reportData), 0)), rowIndex), "TravelId")), xll(xlk(xly(xlx(xlv(xlu(xlt(reportData), 0)), rowIndex), "Amount"))) - paidAmount, postFlag)
+            PrintLine(fileNumber, String.Concat(New String() {AppSettings.bwlk(CStr(reportData.Tables(0).Rows(rowIndex).Item("TravelId")), 4, True), "|", AppSettings.bwlk(Strings.Left(CStr(reportData.Tables(0).Rows(rowIndex).Item("Declaration for")), 35), 35, False), AppSettings.bwlk(Format(CDbl(reportData.Tables(0).Rows(rowIndex).Item("Amount")) - paidAmount, ""), 16, True), "|", AppSettings.bwlk("", 16, True)}))
+            If CDbl(reportData.Tables(0).Rows(rowIndex).Item("Amount")) - paidAmount > 0 Then
+                SaveReportRecord(1, CInt(reportData.Tables(0).Rows(rowIndex).Item("TravelId")), CDbl(reportData.Tables(0).Rows(rowIndex).Item("Amount")) - paidAmount, postFlag)
             Else
-                SaveReportRecord(xna(xly(xlx(xlv(xlu(xlt(reportData), 0)), rowIndex), "TravelId")), 1, xll(xlk(xly(xlx(xlv(xlu(xlt(reportData), 0)), rowIndex), "Balance"))) - paidAmount, postFlag)
+                SaveReportRecord(CInt(reportData.Tables(0).Rows(rowIndex).Item("TravelId")), 1, CDbl(reportData.Tables(0).Rows(rowIndex).Item("Balance")) - paidAmount, postFlag)
             End If
             lineCount = lineCount + 1
             If lineCount > 65 Then
@@ -140,12 +140,12 @@ Partial Public Class ReportForm
                 pageNumber = pageNumber + 1
                 lineCount = 13
             End If
-            creditTotal += xll(xlk(xly(xlx(xlv(xlu(xlt(reportData), 0)), rowIndex), "Amount"))) - paidAmount
+            creditTotal += CDbl(reportData.Tables(0).Rows(rowIndex).Item("Amount")) - paidAmount
         Next
         matched = False
-        For accountIndex As Integer = 0 To xlw(xlv(xlu(xlt(accountData), 0))) - 1
-            For rowIndex As Integer = 0 To xlw(xlv(xlu(xlt(reportData), 0))) - 1
-                If xll(xlk(xly(xlx(xlv(xlu(xlt(accountData), 0)), accountIndex), "TravelId"))) = xll(xlk(xly(xlx(xlv(xlu(xlt(reportData), 0)), rowIndex), "TravelId"))) Then
+        For accountIndex As Integer = 0 To accountData.Tables(0).Rows.Count - 1
+            For rowIndex As Integer = 0 To reportData.Tables(0).Rows.Count - 1
+                If CDbl(accountData.Tables(0).Rows(accountIndex).Item("TravelId")) = CDbl(reportData.Tables(0).Rows(rowIndex).Item("TravelId")) Then
                     matched = True
                     Exit For
                 End If
@@ -153,9 +153,9 @@ Partial Public Class ReportForm
             ' Unmatched rows print and save the negated Commission but subtract Paid from
             ' creditTotal.
             If Not matched Then
-                xoe(fileNumber, New Object() {xlj(New String() {AppSettings.bwlk(xle(xly(xlx(xlv(xlu(xlt(accountData), 0)), accountIndex), "TravelId")), 4, True), "|", AppSettings.bwlk(xno(xle(xly(xlx(xlv(xlu(xlt(accountData), 0)), accountIndex), "Declaration for")), 35), 35, False), AppSettings.bwlk("", 16, True), "|", AppSettings.bwlk(xli(0 - xll(xlk(xly(xlx(xlv(xlu(xlt(accountData), 0)), accountIndex), "Commission"))), ""), 16, True)})})
-                SaveReportRecord(xna(xly(xlx(xlv(xlu(xlt(accountData), 0)), accountIndex), "TravelId")), 1, 0 - xll(xlk(xly(xlx(xlv(xlu(xlt(accountData), 0)), accountIndex), "Commission"))), postFlag)
-                creditTotal -= xll(xlk(xly(xlx(xlv(xlu(xlt(accountData), 0)), accountIndex), "Paid")))
+                PrintLine(fileNumber, String.Concat(New String() {AppSettings.bwlk(CStr(accountData.Tables(0).Rows(accountIndex).Item("TravelId")), 4, True), "|", AppSettings.bwlk(Strings.Left(CStr(accountData.Tables(0).Rows(accountIndex).Item("Declaration for")), 35), 35, False), AppSettings.bwlk("", 16, True), "|", AppSettings.bwlk(Format(0 - CDbl(accountData.Tables(0).Rows(accountIndex).Item("Commission")), ""), 16, True)}))
+                SaveReportRecord(CInt(accountData.Tables(0).Rows(accountIndex).Item("TravelId")), 1, 0 - CDbl(accountData.Tables(0).Rows(accountIndex).Item("Commission")), postFlag)
+                creditTotal -= CDbl(accountData.Tables(0).Rows(accountIndex).Item("Paid"))
             End If
             matched = False
         Next
@@ -167,28 +167,28 @@ Partial Public Class ReportForm
         If creditTotal > debitTotal Then
             Dim difference As Double = creditTotal - debitTotal
             creditBalance += difference
-            xoe(fileNumber, New Object() {xlj(New String() {AppSettings.bwlk("", 4, True), "|", AppSettings.bwlk(xno("Plus on behalf of Truck", 35), 35, False), AppSettings.bwlk("", 16, True), "|", AppSettings.bwlk(xli(difference, ""), 16, True)})})
+            PrintLine(fileNumber, String.Concat(New String() {AppSettings.bwlk("", 4, True), "|", AppSettings.bwlk(Strings.Left("Plus on behalf of Truck", 35), 35, False), AppSettings.bwlk("", 16, True), "|", AppSettings.bwlk(Format(difference, ""), 16, True)}))
             lineCount = lineCount + 1
             If lineCount > 65 Then
                 WriteReportHeader2(fileNumber, pageNumber)
                 pageNumber = pageNumber + 1
                 lineCount = 13
             End If
-            xoe(fileNumber, New Object() {""})
+            PrintLine(fileNumber, "")
             lineCount = lineCount + 1
             If lineCount > 65 Then
                 WriteReportHeader2(fileNumber, pageNumber)
                 pageNumber = pageNumber + 1
                 lineCount = 13
             End If
-            xoe(fileNumber, New Object() {xlj(New String() {AppSettings.bwlk("", 4, True), "|", AppSettings.bwlk(xno("", 35), 35, False), AppSettings.bwlk(xli(creditTotal, ""), 16, True), "|", AppSettings.bwlk(xli(creditTotal, ""), 16, True)})})
+            PrintLine(fileNumber, String.Concat(New String() {AppSettings.bwlk("", 4, True), "|", AppSettings.bwlk(Strings.Left("", 35), 35, False), AppSettings.bwlk(Format(creditTotal, ""), 16, True), "|", AppSettings.bwlk(Format(creditTotal, ""), 16, True)}))
             lineCount = lineCount + 1
             If lineCount > 65 Then
                 WriteReportHeader2(fileNumber, pageNumber)
                 pageNumber = pageNumber + 1
                 lineCount = 13
             End If
-            xoe(fileNumber, New Object() {""})
+            PrintLine(fileNumber, "")
             lineCount = lineCount + 1
             If lineCount > 65 Then
                 WriteReportHeader2(fileNumber, pageNumber)
@@ -202,28 +202,28 @@ Partial Public Class ReportForm
         If debitTotal > creditTotal Then
             Dim difference As Double = debitTotal - creditTotal
             debitBalance += difference
-            xoe(fileNumber, New Object() {xlj(New String() {AppSettings.bwlk("", 4, True), "|", AppSettings.bwlk(xno("Plus on behalf of office", 35), 35, False), AppSettings.bwlk(xli(difference, ""), 16, True), "|", AppSettings.bwlk("", 16, True)})})
+            PrintLine(fileNumber, String.Concat(New String() {AppSettings.bwlk("", 4, True), "|", AppSettings.bwlk(Strings.Left("Plus on behalf of office", 35), 35, False), AppSettings.bwlk(Format(difference, ""), 16, True), "|", AppSettings.bwlk("", 16, True)}))
             lineCount = lineCount + 1
             If lineCount > 65 Then
                 WriteReportHeader2(fileNumber, pageNumber)
                 pageNumber = pageNumber + 1
                 lineCount = 13
             End If
-            xoe(fileNumber, New Object() {""})
+            PrintLine(fileNumber, "")
             lineCount = lineCount + 1
             If lineCount > 65 Then
                 WriteReportHeader2(fileNumber, pageNumber)
                 pageNumber = pageNumber + 1
                 lineCount = 13
             End If
-            xoe(fileNumber, New Object() {xlj(New String() {AppSettings.bwlk("", 4, True), "|", AppSettings.bwlk(xno("", 35), 35, False), AppSettings.bwlk(xli(debitTotal, ""), 16, True), "|", AppSettings.bwlk(xli(debitTotal, ""), 16, True)})})
+            PrintLine(fileNumber, String.Concat(New String() {AppSettings.bwlk("", 4, True), "|", AppSettings.bwlk(Strings.Left("", 35), 35, False), AppSettings.bwlk(Format(debitTotal, ""), 16, True), "|", AppSettings.bwlk(Format(debitTotal, ""), 16, True)}))
             lineCount = lineCount + 1
             If lineCount > 65 Then
                 WriteReportHeader2(fileNumber, pageNumber)
                 pageNumber = pageNumber + 1
                 lineCount = 13
             End If
-            xoe(fileNumber, New Object() {""})
+            PrintLine(fileNumber, "")
             lineCount = lineCount + 1
             If lineCount > 65 Then
                 WriteReportHeader2(fileNumber, pageNumber)
@@ -232,7 +232,7 @@ Partial Public Class ReportForm
             End If
         End If
         ' Character code 18 is written at the end of each section.
-        xoe(fileNumber, New Object() {ChrW(18)})
+        PrintLine(fileNumber, ChrW(18))
 
         ' Resetting pageNumber to 0 restarts page numbering for the second section. Setting
         ' lineCount to 66 forces a PrintSummaryHeader before the first summary row.
@@ -248,7 +248,7 @@ Partial Public Class ReportForm
         ' Example: a debit balance of 200 prints as "Bal Plus on behalf of Office Rs." 200, then
         ' becomes creditBalance 200.
         If debitBalance > creditBalance Then
-            xoe(fileNumber, New Object() {xld(AppSettings.bwlj("Bal Plus on behalf of Office Rs.", 40), AppSettings.bwlk("", 16, True), "|", AppSettings.bwlk(xli(debitBalance, ""), 16, True))})
+            PrintLine(fileNumber, AppSettings.bwlj("Bal Plus on behalf of Office Rs.", 40) & AppSettings.bwlk("", 16, True) & "|" & AppSettings.bwlk(Format(debitBalance, ""), 16, True))
             lineCount = lineCount + 1
             If lineCount > 65 Then
                 PrintSummaryHeader(fileNumber, pageNumber)
@@ -258,7 +258,7 @@ Partial Public Class ReportForm
             creditBalance += debitBalance
             debitBalance = 0
         ElseIf creditBalance > debitBalance Then
-            xoe(fileNumber, New Object() {xld(AppSettings.bwlj("On behalf of Rs.", 40), AppSettings.bwlk(xli(creditBalance, ""), 16, True), "|", AppSettings.bwlk("", 16, True))})
+            PrintLine(fileNumber, AppSettings.bwlj("On behalf of Rs.", 40) & AppSettings.bwlk(Format(creditBalance, ""), 16, True) & "|" & AppSettings.bwlk("", 16, True))
             lineCount = lineCount + 1
             If lineCount > 65 Then
                 PrintSummaryHeader(fileNumber, pageNumber)
@@ -270,30 +270,30 @@ Partial Public Class ReportForm
             creditBalance = 0
         End If
 
-        xls(reportData)
+        reportData.Clear()
         ' The last two passes filter travel rows on Travel_Reports_Date, while the first two
         ' filter on DECLARATION_DATE. A row can therefore appear in one section and not the other.
-        _commandText = xlj(New String() {"select * from Travel_Reports where Travel_Reports_Date Between ", xli(xlh(FromDatePicker), AppSettings.bwjk), " and ", xli(xlh(ToDatePicker), AppSettings.bwjk), " and CompanyID = ", xlc(AppSettings.bvzq), ""})
+        _commandText = String.Concat(New String() {"select * from Travel_Reports where Travel_Reports_Date Between ", Format(FromDatePicker.Value, AppSettings.bwjk), " and ", Format(ToDatePicker.Value, AppSettings.bwjk), " and CompanyID = ", CStr(CInt(AppSettings.bvzq)), ""})
         _queryExecutor.byoc(_commandText, reportData)
-        xls(accountData)
-        _commandText = xlj(New String() {"select * from Accounts where Account_Date Between ", xli(xlh(FromDatePicker), AppSettings.bwjk), " and ", xli(xlh(ToDatePicker), AppSettings.bwjk), " and CompanyID = ", xlc(AppSettings.bvzq), ""})
+        accountData.Clear()
+        _commandText = String.Concat(New String() {"select * from Accounts where Account_Date Between ", Format(FromDatePicker.Value, AppSettings.bwjk), " and ", Format(ToDatePicker.Value, AppSettings.bwjk), " and CompanyID = ", CStr(CInt(AppSettings.bvzq)), ""})
         _queryExecutor.byoc(_commandText, accountData)
 
-        For rowIndex As Integer = 0 To xlw(xlv(xlu(xlt(reportData), 0))) - 1
+        For rowIndex As Integer = 0 To reportData.Tables(0).Rows.Count - 1
             Dim paidAmount As Double = 0.0
-            For accountIndex As Integer = 0 To xlw(xlv(xlu(xlt(accountData), 0))) - 1
-                If xll(xlk(xly(xlx(xlv(xlu(xlt(reportData), 0)), rowIndex), "TravelId"))) = xll(xlk(xly(xlx(xlv(xlu(xlt(accountData), 0)), accountIndex), "TravelId"))) Then
-                    paidAmount = xll(xlk(xly(xlx(xlv(xlu(xlt(accountData), 0)), accountIndex), "Paid")))
+            For accountIndex As Integer = 0 To accountData.Tables(0).Rows.Count - 1
+                If CDbl(reportData.Tables(0).Rows(rowIndex).Item("TravelId")) = CDbl(accountData.Tables(0).Rows(accountIndex).Item("TravelId")) Then
+                    paidAmount = CDbl(accountData.Tables(0).Rows(accountIndex).Item("Paid"))
                     Exit For
                 End If
             Next
             ' This row shows Commission less Paid, while creditBalance below grows by rpTax less
             ' Paid. The printed figure and the running balance can differ.
-            xoe(fileNumber, New Object() {xlj(New String() {AppSettings.bwlk(xle(xly(xlx(xlv(xlu(xlt(reportData), 0)), rowIndex), "VoucherNo")), 4, True), "|", AppSettings.bwlk(xno(xle(xly(xlx(xlv(xlu(xlt(reportData), 0)), rowIndex), "Declaration for")), 35), 35, False), AppSettings.bwlk("", 16, True), "|", AppSettings.bwlk(xli(xll(xlk(xly(xlx(xlv(xlu(xlt(reportData), 0)), rowIndex), "Commission"))) - paidAmount, ""), 16, True)})})
-            If xll(xlk(xly(xlx(xlv(xlu(xlt(reportData), 0)), rowIndex), "Commission"))) - paidAmount > 0 Then
-                SaveReportRecord(xna(xly(xlx(xlv(xlu(xlt(reportData), 0)), rowIndex), "TravelId")), 1, xll(xlk(xly(xlx(xlv(xlu(xlt(reportData), 0)), rowIndex), "Commission"))) - paidAmount, postFlag)
+            PrintLine(fileNumber, String.Concat(New String() {AppSettings.bwlk(CStr(reportData.Tables(0).Rows(rowIndex).Item("VoucherNo")), 4, True), "|", AppSettings.bwlk(Strings.Left(CStr(reportData.Tables(0).Rows(rowIndex).Item("Declaration for")), 35), 35, False), AppSettings.bwlk("", 16, True), "|", AppSettings.bwlk(Format(CDbl(reportData.Tables(0).Rows(rowIndex).Item("Commission")) - paidAmount, ""), 16, True)}))
+            If CDbl(reportData.Tables(0).Rows(rowIndex).Item("Commission")) - paidAmount > 0 Then
+                SaveReportRecord(CInt(reportData.Tables(0).Rows(rowIndex).Item("TravelId")), 1, CDbl(reportData.Tables(0).Rows(rowIndex).Item("Commission")) - paidAmount, postFlag)
             Else
-                SaveReportRecord(1, xna(xly(xlx(xlv(xlu(xlt(reportData), 0)), rowIndex), "TravelId")), xll(xlk(xly(xlx(xlv(xlu(xlt(reportData), 0)), rowIndex), "rpTax"))) - paidAmount, postFlag)
+                SaveReportRecord(1, CInt(reportData.Tables(0).Rows(rowIndex).Item("TravelId")), CDbl(reportData.Tables(0).Rows(rowIndex).Item("rpTax")) - paidAmount, postFlag)
             End If
             lineCount = lineCount + 1
             If lineCount > 65 Then
@@ -301,12 +301,12 @@ Partial Public Class ReportForm
                 pageNumber = pageNumber + 1
                 lineCount = 13
             End If
-            creditBalance += xll(xlk(xly(xlx(xlv(xlu(xlt(reportData), 0)), rowIndex), "rpTax"))) - paidAmount
+            creditBalance += CDbl(reportData.Tables(0).Rows(rowIndex).Item("rpTax")) - paidAmount
         Next
         matched = False
-        For accountIndex As Integer = 0 To xlw(xlv(xlu(xlt(accountData), 0))) - 1
-            For rowIndex As Integer = 0 To xlw(xlv(xlu(xlt(reportData), 0))) - 1
-                If xll(xlk(xly(xlx(xlv(xlu(xlt(accountData), 0)), accountIndex), "TravelId"))) = xll(xlk(xly(xlx(xlv(xlu(xlt(reportData), 0)), rowIndex), "TravelId"))) Then
+        For accountIndex As Integer = 0 To accountData.Tables(0).Rows.Count - 1
+            For rowIndex As Integer = 0 To reportData.Tables(0).Rows.Count - 1
+                If CDbl(accountData.Tables(0).Rows(accountIndex).Item("TravelId")) = CDbl(reportData.Tables(0).Rows(rowIndex).Item("TravelId")) Then
                     matched = True
                     Exit For
                 End If
@@ -314,33 +314,33 @@ Partial Public Class ReportForm
             If Not matched Then
                 ' Unmatched rows print and save the negated Bags value, while Paid is what is
                 ' taken off creditBalance.
-                xoe(fileNumber, New Object() {xlj(New String() {AppSettings.bwlk(xle(xly(xlx(xlv(xlu(xlt(accountData), 0)), accountIndex), "TravelId")), 4, True), "|", AppSettings.bwlk(xno(xle(xly(xlx(xlv(xlu(xlt(accountData), 0)), accountIndex), "Ittar Khad Description")), 35), 35, False), AppSettings.bwlk("", 16, True), "|", AppSettings.bwlk(xli(0 - xll(xlk(xly(xlx(xlv(xlu(xlt(accountData), 0)), accountIndex), "Bags"))), ""), 16, True)})})
-                SaveReportRecord(1, xna(xly(xlx(xlv(xlu(xlt(accountData), 0)), accountIndex), "TravelId")), 0 - xll(xlk(xly(xlx(xlv(xlu(xlt(accountData), 0)), accountIndex), "Bags"))), postFlag)
-                creditBalance -= xll(xlk(xly(xlx(xlv(xlu(xlt(accountData), 0)), accountIndex), "Paid")))
+                PrintLine(fileNumber, String.Concat(New String() {AppSettings.bwlk(CStr(accountData.Tables(0).Rows(accountIndex).Item("TravelId")), 4, True), "|", AppSettings.bwlk(Strings.Left(CStr(accountData.Tables(0).Rows(accountIndex).Item("Ittar Khad Description")), 35), 35, False), AppSettings.bwlk("", 16, True), "|", AppSettings.bwlk(Format(0 - CDbl(accountData.Tables(0).Rows(accountIndex).Item("Bags")), ""), 16, True)}))
+                SaveReportRecord(1, CInt(accountData.Tables(0).Rows(accountIndex).Item("TravelId")), 0 - CDbl(accountData.Tables(0).Rows(accountIndex).Item("Bags")), postFlag)
+                creditBalance -= CDbl(accountData.Tables(0).Rows(accountIndex).Item("Paid"))
             End If
             matched = False
         Next
 
-        xls(reportData)
-        _commandText = xlj(New String() {"select * from Travel_Reports where Travel_Reports_Date Between ", xli(xlh(FromDatePicker), AppSettings.bwjk), " and ", xli(xlh(ToDatePicker), AppSettings.bwjk), " and CompanyID = ", xlc(AppSettings.bvzq), ""})
+        reportData.Clear()
+        _commandText = String.Concat(New String() {"select * from Travel_Reports where Travel_Reports_Date Between ", Format(FromDatePicker.Value, AppSettings.bwjk), " and ", Format(ToDatePicker.Value, AppSettings.bwjk), " and CompanyID = ", CStr(CInt(AppSettings.bvzq)), ""})
         _queryExecutor.byoc(_commandText, reportData)
-        xls(accountData)
-        _commandText = xlj(New String() {"select * from Accounts where Account_Date Between ", xli(xlh(FromDatePicker), AppSettings.bwjk), " and ", xli(xlh(ToDatePicker), AppSettings.bwjk), " and CompanyID = ", xlc(AppSettings.bvzq), ""})
+        accountData.Clear()
+        _commandText = String.Concat(New String() {"select * from Accounts where Account_Date Between ", Format(FromDatePicker.Value, AppSettings.bwjk), " and ", Format(ToDatePicker.Value, AppSettings.bwjk), " and CompanyID = ", CStr(CInt(AppSettings.bvzq)), ""})
         _queryExecutor.byoc(_commandText, accountData)
         ' This pass adds rpTax less Paid for each travel row to debitBalance, which on entry holds any carried credit balance.
-        For rowIndex As Integer = 0 To xlw(xlv(xlu(xlt(reportData), 0))) - 1
+        For rowIndex As Integer = 0 To reportData.Tables(0).Rows.Count - 1
             Dim paidAmount As Double = 0.0
-            For accountIndex As Integer = 0 To xlw(xlv(xlu(xlt(accountData), 0))) - 1
-                If xll(xlk(xly(xlx(xlv(xlu(xlt(reportData), 0)), rowIndex), "TravelId"))) = xll(xlk(xly(xlx(xlv(xlu(xlt(accountData), 0)), accountIndex), "TravelId"))) Then
-                    paidAmount = xll(xlk(xly(xlx(xlv(xlu(xlt(accountData), 0)), accountIndex), "Paid")))
+            For accountIndex As Integer = 0 To accountData.Tables(0).Rows.Count - 1
+                If CDbl(reportData.Tables(0).Rows(rowIndex).Item("TravelId")) = CDbl(accountData.Tables(0).Rows(accountIndex).Item("TravelId")) Then
+                    paidAmount = CDbl(accountData.Tables(0).Rows(accountIndex).Item("Paid"))
                     Exit For
                 End If
             Next
-            xoe(fileNumber, New Object() {xlj(New String() {AppSettings.bwlk(xle(xly(xlx(xlv(xlu(xlt(reportData), 0)), rowIndex), "TravelId")), 4, True), "|", AppSettings.bwlk(xno(xle(xly(xlx(xlv(xlu(xlt(reportData), 0)), rowIndex), "Ittar Khad Description")), 35), 35, False), AppSettings.bwlk(xli(xll(xlk(xly(xlx(xlv(xlu(xlt(reportData), 0)), rowIndex), "rpTax"))) - paidAmount, ""), 16, True), "|", AppSettings.bwlk("", 16, True)})})
-            If xll(xlk(xly(xlx(xlv(xlu(xlt(reportData), 0)), rowIndex), "rpTax"))) - paidAmount > 0 Then
-                SaveReportRecord(1, xna(xly(xlx(xlv(xlu(xlt(reportData), 0)), rowIndex), "TravelId")), xll(xlk(xly(xlx(xlv(xlu(xlt(reportData), 0)), rowIndex), "rpTax"))) - paidAmount, postFlag)
+            PrintLine(fileNumber, String.Concat(New String() {AppSettings.bwlk(CStr(reportData.Tables(0).Rows(rowIndex).Item("TravelId")), 4, True), "|", AppSettings.bwlk(Strings.Left(CStr(reportData.Tables(0).Rows(rowIndex).Item("Ittar Khad Description")), 35), 35, False), AppSettings.bwlk(Format(CDbl(reportData.Tables(0).Rows(rowIndex).Item("rpTax")) - paidAmount, ""), 16, True), "|", AppSettings.bwlk("", 16, True)}))
+            If CDbl(reportData.Tables(0).Rows(rowIndex).Item("rpTax")) - paidAmount > 0 Then
+                SaveReportRecord(1, CInt(reportData.Tables(0).Rows(rowIndex).Item("TravelId")), CDbl(reportData.Tables(0).Rows(rowIndex).Item("rpTax")) - paidAmount, postFlag)
             Else
-                SaveReportRecord(xna(xly(xlx(xlv(xlu(xlt(reportData), 0)), rowIndex), "TravelId")), 1, xll(xlk(xly(xlx(xlv(xlu(xlt(reportData), 0)), rowIndex), "rpTax"))) - paidAmount, postFlag)
+                SaveReportRecord(CInt(reportData.Tables(0).Rows(rowIndex).Item("TravelId")), 1, CDbl(reportData.Tables(0).Rows(rowIndex).Item("rpTax")) - paidAmount, postFlag)
             End If
             lineCount = lineCount + 1
             If lineCount > 65 Then
@@ -348,27 +348,27 @@ Partial Public Class ReportForm
                 pageNumber = pageNumber + 1
                 lineCount = 13
             End If
-            debitBalance += xll(xlk(xly(xlx(xlv(xlu(xlt(reportData), 0)), rowIndex), "rpTax"))) - paidAmount
+            debitBalance += CDbl(reportData.Tables(0).Rows(rowIndex).Item("rpTax")) - paidAmount
         Next
         matched = False
-        For accountIndex As Integer = 0 To xlw(xlv(xlu(xlt(accountData), 0))) - 1
-            For rowIndex As Integer = 0 To xlw(xlv(xlu(xlt(reportData), 0))) - 1
+        For accountIndex As Integer = 0 To accountData.Tables(0).Rows.Count - 1
+            For rowIndex As Integer = 0 To reportData.Tables(0).Rows.Count - 1
                 ' Unlike the other unmatched-row passes, this one matches on VoucherNo. An account
                 ' row whose TravelId is in range can still print here if its VoucherNo differs.
-                If xll(xlk(xly(xlx(xlv(xlu(xlt(accountData), 0)), accountIndex), "VoucherNo"))) = xll(xlk(xly(xlx(xlv(xlu(xlt(reportData), 0)), rowIndex), "VoucherNo"))) Then
+                If CDbl(accountData.Tables(0).Rows(accountIndex).Item("VoucherNo")) = CDbl(reportData.Tables(0).Rows(rowIndex).Item("VoucherNo")) Then
                     matched = True
                     Exit For
                 End If
             Next
             If Not matched Then
-                xoe(fileNumber, New Object() {xlj(New String() {AppSettings.bwlk(xle(xly(xlx(xlv(xlu(xlt(accountData), 0)), accountIndex), "TravelId")), 4, True), "|", AppSettings.bwlk(xno(xle(xly(xlx(xlv(xlu(xlt(accountData), 0)), accountIndex), "Ittar Khad Description")), 35), 35, False), AppSettings.bwlk("", 16, True), "|", AppSettings.bwlk(xli(0 - xll(xlk(xly(xlx(xlv(xlu(xlt(accountData), 0)), accountIndex), "Bags"))), ""), 16, True)})})
-                SaveReportRecord(xna(xly(xlx(xlv(xlu(xlt(accountData), 0)), accountIndex), "TravelId")), 1, 0 - xll(xlk(xly(xlx(xlv(xlu(xlt(accountData), 0)), accountIndex), "Bags"))), postFlag)
-                debitBalance -= xll(xlk(xly(xlx(xlv(xlu(xlt(accountData), 0)), accountIndex), "Paid")))
+                PrintLine(fileNumber, String.Concat(New String() {AppSettings.bwlk(CStr(accountData.Tables(0).Rows(accountIndex).Item("TravelId")), 4, True), "|", AppSettings.bwlk(Strings.Left(CStr(accountData.Tables(0).Rows(accountIndex).Item("Ittar Khad Description")), 35), 35, False), AppSettings.bwlk("", 16, True), "|", AppSettings.bwlk(Format(0 - CDbl(accountData.Tables(0).Rows(accountIndex).Item("Bags")), ""), 16, True)}))
+                SaveReportRecord(CInt(accountData.Tables(0).Rows(accountIndex).Item("TravelId")), 1, 0 - CDbl(accountData.Tables(0).Rows(accountIndex).Item("Bags")), postFlag)
+                debitBalance -= CDbl(accountData.Tables(0).Rows(accountIndex).Item("Paid"))
             End If
             matched = False
         Next
 
-        xoe(fileNumber, New Object() {xlj(New String() {AppSettings.bwlk("", 4, True), "|", AppSettings.bwlk("Commission", 35, False), AppSettings.bwlk(xli(xpe(xmh(BalanceTextBox)), ""), 16, True), "|", AppSettings.bwlk("", 16, True)})})
+        PrintLine(fileNumber, String.Concat(New String() {AppSettings.bwlk("", 4, True), "|", AppSettings.bwlk("Commission", 35, False), AppSettings.bwlk(Format(CDbl(BalanceTextBox.Text), ""), 16, True), "|", AppSettings.bwlk("", 16, True)}))
         lineCount = lineCount + 1
         If lineCount > 65 Then
             PrintSummaryHeader(fileNumber, pageNumber)
@@ -377,34 +377,34 @@ Partial Public Class ReportForm
         End If
         ' BalanceTextBox is added to the debit side after its row is printed. The comparison below
         ' then sets the closing figure for the summary.
-        debitBalance = debitBalance + xpe(xmh(BalanceTextBox))
+        debitBalance = debitBalance + CDbl(BalanceTextBox.Text)
         ' Both of the following blocks test strict inequality, so equal balances print no closing
         ' rows. Example: debitBalance 500 and creditBalance 300 print 200 beside "Plus on behalf
         ' of office", then 500 twice.
         If debitBalance > creditBalance Then
             Dim difference As Double = debitBalance - creditBalance
-            xoe(fileNumber, New Object() {xlj(New String() {AppSettings.bwlk("", 4, True), "|", AppSettings.bwlk(xno("Plus on behalf of office", 35), 35, False), AppSettings.bwlk("", 16, True), "|", AppSettings.bwlk(xli(difference, ""), 16, True)})})
+            PrintLine(fileNumber, String.Concat(New String() {AppSettings.bwlk("", 4, True), "|", AppSettings.bwlk(Strings.Left("Plus on behalf of office", 35), 35, False), AppSettings.bwlk("", 16, True), "|", AppSettings.bwlk(Format(difference, ""), 16, True)}))
             lineCount = lineCount + 1
             If lineCount > 65 Then
                 PrintSummaryHeader(fileNumber, pageNumber)
                 pageNumber = pageNumber + 1
                 lineCount = 13
             End If
-            xoe(fileNumber, New Object() {""})
+            PrintLine(fileNumber, "")
             lineCount = lineCount + 1
             If lineCount > 65 Then
                 PrintSummaryHeader(fileNumber, pageNumber)
                 pageNumber = pageNumber + 1
                 lineCount = 13
             End If
-            xoe(fileNumber, New Object() {xlj(New String() {AppSettings.bwlk("", 4, True), "|", AppSettings.bwlk(xno("", 35), 35, False), AppSettings.bwlk(xli(debitBalance, ""), 16, True), "|", AppSettings.bwlk(xli(debitBalance, ""), 16, True)})})
+            PrintLine(fileNumber, String.Concat(New String() {AppSettings.bwlk("", 4, True), "|", AppSettings.bwlk(Strings.Left("", 35), 35, False), AppSettings.bwlk(Format(debitBalance, ""), 16, True), "|", AppSettings.bwlk(Format(debitBalance, ""), 16, True)}))
             lineCount = lineCount + 1
             If lineCount > 65 Then
                 PrintSummaryHeader(fileNumber, pageNumber)
                 pageNumber = pageNumber + 1
                 lineCount = 13
             End If
-            xoe(fileNumber, New Object() {""})
+            PrintLine(fileNumber, "")
             lineCount = lineCount + 1
             If lineCount > 65 Then
                 PrintSummaryHeader(fileNumber, pageNumber)
@@ -414,28 +414,28 @@ Partial Public Class ReportForm
         End If
         If creditBalance > debitBalance Then
             Dim difference As Double = creditBalance - debitBalance
-            xoe(fileNumber, New Object() {xlj(New String() {AppSettings.bwlk("", 4, True), "|", AppSettings.bwlk(xno("Plus on behalf of Truck", 35), 35, False), AppSettings.bwlk(xli(difference, ""), 16, True), "|", AppSettings.bwlk("", 16, True)})})
+            PrintLine(fileNumber, String.Concat(New String() {AppSettings.bwlk("", 4, True), "|", AppSettings.bwlk(Strings.Left("Plus on behalf of Truck", 35), 35, False), AppSettings.bwlk(Format(difference, ""), 16, True), "|", AppSettings.bwlk("", 16, True)}))
             lineCount = lineCount + 1
             If lineCount > 65 Then
                 PrintSummaryHeader(fileNumber, pageNumber)
                 pageNumber = pageNumber + 1
                 lineCount = 13
             End If
-            xoe(fileNumber, New Object() {""})
+            PrintLine(fileNumber, "")
             lineCount = lineCount + 1
             If lineCount > 65 Then
                 PrintSummaryHeader(fileNumber, pageNumber)
                 pageNumber = pageNumber + 1
                 lineCount = 13
             End If
-            xoe(fileNumber, New Object() {xlj(New String() {AppSettings.bwlk("", 4, True), "|", AppSettings.bwlk(xno("", 35), 35, False), AppSettings.bwlk(xli(creditBalance, ""), 16, True), "|", AppSettings.bwlk(xli(creditBalance, ""), 16, True)})})
+            PrintLine(fileNumber, String.Concat(New String() {AppSettings.bwlk("", 4, True), "|", AppSettings.bwlk(Strings.Left("", 35), 35, False), AppSettings.bwlk(Format(creditBalance, ""), 16, True), "|", AppSettings.bwlk(Format(creditBalance, ""), 16, True)}))
             lineCount = lineCount + 1
             If lineCount > 65 Then
                 PrintSummaryHeader(fileNumber, pageNumber)
                 pageNumber = pageNumber + 1
                 lineCount = 13
             End If
-            xoe(fileNumber, New Object() {""})
+            PrintLine(fileNumber, "")
             lineCount = lineCount + 1
             If lineCount > 65 Then
                 PrintSummaryHeader(fileNumber, pageNumber)
@@ -443,17 +443,17 @@ Partial Public Class ReportForm
                 lineCount = 13
             End If
         End If
-        xoe(fileNumber, New Object() {ChrW(18)})
+        PrintLine(fileNumber, ChrW(18))
         Finally
-            xnb(New Integer() {fileNumber})
+            FileClose(fileNumber)
         End Try
         ' Only selections 0 and 1 open a viewer. Any other value leaves the file written with
         ' nothing opened.
-        If xnc(OpenModeCombo) = 0 Then
-            xnd(xmf("Branolor_Ger_Sarkari.rpt", outputPath), AppWinStyle.MaximizedFocus, False, -1)
+        If OpenModeCombo.SelectedIndex = 0 Then
+            Shell("Branolor_Ger_Sarkari.rpt" & outputPath, AppWinStyle.MaximizedFocus, False, -1)
         End If
-        If xnc(OpenModeCombo) = 1 Then
-            xnd(xne("Branolor_With_Ger_Sarkari", outputPath, "AccountStatement"), AppWinStyle.NormalFocus, False, -1)
+        If OpenModeCombo.SelectedIndex = 1 Then
+            Shell("Branolor_With_Ger_Sarkari" & outputPath & "AccountStatement", AppWinStyle.NormalFocus, False, -1)
         End If
     End Sub
 End Class
