@@ -579,15 +579,7 @@ Public Class OrderListForm
     End Sub
 End Class
 
-' The route screens, reached through RouteHost.RouteGroup, which is My.Forms under another name.
-Friend Module RouteHost
-    Friend ReadOnly Property RouteGroup As My.MyProject.MyForms
-        Get
-            Return My.Forms
-        End Get
-    End Property
-End Module
-
+' The route screens, reached through My.Forms.
 Public Class PrimaryRoutes
     Inherits AbsentScreen
     Friend angs, anbz, angu, angw As New TextBox

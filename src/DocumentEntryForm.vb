@@ -475,24 +475,24 @@ Public Class DocumentEntryForm
 
         Select Case AppConfig.bvwh
             Case "FORM REIMBURSE"
-                RecordIdLabel.Text = RouteHost.RouteGroup.PrimaryRoutes.angs.Text
-                SummaryHintLabel.Text = RouteHost.RouteGroup.PrimaryRoutes.anbz.Text
-                TrNoTextBox.Text = RouteHost.RouteGroup.PrimaryRoutes.angu.Text
-                HeaderNameTextBox.Text = RouteHost.RouteGroup.PrimaryRoutes.angw.Text
+                RecordIdLabel.Text = My.Forms.PrimaryRoutes.angs.Text
+                SummaryHintLabel.Text = My.Forms.PrimaryRoutes.anbz.Text
+                TrNoTextBox.Text = My.Forms.PrimaryRoutes.angu.Text
+                HeaderNameTextBox.Text = My.Forms.PrimaryRoutes.angw.Text
                 LoadProductLookup()
                 LoadOwnerLookup()
             Case "FORM BARANG MASUK"
-                RecordIdLabel.Text = RouteHost.RouteGroup.SecondaryRoutes.aozs.Text
-                TrNoTextBox.Text = RouteHost.RouteGroup.SecondaryRoutes.aozc.Text
-                HeaderNameTextBox.Text = RouteHost.RouteGroup.SecondaryRoutes.aozp.Text
-                SummaryHintLabel.Text = RouteHost.RouteGroup.SecondaryRoutes.aozh.Text
+                RecordIdLabel.Text = My.Forms.SecondaryRoutes.aozs.Text
+                TrNoTextBox.Text = My.Forms.SecondaryRoutes.aozc.Text
+                HeaderNameTextBox.Text = My.Forms.SecondaryRoutes.aozp.Text
+                SummaryHintLabel.Text = My.Forms.SecondaryRoutes.aozh.Text
                 LoadProductLookupByCategory()
                 LoadOwnerLookupByCategory()
             Case "FORM BARANG KELUAR"
-                RecordIdLabel.Text = RouteHost.RouteGroup.TertiaryRoutes.aqdu.Text
-                SummaryHintLabel.Text = RouteHost.RouteGroup.TertiaryRoutes.apzo.Text
-                TrNoTextBox.Text = RouteHost.RouteGroup.TertiaryRoutes.aqdw.Text
-                HeaderNameTextBox.Text = RouteHost.RouteGroup.TertiaryRoutes.aqdy.Text
+                RecordIdLabel.Text = My.Forms.TertiaryRoutes.aqdu.Text
+                SummaryHintLabel.Text = My.Forms.TertiaryRoutes.apzo.Text
+                TrNoTextBox.Text = My.Forms.TertiaryRoutes.aqdw.Text
+                HeaderNameTextBox.Text = My.Forms.TertiaryRoutes.aqdy.Text
                 LoadProductLookup()
                 LoadOwnerLookup()
         End Select
@@ -555,14 +555,14 @@ Public Class DocumentEntryForm
 
         Select Case AppConfig.bvwh
             Case "FORM REIMBURSE"
-                RouteHost.RouteGroup.PrimaryRoutes.anmz()
-                RouteHost.RouteGroup.PrimaryRoutes.anlx("", CInt(SummaryHintLabel.Text))
+                My.Forms.PrimaryRoutes.anmz()
+                My.Forms.PrimaryRoutes.anlx("", CInt(SummaryHintLabel.Text))
             Case "FORM BARANG MASUK"
-                RouteHost.RouteGroup.SecondaryRoutes.apih()
-                RouteHost.RouteGroup.SecondaryRoutes.aphg("", CInt(SummaryHintLabel.Text), "")
+                My.Forms.SecondaryRoutes.apih()
+                My.Forms.SecondaryRoutes.aphg("", CInt(SummaryHintLabel.Text), "")
             Case "FORM BARANG KELUAR"
-                RouteHost.RouteGroup.TertiaryRoutes.aqky()
-                RouteHost.RouteGroup.TertiaryRoutes.aqjy("", CInt(SummaryHintLabel.Text))
+                My.Forms.TertiaryRoutes.aqky()
+                My.Forms.TertiaryRoutes.aqjy("", CInt(SummaryHintLabel.Text))
         End Select
 
         ' Clears the mode, so a later load of this form without setting bvwh falls through every
