@@ -353,21 +353,21 @@ Partial Public Class RecordEntryForm4
         ' table. Rows(i) is the row just added only because each typed table starts empty. A
         ' source table with more columns than the typed one would raise an index error.
         For i As Integer = 0 To ds.Tables(0).Rows.Count - 1
-            reportData.bzxt("Table").Rows.Add()
+            reportData.Tables("Table").Rows.Add()
             For i2 As Integer = 0 To ds.Tables(0).Columns.Count - 1
-                reportData.bzxt("Table").Rows(i).Item(i2) = ds.Tables(0).Rows(i).Item(i2)
+                reportData.Tables("Table").Rows(i).Item(i2) = ds.Tables(0).Rows(i).Item(i2)
             Next
         Next
         For i As Integer = 0 To dsct.Tables(0).Rows.Count - 1
-            reportData.bzxt("ct").Rows.Add()
+            reportData.Tables("ct").Rows.Add()
             For i2 As Integer = 0 To dsct.Tables(0).Columns.Count - 1
-                reportData.bzxt("ct").Rows(i).Item(i2) = dsct.Tables(0).Rows(i).Item(i2)
+                reportData.Tables("ct").Rows(i).Item(i2) = dsct.Tables(0).Rows(i).Item(i2)
             Next
         Next
         For i As Integer = 0 To dshd.Tables(0).Rows.Count - 1
-            reportData.bzxt("hd").Rows.Add()
+            reportData.Tables("hd").Rows.Add()
             For i2 As Integer = 0 To dshd.Tables(0).Columns.Count - 1
-                reportData.bzxt("hd").Rows(i).Item(i2) = dshd.Tables(0).Rows(i).Item(i2)
+                reportData.Tables("hd").Rows(i).Item(i2) = dshd.Tables(0).Rows(i).Item(i2)
             Next
         Next
 
@@ -444,9 +444,9 @@ Partial Public Class RecordEntryForm4
         _dataAccess.byoc(_sqlText, dshd)
         Dim reportData As New TypedDataSet
         For i As Integer = 0 To dshd.Tables(0).Rows.Count - 1
-            reportData.bzxt("Table").Rows.Add()
+            reportData.Tables("Table").Rows.Add()
             For i2 As Integer = 0 To dshd.Tables(0).Columns.Count - 1
-                reportData.bzxt("Table").Rows(i).Item(i2) = dshd.Tables(0).Rows(i).Item(i2)
+                reportData.Tables("Table").Rows(i).Item(i2) = dshd.Tables(0).Rows(i).Item(i2)
             Next
         Next
 

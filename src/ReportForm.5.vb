@@ -218,11 +218,11 @@ Partial Public Class ReportForm
         ' reportData is new and empty, so each Rows.Add creates row index x and Rows(x) addresses
         ' the row just added.
         For x = 0 To lastIndex
-            reportData.bzxt("F").Rows.Add()
+            reportData.Tables("F").Rows.Add()
             ' Copies by column position. The typed table "F" needs at least as many columns as the
             ' query result, in the same order.
             For col = 0 To dts.Tables(0).Columns.Count - 1
-                reportData.bzxt("F").Rows(x).Item(col) = dts.Tables(0).Rows(x).Item(col)
+                reportData.Tables("F").Rows(x).Item(col) = dts.Tables(0).Rows(x).Item(col)
             Next
         Next
 
@@ -276,11 +276,11 @@ Partial Public Class ReportForm
         Dim reportData As New TypedDataSet
         Dim lastIndex As Integer = dts.Tables(0).Rows.Count - 1
         For x = 0 To lastIndex
-            reportData.bzxt("F").Rows.Add()
+            reportData.Tables("F").Rows.Add()
             ' Copies by column position, so the typed table "F" needs at least as many columns as
             ' the query result.
             For col = 0 To dts.Tables(0).Columns.Count - 1
-                reportData.bzxt("F").Rows(x).Item(col) = dts.Tables(0).Rows(x).Item(col)
+                reportData.Tables("F").Rows(x).Item(col) = dts.Tables(0).Rows(x).Item(col)
             Next
         Next
 

@@ -13,12 +13,12 @@ Public Class ReportForm9
         dataAccess.byoc(sqlString, sourceData)
         Dim test As TypedDataSet = New TypedDataSet
         For t = 0 To sourceData.Tables(0).Rows.Count - 1
-            test.bzxt("daruiden").Rows.Add()
+            test.Tables("daruiden").Rows.Add()
             For i = 0 To sourceData.Tables(0).Columns.Count - 1
                 ' Values are copied by column position, so the query's columns must match the
                 ' typed "daruiden" table in count and order. Row t is valid only because the typed
                 ' set is new and empty.
-                test.bzxt("daruiden").Rows(t).Item(i) = sourceData.Tables(0).Rows(t).Item(i)
+                test.Tables("daruiden").Rows(t).Item(i) = sourceData.Tables(0).Rows(t).Item(i)
             Next
         Next
         ' A new typed set replaces the old one on each load. The grid still reads the "daruiden"

@@ -79,12 +79,6 @@ Partial Public Class TypedDataSet
         End Get
     End Property
 
-    Public ReadOnly Property bzxt() As Global.System.Data.DataTableCollection
-        Get
-            Return MyBase.Tables
-        End Get
-    End Property
-
     Public ReadOnly Property AllTables() As Global.System.Data.DataTableCollection
         Get
             Return MyBase.Tables
