@@ -1,4 +1,4 @@
--- Tables and procedures of group A's screens: CodeMaintenanceForm and CustomerForm (CodeMaintenanceForm2's stores are in MsStore.sql).
+-- Tables and procedures of the screens CodeMaintenanceForm and CustomerForm (CodeMaintenanceForm2's stores are in MsStore.sql).
 
 -- CodeMaintenanceForm: the units, listed by Founder. Its group box (@UserID) is the unit's Type,
 -- the value the screen loads back into it.

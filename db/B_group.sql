@@ -1,4 +1,4 @@
--- The tables and procedures of the group B screens whose SQL is in plain view. The procedures'
+-- The tables and procedures of the screens below whose SQL is in plain view. The procedures'
 -- bodies are not in the repository: each returns the columns its screen reads and stores the
 -- values its screen sends, in the plainest form.
 

@@ -1,4 +1,4 @@
--- Group C: the tables, views, procedures and functions that the group's screens run in plain view.
+-- The tables, views, procedures and functions that the screens below run in plain view.
 
 -- GridForm3: the material register, the result rows of each material and the sub-account contents.
 CREATE TABLE Register_Mat (

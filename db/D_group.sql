@@ -1,4 +1,4 @@
--- Tables and procedures of group D's screens (MainForm, PageEditorForm2, ProductEntryForm, ...).
+-- Tables and procedures of the screens below (MainForm, PageEditorForm2, ProductEntryForm, ...).
 
 -- PageEditorForm2: the exchange rates, one row per currency (MaNgoaiTe) and rate date (NgayCapID).
 -- The first commit calls the list and the rates by one name, spd_Core_CurrencyRate: the screen

@@ -1,4 +1,4 @@
--- The tables and procedures of the group E screens (RecordEditorForm*, RecordEntryForm*): only
+-- The tables and procedures of the screens below (RecordEditorForm*, RecordEntryForm*): only
 -- the columns their queries name.
 
 -- RecordEditorForm4: the code rows it lists (idrug = 1) and edits. Both procedures take the row's

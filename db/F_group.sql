@@ -1,4 +1,4 @@
--- The tables and procedures of the group F screens whose SQL is in plain view (RecordsForm2,
+-- The tables and procedures of the screens below whose SQL is in plain view (RecordsForm2,
 -- RecordGridForm, RecordsForm3, AssetPurchaseForm, RecordForm2): only the columns their queries name.
 
 -- RecordsForm2: the position levels.

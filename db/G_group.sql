@@ -1,4 +1,4 @@
--- The tables of the group G screens (ReportForm14, ReportForm16, ReportForm18, ReportForm19,
+-- The tables of the screens below (ReportForm14, ReportForm16, ReportForm18, ReportForm19,
 -- ReportForm23): only the columns their queries name.
 
 -- ReportForm14: the cost sheets of trips by external trucks, with their delivery notes, vendors,

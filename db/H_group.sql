@@ -1,4 +1,4 @@
--- The tables and procedures of the group H screens (ReportForm8, ReportForm9, RptPrintingSale_History,
+-- The tables and procedures of the screens below (ReportForm8, ReportForm9, RptPrintingSale_History,
 -- SalesPivotForm, SearchForm, ...). The procedures' bodies are not in the repository: each returns
 -- the columns its screen reads, in the order the screen copies them.
 
@@ -170,7 +170,7 @@ CREATE TABLE Product (
     proPrice float,
     phieuNum float,
     phieXuatDonGiaVND float,
-    Name nvarchar(100) -- EntryForm6's product lookup (group C)
+    Name nvarchar(100) -- EntryForm6's product lookup
 )
 GO
 CREATE TABLE NhomKhoLKNhomHang (

@@ -1,4 +1,4 @@
-' Group A's screens against the SQL Server stand-in (db/A_group.sql, db/MsStore.sql): each screen is opened
+' Screens against the SQL Server stand-in (db/A_group.sql, db/MsStore.sql): each screen is opened
 ' under Xvfb, filled in and its buttons pressed as a user would, and the result read back from the screen or
 ' the database.
 <Collection("Database")>

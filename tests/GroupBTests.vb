@@ -1,4 +1,4 @@
-' The group B screens against the SQL Server stand-in (db/B_group.sql): each is opened as the program
+' Screens against the SQL Server stand-in (db/B_group.sql): each is opened as the program
 ' opens it, its input entered and its button pressed, and the result read back from the screen or
 ' the database.
 <Collection("Database")>

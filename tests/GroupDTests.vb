@@ -1,4 +1,4 @@
-' Group D's screens against the SQL Server stand-in (db/D_group.sql): each screen is opened under Xvfb,
+' Screens against the SQL Server stand-in (db/D_group.sql): each screen is opened under Xvfb,
 ' filled in and its buttons pressed as a user would, and the result read back from the screen or the database.
 <Collection("Database")>
 Public Class GroupDTests
