@@ -137,12 +137,12 @@ Partial Class AccountsForm
     Public Function CountByCategory(ByVal categoryId As Integer) As Integer
         ' The count is limited to this machine name and user name, as well as the period and
         ' company.
-        Me._sql = "SELECT COUNT(*) FROM AccountEntries WHERE CategoryId = " & categoryId & " AND Computer = '" & MyServices2.Computer.Name & "' AND UserName = '" & QuoteText(AppSettings.UserName) & "' AND EntryDate >= '" & Format(AppSettings.PeriodStart, AppSettings.SqlDateFormat) & "' AND EntryDate <= '" & Format(AppSettings.PeriodEnd, AppSettings.SqlDateFormat) & "' AND CompanyId = " & AppSettings.CompanyId
+        Me._sql = "SELECT COUNT(*) FROM AccountEntries WHERE CategoryId = " & categoryId & " AND Computer = '" & My.Computer.Name & "' AND UserName = '" & QuoteText(AppSettings.UserName) & "' AND EntryDate >= '" & Format(AppSettings.PeriodStart, AppSettings.SqlDateFormat) & "' AND EntryDate <= '" & Format(AppSettings.PeriodEnd, AppSettings.SqlDateFormat) & "' AND CompanyId = " & AppSettings.CompanyId
         Return CInt(Me._dataAccess.ExecuteScalar(Me._sql))
     End Function
 
     Public Function GetCodeByIds(ByVal categoryId As Integer, ByVal typeId As Integer) As String
-        Me._sql = "SELECT Code FROM AccountEntries WHERE CategoryId = " & categoryId & " AND TypeId = " & typeId & " AND Computer = '" & MyServices2.Computer.Name & "' AND UserName = '" & QuoteText(AppSettings.UserName) & "'"
+        Me._sql = "SELECT Code FROM AccountEntries WHERE CategoryId = " & categoryId & " AND TypeId = " & typeId & " AND Computer = '" & My.Computer.Name & "' AND UserName = '" & QuoteText(AppSettings.UserName) & "'"
         Return CStr(Me._dataAccess.ExecuteScalar(Me._sql))
     End Function
 
@@ -180,7 +180,7 @@ Partial Class AccountsForm
         ' The group-right check applies only when the selected role index is not 0, and both
         ' checks must pass. VB "And" does not short-circuit, so HasGroupRight runs even for index
         ' 0.
-        If MyServices2.Forms.SessionInfo.CurrentRole.SelectedIndex <> 0 And Not AppSettings.HasGroupRight("U2") Then
+        If My.Forms.SessionInfo.CurrentRole.SelectedIndex <> 0 And Not AppSettings.HasGroupRight("U2") Then
             MsgBox("Bạn Chưa được phân quyền Cập nhật (Bổ sung, Tác nghiệp)", MsgBoxStyle.Information)
             Exit Sub
         End If
@@ -195,7 +195,7 @@ Partial Class AccountsForm
 
     Private Sub OnEditClick(ByVal sender As System.Object, ByVal e As System.EventArgs)
 
-        If MyServices2.Forms.SessionInfo.CurrentRole.SelectedIndex <> 0 And Not AppSettings.HasGroupRight("E") Then
+        If My.Forms.SessionInfo.CurrentRole.SelectedIndex <> 0 And Not AppSettings.HasGroupRight("E") Then
             MsgBox("Bạn Chưa được phân quyền Cập nhật (Bổ sung, Tác nghiệp)", MsgBoxStyle.Information)
             Exit Sub
         End If
@@ -284,7 +284,7 @@ Partial Class AccountsForm
     End Function
 
     Private Sub OnDeleteClick(ByVal sender As System.Object, ByVal e As System.EventArgs)
-        If MyServices2.Forms.SessionInfo.CurrentRole.SelectedIndex <> 0 And Not AppSettings.HasGroupRight("U2") Then
+        If My.Forms.SessionInfo.CurrentRole.SelectedIndex <> 0 And Not AppSettings.HasGroupRight("U2") Then
             MsgBox("Bạn Chưa được phân quyền Cập nhật (Bổ sung, Tác nghiệp)", MsgBoxStyle.Information)
             Exit Sub
         End If
@@ -363,7 +363,7 @@ Partial Class AccountsForm
             Me.UndoButton.Enabled = False
             ' The entry is loaded and the buttons are set before the rights check, so an
             ' unauthorised user still sees the record; only EndEntry is skipped.
-            If MyServices2.Forms.SessionInfo.CurrentRole.SelectedIndex <> 0 And Not AppSettings.HasGroupRight("E") Then
+            If My.Forms.SessionInfo.CurrentRole.SelectedIndex <> 0 And Not AppSettings.HasGroupRight("E") Then
                 MsgBox("Bạn Chưa được phân quyền Cập nhật (Bổ sung, Tác nghiệp)", MsgBoxStyle.Information)
                 Exit Sub
             End If
@@ -467,7 +467,7 @@ Partial Class AccountsForm
         viewer.Viewer.Report = report
         viewer.Viewer.Refresh()
         ' The viewer opens as an MDI child of the session form.
-        viewer.MdiParent = MyServices2.Forms.SessionInfo
+        viewer.MdiParent = My.Forms.SessionInfo
         viewer.Show()
     End Sub
 
@@ -492,7 +492,7 @@ Partial Class AccountsForm
         Dim viewer As New ReportViewerForm("", Nothing, "", printDirect)
         viewer.Viewer.Report = report
         viewer.Viewer.Refresh()
-        viewer.MdiParent = MyServices2.Forms.SessionInfo
+        viewer.MdiParent = My.Forms.SessionInfo
         viewer.Show()
     End Sub
 
@@ -565,7 +565,7 @@ Partial Class AccountsForm
             Me._dataAccess.AddParameter("@p23", SqlDataType.varchar, "N", ParamDirection.Input, True)
             Me._dataAccess.AddParameter("@p24", SqlDataType.DateTime, DBNull.Value, ParamDirection.Input, True)
         End If
-        Me._dataAccess.AddParameter("@p26", SqlDataType.varchar, MyServices2.Computer.Name, ParamDirection.Input, True)
+        Me._dataAccess.AddParameter("@p26", SqlDataType.varchar, My.Computer.Name, ParamDirection.Input, True)
         ' The time stamp is sent as text in AppSettings.DateTimeFormat followed by 24-hour time.
         Me._dataAccess.AddParameter("@p27", SqlDataType.DateTime, DateTime.Now.ToString(AppSettings.DateTimeFormat & " HH:mm:ss"), ParamDirection.Input, True)
         Me._dataAccess.AddParameter("@p28", SqlDataType.varchar, AppSettings.UserName, ParamDirection.Input, True)
@@ -604,7 +604,7 @@ Partial Class AccountsForm
         viewer = New ReportViewerForm("", Nothing, "", printDirect)
         viewer.Viewer.Report = report
         viewer.Viewer.Refresh()
-        viewer.MdiParent = MyServices2.Forms.SessionInfo
+        viewer.MdiParent = My.Forms.SessionInfo
         ' For a direct print, the report goes to the printer and the viewer is created but never
         ' shown.
         If printDirect Then

@@ -179,7 +179,7 @@ Partial Public Class AccountsForm
             Exit Sub
         End If
         AppSettings.currentTask = [Module].uq(Of String)(1368258519UI)
-        ShowFormDialog(MyServices2.Forms.SettlementDialog)
+        ShowFormDialog(My.Forms.SettlementDialog)
         RefreshSummaryTotals()
     End Sub
     Public Sub RefreshSummaryTotals()
@@ -361,13 +361,13 @@ Partial Public Class AccountsForm
     Private Sub ShowFirstSettingsDialog(ByVal sender As System.Object, ByVal e As System.EventArgs)
         If ParseVal(GetControlText(EntryIdTextBox)) > 0 Then
             AppSettings.currentSection = [Module].ut(Of String)(232566282UI)
-            MyServices2.Forms.FirstSettingsDialog.ShowDialog()
+            My.Forms.FirstSettingsDialog.ShowDialog()
         End If
     End Sub
     Private Sub ShowSecondSettingsDialog(ByVal sender As System.Object, ByVal e As System.EventArgs)
         If ParseVal(GetControlText(EntryIdTextBox)) > 0 Then
             AppSettings.currentMode = [Module].us(Of String)(2947883263UI)
-            MyServices2.Forms.SecondSettingsDialog.ShowDialog()
+            My.Forms.SecondSettingsDialog.ShowDialog()
         End If
     End Sub
     Private Sub RunBatchExport(ByVal sender As System.Object, ByVal e As System.EventArgs)
@@ -382,7 +382,7 @@ Partial Public Class AccountsForm
         _dataAccess.AddParameter([Module].up(Of String)(1764682982UI), SqlDataType.DateTime, FormatValue(CObj(System.DateTime.Now), AppSettings.DateTimeFormat), ParamDirection.Input, True)
         _dataAccess.AddParameter([Module].ur(Of String)(3868379810UI), SqlDataType.int, CObj(AppSettings.UserId), ParamDirection.Input, True)
         _dataAccess.AddParameter([Module].up(Of String)(2521402274UI), SqlDataType.int, CObj(ParseVal(GetControlText(EntryIdTextBox))), ParamDirection.Input, True)
-        _dataAccess.AddParameter([Module].uq(Of String)(4120783916UI), SqlDataType.varchar, GetComputerName(MyServices2.Computer), ParamDirection.Input, True)
+        _dataAccess.AddParameter([Module].uq(Of String)(4120783916UI), SqlDataType.varchar, GetComputerName(My.Computer), ParamDirection.Input, True)
         _dataAccess.AddParameter([Module].up(Of String)(888605245UI), SqlDataType.DateTime, System.DateTime.Now.ToString(ConcatTwoStrings(AppSettings.DateTimeFormat, [Module].uq(Of String)(3411558969UI))), ParamDirection.Input, True)
         _dataAccess.AddParameter([Module].us(Of String)(369602822UI), SqlDataType.varchar, AppSettings.UserName, ParamDirection.Input, True)
         _dataAccess.AddParameter([Module].us(Of String)(1193990130UI), SqlDataType.varchar, "", ParamDirection.Input, True)
@@ -491,12 +491,12 @@ Partial Public Class AccountsForm
     End Sub
     Private Sub OpenNewItemEditor(ByVal sender As System.Object, ByVal e As DevExpress.XtraEditors.Controls.ButtonPressedEventArgs)
         If GetButtonIndex(GetPressedButton(e)) = 1 Then
-            CloseParentForm(MyServices2.Forms.LabelSetB)
+            CloseParentForm(My.Forms.LabelSetB)
             AppSettings.IsPickMode = True
             AppSettings.PickSource = [Module].us(Of String)(3964612646UI)
-            SetControlText(MyServices2.Forms.LabelSetB.NameTextBox, _startDateText)
-            ShowFormDialog(MyServices2.Forms.LabelSetB)
-            FocusControl(MyServices2.Forms.LabelSetB.CodeTextBox)
+            SetControlText(My.Forms.LabelSetB.NameTextBox, _startDateText)
+            ShowFormDialog(My.Forms.LabelSetB)
+            FocusControl(My.Forms.LabelSetB.CodeTextBox)
             ConfigureCustomerLookup(CategoryLookUp, [Module].ur(Of String)(696934187UI), [Module].uq(Of String)(4212125284UI))
             _sql = ConcatTwoStrings([Module].ut(Of String)(3163903989UI), ConvertIntToString(AppSettings.BranchId))
             SetEditValue(CategoryLookUp, GetObjectValueCopy(_dataAccess.ExecuteScalar(_sql)))
@@ -504,12 +504,12 @@ Partial Public Class AccountsForm
     End Sub
     Private Sub OpenNewPartEditor(ByVal sender As System.Object, ByVal e As DevExpress.XtraEditors.Controls.ButtonPressedEventArgs)
         If GetButtonIndex(GetPressedButton(e)) = 1 Then
-            CloseParentForm(MyServices2.Forms.LabelSetD)
+            CloseParentForm(My.Forms.LabelSetD)
             AppSettings.IsPickMode = True
             AppSettings.PickSource = [Module].ur(Of String)(1284779774UI)
-            SetControlText(MyServices2.Forms.LabelSetD.NameTextBox, _endDateText)
-            ShowFormDialog(MyServices2.Forms.LabelSetD)
-            FocusControl(MyServices2.Forms.LabelSetD.CodeTextBox)
+            SetControlText(My.Forms.LabelSetD.NameTextBox, _endDateText)
+            ShowFormDialog(My.Forms.LabelSetD)
+            FocusControl(My.Forms.LabelSetD.CodeTextBox)
             ConfigureBranchLookup(CurrencyLookUp, JoinThreeStrings([Module].uq(Of String)(468724892UI), ConvertIntToString(AppSettings.BranchId), [Module].us(Of String)(3639405510UI)), [Module].uq(Of String)(1890925600UI))
             _sql = ConcatTwoStrings([Module].ur(Of String)(4038109227UI), ConvertIntToString(AppSettings.BranchId))
             SetEditValue(CurrencyLookUp, GetObjectValueCopy(_dataAccess.ExecuteScalar(_sql)))

@@ -275,7 +275,7 @@ Public Class CodeMaintenanceForm2
     End Sub
 
     Private Sub NewButton_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles _newButton.Click
-        If MyServices2.Forms.SessionInfo.CurrentRole.SelectedIndex <> 0 And Not AppSettings.HasModuleAccess("MsStore") Then
+        If My.Forms.SessionInfo.CurrentRole.SelectedIndex <> 0 And Not AppSettings.HasModuleAccess("MsStore") Then
             MsgBox("You do not have access to this menu.", MsgBoxStyle.Information)
             Exit Sub
         End If
@@ -288,7 +288,7 @@ Public Class CodeMaintenanceForm2
     End Sub
 
     Private Sub EditButton_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles _editButton.Click
-        If MyServices2.Forms.SessionInfo.CurrentRole.SelectedIndex <> 0 And Not AppSettings.HasModuleAccess("MsStore") Then
+        If My.Forms.SessionInfo.CurrentRole.SelectedIndex <> 0 And Not AppSettings.HasModuleAccess("MsStore") Then
             MsgBox("You do not have access to this menu.", MsgBoxStyle.Information)
             Exit Sub
         End If
@@ -331,7 +331,7 @@ Public Class CodeMaintenanceForm2
     End Sub
 
     Private Sub DeleteButton_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles _deleteButton.Click
-        If MyServices2.Forms.SessionInfo.CurrentRole.SelectedIndex <> 0 And Not AppSettings.HasModuleAccess("MsStore") Then
+        If My.Forms.SessionInfo.CurrentRole.SelectedIndex <> 0 And Not AppSettings.HasModuleAccess("MsStore") Then
             MsgBox("You do not have access to this menu.", MsgBoxStyle.Information)
             Exit Sub
         End If
@@ -368,7 +368,7 @@ Public Class CodeMaintenanceForm2
     Private Sub Grid_DoubleClick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles _gridView.DoubleClick
         If _gridView.GetSelectedRows.Length Then
             Call LoadSelectedRow()
-            If MyServices2.Forms.SessionInfo.CurrentRole.SelectedIndex <> 0 And Not AppSettings.HasModuleAccess("MsStore") Then
+            If My.Forms.SessionInfo.CurrentRole.SelectedIndex <> 0 And Not AppSettings.HasModuleAccess("MsStore") Then
                 MsgBox("You do not have access to this menu.", MsgBoxStyle.Information)
                 Exit Sub
             End If

@@ -191,7 +191,7 @@ Public Class CustomerForm
         ' ledgerCode are linked to the customer but not mapped.
         strQuery = "EXEC spCustomerLedgerMap '" & payableCode & "', '" & salesCode & "', '" & returnCode & "', '" & rebateCode & "', '" & commissionCode & "', '" & chargesCode & "', " & CStr(Val(NoticeLabel.Text))
         slExecuteQuery.ExecuteNonQuery(strQuery)
-        MyServices2.Forms.SessionInfo.ShowStatus(MyServices2.Forms.SessionInfo.StatusBarLabel, "Customer Added")
+        My.Forms.SessionInfo.ShowStatus(My.Forms.SessionInfo.StatusBarLabel, "Customer Added")
     End Sub
 
     Public Sub WriteAuditLog(ByVal value As String, ByVal category As String)
@@ -731,7 +731,7 @@ Public Class CustomerForm
             LoadSelectedRow()
             ' Role index 0 skips the view permission check; edit permission is still required
             ' below.
-            If MyServices2.Forms.SessionInfo.CurrentRole.SelectedIndex <> 0 And Not AppSettings.HasAccess("CustomerForm") Then
+            If My.Forms.SessionInfo.CurrentRole.SelectedIndex <> 0 And Not AppSettings.HasAccess("CustomerForm") Then
                 MsgBox("No permission for view", MsgBoxStyle.Information)
                 Exit Sub
             End If
@@ -788,7 +788,7 @@ Public Class CustomerForm
         If (Asc(e.KeyChar) >= 65 And Asc(e.KeyChar) <= 90) Or (Asc(e.KeyChar) >= 97 And Asc(e.KeyChar) <= 122) Or (Asc(e.KeyChar) >= 48 And Asc(e.KeyChar) <= 57) Then
             AppSettings.LookupStartText = CStr(e.KeyChar)
             AppSettings.bvyi = CStr("Search For " & sender.Tag & " ")
-            MyServices2.Forms.LookupForm.ShowDialog()
+            My.Forms.LookupForm.ShowDialog()
         End If
     End Sub
 
@@ -800,7 +800,7 @@ Public Class CustomerForm
         Select Case e.KeyCode
             Case Keys.F1
                 AppSettings.bvyi = CStr("Search For " & sender.Tag & " ")
-                MyServices2.Forms.LookupForm.ShowDialog()
+                My.Forms.LookupForm.ShowDialog()
             Case Keys.F2
                 ' A blank Tag would give the lookup value no category, so it is refused.
                 If Trim(CStr(sender.Tag)) = "" Then
@@ -820,7 +820,7 @@ Public Class CustomerForm
 
     Private Sub Lookup_DoubleClick(sender As Object, e As System.EventArgs) Handles StatusBox.DoubleClick, AmountBox.DoubleClick, TitleBox.DoubleClick
         AppSettings.bvyi = CStr("Search For " & sender.Tag & " ")
-        MyServices2.Forms.LookupForm.ShowDialog()
+        My.Forms.LookupForm.ShowDialog()
     End Sub
 
     Private Sub PhotoPathBox_DoubleClick(sender As Object, e As System.EventArgs) Handles PhotoPathBox.DoubleClick

@@ -62,45 +62,45 @@ Partial Public Class DataEntryForm
                 Select Case True
                     Case sender Is FleetTextBox
                         AppSettings.LookupQuery = "SelectFleetUpdate"
-                        MyServices2.Forms.LookupForm.ShowDialog()
+                        My.Forms.LookupForm.ShowDialog()
                     Case sender Is TruckTextBox
                         AppSettings.LookupQuery = "SelectListCarNormal"
-                        MyServices2.Forms.LookupForm.ShowDialog()
+                        My.Forms.LookupForm.ShowDialog()
                     Case sender Is ProductTextBox
                         AppSettings.LookupQuery = "SelectProductUpdate"
-                        MyServices2.Forms.LookupForm.ShowDialog()
+                        My.Forms.LookupForm.ShowDialog()
                     Case sender Is CustomerTextBox
                         AppSettings.LookupQuery = "SelectCustomerUpdate1"
-                        MyServices2.Forms.LookupForm.ShowDialog()
+                        My.Forms.LookupForm.ShowDialog()
                     Case sender Is AgencyTextBox
                         AppSettings.LookupProcedure = "SelectAgencyUpdate"
-                        MyServices2.Forms.AgencyLookupForm.ShowDialog()
+                        My.Forms.AgencyLookupForm.ShowDialog()
                     Case sender Is QuantityTextBox
                         AppSettings.LookupProcedure = "SP_Get_Driver"
-                        MyServices2.Forms.DriverLookupForm.ShowDialog()
+                        My.Forms.DriverLookupForm.ShowDialog()
                 End Select
             Case Keys.F2
                 Select Case True
                     Case sender Is FleetTextBox
                         AppSettings.IsEditMode = True
                         AppSettings.EditQuery = "SelectFleetUpdate"
-                        MyServices2.Forms.EditForm.MdiParent = MyServices2.Forms.SessionInfo
-                        MyServices2.Forms.EditForm.Show()
+                        My.Forms.EditForm.MdiParent = My.Forms.SessionInfo
+                        My.Forms.EditForm.Show()
                     Case sender Is TruckTextBox
                         AppSettings.IsEditMode = True
                         AppSettings.EditQuery = "SP_Get_Truck"
-                        MyServices2.Forms.EditForm.MdiParent = MyServices2.Forms.SessionInfo
-                        MyServices2.Forms.EditForm.Show()
+                        My.Forms.EditForm.MdiParent = My.Forms.SessionInfo
+                        My.Forms.EditForm.Show()
                     Case sender Is ProductTextBox
                         AppSettings.IsEditMode = True
                         AppSettings.EditQuery = "SelectProductUpdate"
-                        MyServices2.Forms.EditForm.MdiParent = MyServices2.Forms.SessionInfo
-                        MyServices2.Forms.EditForm.Show()
+                        My.Forms.EditForm.MdiParent = My.Forms.SessionInfo
+                        My.Forms.EditForm.Show()
                     Case sender Is CustomerTextBox
                         AppSettings.IsEditMode = True
                         AppSettings.EditQuery = "SelectCustomerUpdate1"
-                        MyServices2.Forms.EditForm.MdiParent = MyServices2.Forms.SessionInfo
-                        MyServices2.Forms.EditForm.Show()
+                        My.Forms.EditForm.MdiParent = My.Forms.SessionInfo
+                        My.Forms.EditForm.Show()
                 End Select
         End Select
     End Sub
@@ -108,28 +108,28 @@ Partial Public Class DataEntryForm
         Select Case True
             Case sender Is FleetTextBox
                 AppSettings.LookupQuery = "SelectFleetUpdate"
-                MyServices2.Forms.LookupForm.ShowDialog()
+                My.Forms.LookupForm.ShowDialog()
             Case sender Is TruckTextBox
                 AppSettings.LookupQuery = "SelectListCarNormal"
-                MyServices2.Forms.LookupForm.ShowDialog()
+                My.Forms.LookupForm.ShowDialog()
             Case sender Is ProductTextBox
                 AppSettings.LookupQuery = "SelectProductUpdate"
-                MyServices2.Forms.LookupForm.ShowDialog()
+                My.Forms.LookupForm.ShowDialog()
             Case sender Is CustomerTextBox
                 AppSettings.LookupQuery = "SelectCustomerUpdate1"
-                MyServices2.Forms.LookupForm.ShowDialog()
+                My.Forms.LookupForm.ShowDialog()
             Case sender Is AgencyTextBox
                 AppSettings.LookupProcedure = "SelectAgencyUpdate"
-                MyServices2.Forms.AgencyLookupForm.ShowDialog()
+                My.Forms.AgencyLookupForm.ShowDialog()
             Case sender Is QuantityTextBox
                 AppSettings.LookupProcedure = "SP_Get_Driver"
-                MyServices2.Forms.DriverLookupForm.ShowDialog()
+                My.Forms.DriverLookupForm.ShowDialog()
         End Select
     End Sub
     Private Sub OnQuantityChanged(sender As System.Object, e As System.EventArgs)
         If sender Is QuantityTextBox = True Then
             AppSettings.LookupProcedure = "SP_Get_Driver"
-            MyServices2.Forms.DriverLookupForm.ShowDialog()
+            My.Forms.DriverLookupForm.ShowDialog()
         Else
             Exit Sub
         End If
@@ -151,22 +151,22 @@ Partial Public Class DataEntryForm
             Select Case True
                 Case sender Is FleetTextBox
                     AppSettings.LookupQuery = "SelectFleetUpdate"
-                    MyServices2.Forms.LookupForm.ShowDialog()
+                    My.Forms.LookupForm.ShowDialog()
                 Case sender Is TruckTextBox
                     AppSettings.LookupQuery = "SP_Get_Truck"
-                    MyServices2.Forms.LookupForm.ShowDialog()
+                    My.Forms.LookupForm.ShowDialog()
                 Case sender Is ProductTextBox
                     AppSettings.LookupQuery = "SelectProductUpdate"
-                    MyServices2.Forms.LookupForm.ShowDialog()
+                    My.Forms.LookupForm.ShowDialog()
                 Case sender Is CustomerTextBox
                     AppSettings.LookupQuery = "SelectCustomerUpdate1"
-                    MyServices2.Forms.LookupForm.ShowDialog()
+                    My.Forms.LookupForm.ShowDialog()
                 Case sender Is AgencyTextBox
                     AppSettings.LookupProcedure = "SelectAgencyUpdate"
-                    MyServices2.Forms.AgencyLookupForm.ShowDialog()
+                    My.Forms.AgencyLookupForm.ShowDialog()
                 Case sender Is QuantityTextBox
                     AppSettings.LookupProcedure = "SP_Get_Driver"
-                    MyServices2.Forms.DriverLookupForm.ShowDialog()
+                    My.Forms.DriverLookupForm.ShowDialog()
             End Select
         End If
     End Sub
@@ -350,7 +350,7 @@ Partial Public Class DataEntryForm
 
 #Region "Reports"
     Private Sub ReleaseViewerReport()
-        Dim previous As ReportDocument = TryCast(MyServices2.Forms.ReportConfig.ReportViewer.ReportSource, ReportDocument)
+        Dim previous As ReportDocument = TryCast(My.Forms.ReportConfig.ReportViewer.ReportSource, ReportDocument)
         If previous IsNot Nothing Then
             previous.Close()
             previous.Dispose()
@@ -388,9 +388,9 @@ Partial Public Class DataEntryForm
         paramValues.Add(discreteValue)
         paramField.ApplyCurrentValues(paramValues)
         Call ReleaseViewerReport()
-        MyServices2.Forms.ReportConfig.ReportViewer.ReportSource = report
-        MyServices2.Forms.ReportConfig.ReportViewer.Refresh()
-        MyServices2.Forms.ReportConfig.Show()
+        My.Forms.ReportConfig.ReportViewer.ReportSource = report
+        My.Forms.ReportConfig.ReportViewer.Refresh()
+        My.Forms.ReportConfig.Show()
     End Sub
     Public Sub ShowSummaryReport(id As Integer, reportFile As String)
         Dim headerData As New DataSet
@@ -416,9 +416,9 @@ Partial Public Class DataEntryForm
         report.Load(Strings.Left(Application.StartupPath, Len(Application.StartupPath) - 9) & "" & reportFile)
         report.SetDataSource(reportData)
         Call ReleaseViewerReport()
-        MyServices2.Forms.ReportConfig.ReportViewer.ReportSource = report
-        MyServices2.Forms.ReportConfig.ReportViewer.Refresh()
-        MyServices2.Forms.ReportConfig.Show()
+        My.Forms.ReportConfig.ReportViewer.ReportSource = report
+        My.Forms.ReportConfig.ReportViewer.Refresh()
+        My.Forms.ReportConfig.Show()
     End Sub
     Public Sub ShowFullReport(id As Integer, reportFile As String)
         Dim headerData As New DataSet
@@ -453,9 +453,9 @@ Partial Public Class DataEntryForm
         report.Load(Strings.Left(Application.StartupPath, Len(Application.StartupPath) - 9) & "" & reportFile)
         report.SetDataSource(reportData)
         Call ReleaseViewerReport()
-        MyServices2.Forms.ReportConfig.ReportViewer.ReportSource = report
-        MyServices2.Forms.ReportConfig.ReportViewer.Refresh()
-        MyServices2.Forms.ReportConfig.Show()
+        My.Forms.ReportConfig.ReportViewer.ReportSource = report
+        My.Forms.ReportConfig.ReportViewer.Refresh()
+        My.Forms.ReportConfig.Show()
     End Sub
 #End Region
 

@@ -432,7 +432,7 @@ Partial Class DataEntryForm
     ''' another workstation or user gets its own count.
     ''' </summary>
     Public Function CountRecordsByKey(ByVal key As Integer) As Integer
-        SqlText = ConcatAll(New String() {[Module].Text3(Of String)(2649363749UI), IntToString(key), [Module].Text2(Of String)(2978745362UI), Replace(GetMachineName(MyServices2.Computer), "'", "''"), [Module].Text5(Of String)(1444074498UI), Replace(AppSettings.UserName, "'", "''"), [Module].Text4(Of String)(2148681640UI), FormatValue(AppSettings.FromDate, [Module].Text1(Of String)(3114851240UI)), [Module].Text3(Of String)(1598280578UI), FormatValue(AppSettings.ToDate, [Module].Text3(Of String)(3951897083UI)), [Module].Text2(Of String)(3655970382UI), IntToString(AppSettings.BranchId)})
+        SqlText = ConcatAll(New String() {[Module].Text3(Of String)(2649363749UI), IntToString(key), [Module].Text2(Of String)(2978745362UI), Replace(GetMachineName(My.Computer), "'", "''"), [Module].Text5(Of String)(1444074498UI), Replace(AppSettings.UserName, "'", "''"), [Module].Text4(Of String)(2148681640UI), FormatValue(AppSettings.FromDate, [Module].Text1(Of String)(3114851240UI)), [Module].Text3(Of String)(1598280578UI), FormatValue(AppSettings.ToDate, [Module].Text3(Of String)(3951897083UI)), [Module].Text2(Of String)(3655970382UI), IntToString(AppSettings.BranchId)})
         Return ToInteger(Database.ExecuteScalar(SqlText))
     End Function
     ''' <summary>
@@ -440,7 +440,7 @@ Partial Class DataEntryForm
     ''' name.
     ''' </summary>
     Public Function GetGridValue(ByVal row As Integer, ByVal column As Integer) As String
-        SqlText = ConcatAll(New String() {[Module].Text2(Of String)(1102635385UI), IntToString(row), [Module].Text4(Of String)(3344766UI), IntToString(column), [Module].Text1(Of String)(3075181491UI), Replace(GetMachineName(MyServices2.Computer), "'", "''"), [Module].Text3(Of String)(2298803060UI), Replace(AppSettings.UserName, "'", "''"), [Module].Text5(Of String)(477316574UI)})
+        SqlText = ConcatAll(New String() {[Module].Text2(Of String)(1102635385UI), IntToString(row), [Module].Text4(Of String)(3344766UI), IntToString(column), [Module].Text1(Of String)(3075181491UI), Replace(GetMachineName(My.Computer), "'", "''"), [Module].Text3(Of String)(2298803060UI), Replace(AppSettings.UserName, "'", "''"), [Module].Text5(Of String)(477316574UI)})
         Return ObjectToString(Database.ExecuteScalar(SqlText))
     End Function
     Public Function GetValueByCode(ByVal code As String) As String

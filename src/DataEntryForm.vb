@@ -329,7 +329,7 @@ Partial Public Class DataEntryForm
 
         DuplicateTransaction(BalanceAcc, BalanceAccParent, typeLevel, MovementAcc, movementNum, disType)
 
-        SQLSTR = "" & BalanceAcc & "" & MovementAcc & "" & AppSettings.CurrentUserId & "" & MyServices2.Computer.Name & "" & AppSettings.CurrentUserName & ""
+        SQLSTR = "" & BalanceAcc & "" & MovementAcc & "" & AppSettings.CurrentUserId & "" & My.Computer.Name & "" & AppSettings.CurrentUserName & ""
         Dim DetailedID As Integer = CInt(clDBCONN.ExecuteScalar(SQLSTR))
 
         clDBCONN.PrepareCommand("", CommandKind.StoredProcedure)

@@ -111,13 +111,13 @@ Partial Public Class DataEntryForm2
 
     Private Sub OnCustomerButtonPressed(ByVal sender As System.Object, ByVal e As DevExpress.XtraEditors.Controls.ButtonPressedEventArgs)
         If e.Button.Index = 1 Then
-            MyServices2.Forms.LabelSetB.Close()
+            My.Forms.LabelSetB.Close()
             AppSettings.IsCopy = True
             AppSettings.GoToId = "Customer"
             ' The lookup form opens with the current search text already filled in.
-            MyServices2.Forms.LabelSetB.SearchTextBox.Text = _searchExpression
-            MyServices2.Forms.LabelSetB.ShowDialog()
-            MyServices2.Forms.LabelSetB.NameTextBox.Focus()
+            My.Forms.LabelSetB.SearchTextBox.Text = _searchExpression
+            My.Forms.LabelSetB.ShowDialog()
+            My.Forms.LabelSetB.NameTextBox.Focus()
             ' After the dialog closes, the list is refilled and the highest CustomerID for the
             ' current company is selected.
             FillCustomerLookUp(CustomerLookUp, "Customers", "CustomerName")
@@ -128,12 +128,12 @@ Partial Public Class DataEntryForm2
 
     Private Sub OnProductButtonPressed(ByVal sender As System.Object, ByVal e As DevExpress.XtraEditors.Controls.ButtonPressedEventArgs)
         If e.Button.Index = 1 Then
-            MyServices2.Forms.LabelSetD.Close()
+            My.Forms.LabelSetD.Close()
             AppSettings.IsCopy = True
             AppSettings.GoToId = "Supplier"
-            MyServices2.Forms.LabelSetD.SearchTextBox.Text = _groupExpression
-            MyServices2.Forms.LabelSetD.ShowDialog()
-            MyServices2.Forms.LabelSetD.NameTextBox.Focus()
+            My.Forms.LabelSetD.SearchTextBox.Text = _groupExpression
+            My.Forms.LabelSetD.ShowDialog()
+            My.Forms.LabelSetD.NameTextBox.Focus()
             ' Suppliers are refilled for the current company, ordered by name, and the highest
             ' SupplierID is then selected.
             FillSupplierLookUp(SupplierLookUp, "SELECT SupplierID, SupplierName FROM Suppliers WHERE CompanyID = " & CStr(AppSettings.CurrentId) & " ORDER BY SupplierName", "SupplierName")
@@ -201,7 +201,7 @@ Partial Public Class DataEntryForm2
         End If
         If _mode = 0 Then
             AppSettings.SelectedKey = "BillDetails"
-            MyServices2.Forms.RecordDetail.ShowDialog()
+            My.Forms.RecordDetail.ShowDialog()
         End If
     End Sub
 

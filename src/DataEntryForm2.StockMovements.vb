@@ -58,7 +58,7 @@ Partial Public Class DataEntryForm2
             _dataAccess.AddParameter("@orderdate", SqlDataType.DateTime, DBNull.Value, ParamDirection.Input, True)
         End If
 
-        _dataAccess.AddParameter("@deliverymanid", SqlDataType.varchar, MyServices2.Computer.Name, ParamDirection.Input, True)
+        _dataAccess.AddParameter("@deliverymanid", SqlDataType.varchar, My.Computer.Name, ParamDirection.Input, True)
         _dataAccess.AddParameter("@productiondateres", SqlDataType.DateTime, DateTime.Now.ToString(AppSettings.DateFormat & " HH:mm:ss"), ParamDirection.Input, True)
         _dataAccess.AddParameter("@productiontime", SqlDataType.varchar, AppSettings.UserName, ParamDirection.Input, True)
         _dataAccess.AddParameter("@accountrecordcode", SqlDataType.varchar, "", ParamDirection.Input, True)
@@ -103,7 +103,7 @@ Partial Public Class DataEntryForm2
 
         InsertSale(stockId, categoryId, groupId, periodId, recordId, actionDate, Val(QuantityBox.Text))
 
-        _sqlText = "exec [_add_stokbarcode] " & stockId & "," & periodId & "," & AppSettings.UserId & ",'" & QuoteSqlText(MyServices2.Computer.Name) & "','" & QuoteSqlText(AppSettings.UserName) & "'"
+        _sqlText = "exec [_add_stokbarcode] " & stockId & "," & periodId & "," & AppSettings.UserId & ",'" & QuoteSqlText(My.Computer.Name) & "','" & QuoteSqlText(AppSettings.UserName) & "'"
         Dim movementId As Integer = CInt(_dataAccess.ExecuteScalar(_sqlText))
 
         _dataAccess.SetCommand("pr_stockstockmovementadd", CommandKind.StoredProcedure)
@@ -193,7 +193,7 @@ Partial Public Class DataEntryForm2
             _dataAccess.AddParameter("@orderdate", SqlDataType.DateTime, DBNull.Value, ParamDirection.Input, True)
         End If
 
-        _dataAccess.AddParameter("@deliverymanid", SqlDataType.varchar, MyServices2.Computer.Name, ParamDirection.Input, True)
+        _dataAccess.AddParameter("@deliverymanid", SqlDataType.varchar, My.Computer.Name, ParamDirection.Input, True)
         _dataAccess.AddParameter("@productiondateres", SqlDataType.DateTime, DateTime.Now.ToString(AppSettings.DateFormat & " HH:mm:ss"), ParamDirection.Input, True)
         _dataAccess.AddParameter("@productiontime", SqlDataType.varchar, AppSettings.UserName, ParamDirection.Input, True)
         _dataAccess.AddParameter("@accountrecordcode", SqlDataType.varchar, "", ParamDirection.Input, True)

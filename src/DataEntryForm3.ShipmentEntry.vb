@@ -82,7 +82,7 @@ Partial Public Class DataEntryForm3
 
         ' The first role in the list bypasses the screen access check. Every other role also needs
         ' DataEntryScreen access.
-        If MyServices2.Forms.SessionInfo.CurrentRole.SelectedIndex <> 0 And Not AppSettings.HasAccess("DataEntryScreen") Then
+        If My.Forms.SessionInfo.CurrentRole.SelectedIndex <> 0 And Not AppSettings.HasAccess("DataEntryScreen") Then
             MsgBox("You are able to view only,you do not have permission to update or add record", MsgBoxStyle.Information)
             Exit Sub
         End If
@@ -188,15 +188,15 @@ Partial Public Class DataEntryForm3
             AppSettings.LookupText = CStr(e.KeyChar)
             If sender.Equals(TextBoxSix) Then
                 AppSettings.LookupQuery = "AccountSearch"
-                MyServices2.Forms.LookupForm.ShowDialog()
+                My.Forms.LookupForm.ShowDialog()
             End If
             If sender.Equals(_referenceTextBox) Then
                 AppSettings.LookupQuery = "ReferenceSearch"
-                MyServices2.Forms.LookupForm.ShowDialog()
+                My.Forms.LookupForm.ShowDialog()
             End If
             If sender.Equals(txtInvoiceRateNo) Then
                 AppSettings.LookupQuery = "InvoiceSearch"
-                MyServices2.Forms.LookupForm.ShowDialog()
+                My.Forms.LookupForm.ShowDialog()
             End If
         End If
     End Sub
@@ -256,34 +256,34 @@ Partial Public Class DataEntryForm3
         Select Case e.KeyCode
             Case Keys.F1
                 AppSettings.LookupQuery = "HelpSearch"
-                MyServices2.Forms.LookupForm.ShowDialog()
+                My.Forms.LookupForm.ShowDialog()
             Case Keys.F2
                 ' F2 opens the list as a non-modal MDI child of SessionInfo. F1 opens a modal
                 ' lookup.
-                MyServices2.Forms.ListForm.MdiParent = MyServices2.Forms.SessionInfo
-                MyServices2.Forms.ListForm.Show()
+                My.Forms.ListForm.MdiParent = My.Forms.SessionInfo
+                My.Forms.ListForm.Show()
         End Select
     End Sub
 
     Private Sub OnHelpClick(sender As Object, e As EventArgs)
         AppSettings.LookupQuery = "AccountSearch"
-        MyServices2.Forms.LookupForm.ShowDialog()
+        My.Forms.LookupForm.ShowDialog()
     End Sub
 
     Private Sub OnListKeyDown(sender As Object, e As KeyEventArgs)
         Select Case e.KeyCode
             Case Keys.F1
                 AppSettings.LookupQuery = "ListSearch"
-                MyServices2.Forms.LookupForm.ShowDialog()
+                My.Forms.LookupForm.ShowDialog()
             Case Keys.F2
-                MyServices2.Forms.ListForm.MdiParent = MyServices2.Forms.SessionInfo
-                MyServices2.Forms.ListForm.Show()
+                My.Forms.ListForm.MdiParent = My.Forms.SessionInfo
+                My.Forms.ListForm.Show()
         End Select
     End Sub
 
     Private Sub OnListHelpClick(sender As Object, e As EventArgs)
         AppSettings.LookupQuery = "ListHelpSearch"
-        MyServices2.Forms.LookupForm.ShowDialog()
+        My.Forms.LookupForm.ShowDialog()
     End Sub
 
     Private Sub OnDeleteKeyDown(sender As Object, e As KeyEventArgs)
@@ -308,13 +308,13 @@ Partial Public Class DataEntryForm3
                 txtInvoiceRate.Text = "0.00"
             Case Keys.F1
                 AppSettings.LookupQuery = "InvoiceRateSearch"
-                MyServices2.Forms.LookupForm.ShowDialog()
+                My.Forms.LookupForm.ShowDialog()
         End Select
     End Sub
 
     Private Sub OnOpenHelpClick(sender As Object, e As EventArgs)
         AppSettings.LookupQuery = "OpenHelpSearch"
-        MyServices2.Forms.LookupForm.ShowDialog()
+        My.Forms.LookupForm.ShowDialog()
     End Sub
 
     Private Sub OnDueDateChanged(sender As Object, e As EventArgs)
@@ -353,7 +353,7 @@ Partial Public Class DataEntryForm3
 
     Private Sub OnGridCellClick(sender As Object, e As DataGridViewCellEventArgs)
         If _listGrid.SelectedRows.Count <> 0 Then
-            If MyServices2.Forms.SessionInfo.CurrentRole.SelectedIndex <> 0 And Not AppSettings.HasAccess("DataEntryScreen") Then
+            If My.Forms.SessionInfo.CurrentRole.SelectedIndex <> 0 And Not AppSettings.HasAccess("DataEntryScreen") Then
                 MsgBox("You are able to view only,you do not have permission to update or add record", MsgBoxStyle.Information)
                 Exit Sub
             End If

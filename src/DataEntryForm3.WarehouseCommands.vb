@@ -303,12 +303,12 @@ Partial Public Class DataEntryForm3
     End Function
 
     Public Function GetLockCount(ByVal commandNumber As Integer) As Integer
-        SqlText = "" & CStr(commandNumber) & "" & MyServices2.Computer.Name & "" & AppSettings.LoginUser & "" & Format(AppSettings.PeriodStart, AppSettings.SqlDateFormat) & "" & Format(AppSettings.PeriodEnd, AppSettings.SqlDateFormat) & "" & CStr(AppSettings.CurrentUnitId)
+        SqlText = "" & CStr(commandNumber) & "" & My.Computer.Name & "" & AppSettings.LoginUser & "" & Format(AppSettings.PeriodStart, AppSettings.SqlDateFormat) & "" & Format(AppSettings.PeriodEnd, AppSettings.SqlDateFormat) & "" & CStr(AppSettings.CurrentUnitId)
         Return CInt(Database2.GetValue(SqlText))
     End Function
 
     Public Function GetLockInfo(ByVal commandNumber As Integer, ByVal sequence As Integer) As String
-        SqlText = "" & CStr(commandNumber) & "" & CStr(sequence) & "" & MyServices2.Computer.Name & "" & AppSettings.LoginUser & ""
+        SqlText = "" & CStr(commandNumber) & "" & CStr(sequence) & "" & My.Computer.Name & "" & AppSettings.LoginUser & ""
         Return CStr(Database2.GetValue(SqlText))
     End Function
 
@@ -351,7 +351,7 @@ Partial Public Class DataEntryForm3
     End Sub
 
     Private Sub EditButton_Click(ByVal sender As Object, ByVal e As EventArgs)
-        If MyServices2.Forms.SessionInfo.CurrentRole.SelectedIndex <> 0 And Not AppSettings.CanAccess("") Then
+        If My.Forms.SessionInfo.CurrentRole.SelectedIndex <> 0 And Not AppSettings.CanAccess("") Then
             MsgBox("", MsgBoxStyle.Information)
             Exit Sub
         End If
@@ -364,7 +364,7 @@ Partial Public Class DataEntryForm3
     End Sub
 
     Private Sub AddButton_Click(ByVal sender As Object, ByVal e As EventArgs)
-        If MyServices2.Forms.SessionInfo.CurrentRole.SelectedIndex <> 0 And Not AppSettings.CanAccess("") Then
+        If My.Forms.SessionInfo.CurrentRole.SelectedIndex <> 0 And Not AppSettings.CanAccess("") Then
             MsgBox("", MsgBoxStyle.Information)
             Exit Sub
         End If

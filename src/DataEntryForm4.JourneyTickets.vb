@@ -121,9 +121,9 @@ Partial Public Class DataEntryForm4
             If cash Then
                 rptDoc.PrintToPrinter(1, False, 0, 0)
             Else
-                MyServices2.Forms.ReportConfig.CrystalReportViewer1.ReportSource = rptDoc
-                MyServices2.Forms.ReportConfig.CrystalReportViewer1.Refresh()
-                MyServices2.Forms.ReportConfig.Show()
+                My.Forms.ReportConfig.CrystalReportViewer1.ReportSource = rptDoc
+                My.Forms.ReportConfig.CrystalReportViewer1.Refresh()
+                My.Forms.ReportConfig.Show()
             End If
         Else
             ' Val turns empty or non-numeric input into 0, which falls to Case Else and does
@@ -132,9 +132,9 @@ Partial Public Class DataEntryForm4
                 Case 1
                     rptDoc.PrintToPrinter(CInt(Val(AppSettings.PrinterCopies)), False, 0, 0)
                 Case 2
-                    MyServices2.Forms.ReportConfig.CrystalReportViewer1.ReportSource = rptDoc
-                    MyServices2.Forms.ReportConfig.CrystalReportViewer1.Refresh()
-                    MyServices2.Forms.ReportConfig.Show()
+                    My.Forms.ReportConfig.CrystalReportViewer1.ReportSource = rptDoc
+                    My.Forms.ReportConfig.CrystalReportViewer1.Refresh()
+                    My.Forms.ReportConfig.Show()
                 Case Else
             End Select
 
@@ -150,14 +150,14 @@ Partial Public Class DataEntryForm4
 
             Dim export_file As String = Application.StartupPath & "" & ContactTextBox.Text & "" & screen_H & ""
 
-            MyServices2.Forms.ReportConfig.CrystalReportViewer1.ReportSource = rptDoc
-            MyServices2.Forms.ReportConfig.CrystalReportViewer1.Refresh()
+            My.Forms.ReportConfig.CrystalReportViewer1.ReportSource = rptDoc
+            My.Forms.ReportConfig.CrystalReportViewer1.Refresh()
             rptDoc.ExportToDisk(ExportFormatType.PortableDocFormat, export_file)
 
         End If
 
         ' A document not handed to the viewer is released once printing and export are done.
-        If MyServices2.Forms.ReportConfig.CrystalReportViewer1.ReportSource IsNot rptDoc Then
+        If My.Forms.ReportConfig.CrystalReportViewer1.ReportSource IsNot rptDoc Then
             rptDoc.Close()
             rptDoc.Dispose()
         End If
@@ -335,7 +335,7 @@ Partial Public Class DataEntryForm4
             If DetailGrid.Columns(DetailGrid.CurrentCell.ColumnIndex).Name = "" Then
 
                 AppSettings.LookupMode = ""
-                MyServices2.Forms.HelpNavigator.ShowDialog()
+                My.Forms.HelpNavigator.ShowDialog()
             End If
         End If
 
@@ -423,7 +423,7 @@ Partial Public Class DataEntryForm4
                 If DetailGrid.Columns(DetailGrid.CurrentCell.ColumnIndex).Name = "" Then
 
                     AppSettings.LookupMode = ""
-                    MyServices2.Forms.HelpNavigator.ShowDialog()
+                    My.Forms.HelpNavigator.ShowDialog()
                 End If
 
             ' This case always matches, so it catches every key not handled above.
@@ -499,7 +499,7 @@ Partial Public Class DataEntryForm4
 
         If DetailGrid.Columns(DetailGrid.CurrentCell.ColumnIndex).Name = "" Then
             AppSettings.LookupMode = ""
-            MyServices2.Forms.HelpNavigator.ShowDialog()
+            My.Forms.HelpNavigator.ShowDialog()
         End If
 
     End Sub

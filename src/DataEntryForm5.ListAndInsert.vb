@@ -231,7 +231,7 @@ Partial Public Class DataEntryForm5
         _database.AddParameter([Module].ur(Of String)(2428386098UI), SqlDataType.[int], AppSettings.CurrentUserId, ParamDirection.[Input], True)
         _database.AddParameter([Module].uq(Of String)(145426428UI), SqlDataType.[int], 0, ParamDirection.[Input], True)
         _database.AddParameter([Module].uq(Of String)(951712201UI), SqlDataType.[int], AppSettings.CurrentUserId, ParamDirection.[Input], True)
-        _database.AddParameter([Module].ur(Of String)(1780977468UI), SqlDataType.varchar, GetComputerName(MyServices2.Computer), ParamDirection.[Input], True)
+        _database.AddParameter([Module].ur(Of String)(1780977468UI), SqlDataType.varchar, GetComputerName(My.Computer), ParamDirection.[Input], True)
         _database.AddParameter([Module].ur(Of String)(498321512UI), SqlDataType.[date], Date.Now.ToString(ConcatText(AppSettings.DateFormat, [Module].ur(Of String)(1748708429UI))), ParamDirection.[Input], True)
         _database.AddParameter([Module].us(Of String)(369602822UI), SqlDataType.varchar, AppSettings.StationId, ParamDirection.[Input], True)
         Select Case _modeComboBox.Text

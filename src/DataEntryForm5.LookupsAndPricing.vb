@@ -114,7 +114,7 @@ Partial Public Class DataEntryForm5
 
     Private Sub ShowHelpTopic(sender As Object, e As EventArgs)
         AppSettings.HelpTopic = "DataEntry"
-        MyServices2.Forms.HelpViewerForm.ShowDialog()
+        My.Forms.HelpViewerForm.ShowDialog()
     End Sub
 
     ''' <summary>
@@ -444,12 +444,12 @@ Partial Public Class DataEntryForm5
     ''' filled in. ShowDialog blocks until the user closes it.
     ''' </summary>
     Private Sub CommitFirstBatch(sender As Object, e As EventArgs)
-        MyServices2.Forms.SiteEntryForm.Close()
+        My.Forms.SiteEntryForm.Close()
         AppSettings.IsEntryMode = True
         AppSettings.EntryMode = "Add"
-        MyServices2.Forms.SiteEntryForm.CodeTextBox.Text = _pendingSiteCode
-        MyServices2.Forms.SiteEntryForm.ShowDialog()
-        MyServices2.Forms.SiteEntryForm.NameTextBox.Focus()
+        My.Forms.SiteEntryForm.CodeTextBox.Text = _pendingSiteCode
+        My.Forms.SiteEntryForm.ShowDialog()
+        My.Forms.SiteEntryForm.NameTextBox.Focus()
         BindSiteLookUp(_siteLookUp, "SELECT CODE, NAME FROM SITE WHERE COMPANY_ID = " & AppSettings.CompanyId & " ORDER BY NAME", "Site")
         ' Selects the highest SITE_ID for the company, which is taken as the record just added in
         ' the dialog.
@@ -458,12 +458,12 @@ Partial Public Class DataEntryForm5
     End Sub
 
     Private Sub CommitSecondBatch(sender As Object, e As EventArgs)
-        MyServices2.Forms.UnitEntryForm.Close()
+        My.Forms.UnitEntryForm.Close()
         AppSettings.IsEntryMode = True
         AppSettings.EntryMode = "Add"
-        MyServices2.Forms.UnitEntryForm.CodeTextBox.Text = _pendingUnitCode
-        MyServices2.Forms.UnitEntryForm.ShowDialog()
-        MyServices2.Forms.UnitEntryForm.NameTextBox.Focus()
+        My.Forms.UnitEntryForm.CodeTextBox.Text = _pendingUnitCode
+        My.Forms.UnitEntryForm.ShowDialog()
+        My.Forms.UnitEntryForm.NameTextBox.Focus()
         BindUnitLookUp(_unitLookUp, "SELECT CODE, NAME FROM UNIT WHERE COMPANY_ID = " & AppSettings.CompanyId & " ORDER BY NAME", "Units")
         ' Same rule as for sites: the highest UNIT_ID is taken as the unit just added.
         _currentCode = "SELECT MAX(UNIT_ID) FROM UNIT WHERE COMPANY_ID = " & AppSettings.CompanyId
@@ -471,12 +471,12 @@ Partial Public Class DataEntryForm5
     End Sub
 
     Private Sub CommitThirdBatch(sender As Object, e As EventArgs)
-        MyServices2.Forms.ClientEntryForm.Close()
+        My.Forms.ClientEntryForm.Close()
         AppSettings.IsEntryMode = True
         AppSettings.EntryMode = "Add"
-        MyServices2.Forms.ClientEntryForm.CodeTextBox.Text = _pendingClientCode
-        MyServices2.Forms.ClientEntryForm.ShowDialog()
-        MyServices2.Forms.ClientEntryForm.NameTextBox.Focus()
+        My.Forms.ClientEntryForm.CodeTextBox.Text = _pendingClientCode
+        My.Forms.ClientEntryForm.ShowDialog()
+        My.Forms.ClientEntryForm.NameTextBox.Focus()
         BindClientLookUp(ItemLookUp, "SELECT CODE, NAME FROM CLIENT WHERE COMPANY_ID = " & AppSettings.CompanyId & " ORDER BY CODE", "Clients")
         ' Same rule: the highest CLIENT_ID is taken as the client just added.
         _currentCode = "SELECT MAX(CLIENT_ID) FROM CLIENT WHERE COMPANY_ID = " & AppSettings.CompanyId

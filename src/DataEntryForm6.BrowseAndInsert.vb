@@ -252,7 +252,7 @@ Partial Public Class DataEntryForm6
         _command.AddParameter("", SqlDataType.int, AppSettings.BranchId, ParamDirection.Input, True)
         _command.AddParameter("", SqlDataType.int, 0, ParamDirection.Input, True)
         _command.AddParameter("", SqlDataType.int, AppSettings.BranchId, ParamDirection.Input, True)
-        _command.AddParameter("", SqlDataType.varchar, MyServices2.Computer.Name, ParamDirection.Input, True)
+        _command.AddParameter("", SqlDataType.varchar, My.Computer.Name, ParamDirection.Input, True)
         ' Date.Now is sent as a string in AppSettings.DateFormat, so a time part survives only if
         ' that format includes one.
         _command.AddParameter("", SqlDataType.DateTime, Date.Now.ToString(AppSettings.DateFormat & ""), ParamDirection.Input, True)

@@ -293,16 +293,16 @@ Partial Class DataEntryForm6
         Select Case AppSettings.bwap
             Case nc.bwva
                 ResetButton.PerformClick()
-                SearchCaptionLabel.Text = CStr(CDbl(MyServices2.Forms.ciqz.acug.Text))
-                FilterLookUp.Text = MyServices2.Forms.ciqz.acyu.Text
-                DatePicker.Text = MyServices2.Forms.ciqz.aczm.Text
+                SearchCaptionLabel.Text = CStr(CDbl(My.Forms.ciqz.acug.Text))
+                FilterLookUp.Text = My.Forms.ciqz.acyu.Text
+                DatePicker.Text = My.Forms.ciqz.aczm.Text
                 CodeBox.Focus()
                 SearchDetails(AppSettings.DefaultFilter, CInt(CDbl(SearchCaptionLabel.Text)), 0)
             Case nc.bwvb
-                SearchCaptionLabel.Text = CStr(CDbl(MyServices2.Forms.ciqz.acug.Text))
+                SearchCaptionLabel.Text = CStr(CDbl(My.Forms.ciqz.acug.Text))
                 ' The group number comes from the focused row of acwu on the calling form. The
                 ' bwva branch passes 0 as the group instead.
-                GroupLabel.Text = CStr(CDbl(MyServices2.Forms.ciqz.acwu.GetFocusedRowCellValue(nc.bfgs)))
+                GroupLabel.Text = CStr(CDbl(My.Forms.ciqz.acwu.GetFocusedRowCellValue(nc.bfgs)))
                 SearchDetails(AppSettings.DefaultFilter, CInt(CDbl(SearchCaptionLabel.Text)), CInt(CDbl(GroupLabel.Text)))
                 RefreshEditors()
                 ' Leaves _editMode at 0 and the date editable after the record is loaded.
@@ -310,7 +310,7 @@ Partial Class DataEntryForm6
         End Select
         ' Takes the note from the calling form only when the box is empty, so a note already
         ' present is kept.
-        If NoteBox.Text = "" Then NoteBox.Text = MyServices2.Forms.ciqz.acvd.Text
+        If NoteBox.Text = "" Then NoteBox.Text = My.Forms.ciqz.acvd.Text
     End Sub
     Sub SetupAutoComplete(ByVal query As String, ByVal editor As DevExpress.XtraEditors.TextEdit)
         Dim suggestions As AutoCompleteStringCollection = New AutoCompleteStringCollection()

@@ -358,9 +358,9 @@ Partial Public Class DataEntryForm7
         ' dialog runs.
         AppSettings.IsNewEntry = True
         AppSettings.EntryTableName = "Branches"
-        MyServices2.Forms.MasterEntryForm.TitleLabel.Text = _captionText
-        MyServices2.Forms.MasterEntryForm.ShowDialog()
-        MyServices2.Forms.MasterEntryForm.NameTextBox.Focus()
+        My.Forms.MasterEntryForm.TitleLabel.Text = _captionText
+        My.Forms.MasterEntryForm.ShowDialog()
+        My.Forms.MasterEntryForm.NameTextBox.Focus()
         ' ShowDialog blocks, so the lookup is rebound only after the dialog closes.
         BindLookup(BranchLookup, "Select * From Branches Where CompanyId = " & CStr(AppSettings.CompanyId) & " Order By Name", "BranchName")
         _commandText = "Select Max(BranchId) From Branches Where CompanyId = " & CStr(AppSettings.CompanyId)
@@ -371,9 +371,9 @@ Partial Public Class DataEntryForm7
     Private Sub OpenSecondTab(ByVal sender As Object, ByVal e As EventArgs)
         AppSettings.IsNewEntry = True
         AppSettings.EntryTableName = "Categories"
-        MyServices2.Forms.MasterEntryForm.TitleLabel.Text = _captionText
-        MyServices2.Forms.MasterEntryForm.ShowDialog()
-        MyServices2.Forms.MasterEntryForm.NameTextBox.Focus()
+        My.Forms.MasterEntryForm.TitleLabel.Text = _captionText
+        My.Forms.MasterEntryForm.ShowDialog()
+        My.Forms.MasterEntryForm.NameTextBox.Focus()
         BindLookup(_categoryLookUp, "Select * From Masters Where CompanyId = " & CStr(AppSettings.CompanyId) & " Order By Name", "CategoryName")
         _commandText = "Select Max(CategoryId) From Categories Where CompanyId = " & CStr(AppSettings.CompanyId)
         ' Selects the highest CategoryId for the current company.
@@ -383,9 +383,9 @@ Partial Public Class DataEntryForm7
     Private Sub OpenThirdTab(ByVal sender As Object, ByVal e As EventArgs)
         AppSettings.IsNewEntry = True
         AppSettings.EntryTableName = "Regions"
-        MyServices2.Forms.MasterEntryForm.TitleLabel.Text = _captionText
-        MyServices2.Forms.MasterEntryForm.ShowDialog()
-        MyServices2.Forms.MasterEntryForm.NameTextBox.Focus()
+        My.Forms.MasterEntryForm.TitleLabel.Text = _captionText
+        My.Forms.MasterEntryForm.ShowDialog()
+        My.Forms.MasterEntryForm.NameTextBox.Focus()
         BindLookup(RegionLookup, "Select * From Masters Where CompanyId = " & CStr(AppSettings.CompanyId) & " Order By Code", "RegionName")
         _commandText = "Select Max(RegionId) From Regions Where CompanyId = " & CStr(AppSettings.CompanyId)
         ' Selects the highest RegionId for the current company.

@@ -290,7 +290,7 @@ Partial Public Class DataEntryForm7
     Private Sub OpenSettings(ByVal sender As Object, ByVal e As EventArgs)
         ' CallerName is set before the settings dialog opens.
         AppSettings.CallerName = "Transport"
-        MyServices2.Forms.SettingsForm.ShowDialog()
+        My.Forms.SettingsForm.ShowDialog()
     End Sub
 
     Private Sub HandleEnterAndFunctionKeys(ByVal sender As Object, ByVal e As KeyEventArgs)

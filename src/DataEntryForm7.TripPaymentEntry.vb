@@ -190,7 +190,7 @@ Partial Public Class DataEntryForm7
         ' Role index 0 skips the per-button right, and every other role needs it. The second check
         ' applies to all roles. And does not short-circuit, so HasRight is still called for role
         ' 0.
-        If MyServices2.Forms.SessionInfo.CurrentRole.SelectedIndex <> 0 And Not AppSettings.HasRight("BtnNew") Then
+        If My.Forms.SessionInfo.CurrentRole.SelectedIndex <> 0 And Not AppSettings.HasRight("BtnNew") Then
             MsgBox("No right", MsgBoxStyle.Information)
             Return
         End If
@@ -205,7 +205,7 @@ Partial Public Class DataEntryForm7
     ''' Edit follows the same two-step rights check as add before entering browse mode.
     ''' </summary>
     Private Sub StartExport(sender As Object, e As EventArgs)
-        If MyServices2.Forms.SessionInfo.CurrentRole.SelectedIndex <> 0 And Not AppSettings.HasRight("BtnEdit") Then
+        If My.Forms.SessionInfo.CurrentRole.SelectedIndex <> 0 And Not AppSettings.HasRight("BtnEdit") Then
             MsgBox("No right", MsgBoxStyle.Information)
             Return
         End If
@@ -302,7 +302,7 @@ Partial Public Class DataEntryForm7
     End Function
 
     Private Sub ClearAllData(sender As Object, e As EventArgs)
-        If MyServices2.Forms.SessionInfo.CurrentRole.SelectedIndex <> 0 And Not AppSettings.HasRight("BtnDelete") Then
+        If My.Forms.SessionInfo.CurrentRole.SelectedIndex <> 0 And Not AppSettings.HasRight("BtnDelete") Then
             MsgBox("No right", MsgBoxStyle.Information)
             Return
         End If
@@ -357,7 +357,7 @@ Partial Public Class DataEntryForm7
         ExportButton.Enabled = True
         DeleteButton.Enabled = False
         _cancelButton.Enabled = False
-        If MyServices2.Forms.SessionInfo.CurrentRole.SelectedIndex <> 0 And Not AppSettings.HasRight("BtnUpdate") Then
+        If My.Forms.SessionInfo.CurrentRole.SelectedIndex <> 0 And Not AppSettings.HasRight("BtnUpdate") Then
             MsgBox("No right", MsgBoxStyle.Information)
             Return
         End If

@@ -94,7 +94,7 @@ Partial Public Class DataEntryForm8
     Public Sub LoadGridRecords(ByVal condition As String)
         _mainDataSet.Clear()
         If AppSettings.ReloadMode = [Module].ur(Of String)(1388473873UI) Then
-            _sqlText = [Module].uq(Of String)(2643286857UI) & condition & [Module].up(Of String)(625227728UI) & AppSettings.BranchId & [Module].up(Of String)(2017455169UI) & MyServices2.Forms.ListingForm.SessionInfo.CurrentRow.Cells([Module].us(Of String)(3543405224UI)).Value
+            _sqlText = [Module].uq(Of String)(2643286857UI) & condition & [Module].up(Of String)(625227728UI) & AppSettings.BranchId & [Module].up(Of String)(2017455169UI) & My.Forms.ListingForm.SessionInfo.CurrentRow.Cells([Module].us(Of String)(3543405224UI)).Value
             AppSettings.ReloadMode = ""
         Else
             _sqlText = [Module].uq(Of String)(2643286857UI) & condition & [Module].ut(Of String)(956198817UI) & AppSettings.UserId & [Module].uq(Of String)(2074739796UI) & AppSettings.BranchId & [Module].uq(Of String)(1066528210UI) & Format(StartDatePicker.Value, AppSettings.DateFormat) & [Module].us(Of String)(1398953575UI) & Format(EndDatePicker.Value, AppSettings.DateFormat) & [Module].uq(Of String)(2540096238UI)

@@ -178,7 +178,7 @@ Partial Public Class DataEntryForm8
 
     Private Sub NavigateToMenu(sender As Object, e As EventArgs)
         AppSettings.NavigationTarget = ""
-        MyServices2.Forms.NavigatorForm.ShowDialog()
+        My.Forms.NavigatorForm.ShowDialog()
     End Sub
 
     Private Sub HandleGridKeyDown(sender As Object, e As KeyEventArgs)
@@ -202,13 +202,13 @@ Partial Public Class DataEntryForm8
                 AdvanceTextBox.Text = ""
             Case Keys.F1
                 AppSettings.NavigationTarget = ""
-                MyServices2.Forms.NavigatorForm.ShowDialog()
+                My.Forms.NavigatorForm.ShowDialog()
         End Select
     End Sub
 
     Private Sub NavigateToReport(sender As Object, e As EventArgs)
         AppSettings.NavigationTarget = ""
-        MyServices2.Forms.NavigatorForm.ShowDialog()
+        My.Forms.NavigatorForm.ShowDialog()
     End Sub
 
     Private Sub UpdateStartDate(sender As Object, e As EventArgs)
@@ -340,9 +340,9 @@ Partial Public Class DataEntryForm8
                 report.Dispose()
                 Return
             End If
-            MyServices2.Forms.ReportConfig.ReportViewer.ReportSource = report
-            MyServices2.Forms.ReportConfig.ReportViewer.Refresh()
-            MyServices2.Forms.ReportConfig.Show()
+            My.Forms.ReportConfig.ReportViewer.ReportSource = report
+            My.Forms.ReportConfig.ReportViewer.Refresh()
+            My.Forms.ReportConfig.Show()
             Return
         End If
         Select Case Math.Round(Val(InputBox("" & AppSettings.PrintCopies & "", "", "", -1, -1)))
@@ -351,9 +351,9 @@ Partial Public Class DataEntryForm8
                 report.Close()
                 report.Dispose()
             Case 2
-                MyServices2.Forms.ReportConfig.ReportViewer.ReportSource = report
-                MyServices2.Forms.ReportConfig.ReportViewer.Refresh()
-                MyServices2.Forms.ReportConfig.Show()
+                My.Forms.ReportConfig.ReportViewer.ReportSource = report
+                My.Forms.ReportConfig.ReportViewer.Refresh()
+                My.Forms.ReportConfig.Show()
         End Select
     End Sub
 
@@ -381,9 +381,9 @@ Partial Public Class DataEntryForm8
                 report.Dispose()
                 Return
             End If
-            MyServices2.Forms.ReportConfig.ReportViewer.ReportSource = report
-            MyServices2.Forms.ReportConfig.ReportViewer.Refresh()
-            MyServices2.Forms.ReportConfig.Show()
+            My.Forms.ReportConfig.ReportViewer.ReportSource = report
+            My.Forms.ReportConfig.ReportViewer.Refresh()
+            My.Forms.ReportConfig.Show()
             Return
         End If
         Select Case Math.Round(Val(InputBox("" & AppSettings.PrintCopies & "", "", "", -1, -1)))
@@ -392,9 +392,9 @@ Partial Public Class DataEntryForm8
                 report.Close()
                 report.Dispose()
             Case 2
-                MyServices2.Forms.ReportConfig.ReportViewer.ReportSource = report
-                MyServices2.Forms.ReportConfig.ReportViewer.Refresh()
-                MyServices2.Forms.ReportConfig.Show()
+                My.Forms.ReportConfig.ReportViewer.ReportSource = report
+                My.Forms.ReportConfig.ReportViewer.Refresh()
+                My.Forms.ReportConfig.Show()
         End Select
     End Sub
 

@@ -178,9 +178,9 @@ Partial Class EntryForm3
                 ' Start and end page 0 print every page, as one copy, not collated.
                 report.PrintToPrinter(1, False, 0, 0)
             Else
-                MyServices2.Forms.ReportConfig.CrystalViewer.ReportSource = report
-                MyServices2.Forms.ReportConfig.CrystalViewer.Refresh()
-                MyServices2.Forms.ReportConfig.Show()
+                My.Forms.ReportConfig.CrystalViewer.ReportSource = report
+                My.Forms.ReportConfig.CrystalViewer.Refresh()
+                My.Forms.ReportConfig.Show()
             End If
         Else
             ' Val of a blank or cancelled answer gives 0, which matches no case, so nothing is
@@ -190,12 +190,12 @@ Partial Class EntryForm3
                 Case 1
                     report.PrintToPrinter(CInt(Val(AppSettings.PrintCopies)), False, 0, 0)
                 Case 2
-                    MyServices2.Forms.ReportConfig.CrystalViewer.ReportSource = report
-                    MyServices2.Forms.ReportConfig.CrystalViewer.Refresh()
-                    MyServices2.Forms.ReportConfig.Show()
+                    My.Forms.ReportConfig.CrystalViewer.ReportSource = report
+                    My.Forms.ReportConfig.CrystalViewer.Refresh()
+                    My.Forms.ReportConfig.Show()
             End Select
         End If
-        If MyServices2.Forms.ReportConfig.CrystalViewer.ReportSource IsNot report Then
+        If My.Forms.ReportConfig.CrystalViewer.ReportSource IsNot report Then
             report.Close()
             report.Dispose()
         End If
@@ -229,21 +229,21 @@ Partial Class EntryForm3
             If printDirectly Then
                 report.PrintToPrinter(1, False, 0, 0)
             Else
-                MyServices2.Forms.ReportConfig.CrystalViewer.ReportSource = report
-                MyServices2.Forms.ReportConfig.CrystalViewer.Refresh()
-                MyServices2.Forms.ReportConfig.Show()
+                My.Forms.ReportConfig.CrystalViewer.ReportSource = report
+                My.Forms.ReportConfig.CrystalViewer.Refresh()
+                My.Forms.ReportConfig.Show()
             End If
         Else
             Select Case Math.Round(Val(InputBox("" & AppSettings.PrintCopies & "", "", "")))
                 Case 1
                     report.PrintToPrinter(CInt(Val(AppSettings.PrintCopies)), False, 0, 0)
                 Case 2
-                    MyServices2.Forms.ReportConfig.CrystalViewer.ReportSource = report
-                    MyServices2.Forms.ReportConfig.CrystalViewer.Refresh()
-                    MyServices2.Forms.ReportConfig.Show()
+                    My.Forms.ReportConfig.CrystalViewer.ReportSource = report
+                    My.Forms.ReportConfig.CrystalViewer.Refresh()
+                    My.Forms.ReportConfig.Show()
             End Select
         End If
-        If MyServices2.Forms.ReportConfig.CrystalViewer.ReportSource IsNot report Then
+        If My.Forms.ReportConfig.CrystalViewer.ReportSource IsNot report Then
             report.Close()
             report.Dispose()
         End If
@@ -466,10 +466,10 @@ Partial Class EntryForm3
     End Sub
 
     Private Sub HandleOpenReport(ByVal sender As System.Object, ByVal e As System.EventArgs)
-        MyServices2.Forms.CustomerForm.MdiParent = MyServices2.Forms.SessionInfo
-        MyServices2.Forms.CustomerForm.Show()
+        My.Forms.CustomerForm.MdiParent = My.Forms.SessionInfo
+        My.Forms.CustomerForm.Show()
         ' The search text is set after Show, on the form that is already open.
-        MyServices2.Forms.CustomerForm.SearchText.Text = NameBox.Text
+        My.Forms.CustomerForm.SearchText.Text = NameBox.Text
     End Sub
 
     Private Sub HandleFunctionKeyPressed(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyEventArgs)
@@ -478,17 +478,17 @@ Partial Class EntryForm3
                 Select Case AppSettings.SearchMode
                     Case ""
                         AppSettings.SearchField = ""
-                        MyServices2.Forms.PickerFormB.ShowDialog()
+                        My.Forms.PickerFormB.ShowDialog()
                     Case ""
                         AppSettings.SearchField = ""
-                        MyServices2.Forms.PickerFormA.ShowDialog()
+                        My.Forms.PickerFormA.ShowDialog()
                 End Select
             Case Keys.F2
                 ' The picking flag and target are set before ListForm is shown.
                 AppSettings.IsPicking = True
                 AppSettings.PickTarget = ""
-                MyServices2.Forms.ListForm.MdiParent = MyServices2.Forms.SessionInfo
-                MyServices2.Forms.ListForm.Show()
+                My.Forms.ListForm.MdiParent = My.Forms.SessionInfo
+                My.Forms.ListForm.Show()
         End Select
     End Sub
 
@@ -496,10 +496,10 @@ Partial Class EntryForm3
         Select Case AppSettings.SearchMode
             Case ""
                 AppSettings.SearchField = ""
-                MyServices2.Forms.PickerFormB.ShowDialog()
+                My.Forms.PickerFormB.ShowDialog()
             Case ""
                 AppSettings.SearchField = ""
-                MyServices2.Forms.PickerFormA.ShowDialog()
+                My.Forms.PickerFormA.ShowDialog()
         End Select
     End Sub
 
@@ -517,10 +517,10 @@ Partial Class EntryForm3
                 Select Case AppSettings.SearchMode
                     Case ""
                         AppSettings.SearchField = ""
-                        MyServices2.Forms.PickerFormB.ShowDialog()
+                        My.Forms.PickerFormB.ShowDialog()
                     Case ""
                         AppSettings.SearchField = ""
-                        MyServices2.Forms.PickerFormA.ShowDialog()
+                        My.Forms.PickerFormA.ShowDialog()
                 End Select
             End If
         End If
@@ -539,10 +539,10 @@ Partial Class EntryForm3
                 Select Case AppSettings.SearchMode
                     Case ""
                         AppSettings.SearchField = ""
-                        MyServices2.Forms.PickerFormB.ShowDialog()
+                        My.Forms.PickerFormB.ShowDialog()
                     Case ""
                         AppSettings.SearchField = ""
-                        MyServices2.Forms.PickerFormA.ShowDialog()
+                        My.Forms.PickerFormA.ShowDialog()
                 End Select
             End If
         End If

@@ -32,7 +32,7 @@ Partial Public Class EntryForm4
             Dim viewerForm As ReportViewerForm = New ReportViewerForm("", Nothing, "", print)
             viewerForm.Viewer.Report = report
             viewerForm.Viewer.Refresh()
-            viewerForm.MdiParent = MyServices2.Forms.SessionInfo
+            viewerForm.MdiParent = My.Forms.SessionInfo
             If print = True Then
                 report.Print(True)
             Else
@@ -100,9 +100,9 @@ Partial Public Class EntryForm4
                     crystalReport.Close()
                     crystalReport.Dispose()
                 Else
-                    MyServices2.Forms.ReportConfig.CrystalViewer.ReportSource = crystalReport
-                    MyServices2.Forms.ReportConfig.CrystalViewer.Refresh()
-                    MyServices2.Forms.ReportConfig.Show()
+                    My.Forms.ReportConfig.CrystalViewer.ReportSource = crystalReport
+                    My.Forms.ReportConfig.CrystalViewer.Refresh()
+                    My.Forms.ReportConfig.Show()
                 End If
             Else
                 Select Case Math.Round(Val(InputBox("Preview atau Print? " + AppSettings.DefaultPrinter + "", "Pilihan", "1", -1, -1)))
@@ -111,9 +111,9 @@ Partial Public Class EntryForm4
                         crystalReport.Close()
                         crystalReport.Dispose()
                     Case 2
-                        MyServices2.Forms.ReportConfig.CrystalViewer.ReportSource = crystalReport
-                        MyServices2.Forms.ReportConfig.CrystalViewer.Refresh()
-                        MyServices2.Forms.ReportConfig.Show()
+                        My.Forms.ReportConfig.CrystalViewer.ReportSource = crystalReport
+                        My.Forms.ReportConfig.CrystalViewer.Refresh()
+                        My.Forms.ReportConfig.Show()
                     Case Else
                         crystalReport.Close()
                         crystalReport.Dispose()
@@ -146,7 +146,7 @@ Partial Public Class EntryForm4
             Dim viewerForm As ReportViewerForm = New ReportViewerForm("", Nothing, "", print)
             viewerForm.Viewer.Report = report
             viewerForm.Viewer.Refresh()
-            viewerForm.MdiParent = MyServices2.Forms.SessionInfo
+            viewerForm.MdiParent = My.Forms.SessionInfo
             If print = True Then
                 report.Print(True)
             Else
@@ -190,9 +190,9 @@ Partial Public Class EntryForm4
                     crystalReport.Close()
                     crystalReport.Dispose()
                 Else
-                    MyServices2.Forms.ReportConfig.CrystalViewer.ReportSource = crystalReport
-                    MyServices2.Forms.ReportConfig.CrystalViewer.Refresh()
-                    MyServices2.Forms.ReportConfig.Show()
+                    My.Forms.ReportConfig.CrystalViewer.ReportSource = crystalReport
+                    My.Forms.ReportConfig.CrystalViewer.Refresh()
+                    My.Forms.ReportConfig.Show()
                 End If
             Else
                 Select Case Math.Round(Val(InputBox("Preview atau Print? " + AppSettings.DefaultPrinter + "", "Pilihan", "1", -1, -1)))
@@ -201,9 +201,9 @@ Partial Public Class EntryForm4
                         crystalReport.Close()
                         crystalReport.Dispose()
                     Case 2
-                        MyServices2.Forms.ReportConfig.CrystalViewer.ReportSource = crystalReport
-                        MyServices2.Forms.ReportConfig.CrystalViewer.Refresh()
-                        MyServices2.Forms.ReportConfig.Show()
+                        My.Forms.ReportConfig.CrystalViewer.ReportSource = crystalReport
+                        My.Forms.ReportConfig.CrystalViewer.Refresh()
+                        My.Forms.ReportConfig.Show()
                     Case Else
                         crystalReport.Close()
                         crystalReport.Dispose()
@@ -290,7 +290,7 @@ Partial Public Class EntryForm4
     End Sub
 
     Private Sub OnOpenClick(ByVal sender As Object, ByVal e As EventArgs)
-        If GetIndex(MyServices2.Forms.SessionInfo.CurrentRole) <> 0 And Not AppSettings.IsPermitted("") Then
+        If GetIndex(My.Forms.SessionInfo.CurrentRole) <> 0 And Not AppSettings.IsPermitted("") Then
             ShowMessage("", MsgBoxStyle.Information, Nothing)
             Return
         End If
@@ -302,7 +302,7 @@ Partial Public Class EntryForm4
     End Sub
 
     Private Sub OnRemoveClick(ByVal sender As Object, ByVal e As EventArgs)
-        If GetIndex(MyServices2.Forms.SessionInfo.CurrentRole) <> 0 And Not AppSettings.IsPermitted("") Then
+        If GetIndex(My.Forms.SessionInfo.CurrentRole) <> 0 And Not AppSettings.IsPermitted("") Then
             ShowMessage("", MsgBoxStyle.Information, Nothing)
             Return
         End If
@@ -350,7 +350,7 @@ Partial Public Class EntryForm4
     End Sub
 
     Private Sub OnConfirmClick(ByVal sender As Object, ByVal e As EventArgs)
-        If GetIndex(MyServices2.Forms.SessionInfo.CurrentRole) <> 0 And Not AppSettings.IsPermitted("") Then
+        If GetIndex(My.Forms.SessionInfo.CurrentRole) <> 0 And Not AppSettings.IsPermitted("") Then
             ShowMessage("", MsgBoxStyle.Information, Nothing)
             Return
         End If
@@ -399,7 +399,7 @@ Partial Public Class EntryForm4
             SetEnabled(ButtonC, True)
             SetEnabled(ButtonD, False)
             SetEnabled(ApplyButton, False)
-            If GetIndex(MyServices2.Forms.SessionInfo.CurrentRole) <> 0 And Not AppSettings.IsPermitted("") Then
+            If GetIndex(My.Forms.SessionInfo.CurrentRole) <> 0 And Not AppSettings.IsPermitted("") Then
                 ShowMessage("", MsgBoxStyle.Information, Nothing)
                 Return
             End If
@@ -443,17 +443,17 @@ Partial Public Class EntryForm4
         For Each row As DataRow In GetTableRows(GetTableAt(GetTables(_reportData), 0))
             ImportTableRow(GetTableByName(reportData.Tables, ""), row)
         Next
-        SetProcessingMode(MyServices2.Forms.LocalReportForm.LocalViewer, ProcessingMode.Local)
-        Dim localReport As LocalReport = GetLocalReport(MyServices2.Forms.LocalReportForm.LocalViewer)
+        SetProcessingMode(My.Forms.LocalReportForm.LocalViewer, ProcessingMode.Local)
+        Dim localReport As LocalReport = GetLocalReport(My.Forms.LocalReportForm.LocalViewer)
         SetReportPath(localReport, ConcatTwo(LeftText(GetStartupPath(), GetTextLength(GetStartupPath()) - 9), ""))
         source = CreateDataSource()
         SetDataSourceName(source, "")
         SetDataSourceValue(source, GetTableByName(reportData.Tables, ""))
         GetDataSources(localReport).Add(source)
-        PrepareLocalReport(GetLocalReport(MyServices2.Forms.LocalReportForm.LocalViewer))
+        PrepareLocalReport(GetLocalReport(My.Forms.LocalReportForm.LocalViewer))
         SetReportParameters(localReport, New ReportParameter() {CreateParameter("logo", AppSettings.LogoPath), CreateParameter("", DateToText(GetPickerValue(ReportStartPicker))), CreateParameter("", DateToText(GetPickerValue(FromPicker)))})
-        RefreshViewer(MyServices2.Forms.LocalReportForm.LocalViewer)
-        ShowForm(MyServices2.Forms.LocalReportForm)
+        RefreshViewer(My.Forms.LocalReportForm.LocalViewer)
+        ShowForm(My.Forms.LocalReportForm)
     End Sub
 
     Public Sub ExportToExcel()

@@ -210,7 +210,7 @@ Partial Public Class EntryForm4
 
         If CompareStrings(AppSettings.ReportMode, [Module].up(Of String)(2615320866UI), False) = 0 Then
 
-            _sqlText = ToStringValue(ConcatObjects(ConcatThree([Module].ur(Of String)(3552667933UI), selectText, [Module].ut(Of String)(2778001745UI)), GetCellValue(GetCellByName(GetRowCells(GetCurrentRow(MyServices2.Forms.ListingForm.SessionInfo)), [Module].us(Of String)(3543405224UI)))))
+            _sqlText = ToStringValue(ConcatObjects(ConcatThree([Module].ur(Of String)(3552667933UI), selectText, [Module].ut(Of String)(2778001745UI)), GetCellValue(GetCellByName(GetRowCells(GetCurrentRow(My.Forms.ListingForm.SessionInfo)), [Module].us(Of String)(3543405224UI)))))
             AppSettings.ReportFilter = ""
 
         Else

@@ -139,7 +139,7 @@ Partial Public Class EntryForm4
         _db.AddParameter("@WaybillMixCode", SqlDataType.varchar, "", ParamDirection.Input, True)
         _db.AddParameter("@WayBill_OrderCode", SqlDataType.varchar, "", ParamDirection.Input, True)
         ' Records the machine name and the current time with the entry.
-        _db.AddParameter("@SMS_Code", SqlDataType.varchar, MyServices2.Computer.Name, ParamDirection.Input, True)
+        _db.AddParameter("@SMS_Code", SqlDataType.varchar, My.Computer.Name, ParamDirection.Input, True)
         _db.AddParameter("@SMS_TDate", SqlDataType.DateTime, Date.Now.ToString(AppSettings.DateTimeFormat & "FORMAT_SUFFIX_1"), ParamDirection.Input, True)
         _db.AddParameter("@SMS_TeamCode", SqlDataType.varchar, AppSettings.TeamCode, ParamDirection.Input, True)
         _db.AddParameter("@SMS_Remarks", SqlDataType.varchar, "", ParamDirection.Input, True)
@@ -350,7 +350,7 @@ Partial Public Class EntryForm4
         _db.AddParameter("@History13", SqlDataType.varchar, stockCount, ParamDirection.Input, True)
         _db.AddParameter("@History14", SqlDataType.int, 0, ParamDirection.Input, True)
         _db.AddParameter("@History15", SqlDataType.int, 0, ParamDirection.Input, True)
-        _db.AddParameter("@History16", SqlDataType.varchar, MyServices2.Computer.Name, ParamDirection.Input, True)
+        _db.AddParameter("@History16", SqlDataType.varchar, My.Computer.Name, ParamDirection.Input, True)
         _db.AddParameter("@History17", SqlDataType.DateTime, Date.Now.ToString(AppSettings.DateTimeFormat & "FORMAT_SUFFIX_2"), ParamDirection.Input, True)
         _db.AddParameter("@SMS_TeamCode", SqlDataType.varchar, AppSettings.TeamCode, ParamDirection.Input, True)
         ' The text combines the entry code with the transaction date in AppSettings.DateFormat.

@@ -27,22 +27,22 @@ Partial Public Class EntryForm7
                 Select Case True
                     Case e Is ItemCodeBox
                         AppSettings.bvyj = ""
-                        MyServices2.Forms.cisv.ShowDialog()
+                        My.Forms.cisv.ShowDialog()
                     Case e Is NameBox
                         AppSettings.bvyj = ""
-                        MyServices2.Forms.cisv.ShowDialog()
+                        My.Forms.cisv.ShowDialog()
                     Case e Is DescriptionBox
                         AppSettings.bvyj = ""
-                        MyServices2.Forms.cisv.ShowDialog()
+                        My.Forms.cisv.ShowDialog()
                     Case e Is AmountBox
                         AppSettings.bvyj = ""
-                        MyServices2.Forms.cisv.ShowDialog()
+                        My.Forms.cisv.ShowDialog()
                     Case e Is TextBox10
                         AppSettings.bvyi = ""
-                        MyServices2.Forms.LookupForm.ShowDialog()
+                        My.Forms.LookupForm.ShowDialog()
                     Case e Is ReferenceBox
                         AppSettings.bvyi = ""
-                        MyServices2.Forms.LookupForm.ShowDialog()
+                        My.Forms.LookupForm.ShowDialog()
                 End Select
             Case Keys.F2
                 Select Case True
@@ -51,23 +51,23 @@ Partial Public Class EntryForm7
                         AppSettings.AddCaller = ""
                         ' MdiParent is set before Show so the window opens inside SessionInfo
                         ' instead of as a separate top-level form.
-                        MyServices2.Forms.citm.MdiParent = MyServices2.Forms.SessionInfo
-                        MyServices2.Forms.citm.Show()
+                        My.Forms.citm.MdiParent = My.Forms.SessionInfo
+                        My.Forms.citm.Show()
                     Case e Is NameBox
                         AppSettings.StartInAddMode = True
                         AppSettings.AddCaller = ""
-                        MyServices2.Forms.citm.MdiParent = MyServices2.Forms.SessionInfo
-                        MyServices2.Forms.citm.Show()
+                        My.Forms.citm.MdiParent = My.Forms.SessionInfo
+                        My.Forms.citm.Show()
                     Case e Is DescriptionBox
                         AppSettings.StartInAddMode = True
                         AppSettings.AddCaller = ""
-                        MyServices2.Forms.citm.MdiParent = MyServices2.Forms.SessionInfo
-                        MyServices2.Forms.citm.Show()
+                        My.Forms.citm.MdiParent = My.Forms.SessionInfo
+                        My.Forms.citm.Show()
                     Case e Is AmountBox
                         AppSettings.StartInAddMode = True
                         AppSettings.AddCaller = ""
-                        MyServices2.Forms.citm.MdiParent = MyServices2.Forms.SessionInfo
-                        MyServices2.Forms.citm.Show()
+                        My.Forms.citm.MdiParent = My.Forms.SessionInfo
+                        My.Forms.citm.Show()
 
                 End Select
 
@@ -82,27 +82,27 @@ Partial Public Class EntryForm7
         Select Case True
             Case e Is ItemCodeBox
                 AppSettings.bvyj = ""
-                MyServices2.Forms.cisv.ShowDialog()
+                My.Forms.cisv.ShowDialog()
 
             Case e Is NameBox
                 AppSettings.bvyj = ""
-                MyServices2.Forms.cisv.ShowDialog()
+                My.Forms.cisv.ShowDialog()
 
             Case e Is DescriptionBox
                 AppSettings.bvyj = ""
-                MyServices2.Forms.cisv.ShowDialog()
+                My.Forms.cisv.ShowDialog()
 
             Case e Is AmountBox
                 AppSettings.bvyj = ""
-                MyServices2.Forms.cisv.ShowDialog()
+                My.Forms.cisv.ShowDialog()
 
             Case e Is TextBox10
                 AppSettings.bvyi = ""
-                MyServices2.Forms.LookupForm.ShowDialog()
+                My.Forms.LookupForm.ShowDialog()
 
             Case e Is ReferenceBox
                 AppSettings.bvyi = ""
-                MyServices2.Forms.LookupForm.ShowDialog()
+                My.Forms.LookupForm.ShowDialog()
 
         End Select
     End Sub
@@ -115,27 +115,27 @@ Partial Public Class EntryForm7
         Select Case True
             Case e Is ItemCodeBox
                 AppSettings.bvyj = ""
-                MyServices2.Forms.cisv.ShowDialog()
+                My.Forms.cisv.ShowDialog()
 
             Case e Is NameBox
                 AppSettings.bvyj = ""
-                MyServices2.Forms.cisv.ShowDialog()
+                My.Forms.cisv.ShowDialog()
 
             Case e Is DescriptionBox
                 AppSettings.bvyj = ""
-                MyServices2.Forms.cisv.ShowDialog()
+                My.Forms.cisv.ShowDialog()
 
             Case e Is AmountBox
                 AppSettings.bvyj = ""
-                MyServices2.Forms.cisv.ShowDialog()
+                My.Forms.cisv.ShowDialog()
 
             Case e Is TextBox10
                 AppSettings.bvyi = ""
-                MyServices2.Forms.LookupForm.ShowDialog()
+                My.Forms.LookupForm.ShowDialog()
 
             Case e Is ReferenceBox
                 AppSettings.bvyi = ""
-                MyServices2.Forms.LookupForm.ShowDialog()
+                My.Forms.LookupForm.ShowDialog()
 
         End Select
     End Sub
@@ -157,22 +157,22 @@ Partial Public Class EntryForm7
             Select Case True
                 Case e Is ItemCodeBox
                     AppSettings.bvyj = ""
-                    MyServices2.Forms.cisv.ShowDialog()
+                    My.Forms.cisv.ShowDialog()
                 Case e Is NameBox
                     AppSettings.bvyj = ""
-                    MyServices2.Forms.cisv.ShowDialog()
+                    My.Forms.cisv.ShowDialog()
                 Case e Is DescriptionBox
                     AppSettings.bvyj = ""
-                    MyServices2.Forms.cisv.ShowDialog()
+                    My.Forms.cisv.ShowDialog()
                 Case e Is AmountBox
                     AppSettings.bvyj = ""
-                    MyServices2.Forms.cisv.ShowDialog()
+                    My.Forms.cisv.ShowDialog()
                 Case e Is TextBox10
                     AppSettings.bvyi = ""
-                    MyServices2.Forms.LookupForm.ShowDialog()
+                    My.Forms.LookupForm.ShowDialog()
                 Case e Is ReferenceBox
                     AppSettings.bvyi = ""
-                    MyServices2.Forms.LookupForm.ShowDialog()
+                    My.Forms.LookupForm.ShowDialog()
             End Select
 
         End If
@@ -197,7 +197,7 @@ Partial Public Class EntryForm7
             Select Case True
                 Case e Is QuantityBox
                     AppSettings.bvyi = ""
-                    MyServices2.Forms.citf.ShowDialog()
+                    My.Forms.citf.ShowDialog()
             End Select
 
         End If
@@ -250,15 +250,15 @@ Partial Public Class EntryForm7
                 Select Case True
                     Case e Is QuantityBox
                         AppSettings.bvyi = ""
-                        MyServices2.Forms.citf.ShowDialog()
+                        My.Forms.citf.ShowDialog()
                 End Select
             Case Keys.F2
                 Select Case True
                     Case e Is QuantityBox
                         AppSettings.StartInAddMode = True
                         AppSettings.AddCaller = ""
-                        MyServices2.Forms.LabelSetB.MdiParent = MyServices2.Forms.SessionInfo
-                        MyServices2.Forms.LabelSetB.Show()
+                        My.Forms.LabelSetB.MdiParent = My.Forms.SessionInfo
+                        My.Forms.LabelSetB.Show()
                 End Select
         End Select
 
@@ -268,7 +268,7 @@ Partial Public Class EntryForm7
         Select Case True
             Case e Is QuantityBox
                 AppSettings.bvyi = ""
-                MyServices2.Forms.citf.ShowDialog()
+                My.Forms.citf.ShowDialog()
         End Select
     End Sub
 
@@ -276,7 +276,7 @@ Partial Public Class EntryForm7
         Select Case True
             Case e Is QuantityBox
                 AppSettings.bvyi = ""
-                MyServices2.Forms.citf.ShowDialog()
+                My.Forms.citf.ShowDialog()
         End Select
     End Sub
 
@@ -402,7 +402,7 @@ Partial Public Class EntryForm7
             viewer = New ReportViewerForm("", Nothing, "", printDirect)
             viewer.bhad.Report = RPT
             viewer.bhad.Refresh()
-            viewer.MdiParent = MyServices2.Forms.SessionInfo
+            viewer.MdiParent = My.Forms.SessionInfo
             If printDirect Then
                 ' Print(True) shows the print dialog before printing.
                 RPT.Print(True)
@@ -517,9 +517,9 @@ Partial Public Class EntryForm7
                 ' When the prompt is skipped, a direct print is always one copy of all pages.
                 reportDoc.PrintToPrinter(1, False, 0, 0)
             Else
-                MyServices2.Forms.ReportConfig.CrystalViewer.ReportSource = reportDoc
-                MyServices2.Forms.ReportConfig.CrystalViewer.Refresh()
-                MyServices2.Forms.ReportConfig.Show()
+                My.Forms.ReportConfig.CrystalViewer.ReportSource = reportDoc
+                My.Forms.ReportConfig.CrystalViewer.Refresh()
+                My.Forms.ReportConfig.Show()
             End If
         Else
             ' Math.Round(Val(...)) turns the typed answer into a choice. Text that is not a number,
@@ -531,9 +531,9 @@ Partial Public Class EntryForm7
                     ' Text that is not a number gives 0.
                     reportDoc.PrintToPrinter(CInt(Val(AppSettings.PrinterCopies)), False, 0, 0)
                 Case 2
-                    MyServices2.Forms.ReportConfig.CrystalViewer.ReportSource = reportDoc
-                    MyServices2.Forms.ReportConfig.CrystalViewer.Refresh()
-                    MyServices2.Forms.ReportConfig.Show()
+                    My.Forms.ReportConfig.CrystalViewer.ReportSource = reportDoc
+                    My.Forms.ReportConfig.CrystalViewer.Refresh()
+                    My.Forms.ReportConfig.Show()
             End Select
         End If
 
@@ -542,8 +542,8 @@ Partial Public Class EntryForm7
                 Directory.CreateDirectory(Application.StartupPath & "")
             End If
             Dim exportPath As String = Application.StartupPath & "" & FilePathBox.Text & "" & documentName & ""
-            MyServices2.Forms.ReportConfig.CrystalViewer.ReportSource = reportDoc
-            MyServices2.Forms.ReportConfig.CrystalViewer.Refresh()
+            My.Forms.ReportConfig.CrystalViewer.ReportSource = reportDoc
+            My.Forms.ReportConfig.CrystalViewer.Refresh()
             reportDoc.ExportToDisk(ExportFormatType.PortableDocFormat, exportPath)
         End If
     End Sub

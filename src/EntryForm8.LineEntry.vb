@@ -235,7 +235,7 @@ Partial Public Class EntryForm8
             ' picked does not reopen it.
             If sender.Equals(FilterCodeBox) AndAlso AppSettings.LookupResult = "" Then
                 AppSettings.HelpTable = [Module].up(Of String)(1352077497UI)
-                MyServices2.Forms.HelpLookupForm.ShowDialog()
+                My.Forms.HelpLookupForm.ShowDialog()
             End If
         End If
     End Sub
@@ -245,7 +245,7 @@ Partial Public Class EntryForm8
             Case Keys.F1
                 If AppSettings.LookupResult = "" Then
                     AppSettings.HelpTable = [Module].uq(Of String)(1898675860UI)
-                    MyServices2.Forms.HelpLookupForm.ShowDialog()
+                    My.Forms.HelpLookupForm.ShowDialog()
                 End If
             Case Keys.F2
                 ' F2 does nothing until a company code is set. The flag and view are set before
@@ -253,8 +253,8 @@ Partial Public Class EntryForm8
                 If AppSettings.CompanyCode <> "" Then
                     AppSettings.IsNewRecord = True
                     AppSettings.HelpView = [Module].ut(Of String)(796682578UI)
-                    MyServices2.Forms.NewRecordForm.MdiParent = MyServices2.Forms.SessionInfo
-                    MyServices2.Forms.NewRecordForm.Show()
+                    My.Forms.NewRecordForm.MdiParent = My.Forms.SessionInfo
+                    My.Forms.NewRecordForm.Show()
                 End If
             Case Keys.Escape
                 SubtotalBox.Focus()
@@ -264,7 +264,7 @@ Partial Public Class EntryForm8
     Private Sub OnStatusEnter(sender As Object, e As EventArgs)
         If AppSettings.LookupResult = "" Then
             AppSettings.HelpTable = [Module].uq(Of String)(1898675860UI)
-            MyServices2.Forms.HelpLookupForm.ShowDialog()
+            My.Forms.HelpLookupForm.ShowDialog()
         End If
     End Sub
 
@@ -274,7 +274,7 @@ Partial Public Class EntryForm8
 
         If (sender Is FilterCodeBox) = True AndAlso AppSettings.LookupResult = "" Then
             AppSettings.HelpTable = [Module].us(Of String)(254752710UI)
-            MyServices2.Forms.HelpLookupForm.ShowDialog()
+            My.Forms.HelpLookupForm.ShowDialog()
         End If
     End Sub
 
@@ -342,17 +342,17 @@ Partial Public Class EntryForm8
 
             If sender.Equals(HeaderRefBox) Then
                 AppSettings.SearchTable = [Module].uq(Of String)(3334105911UI)
-                MyServices2.Forms.SearchLookupForm.ShowDialog()
+                My.Forms.SearchLookupForm.ShowDialog()
             End If
 
             If sender.Equals(DescriptionTextBox) Then
                 AppSettings.SearchTable = [Module].ut(Of String)(4186298948UI)
-                MyServices2.Forms.SearchLookupForm.ShowDialog()
+                My.Forms.SearchLookupForm.ShowDialog()
             End If
 
             If sender.Equals(KeyBox) Then
                 AppSettings.SearchTable = [Module].uq(Of String)(1008318229UI)
-                MyServices2.Forms.SearchLookupForm.ShowDialog()
+                My.Forms.SearchLookupForm.ShowDialog()
             End If
         End If
     End Sub
@@ -390,22 +390,22 @@ Partial Public Class EntryForm8
         Select Case e.KeyCode
             Case Keys.F1
                 AppSettings.SearchTable = [Module].uq(Of String)(3334105911UI)
-                MyServices2.Forms.SearchLookupForm.ShowDialog()
+                My.Forms.SearchLookupForm.ShowDialog()
             Case Keys.F2
-                MyServices2.Forms.NewEntryForm.MdiParent = MyServices2.Forms.SessionInfo
-                MyServices2.Forms.NewEntryForm.Show()
+                My.Forms.NewEntryForm.MdiParent = My.Forms.SessionInfo
+                My.Forms.NewEntryForm.Show()
         End Select
     End Sub
 
     Private Sub OnPriceEnter(sender As Object, e As EventArgs)
         AppSettings.SearchTable = [Module].us(Of String)(2696759767UI)
-        MyServices2.Forms.SearchLookupForm.ShowDialog()
+        My.Forms.SearchLookupForm.ShowDialog()
     End Sub
 
     Private Sub OnPriceLeave(sender As Object, e As EventArgs)
         If _formMode = 1 AndAlso (sender Is HeaderRefBox) = True Then
             AppSettings.SearchTable = [Module].ur(Of String)(3700815459UI)
-            MyServices2.Forms.SearchLookupForm.ShowDialog()
+            My.Forms.SearchLookupForm.ShowDialog()
         End If
     End Sub
 
@@ -413,22 +413,22 @@ Partial Public Class EntryForm8
         Select Case e.KeyCode
             Case Keys.F1
                 AppSettings.SearchTable = [Module].uq(Of String)(863649154UI)
-                MyServices2.Forms.SearchLookupForm.ShowDialog()
+                My.Forms.SearchLookupForm.ShowDialog()
             Case Keys.F2
-                MyServices2.Forms.NewEntryForm.MdiParent = MyServices2.Forms.SessionInfo
-                MyServices2.Forms.NewEntryForm.Show()
+                My.Forms.NewEntryForm.MdiParent = My.Forms.SessionInfo
+                My.Forms.NewEntryForm.Show()
         End Select
     End Sub
 
     Private Sub OnDiscountEnter(sender As Object, e As EventArgs)
         AppSettings.SearchTable = [Module].uq(Of String)(863649154UI)
-        MyServices2.Forms.SearchLookupForm.ShowDialog()
+        My.Forms.SearchLookupForm.ShowDialog()
     End Sub
 
     Private Sub OnDiscountLeave(sender As Object, e As EventArgs)
         If _formMode = 1 AndAlso (sender Is DescriptionTextBox) = True Then
             AppSettings.SearchTable = [Module].ut(Of String)(4186298948UI)
-            MyServices2.Forms.SearchLookupForm.ShowDialog()
+            My.Forms.SearchLookupForm.ShowDialog()
         End If
     End Sub
 
@@ -457,19 +457,19 @@ Partial Public Class EntryForm8
                 DeleteButton.Focus()
             Case Keys.F1
                 AppSettings.SearchTable = [Module].ut(Of String)(1787425543UI)
-                MyServices2.Forms.SearchLookupForm.ShowDialog()
+                My.Forms.SearchLookupForm.ShowDialog()
         End Select
     End Sub
 
     Private Sub OnNoteEnter(sender As Object, e As EventArgs)
         AppSettings.SearchTable = [Module].uq(Of String)(1008318229UI)
-        MyServices2.Forms.SearchLookupForm.ShowDialog()
+        My.Forms.SearchLookupForm.ShowDialog()
     End Sub
 
     Private Sub OnNoteLeave(sender As Object, e As EventArgs)
         If _formMode = 1 AndAlso (sender Is KeyBox) = True Then
             AppSettings.SearchTable = [Module].up(Of String)(3278819962UI)
-            MyServices2.Forms.SearchLookupForm.ShowDialog()
+            My.Forms.SearchLookupForm.ShowDialog()
         End If
     End Sub
 
@@ -507,7 +507,7 @@ Partial Public Class EntryForm8
 
             ' The buttons above are already enabled before these checks run. Role index 0 skips
             ' the permission test, and both tests must pass before EnableBrowsing runs.
-            If MyServices2.Forms.SessionInfo.CurrentRole.SelectedIndex <> 0 And Not AppSettings.HasPermission([Module].us(Of String)(3140579428UI)) Then
+            If My.Forms.SessionInfo.CurrentRole.SelectedIndex <> 0 And Not AppSettings.HasPermission([Module].us(Of String)(3140579428UI)) Then
                 MsgBox([Module].uq(Of String)(425286049UI), MsgBoxStyle.Information)
                 Exit Sub
             End If

@@ -20,8 +20,8 @@ Public Class GridForm
         ' The batch key is the row count of StoresGrid on the other form. Any rows already held
         ' for that batch are removed first, so reopening the window rebuilds the batch instead of
         ' adding to it.
-        If MyServices2.Forms.LabelSetE.StoresTable.Select("Storesid=" & MyServices2.Forms.LabelSetE.StoresGrid.Rows.Count).Count > 0 Then
-            For Each dltstkdr As DataRow In (MyServices2.Forms.LabelSetE.StoresTable.Select("Storesid=" & MyServices2.Forms.LabelSetE.StoresGrid.Rows.Count))
+        If My.Forms.LabelSetE.StoresTable.Select("Storesid=" & My.Forms.LabelSetE.StoresGrid.Rows.Count).Count > 0 Then
+            For Each dltstkdr As DataRow In (My.Forms.LabelSetE.StoresTable.Select("Storesid=" & My.Forms.LabelSetE.StoresGrid.Rows.Count))
                 dltstkdr.Delete()
             Next
         End If
@@ -30,11 +30,11 @@ Public Class GridForm
 
         ' Select skips rows marked Deleted, so this check sees the batch as empty once the loop
         ' above has run.
-        If MyServices2.Forms.LabelSetE.StoresTable.Select("Storesid=" & MyServices2.Forms.LabelSetE.StoresGrid.Rows.Count).Count <= 0 Then
+        If My.Forms.LabelSetE.StoresTable.Select("Storesid=" & My.Forms.LabelSetE.StoresGrid.Rows.Count).Count <= 0 Then
 
             If AppSettings.LineInsert = "True" Then
                 Dim cntainer As Integer
-                cntainer = Val(MyServices2.Forms.LabelSetE.LineCountBox.Text)
+                cntainer = Val(My.Forms.LabelSetE.LineCountBox.Text)
 
                 ' A count that is zero or not a number closes the window without adding any rows.
                 If cntainer = 0 Then
@@ -44,36 +44,36 @@ Public Class GridForm
 
                 ' This adds as many blank rows as the count. For example, a count of 3 runs i from
                 ' 0 to 2 and adds three rows.
-                For i As Integer = 0 To Val(MyServices2.Forms.LabelSetE.LineCountBox.Text - 1)
-                    MyServices2.Forms.LabelSetE.StoresTable.Rows.Add()
+                For i As Integer = 0 To Val(My.Forms.LabelSetE.LineCountBox.Text - 1)
+                    My.Forms.LabelSetE.StoresTable.Rows.Add()
                     ' Each new row is tagged with the current batch key. For example, 4 rows in
                     ' StoresGrid gives Storesid 4.
-                    MyServices2.Forms.LabelSetE.StoresTable.Rows(MyServices2.Forms.LabelSetE.StoresTable.Rows.Count - 1)("Storesid") = MyServices2.Forms.LabelSetE.StoresGrid.Rows.Count
-                    MyServices2.Forms.LabelSetE.StoresTable.Rows(MyServices2.Forms.LabelSetE.StoresTable.Rows.Count - 1)("Vouchertype") = MyServices2.Forms.LabelSetE.VoucherTypeBox.Text
-                    MyServices2.Forms.LabelSetE.StoresTable.Rows(MyServices2.Forms.LabelSetE.StoresTable.Rows.Count - 1)("Empid") = ""
-                    MyServices2.Forms.LabelSetE.StoresTable.Rows(MyServices2.Forms.LabelSetE.StoresTable.Rows.Count - 1)("Empname") = ""
-                    MyServices2.Forms.LabelSetE.StoresTable.Rows(MyServices2.Forms.LabelSetE.StoresTable.Rows.Count - 1)("Address") = ""
-                    MyServices2.Forms.LabelSetE.StoresTable.Rows(MyServices2.Forms.LabelSetE.StoresTable.Rows.Count - 1)("Mobileno") = ""
+                    My.Forms.LabelSetE.StoresTable.Rows(My.Forms.LabelSetE.StoresTable.Rows.Count - 1)("Storesid") = My.Forms.LabelSetE.StoresGrid.Rows.Count
+                    My.Forms.LabelSetE.StoresTable.Rows(My.Forms.LabelSetE.StoresTable.Rows.Count - 1)("Vouchertype") = My.Forms.LabelSetE.VoucherTypeBox.Text
+                    My.Forms.LabelSetE.StoresTable.Rows(My.Forms.LabelSetE.StoresTable.Rows.Count - 1)("Empid") = ""
+                    My.Forms.LabelSetE.StoresTable.Rows(My.Forms.LabelSetE.StoresTable.Rows.Count - 1)("Empname") = ""
+                    My.Forms.LabelSetE.StoresTable.Rows(My.Forms.LabelSetE.StoresTable.Rows.Count - 1)("Address") = ""
+                    My.Forms.LabelSetE.StoresTable.Rows(My.Forms.LabelSetE.StoresTable.Rows.Count - 1)("Mobileno") = ""
                     ' The date is stored as text in dd-MMM-yyyy form, which matches the column's
                     ' display format.
-                    MyServices2.Forms.LabelSetE.StoresTable.Rows(MyServices2.Forms.LabelSetE.StoresTable.Rows.Count - 1)("Dateofown") = Date.Now.ToString("dd-MMM-yyyy")
-                    MyServices2.Forms.LabelSetE.StoresTable.Rows(MyServices2.Forms.LabelSetE.StoresTable.Rows.Count - 1)("Escno") = ""
+                    My.Forms.LabelSetE.StoresTable.Rows(My.Forms.LabelSetE.StoresTable.Rows.Count - 1)("Dateofown") = Date.Now.ToString("dd-MMM-yyyy")
+                    My.Forms.LabelSetE.StoresTable.Rows(My.Forms.LabelSetE.StoresTable.Rows.Count - 1)("Escno") = ""
                 Next
 
             End If
 
-            _grid.DataSource = MyServices2.Forms.LabelSetE.StoresTable
+            _grid.DataSource = My.Forms.LabelSetE.StoresTable
 
         End If
 
-        For Each stcklrow As DataRow In MyServices2.Forms.LabelSetE.StoresTable.Select("Storesid=" & MyServices2.Forms.LabelSetE.StoresGrid.Rows.Count)
+        For Each stcklrow As DataRow In My.Forms.LabelSetE.StoresTable.Select("Storesid=" & My.Forms.LabelSetE.StoresGrid.Rows.Count)
             If Trim((stcklrow("empid"))) = "" Then
                 ' The scan runs from the last row of the whole table, across all batches. So the
                 ' most recent row with the same trimmed name and a non-blank ID supplies the ID.
-                For qz = MyServices2.Forms.LabelSetE.StoresTable.Rows.Count - 1 To 0 Step -1
-                    If Trim(stcklrow("Empname")) = Trim(MyServices2.Forms.LabelSetE.StoresTable.Rows(qz)("Empname")) Then
-                        If Trim(MyServices2.Forms.LabelSetE.StoresTable.Rows(qz)("empid")) <> "" Then
-                            stcklrow("empid") = MyServices2.Forms.LabelSetE.StoresTable.Rows(qz)("empid")
+                For qz = My.Forms.LabelSetE.StoresTable.Rows.Count - 1 To 0 Step -1
+                    If Trim(stcklrow("Empname")) = Trim(My.Forms.LabelSetE.StoresTable.Rows(qz)("Empname")) Then
+                        If Trim(My.Forms.LabelSetE.StoresTable.Rows(qz)("empid")) <> "" Then
+                            stcklrow("empid") = My.Forms.LabelSetE.StoresTable.Rows(qz)("empid")
                             Exit For
                         End If
                     End If
@@ -81,9 +81,9 @@ Public Class GridForm
             End If
         Next
 
-        _grid.DataSource = MyServices2.Forms.LabelSetE.StoresTable
+        _grid.DataSource = My.Forms.LabelSetE.StoresTable
 
-        filter = "Storesid=" & MyServices2.Forms.LabelSetE.StoresGrid.Rows.Count
+        filter = "Storesid=" & My.Forms.LabelSetE.StoresGrid.Rows.Count
 
         With _gridView
 

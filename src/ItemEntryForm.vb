@@ -33,7 +33,7 @@ Public Class ItemEntryForm
             ds.Clear()
             ' Single quotes are doubled so the typed text stays inside its string literals. Val
             ' gives 0 for blank or non-numeric text, and "12abc" gives 12.
-            StrQuery = "" & Replace(TextBox5.Text, "'", "''") & "" & Replace(_nameTextBox.Text, "'", "''") & "" & CStr(Val(MyServices2.Forms.ReceiptFields.bfsy.Text)) & ""
+            StrQuery = "" & Replace(TextBox5.Text, "'", "''") & "" & Replace(_nameTextBox.Text, "'", "''") & "" & CStr(Val(My.Forms.ReceiptFields.bfsy.Text)) & ""
             dataAccess.FillDataSet(StrQuery, ds)
         End If
         ' Every cell name used here must match a grid column Name, because DataGridView throws on
@@ -66,17 +66,17 @@ Public Class ItemEntryForm
             Exit Sub
         End If
         If AppSettings.bvyk = "GUDANG" Then
-            MyServices2.Forms.ReceiptFields.bfvh.Text = CStr(_dataGrid.CurrentRow.Cells("id_lokasi").Value)
-            MyServices2.Forms.ReceiptFields.bfvj.Text = CStr(_dataGrid.CurrentRow.Cells("nama_lokasi").Value)
-            MyServices2.Forms.ReceiptFields.bfxt.Text = CStr(_dataGrid.CurrentRow.Cells("Pajak").Value)
-            MyServices2.Forms.ReceiptFields.bfvp.Text = CStr(_dataGrid.CurrentRow.Cells("Penyeimbang").Value)
-            MyServices2.Forms.ReceiptFields.bfvg.Text = CStr(_dataGrid.CurrentRow.Cells("nominal_penyeimbang").Value)
+            My.Forms.ReceiptFields.bfvh.Text = CStr(_dataGrid.CurrentRow.Cells("id_lokasi").Value)
+            My.Forms.ReceiptFields.bfvj.Text = CStr(_dataGrid.CurrentRow.Cells("nama_lokasi").Value)
+            My.Forms.ReceiptFields.bfxt.Text = CStr(_dataGrid.CurrentRow.Cells("Pajak").Value)
+            My.Forms.ReceiptFields.bfvp.Text = CStr(_dataGrid.CurrentRow.Cells("Penyeimbang").Value)
+            My.Forms.ReceiptFields.bfvg.Text = CStr(_dataGrid.CurrentRow.Cells("nominal_penyeimbang").Value)
             ' Val turns blank text into 0, and "7 hari" into 7.
-            MyServices2.Forms.ReceiptFields.bfvn.Text = CStr(Val(_dataGrid.CurrentRow.Cells("Hari").Value))
-            MyServices2.Forms.ReceiptFields.bfve.Text = CStr(_dataGrid.CurrentRow.Cells("tanggal_efektif").Value)
-            MyServices2.Forms.ReceiptFields.bfwf.Text = CStr(_dataGrid.CurrentRow.Cells("tanggal_rekanan").Value)
-            MyServices2.Forms.ReceiptFields.bfwe.Text = CStr(_dataGrid.CurrentRow.Cells("Kodel").Value)
-            MyServices2.Forms.ReceiptFields.bfvp.Focus()
+            My.Forms.ReceiptFields.bfvn.Text = CStr(Val(_dataGrid.CurrentRow.Cells("Hari").Value))
+            My.Forms.ReceiptFields.bfve.Text = CStr(_dataGrid.CurrentRow.Cells("tanggal_efektif").Value)
+            My.Forms.ReceiptFields.bfwf.Text = CStr(_dataGrid.CurrentRow.Cells("tanggal_rekanan").Value)
+            My.Forms.ReceiptFields.bfwe.Text = CStr(_dataGrid.CurrentRow.Cells("Kodel").Value)
+            My.Forms.ReceiptFields.bfvp.Focus()
             Me.Close()
 
         End If

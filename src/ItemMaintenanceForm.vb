@@ -158,7 +158,7 @@ Public Class ItemMaintenanceForm
     End Sub
 
     Public Sub SaveLog(ByVal id As Integer)
-        Dim userName As String = AppSettings.UserData.Tables(0).Rows(MyServices2.Forms.SessionInfo.CurrentRole.SelectedIndex)("COLUMN_47")
+        Dim userName As String = AppSettings.UserData.Tables(0).Rows(My.Forms.SessionInfo.CurrentRole.SelectedIndex)("COLUMN_47")
         ' In edit mode (flag = 0) this user's earlier log row for the record is cleared first, so
         ' the insert below replaces it rather than adding a second one. In add mode there is
         ' nothing to clear.
@@ -367,7 +367,7 @@ Public Class ItemMaintenanceForm
 
             ' Amount and payment method are read per user, keyed by this column of the current
             ' role's user row. A missing value leaves the field empty.
-            Dim id As String = AppSettings.UserData.Tables(0).Rows(MyServices2.Forms.SessionInfo.CurrentRole.SelectedIndex)("COLUMN_46")
+            Dim id As String = AppSettings.UserData.Tables(0).Rows(My.Forms.SessionInfo.CurrentRole.SelectedIndex)("COLUMN_46")
 
             sqlstr = "<amount query>" & Replace(id, "'", "''") & "<amount record filter>" & Val(_lblRecordId.Text)
             _txtAmount.Text = sp.ExecuteScalar(sqlstr)
@@ -426,7 +426,7 @@ Public Class ItemMaintenanceForm
     Private Sub _btnAdd_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
         ' The role at index 0 skips the first permission check. "And" does not short-circuit, so
         ' HasAccess is still called. The second check applies to every role.
-        If MyServices2.Forms.SessionInfo.CurrentRole.SelectedIndex <> 0 And Not AppSettings.HasAccess("com_insert") Then
+        If My.Forms.SessionInfo.CurrentRole.SelectedIndex <> 0 And Not AppSettings.HasAccess("com_insert") Then
             MsgBox("Anda Tidak Di izinkan akses tambah rute po pada menu Klien/PO", MsgBoxStyle.Information)
             Exit Sub
         Else
@@ -441,7 +441,7 @@ Public Class ItemMaintenanceForm
     End Sub
 
     Private Sub _btnEdit_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
-        If MyServices2.Forms.SessionInfo.CurrentRole.SelectedIndex <> 0 And Not AppSettings.HasAccess("com_update") Then
+        If My.Forms.SessionInfo.CurrentRole.SelectedIndex <> 0 And Not AppSettings.HasAccess("com_update") Then
             MsgBox("Anda Tidak Di izinkan akses ubah rute po pada menu Klien/PO", MsgBoxStyle.Information)
             Exit Sub
         Else
@@ -482,7 +482,7 @@ Public Class ItemMaintenanceForm
     End Sub
 
     Private Sub _btnDelete_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
-        If MyServices2.Forms.SessionInfo.CurrentRole.SelectedIndex <> 0 And Not AppSettings.HasAccess("lock_row_po_klien") Then
+        If My.Forms.SessionInfo.CurrentRole.SelectedIndex <> 0 And Not AppSettings.HasAccess("lock_row_po_klien") Then
             MsgBox("Anda Tidak Di izinkan akses tambah rute po pada menu Klien/PO", MsgBoxStyle.Information)
             Exit Sub
         Else
@@ -529,7 +529,7 @@ Public Class ItemMaintenanceForm
     Private Sub _gridView_DoubleClick(ByVal sender As System.Object, ByVal e As System.EventArgs)
         If _gridView.GetSelectedRows().Length <> 0 Then
             FillFormFromGrid()
-            If MyServices2.Forms.SessionInfo.CurrentRole.SelectedIndex <> 0 And Not AppSettings.HasAccess("lock_row_po_klien") Then
+            If My.Forms.SessionInfo.CurrentRole.SelectedIndex <> 0 And Not AppSettings.HasAccess("lock_row_po_klien") Then
                 MsgBox("Anda Tidak Di izinkan akses ubah rute po pada menu Klien/PO", MsgBoxStyle.Information)
                 Exit Sub
             ElseIf Not AppSettings.CanUpdate("com_select") Then

@@ -251,7 +251,7 @@ Public Class ItemMaintenanceForm2
     Public Sub SaveAuditEntry(ByVal recordId As Integer)
         ' The prefix comes from the RoleDataSet row at the selected role's index, so that table's
         ' row order must match the role list. LoadSelectedRow repeats the same lookup.
-        Dim prefix As String = CStr(AppSettings.RoleDataSet.Tables(0).Rows(MyServices2.Forms.SessionInfo.CurrentRole.SelectedIndex).Item(""))
+        Dim prefix As String = CStr(AppSettings.RoleDataSet.Tables(0).Rows(My.Forms.SessionInfo.CurrentRole.SelectedIndex).Item(""))
         ' In edit mode an extra statement runs for the record before any amount is written. Add
         ' mode skips it.
         If _mode = 0 Then
@@ -543,7 +543,7 @@ Public Class ItemMaintenanceForm2
             IsActiveCheckBox.Checked = CBool(DataGridView.GetFocusedRowCellValue(""))
             ' Amount and mode are not grid columns. Two scalar queries read them, keyed by the
             ' role prefix and the record id.
-            Dim prefix As String = CStr(AppSettings.RoleDataSet.Tables(0).Rows(MyServices2.Forms.SessionInfo.CurrentRole.SelectedIndex).Item(""))
+            Dim prefix As String = CStr(AppSettings.RoleDataSet.Tables(0).Rows(My.Forms.SessionInfo.CurrentRole.SelectedIndex).Item(""))
             _sql = "" & prefix & "" & Val(_hiddenIdLabel.Text)
             AmountTextBox.Text = CStr(_db.ExecuteScalar(_sql))
             _sql = "" & prefix & "" & Val(_hiddenIdLabel.Text)
@@ -617,7 +617,7 @@ Public Class ItemMaintenanceForm2
     Private Sub AddButton_Click(sender As Object, e As EventArgs) Handles AddButton.Click
         ' And evaluates both sides, so HasAccess is called even for role index 0, where its result
         ' is ignored. Role index 0 skips only this check; CanAdd still applies.
-        If MyServices2.Forms.SessionInfo.CurrentRole.SelectedIndex <> 0 And Not AppSettings.HasAccess("") Then
+        If My.Forms.SessionInfo.CurrentRole.SelectedIndex <> 0 And Not AppSettings.HasAccess("") Then
             MsgBox("", MsgBoxStyle.Information)
             Exit Sub
         End If
@@ -629,7 +629,7 @@ Public Class ItemMaintenanceForm2
     End Sub
 
     Private Sub EditButton_Click(sender As Object, e As EventArgs) Handles EditButton.Click
-        If MyServices2.Forms.SessionInfo.CurrentRole.SelectedIndex <> 0 And Not AppSettings.HasAccess("") Then
+        If My.Forms.SessionInfo.CurrentRole.SelectedIndex <> 0 And Not AppSettings.HasAccess("") Then
             MsgBox("", MsgBoxStyle.Information)
             Exit Sub
         End If
@@ -697,7 +697,7 @@ Public Class ItemMaintenanceForm2
     End Sub
 
     Private Sub ActivateButton_Click(sender As Object, e As EventArgs) Handles ActivateButton.Click
-        If MyServices2.Forms.SessionInfo.CurrentRole.SelectedIndex <> 0 And Not AppSettings.HasAccess("") Then
+        If My.Forms.SessionInfo.CurrentRole.SelectedIndex <> 0 And Not AppSettings.HasAccess("") Then
             MsgBox("", MsgBoxStyle.Information)
             Exit Sub
         End If
@@ -765,7 +765,7 @@ Public Class ItemMaintenanceForm2
             LoadSelectedRow()
             ' The same role, HasAccess and CanEdit checks as the Edit button apply on double-click.
             ' The row is loaded even when the edit is refused.
-            If MyServices2.Forms.SessionInfo.CurrentRole.SelectedIndex <> 0 And Not AppSettings.HasAccess("") Then
+            If My.Forms.SessionInfo.CurrentRole.SelectedIndex <> 0 And Not AppSettings.HasAccess("") Then
                 MsgBox("", MsgBoxStyle.Information)
                 Exit Sub
             End If
@@ -834,7 +834,7 @@ Public Class ItemMaintenanceForm2
             AppSettings.LookupInitialChar = CStr(e.KeyChar)
             If sender.Equals(ComputedTextBox) Then
                 AppSettings.LookupQuery = CStr("" & Replace(CStr(CallByName(sender, "", CallType.Get)), "'", "''") & "")
-                MyServices2.Forms.LookupForm.ShowDialog()
+                My.Forms.LookupForm.ShowDialog()
             End If
         End If
     End Sub
@@ -868,7 +868,7 @@ Public Class ItemMaintenanceForm2
         Select Case e.KeyCode
             Case Keys.F1
                 AppSettings.LookupQuery = CStr("" & Replace(CStr(CallByName(sender, "", CallType.Get)), "'", "''") & "")
-                MyServices2.Forms.LookupForm.ShowDialog()
+                My.Forms.LookupForm.ShowDialog()
             Case Keys.F2
                 If Trim(CStr(CallByName(sender, "", CallType.Get))) = "" Then
                     MsgBox("" & CallByName(sender, "", CallType.Get), MsgBoxStyle.Information)
@@ -883,7 +883,7 @@ Public Class ItemMaintenanceForm2
 
     Private Sub LookupField_DoubleClick(sender As Object, e As EventArgs) Handles AliasTextBox.DoubleClick, ComputedTextBox.DoubleClick, CityTextBox.DoubleClick
         AppSettings.LookupQuery = CStr("" & Replace(CStr(CallByName(sender, "", CallType.Get)), "'", "''") & "")
-        MyServices2.Forms.LookupForm.ShowDialog()
+        My.Forms.LookupForm.ShowDialog()
     End Sub
 
     Private Sub ExportMenuItem_Click(sender As Object, e As EventArgs) Handles ExportMenuItem.Click

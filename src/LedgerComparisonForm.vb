@@ -150,18 +150,18 @@ Public Class LedgerComparisonForm
             End If
         Next
 
-        MyServices2.Forms.LocalReportForm.ReportViewer1.ProcessingMode = ProcessingMode.Local
-        Dim localReport As LocalReport = MyServices2.Forms.LocalReportForm.ReportViewer1.LocalReport
+        My.Forms.LocalReportForm.ReportViewer1.ProcessingMode = ProcessingMode.Local
+        Dim localReport As LocalReport = My.Forms.LocalReportForm.ReportViewer1.LocalReport
         localReport.ReportPath = Strings.Left(Application.StartupPath, Len(Application.StartupPath) - 9) & ""
         rds = New ReportDataSource()
         rds.Name = ""
         rds.Value = objPrn.Tables("dt_CurrentStock")
         localReport.DataSources.Clear()
         localReport.DataSources.Add(rds)
-        MyServices2.Forms.LocalReportForm.ReportViewer1.LocalReport.Refresh()
+        My.Forms.LocalReportForm.ReportViewer1.LocalReport.Refresh()
         localReport.SetParameters(New ReportParameter() {New ReportParameter("parCompName", AppSettings.CompanyName)})
-        MyServices2.Forms.LocalReportForm.ReportViewer1.RefreshReport()
-        MyServices2.Forms.LocalReportForm.Show()
+        My.Forms.LocalReportForm.ReportViewer1.RefreshReport()
+        My.Forms.LocalReportForm.Show()
 
     End Sub
 
@@ -174,9 +174,9 @@ Public Class LedgerComparisonForm
     Private Sub LeftGrid_CellDoubleClick(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles _leftGrid.CellDoubleClick
         If _leftGrid.CurrentRow IsNot Nothing AndAlso _leftGrid.CurrentRow.Cells(_leftNameColumn.Name).Value > 0 Then
             AppSettings.CurrentFormName = ""
-            MyServices2.Forms.ListingForm.MdiParent = MyServices2.Forms.SessionInfo
-            MyServices2.Forms.ListingForm.Show()
-            MyServices2.Forms.ListingForm.Activate()
+            My.Forms.ListingForm.MdiParent = My.Forms.SessionInfo
+            My.Forms.ListingForm.Show()
+            My.Forms.ListingForm.Activate()
         End If
 
     End Sub
@@ -184,9 +184,9 @@ Public Class LedgerComparisonForm
     Private Sub RightGrid_CellDoubleClick(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles _rightGrid.CellDoubleClick
         If _rightGrid.CurrentRow IsNot Nothing AndAlso _rightGrid.CurrentRow.Cells("").Value > 0 Then
             AppSettings.CurrentFormName = ""
-            MyServices2.Forms.ListingForm.MdiParent = MyServices2.Forms.SessionInfo
-            MyServices2.Forms.ListingForm.Show()
-            MyServices2.Forms.ListingForm.Activate()
+            My.Forms.ListingForm.MdiParent = My.Forms.SessionInfo
+            My.Forms.ListingForm.Show()
+            My.Forms.ListingForm.Activate()
         End If
     End Sub
 

@@ -53,24 +53,24 @@ Public Class LookupForm
                 Case "R1_F_H_TR_PT"
 
                     ' CStr throws on a DBNull cell, so every copied column must hold a value.
-                    MyServices2.Forms.RecordFields.txtPassNum.Text = CStr(dgStock.Item("PASS_NUM", dgStock.CurrentRow.Index).Value)
-                    MyServices2.Forms.RecordFields.txtPassId.Text = CStr(dgStock.Item("ID", dgStock.CurrentRow.Index).Value)
-                    MyServices2.Forms.RecordFields.txtSerDate.Text = CStr(dgStock.Item("SER_DATE", dgStock.CurrentRow.Index).Value)
-                    MyServices2.Forms.RecordFields.txtSerNum.Text = CStr(dgStock.Item("SER_NUM", dgStock.CurrentRow.Index).Value)
+                    My.Forms.RecordFields.txtPassNum.Text = CStr(dgStock.Item("PASS_NUM", dgStock.CurrentRow.Index).Value)
+                    My.Forms.RecordFields.txtPassId.Text = CStr(dgStock.Item("ID", dgStock.CurrentRow.Index).Value)
+                    My.Forms.RecordFields.txtSerDate.Text = CStr(dgStock.Item("SER_DATE", dgStock.CurrentRow.Index).Value)
+                    My.Forms.RecordFields.txtSerNum.Text = CStr(dgStock.Item("SER_NUM", dgStock.CurrentRow.Index).Value)
 
                     Me.Close()
                 Case "R1_F_H_TR_PT_JP_WRK"
 
-                    MyServices2.Forms.RecordFields.txtWrkId.Text = CStr(dgStock.Item("ID", dgStock.CurrentRow.Index).Value)
-                    MyServices2.Forms.RecordFields.txtWrkSerNum.Text = CStr(dgStock.Item("SER_NUM", dgStock.CurrentRow.Index).Value)
-                    MyServices2.Forms.RecordFields.txtWrkSerDate.Text = CStr(dgStock.Item("SER_DATE", dgStock.CurrentRow.Index).Value)
+                    My.Forms.RecordFields.txtWrkId.Text = CStr(dgStock.Item("ID", dgStock.CurrentRow.Index).Value)
+                    My.Forms.RecordFields.txtWrkSerNum.Text = CStr(dgStock.Item("SER_NUM", dgStock.CurrentRow.Index).Value)
+                    My.Forms.RecordFields.txtWrkSerDate.Text = CStr(dgStock.Item("SER_DATE", dgStock.CurrentRow.Index).Value)
 
                     Me.Close()
                 Case "STDRC"
 
-                    MyServices2.Forms.RecordFields.txtStdrcId.Text = CStr(dgStock.Item("ID", dgStock.CurrentRow.Index).Value)
-                    MyServices2.Forms.RecordFields.txtStdrcSerNum.Text = CStr(dgStock.Item("SER_NUM", dgStock.CurrentRow.Index).Value)
-                    MyServices2.Forms.RecordFields.txtStdrcTin.Text = CStr(dgStock.Item("CUST_TIN", dgStock.CurrentRow.Index).Value)
+                    My.Forms.RecordFields.txtStdrcId.Text = CStr(dgStock.Item("ID", dgStock.CurrentRow.Index).Value)
+                    My.Forms.RecordFields.txtStdrcSerNum.Text = CStr(dgStock.Item("SER_NUM", dgStock.CurrentRow.Index).Value)
+                    My.Forms.RecordFields.txtStdrcTin.Text = CStr(dgStock.Item("CUST_TIN", dgStock.CurrentRow.Index).Value)
 
                     Me.Close()
                 Case Else

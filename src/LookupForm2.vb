@@ -12,11 +12,11 @@ Partial Class LookupForm2
             Case "user1"
                 ' Val keeps the leading number of the id text, so "12" gives 12 and an empty box
                 ' gives 0.
-                kons = "EXEC SP_TampilDaftarMobil_bung '" & Val(MyServices2.Forms.AltLabelSet.txtCatalogId.Text) & "'"
+                kons = "EXEC SP_TampilDaftarMobil_bung '" & Val(My.Forms.AltLabelSet.txtCatalogId.Text) & "'"
             Case "user2"
-                kons = "EXEC SP_TampilDaftarMobil_bung '" & Val(MyServices2.Forms.BaseLabelSet.txtCatalogId.Text) & "'"
+                kons = "EXEC SP_TampilDaftarMobil_bung '" & Val(My.Forms.BaseLabelSet.txtCatalogId.Text) & "'"
             Case "user3"
-                kons = "EXEC SP_TampilDaftarMobil_bung '" & Val(MyServices2.Forms.CargoLabelSet.txtCatalogId.Text) & "'"
+                kons = "EXEC SP_TampilDaftarMobil_bung '" & Val(My.Forms.CargoLabelSet.txtCatalogId.Text) & "'"
         End Select
         vkn.showData(kons, Ds)
         ' The grid binds to the first table, so the procedure must return at least one result set.
@@ -43,13 +43,13 @@ Partial Class LookupForm2
     Private Sub LookupForm2_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         Select Case AppSettings.ptj
             Case "user1"
-                txtKode.Text = MyServices2.Forms.AltLabelSet.txtCatalogCode.Text
+                txtKode.Text = My.Forms.AltLabelSet.txtCatalogCode.Text
                 LoadData()
             Case "user2"
-                txtKode.Text = MyServices2.Forms.BaseLabelSet.txtCatalogCode.Text
+                txtKode.Text = My.Forms.BaseLabelSet.txtCatalogCode.Text
                 LoadData()
             Case "user3"
-                txtKode.Text = MyServices2.Forms.CargoLabelSet.txtCatalogCode.Text
+                txtKode.Text = My.Forms.CargoLabelSet.txtCatalogCode.Text
                 LoadData()
         End Select
     End Sub
@@ -60,15 +60,15 @@ Partial Class LookupForm2
                 If MsgBox("Apa anda yakin hapus data ini ?", MsgBoxStyle.YesNo) = MsgBoxResult.Yes Then
                     Select Case AppSettings.ptj
                         Case "user1"
-                            kons = "UPDATE CATALOG_bung SET CATALOG_DESC = '" & GridView1.GetFocusedRowCellValue("kode_mobil") & "' + ' - ' + '" & GridView1.GetFocusedRowCellValue("nama_mobil") & "' WHERE CATALOG = " & Val(MyServices2.Forms.AltLabelSet.txtCatalogId.Text)
+                            kons = "UPDATE CATALOG_bung SET CATALOG_DESC = '" & GridView1.GetFocusedRowCellValue("kode_mobil") & "' + ' - ' + '" & GridView1.GetFocusedRowCellValue("nama_mobil") & "' WHERE CATALOG = " & Val(My.Forms.AltLabelSet.txtCatalogId.Text)
                             vkn.doExec(kons)
 
                             ' This update only runs while the control table holds at least one
                             ' item_kendaraan row.
-                            kons = "IF((SELECT COUNT(*) FROM adapp_control_bung WHERE TABLE_NAME = 'item_kendaraan') > 0) UPDATE item_kendaraan SET id_kategori = '" & Val(MyServices2.Forms.AltLabelSet.txtCatalogId.Text) & "' WHERE id_kendaraan = " & GridView1.GetFocusedRowCellValue("id_kendaraan")
+                            kons = "IF((SELECT COUNT(*) FROM adapp_control_bung WHERE TABLE_NAME = 'item_kendaraan') > 0) UPDATE item_kendaraan SET id_kategori = '" & Val(My.Forms.AltLabelSet.txtCatalogId.Text) & "' WHERE id_kendaraan = " & GridView1.GetFocusedRowCellValue("id_kendaraan")
                             vkn.doExec(kons)
 
-                            kons = "UPDATE adapp_control_bung SET last_action = '" & Val(MyServices2.Forms.AltLabelSet.txtCatalogId.Text) & "' WHERE table_name = 'item_kendaraan' AND last_id = " & GridView1.GetFocusedRowCellValue("id_kendaraan")
+                            kons = "UPDATE adapp_control_bung SET last_action = '" & Val(My.Forms.AltLabelSet.txtCatalogId.Text) & "' WHERE table_name = 'item_kendaraan' AND last_id = " & GridView1.GetFocusedRowCellValue("id_kendaraan")
                             vkn.doExec(kons)
 
                             ' The three totals are computed after the vehicle has been moved, so
@@ -77,60 +77,60 @@ Partial Class LookupForm2
                             Dim total1 As Double = 0
                             Dim total2 As Double = 0
                             Dim total3 As Double = 0
-                            kons = "SELECT COUNT(*) FROM item_kendaraan WHERE id_kategori = '" & Val(MyServices2.Forms.AltLabelSet.txtCatalogId.Text) & "'"
+                            kons = "SELECT COUNT(*) FROM item_kendaraan WHERE id_kategori = '" & Val(My.Forms.AltLabelSet.txtCatalogId.Text) & "'"
                             total1 = CDbl(vkn.getValue(kons))
-                            kons = "SELECT ISNULL(SUM(jumlah), 0) FROM item_kendaraan WHERE id_kategori = '" & Val(MyServices2.Forms.AltLabelSet.txtCatalogId.Text) & "'"
+                            kons = "SELECT ISNULL(SUM(jumlah), 0) FROM item_kendaraan WHERE id_kategori = '" & Val(My.Forms.AltLabelSet.txtCatalogId.Text) & "'"
                             total2 = CDbl(vkn.getValue(kons))
-                            kons = "SELECT ISNULL(SUM(berat), 0) FROM item_kendaraan WHERE id_kategori = '" & Val(MyServices2.Forms.AltLabelSet.txtCatalogId.Text) & "'"
+                            kons = "SELECT ISNULL(SUM(berat), 0) FROM item_kendaraan WHERE id_kategori = '" & Val(My.Forms.AltLabelSet.txtCatalogId.Text) & "'"
                             total3 = CDbl(vkn.getValue(kons))
-                            kons = "UPDATE CATALOG_bung SET QTY1 = '" & total1 & "', QTY2 = '" & total2 & "', QTY3 = '" & total3 & "' WHERE CATALOG = " & Val(MyServices2.Forms.AltLabelSet.txtCatalogId.Text)
+                            kons = "UPDATE CATALOG_bung SET QTY1 = '" & total1 & "', QTY2 = '" & total2 & "', QTY3 = '" & total3 & "' WHERE CATALOG = " & Val(My.Forms.AltLabelSet.txtCatalogId.Text)
                             vkn.doExec(kons)
 
                             LoadData()
                             ' Close does not end this handler, so the caller refresh on the next
                             ' line still runs after the window closes.
                             Me.Close()
-                            MyServices2.Forms.AltLabelSet.catatlog("", 0)
+                            My.Forms.AltLabelSet.catatlog("", 0)
                         Case "user2"
-                            kons = "UPDATE CATALOG_bung SET CATALOG_DESC = '" & GridView1.GetFocusedRowCellValue("kode_mobil") & "' + ' - ' + '" & GridView1.GetFocusedRowCellValue("nama_mobil") & "' WHERE CATALOG = " & Val(MyServices2.Forms.BaseLabelSet.txtCatalogId.Text)
+                            kons = "UPDATE CATALOG_bung SET CATALOG_DESC = '" & GridView1.GetFocusedRowCellValue("kode_mobil") & "' + ' - ' + '" & GridView1.GetFocusedRowCellValue("nama_mobil") & "' WHERE CATALOG = " & Val(My.Forms.BaseLabelSet.txtCatalogId.Text)
                             vkn.doExec(kons)
 
-                            kons = "UPDATE item_kendaraan SET id_kategori = '" & Val(MyServices2.Forms.BaseLabelSet.txtCatalogId.Text) & "' WHERE id_kendaraan = " & GridView1.GetFocusedRowCellValue("id_kendaraan")
+                            kons = "UPDATE item_kendaraan SET id_kategori = '" & Val(My.Forms.BaseLabelSet.txtCatalogId.Text) & "' WHERE id_kendaraan = " & GridView1.GetFocusedRowCellValue("id_kendaraan")
                             vkn.doExec(kons)
 
-                            kons = "UPDATE adapp_control_bung SET last_action = '" & Val(MyServices2.Forms.BaseLabelSet.txtCatalogId.Text) & "' WHERE table_name = 'item_kendaraan' AND last_id = " & GridView1.GetFocusedRowCellValue("id_kendaraan")
+                            kons = "UPDATE adapp_control_bung SET last_action = '" & Val(My.Forms.BaseLabelSet.txtCatalogId.Text) & "' WHERE table_name = 'item_kendaraan' AND last_id = " & GridView1.GetFocusedRowCellValue("id_kendaraan")
                             vkn.doExec(kons)
 
                             LoadData()
                             Dim total1 As Double = 0
                             Dim total2 As Double = 0
                             Dim total3 As Double = 0
-                            kons = "SELECT COUNT(*) FROM item_kendaraan WHERE id_kategori = '" & Val(MyServices2.Forms.BaseLabelSet.txtCatalogId.Text) & "'"
+                            kons = "SELECT COUNT(*) FROM item_kendaraan WHERE id_kategori = '" & Val(My.Forms.BaseLabelSet.txtCatalogId.Text) & "'"
                             total1 = CDbl(vkn.getValue(kons))
-                            kons = "SELECT ISNULL(SUM(jumlah), 0) FROM item_kendaraan WHERE id_kategori = '" & Val(MyServices2.Forms.BaseLabelSet.txtCatalogId.Text) & "'"
+                            kons = "SELECT ISNULL(SUM(jumlah), 0) FROM item_kendaraan WHERE id_kategori = '" & Val(My.Forms.BaseLabelSet.txtCatalogId.Text) & "'"
                             total2 = CDbl(vkn.getValue(kons))
-                            kons = "SELECT ISNULL(SUM(berat), 0) FROM item_kendaraan WHERE id_kategori = '" & Val(MyServices2.Forms.BaseLabelSet.txtCatalogId.Text) & "'"
+                            kons = "SELECT ISNULL(SUM(berat), 0) FROM item_kendaraan WHERE id_kategori = '" & Val(My.Forms.BaseLabelSet.txtCatalogId.Text) & "'"
                             total3 = CDbl(vkn.getValue(kons))
-                            kons = "UPDATE CATALOG_bung SET QTY1 = '" & total1 & "', QTY2 = '" & total2 & "', QTY3 = '" & total3 & "' WHERE CATALOG = " & Val(MyServices2.Forms.BaseLabelSet.txtCatalogId.Text)
+                            kons = "UPDATE CATALOG_bung SET QTY1 = '" & total1 & "', QTY2 = '" & total2 & "', QTY3 = '" & total3 & "' WHERE CATALOG = " & Val(My.Forms.BaseLabelSet.txtCatalogId.Text)
                             vkn.doExec(kons)
 
                             Me.Close()
-                            MyServices2.Forms.BaseLabelSet.sql_obyekCosting()
-                            MyServices2.Forms.BaseLabelSet.catatlog("", 0, "")
+                            My.Forms.BaseLabelSet.sql_obyekCosting()
+                            My.Forms.BaseLabelSet.catatlog("", 0, "")
                         ' Unlike the other two cases, this one does not recompute QTY1 to QTY3.
                         Case "user3"
-                            kons = "UPDATE CATALOG_bung SET CATALOG_DESC = '" & GridView1.GetFocusedRowCellValue("kode_mobil") & "' + ' - ' + '" & GridView1.GetFocusedRowCellValue("nama_mobil") & "' WHERE CATALOG = " & Val(MyServices2.Forms.CargoLabelSet.txtCatalogId.Text)
+                            kons = "UPDATE CATALOG_bung SET CATALOG_DESC = '" & GridView1.GetFocusedRowCellValue("kode_mobil") & "' + ' - ' + '" & GridView1.GetFocusedRowCellValue("nama_mobil") & "' WHERE CATALOG = " & Val(My.Forms.CargoLabelSet.txtCatalogId.Text)
                             vkn.doExec(kons)
 
-                            kons = "UPDATE item_kendaraan SET id_kategori = '" & Val(MyServices2.Forms.CargoLabelSet.txtCatalogId.Text) & "' WHERE id_kendaraan = " & GridView1.GetFocusedRowCellValue("id_kendaraan")
+                            kons = "UPDATE item_kendaraan SET id_kategori = '" & Val(My.Forms.CargoLabelSet.txtCatalogId.Text) & "' WHERE id_kendaraan = " & GridView1.GetFocusedRowCellValue("id_kendaraan")
                             vkn.doExec(kons)
 
-                            kons = "UPDATE adapp_control_bung SET last_action = '" & Val(MyServices2.Forms.CargoLabelSet.txtCatalogId.Text) & "' WHERE table_name = 'item_kendaraan' AND last_id = " & GridView1.GetFocusedRowCellValue("id_kendaraan")
+                            kons = "UPDATE adapp_control_bung SET last_action = '" & Val(My.Forms.CargoLabelSet.txtCatalogId.Text) & "' WHERE table_name = 'item_kendaraan' AND last_id = " & GridView1.GetFocusedRowCellValue("id_kendaraan")
                             vkn.doExec(kons)
 
                             LoadData()
                             Me.Close()
-                            MyServices2.Forms.CargoLabelSet.catatlog("", "0")
+                            My.Forms.CargoLabelSet.catatlog("", "0")
 
                     End Select
                 End If
@@ -147,26 +147,26 @@ Partial Class LookupForm2
                 Select Case AppSettings.ptj
                     Case "user1"
                         ' If z is 4, CATALOG_DESC becomes "4. Item" and CATALOG_QTY becomes 4.
-                        kons = "UPDATE CATALOG_bung SET CATALOG_DESC = '" & z & "' + '. Item', CATALOG_QTY = '" & z & "' WHERE CATALOG = " & Val(MyServices2.Forms.AltLabelSet.txtCatalogId.Text)
+                        kons = "UPDATE CATALOG_bung SET CATALOG_DESC = '" & z & "' + '. Item', CATALOG_QTY = '" & z & "' WHERE CATALOG = " & Val(My.Forms.AltLabelSet.txtCatalogId.Text)
                         vkn.doExec(kons)
 
                         Me.Close()
-                        MyServices2.Forms.AltLabelSet.rd_general()
-                        MyServices2.Forms.AltLabelSet.catatlog("", 0)
+                        My.Forms.AltLabelSet.rd_general()
+                        My.Forms.AltLabelSet.catatlog("", 0)
                     Case "user2"
-                        kons = "UPDATE CATALOG_bung SET CATALOG_DESC = '" & z & "' + '. Item', CATALOG_QTY = '" & z & "' WHERE CATALOG = " & Val(MyServices2.Forms.BaseLabelSet.txtCatalogId.Text)
+                        kons = "UPDATE CATALOG_bung SET CATALOG_DESC = '" & z & "' + '. Item', CATALOG_QTY = '" & z & "' WHERE CATALOG = " & Val(My.Forms.BaseLabelSet.txtCatalogId.Text)
                         vkn.doExec(kons)
 
                         Me.Close()
-                        MyServices2.Forms.BaseLabelSet.sql_obyekCosting()
-                        MyServices2.Forms.BaseLabelSet.catatlog("", 0, "")
+                        My.Forms.BaseLabelSet.sql_obyekCosting()
+                        My.Forms.BaseLabelSet.catatlog("", 0, "")
                     Case "user3"
-                        kons = "UPDATE CATALOG_bung SET CATALOG_DESC = '" & z & "' + '. Item', CATALOG_QTY = '" & z & "' WHERE CATALOG = " & Val(MyServices2.Forms.CargoLabelSet.txtCatalogId.Text)
+                        kons = "UPDATE CATALOG_bung SET CATALOG_DESC = '" & z & "' + '. Item', CATALOG_QTY = '" & z & "' WHERE CATALOG = " & Val(My.Forms.CargoLabelSet.txtCatalogId.Text)
                         vkn.doExec(kons)
 
                         Me.Close()
-                        MyServices2.Forms.CargoLabelSet.sql_muatan()
-                        MyServices2.Forms.CargoLabelSet.catatlog("", "0")
+                        My.Forms.CargoLabelSet.sql_muatan()
+                        My.Forms.CargoLabelSet.catatlog("", "0")
 
                 End Select
         End Select

@@ -28,7 +28,7 @@ Partial Public Class MainForm
         ' are cleared only after it closes.
         If CategoryComboBox.SelectedValue = AppSettings.TransferCategory AndAlso UCase(AppSettings.ReloadOption) = "" Then
             AppSettings.CurrentAction = "home8"
-            MyServices2.Forms.BranchForm.ShowDialog()
+            My.Forms.BranchForm.ShowDialog()
         End If
         ' Only amount and note are cleared. Category, type and date stay, so the next entry of the
         ' same kind needs just a new amount.

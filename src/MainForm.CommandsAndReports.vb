@@ -18,7 +18,7 @@ Partial Public Class MainForm
     Private Sub OnConfirmSave(ByVal sender As Object, ByVal e As System.EventArgs)
         ' Role index 0 skips the extra right check. Because this uses And rather than AndAlso,
         ' CheckRight still runs for every role.
-        If MyServices2.Forms.SessionInfo.CurrentRole.SelectedIndex <> 0 And Not AppSettings.CheckRight("") Then
+        If My.Forms.SessionInfo.CurrentRole.SelectedIndex <> 0 And Not AppSettings.CheckRight("") Then
             MsgBox("", MsgBoxStyle.Information)
             Exit Sub
         End If
@@ -73,7 +73,7 @@ Partial Public Class MainForm
         PrintButton.Enabled = True
         SaveButton.Enabled = False
         CancelEditButton.Enabled = False
-        If MyServices2.Forms.SessionInfo.CurrentRole.SelectedIndex <> 0 And Not AppSettings.CheckRight("") Then
+        If My.Forms.SessionInfo.CurrentRole.SelectedIndex <> 0 And Not AppSettings.CheckRight("") Then
             MsgBox("", MsgBoxStyle.Information)
             Exit Sub
         End If
@@ -208,7 +208,7 @@ Partial Public Class MainForm
             Dim viewerForm As New ReportViewerForm("", Nothing, "", preview)
             viewerForm.Viewer.Report = report
             viewerForm.Viewer.Refresh()
-            viewerForm.MdiParent = MyServices2.Forms.SessionInfo
+            viewerForm.MdiParent = My.Forms.SessionInfo
             viewerForm.Show()
             Exit Sub
         End If
@@ -252,9 +252,9 @@ Partial Public Class MainForm
         paramValues.Clear()
         paramValues.Add(discreteValue)
         periodField.ApplyCurrentValues(paramValues)
-        MyServices2.Forms.ReportConfig.CrystalViewer.ReportSource = crystalReport
-        MyServices2.Forms.ReportConfig.CrystalViewer.Refresh()
-        MyServices2.Forms.ReportConfig.Show()
+        My.Forms.ReportConfig.CrystalViewer.ReportSource = crystalReport
+        My.Forms.ReportConfig.CrystalViewer.Refresh()
+        My.Forms.ReportConfig.Show()
     End Sub
 
     Public Sub PrintDetailReport(ByVal id As Integer, ByVal reportName As String, ByVal preview As Boolean)
@@ -283,7 +283,7 @@ Partial Public Class MainForm
             Dim viewerForm As New ReportViewerForm("", Nothing, "", preview)
             viewerForm.Viewer.Report = report
             viewerForm.Viewer.Refresh()
-            viewerForm.MdiParent = MyServices2.Forms.SessionInfo
+            viewerForm.MdiParent = My.Forms.SessionInfo
             viewerForm.Show()
             Exit Sub
         End If
@@ -334,9 +334,9 @@ Partial Public Class MainForm
         paramValues.Clear()
         paramValues.Add(discreteValue)
         periodField.ApplyCurrentValues(paramValues)
-        MyServices2.Forms.ReportConfig.CrystalViewer.ReportSource = crystalReport
-        MyServices2.Forms.ReportConfig.CrystalViewer.Refresh()
-        MyServices2.Forms.ReportConfig.Show()
+        My.Forms.ReportConfig.CrystalViewer.ReportSource = crystalReport
+        My.Forms.ReportConfig.CrystalViewer.Refresh()
+        My.Forms.ReportConfig.Show()
     End Sub
 
     Public Sub PrintListReport(ByVal id As Integer, ByVal reportName As String, ByVal preview As Boolean)
@@ -366,7 +366,7 @@ Partial Public Class MainForm
             Dim viewerForm As New ReportViewerForm("", Nothing, "", preview)
             viewerForm.Viewer.Report = report
             viewerForm.Viewer.Refresh()
-            viewerForm.MdiParent = MyServices2.Forms.SessionInfo
+            viewerForm.MdiParent = My.Forms.SessionInfo
             viewerForm.Show()
             Exit Sub
         End If
@@ -424,9 +424,9 @@ Partial Public Class MainForm
         paramValues.Clear()
         paramValues.Add(discreteValue)
         periodField.ApplyCurrentValues(paramValues)
-        MyServices2.Forms.ReportConfig.CrystalViewer.ReportSource = crystalReport
-        MyServices2.Forms.ReportConfig.CrystalViewer.Refresh()
-        MyServices2.Forms.ReportConfig.Show()
+        My.Forms.ReportConfig.CrystalViewer.ReportSource = crystalReport
+        My.Forms.ReportConfig.CrystalViewer.Refresh()
+        My.Forms.ReportConfig.Show()
     End Sub
 
 #End Region

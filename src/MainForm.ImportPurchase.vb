@@ -42,7 +42,7 @@ Partial Public Class MainForm
                            & Replace(sMaDon, "'", "''") & "','" _
                            & Format(DueDatePicker.Value, AppSettings.DateFormat) & "','" _
                            & Format(EndDatePicker.Value, AppSettings.DateFormat) & "','" _
-                           & Val(MyServices2.Forms.BusyForm.busy.GetFocusedRowCellValue("")) _
+                           & Val(My.Forms.BusyForm.busy.GetFocusedRowCellValue("")) _
                            & sMatHangNhapImport _
                            & Replace(sAdd, "'", "''") _
                            & "','1'"

@@ -264,7 +264,7 @@ Partial Public Class MainForm
     Private Sub OnFormShown2(sender As Object, e As EventArgs)
         If StringValToDouble(GetControlText(_totalLabel)) > 0 Then
             AppSettings.NoticeSource = [Module].ur(Of String)(1303436437UI)
-            MyServices2.Forms.NoticeForm.ShowDialog()
+            My.Forms.NoticeForm.ShowDialog()
         End If
     End Sub
 
@@ -287,14 +287,14 @@ Partial Public Class MainForm
             Return
         End If
         AppSettings.EntrySource = [Module].uq(Of String)(1707529996UI)
-        SetMdiParent(MyServices2.Forms.EntryForm, MyServices2.Forms.SessionInfo)
-        ShowControl(MyServices2.Forms.EntryForm)
-        FocusControl(MyServices2.Forms.EntryForm.FirstField)
+        SetMdiParent(My.Forms.EntryForm, My.Forms.SessionInfo)
+        ShowControl(My.Forms.EntryForm)
+        FocusControl(My.Forms.EntryForm.FirstField)
     End Sub
 
     Private Sub OnCustomerOpen(sender As Object, e As EventArgs)
         AppSettings.CustomerSource = [Module].up(Of String)(2181611429UI)
-        ShowFormDialog(MyServices2.Forms.CustomerForm)
+        ShowFormDialog(My.Forms.CustomerForm)
     End Sub
 
     Private Sub OnNewValueProcessed(sender As Object, e As ProcessNewValueEventArgs)
@@ -302,12 +302,12 @@ Partial Public Class MainForm
 
     Private Sub OnCustomerButtonPressed(sender As Object, e As ButtonPressedEventArgs)
         If GetButtonIndex(GetPressedButton(e)) = 1 Then
-            CloseFormWindow(MyServices2.Forms.LabelSetB)
+            CloseFormWindow(My.Forms.LabelSetB)
             AppSettings.IsLookupMode = True
             AppSettings.LookupSource = [Module].us(Of String)(3520344079UI)
-            SetControlText(MyServices2.Forms.LabelSetB.CodeBox, _customerText)
-            ShowFormDialog(MyServices2.Forms.LabelSetB)
-            FocusControl(MyServices2.Forms.LabelSetB.NameBox)
+            SetControlText(My.Forms.LabelSetB.CodeBox, _customerText)
+            ShowFormDialog(My.Forms.LabelSetB)
+            FocusControl(My.Forms.LabelSetB.NameBox)
             FillLookUpEditWide(_customerLookUp, [Module].ut(Of String)(1189821702UI), [Module].ur(Of String)(178164244UI))
             _commandText = ConcatTwo([Module].ut(Of String)(3163903989UI), IntegerToText(AppSettings.CurrentBranchId))
             SetEditValue(_customerLookUp, _dataAccess.ExecuteScalar(_commandText))
@@ -316,12 +316,12 @@ Partial Public Class MainForm
 
     Private Sub OnCategoryButtonPressed(sender As Object, e As ButtonPressedEventArgs)
         If GetButtonIndex(GetPressedButton(e)) = 2 Then
-            CloseFormWindow(MyServices2.Forms.CodeForm)
+            CloseFormWindow(My.Forms.CodeForm)
             AppSettings.IsLookupMode = True
             AppSettings.LookupSource = [Module].up(Of String)(2817025809UI)
-            SetControlText(MyServices2.Forms.CodeForm.CodeBox, _classText)
-            ShowFormDialog(MyServices2.Forms.CodeForm)
-            FocusControl(MyServices2.Forms.CodeForm.NameBox)
+            SetControlText(My.Forms.CodeForm.CodeBox, _classText)
+            ShowFormDialog(My.Forms.CodeForm)
+            FocusControl(My.Forms.CodeForm.NameBox)
             FillLookUpEditConditional(_classLookUp, ConcatThree([Module].up(Of String)(2225080343UI), IntegerToText(AppSettings.CurrentBranchId), [Module].ut(Of String)(2375263570UI)), [Module].uq(Of String)(3933504925UI))
             _commandText = ConcatTwo([Module].us(Of String)(692862463UI), IntegerToText(AppSettings.CurrentBranchId))
             SetEditValue(_classLookUp, _dataAccess.ExecuteScalar(_commandText))
@@ -330,12 +330,12 @@ Partial Public Class MainForm
 
     Private Sub OnGroupButtonPressed(sender As Object, e As ButtonPressedEventArgs)
         If GetButtonIndex(GetPressedButton(e)) = 2 Then
-            CloseFormWindow(MyServices2.Forms.CodeForm)
+            CloseFormWindow(My.Forms.CodeForm)
             AppSettings.IsLookupMode = True
             AppSettings.LookupSource = [Module].ut(Of String)(3095189895UI)
-            SetControlText(MyServices2.Forms.CodeForm.CodeBox, _groupText)
-            ShowFormDialog(MyServices2.Forms.CodeForm)
-            FocusControl(MyServices2.Forms.CodeForm.NameBox)
+            SetControlText(My.Forms.CodeForm.CodeBox, _groupText)
+            ShowFormDialog(My.Forms.CodeForm)
+            FocusControl(My.Forms.CodeForm.NameBox)
             FillLookUpEditConditional(_groupLookUp, ConcatThree([Module].us(Of String)(241138712UI), IntegerToText(AppSettings.CurrentBranchId), [Module].ur(Of String)(164252420UI)), [Module].up(Of String)(1486134683UI))
             _commandText = ConcatTwo([Module].ut(Of String)(939354109UI), IntegerToText(AppSettings.CurrentBranchId))
             SetEditValue(_groupLookUp, _dataAccess.ExecuteScalar(_commandText))
@@ -344,12 +344,12 @@ Partial Public Class MainForm
 
     Private Sub OnUnitButtonPressed(sender As Object, e As ButtonPressedEventArgs)
         If GetButtonIndex(GetPressedButton(e)) = 1 Then
-            CloseFormWindow(MyServices2.Forms.CodeForm)
+            CloseFormWindow(My.Forms.CodeForm)
             AppSettings.IsLookupMode = True
             AppSettings.LookupSource = [Module].ur(Of String)(2817066282UI)
-            SetControlText(MyServices2.Forms.CodeForm.CodeBox, _unitText)
-            ShowFormDialog(MyServices2.Forms.CodeForm)
-            FocusControl(MyServices2.Forms.CodeForm.NameBox)
+            SetControlText(My.Forms.CodeForm.CodeBox, _unitText)
+            ShowFormDialog(My.Forms.CodeForm)
+            FocusControl(My.Forms.CodeForm.NameBox)
             FillLookUpEditConditional(_categoryLookUp, ConcatThree([Module].us(Of String)(241138712UI), IntegerToText(AppSettings.CurrentBranchId), [Module].uq(Of String)(1155125908UI)), [Module].uq(Of String)(3287558707UI))
             _commandText = ConcatTwo([Module].us(Of String)(692862463UI), IntegerToText(AppSettings.CurrentBranchId))
             SetEditValue(_categoryLookUp, _dataAccess.ExecuteScalar(_commandText))
@@ -358,12 +358,12 @@ Partial Public Class MainForm
 
     Private Sub OnItemButtonPressed(sender As Object, e As ButtonPressedEventArgs)
         If GetButtonIndex(GetPressedButton(e)) = 1 Then
-            CloseFormWindow(MyServices2.Forms.LabelSetD)
+            CloseFormWindow(My.Forms.LabelSetD)
             AppSettings.IsLookupMode = True
             AppSettings.LookupSource = [Module].us(Of String)(2613475667UI)
-            SetControlText(MyServices2.Forms.LabelSetD.CodeBox, _itemText)
-            ShowFormDialog(MyServices2.Forms.LabelSetD)
-            FocusControl(MyServices2.Forms.LabelSetD.NameBox)
+            SetControlText(My.Forms.LabelSetD.CodeBox, _itemText)
+            ShowFormDialog(My.Forms.LabelSetD)
+            FocusControl(My.Forms.LabelSetD.NameBox)
             FillLookUpEdit(_itemLookUp, ConcatThree([Module].ur(Of String)(927908076UI), IntegerToText(AppSettings.CurrentBranchId), [Module].ur(Of String)(164252420UI)), [Module].uq(Of String)(1890925600UI))
             _commandText = ConcatTwo([Module].uq(Of String)(2436951263UI), IntegerToText(AppSettings.CurrentBranchId))
             SetEditValue(_itemLookUp, _dataAccess.ExecuteScalar(_commandText))
@@ -380,7 +380,7 @@ Partial Public Class MainForm
             If ShowMessageBox([Module].ut(Of String)(325256640UI), MsgBoxStyle.YesNo, Nothing) = MsgBoxResult.Yes Then
                 AppSettings.IsNewEntry = True
                 AppSettings.ApprovalSource = [Module].ut(Of String)(321550430UI)
-                ShowFormDialog(MyServices2.Forms.ApprovalForm)
+                ShowFormDialog(My.Forms.ApprovalForm)
                 Return
             End If
         ElseIf IsObjectGreaterOrEqual(result, 1, False) Then
@@ -410,13 +410,13 @@ Partial Public Class MainForm
             If ShowMessageBox([Module].up(Of String)(2040250159UI), MsgBoxStyle.YesNo, Nothing) = MsgBoxResult.Yes Then
                 AppSettings.IsNewEntry = False
                 AppSettings.ApprovalSource = [Module].ut(Of String)(321550430UI)
-                ShowFormDialog(MyServices2.Forms.ApprovalForm)
+                ShowFormDialog(My.Forms.ApprovalForm)
                 Return
             End If
         Else
             AppSettings.IsNewEntry = False
             AppSettings.ApprovalSource = [Module].ur(Of String)(147115920UI)
-            ShowFormDialog(MyServices2.Forms.ApprovalForm)
+            ShowFormDialog(My.Forms.ApprovalForm)
         End If
     End Sub
 
@@ -441,8 +441,8 @@ Partial Public Class MainForm
 
     Private Sub OnReportClick(sender As Object, e As EventArgs)
         AppSettings.ReportSource = [Module].uq(Of String)(2561896511UI)
-        SetMdiParent(MyServices2.Forms.ReportForm, MyServices2.Forms.SessionInfo)
-        ShowControl(MyServices2.Forms.ReportForm)
+        SetMdiParent(My.Forms.ReportForm, My.Forms.SessionInfo)
+        ShowControl(My.Forms.ReportForm)
     End Sub
 
     Private Sub OnPreviewClick(sender As Object, e As EventArgs)

@@ -229,7 +229,7 @@ Partial Public Class MainForm
     End Sub
 
     Private Sub HandleStartClick(sender As Object, e As EventArgs)
-        If MyServices2.Forms.SessionInfo.CurrentRole.SelectedIndex <> 0 And Not AppSettings.CanOpen("") Then
+        If My.Forms.SessionInfo.CurrentRole.SelectedIndex <> 0 And Not AppSettings.CanOpen("") Then
             MsgBox("", MsgBoxStyle.Information)
             Exit Sub
         End If
@@ -241,7 +241,7 @@ Partial Public Class MainForm
     End Sub
 
     Private Sub HandleConfirmClick(sender As Object, e As EventArgs)
-        If MyServices2.Forms.SessionInfo.CurrentRole.SelectedIndex <> 0 And Not AppSettings.CanOpen("") Then
+        If My.Forms.SessionInfo.CurrentRole.SelectedIndex <> 0 And Not AppSettings.CanOpen("") Then
             MsgBox("", MsgBoxStyle.Information)
             Exit Sub
         End If

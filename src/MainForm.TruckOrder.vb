@@ -92,7 +92,7 @@ Partial Public Class MainForm
     ''' every role.
     ''' </summary>
     Private Sub ValidateAndOpenRecord(ByVal sender As Object, ByVal e As EventArgs)
-        If MyServices2.Forms.SessionInfo.CurrentRole.SelectedIndex <> 0 And Not AppSettings.HasPermission("Order") Then
+        If My.Forms.SessionInfo.CurrentRole.SelectedIndex <> 0 And Not AppSettings.HasPermission("Order") Then
             MsgBox("Bạn không có quyền sửa dữ liệu!", MsgBoxStyle.Information)
             Exit Sub
         End If
@@ -105,7 +105,7 @@ Partial Public Class MainForm
         If sluBranch.SelectedRowsCount = 1 Then
             If sluBranch.GetFocusedRowCellValue("OrderID") = Val(AmountLabel.Text) Then
                 AppSettings.OpenMode = "Edit"
-                MyServices2.Forms.RecordEditForm.ShowDialog()
+                My.Forms.RecordEditForm.ShowDialog()
                 Exit Sub
             End If
             MsgBox("Vui lòng chọn đúng dòng cần sửa!", MsgBoxStyle.Information)
@@ -138,7 +138,7 @@ Partial Public Class MainForm
 
     Private Sub OpenReportScreen(ByVal sender As Object, ByVal e As EventArgs)
         AppSettings.ReportName = "Order"
-        MyServices2.Forms.ReportForm.ShowDialog()
+        My.Forms.ReportForm.ShowDialog()
     End Sub
 
     Private Sub RecalculateQuantities(ByVal sender As Object, ByVal e As System.ComponentModel.CancelEventArgs)

@@ -65,7 +65,7 @@ Public Class PageExportForm
         df.LoadToDataSet(sj, ds)
         prgPro.Maximum = ds.Tables(0).Rows.Count
         prgPro.Value = 0
-        mf = AppSettings.CarData.Tables(0).Rows(MyServices2.Forms.SessionInfo.CurrentRole.SelectedIndex).Item("Mobil")
+        mf = AppSettings.CarData.Tables(0).Rows(My.Forms.SessionInfo.CurrentRole.SelectedIndex).Item("Mobil")
         ski = Format(AppSettings.StartDate, AppSettings.DateFormat)
         skr = Format(AppSettings.EndDate, AppSettings.DateFormat)
         For x As Integer = 0 To ds.Tables(0).Rows.Count - 1
@@ -122,9 +122,9 @@ Public Class PageExportForm
             MsgBox("Tidak ada data faktur", MsgBoxStyle.Information)
             Exit Sub
         End If
-        If MyServices2.Forms.SessionInfo.CurrentRole.SelectedIndex = 1 Then
-            If MsgBox("Apakah ingin menghapus mobil " & AppSettings.CarData.Tables(0).Rows(MyServices2.Forms.SessionInfo.CurrentRole.SelectedIndex).Item("Mobil") & " sampai " & AppSettings.CarData.Tables(0).Rows(MyServices2.Forms.SessionInfo.CurrentRole.SelectedIndex - 1).Item("Mobil") & " ?", MsgBoxStyle.YesNo) = MsgBoxResult.Yes Then
-                Dim mb As String = SqlText(AppSettings.CarData.Tables(0).Rows(MyServices2.Forms.SessionInfo.CurrentRole.SelectedIndex - 1).Item("NoPol"))
+        If My.Forms.SessionInfo.CurrentRole.SelectedIndex = 1 Then
+            If MsgBox("Apakah ingin menghapus mobil " & AppSettings.CarData.Tables(0).Rows(My.Forms.SessionInfo.CurrentRole.SelectedIndex).Item("Mobil") & " sampai " & AppSettings.CarData.Tables(0).Rows(My.Forms.SessionInfo.CurrentRole.SelectedIndex - 1).Item("Mobil") & " ?", MsgBoxStyle.YesNo) = MsgBoxResult.Yes Then
+                Dim mb As String = SqlText(AppSettings.CarData.Tables(0).Rows(My.Forms.SessionInfo.CurrentRole.SelectedIndex - 1).Item("NoPol"))
                 ' Both tables are cleared before the inserts, so running it again does not
                 ' duplicate entries.
                 sj = "delete from Rp_Biaya where NoPol='" & mb & "' and Mobil in ('" & mbil & "') "

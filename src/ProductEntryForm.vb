@@ -408,7 +408,7 @@ Partial Public Class ProductEntryForm
             ' With LookupSource "1" the group comes from the lookup form's current row, and focus
             ' skips to TaxIdBox.
             If AppSettings.LookupSource = "1" Then
-                Me.GroupCombo.Text = CStr(MyServices2.Forms.GroupListForm.GroupLookUp.GetColumnValue("Provinsi"))
+                Me.GroupCombo.Text = CStr(My.Forms.GroupListForm.GroupLookUp.GetColumnValue("Provinsi"))
                 Me.TaxIdBox.Focus()
             End If
         Else
@@ -428,7 +428,7 @@ Partial Public Class ProductEntryForm
         ' Role index 0 skips the rights check. And does not short-circuit, so HasRoleAccess is
         ' still called then; only its result is ignored. Editing and deleting check the same
         ' "tambah" key.
-        If MyServices2.Forms.SessionInfo.CurrentRole.SelectedIndex <> 0 And AppSettings.HasRoleAccess("tambah") = False Then
+        If My.Forms.SessionInfo.CurrentRole.SelectedIndex <> 0 And AppSettings.HasRoleAccess("tambah") = False Then
             MsgBox("Anda tidak punya akses menambah Pelanggan", MsgBoxStyle.Information)
             Exit Sub
         End If
@@ -440,7 +440,7 @@ Partial Public Class ProductEntryForm
     End Sub
 
     Private Sub EditButton_Click(sender As Object, e As EventArgs)
-        If MyServices2.Forms.SessionInfo.CurrentRole.SelectedIndex <> 0 And AppSettings.HasRoleAccess("tambah") = False Then
+        If My.Forms.SessionInfo.CurrentRole.SelectedIndex <> 0 And AppSettings.HasRoleAccess("tambah") = False Then
             MsgBox("Anda tidak punya akses mengubah Pelanggan", MsgBoxStyle.Information)
             Exit Sub
         End If
@@ -500,7 +500,7 @@ Partial Public Class ProductEntryForm
     End Sub
 
     Private Sub UpdateButton_Click(sender As Object, e As EventArgs)
-        If MyServices2.Forms.SessionInfo.CurrentRole.SelectedIndex <> 0 And AppSettings.HasRoleAccess("tambah") = False Then
+        If My.Forms.SessionInfo.CurrentRole.SelectedIndex <> 0 And AppSettings.HasRoleAccess("tambah") = False Then
             MsgBox("Anda tidak punya akses melihat Pelanggan", MsgBoxStyle.Information)
             Exit Sub
         End If
@@ -570,7 +570,7 @@ Partial Public Class ProductEntryForm
     Private Sub GridView1_DoubleClick(sender As Object, e As EventArgs)
         If Me.GridView1.GetSelectedRows.Length <> 0 Then
             Call LoadSelectedRow()
-            If MyServices2.Forms.SessionInfo.CurrentRole.SelectedIndex <> 0 And AppSettings.HasRoleAccess("tambah") = False Then
+            If My.Forms.SessionInfo.CurrentRole.SelectedIndex <> 0 And AppSettings.HasRoleAccess("tambah") = False Then
                 MsgBox("Anda tidak punya akses mengubah Pelanggan", MsgBoxStyle.Information)
                 Exit Sub
             End If
@@ -635,7 +635,7 @@ Partial Public Class ProductEntryForm
                 ' The table name comes from the Tag. LevelOneCombo's Tag "Kota" gives SELECT Kode,
                 ' Nama FROM MsKota ORDER BY Nama.
                 AppSettings.LookupQuery = CStr("SELECT Kode, Nama FROM Ms" & sender.Tag & " ORDER BY Nama")
-                MyServices2.Forms.LookupForm.ShowDialog()
+                My.Forms.LookupForm.ShowDialog()
             End If
         End If
     End Sub
@@ -665,7 +665,7 @@ Partial Public Class ProductEntryForm
         Select Case e.KeyCode
             Case Keys.F1
                 AppSettings.LookupQuery = CStr("SELECT Kode, Nama FROM Ms" & sender.Tag & " ORDER BY Nama")
-                MyServices2.Forms.LookupForm.ShowDialog()
+                My.Forms.LookupForm.ShowDialog()
                 Exit Sub
             Case Keys.F2
                 ' F2 needs non-blank text. The Tag goes to the Kode condition and the trimmed text
@@ -686,7 +686,7 @@ Partial Public Class ProductEntryForm
 
     Private Sub Lookup_Click(sender As Object, e As EventArgs)
         AppSettings.LookupQuery = CStr("SELECT Kode, Nama FROM Ms" & sender.Tag & " ORDER BY Nama")
-        MyServices2.Forms.LookupForm.ShowDialog()
+        My.Forms.LookupForm.ShowDialog()
     End Sub
 
     Private Sub ExportMenuItem_Click(sender As Object, e As EventArgs)

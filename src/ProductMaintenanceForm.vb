@@ -349,7 +349,7 @@ Public Class ProductMaintenanceForm
     Private Sub _addButton_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles _addButton.Click
         ' Both checks must pass: the first passes for role index 0 or when HasAccess grants the right,
         ' the second needs CanAdd.
-        If MyServices2.Forms.SessionInfo.CurrentRole.SelectedIndex <> 0 And Not AppSettings.HasAccess("B_Barn") Then
+        If My.Forms.SessionInfo.CurrentRole.SelectedIndex <> 0 And Not AppSettings.HasAccess("B_Barn") Then
             MsgBox("Maaf anda tidak bisa menambah data", MsgBoxStyle.Information)
             Exit Sub
         End If
@@ -361,7 +361,7 @@ Public Class ProductMaintenanceForm
     End Sub
 
     Private Sub _editButton_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles _editButton.Click
-        If MyServices2.Forms.SessionInfo.CurrentRole.SelectedIndex <> 0 And Not AppSettings.HasAccess("Master_Van") Then
+        If My.Forms.SessionInfo.CurrentRole.SelectedIndex <> 0 And Not AppSettings.HasAccess("Master_Van") Then
             MsgBox("Maaf anda tidak bisa mengubah data ini", MsgBoxStyle.Information)
             Exit Sub
         End If
@@ -425,7 +425,7 @@ Public Class ProductMaintenanceForm
     End Sub
 
     Private Sub _deleteButton_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles _deleteButton.Click
-        If MyServices2.Forms.SessionInfo.CurrentRole.SelectedIndex <> 0 And Not AppSettings.HasAccess("B_Barn") Then
+        If My.Forms.SessionInfo.CurrentRole.SelectedIndex <> 0 And Not AppSettings.HasAccess("B_Barn") Then
             MsgBox("Maaf anda tidak bisa menghapus", MsgBoxStyle.Information)
             Exit Sub
         End If

@@ -80,9 +80,9 @@ Public Class RecordBrowserForm
                 If UCase(AppSettings.CompanyName) = "" Then
                     ' The order date comes from the delivery-order screen's picker and uses
                     ' AppSettings.DateFormat, not the yyyy-MM-dd pattern used for the range.
-                    strSQL = "" & Format(MyServices2.Forms.DeliveryOrderForm.OrderDatePicker.Value, AppSettings.DateFormat) & "" & criteria & "" & AppSettings.BranchCode & "" & CStr(AppSettings.PeriodYear) & "" & CStr(AppSettings.PeriodYear) & scheduleFilter & ""
+                    strSQL = "" & Format(My.Forms.DeliveryOrderForm.OrderDatePicker.Value, AppSettings.DateFormat) & "" & criteria & "" & AppSettings.BranchCode & "" & CStr(AppSettings.PeriodYear) & "" & CStr(AppSettings.PeriodYear) & scheduleFilter & ""
                 Else
-                    strSQL = "" & Format(MyServices2.Forms.DeliveryOrderForm.OrderDatePicker.Value, AppSettings.DateFormat) & "" & criteria & "" & AppSettings.BranchCode & "" & CStr(AppSettings.PeriodYear) & "" & CStr(AppSettings.PeriodYear) & scheduleFilter & ""
+                    strSQL = "" & Format(My.Forms.DeliveryOrderForm.OrderDatePicker.Value, AppSettings.DateFormat) & "" & criteria & "" & AppSettings.BranchCode & "" & CStr(AppSettings.PeriodYear) & "" & CStr(AppSettings.PeriodYear) & scheduleFilter & ""
                 End If
             Case ""
                 strSQL = "" & criteria & "" & CStr(AppSettings.PeriodYear) & "" & CStr(AppSettings.PeriodYear) & ""
@@ -158,8 +158,8 @@ Public Class RecordBrowserForm
                         ' This duplicate check walks the target screen's grid rows, not
                         ' DetailTable itself. A record whose key value already shows there is
                         ' skipped, so pressing Enter twice does not add it twice.
-                        For i = 0 To MyServices2.Forms.DeliveryOrderForm.DetailGridView.RowCount - 1
-                            If drfilter("") = MyServices2.Forms.DeliveryOrderForm.DetailGridView.GetRowCellValue(i, "") Then
+                        For i = 0 To My.Forms.DeliveryOrderForm.DetailGridView.RowCount - 1
+                            If drfilter("") = My.Forms.DeliveryOrderForm.DetailGridView.GetRowCellValue(i, "") Then
                                 found = True
                                 Exit For
                             End If
@@ -169,56 +169,56 @@ Public Class RecordBrowserForm
                             ' Rows.Add() with no values appends a row of defaults. Every following
                             ' line finds that row again as Rows.Count - 1, so nothing may add rows
                             ' to DetailTable until the field copies below are done.
-                            MyServices2.Forms.DeliveryOrderForm.DetailTable.Rows.Add()
-                            MyServices2.Forms.DeliveryOrderForm.DetailTable.Rows(MyServices2.Forms.DeliveryOrderForm.DetailTable.Rows.Count - 1)("") = drfilter("")
-                            MyServices2.Forms.DeliveryOrderForm.DetailTable.Rows(MyServices2.Forms.DeliveryOrderForm.DetailTable.Rows.Count - 1)("") = drfilter("")
-                            MyServices2.Forms.DeliveryOrderForm.DetailTable.Rows(MyServices2.Forms.DeliveryOrderForm.DetailTable.Rows.Count - 1)("fcshow") = drfilter("fcshow")
-                            MyServices2.Forms.DeliveryOrderForm.DetailTable.Rows(MyServices2.Forms.DeliveryOrderForm.DetailTable.Rows.Count - 1)("") = drfilter("")
-                            MyServices2.Forms.DeliveryOrderForm.DetailTable.Rows(MyServices2.Forms.DeliveryOrderForm.DetailTable.Rows.Count - 1)("") = drfilter("")
-                            MyServices2.Forms.DeliveryOrderForm.DetailTable.Rows(MyServices2.Forms.DeliveryOrderForm.DetailTable.Rows.Count - 1)("") = drfilter("")
-                            MyServices2.Forms.DeliveryOrderForm.DetailTable.Rows(MyServices2.Forms.DeliveryOrderForm.DetailTable.Rows.Count - 1)("") = drfilter("")
-                            MyServices2.Forms.DeliveryOrderForm.DetailTable.Rows(MyServices2.Forms.DeliveryOrderForm.DetailTable.Rows.Count - 1)("") = drfilter("")
-                            MyServices2.Forms.DeliveryOrderForm.DetailTable.Rows(MyServices2.Forms.DeliveryOrderForm.DetailTable.Rows.Count - 1)("") = drfilter("")
-                            MyServices2.Forms.DeliveryOrderForm.DetailTable.Rows(MyServices2.Forms.DeliveryOrderForm.DetailTable.Rows.Count - 1)("") = drfilter("")
-                            MyServices2.Forms.DeliveryOrderForm.DetailTable.Rows(MyServices2.Forms.DeliveryOrderForm.DetailTable.Rows.Count - 1)("") = drfilter("")
-                            MyServices2.Forms.DeliveryOrderForm.DetailTable.Rows(MyServices2.Forms.DeliveryOrderForm.DetailTable.Rows.Count - 1)("") = drfilter("")
-                            MyServices2.Forms.DeliveryOrderForm.DetailTable.Rows(MyServices2.Forms.DeliveryOrderForm.DetailTable.Rows.Count - 1)("") = drfilter("")
-                            MyServices2.Forms.DeliveryOrderForm.DetailTable.Rows(MyServices2.Forms.DeliveryOrderForm.DetailTable.Rows.Count - 1)("") = drfilter("")
-                            MyServices2.Forms.DeliveryOrderForm.DetailTable.Rows(MyServices2.Forms.DeliveryOrderForm.DetailTable.Rows.Count - 1)("") = drfilter("")
-                            MyServices2.Forms.DeliveryOrderForm.DetailTable.Rows(MyServices2.Forms.DeliveryOrderForm.DetailTable.Rows.Count - 1)("") = drfilter("")
-                            MyServices2.Forms.DeliveryOrderForm.DetailTable.Rows(MyServices2.Forms.DeliveryOrderForm.DetailTable.Rows.Count - 1)("") = drfilter("")
-                            MyServices2.Forms.DeliveryOrderForm.DetailTable.Rows(MyServices2.Forms.DeliveryOrderForm.DetailTable.Rows.Count - 1)("") = drfilter("")
-                            MyServices2.Forms.DeliveryOrderForm.DetailTable.Rows(MyServices2.Forms.DeliveryOrderForm.DetailTable.Rows.Count - 1)("") = drfilter("")
-                            MyServices2.Forms.DeliveryOrderForm.DetailTable.Rows(MyServices2.Forms.DeliveryOrderForm.DetailTable.Rows.Count - 1)("") = drfilter("")
-                            MyServices2.Forms.DeliveryOrderForm.DetailTable.Rows(MyServices2.Forms.DeliveryOrderForm.DetailTable.Rows.Count - 1)("") = drfilter("")
-                            MyServices2.Forms.DeliveryOrderForm.DetailTable.Rows(MyServices2.Forms.DeliveryOrderForm.DetailTable.Rows.Count - 1)("") = drfilter("")
-                            MyServices2.Forms.DeliveryOrderForm.DetailTable.Rows(MyServices2.Forms.DeliveryOrderForm.DetailTable.Rows.Count - 1)("") = drfilter("")
-                            MyServices2.Forms.DeliveryOrderForm.DetailTable.Rows(MyServices2.Forms.DeliveryOrderForm.DetailTable.Rows.Count - 1)("") = drfilter("")
-                            MyServices2.Forms.DeliveryOrderForm.DetailTable.Rows(MyServices2.Forms.DeliveryOrderForm.DetailTable.Rows.Count - 1)("") = drfilter("")
-                            MyServices2.Forms.DeliveryOrderForm.DetailTable.Rows(MyServices2.Forms.DeliveryOrderForm.DetailTable.Rows.Count - 1)("") = drfilter("")
-                            MyServices2.Forms.DeliveryOrderForm.DetailTable.Rows(MyServices2.Forms.DeliveryOrderForm.DetailTable.Rows.Count - 1)("") = drfilter("")
-                            MyServices2.Forms.DeliveryOrderForm.DetailTable.Rows(MyServices2.Forms.DeliveryOrderForm.DetailTable.Rows.Count - 1)("") = drfilter("")
-                            MyServices2.Forms.DeliveryOrderForm.DetailTable.Rows(MyServices2.Forms.DeliveryOrderForm.DetailTable.Rows.Count - 1)("") = drfilter("")
+                            My.Forms.DeliveryOrderForm.DetailTable.Rows.Add()
+                            My.Forms.DeliveryOrderForm.DetailTable.Rows(My.Forms.DeliveryOrderForm.DetailTable.Rows.Count - 1)("") = drfilter("")
+                            My.Forms.DeliveryOrderForm.DetailTable.Rows(My.Forms.DeliveryOrderForm.DetailTable.Rows.Count - 1)("") = drfilter("")
+                            My.Forms.DeliveryOrderForm.DetailTable.Rows(My.Forms.DeliveryOrderForm.DetailTable.Rows.Count - 1)("fcshow") = drfilter("fcshow")
+                            My.Forms.DeliveryOrderForm.DetailTable.Rows(My.Forms.DeliveryOrderForm.DetailTable.Rows.Count - 1)("") = drfilter("")
+                            My.Forms.DeliveryOrderForm.DetailTable.Rows(My.Forms.DeliveryOrderForm.DetailTable.Rows.Count - 1)("") = drfilter("")
+                            My.Forms.DeliveryOrderForm.DetailTable.Rows(My.Forms.DeliveryOrderForm.DetailTable.Rows.Count - 1)("") = drfilter("")
+                            My.Forms.DeliveryOrderForm.DetailTable.Rows(My.Forms.DeliveryOrderForm.DetailTable.Rows.Count - 1)("") = drfilter("")
+                            My.Forms.DeliveryOrderForm.DetailTable.Rows(My.Forms.DeliveryOrderForm.DetailTable.Rows.Count - 1)("") = drfilter("")
+                            My.Forms.DeliveryOrderForm.DetailTable.Rows(My.Forms.DeliveryOrderForm.DetailTable.Rows.Count - 1)("") = drfilter("")
+                            My.Forms.DeliveryOrderForm.DetailTable.Rows(My.Forms.DeliveryOrderForm.DetailTable.Rows.Count - 1)("") = drfilter("")
+                            My.Forms.DeliveryOrderForm.DetailTable.Rows(My.Forms.DeliveryOrderForm.DetailTable.Rows.Count - 1)("") = drfilter("")
+                            My.Forms.DeliveryOrderForm.DetailTable.Rows(My.Forms.DeliveryOrderForm.DetailTable.Rows.Count - 1)("") = drfilter("")
+                            My.Forms.DeliveryOrderForm.DetailTable.Rows(My.Forms.DeliveryOrderForm.DetailTable.Rows.Count - 1)("") = drfilter("")
+                            My.Forms.DeliveryOrderForm.DetailTable.Rows(My.Forms.DeliveryOrderForm.DetailTable.Rows.Count - 1)("") = drfilter("")
+                            My.Forms.DeliveryOrderForm.DetailTable.Rows(My.Forms.DeliveryOrderForm.DetailTable.Rows.Count - 1)("") = drfilter("")
+                            My.Forms.DeliveryOrderForm.DetailTable.Rows(My.Forms.DeliveryOrderForm.DetailTable.Rows.Count - 1)("") = drfilter("")
+                            My.Forms.DeliveryOrderForm.DetailTable.Rows(My.Forms.DeliveryOrderForm.DetailTable.Rows.Count - 1)("") = drfilter("")
+                            My.Forms.DeliveryOrderForm.DetailTable.Rows(My.Forms.DeliveryOrderForm.DetailTable.Rows.Count - 1)("") = drfilter("")
+                            My.Forms.DeliveryOrderForm.DetailTable.Rows(My.Forms.DeliveryOrderForm.DetailTable.Rows.Count - 1)("") = drfilter("")
+                            My.Forms.DeliveryOrderForm.DetailTable.Rows(My.Forms.DeliveryOrderForm.DetailTable.Rows.Count - 1)("") = drfilter("")
+                            My.Forms.DeliveryOrderForm.DetailTable.Rows(My.Forms.DeliveryOrderForm.DetailTable.Rows.Count - 1)("") = drfilter("")
+                            My.Forms.DeliveryOrderForm.DetailTable.Rows(My.Forms.DeliveryOrderForm.DetailTable.Rows.Count - 1)("") = drfilter("")
+                            My.Forms.DeliveryOrderForm.DetailTable.Rows(My.Forms.DeliveryOrderForm.DetailTable.Rows.Count - 1)("") = drfilter("")
+                            My.Forms.DeliveryOrderForm.DetailTable.Rows(My.Forms.DeliveryOrderForm.DetailTable.Rows.Count - 1)("") = drfilter("")
+                            My.Forms.DeliveryOrderForm.DetailTable.Rows(My.Forms.DeliveryOrderForm.DetailTable.Rows.Count - 1)("") = drfilter("")
+                            My.Forms.DeliveryOrderForm.DetailTable.Rows(My.Forms.DeliveryOrderForm.DetailTable.Rows.Count - 1)("") = drfilter("")
+                            My.Forms.DeliveryOrderForm.DetailTable.Rows(My.Forms.DeliveryOrderForm.DetailTable.Rows.Count - 1)("") = drfilter("")
+                            My.Forms.DeliveryOrderForm.DetailTable.Rows(My.Forms.DeliveryOrderForm.DetailTable.Rows.Count - 1)("") = drfilter("")
+                            My.Forms.DeliveryOrderForm.DetailTable.Rows(My.Forms.DeliveryOrderForm.DetailTable.Rows.Count - 1)("") = drfilter("")
                             ' These extra fields are copied only under the same company-name test
                             ' that ReloadRecords uses for the extra captions. The query and the
                             ' target table must carry them under that same condition.
                             If UCase(AppSettings.CompanyName) = "" Then
-                                MyServices2.Forms.DeliveryOrderForm.DetailTable.Rows(MyServices2.Forms.DeliveryOrderForm.DetailTable.Rows.Count - 1)("") = drfilter("")
-                                MyServices2.Forms.DeliveryOrderForm.DetailTable.Rows(MyServices2.Forms.DeliveryOrderForm.DetailTable.Rows.Count - 1)("") = drfilter("")
-                                MyServices2.Forms.DeliveryOrderForm.DetailTable.Rows(MyServices2.Forms.DeliveryOrderForm.DetailTable.Rows.Count - 1)("") = drfilter("")
-                                MyServices2.Forms.DeliveryOrderForm.DetailTable.Rows(MyServices2.Forms.DeliveryOrderForm.DetailTable.Rows.Count - 1)("") = drfilter("")
-                                MyServices2.Forms.DeliveryOrderForm.DetailTable.Rows(MyServices2.Forms.DeliveryOrderForm.DetailTable.Rows.Count - 1)("") = drfilter("")
-                                MyServices2.Forms.DeliveryOrderForm.DetailTable.Rows(MyServices2.Forms.DeliveryOrderForm.DetailTable.Rows.Count - 1)("") = drfilter("")
-                                MyServices2.Forms.DeliveryOrderForm.DetailTable.Rows(MyServices2.Forms.DeliveryOrderForm.DetailTable.Rows.Count - 1)("") = drfilter("")
-                                MyServices2.Forms.DeliveryOrderForm.DetailTable.Rows(MyServices2.Forms.DeliveryOrderForm.DetailTable.Rows.Count - 1)("") = drfilter("")
-                                MyServices2.Forms.DeliveryOrderForm.DetailTable.Rows(MyServices2.Forms.DeliveryOrderForm.DetailTable.Rows.Count - 1)("") = drfilter("")
-                                MyServices2.Forms.DeliveryOrderForm.DetailTable.Rows(MyServices2.Forms.DeliveryOrderForm.DetailTable.Rows.Count - 1)("") = drfilter("")
-                                MyServices2.Forms.DeliveryOrderForm.DetailTable.Rows(MyServices2.Forms.DeliveryOrderForm.DetailTable.Rows.Count - 1)("") = drfilter("")
-                                MyServices2.Forms.DeliveryOrderForm.DetailTable.Rows(MyServices2.Forms.DeliveryOrderForm.DetailTable.Rows.Count - 1)("") = drfilter("")
-                                MyServices2.Forms.DeliveryOrderForm.DetailTable.Rows(MyServices2.Forms.DeliveryOrderForm.DetailTable.Rows.Count - 1)("") = drfilter("")
-                                MyServices2.Forms.DeliveryOrderForm.DetailTable.Rows(MyServices2.Forms.DeliveryOrderForm.DetailTable.Rows.Count - 1)("") = drfilter("")
-                                MyServices2.Forms.DeliveryOrderForm.DetailTable.Rows(MyServices2.Forms.DeliveryOrderForm.DetailTable.Rows.Count - 1)("") = drfilter("")
-                                MyServices2.Forms.DeliveryOrderForm.DetailTable.Rows(MyServices2.Forms.DeliveryOrderForm.DetailTable.Rows.Count - 1)("") = drfilter("")
+                                My.Forms.DeliveryOrderForm.DetailTable.Rows(My.Forms.DeliveryOrderForm.DetailTable.Rows.Count - 1)("") = drfilter("")
+                                My.Forms.DeliveryOrderForm.DetailTable.Rows(My.Forms.DeliveryOrderForm.DetailTable.Rows.Count - 1)("") = drfilter("")
+                                My.Forms.DeliveryOrderForm.DetailTable.Rows(My.Forms.DeliveryOrderForm.DetailTable.Rows.Count - 1)("") = drfilter("")
+                                My.Forms.DeliveryOrderForm.DetailTable.Rows(My.Forms.DeliveryOrderForm.DetailTable.Rows.Count - 1)("") = drfilter("")
+                                My.Forms.DeliveryOrderForm.DetailTable.Rows(My.Forms.DeliveryOrderForm.DetailTable.Rows.Count - 1)("") = drfilter("")
+                                My.Forms.DeliveryOrderForm.DetailTable.Rows(My.Forms.DeliveryOrderForm.DetailTable.Rows.Count - 1)("") = drfilter("")
+                                My.Forms.DeliveryOrderForm.DetailTable.Rows(My.Forms.DeliveryOrderForm.DetailTable.Rows.Count - 1)("") = drfilter("")
+                                My.Forms.DeliveryOrderForm.DetailTable.Rows(My.Forms.DeliveryOrderForm.DetailTable.Rows.Count - 1)("") = drfilter("")
+                                My.Forms.DeliveryOrderForm.DetailTable.Rows(My.Forms.DeliveryOrderForm.DetailTable.Rows.Count - 1)("") = drfilter("")
+                                My.Forms.DeliveryOrderForm.DetailTable.Rows(My.Forms.DeliveryOrderForm.DetailTable.Rows.Count - 1)("") = drfilter("")
+                                My.Forms.DeliveryOrderForm.DetailTable.Rows(My.Forms.DeliveryOrderForm.DetailTable.Rows.Count - 1)("") = drfilter("")
+                                My.Forms.DeliveryOrderForm.DetailTable.Rows(My.Forms.DeliveryOrderForm.DetailTable.Rows.Count - 1)("") = drfilter("")
+                                My.Forms.DeliveryOrderForm.DetailTable.Rows(My.Forms.DeliveryOrderForm.DetailTable.Rows.Count - 1)("") = drfilter("")
+                                My.Forms.DeliveryOrderForm.DetailTable.Rows(My.Forms.DeliveryOrderForm.DetailTable.Rows.Count - 1)("") = drfilter("")
+                                My.Forms.DeliveryOrderForm.DetailTable.Rows(My.Forms.DeliveryOrderForm.DetailTable.Rows.Count - 1)("") = drfilter("")
+                                My.Forms.DeliveryOrderForm.DetailTable.Rows(My.Forms.DeliveryOrderForm.DetailTable.Rows.Count - 1)("") = drfilter("")
                             End If
                         End If
                     End If
@@ -227,58 +227,58 @@ Public Class RecordBrowserForm
                 For Each drfilter In dtfilter.Rows
                     If drfilter("fcshow") = True Then
                         Dim found As Boolean = False
-                        For i = 0 To MyServices2.Forms.CoverLetterForm.DetailGridView.RowCount - 1
-                            If drfilter("") = MyServices2.Forms.CoverLetterForm.DetailGridView.GetRowCellValue(i, "") Then
+                        For i = 0 To My.Forms.CoverLetterForm.DetailGridView.RowCount - 1
+                            If drfilter("") = My.Forms.CoverLetterForm.DetailGridView.GetRowCellValue(i, "") Then
                                 found = True
                                 Exit For
                             End If
                         Next
 
                         If found = False Then
-                            MyServices2.Forms.CoverLetterForm.DetailTable.Rows.Add()
-                            MyServices2.Forms.CoverLetterForm.DetailTable.Rows(MyServices2.Forms.CoverLetterForm.DetailTable.Rows.Count - 1)("") = drfilter("")
-                            MyServices2.Forms.CoverLetterForm.DetailTable.Rows(MyServices2.Forms.CoverLetterForm.DetailTable.Rows.Count - 1)("fbmobil") = drfilter("")
-                            MyServices2.Forms.CoverLetterForm.DetailTable.Rows(MyServices2.Forms.CoverLetterForm.DetailTable.Rows.Count - 1)("") = drfilter("")
-                            MyServices2.Forms.CoverLetterForm.DetailTable.Rows(MyServices2.Forms.CoverLetterForm.DetailTable.Rows.Count - 1)("") = drfilter("")
-                            MyServices2.Forms.CoverLetterForm.DetailTable.Rows(MyServices2.Forms.CoverLetterForm.DetailTable.Rows.Count - 1)("") = drfilter("")
-                            MyServices2.Forms.CoverLetterForm.DetailTable.Rows(MyServices2.Forms.CoverLetterForm.DetailTable.Rows.Count - 1)("") = drfilter("")
-                            MyServices2.Forms.CoverLetterForm.DetailTable.Rows(MyServices2.Forms.CoverLetterForm.DetailTable.Rows.Count - 1)("") = drfilter("")
-                            MyServices2.Forms.CoverLetterForm.DetailTable.Rows(MyServices2.Forms.CoverLetterForm.DetailTable.Rows.Count - 1)("") = drfilter("")
-                            MyServices2.Forms.CoverLetterForm.DetailTable.Rows(MyServices2.Forms.CoverLetterForm.DetailTable.Rows.Count - 1)("") = drfilter("")
-                            MyServices2.Forms.CoverLetterForm.DetailTable.Rows(MyServices2.Forms.CoverLetterForm.DetailTable.Rows.Count - 1)("") = drfilter("")
-                            MyServices2.Forms.CoverLetterForm.DetailTable.Rows(MyServices2.Forms.CoverLetterForm.DetailTable.Rows.Count - 1)("") = drfilter("")
-                            MyServices2.Forms.CoverLetterForm.DetailTable.Rows(MyServices2.Forms.CoverLetterForm.DetailTable.Rows.Count - 1)("") = drfilter("")
-                            MyServices2.Forms.CoverLetterForm.DetailTable.Rows(MyServices2.Forms.CoverLetterForm.DetailTable.Rows.Count - 1)("") = drfilter("")
-                            MyServices2.Forms.CoverLetterForm.DetailTable.Rows(MyServices2.Forms.CoverLetterForm.DetailTable.Rows.Count - 1)("") = drfilter("")
-                            MyServices2.Forms.CoverLetterForm.DetailTable.Rows(MyServices2.Forms.CoverLetterForm.DetailTable.Rows.Count - 1)("") = drfilter("")
-                            MyServices2.Forms.CoverLetterForm.DetailTable.Rows(MyServices2.Forms.CoverLetterForm.DetailTable.Rows.Count - 1)("") = drfilter("")
-                            MyServices2.Forms.CoverLetterForm.DetailTable.Rows(MyServices2.Forms.CoverLetterForm.DetailTable.Rows.Count - 1)("") = drfilter("")
-                            MyServices2.Forms.CoverLetterForm.DetailTable.Rows(MyServices2.Forms.CoverLetterForm.DetailTable.Rows.Count - 1)("") = drfilter("")
-                            MyServices2.Forms.CoverLetterForm.DetailTable.Rows(MyServices2.Forms.CoverLetterForm.DetailTable.Rows.Count - 1)("") = drfilter("")
-                            MyServices2.Forms.CoverLetterForm.DetailTable.Rows(MyServices2.Forms.CoverLetterForm.DetailTable.Rows.Count - 1)("") = drfilter("")
-                            MyServices2.Forms.CoverLetterForm.DetailTable.Rows(MyServices2.Forms.CoverLetterForm.DetailTable.Rows.Count - 1)("") = drfilter("")
-                            MyServices2.Forms.CoverLetterForm.DetailTable.Rows(MyServices2.Forms.CoverLetterForm.DetailTable.Rows.Count - 1)("") = drfilter("")
-                            MyServices2.Forms.CoverLetterForm.DetailTable.Rows(MyServices2.Forms.CoverLetterForm.DetailTable.Rows.Count - 1)("") = drfilter("")
-                            MyServices2.Forms.CoverLetterForm.DetailTable.Rows(MyServices2.Forms.CoverLetterForm.DetailTable.Rows.Count - 1)("") = drfilter("")
-                            MyServices2.Forms.CoverLetterForm.DetailTable.Rows(MyServices2.Forms.CoverLetterForm.DetailTable.Rows.Count - 1)("") = drfilter("")
-                            MyServices2.Forms.CoverLetterForm.DetailTable.Rows(MyServices2.Forms.CoverLetterForm.DetailTable.Rows.Count - 1)("") = drfilter("")
-                            MyServices2.Forms.CoverLetterForm.DetailTable.Rows(MyServices2.Forms.CoverLetterForm.DetailTable.Rows.Count - 1)("") = drfilter("")
-                            MyServices2.Forms.CoverLetterForm.DetailTable.Rows(MyServices2.Forms.CoverLetterForm.DetailTable.Rows.Count - 1)("") = drfilter("")
-                            MyServices2.Forms.CoverLetterForm.DetailTable.Rows(MyServices2.Forms.CoverLetterForm.DetailTable.Rows.Count - 1)("") = drfilter("")
-                            MyServices2.Forms.CoverLetterForm.DetailTable.Rows(MyServices2.Forms.CoverLetterForm.DetailTable.Rows.Count - 1)("") = drfilter("")
-                            MyServices2.Forms.CoverLetterForm.DetailTable.Rows(MyServices2.Forms.CoverLetterForm.DetailTable.Rows.Count - 1)("") = drfilter("")
-                            MyServices2.Forms.CoverLetterForm.DetailTable.Rows(MyServices2.Forms.CoverLetterForm.DetailTable.Rows.Count - 1)("") = drfilter("")
-                            MyServices2.Forms.CoverLetterForm.DetailTable.Rows(MyServices2.Forms.CoverLetterForm.DetailTable.Rows.Count - 1)("") = drfilter("")
-                            MyServices2.Forms.CoverLetterForm.DetailTable.Rows(MyServices2.Forms.CoverLetterForm.DetailTable.Rows.Count - 1)("") = drfilter("")
-                            MyServices2.Forms.CoverLetterForm.DetailTable.Rows(MyServices2.Forms.CoverLetterForm.DetailTable.Rows.Count - 1)("") = drfilter("")
-                            MyServices2.Forms.CoverLetterForm.DetailTable.Rows(MyServices2.Forms.CoverLetterForm.DetailTable.Rows.Count - 1)("") = drfilter("")
-                            MyServices2.Forms.CoverLetterForm.DetailTable.Rows(MyServices2.Forms.CoverLetterForm.DetailTable.Rows.Count - 1)("") = drfilter("")
-                            MyServices2.Forms.CoverLetterForm.DetailTable.Rows(MyServices2.Forms.CoverLetterForm.DetailTable.Rows.Count - 1)("") = drfilter("")
-                            MyServices2.Forms.CoverLetterForm.DetailTable.Rows(MyServices2.Forms.CoverLetterForm.DetailTable.Rows.Count - 1)("") = drfilter("")
-                            MyServices2.Forms.CoverLetterForm.DetailTable.Rows(MyServices2.Forms.CoverLetterForm.DetailTable.Rows.Count - 1)("") = drfilter("")
-                            MyServices2.Forms.CoverLetterForm.DetailTable.Rows(MyServices2.Forms.CoverLetterForm.DetailTable.Rows.Count - 1)("") = drfilter("")
-                            MyServices2.Forms.CoverLetterForm.DetailTable.Rows(MyServices2.Forms.CoverLetterForm.DetailTable.Rows.Count - 1)("") = drfilter("")
-                            MyServices2.Forms.CoverLetterForm.DetailTable.Rows(MyServices2.Forms.CoverLetterForm.DetailTable.Rows.Count - 1)("") = drfilter("")
+                            My.Forms.CoverLetterForm.DetailTable.Rows.Add()
+                            My.Forms.CoverLetterForm.DetailTable.Rows(My.Forms.CoverLetterForm.DetailTable.Rows.Count - 1)("") = drfilter("")
+                            My.Forms.CoverLetterForm.DetailTable.Rows(My.Forms.CoverLetterForm.DetailTable.Rows.Count - 1)("fbmobil") = drfilter("")
+                            My.Forms.CoverLetterForm.DetailTable.Rows(My.Forms.CoverLetterForm.DetailTable.Rows.Count - 1)("") = drfilter("")
+                            My.Forms.CoverLetterForm.DetailTable.Rows(My.Forms.CoverLetterForm.DetailTable.Rows.Count - 1)("") = drfilter("")
+                            My.Forms.CoverLetterForm.DetailTable.Rows(My.Forms.CoverLetterForm.DetailTable.Rows.Count - 1)("") = drfilter("")
+                            My.Forms.CoverLetterForm.DetailTable.Rows(My.Forms.CoverLetterForm.DetailTable.Rows.Count - 1)("") = drfilter("")
+                            My.Forms.CoverLetterForm.DetailTable.Rows(My.Forms.CoverLetterForm.DetailTable.Rows.Count - 1)("") = drfilter("")
+                            My.Forms.CoverLetterForm.DetailTable.Rows(My.Forms.CoverLetterForm.DetailTable.Rows.Count - 1)("") = drfilter("")
+                            My.Forms.CoverLetterForm.DetailTable.Rows(My.Forms.CoverLetterForm.DetailTable.Rows.Count - 1)("") = drfilter("")
+                            My.Forms.CoverLetterForm.DetailTable.Rows(My.Forms.CoverLetterForm.DetailTable.Rows.Count - 1)("") = drfilter("")
+                            My.Forms.CoverLetterForm.DetailTable.Rows(My.Forms.CoverLetterForm.DetailTable.Rows.Count - 1)("") = drfilter("")
+                            My.Forms.CoverLetterForm.DetailTable.Rows(My.Forms.CoverLetterForm.DetailTable.Rows.Count - 1)("") = drfilter("")
+                            My.Forms.CoverLetterForm.DetailTable.Rows(My.Forms.CoverLetterForm.DetailTable.Rows.Count - 1)("") = drfilter("")
+                            My.Forms.CoverLetterForm.DetailTable.Rows(My.Forms.CoverLetterForm.DetailTable.Rows.Count - 1)("") = drfilter("")
+                            My.Forms.CoverLetterForm.DetailTable.Rows(My.Forms.CoverLetterForm.DetailTable.Rows.Count - 1)("") = drfilter("")
+                            My.Forms.CoverLetterForm.DetailTable.Rows(My.Forms.CoverLetterForm.DetailTable.Rows.Count - 1)("") = drfilter("")
+                            My.Forms.CoverLetterForm.DetailTable.Rows(My.Forms.CoverLetterForm.DetailTable.Rows.Count - 1)("") = drfilter("")
+                            My.Forms.CoverLetterForm.DetailTable.Rows(My.Forms.CoverLetterForm.DetailTable.Rows.Count - 1)("") = drfilter("")
+                            My.Forms.CoverLetterForm.DetailTable.Rows(My.Forms.CoverLetterForm.DetailTable.Rows.Count - 1)("") = drfilter("")
+                            My.Forms.CoverLetterForm.DetailTable.Rows(My.Forms.CoverLetterForm.DetailTable.Rows.Count - 1)("") = drfilter("")
+                            My.Forms.CoverLetterForm.DetailTable.Rows(My.Forms.CoverLetterForm.DetailTable.Rows.Count - 1)("") = drfilter("")
+                            My.Forms.CoverLetterForm.DetailTable.Rows(My.Forms.CoverLetterForm.DetailTable.Rows.Count - 1)("") = drfilter("")
+                            My.Forms.CoverLetterForm.DetailTable.Rows(My.Forms.CoverLetterForm.DetailTable.Rows.Count - 1)("") = drfilter("")
+                            My.Forms.CoverLetterForm.DetailTable.Rows(My.Forms.CoverLetterForm.DetailTable.Rows.Count - 1)("") = drfilter("")
+                            My.Forms.CoverLetterForm.DetailTable.Rows(My.Forms.CoverLetterForm.DetailTable.Rows.Count - 1)("") = drfilter("")
+                            My.Forms.CoverLetterForm.DetailTable.Rows(My.Forms.CoverLetterForm.DetailTable.Rows.Count - 1)("") = drfilter("")
+                            My.Forms.CoverLetterForm.DetailTable.Rows(My.Forms.CoverLetterForm.DetailTable.Rows.Count - 1)("") = drfilter("")
+                            My.Forms.CoverLetterForm.DetailTable.Rows(My.Forms.CoverLetterForm.DetailTable.Rows.Count - 1)("") = drfilter("")
+                            My.Forms.CoverLetterForm.DetailTable.Rows(My.Forms.CoverLetterForm.DetailTable.Rows.Count - 1)("") = drfilter("")
+                            My.Forms.CoverLetterForm.DetailTable.Rows(My.Forms.CoverLetterForm.DetailTable.Rows.Count - 1)("") = drfilter("")
+                            My.Forms.CoverLetterForm.DetailTable.Rows(My.Forms.CoverLetterForm.DetailTable.Rows.Count - 1)("") = drfilter("")
+                            My.Forms.CoverLetterForm.DetailTable.Rows(My.Forms.CoverLetterForm.DetailTable.Rows.Count - 1)("") = drfilter("")
+                            My.Forms.CoverLetterForm.DetailTable.Rows(My.Forms.CoverLetterForm.DetailTable.Rows.Count - 1)("") = drfilter("")
+                            My.Forms.CoverLetterForm.DetailTable.Rows(My.Forms.CoverLetterForm.DetailTable.Rows.Count - 1)("") = drfilter("")
+                            My.Forms.CoverLetterForm.DetailTable.Rows(My.Forms.CoverLetterForm.DetailTable.Rows.Count - 1)("") = drfilter("")
+                            My.Forms.CoverLetterForm.DetailTable.Rows(My.Forms.CoverLetterForm.DetailTable.Rows.Count - 1)("") = drfilter("")
+                            My.Forms.CoverLetterForm.DetailTable.Rows(My.Forms.CoverLetterForm.DetailTable.Rows.Count - 1)("") = drfilter("")
+                            My.Forms.CoverLetterForm.DetailTable.Rows(My.Forms.CoverLetterForm.DetailTable.Rows.Count - 1)("") = drfilter("")
+                            My.Forms.CoverLetterForm.DetailTable.Rows(My.Forms.CoverLetterForm.DetailTable.Rows.Count - 1)("") = drfilter("")
+                            My.Forms.CoverLetterForm.DetailTable.Rows(My.Forms.CoverLetterForm.DetailTable.Rows.Count - 1)("") = drfilter("")
+                            My.Forms.CoverLetterForm.DetailTable.Rows(My.Forms.CoverLetterForm.DetailTable.Rows.Count - 1)("") = drfilter("")
+                            My.Forms.CoverLetterForm.DetailTable.Rows(My.Forms.CoverLetterForm.DetailTable.Rows.Count - 1)("") = drfilter("")
+                            My.Forms.CoverLetterForm.DetailTable.Rows(My.Forms.CoverLetterForm.DetailTable.Rows.Count - 1)("") = drfilter("")
                         End If
                     End If
                 Next
@@ -286,56 +286,56 @@ Public Class RecordBrowserForm
                 For Each drfilter In dtfilter.Rows
                     If drfilter("fcshow") = True Then
                         Dim found As Boolean = False
-                        For i = 0 To MyServices2.Forms.DriverTaskForm.DetailGridView.RowCount - 1
-                            If drfilter("") = MyServices2.Forms.DriverTaskForm.DetailGridView.GetRowCellValue(i, "") Then
+                        For i = 0 To My.Forms.DriverTaskForm.DetailGridView.RowCount - 1
+                            If drfilter("") = My.Forms.DriverTaskForm.DetailGridView.GetRowCellValue(i, "") Then
                                 found = True
                                 Exit For
                             End If
                         Next
 
                         If found = False Then
-                            MyServices2.Forms.DriverTaskForm.DetailTable.Rows.Add()
-                            MyServices2.Forms.DriverTaskForm.DetailTable.Rows(MyServices2.Forms.DriverTaskForm.DetailTable.Rows.Count - 1)("") = drfilter("")
-                            MyServices2.Forms.DriverTaskForm.DetailTable.Rows(MyServices2.Forms.DriverTaskForm.DetailTable.Rows.Count - 1)("") = drfilter("fcnosj")
-                            MyServices2.Forms.DriverTaskForm.DetailTable.Rows(MyServices2.Forms.DriverTaskForm.DetailTable.Rows.Count - 1)("") = drfilter("")
-                            MyServices2.Forms.DriverTaskForm.DetailTable.Rows(MyServices2.Forms.DriverTaskForm.DetailTable.Rows.Count - 1)("") = drfilter("")
-                            MyServices2.Forms.DriverTaskForm.DetailTable.Rows(MyServices2.Forms.DriverTaskForm.DetailTable.Rows.Count - 1)("") = drfilter("")
-                            MyServices2.Forms.DriverTaskForm.DetailTable.Rows(MyServices2.Forms.DriverTaskForm.DetailTable.Rows.Count - 1)("") = drfilter("")
-                            MyServices2.Forms.DriverTaskForm.DetailTable.Rows(MyServices2.Forms.DriverTaskForm.DetailTable.Rows.Count - 1)("") = drfilter("")
-                            MyServices2.Forms.DriverTaskForm.DetailTable.Rows(MyServices2.Forms.DriverTaskForm.DetailTable.Rows.Count - 1)("") = drfilter("")
-                            MyServices2.Forms.DriverTaskForm.DetailTable.Rows(MyServices2.Forms.DriverTaskForm.DetailTable.Rows.Count - 1)("") = drfilter("")
-                            MyServices2.Forms.DriverTaskForm.DetailTable.Rows(MyServices2.Forms.DriverTaskForm.DetailTable.Rows.Count - 1)("") = drfilter("")
-                            MyServices2.Forms.DriverTaskForm.DetailTable.Rows(MyServices2.Forms.DriverTaskForm.DetailTable.Rows.Count - 1)("") = drfilter("")
-                            MyServices2.Forms.DriverTaskForm.DetailTable.Rows(MyServices2.Forms.DriverTaskForm.DetailTable.Rows.Count - 1)("") = drfilter("")
-                            MyServices2.Forms.DriverTaskForm.DetailTable.Rows(MyServices2.Forms.DriverTaskForm.DetailTable.Rows.Count - 1)("") = drfilter("")
-                            MyServices2.Forms.DriverTaskForm.DetailTable.Rows(MyServices2.Forms.DriverTaskForm.DetailTable.Rows.Count - 1)("") = drfilter("")
-                            MyServices2.Forms.DriverTaskForm.DetailTable.Rows(MyServices2.Forms.DriverTaskForm.DetailTable.Rows.Count - 1)("") = drfilter("")
-                            MyServices2.Forms.DriverTaskForm.DetailTable.Rows(MyServices2.Forms.DriverTaskForm.DetailTable.Rows.Count - 1)("") = drfilter("")
-                            MyServices2.Forms.DriverTaskForm.DetailTable.Rows(MyServices2.Forms.DriverTaskForm.DetailTable.Rows.Count - 1)("") = drfilter("")
-                            MyServices2.Forms.DriverTaskForm.DetailTable.Rows(MyServices2.Forms.DriverTaskForm.DetailTable.Rows.Count - 1)("") = drfilter("")
-                            MyServices2.Forms.DriverTaskForm.DetailTable.Rows(MyServices2.Forms.DriverTaskForm.DetailTable.Rows.Count - 1)("") = drfilter("")
-                            MyServices2.Forms.DriverTaskForm.DetailTable.Rows(MyServices2.Forms.DriverTaskForm.DetailTable.Rows.Count - 1)("") = drfilter("")
-                            MyServices2.Forms.DriverTaskForm.DetailTable.Rows(MyServices2.Forms.DriverTaskForm.DetailTable.Rows.Count - 1)("") = drfilter("")
-                            MyServices2.Forms.DriverTaskForm.DetailTable.Rows(MyServices2.Forms.DriverTaskForm.DetailTable.Rows.Count - 1)("") = drfilter("")
-                            MyServices2.Forms.DriverTaskForm.DetailTable.Rows(MyServices2.Forms.DriverTaskForm.DetailTable.Rows.Count - 1)("") = drfilter("")
-                            MyServices2.Forms.DriverTaskForm.DetailTable.Rows(MyServices2.Forms.DriverTaskForm.DetailTable.Rows.Count - 1)("") = drfilter("")
-                            MyServices2.Forms.DriverTaskForm.DetailTable.Rows(MyServices2.Forms.DriverTaskForm.DetailTable.Rows.Count - 1)("") = drfilter("")
-                            MyServices2.Forms.DriverTaskForm.DetailTable.Rows(MyServices2.Forms.DriverTaskForm.DetailTable.Rows.Count - 1)("") = drfilter("")
-                            MyServices2.Forms.DriverTaskForm.DetailTable.Rows(MyServices2.Forms.DriverTaskForm.DetailTable.Rows.Count - 1)("") = drfilter("")
-                            MyServices2.Forms.DriverTaskForm.DetailTable.Rows(MyServices2.Forms.DriverTaskForm.DetailTable.Rows.Count - 1)("") = drfilter("")
-                            MyServices2.Forms.DriverTaskForm.DetailTable.Rows(MyServices2.Forms.DriverTaskForm.DetailTable.Rows.Count - 1)("") = drfilter("")
-                            MyServices2.Forms.DriverTaskForm.DetailTable.Rows(MyServices2.Forms.DriverTaskForm.DetailTable.Rows.Count - 1)("") = drfilter("")
-                            MyServices2.Forms.DriverTaskForm.DetailTable.Rows(MyServices2.Forms.DriverTaskForm.DetailTable.Rows.Count - 1)("") = drfilter("")
-                            MyServices2.Forms.DriverTaskForm.DetailTable.Rows(MyServices2.Forms.DriverTaskForm.DetailTable.Rows.Count - 1)("") = drfilter("")
-                            MyServices2.Forms.DriverTaskForm.DetailTable.Rows(MyServices2.Forms.DriverTaskForm.DetailTable.Rows.Count - 1)("") = drfilter("")
-                            MyServices2.Forms.DriverTaskForm.DetailTable.Rows(MyServices2.Forms.DriverTaskForm.DetailTable.Rows.Count - 1)("") = drfilter("")
-                            MyServices2.Forms.DriverTaskForm.DetailTable.Rows(MyServices2.Forms.DriverTaskForm.DetailTable.Rows.Count - 1)("") = drfilter("")
-                            MyServices2.Forms.DriverTaskForm.DetailTable.Rows(MyServices2.Forms.DriverTaskForm.DetailTable.Rows.Count - 1)("") = drfilter("")
-                            MyServices2.Forms.DriverTaskForm.DetailTable.Rows(MyServices2.Forms.DriverTaskForm.DetailTable.Rows.Count - 1)("") = drfilter("")
-                            MyServices2.Forms.DriverTaskForm.DetailTable.Rows(MyServices2.Forms.DriverTaskForm.DetailTable.Rows.Count - 1)("") = drfilter("")
-                            MyServices2.Forms.DriverTaskForm.DetailTable.Rows(MyServices2.Forms.DriverTaskForm.DetailTable.Rows.Count - 1)("") = drfilter("")
-                            MyServices2.Forms.DriverTaskForm.DetailTable.Rows(MyServices2.Forms.DriverTaskForm.DetailTable.Rows.Count - 1)("") = drfilter("")
-                            MyServices2.Forms.DriverTaskForm.DetailTable.Rows(MyServices2.Forms.DriverTaskForm.DetailTable.Rows.Count - 1)("") = drfilter("")
+                            My.Forms.DriverTaskForm.DetailTable.Rows.Add()
+                            My.Forms.DriverTaskForm.DetailTable.Rows(My.Forms.DriverTaskForm.DetailTable.Rows.Count - 1)("") = drfilter("")
+                            My.Forms.DriverTaskForm.DetailTable.Rows(My.Forms.DriverTaskForm.DetailTable.Rows.Count - 1)("") = drfilter("fcnosj")
+                            My.Forms.DriverTaskForm.DetailTable.Rows(My.Forms.DriverTaskForm.DetailTable.Rows.Count - 1)("") = drfilter("")
+                            My.Forms.DriverTaskForm.DetailTable.Rows(My.Forms.DriverTaskForm.DetailTable.Rows.Count - 1)("") = drfilter("")
+                            My.Forms.DriverTaskForm.DetailTable.Rows(My.Forms.DriverTaskForm.DetailTable.Rows.Count - 1)("") = drfilter("")
+                            My.Forms.DriverTaskForm.DetailTable.Rows(My.Forms.DriverTaskForm.DetailTable.Rows.Count - 1)("") = drfilter("")
+                            My.Forms.DriverTaskForm.DetailTable.Rows(My.Forms.DriverTaskForm.DetailTable.Rows.Count - 1)("") = drfilter("")
+                            My.Forms.DriverTaskForm.DetailTable.Rows(My.Forms.DriverTaskForm.DetailTable.Rows.Count - 1)("") = drfilter("")
+                            My.Forms.DriverTaskForm.DetailTable.Rows(My.Forms.DriverTaskForm.DetailTable.Rows.Count - 1)("") = drfilter("")
+                            My.Forms.DriverTaskForm.DetailTable.Rows(My.Forms.DriverTaskForm.DetailTable.Rows.Count - 1)("") = drfilter("")
+                            My.Forms.DriverTaskForm.DetailTable.Rows(My.Forms.DriverTaskForm.DetailTable.Rows.Count - 1)("") = drfilter("")
+                            My.Forms.DriverTaskForm.DetailTable.Rows(My.Forms.DriverTaskForm.DetailTable.Rows.Count - 1)("") = drfilter("")
+                            My.Forms.DriverTaskForm.DetailTable.Rows(My.Forms.DriverTaskForm.DetailTable.Rows.Count - 1)("") = drfilter("")
+                            My.Forms.DriverTaskForm.DetailTable.Rows(My.Forms.DriverTaskForm.DetailTable.Rows.Count - 1)("") = drfilter("")
+                            My.Forms.DriverTaskForm.DetailTable.Rows(My.Forms.DriverTaskForm.DetailTable.Rows.Count - 1)("") = drfilter("")
+                            My.Forms.DriverTaskForm.DetailTable.Rows(My.Forms.DriverTaskForm.DetailTable.Rows.Count - 1)("") = drfilter("")
+                            My.Forms.DriverTaskForm.DetailTable.Rows(My.Forms.DriverTaskForm.DetailTable.Rows.Count - 1)("") = drfilter("")
+                            My.Forms.DriverTaskForm.DetailTable.Rows(My.Forms.DriverTaskForm.DetailTable.Rows.Count - 1)("") = drfilter("")
+                            My.Forms.DriverTaskForm.DetailTable.Rows(My.Forms.DriverTaskForm.DetailTable.Rows.Count - 1)("") = drfilter("")
+                            My.Forms.DriverTaskForm.DetailTable.Rows(My.Forms.DriverTaskForm.DetailTable.Rows.Count - 1)("") = drfilter("")
+                            My.Forms.DriverTaskForm.DetailTable.Rows(My.Forms.DriverTaskForm.DetailTable.Rows.Count - 1)("") = drfilter("")
+                            My.Forms.DriverTaskForm.DetailTable.Rows(My.Forms.DriverTaskForm.DetailTable.Rows.Count - 1)("") = drfilter("")
+                            My.Forms.DriverTaskForm.DetailTable.Rows(My.Forms.DriverTaskForm.DetailTable.Rows.Count - 1)("") = drfilter("")
+                            My.Forms.DriverTaskForm.DetailTable.Rows(My.Forms.DriverTaskForm.DetailTable.Rows.Count - 1)("") = drfilter("")
+                            My.Forms.DriverTaskForm.DetailTable.Rows(My.Forms.DriverTaskForm.DetailTable.Rows.Count - 1)("") = drfilter("")
+                            My.Forms.DriverTaskForm.DetailTable.Rows(My.Forms.DriverTaskForm.DetailTable.Rows.Count - 1)("") = drfilter("")
+                            My.Forms.DriverTaskForm.DetailTable.Rows(My.Forms.DriverTaskForm.DetailTable.Rows.Count - 1)("") = drfilter("")
+                            My.Forms.DriverTaskForm.DetailTable.Rows(My.Forms.DriverTaskForm.DetailTable.Rows.Count - 1)("") = drfilter("")
+                            My.Forms.DriverTaskForm.DetailTable.Rows(My.Forms.DriverTaskForm.DetailTable.Rows.Count - 1)("") = drfilter("")
+                            My.Forms.DriverTaskForm.DetailTable.Rows(My.Forms.DriverTaskForm.DetailTable.Rows.Count - 1)("") = drfilter("")
+                            My.Forms.DriverTaskForm.DetailTable.Rows(My.Forms.DriverTaskForm.DetailTable.Rows.Count - 1)("") = drfilter("")
+                            My.Forms.DriverTaskForm.DetailTable.Rows(My.Forms.DriverTaskForm.DetailTable.Rows.Count - 1)("") = drfilter("")
+                            My.Forms.DriverTaskForm.DetailTable.Rows(My.Forms.DriverTaskForm.DetailTable.Rows.Count - 1)("") = drfilter("")
+                            My.Forms.DriverTaskForm.DetailTable.Rows(My.Forms.DriverTaskForm.DetailTable.Rows.Count - 1)("") = drfilter("")
+                            My.Forms.DriverTaskForm.DetailTable.Rows(My.Forms.DriverTaskForm.DetailTable.Rows.Count - 1)("") = drfilter("")
+                            My.Forms.DriverTaskForm.DetailTable.Rows(My.Forms.DriverTaskForm.DetailTable.Rows.Count - 1)("") = drfilter("")
+                            My.Forms.DriverTaskForm.DetailTable.Rows(My.Forms.DriverTaskForm.DetailTable.Rows.Count - 1)("") = drfilter("")
+                            My.Forms.DriverTaskForm.DetailTable.Rows(My.Forms.DriverTaskForm.DetailTable.Rows.Count - 1)("") = drfilter("")
+                            My.Forms.DriverTaskForm.DetailTable.Rows(My.Forms.DriverTaskForm.DetailTable.Rows.Count - 1)("") = drfilter("")
+                            My.Forms.DriverTaskForm.DetailTable.Rows(My.Forms.DriverTaskForm.DetailTable.Rows.Count - 1)("") = drfilter("")
+                            My.Forms.DriverTaskForm.DetailTable.Rows(My.Forms.DriverTaskForm.DetailTable.Rows.Count - 1)("") = drfilter("")
                         End If
                     End If
                 Next

@@ -217,7 +217,7 @@ Public Class RecordEditForm
     Sub SaveChanges(ByVal Max As Integer)
         ' The side-table name comes from the TableConfig row at the current role's index.
         ' LoadSelectedRow must use the same lookup, or values are read from a different table.
-        Dim tbl As String = CStr(AppSettings.TableConfig.Tables(0).Rows(MyServices2.Forms.SessionInfo.CurrentRole.SelectedIndex)("TenBang"))
+        Dim tbl As String = CStr(AppSettings.TableConfig.Tables(0).Rows(My.Forms.SessionInfo.CurrentRole.SelectedIndex)("TenBang"))
         ' When editing, the old row is removed first so the insert does not add a second row for
         ' the same ID. If the type matches neither case below, the row is simply left deleted.
         If FlagEdit = 0 Then
@@ -357,7 +357,7 @@ Public Class RecordEditForm
             _nameTextBox.Text = CStr(_gridView.GetFocusedRowCellValue("SoXe"))
             _categoryComboBox.SelectedValue = _gridView.GetFocusedRowCellValue("ID_ttx")
             _noteTextBox.Text = CStr(_gridView.GetFocusedRowCellValue("SoLuong"))
-            Dim tbl As String = CStr(AppSettings.TableConfig.Tables(0).Rows(MyServices2.Forms.SessionInfo.CurrentRole.SelectedIndex)("TenBang"))
+            Dim tbl As String = CStr(AppSettings.TableConfig.Tables(0).Rows(My.Forms.SessionInfo.CurrentRole.SelectedIndex)("TenBang"))
             sqlEx = "select GiaTri from " & tbl & " where ID = " & Val(_idLabel.Text)
             ' Value and type are read from the same side table that SaveChanges writes.
             _amountTextBox.Text = CStr(sql.LayGiaTri(sqlEx))
@@ -412,7 +412,7 @@ Public Class RecordEditForm
     Private Sub AddButton_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
         ' Role index 0 skips the form-access check. Every other role needs SDXK access, and then
         ' the per-action right as well.
-        If MyServices2.Forms.SessionInfo.CurrentRole.SelectedIndex <> 0 And AppSettings.HasFormAccess("SDXK") = False Then
+        If My.Forms.SessionInfo.CurrentRole.SelectedIndex <> 0 And AppSettings.HasFormAccess("SDXK") = False Then
             MsgBox("Form này bạn không được quyền sửa đổi !", MsgBoxStyle.Information)
             Exit Sub
         End If
@@ -424,7 +424,7 @@ Public Class RecordEditForm
     End Sub
 
     Private Sub EditButton_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
-        If MyServices2.Forms.SessionInfo.CurrentRole.SelectedIndex <> 0 And AppSettings.HasFormAccess("SDXK") = False Then
+        If My.Forms.SessionInfo.CurrentRole.SelectedIndex <> 0 And AppSettings.HasFormAccess("SDXK") = False Then
             MsgBox("Form này bạn không được quyền sửa đổi !", MsgBoxStyle.Information)
             Exit Sub
         End If
@@ -473,7 +473,7 @@ Public Class RecordEditForm
     End Sub
 
     Private Sub DeleteButton_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
-        If MyServices2.Forms.SessionInfo.CurrentRole.SelectedIndex <> 0 And AppSettings.HasFormAccess("SDXK") = False Then
+        If My.Forms.SessionInfo.CurrentRole.SelectedIndex <> 0 And AppSettings.HasFormAccess("SDXK") = False Then
             MsgBox("Form này bạn không được quyền sửa đổi !", MsgBoxStyle.Information)
             Exit Sub
         End If
@@ -530,7 +530,7 @@ Public Class RecordEditForm
             LoadSelectedRow()
             ' The row is already loaded into the fields before the rights checks, so the fields
             ' stay filled when access is refused.
-            If MyServices2.Forms.SessionInfo.CurrentRole.SelectedIndex <> 0 And AppSettings.HasFormAccess("SDXK") = False Then
+            If My.Forms.SessionInfo.CurrentRole.SelectedIndex <> 0 And AppSettings.HasFormAccess("SDXK") = False Then
                 MsgBox("Form này bạn không được quyền sửa đổi !", MsgBoxStyle.Information)
                 Exit Sub
             End If

@@ -57,7 +57,7 @@ Partial Public Class RecordEditForm2
                 PaidBox.Text = "0"
             Case Keys.F1
                 AppSettings.bvyj = "MS0201"
-                DisplayModal(MyServices2.Forms.cisu)
+                DisplayModal(My.Forms.cisu)
         End Select
     End Sub
 

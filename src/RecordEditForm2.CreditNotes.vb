@@ -454,12 +454,12 @@ Partial Public Class RecordEditForm2
     Private Sub OnNavigateNextClick(ByVal sender As Object, ByVal e As System.EventArgs)
         ' Both navigation buttons open the same search dialog in the "vale" context.
         AppSettings.SearchContext = "vale"
-        MyServices2.Forms.SearchForm.ShowDialog()
+        My.Forms.SearchForm.ShowDialog()
     End Sub
 
     Private Sub OnNavigatePreviousClick(ByVal sender As Object, ByVal e As System.EventArgs)
         AppSettings.SearchContext = "vale"
-        MyServices2.Forms.SearchForm.ShowDialog()
+        My.Forms.SearchForm.ShowDialog()
     End Sub
 
     Private Sub OnCodeKeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs)
@@ -471,7 +471,7 @@ Partial Public Class RecordEditForm2
         If Asc(e.KeyChar) >= 65 And Asc(e.KeyChar) <= 90 Or Asc(e.KeyChar) >= 97 And Asc(e.KeyChar) <= 122 Or Asc(e.KeyChar) >= 48 And Asc(e.KeyChar) <= 57 Then
             AppSettings.SearchInitial = CStr(e.KeyChar)
             AppSettings.SearchContext = "codigo"
-            MyServices2.Forms.SearchForm.ShowDialog()
+            My.Forms.SearchForm.ShowDialog()
         End If
     End Sub
 

@@ -69,7 +69,7 @@ Partial Public Class RecordEditForm2
 
             rep.fsdesiner.Report = Report
             rep.fsdesiner.Refresh()
-            rep.MdiParent = MyServices2.Forms.SessionInfo
+            rep.MdiParent = My.Forms.SessionInfo
 
             ' Preview True sends the report to Print, and the viewer form is created but never
             ' shown. In this overload there is no Exit Sub, so the export below still runs after
@@ -192,9 +192,9 @@ Partial Public Class RecordEditForm2
                 End If
                 ' Direct without Preview shows the report in the shared ReportConfig viewer
                 ' instead of printing it.
-                MyServices2.Forms.ReportConfig.crv.ReportSource = Report
-                MyServices2.Forms.ReportConfig.crv.Refresh()
-                MyServices2.Forms.ReportConfig.Show()
+                My.Forms.ReportConfig.crv.ReportSource = Report
+                My.Forms.ReportConfig.crv.Refresh()
+                My.Forms.ReportConfig.Show()
                 Exit Sub
             End If
             ' The typed number chooses an action, not a copy count: 1 prints AppSettings.adjcopy
@@ -205,9 +205,9 @@ Partial Public Class RecordEditForm2
                 Case 1
                     Report.PrintToPrinter(CInt(Val(AppSettings.adjcopy)), False, 0, 0)
                 Case 2
-                    MyServices2.Forms.ReportConfig.crv.ReportSource = Report
-                    MyServices2.Forms.ReportConfig.crv.Refresh()
-                    MyServices2.Forms.ReportConfig.Show()
+                    My.Forms.ReportConfig.crv.ReportSource = Report
+                    My.Forms.ReportConfig.crv.Refresh()
+                    My.Forms.ReportConfig.Show()
             End Select
         End If
 
@@ -255,7 +255,7 @@ Partial Public Class RecordEditForm2
 
             rep.fsdesiner.Report = Report
             rep.fsdesiner.Refresh()
-            rep.MdiParent = MyServices2.Forms.SessionInfo
+            rep.MdiParent = My.Forms.SessionInfo
 
             If Preview Then
                 Report.Print(True)
@@ -325,18 +325,18 @@ Partial Public Class RecordEditForm2
                     Report.PrintToPrinter(1, False, 0, 0)
                     Exit Sub
                 End If
-                MyServices2.Forms.ReportConfig.crv.ReportSource = Report
-                MyServices2.Forms.ReportConfig.crv.Refresh()
-                MyServices2.Forms.ReportConfig.Show()
+                My.Forms.ReportConfig.crv.ReportSource = Report
+                My.Forms.ReportConfig.crv.Refresh()
+                My.Forms.ReportConfig.Show()
                 Exit Sub
             End If
             Select Case Math.Round(Val(InputBox("Please Input the number of copies to print (maximum) " & AppSettings.adjcopy & "", "Printing the document", "1", -1, -1)))
                 Case 1
                     Report.PrintToPrinter(CInt(Val(AppSettings.adjcopy)), False, 0, 0)
                 Case 2
-                    MyServices2.Forms.ReportConfig.crv.ReportSource = Report
-                    MyServices2.Forms.ReportConfig.crv.Refresh()
-                    MyServices2.Forms.ReportConfig.Show()
+                    My.Forms.ReportConfig.crv.ReportSource = Report
+                    My.Forms.ReportConfig.crv.Refresh()
+                    My.Forms.ReportConfig.Show()
             End Select
 
         End If
@@ -385,7 +385,7 @@ Partial Public Class RecordEditForm2
 
             rep.fsdesiner.Report = Report
             rep.fsdesiner.Refresh()
-            rep.MdiParent = MyServices2.Forms.SessionInfo
+            rep.MdiParent = My.Forms.SessionInfo
 
             If Preview Then
                 Report.Print(True)
@@ -431,18 +431,18 @@ Partial Public Class RecordEditForm2
                     Report.PrintToPrinter(1, False, 0, 0)
                     Exit Sub
                 End If
-                MyServices2.Forms.ReportConfig.crv.ReportSource = Report
-                MyServices2.Forms.ReportConfig.crv.Refresh()
-                MyServices2.Forms.ReportConfig.Show()
+                My.Forms.ReportConfig.crv.ReportSource = Report
+                My.Forms.ReportConfig.crv.Refresh()
+                My.Forms.ReportConfig.Show()
                 Exit Sub
             End If
             Select Case Math.Round(Val(InputBox("Please Input the number of copies to print (maximum) " & AppSettings.adjcopy & "", "Printing the document", "1", -1, -1)))
                 Case 1
                     Report.PrintToPrinter(CInt(Val(AppSettings.adjcopy)), False, 0, 0)
                 Case 2
-                    MyServices2.Forms.ReportConfig.crv.ReportSource = Report
-                    MyServices2.Forms.ReportConfig.crv.Refresh()
-                    MyServices2.Forms.ReportConfig.Show()
+                    My.Forms.ReportConfig.crv.ReportSource = Report
+                    My.Forms.ReportConfig.crv.Refresh()
+                    My.Forms.ReportConfig.Show()
             End Select
         End If
 
@@ -580,7 +580,7 @@ Partial Public Class RecordEditForm2
         ' Because this uses And rather than AndAlso, HasFullAccess is always evaluated. A role
         ' index other than 0 without full access stops here, and the per-action right below is
         ' still checked for everyone.
-        If GetSelectedIndex(MyServices2.Forms.SessionInfo.CurrentRole) <> 0 And Not AppSettings.HasFullAccess("") Then
+        If GetSelectedIndex(My.Forms.SessionInfo.CurrentRole) <> 0 And Not AppSettings.HasFullAccess("") Then
             ShowMessageBox("", MsgBoxStyle.Information, Nothing)
             Exit Sub
         End If
@@ -594,7 +594,7 @@ Partial Public Class RecordEditForm2
     End Sub
 
     Private Sub EditButton_Click(ByVal sender As Object, ByVal e As EventArgs)
-        If GetSelectedIndex(MyServices2.Forms.SessionInfo.CurrentRole) <> 0 And Not AppSettings.HasFullAccess("") Then
+        If GetSelectedIndex(My.Forms.SessionInfo.CurrentRole) <> 0 And Not AppSettings.HasFullAccess("") Then
             ShowMessageBox("", MsgBoxStyle.Information, Nothing)
             Exit Sub
         End If
@@ -656,7 +656,7 @@ Partial Public Class RecordEditForm2
     End Sub
 
     Private Sub DeleteButton_Click(ByVal sender As Object, ByVal e As EventArgs)
-        If GetSelectedIndex(MyServices2.Forms.SessionInfo.CurrentRole) <> 0 And Not AppSettings.HasFullAccess("") Then
+        If GetSelectedIndex(My.Forms.SessionInfo.CurrentRole) <> 0 And Not AppSettings.HasFullAccess("") Then
             ShowMessageBox("", MsgBoxStyle.Information, Nothing)
             Exit Sub
         End If

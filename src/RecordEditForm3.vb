@@ -614,7 +614,7 @@ Public Class RecordEditForm3
     End Sub
 
     Private Sub _btnAdd_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles _btnAdd.Click
-        If MyServices2.Forms.SessionInfo.CurrentRole.SelectedIndex <> 0 And Not AppSettings.HasAccess("WagePayment") Then
+        If My.Forms.SessionInfo.CurrentRole.SelectedIndex <> 0 And Not AppSettings.HasAccess("WagePayment") Then
             MsgBox("Anda Tidak Berhak Menambah" + vbCrLf + "Data Transaksi Kas Masuk", MsgBoxStyle.Information)
             Exit Sub
         End If
@@ -626,7 +626,7 @@ Public Class RecordEditForm3
     End Sub
 
     Private Sub _btnEdit_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles _btnEdit.Click
-        If MyServices2.Forms.SessionInfo.CurrentRole.SelectedIndex <> 0 And Not AppSettings.HasAccess("WagePayment") Then
+        If My.Forms.SessionInfo.CurrentRole.SelectedIndex <> 0 And Not AppSettings.HasAccess("WagePayment") Then
             MsgBox("Anda Tidak Berhak Ubah" + vbCrLf + "Data Transaksi Kas Masuk", MsgBoxStyle.Information)
             Exit Sub
         End If
@@ -670,13 +670,13 @@ Public Class RecordEditForm3
                 Select Case AppSettings.AddCaller
                     Case "Jurnal Tambah Data Kas Masuk"
                         sql = "strRekapKasMasukNoARQu '" + SqlText(_txtCode.Text) + "" + CStr(AppSettings.BranchNo)
-                        MyServices2.Forms.citp.bbyw.Text = CStr(db.byob(sql))
-                        MyServices2.Forms.citp.bbws.Text = _txtCode.Text
+                        My.Forms.citp.bbyw.Text = CStr(db.byob(sql))
+                        My.Forms.citp.bbws.Text = _txtCode.Text
 
                     Case "Jurnal Tambah Data Pelunasan Cicilan"
                         sql = "strRekapKasMasukNoARQu '" + SqlText(_txtCode.Text) + "" + CStr(AppSettings.BranchNo)
-                        MyServices2.Forms.citq.bclp.Text = CStr(db.byob(sql))
-                        MyServices2.Forms.citq.bcjx.Text = _txtCode.Text
+                        My.Forms.citq.bclp.Text = CStr(db.byob(sql))
+                        My.Forms.citq.bcjx.Text = _txtCode.Text
                 End Select
                 AppSettings.StartInAddMode = False
                 mode = -1
@@ -693,7 +693,7 @@ Public Class RecordEditForm3
     End Sub
 
     Private Sub _btnDelete_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles _btnDelete.Click
-        If MyServices2.Forms.SessionInfo.CurrentRole.SelectedIndex <> 0 And Not AppSettings.HasAccess("WagePayment") Then
+        If My.Forms.SessionInfo.CurrentRole.SelectedIndex <> 0 And Not AppSettings.HasAccess("WagePayment") Then
             MsgBox("Anda Tidak Berhak Menghapus" + vbCrLf + "Data Transaksi Kas Masuk", MsgBoxStyle.Information)
             Exit Sub
         End If
@@ -779,7 +779,7 @@ Public Class RecordEditForm3
     Private Sub _gridViewRecords_DoubleClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles _gridViewRecords.DoubleClick
         If _gridViewRecords.GetSelectedRows().Length <> 0 Then
             LoadSelectedRow()
-            If MyServices2.Forms.SessionInfo.CurrentRole.SelectedIndex <> 0 And Not AppSettings.HasAccess("WagePayment") Then
+            If My.Forms.SessionInfo.CurrentRole.SelectedIndex <> 0 And Not AppSettings.HasAccess("WagePayment") Then
                 MsgBox("Anda Tidak Berhak Lihat" + Chr(13) + _
                   "Data Transaksi Jurnal Kas Masuk", MsgBoxStyle.Information)
                 Exit Sub
@@ -863,9 +863,9 @@ Public Class RecordEditForm3
             Exit Sub
         End If
         AppSettings.bvyr = ""
-        MyServices2.Forms.cisb.MdiParent = MyServices2.Forms.SessionInfo
-        MyServices2.Forms.cisb.Show()
-        MyServices2.Forms.cisb.ardq.Focus()
+        My.Forms.cisb.MdiParent = My.Forms.SessionInfo
+        My.Forms.cisb.Show()
+        My.Forms.cisb.ardq.Focus()
     End Sub
 
     Private Sub Numeric_KeyPress(ByVal sender As Object,

@@ -194,7 +194,7 @@ Public Class RecordEditForm4
     End Sub
 
     Public Sub WriteAuditEntry(ByVal auditId As Integer)
-        Dim roleCode As String = CStr(AppSettings.userTable.Tables(0).Rows(MyServices2.Forms.SessionInfo.CurrentRole.SelectedIndex)(""))
+        Dim roleCode As String = CStr(AppSettings.userTable.Tables(0).Rows(My.Forms.SessionInfo.CurrentRole.SelectedIndex)(""))
         If mode = 0 Then
             sqlText = "" & roleCode & "" & auditId
             sq.runSql(sqlText)
@@ -447,7 +447,7 @@ Public Class RecordEditForm4
             CmbCategory.Text = CStr(GridViewRecords.GetFocusedRowCellValue(""))
             CmbType.Text = CStr(GridViewRecords.GetFocusedRowCellValue(""))
             ChkActive.Checked = CBool(GridViewRecords.GetFocusedRowCellValue(""))
-            Dim roleCode As String = CStr(AppSettings.userTable.Tables(0).Rows(MyServices2.Forms.SessionInfo.CurrentRole.SelectedIndex)(""))
+            Dim roleCode As String = CStr(AppSettings.userTable.Tables(0).Rows(My.Forms.SessionInfo.CurrentRole.SelectedIndex)(""))
             sqlText = "" & roleCode & "" & Val(LblStatus.Text)
             TxtAmount.Text = CStr(sq.execScalar(sqlText))
             sqlText = "" & roleCode & "" & Val(LblStatus.Text)
@@ -534,7 +534,7 @@ Public Class RecordEditForm4
     End Sub
 
     Private Sub BtnAdd_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BtnAdd.Click
-        If MyServices2.Forms.SessionInfo.CurrentRole.SelectedIndex <> 0 And Not AppSettings.hasAccess("") Then
+        If My.Forms.SessionInfo.CurrentRole.SelectedIndex <> 0 And Not AppSettings.hasAccess("") Then
             MsgBox("", MsgBoxStyle.Information)
             Exit Sub
         End If
@@ -546,7 +546,7 @@ Public Class RecordEditForm4
     End Sub
 
     Private Sub BtnModify_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BtnModify.Click
-        If MyServices2.Forms.SessionInfo.CurrentRole.SelectedIndex <> 0 And Not AppSettings.hasAccess("") Then
+        If My.Forms.SessionInfo.CurrentRole.SelectedIndex <> 0 And Not AppSettings.hasAccess("") Then
             MsgBox("", MsgBoxStyle.Information)
             Exit Sub
         End If
@@ -614,7 +614,7 @@ Public Class RecordEditForm4
     End Sub
 
     Private Sub BtnDelete_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BtnDelete.Click
-        If MyServices2.Forms.SessionInfo.CurrentRole.SelectedIndex <> 0 And Not AppSettings.hasAccess("") Then
+        If My.Forms.SessionInfo.CurrentRole.SelectedIndex <> 0 And Not AppSettings.hasAccess("") Then
             MsgBox("", MsgBoxStyle.Information)
             Exit Sub
         End If
@@ -722,7 +722,7 @@ Public Class RecordEditForm4
             AppSettings.lastKey = CStr(e.KeyChar)
             If sender.Equals(TxtKeyReadOnly) Then
                 AppSettings.lookupSql = "" & sender.Tag & ""
-                MyServices2.Forms.LookupForm.ShowDialog()
+                My.Forms.LookupForm.ShowDialog()
             End If
         End If
     End Sub
@@ -751,7 +751,7 @@ Public Class RecordEditForm4
         Select Case e.KeyCode
             Case Keys.F1
                 AppSettings.lookupSql = "" & sender.Tag & ""
-                MyServices2.Forms.LookupForm.ShowDialog()
+                My.Forms.LookupForm.ShowDialog()
             Case Keys.F2
                 If Trim(sender.Text) = "" Then
                     MsgBox("" & sender.Tag, MsgBoxStyle.Information)
@@ -768,7 +768,7 @@ Public Class RecordEditForm4
 
     Private Sub LookupBox_DoubleClick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TxtCity.DoubleClick, TxtKeyReadOnly.DoubleClick, TxtPhone.DoubleClick
         AppSettings.lookupSql = "" & sender.Tag & ""
-        MyServices2.Forms.LookupForm.ShowDialog()
+        My.Forms.LookupForm.ShowDialog()
     End Sub
 
     Private Sub ReloadAll(ByVal sender As System.Object, ByVal e As System.EventArgs)

@@ -246,7 +246,7 @@ Partial Public Class RecordEditorForm2
     '''</summary>
     Private Sub OnEditClick(sender As Object, e As EventArgs)
         ' Role index 0 skips the IsPermitted check. Every role still has to pass CanEdit.
-        If MyServices2.Forms.SessionInfo.CurrentRole.SelectedIndex <> 0 And Not AppSettings.IsPermitted("") Then
+        If My.Forms.SessionInfo.CurrentRole.SelectedIndex <> 0 And Not AppSettings.IsPermitted("") Then
             MsgBox("", MsgBoxStyle.Information)
             Exit Sub
         End If
@@ -259,7 +259,7 @@ Partial Public Class RecordEditorForm2
 
     Private Sub OnDeleteClick(sender As Object, e As EventArgs)
         ' This uses the same role rule as editing, followed by CanDelete.
-        If MyServices2.Forms.SessionInfo.CurrentRole.SelectedIndex <> 0 And Not AppSettings.IsPermitted("") Then
+        If My.Forms.SessionInfo.CurrentRole.SelectedIndex <> 0 And Not AppSettings.IsPermitted("") Then
             MsgBox("", MsgBoxStyle.Information)
             Exit Sub
         End If
@@ -361,7 +361,7 @@ Partial Public Class RecordEditorForm2
     Private Sub OnRemoveClick(sender As Object, e As EventArgs)
         ' This uses the same role rule, followed by CanRemove. Nothing is committed unless the
         ' user answers Yes.
-        If MyServices2.Forms.SessionInfo.CurrentRole.SelectedIndex <> 0 And Not AppSettings.IsPermitted("") Then
+        If My.Forms.SessionInfo.CurrentRole.SelectedIndex <> 0 And Not AppSettings.IsPermitted("") Then
             MsgBox("", MsgBoxStyle.Information)
             Exit Sub
         End If
@@ -438,20 +438,20 @@ Partial Public Class RecordEditorForm2
             Case Keys.F1
                 AppSettings.LookupMode = ""
                 ' The lookup is modal and blocks until it closes.
-                MyServices2.Forms.LookupForm.ShowDialog()
+                My.Forms.LookupForm.ShowDialog()
             Case Keys.F2
                 ' The flag and origin are set before Show, and the master opens modeless as an MDI
                 ' child of SessionInfo.
                 AppSettings.MasterOpenedFromForm = True
                 AppSettings.MasterOrigin = ""
-                MyServices2.Forms.MasterForm.MdiParent = MyServices2.Forms.SessionInfo
-                MyServices2.Forms.MasterForm.Show()
+                My.Forms.MasterForm.MdiParent = My.Forms.SessionInfo
+                My.Forms.MasterForm.Show()
         End Select
     End Sub
 
     Private Sub OnHelpClick(sender As Object, e As EventArgs)
         AppSettings.LookupMode = ""
-        MyServices2.Forms.LookupForm.ShowDialog()
+        My.Forms.LookupForm.ShowDialog()
     End Sub
 
     Private Sub OnKeyPress(sender As Object, e As KeyPressEventArgs)
@@ -481,11 +481,11 @@ Partial Public Class RecordEditorForm2
                 Case ""
                     AppSettings.LookupMode = ""
             End Select
-            MyServices2.Forms.LookupForm.ShowDialog()
+            My.Forms.LookupForm.ShowDialog()
         End If
         If sender.Equals(AddressBox) Then
             AppSettings.LookupMode = ""
-            MyServices2.Forms.LookupForm.ShowDialog()
+            My.Forms.LookupForm.ShowDialog()
         End If
     End Sub
 
@@ -501,7 +501,7 @@ Partial Public Class RecordEditorForm2
             Case ""
                 AppSettings.LookupMode = ""
         End Select
-        MyServices2.Forms.LookupForm.ShowDialog()
+        My.Forms.LookupForm.ShowDialog()
     End Sub
 
     Private Sub OnShortcutKeyDown(sender As Object, e As KeyEventArgs)
@@ -519,12 +519,12 @@ Partial Public Class RecordEditorForm2
                     Case ""
                         AppSettings.LookupMode = ""
                 End Select
-                MyServices2.Forms.LookupForm.ShowDialog()
+                My.Forms.LookupForm.ShowDialog()
             Case Keys.F2
                 AppSettings.MasterOpenedFromForm = True
                 AppSettings.MasterOrigin = ""
-                MyServices2.Forms.MasterForm.MdiParent = MyServices2.Forms.SessionInfo
-                MyServices2.Forms.MasterForm.Show()
+                My.Forms.MasterForm.MdiParent = My.Forms.SessionInfo
+                My.Forms.MasterForm.Show()
         End Select
     End Sub
 

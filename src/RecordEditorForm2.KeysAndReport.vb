@@ -68,7 +68,7 @@ Partial Public Class RecordEditorForm2
             AddButton.Enabled = False
             ' These checks run after the reload and button changes, so a refused user still sees
             ' those. Only EnterViewMode is withheld.
-            If MyServices2.Forms.SessionInfo.CurrentRole.SelectedIndex <> 0 And Not AppSettings.HasRoleRight("") Then
+            If My.Forms.SessionInfo.CurrentRole.SelectedIndex <> 0 And Not AppSettings.HasRoleRight("") Then
                 MsgBox("", MsgBoxStyle.Information)
                 Exit Sub
             End If
@@ -437,7 +437,7 @@ Partial Public Class RecordEditorForm2
             viewer.StiViewer.Report = stiReport
             viewer.StiViewer.Refresh()
             ' The viewer opens as an MDI child of SessionInfo.
-            viewer.MdiParent = MyServices2.Forms.SessionInfo
+            viewer.MdiParent = My.Forms.SessionInfo
             viewer.Show()
             Exit Sub
         End If
@@ -472,9 +472,9 @@ Partial Public Class RecordEditorForm2
                 document.Dispose()
                 Exit Sub
             End If
-            MyServices2.Forms.ReportConfig.CrystalViewer.ReportSource = document
-            MyServices2.Forms.ReportConfig.CrystalViewer.Refresh()
-            MyServices2.Forms.ReportConfig.Show()
+            My.Forms.ReportConfig.CrystalViewer.ReportSource = document
+            My.Forms.ReportConfig.CrystalViewer.Refresh()
+            My.Forms.ReportConfig.Show()
             Exit Sub
         End If
         ' An empty or non-numeric answer reads as 0, so only 1 (print) and 2 (preview) do anything
@@ -485,9 +485,9 @@ Partial Public Class RecordEditorForm2
                 document.Close()
                 document.Dispose()
             Case 2
-                MyServices2.Forms.ReportConfig.CrystalViewer.ReportSource = document
-                MyServices2.Forms.ReportConfig.CrystalViewer.Refresh()
-                MyServices2.Forms.ReportConfig.Show()
+                My.Forms.ReportConfig.CrystalViewer.ReportSource = document
+                My.Forms.ReportConfig.CrystalViewer.Refresh()
+                My.Forms.ReportConfig.Show()
             Case Else
                 document.Close()
                 document.Dispose()

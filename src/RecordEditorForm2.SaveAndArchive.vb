@@ -35,7 +35,7 @@ Partial Public Class RecordEditorForm2
             _dataGateway.AddParameter([Module].ur(Of String)(3003840024UI), SqlDataType.varchar, [Module].ur(Of String)(1715471955UI), ParamDirection.Input, True)
             _dataGateway.AddParameter([Module].uq(Of String)(2270473658UI), SqlDataType.DateTime, System.DBNull.Value, ParamDirection.Input, True)
         End If
-        _dataGateway.AddParameter([Module].ur(Of String)(1780977468UI), SqlDataType.varchar, GetMachineName(MyServices2.Computer), ParamDirection.Input, True)
+        _dataGateway.AddParameter([Module].ur(Of String)(1780977468UI), SqlDataType.varchar, GetMachineName(My.Computer), ParamDirection.Input, True)
         _dataGateway.AddParameter([Module].up(Of String)(888605245UI), SqlDataType.DateTime, Date.Now.ToString([Module].ut(Of String)(134255170UI)), ParamDirection.Input, True)
         _dataGateway.AddParameter([Module].uq(Of String)(3883045204UI), SqlDataType.varchar, AppSettings.UserName, ParamDirection.Input, True)
         _dataGateway.AddParameter([Module].up(Of String)(2402043829UI), SqlDataType.varchar, "", ParamDirection.Input, True)

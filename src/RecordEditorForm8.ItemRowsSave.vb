@@ -58,7 +58,7 @@ Partial Public Class RecordEditorForm8
         _database.AddParameter([Module].ur(Of String)(3827450346UI), SqlDataType.varchar, strSoNumber, ParamDirection.Input, True)
         _database.AddParameter([Module].uq(Of String)(3578036574UI), SqlDataType.int, 0, ParamDirection.Input, True)
         _database.AddParameter([Module].uq(Of String)(3696905930UI), SqlDataType.int, 0, ParamDirection.Input, True)
-        _database.AddParameter([Module].ut(Of String)(748378970UI), SqlDataType.varchar, MyServices2.Computer.Name, ParamDirection.Input, True)
+        _database.AddParameter([Module].ut(Of String)(748378970UI), SqlDataType.varchar, My.Computer.Name, ParamDirection.Input, True)
         _database.AddParameter([Module].ut(Of String)(718694182UI), SqlDataType.DateTime, DateTime.Now.ToString([Module].uq(Of String)(1118840516UI)), ParamDirection.Input, True)
         _database.AddParameter([Module].uq(Of String)(3883045204UI), SqlDataType.varchar, AppSettings.CurrentUserName, ParamDirection.Input, True)
         _database.AddParameter([Module].uq(Of String)(832362095UI), SqlDataType.varchar, [Module].us(Of String)(1092197707UI) & Trim(CustomerBox.Text) & [Module].ut(Of String)(954249165UI) & _startDatePicker.Text, ParamDirection.Input, True)
@@ -108,7 +108,7 @@ Partial Public Class RecordEditorForm8
         _database.AddParameter([Module].ur(Of String)(3003840024UI), SqlDataType.varchar, "", ParamDirection.Input, True)
         _database.AddParameter([Module].uq(Of String)(2270473658UI), SqlDataType.DateTime, DBNull.Value, ParamDirection.Input, True)
 
-        _database.AddParameter([Module].us(Of String)(303353630UI), SqlDataType.varchar, MyServices2.Computer.Name, ParamDirection.Input, True)
+        _database.AddParameter([Module].us(Of String)(303353630UI), SqlDataType.varchar, My.Computer.Name, ParamDirection.Input, True)
         _database.AddParameter([Module].up(Of String)(888605245UI), SqlDataType.DateTime, DateTime.Now.ToString([Module].uq(Of String)(1118840516UI)), ParamDirection.Input, True)
         _database.AddParameter([Module].ur(Of String)(1721184068UI), SqlDataType.varchar, AppSettings.CurrentUserName, ParamDirection.Input, True)
 
@@ -149,7 +149,7 @@ Partial Public Class RecordEditorForm8
         _database.AddParameter([Module].uq(Of String)(3552236855UI), SqlDataType.varchar, "", ParamDirection.Input, True)
         _database.AddParameter([Module].uq(Of String)(4239653272UI), SqlDataType.varchar, "", ParamDirection.Input, True)
         _database.AddParameter([Module].uq(Of String)(2270473658UI), SqlDataType.DateTime, DBNull.Value, ParamDirection.Input, True)
-        _database.AddParameter([Module].ur(Of String)(1780977468UI), SqlDataType.varchar, MyServices2.Computer.Name, ParamDirection.Input, True)
+        _database.AddParameter([Module].ur(Of String)(1780977468UI), SqlDataType.varchar, My.Computer.Name, ParamDirection.Input, True)
         _database.AddParameter([Module].ur(Of String)(498321512UI), SqlDataType.DateTime, DateTime.Now.ToString([Module].uq(Of String)(1118840516UI)), ParamDirection.Input, True)
         _database.AddParameter([Module].ur(Of String)(1721184068UI), SqlDataType.varchar, AppSettings.CurrentUserName, ParamDirection.Input, True)
         _database.AddParameter([Module].ur(Of String)(2347563696UI), SqlDataType.varchar, "", ParamDirection.Input, True)

@@ -179,7 +179,7 @@ Public Class RecordEntryForm
     End Sub
 
     Public Sub SaveTransaction(ByVal recordId As Integer)
-        Dim prefix As String = CStr(AppSettings.RoleData.Tables(0).Rows(MyServices2.Forms.SessionInfo.CurrentRole.SelectedIndex)(""))
+        Dim prefix As String = CStr(AppSettings.RoleData.Tables(0).Rows(My.Forms.SessionInfo.CurrentRole.SelectedIndex)(""))
         If lcid = 0 Then
             auto = "" & prefix & "" & recordId
             db.ExecuteNonQuery(auto)
@@ -350,7 +350,7 @@ Public Class RecordEntryForm
             _unitCombo.Text = CStr(_dataGridView.GetFocusedRowCellValue(""))
             _serialBox.Text = CStr(_dataGridView.GetFocusedRowCellValue(""))
             _quantityBox.Text = CStr(_dataGridView.GetFocusedRowCellValue(""))
-            Dim prefix As String = CStr(AppSettings.RoleData.Tables(0).Rows(MyServices2.Forms.SessionInfo.CurrentRole.SelectedIndex)(""))
+            Dim prefix As String = CStr(AppSettings.RoleData.Tables(0).Rows(My.Forms.SessionInfo.CurrentRole.SelectedIndex)(""))
             auto = "" & prefix & "" & Val(_totalLabel.Text)
             _priceBox.Text = CStr(db.ExecuteScalar(auto))
             auto = "" & prefix & "" & Val(_totalLabel.Text)
@@ -416,7 +416,7 @@ Public Class RecordEntryForm
     End Sub
 
     Private Sub _addButton_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles _addButton.Click
-        If MyServices2.Forms.SessionInfo.CurrentRole.SelectedIndex <> 0 And Not AppSettings.HasFormAccess("") Then
+        If My.Forms.SessionInfo.CurrentRole.SelectedIndex <> 0 And Not AppSettings.HasFormAccess("") Then
             MsgBox("", MsgBoxStyle.Information)
             Exit Sub
         End If
@@ -428,7 +428,7 @@ Public Class RecordEntryForm
     End Sub
 
     Private Sub _editButton_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles _editButton.Click
-        If MyServices2.Forms.SessionInfo.CurrentRole.SelectedIndex <> 0 And Not AppSettings.HasFormAccess("") Then
+        If My.Forms.SessionInfo.CurrentRole.SelectedIndex <> 0 And Not AppSettings.HasFormAccess("") Then
             MsgBox("", MsgBoxStyle.Information)
             Exit Sub
         End If
@@ -483,7 +483,7 @@ Public Class RecordEntryForm
     End Sub
 
     Private Sub _deleteButton_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles _deleteButton.Click
-        If MyServices2.Forms.SessionInfo.CurrentRole.SelectedIndex <> 0 And Not AppSettings.HasFormAccess("") Then
+        If My.Forms.SessionInfo.CurrentRole.SelectedIndex <> 0 And Not AppSettings.HasFormAccess("") Then
             MsgBox("", MsgBoxStyle.Information)
             Exit Sub
         End If

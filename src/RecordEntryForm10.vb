@@ -212,7 +212,7 @@ Public Class RecordEntryForm10
     End Sub
 
     Public Sub SaveReceipt(ByVal oId As Integer)
-        Dim oRole As String = AppSettings.RoleData.Tables(0).Rows(MyServices2.Forms.SessionInfo.CurrentRole.SelectedIndex)("[us3603343731]")
+        Dim oRole As String = AppSettings.RoleData.Tables(0).Rows(My.Forms.SessionInfo.CurrentRole.SelectedIndex)("[us3603343731]")
 
         If oState = 0 Then
             oField = "[ut393777640]" & oRole & "[uq3469831108]" & oId
@@ -494,7 +494,7 @@ Public Class RecordEntryForm10
             _activeCheck.Checked = CBool(_dataGridView.GetFocusedRowCellValue("[us1581646284]"))
             txtLastUpdate.Text = _dataGridView.GetFocusedRowCellValue("[ut4044945125]")
 
-            Dim oRole As String = AppSettings.RoleData.Tables(0).Rows(MyServices2.Forms.SessionInfo.CurrentRole.SelectedIndex)("[ur1316657351]")
+            Dim oRole As String = AppSettings.RoleData.Tables(0).Rows(My.Forms.SessionInfo.CurrentRole.SelectedIndex)("[ur1316657351]")
             oField = "[us3070542649]" & oRole & "[ut3002297666]" & Val(_idLabel.Text)
             txtKOLIPROSENTASE.Text = oDb.ExecuteScalar(oField)
             oField = "[uq678695241]" & oRole & "[uq3469831108]" & Val(_idLabel.Text)
@@ -592,7 +592,7 @@ Public Class RecordEntryForm10
     End Sub
 
     Private Sub UiButtonPrint_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles UiButtonPrint.Click
-        If MyServices2.Forms.SessionInfo.CurrentRole.SelectedIndex <> 0 And Not AppSettings.IsAllowed("[uq3772344700]") Then
+        If My.Forms.SessionInfo.CurrentRole.SelectedIndex <> 0 And Not AppSettings.IsAllowed("[uq3772344700]") Then
             MsgBox("[ut2193395970]", MsgBoxStyle.Information)
             Exit Sub
         End If
@@ -604,7 +604,7 @@ Public Class RecordEntryForm10
     End Sub
 
     Private Sub UiButtonClose_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles UiButtonClose.Click
-        If MyServices2.Forms.SessionInfo.CurrentRole.SelectedIndex <> 0 And Not AppSettings.IsAllowed("[us425943374]") Then
+        If My.Forms.SessionInfo.CurrentRole.SelectedIndex <> 0 And Not AppSettings.IsAllowed("[us425943374]") Then
             MsgBox("[ur3613912405]", MsgBoxStyle.Information)
             Exit Sub
         End If
@@ -677,71 +677,71 @@ Public Class RecordEntryForm10
                 Select Case AppSettings.CallerFormName
                     Case "[uq3607114614]"
                         oField = "[ur1417057683]" & Replace(_codeBox.Text, "'", "''") & "[ur3487576966]" & AppSettings.CompanyId
-                        MyServices2.Forms.OrderEntryForm.ShipperIdBox.Text = oDb.ExecuteScalar(oField)
-                        MyServices2.Forms.OrderEntryForm.ShipperNameBox.Text = _nameBox.Text
-                        MyServices2.Forms.OrderEntryForm.ShipperAddressBox.Text = Trim(_descriptionBox.Text) & IIf(Trim(_addressBox.Text).Length > 0, "[up4206165420]" & Trim(_addressBox.Text), "") & IIf(Trim(_ownerBox.Text).Length > 0, "[up4206165420]" & Trim(_ownerBox.Text), "") & IIf(Trim(_cityBox.Text).Length > 0, "[uq2918504579]" & Trim(_cityBox.Text), "") & IIf(Trim(_postalCodeBox.Text).Length > 0, "[us842111307]" & Trim(_postalCodeBox.Text), "")
-                        MyServices2.Forms.OrderEntryForm.ShipperReferenceBox.Text = _referenceBox.Text
+                        My.Forms.OrderEntryForm.ShipperIdBox.Text = oDb.ExecuteScalar(oField)
+                        My.Forms.OrderEntryForm.ShipperNameBox.Text = _nameBox.Text
+                        My.Forms.OrderEntryForm.ShipperAddressBox.Text = Trim(_descriptionBox.Text) & IIf(Trim(_addressBox.Text).Length > 0, "[up4206165420]" & Trim(_addressBox.Text), "") & IIf(Trim(_ownerBox.Text).Length > 0, "[up4206165420]" & Trim(_ownerBox.Text), "") & IIf(Trim(_cityBox.Text).Length > 0, "[uq2918504579]" & Trim(_cityBox.Text), "") & IIf(Trim(_postalCodeBox.Text).Length > 0, "[us842111307]" & Trim(_postalCodeBox.Text), "")
+                        My.Forms.OrderEntryForm.ShipperReferenceBox.Text = _referenceBox.Text
                     Case "[uq648904333]"
                         oField = "[up945055984]" & Replace(_codeBox.Text, "'", "''") & "[uq3655970382]" & AppSettings.CompanyId
-                        MyServices2.Forms.ContractEntryForm.CustomerIdBox.Text = oDb.ExecuteScalar(oField)
-                        MyServices2.Forms.ContractEntryForm.CustomerNameBox.Text = _nameBox.Text
-                        MyServices2.Forms.ContractEntryForm.CustomerTypeBox.Text = cmbSatuan.SelectedValue
+                        My.Forms.ContractEntryForm.CustomerIdBox.Text = oDb.ExecuteScalar(oField)
+                        My.Forms.ContractEntryForm.CustomerNameBox.Text = _nameBox.Text
+                        My.Forms.ContractEntryForm.CustomerTypeBox.Text = cmbSatuan.SelectedValue
                     Case "[ut2434738470]"
                         oField = "[up945055984]" & Replace(_codeBox.Text, "'", "''") & "[uq3655970382]" & AppSettings.CompanyId
-                        MyServices2.Forms.OrderEntryForm.ConsigneeIdBox.Text = oDb.ExecuteScalar(oField)
-                        MyServices2.Forms.OrderEntryForm.ConsigneeNameBox.Text = _nameBox.Text
-                        MyServices2.Forms.OrderEntryForm.ConsigneeAddressBox.Text = Trim(_descriptionBox.Text) & IIf(Trim(_addressBox.Text).Length > 0, "[us842111307]" & Trim(_addressBox.Text), "") & IIf(Trim(_ownerBox.Text).Length > 0, "[us842111307]" & Trim(_ownerBox.Text), "") & IIf(Trim(_cityBox.Text).Length > 0, "[ut1224960481]" & Trim(_cityBox.Text), "") & IIf(Trim(_postalCodeBox.Text).Length > 0, "[us842111307]" & Trim(_postalCodeBox.Text), "")
-                        MyServices2.Forms.OrderEntryForm.ConsigneeReferenceBox.Text = _referenceBox.Text
+                        My.Forms.OrderEntryForm.ConsigneeIdBox.Text = oDb.ExecuteScalar(oField)
+                        My.Forms.OrderEntryForm.ConsigneeNameBox.Text = _nameBox.Text
+                        My.Forms.OrderEntryForm.ConsigneeAddressBox.Text = Trim(_descriptionBox.Text) & IIf(Trim(_addressBox.Text).Length > 0, "[us842111307]" & Trim(_addressBox.Text), "") & IIf(Trim(_ownerBox.Text).Length > 0, "[us842111307]" & Trim(_ownerBox.Text), "") & IIf(Trim(_cityBox.Text).Length > 0, "[ut1224960481]" & Trim(_cityBox.Text), "") & IIf(Trim(_postalCodeBox.Text).Length > 0, "[us842111307]" & Trim(_postalCodeBox.Text), "")
+                        My.Forms.OrderEntryForm.ConsigneeReferenceBox.Text = _referenceBox.Text
                     Case "[uq924718864]"
                         oField = "[ut1505384949]" & Replace(_codeBox.Text, "'", "''") & "[ut3249050272]" & AppSettings.CompanyId
-                        MyServices2.Forms.OrderEntryForm.PayerIdBox.Text = oDb.ExecuteScalar(oField)
-                        MyServices2.Forms.OrderEntryForm.PayerNameBox.Text = _nameBox.Text
-                        MyServices2.Forms.OrderEntryForm.PayerAddressBox.Text = Trim(_descriptionBox.Text) & IIf(Trim(_addressBox.Text).Length > 0, "[us842111307]" & Trim(_addressBox.Text), "") & IIf(Trim(_ownerBox.Text).Length > 0, "[us842111307]" & Trim(_ownerBox.Text), "") & IIf(Trim(_cityBox.Text).Length > 0, "[uq2918504579]" & Trim(_cityBox.Text), "") & IIf(Trim(_postalCodeBox.Text).Length > 0, "[ur3998653919]" & Trim(_postalCodeBox.Text), "")
-                        MyServices2.Forms.OrderEntryForm.PayerReferenceBox.Text = _referenceBox.Text
+                        My.Forms.OrderEntryForm.PayerIdBox.Text = oDb.ExecuteScalar(oField)
+                        My.Forms.OrderEntryForm.PayerNameBox.Text = _nameBox.Text
+                        My.Forms.OrderEntryForm.PayerAddressBox.Text = Trim(_descriptionBox.Text) & IIf(Trim(_addressBox.Text).Length > 0, "[us842111307]" & Trim(_addressBox.Text), "") & IIf(Trim(_ownerBox.Text).Length > 0, "[us842111307]" & Trim(_ownerBox.Text), "") & IIf(Trim(_cityBox.Text).Length > 0, "[uq2918504579]" & Trim(_cityBox.Text), "") & IIf(Trim(_postalCodeBox.Text).Length > 0, "[ur3998653919]" & Trim(_postalCodeBox.Text), "")
+                        My.Forms.OrderEntryForm.PayerReferenceBox.Text = _referenceBox.Text
                     Case "[up3749903483]"
                         oField = "[ur1417057683]" & Replace(_codeBox.Text, "'", "''") & "[up2096096271]" & AppSettings.CompanyId
-                        MyServices2.Forms.OrderEntryForm.AgentIdBox.Text = oDb.ExecuteScalar(oField)
-                        MyServices2.Forms.OrderEntryForm.AgentNameBox.Text = _nameBox.Text
+                        My.Forms.OrderEntryForm.AgentIdBox.Text = oDb.ExecuteScalar(oField)
+                        My.Forms.OrderEntryForm.AgentNameBox.Text = _nameBox.Text
                     Case "[us3958902738]"
                         oField = "[ut1505384949]" & Replace(_codeBox.Text, "'", "''") & "[uq3655970382]" & AppSettings.CompanyId
-                        MyServices2.Forms.DeliveryEntryForm.ShipperIdBox.Text = oDb.ExecuteScalar(oField)
-                        MyServices2.Forms.DeliveryEntryForm.ShipperNameBox.Text = _nameBox.Text
-                        MyServices2.Forms.DeliveryEntryForm.ShipperAddressBox.Text = Trim(_descriptionBox.Text) & IIf(Trim(_addressBox.Text).Length > 0, "[up4206165420]" & Trim(_addressBox.Text), "") & IIf(Trim(_ownerBox.Text).Length > 0, "[uq2918504579]" & Trim(_ownerBox.Text), "") & IIf(Trim(_cityBox.Text).Length > 0, "[us842111307]" & Trim(_cityBox.Text), "") & IIf(Trim(_postalCodeBox.Text).Length > 0, "[uq2918504579]" & Trim(_postalCodeBox.Text), "")
-                        MyServices2.Forms.DeliveryEntryForm.ShipperReferenceBox.Text = _referenceBox.Text
+                        My.Forms.DeliveryEntryForm.ShipperIdBox.Text = oDb.ExecuteScalar(oField)
+                        My.Forms.DeliveryEntryForm.ShipperNameBox.Text = _nameBox.Text
+                        My.Forms.DeliveryEntryForm.ShipperAddressBox.Text = Trim(_descriptionBox.Text) & IIf(Trim(_addressBox.Text).Length > 0, "[up4206165420]" & Trim(_addressBox.Text), "") & IIf(Trim(_ownerBox.Text).Length > 0, "[uq2918504579]" & Trim(_ownerBox.Text), "") & IIf(Trim(_cityBox.Text).Length > 0, "[us842111307]" & Trim(_cityBox.Text), "") & IIf(Trim(_postalCodeBox.Text).Length > 0, "[uq2918504579]" & Trim(_postalCodeBox.Text), "")
+                        My.Forms.DeliveryEntryForm.ShipperReferenceBox.Text = _referenceBox.Text
                     Case "[us637053046]"
                         oField = "[uq2200468327]" & Replace(_codeBox.Text, "'", "''") & "[ur3487576966]" & AppSettings.CompanyId
-                        MyServices2.Forms.DeliveryEntryForm.ConsigneeIdBox.Text = oDb.ExecuteScalar(oField)
-                        MyServices2.Forms.DeliveryEntryForm.ConsigneeNameBox.Text = _nameBox.Text
-                        MyServices2.Forms.DeliveryEntryForm.ConsigneeAddressBox.Text = Trim(_descriptionBox.Text) & IIf(Trim(_addressBox.Text).Length > 0, "[ur3998653919]" & Trim(_addressBox.Text), "") & IIf(Trim(_ownerBox.Text).Length > 0, "[ut1224960481]" & Trim(_ownerBox.Text), "") & IIf(Trim(_cityBox.Text).Length > 0, "[ur3998653919]" & Trim(_cityBox.Text), "") & IIf(Trim(_postalCodeBox.Text).Length > 0, "[ur3998653919]" & Trim(_postalCodeBox.Text), "")
-                        MyServices2.Forms.DeliveryEntryForm.ConsigneeReferenceBox.Text = _referenceBox.Text
+                        My.Forms.DeliveryEntryForm.ConsigneeIdBox.Text = oDb.ExecuteScalar(oField)
+                        My.Forms.DeliveryEntryForm.ConsigneeNameBox.Text = _nameBox.Text
+                        My.Forms.DeliveryEntryForm.ConsigneeAddressBox.Text = Trim(_descriptionBox.Text) & IIf(Trim(_addressBox.Text).Length > 0, "[ur3998653919]" & Trim(_addressBox.Text), "") & IIf(Trim(_ownerBox.Text).Length > 0, "[ut1224960481]" & Trim(_ownerBox.Text), "") & IIf(Trim(_cityBox.Text).Length > 0, "[ur3998653919]" & Trim(_cityBox.Text), "") & IIf(Trim(_postalCodeBox.Text).Length > 0, "[ur3998653919]" & Trim(_postalCodeBox.Text), "")
+                        My.Forms.DeliveryEntryForm.ConsigneeReferenceBox.Text = _referenceBox.Text
                     Case "[ut1497823320]"
                         oField = "[uq2200468327]" & Replace(_codeBox.Text, "'", "''") & "[uq3655970382]" & AppSettings.CompanyId
-                        MyServices2.Forms.DeliveryEntryForm.PayerIdBox.Text = oDb.ExecuteScalar(oField)
-                        MyServices2.Forms.DeliveryEntryForm.PayerNameBox.Text = _nameBox.Text
-                        MyServices2.Forms.DeliveryEntryForm.PayerAddressBox.Text = Trim(_descriptionBox.Text) & IIf(Trim(_addressBox.Text).Length > 0, "[ur3998653919]" & Trim(_addressBox.Text), "") & IIf(Trim(_ownerBox.Text).Length > 0, "[up4206165420]" & Trim(_ownerBox.Text), "") & IIf(Trim(_cityBox.Text).Length > 0, "[ut1224960481]" & Trim(_cityBox.Text), "") & IIf(Trim(_postalCodeBox.Text).Length > 0, "[uq2918504579]" & Trim(_postalCodeBox.Text), "")
-                        MyServices2.Forms.DeliveryEntryForm.PayerReferenceBox.Text = _referenceBox.Text
+                        My.Forms.DeliveryEntryForm.PayerIdBox.Text = oDb.ExecuteScalar(oField)
+                        My.Forms.DeliveryEntryForm.PayerNameBox.Text = _nameBox.Text
+                        My.Forms.DeliveryEntryForm.PayerAddressBox.Text = Trim(_descriptionBox.Text) & IIf(Trim(_addressBox.Text).Length > 0, "[ur3998653919]" & Trim(_addressBox.Text), "") & IIf(Trim(_ownerBox.Text).Length > 0, "[up4206165420]" & Trim(_ownerBox.Text), "") & IIf(Trim(_cityBox.Text).Length > 0, "[ut1224960481]" & Trim(_cityBox.Text), "") & IIf(Trim(_postalCodeBox.Text).Length > 0, "[uq2918504579]" & Trim(_postalCodeBox.Text), "")
+                        My.Forms.DeliveryEntryForm.PayerReferenceBox.Text = _referenceBox.Text
                     Case "[up1607588316]"
                         oField = "[up945055984]" & Replace(_codeBox.Text, "'", "''") & "[up2096096271]" & AppSettings.CompanyId
-                        MyServices2.Forms.DeliveryEntryForm.AgentIdBox.Text = oDb.ExecuteScalar(oField)
-                        MyServices2.Forms.DeliveryEntryForm.AgentNameBox.Text = _nameBox.Text
+                        My.Forms.DeliveryEntryForm.AgentIdBox.Text = oDb.ExecuteScalar(oField)
+                        My.Forms.DeliveryEntryForm.AgentNameBox.Text = _nameBox.Text
                     Case "[us360649049]"
                         oField = "[uq2200468327]" & Replace(_codeBox.Text, "'", "''") & "[ut3249050272]" & AppSettings.CompanyId
-                        MyServices2.Forms.VehicleEntryForm.OwnerIdBox.Text = oDb.ExecuteScalar(oField)
-                        MyServices2.Forms.VehicleEntryForm.OwnerNameBox.Text = _nameBox.Text
-                        MyServices2.Forms.VehicleEntryForm.OwnerTypeBox.Text = cmbSatuan.SelectedValue
+                        My.Forms.VehicleEntryForm.OwnerIdBox.Text = oDb.ExecuteScalar(oField)
+                        My.Forms.VehicleEntryForm.OwnerNameBox.Text = _nameBox.Text
+                        My.Forms.VehicleEntryForm.OwnerTypeBox.Text = cmbSatuan.SelectedValue
                     Case "[ur503549988]"
                         oField = "[us414182055]" & Replace(_codeBox.Text, "'", "''") & "[uq3655970382]" & AppSettings.CompanyId
-                        MyServices2.Forms.VehicleEntryForm.DriverIdBox.Text = oDb.ExecuteScalar(oField)
-                        MyServices2.Forms.VehicleEntryForm.DriverNameBox.Text = _nameBox.Text
-                        MyServices2.Forms.VehicleEntryForm.DriverTypeBox.Text = cmbSatuan.SelectedValue
+                        My.Forms.VehicleEntryForm.DriverIdBox.Text = oDb.ExecuteScalar(oField)
+                        My.Forms.VehicleEntryForm.DriverNameBox.Text = _nameBox.Text
+                        My.Forms.VehicleEntryForm.DriverTypeBox.Text = cmbSatuan.SelectedValue
                     Case "[uq2499214591]"
                         oField = "[ur1417057683]" & Replace(_codeBox.Text, "'", "''") & "[ut3249050272]" & AppSettings.CompanyId
-                        MyServices2.Forms.ContractEntryForm.AgentIdBox.Text = oDb.ExecuteScalar(oField)
-                        MyServices2.Forms.ContractEntryForm.AgentNameBox.Text = _nameBox.Text
+                        My.Forms.ContractEntryForm.AgentIdBox.Text = oDb.ExecuteScalar(oField)
+                        My.Forms.ContractEntryForm.AgentNameBox.Text = _nameBox.Text
                     Case "[up3799211798]"
                         oField = "[ut1505384949]" & Replace(_codeBox.Text, "'", "''") & "[ur3487576966]" & AppSettings.CompanyId
-                        MyServices2.Forms.ContractEntryForm.ShipperIdBox.Text = oDb.ExecuteScalar(oField)
-                        MyServices2.Forms.ContractEntryForm.ShipperNameBox.Text = _nameBox.Text
+                        My.Forms.ContractEntryForm.ShipperIdBox.Text = oDb.ExecuteScalar(oField)
+                        My.Forms.ContractEntryForm.ShipperNameBox.Text = _nameBox.Text
                 End Select
 
                 oState = -1
@@ -756,7 +756,7 @@ Public Class RecordEntryForm10
     End Sub
 
     Private Sub UiButtonNew_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles UiButtonNew.Click
-        If MyServices2.Forms.SessionInfo.CurrentRole.SelectedIndex <> 0 And Not AppSettings.IsAllowed("[ur2651459724]") Then
+        If My.Forms.SessionInfo.CurrentRole.SelectedIndex <> 0 And Not AppSettings.IsAllowed("[ur2651459724]") Then
             MsgBox("[ut4210082118]", MsgBoxStyle.Information)
             Exit Sub
         End If
@@ -880,7 +880,7 @@ Public Class RecordEntryForm10
             AppSettings.LookupKey = CStr(e.KeyChar)
             If sender.Equals(_referenceBox) Then
                 AppSettings.LookupQuery = "[up2717710783]" & CallByName(sender, "[ur3546863645]", CallType.Get) & "[up3297747896]"
-                MyServices2.Forms.LookupForm.ShowDialog()
+                My.Forms.LookupForm.ShowDialog()
             End If
         End If
     End Sub
@@ -909,7 +909,7 @@ Public Class RecordEntryForm10
         Select Case e.KeyCode
             Case Keys.F1
                 AppSettings.LookupQuery = "[ut3920909968]" & CallByName(sender, "[up15185310]", CallType.Get) & "[up3297747896]"
-                MyServices2.Forms.LookupForm.ShowDialog()
+                My.Forms.LookupForm.ShowDialog()
             Case Keys.F2
                 If Trim(CStr(CallByName(sender, "[us2798786290]", CallType.Get))) = "" Then
                     MsgBox("[up771904602]" & CallByName(sender, "[us893532360]", CallType.Get), MsgBoxStyle.Information)
@@ -924,7 +924,7 @@ Public Class RecordEntryForm10
 
     Private Sub Lookup_DoubleClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles _serialBox.DoubleClick, _referenceBox.DoubleClick, _ownerBox.DoubleClick
         AppSettings.LookupQuery = "[uq852210238]" & CallByName(sender, "[us1338060201]", CallType.Get) & "[ut2803787229]"
-        MyServices2.Forms.LookupForm.ShowDialog()
+        My.Forms.LookupForm.ShowDialog()
     End Sub
 
     Private Sub _exportMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles _exportMenuItem.Click
@@ -1005,9 +1005,9 @@ Public Class RecordEntryForm10
             Exit Sub
         End If
         AppSettings.ReportTitle = "[up4282391210]"
-        MyServices2.Forms.LocalReportForm.MdiParent = MyServices2.Forms.SessionInfo
-        MyServices2.Forms.LocalReportForm.Show()
-        MyServices2.Forms.LocalReportForm.ViewerControl.Focus()
+        My.Forms.LocalReportForm.MdiParent = My.Forms.SessionInfo
+        My.Forms.LocalReportForm.Show()
+        My.Forms.LocalReportForm.ViewerControl.Focus()
     End Sub
 
     Private Sub _dataGridView_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles _dataGridView.KeyDown

@@ -278,7 +278,7 @@ Partial Public Class RecordEntryForm2
         _gridData.Clear()
 
         If AppSettings.OpenMode = "" Then
-            _sql = "" & MyServices2.Forms.ListingForm.SessionInfo.CurrentRow.Cells("").Value
+            _sql = "" & My.Forms.ListingForm.SessionInfo.CurrentRow.Cells("").Value
             AppSettings.OpenMode = ""
         Else
             _sql = "" & queryPart & "" & tuNgay & "" & Trim(CodeTextBox.Text).Replace("'", "''") & "" & Trim(CodeTextBox.Text).Replace("'", "''") & "" & Trim(ReferenceTextBox.Text).Replace("'", "''") & ""

@@ -47,7 +47,7 @@ Partial Public Class RecordEntryForm2
                 adjustment = adjustment + 1
         End Select
         ExecuteInsertProcedure(_pageNumber, startPoint, endPoint, adjustment)
-        _query = "[sql 11]" & _pageNumber & "[sql 12]" & AppSettings.BranchId & "[sql 13]" & MyServices2.Computer.Name & "[sql 14]" & AppSettings.UserName & "[sql 15]"
+        _query = "[sql 11]" & _pageNumber & "[sql 12]" & AppSettings.BranchId & "[sql 13]" & My.Computer.Name & "[sql 14]" & AppSettings.UserName & "[sql 15]"
         HintLabel.Text = CStr(_database.ExecuteScalar(_query))
         Select Case ModeCombo.Text
             Case "[mode 7]", "[mode 8]", "[mode 9]"
@@ -98,7 +98,7 @@ Partial Public Class RecordEntryForm2
             _database.AddParameter("[param 25]", SqlDataType.varchar, "[value 2]", ParamDirection.Input, True)
             _database.AddParameter("[param 26]", SqlDataType.DateTime, DBNull.Value, ParamDirection.Input, True)
         End If
-        _database.AddParameter("[param 27]", SqlDataType.varchar, MyServices2.Computer.Name, ParamDirection.Input, True)
+        _database.AddParameter("[param 27]", SqlDataType.varchar, My.Computer.Name, ParamDirection.Input, True)
         _database.AddParameter("[param 28]", SqlDataType.DateTime, DateTime.Now.ToString(AppSettings.DateFormat & "[time format]"), ParamDirection.Input, True)
         _database.AddParameter("[param 29]", SqlDataType.varchar, AppSettings.UserName, ParamDirection.Input, True)
         _database.AddParameter("[param 30]", SqlDataType.varchar, "", ParamDirection.Input, True)

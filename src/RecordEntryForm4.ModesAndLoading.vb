@@ -363,7 +363,7 @@ Partial Public Class RecordEntryForm4
             DbHelper.AddParameter("", SqlDataType.DateTime, DBNull.Value, ParamDirection.Input, True)
         End If
         ' The machine name and current user are recorded with every save.
-        DbHelper.AddParameter("", SqlDataType.varchar, GetComputerName(MyServices2.Computer), ParamDirection.Input, True)
+        DbHelper.AddParameter("", SqlDataType.varchar, GetComputerName(My.Computer), ParamDirection.Input, True)
         ' The timestamp is sent as text formatted with AppSettings.TimeFormatPart, so it has to be
         ' a format the server can parse back into a DateTime.
         DbHelper.AddParameter("", SqlDataType.DateTime, DateTime.Now.ToString(JoinStrings(AppSettings.TimeFormatPart, "")), ParamDirection.Input, True)

@@ -76,7 +76,7 @@ Partial Public Class RecordEntryForm4
         MsgBox("Tambah Barang Sukses ", MsgBoxStyle.Information)
         If ChoiceBox05.SelectedValue = AppSettings.bwjv AndAlso UCase(AppSettings.bwju) = "E" Then
             AppSettings.bvyo = ""
-            MyServices2.Forms.cisj.ShowDialog()
+            My.Forms.cisj.ShowDialog()
         End If
 
         InputBox28.Clear()
@@ -111,7 +111,7 @@ Partial Public Class RecordEntryForm4
             Dim pointY As Integer = (MyBase.Location.Y / 2) + 120
             Dim positifPoint As New Point(pointX, pointY)
             AppSettings.bvys = "57"
-            MyServices2.Forms.cisy.ShowDialog()
+            My.Forms.cisy.ShowDialog()
         End If
     End Sub
 
@@ -121,7 +121,7 @@ Partial Public Class RecordEntryForm4
             Dim pointY As Integer = (MyBase.Location.Y / 2) + 120
             Dim positifPoint As New Point(pointX, pointY)
             AppSettings.bvyv = "5A"
-            MyServices2.Forms.cisx.ShowDialog()
+            My.Forms.cisx.ShowDialog()
         End If
     End Sub
 
@@ -131,7 +131,7 @@ Partial Public Class RecordEntryForm4
             Dim pointY As Integer = (MyBase.Location.Y / 2) + 120
             Dim positifPoint As New Point(pointX, pointY)
             AppSettings.currentMode = "54"
-            MyServices2.Forms.cisw.ShowDialog()
+            My.Forms.cisw.ShowDialog()
         End If
     End Sub
 
@@ -149,17 +149,17 @@ Partial Public Class RecordEntryForm4
 
     Private Sub OnSearchButtonPressed(ByVal sender As Object, ByVal e As DevExpress.XtraEditors.Controls.ButtonPressedEventArgs)
         AppSettings.bvyx = "53"
-        MyServices2.Forms.cisd.ShowDialog()
+        My.Forms.cisd.ShowDialog()
     End Sub
 
     Private Sub OnAddFirstButtonPressed(ByVal sender As Object, ByVal e As DevExpress.XtraEditors.Controls.ButtonPressedEventArgs)
         If e.Button.Index = 1 Then
-            MyServices2.Forms.LabelSetB.Close()
+            My.Forms.LabelSetB.Close()
             AppSettings.StartInAddMode = True
             AppSettings.AddCaller = "1"
-            MyServices2.Forms.LabelSetB.bnwx.Text = _primaryFilter
-            MyServices2.Forms.LabelSetB.ActiveControl = MyServices2.Forms.LabelSetB.bnwy
-            MyServices2.Forms.LabelSetB.ShowDialog()
+            My.Forms.LabelSetB.bnwx.Text = _primaryFilter
+            My.Forms.LabelSetB.ActiveControl = My.Forms.LabelSetB.bnwy
+            My.Forms.LabelSetB.ShowDialog()
 
             InitLookUpFull(PrimaryLookup, "SELECT tipe from groups_user where fullname='Administrator'", "tipe")
             _sqlText = "SELECT modul from groups_user where type='MASTER'" & _
@@ -170,12 +170,12 @@ Partial Public Class RecordEntryForm4
 
     Private Sub OnAddSecondButtonPressed(ByVal sender As Object, ByVal e As DevExpress.XtraEditors.Controls.ButtonPressedEventArgs)
         If e.Button.Index = 2 Then
-            MyServices2.Forms.cirn.Close()
+            My.Forms.cirn.Close()
             AppSettings.StartInAddMode = True
             AppSettings.AddCaller = "2"
-            MyServices2.Forms.cirn.ajmy.Text = _codeFilter
-            MyServices2.Forms.cirn.ActiveControl = MyServices2.Forms.cirn.ajmi
-            MyServices2.Forms.cirn.ShowDialog()
+            My.Forms.cirn.ajmy.Text = _codeFilter
+            My.Forms.cirn.ActiveControl = My.Forms.cirn.ajmi
+            My.Forms.cirn.ShowDialog()
             InitLookUpOptional(SelectionLookup06, "" & AppSettings.BranchNo & "", "")
             _sqlText = "SELECT modul from groups_user where type='PRODUK-SC'" & _
             " AND GroupId=" & AppSettings.BranchNo
@@ -185,12 +185,12 @@ Partial Public Class RecordEntryForm4
 
     Private Sub OnEditSecondButtonPressed(ByVal sender As Object, ByVal e As DevExpress.XtraEditors.Controls.ButtonPressedEventArgs)
         If e.Button.Index = 2 Then
-            MyServices2.Forms.cirn.Close()
+            My.Forms.cirn.Close()
             AppSettings.StartInAddMode = True
             AppSettings.AddCaller = "4"
-            MyServices2.Forms.cirn.ajmy.Text = _certificateNumber
-            MyServices2.Forms.cirn.ActiveControl = MyServices2.Forms.cirn.ajmi
-            MyServices2.Forms.cirn.ShowDialog()
+            My.Forms.cirn.ajmy.Text = _certificateNumber
+            My.Forms.cirn.ActiveControl = My.Forms.cirn.ajmi
+            My.Forms.cirn.ShowDialog()
             InitLookUpOptional(ColorLookup, "" & AppSettings.BranchNo & "", "")
             _sqlText = "SELECT modul from groups_user where type='PRODUK-SC'" & _
             " AND GroupId=" & AppSettings.BranchNo
@@ -200,12 +200,12 @@ Partial Public Class RecordEntryForm4
 
     Private Sub OnEditFirstButtonPressed(ByVal sender As Object, ByVal e As DevExpress.XtraEditors.Controls.ButtonPressedEventArgs)
         If e.Button.Index = 1 Then
-            MyServices2.Forms.LabelSetD.Close()
+            My.Forms.LabelSetD.Close()
             AppSettings.StartInAddMode = True
             AppSettings.AddCaller = "3"
-            MyServices2.Forms.LabelSetD.arjy.Text = _noteFilter
-            MyServices2.Forms.LabelSetD.ActiveControl = MyServices2.Forms.LabelSetD.arji
-            MyServices2.Forms.LabelSetD.ShowDialog()
+            My.Forms.LabelSetD.arjy.Text = _noteFilter
+            My.Forms.LabelSetD.ActiveControl = My.Forms.LabelSetD.arji
+            My.Forms.LabelSetD.ShowDialog()
             InitLookUpBasic(NoteLookup, "" & AppSettings.BranchNo & "", "")
             _sqlText = "SELECT modul from groups_user where type='PRODUK-SC'" & _
             " AND GroupId=" & AppSettings.BranchNo
@@ -215,12 +215,12 @@ Partial Public Class RecordEntryForm4
 
     Private Sub OnEditThirdButtonPressed(ByVal sender As Object, ByVal e As DevExpress.XtraEditors.Controls.ButtonPressedEventArgs)
         If e.Button.Index = 1 Then
-            MyServices2.Forms.cirn.Close()
+            My.Forms.cirn.Close()
             AppSettings.StartInAddMode = True
             AppSettings.AddCaller = "5"
-            MyServices2.Forms.cirn.ajmy.Text = _categoryFilter
-            MyServices2.Forms.cirn.ActiveControl = MyServices2.Forms.cirn.ajmi
-            MyServices2.Forms.cirn.ShowDialog()
+            My.Forms.cirn.ajmy.Text = _categoryFilter
+            My.Forms.cirn.ActiveControl = My.Forms.cirn.ajmi
+            My.Forms.cirn.ShowDialog()
             InitLookUpOptional(CategoryLookUp, "" & AppSettings.BranchNo & "", "")
             _sqlText = "SELECT modul from groups_user where type='PRODUK-SC'" & _
             " AND GroupId=" & AppSettings.BranchNo
@@ -230,12 +230,12 @@ Partial Public Class RecordEntryForm4
 
     Private Sub OnDeleteButtonPressed(ByVal sender As Object, ByVal e As DevExpress.XtraEditors.Controls.ButtonPressedEventArgs)
         If e.Button.Index = 1 Then
-            MyServices2.Forms.LabelSetC.Close()
+            My.Forms.LabelSetC.Close()
             AppSettings.StartInAddMode = True
             AppSettings.AddCaller = "6"
-            MyServices2.Forms.LabelSetC.blrt.Text = _billingCode
-            MyServices2.Forms.LabelSetC.ActiveControl = MyServices2.Forms.LabelSetC.blrd
-            MyServices2.Forms.LabelSetC.ShowDialog()
+            My.Forms.LabelSetC.blrt.Text = _billingCode
+            My.Forms.LabelSetC.ActiveControl = My.Forms.LabelSetC.blrd
+            My.Forms.LabelSetC.ShowDialog()
             InitLookUpOptional(AccountLookup, "SELECT FullName FROM groups_user WHERE tipe='Administrator' ORDER BY fullname ASC", "Fullname")
             _sqlText = "" & AppSettings.BranchNo
             AccountLookup.EditValue = DbHelper.byob(_sqlText)
@@ -250,7 +250,7 @@ Partial Public Class RecordEntryForm4
                 If MsgBox("Hapus Akun  ", MsgBoxStyle.YesNo) = MsgBoxResult.Yes Then
                     AppSettings.bwld = True
                     AppSettings.bvyy = "27"
-                    MyServices2.Forms.ciut.ShowDialog()
+                    My.Forms.ciut.ShowDialog()
                 End If
             ElseIf result >= 1 Then
                 MsgBox("Data tidak dapat diDELETE", MsgBoxStyle.Information)
@@ -288,12 +288,12 @@ Partial Public Class RecordEntryForm4
                     If MsgBox("", MsgBoxStyle.YesNo) = MsgBoxResult.Yes Then
                         AppSettings.bwld = False
                         AppSettings.bvyy = "1"
-                        MyServices2.Forms.ciut.ShowDialog()
+                        My.Forms.ciut.ShowDialog()
                     End If
                 Else
                     AppSettings.bwld = False
                     AppSettings.bvyy = "53"
-                    MyServices2.Forms.ciut.ShowDialog()
+                    My.Forms.ciut.ShowDialog()
                 End If
             End If
         End If

@@ -148,7 +148,7 @@ Partial Public Class RecordEntryForm4
         _db.AddParameter(hbvq, SqlDataType.varchar, "", ParamDirection.Input, True)
         _db.AddParameter(hbvr, SqlDataType.nvarchar, Trim(InputBox12.Text), ParamDirection.Input, True)
         _db.AddParameter(hbvs, SqlDataType.nvarchar, Trim(InputBox06.Text), ParamDirection.Input, True)
-        _db.AddParameter(hbvt, SqlDataType.varchar, MyServices2.Computer.Name, ParamDirection.Input, True)
+        _db.AddParameter(hbvt, SqlDataType.varchar, My.Computer.Name, ParamDirection.Input, True)
         _db.AddParameter(hbvu, SqlDataType.DateTime, DateTime.Now.ToString(AppSettings.DateFormat & hje), ParamDirection.Input, True)
         _db.AddParameter(hbvv, SqlDataType.varchar, AppSettings.UserName, ParamDirection.Input, True)
         _db.AddParameter(hbvw, SqlDataType.varchar, Trim(InputBox17.Text), ParamDirection.Input, True)
@@ -216,7 +216,7 @@ Partial Public Class RecordEntryForm4
             _db.AddParameter(hbyf, SqlDataType.DateTime, System.DBNull.Value, ParamDirection.Input, True)
         End If
 
-        _db.AddParameter(hbyg, SqlDataType.varchar, GetComputerName(MyServices2.Computer), ParamDirection.Input, True)
+        _db.AddParameter(hbyg, SqlDataType.varchar, GetComputerName(My.Computer), ParamDirection.Input, True)
         _db.AddParameter(hbyh, SqlDataType.DateTime, System.DateTime.Now.ToString(JoinStrings(AppSettings.DateFormat, hbyi)), ParamDirection.Input, True)
         _db.AddParameter(hbvv, SqlDataType.varchar, AppSettings.UserName, ParamDirection.Input, True)
         _db.AddParameter(hbyk, SqlDataType.varchar, "", ParamDirection.Input, True)
@@ -253,7 +253,7 @@ Partial Public Class RecordEntryForm4
         _db.AddParameter(hbzj, SqlDataType.varchar, GetControlText(InputBox17), ParamDirection.Input, True)
         _db.AddParameter(hbzk, SqlDataType.[int], 0, ParamDirection.Input, True)
         _db.AddParameter(hbxp, SqlDataType.[int], ParseDouble(GetControlText(ResultLabel)), ParamDirection.Input, True)
-        _db.AddParameter(hbzl, SqlDataType.varchar, GetComputerName(MyServices2.Computer), ParamDirection.Input, True)
+        _db.AddParameter(hbzl, SqlDataType.varchar, GetComputerName(My.Computer), ParamDirection.Input, True)
         _db.AddParameter(hbvu, SqlDataType.DateTime, System.DateTime.Now.ToString(JoinStrings(AppSettings.DateFormat, hbzn)), ParamDirection.Input, True)
         _db.AddParameter(hbzo, SqlDataType.varchar, AppSettings.UserName, ParamDirection.Input, True)
         _db.AddParameter(hbzp, SqlDataType.varchar, "", ParamDirection.Input, True)
@@ -294,7 +294,7 @@ Partial Public Class RecordEntryForm4
 
         InsertSecondaryRecord(pacId, intOuterId, selectedId, intLHSID, entryId, remarks)
 
-        _sqlText = ConcatenateStrings(New String() {hbzz, IntToString(pacId), iab, IntToString(intLHSID), hbwv, IntToString(AppSettings.YearId), iac, GetComputerName(MyServices2.Computer), iad, AppSettings.UserName, iae})
+        _sqlText = ConcatenateStrings(New String() {hbzz, IntToString(pacId), iab, IntToString(intLHSID), hbwv, IntToString(AppSettings.YearId), iac, GetComputerName(My.Computer), iad, AppSettings.UserName, iae})
         Dim intOurLRNumber As Integer = ObjectToInt(_db.ExecuteScalar(_sqlText))
         _db.SetCommand(iaf, CommandKind.StoredProcedure)
         _db.AddParameter(iag, SqlDataType.[int], 0, ParamDirection.Input, True)

@@ -168,29 +168,29 @@ Public Class RecordEntryForm5
     Public Sub ApplyLocalizedLabels()
         Select Case AppSettings.FuncName
             Case "付款登记"
-                Label11.Text = MyServices2.Forms.AltLabelSet.IdLabel.Text
-                TextEdit9.Text = MyServices2.Forms.AltLabelSet.NameLabel.Text
-                _titleEdit.Text = MyServices2.Forms.AltLabelSet.TitleLabel.Text
+                Label11.Text = My.Forms.AltLabelSet.IdLabel.Text
+                TextEdit9.Text = My.Forms.AltLabelSet.NameLabel.Text
+                _titleEdit.Text = My.Forms.AltLabelSet.TitleLabel.Text
             Case "报销登记"
-                Label11.Text = MyServices2.Forms.BaseLabelSet.IdLabel.Text
-                TextEdit9.Text = MyServices2.Forms.BaseLabelSet.NameLabel.Text
-                _titleEdit.Text = MyServices2.Forms.BaseLabelSet.TitleLabel.Text
+                Label11.Text = My.Forms.BaseLabelSet.IdLabel.Text
+                TextEdit9.Text = My.Forms.BaseLabelSet.NameLabel.Text
+                _titleEdit.Text = My.Forms.BaseLabelSet.TitleLabel.Text
             Case "资产登记"
-                Label11.Text = MyServices2.Forms.LabelSetB.IdLabel.Text
-                TextEdit9.Text = MyServices2.Forms.LabelSetB.NameLabel.Text
-                _titleEdit.Text = MyServices2.Forms.LabelSetB.TitleLabel.Text
+                Label11.Text = My.Forms.LabelSetB.IdLabel.Text
+                TextEdit9.Text = My.Forms.LabelSetB.NameLabel.Text
+                _titleEdit.Text = My.Forms.LabelSetB.TitleLabel.Text
             Case "维修登记"
-                Label11.Text = MyServices2.Forms.LabelSetC.IdLabel.Text
-                TextEdit9.Text = MyServices2.Forms.LabelSetC.NameLabel.Text
-                _titleEdit.Text = MyServices2.Forms.LabelSetC.TitleLabel.Text
+                Label11.Text = My.Forms.LabelSetC.IdLabel.Text
+                TextEdit9.Text = My.Forms.LabelSetC.NameLabel.Text
+                _titleEdit.Text = My.Forms.LabelSetC.TitleLabel.Text
             Case "保险登记"
-                Label11.Text = MyServices2.Forms.LabelSetD.IdLabel.Text
-                TextEdit9.Text = MyServices2.Forms.LabelSetD.NameLabel.Text
-                _titleEdit.Text = MyServices2.Forms.LabelSetD.TitleLabel.Text
+                Label11.Text = My.Forms.LabelSetD.IdLabel.Text
+                TextEdit9.Text = My.Forms.LabelSetD.NameLabel.Text
+                _titleEdit.Text = My.Forms.LabelSetD.TitleLabel.Text
             Case "年检登记"
-                Label11.Text = MyServices2.Forms.LabelSetE.IdLabel.Text
-                TextEdit9.Text = MyServices2.Forms.LabelSetE.NameLabel.Text
-                _titleEdit.Text = MyServices2.Forms.LabelSetE.TitleLabel.Text
+                Label11.Text = My.Forms.LabelSetE.IdLabel.Text
+                TextEdit9.Text = My.Forms.LabelSetE.NameLabel.Text
+                _titleEdit.Text = My.Forms.LabelSetE.TitleLabel.Text
         End Select
     End Sub
 
@@ -316,7 +316,7 @@ Public Class RecordEntryForm5
     Private Sub _addButton_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles _addButton.Click
         ' And evaluates both operands, so HasModuleAccess is called even for role index 0. Index 0
         ' still passes this check regardless of its result.
-        If MyServices2.Forms.SessionInfo.CurrentRole.SelectedIndex <> 0 And Not AppSettings.HasModuleAccess("发票引入") Then
+        If My.Forms.SessionInfo.CurrentRole.SelectedIndex <> 0 And Not AppSettings.HasModuleAccess("发票引入") Then
             MsgBox("您没有此部门的操作权限", MsgBoxStyle.Information)
             Exit Sub
         End If
@@ -331,7 +331,7 @@ Public Class RecordEntryForm5
     End Sub
 
     Private Sub BtnCancel_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BtnCancel.Click
-        If MyServices2.Forms.SessionInfo.CurrentRole.SelectedIndex <> 0 And Not AppSettings.HasModuleAccess("发票引入-修改") Then
+        If My.Forms.SessionInfo.CurrentRole.SelectedIndex <> 0 And Not AppSettings.HasModuleAccess("发票引入-修改") Then
             MsgBox("您没有此部门的修改权限", MsgBoxStyle.Information)
             Exit Sub
         End If
@@ -370,7 +370,7 @@ Public Class RecordEntryForm5
     End Sub
 
     Private Sub BtnFirst_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BtnFirst.Click
-        If MyServices2.Forms.SessionInfo.CurrentRole.SelectedIndex <> 0 And Not AppSettings.HasModuleAccess("发票引入-删除") Then
+        If My.Forms.SessionInfo.CurrentRole.SelectedIndex <> 0 And Not AppSettings.HasModuleAccess("发票引入-删除") Then
             MsgBox("您没有此部门的删除权限", MsgBoxStyle.Information)
             Exit Sub
         End If

@@ -162,7 +162,7 @@ Partial Public Class RecordEntryForm6
                 If ItemGrid.Columns(ItemGrid.CurrentCell.ColumnIndex).Name = "Column55" Then
                     If AppSettings.EditMode = "" Then
                         AppSettings.FormMode = "Value08"
-                        ShowFormDialog(MyServices2.Forms.SettingsForm)
+                        ShowFormDialog(My.Forms.SettingsForm)
                     End If
                     ' Totals are recalculated even when EditMode is set and the settings form is
                     ' not opened.
@@ -172,7 +172,7 @@ Partial Public Class RecordEntryForm6
                 ' Opening the entry form through T depends on Column56 holding exactly "Value09".
                 If ItemGrid.CurrentRow.Cells("Column56").Value = "Value09" Then
                     AppSettings.SourceName = "Value10"
-                    ShowFormDialog(MyServices2.Forms.EntryForm)
+                    ShowFormDialog(My.Forms.EntryForm)
                 End If
         End Select
     End Sub
@@ -218,7 +218,7 @@ Partial Public Class RecordEntryForm6
         ' arrives by keyboard.
         If ItemGrid.Columns(ItemGrid.CurrentCell.ColumnIndex).Name = "Column61" Then
             AppSettings.SelectMode = "Value12"
-            ShowFormDialog(MyServices2.Forms.LookupForm)
+            ShowFormDialog(My.Forms.LookupForm)
         End If
     End Sub
 
@@ -255,7 +255,7 @@ Partial Public Class RecordEntryForm6
         ' the exit check does nothing.
         If _reportFooterLabel.Text = "Value13" Then
             AppSettings.SourceName = "Value14"
-            ShowFormDialog(MyServices2.Forms.EntryForm)
+            ShowFormDialog(My.Forms.EntryForm)
         End If
     End Sub
 
@@ -268,9 +268,9 @@ Partial Public Class RecordEntryForm6
         End If
         ' CallerMode is set before Show so the detail form can read it when it loads.
         AppSettings.CallerMode = "Value15"
-        MyServices2.Forms.DetailForm.MdiParent = MyServices2.Forms.SessionInfo
-        MyServices2.Forms.DetailForm.Show()
-        MyServices2.Forms.DetailForm.InputTextBox.Focus()
+        My.Forms.DetailForm.MdiParent = My.Forms.SessionInfo
+        My.Forms.DetailForm.Show()
+        My.Forms.DetailForm.InputTextBox.Focus()
     End Sub
 
     Private Sub HandleViewActivated(ByVal sender As System.Object, ByVal e As System.EventArgs)
@@ -278,10 +278,10 @@ Partial Public Class RecordEntryForm6
         ' do nothing.
         If grid1.SelectedRowsCount = 1 Then
             AppSettings.FormMode = "Value16"
-            MyServices2.Forms.EditForm.MdiParent = MyServices2.Forms.SessionInfo
-            MyServices2.Forms.EditForm.Show()
-            MyServices2.Forms.EditForm.Activate()
-            MyServices2.Forms.EditForm.FirstTextBox.Focus()
+            My.Forms.EditForm.MdiParent = My.Forms.SessionInfo
+            My.Forms.EditForm.Show()
+            My.Forms.EditForm.Activate()
+            My.Forms.EditForm.FirstTextBox.Focus()
         End If
     End Sub
 

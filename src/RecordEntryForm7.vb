@@ -216,7 +216,7 @@ Public Class RecordEntryForm7
     End Sub
 
     Public Sub CommitRecord(ByVal recordId As Integer)
-        Dim kode As String = CStr(AppSettings.RoleDatabases.Tables(0).Rows(MyServices2.Forms.SessionInfo.CurrentRole.SelectedIndex)(""))
+        Dim kode As String = CStr(AppSettings.RoleDatabases.Tables(0).Rows(My.Forms.SessionInfo.CurrentRole.SelectedIndex)(""))
         If Edit = 0 Then
             Query = "" + kode + "" + CStr(recordId)
             EU.ExecuteNonQuery(Query)
@@ -481,7 +481,7 @@ Public Class RecordEntryForm7
             TextBox36.Text = CStr(GridView1.GetFocusedRowCellValue(""))
             ComboBox8.Text = CStr(GridView1.GetFocusedRowCellValue(""))
             CheckBox1.Checked = CBool(GridView1.GetFocusedRowCellValue(""))
-            Dim kode As String = CStr(AppSettings.RoleDatabases.Tables(0).Rows(MyServices2.Forms.SessionInfo.CurrentRole.SelectedIndex)(""))
+            Dim kode As String = CStr(AppSettings.RoleDatabases.Tables(0).Rows(My.Forms.SessionInfo.CurrentRole.SelectedIndex)(""))
             Query = "" + kode + "" + CStr(Val(RecordIdLabel.Text))
             TextBox25.Text = CStr(EU.byob(Query))
             Query = "" + kode + "" + CStr(Val(RecordIdLabel.Text))
@@ -567,7 +567,7 @@ Public Class RecordEntryForm7
     End Sub
 
     Private Sub SimpleButton5_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
-        If MyServices2.Forms.SessionInfo.CurrentRole.SelectedIndex <> 0 And Not AppSettings.HasAccess("") Then
+        If My.Forms.SessionInfo.CurrentRole.SelectedIndex <> 0 And Not AppSettings.HasAccess("") Then
             MsgBox("", MsgBoxStyle.Information)
             Return
         End If
@@ -579,7 +579,7 @@ Public Class RecordEntryForm7
     End Sub
 
     Private Sub SimpleButton7_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
-        If MyServices2.Forms.SessionInfo.CurrentRole.SelectedIndex <> 0 And Not AppSettings.HasAccess("") Then
+        If My.Forms.SessionInfo.CurrentRole.SelectedIndex <> 0 And Not AppSettings.HasAccess("") Then
             MsgBox("", MsgBoxStyle.Information)
             Return
         End If
@@ -652,105 +652,105 @@ Public Class RecordEntryForm7
                 Select Case AppSettings.AddCaller
                     Case ""
                         Query = "" + QuoteSql(TextBox22.Text) + "" + CStr(AppSettings.BranchNo)
-                        MyServices2.Forms.citp.bbwh.Text = CStr(EU.byob(Query))
-                        MyServices2.Forms.citp.bbwi.Text = TextBox42.Text
-                        MyServices2.Forms.citp.bbww.Text = Trim(TextBox7.Text) & IIf(Trim(AddressBox.Text).Length > 0, "" + Trim(AddressBox.Text), "") & IIf(Trim(OwnerBox.Text).Length > 0, "" + Trim(OwnerBox.Text), "") & IIf(Trim(TextBox30.Text).Length > 0, "" + Trim(TextBox30.Text), "") & IIf(Trim(TextBox41.Text).Length > 0, "" + Trim(TextBox41.Text), "")
-                        MyServices2.Forms.citp.bbwu.Text = RegisterNumberBox.Text
+                        My.Forms.citp.bbwh.Text = CStr(EU.byob(Query))
+                        My.Forms.citp.bbwi.Text = TextBox42.Text
+                        My.Forms.citp.bbww.Text = Trim(TextBox7.Text) & IIf(Trim(AddressBox.Text).Length > 0, "" + Trim(AddressBox.Text), "") & IIf(Trim(OwnerBox.Text).Length > 0, "" + Trim(OwnerBox.Text), "") & IIf(Trim(TextBox30.Text).Length > 0, "" + Trim(TextBox30.Text), "") & IIf(Trim(TextBox41.Text).Length > 0, "" + Trim(TextBox41.Text), "")
+                        My.Forms.citp.bbwu.Text = RegisterNumberBox.Text
                     Case ""
                         Query = "" + QuoteSql(TextBox22.Text) + "" + CStr(AppSettings.BranchNo)
-                        MyServices2.Forms.citp.bbxf.Text = CStr(EU.byob(Query))
-                        MyServices2.Forms.citp.bbxg.Text = TextBox42.Text
-                        MyServices2.Forms.citp.bbxd.Text = Trim(TextBox7.Text) & IIf(Trim(AddressBox.Text).Length > 0, "" + Trim(AddressBox.Text), "") & IIf(Trim(OwnerBox.Text).Length > 0, "" + Trim(OwnerBox.Text), "") & IIf(Trim(TextBox30.Text).Length > 0, "" + Trim(TextBox30.Text), "") & IIf(Trim(TextBox41.Text).Length > 0, "" + Trim(TextBox41.Text), "")
-                        MyServices2.Forms.citp.bbxh.Text = RegisterNumberBox.Text
+                        My.Forms.citp.bbxf.Text = CStr(EU.byob(Query))
+                        My.Forms.citp.bbxg.Text = TextBox42.Text
+                        My.Forms.citp.bbxd.Text = Trim(TextBox7.Text) & IIf(Trim(AddressBox.Text).Length > 0, "" + Trim(AddressBox.Text), "") & IIf(Trim(OwnerBox.Text).Length > 0, "" + Trim(OwnerBox.Text), "") & IIf(Trim(TextBox30.Text).Length > 0, "" + Trim(TextBox30.Text), "") & IIf(Trim(TextBox41.Text).Length > 0, "" + Trim(TextBox41.Text), "")
+                        My.Forms.citp.bbxh.Text = RegisterNumberBox.Text
                     Case ""
                         Query = "" + QuoteSql(TextBox22.Text) + "" + CStr(AppSettings.BranchNo)
-                        MyServices2.Forms.citp.bbxa.Text = CStr(EU.byob(Query))
-                        MyServices2.Forms.citp.bbxb.Text = TextBox42.Text
-                        MyServices2.Forms.citp.bbwy.Text = Trim(TextBox7.Text) & IIf(Trim(AddressBox.Text).Length > 0, "" + Trim(AddressBox.Text), "") & IIf(Trim(OwnerBox.Text).Length > 0, "" + Trim(OwnerBox.Text), "") & IIf(Trim(TextBox30.Text).Length > 0, "" + Trim(TextBox30.Text), "") & IIf(Trim(TextBox41.Text).Length > 0, "" + Trim(TextBox41.Text), "")
-                        MyServices2.Forms.citp.bbxi.Text = RegisterNumberBox.Text
+                        My.Forms.citp.bbxa.Text = CStr(EU.byob(Query))
+                        My.Forms.citp.bbxb.Text = TextBox42.Text
+                        My.Forms.citp.bbwy.Text = Trim(TextBox7.Text) & IIf(Trim(AddressBox.Text).Length > 0, "" + Trim(AddressBox.Text), "") & IIf(Trim(OwnerBox.Text).Length > 0, "" + Trim(OwnerBox.Text), "") & IIf(Trim(TextBox30.Text).Length > 0, "" + Trim(TextBox30.Text), "") & IIf(Trim(TextBox41.Text).Length > 0, "" + Trim(TextBox41.Text), "")
+                        My.Forms.citp.bbxi.Text = RegisterNumberBox.Text
                     Case ""
                         Query = "" + QuoteSql(TextBox22.Text) + "" + CStr(AppSettings.BranchNo)
-                        MyServices2.Forms.citp.bbxw.Text = CStr(EU.byob(Query))
-                        MyServices2.Forms.citp.bbxo.Text = TextBox42.Text
+                        My.Forms.citp.bbxw.Text = CStr(EU.byob(Query))
+                        My.Forms.citp.bbxo.Text = TextBox42.Text
                     Case ""
                         Query = "" + QuoteSql(TextBox22.Text) + "" + CStr(AppSettings.BranchNo)
-                        MyServices2.Forms.citq.bcjp.Text = CStr(EU.byob(Query))
-                        MyServices2.Forms.citq.bcjq.Text = TextBox42.Text
-                        MyServices2.Forms.citq.bckb.Text = Trim(TextBox7.Text) & IIf(Trim(AddressBox.Text).Length > 0, "" + Trim(AddressBox.Text), "") & IIf(Trim(OwnerBox.Text).Length > 0, "" + Trim(OwnerBox.Text), "") & IIf(Trim(TextBox30.Text).Length > 0, "" + Trim(TextBox30.Text), "") & IIf(Trim(TextBox41.Text).Length > 0, "" + Trim(TextBox41.Text), "")
-                        MyServices2.Forms.citq.bcjz.Text = RegisterNumberBox.Text
+                        My.Forms.citq.bcjp.Text = CStr(EU.byob(Query))
+                        My.Forms.citq.bcjq.Text = TextBox42.Text
+                        My.Forms.citq.bckb.Text = Trim(TextBox7.Text) & IIf(Trim(AddressBox.Text).Length > 0, "" + Trim(AddressBox.Text), "") & IIf(Trim(OwnerBox.Text).Length > 0, "" + Trim(OwnerBox.Text), "") & IIf(Trim(TextBox30.Text).Length > 0, "" + Trim(TextBox30.Text), "") & IIf(Trim(TextBox41.Text).Length > 0, "" + Trim(TextBox41.Text), "")
+                        My.Forms.citq.bcjz.Text = RegisterNumberBox.Text
                     Case ""
                         Query = "" + QuoteSql(TextBox22.Text) + "" + CStr(AppSettings.BranchNo)
-                        MyServices2.Forms.citq.bckk.Text = CStr(EU.byob(Query))
-                        MyServices2.Forms.citq.bckl.Text = TextBox42.Text
-                        MyServices2.Forms.citq.bcki.Text = Trim(TextBox7.Text) & IIf(Trim(AddressBox.Text).Length > 0, "" + Trim(AddressBox.Text), "") & IIf(Trim(OwnerBox.Text).Length > 0, "" + Trim(OwnerBox.Text), "") & IIf(Trim(TextBox30.Text).Length > 0, "" + Trim(TextBox30.Text), "") & IIf(Trim(TextBox41.Text).Length > 0, "" + Trim(TextBox41.Text), "")
-                        MyServices2.Forms.citq.bckm.Text = RegisterNumberBox.Text
+                        My.Forms.citq.bckk.Text = CStr(EU.byob(Query))
+                        My.Forms.citq.bckl.Text = TextBox42.Text
+                        My.Forms.citq.bcki.Text = Trim(TextBox7.Text) & IIf(Trim(AddressBox.Text).Length > 0, "" + Trim(AddressBox.Text), "") & IIf(Trim(OwnerBox.Text).Length > 0, "" + Trim(OwnerBox.Text), "") & IIf(Trim(TextBox30.Text).Length > 0, "" + Trim(TextBox30.Text), "") & IIf(Trim(TextBox41.Text).Length > 0, "" + Trim(TextBox41.Text), "")
+                        My.Forms.citq.bckm.Text = RegisterNumberBox.Text
                     Case ""
                         Query = "" + QuoteSql(TextBox22.Text) + "" + CStr(AppSettings.BranchNo)
-                        MyServices2.Forms.citq.bckf.Text = CStr(EU.byob(Query))
-                        MyServices2.Forms.citq.bckg.Text = TextBox42.Text
-                        MyServices2.Forms.citq.bckd.Text = Trim(TextBox7.Text) & IIf(Trim(AddressBox.Text).Length > 0, "" + Trim(AddressBox.Text), "") & IIf(Trim(OwnerBox.Text).Length > 0, "" + Trim(OwnerBox.Text), "") & IIf(Trim(TextBox30.Text).Length > 0, "" + Trim(TextBox30.Text), "") & IIf(Trim(TextBox41.Text).Length > 0, "" + Trim(TextBox41.Text), "")
-                        MyServices2.Forms.citq.bckn.Text = RegisterNumberBox.Text
+                        My.Forms.citq.bckf.Text = CStr(EU.byob(Query))
+                        My.Forms.citq.bckg.Text = TextBox42.Text
+                        My.Forms.citq.bckd.Text = Trim(TextBox7.Text) & IIf(Trim(AddressBox.Text).Length > 0, "" + Trim(AddressBox.Text), "") & IIf(Trim(OwnerBox.Text).Length > 0, "" + Trim(OwnerBox.Text), "") & IIf(Trim(TextBox30.Text).Length > 0, "" + Trim(TextBox30.Text), "") & IIf(Trim(TextBox41.Text).Length > 0, "" + Trim(TextBox41.Text), "")
+                        My.Forms.citq.bckn.Text = RegisterNumberBox.Text
                     Case ""
                         Query = "" + QuoteSql(TextBox22.Text) + "" + CStr(AppSettings.BranchNo)
-                        MyServices2.Forms.citq.bckw.Text = CStr(EU.byob(Query))
-                        MyServices2.Forms.citq.bckt.Text = TextBox42.Text
+                        My.Forms.citq.bckw.Text = CStr(EU.byob(Query))
+                        My.Forms.citq.bckt.Text = TextBox42.Text
                     Case ""
                         Query = "" + QuoteSql(TextBox22.Text) + "" + CStr(AppSettings.BranchNo)
-                        MyServices2.Forms.cito.bblv.Text = CStr(EU.byob(Query))
-                        MyServices2.Forms.cito.bblw.Text = TextBox42.Text
-                        MyServices2.Forms.cito.bbmp.Text = Trim(TextBox7.Text) & IIf(Trim(AddressBox.Text).Length > 0, "" + Trim(AddressBox.Text), "") & IIf(Trim(OwnerBox.Text).Length > 0, "" + Trim(OwnerBox.Text), "") & IIf(Trim(TextBox30.Text).Length > 0, "" + Trim(TextBox30.Text), "") & IIf(Trim(TextBox41.Text).Length > 0, "" + Trim(TextBox41.Text), "")
-                        MyServices2.Forms.cito.bbmn.Text = RegisterNumberBox.Text
+                        My.Forms.cito.bblv.Text = CStr(EU.byob(Query))
+                        My.Forms.cito.bblw.Text = TextBox42.Text
+                        My.Forms.cito.bbmp.Text = Trim(TextBox7.Text) & IIf(Trim(AddressBox.Text).Length > 0, "" + Trim(AddressBox.Text), "") & IIf(Trim(OwnerBox.Text).Length > 0, "" + Trim(OwnerBox.Text), "") & IIf(Trim(TextBox30.Text).Length > 0, "" + Trim(TextBox30.Text), "") & IIf(Trim(TextBox41.Text).Length > 0, "" + Trim(TextBox41.Text), "")
+                        My.Forms.cito.bbmn.Text = RegisterNumberBox.Text
                     Case ""
                         Query = "" + QuoteSql(TextBox22.Text) + "" + CStr(AppSettings.BranchNo)
-                        MyServices2.Forms.cito.bbmy.Text = CStr(EU.byob(Query))
-                        MyServices2.Forms.cito.bbmz.Text = TextBox42.Text
-                        MyServices2.Forms.cito.bbmw.Text = Trim(TextBox7.Text) & IIf(Trim(AddressBox.Text).Length > 0, "" + Trim(AddressBox.Text), "") & IIf(Trim(OwnerBox.Text).Length > 0, "" + Trim(OwnerBox.Text), "") & IIf(Trim(TextBox30.Text).Length > 0, "" + Trim(TextBox30.Text), "") & IIf(Trim(TextBox41.Text).Length > 0, "" + Trim(TextBox41.Text), "")
-                        MyServices2.Forms.cito.bbna.Text = RegisterNumberBox.Text
+                        My.Forms.cito.bbmy.Text = CStr(EU.byob(Query))
+                        My.Forms.cito.bbmz.Text = TextBox42.Text
+                        My.Forms.cito.bbmw.Text = Trim(TextBox7.Text) & IIf(Trim(AddressBox.Text).Length > 0, "" + Trim(AddressBox.Text), "") & IIf(Trim(OwnerBox.Text).Length > 0, "" + Trim(OwnerBox.Text), "") & IIf(Trim(TextBox30.Text).Length > 0, "" + Trim(TextBox30.Text), "") & IIf(Trim(TextBox41.Text).Length > 0, "" + Trim(TextBox41.Text), "")
+                        My.Forms.cito.bbna.Text = RegisterNumberBox.Text
                     Case ""
                         Query = "" + QuoteSql(TextBox22.Text) + "" + CStr(AppSettings.BranchNo)
-                        MyServices2.Forms.cito.bbmt.Text = CStr(EU.byob(Query))
-                        MyServices2.Forms.cito.bbmu.Text = TextBox42.Text
-                        MyServices2.Forms.cito.bbmr.Text = Trim(TextBox7.Text) & IIf(Trim(AddressBox.Text).Length > 0, "" + Trim(AddressBox.Text), "") & IIf(Trim(OwnerBox.Text).Length > 0, "" + Trim(OwnerBox.Text), "") & IIf(Trim(TextBox30.Text).Length > 0, "" + Trim(TextBox30.Text), "") & IIf(Trim(TextBox41.Text).Length > 0, "" + Trim(TextBox41.Text), "")
-                        MyServices2.Forms.cito.bbnb.Text = RegisterNumberBox.Text
+                        My.Forms.cito.bbmt.Text = CStr(EU.byob(Query))
+                        My.Forms.cito.bbmu.Text = TextBox42.Text
+                        My.Forms.cito.bbmr.Text = Trim(TextBox7.Text) & IIf(Trim(AddressBox.Text).Length > 0, "" + Trim(AddressBox.Text), "") & IIf(Trim(OwnerBox.Text).Length > 0, "" + Trim(OwnerBox.Text), "") & IIf(Trim(TextBox30.Text).Length > 0, "" + Trim(TextBox30.Text), "") & IIf(Trim(TextBox41.Text).Length > 0, "" + Trim(TextBox41.Text), "")
+                        My.Forms.cito.bbnb.Text = RegisterNumberBox.Text
                     Case ""
                         Query = "" + QuoteSql(TextBox22.Text) + "" + CStr(AppSettings.BranchNo)
-                        MyServices2.Forms.cito.bbny.Text = CStr(EU.byob(Query))
-                        MyServices2.Forms.cito.bbnh.Text = TextBox42.Text
+                        My.Forms.cito.bbny.Text = CStr(EU.byob(Query))
+                        My.Forms.cito.bbnh.Text = TextBox42.Text
                     Case ""
                         Query = "" + QuoteSql(TextBox22.Text) + "" + CStr(AppSettings.BranchNo)
-                        MyServices2.Forms.citk.babb.Text = CStr(EU.byob(Query))
-                        MyServices2.Forms.citk.babi.Text = TextBox42.Text
-                        MyServices2.Forms.citk.babs.Text = CStr(ComboBox5.SelectedValue)
+                        My.Forms.citk.babb.Text = CStr(EU.byob(Query))
+                        My.Forms.citk.babi.Text = TextBox42.Text
+                        My.Forms.citk.babs.Text = CStr(ComboBox5.SelectedValue)
                     Case ""
                         Query = "" + QuoteSql(TextBox22.Text) + "" + CStr(AppSettings.BranchNo)
-                        MyServices2.Forms.citk.baad.Text = CStr(EU.byob(Query))
-                        MyServices2.Forms.citk.babg.Text = TextBox42.Text
-                        MyServices2.Forms.citk.babr.Text = CStr(ComboBox5.SelectedValue)
+                        My.Forms.citk.baad.Text = CStr(EU.byob(Query))
+                        My.Forms.citk.babg.Text = TextBox42.Text
+                        My.Forms.citk.babr.Text = CStr(ComboBox5.SelectedValue)
                     Case ""
                         Query = "" + QuoteSql(TextBox22.Text) + "" + CStr(AppSettings.BranchNo)
-                        MyServices2.Forms.ciqt.zwd.Text = CStr(EU.byob(Query))
-                        MyServices2.Forms.ciqt.zvw.Text = TextBox42.Text
-                        MyServices2.Forms.ciqt.zxc.Text = CStr(ComboBox5.SelectedValue)
+                        My.Forms.ciqt.zwd.Text = CStr(EU.byob(Query))
+                        My.Forms.ciqt.zvw.Text = TextBox42.Text
+                        My.Forms.ciqt.zxc.Text = CStr(ComboBox5.SelectedValue)
                     Case ""
                         Query = "" + QuoteSql(TextBox22.Text) + "" + CStr(AppSettings.BranchNo)
-                        MyServices2.Forms.ciqu.aaik.Text = CStr(EU.byob(Query))
-                        MyServices2.Forms.ciqu.aaio.Text = TextBox42.Text
+                        My.Forms.ciqu.aaik.Text = CStr(EU.byob(Query))
+                        My.Forms.ciqu.aaio.Text = TextBox42.Text
                     Case ""
                         Query = "" + QuoteSql(TextBox22.Text) + "" + CStr(AppSettings.BranchNo)
-                        MyServices2.Forms.ciqt.zwf.Text = CStr(EU.byob(Query))
-                        MyServices2.Forms.ciqt.zwj.Text = TextBox42.Text
+                        My.Forms.ciqt.zwf.Text = CStr(EU.byob(Query))
+                        My.Forms.ciqt.zwj.Text = TextBox42.Text
                     Case ""
                         Query = "" + QuoteSql(TextBox22.Text) + "" + CStr(AppSettings.BranchNo)
-                        MyServices2.Forms.ciqu.aaid.Text = CStr(EU.byob(Query))
-                        MyServices2.Forms.ciqu.aaim.Text = TextBox42.Text
+                        My.Forms.ciqu.aaid.Text = CStr(EU.byob(Query))
+                        My.Forms.ciqu.aaim.Text = TextBox42.Text
                     Case ""
                         Query = "" + QuoteSql(TextBox22.Text) + "" + CStr(AppSettings.BranchNo)
-                        MyServices2.Forms.ciqt.zwx.Text = CStr(EU.byob(Query))
-                        MyServices2.Forms.ciqt.zwh.Text = TextBox42.Text
+                        My.Forms.ciqt.zwx.Text = CStr(EU.byob(Query))
+                        My.Forms.ciqt.zwh.Text = TextBox42.Text
                     Case ""
                         Query = "" + QuoteSql(TextBox22.Text) + "" + CStr(AppSettings.BranchNo)
-                        MyServices2.Forms.ciqv.aawf.Text = CStr(EU.byob(Query))
-                        MyServices2.Forms.ciqv.aawo.Text = TextBox42.Text
+                        My.Forms.ciqv.aawf.Text = CStr(EU.byob(Query))
+                        My.Forms.ciqv.aawo.Text = TextBox42.Text
                 End Select
                 Edit = -1
                 CloseWindow()
@@ -764,7 +764,7 @@ Public Class RecordEntryForm7
     End Sub
 
     Private Sub SimpleButton6_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
-        If MyServices2.Forms.SessionInfo.CurrentRole.SelectedIndex <> 0 And Not AppSettings.HasAccess("") Then
+        If My.Forms.SessionInfo.CurrentRole.SelectedIndex <> 0 And Not AppSettings.HasAccess("") Then
             MsgBox("", MsgBoxStyle.Information)
             Return
         End If
@@ -815,7 +815,7 @@ Public Class RecordEntryForm7
     Private Sub GridView1_DoubleClick(ByVal sender As Object, ByVal e As System.EventArgs)
         If GridView1.GetSelectedRows.Length <> 0 Then
             LoadSelectedRow()
-            If MyServices2.Forms.SessionInfo.CurrentRole.SelectedIndex <> 0 And Not AppSettings.HasAccess("") Then
+            If My.Forms.SessionInfo.CurrentRole.SelectedIndex <> 0 And Not AppSettings.HasAccess("") Then
                 MsgBox("", MsgBoxStyle.Information)
                 Return
             End If
@@ -873,7 +873,7 @@ Public Class RecordEntryForm7
             AppSettings.LookupStartText = CStr(e.KeyChar)
             If sender.Equals(RegisterNumberBox) Then
                 AppSettings.bvyi = sender.Text & "*"
-                MyServices2.Forms.LookupForm.ShowDialog()
+                My.Forms.LookupForm.ShowDialog()
             End If
         End If
     End Sub
@@ -933,7 +933,7 @@ Public Class RecordEntryForm7
         Select Case e.KeyCode
             Case Keys.F1
                 AppSettings.bvyi = sender.Text & "*"
-                MyServices2.Forms.LookupForm.ShowDialog()
+                My.Forms.LookupForm.ShowDialog()
             Case Keys.F2
                 If Trim(CallByName(sender, "", CallType.Get)) = "" Then
                     MsgBox("field " & sender.Name, MsgBoxStyle.Information)
@@ -950,7 +950,7 @@ Public Class RecordEntryForm7
 
     Private Sub Lookup_DoubleClick(ByVal sender As Object, ByVal e As System.EventArgs)
         AppSettings.bvyi = sender.Text & "*"
-        MyServices2.Forms.LookupForm.ShowDialog()
+        My.Forms.LookupForm.ShowDialog()
     End Sub
 
     Private Sub ToolStripMenuItem2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)

@@ -19,10 +19,10 @@ Partial Class RecordEntryForm8
                 Dim columnName As String = DetailGrid2.Columns(DetailGrid2.CurrentCell.ColumnIndex).Name
                 If columnName = "" Then
                     AppSettings.bvyi = ""
-                    MyServices2.Forms.LookupForm.ShowDialog()
+                    My.Forms.LookupForm.ShowDialog()
                 ElseIf columnName = "" Then
                     AppSettings.bvyi = ""
-                    MyServices2.Forms.LookupForm.ShowDialog()
+                    My.Forms.LookupForm.ShowDialog()
                 End If
             ' This Case matches every key not handled above, so Escape and Return are tested
             ' inside it.

@@ -260,20 +260,20 @@ Partial Public Class RecordEntryForm9
                 AppSettings.SearchTopic = ""
                 ' The search form gets its topic only through AppSettings.SearchTopic, so the
                 ' topic is set before the dialog opens.
-                ShowDialogForm(MyServices2.Forms.SearchForm)
+                ShowDialogForm(My.Forms.SearchForm)
             Case Keys.F2
                 ' LookupMode and LookupSource are set before the lookup is parented to SessionInfo
                 ' and shown.
                 AppSettings.LookupMode = True
                 AppSettings.LookupSource = ""
-                SetMdiParent(MyServices2.Forms.LookupForm, MyServices2.Forms.SessionInfo)
-                ShowControl(MyServices2.Forms.LookupForm)
+                SetMdiParent(My.Forms.LookupForm, My.Forms.SessionInfo)
+                ShowControl(My.Forms.LookupForm)
         End Select
     End Sub
 
     Private Sub OpenHelpTopic(sender As Object, e As EventArgs)
         AppSettings.SearchTopic = ""
-        ShowDialogForm(MyServices2.Forms.SearchForm)
+        ShowDialogForm(My.Forms.SearchForm)
     End Sub
 
     Private Sub HandleEntryKeyPress(sender As Object, e As KeyPressEventArgs)
@@ -293,11 +293,11 @@ Partial Public Class RecordEntryForm9
                 ElseIf CompareText(typeText, "", False) = 0 Then
                     AppSettings.SearchTopic = ""
                 End If
-                ShowDialogForm(MyServices2.Forms.SearchForm)
+                ShowDialogForm(My.Forms.SearchForm)
             End If
             If ObjectEquals(sender, DescriptionTextBox) Then
                 AppSettings.SearchTopic = ""
-                ShowDialogForm(MyServices2.Forms.SearchForm)
+                ShowDialogForm(My.Forms.SearchForm)
             End If
         End If
     End Sub
@@ -309,7 +309,7 @@ Partial Public Class RecordEntryForm9
         ElseIf CompareText(typeText, "", False) = 0 Then
             AppSettings.SearchTopic = ""
         End If
-        ShowDialogForm(MyServices2.Forms.SearchForm)
+        ShowDialogForm(My.Forms.SearchForm)
     End Sub
 
     ''' <summary>
@@ -325,12 +325,12 @@ Partial Public Class RecordEntryForm9
                 ElseIf CompareText(typeText, "", False) = 0 Then
                     AppSettings.SearchTopic = ""
                 End If
-                ShowDialogForm(MyServices2.Forms.SearchForm)
+                ShowDialogForm(My.Forms.SearchForm)
             Case Keys.F2
                 AppSettings.LookupMode = True
                 AppSettings.LookupSource = ""
-                SetMdiParent(MyServices2.Forms.LookupForm, MyServices2.Forms.SessionInfo)
-                ShowControl(MyServices2.Forms.LookupForm)
+                SetMdiParent(My.Forms.LookupForm, My.Forms.SessionInfo)
+                ShowControl(My.Forms.LookupForm)
         End Select
     End Sub
 

@@ -47,7 +47,7 @@ Partial Public Class RecordEntryForm9
             _dataAccess.AddParameter("@IS_realisasi_positioning", SqlDataType.varchar, "0", ParamDirection.Input, True)
             _dataAccess.AddParameter("@realisasi_positioning_date", SqlDataType.DateTime, DBNull.Value, ParamDirection.Input, True)
         End If
-        _dataAccess.AddParameter("@ID_user_creator", SqlDataType.varchar, GetComputerName(MyServices2.Computer), ParamDirection.Input, True)
+        _dataAccess.AddParameter("@ID_user_creator", SqlDataType.varchar, GetComputerName(My.Computer), ParamDirection.Input, True)
         _dataAccess.AddParameter("@created_date", SqlDataType.DateTime, DateTime.Now.ToString(ConcatTwo(AppSettings.DateFormat, "yyyy-MM-dd HH:mm")), ParamDirection.Input, True)
         _dataAccess.AddParameter("@ID_user_modified", SqlDataType.varchar, AppSettings.UserId, ParamDirection.Input, True)
         _dataAccess.AddParameter("@ID_user_canceler", SqlDataType.varchar, "", ParamDirection.Input, True)

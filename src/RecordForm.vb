@@ -541,7 +541,7 @@ Public Class RecordForm
 
             ' VB's And does not short-circuit, so CanAccess is called even when the role index is
             ' 0. Role index 0 skips this check but must still pass CanEdit below.
-            If MyServices2.Forms.SessionInfo.CurrentRole.SelectedIndex <> 0 And Not AppSettings.CanAccess("DC0007") Then
+            If My.Forms.SessionInfo.CurrentRole.SelectedIndex <> 0 And Not AppSettings.CanAccess("DC0007") Then
                 MsgBox("Düzəliş et əməliyyatınıza icazə verilmemişdir!", MsgBoxStyle.Information)
                 Exit Sub
             End If
@@ -600,7 +600,7 @@ Public Class RecordForm
             ' starting search text instead of into the box.
             AppSettings.SearchText = CStr(e.KeyChar)
             AppSettings.LookupQuery = CStr("" & sender.Tag & "")
-            MyServices2.Forms.LookupForm.ShowDialog()
+            My.Forms.LookupForm.ShowDialog()
         End If
     End Sub
 
@@ -615,7 +615,7 @@ Public Class RecordForm
                 ' Each box's Tag names the lookup used by the dialog, the existence check and the
                 ' write.
                 AppSettings.LookupQuery = CStr("" & sender.Tag & "")
-                MyServices2.Forms.LookupForm.ShowDialog()
+                My.Forms.LookupForm.ShowDialog()
             Case Keys.F2
                 ' When the box is empty, F2 stops here before any query runs.
                 If Trim(sender.Text) = "" Then
@@ -635,7 +635,7 @@ Public Class RecordForm
 
     Private Sub LookupBox_DoubleClick(sender As Object, e As EventArgs) Handles CityBox.DoubleClick, GeneratedNoBox.DoubleClick, ProvinceBox.DoubleClick
         AppSettings.LookupQuery = CStr("" & sender.Tag & "")
-        MyServices2.Forms.LookupForm.ShowDialog()
+        My.Forms.LookupForm.ShowDialog()
     End Sub
 
 #Region "Ka_mage"

@@ -95,15 +95,15 @@ Public Class RecordGridForm
         ' MasterTable, so it must come before the reset below.
         Select Case AppSettings.MasterTable
             Case "System_SubgroupAccount"
-                MyServices2.Forms.SubgroupAccountForm.Close()
+                My.Forms.SubgroupAccountForm.Close()
             Case "System_SubgroupUnit"
-                MyServices2.Forms.SubgroupUnitForm.Close()
+                My.Forms.SubgroupUnitForm.Close()
             Case "System_SubgroupUnitSub1"
-                MyServices2.Forms.BaseLabelSet.Close()
+                My.Forms.BaseLabelSet.Close()
             Case "Account_SubAccount3"
-                MyServices2.Forms.AltLabelSet.Close()
+                My.Forms.AltLabelSet.Close()
             Case "System_SubgroupUnitGroup"
-                MyServices2.Forms.AppSession.Close()
+                My.Forms.AppSession.Close()
         End Select
         Me.Close()
         ' Close does not end this Sub, so the reset still runs. LoadGridData reads MasterTable, so

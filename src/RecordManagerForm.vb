@@ -238,7 +238,7 @@ Public Class RecordManagerForm
 
         ' Role index 0 skips the write-permission check, but the regional CanAdd check below still
         ' applies.
-        If MyServices2.Forms.SessionInfo.CurrentRole.SelectedIndex <> 0 And Not AppSettings.HasWritePermission("tblgds") Then
+        If My.Forms.SessionInfo.CurrentRole.SelectedIndex <> 0 And Not AppSettings.HasWritePermission("tblgds") Then
             MsgBox("Sorry, You can not save any user information. You just have read-only permission", MsgBoxStyle.Information)
             Exit Sub
         End If
@@ -253,7 +253,7 @@ Public Class RecordManagerForm
 
     Private Sub EditButton_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
 
-        If MyServices2.Forms.SessionInfo.CurrentRole.SelectedIndex <> 0 And Not AppSettings.HasWritePermission("tblgds") Then
+        If My.Forms.SessionInfo.CurrentRole.SelectedIndex <> 0 And Not AppSettings.HasWritePermission("tblgds") Then
             MsgBox("Sorry, You can not save any user information. You just have read-only permission", MsgBoxStyle.Information)
             Exit Sub
         End If
@@ -291,7 +291,7 @@ Public Class RecordManagerForm
 
     Private Sub DeleteButton_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
 
-        If MyServices2.Forms.SessionInfo.CurrentRole.SelectedIndex <> 0 And Not AppSettings.HasWritePermission("tblgds") Then
+        If My.Forms.SessionInfo.CurrentRole.SelectedIndex <> 0 And Not AppSettings.HasWritePermission("tblgds") Then
             MsgBox("Sorry, You can not delete any user information. You just have read-only permission", MsgBoxStyle.Information)
             Exit Sub
         End If
@@ -343,7 +343,7 @@ Public Class RecordManagerForm
             ' The row is copied into the fields before the permission checks, so a refused user
             ' still sees its values.
             LoadSelectedRowIntoFields()
-            If MyServices2.Forms.SessionInfo.CurrentRole.SelectedIndex <> 0 And Not AppSettings.HasWritePermission("tblgds") Then
+            If My.Forms.SessionInfo.CurrentRole.SelectedIndex <> 0 And Not AppSettings.HasWritePermission("tblgds") Then
                 MsgBox("Sorry, You can not save any user information. You just have read-only permission", MsgBoxStyle.Information)
                 Exit Sub
             End If

@@ -431,7 +431,7 @@ Public Class RecordsForm
     ''' A role at index 0 skips the first check. The ADD permission is checked for every role.
     ''' </summary>
     Private Sub cmdNew_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnAdd.Click
-        If MyServices2.Forms.SessionInfo.CurrentRole.SelectedIndex <> 0 And Not AppSettings.HasAccess("ADDTbJobOrderMixing") Then
+        If My.Forms.SessionInfo.CurrentRole.SelectedIndex <> 0 And Not AppSettings.HasAccess("ADDTbJobOrderMixing") Then
             MsgBox("User Access Code Hasn't Been Registed", MsgBoxStyle.Information)
             Exit Sub
         End If
@@ -444,7 +444,7 @@ Public Class RecordsForm
     End Sub
 
     Private Sub cmdEdit_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles EditButton.Click
-        If MyServices2.Forms.SessionInfo.CurrentRole.SelectedIndex <> 0 And Not AppSettings.HasAccess("") Then
+        If My.Forms.SessionInfo.CurrentRole.SelectedIndex <> 0 And Not AppSettings.HasAccess("") Then
             MsgBox("User Access Code Hasn't Been Registed", MsgBoxStyle.Information)
             Exit Sub
         End If
@@ -517,7 +517,7 @@ Public Class RecordsForm
     ''' also refused. Both checks run before the user is asked to confirm.
     ''' </summary>
     Private Sub cmdDelete_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles DeleteButton.Click
-        If MyServices2.Forms.SessionInfo.CurrentRole.SelectedIndex <> 0 And Not AppSettings.HasAccess("DELTbJobOrderMixing") Then
+        If My.Forms.SessionInfo.CurrentRole.SelectedIndex <> 0 And Not AppSettings.HasAccess("DELTbJobOrderMixing") Then
             MsgBox("User Access Code Hasn't Been Registed", MsgBoxStyle.Information)
             Exit Sub
         End If
@@ -648,7 +648,7 @@ Public Class RecordsForm
             AppSettings.LookupStartText = CStr(e.KeyChar)
             If sender.Equals(cbbWrhsTo) Then
                 AppSettings.bvyi = "SELECT Code, Description FROM [Laman Lookup] WHERE [No] = 32 AND Code Like '" & Replace(CStr(sender.Text), "'", "''") & "%'"
-                MyServices2.Forms.LookupForm.ShowDialog()
+                My.Forms.LookupForm.ShowDialog()
             End If
         End If
     End Sub
@@ -684,7 +684,7 @@ Public Class RecordsForm
         Select Case e.KeyCode
             Case Keys.F1
                 AppSettings.bvyi = CStr("" & sender.Text & "")
-                MyServices2.Forms.LookupForm.ShowDialog()
+                My.Forms.LookupForm.ShowDialog()
             Case Keys.F2
                 If Trim(CStr(sender.Tag)) = "" Then
                     MsgBox("" & sender.Name, MsgBoxStyle.Information)

@@ -439,19 +439,19 @@ Public Class RecordsForm3
             Select Case True
                 Case sender Is _fullNameTextBox
                     AppSettings.SearchKind = "RF3_FullName"
-                    MyServices2.Forms.PersonSearchForm.ShowDialog()
+                    My.Forms.PersonSearchForm.ShowDialog()
                 Case sender Is _numberTextBox
                     AppSettings.SearchKind = "RF3_Number"
-                    MyServices2.Forms.NumberSearchForm.ShowDialog()
+                    My.Forms.NumberSearchForm.ShowDialog()
                 Case sender Is _leftTopTextBox, sender Is _rightTopTextBox
                     AppSettings.Mode = "RF3_Top"
-                    MyServices2.Forms.CatalogSearchForm.ShowDialog()
+                    My.Forms.CatalogSearchForm.ShowDialog()
                 Case sender Is _leftMiddleTextBox, sender Is _rightMiddleTextBox
                     AppSettings.Mode = "RF3_Middle"
-                    MyServices2.Forms.CatalogSearchForm.ShowDialog()
+                    My.Forms.CatalogSearchForm.ShowDialog()
                 Case sender Is _leftBottomTextBox, sender Is _rightBottomTextBox
                     AppSettings.Mode = "RF3_Bottom"
-                    MyServices2.Forms.CatalogSearchForm.ShowDialog()
+                    My.Forms.CatalogSearchForm.ShowDialog()
             End Select
         End If
     End Sub
@@ -461,19 +461,19 @@ Public Class RecordsForm3
             Select Case True
                 Case sender Is _fullNameTextBox
                     AppSettings.SearchKind = "RF3_FullName"
-                    MyServices2.Forms.PersonSearchForm.ShowDialog()
+                    My.Forms.PersonSearchForm.ShowDialog()
                 Case sender Is _numberTextBox
                     AppSettings.SearchKind = "RF3_Number"
-                    MyServices2.Forms.NumberSearchForm.ShowDialog()
+                    My.Forms.NumberSearchForm.ShowDialog()
                 Case sender Is _leftTopTextBox, sender Is _rightTopTextBox
                     AppSettings.Mode = "RF3_Top"
-                    MyServices2.Forms.CatalogSearchForm.ShowDialog()
+                    My.Forms.CatalogSearchForm.ShowDialog()
                 Case sender Is _leftMiddleTextBox, sender Is _rightMiddleTextBox
                     AppSettings.Mode = "RF3_Middle"
-                    MyServices2.Forms.CatalogSearchForm.ShowDialog()
+                    My.Forms.CatalogSearchForm.ShowDialog()
                 Case sender Is _leftBottomTextBox, sender Is _rightBottomTextBox
                     AppSettings.Mode = "RF3_Bottom"
-                    MyServices2.Forms.CatalogSearchForm.ShowDialog()
+                    My.Forms.CatalogSearchForm.ShowDialog()
             End Select
         End If
     End Sub
@@ -483,19 +483,19 @@ Public Class RecordsForm3
             Select Case True
                 Case sender Is _fullNameTextBox
                     AppSettings.SearchKind = "RF3_FullName"
-                    MyServices2.Forms.PersonSearchForm.ShowDialog()
+                    My.Forms.PersonSearchForm.ShowDialog()
                 Case sender Is _numberTextBox
                     AppSettings.SearchKind = "RF3_Number"
-                    MyServices2.Forms.NumberSearchForm.ShowDialog()
+                    My.Forms.NumberSearchForm.ShowDialog()
                 Case sender Is _leftTopTextBox, sender Is _rightTopTextBox
                     AppSettings.Mode = "RF3_Top"
-                    MyServices2.Forms.CatalogSearchForm.ShowDialog()
+                    My.Forms.CatalogSearchForm.ShowDialog()
                 Case sender Is _leftMiddleTextBox, sender Is _rightMiddleTextBox
                     AppSettings.Mode = "RF3_Middle"
-                    MyServices2.Forms.CatalogSearchForm.ShowDialog()
+                    My.Forms.CatalogSearchForm.ShowDialog()
                 Case sender Is _leftBottomTextBox, sender Is _rightBottomTextBox
                     AppSettings.Mode = "RF3_Bottom"
-                    MyServices2.Forms.CatalogSearchForm.ShowDialog()
+                    My.Forms.CatalogSearchForm.ShowDialog()
             End Select
         End If
     End Sub
@@ -504,19 +504,19 @@ Public Class RecordsForm3
         Select Case True
             Case sender Is _fullNameTextBox
                 AppSettings.SearchKind = "RF3_FullName"
-                MyServices2.Forms.PersonSearchForm.ShowDialog()
+                My.Forms.PersonSearchForm.ShowDialog()
             Case sender Is _numberTextBox
                 AppSettings.SearchKind = "RF3_Number"
-                MyServices2.Forms.NumberSearchForm.ShowDialog()
+                My.Forms.NumberSearchForm.ShowDialog()
             Case sender Is _leftTopTextBox, sender Is _rightTopTextBox
                 AppSettings.Mode = "RF3_Top"
-                MyServices2.Forms.CatalogSearchForm.ShowDialog()
+                My.Forms.CatalogSearchForm.ShowDialog()
             Case sender Is _leftMiddleTextBox, sender Is _rightMiddleTextBox
                 AppSettings.Mode = "RF3_Middle"
-                MyServices2.Forms.CatalogSearchForm.ShowDialog()
+                My.Forms.CatalogSearchForm.ShowDialog()
             Case sender Is _leftBottomTextBox, sender Is _rightBottomTextBox
                 AppSettings.Mode = "RF3_Bottom"
-                MyServices2.Forms.CatalogSearchForm.ShowDialog()
+                My.Forms.CatalogSearchForm.ShowDialog()
         End Select
     End Sub
 

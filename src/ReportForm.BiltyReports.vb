@@ -107,9 +107,9 @@ Partial Public Class ReportForm
         crParameterFieldTo.ApplyCurrentValues(crParameterValues)
 
         ReleaseViewerReport()
-        MyServices2.Forms.ReportConfig.CrystalReportViewer1.ReportSource = rptDocument
-        MyServices2.Forms.ReportConfig.CrystalReportViewer1.Refresh()
-        MyServices2.Forms.ReportConfig.Show()
+        My.Forms.ReportConfig.CrystalReportViewer1.ReportSource = rptDocument
+        My.Forms.ReportConfig.CrystalReportViewer1.Refresh()
+        My.Forms.ReportConfig.Show()
 
     End Sub
 

@@ -261,9 +261,9 @@ Partial Public Class ReportForm
 
         ' The viewer receives the new document and is refreshed before the form is shown.
         ReleaseViewerReport()
-        MyServices2.Forms.ReportConfig.CrystalViewer.ReportSource = rp1
-        MyServices2.Forms.ReportConfig.CrystalViewer.Refresh()
-        MyServices2.Forms.ReportConfig.Show()
+        My.Forms.ReportConfig.CrystalViewer.ReportSource = rp1
+        My.Forms.ReportConfig.CrystalViewer.Refresh()
+        My.Forms.ReportConfig.Show()
     End Sub
 
     ''' <summary>
@@ -315,9 +315,9 @@ Partial Public Class ReportForm
         ParamField2.ApplyCurrentValues(parameterValues)
 
         ReleaseViewerReport()
-        MyServices2.Forms.ReportConfig.CrystalViewer.ReportSource = rp1
-        MyServices2.Forms.ReportConfig.CrystalViewer.Refresh()
-        MyServices2.Forms.ReportConfig.Show()
+        My.Forms.ReportConfig.CrystalViewer.ReportSource = rp1
+        My.Forms.ReportConfig.CrystalViewer.Refresh()
+        My.Forms.ReportConfig.Show()
     End Sub
 
     ''' <summary>

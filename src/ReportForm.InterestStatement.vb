@@ -238,7 +238,7 @@ Partial Public Class ReportForm
 
     Public Function CalculateBalance(accountId As Integer) As Double
         ' The current role number is used as a row index into the first UserData table.
-        _accountKey = CStr(AppSettings.UserData.Tables(0).Rows(CInt(MyServices2.Forms.SessionInfo.CurrentRole.SelectedIndex)).Item("HesapKodu"))
+        _accountKey = CStr(AppSettings.UserData.Tables(0).Rows(CInt(My.Forms.SessionInfo.CurrentRole.SelectedIndex)).Item("HesapKodu"))
         _customerKey = Format(AppSettings.PeriodStart, AppSettings.DateFormat)
         ' Account movements have no date filter and only uncancelled ones count; invoices are
         ' limited to period start through ToDatePicker.

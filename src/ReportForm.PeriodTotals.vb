@@ -61,9 +61,9 @@ Partial Public Class ReportForm
         paramValues.Add(discreteValue)
         toParam.ApplyCurrentValues(paramValues)
         ReleaseViewerReport()
-        MyServices2.Forms.ReportConfig.CrViewer.ReportSource = report
-        MyServices2.Forms.ReportConfig.CrViewer.Refresh()
-        MyServices2.Forms.ReportConfig.Show()
+        My.Forms.ReportConfig.CrViewer.ReportSource = report
+        My.Forms.ReportConfig.CrViewer.Refresh()
+        My.Forms.ReportConfig.Show()
     End Sub
 
     Public Sub WriteDetailTextFile(ByVal sqlText As String, ByVal fileName As String)
@@ -466,9 +466,9 @@ Partial Public Class ReportForm
         paramValues.Add(discreteValue)
         toParam.ApplyCurrentValues(paramValues)
         ReleaseViewerReport()
-        MyServices2.Forms.ReportConfig.CrViewer.ReportSource = report
-        MyServices2.Forms.ReportConfig.CrViewer.Refresh()
-        MyServices2.Forms.ReportConfig.Show()
+        My.Forms.ReportConfig.CrViewer.ReportSource = report
+        My.Forms.ReportConfig.CrViewer.Refresh()
+        My.Forms.ReportConfig.Show()
     End Sub
 
     Private Shared Function ScalarToDouble(ByVal value As Object) As Double

@@ -152,8 +152,8 @@ Partial Public Class ReportForm
             ' ImportRow copies values into the typed table's matching columns.
             sqlString.Tables("dt_ChiTietChung").ImportRow(row)
         Next
-        MyServices2.Forms.LocalReportForm.ReportViewer1.ProcessingMode = ProcessingMode.Local
-        Dim ltrString As LocalReport = MyServices2.Forms.LocalReportForm.ReportViewer1.LocalReport
+        My.Forms.LocalReportForm.ReportViewer1.ProcessingMode = ProcessingMode.Local
+        Dim ltrString As LocalReport = My.Forms.LocalReportForm.ReportViewer1.LocalReport
         ' Drops the last 9 characters of the startup path, e.g. "C:\App\bin\Debug" becomes
         ' "C:\App\", and the report is looked up there. A startup path shorter than 9 characters
         ' makes Strings.Left throw.
@@ -164,9 +164,9 @@ Partial Public Class ReportForm
         repsource.Value = sqlString.Tables("dt_ChiTietChung")
         ltrString.DataSources.Clear()
         ltrString.DataSources.Add(repsource)
-        MyServices2.Forms.LocalReportForm.ReportViewer1.LocalReport.Refresh()
-        MyServices2.Forms.LocalReportForm.ReportViewer1.RefreshReport()
-        MyServices2.Forms.LocalReportForm.Show()
+        My.Forms.LocalReportForm.ReportViewer1.LocalReport.Refresh()
+        My.Forms.LocalReportForm.ReportViewer1.RefreshReport()
+        My.Forms.LocalReportForm.Show()
     End Sub
 
     Public Sub ShowCrystalReport2()
@@ -214,9 +214,9 @@ Partial Public Class ReportForm
         parameterValues.Add(tungaykt)
         ParameterFielDef2.ApplyCurrentValues(parameterValues)
         ReleaseViewerReport()
-        MyServices2.Forms.ReportConfig.CrystalReportViewer1.ReportSource = rpt
-        MyServices2.Forms.ReportConfig.CrystalReportViewer1.Refresh()
-        MyServices2.Forms.ReportConfig.Show()
+        My.Forms.ReportConfig.CrystalReportViewer1.ReportSource = rpt
+        My.Forms.ReportConfig.CrystalReportViewer1.Refresh()
+        My.Forms.ReportConfig.Show()
     End Sub
 
     ''' <summary>
@@ -340,15 +340,15 @@ Partial Public Class ReportForm
         parameterValues.Add(giatri)
         ParameterFielDef3.ApplyCurrentValues(parameterValues)
         ReleaseViewerReport()
-        MyServices2.Forms.ReportConfig.CrystalReportViewer1.ReportSource = rpt
-        MyServices2.Forms.ReportConfig.CrystalReportViewer1.Refresh()
-        MyServices2.Forms.ReportConfig.Show()
+        My.Forms.ReportConfig.CrystalReportViewer1.ReportSource = rpt
+        My.Forms.ReportConfig.CrystalReportViewer1.Refresh()
+        My.Forms.ReportConfig.Show()
     End Sub
 
     Private Sub ReleaseViewerReport()
-        Dim oldRpt As ReportDocument = TryCast(MyServices2.Forms.ReportConfig.CrystalReportViewer1.ReportSource, ReportDocument)
+        Dim oldRpt As ReportDocument = TryCast(My.Forms.ReportConfig.CrystalReportViewer1.ReportSource, ReportDocument)
         If oldRpt IsNot Nothing Then
-            MyServices2.Forms.ReportConfig.CrystalReportViewer1.ReportSource = Nothing
+            My.Forms.ReportConfig.CrystalReportViewer1.ReportSource = Nothing
             oldRpt.Close()
             oldRpt.Dispose()
         End If

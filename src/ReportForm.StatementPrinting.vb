@@ -96,7 +96,7 @@ Partial Public Class ReportForm
             Me._queryExecutor.AddParameter([Module].ut(Of String)(3475418723UI), SqlDataType.varchar, "", ParamDirection.Input, True)
             Me._queryExecutor.AddParameter([Module].ur(Of String)(3799027802UI), SqlDataType.varchar, "", ParamDirection.Input, True)
             ' Records the machine, user and company that produced the printout.
-            Me._queryExecutor.AddParameter([Module].ut(Of String)(1788971453UI), SqlDataType.varchar, MyServices2.Computer.Name, ParamDirection.Input, True)
+            Me._queryExecutor.AddParameter([Module].ut(Of String)(1788971453UI), SqlDataType.varchar, My.Computer.Name, ParamDirection.Input, True)
             Me._queryExecutor.AddParameter([Module].ut(Of String)(2163737513UI), SqlDataType.DateTime, entryTime, ParamDirection.Input, True)
             Me._queryExecutor.AddParameter([Module].ut(Of String)(2538503573UI), SqlDataType.varchar, AppSettings.UserName, ParamDirection.Input, True)
             Me._queryExecutor.AddParameter([Module].ut(Of String)(109945380UI), SqlDataType.varchar, "", ParamDirection.Input, True)

@@ -186,9 +186,9 @@ Partial Public Class ReportForm
         prdDateOut.ApplyCurrentValues(prmParams)
 
         ReleaseViewerReport()
-        MyServices2.Forms.ReportConfig.ReportViewer.ReportSource = report
-        MyServices2.Forms.ReportConfig.ReportViewer.Refresh()
-        MyServices2.Forms.ReportConfig.Show()
+        My.Forms.ReportConfig.ReportViewer.ReportSource = report
+        My.Forms.ReportConfig.ReportViewer.Refresh()
+        My.Forms.ReportConfig.Show()
     End Sub
 
     ''' <summary>

@@ -122,9 +122,9 @@ Partial Public Class ReportForm
         AddParameterValue(paramValues, Value)
         ApplyCurrentValues(P4, paramValues)
         ReleaseViewerReport()
-        SetReportSource(MyServices2.Forms.ReportConfig.ReportViewer, rpt)
-        RefreshViewer(MyServices2.Forms.ReportConfig.ReportViewer)
-        ShowForm(MyServices2.Forms.ReportConfig)
+        SetReportSource(My.Forms.ReportConfig.ReportViewer, rpt)
+        RefreshViewer(My.Forms.ReportConfig.ReportViewer)
+        ShowForm(My.Forms.ReportConfig)
     End Sub
 
     Public Sub PreviewDateRangeReport()
@@ -200,9 +200,9 @@ Partial Public Class ReportForm
         AddParameterValue(paramValues, Value)
         ApplyCurrentValues(P2, paramValues)
         ReleaseViewerReport()
-        SetReportSource(MyServices2.Forms.ReportConfig.ReportViewer, rpt)
-        RefreshViewer(MyServices2.Forms.ReportConfig.ReportViewer)
-        ShowForm(MyServices2.Forms.ReportConfig)
+        SetReportSource(My.Forms.ReportConfig.ReportViewer, rpt)
+        RefreshViewer(My.Forms.ReportConfig.ReportViewer)
+        ShowForm(My.Forms.ReportConfig)
     End Sub
 
 End Class

@@ -238,15 +238,15 @@ Partial Public Class ReportForm10
         PV.Add(pdv)
         PFD3.ApplyCurrentValues(PV)
 
-        MyServices2.Forms.ReportConfig.CrystalReportViewer1.ReportSource = cr2
+        My.Forms.ReportConfig.CrystalReportViewer1.ReportSource = cr2
         If _lastReport IsNot Nothing Then
             _lastReport.Close()
             _lastReport.Dispose()
         End If
         _lastReport = cr2
-        MyServices2.Forms.ReportConfig.CrystalReportViewer1.Refresh()
-        MyServices2.Forms.ReportConfig.CrystalReportViewer1.ParameterFieldInfo = PFields
-        MyServices2.Forms.ReportConfig.Show()
+        My.Forms.ReportConfig.CrystalReportViewer1.Refresh()
+        My.Forms.ReportConfig.CrystalReportViewer1.ParameterFieldInfo = PFields
+        My.Forms.ReportConfig.Show()
     End Sub
 
     ''' <summary>
@@ -305,15 +305,15 @@ Partial Public Class ReportForm10
         PV.Add(pdv)
         PFD3.ApplyCurrentValues(PV)
 
-        MyServices2.Forms.ReportConfig.CrystalReportViewer1.ReportSource = cr2
+        My.Forms.ReportConfig.CrystalReportViewer1.ReportSource = cr2
         If _lastReport IsNot Nothing Then
             _lastReport.Close()
             _lastReport.Dispose()
         End If
         _lastReport = cr2
-        MyServices2.Forms.ReportConfig.CrystalReportViewer1.Refresh()
-        MyServices2.Forms.ReportConfig.CrystalReportViewer1.ParameterFieldInfo = PFields
-        MyServices2.Forms.ReportConfig.Show()
+        My.Forms.ReportConfig.CrystalReportViewer1.Refresh()
+        My.Forms.ReportConfig.CrystalReportViewer1.ParameterFieldInfo = PFields
+        My.Forms.ReportConfig.Show()
     End Sub
 
     ''' <summary>

@@ -262,7 +262,7 @@ Partial Public Class ReportForm11
         dateFilter = ConcatArray(New String() {[Module].us(Of String)(2478169737UI), IntToString(AppSettings.CompanyId), [Module].us(Of String)(1547083094UI), FormatValue(CopyObjectValue(GetEditValue(EndDate)), [Module].us(Of String)(635389999UI)), [Module].ur(Of String)(4108659027UI), FormatValue(CopyObjectValue(GetEditValue(StartDate)), [Module].us(Of String)(635389999UI)), [Module].ut(Of String)(477316574UI)})
         ClearDataSet(_resultData)
         If CompareStrings(AppSettings.ReportMode, [Module].ut(Of String)(3434808399UI), False) = 0 Then
-            _commandText = ObjectToString(ConcatObjects([Module].uq(Of String)(4035704914UI), GetCellValue(GetCellByName(GetRowCells(GetCurrentRow(MyServices2.Forms.ListingForm.SessionInfo)), [Module].ur(Of String)(3046750365UI)))))
+            _commandText = ObjectToString(ConcatObjects([Module].uq(Of String)(4035704914UI), GetCellValue(GetCellByName(GetRowCells(GetCurrentRow(My.Forms.ListingForm.SessionInfo)), [Module].ur(Of String)(3046750365UI)))))
             AppSettings.ReportMode = ""
         Else
             _commandText = ConcatArray(New String() {[Module].ur(Of String)(3552667933UI), criteria, [Module].ur(Of String)(4279816432UI), dateFilter, [Module].up(Of String)(2636786955UI)})

@@ -356,7 +356,7 @@ Partial Public Class ReportForm11
     Private Sub ValidateAddAccess(sender As Object, e As EventArgs)
         ' Role index 0 skips the menu check, and every other role needs menu access. The add
         ' permission below applies to all roles.
-        If MyServices2.Forms.SessionInfo.CurrentRole.SelectedIndex <> 0 And Not AppSettings.HasMenuAccess([Module].ut(Of String)(1857869864UI)) Then
+        If My.Forms.SessionInfo.CurrentRole.SelectedIndex <> 0 And Not AppSettings.HasMenuAccess([Module].ut(Of String)(1857869864UI)) Then
             MsgBox([Module].ur(Of String)(280937076UI), MsgBoxStyle.Information)
             Exit Sub
         End If
@@ -368,7 +368,7 @@ Partial Public Class ReportForm11
     End Sub
 
     Private Sub ValidateEditAccess(sender As Object, e As EventArgs)
-        If MyServices2.Forms.SessionInfo.CurrentRole.SelectedIndex <> 0 And Not AppSettings.HasMenuAccess([Module].ur(Of String)(3251858238UI)) Then
+        If My.Forms.SessionInfo.CurrentRole.SelectedIndex <> 0 And Not AppSettings.HasMenuAccess([Module].ur(Of String)(3251858238UI)) Then
             MsgBox([Module].ur(Of String)(3613912405UI), MsgBoxStyle.Information)
             Exit Sub
         End If
@@ -460,7 +460,7 @@ Partial Public Class ReportForm11
     End Sub
 
     Private Sub DeleteSelected(sender As Object, e As EventArgs)
-        If MyServices2.Forms.SessionInfo.CurrentRole.SelectedIndex <> 0 And Not AppSettings.HasMenuAccess([Module].uq(Of String)(938188582UI)) Then
+        If My.Forms.SessionInfo.CurrentRole.SelectedIndex <> 0 And Not AppSettings.HasMenuAccess([Module].uq(Of String)(938188582UI)) Then
             MsgBox([Module].uq(Of String)(4254905160UI), MsgBoxStyle.Information)
             Exit Sub
         End If

@@ -24,18 +24,18 @@ Partial Public Class ReportForm11
         Select Case e.KeyCode
             Case Keys.F1
                 AppSettings.LookupKey = ""
-                Call ShowFormDialog(MyServices2.Forms.LookupForm)
+                Call ShowFormDialog(My.Forms.LookupForm)
             Case Keys.F2
                 ' Both settings are made before the entry form is attached and opened.
                 AppSettings.IsAddingNew = True : AppSettings.AddSource = ""
-                Call AttachForm(MyServices2.Forms.EntryForm, MyServices2.Forms.SessionInfo)
-                Call OpenForm(MyServices2.Forms.EntryForm)
+                Call AttachForm(My.Forms.EntryForm, My.Forms.SessionInfo)
+                Call OpenForm(My.Forms.EntryForm)
         End Select
     End Sub
 
     Private Sub OnResetClick2(ByVal sender As Object, ByVal e As EventArgs)
         AppSettings.LookupKey = ""
-        Call ShowFormDialog(MyServices2.Forms.LookupForm)
+        Call ShowFormDialog(My.Forms.LookupForm)
     End Sub
 
     Private Sub OnAlphanumericKeyPress(ByVal sender As Object, ByVal e As KeyPressEventArgs)
@@ -53,11 +53,11 @@ Partial Public Class ReportForm11
                 Case ""
                     AppSettings.LookupKey = ""
             End Select
-            Call ShowFormDialog(MyServices2.Forms.LookupForm)
+            Call ShowFormDialog(My.Forms.LookupForm)
         End If
         If sender.Equals(Me.OrderRefBox) Then
             AppSettings.LookupKey = ""
-            Call ShowFormDialog(MyServices2.Forms.LookupForm)
+            Call ShowFormDialog(My.Forms.LookupForm)
         End If
     End Sub
 
@@ -68,7 +68,7 @@ Partial Public Class ReportForm11
             Case ""
                 AppSettings.LookupKey = ""
         End Select
-        Call ShowFormDialog(MyServices2.Forms.LookupForm)
+        Call ShowFormDialog(My.Forms.LookupForm)
     End Sub
 
     Private Sub OnFunctionKeyDown(ByVal sender As Object, ByVal e As KeyEventArgs)
@@ -80,12 +80,12 @@ Partial Public Class ReportForm11
                     Case ""
                         AppSettings.LookupKey = ""
                 End Select
-                Call ShowFormDialog(MyServices2.Forms.LookupForm)
+                Call ShowFormDialog(My.Forms.LookupForm)
             Case Keys.F2
                 AppSettings.IsAddingNew = True
                 AppSettings.AddSource = ""
-                Call AttachForm(MyServices2.Forms.EntryForm, MyServices2.Forms.SessionInfo)
-                Call OpenForm(MyServices2.Forms.EntryForm)
+                Call AttachForm(My.Forms.EntryForm, My.Forms.SessionInfo)
+                Call OpenForm(My.Forms.EntryForm)
         End Select
     End Sub
 
@@ -183,7 +183,7 @@ Partial Public Class ReportForm11
             ' Role index 0 skips the rights check. Every other role needs the right, and all roles
             ' must then confirm the password. The buttons are already switched at this point, so a
             ' failed check leaves Save and Clear hidden without entering edit mode.
-            If MyServices2.Forms.SessionInfo.CurrentRole.SelectedIndex <> 0 And Not AppSettings.HasRight("") Then
+            If My.Forms.SessionInfo.CurrentRole.SelectedIndex <> 0 And Not AppSettings.HasRight("") Then
                 Call MsgBox("", MsgBoxStyle.Information)
                 Exit Sub
             End If

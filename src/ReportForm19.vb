@@ -236,7 +236,7 @@ Partial Class ReportForm19
             sc.AddParameter("@id_akun", SqlDataType.int, dtb4.Tables(0).Rows(i).Item("Column1"), ParamDirection.Input, True)
             sc.AddParameter("@tanggal_awal", SqlDataType.varchar, kkp, ParamDirection.Input, True)
             sc.AddParameter("@tanggal", SqlDataType.varchar, tanggal, ParamDirection.Input, True)
-            sc.AddParameter("@id_role", SqlDataType.int, MyServices2.Forms.SessionInfo.CurrentRole.SelectedValue, ParamDirection.Input, True)
+            sc.AddParameter("@id_role", SqlDataType.int, My.Forms.SessionInfo.CurrentRole.SelectedValue, ParamDirection.Input, True)
             sc.ExecuteDataSet("saldo", hasil)
             If hasil.Tables(0).Rows.Count > 0 Then
                 saldo_awal_masuk = CDbl(hasil.Tables(0).Rows(0).Item("awal_masuk"))
@@ -713,7 +713,7 @@ Partial Class ReportForm19
         ' The CompanyData row is chosen by the position of the current role in its list, so both
         ' lists must be in the same order. nama_db becomes the database prefix for the opening
         ' sums.
-        klp = CStr(AppSettings.CompanyData.Tables(0).Rows(MyServices2.Forms.SessionInfo.CurrentRole.SelectedIndex).Item("nama_db"))
+        klp = CStr(AppSettings.CompanyData.Tables(0).Rows(My.Forms.SessionInfo.CurrentRole.SelectedIndex).Item("nama_db"))
         ' This is the lower bound of every period query and the @tanggal_awal given to
         ' sp_saldo_akun.
         kkp = Format(AppSettings.StartDate, AppSettings.DateFormat)
@@ -753,8 +753,8 @@ Partial Class ReportForm19
         AppSettings.ListingId = CInt(SummaryGrid.CurrentRow.Cells("Column24").Value)
         AppSettings.ListingText = CStr(SummaryGrid.CurrentRow.Cells("Column25").Value)
         AppSettings.ListingSource = "BUKU KAS"
-        MyServices2.Forms.ListingForm.MdiParent = MyServices2.Forms.SessionInfo
-        MyServices2.Forms.ListingForm.Show()
+        My.Forms.ListingForm.MdiParent = My.Forms.SessionInfo
+        My.Forms.ListingForm.Show()
     End Sub
 
     Private Sub SummaryGrid_KeyDown(sender As Object, e As KeyEventArgs) Handles SummaryGrid.KeyDown
@@ -762,8 +762,8 @@ Partial Class ReportForm19
             AppSettings.ListingFlag = True
             AppSettings.ListingId = CInt(SummaryGrid.CurrentRow.Cells("Column24").Value)
             AppSettings.ListingText = CStr(SummaryGrid.CurrentRow.Cells("Column25").Value)
-            MyServices2.Forms.ListingForm.MdiParent = MyServices2.Forms.SessionInfo
-            MyServices2.Forms.ListingForm.Show()
+            My.Forms.ListingForm.MdiParent = My.Forms.SessionInfo
+            My.Forms.ListingForm.Show()
         End If
     End Sub
 

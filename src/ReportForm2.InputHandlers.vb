@@ -39,7 +39,7 @@ Partial Public Class ReportForm2
         SetControlEnabled(CancelButton2, False)
         ' The tax permission applies only when the role selection is not the first entry. Because
         ' And does not short-circuit, HasTaxPermission is still called for the first entry.
-        If GetSelectedIndex(MyServices2.Forms.SessionInfo.CurrentRole) <> 0 And Not AppSettings.HasTaxPermission("") Then
+        If GetSelectedIndex(My.Forms.SessionInfo.CurrentRole) <> 0 And Not AppSettings.HasTaxPermission("") Then
             ShowMessageBox("", MsgBoxStyle.Information, Nothing)
             Exit Sub
         End If
@@ -217,7 +217,7 @@ Partial Public Class ReportForm2
         AppSettings.LastCharacter = CharToString(GetKeyChar(e))
         If IsSameObject(sender, CodeTextBox2) Then
             AppSettings.SearchMode = ""
-            OpenForm(MyServices2.Forms.SearchForm)
+            OpenForm(My.Forms.SearchForm)
         End If
         If IsSameObject(sender, CodeTextBox3) Then
             Dim typeText As String = ControlText(TypeComboBox)
@@ -228,11 +228,11 @@ Partial Public Class ReportForm2
             Else
                 AppSettings.SearchMode = ""
             End If
-            OpenForm(MyServices2.Forms.SearchForm)
+            OpenForm(My.Forms.SearchForm)
         End If
         If IsSameObject(sender, CityTextBox) Then
             AppSettings.SearchMode = ""
-            OpenForm(MyServices2.Forms.SearchForm)
+            OpenForm(My.Forms.SearchForm)
         End If
     End Sub
 
@@ -334,18 +334,18 @@ Partial Public Class ReportForm2
         Select Case GetKeyCode(e)
             Case Keys.F1
                 AppSettings.SearchMode = ""
-                OpenForm(MyServices2.Forms.SearchForm)
+                OpenForm(My.Forms.SearchForm)
             Case Keys.F2
                 AppSettings.OpenedFromLookup = True
                 AppSettings.LookupSource = ""
-                SetOwnerForm(MyServices2.Forms.EntryForm, MyServices2.Forms.SessionInfo)
-                DisplayControl(MyServices2.Forms.EntryForm)
+                SetOwnerForm(My.Forms.EntryForm, My.Forms.SessionInfo)
+                DisplayControl(My.Forms.EntryForm)
         End Select
     End Sub
 
     Private Sub OnCancelClick(ByVal sender As Object, ByVal e As EventArgs)
         AppSettings.SearchMode = ""
-        OpenForm(MyServices2.Forms.SearchForm)
+        OpenForm(My.Forms.SearchForm)
     End Sub
 
     Private Sub OnTypeGridFunctionKey(ByVal sender As Object, ByVal e As KeyEventArgs)
@@ -360,12 +360,12 @@ Partial Public Class ReportForm2
                 Else
                     AppSettings.SearchMode = ""
                 End If
-                OpenForm(MyServices2.Forms.SearchForm)
+                OpenForm(My.Forms.SearchForm)
             Case Keys.F2
                 AppSettings.OpenedFromLookup = True
                 AppSettings.LookupSource = ""
-                SetOwnerForm(MyServices2.Forms.EntryForm, MyServices2.Forms.SessionInfo)
-                DisplayControl(MyServices2.Forms.EntryForm)
+                SetOwnerForm(My.Forms.EntryForm, My.Forms.SessionInfo)
+                DisplayControl(My.Forms.EntryForm)
         End Select
     End Sub
 
@@ -378,25 +378,25 @@ Partial Public Class ReportForm2
         Else
             AppSettings.SearchMode = ""
         End If
-        OpenForm(MyServices2.Forms.SearchForm)
+        OpenForm(My.Forms.SearchForm)
     End Sub
 
     Private Sub OnPrintFunctionKey(ByVal sender As Object, ByVal e As KeyEventArgs)
         Select Case GetKeyCode(e)
             Case Keys.F1
                 AppSettings.SearchMode = ""
-                OpenForm(MyServices2.Forms.SearchForm)
+                OpenForm(My.Forms.SearchForm)
             Case Keys.F2
                 AppSettings.OpenedFromLookup = True
                 AppSettings.LookupSource = ""
-                SetOwnerForm(MyServices2.Forms.EntryForm, MyServices2.Forms.SessionInfo)
-                DisplayControl(MyServices2.Forms.EntryForm)
+                SetOwnerForm(My.Forms.EntryForm, My.Forms.SessionInfo)
+                DisplayControl(My.Forms.EntryForm)
         End Select
     End Sub
 
     Private Sub OnPrintClick(ByVal sender As Object, ByVal e As EventArgs)
         AppSettings.SearchMode = ""
-        OpenForm(MyServices2.Forms.SearchForm)
+        OpenForm(My.Forms.SearchForm)
     End Sub
 
     ''' <summary>

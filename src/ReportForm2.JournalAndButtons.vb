@@ -299,9 +299,9 @@ Partial Public Class ReportForm2
             If bSub = True Then
                 r.PrintToPrinter(1, False, 0, 0)
             Else
-                MyServices2.Forms.ReportConfig.CrystalReportViewer1.ReportSource = r
-                MyServices2.Forms.ReportConfig.CrystalReportViewer1.RefreshReport()
-                MyServices2.Forms.ReportConfig.ShowDialog()
+                My.Forms.ReportConfig.CrystalReportViewer1.ReportSource = r
+                My.Forms.ReportConfig.CrystalReportViewer1.RefreshReport()
+                My.Forms.ReportConfig.ShowDialog()
             End If
         Else
             ' Cancel or an empty answer gives Val 0, so no case matches and nothing is printed or
@@ -313,9 +313,9 @@ Partial Public Class ReportForm2
                     ' such as "two" gives 0.
                     r.PrintToPrinter(CInt(Val(AppSettings.PrintCopies)), False, 0, 0)
                 Case 2
-                    MyServices2.Forms.ReportConfig.CrystalReportViewer1.ReportSource = r
-                    MyServices2.Forms.ReportConfig.CrystalReportViewer1.RefreshReport()
-                    MyServices2.Forms.ReportConfig.ShowDialog()
+                    My.Forms.ReportConfig.CrystalReportViewer1.ReportSource = r
+                    My.Forms.ReportConfig.CrystalReportViewer1.RefreshReport()
+                    My.Forms.ReportConfig.ShowDialog()
             End Select
 
         End If
@@ -329,7 +329,7 @@ Partial Public Class ReportForm2
 
     Private Sub AddButton_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
         ' Role index 0 skips the menu access check, but CanAdd below still applies to every role.
-        If MyServices2.Forms.SessionInfo.CurrentRole.SelectedIndex <> 0 And Not AppSettings.HasAccess("Journal") Then
+        If My.Forms.SessionInfo.CurrentRole.SelectedIndex <> 0 And Not AppSettings.HasAccess("Journal") Then
             MsgBox("You do not have access to this menu", MsgBoxStyle.Information)
             Exit Sub
         End If
@@ -342,7 +342,7 @@ Partial Public Class ReportForm2
 
     Private Sub EditButton_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
         ' Role index 0 skips the menu access check, but CanEdit below still applies to every role.
-        If MyServices2.Forms.SessionInfo.CurrentRole.SelectedIndex <> 0 And Not AppSettings.HasAccess("Journal") Then
+        If My.Forms.SessionInfo.CurrentRole.SelectedIndex <> 0 And Not AppSettings.HasAccess("Journal") Then
             MsgBox("You do not have access to this menu", MsgBoxStyle.Information)
             Exit Sub
         End If
@@ -420,7 +420,7 @@ Partial Public Class ReportForm2
 
     Private Sub DeleteButton_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
         ' Delete uses the separate "JournalDelete" permission key, not "Journal".
-        If MyServices2.Forms.SessionInfo.CurrentRole.SelectedIndex <> 0 And Not AppSettings.HasAccess("JournalDelete") Then
+        If My.Forms.SessionInfo.CurrentRole.SelectedIndex <> 0 And Not AppSettings.HasAccess("JournalDelete") Then
             MsgBox("You do not have access to this menu", MsgBoxStyle.Information)
             Exit Sub
         End If

@@ -39,7 +39,7 @@ Partial Public Class ReportForm2
 
         Select Case TextOf(TypeComboBox)
             Case Txt.Three(Of String)(893312705UI)
-                _query = JoinAll(New String() {Txt.Five(Of String)(2132401491UI), IntToString(cuno), Txt.One(Of String)(1077409193UI), IntToString(i), Txt.Two(Of String)(2074739796UI), IntToString(AppSettings.CompanyId), Txt.Two(Of String)(2162686784UI), EscapeSql(ComputerName(MyServices2.Computer)), Txt.Three(Of String)(3349103146UI), EscapeSql(AppSettings.UserName), Txt.Five(Of String)(477316574UI)})
+                _query = JoinAll(New String() {Txt.Five(Of String)(2132401491UI), IntToString(cuno), Txt.One(Of String)(1077409193UI), IntToString(i), Txt.Two(Of String)(2074739796UI), IntToString(AppSettings.CompanyId), Txt.Two(Of String)(2162686784UI), EscapeSql(ComputerName(My.Computer)), Txt.Three(Of String)(3349103146UI), EscapeSql(AppSettings.UserName), Txt.Five(Of String)(477316574UI)})
                 Dim masterid As Integer = ToInt(_dataAccess.GetValue(_query))
                 Dim i23r As Integer
                 Dim all As String = ""
@@ -231,7 +231,7 @@ Partial Public Class ReportForm2
 
                     all = If(i23r <> 0, AsText(ConcatObjects(ConcatObjects(ConcatObjects(ConcatObjects(Join2(all, Txt.Two(Of String)(690196315UI)), CellData(RowCell(RowCells(GridRow(GridRows(DetailGrid), i23r)), Txt.Five(Of String)(22954769UI)))), Txt.Five(Of String)(2731656566UI)), CellData(RowCell(RowCells(GridRow(GridRows(DetailGrid), i23r)), Txt.Five(Of String)(3171360294UI)))), Txt.Three(Of String)(3714612185UI))), AsText(ConcatObjects(ConcatObjects(ConcatObjects(CellData(RowCell(RowCells(GridRow(GridRows(DetailGrid), i23r)), Txt.One(Of String)(3653876764UI))), Txt.Two(Of String)(958322744UI)), CellData(RowCell(RowCells(GridRow(GridRows(DetailGrid), i23r)), Txt.One(Of String)(734168381UI)))), Txt.Three(Of String)(3714612185UI))))
                 Next
-                _query = JoinAll(New String() {Txt.One(Of String)(693881066UI), IntToString(cuno), Txt.One(Of String)(2759782905UI), IntToString(AppSettings.CompanyId), Txt.Three(Of String)(1514809312UI), EscapeSql(ComputerName(MyServices2.Computer)), Txt.Three(Of String)(3349103146UI), EscapeSql(AppSettings.UserName), Txt.Three(Of String)(1982146832UI)})
+                _query = JoinAll(New String() {Txt.One(Of String)(693881066UI), IntToString(cuno), Txt.One(Of String)(2759782905UI), IntToString(AppSettings.CompanyId), Txt.Three(Of String)(1514809312UI), EscapeSql(ComputerName(My.Computer)), Txt.Three(Of String)(3349103146UI), EscapeSql(AppSettings.UserName), Txt.Three(Of String)(1982146832UI)})
                 Dim alim As Integer = ToInt(_dataAccess.GetValue(_query))
                 _query = JoinAll(New String() {Txt.One(Of String)(863071623UI), all, Txt.Three(Of String)(1225493095UI), IntToString(AppSettings.CompanyId), Txt.Two(Of String)(1314930812UI), IntToString(alim)})
                 _dataAccess.Execute(_query)
@@ -239,7 +239,7 @@ Partial Public Class ReportForm2
             Case Txt.Four(Of String)(3596324866UI)
                 Select Case TextOf(ReportComboBox)
                     Case Txt.Two(Of String)(1619939442UI)
-                        _query = JoinAll(New String() {Txt.Two(Of String)(4157666117UI), IntToString(cuno), Txt.Two(Of String)(2519294852UI), IntToString(i), Txt.Two(Of String)(2074739796UI), IntToString(AppSettings.CompanyId), Txt.Five(Of String)(2993251566UI), EscapeSql(ComputerName(MyServices2.Computer)), Txt.Two(Of String)(193507170UI), EscapeSql(AppSettings.UserName), Txt.One(Of String)(644330261UI)})
+                        _query = JoinAll(New String() {Txt.Two(Of String)(4157666117UI), IntToString(cuno), Txt.Two(Of String)(2519294852UI), IntToString(i), Txt.Two(Of String)(2074739796UI), IntToString(AppSettings.CompanyId), Txt.Five(Of String)(2993251566UI), EscapeSql(ComputerName(My.Computer)), Txt.Two(Of String)(193507170UI), EscapeSql(AppSettings.UserName), Txt.One(Of String)(644330261UI)})
                         Dim masterid As Integer = ToInt(_dataAccess.GetValue(_query))
 
                         Dim all As String = ""
@@ -289,13 +289,13 @@ Partial Public Class ReportForm2
                             _dataAccess.Execute(_query)
                             all = If(i2 <> 0, AsText(ConcatObjects(ConcatObjects(ConcatObjects(ConcatObjects(Join2(all, Txt.Three(Of String)(3729560535UI)), CellData(RowCell(RowCells(GridRow(GridRows(DetailGrid), i2)), Txt.Five(Of String)(22954769UI)))), Txt.Five(Of String)(2731656566UI)), CellData(RowCell(RowCells(GridRow(GridRows(DetailGrid), i2)), Txt.Three(Of String)(504125800UI)))), Txt.Three(Of String)(3714612185UI))), AsText(ConcatObjects(ConcatObjects(ConcatObjects(CellData(RowCell(RowCells(GridRow(GridRows(DetailGrid), i2)), Txt.Three(Of String)(3315359951UI))), Txt.One(Of String)(3634263373UI)), CellData(RowCell(RowCells(GridRow(GridRows(DetailGrid), i2)), Txt.One(Of String)(734168381UI)))), Txt.Three(Of String)(3714612185UI))))
                         Next
-                        _query = JoinAll(New String() {Txt.Five(Of String)(1876374583UI), IntToString(cuno), Txt.Four(Of String)(2134454278UI), IntToString(AppSettings.CompanyId), Txt.Two(Of String)(3165241070UI), EscapeSql(ComputerName(MyServices2.Computer)), Txt.One(Of String)(65004483UI), EscapeSql(AppSettings.UserName), Txt.Two(Of String)(4205212208UI)})
+                        _query = JoinAll(New String() {Txt.Five(Of String)(1876374583UI), IntToString(cuno), Txt.Four(Of String)(2134454278UI), IntToString(AppSettings.CompanyId), Txt.Two(Of String)(3165241070UI), EscapeSql(ComputerName(My.Computer)), Txt.One(Of String)(65004483UI), EscapeSql(AppSettings.UserName), Txt.Two(Of String)(4205212208UI)})
                         Dim imgidzss As Integer = ToInt(_dataAccess.GetValue(_query))
                         _query = JoinAll(New String() {Txt.Five(Of String)(3698256504UI), all, Txt.Four(Of String)(3708474835UI), IntToString(AppSettings.CompanyId), Txt.Three(Of String)(2142640012UI), IntToString(imgidzss)})
                         _dataAccess.Execute(_query)
 
                     Case Txt.One(Of String)(3741432158UI)
-                        _query = JoinAll(New String() {Txt.One(Of String)(693881066UI), IntToString(cuno), Txt.Two(Of String)(2519294852UI), IntToString(i), Txt.Five(Of String)(3121036818UI), IntToString(AppSettings.CompanyId), Txt.One(Of String)(1834128485UI), EscapeSql(ComputerName(MyServices2.Computer)), Txt.Five(Of String)(3180634596UI), EscapeSql(AppSettings.UserName), Txt.Five(Of String)(477316574UI)})
+                        _query = JoinAll(New String() {Txt.One(Of String)(693881066UI), IntToString(cuno), Txt.Two(Of String)(2519294852UI), IntToString(i), Txt.Five(Of String)(3121036818UI), IntToString(AppSettings.CompanyId), Txt.One(Of String)(1834128485UI), EscapeSql(ComputerName(My.Computer)), Txt.Five(Of String)(3180634596UI), EscapeSql(AppSettings.UserName), Txt.Five(Of String)(477316574UI)})
                         Dim masterid As Integer = ToInt(_dataAccess.GetValue(_query))
                         Dim all As String = ""
                         Dim i23r As Integer
@@ -341,14 +341,14 @@ Partial Public Class ReportForm2
                             all = If(i23r <> 0, AsText(ConcatObjects(ConcatObjects(ConcatObjects(ConcatObjects(Join2(all, Txt.Four(Of String)(3300976227UI)), CellData(RowCell(RowCells(GridRow(GridRows(DetailGrid), i23r)), Txt.Five(Of String)(22954769UI)))), Txt.Two(Of String)(958322744UI)), CellData(RowCell(RowCells(GridRow(GridRows(DetailGrid), i23r)), Txt.One(Of String)(734168381UI)))), Txt.Two(Of String)(3253722709UI))), AsText(ConcatObjects(ConcatObjects(ConcatObjects(CellData(RowCell(RowCells(GridRow(GridRows(DetailGrid), i23r)), Txt.Two(Of String)(3812140531UI))), Txt.One(Of String)(3634263373UI)), CellData(RowCell(RowCells(GridRow(GridRows(DetailGrid), i23r)), Txt.One(Of String)(734168381UI)))), Txt.Four(Of String)(1841299821UI))))
                         Next
 
-                        _query = JoinAll(New String() {Txt.Five(Of String)(1876374583UI), IntToString(cuno), Txt.One(Of String)(2759782905UI), IntToString(AppSettings.CompanyId), Txt.Three(Of String)(3380450918UI), EscapeSql(ComputerName(MyServices2.Computer)), Txt.Five(Of String)(3180634596UI), EscapeSql(AppSettings.UserName), Txt.One(Of String)(644330261UI)})
+                        _query = JoinAll(New String() {Txt.Five(Of String)(1876374583UI), IntToString(cuno), Txt.One(Of String)(2759782905UI), IntToString(AppSettings.CompanyId), Txt.Three(Of String)(3380450918UI), EscapeSql(ComputerName(My.Computer)), Txt.Five(Of String)(3180634596UI), EscapeSql(AppSettings.UserName), Txt.One(Of String)(644330261UI)})
                         Dim allim As Integer = ToInt(_dataAccess.GetValue(_query))
                         _query = JoinAll(New String() {Txt.Four(Of String)(3113635880UI), all, Txt.Two(Of String)(152036971UI), IntToString(AppSettings.CompanyId), Txt.Three(Of String)(2142640012UI), IntToString(allim)})
                         _dataAccess.Execute(_query)
 
                     Case Txt.Five(Of String)(1603423974UI)
 
-                        _query = JoinAll(New String() {Txt.Two(Of String)(4157666117UI), IntToString(cuno), Txt.Two(Of String)(2519294852UI), IntToString(i), Txt.Five(Of String)(3121036818UI), IntToString(AppSettings.CompanyId), Txt.Four(Of String)(370216186UI), EscapeSql(ComputerName(MyServices2.Computer)), Txt.Three(Of String)(3349103146UI), EscapeSql(AppSettings.UserName), Txt.Three(Of String)(1982146832UI)})
+                        _query = JoinAll(New String() {Txt.Two(Of String)(4157666117UI), IntToString(cuno), Txt.Two(Of String)(2519294852UI), IntToString(i), Txt.Five(Of String)(3121036818UI), IntToString(AppSettings.CompanyId), Txt.Four(Of String)(370216186UI), EscapeSql(ComputerName(My.Computer)), Txt.Three(Of String)(3349103146UI), EscapeSql(AppSettings.UserName), Txt.Three(Of String)(1982146832UI)})
                         Dim masterid As Integer = ToInt(_dataAccess.GetValue(_query))
                         Dim daysd As Double
                         Dim all As String
@@ -396,13 +396,13 @@ Partial Public Class ReportForm2
                             _dataAccess.Execute(_query)
                             all = If(i1 <> 0, AsText(ConcatObjects(ConcatObjects(ConcatObjects(ConcatObjects(Join2(all, Txt.Three(Of String)(3729560535UI)), CellData(RowCell(RowCells(GridRow(GridRows(DetailGrid), i1)), Txt.Four(Of String)(1904741467UI)))), Txt.Four(Of String)(4068940754UI)), CellData(RowCell(RowCells(GridRow(GridRows(DetailGrid), i1)), Txt.Three(Of String)(504125800UI)))), Txt.Three(Of String)(3714612185UI))), AsText(ConcatObjects(ConcatObjects(ConcatObjects(CellData(RowCell(RowCells(GridRow(GridRows(DetailGrid), i1)), Txt.Three(Of String)(3315359951UI))), Txt.Three(Of String)(2769019640UI)), CellData(RowCell(RowCells(GridRow(GridRows(DetailGrid), i1)), Txt.Four(Of String)(1526462818UI)))), Txt.Two(Of String)(3253722709UI))))
                         Next
-                        _query = JoinAll(New String() {Txt.Five(Of String)(1876374583UI), IntToString(cuno), Txt.Two(Of String)(2074739796UI), IntToString(AppSettings.CompanyId), Txt.One(Of String)(1108420079UI), EscapeSql(ComputerName(MyServices2.Computer)), Txt.Five(Of String)(3180634596UI), EscapeSql(AppSettings.UserName), Txt.Three(Of String)(1982146832UI)})
+                        _query = JoinAll(New String() {Txt.Five(Of String)(1876374583UI), IntToString(cuno), Txt.Two(Of String)(2074739796UI), IntToString(AppSettings.CompanyId), Txt.One(Of String)(1108420079UI), EscapeSql(ComputerName(My.Computer)), Txt.Five(Of String)(3180634596UI), EscapeSql(AppSettings.UserName), Txt.Three(Of String)(1982146832UI)})
                         Dim alim As Integer = ToInt(_dataAccess.GetValue(_query))
                         _query = JoinAll(New String() {Txt.Three(Of String)(4036727246UI), all, Txt.Two(Of String)(152036971UI), IntToString(AppSettings.CompanyId), Txt.One(Of String)(341363825UI), IntToString(alim)})
                         _dataAccess.Execute(_query)
 
                     Case Txt.Three(Of String)(612610745UI)
-                        _query = JoinAll(New String() {Txt.Four(Of String)(898805949UI), IntToString(cuno), Txt.One(Of String)(1077409193UI), IntToString(i), Txt.Two(Of String)(2074739796UI), IntToString(AppSettings.CompanyId), Txt.Four(Of String)(370216186UI), EscapeSql(ComputerName(MyServices2.Computer)), Txt.Five(Of String)(3180634596UI), EscapeSql(AppSettings.UserName), Txt.One(Of String)(644330261UI)})
+                        _query = JoinAll(New String() {Txt.Four(Of String)(898805949UI), IntToString(cuno), Txt.One(Of String)(1077409193UI), IntToString(i), Txt.Two(Of String)(2074739796UI), IntToString(AppSettings.CompanyId), Txt.Four(Of String)(370216186UI), EscapeSql(ComputerName(My.Computer)), Txt.Five(Of String)(3180634596UI), EscapeSql(AppSettings.UserName), Txt.One(Of String)(644330261UI)})
                         Dim masterid As Integer = ToInt(_dataAccess.GetValue(_query))
                         Dim daysd As Double
                         Dim all As String
@@ -450,13 +450,13 @@ Partial Public Class ReportForm2
                             _dataAccess.Execute(_query)
                             all = If(i1 <> 0, AsText(ConcatObjects(ConcatObjects(ConcatObjects(ConcatObjects(Join2(all, Txt.Two(Of String)(690196315UI)), CellData(RowCell(RowCells(GridRow(GridRows(DetailGrid), i1)), Txt.One(Of String)(3653876764UI)))), Txt.Three(Of String)(2769019640UI)), CellData(RowCell(RowCells(GridRow(GridRows(DetailGrid), i1)), Txt.Three(Of String)(504125800UI)))), Txt.Three(Of String)(3714612185UI))), AsText(ConcatObjects(ConcatObjects(ConcatObjects(CellData(RowCell(RowCells(GridRow(GridRows(DetailGrid), i1)), Txt.One(Of String)(3653876764UI))), Txt.Two(Of String)(958322744UI)), CellData(RowCell(RowCells(GridRow(GridRows(DetailGrid), i1)), Txt.One(Of String)(734168381UI)))), Txt.One(Of String)(815185978UI))))
                         Next
-                        _query = JoinAll(New String() {Txt.Four(Of String)(898805949UI), IntToString(cuno), Txt.Two(Of String)(2074739796UI), IntToString(AppSettings.CompanyId), Txt.Three(Of String)(3380450918UI), EscapeSql(ComputerName(MyServices2.Computer)), Txt.Three(Of String)(3349103146UI), EscapeSql(AppSettings.UserName), Txt.Four(Of String)(1117547850UI)})
+                        _query = JoinAll(New String() {Txt.Four(Of String)(898805949UI), IntToString(cuno), Txt.Two(Of String)(2074739796UI), IntToString(AppSettings.CompanyId), Txt.Three(Of String)(3380450918UI), EscapeSql(ComputerName(My.Computer)), Txt.Three(Of String)(3349103146UI), EscapeSql(AppSettings.UserName), Txt.Four(Of String)(1117547850UI)})
                         Dim alim As Integer = ToInt(_dataAccess.GetValue(_query))
                         _query = JoinAll(New String() {Txt.Four(Of String)(3113635880UI), all, Txt.One(Of String)(2995049828UI), IntToString(AppSettings.CompanyId), Txt.Four(Of String)(2290829390UI), IntToString(alim)})
                         _dataAccess.Execute(_query)
 
                     Case Txt.Three(Of String)(933274734UI)
-                        _query = JoinAll(New String() {Txt.Three(Of String)(2402059529UI), IntToString(cuno), Txt.Four(Of String)(3692065878UI), IntToString(i), Txt.Two(Of String)(2074739796UI), IntToString(AppSettings.CompanyId), Txt.Four(Of String)(370216186UI), EscapeSql(ComputerName(MyServices2.Computer)), Txt.Four(Of String)(856774988UI), EscapeSql(AppSettings.UserName), Txt.Two(Of String)(4205212208UI)})
+                        _query = JoinAll(New String() {Txt.Three(Of String)(2402059529UI), IntToString(cuno), Txt.Four(Of String)(3692065878UI), IntToString(i), Txt.Two(Of String)(2074739796UI), IntToString(AppSettings.CompanyId), Txt.Four(Of String)(370216186UI), EscapeSql(ComputerName(My.Computer)), Txt.Four(Of String)(856774988UI), EscapeSql(AppSettings.UserName), Txt.Two(Of String)(4205212208UI)})
                         Dim masterid As Integer = ToInt(_dataAccess.GetValue(_query))
                         Dim daysd As Double
                         Dim all As String
@@ -505,13 +505,13 @@ Partial Public Class ReportForm2
                             _dataAccess.Execute(_query)
                             all = If(i1 <> 0, AsText(ConcatObjects(ConcatObjects(ConcatObjects(ConcatObjects(Join2(all, Txt.One(Of String)(4097748564UI)), CellData(RowCell(RowCells(GridRow(GridRows(DetailGrid), i1)), Txt.Five(Of String)(22954769UI)))), Txt.One(Of String)(3634263373UI)), CellData(RowCell(RowCells(GridRow(GridRows(DetailGrid), i1)), Txt.Two(Of String)(85720296UI)))), Txt.Two(Of String)(3253722709UI))), AsText(ConcatObjects(ConcatObjects(ConcatObjects(CellData(RowCell(RowCells(GridRow(GridRows(DetailGrid), i1)), Txt.Four(Of String)(1904741467UI))), Txt.One(Of String)(3634263373UI)), CellData(RowCell(RowCells(GridRow(GridRows(DetailGrid), i1)), Txt.Five(Of String)(3171360294UI)))), Txt.Four(Of String)(1841299821UI))))
                         Next
-                        _query = JoinAll(New String() {Txt.Five(Of String)(1876374583UI), IntToString(cuno), Txt.Two(Of String)(2074739796UI), IntToString(AppSettings.CompanyId), Txt.Three(Of String)(3380450918UI), EscapeSql(ComputerName(MyServices2.Computer)), Txt.Five(Of String)(3180634596UI), EscapeSql(AppSettings.UserName), Txt.Two(Of String)(4205212208UI)})
+                        _query = JoinAll(New String() {Txt.Five(Of String)(1876374583UI), IntToString(cuno), Txt.Two(Of String)(2074739796UI), IntToString(AppSettings.CompanyId), Txt.Three(Of String)(3380450918UI), EscapeSql(ComputerName(My.Computer)), Txt.Five(Of String)(3180634596UI), EscapeSql(AppSettings.UserName), Txt.Two(Of String)(4205212208UI)})
                         Dim alim As Integer = ToInt(_dataAccess.GetValue(_query))
                         _query = JoinAll(New String() {Txt.One(Of String)(863071623UI), all, Txt.One(Of String)(2995049828UI), IntToString(AppSettings.CompanyId), Txt.Four(Of String)(2290829390UI), IntToString(alim)})
                         _dataAccess.Execute(_query)
 
                     Case Txt.Five(Of String)(2423681279UI)
-                        _query = JoinAll(New String() {Txt.Three(Of String)(2402059529UI), IntToString(cuno), Txt.Two(Of String)(2519294852UI), IntToString(i), Txt.Five(Of String)(3121036818UI), IntToString(AppSettings.CompanyId), Txt.Two(Of String)(2162686784UI), EscapeSql(ComputerName(MyServices2.Computer)), Txt.One(Of String)(65004483UI), EscapeSql(AppSettings.UserName), Txt.Three(Of String)(1982146832UI)})
+                        _query = JoinAll(New String() {Txt.Three(Of String)(2402059529UI), IntToString(cuno), Txt.Two(Of String)(2519294852UI), IntToString(i), Txt.Five(Of String)(3121036818UI), IntToString(AppSettings.CompanyId), Txt.Two(Of String)(2162686784UI), EscapeSql(ComputerName(My.Computer)), Txt.One(Of String)(65004483UI), EscapeSql(AppSettings.UserName), Txt.Three(Of String)(1982146832UI)})
                         Dim masterid As Integer = ToInt(_dataAccess.GetValue(_query))
                         Dim daysd As Double
                         Dim all As String
@@ -561,13 +561,13 @@ Partial Public Class ReportForm2
                             all = If(i1 <> 0, AsText(ConcatObjects(ConcatObjects(ConcatObjects(ConcatObjects(Join2(all, Txt.Four(Of String)(3300976227UI)), CellData(RowCell(RowCells(GridRow(GridRows(DetailGrid), i1)), Txt.Five(Of String)(22954769UI)))), Txt.Two(Of String)(958322744UI)), CellData(RowCell(RowCells(GridRow(GridRows(DetailGrid), i1)), Txt.Five(Of String)(3171360294UI)))), Txt.One(Of String)(815185978UI))), AsText(ConcatObjects(ConcatObjects(ConcatObjects(CellData(RowCell(RowCells(GridRow(GridRows(DetailGrid), i1)), Txt.Two(Of String)(3812140531UI))), Txt.Three(Of String)(2769019640UI)), CellData(RowCell(RowCells(GridRow(GridRows(DetailGrid), i1)), Txt.Five(Of String)(3171360294UI)))), Txt.Three(Of String)(3714612185UI))))
                         Next
 
-                        _query = JoinAll(New String() {Txt.Two(Of String)(4157666117UI), IntToString(cuno), Txt.Two(Of String)(2074739796UI), IntToString(AppSettings.CompanyId), Txt.Three(Of String)(3380450918UI), EscapeSql(ComputerName(MyServices2.Computer)), Txt.Five(Of String)(3180634596UI), EscapeSql(AppSettings.UserName), Txt.Three(Of String)(1982146832UI)})
+                        _query = JoinAll(New String() {Txt.Two(Of String)(4157666117UI), IntToString(cuno), Txt.Two(Of String)(2074739796UI), IntToString(AppSettings.CompanyId), Txt.Three(Of String)(3380450918UI), EscapeSql(ComputerName(My.Computer)), Txt.Five(Of String)(3180634596UI), EscapeSql(AppSettings.UserName), Txt.Three(Of String)(1982146832UI)})
                         Dim alim As Integer = ToInt(_dataAccess.GetValue(_query))
                         _query = JoinAll(New String() {Txt.One(Of String)(863071623UI), all, Txt.Three(Of String)(1225493095UI), IntToString(AppSettings.CompanyId), Txt.Three(Of String)(2142640012UI), IntToString(alim)})
                         _dataAccess.Execute(_query)
 
                     Case Txt.Four(Of String)(4220655641UI)
-                        _query = JoinAll(New String() {Txt.Two(Of String)(4157666117UI), IntToString(cuno), Txt.Five(Of String)(2618485506UI), IntToString(i), Txt.Two(Of String)(2074739796UI), IntToString(AppSettings.CompanyId), Txt.One(Of String)(1834128485UI), EscapeSql(ComputerName(MyServices2.Computer)), Txt.One(Of String)(65004483UI), EscapeSql(AppSettings.UserName), Txt.Five(Of String)(477316574UI)})
+                        _query = JoinAll(New String() {Txt.Two(Of String)(4157666117UI), IntToString(cuno), Txt.Five(Of String)(2618485506UI), IntToString(i), Txt.Two(Of String)(2074739796UI), IntToString(AppSettings.CompanyId), Txt.One(Of String)(1834128485UI), EscapeSql(ComputerName(My.Computer)), Txt.One(Of String)(65004483UI), EscapeSql(AppSettings.UserName), Txt.Five(Of String)(477316574UI)})
                         Dim masterid As Integer = ToInt(_dataAccess.GetValue(_query))
 
                         Dim i23r As Integer
@@ -619,7 +619,7 @@ Partial Public Class ReportForm2
                             _dataAccess.Execute(_query)
                             all = If(i23r <> 0, AsText(ConcatObjects(ConcatObjects(ConcatObjects(ConcatObjects(Join2(all, Txt.Five(Of String)(855973161UI)), CellData(RowCell(RowCells(GridRow(GridRows(DetailGrid), i23r)), Txt.Four(Of String)(1904741467UI)))), Txt.Four(Of String)(4068940754UI)), CellData(RowCell(RowCells(GridRow(GridRows(DetailGrid), i23r)), Txt.One(Of String)(734168381UI)))), Txt.Four(Of String)(1841299821UI))), AsText(ConcatObjects(ConcatObjects(ConcatObjects(CellData(RowCell(RowCells(GridRow(GridRows(DetailGrid), i23r)), Txt.Three(Of String)(3315359951UI))), Txt.One(Of String)(3634263373UI)), CellData(RowCell(RowCells(GridRow(GridRows(DetailGrid), i23r)), Txt.Five(Of String)(3171360294UI)))), Txt.Four(Of String)(1841299821UI))))
                         Next
-                        _query = JoinAll(New String() {Txt.Two(Of String)(4157666117UI), IntToString(cuno), Txt.Five(Of String)(3121036818UI), IntToString(AppSettings.CompanyId), Txt.One(Of String)(1108420079UI), EscapeSql(ComputerName(MyServices2.Computer)), Txt.Two(Of String)(193507170UI), EscapeSql(AppSettings.UserName), Txt.Three(Of String)(1982146832UI)})
+                        _query = JoinAll(New String() {Txt.Two(Of String)(4157666117UI), IntToString(cuno), Txt.Five(Of String)(3121036818UI), IntToString(AppSettings.CompanyId), Txt.One(Of String)(1108420079UI), EscapeSql(ComputerName(My.Computer)), Txt.Two(Of String)(193507170UI), EscapeSql(AppSettings.UserName), Txt.Three(Of String)(1982146832UI)})
                         Dim alim As Integer = ToInt(_dataAccess.GetValue(_query))
                         _query = JoinAll(New String() {Txt.Two(Of String)(3878457206UI), all, Txt.Three(Of String)(1225493095UI), IntToString(AppSettings.CompanyId), Txt.Three(Of String)(2142640012UI), IntToString(alim)})
                         _dataAccess.Execute(_query)
@@ -630,7 +630,7 @@ Partial Public Class ReportForm2
         SetText(AmountLabel, AsText(_dataAccess.GetValue(_query)))
         If NumberOf(TextOf(QuantityLabel)) = ParseNumber(AppSettings.MaxQuantity) And TextOf(TypeComboBox) = Txt.Three(Of String)(770293956UI) AndAlso AsString(AppSettings.UserRole) = Txt.Three(Of String)(2326903233UI) Then
             AppSettings.PendingAction = Txt.Five(Of String)(1308657401UI)
-            ShowForm(MyServices2.Forms.MainForm)
+            ShowForm(My.Forms.MainForm)
         End If
     End Sub
 End Class

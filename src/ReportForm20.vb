@@ -221,7 +221,7 @@ Public Class ReportForm20
             SM.AddParameter("", SqlDataType.int, dStaf.Tables(0).Rows(i)(""), ParamDirection.Input, True)
             SM.AddParameter("", SqlDataType.varchar, tDte, ParamDirection.Input, True)
             SM.AddParameter("", SqlDataType.varchar, dateText, ParamDirection.Input, True)
-            SM.AddParameter("", SqlDataType.int, MyServices2.Forms.SessionInfo.CurrentRole.SelectedValue, ParamDirection.Input, True)
+            SM.AddParameter("", SqlDataType.int, My.Forms.SessionInfo.CurrentRole.SelectedValue, ParamDirection.Input, True)
             SM.ExecuteDs("", result)
             If result.Tables(0).Rows.Count > 0 Then
                 tbIn = CDbl(result.Tables(0).Rows(0)(""))
@@ -528,7 +528,7 @@ Public Class ReportForm20
 #Region "Operations Controls"
     Private Sub ReportForm20_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
         _periodPicker.Value = AppSettings.CurrentDate
-        tfil = AppSettings.RoleData.Tables(0).Rows(MyServices2.Forms.SessionInfo.CurrentRole.SelectedIndex)("")
+        tfil = AppSettings.RoleData.Tables(0).Rows(My.Forms.SessionInfo.CurrentRole.SelectedIndex)("")
         tDte = Format(AppSettings.StartDate, AppSettings.DateFormat)
     End Sub
     Private Sub PeriodPicker_KeyPress(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyPressEventArgs)
@@ -539,8 +539,8 @@ Public Class ReportForm20
             AppSettings.br4brwise = True
             AppSettings.cmllDoc = _gridView.GetFocusedRowCellValue("")
             AppSettings.cmllItm = _gridView.GetFocusedRowCellValue("TtdcIp")
-            MyServices2.Forms.ListingForm.MdiParent = MyServices2.Forms.SessionInfo
-            MyServices2.Forms.ListingForm.Show()
+            My.Forms.ListingForm.MdiParent = My.Forms.SessionInfo
+            My.Forms.ListingForm.Show()
         End If
     End Sub
     Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
@@ -566,8 +566,8 @@ Public Class ReportForm20
         AppSettings.cmllDoc = _gridView.GetFocusedRowCellValue("CcModeName")
         AppSettings.cmllItm = _gridView.GetFocusedRowCellValue("")
         AppSettings.ccJid = ""
-        MyServices2.Forms.ListingForm.MdiParent = MyServices2.Forms.SessionInfo
-        MyServices2.Forms.ListingForm.Show()
+        My.Forms.ListingForm.MdiParent = My.Forms.SessionInfo
+        My.Forms.ListingForm.Show()
     End Sub
 #End Region
 

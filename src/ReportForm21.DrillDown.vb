@@ -101,7 +101,7 @@ Partial Public Class ReportForm21
         DatePicker.Value = AppSettings.ReportDate
         ' Must run before BuildReport, which uses _dateColumn in keys 75/76. The role's
         ' SelectedIndex has to be a valid row of PeriodData table 0.
-        _dateColumn = AppSettings.PeriodData.Tables(0).Rows(MyServices2.Forms.SessionInfo.CurrentRole.SelectedIndex)("Litime")
+        _dateColumn = AppSettings.PeriodData.Tables(0).Rows(My.Forms.SessionInfo.CurrentRole.SelectedIndex)("Litime")
         _errorMessage = Format(AppSettings.PeriodStart, "dd/MM/yyyy")
     End Sub
 

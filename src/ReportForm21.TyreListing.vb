@@ -11,21 +11,21 @@ Partial Public Class ReportForm21
         AppSettings.OpenedFromReport = True
         ' The Object cell values go into Text by implicit conversion, which Option Strict Off
         ' allows.
-        MyServices2.Forms.ListingForm.IdTextBox.Text = ResultGrid.CurrentRow.Cells("ID").Value
-        MyServices2.Forms.ListingForm.TyreCodeTextBox.Text = ResultGrid.CurrentRow.Cells("Tyre_code").Value
+        My.Forms.ListingForm.IdTextBox.Text = ResultGrid.CurrentRow.Cells("ID").Value
+        My.Forms.ListingForm.TyreCodeTextBox.Text = ResultGrid.CurrentRow.Cells("Tyre_code").Value
         ' MdiParent is set before Show so the listing opens inside the main window.
-        MyServices2.Forms.ListingForm.MdiParent = MyServices2.Forms.SessionInfo
-        MyServices2.Forms.ListingForm.Show()
+        My.Forms.ListingForm.MdiParent = My.Forms.SessionInfo
+        My.Forms.ListingForm.Show()
     End Sub
 
     Private Sub HandleKeyShortcut(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs)
         ' Only L acts; every other key is ignored.
         If e.KeyCode = Keys.L AndAlso ResultGrid.CurrentRow IsNot Nothing Then
             AppSettings.OpenedFromReport = True
-            MyServices2.Forms.ListingForm.IdTextBox.Text = ResultGrid.CurrentRow.Cells("ID").Value
-            MyServices2.Forms.ListingForm.TyreCodeTextBox.Text = ResultGrid.CurrentRow.Cells("Tyre_code").Value
-            MyServices2.Forms.ListingForm.MdiParent = MyServices2.Forms.SessionInfo
-            MyServices2.Forms.ListingForm.Show()
+            My.Forms.ListingForm.IdTextBox.Text = ResultGrid.CurrentRow.Cells("ID").Value
+            My.Forms.ListingForm.TyreCodeTextBox.Text = ResultGrid.CurrentRow.Cells("Tyre_code").Value
+            My.Forms.ListingForm.MdiParent = My.Forms.SessionInfo
+            My.Forms.ListingForm.Show()
         End If
     End Sub
 

@@ -285,7 +285,7 @@ Public Class ReportForm22
 
     Private Sub ReportForm22_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         ConfigureCompanyLookUp(Dpkod, "select * from DRIVER_tr", "name")
-        [from] = CStr(pn.RoleDatabases.Tables(0).Rows(MyServices2.Forms.SessionInfo.CurrentRole.SelectedIndex)("name"))
+        [from] = CStr(pn.RoleDatabases.Tables(0).Rows(My.Forms.SessionInfo.CurrentRole.SelectedIndex)("name"))
         to_ = Format(pn.PeriodStartDate, pn.SqlDateFormat)
         dtStart.Value = pn.PeriodStartDate
         dtSum.Value = pn.PeriodEndDate
@@ -345,16 +345,16 @@ Public Class ReportForm22
                 ' double-click does nothing.
                 If pn.HasAccess("CASH_BARANG") = True Then
                     pn.bwhr = "R"
-                    MyServices2.Forms.BaseLabelSet.MdiParent = MyServices2.Forms.SessionInfo
-                    MyServices2.Forms.BaseLabelSet.Show()
-                    MyServices2.Forms.BaseLabelSet.Activate()
+                    My.Forms.BaseLabelSet.MdiParent = My.Forms.SessionInfo
+                    My.Forms.BaseLabelSet.Show()
+                    My.Forms.BaseLabelSet.Activate()
                 End If
             ElseIf jenis_bayar = "Angkutan" Then
                 If pn.HasAccess("CASH_ANGKUTAN") = True Then
                     pn.bwhr = "P"
-                    MyServices2.Forms.AltLabelSet.MdiParent = MyServices2.Forms.SessionInfo
-                    MyServices2.Forms.AltLabelSet.Show()
-                    MyServices2.Forms.AltLabelSet.Activate()
+                    My.Forms.AltLabelSet.MdiParent = My.Forms.SessionInfo
+                    My.Forms.AltLabelSet.Show()
+                    My.Forms.AltLabelSet.Activate()
                 End If
             End If
         ElseIf cashcredit = "K" Then
@@ -362,16 +362,16 @@ Public Class ReportForm22
             If jenis_bayar = "Barang" Then
                 If pn.HasAccess("KREDIT_BARANG") = True Then
                     pn.bwhp = "R"
-                    MyServices2.Forms.cisj.MdiParent = MyServices2.Forms.SessionInfo
-                    MyServices2.Forms.cisj.Show()
-                    MyServices2.Forms.cisj.Activate()
+                    My.Forms.cisj.MdiParent = My.Forms.SessionInfo
+                    My.Forms.cisj.Show()
+                    My.Forms.cisj.Activate()
                 End If
             ElseIf jenis_bayar = "Angkutan" Then
                 If pn.HasAccess("KREDIT_ANGKUTAN") = True Then
                     pn.bwhp = "P"
-                    MyServices2.Forms.cisf.MdiParent = MyServices2.Forms.SessionInfo
-                    MyServices2.Forms.cisf.Show()
-                    MyServices2.Forms.cisf.Activate()
+                    My.Forms.cisf.MdiParent = My.Forms.SessionInfo
+                    My.Forms.cisf.Show()
+                    My.Forms.cisf.Activate()
                 End If
             End If
         End If

@@ -368,13 +368,13 @@ Partial Public Class ReportForm3
     End Sub
     Private Sub OnShowSummaryClicked(ByVal sender As Object, ByVal e As EventArgs)
         AppSettings.SearchMode = "SITB"
-        ShowForm(MyServices2.Forms.LookupForm)
+        ShowForm(My.Forms.LookupForm)
 
     End Sub
 
     Private Sub OnShowDetailClicked(ByVal sender As Object, ByVal e As EventArgs)
         AppSettings.SearchMode = "SO"
-        ShowForm(MyServices2.Forms.LookupForm)
+        ShowForm(My.Forms.LookupForm)
     End Sub
     Private Sub OnSearchKeyPress(ByVal sender As Object, ByVal e As KeyPressEventArgs)
         If GetKeyChar(e) = ControlChars.Cr Then
@@ -390,7 +390,7 @@ Partial Public Class ReportForm3
             AppSettings.SearchText = CharToString(GetKeyChar(e))
             AppSettings.SearchMode = "SO"
 
-            ShowForm(MyServices2.Forms.LookupForm)
+            ShowForm(My.Forms.LookupForm)
         End If
     End Sub
     Private Sub OnKeyDownClearFields(sender As Object, e As KeyEventArgs)
@@ -415,7 +415,7 @@ Partial Public Class ReportForm3
                 SetControlText(ReviewTextBox, "0")
             Case Keys.F1
                 AppSettings.SearchMode = "STOCKCARD"
-                ShowForm(MyServices2.Forms.LookupForm)
+                ShowForm(My.Forms.LookupForm)
         End Select
     End Sub
     Private Sub OnReportClicked(sender As Object, e As EventArgs)
@@ -485,7 +485,7 @@ Partial Public Class ReportForm3
 
             Dim yer As New Point(x:=CInt(GetFormPoint(Me).X / 2 + 400), y:=CInt(Me.Location.Y / 2 + 120))
             AppSettings.CallerForm = "TMDELIVER"
-            MyServices2.Forms.OptionsForm.ShowDialog()
+            My.Forms.OptionsForm.ShowDialog()
 
 
         End If
@@ -590,7 +590,7 @@ Partial Public Class ReportForm3
         If CompareStrings(GetControlText(_typeComboBox), "3", False) = 0 Then
             If ToBooleanValue(AndValues(_editMode = -1 And GetSelectedRowCount(LineGridView) = 1, CompareEqual(GetFocusedCellValue(LineGridView, "SHOPDBNAME"), ToNumber(GetControlText(_idLabel)), False))) Then
                 AppSettings.SelectionMode = "SELECTSTOCKS"
-                ShowForm(MyServices2.Forms.StockSelectForm)
+                ShowForm(My.Forms.StockSelectForm)
 
             Else
                 ShowMessageBox("Bu Planda Mal Tanımlaması Yapamazsınız...", MsgBoxStyle.Information, Nothing)

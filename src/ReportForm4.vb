@@ -454,14 +454,14 @@ Public Class ReportForm4
 
 
         ' The source is set before Refresh and Show, so the viewer opens on this report.
-        MyServices2.Forms.ReportConfig.CrystalViewer.ReportSource = RepDate
+        My.Forms.ReportConfig.CrystalViewer.ReportSource = RepDate
         If lastReport IsNot Nothing Then
             lastReport.Close()
             lastReport.Dispose()
         End If
         lastReport = RepDate
-        MyServices2.Forms.ReportConfig.CrystalViewer.Refresh()
-        MyServices2.Forms.ReportConfig.Show()
+        My.Forms.ReportConfig.CrystalViewer.Refresh()
+        My.Forms.ReportConfig.Show()
 
     End Sub
 

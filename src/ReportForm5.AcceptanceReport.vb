@@ -191,7 +191,7 @@ Partial Public Class ReportForm5
     Private Sub ConfirmAndStart(sender As Object, e As EventArgs)
         ' Editing requires role index 0 or the "Return" edit right. A closed period blocks the
         ' edit for every role, including index 0.
-        If GetSelectedIndex(MyServices2.FormRegistry.SessionInfo.CurrentRole) <> 0 And Not AppSettings.CanEdit("Return") Then
+        If GetSelectedIndex(My.Forms.SessionInfo.CurrentRole) <> 0 And Not AppSettings.CanEdit("Return") Then
             ShowMessageBox("Bạn không được quyền sửa sổ sách", MsgBoxStyle.Information, Nothing)
             Return
         End If
@@ -206,7 +206,7 @@ Partial Public Class ReportForm5
                 ' EditAction is set before the entry form is shown, so the value is already in
                 ' place when the form opens.
                 AppSettings.EditAction = "sua"
-                ShowFormDialog(MyServices2.Forms.EntryForm)
+                ShowFormDialog(My.Forms.EntryForm)
             Else
                 ShowMessageBox("Không tìm thấy ID nào phù hợp!", MsgBoxStyle.Information, Nothing)
             End If
@@ -236,7 +236,7 @@ Partial Public Class ReportForm5
         ' NavigationMode is set before the home form is shown, so the value is in place when it
         ' opens.
         AppSettings.NavigationMode = "the"
-        ShowFormDialog(MyServices2.Forms.HomeForm)
+        ShowFormDialog(My.Forms.HomeForm)
 
     End Sub
 

@@ -46,7 +46,7 @@ Partial Public Class ReportForm5
 
         If AppSettings.strMRRState = "value_2" Then
             sSQLCommand = "execute MRR_TERMS_ONLY_BY_ID '" & Replace(strMrr_No, "'", "''") & "' and MRR_DATE BETWEEN " & Format(dtpFrom_Date.Value, AppSettings.SqlDateTimeFormat) &
-                          " and  " & Format(dtpTo_Date.Value, AppSettings.SqlDateTimeFormat) & " " & Val(MyServices2.Forms.BusyForm.busy.GetFocusedRowCellValue("column_1")) & strBRNCH & " And mrr_state=3 order by MRR_Number"
+                          " and  " & Format(dtpTo_Date.Value, AppSettings.SqlDateTimeFormat) & " " & Val(My.Forms.BusyForm.busy.GetFocusedRowCellValue("column_1")) & strBRNCH & " And mrr_state=3 order by MRR_Number"
             AppSettings.strMRRState = ""
         ElseIf AppSettings.strMRRType = "value_3" Then
             sSQLCommand = "execute MRR_UN_TERMS_ONLY_BY_ID '" & Replace(strMrr_No, "'", "''") & "' and MRR_DATE BETWEEN " & Format(dtpFrom_Date.Value, AppSettings.SqlDateTimeFormat) &

@@ -151,7 +151,7 @@ Partial Class ReportForm6
         _command.AddParam([Module].uq(Of String)(195057222UI), SqlDataType.nvarchar, TrimText(GetControlText(EmailBox)), ParamDirection.Input, True)
         _command.AddParam([Module].up(Of String)(3394566780UI), SqlDataType.varchar, TrimText(GetControlText(ResultCodeBox)), ParamDirection.Input, True)
         _command.AddParam([Module].up(Of String)(3256910906UI), SqlDataType.varchar, GetControlText(CompanyLookUp), ParamDirection.Input, True)
-        _command.AddParam([Module].up(Of String)(4013630198UI), SqlDataType.varchar, GetServerName(MyServices2.Computer), ParamDirection.Input, True)
+        _command.AddParam([Module].up(Of String)(4013630198UI), SqlDataType.varchar, GetServerName(My.Computer), ParamDirection.Input, True)
         _command.AddParam([Module].ut(Of String)(1676133919UI), SqlDataType.DateTime, DateTime.Now.ToString(ConcatText(AppSettings.DateFormat, [Module].us(Of String)(2510538745UI))), ParamDirection.Input, True)
         _command.AddParam([Module].ut(Of String)(1646449131UI), SqlDataType.varchar, AppSettings.UserName, ParamDirection.Input, True)
         _command.AddParam([Module].us(Of String)(4035686521UI), SqlDataType.int, Val(AmountLabel.Text), ParamDirection.Input, True)
@@ -218,7 +218,7 @@ Partial Class ReportForm6
         _sqlText = ConcatText([Module].ut(Of String)(3978321115UI), NumberToText(ParseNumber(GetControlText(TotalLabel))))
         _command.Execute(_sqlText)
 
-        _sqlText = [Module].up(Of String)(1795157132UI) & Replace(Convert.ToString(GetServerName(MyServices2.Computer)), "'", "''") & [Module].us(Of String)(3294842587UI) & DateTime.Now.ToString(ConcatText(AppSettings.DisplayDateFormat, [Module].up(Of String)(494927694UI))) & [Module].uq(Of String)(1955994756UI) & Replace(Convert.ToString(AppSettings.UserName), "'", "''") & [Module].us(Of String)(1793830813UI) & Val(AmountLabel.Text)
+        _sqlText = [Module].up(Of String)(1795157132UI) & Replace(Convert.ToString(GetServerName(My.Computer)), "'", "''") & [Module].us(Of String)(3294842587UI) & DateTime.Now.ToString(ConcatText(AppSettings.DisplayDateFormat, [Module].up(Of String)(494927694UI))) & [Module].uq(Of String)(1955994756UI) & Replace(Convert.ToString(AppSettings.UserName), "'", "''") & [Module].us(Of String)(1793830813UI) & Val(AmountLabel.Text)
         _command.Execute(_sqlText)
 
         UpdateBalance()

@@ -117,7 +117,7 @@ Partial Public Class ReportForm6
     End Sub
 
     Private Sub ExecuteFirstAction(ByVal sender As Object, ByVal e As System.EventArgs)
-        If MyServices2.Forms.SessionInfo.CurrentRole.SelectedIndex <> 0 And Not AppSettings.HasPermission("") Then
+        If My.Forms.SessionInfo.CurrentRole.SelectedIndex <> 0 And Not AppSettings.HasPermission("") Then
             MsgBox("", MsgBoxStyle.Information)
             Exit Sub
         End If
@@ -129,7 +129,7 @@ Partial Public Class ReportForm6
     End Sub
 
     Private Sub ConfirmAndSubmit(ByVal sender As Object, ByVal e As System.EventArgs)
-        If MyServices2.Forms.SessionInfo.CurrentRole.SelectedIndex <> 0 And Not AppSettings.HasPermission("") Then
+        If My.Forms.SessionInfo.CurrentRole.SelectedIndex <> 0 And Not AppSettings.HasPermission("") Then
             MsgBox("", MsgBoxStyle.Information)
             Exit Sub
         End If
@@ -351,7 +351,7 @@ Partial Public Class ReportForm6
     End Function
 
     Private Sub ConfirmAndClear(ByVal sender As Object, ByVal e As System.EventArgs)
-        If MyServices2.Forms.SessionInfo.CurrentRole.SelectedIndex <> 0 And Not AppSettings.HasPermission("") Then
+        If My.Forms.SessionInfo.CurrentRole.SelectedIndex <> 0 And Not AppSettings.HasPermission("") Then
             MsgBox("", MsgBoxStyle.Information)
             Exit Sub
         End If
@@ -398,7 +398,7 @@ Partial Public Class ReportForm6
         DeleteButton.Enabled = True
         NewButton.Enabled = False
         RefreshButton.Enabled = False
-        If MyServices2.Forms.SessionInfo.CurrentRole.SelectedIndex <> 0 And Not AppSettings.HasPermission("") Then
+        If My.Forms.SessionInfo.CurrentRole.SelectedIndex <> 0 And Not AppSettings.HasPermission("") Then
             MsgBox("", MsgBoxStyle.Information)
             Exit Sub
         End If

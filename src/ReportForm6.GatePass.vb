@@ -127,14 +127,14 @@ Partial Public Class ReportForm6
         ' And evaluates both sides, so CanEdit("GIOM") is called even when the selected index is
         ' 0. The edit check applies only to a non-zero index, while the add check applies to
         ' everyone.
-        If GetSelectedIndex(MyServices2.Forms.SessionInfo.CurrentRole) <> 0 And Not AppSettings.CanEdit("GIOM") Then
+        If GetSelectedIndex(My.Forms.SessionInfo.CurrentRole) <> 0 And Not AppSettings.CanEdit("GIOM") Then
             Call ShowMessageBox("You Do Not Have Edit Permission...!", MsgBoxStyle.Information, Nothing)
         ElseIf Not AppSettings.CanAdd("GIOM") Then
             Call ShowMessageBox("You Do Not Have Add New Permission...!", MsgBoxStyle.Information, Nothing)
         ElseIf GetSelectedRowsCount(ItemGridView) = 1 Then
             If ObjectsEqual(GetFocusedCellValue(ItemGridView, "IMPORT_CODE"), ParseNumber(GetControlText(TotalLabel)), False) Then
                 AppSettings.ViewName = "VIEW_GIO_M"
-                Call ShowFormDialog(MyServices2.Forms.ImportView)
+                Call ShowFormDialog(My.Forms.ImportView)
             Else
                 Call ShowMessageBox("Close This Tabbing and Try Again...!", MsgBoxStyle.Information, Nothing)
             End If
@@ -185,7 +185,7 @@ Partial Public Class ReportForm6
     End Sub
     Private Sub StartExport(sender As Object, e As EventArgs)
         AppSettings.ImportMode = "IMPORT_EXP"
-        Call ShowFormDialog(MyServices2.Forms.ExportView)
+        Call ShowFormDialog(My.Forms.ExportView)
     End Sub
     Private Sub ChooseImportFile(sender As Object, e As EventArgs)
         Call SetFileFilter(_dialogOpen, "Expense Slip")

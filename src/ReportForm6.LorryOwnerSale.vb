@@ -29,7 +29,7 @@ Partial Public Class ReportForm6
         _sqlText = "..." & accountId & "..." & code & "..." & AppSettings.CompanyId
         headId = CInt(_command.funExeScr(_sqlText))
         InsertEntry(accountId, methodId, periodId, headId, recordId, entryDate)
-        _sqlText = "..." & accountId & "..." & headId & "..." & AppSettings.CompanyId & "..." & MyServices2.Computer.Name & "..." & AppSettings.UserName & "..."
+        _sqlText = "..." & accountId & "..." & headId & "..." & AppSettings.CompanyId & "..." & My.Computer.Name & "..." & AppSettings.UserName & "..."
         Dim voucherId As Integer = CInt(_command.funExeScr(_sqlText))
         _command.SetCommand("...", CommandKind.StoredProcedure)
         _command.AddParameter("...", SqlDataType.int, recordId, ParamDirection.Input, True)
@@ -139,7 +139,7 @@ Partial Public Class ReportForm6
             _command.AddParameter("...", SqlDataType.varchar, "...", ParamDirection.Input, True)
             _command.AddParameter("...", SqlDataType.DateTime, DBNull.Value, ParamDirection.Input, True)
         End If
-        _command.AddParameter("...", SqlDataType.varchar, MyServices2.Computer.Name, ParamDirection.Input, True)
+        _command.AddParameter("...", SqlDataType.varchar, My.Computer.Name, ParamDirection.Input, True)
         _command.AddParameter("...", SqlDataType.DateTime, DateTime.Now.ToString(AppSettings.DateFormat & "..."), ParamDirection.Input, True)
         _command.AddParameter("...", SqlDataType.varchar, AppSettings.UserName, ParamDirection.Input, True)
         If PrintCheck.Checked Then
@@ -187,7 +187,7 @@ Partial Public Class ReportForm6
             _command.AddParameter("...", SqlDataType.varchar, "...", ParamDirection.Input, True)
             _command.AddParameter("...", SqlDataType.DateTime, DBNull.Value, ParamDirection.Input, True)
         End If
-        _command.AddParameter("...", SqlDataType.varchar, MyServices2.Computer.Name, ParamDirection.Input, True)
+        _command.AddParameter("...", SqlDataType.varchar, My.Computer.Name, ParamDirection.Input, True)
         _command.AddParameter("...", SqlDataType.DateTime, DateTime.Now.ToString(AppSettings.DateFormat & "..."), ParamDirection.Input, True)
         _command.AddParameter("...", SqlDataType.varchar, AppSettings.UserName, ParamDirection.Input, True)
         If isPrinted Then
@@ -249,7 +249,7 @@ Partial Public Class ReportForm6
             viewer = New ReportViewerForm("", Nothing, "", False)
             viewer.StiViewer.Report = report
             viewer.StiViewer.Refresh()
-            viewer.MdiParent = MyServices2.Forms.SessionInfo
+            viewer.MdiParent = My.Forms.SessionInfo
             viewer.Show()
             If saveCopy And saveCopy Then
                 If Not IO.Directory.Exists(Application.StartupPath & "...") Then
@@ -330,20 +330,20 @@ Partial Public Class ReportForm6
             If printDirect Then
                 document.PrintToPrinter(1, False, 0, 0)
             Else
-                MyServices2.Forms.ReportConfig.CrystalViewer.ReportSource = document
+                My.Forms.ReportConfig.CrystalViewer.ReportSource = document
                 inViewer = True
-                MyServices2.Forms.ReportConfig.CrystalViewer.Refresh()
-                MyServices2.Forms.ReportConfig.Show()
+                My.Forms.ReportConfig.CrystalViewer.Refresh()
+                My.Forms.ReportConfig.Show()
             End If
         Else
             Select Case Math.Round(Val(InputBox("..." & AppSettings.PrintCopies & "...", "...", "...")))
                 Case 1
                     document.PrintToPrinter(CInt(CDbl(AppSettings.PrintCopies)), False, 0, 0)
                 Case 2
-                    MyServices2.Forms.ReportConfig.CrystalViewer.ReportSource = document
+                    My.Forms.ReportConfig.CrystalViewer.ReportSource = document
                     inViewer = True
-                    MyServices2.Forms.ReportConfig.CrystalViewer.Refresh()
-                    MyServices2.Forms.ReportConfig.Show()
+                    My.Forms.ReportConfig.CrystalViewer.Refresh()
+                    My.Forms.ReportConfig.Show()
             End Select
         End If
         If saveCopy And saveCopy Then
@@ -351,9 +351,9 @@ Partial Public Class ReportForm6
                 IO.Directory.CreateDirectory(Application.StartupPath & "...")
             End If
             Dim savePath As String = Application.StartupPath & "..." & QuantityTextBox.Text & "..." & documentNo & "..."
-            MyServices2.Forms.ReportConfig.CrystalViewer.ReportSource = document
+            My.Forms.ReportConfig.CrystalViewer.ReportSource = document
             inViewer = True
-            MyServices2.Forms.ReportConfig.CrystalViewer.Refresh()
+            My.Forms.ReportConfig.CrystalViewer.Refresh()
             document.ExportToDisk(ExportFormatType.PortableDocFormat, savePath)
         End If
         If Not inViewer Then

@@ -220,13 +220,13 @@ Partial Public Class ReportForm6
         End If
         Select Case AppSettings.CallerForm
             Case ""
-                _sqlText = "" & filter & "" & Format(DateToPicker.Value, AppSettings.DateFormat) & "" & Format(DateFromPicker.Value, AppSettings.DateFormat) & "" & Val(MyServices2.Forms.JobListForm.JobGridView.GetFocusedRowCellValue("")) & ""
+                _sqlText = "" & filter & "" & Format(DateToPicker.Value, AppSettings.DateFormat) & "" & Format(DateFromPicker.Value, AppSettings.DateFormat) & "" & Val(My.Forms.JobListForm.JobGridView.GetFocusedRowCellValue("")) & ""
                 AppSettings.CallerForm = ""
             Case ""
-                _sqlText = "" & Format(DateToPicker.Value, AppSettings.DateFormat) & "" & Format(DateFromPicker.Value, AppSettings.DateFormat) & "" & Val(MyServices2.Forms.SelectionForm.SelectionGrid.CurrentRow.Cells("").Value) & ""
+                _sqlText = "" & Format(DateToPicker.Value, AppSettings.DateFormat) & "" & Format(DateFromPicker.Value, AppSettings.DateFormat) & "" & Val(My.Forms.SelectionForm.SelectionGrid.CurrentRow.Cells("").Value) & ""
                 AppSettings.CallerForm = ""
             Case ""
-                _sqlText = "" & Format(DateToPicker.Value, AppSettings.DateFormat) & "" & Format(DateFromPicker.Value, AppSettings.DateFormat) & "" & Val(MyServices2.Forms.SelectionForm.SelectionGrid.CurrentRow.Cells("").Value) & ""
+                _sqlText = "" & Format(DateToPicker.Value, AppSettings.DateFormat) & "" & Format(DateFromPicker.Value, AppSettings.DateFormat) & "" & Val(My.Forms.SelectionForm.SelectionGrid.CurrentRow.Cells("").Value) & ""
                 AppSettings.CallerForm = ""
             Case Else
                 _sqlText = "" & filter & "" & Format(DateToPicker.Value, AppSettings.DateFormat) & "" & Format(DateFromPicker.Value, AppSettings.DateFormat) & "" & filterText & ""

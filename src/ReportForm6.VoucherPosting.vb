@@ -37,7 +37,7 @@ Partial Public Class ReportForm6
             _command.AddParameter("", SqlDataType.varchar, "", ParamDirection.Input, True)
             _command.AddParameter("", SqlDataType.DateTime, DBNull.Value, ParamDirection.Input, True)
         End If
-        _command.AddParameter("", SqlDataType.varchar, MyServices2.Computer.Name, ParamDirection.Input, True)
+        _command.AddParameter("", SqlDataType.varchar, My.Computer.Name, ParamDirection.Input, True)
         _command.AddParameter("", SqlDataType.DateTime, Date.Now.ToString(AppSettings.DateFormat & ""), ParamDirection.Input, True)
         _command.AddParameter("", SqlDataType.varchar, AppSettings.UserName, ParamDirection.Input, True)
         _command.AddParameter("", SqlDataType.varchar, "", ParamDirection.Input, True)
@@ -69,7 +69,7 @@ Partial Public Class ReportForm6
         _command.AddParameter("", SqlDataType.varchar, PriceTextBox.Text, ParamDirection.Input, True)
         _command.AddParameter("", SqlDataType.int, 0, ParamDirection.Input, True)
         _command.AddParameter("", SqlDataType.int, Val(AmountLabel.Text), ParamDirection.Input, True)
-        _command.AddParameter("", SqlDataType.varchar, MyServices2.Computer.Name, ParamDirection.Input, True)
+        _command.AddParameter("", SqlDataType.varchar, My.Computer.Name, ParamDirection.Input, True)
         _command.AddParameter("", SqlDataType.DateTime, Date.Now.ToString(AppSettings.DateFormat & ""), ParamDirection.Input, True)
         _command.AddParameter("", SqlDataType.varchar, AppSettings.UserName, ParamDirection.Input, True)
         _command.AddParameter("", SqlDataType.varchar, "", ParamDirection.Input, True)
@@ -104,7 +104,7 @@ Partial Public Class ReportForm6
         _sqlText = "" & accountId & "" & itemName
         subAccountId = CInt(_command.ExecuteScalar(_sqlText))
         InsertAdjustment(accountId, customerId, referenceId, subAccountId, documentId, description, amount, notes, isPosted)
-        _sqlText = "" & accountId & "" & subAccountId & "" & AppSettings.CompanyId & "" & MyServices2.Computer.Name & "" & AppSettings.UserName & ""
+        _sqlText = "" & accountId & "" & subAccountId & "" & AppSettings.CompanyId & "" & My.Computer.Name & "" & AppSettings.UserName & ""
         Dim entryId As Integer = CInt(_command.ExecuteScalar(_sqlText))
         _command.SetCommand("", CommandKind.StoredProcedure)
         _command.AddParameter("", SqlDataType.int, 0, ParamDirection.Input, True)

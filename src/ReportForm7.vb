@@ -102,13 +102,13 @@ Public Class ReportForm7
 
         Select Case AppSettings.pPK_CodeOfSubSubSubClassificationOfTheAmount
             Case "ubjm.zbuo.zqs"
-                qqqLabelCatalogueId.Text = MyServices2.Forms.AltLabelSet.qqqHotelId.Text
-                PriceLabel.Text = MyServices2.Forms.AltLabelSet.qqqTypeOfAccommodationId.Text
-                qqqCatalogueId.Text = MyServices2.Forms.AltLabelSet.qqqGridView.GetFocusedRowCellValue("idHotel")
+                qqqLabelCatalogueId.Text = My.Forms.AltLabelSet.qqqHotelId.Text
+                PriceLabel.Text = My.Forms.AltLabelSet.qqqTypeOfAccommodationId.Text
+                qqqCatalogueId.Text = My.Forms.AltLabelSet.qqqGridView.GetFocusedRowCellValue("idHotel")
             Case "ubjm.zbuo.zbmf.mfzz"
-                qqqLabelCatalogueId.Text = MyServices2.Forms.BaseLabelSet.qqqHotelId.Text
-                PriceLabel.Text = MyServices2.Forms.BaseLabelSet.qqqTypeOfAccommodationId.Text
-                qqqCatalogueId.Text = MyServices2.Forms.BaseLabelSet.qqqGridView.GetFocusedRowCellValue("idHotel")
+                qqqLabelCatalogueId.Text = My.Forms.BaseLabelSet.qqqHotelId.Text
+                PriceLabel.Text = My.Forms.BaseLabelSet.qqqTypeOfAccommodationId.Text
+                qqqCatalogueId.Text = My.Forms.BaseLabelSet.qqqGridView.GetFocusedRowCellValue("idHotel")
         End Select
 
         ' The form is closed before the table is built, so an unknown hotel never shows an empty
@@ -171,11 +171,11 @@ Public Class ReportForm7
         Next i
         Select Case AppSettings.pPK_CodeOfSubSubSubClassificationOfTheAmount
             Case "ubjm.zbuo.zqs"
-                MyServices2.Forms.AltLabelSet.qqqRefreshButton.PerformClick()
-                MyServices2.Forms.AltLabelSet.qqqFillDatagridWithAllRecords(AppSettings.DefaultFilter, 0)
+                My.Forms.AltLabelSet.qqqRefreshButton.PerformClick()
+                My.Forms.AltLabelSet.qqqFillDatagridWithAllRecords(AppSettings.DefaultFilter, 0)
             Case "ubjm.zbuo.zbmf.mfzz"
-                MyServices2.Forms.BaseLabelSet.qqqRefreshButton.PerformClick()
-                MyServices2.Forms.BaseLabelSet.qqqFillDatagridWithAllRecords(AppSettings.DefaultFilter, 0, "")
+                My.Forms.BaseLabelSet.qqqRefreshButton.PerformClick()
+                My.Forms.BaseLabelSet.qqqFillDatagridWithAllRecords(AppSettings.DefaultFilter, 0, "")
         End Select
         ' Clearing the code means the next open finds no case and closes at once until the opener
         ' sets it again. Cancel does not clear it.

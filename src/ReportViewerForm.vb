@@ -41,21 +41,21 @@ Public Class ReportViewerForm
         ' Only "Federal" fills variables and registers data; any other option shows the bare
         ' template.
         If _option = "Federal" Then
-            dsSch("VariableDate") = MyServices2.Forms.ListingForm.bqzf.Text
-            dsSch("VariableMonth") = Trim(MyServices2.Forms.ListingForm.bqzg.Text)
+            dsSch("VariableDate") = My.Forms.ListingForm.bqzf.Text
+            dsSch("VariableMonth") = Trim(My.Forms.ListingForm.bqzg.Text)
             ' Needs at least one SessionInfo row; Fia, Atmn and Cdfv take the first row, the next
             ' three the last.
-            dsSch("VariableFia") = Val(MyServices2.Forms.ListingForm.SessionInfo.Rows(0).Cells("Column_1").Value)
-            dsSch("VariableAtmn") = Val(MyServices2.Forms.ListingForm.SessionInfo.Rows(0).Cells("Column_1").Value)
-            dsSch("VariableCdfv") = Val(MyServices2.Forms.ListingForm.SessionInfo.Rows(0).Cells("Column_1").Value)
-            dsSch("VariableFija") = Val(MyServices2.Forms.ListingForm.SessionInfo.Rows(MyServices2.Forms.ListingForm.SessionInfo.Rows.Count - 1).Cells("Column_1").Value)
-            dsSch("VariableTa") = Val(MyServices2.Forms.ListingForm.SessionInfo.Rows(MyServices2.Forms.ListingForm.SessionInfo.Rows.Count - 1).Cells("Column_1").Value)
-            dsSch("VariableFjat") = MyServices2.Forms.ListingForm.SessionInfo.Rows(MyServices2.Forms.ListingForm.SessionInfo.Rows.Count - 1).Cells("Column_1").Value
+            dsSch("VariableFia") = Val(My.Forms.ListingForm.SessionInfo.Rows(0).Cells("Column_1").Value)
+            dsSch("VariableAtmn") = Val(My.Forms.ListingForm.SessionInfo.Rows(0).Cells("Column_1").Value)
+            dsSch("VariableCdfv") = Val(My.Forms.ListingForm.SessionInfo.Rows(0).Cells("Column_1").Value)
+            dsSch("VariableFija") = Val(My.Forms.ListingForm.SessionInfo.Rows(My.Forms.ListingForm.SessionInfo.Rows.Count - 1).Cells("Column_1").Value)
+            dsSch("VariableTa") = Val(My.Forms.ListingForm.SessionInfo.Rows(My.Forms.ListingForm.SessionInfo.Rows.Count - 1).Cells("Column_1").Value)
+            dsSch("VariableFjat") = My.Forms.ListingForm.SessionInfo.Rows(My.Forms.ListingForm.SessionInfo.Rows.Count - 1).Cells("Column_1").Value
             dsSch("VariableSubdiv") = AppSettings.ReportCompName
 
             ' "00" pads to two digits, e.g. 5 becomes "05".
-            dsSch("VariableNr") = MyServices2.Forms.ListingForm.bqzd.Value.ToString("00")
-            dsSch("VariableData") = MyServices2.Forms.ListingForm.bqzc.Value.ToString("dd / MM / yyyy")
+            dsSch("VariableNr") = My.Forms.ListingForm.bqzd.Value.ToString("00")
+            dsSch("VariableData") = My.Forms.ListingForm.bqzc.Value.ToString("dd / MM / yyyy")
 
             dsSch.RegData("SqlFile", sds.Tables("SFis"))
         End If

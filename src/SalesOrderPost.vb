@@ -238,7 +238,7 @@ Public Class RecordForm3
         ' The table name comes from the RoleData row at the index of the current role selection,
         ' so the role list and RoleData rows must stay in the same order. LoadSelectedRow reads
         ' from the same table.
-        Dim tableName As String = CStr(AppSettings.RoleData.Tables(0).Rows(MyServices2.Forms.SessionInfo.CurrentRole.SelectedIndex)(""))
+        Dim tableName As String = CStr(AppSettings.RoleData.Tables(0).Rows(My.Forms.SessionInfo.CurrentRole.SelectedIndex)(""))
         ' Only edit mode (mode = 0) runs this statement before the amount is written. New records
         ' go straight to the statements below.
         If mode = 0 Then
@@ -521,7 +521,7 @@ Public Class RecordForm3
             ActiveCheck.Checked = CBool(RecordView.GetFocusedRowCellValue(""))
             ' Amount and tax are read from the same role-dependent table that SaveDetail writes
             ' to.
-            Dim tableName As String = CStr(AppSettings.RoleData.Tables(0).Rows(MyServices2.Forms.SessionInfo.CurrentRole.SelectedIndex)(""))
+            Dim tableName As String = CStr(AppSettings.RoleData.Tables(0).Rows(My.Forms.SessionInfo.CurrentRole.SelectedIndex)(""))
             query = "" & tableName & "" & Val(IdLabel.Text)
             AmountBox.Text = CStr(db.ExecuteScalar(query))
             query = "" & tableName & "" & Val(IdLabel.Text)
@@ -635,7 +635,7 @@ Public Class RecordForm3
     Private Sub NewButton_Click(ByVal sender As Object, ByVal e As EventArgs) Handles NewButton.Click
         ' And does not short-circuit, so HasModuleAccess is called even when the role at index 0
         ' is selected. That role passes this check either way.
-        If MyServices2.Forms.SessionInfo.CurrentRole.SelectedIndex <> 0 And Not AppSettings.HasModuleAccess("") Then
+        If My.Forms.SessionInfo.CurrentRole.SelectedIndex <> 0 And Not AppSettings.HasModuleAccess("") Then
             MsgBox("", MsgBoxStyle.Information)
             Exit Sub
         End If
@@ -647,7 +647,7 @@ Public Class RecordForm3
     End Sub
 
     Private Sub EditButton_Click(ByVal sender As Object, ByVal e As EventArgs) Handles EditButton.Click
-        If MyServices2.Forms.SessionInfo.CurrentRole.SelectedIndex <> 0 And Not AppSettings.HasModuleAccess("") Then
+        If My.Forms.SessionInfo.CurrentRole.SelectedIndex <> 0 And Not AppSettings.HasModuleAccess("") Then
             MsgBox("", MsgBoxStyle.Information)
             Exit Sub
         End If
@@ -714,7 +714,7 @@ Public Class RecordForm3
     End Sub
 
     Private Sub DeleteButton_Click(ByVal sender As Object, ByVal e As EventArgs) Handles DeleteButton.Click
-        If MyServices2.Forms.SessionInfo.CurrentRole.SelectedIndex <> 0 And Not AppSettings.HasModuleAccess("") Then
+        If My.Forms.SessionInfo.CurrentRole.SelectedIndex <> 0 And Not AppSettings.HasModuleAccess("") Then
             MsgBox("", MsgBoxStyle.Information)
             Exit Sub
         End If
@@ -776,7 +776,7 @@ Public Class RecordForm3
     Private Sub RecordView_DoubleClick(ByVal sender As Object, ByVal e As EventArgs) Handles RecordView.DoubleClick
         If RecordView.GetSelectedRows().Length <> 0 Then
             LoadSelectedRow()
-            If MyServices2.Forms.SessionInfo.CurrentRole.SelectedIndex <> 0 And Not AppSettings.HasModuleAccess("") Then
+            If My.Forms.SessionInfo.CurrentRole.SelectedIndex <> 0 And Not AppSettings.HasModuleAccess("") Then
                 MsgBox("", MsgBoxStyle.Information)
                 Exit Sub
             End If
@@ -839,7 +839,7 @@ Public Class RecordForm3
             AppSettings.LookupKey = CStr(e.KeyChar)
             If sender.Equals(ReadonlyBox) Then
                 AppSettings.LookupQuery = CStr("" & Replace(CStr(CallByName(sender, "", CallType.Get)), "'", "''") & "")
-                MyServices2.Forms.LookupForm.ShowDialog()
+                My.Forms.LookupForm.ShowDialog()
             End If
         End If
     End Sub
@@ -866,7 +866,7 @@ Public Class RecordForm3
         Select Case e.KeyCode
             Case Keys.F1
                 AppSettings.LookupQuery = CStr("" & Replace(CStr(CallByName(sender, "", CallType.Get)), "'", "''") & "")
-                MyServices2.Forms.LookupForm.ShowDialog()
+                My.Forms.LookupForm.ShowDialog()
             Case Keys.F2
                 If Trim(CStr(CallByName(sender, "", CallType.Get))) = "" Then
                     MsgBox("" & CallByName(sender, "", CallType.Get), MsgBoxStyle.Information)
@@ -884,7 +884,7 @@ Public Class RecordForm3
 
     Private Sub LookupBox_DoubleClick(ByVal sender As Object, ByVal e As EventArgs) Handles LookupBox.DoubleClick, ReadonlyBox.DoubleClick, SecondLookupBox.DoubleClick
         AppSettings.LookupQuery = CStr("" & Replace(CStr(CallByName(sender, "", CallType.Get)), "'", "''") & "")
-        MyServices2.Forms.LookupForm.ShowDialog()
+        My.Forms.LookupForm.ShowDialog()
     End Sub
 
     Private Sub ReloadButton_Click(ByVal sender As Object, ByVal e As EventArgs) Handles ReloadButton.Click
@@ -1054,9 +1054,9 @@ Public Class RecordForm3
         End If
         AppSettings.DetailCaption = ""
         ' Opened as an MDI child of the session form.
-        MyServices2.Forms.DetailForm.MdiParent = MyServices2.Forms.SessionInfo
-        MyServices2.Forms.DetailForm.Show()
-        MyServices2.Forms.DetailForm.FirstInput.Focus()
+        My.Forms.DetailForm.MdiParent = My.Forms.SessionInfo
+        My.Forms.DetailForm.Show()
+        My.Forms.DetailForm.FirstInput.Focus()
     End Sub
 
     Private Sub GridMenuItem_Click(ByVal sender As Object, ByVal e As EventArgs) Handles GridMenuItem.Click

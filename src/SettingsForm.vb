@@ -12,14 +12,14 @@ Partial Public Class SettingsForm
     Private Sub Cargar(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         Select Case AppSettings.bwkc
             Case "frmRecepcionDespachosXML"
-                codcliente = MyServices2.Forms.BaseLabelSet.apgc.GetFocusedRowCellValue("Nombre Cliente")
-                nombcliente = MyServices2.Forms.BaseLabelSet.apgc.GetFocusedRowCellValue("numpedido")
-                fecha = MyServices2.Forms.BaseLabelSet.apbm.Text
+                codcliente = My.Forms.BaseLabelSet.apgc.GetFocusedRowCellValue("Nombre Cliente")
+                nombcliente = My.Forms.BaseLabelSet.apgc.GetFocusedRowCellValue("numpedido")
+                fecha = My.Forms.BaseLabelSet.apbm.Text
 
             Case "frmRecepcionDespachosXMLFV"
-                codcliente = MyServices2.Forms.AltLabelSet.anfn.GetFocusedRowCellValue("Cod. Cliente")
-                nombcliente = MyServices2.Forms.AltLabelSet.anfn.GetFocusedRowCellValue("Nomb. Cliente")
-                fecha = MyServices2.Forms.AltLabelSet.anee.Text
+                codcliente = My.Forms.AltLabelSet.anfn.GetFocusedRowCellValue("Cod. Cliente")
+                nombcliente = My.Forms.AltLabelSet.anfn.GetFocusedRowCellValue("Nomb. Cliente")
+                fecha = My.Forms.AltLabelSet.anee.Text
 
         End Select
 

@@ -377,7 +377,7 @@ Public Class Transport_Information
 
         ' Role index 0 bypasses only this first check; the ElseIf check applies to every role. And
         ' does not short-circuit, so HasAccess is evaluated for index 0 as well.
-        If MyServices2.Forms.SessionInfo.CurrentRole.SelectedIndex <> 0 And AppSettings.HasAccess("Master Detail_Insert") = False Then
+        If My.Forms.SessionInfo.CurrentRole.SelectedIndex <> 0 And AppSettings.HasAccess("Master Detail_Insert") = False Then
             MsgBox("You do not have access to add new data. Contact administrator to grant permission.", MsgBoxStyle.Information)
             Exit Sub
         ElseIf AppSettings.CanAdd("Master Detail_Update") = False Then
@@ -391,7 +391,7 @@ Public Class Transport_Information
     Private Sub EditButton_Click(sender As Object, e As EventArgs) Handles EditButton.Click
 
         ' Same permission pattern as NewButton_Click.
-        If MyServices2.Forms.SessionInfo.CurrentRole.SelectedIndex <> 0 And AppSettings.HasAccess("Master Detail_Update") = False Then
+        If My.Forms.SessionInfo.CurrentRole.SelectedIndex <> 0 And AppSettings.HasAccess("Master Detail_Update") = False Then
             MsgBox("You do not have access to modify data. Contact administrator to grant permission.", MsgBoxStyle.Information)
             Exit Sub
         ElseIf AppSettings.CanEdit("Master Detail_Insert") = False Then
@@ -435,7 +435,7 @@ Public Class Transport_Information
 
     Private Sub DeleteButton_Click(sender As Object, e As EventArgs) Handles DeleteButton.Click
         ' Same permission pattern as NewButton_Click, run before any database work.
-        If MyServices2.Forms.SessionInfo.CurrentRole.SelectedIndex <> 0 And AppSettings.HasAccess("Master Detail_Update") = False Then
+        If My.Forms.SessionInfo.CurrentRole.SelectedIndex <> 0 And AppSettings.HasAccess("Master Detail_Update") = False Then
             MsgBox("You do not have access to delete data. Contact administrator to grant permission.", MsgBoxStyle.Information)
             Exit Sub
         ElseIf AppSettings.CanDelete("Master Detail_Insert") = False Then
@@ -498,7 +498,7 @@ Public Class Transport_Information
                 MsgBox("You do not have access to add new data. Contact administrator to grant permission", MsgBoxStyle.Information)
                 Exit Sub
             End If
-            If MyServices2.Forms.SessionInfo.CurrentRole.SelectedIndex <> 0 And AppSettings.HasAccess("Master Detail_Update") = False Then
+            If My.Forms.SessionInfo.CurrentRole.SelectedIndex <> 0 And AppSettings.HasAccess("Master Detail_Update") = False Then
                 MsgBox("You do not have access to modify data. Contact administrator to grant permission.", MsgBoxStyle.Information)
                 Exit Sub
             End If
@@ -552,7 +552,7 @@ Public Class Transport_Information
                 ' Lookup_Type is the control's Tag, so changing a Tag in the designer changes
                 ' which lookup list opens.
                 AppSettings.bvyi = "SELECT * FROM V_Lookup WHERE Lookup_Type = N'" & sender.Tag & "'"
-                MyServices2.Forms.citf.ShowDialog()
+                My.Forms.citf.ShowDialog()
             End If
         End If
     End Sub
@@ -563,7 +563,7 @@ Public Class Transport_Information
             ' in T_Code_Master unless LookupEntryExists reports it as already present.
             Case Keys.F1
                 AppSettings.bvyi = "SELECT * FROM V_Lookup WHERE Lookup_Type = N'" & sender.Tag & "'"
-                MyServices2.Forms.citf.ShowDialog()
+                My.Forms.citf.ShowDialog()
             Case Keys.F2
                 ' Empty or blank text is refused before any check or insert.
                 If Trim(sender.Text) = "" Then
@@ -581,7 +581,7 @@ Public Class Transport_Information
 
     Private Sub Field_DoubleClick(sender As Object, e As EventArgs) Handles DetailTextBox.DoubleClick, SourceTextBox.DoubleClick, CodeTextBox.DoubleClick
         AppSettings.bvyi = "SELECT * FROM V_Lookup WHERE Lookup_Type = N'" & sender.Tag & "'"
-        MyServices2.Forms.citf.ShowDialog()
+        My.Forms.citf.ShowDialog()
     End Sub
 
     Private Sub ExportExcelItem_Click(sender As Object, e As EventArgs) Handles ExportExcelItem.Click

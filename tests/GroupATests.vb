@@ -162,10 +162,10 @@ Public Class GroupATests
         SeedStoreLists()
         Exec("UPDATE UserRights SET CanOpen = 0 WHERE UserId = 'A1' AND RightCode = 'MsStore'")
         FirstRole()
-        MyServices2.Forms.SessionInfo.CurrentRole.Items.Add("Branch")
+        My.Forms.SessionInfo.CurrentRole.Items.Add("Branch")
         Dim addModes As New List(Of Boolean)
         For Each index In {0, 1}
-            MyServices2.Forms.SessionInfo.CurrentRole.SelectedIndex = index
+            My.Forms.SessionInfo.CurrentRole.SelectedIndex = index
             Using f = Open(New CodeMaintenanceForm2)
                 Answering(DialogResult.OK, Sub() f._newButton.PerformClick())
                 addModes.Add(f._saveButton.Enabled)

@@ -149,7 +149,7 @@ Public Class GroupETests
         first = CInt(Query("SELECT MIN(id) FROM 支出表").Rows(0)(0))
         Exec("UPDATE 支出表 SET 部门id = @p0 WHERE 部门id = 5", first)
         AppSettings.FuncName = "付款登记"
-        MyServices2.Forms.AltLabelSet.IdLabel.Text = CStr(first)
+        My.Forms.AltLabelSet.IdLabel.Text = CStr(first)
         For Each code In {"发票管理", "发票引入", "发票引入-修改"}
             Grant(code)
         Next

@@ -267,9 +267,9 @@ Public Class GroupGTests
         ' An account opened: its listing, told the account.
         screen.SummaryGrid.CurrentCell = screen.SummaryGrid.Rows(0).Cells("Column25")
         Raise(screen.SummaryGrid, "OnCellDoubleClick", New DataGridViewCellEventArgs(0, 0))
-        Assert.Contains(MyServices2.Forms.ListingForm, MyServices2.Forms.SessionInfo.MdiChildren)
+        Assert.Contains(My.Forms.ListingForm, My.Forms.SessionInfo.MdiChildren)
         Assert.Equal({"1", "Kas Besar"}, {AppSettings.ListingId, AppSettings.ListingText})
-        MyServices2.Forms.ListingForm.Close()
+        My.Forms.ListingForm.Close()
         screen.Close()
     End Sub
 

@@ -26,7 +26,7 @@ Friend Module ScreenTestSupport
 
     ' The main window's role combo with one role, the first (unrestricted) one, chosen.
     Friend Sub FirstRole()
-        Dim role = MyServices2.Forms.SessionInfo.CurrentRole
+        Dim role = My.Forms.SessionInfo.CurrentRole
         role.Items.Clear()
         role.Items.Add("HO")
         role.SelectedIndex = 0
