@@ -1,4 +1,4 @@
-' The report classes that rz.Designer.vb's cached report sources One to Ten create. Their .rpt
+' The report classes that CachedReportSources.Designer.vb's cached report sources One to Ten create. Their .rpt
 ' layouts are not in this repository and no class of src stands for them, so each is a Crystal
 ' report with no layout of its own.
 Public Class TertiaryReport2
