@@ -526,9 +526,6 @@ Public Class DataAccess3
     Public Function execute_scalar(sql As String) As Object
         Return ExecuteScalar(sql)
     End Function
-    Public Function ExecuteReader(sql As String) As Object
-        Return ExecuteScalar(sql)
-    End Function
     Public Function ExecuteScaler(sql As String) As Object
         Return ExecuteScalar(sql)
     End Function

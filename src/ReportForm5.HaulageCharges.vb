@@ -187,7 +187,7 @@ Partial Public Class ReportForm5
             Next
 
             sSQL = "SELECT CarryID FROM TCScha3 WHERE CarryID=" & Val(Label36.Text)
-            Carryid = CInt(var.ExecuteReader(sSQL))
+            Carryid = CInt(var.ExecuteScalar(sSQL))
 
             Property1 = ">>"
             ' With no carry ID the TCScha3CarryID variable is blanked and TCScha1Price keeps ">>".
@@ -195,17 +195,17 @@ Partial Public Class ReportForm5
                 st("TCScha3CarryID") = ""
             Else
                 sSQL = "SELECT FIRST TCScha1.TCSchA1_receiptNo From TCScha1 WHERE TCScha1_CarryID= " & Carryid & ""
-                Property1 = CStr(var.ExecuteReader(sSQL))
+                Property1 = CStr(var.ExecuteScalar(sSQL))
             End If
             dAdvanceGet = 0
             sSQL = "SELECT SUM(TCScha4_Price) FROM TCScha4 WHERE TCScha4_CarryID= " & Carryid
-            dAdvanceGet = CDbl(var.ExecuteReader(sSQL))
+            dAdvanceGet = CDbl(var.ExecuteScalar(sSQL))
             dAdvance = 0
             sSQL = "SELECT SUM(TCScha4_VATPrice) FROM TCScha4 WHERE TCScha4_CarryID= " & Carryid & " AND TCScha4_TradingPartnerID= " & CustomerLookup.EditValue
-            dAdvance = CDbl(var.ExecuteReader(sSQL))
+            dAdvance = CDbl(var.ExecuteScalar(sSQL))
             dAdvanceDecrease = 0
             sSQL = "SELECT SUM(TCScha4_VATPrice) FROM TCScha4 WHERE TCScha4_CarryID= " & Carryid & " AND TCScha4_TradingPartnerID= " & _lookupCategory.EditValue
-            dAdvanceDecrease = CDbl(var.ExecuteReader(sSQL))
+            dAdvanceDecrease = CDbl(var.ExecuteScalar(sSQL))
 
             st("CompanyName") = AppSettings.CompanyName
             st("prWeight") = "" & AppSettings.RvId
@@ -312,14 +312,14 @@ Partial Public Class ReportForm5
             crParameterFieldDefinition.ApplyCurrentValues(crParameterValues)
 
             sSQL = "SELECT CarryID FROM TCScha3 WHERE CarryID=" & Val(Label36.Text)
-            ch2 = CInt(var.ExecuteReader(sSQL))
+            ch2 = CInt(var.ExecuteScalar(sSQL))
 
             ' A zero carry ID, or a query that returns Nothing, puts 0 into TCScha3CarryID.
             If ch2 = 0 Then
                 crParameterDiscreteValue.Value = 0
             Else
                 sSQL = "SELECT TCScha1_NewReceiptNo FROM TCScha1  WHERE (TCScha1_CarryID = " & ch2 & ")"
-                crParameterDiscreteValue.Value = var.ExecuteReader(sSQL)
+                crParameterDiscreteValue.Value = var.ExecuteScalar(sSQL)
                 If crParameterDiscreteValue.Value = Nothing Then
                     crParameterDiscreteValue.Value = 0
                 End If
@@ -393,7 +393,7 @@ Partial Public Class ReportForm5
         ' LotTextBox is overwritten with the loaded quantity read from TCScha2. ExportSelection
         ' later puts this value into [Lot].
         sSQL = "SELECT TCScha2_TotalQuantityLoad FROM TCScha2 WHERE TCScha2_carryid= " & Val(Label1.Text)
-        LotTextBox.Text = CStr(var.ExecuteReader(sSQL))
+        LotTextBox.Text = CStr(var.ExecuteScalar(sSQL))
         ' The amount may not exceed the loaded quantity only in "QuantityLoad" mode. In other
         ' modes any positive amount passes.
         If AppSettings.QuantityLoadMode = "QuantityLoad" Then
@@ -517,7 +517,7 @@ Partial Public Class ReportForm5
 
             ' Deletion goes ahead only when TCSchA2_GuaranteeF is 0. Any other value is treated as
             ' billed, and nothing is deleted.
-            If var.ExecuteReader(sSQL) = 0 Then
+            If var.ExecuteScalar(sSQL) = 0 Then
                 ' TCScha4 rows are matched by the value in Label36, while the TCScha2 row below is
                 ' matched by Label1.
                 sSQL = "DELETE FROM TCScha4 WHERE TCScha4_CarryID=" & Val(Label36.Text)
