@@ -664,9 +664,6 @@ Public Class DataAccess3
     Public Sub ExecSQL_Data(sql As String, ds As DataSet)
         FillDataSet(sql, ds)
     End Sub
-    Public Sub Execute(sql As String, ds As DataSet)
-        FillDataSet(sql, ds)
-    End Sub
     Public Sub execute_query(sql As String, ds As DataSet)
         FillDataSet(sql, ds)
     End Sub

@@ -83,7 +83,7 @@ Partial Public Class ReportForm10
             End If
         End If
 
-        _dataAccess.Execute(_commandText, _cacheDataSet)
+        _dataAccess.FillDataSet(_commandText, _cacheDataSet)
         For intloop As Integer = 0 To _cacheDataSet.Tables(0).Rows.Count - 1
             ResultGrid2.Rows.Add()
             ResultGrid2.Rows(intloop).Cells("Trả nợ").Value = _cacheDataSet.Tables(0).Rows(intloop)("Trả nợ")
