@@ -793,9 +793,6 @@ Public Class DataAccess3
     Public Sub Sqlexc(sql As String, ds As DataSet)
         FillDataSet(sql, ds)
     End Sub
-    Public Sub SQLExec(sql As String, ds As DataSet)
-        FillDataSet(sql, ds)
-    End Sub
     Public Sub subLoadDatatoReceiver(sql As String, ds As DataSet)
         FillDataSet(sql, ds)
     End Sub

@@ -7,7 +7,7 @@ Partial Public Class ReportForm21
         DetailsGrid.Rows.Clear()
         _ordersData.Clear()
         _currentQuery = "SqlText1" & _dateColumn & "SqlText2" & _dateColumn & "SqlText3" & _dateColumn & "SqlText4" & _dateColumn & "SqlText5"
-        _queryExecutor.SQLExec(_currentQuery, _ordersData)
+        _queryExecutor.FillDataSet(_currentQuery, _ordersData)
         For i As Integer = 0 To _ordersData.Tables(0).Rows.Count - 1
             DetailsGrid.Rows.Add()
             DetailsGrid.Rows(i).Cells("GridColumn1").Value = _ordersData.Tables(0).Rows(i)("DataField1")
@@ -22,7 +22,7 @@ Partial Public Class ReportForm21
 
         Dim inputData As DataSet = CreateDataSet()
         _currentQuery = "SqlText6" & _errorMessage & "SqlText7" & Format(DatePicker.Value, "DateFormat1") & "SqlText8"
-        _queryExecutor.SQLExec(_currentQuery, inputData)
+        _queryExecutor.FillDataSet(_currentQuery, inputData)
         For i As Integer = 0 To inputData.Tables(0).Rows.Count - 1
             For j As Integer = 0 To DetailsGrid.Rows.Count - 1
                 If DetailsGrid.Rows(j).Cells("GridColumn9").Value = inputData.Tables(0).Rows(i)("DataField5") Then
@@ -33,7 +33,7 @@ Partial Public Class ReportForm21
 
         Dim outputData As DataSet = CreateDataSet()
         _currentQuery = "SqlText9" & _errorMessage & "SqlText10" & Format(DatePicker.Value, "DateFormat2") & "SqlText11"
-        _queryExecutor.SQLExec(_currentQuery, outputData)
+        _queryExecutor.FillDataSet(_currentQuery, outputData)
         For i As Integer = 0 To outputData.Tables(0).Rows.Count - 1
             For j As Integer = 0 To DetailsGrid.Rows.Count - 1
                 If DetailsGrid.Rows(j).Cells("GridColumn10").Value = outputData.Tables(0).Rows(i)("DataField7") Then
@@ -46,7 +46,7 @@ Partial Public Class ReportForm21
         For i As Integer = 0 To DetailsGrid.Rows.Count - 1
             detailData.Clear()
             _currentQuery = "SqlText12" & _dateColumn & "SqlText13" & _dateColumn & "SqlText14" & _dateColumn & "SqlText15" & _dateColumn & "SqlText16" & Val(DetailsGrid.Rows(i).Cells("GridColumn9").Value) & "SqlText17"
-            _queryExecutor.SQLExec(_currentQuery, detailData)
+            _queryExecutor.FillDataSet(_currentQuery, detailData)
             prbStatus.Maximum = detailData.Tables(0).Rows.Count
             prbStatus.Value = 0
             For j As Integer = 0 To detailData.Tables(0).Rows.Count - 1
@@ -91,7 +91,7 @@ Partial Public Class ReportForm21
         DetailsGrid.Rows.Clear()
         _ordersData.Clear()
         _currentQuery = "SqlText26"
-        _queryExecutor.SQLExec(_currentQuery, _ordersData)
+        _queryExecutor.FillDataSet(_currentQuery, _ordersData)
         For i As Integer = 0 To _ordersData.Tables(0).Rows.Count - 1
             DetailsGrid.Rows.Add()
             DetailsGrid.Rows(i).Cells("GridColumn29").Value = _ordersData.Tables(0).Rows(i)("DataField16")
@@ -137,7 +137,7 @@ Partial Public Class ReportForm21
     Public Sub ComputeRowBalance(ByVal rowIndex As Integer)
         _invoicesData.Clear()
         _currentQuery = "SqlText40" & DetailsGrid.Rows(rowIndex).Cells("GridColumn32").Value & "SqlText41"
-        _queryExecutor.SQLExec(_currentQuery, _invoicesData)
+        _queryExecutor.FillDataSet(_currentQuery, _invoicesData)
         prbStatus.Maximum = _invoicesData.Tables(0).Rows.Count
         prbStatus.Value = 0
         Dim lastIndex As Integer = _invoicesData.Tables(0).Rows.Count - 1
