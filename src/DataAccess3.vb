@@ -790,9 +790,6 @@ Public Class DataAccess3
     Public Sub sqlDataAdapter(sql As String, ds As DataSet)
         FillDataSet(sql, ds)
     End Sub
-    Public Sub Sqlexc(sql As String, ds As DataSet)
-        FillDataSet(sql, ds)
-    End Sub
     Public Sub subLoadDatatoReceiver(sql As String, ds As DataSet)
         FillDataSet(sql, ds)
     End Sub

@@ -23,7 +23,7 @@ Partial Public Class DataEntryForm2
     Public Sub LoadEntries()
         Dim ds_fra_rpr As DataSet = New DataSet()
         _sqlText = "" & CStr(Val(AmountTextBox.Text)) & ""
-        SDA.Sqlexc(_sqlText, ds_fra_rpr)
+        SDA.FillDataSet(_sqlText, ds_fra_rpr)
         For Each row As DataRow In ds_fra_rpr.Tables(0).DefaultView.ToTable().Rows
             ds_itm_rpr.Rows.Add()
             ds_itm_rpr.Rows(ds_itm_rpr.Rows.Count - 1)("") = row("")
@@ -135,7 +135,7 @@ Partial Public Class DataEntryForm2
         Dim dt_drv As DataSet = New DataSet()
         dt_drv.Clear()
         _sqlText = min
-        SDA.Sqlexc(_sqlText, dt_drv)
+        SDA.FillDataSet(_sqlText, dt_drv)
         CMB.Items.Clear()
         CMB.Items.Add("System.String")
         For i As Integer = 0 To dt_drv.Tables(0).Rows.Count - 1
@@ -147,7 +147,7 @@ Partial Public Class DataEntryForm2
     Public Sub FillMinMaxCombo(ByVal CMB As ComboBox, ByVal min As String)
         _cacheDataSet.Clear()
         _sqlText = min
-        SDA.Sqlexc(_sqlText, _cacheDataSet)
+        SDA.FillDataSet(_sqlText, _cacheDataSet)
         CMB.DataSource = _cacheDataSet.Tables(0).DefaultView
         CMB.ValueMember = _cacheDataSet.Tables(0).Columns(0).ToString()
         CMB.DisplayMember = _cacheDataSet.Tables(0).Columns(1).ToString()
@@ -156,7 +156,7 @@ Partial Public Class DataEntryForm2
     Public Sub FillStatusCombo(ByVal CMB As ComboBox, ByVal min As String)
         dss5.Clear()
         _sqlText = min
-        SDA.Sqlexc(_sqlText, dss5)
+        SDA.FillDataSet(_sqlText, dss5)
         CMB.DataSource = dss5.Tables(0).DefaultView
         CMB.ValueMember = dss5.Tables(0).Columns(0).ToString()
         CMB.DisplayMember = dss5.Tables(0).Columns(1).ToString()
@@ -165,7 +165,7 @@ Partial Public Class DataEntryForm2
     Public Sub FillSortCombo()
         dss6.Clear()
         _sqlText = "" & AppSettings.SortSource & "" & AppSettings.PrimaryFilter & "" & AppSettings.SecondaryFilter & ""
-        SDA.Sqlexc(_sqlText, dss6)
+        SDA.FillDataSet(_sqlText, dss6)
         CMB_Vehicles.DataSource = dss6.Tables(0).DefaultView
         CMB_Vehicles.DisplayMember = ""
         CMB_Vehicles.ValueMember = ""
@@ -174,7 +174,7 @@ Partial Public Class DataEntryForm2
     Public Sub FillPriorityCombo()
         dss7.Clear()
         _sqlText = "" & AppSettings.PrioritySource & "" & AppSettings.PrimaryFilter & "" & AppSettings.SecondaryFilter & ""
-        SDA.Sqlexc(_sqlText, dss7)
+        SDA.FillDataSet(_sqlText, dss7)
         cmb_destination_loc.DataSource = dss7.Tables(0).DefaultView
         cmb_destination_loc.DisplayMember = ""
         cmb_destination_loc.ValueMember = ""
@@ -183,7 +183,7 @@ Partial Public Class DataEntryForm2
     Public Sub FillCategoryCombo(ByVal condition As String)
         dss8.Clear()
         _sqlText = "" & AppSettings.CategorySource & "" & AppSettings.PrimaryFilter & "" & AppSettings.SecondaryFilter & condition & ""
-        SDA.Sqlexc(_sqlText, dss8)
+        SDA.FillDataSet(_sqlText, dss8)
         TypeComboBox.DataSource = dss8.Tables(0).DefaultView
         TypeComboBox.DisplayMember = ""
         TypeComboBox.ValueMember = ""
@@ -263,7 +263,7 @@ Partial Public Class DataEntryForm2
             value = value & " and fra_rpr_recet_num = " & CStr(Val(TextBox1.Text))
         End If
         _sqlText = "" & condition & "" & Format(DateTimePicker1.Value, AppSettings.DateFormat) & "" & Format(DateTimePicker2.Value, AppSettings.DateFormat) & "" & LookUpEdit2.Text.Replace("'", "''") & "" & value & "" & Trim(TextBox3.Text).Replace("'", "''") & ""
-        SDA.Sqlexc(_sqlText, DTFRA)
+        SDA.FillDataSet(_sqlText, DTFRA)
         DetailGrid.DataSource = DTFRA.Tables(0).DefaultView
         GridView4.OptionsView.ColumnAutoWidth = False
         GridView4.BestFitColumns()
