@@ -775,9 +775,6 @@ Public Class DataAccess3
     Public Sub RP_SELECT(sql As String, ds As DataSet)
         FillDataSet(sql, ds)
     End Sub
-    Public Sub RunNonQueryFromDataBase(sql As String, ds As DataSet)
-        FillDataSet(sql, ds)
-    End Sub
     Public Sub runQuery(sql As String, ds As DataSet)
         FillDataSet(sql, ds)
     End Sub

@@ -16,7 +16,7 @@ Public Class PivotReportForm
         mysQl = "SELECT *
                                 FROM solnevo_betaV3.ListOrder_History_Change_Hidden('dellevery') as con where con.Date between '" + Format(DateTimePicker2.Value, AppConfig.DateFormat) + "' and '" + Format(DateTimePicker1.Value, AppConfig.DateFormat) + "'"
 
-        clsNewSearch.RunNonQueryFromDataBase(mysQl, dsResult)
+        clsNewSearch.FillDataSet(mysQl, dsResult)
 
         Dim dts As New ReportDataSet
         For row As Integer = 0 To dsResult.Tables(0).Rows.Count - 1
