@@ -649,9 +649,6 @@ Public Class DataAccess3
     Public Sub CargarDataSet(sql As String, ds As DataSet)
         FillDataSet(sql, ds)
     End Sub
-    Public Sub CreateInstance(sql As String, ds As DataSet)
-        FillDataSet(sql, ds)
-    End Sub
     Public Sub DataBaseToDatasetWithQUERRY(sql As String, ds As DataSet)
         FillDataSet(sql, ds)
     End Sub

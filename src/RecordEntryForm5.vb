@@ -34,7 +34,7 @@ Public Class RecordEntryForm5
                 ' department rows.
                 SQLStr = "select 支出表.id as 支出表id,供应商名,发票日期,收到日期,发票附件名,发票号,上传人,发票格式,供应商id,供应商表.id as 供应商表id from 支出表,供应商表,部门表 where 发票号='' and 供应商表.id=供应商id and 部门表.id=支出表.部门id"
         End Select
-        ba.CreateInstance(SQLStr, dsCar)
+        ba.FillDataSet(SQLStr, dsCar)
         ' The grid binds to the first table, so the query must return at least one result set.
         GridControl1.DataSource = dsCar.Tables(0).DefaultView
         With GridView1
@@ -409,7 +409,7 @@ Public Class RecordEntryForm5
         Dim ds As New DataSet
         ds.Clear()
         SQLStr = fromTable
-        ba.CreateInstance(SQLStr, ds)
+        ba.FillDataSet(SQLStr, ds)
         ComboBox.Properties.DataSource = ds.Tables(0)
         ' With no rows, the lookup is bound to a one-item string array so it still has a data
         ' source. EditValue then takes the value at index 0 of that source.
