@@ -716,9 +716,6 @@ Public Class DataAccess3
     Public Sub HienThiBang(sql As String, ds As DataSet)
         FillDataSet(sql, ds)
     End Sub
-    Public Sub InitializeLabourHire(sql As String, ds As DataSet)
-        FillDataSet(sql, ds)
-    End Sub
     Public Sub isiDataSet(sql As String, ds As DataSet)
         FillDataSet(sql, ds)
     End Sub

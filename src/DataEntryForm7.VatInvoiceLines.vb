@@ -14,7 +14,7 @@ Partial Class DataEntryForm7
         ' Val reads only the leading numeric part of the label, so "12 abc" gives 12 and an empty
         ' or non-numeric label gives 0.
         _commandText = "TransactionDetailQuery" & Val(_titleLabel.Text)
-        _dataAccess.InitializeLabourHire(_commandText, LcDs)
+        _dataAccess.FillDataSet(_commandText, LcDs)
         BuildGridSchema()
         ' Each pass fills the current last row and then appends a blank one. BuildGridSchema must
         ' therefore leave at least one row in _activeTable. For example, one starting row plus 3
