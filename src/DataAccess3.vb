@@ -757,9 +757,6 @@ Public Class DataAccess3
     Public Sub Open_DataSet(sql As String, ds As DataSet)
         FillDataSet(sql, ds)
     End Sub
-    Public Sub print_report(sql As String, ds As DataSet)
-        FillDataSet(sql, ds)
-    End Sub
     Public Sub RepD(sql As String, ds As DataSet)
         FillDataSet(sql, ds)
     End Sub

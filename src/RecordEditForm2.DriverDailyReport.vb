@@ -40,7 +40,7 @@ Partial Public Class RecordEditForm2
         'and those columns not required for viewing to users
         BuildDetailColumns()
         '----------------------------------------------------------------------------------------------
-        _database.print_report(_commandText, ds)
+        _database.FillDataSet(_commandText, ds)
         '----------------------------------------------------------------------------------------------
         Dim rows As Integer
         ' Only the first table of the result is read. If the procedure returns no rows the loop is
