@@ -781,9 +781,6 @@ Public Class DataAccess3
     Public Sub subLoadDatatoReceiver(sql As String, ds As DataSet)
         FillDataSet(sql, ds)
     End Sub
-    Public Sub xml_table(sql As String, ds As DataSet)
-        FillDataSet(sql, ds)
-    End Sub
     Public Sub XuatDLieu(sql As String, ds As DataSet)
         FillDataSet(sql, ds)
     End Sub

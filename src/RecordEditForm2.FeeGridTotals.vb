@@ -31,7 +31,7 @@ Partial Public Class RecordEditForm2
             Case "VELDEVIA"
                 _commandText = "dp_AN_XML_Table_VELDEVIA " & CDbl(Label121.Text)
         End Select
-        _database.xml_table(_commandText, ds)
+        _database.FillDataSet(_commandText, ds)
         ' The loop writes _resultTable columns by name. Each name must exist before the loop runs,
         ' or the write throws.
         BuildDetailColumns()
