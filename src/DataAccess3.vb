@@ -751,9 +751,6 @@ Public Class DataAccess3
     Public Sub LoadToDataSet(sql As String, ds As DataSet)
         FillDataSet(sql, ds)
     End Sub
-    Public Sub MySQLcommand(sql As String, ds As DataSet)
-        FillDataSet(sql, ds)
-    End Sub
     Public Sub Open_DataSet(sql As String, ds As DataSet)
         FillDataSet(sql, ds)
     End Sub

@@ -14,7 +14,7 @@ Partial Public Class ReportForm3
         ElseIf (GridUpdate.GetFocusedRowCellValue("Fund_ID") = Val(_idLabel.Text)) Then
             Dim ds As DataSet = New DataSet()
             _sqlText = "Select * From IMEX_vw_Submission_Payment_Noms Where Fund_ID = " & Val(_idLabel.Text)
-            _database.MySQLcommand(_sqlText, ds)
+            _database.FillDataSet(_sqlText, ds)
             If ds.Tables(0).Rows.Count < 3 Then
                 MsgBox("There is no Data ,Please check the Voucher name", MsgBoxStyle.Information)
                 Exit Sub
@@ -55,7 +55,7 @@ Partial Public Class ReportForm3
         ElseIf (GridUpdate.GetFocusedRowCellValue("Fund_ID") = Val(_idLabel.Text)) Then
             Dim ds As DataSet = New DataSet()
             _sqlText = "Select * From IMEX_vw_Payment_Noms Where Fund_ID = " & Val(_idLabel.Text)
-            _database.MySQLcommand(_sqlText, ds)
+            _database.FillDataSet(_sqlText, ds)
             If ds.Tables(0).Rows.Count < 3 Then
                 MsgBox("There is no Data ,Please check the Voucher name", MsgBoxStyle.Information)
                 Exit Sub
@@ -99,7 +99,7 @@ Partial Public Class ReportForm3
         ElseIf (GridUpdate.GetFocusedRowCellValue("Fund_ID") = Val(_idLabel.Text)) Then
             Dim ds As DataSet = New DataSet()
             _sqlText = "Select * From IMEX_vw_Receipt_Noms Where Fund_ID = " & Val(_idLabel.Text)
-            _database.MySQLcommand(_sqlText, ds)
+            _database.FillDataSet(_sqlText, ds)
             If ds.Tables(0).Rows.Count < 3 Then
                 MsgBox("There is no Data ,Please check the Voucher name", MsgBoxStyle.Information)
                 Exit Sub
@@ -153,7 +153,7 @@ Partial Public Class ReportForm3
         If MsgBox("Are you sure you want to Delete This Voucher?", MsgBoxStyle.YesNo) = MsgBoxResult.Yes Then
             Dim DsMaster As DataSet = New DataSet()
             _sqlText = "Select * From FBK_tbl_Fund_Noms Where Fund_ID= " & Val(_idLabel.Text) & ""
-            _database.MySQLcommand(_sqlText, DsMaster)
+            _database.FillDataSet(_sqlText, DsMaster)
             Select Case DsMaster.Tables(0).Rows.Count
                 Case 1
                     _sqlText = "Update FBK_tbl_TransDtl_Noms set Deleted =1 " _
@@ -309,7 +309,7 @@ Partial Public Class ReportForm3
                 End If
 
         End Select
-        Call _database.MySQLcommand(_sqlText, ds)
+        Call _database.FillDataSet(_sqlText, ds)
         grdVoucherControl.DataSource = ds.Tables(0).DefaultView
         For i As Integer = 0 To Gridvoucher.Columns.Count - 1
             Gridvoucher.Columns(i).OptionsColumn.AllowEdit = False
