@@ -652,9 +652,6 @@ Public Class DataAccess3
     Public Sub DataBaseToDatasetWithQUERRY(sql As String, ds As DataSet)
         FillDataSet(sql, ds)
     End Sub
-    Public Sub DoScrollReader(sql As String, ds As DataSet)
-        FillDataSet(sql, ds)
-    End Sub
     Public Sub ExecQuery(sql As String, ds As DataSet)
         FillDataSet(sql, ds)
     End Sub

@@ -231,7 +231,7 @@ Partial Public Class ReportForm6
             Case Else
                 _sqlText = "" & filter & "" & Format(DateToPicker.Value, AppSettings.DateFormat) & "" & Format(DateFromPicker.Value, AppSettings.DateFormat) & "" & filterText & ""
         End Select
-        _command.DoScrollReader(_sqlText, _dataSet)
+        _command.FillDataSet(_sqlText, _dataSet)
         ItemGrid.DataSource = _dataSet.Tables(0).DefaultView
         ItemGridView.OptionsView.ColumnAutoWidth = False
         ItemGridView.BestFitColumns()
