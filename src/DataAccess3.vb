@@ -630,9 +630,6 @@ Public Class DataAccess3
     Public Sub bsubDataLoad(sql As String, ds As DataSet)
         FillDataSet(sql, ds)
     End Sub
-    Public Sub bukaconn(sql As String, ds As DataSet)
-        FillDataSet(sql, ds)
-    End Sub
     Public Sub BW_Qry(sql As String, ds As DataSet)
         FillDataSet(sql, ds)
     End Sub

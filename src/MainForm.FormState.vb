@@ -33,7 +33,7 @@ Partial Public Class MainForm
     Public Sub BindLookUp(ByVal lookUp As DevExpress.XtraEditors.LookUpEdit, ByVal query As String, ByVal caption As String)
         Dim data As DataSet = New DataSet()
         _commandText = query
-        _dataAccess.bukaconn(_commandText, data)
+        _dataAccess.FillDataSet(_commandText, data)
         lookUp.Properties.DataSource = data.Tables(0)
         lookUp.Properties.DisplayMember = ""
         lookUp.Properties.ValueMember = ""
@@ -339,7 +339,7 @@ Partial Public Class MainForm
         OnLoadCompleted()
         Dim data As DataSet = New DataSet()
         _commandText = "" & Val(AmountLabel.Text)
-        _dataAccess.bukaconn(_commandText, data)
+        _dataAccess.FillDataSet(_commandText, data)
         ResetLinesTable()
 
         For i As Integer = 0 To data.Tables(0).Rows.Count - 1
