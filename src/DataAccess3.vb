@@ -640,9 +640,6 @@ Public Class DataAccess3
     Public Sub FillFromCommand(tableName As String, ds As DataSet)
         Run(_command, Sub(c) Call New SqlClient.SqlDataAdapter(c).Fill(ds, tableName))
     End Sub
-    Public Sub CallSPParam(sql As String, ds As DataSet)
-        FillDataSet(sql, ds)
-    End Sub
     Public Sub CargarDataSet(sql As String, ds As DataSet)
         FillDataSet(sql, ds)
     End Sub

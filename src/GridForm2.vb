@@ -46,7 +46,7 @@ Public Class GridForm2
                 "from TRANS_DETPEMBERANGKATAN a inner join TRANS_PERMOHONAN b on a.nomor=b.nomor where a.nomor = " & Val(MonitoringForm.NomorTextBox.Text) & " "
         End Select
 
-        clsInsert.CallSPParam(cm, dsCari)
+        clsInsert.FillDataSet(cm, dsCari)
         _gridControl.DataSource = dsCari.Tables(0).DefaultView
         With _gridView
             .Columns("No. Verif").Visible = False
