@@ -287,9 +287,6 @@ Public Class DataAccess3
     End Sub
 
     ' Run the command set last (ExecuteCommand()).
-    Public Sub AddParameterWithValue()
-        ExecuteCommand()
-    End Sub
     Public Sub BW_Exec()
         ExecuteCommand()
     End Sub

@@ -297,7 +297,7 @@ Partial Public Class ReportForm6
             _command.SetParameter("@etc_serive", SqlDataType.varchar, "", ParamDirection.Input, True)
             _command.SetParameter("@name", SqlDataType.int, BranchLookup.EditValue, ParamDirection.Input, True)
             _command.SetParameter("@company_rateid", SqlDataType.varchar, "", ParamDirection.Input, True)
-            _command.AddParameterWithValue()
+            _command.ExecuteCommand()
             '------------------------------------------------------------
             TotalLabel.Text = CStr(_command.GetValueString(""))
             For i As Integer = 0 To DetailGridView.RowCount - 1
