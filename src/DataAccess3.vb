@@ -305,9 +305,6 @@ Public Class DataAccess3
     Public Sub EndAddParameter()
         ExecuteCommand()
     End Sub
-    Public Sub EndTransaction()
-        ExecuteCommand()
-    End Sub
     Public Sub Excute()
         ExecuteCommand()
     End Sub
