@@ -107,9 +107,6 @@ Public Class DataAccess3
     Public Sub BeginStoreProcedure(commandText As String, kind As CommandKind)
         SetCommand(commandText, kind)
     End Sub
-    Public Sub BeginTransaction(commandText As String, kind As CommandKind)
-        SetCommand(commandText, kind)
-    End Sub
     Public Sub BW_Cmd(commandText As String, kind As CommandKind)
         SetCommand(commandText, kind)
     End Sub

@@ -89,7 +89,7 @@ Partial Public Class RecordEditorForm8
             amount7 = 0
             amount8 = 0
         End If
-        _database.BeginTransaction([Module].ut(Of String)(1239943307UI), CommandKind.StoredProcedure)
+        _database.SetCommand([Module].ut(Of String)(1239943307UI), CommandKind.StoredProcedure)
         _database.AddParameter([Module].uq(Of String)(1742862145UI), SqlDataType.varchar, GetControlText(CategoryCombo), ParamDirection.Input, True)
         _database.AddParameter([Module].uq(Of String)(2905755986UI), SqlDataType.DateTime, GetControlText(_endDatePicker), ParamDirection.Input, True)
         _database.AddParameter([Module].up(Of String)(2084605007UI), SqlDataType.int, ParseNumber(GetControlText(LabelField3)), ParamDirection.Input, True)
