@@ -50,7 +50,7 @@ Public Class CodeMaintenanceForm
 
 #Region "Save Query"
     Sub InsertRecord()
-        SQL.ExecQuery("[Sp_GetEmp_Units]", CommandKind.StoredProcedure)
+        SQL.SetCommand("[Sp_GetEmp_Units]", CommandKind.StoredProcedure)
         SQL.AddParam("@Kind", SqlDataType.nvarchar, "", ParamDirection.Input, True)
         SQL.AddParam("@namea", SqlDataType.nvarchar, Trim(_itemTextBox.Text), ParamDirection.Input, True)
         SQL.AddParam("@nameg", SqlDataType.nvarchar, Trim(_shortNameTextBox.Text), ParamDirection.Input, True)
@@ -62,7 +62,7 @@ Public Class CodeMaintenanceForm
         SQL.ExecNonQuery()
     End Sub
     Sub UpdateRecord()
-        SQL.ExecQuery("[Sp_ModiEmp_Units]", CommandKind.StoredProcedure)
+        SQL.SetCommand("[Sp_ModiEmp_Units]", CommandKind.StoredProcedure)
         SQL.AddParam("@Kind", SqlDataType.nvarchar, "", ParamDirection.Input, True)
         SQL.AddParam("@namea", SqlDataType.nvarchar, Trim(_itemTextBox.Text), ParamDirection.Input, True)
         SQL.AddParam("@nameg", SqlDataType.nvarchar, Trim(_shortNameTextBox.Text), ParamDirection.Input, True)
