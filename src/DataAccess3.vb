@@ -169,9 +169,6 @@ Public Class DataAccess3
     Public Sub Proc(commandText As String, kind As CommandKind)
         SetCommand(commandText, kind)
     End Sub
-    Public Sub Proc_Execute(commandText As String, kind As CommandKind)
-        SetCommand(commandText, kind)
-    End Sub
     Public Sub ProcedureCall(commandText As String, kind As CommandKind)
         SetCommand(commandText, kind)
     End Sub

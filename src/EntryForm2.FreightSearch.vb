@@ -208,7 +208,7 @@ Partial Public Class EntryForm2
         End If
     End Sub
     Public Sub SaveRecord()
-        _database.Proc_Execute("Dalterel_dralavo_laysocuoc", CommandKind.StoredProcedure)
+        _database.SetCommand("Dalterel_dralavo_laysocuoc", CommandKind.StoredProcedure)
         _database.Proc_Add_Param("", SqlDataType.int, Val(IdTextBox.Text), ParamDirection.Input, True)
         _database.Proc_Add_Param("", SqlDataType.DateTime, EntryDatePicker.Text, ParamDirection.Input, True)
         _database.Proc_Add_Param("", SqlDataType.int, Val(IdLabel.Text), ParamDirection.Input, True)
