@@ -142,9 +142,6 @@ Public Class DataAccess3
     Public Sub DinhNghiaSP(commandText As String, kind As CommandKind)
         SetCommand(commandText, kind)
     End Sub
-    Public Sub ExecuteNonQuerySP(commandText As String, kind As CommandKind)
-        SetCommand(commandText, kind)
-    End Sub
     Public Sub fnSetCommand(commandText As String, kind As CommandKind)
         SetCommand(commandText, kind)
     End Sub

@@ -8,7 +8,7 @@ Partial Public Class DataEntryForm8
 
         NewBookingCode = GetStockAmount(_pageNumber)
         With _dataAccess
-            .ExecuteNonQuerySP("sp_Update_BookingMaster", CommandKind.StoredProcedure)
+            .SetCommand("sp_Update_BookingMaster", CommandKind.StoredProcedure)
             .AddParameter("@Mode", SqlDataType.DateTime, Format(UntilDatePicker.Value, AppSettings.DateFormat), ParamDirection.Input, True)
             .AddParameter("@OriginalDateLock", SqlDataType.DateTime, Format(UntilDatePicker.Value, AppSettings.DateFormat), ParamDirection.Input, True)
             .AddParameter("@OriginalBookingCode", SqlDataType.int, _pageNumber, ParamDirection.Input, True)
@@ -56,7 +56,7 @@ Partial Public Class DataEntryForm8
         NewBookingCode = GetStockAmount(_pageNumber)
 
         With _dataAccess
-            .ExecuteNonQuerySP("sp_Update_BookingMaster", CommandKind.StoredProcedure)
+            .SetCommand("sp_Update_BookingMaster", CommandKind.StoredProcedure)
 
             .AddParameter("@Mode", SqlDataType.DateTime, Format(UntilDatePicker.Value, AppSettings.DateFormat), ParamDirection.Input, True)
             .AddParameter("@OriginalDateLock", SqlDataType.DateTime, Format(UntilDatePicker.Value, AppSettings.DateFormat), ParamDirection.Input, True)
@@ -179,7 +179,7 @@ Partial Public Class DataEntryForm8
         End If
 
         With _dataAccess
-            .ExecuteNonQuerySP("", CommandKind.StoredProcedure)
+            .SetCommand("", CommandKind.StoredProcedure)
             .AddParameter("", SqlDataType.varchar, "", ParamDirection.Input, True)
             .AddParameter("", SqlDataType.DateTime, Format(UntilDatePicker.Value, AppSettings.DateFormat), ParamDirection.Input, True)
             .AddParameter("", SqlDataType.int, Val(SecondaryLookUp.EditValue), ParamDirection.Input, True)
