@@ -125,9 +125,6 @@ Public Class DataAccess3
     Public Sub CreateCommand(commandText As String, kind As CommandKind)
         SetCommand(commandText, kind)
     End Sub
-    Public Sub CreateParam(commandText As String, kind As CommandKind)
-        SetCommand(commandText, kind)
-    End Sub
     Public Sub CreateStoredProcedure(commandText As String, kind As CommandKind)
         SetCommand(commandText, kind)
     End Sub

@@ -154,7 +154,7 @@ Partial Public Class EntryForm7
 
 #Region "Save"
     Public Sub SaveDocument()
-        _dataGateway.CreateParam("Muahang", CommandKind.StoredProcedure)
+        _dataGateway.SetCommand("Muahang", CommandKind.StoredProcedure)
         'Phiếu tạm ứng
         _dataGateway.AddParam("@FMaSo", SqlDataType.Int, Val(FilePathBox.Text), ParamDirection.Input, True)
         _dataGateway.AddParam("@FMa", SqlDataType.VarChar, Trim(FilePathBox.Text), ParamDirection.Input, True)
@@ -232,7 +232,7 @@ Partial Public Class EntryForm7
 
     End Sub
     Public Sub SaveItemRow(ByVal i As Integer, ByVal MaMuaHang As Integer)
-        _dataGateway.CreateParam("Muahang_cactmuahang", CommandKind.StoredProcedure)
+        _dataGateway.SetCommand("Muahang_cactmuahang", CommandKind.StoredProcedure)
         _dataGateway.AddParam("@FMaMuaHang", SqlDataType.Int, Val(MaMuaHang), ParamDirection.Input, True)
         _dataGateway.AddParam("@FMaMatHang", SqlDataType.VarChar, Trim(CStr(DataGridView1.Rows(i).Cells("FMaMatHang").Value)), ParamDirection.Input, True)
         _dataGateway.AddParam("@FTenMatHang", SqlDataType.VarChar, Trim(CStr(DataGridView1.Rows(i).Cells("FTenMatHang").Value)), ParamDirection.Input, True)
