@@ -511,9 +511,6 @@ Public Class DataAccess3
     Public Function Exist(sql As String) As Object
         Return ExecuteScalar(sql)
     End Function
-    Public Function fdmlDs(sql As String) As Object
-        Return ExecuteScalar(sql)
-    End Function
     Public Function FetchScalar(sql As String) As Object
         Return ExecuteScalar(sql)
     End Function

@@ -58,7 +58,7 @@ Partial Public Class RecordEntryForm6
         ' Single quotes in strNoLbm are doubled so the text stays inside the SQL literal. The
         ' match is also limited to the current user's IDUser.
         Sqlstr = "SELECT IDGudangBahan FROM masternogudangbahan WHERE TGLMASUK='" & Replace(strNoLbm, "'", "''") & "' AND IDUser=" & CStr(AppSettings.UserId)
-        Id = CInt(dbCmd.fdmlDs(Sqlstr))
+        Id = CInt(dbCmd.ExecuteScalar(Sqlstr))
         BuildReportQuery()
         ' The row is picked by the combo's SelectedIndex, so ds.Tables(0) must list the transfer
         ' types in the same order as TypeComboBox. With no selection the index is -1 and the row
@@ -353,7 +353,7 @@ Partial Public Class RecordEntryForm6
                 ' IdDetail for this KodeBarang. The code is quoted the same way as in the header
                 ' lookup.
                 Sqlstr = "SELECT MAX(IdDetail) FROM detailpemindahan WHERE KodeBarang='" & Replace(Convert.ToString(dtsTempTujuan.Rows(i)("KodeBarang")), "'", "''") & "'"
-                intIdDetail = CInt(dbCmd.fdmlDs(Sqlstr))
+                intIdDetail = CInt(dbCmd.ExecuteScalar(Sqlstr))
                 ' The date uses a fixed yyyy-MM-dd format, independent of AppSettings.DateFormat.
                 ' The stock row is tied to the transfer number held in TotalLabel.
                 Sqlstr = "INSERT INTO stokpemindahan (TglPemindahan, IdDetail, NoPemindahanInt) VALUES ('" & Format(EntryDatePicker.Value, "yyyy-MM-dd") & "', " & intIdDetail & ", " & Val(TotalLabel.Text) & ")"
@@ -381,7 +381,7 @@ Partial Public Class RecordEntryForm6
         ' across all books. For example, 41 rows in the period gives NoUrut 41. The count runs
         ' after the delete above, so removed rows are not counted.
         Sqlstr = "SELECT COUNT(*) FROM ringkasanstok WHERE Tanggal BETWEEN '" & Format(AppSettings.PeriodStart, "yyyy-MM-dd") & "' AND '" & Format(AppSettings.PeriodEnd, "yyyy-MM-dd") & "'"
-        Dim intUrut As Integer = CInt(dbCmd.fdmlDs(Sqlstr))
+        Dim intUrut As Integer = CInt(dbCmd.ExecuteScalar(Sqlstr))
 
         dbCmd.setPerintah("spSimpanRingkasan", CommandKind.StoredProcedure)
         dbCmd.tambahParameter("@NoBukuStok", SqlDataType.int, intNoBukuStok, ParamDirection.Input, True)
