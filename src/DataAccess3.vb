@@ -287,9 +287,6 @@ Public Class DataAccess3
     Public Sub eksekusi()
         ExecuteCommand()
     End Sub
-    Public Sub EndAddParameter()
-        ExecuteCommand()
-    End Sub
     Public Sub Excute()
         ExecuteCommand()
     End Sub

@@ -3,7 +3,7 @@ Partial Public Class ReportForm5
 
     ''' <summary>
     ''' Shared data-access object. Each save opens a procedure with BeginStoreProcedure, adds its
-    ''' parameters one after another and closes with EndAddParameter, so parameters for one
+    ''' parameters one after another and closes with ExecuteCommand, so parameters for one
     ''' procedure must not be mixed with calls for another.
     ''' </summary>
     Dim clsDM As New DataAccess3
@@ -105,7 +105,7 @@ Partial Public Class ReportForm5
         ' call and SaveSummary. It is parsed again at each use, so its text has to stay the same
         ' for the whole of SaveRecord.
         clsDM.AddParameter("@ConfirmDeliveryOrder", SqlDataType.int, ParseNumber(GetControlText(Label78)), ParamDirection.Input, True)
-        clsDM.EndAddParameter()
+        clsDM.ExecuteCommand()
         ' A GridView1 row is saved only when it passes the check for the current sailing code.
         ' With "CS" the row needs a positive value in the AppSettings.HslColumn column. With "OB"
         ' it needs a filled AppSettings.CompanyColumn cell. Under any other code no row is saved.
@@ -224,7 +224,7 @@ Partial Public Class ReportForm5
         clsDM.AddParameter("", SqlDataType.float, ToNumber(GetObjectValue(GetRowCellValue4(GridView1, row, ""))), ParamDirection.Input, True)
         clsDM.AddParameter("", SqlDataType.float, ToNumber(GetObjectValue(GetRowCellValue4(GridView1, row, ""))), ParamDirection.Input, True)
         clsDM.AddParameter("", SqlDataType.int, ToNumber(GetObjectValue(GetRowCellValue4(GridView1, row, ""))), ParamDirection.Input, True)
-        clsDM.EndAddParameter()
+        clsDM.ExecuteCommand()
     End Sub
 
     ''' <summary>
@@ -350,7 +350,7 @@ Partial Public Class ReportForm5
         clsDM.AddParameter("", SqlDataType.float, 0, ParamDirection.Input, True)
         clsDM.AddParameter("", SqlDataType.float, 0, ParamDirection.Input, True)
         clsDM.AddParameter("", SqlDataType.int, ParseNumber(GetControlText(Label73)), ParamDirection.Input, True)
-        clsDM.EndAddParameter()
+        clsDM.ExecuteCommand()
         ' Text from TblVehicleID3 and BranchLookUp is embedded in the SQL string, so single quotes
         ' are doubled: A'B is sent as A''B. The numeric pieces go through NumberToText.
         Mysql = ConcatStrings(New String() {"", NumberToText(ParseNumber(GetControlText(ContactTextBox))), "", NumberToText(ParseNumber(GetControlText(tblSupplier))), "", NumberToText(ParseNumber(GetControlText(CityTextBox))), "", NumberToText(ToNumber(GetObjectValue(GetEditValue(TblVehicleID6)))), "", NumberToText(ToNumber(GetObjectValue(GetEditValue(CategoryLookUp)))), "", NumberToText(ToNumber(GetObjectValue(GetEditValue(CustomerLookup)))), "", NumberToText(ToNumber(GetObjectValue(GetEditValue(_lookupCategory)))), "", Replace(TrimText(GetControlText(TblVehicleID3)), "'", "''"), "", Replace(TrimText(GetControlText(BranchLookUp)), "'", "''"), "", NumberToString(AppSettings.UserId), "", NumberToText(ParseNumber(GetControlText(Label78)))})
