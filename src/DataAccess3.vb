@@ -107,9 +107,6 @@ Public Class DataAccess3
     Public Sub BeginStoreProcedure(commandText As String, kind As CommandKind)
         SetCommand(commandText, kind)
     End Sub
-    Public Sub BeginTransaction(commandText As String, kind As CommandKind)
-        SetCommand(commandText, kind)
-    End Sub
     Public Sub BW_Cmd(commandText As String, kind As CommandKind)
         SetCommand(commandText, kind)
     End Sub
@@ -128,9 +125,6 @@ Public Class DataAccess3
     Public Sub CreateCommand(commandText As String, kind As CommandKind)
         SetCommand(commandText, kind)
     End Sub
-    Public Sub CreateParam(commandText As String, kind As CommandKind)
-        SetCommand(commandText, kind)
-    End Sub
     Public Sub CreateStoredProcedure(commandText As String, kind As CommandKind)
         SetCommand(commandText, kind)
     End Sub
@@ -143,12 +137,6 @@ Public Class DataAccess3
         SetCommand(commandText, kind)
     End Sub
     Public Sub DinhNghiaSP(commandText As String, kind As CommandKind)
-        SetCommand(commandText, kind)
-    End Sub
-    Public Sub ExecQuery(commandText As String, kind As CommandKind)
-        SetCommand(commandText, kind)
-    End Sub
-    Public Sub ExecuteNonQuerySP(commandText As String, kind As CommandKind)
         SetCommand(commandText, kind)
     End Sub
     Public Sub fnSetCommand(commandText As String, kind As CommandKind)
@@ -173,9 +161,6 @@ Public Class DataAccess3
         SetCommand(commandText, kind)
     End Sub
     Public Sub Proc(commandText As String, kind As CommandKind)
-        SetCommand(commandText, kind)
-    End Sub
-    Public Sub Proc_Execute(commandText As String, kind As CommandKind)
         SetCommand(commandText, kind)
     End Sub
     Public Sub ProcedureCall(commandText As String, kind As CommandKind)
@@ -287,9 +272,6 @@ Public Class DataAccess3
     End Sub
 
     ' Run the command set last (ExecuteCommand()).
-    Public Sub AddParameterWithValue()
-        ExecuteCommand()
-    End Sub
     Public Sub BW_Exec()
         ExecuteCommand()
     End Sub
@@ -303,12 +285,6 @@ Public Class DataAccess3
         ExecuteCommand()
     End Sub
     Public Sub eksekusi()
-        ExecuteCommand()
-    End Sub
-    Public Sub EndAddParameter()
-        ExecuteCommand()
-    End Sub
-    Public Sub EndTransaction()
         ExecuteCommand()
     End Sub
     Public Sub Excute()
@@ -526,16 +502,10 @@ Public Class DataAccess3
     Public Function execute_scalar(sql As String) As Object
         Return ExecuteScalar(sql)
     End Function
-    Public Function ExecuteReader(sql As String) As Object
-        Return ExecuteScalar(sql)
-    End Function
     Public Function ExecuteScaler(sql As String) As Object
         Return ExecuteScalar(sql)
     End Function
     Public Function Exist(sql As String) As Object
-        Return ExecuteScalar(sql)
-    End Function
-    Public Function fdmlDs(sql As String) As Object
         Return ExecuteScalar(sql)
     End Function
     Public Function FetchScalar(sql As String) As Object
@@ -633,9 +603,6 @@ Public Class DataAccess3
     Public Sub bsubDataLoad(sql As String, ds As DataSet)
         FillDataSet(sql, ds)
     End Sub
-    Public Sub bukaconn(sql As String, ds As DataSet)
-        FillDataSet(sql, ds)
-    End Sub
     Public Sub BW_Qry(sql As String, ds As DataSet)
         FillDataSet(sql, ds)
     End Sub
@@ -646,28 +613,16 @@ Public Class DataAccess3
     Public Sub FillFromCommand(tableName As String, ds As DataSet)
         Run(_command, Sub(c) Call New SqlClient.SqlDataAdapter(c).Fill(ds, tableName))
     End Sub
-    Public Sub CallSPParam(sql As String, ds As DataSet)
-        FillDataSet(sql, ds)
-    End Sub
     Public Sub CargarDataSet(sql As String, ds As DataSet)
         FillDataSet(sql, ds)
     End Sub
-    Public Sub CreateInstance(sql As String, ds As DataSet)
-        FillDataSet(sql, ds)
-    End Sub
     Public Sub DataBaseToDatasetWithQUERRY(sql As String, ds As DataSet)
-        FillDataSet(sql, ds)
-    End Sub
-    Public Sub DoScrollReader(sql As String, ds As DataSet)
         FillDataSet(sql, ds)
     End Sub
     Public Sub ExecQuery(sql As String, ds As DataSet)
         FillDataSet(sql, ds)
     End Sub
     Public Sub ExecSQL_Data(sql As String, ds As DataSet)
-        FillDataSet(sql, ds)
-    End Sub
-    Public Sub Execute(sql As String, ds As DataSet)
         FillDataSet(sql, ds)
     End Sub
     Public Sub execute_query(sql As String, ds As DataSet)
@@ -725,9 +680,6 @@ Public Class DataAccess3
     Public Sub HienThiBang(sql As String, ds As DataSet)
         FillDataSet(sql, ds)
     End Sub
-    Public Sub InitializeLabourHire(sql As String, ds As DataSet)
-        FillDataSet(sql, ds)
-    End Sub
     Public Sub isiDataSet(sql As String, ds As DataSet)
         FillDataSet(sql, ds)
     End Sub
@@ -763,13 +715,7 @@ Public Class DataAccess3
     Public Sub LoadToDataSet(sql As String, ds As DataSet)
         FillDataSet(sql, ds)
     End Sub
-    Public Sub MySQLcommand(sql As String, ds As DataSet)
-        FillDataSet(sql, ds)
-    End Sub
     Public Sub Open_DataSet(sql As String, ds As DataSet)
-        FillDataSet(sql, ds)
-    End Sub
-    Public Sub print_report(sql As String, ds As DataSet)
         FillDataSet(sql, ds)
     End Sub
     Public Sub RepD(sql As String, ds As DataSet)
@@ -779,9 +725,6 @@ Public Class DataAccess3
         FillDataSet(sql, ds)
     End Sub
     Public Sub RP_SELECT(sql As String, ds As DataSet)
-        FillDataSet(sql, ds)
-    End Sub
-    Public Sub RunNonQueryFromDataBase(sql As String, ds As DataSet)
         FillDataSet(sql, ds)
     End Sub
     Public Sub runQuery(sql As String, ds As DataSet)
@@ -796,16 +739,7 @@ Public Class DataAccess3
     Public Sub sqlDataAdapter(sql As String, ds As DataSet)
         FillDataSet(sql, ds)
     End Sub
-    Public Sub Sqlexc(sql As String, ds As DataSet)
-        FillDataSet(sql, ds)
-    End Sub
-    Public Sub SQLExec(sql As String, ds As DataSet)
-        FillDataSet(sql, ds)
-    End Sub
     Public Sub subLoadDatatoReceiver(sql As String, ds As DataSet)
-        FillDataSet(sql, ds)
-    End Sub
-    Public Sub xml_table(sql As String, ds As DataSet)
         FillDataSet(sql, ds)
     End Sub
     Public Sub XuatDLieu(sql As String, ds As DataSet)

@@ -89,7 +89,7 @@ Partial Public Class RecordEditorForm8
             amount7 = 0
             amount8 = 0
         End If
-        _database.BeginTransaction([Module].ut(Of String)(1239943307UI), CommandKind.StoredProcedure)
+        _database.SetCommand([Module].ut(Of String)(1239943307UI), CommandKind.StoredProcedure)
         _database.AddParameter([Module].uq(Of String)(1742862145UI), SqlDataType.varchar, GetControlText(CategoryCombo), ParamDirection.Input, True)
         _database.AddParameter([Module].uq(Of String)(2905755986UI), SqlDataType.DateTime, GetControlText(_endDatePicker), ParamDirection.Input, True)
         _database.AddParameter([Module].up(Of String)(2084605007UI), SqlDataType.int, ParseNumber(GetControlText(LabelField3)), ParamDirection.Input, True)
@@ -154,7 +154,7 @@ Partial Public Class RecordEditorForm8
         _database.AddParameter([Module].us(Of String)(3428909202UI), SqlDataType.varchar, "", ParamDirection.Input, True)
         _database.AddParameter([Module].ur(Of String)(1392412543UI), SqlDataType.int, AppSettings.UserId, ParamDirection.Input, True)
         _database.AddParameter([Module].us(Of String)(2011263757UI), SqlDataType.int, ParseNumber(GetControlText(_codeLabel)), ParamDirection.Input, True)
-        _database.EndTransaction()
+        _database.ExecuteCommand()
         ExportGridRows(CInt(RoundNumber(ParseNumber(GetControlText(_codeLabel)))))
         _sqlText = JoinStrings(New String() {[Module].up(Of String)(2954762513UI), FormatValue(GetPickerValue(_startDatePicker), [Module].ur(Of String)(3951897083UI)), [Module].ur(Of String)(4209865528UI), FormatValue(GetPickerValue(_endDatePicker), [Module].uq(Of String)(1992396207UI)), [Module].ur(Of String)(274464801UI), DoubleToText(ParseNumber(GetControlText(BaseBox))), [Module].ur(Of String)(742355049UI), DoubleToText(ParseNumber(GetControlText(LabelField3))), [Module].uq(Of String)(1270066233UI), DoubleToText(ParseNumber(GetControlText(BaseBox))), [Module].up(Of String)(1063890632UI), DoubleToText(ParseNumber(GetControlText(LabelField11))), [Module].ut(Of String)(1696360088UI), DoubleToText(ParseNumber(GetControlText(GrandBox))), [Module].ut(Of String)(1540497397UI), TrimText(GetControlText(TextBox1)), [Module].us(Of String)(3038432915UI), TrimText(GetControlText(CustomerBox)), [Module].us(Of String)(2065315311UI), GetControlText(_startDatePicker), [Module].up(Of String)(2934356957UI), DoubleToText(ParseNumber(GetControlText(_codeLabel))), [Module].us(Of String)(1073771613UI), GetControlText(TextBox8), [Module].ut(Of String)(477316574UI), GetActionCode()})
         _database.ExcuteNonQuery(_sqlText)
