@@ -230,7 +230,7 @@ Public NotInheritable Class AppSettings
     Public Shared bwbm, bwcb, bwcn, bwco, bwcp, bwcq, bwcr, bwcs, bwct, bwcu, bwdb, bwdp, bweh, bwei, bwej As String
     Public Shared bwen, bweo, bwep, bweq, bwer, bwes, bwet, bweu, bwev, bwey, bwfa, bwfb, bwfc, bwfd, bwfe, bwff As String
     Public Shared bwfg, bwfh, bwfi, bwfj, bwfk, bwfn, bwfx, bwfz, bwgh, bwgj, bwgw, bwgx, bwhj, bwhp, bwhr, bwib As String
-    Public Shared bwie, bwih, bwii, bwij, bwim, bwip, bwit, bwje, bwjj, bwjq, bwjs, bwjt, bwju, bwjv, bwjx As String
+    Public Shared bwie, bwih, bwii, bwij, bwim, bwip, bwit, bwje, bwjq, bwjs, bwjt, bwju, bwjv, bwjx As String
     ' The folder DocumentEntryForm copies its proof files into.
     Public Shared ProofFileFolder As String = Application.StartupPath
     Public Shared bwjy, bwkc, CalculationMode, CallerForm, CallerFormName, CallerMode, CallerName, CariWord As String

@@ -273,10 +273,10 @@ Partial Public Class DataEntryForm7
         If MsgBox([Module].us(Of String)(4061662615UI), MsgBoxStyle.YesNo) = MsgBoxResult.Yes AndAlso AppSettings.bwau = [Module].ut(Of String)(2558887728UI) Then
             ' Four reports are printed for the same id, in this order; they differ only in the
             ' report name.
-            ExportReport(CInt(Val(_titleLabel.Text)), True, True, AppSettings.bwjj, [Module].uq(Of String)(3997272661UI), False)
-            ExportReport(CInt(Val(_titleLabel.Text)), True, True, AppSettings.bwjj, [Module].us(Of String)(3004483089UI), False)
-            ExportReport(CInt(Val(_titleLabel.Text)), True, True, AppSettings.bwjj, [Module].us(Of String)(1586837644UI), False)
-            ExportReport(CInt(Val(_titleLabel.Text)), True, True, AppSettings.bwjj, [Module].us(Of String)(679969232UI), False)
+            ExportReport(CInt(Val(_titleLabel.Text)), True, True, AppSettings.ReportFileName, [Module].uq(Of String)(3997272661UI), False)
+            ExportReport(CInt(Val(_titleLabel.Text)), True, True, AppSettings.ReportFileName, [Module].us(Of String)(3004483089UI), False)
+            ExportReport(CInt(Val(_titleLabel.Text)), True, True, AppSettings.ReportFileName, [Module].us(Of String)(1586837644UI), False)
+            ExportReport(CInt(Val(_titleLabel.Text)), True, True, AppSettings.ReportFileName, [Module].us(Of String)(679969232UI), False)
         End If
     End Sub
 

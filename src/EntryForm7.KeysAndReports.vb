@@ -343,7 +343,7 @@ Partial Public Class EntryForm7
 #Region "Report"
 
     ''' <summary>
-    ''' Builds one report for recordId with one of two engines, chosen by whether bwjj contains the
+    ''' Builds one report for recordId with one of two engines, chosen by whether ReportFileName contains the
     ''' tested text. The Stimulsoft branch ignores skipPrompt. In both branches the PDF export runs
     ''' after printing or showing, so a failed export happens after the report has already gone out.
     ''' </summary>
@@ -356,7 +356,7 @@ Partial Public Class EntryForm7
         Dim discreteValue As ParameterDiscreteValue
         Dim senderId As Integer
 
-        If AppSettings.bwjj.Contains("") Then
+        If AppSettings.ReportFileName.Contains("") Then
             Dim RPT As StiReport = New StiReport()
             ' Strings.Left drops the last 9 characters of the startup path, so the report file is
             ' taken from a folder above it. A 20-character path keeps its first 11. A path shorter
@@ -423,7 +423,7 @@ Partial Public Class EntryForm7
                 viewer.Dispose()
             End If
             ' The Stimulsoft branch ends here. The Crystal Reports code below runs only when the
-            ' Contains test on bwjj is false.
+            ' Contains test on ReportFileName is false.
             Exit Sub
         End If
 
@@ -572,20 +572,20 @@ Partial Public Class EntryForm7
 
             Select Case choice
                 Case ""
-                    ViewReport(CInt(Val(CurrentIdLabel.Text)), True, True, AppSettings.bwjj, CStr(ds.Tables(0).Rows(0)("")), False)
+                    ViewReport(CInt(Val(CurrentIdLabel.Text)), True, True, AppSettings.ReportFileName, CStr(ds.Tables(0).Rows(0)("")), False)
                 Case ""
-                    ViewReport(CInt(Val(CurrentIdLabel.Text)), True, True, AppSettings.bwjj, CStr(ds.Tables(0).Rows(1)("")), False)
+                    ViewReport(CInt(Val(CurrentIdLabel.Text)), True, True, AppSettings.ReportFileName, CStr(ds.Tables(0).Rows(1)("")), False)
                 Case ""
-                    ViewReport(CInt(Val(CurrentIdLabel.Text)), True, True, AppSettings.bwjj, CStr(ds.Tables(0).Rows(2)("")), False)
+                    ViewReport(CInt(Val(CurrentIdLabel.Text)), True, True, AppSettings.ReportFileName, CStr(ds.Tables(0).Rows(2)("")), False)
                 Case ""
-                    ViewReport(CInt(Val(CurrentIdLabel.Text)), True, True, AppSettings.bwjj, CStr(ds.Tables(0).Rows(3)("")), False)
+                    ViewReport(CInt(Val(CurrentIdLabel.Text)), True, True, AppSettings.ReportFileName, CStr(ds.Tables(0).Rows(3)("")), False)
                 ' This branch produces all four documents in row order 0 to 3. Each call loads the
                 ' report and runs its lookups again.
                 Case ""
-                    ViewReport(CInt(Val(CurrentIdLabel.Text)), True, True, AppSettings.bwjj, CStr(ds.Tables(0).Rows(0)("")), False)
-                    ViewReport(CInt(Val(CurrentIdLabel.Text)), True, True, AppSettings.bwjj, CStr(ds.Tables(0).Rows(1)("")), False)
-                    ViewReport(CInt(Val(CurrentIdLabel.Text)), True, True, AppSettings.bwjj, CStr(ds.Tables(0).Rows(2)("")), False)
-                    ViewReport(CInt(Val(CurrentIdLabel.Text)), True, True, AppSettings.bwjj, CStr(ds.Tables(0).Rows(3)("")), False)
+                    ViewReport(CInt(Val(CurrentIdLabel.Text)), True, True, AppSettings.ReportFileName, CStr(ds.Tables(0).Rows(0)("")), False)
+                    ViewReport(CInt(Val(CurrentIdLabel.Text)), True, True, AppSettings.ReportFileName, CStr(ds.Tables(0).Rows(1)("")), False)
+                    ViewReport(CInt(Val(CurrentIdLabel.Text)), True, True, AppSettings.ReportFileName, CStr(ds.Tables(0).Rows(2)("")), False)
+                    ViewReport(CInt(Val(CurrentIdLabel.Text)), True, True, AppSettings.ReportFileName, CStr(ds.Tables(0).Rows(3)("")), False)
                 Case Else
                     MsgBox("", MsgBoxStyle.Information)
             End Select
@@ -608,18 +608,18 @@ Partial Public Class EntryForm7
 
             Select Case choice
                 Case ""
-                    ViewReport(CInt(Val(CurrentIdLabel.Text)), False, True, AppSettings.bwjj, CStr(ds.Tables(0).Rows(0)("")), False)
+                    ViewReport(CInt(Val(CurrentIdLabel.Text)), False, True, AppSettings.ReportFileName, CStr(ds.Tables(0).Rows(0)("")), False)
                 Case ""
-                    ViewReport(CInt(Val(CurrentIdLabel.Text)), False, True, AppSettings.bwjj, CStr(ds.Tables(0).Rows(1)("")), False)
+                    ViewReport(CInt(Val(CurrentIdLabel.Text)), False, True, AppSettings.ReportFileName, CStr(ds.Tables(0).Rows(1)("")), False)
                 Case ""
-                    ViewReport(CInt(Val(CurrentIdLabel.Text)), False, True, AppSettings.bwjj, CStr(ds.Tables(0).Rows(2)("")), False)
+                    ViewReport(CInt(Val(CurrentIdLabel.Text)), False, True, AppSettings.ReportFileName, CStr(ds.Tables(0).Rows(2)("")), False)
                 Case ""
-                    ViewReport(CInt(Val(CurrentIdLabel.Text)), False, True, AppSettings.bwjj, CStr(ds.Tables(0).Rows(3)("")), False)
+                    ViewReport(CInt(Val(CurrentIdLabel.Text)), False, True, AppSettings.ReportFileName, CStr(ds.Tables(0).Rows(3)("")), False)
                 Case ""
-                    ViewReport(CInt(Val(CurrentIdLabel.Text)), False, True, AppSettings.bwjj, CStr(ds.Tables(0).Rows(0)("")), False)
-                    ViewReport(CInt(Val(CurrentIdLabel.Text)), False, True, AppSettings.bwjj, CStr(ds.Tables(0).Rows(1)("")), False)
-                    ViewReport(CInt(Val(CurrentIdLabel.Text)), False, True, AppSettings.bwjj, CStr(ds.Tables(0).Rows(2)("")), False)
-                    ViewReport(CInt(Val(CurrentIdLabel.Text)), False, True, AppSettings.bwjj, CStr(ds.Tables(0).Rows(3)("")), False)
+                    ViewReport(CInt(Val(CurrentIdLabel.Text)), False, True, AppSettings.ReportFileName, CStr(ds.Tables(0).Rows(0)("")), False)
+                    ViewReport(CInt(Val(CurrentIdLabel.Text)), False, True, AppSettings.ReportFileName, CStr(ds.Tables(0).Rows(1)("")), False)
+                    ViewReport(CInt(Val(CurrentIdLabel.Text)), False, True, AppSettings.ReportFileName, CStr(ds.Tables(0).Rows(2)("")), False)
+                    ViewReport(CInt(Val(CurrentIdLabel.Text)), False, True, AppSettings.ReportFileName, CStr(ds.Tables(0).Rows(3)("")), False)
                 Case Else
                     MsgBox("", MsgBoxStyle.Information)
             End Select
