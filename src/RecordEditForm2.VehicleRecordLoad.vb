@@ -123,7 +123,7 @@ Partial Public Class RecordEditForm2
     Public Sub LoadDetails()
         ' Label26 shows the same cell that keys the detail query below.
         Label26.Text = GridView2.GetFocusedRowCellValue([Module].ur(Of String)(1510916810UI))
-        CountLabel.Text = AppSettings.bwev
+        CountLabel.Text = AppSettings.RecordCountText
         ' CDbl throws on a DBNull cell. Zero or negative takes the clearing branch.
         If CDbl(GridView2.GetFocusedRowCellValue([Module].uq(Of String)(66050370UI))) > 0 Then
             ' Empties every table first, so rows from the previous record are gone before the
