@@ -233,7 +233,7 @@ Public NotInheritable Class AppSettings
     Public Shared bwie, bwih, bwii, bwij, bwim, bwip, bwit, bwje, bwjq, bwjs, bwjt, bwju, bwjv, bwjx As String
     ' The folder DocumentEntryForm copies its proof files into.
     Public Shared ProofFileFolder As String = Application.StartupPath
-    Public Shared bwjy, bwkc, CalculationMode, CallerForm, CallerFormName, CallerMode, CallerName, CariWord As String
+    Public Shared bwjy, SettingsCallerForm, CalculationMode, CallerForm, CallerFormName, CallerMode, CallerName, CariWord As String
     Public Shared CashAccount, CashAccountId, CashLedgerId, CashMode, CategoryCode, CategoryFilter, CategoryId As String
     Public Shared CategoryMode, CategoryRestriction, CategoryRestrictionValue, CategorySetting, CategorySource, cbc As String
     Public Shared ccJid, ChannelSource, Check_Balance, CheckBalance, CheckBalanceMode, checkCode As String

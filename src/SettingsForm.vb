@@ -10,7 +10,7 @@ Partial Public Class SettingsForm
     fecha As String
 
     Private Sub Cargar(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
-        Select Case AppSettings.bwkc
+        Select Case AppSettings.SettingsCallerForm
             Case "frmRecepcionDespachosXML"
                 codcliente = My.Forms.BaseLabelSet.apgc.GetFocusedRowCellValue("Nombre Cliente")
                 nombcliente = My.Forms.BaseLabelSet.apgc.GetFocusedRowCellValue("numpedido")
