@@ -324,9 +324,9 @@ Partial Public Class RecordEntryForm4
             End If
         End If
         _reportDataSet.Clear()
-        If AppSettings.bwhr = "" Then
+        If AppSettings.CashPaymentType = "" Then
             _sqlText = "" & source & "" & Format(StartDatePicker.Value, AppSettings.SqlDateFormat) & "" & Format(EndDatePicker.Value, AppSettings.SqlDateFormat) & "" & CStr(CDbl(My.Forms.civx.busy.GetFocusedRowCellValue(""))) & filter & ""
-            AppSettings.bwhr = ""
+            AppSettings.CashPaymentType = ""
         Else
             _sqlText = "" & source & "" & Format(StartDatePicker.Value, AppSettings.SqlDateFormat) & "" & Format(EndDatePicker.Value, AppSettings.SqlDateFormat) & "" & filter & ""
         End If

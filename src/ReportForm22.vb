@@ -344,14 +344,14 @@ Public Class ReportForm22
                 ' The form opens only when pn.HasAccess returns True for the key; otherwise the
                 ' double-click does nothing.
                 If pn.HasAccess("CASH_BARANG") = True Then
-                    pn.bwhr = "R"
+                    pn.CashPaymentType = "R"
                     My.Forms.BaseLabelSet.MdiParent = My.Forms.SessionInfo
                     My.Forms.BaseLabelSet.Show()
                     My.Forms.BaseLabelSet.Activate()
                 End If
             ElseIf jenis_bayar = "Angkutan" Then
                 If pn.HasAccess("CASH_ANGKUTAN") = True Then
-                    pn.bwhr = "P"
+                    pn.CashPaymentType = "P"
                     My.Forms.AltLabelSet.MdiParent = My.Forms.SessionInfo
                     My.Forms.AltLabelSet.Show()
                     My.Forms.AltLabelSet.Activate()
@@ -361,14 +361,14 @@ Public Class ReportForm22
             Dim jenis_bayar As Object = GridView1.GetFocusedRowCellValue("Jenis Bayar")
             If jenis_bayar = "Barang" Then
                 If pn.HasAccess("KREDIT_BARANG") = True Then
-                    pn.bwhp = "R"
+                    pn.CreditPaymentType = "R"
                     My.Forms.cisj.MdiParent = My.Forms.SessionInfo
                     My.Forms.cisj.Show()
                     My.Forms.cisj.Activate()
                 End If
             ElseIf jenis_bayar = "Angkutan" Then
                 If pn.HasAccess("KREDIT_ANGKUTAN") = True Then
-                    pn.bwhp = "P"
+                    pn.CreditPaymentType = "P"
                     My.Forms.cisf.MdiParent = My.Forms.SessionInfo
                     My.Forms.cisf.Show()
                     My.Forms.cisf.Activate()
