@@ -226,7 +226,7 @@ Public NotInheritable Class AppSettings
     Public Shared BarcodeMode, BarcodePrefix, blankValue, BranchFilter, BranchFilterMode As String
     Public Shared BranchRestriction, BranchRestrictionValue, BranchSetting, BusinessType, BusinessUnitId, DocumentEntryMode, bvxi As String
     Public Shared bvxy, bvya, bvyf, bvyg, bvyi, bvyj, bvyk, bvyo, bvyr, bvys, bvyv, bvyx, bvyy, bvzr, bvzt As String
-    Public Shared bvzw, bvzx, bwag, bwaj, LookupStartText, AddCaller, bwap, NewItemTarget, bwau, bway, bwbe, bwbg, bwbh, bwbi As String
+    Public Shared bvzw, bvzx, bwag, bwaj, LookupStartText, AddCaller, bwap, NewItemTarget, bwau, bway, bwbe, bwbg, DuplicateNameCheck, DuplicateCodeCheck As String
     Public Shared bwbm, bwcb, bwcn, bwco, bwcp, bwcq, bwcr, bwcs, bwct, bwcu, bwdb, bwdp, bweh, bwei, bwej As String
     Public Shared bwen, bweo, bwep, bweq, bwer, bwes, bwet, bweu, bwey, bwfa, bwfb, bwfc, bwfd, bwfe, bwff As String
     Public Shared bwfg, bwfh, bwfi, bwfj, bwfk, bwfn, bwfx, bwfz, bwgh, bwgj, bwgw, bwgx, bwhj, CreditPaymentType, CashPaymentType, bwib As String

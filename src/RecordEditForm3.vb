@@ -582,7 +582,7 @@ Public Class RecordEditForm3
     End Sub
 
     Public Function IsDuplicate() As Boolean
-        If AppSettings.bwbi = "NEMBAK" Then
+        If AppSettings.DuplicateCodeCheck = "NEMBAK" Then
             Return False
         End If
 

@@ -521,7 +521,7 @@ Public Class RecordEntryForm7
     End Function
 
     Public Function IsDuplicateName() As Boolean
-        If AppSettings.bwbh = "Simpan" Then
+        If AppSettings.DuplicateNameCheck = "Simpan" Then
             Return False
         End If
         If Edit = 1 Then
