@@ -56,7 +56,7 @@ Partial Public Class AccountsForm
         _dataAccess.AddParameter("@ThanhTien", SqlDataType.int, 0, ParamDirection.Input, True)
         _dataAccess.AddParameter("@Loaidichvu", SqlDataType.int, 0, ParamDirection.Input, True)
         _dataAccess.AddParameter("@SoBao", SqlDataType.varchar, "", ParamDirection.Input, True)
-        If AppSettings.bwgh = "SoHDTT" Then
+        If AppSettings.VatInvoiceMode = "SoHDTT" Then
             _dataAccess.AddParameter("@SoHoaDonVAT", SqlDataType.varchar, "TheoVanThu", ParamDirection.Input, True)
             _dataAccess.AddParameter("@NgayHoaDonVAT", SqlDataType.DateTime, ngaythang, ParamDirection.Input, True)
         Else
