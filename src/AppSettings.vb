@@ -229,7 +229,7 @@ Public NotInheritable Class AppSettings
     Public Shared bvzw, bvzx, bwag, bwaj, LookupStartText, AddCaller, bwap, NewItemTarget, bwau, bway, bwbe, bwbg, DuplicateNameCheck, DuplicateCodeCheck As String
     Public Shared bwbm, bwcb, bwcn, bwco, bwcp, bwcq, bwcr, bwcs, bwct, bwcu, bwdb, bwdp, bweh, bwei, bwej As String
     Public Shared bwen, bweo, bwep, bweq, bwer, bwes, bwet, bweu, bwey, bwfa, bwfb, bwfc, bwfd, bwfe, bwff As String
-    Public Shared bwfg, bwfh, bwfi, bwfj, bwfk, bwfn, bwfx, bwfz, VatInvoiceMode, bwgj, bwgw, bwgx, bwhj, CreditPaymentType, CashPaymentType, bwib As String
+    Public Shared bwfg, bwfh, bwfi, bwfj, bwfk, bwfn, bwfx, bwfz, VatInvoiceMode, bwgj, bwgw, bwgx, bwhj, CreditPaymentType, CashPaymentType, BranchListMode As String
     Public Shared bwie, bwih, bwii, bwij, bwim, bwip, bwit, bwje, bwjq, bwjs, bwjt, bwju, bwjv, bwjx As String
     ' The folder DocumentEntryForm copies its proof files into.
     Public Shared ProofFileFolder As String = Application.StartupPath

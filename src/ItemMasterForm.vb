@@ -115,7 +115,7 @@ Public Class ItemMasterForm
         ' The "where 1=1" lets as1 be appended as-is. Callers pass either nothing or conditions
         ' that start with their own AND.
         strSQL = "select * from v_klaim_spj where 1=1 " & as1 & "" & AppSettings.bwjs
-        If AppSettings.bwib = "" Then
+        If AppSettings.BranchListMode = "" Then
             strSQL = strSQL & "" & AppSettings.BranchNo
         End If
         ' The highest id_masterspj is listed first.

@@ -42,7 +42,7 @@ Public Class ProductMaintenanceForm
         ' Rows are matched on the first six characters of no_lo, so a non-empty filter must be
         ' exactly six characters to match anything; an empty filter matches every row.
         sSql = "SELECT * FROM tub_cntr WHERE ('" & filter & "'='' or LEFT(no_lo ,  6 ) ='" & filter & "')"
-        If AppSettings.bwib = "Normal" Then
+        If AppSettings.BranchListMode = "Normal" Then
             sSql = sSql & " and kd_cbg=" & AppSettings.BranchNo
         End If
         sSql = sSql & " order by tgl_byr desc"
