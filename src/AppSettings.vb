@@ -224,7 +224,7 @@ Public NotInheritable Class AppSettings
     Public Shared AutoPrintOption, AutoQuantityOption, AutoSelectBranch, AutoSelectCategory, AutoSelectItem As String
     Public Shared AutoSelectRegion, AutoSelectSite, AutoSelectUnit, AutoSendSms, BalanceCheckMode, BalanceOption As String
     Public Shared BarcodeMode, BarcodePrefix, blankValue, BranchFilter, BranchFilterMode As String
-    Public Shared BranchRestriction, BranchRestrictionValue, BranchSetting, BusinessType, BusinessUnitId, DocumentEntryMode, bvxi As String
+    Public Shared BranchRestriction, BranchRestrictionValue, BranchSetting, BusinessType, BusinessUnitId, DocumentEntryMode, EntryUserId As String
     Public Shared bvxy, bvya, bvyf, bvyg, bvyi, bvyj, bvyk, bvyo, bvyr, bvys, bvyv, bvyx, bvyy, bvzr, bvzt As String
     Public Shared bvzw, bvzx, bwag, bwaj, LookupStartText, AddCaller, bwap, NewItemTarget, bwau, bway, bwbe, bwbg, DuplicateNameCheck, DuplicateCodeCheck As String
     Public Shared bwbm, bwcb, bwcn, bwco, bwcp, bwcq, bwcr, bwcs, bwct, bwcu, bwdb, bwdp, bweh, bwei, bwej As String

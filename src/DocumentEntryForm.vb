@@ -447,7 +447,7 @@ Public Class DocumentEntryForm
         BC.AddParameter("@ah16", SqlColumnType.float, Ltot4, ParamDirection.Input, True)
         BC.AddParameter("@ah17", SqlColumnType.float, 0, ParamDirection.Input, True)
         BC.AddParameter("@ah18", SqlColumnType.float, 0, ParamDirection.Input, True)
-        BC.AddParameter("@ah19", SqlColumnType.int, AppConfig.bvxi, ParamDirection.Input, True)
+        BC.AddParameter("@ah19", SqlColumnType.int, AppConfig.EntryUserId, ParamDirection.Input, True)
         ' BtSave_Click rejects an empty document date before this runs. The entry date is set to
         ' the current time on load.
         BC.AddParameter("@ah20", SqlColumnType.DateTime, Format(DocumentDateEdit.EditValue, AppConfig.DbDateFormat), ParamDirection.Input, True)
@@ -458,7 +458,7 @@ Public Class DocumentEntryForm
         ' Amounts and the record id pass through Val before entering the SQL text. CStr writes the
         ' current culture's decimal separator, and the statement parses only when that separator
         ' is '.'.
-        TheSQL = "update trheader set atotal = " & CStr(Val(PaymentTotalTextBox.Text)) & ", abeban = " & CStr(Val(ExpenseAmountTextBox.Text)) & ", abayar = " & CStr(Val(PaymentAmountTextBox.Text)) & ", auser = " & CStr(AppConfig.bvxi) & " where aid = " & CStr(Val(RecordIdLabel.Text))
+        TheSQL = "update trheader set atotal = " & CStr(Val(PaymentTotalTextBox.Text)) & ", abeban = " & CStr(Val(ExpenseAmountTextBox.Text)) & ", abayar = " & CStr(Val(PaymentAmountTextBox.Text)) & ", auser = " & CStr(AppConfig.EntryUserId) & " where aid = " & CStr(Val(RecordIdLabel.Text))
         BC.ExecuteNonQuery(TheSQL)
     End Sub
 

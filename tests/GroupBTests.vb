@@ -15,7 +15,7 @@ Public Class GroupBTests
         Exec("INSERT INTO trdetail (aidh, NoBukti, Colu3, Cole3, Coly4, Coly2, Colv1, Colv5, Colv6) VALUES (@p0, N'B1', 1, 5, 10, 3, 2, N'K1', N'H1')", recordId)
         Exec("INSERT INTO trdetail (aidh, NoBukti, Colu3, Cole3, Coly4, Coly2, Colv1, Colv5, Colv6) VALUES (@p0, N'B2', 1, 7, 20, 4, 6, N'K1', N'H1')", recordId)
         AppSettings.DocumentEntryMode = "FORM REIMBURSE"
-        AppSettings.bvxi = "1"
+        AppSettings.EntryUserId = "1"
         My.Forms.PrimaryRoutes.angs.Text = CStr(recordId)
         My.Forms.PrimaryRoutes.anbz.Text = CStr(summaryId)
         Return Open(New DocumentEntryForm)
