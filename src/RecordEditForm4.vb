@@ -668,6 +668,10 @@ Public Class RecordEditForm4
     Private Sub GridViewRecords_DoubleClick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles GridViewRecords.DoubleClick
         If GridViewRecords.GetSelectedRows().Length <> 0 Then
             LoadSelectedRow()
+            If My.Forms.SessionInfo.CurrentRole.SelectedIndex <> 0 And Not AppSettings.hasAccess("") Then
+                MsgBox("", MsgBoxStyle.Information)
+                Exit Sub
+            End If
             If Not AppSettings.canEdit("") Then
                 MsgBox("", MsgBoxStyle.Information)
                 Exit Sub

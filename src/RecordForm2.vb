@@ -428,7 +428,9 @@ Public Class RecordForm2
             Exit Sub
         End If
         Me.LoadSource()
-        If Not AppSettings.CanEdit("Update Kabupaten") Then
+        If My.Forms.SessionInfo.CurrentRole.SelectedIndex <> 0 And Not AppSettings.HasAccess("Update Kabupaten") Then
+            MsgBox("Anda tidak berhak akses.", MsgBoxStyle.Information)
+        ElseIf Not AppSettings.CanEdit("Update Kabupaten") Then
             MsgBox("Anda tidak berhak Update.", MsgBoxStyle.Information)
         Else
             Call EditState()

@@ -339,6 +339,16 @@ Public Class GroupFTests
         Assert.Equal(0, Query("SELECT ID FROM au_CB WHERE ID = " & id).Rows.Count)
         Assert.Equal(0, Query("SELECT ID FROM at_CB WHERE ID = " & id).Rows.Count)
         Assert.Equal(2, screen.GridView1.RowCount)
+
+        ' In a role but the first, a user without access to the branches cannot edit one by double-click.
+        Exec("UPDATE UserRights SET CanOpen = 0 WHERE UserId = @p0 AND RightCode = N'Update Kabupaten'", AppSettings.UserId)
+        FirstRole()
+        My.Forms.SessionInfo.CurrentRole.Items.Add("Branch")
+        My.Forms.SessionInfo.CurrentRole.SelectedIndex = 1
+        screen.GridView1.FocusedRowHandle = 0
+        Answering(DialogResult.OK, Sub() Raise(screen._dataGrid.Controls(0), "OnDoubleClick", EventArgs.Empty))
+        FirstRole()
+        Assert.False(screen.btnOK.Enabled)
         screen.Close()
     End Sub
 
