@@ -722,6 +722,19 @@ Public Class EntryForm9
     End Sub
 
     Private Sub ImportMenuItem_Click(ByVal sender As Object, ByVal e As EventArgs) Handles ImportMenuItem.Click
+        ' The import both adds and changes routes, so it needs the add and the edit right.
+        If My.Forms.SessionInfo.CurrentRole.SelectedIndex <> 0 And Not AppSettings.HasAccess("PTR") Then
+            MsgBox("You have no access to this menu.", MsgBoxStyle.Information)
+            Exit Sub
+        End If
+        If Not AppSettings.CanAdd("PTR") Then
+            MsgBox("You are not allowed to add data.", MsgBoxStyle.Information)
+            Exit Sub
+        End If
+        If Not AppSettings.CanEdit("PTR") Then
+            MsgBox("You are not allowed to edit data.", MsgBoxStyle.Information)
+            Exit Sub
+        End If
         MsgBox("Make sure the Excel file follows the import template.", MsgBoxStyle.Information)
         If MsgBox("Import data from Excel?", MsgBoxStyle.YesNo) = MsgBoxResult.Yes Then
             OpenFileDialog1.Filter = "Excel Files|*.xls;*.xlsx"

@@ -594,6 +594,21 @@ Public Class Transport_Information
     End Sub
 
     Private Sub ImportItem_Click(sender As Object, e As EventArgs) Handles ImportItem.Click
+        ' The import both adds and changes codes, so it needs the checks of NewButton_Click and
+        ' EditButton_Click.
+        If My.Forms.SessionInfo.CurrentRole.SelectedIndex <> 0 And AppSettings.HasAccess("Master Detail_Insert") = False Then
+            MsgBox("You do not have access to add new data. Contact administrator to grant permission.", MsgBoxStyle.Information)
+            Exit Sub
+        ElseIf AppSettings.CanAdd("Master Detail_Update") = False Then
+            MsgBox("You do not have access to modify data. Contact administrator to grant permission", MsgBoxStyle.Information)
+            Exit Sub
+        ElseIf My.Forms.SessionInfo.CurrentRole.SelectedIndex <> 0 And AppSettings.HasAccess("Master Detail_Update") = False Then
+            MsgBox("You do not have access to modify data. Contact administrator to grant permission.", MsgBoxStyle.Information)
+            Exit Sub
+        ElseIf AppSettings.CanEdit("Master Detail_Insert") = False Then
+            MsgBox("You do not have access to add new data. Contact administrator to grant permission", MsgBoxStyle.Information)
+            Exit Sub
+        End If
         MsgBox("Please use the exported Excel format to import data.", MsgBoxStyle.Information)
         If MsgBox("Do you want to import data from Excel?", MsgBoxStyle.YesNo) = MsgBoxResult.Yes Then
             ' FileName is reset so the dialog does not open with the designer value

@@ -309,11 +309,12 @@ Public Class GroupHTests
     End Sub
 
     <Fact>
-    Public Sub Transport_Information_RefusesNewAndDeleteWithoutTheRights()
+    Public Sub Transport_Information_RefusesNewImportAndDeleteWithoutTheRights()
         Dim screen = OpenTransportCodes({"TR01", "TRUCK"})
         Exec("UPDATE UserRights SET CanAdd = 0, CanEdit = 0, CanDelete = 0 WHERE UserId = N'tester'")
         Answering(DialogResult.OK, Sub() screen.NewButton.PerformClick())
         Assert.False(screen.SearchGroup.Enabled)
+        Assert.Equal({"You do not have access to modify data. Contact administrator to grant permission"}, Answering(DialogResult.OK, Sub() screen.ImportItem.PerformClick()))
         ClickCode(screen, "TR01")
         Answering(DialogResult.Yes, Sub() screen.DeleteButton.PerformClick())
         Assert.Equal({"TR01 TRUCK"}, Codes())
