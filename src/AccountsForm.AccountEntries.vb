@@ -200,7 +200,7 @@ Partial Class AccountsForm
             Exit Sub
         End If
 
-        If Not AppSettings.CanEdit("U2") Then
+        If Not AppSettings.CanEdit("E") Then
             MsgBox("Bạn Chưa được phân quyền này", MsgBoxStyle.Information)
             Exit Sub
         End If

@@ -374,7 +374,7 @@ Public Class RecordEntryForm5
             MsgBox("您没有此部门的删除权限", MsgBoxStyle.Information)
             Exit Sub
         End If
-        If Not AppSettings.CanDelete("发票引入-修改") Then
+        If Not AppSettings.CanDelete("发票管理") Then
             MsgBox("您没有删除权限", MsgBoxStyle.Information)
             Exit Sub
         End If

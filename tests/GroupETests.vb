@@ -182,6 +182,11 @@ Public Class GroupETests
         screen = OpenInvoiceImport(first)
         screen.GridView1.FocusedRowHandle = 1
         Raise(screen.GridControl1.Controls(0), "OnClick", EventArgs.Empty)
+        ' The delete right is the one on 发票管理; the rights on 发票引入-修改 do not give it.
+        Exec("UPDATE UserRights SET CanDelete = 0 WHERE UserId = @p0 AND RightCode = N'发票管理'", AppSettings.UserId)
+        Assert.Equal({"您没有删除权限"}, Answering(DialogResult.Yes, Sub() screen.BtnFirst.PerformClick()))
+        Assert.Equal(3, Query("SELECT id FROM 支出表").Rows.Count)
+        Grant("发票管理")
         Answering(DialogResult.Yes, Sub() screen.BtnFirst.PerformClick())
         Assert.Equal(2, Query("SELECT id FROM 支出表").Rows.Count)
         Assert.Equal(1, Query("SELECT id FROM 支出表 WHERE id = " & first).Rows.Count)
