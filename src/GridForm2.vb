@@ -15,7 +15,9 @@ Public Class GridForm2
                 "a.nama_alat_angkut as 'Nama Alat Angkut'," & _
                 "a.no_segel as 'No. Segel'," & _
                 "a.tgl_muat as 'Tgl. Muat'" & _
-                "from TRANS_DETPEMBERANGKATAN a inner join TRANS_PERMOHONAN b on a.nomor=b.nomor where a.nomor = " & Val(AltLabelSet.NomorTextBox.Text) & " and a.no_verifikasi = '" & AltLabelSet.VerifEdit.EditValue & "'"
+                "from TRANS_DETPEMBERANGKATAN a inner join TRANS_PERMOHONAN b on a.nomor=b.nomor where a.nomor = " & Val(AltLabelSet.NomorTextBox.Text) & " and a.no_verifikasi = @verif"
+                clsInsert.SetCommand(cm, CommandKind.Text)
+                clsInsert.AddParameter("@verif", SqlDataType.nvarchar, AltLabelSet.VerifEdit.EditValue, ParamDirection.Input, True)
             Case Is = WRDfasilitator
                 cm = "select no_verifikasi as 'No. Verif'," & _
                 "no_doc_angkut as 'No. Dok.'," & _
@@ -46,7 +48,7 @@ Public Class GridForm2
                 "from TRANS_DETPEMBERANGKATAN a inner join TRANS_PERMOHONAN b on a.nomor=b.nomor where a.nomor = " & Val(MonitoringForm.NomorTextBox.Text) & " "
         End Select
 
-        clsInsert.FillDataSet(cm, dsCari)
+        If AppSettings.currentMode = WRDkonv Then clsInsert.FillFromCommand("Table", dsCari) Else clsInsert.FillDataSet(cm, dsCari)
         _gridControl.DataSource = dsCari.Tables(0).DefaultView
         With _gridView
             .Columns("No. Verif").Visible = False
@@ -97,8 +99,10 @@ Public Class GridForm2
                         Dim dblTerima As Double = 0
                         Dim dblSisa As Double = 0
                         Dim dblJumlah As Double = 0
-                        cm = "select isnull(sum(jumlah_pemb),0) from TRANS_DETPEMBERANGKATAN where nomor = " & Val(AltLabelSet.NomorTextBox.Text) & " and no_verifikasi = '" & _gridView.GetFocusedRowCellValue("No. Verif") & "'"
-                        dblTerima = CDbl(clsInsert.CallSPBalikin(cm))
+                        cm = "select isnull(sum(jumlah_pemb),0) from TRANS_DETPEMBERANGKATAN where nomor = " & Val(AltLabelSet.NomorTextBox.Text) & " and no_verifikasi = @verif"
+                        clsInsert.SetCommand(cm, CommandKind.Text)
+                        clsInsert.AddParameter("@verif", SqlDataType.nvarchar, _gridView.GetFocusedRowCellValue("No. Verif"), ParamDirection.Input, True)
+                        dblTerima = CDbl(clsInsert.ExecuteScalar())
                         cm = "select isnull(sum(jumlah_pemb),0) from TRANS_DETPEMBERANGKATAN where nomor = " & Val(AltLabelSet.NomorTextBox.Text) & " and tgl_doc_angkut = '" & _gridView.GetFocusedRowCellValue("Tgl. Dok.") & "'"
                         dblSisa = CDbl(clsInsert.CallSPBalikin(cm))
                         cm = "select isnull(sum(jumlah_pemb),0) from TRANS_DETPEMBERANGKATAN where nomor = " & Val(AltLabelSet.NomorTextBox.Text) & " and no_doc_angkut = '" & _gridView.GetFocusedRowCellValue("No. Dok.") & "'"

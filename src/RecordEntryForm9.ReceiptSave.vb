@@ -418,8 +418,10 @@ Partial Public Class RecordEntryForm9
                                 " and is_void = '0'"))
                             _dataAccess.ExecuteSql(_sqlText)
                         End If
-                        _sqlText = ConcatFour("update ms_transaction_karcis_jalan set is_tambahan = ", NumberToString(ParseNumber(GetText(_totalLabel))), ", rec_by_tambahan= ", GetText(_amountBox))
-                        _dataAccess.ExecuteSql(_sqlText)
+                        _sqlText = ConcatFour("update ms_transaction_karcis_jalan set is_tambahan = ", NumberToString(ParseNumber(GetText(_totalLabel))), ", rec_by_tambahan= ", "@rec_by_tambahan")
+                        _dataAccess.SetCommand(_sqlText, CommandKind.Text)
+                        _dataAccess.AddParameter("@rec_by_tambahan", SqlDataType.float, ParseNumber(GetText(_amountBox)), ParamDirection.Input, True)
+                        _dataAccess.ExecuteCommand()
                         _sqlText = ConcatTwo("update ms_transaction_tanda_terima_karcis_jalan_detail set total_pendapatan_bongkar_muat = ", NumberToString(ParseNumber(GetText(_totalLabel))))
                         _dataAccess.ExecuteSql(_sqlText)
                     Next
