@@ -59,13 +59,6 @@ Public Class DataAccess3
         If ds.Tables.Count = 0 Then ds.Tables.Add()
     End Sub
 
-    ''' <summary>Returns the first column of the first row of the command set last, with its parameters, as ExecuteScalar(sql) does.</summary>
-    Public Function ExecuteScalar() As Object
-        Dim result As Object = Nothing
-        Run(_command, Sub(c) result = c.ExecuteScalar())
-        Return result
-    End Function
-
     ''' <summary>Returns the value of a parameter of the command run last, or Nothing.</summary>
     Public Function GetParameterValue(name As String) As Object
         If Not _command.Parameters.Contains(name) Then Return Nothing
@@ -919,7 +912,6 @@ End Class
 ''' <summary>The kind of a command set with SetCommand, as a CommandType.</summary>
 Public Enum CommandKind
     StoredProcedure = CommandType.StoredProcedure
-    Text = CommandType.Text
 End Enum
 
 ''' <summary>

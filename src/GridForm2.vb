@@ -16,7 +16,7 @@ Public Class GridForm2
                 "a.no_segel as 'No. Segel'," & _
                 "a.tgl_muat as 'Tgl. Muat'" & _
                 "from TRANS_DETPEMBERANGKATAN a inner join TRANS_PERMOHONAN b on a.nomor=b.nomor where a.nomor = " & Val(AltLabelSet.NomorTextBox.Text) & " and a.no_verifikasi = @verif"
-                clsInsert.SetCommand(cm, CommandKind.Text)
+                clsInsert.SetCommand(cm, CType(CommandType.Text, CommandKind))
                 clsInsert.AddParameter("@verif", SqlDataType.nvarchar, AltLabelSet.VerifEdit.EditValue, ParamDirection.Input, True)
             Case Is = WRDfasilitator
                 cm = "select no_verifikasi as 'No. Verif'," & _
@@ -99,10 +99,12 @@ Public Class GridForm2
                         Dim dblTerima As Double = 0
                         Dim dblSisa As Double = 0
                         Dim dblJumlah As Double = 0
-                        cm = "select isnull(sum(jumlah_pemb),0) from TRANS_DETPEMBERANGKATAN where nomor = " & Val(AltLabelSet.NomorTextBox.Text) & " and no_verifikasi = @verif"
-                        clsInsert.SetCommand(cm, CommandKind.Text)
+                        cm = "select @terima = isnull(sum(jumlah_pemb),0) from TRANS_DETPEMBERANGKATAN where nomor = " & Val(AltLabelSet.NomorTextBox.Text) & " and no_verifikasi = @verif"
+                        clsInsert.SetCommand(cm, CType(CommandType.Text, CommandKind))
+                        clsInsert.AddParameter("@terima", SqlDataType.float, 0, ParamDirection.Output, True)
                         clsInsert.AddParameter("@verif", SqlDataType.nvarchar, _gridView.GetFocusedRowCellValue("No. Verif"), ParamDirection.Input, True)
-                        dblTerima = CDbl(clsInsert.ExecuteScalar())
+                        clsInsert.ExecuteCommand()
+                        dblTerima = CDbl(clsInsert.GetParameterValue("@terima"))
                         cm = "select isnull(sum(jumlah_pemb),0) from TRANS_DETPEMBERANGKATAN where nomor = " & Val(AltLabelSet.NomorTextBox.Text) & " and tgl_doc_angkut = '" & _gridView.GetFocusedRowCellValue("Tgl. Dok.") & "'"
                         dblSisa = CDbl(clsInsert.CallSPBalikin(cm))
                         cm = "select isnull(sum(jumlah_pemb),0) from TRANS_DETPEMBERANGKATAN where nomor = " & Val(AltLabelSet.NomorTextBox.Text) & " and no_doc_angkut = '" & _gridView.GetFocusedRowCellValue("No. Dok.") & "'"

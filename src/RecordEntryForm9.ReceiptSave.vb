@@ -419,7 +419,7 @@ Partial Public Class RecordEntryForm9
                             _dataAccess.ExecuteSql(_sqlText)
                         End If
                         _sqlText = ConcatFour("update ms_transaction_karcis_jalan set is_tambahan = ", NumberToString(ParseNumber(GetText(_totalLabel))), ", rec_by_tambahan= ", "@rec_by_tambahan")
-                        _dataAccess.SetCommand(_sqlText, CommandKind.Text)
+                        _dataAccess.SetCommand(_sqlText, CType(CommandType.Text, CommandKind))
                         _dataAccess.AddParameter("@rec_by_tambahan", SqlDataType.float, ParseNumber(GetText(_amountBox)), ParamDirection.Input, True)
                         _dataAccess.ExecuteCommand()
                         _sqlText = ConcatTwo("update ms_transaction_tanda_terima_karcis_jalan_detail set total_pendapatan_bongkar_muat = ", NumberToString(ParseNumber(GetText(_totalLabel))))
