@@ -98,25 +98,23 @@ Partial Public Class RecordEntryForm9
 #Region "Method Update Detail"
     Sub DeleteRecord()
         If ShowMessageBox("Update Tanda Terima Karcis Jalan ? ", MsgBoxStyle.YesNo, Nothing) = MsgBoxResult.Yes Then
-            _sqlText = ObjectToString(ConcatObjects(ConcatObjects(ConcatObjects(ConcatObjects(ConcatObjects(
-                "update [ms_transaction_tanda_terima_karcis_jalan_detail] set no_transaksi = '",
-                GetCellValue(GetCellByName(GetCells(GetCurrentRow(DetailGrid)), "no_transaksi"))),
-                "' ,status_truck = '"),
-                GetCellValue(GetCellByName(GetCells(GetCurrentRow(DetailGrid)), "status_truck"))),
-                "' where nomor_karcis_jalan = "),
+            _sqlText = ObjectToString(ConcatObjects(
+                "update [ms_transaction_tanda_terima_karcis_jalan_detail] set no_transaksi = @no_transaksi ,status_truck = @status_truck where nomor_karcis_jalan = ",
                 GetCellValue(GetCellByName(GetCells(GetCurrentRow(DetailGrid)), "nomor_karcis_jalan"))))
-            _dataAccess.ExecuteSql(_sqlText)
-            _sqlText = ObjectToString(ConcatObjects(ConcatObjects(ConcatObjects(ConcatObjects(ConcatObjects(ConcatObjects(ConcatObjects(ConcatObjects(
-                "update [ms_transaction_tanda_terima_karcis_jalan_detail] set nomor_kontainer = '",
-                GetCellValue(GetCellByName(GetCells(GetCurrentRow(DetailGrid)), "nomor_kontainer"))),
-                "' where nomor_karcis_jalan = "),
+            _dataAccess.SetCommand(_sqlText, CType(CommandType.Text, CommandKind))
+            _dataAccess.AddParameter("@no_transaksi", SqlDataType.varchar, GetCellValue(GetCellByName(GetCells(GetCurrentRow(DetailGrid)), "no_transaksi")), ParamDirection.Input, True)
+            _dataAccess.AddParameter("@status_truck", SqlDataType.varchar, GetCellValue(GetCellByName(GetCells(GetCurrentRow(DetailGrid)), "status_truck")), ParamDirection.Input, True)
+            _dataAccess.ExecuteCommand()
+            _sqlText = ObjectToString(ConcatObjects(ConcatObjects(ConcatObjects(ConcatObjects(
+                "update [ms_transaction_tanda_terima_karcis_jalan_detail] set nomor_kontainer = @nomor_kontainer where nomor_karcis_jalan = ",
                 GetCellValue(GetCellByName(GetCells(GetCurrentRow(DetailGrid)), "nomor_karcis_jalan"))),
                 " and no_transaksi = "),
                 ParseNumber(GetText(_totalLabel))),
-                " and status_truck = '"),
-                GetText(StatusBox)),
-                "'"))
-            _dataAccess.ExecuteSql(_sqlText)
+                " and status_truck = @status_truck"))
+            _dataAccess.SetCommand(_sqlText, CType(CommandType.Text, CommandKind))
+            _dataAccess.AddParameter("@nomor_kontainer", SqlDataType.varchar, GetCellValue(GetCellByName(GetCells(GetCurrentRow(DetailGrid)), "nomor_kontainer")), ParamDirection.Input, True)
+            _dataAccess.AddParameter("@status_truck", SqlDataType.varchar, GetText(StatusBox), ParamDirection.Input, True)
+            _dataAccess.ExecuteCommand()
         End If
     End Sub
 #End Region
@@ -124,25 +122,23 @@ Partial Public Class RecordEntryForm9
 #Region "Method Delete Detail"
     Sub DeleteDetails()
         If ShowMessageBox("Hapus Detail Tanda Terima Karcis Jalan ? ", MsgBoxStyle.YesNo, Nothing) = MsgBoxResult.Yes Then
-            _sqlText = ObjectToString(ConcatObjects(ConcatObjects(ConcatObjects(ConcatObjects(ConcatObjects(
-                "update [ms_transaction_tanda_terima_karcis_jalan_detail] set is_void = '1', status_truck = '",
-                GetCellValue(GetCellByName(GetCells(GetCurrentRow(DetailGrid)), "status_truck"))),
-                "', modified_by = '"),
-                GetCellValue(GetCellByName(GetCells(GetCurrentRow(DetailGrid)), "modified_by"))),
-                "' where nomor_karcis_jalan = "),
+            _sqlText = ObjectToString(ConcatObjects(
+                "update [ms_transaction_tanda_terima_karcis_jalan_detail] set is_void = '1', status_truck = @status_truck, modified_by = @modified_by where nomor_karcis_jalan = ",
                 GetCellValue(GetCellByName(GetCells(GetCurrentRow(DetailGrid)), "nomor_karcis_jalan"))))
-            _dataAccess.ExecuteSql(_sqlText)
-            _sqlText = ObjectToString(ConcatObjects(ConcatObjects(ConcatObjects(ConcatObjects(ConcatObjects(ConcatObjects(ConcatObjects(ConcatObjects(
-                "update [ms_transaction_tanda_terima_karcis_jalan_detail] set is_void = '1' where no_transaksi = '",
-                GetCellValue(GetCellByName(GetCells(GetCurrentRow(DetailGrid)), "no_transaksi"))),
-                "' and nomor_karcis_jalan = "),
+            _dataAccess.SetCommand(_sqlText, CType(CommandType.Text, CommandKind))
+            _dataAccess.AddParameter("@status_truck", SqlDataType.varchar, GetCellValue(GetCellByName(GetCells(GetCurrentRow(DetailGrid)), "status_truck")), ParamDirection.Input, True)
+            _dataAccess.AddParameter("@modified_by", SqlDataType.varchar, GetCellValue(GetCellByName(GetCells(GetCurrentRow(DetailGrid)), "modified_by")), ParamDirection.Input, True)
+            _dataAccess.ExecuteCommand()
+            _sqlText = ObjectToString(ConcatObjects(ConcatObjects(ConcatObjects(ConcatObjects(
+                "update [ms_transaction_tanda_terima_karcis_jalan_detail] set is_void = '1' where no_transaksi = @no_transaksi and nomor_karcis_jalan = ",
                 GetCellValue(GetCellByName(GetCells(GetCurrentRow(DetailGrid)), "nomor_karcis_jalan"))),
                 " and no_transaksi = "),
                 ParseNumber(GetText(_totalLabel))),
-                " and status_truck = '"),
-                GetText(StatusBox)),
-                "'"))
-            _dataAccess.ExecuteSql(_sqlText)
+                " and status_truck = @status_truck"))
+            _dataAccess.SetCommand(_sqlText, CType(CommandType.Text, CommandKind))
+            _dataAccess.AddParameter("@no_transaksi", SqlDataType.varchar, GetCellValue(GetCellByName(GetCells(GetCurrentRow(DetailGrid)), "no_transaksi")), ParamDirection.Input, True)
+            _dataAccess.AddParameter("@status_truck", SqlDataType.varchar, GetText(StatusBox), ParamDirection.Input, True)
+            _dataAccess.ExecuteCommand()
         End If
     End Sub
 #End Region
@@ -150,25 +146,22 @@ Partial Public Class RecordEntryForm9
 #Region "Method Void Detail"
     Sub ResetDetails()
         If ShowMessageBox("Hapus Detail Tanda Terima Karcis Jalan ? ", MsgBoxStyle.YesNo, Nothing) = MsgBoxResult.Yes Then
-            _sqlText = ObjectToString(ConcatObjects(ConcatObjects(ConcatObjects(ConcatObjects(ConcatObjects(
-                "update [ms_transaction_tanda_terima_karcis_jalan_detail] set is_void = '1', void_by = '",
-                GetCellValue(GetCellByName(GetCells(GetCurrentRow(DetailGrid)), "no_transaksi"))),
-                "' where no_transaksi = '"),
-                GetCellValue(GetCellByName(GetCells(GetCurrentRow(DetailGrid)), "no_transaksi"))),
-                "' and nomor_karcis_jalan = "),
+            _sqlText = ObjectToString(ConcatObjects(
+                "update [ms_transaction_tanda_terima_karcis_jalan_detail] set is_void = '1', void_by = @no_transaksi where no_transaksi = @no_transaksi and nomor_karcis_jalan = ",
                 GetCellValue(GetCellByName(GetCells(GetCurrentRow(DetailGrid)), "nomor_karcis_jalan"))))
-            _dataAccess.ExecuteSql(_sqlText)
-            _sqlText = ObjectToString(ConcatObjects(ConcatObjects(ConcatObjects(ConcatObjects(ConcatObjects(ConcatObjects(ConcatObjects(ConcatObjects(
-                "update [ms_transaction_tanda_terima_karcis_jalan_detail] set void_date = modified_date, keterangan = '",
-                GetCellValue(GetCellByName(GetCells(GetCurrentRow(DetailGrid)), "no_transaksi"))),
-                "' where nomor_karcis_jalan = "),
+            _dataAccess.SetCommand(_sqlText, CType(CommandType.Text, CommandKind))
+            _dataAccess.AddParameter("@no_transaksi", SqlDataType.varchar, GetCellValue(GetCellByName(GetCells(GetCurrentRow(DetailGrid)), "no_transaksi")), ParamDirection.Input, True)
+            _dataAccess.ExecuteCommand()
+            _sqlText = ObjectToString(ConcatObjects(ConcatObjects(ConcatObjects(ConcatObjects(
+                "update [ms_transaction_tanda_terima_karcis_jalan_detail] set void_date = modified_date, keterangan = @no_transaksi where nomor_karcis_jalan = ",
                 GetCellValue(GetCellByName(GetCells(GetCurrentRow(DetailGrid)), "nomor_karcis_jalan"))),
                 " and no_transaksi = "),
                 ParseNumber(GetText(_totalLabel))),
-                " and status_truck = '"),
-                GetText(StatusBox)),
-                "'"))
-            _dataAccess.ExecuteSql(_sqlText)
+                " and status_truck = @status_truck"))
+            _dataAccess.SetCommand(_sqlText, CType(CommandType.Text, CommandKind))
+            _dataAccess.AddParameter("@no_transaksi", SqlDataType.varchar, GetCellValue(GetCellByName(GetCells(GetCurrentRow(DetailGrid)), "no_transaksi")), ParamDirection.Input, True)
+            _dataAccess.AddParameter("@status_truck", SqlDataType.varchar, GetText(StatusBox), ParamDirection.Input, True)
+            _dataAccess.ExecuteCommand()
         End If
     End Sub
 #End Region
@@ -195,25 +188,22 @@ Partial Public Class RecordEntryForm9
                                 ParseNumber(GetText(_totalLabel))))
                             If ToInt(_dataAccess.ExecuteScalar(_sqlText)) > 1 Then
                                 For innerIndex As Integer = 0 To GetRowCount(GetGridRows(DetailGrid)) - 1
-                                    _sqlText = ObjectToString(ConcatObjects(ConcatObjects(ConcatObjects(ConcatObjects(ConcatObjects(
-                                        "update ms_transaction_karcis_jalan set is_tambahan = '",
-                                        GetCellValue(GetCellByName(GetCells(GetRowAtIndex(GetGridRows(DetailGrid), innerIndex)), "no_transaksi"))),
-                                        "' ,rec_by_tambahan = '"),
-                                        GetCellValue(GetCellByName(GetCells(GetRowAtIndex(GetGridRows(DetailGrid), innerIndex)), "no_transaksi"))),
-                                        "' where nomor_karcis_jalan = "),
+                                    _sqlText = ObjectToString(ConcatObjects(
+                                        "update ms_transaction_karcis_jalan set is_tambahan = @no_transaksi ,rec_by_tambahan = @no_transaksi where nomor_karcis_jalan = ",
                                         GetCellValue(GetCellByName(GetCells(GetRowAtIndex(GetGridRows(DetailGrid), innerIndex)), "nomor_karcis_jalan"))))
-                                    _dataAccess.ExecuteSql(_sqlText)
-                                    _sqlText = ObjectToString(ConcatObjects(ConcatObjects(ConcatObjects(ConcatObjects(ConcatObjects(ConcatObjects(ConcatObjects(ConcatObjects(
-                                        "update [ms_transaction_tanda_terima_karcis_jalan_detail] set nomor_kontainer = '",
-                                        GetCellValue(GetCellByName(GetCells(GetRowAtIndex(GetGridRows(DetailGrid), innerIndex)), "nomor_kontainer"))),
-                                        "' where nomor_karcis_jalan = "),
+                                    _dataAccess.SetCommand(_sqlText, CType(CommandType.Text, CommandKind))
+                                    _dataAccess.AddParameter("@no_transaksi", SqlDataType.varchar, GetCellValue(GetCellByName(GetCells(GetRowAtIndex(GetGridRows(DetailGrid), innerIndex)), "no_transaksi")), ParamDirection.Input, True)
+                                    _dataAccess.ExecuteCommand()
+                                    _sqlText = ObjectToString(ConcatObjects(ConcatObjects(ConcatObjects(ConcatObjects(
+                                        "update [ms_transaction_tanda_terima_karcis_jalan_detail] set nomor_kontainer = @nomor_kontainer where nomor_karcis_jalan = ",
                                         GetCellValue(GetCellByName(GetCells(GetRowAtIndex(GetGridRows(DetailGrid), innerIndex)), "nomor_karcis_jalan"))),
                                         " and no_transaksi = "),
                                         ParseNumber(GetText(_totalLabel))),
-                                        " and status_truck = '"),
-                                        GetText(StatusBox)),
-                                        "'"))
-                                    _dataAccess.ExecuteSql(_sqlText)
+                                        " and status_truck = @status_truck"))
+                                    _dataAccess.SetCommand(_sqlText, CType(CommandType.Text, CommandKind))
+                                    _dataAccess.AddParameter("@nomor_kontainer", SqlDataType.varchar, GetCellValue(GetCellByName(GetCells(GetRowAtIndex(GetGridRows(DetailGrid), innerIndex)), "nomor_kontainer")), ParamDirection.Input, True)
+                                    _dataAccess.AddParameter("@status_truck", SqlDataType.varchar, GetText(StatusBox), ParamDirection.Input, True)
+                                    _dataAccess.ExecuteCommand()
                                 Next
                             End If
                         End If
@@ -240,25 +230,23 @@ Partial Public Class RecordEntryForm9
                                 ParseNumber(GetText(_totalLabel))))
                             If ToInt(_dataAccess.ExecuteScalar(_sqlText)) > 1 Then
                                 For innerIndex As Integer = 0 To GetRowCount(GetGridRows(DetailGrid)) - 1
-                                    _sqlText = ObjectToString(ConcatObjects(ConcatObjects(ConcatObjects(ConcatObjects(ConcatObjects(
-                                        "update [ms_transaction_tanda_terima_karcis_jalan_detail] set no_transaksi = '",
-                                        GetCellValue(GetCellByName(GetCells(GetRowAtIndex(GetGridRows(DetailGrid), innerIndex)), "no_transaksi"))),
-                                        "', modified_by = '"),
-                                        GetCellValue(GetCellByName(GetCells(GetRowAtIndex(GetGridRows(DetailGrid), innerIndex)), "status_truck"))),
-                                        "' where ID_karcis_jalan = "),
+                                    _sqlText = ObjectToString(ConcatObjects(
+                                        "update [ms_transaction_tanda_terima_karcis_jalan_detail] set no_transaksi = @no_transaksi, modified_by = @status_truck where ID_karcis_jalan = ",
                                         GetCellValue(GetCellByName(GetCells(GetRowAtIndex(GetGridRows(DetailGrid), innerIndex)), "ID_karcis_jalan"))))
-                                    _dataAccess.ExecuteSql(_sqlText)
-                                    _sqlText = ObjectToString(ConcatObjects(ConcatObjects(ConcatObjects(ConcatObjects(ConcatObjects(ConcatObjects(ConcatObjects(ConcatObjects(
-                                        "update [ms_transaction_tanda_terima_karcis_jalan_detail] set nomor_kontainer = '",
-                                        GetCellValue(GetCellByName(GetCells(GetRowAtIndex(GetGridRows(DetailGrid), innerIndex)), "nomor_kontainer"))),
-                                        "' where nomor_karcis_jalan = "),
+                                    _dataAccess.SetCommand(_sqlText, CType(CommandType.Text, CommandKind))
+                                    _dataAccess.AddParameter("@no_transaksi", SqlDataType.varchar, GetCellValue(GetCellByName(GetCells(GetRowAtIndex(GetGridRows(DetailGrid), innerIndex)), "no_transaksi")), ParamDirection.Input, True)
+                                    _dataAccess.AddParameter("@status_truck", SqlDataType.varchar, GetCellValue(GetCellByName(GetCells(GetRowAtIndex(GetGridRows(DetailGrid), innerIndex)), "status_truck")), ParamDirection.Input, True)
+                                    _dataAccess.ExecuteCommand()
+                                    _sqlText = ObjectToString(ConcatObjects(ConcatObjects(ConcatObjects(ConcatObjects(
+                                        "update [ms_transaction_tanda_terima_karcis_jalan_detail] set nomor_kontainer = @nomor_kontainer where nomor_karcis_jalan = ",
                                         GetCellValue(GetCellByName(GetCells(GetRowAtIndex(GetGridRows(DetailGrid), innerIndex)), "nomor_karcis_jalan"))),
                                         " and no_transaksi = "),
                                         ParseNumber(GetText(_totalLabel))),
-                                        " and status_truck = '"),
-                                        GetText(StatusBox)),
-                                        "'"))
-                                    _dataAccess.ExecuteSql(_sqlText)
+                                        " and status_truck = @status_truck"))
+                                    _dataAccess.SetCommand(_sqlText, CType(CommandType.Text, CommandKind))
+                                    _dataAccess.AddParameter("@nomor_kontainer", SqlDataType.varchar, GetCellValue(GetCellByName(GetCells(GetRowAtIndex(GetGridRows(DetailGrid), innerIndex)), "nomor_kontainer")), ParamDirection.Input, True)
+                                    _dataAccess.AddParameter("@status_truck", SqlDataType.varchar, GetText(StatusBox), ParamDirection.Input, True)
+                                    _dataAccess.ExecuteCommand()
                                 Next
                             End If
                         End If
@@ -289,25 +277,23 @@ Partial Public Class RecordEntryForm9
                             " and is_void = '0'"))
                         If ToInt(_dataAccess.ExecuteScalar(_sqlText)) > 1 Then
                             For innerIndex As Integer = 0 To GetRowCount(GetGridRows(DetailGrid)) - 1
-                                _sqlText = ObjectToString(ConcatObjects(ConcatObjects(ConcatObjects(ConcatObjects(ConcatObjects(
-                                    "update [ms_transaction_tanda_terima_karcis_jalan_detail] set no_transaksi = '",
-                                    GetCellValue(GetCellByName(GetCells(GetRowAtIndex(GetGridRows(DetailGrid), innerIndex)), "no_transaksi"))),
-                                    "' ,status_truck = '"),
-                                    GetCellValue(GetCellByName(GetCells(GetRowAtIndex(GetGridRows(DetailGrid), innerIndex)), "status_truck"))),
-                                    "' where nomor_karcis_jalan = "),
+                                _sqlText = ObjectToString(ConcatObjects(
+                                    "update [ms_transaction_tanda_terima_karcis_jalan_detail] set no_transaksi = @no_transaksi ,status_truck = @status_truck where nomor_karcis_jalan = ",
                                     GetCellValue(GetCellByName(GetCells(GetRowAtIndex(GetGridRows(DetailGrid), innerIndex)), "nomor_karcis_jalan"))))
-                                _dataAccess.ExecuteSql(_sqlText)
-                                _sqlText = ObjectToString(ConcatObjects(ConcatObjects(ConcatObjects(ConcatObjects(ConcatObjects(ConcatObjects(ConcatObjects(ConcatObjects(
-                                    "update [ms_transaction_tanda_terima_karcis_jalan_detail] set nomor_kontainer = '",
-                                    GetCellValue(GetCellByName(GetCells(GetRowAtIndex(GetGridRows(DetailGrid), innerIndex)), "nomor_kontainer"))),
-                                    "' where ID_karcis_jalan = "),
+                                _dataAccess.SetCommand(_sqlText, CType(CommandType.Text, CommandKind))
+                                _dataAccess.AddParameter("@no_transaksi", SqlDataType.varchar, GetCellValue(GetCellByName(GetCells(GetRowAtIndex(GetGridRows(DetailGrid), innerIndex)), "no_transaksi")), ParamDirection.Input, True)
+                                _dataAccess.AddParameter("@status_truck", SqlDataType.varchar, GetCellValue(GetCellByName(GetCells(GetRowAtIndex(GetGridRows(DetailGrid), innerIndex)), "status_truck")), ParamDirection.Input, True)
+                                _dataAccess.ExecuteCommand()
+                                _sqlText = ObjectToString(ConcatObjects(ConcatObjects(ConcatObjects(ConcatObjects(
+                                    "update [ms_transaction_tanda_terima_karcis_jalan_detail] set nomor_kontainer = @nomor_kontainer where ID_karcis_jalan = ",
                                     GetCellValue(GetCellByName(GetCells(GetRowAtIndex(GetGridRows(DetailGrid), innerIndex)), "ID_karcis_jalan"))),
                                     " and no_transaksi = "),
                                     ParseNumber(GetText(_totalLabel))),
-                                    " and status_truck = '"),
-                                    GetText(StatusBox)),
-                                    "'"))
-                                _dataAccess.ExecuteSql(_sqlText)
+                                    " and status_truck = @status_truck"))
+                                _dataAccess.SetCommand(_sqlText, CType(CommandType.Text, CommandKind))
+                                _dataAccess.AddParameter("@nomor_kontainer", SqlDataType.varchar, GetCellValue(GetCellByName(GetCells(GetRowAtIndex(GetGridRows(DetailGrid), innerIndex)), "nomor_kontainer")), ParamDirection.Input, True)
+                                _dataAccess.AddParameter("@status_truck", SqlDataType.varchar, GetText(StatusBox), ParamDirection.Input, True)
+                                _dataAccess.ExecuteCommand()
                             Next
                         End If
                     Next
