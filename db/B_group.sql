@@ -233,12 +233,13 @@ CREATE TABLE tbl_SL (
     PostCode nvarchar(20),
     Tel nvarchar(30),
     Amendsive nvarchar(50),
+    Product nvarchar(100),
     cmp_ID int
 )
 GO
 CREATE FUNCTION dbo.fn_SL (@cmp int)
 RETURNS TABLE
 AS
-RETURN SELECT s.SLName, s.SLAddress, s.SLAddress2, s.State, s.PostCode, c.cmp_Abbr_TH, s.Tel, s.Amendsive, s.SLID
+RETURN SELECT s.SLName, s.SLAddress, s.SLAddress2, s.State, s.PostCode, c.cmp_Abbr_TH, s.Tel, s.Amendsive, s.Product, s.SLID
 FROM tbl_SL s LEFT JOIN tbl_Company c ON c.cmp_ID = s.cmp_ID WHERE s.cmp_ID = @cmp
 GO

@@ -19,7 +19,7 @@ Public Class EntryEditorForm
         ' The same DataSet is reused on every refresh; clearing it first means a reload starts
         ' from no rows.
         dtPayment.Clear()
-        gsStrSQL = "SELECT SLName, SLAddress, SLAddress2, State, PostCode, cmp_Abbr_TH, Tel, Amendsive, SLID FROM dbo.fn_SL(" & AppSettings.cmp & ") ORDER BY SLAddress"
+        gsStrSQL = "SELECT SLName, SLAddress, SLAddress2, State, PostCode, cmp_Abbr_TH, Tel, Amendsive, Product, SLID FROM dbo.fn_SL(" & AppSettings.cmp & ") ORDER BY SLAddress"
         cnTools.bsubDataLoad(gsStrSQL, dtPayment)
         Me._gridMain.DataSource = dtPayment.Tables(0).DefaultView
         Me.GridView.Columns("SLAddress").Visible = False

@@ -94,6 +94,22 @@ Public Class GroupBTests
     End Sub
 
     <Fact>
+    Public Sub EntryEditorForm_ListsTheCompanysCustomersOnOpen()
+        For Each table In {"tbl_Company", "tbl_SL"}
+            Exec("DELETE FROM " & table)
+        Next
+        Exec("INSERT INTO tbl_Company (cmp_ID, cmp_Abbr_TH, cmp_Active) VALUES (1, N'HQ', '1'), (2, N'BR', '1')")
+        Exec("INSERT INTO tbl_SL (SLID, SLName, Tel, Product, cmp_ID) VALUES (1, N'PT Maju', N'021', N'Semen', 1), (2, N'CV Jaya', N'022', N'Besi', 2)")
+        AppSettings.cmp = "1"
+        Dim screen = Open(New EntryEditorForm)
+        Assert.Equal(1, screen.GridView.RowCount)
+        Assert.Equal("PT Maju", screen.GridView.GetRowCellValue(0, "SLName"))
+        Assert.False(screen.GridView.Columns("Product").Visible)
+        Assert.Equal("HQ", screen.cmbOwner.Text)
+        screen.Close()
+    End Sub
+
+    <Fact>
     Public Sub DateLookupForm_ListsTheBuyersAndTakesTheWorkOrderOfTheSession()
         Exec("DELETE FROM Cust")
         Exec("INSERT INTO Cust (Cust_ID, Cust_Name) VALUES (1, N'PT Maju'), (2, N'CV Jaya')")
