@@ -410,8 +410,8 @@ Partial Class EntryForm
 
     Public Sub BuildQuery()
         _formulaText = AppSettings.FormulaTemplate
-        ' Each pass must remove the token it finds. A token matching no branch, or a replacement
-        ' that itself contains the marker, keeps the loop running.
+        ' Each pass must remove the token it finds, and a token matching no branch is dropped. A
+        ' replacement that itself contains the marker keeps the loop running.
         While _formulaText.Contains("")
             _formulaText.Substring(_formulaText.IndexOf("") + 1, _formulaText.IndexOf("") - _formulaText.IndexOf("") - 1)
             ' The token spans both markers inclusively: markers at 4 and 9 give a length of 9 - 4
@@ -426,6 +426,8 @@ Partial Class EntryForm
             ElseIf token.Equals("") Then
                 _formulaText = _formulaText.Replace(token, "")
             ElseIf token.Equals("") Then
+                _formulaText = _formulaText.Replace(token, "")
+            Else
                 _formulaText = _formulaText.Replace(token, "")
             End If
         End While
