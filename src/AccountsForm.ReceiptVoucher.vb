@@ -331,8 +331,7 @@ Partial Public Class AccountsForm
         _sql = "UPDATE vuaresort SET da_thu = da_thu + " & Val(txtUsername.Text) & ", con_lai = con_lai - " & Val(txtUsername.Text) & " WHERE vuaresort_id = " & head_ID
         _dataAccess.ExecuteNonQuery(_sql)
 
-        ' The highest matching detail id for this selection, sub id and head is the row whose
-        ' noi_dung is rewritten below.
+        ' The highest matching detail id for this selection, sub id and head.
         _sql = "SELECT MAX(vuaresort_id) FROM vuaresort_detail WHERE phieutiep_nhan_id = " & NV_cb_ngaysinh.SelectedValue & " AND sub_id = " & sub_ID & " AND vuaresort_head_id = " & head_ID
         Dim detailId As Integer = CInt(_dataAccess.ExecuteScalar(_sql))
 
@@ -365,7 +364,7 @@ Partial Public Class AccountsForm
 
         ' The N prefix keeps Unicode text, and doubled quotes keep item codes containing ' inside
         ' the literal.
-        _sql = "UPDATE vuaresort SET noi_dung = N'" & Replace(real, "'", "''") & "' WHERE vuaresort_id = " & detailId
+        _sql = "UPDATE vuaresort SET noi_dung = N'" & Replace(real, "'", "''") & "' WHERE vuaresort_id = " & head_ID
         _dataAccess.ExecuteNonQuery(_sql)
 
     End Sub
