@@ -63,6 +63,7 @@ CREATE TABLE CustomerDetails (
 )
 GO
 CREATE PROCEDURE spForeignFishermanInfo
+    @CompanyID int,
     @Fwing varchar(255), @AWing varchar(255), @Code varchar(255), @Street varchar(255),
     @Buy varchar(255), @Sell varchar(255), @Huberies varchar(255), @Status varchar(255),
     @Freezer varchar(255), @District varchar(255), @ColdB varchar(255), @NIDNo varchar(255),
@@ -75,11 +76,11 @@ CREATE PROCEDURE spForeignFishermanInfo
     @FishingVillage varchar(255), @Fishing varchar(255), @OfficeAdd3 varchar(255),
     @AccoutNoOrgInea varchar(255)
 AS
-INSERT INTO CustomerInfo (Fwing, AWing, Code, Street, Buy, Sell, Huberies, Status, Freezer, District, ColdB, NIDNo,
+INSERT INTO CustomerInfo (CompanyID, Fwing, AWing, Code, Street, Buy, Sell, Huberies, Status, Freezer, District, ColdB, NIDNo,
  MobileOff1, OfficeCode, MobileOff2, Point, OwnerReg, AgentName, AgentCode, FishingPS, FishingPO,
  FishManCat, Class, Invstmentvessel, [Columns], AddOffice, OfficeAdd, OfficeAdd2, PicFace, PicFace2,
  EMailID, TinNo, FishingVillage, Fishing, OfficeAdd3, AccoutNoOrgInea)
-VALUES (@Fwing, @AWing, @Code, @Street, @Buy, @Sell, @Huberies, @Status, @Freezer, @District, @ColdB,
+VALUES (@CompanyID, @Fwing, @AWing, @Code, @Street, @Buy, @Sell, @Huberies, @Status, @Freezer, @District, @ColdB,
  @NIDNo, @MobileOff1, @OfficeCode, @MobileOff2, @Point, @OwnerReg, @AgentName, @AgentCode,
  @FishingPS, @FishingPO, @FishManCat, @Class, @Invstmentvessel, @Columns, @AddOffice, @OfficeAdd,
  @OfficeAdd2, @PicFace, @PicFace2, @EMailID, @TinNo, @FishingVillage, @Fishing, @OfficeAdd3,

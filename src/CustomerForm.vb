@@ -89,6 +89,7 @@ Public Class CustomerForm
     ''' </summary>
     Public Sub PersistRecordDetails()
         slExecuteQuery.SetCommand("spForeignFishermanInfo", CommandKind.StoredProcedure)
+        slExecuteQuery.AddParameter("CompanyID", SqlDataType.int, AppSettings.BranchNo, ParamDirection.Input, True)
         ' Each value goes to the parameter for its box's caption: CodeBox (F.Wing) to Fwing,
         ' NameBox (A.Wing) to AWing, AddressBox (Code) to Code.
         slExecuteQuery.AddParameter("Fwing", SqlDataType.varchar, Trim(CodeBox.Text), ParamDirection.Input, True)

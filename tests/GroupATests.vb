@@ -254,6 +254,16 @@ Public Class GroupATests
         End Using
     End Sub
 
+    ' A code added on the screen is the company's too: adding it again is refused.
+    <Fact>
+    Public Sub CustomerFormRefusesACodeAddedOnTheScreenBefore()
+        Using f = OpenCustomerForm()
+            AddFisherman(f, "FW-7", "C-700")
+            Answering(DialogResult.OK, Sub() AddFisherman(f, "FW-8", "C-700"))
+            Assert.Equal(1, Query("SELECT * FROM CustomerInfo WHERE Code = 'C-700'").Rows.Count)
+        End Using
+    End Sub
+
     <Fact>
     Public Sub CustomerFormAddsALookupValueWithF2()
         Using f = OpenCustomerForm()
