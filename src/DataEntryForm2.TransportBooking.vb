@@ -625,10 +625,8 @@ Partial Public Class DataEntryForm2
         DB.AddParameter("@BranchID", SqlDataType.varchar, AppSettings.BranchCode, ParamDirection.Input, True)
         DB.AddParameter("@Remarks", SqlDataType.varchar, "", ParamDirection.Input, True)
         DB.Execute()
-        ' This reads the largest BatchID across all of Tbl_Batch, with no date or user filter.
-        ' Every grid row's rate detail is then stamped with that value.
-        _sqlText = "select max(BatchID) from Tbl_Batch"
-        Dim BatchKey As Object = DB.ExecuteScalar(_sqlText)
+        ' Every grid row's rate detail is then stamped with the BatchID just inserted.
+        Dim BatchKey As Object = BatchID
         For i As Integer = 0 To DetailsGridView.RowCount - 1
             _sqlText = "update Tbl_Rate_Detail set BatchID = " & BatchKey & " where RateID = " & DetailsGridView.GetRowCellValue(i, "RateID") & ""
             DB.ExecuteQuery(_sqlText)
