@@ -32,11 +32,11 @@ Partial Public Class DataEntryForm2
         ' Each payer puts the whole SumTotal into exactly one of PaidCash, PaidBillCash or
         ' PaidBill and zeroes the other two. An unknown payer leaves all three unchanged.
         Select Case sRow("FreightPaidBy")
-            Case "Cash"
+            Case "To Pay"
                 sRow("PaidCash") = 0
                 sRow("PaidBillCash") = sRow("SumTotal")
                 sRow("PaidBill") = 0
-            Case "To Pay"
+            Case "Cash"
                 sRow("PaidCash") = sRow("SumTotal")
                 sRow("PaidBillCash") = 0
                 sRow("PaidBill") = 0
