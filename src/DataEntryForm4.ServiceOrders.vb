@@ -120,13 +120,15 @@ Partial Public Class DataEntryForm4
         DataAdapter.AddParameter("@Worker", SqlDataType.int, Val(CustomerLookup.EditValue), ParamDirection.Input, True)
         DataAdapter.AddParameter("@Userid", SqlDataType.int, userId, ParamDirection.Input, True)
         DataAdapter.ExecuteNonQuery()
+        ' A new order's key is read back after the insert as the highest InnerServicesiderID.
+        If _editMode = 1 Then DateRangeLabel.Text = CStr(DataAdapter.ExecuteScalar("SELECT Max(InnerServicesiderID) FROM InnerServicesiderNewView"))
         Dim i As Integer
         ' ClearDetailGrid creates 51 rows with an empty name. Only rows whose name was filled in
         ' are written, so untouched rows add nothing.
         For i = 0 To DetailGrid.Rows.Count - 1
             If DetailGrid.Rows(i).Cells("Ten").Value <> "" Then
-                ' The order key comes from DateRangeLabel, which LoadSelectedRecord fills and
-                ' ResetView empties. An empty label reads as 0 through Val.
+                ' The order key comes from DateRangeLabel, which LoadSelectedRecord fills for an
+                ' existing order and the insert above for a new one.
                 _sqlText = "InnerServicesiderDetail_Insert " & Val(DateRangeLabel.Text) & ", " & Val(DetailGrid.Rows(i).Cells("Gia").Value)
                 DataAdapter.ExecuteNonQuery(_sqlText)
             End If
