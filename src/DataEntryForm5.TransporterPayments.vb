@@ -111,7 +111,7 @@ Partial Public Class DataEntryForm5
         _dataAccess.AddParameter("@TrnsferIdnt", SqlDataType.int, recordKey, ParamDirection.Input, True)
         _dataAccess.AddParameter("@BuyPrdcts", SqlDataType.int, buyKey, ParamDirection.Input, True)
         _dataAccess.AddParameter("@TrnsprtrKy", SqlDataType.int, customerKey, ParamDirection.Input, True)
-        _dataAccess.AddParameter("@TtlBuy", SqlDataType.int, "Auto", ParamDirection.Input, True)
+        _dataAccess.AddParameter("@TtlBuy", SqlDataType.varchar, "Auto", ParamDirection.Input, True)
         _dataAccess.AddParameter("@Mny", SqlDataType.float, Val(QuantityBox.Text), ParamDirection.Input, True)
         _dataAccess.AddParameter("@Cmmnt", SqlDataType.varchar, "NoComment", ParamDirection.Input, True)
         _dataAccess.AddParameter("@Sqnc", SqlDataType.varchar, "", ParamDirection.Input, True)
