@@ -574,7 +574,7 @@ Partial Public Class ProductEntryForm
                 MsgBox("Anda tidak punya akses mengubah Pelanggan", MsgBoxStyle.Information)
                 Exit Sub
             End If
-            If AppSettings.AllowEdit("Tambah") = False Then
+            If AppSettings.AllowEdit("edit") = False Then
                 MsgBox("Akun anda tidak diijinkan untuk mengakses menu ini", MsgBoxStyle.Information)
                 Exit Sub
             End If

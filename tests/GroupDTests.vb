@@ -474,6 +474,11 @@ Public Class GroupDTests
             f.GridView1.FocusedRowHandle = RowOf(f.GridView1, "Kode", "P001")
             Raise(f.DataGrid.Controls(0), "OnClick", EventArgs.Empty)
             Assert.Equal("Toko A", f.NameBox.Text)
+            ' Without the edit right a double click opens no edit, as the Edit button opens none.
+            Exec("UPDATE UserRights SET CanEdit = 0 WHERE UserId = @p0 AND RightCode = N'edit'", AppSettings.UserId)
+            Assert.Equal({"Akun anda tidak diijinkan untuk mengakses menu ini"}, Answering(DialogResult.OK, Sub() Raise(f.DataGrid.Controls(0), "OnDoubleClick", EventArgs.Empty)))
+            Assert.False(f.SaveButton.Enabled)
+            Grant("edit")
             f.EditButton.PerformClick()
             f.NameBox.Text = "Toko B"
             f.LevelOneCombo.SelectedIndex = 0
