@@ -26,16 +26,12 @@ Public Class ItemEntryForm
         RefreshGrid()
     End Sub
     Public Sub RefreshGrid()
-        ' The grid is cleared and requeried only when bvyk is "0". Otherwise rows from the
-        ' existing ds are added again.
-        If AppSettings.bvyk = "0" Then
-            _dataGrid.Rows.Clear()
-            ds.Clear()
-            ' Single quotes are doubled so the typed text stays inside its string literals. Val
-            ' gives 0 for blank or non-numeric text, and "12abc" gives 12.
-            StrQuery = "" & Replace(TextBox5.Text, "'", "''") & "" & Replace(_nameTextBox.Text, "'", "''") & "" & CStr(Val(My.Forms.ReceiptFields.bfsy.Text)) & ""
-            dataAccess.FillDataSet(StrQuery, ds)
-        End If
+        _dataGrid.Rows.Clear()
+        ds.Clear()
+        ' Single quotes are doubled so the typed text stays inside its string literals. Val
+        ' gives 0 for blank or non-numeric text, and "12abc" gives 12.
+        StrQuery = "" & Replace(TextBox5.Text, "'", "''") & "" & Replace(_nameTextBox.Text, "'", "''") & "" & CStr(Val(My.Forms.ReceiptFields.bfsy.Text)) & ""
+        dataAccess.FillDataSet(StrQuery, ds)
         ' Every cell name used here must match a grid column Name, because DataGridView throws on
         ' an unknown name.
         For baris = 0 To ds.Tables(0).Rows.Count - 1
