@@ -10,6 +10,8 @@ Public Class GridForm
     End Sub
     Private Sub STOCK_MANAGEMENT_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         Me.LoadData()
+        ' LoadData closes the window when there is no line count; the closed window is disposed.
+        If Me.IsDisposed Then Exit Sub
         _gridView.Focus()
         _gridView.FocusedRowHandle = 0
         _gridView.FocusedColumn = _gridView.Columns("Empid")
