@@ -243,6 +243,11 @@ Partial Class ReportForm19
                 saldo_awal_keluar = CDbl(hasil.Tables(0).Rows(0).Item("awal_keluar"))
                 saldo_masuk = CDbl(hasil.Tables(0).Rows(0).Item("masuk"))
                 saldo_keluar = CDbl(hasil.Tables(0).Rows(0).Item("keluar"))
+            Else
+                saldo_awal_masuk = 0
+                saldo_awal_keluar = 0
+                saldo_masuk = 0
+                saldo_keluar = 0
             End If
 
             If saldo_awal_masuk + saldo_masuk > saldo_awal_keluar + saldo_keluar Then
