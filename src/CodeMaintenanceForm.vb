@@ -149,6 +149,7 @@ Public Class CodeMaintenanceForm
         Save = -1
     End Sub
     Sub ResetAfterDelete()
+        LoadData()
         _detailsGroupBox.Enabled = False
         _gridControl.Enabled = True
         _gridControl.Enabled = True

@@ -40,8 +40,10 @@ Public Class GroupATests
             Assert.Equal("Kilogram AR", Query("SELECT NameArab FROM Units WHERE ID = " & unit("ID")).Rows(0)(0))
             f._gridView.FocusedRowHandle = row
             Raise(f._gridControl.Controls(0), "OnClick", EventArgs.Empty)
+            Dim listed = f._gridView.RowCount
             Answering(DialogResult.Yes, Sub() f._deleteButton.PerformClick())
             Assert.Equal(0, Query("SELECT ID FROM Units WHERE ID = " & unit("ID")).Rows.Count)
+            Assert.Equal(listed - 1, f._gridView.RowCount)
         End Using
     End Sub
 
