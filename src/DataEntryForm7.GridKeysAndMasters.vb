@@ -72,6 +72,7 @@ Partial Public Class DataEntryForm7
         Dim popup As PopupBaseForm = TryCast(TryCast(sender, IPopupControl).PopupWindow, PopupBaseForm)
         Dim edit As TextEdit = FindPopupTextEditor(popup)
         If edit IsNot Nothing Then
+            RemoveHandler edit.KeyDown, AddressOf OnSearchKeyDown
             AddHandler edit.KeyDown, AddressOf OnSearchKeyDown
         End If
 
@@ -270,7 +271,7 @@ Partial Public Class DataEntryForm7
                 ' Enter on the last row appends a row only when that row has an item code. The new
                 ' row gets its supplier from the first row of the first defaults table.
                 If rr = DetailGridView.DataRowCount - 1 Then
-                    If Trim(CStr(DetailGridView.GetRowCellValue(DetailGridView.FocusedRowHandle, Field.ItemCode))) <> "" Then
+                    If Trim(Convert.ToString(DetailGridView.GetRowCellValue(DetailGridView.FocusedRowHandle, Field.ItemCode))) <> "" Then
                         Dim tt As DataTable = DetailGrid.DataSource
                         tt.Rows.Add()
                         DetailGridView.SetRowCellValue(tt.Rows.Count - 1, Field.Supplier, _defaultsData.Tables(0).Rows(0)(Field.Supplier))
