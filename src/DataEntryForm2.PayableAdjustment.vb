@@ -176,9 +176,8 @@ Partial Public Class DataEntryForm2
                 End If
             End If
         Next ib
-        ' The joined list is written to the row whose ContraBkId equals the new header number read
-        ' back above.
-        _sqlText = "UPDATE PITIClass SET SjJo='" & QuoteText(noref) & "' WHERE ContraBkId=" & Val(ReferenceLabel.Text)
+        ' The joined list is written to the detail rows linked above to the new header number.
+        _sqlText = "UPDATE PITIClass SET SjJo='" & QuoteText(noref) & "' WHERE KontrabukNo='" & Val(ReferenceLabel.Text) & "'"
         _dataAccess.ExecuteNonQuery(_sqlText)
 
         PostAdjustments()
