@@ -494,10 +494,10 @@ Partial Public Class DataEntryForm2
         Select Case e.KeyCode
             Case Keys.Delete
                 ' With Action = 1 the row is removed only from the grid and BF is reduced by its
-                ' Amount. Nothing is written to the database.
+                ' BasicFair. Nothing is written to the database.
                 If Action = 1 Then
                     If MsgBox("Do you want to delete this Record from Grid ?", MsgBoxStyle.YesNo) = MsgBoxResult.Yes Then
-                        BF = CDbl(BF - DetailsGridView.GetFocusedRowCellValue("Amount"))
+                        BF = CDbl(BF - DetailsGridView.GetFocusedRowCellValue("BasicFair"))
                         TotalTextBox.Text = Format(BF - Val(DeductionTextBox.Text) - Val(DiscountTextBox.Text) - Val(FeeTextBox.Text) + Val(ExtraTextBox.Text), "0.00")
                         DetailsGridView.DeleteRow(DetailsGridView.FocusedRowHandle)
                     End If
