@@ -374,11 +374,12 @@ Partial Public Class DataEntryForm3
 
     Private Sub OnValidatingQuantity(sender As Object, e As System.ComponentModel.CancelEventArgs)
         sender.Text = Val(sender.Text)
-        ' Discount and tax are both added to the amount, not subtracted. For example, amount 200,
-        ' discount rate 10 and tax rate 5 give 20.00, 10.00 and a size of 230.00.
+        ' Discount, tax and the adjustment are all added to the amount, not subtracted. For
+        ' example, amount 200, discount rate 10, tax rate 5 and no adjustment give 20.00, 10.00
+        ' and a size of 230.00.
         _discountValueTextBox.Text = Format(Val(TextBoxTwentyOne.Text) * Val(_discountRateTextBox.Text) / 100, "0.00")
         _taxValueTextBox.Text = Format(Val(TextBoxTwentyOne.Text) * Val(_taxRateTextBox.Text) / 100, "0.00")
-        txtEntrySize.Text = Format(Val(TextBoxTwentyOne.Text) + Val(_discountValueTextBox.Text) + Val(_taxValueTextBox.Text), "0.00")
+        txtEntrySize.Text = Format(Val(TextBoxTwentyOne.Text) + Val(_discountValueTextBox.Text) + Val(_taxValueTextBox.Text) + Val(_adjustmentTextBox.Text), "0.00")
         _netAmountTextBox.Text = CStr(Val(txtEntrySize.Text))
     End Sub
 
@@ -406,7 +407,7 @@ Partial Public Class DataEntryForm3
 
     Private Sub OnValidatingSubtotal(sender As Object, e As System.ComponentModel.CancelEventArgs)
         sender.Text = Val(sender.Text)
-        ' Unlike the quantity handler, this total includes the adjustment and is not formatted.
+        ' Like the quantity handler, this total includes the adjustment, but it is not formatted.
         ' For example, 200 + 20 + 10 + (-5) gives "225".
         txtEntrySize.Text = CStr(Val(TextBoxTwentyOne.Text) + Val(_discountValueTextBox.Text) + Val(_taxValueTextBox.Text) + Val(_adjustmentTextBox.Text))
         _netAmountTextBox.Text = CStr(Val(txtEntrySize.Text))
