@@ -148,12 +148,12 @@ Partial Public Class AccountsForm
         _dataAccess.AddParameter("@trang_thai_lich_su", SqlDataType.float, Val(HistoryStatusTextBox.Text), ParamDirection.Input, True)
         _dataAccess.AddParameter("@trang_thai", SqlDataType.varchar, "0", ParamDirection.Input, True)
         _dataAccess.AddParameter("@phi_khac_13", SqlDataType.float, 0, ParamDirection.Input, True)
-        _dataAccess.AddParameter("@vuaresort_id", SqlDataType.int, 0, ParamDirection.Output, True)
         _dataAccess.ExecuteCommand()
 
-        ' The new receipt id comes back in the procedure's output parameter @vuaresort_id.
+        ' The new receipt id is read back as the highest vuaresort_id under the @ms_pb sent.
         ' Label10 then carries this id into every step below.
-        Label10.Text = CStr(_dataAccess.GetParameterValue("@vuaresort_id"))
+        _sql = "SELECT MAX(vuaresort_id) FROM vuaresort where ms_pb = " & Val(CountBox.Text)
+        Label10.Text = CStr(_dataAccess.ExecuteScalar(_sql))
 
         ' The transport row is matched by grid position, because vuaresort_id is compared with c +
         ' 1. Row 0 matches 1 and row 4 matches 5, so reordering or filtering the grid changes
