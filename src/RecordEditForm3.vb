@@ -839,15 +839,15 @@ Public Class RecordEditForm3
     Public Sub UpdateTypeCombo()
         Select Case _cboType.Text
             Case "B.Bantu"
-                BindComboBox(_cboCategory, "SELECT distinct [Jenis Transaksi] from Download.strjurnalothernew where angsuran = '" + CStr(AppSettings.BranchNo) + "' order by [Jenis Transaksi] asc")
+                BindComboBox(_cboCategory, "SELECT distinct [Kode Transaksi], [Jenis Transaksi] from Download.strjurnalothernew where angsuran = '" + CStr(AppSettings.BranchNo) + "' order by [Jenis Transaksi] asc")
                 _grpDetailsRight.Visible = False
                 _grpDetailsLeft.Visible = False
             Case "Perawatan"
-                BindComboBox(_cboCategory, "SELECT distinct [Jenis Transaksi] from Download.strjurnalothernew where angsuran = '" + CStr(AppSettings.BranchNo) + "' order by [Jenis Transaksi] asc")
+                BindComboBox(_cboCategory, "SELECT distinct [Kode Transaksi], [Jenis Transaksi] from Download.strjurnalothernew where angsuran = '" + CStr(AppSettings.BranchNo) + "' order by [Jenis Transaksi] asc")
                 _grpDetailsRight.Visible = False
                 _grpDetailsLeft.Visible = False
             Case "Cicilan"
-                BindComboBox(_cboCategory, "SELECT distinct [Jenis Transaksi] from Download.strjurnalothernew where angsuran = '" + CStr(AppSettings.BranchNo) + "' order by [Jenis Transaksi] asc")
+                BindComboBox(_cboCategory, "SELECT distinct [Kode Transaksi], [Jenis Transaksi] from Download.strjurnalothernew where angsuran = '" + CStr(AppSettings.BranchNo) + "' order by [Jenis Transaksi] asc")
                 _grpDetailsLeft.Visible = True
                 _grpDetailsRight.Visible = False
             Case ""
