@@ -525,11 +525,11 @@ Partial Public Class RecordEditorForm8
         SubtotalBox.Text = Format(Val(FinalBox.Text) * _
                Val(RateBox.Text) / 100, "")
         MarginBox.Text = Format(Val(SubtotalBox.Text) * _
-               Val(MarginBox.Text) / 100, "")
+               Val(TextBox17.Text) / 100, "")
         ProfitBox.Text = Format(Val(SubtotalBox.Text) * _
-               Val(ProfitBox.Text) / 100, "")
+               Val(TextBox12.Text) / 100, "")
         TaxBox.Text = Format(Val(SubtotalBox.Text) * _
-               Val(TaxBox.Text) / 100, "")
+               Val(BrandBox.Text) / 100, "")
         TextBox14.Text = Format(Val(SubtotalBox.Text) + _
                Val(MarginBox.Text) + _
                Val(ProfitBox.Text) + _
