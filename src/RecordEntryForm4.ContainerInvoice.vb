@@ -406,7 +406,7 @@ Partial Public Class RecordEntryForm4
 
             ' Only the first returned row is read. Rows(0) throws when the query returns nothing.
             If AppSettings.ReportCompName.Contains("TR2") Then
-                _sqlText = "SELECT xe FROM lenhlay WHERE ma=" & Val(_idLabel.Text)
+                _sqlText = "SELECT xe, HO, TEN FROM lenhlay WHERE ma=" & Val(_idLabel.Text)
                 _dataAccess.FillDataSet(_sqlText, ds)
                 report("xe1") = ds.Tables(0).Rows(0).Item("HO")
                 report("xe2") = ds.Tables(0).Rows(0).Item("TEN")
