@@ -507,17 +507,16 @@ Partial Public Class RecordEntryForm6
     End Sub
 
     ''' <summary>
-    ''' These three boxes are read as percentages and then overwritten with the amounts they
-    ''' produce, so they hold a rate before this runs and an amount after it. LineBaseTextBox must
-    ''' be set first because the other three are taken from it. Example: subtotal 200 and span 50
-    ''' give 100; then offset 10, surcharge2 5 and surcharge3 0 give 10, 5 and 0, so the line sum is
-    ''' 115.
+    ''' The offset and the two surcharges are the line base times the rates beside them (gauge,
+    ''' length and detail rate, in percent). LineBaseTextBox must be set first because the other
+    ''' three are taken from it. Example: subtotal 200 and span 50 give 100; then rates 10, 5 and 0
+    ''' give 10, 5 and 0, so the line sum is 115.
     ''' </summary>
     Private Sub RecalculateLineAmounts(ByVal sender As Object, ByVal e As System.ComponentModel.CancelEventArgs)
         LineBaseTextBox.Text = Format(CDbl(SubtotalTextBox.Text) * CDbl(SpanTextBox.Text) / 100, "")
-        OffsetTextBox.Text = Format(CDbl(LineBaseTextBox.Text) * CDbl(OffsetTextBox.Text) / 100, "")
-        Surcharge2TextBox.Text = Format(CDbl(LineBaseTextBox.Text) * CDbl(Surcharge2TextBox.Text) / 100, "")
-        Surcharge3TextBox.Text = Format(CDbl(LineBaseTextBox.Text) * CDbl(Surcharge3TextBox.Text) / 100, "")
+        OffsetTextBox.Text = Format(CDbl(LineBaseTextBox.Text) * CDbl(GaugeTextBox.Text) / 100, "")
+        Surcharge2TextBox.Text = Format(CDbl(LineBaseTextBox.Text) * CDbl(LengthTextBox.Text) / 100, "")
+        Surcharge3TextBox.Text = Format(CDbl(LineBaseTextBox.Text) * CDbl(DetailRateTextBox.Text) / 100, "")
         LineSumTextBox.Text = Format(CDbl(LineBaseTextBox.Text) + CDbl(OffsetTextBox.Text) + CDbl(Surcharge2TextBox.Text) + CDbl(Surcharge3TextBox.Text), "")
     End Sub
 
