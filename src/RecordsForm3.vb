@@ -292,8 +292,8 @@ Public Class RecordsForm3
                 _rightTopLabel.Text = CStr(ds.Tables(0).Rows(0)("TopID"))
                 _rightTopTextBox.Text = CStr(ds.Tables(0).Rows(0)("Name"))
             End If
-            _rightMiddleLabel.Text = CStr(_recordsView.GetFocusedRowCellValue("MiddleID"))
-            _rightBottomLabel.Text = CStr(_recordsView.GetFocusedRowCellValue("BottomID"))
+            _leftMiddleLabel.Text = CStr(_recordsView.GetFocusedRowCellValue("MiddleID"))
+            _leftBottomLabel.Text = CStr(_recordsView.GetFocusedRowCellValue("BottomID"))
             _balanceLabel.Text = CStr(_recordsView.GetFocusedRowCellValue("BalanceID"))
             _numberTextBox.Text = CStr(_recordsView.GetFocusedRowCellValue("DocNumber"))
             _amountTextBox.Text = CStr(_recordsView.GetFocusedRowCellValue("Amount"))

@@ -151,7 +151,7 @@ Public Class GroupFTests
         Exec("INSERT INTO RecordStatuses (ID, Name) VALUES (1, N'Open')")
         Exec("INSERT INTO Vehicles (ID, InUse) VALUES (7, 1)")
         Exec("INSERT INTO Objects (ID, Code, FullName, RecordType, BalanceID, Status) VALUES (7, N'51C-123', N'Truck', N'VINAXE-LONG BINH', 0, N'Open')")
-        Exec("INSERT INTO Records (RecordDate, RecordType, KeyID, RefID, MiddleID, BottomID, BalanceID, Amount, Status, Description) VALUES (@p0, N'VINAXE-LONG BINH', 7, 0, 0, 0, 0, 90, N'Open', N'')", #3/1/2024#)
+        Exec("INSERT INTO Records (RecordDate, RecordType, KeyID, RefID, MiddleID, BottomID, BalanceID, Amount, Status, Description) VALUES (@p0, N'VINAXE-LONG BINH', 7, 0, 4, 6, 0, 90, N'Open', N'')", #3/1/2024#)
         Grant("RECORDS")
         AppSettings.FromDate = #1/1/2024#
         AppSettings.ToDate = #12/31/2024#
@@ -166,10 +166,13 @@ Public Class GroupFTests
         Assert.Equal("90", screen._amountTextBox.Text)
         screen._amountTextBox.Text = "120"
         screen._saveButton.PerformClick()
-        Dim saved = Query("SELECT KeyID, Amount, RecordType FROM Records")
+        Dim saved = Query("SELECT KeyID, Amount, RecordType, MiddleID, BottomID FROM Records")
         Assert.Equal(1, saved.Rows.Count)
         Assert.Equal(120.0, CDbl(saved.Rows(0)("Amount")))
         Assert.Equal(7, CInt(saved.Rows(0)("KeyID")))
+        ' The picked record's middle and bottom ids are saved back as they were loaded.
+        Assert.Equal(4, CInt(saved.Rows(0)("MiddleID")))
+        Assert.Equal(6, CInt(saved.Rows(0)("BottomID")))
         Assert.Equal(120.0, CDbl(screen._recordsView.GetRowCellValue(0, "Amount")))
 
         ' The menu's action starts a new record when the picked record's object is of the type it expects.
