@@ -163,7 +163,6 @@ Partial Public Class ReportForm
         prmParams = New ParameterValues()
         pdvType = New ParameterDiscreteValue()
         pdvType.Value = FromDatePicker.Value
-        pdvType.Value = AppSettings.CompanyName
 
         Dim prdType As ParameterFieldDefinition = report.DataDefinition.ParameterFields("dateFrom")
         prmParams = prdType.CurrentValues
