@@ -344,7 +344,7 @@ Partial Public Class RecordEntryForm9
                             _dataAccess.ExecuteSql(_sqlText)
                         End If
                     Next
-                    _sqlText = ConcatTwo("update ms_transaction_tanda_terima_karcis_jalan_detail set total_pendapatan_bongkar_muat =", NumberToString(ParseNumber(GetText(_totalLabel))))
+                    _sqlText = ConcatFour("update ms_transaction_tanda_terima_karcis_jalan_detail set total_pendapatan_bongkar_muat =", NumberToString(ParseNumber(GetText(_totalLabel))), " where no_transaksi = ", NumberToString(ParseNumber(GetText(_totalLabel))))
                     _dataAccess.ExecuteSql(_sqlText)
                 End If
             ElseIf CompareText(typeText, "KARCIS JALAN", False) = 0 Then
@@ -404,11 +404,11 @@ Partial Public Class RecordEntryForm9
                                 " and is_void = '0'"))
                             _dataAccess.ExecuteSql(_sqlText)
                         End If
-                        _sqlText = ConcatFour("update ms_transaction_karcis_jalan set is_tambahan = ", NumberToString(ParseNumber(GetText(_totalLabel))), ", rec_by_tambahan= ", "@rec_by_tambahan")
+                        _sqlText = ConcatThree(ConcatFour("update ms_transaction_karcis_jalan set is_tambahan = ", NumberToString(ParseNumber(GetText(_totalLabel))), ", rec_by_tambahan= ", "@rec_by_tambahan"), " where no_transaksi = ", NumberToString(ParseNumber(GetText(_totalLabel))))
                         _dataAccess.SetCommand(_sqlText, CType(CommandType.Text, CommandKind))
                         _dataAccess.AddParameter("@rec_by_tambahan", SqlDataType.float, ParseNumber(GetText(_amountBox)), ParamDirection.Input, True)
                         _dataAccess.ExecuteCommand()
-                        _sqlText = ConcatTwo("update ms_transaction_tanda_terima_karcis_jalan_detail set total_pendapatan_bongkar_muat = ", NumberToString(ParseNumber(GetText(_totalLabel))))
+                        _sqlText = ConcatFour("update ms_transaction_tanda_terima_karcis_jalan_detail set total_pendapatan_bongkar_muat = ", NumberToString(ParseNumber(GetText(_totalLabel))), " where no_transaksi = ", NumberToString(ParseNumber(GetText(_totalLabel))))
                         _dataAccess.ExecuteSql(_sqlText)
                     Next
                 End If
@@ -416,10 +416,10 @@ Partial Public Class RecordEntryForm9
         End If
         If GetRowCount(GetGridRows(DetailGrid)) = 0 Then
             If CompareText(GetText(TypeCombo), "KARCIS JALAN", False) = 0 Then
-                _sqlText = ConcatFour("update ms_transaction_karcis_jalan set is_tambahan = ", NumberToString(ParseNumber(GetText(_totalLabel))), ", rec_by_tambahan= ", NumberToString(ParseNumber(GetText(_amountBox))))
+                _sqlText = ConcatThree(ConcatFour("update ms_transaction_karcis_jalan set is_tambahan = ", NumberToString(ParseNumber(GetText(_totalLabel))), ", rec_by_tambahan= ", NumberToString(ParseNumber(GetText(_amountBox)))), " where no_transaksi = ", NumberToString(ParseNumber(GetText(_totalLabel))))
                 _dataAccess.ExecuteSql(_sqlText)
             End If
-            _sqlText = ConcatTwo("update ms_transaction_tanda_terima_karcis_jalan_detail set total_pendapatan_bongkar_muat =", NumberToString(ParseNumber(GetText(_totalLabel))))
+            _sqlText = ConcatFour("update ms_transaction_tanda_terima_karcis_jalan_detail set total_pendapatan_bongkar_muat =", NumberToString(ParseNumber(GetText(_totalLabel))), " where no_transaksi = ", NumberToString(ParseNumber(GetText(_totalLabel))))
             _dataAccess.ExecuteSql(_sqlText)
         End If
     End Sub
