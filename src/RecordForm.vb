@@ -488,7 +488,7 @@ Public Class RecordForm
         If Trim(FullNameBox.Text) = "" Then MsgBox("Daxil etdiyiniz əlaqə adı qeyd olunmayıb!", MsgBoxStyle.Information) : FullNameBox.Focus() : Exit Sub
 
         If IsDuplicateCode() Then MsgBox("Bu məlumatlar artıq daxil edilib!", MsgBoxStyle.Critical) : CodeBox.Focus() : Exit Sub
-        If LoginNameBox.Text <> LoginPasswordBox.Text Then MsgBox("", MsgBoxStyle.Critical) : LoginNameBox.Focus() : Exit Sub
+        If LoginNameBox.Text = "" Xor LoginPasswordBox.Text = "" Then MsgBox("", MsgBoxStyle.Critical) : LoginNameBox.Focus() : Exit Sub
 
         ' Any editMode other than 1 takes the update path. Save is enabled only by SetNewMode and
         ' SetEditMode, which set editMode to 1 and 0.
