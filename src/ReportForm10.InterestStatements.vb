@@ -61,7 +61,7 @@ Partial Public Class ReportForm10
                     ppn = Format((n * ttl / 100), sDFormat)
                     jmlhr += n
                     ttlpj += ppn
-                    PrintLine(file, Space(3) & "CL." & AppSettings.PadText(CStr(hal) & "/", 7, True) & AppSettings.PadText(Microsoft.VisualBasic.Left(rt, 43), 43, False) & Space(5) & ": " & AppSettings.PadText("", 12, True) & "/" & AppSettings.PadText(sDFormat, 12, True) & "/")
+                    PrintLine(file, Space(3) & "CL." & AppSettings.PadText(CStr(hal) & "/", 7, True) & AppSettings.PadText(Microsoft.VisualBasic.Left(rt, 43), 43, False) & Space(5) & ": " & AppSettings.PadText("", 12, True) & "/" & AppSettings.PadText(Format(Val(GridControl2.Rows(a).Cells("Column15").Value), sDFormat), 12, True) & "/")
                     baris += 1
                     If baris > 65 Then
                         WriteFooterSection(file, h)
