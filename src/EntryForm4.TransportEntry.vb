@@ -316,7 +316,7 @@ Partial Public Class EntryForm4
                     ' value. It is independent of the first posting, so one, both or neither may
                     ' run.
                     If ModeTextBox.Text = "DESCRIPTION_2" AndAlso Val(AmountToTextBox.Text) > 0 Then
-                        InsertHistoryRecord(entryId, CInt(Val(LookUpTwo.EditValue)), CInt(AppSettings.AccountTwo), Val(RegionTextBox.Text), Val(RegionTextBox.Text), "DESCRIPTION_2")
+                        InsertHistoryRecord(entryId, CInt(Val(LookUpTwo.EditValue)), CInt(AppSettings.AccountTwo), Val(AmountToTextBox.Text), Val(AmountToTextBox.Text), "DESCRIPTION_2")
                         _sqlText = "COUNT_QUERY_1" & CStr(AppSettings.EntryId) & "COUNT_QUERY_4" & CStr(_itemCode) & "COUNT_QUERY_5" & AppSettings.TeamCode & "COUNT_QUERY_6"
                         ' The count from the AccountTwo posting goes to _amountCount.
                         _amountCount = CInt(_db.ExecuteScalar(_sqlText))
