@@ -19,9 +19,9 @@ Partial Public Class EntryForm8
 
     Private Sub RecalculateSummary(ByVal sender As System.Object, ByVal e As CancelEventArgs)
         DetailsTextBox7.Text = Format(CDbl(statusBox.Text) * CDbl(CountryTextBox.Text) / 100, "")
-        sourceBox.Text = Format(CDbl(DetailsTextBox7.Text) * CDbl(sourceBox.Text) / 100, "")
-        CityTextBox.Text = Format(CDbl(DetailsTextBox7.Text) * CDbl(CityTextBox.Text) / 100, "")
-        DetailsTextBox3.Text = Format(CDbl(DetailsTextBox7.Text) * CDbl(DetailsTextBox3.Text) / 100, "")
+        sourceBox.Text = Format(CDbl(DetailsTextBox7.Text) * CDbl(DetailsTextBox9.Text) / 100, "")
+        CityTextBox.Text = Format(CDbl(DetailsTextBox7.Text) * CDbl(reference2Box.Text) / 100, "")
+        DetailsTextBox3.Text = Format(CDbl(DetailsTextBox7.Text) * CDbl(ContactTextBox.Text) / 100, "")
         AmountTextBox.Text = Format(CDbl(DetailsTextBox7.Text) + CDbl(sourceBox.Text) + CDbl(CityTextBox.Text) + CDbl(DetailsTextBox3.Text), "")
     End Sub
 
