@@ -136,16 +136,16 @@ Public Class ReportForm23
 
         se.fillds(sq, Ds)
 
-        ' Each row gets two extra queries keyed on its EMP_ID matched against the ID column. These
-        ' queries filter only by ID and status, not by company or by the chosen date range.
+        ' Each row gets two extra queries keyed on its EMP_ID. These queries filter only by
+        ' employee and status, not by company or by the chosen date range.
         For i As Integer = 0 To Ds.Tables(0).Rows.Count - 1
             Dim cou1 As Double = 0
-            sq = "select COUNT(*) cou from AllFULLTABLEDATA where(ATTEND_STATS = 'E01' or ATTEND_STATS = 'E02')  and ID =  '" & Ds.Tables(0).Rows(i).Item("EMP_ID") & "'"
+            sq = "select COUNT(*) cou from AllFULLTABLEDATA where(ATTEND_STATS = 'E01' or ATTEND_STATS = 'E02')  and EMP_ID =  '" & Ds.Tables(0).Rows(i).Item("EMP_ID") & "'"
             ' The count is rounded to a whole number through Format "0", so 3 becomes "3" and then
             ' 3.0.
             cou1 = CDbl(Format(se.gettotal(sq), "0"))
             Dim disc_OA As Double = 0
-            sq = "select SUM(MINUTS_FIRE)disc_OA from AllFULLTABLEDATA where ID = '" & Ds.Tables(0).Rows(i).Item("EMP_ID") & "'"
+            sq = "select SUM(MINUTS_FIRE)disc_OA from AllFULLTABLEDATA where EMP_ID = '" & Ds.Tables(0).Rows(i).Item("EMP_ID") & "'"
             ' The sum of MINUTS_FIRE is rounded to two decimals, so 45.678 becomes "45.68" and
             ' then 45.68.
             disc_OA = CDbl(Format(se.gettotal(sq), "0.00"))

@@ -68,10 +68,10 @@ Public Class GroupGTests
         Exec("INSERT INTO TBL_EMP (EMP_ID, EMP_NAME, COM_ID, Loginname) VALUES (7, N'Ali', 1, N'ali')")
         Exec("INSERT INTO TBL_EMP (EMP_ID, EMP_NAME, COM_ID, Loginname) VALUES (8, N'Omar', 1, N'omar')")
         For Each day In {#4/1/2024#, #4/2/2024#, #4/3/2024#}
-            Exec("INSERT INTO AllFULLTABLEDATA (ID, COM_ID, EMP_ID, EMP_NAME, DATEM, SHIFT_NAME, ATTEND_STATS, MINUTS_FIRE) VALUES (N'7', 1, 7, N'Ali', @p0, N'Morning', @p1, 15)", day, If(day = #4/2/2024#, "E01", "P"))
+            Exec("INSERT INTO AllFULLTABLEDATA (ID, COM_ID, EMP_ID, EMP_NAME, DATEM, SHIFT_NAME, ATTEND_STATS, MINUTS_FIRE) VALUES (@p2, 1, 7, N'Ali', @p0, N'Morning', @p1, 15)", day, If(day = #4/2/2024#, "E01", "P"), CStr(day.Day))
         Next
-        Exec("INSERT INTO AllFULLTABLEDATA (ID, COM_ID, EMP_ID, EMP_NAME, DATEM, ATTEND_STATS, MINUTS_FIRE) VALUES (N'8', 1, 8, N'Omar', @p0, N'E02', 5)", #4/2/2024#)
-        Exec("INSERT INTO AllFULLTABLEDATA (ID, COM_ID, EMP_ID, EMP_NAME, DATEM, ATTEND_STATS, MINUTS_FIRE) VALUES (N'7', 1, 7, N'Ali', @p0, N'P', 0)", #5/1/2024#)
+        Exec("INSERT INTO AllFULLTABLEDATA (ID, COM_ID, EMP_ID, EMP_NAME, DATEM, ATTEND_STATS, MINUTS_FIRE) VALUES (N'5', 1, 8, N'Omar', @p0, N'E02', 5)", #4/2/2024#)
+        Exec("INSERT INTO AllFULLTABLEDATA (ID, COM_ID, EMP_ID, EMP_NAME, DATEM, ATTEND_STATS, MINUTS_FIRE) VALUES (N'4', 1, 7, N'Ali', @p0, N'P', 0)", #5/1/2024#)
         AppSettings.CompanyId = "1"
 
         Dim screen = Open(New ReportForm23)
@@ -81,7 +81,8 @@ Public Class GroupGTests
         screen._btnRun.PerformClick()
 
         Assert.Equal(3, screen._gridView.RowCount)
-        ' Each row counts the employee's E01/E02 days and sums his late minutes over all his rows.
+        ' Each row counts the employee's E01/E02 days and sums his late minutes over all his rows
+        ' (by EMP_ID; ID is the row's own number).
         Assert.Equal(1.0, CDbl(screen._gridView.GetRowCellValue(0, "DEDUCTION")))
         Assert.Equal(45.0, CDbl(screen._gridView.GetRowCellValue(2, "DEDUCTION_H")))
 
