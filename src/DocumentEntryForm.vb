@@ -675,8 +675,14 @@ Public Class DocumentEntryForm
     Public Sub ViewReport(ByVal proofKind As String)
         TheSQL = "select apath from tbbukti where aid = " & CStr(Val(RecordIdLabel.Text)) & " and ajenis = '" & proofKind & "'"
         ' ProcessStartInfo opens the stored path with the program associated with its extension,
-        ' since UseShellExecute defaults to True on .NET Framework.
-        Process.Start(New ProcessStartInfo(CStr(BC.ExecuteScalar(TheSQL))))
+        ' since UseShellExecute defaults to True on .NET Framework. A record with no proof yet has
+        ' no path, and nothing is started.
+        Dim proofPath As String = CStr(BC.ExecuteScalar(TheSQL))
+        If proofPath = "" Then
+            MsgBox("Bukti belum ada", MsgBoxStyle.Information)
+            Exit Sub
+        End If
+        Process.Start(New ProcessStartInfo(proofPath))
     End Sub
 
     Private Sub GridLayoutMenuItem_Click(sender As Object, e As EventArgs) Handles GridLayoutMenuItem.Click

@@ -80,6 +80,8 @@ Public Class GroupBTests
         IO.File.WriteAllText(proof, "receipt")
         AppSettings.ProofFileFolder = folder
         Dim screen = OpenReimburse(10, 6)
+        ' Before a proof is stored, the view-proof button says there is none.
+        Assert.Equal({"Bukti belum ada"}, Answering(DialogResult.OK, Sub() screen.BtCariBukti.PerformClick()))
         ' The user names the file in the open dialog and confirms the message that follows.
         Answering(DialogResult.OK, Sub() ChoosingFile(proof, Sub() screen.BtBrowsBukti.PerformClick()))
         Dim row = Query("SELECT ajenis, apath, anama, aket FROM tbbukti WHERE aid = 10").Rows(0)
