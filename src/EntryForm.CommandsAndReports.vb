@@ -98,8 +98,8 @@ Partial Class EntryForm
             _totalCharges = CDbl(totals.Compute("", ""))
             _totalAdvance = CDbl(totals.Compute("", ""))
         End If
-        ' Expects at least one loaded row. An empty result raises here.
-        slCardBank.EditValue = ds.Tables(0).Rows(0)("")
+        ' With no rows the card bank keeps its previous value.
+        If ds.Tables(0).Rows.Count > 0 Then slCardBank.EditValue = ds.Tables(0).Rows(0)("")
         ' The difference is total amount minus the card-number box: 1500 - Val("200") gives 1300.
         ' A non-numeric box counts as 0.
         _volumeBox.Text = Format(_totalAmount - Val(txtCardNo.Text), "")
