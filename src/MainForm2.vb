@@ -85,7 +85,7 @@ Public Class MainForm2
                      CStr(Val(_keyLabel.Text))})
                 sh.ByOnguery(so)
 
-                so = "delete from stanok_tarif where stanokTarif_id=" & CStr(Val(_gridView.GetFocusedRowCellValue("stanokTarif_id")))
+                so = "delete from stanok_tarif where stanokTarif_id=" & CStr(Val(_gridView.GetFocusedRowCellValue("stanokTarif_id"))) & " and not exists (select 1 from asbob_ruyhatlari a where a.isDeleted='no' and a.stanokTarif_id=stanok_tarif.stanokTarif_id)"
                 sh.ByOnguery(so)
 
                 ' The calling screen reloads only after this form closes, so its list reflects the

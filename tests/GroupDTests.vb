@@ -136,9 +136,9 @@ Public Class GroupDTests
     Public Sub MainForm2ListsAndDeletesTheEquipmentOfTheCaller()
         Exec("DELETE FROM asbob_ruyhatlari; DELETE FROM stanok_tarif; INSERT INTO stanok_tarif (stanok_nomi) VALUES ('T1')")
         Dim tariff = CInt(Query("SELECT stanokTarif_id FROM stanok_tarif").Rows(0)(0))
-        ' The list holds the caller's rows whose flag is the table's row count (2 here).
+        ' The list holds the caller's rows whose flag is the table's row count (3 here).
         Exec("INSERT INTO asbob_ruyhatlari (asbob_nomi, flag, asbob_prise, stanokTarif_id, asbob_idFK, isDeleted) VALUES " &
-            "('Kran', 2, 100, " & tariff & ", 7, 'no'), ('Nasos', 2, 50, 0, 8, 'no')")
+            "('Kran', 3, 100, " & tariff & ", 7, 'no'), ('Nasos', 3, 50, 0, 8, 'no'), ('Tros', 3, 70, " & tariff & ", 9, 'no')")
         AppSettings.FormName_flag = "MaterialFrm"
         My.Forms.AltLabelSet.KeyLabel.Text = "7"
         My.Forms.AltLabelSet.HeaderTextBox.Text = "Vagon 7"
@@ -147,12 +147,20 @@ Public Class GroupDTests
             Assert.Equal("Vagon 7", f._codeTextBox.Text)
             Assert.Equal(1, f._gridView.RowCount)
             Assert.Equal("Kran", f._gridView.GetRowCellValue(0, "asbob_nomi"))
-            ' Delete marks the equipment deleted, removes its tariff and closes the form.
+            ' Delete marks the equipment deleted and closes the form; the tariff stays while Tros uses it.
             f._gridView.FocusedRowHandle = 0
             Answering(DialogResult.Yes, Sub() Raise(f._gridControl.Controls(0), "OnKeyDown", New KeyEventArgs(Keys.Delete)))
-            Assert.Equal({"Kran yes", "Nasos no"}, Query("SELECT asbob_nomi, isDeleted FROM asbob_ruyhatlari ORDER BY asbob_id").Rows.Cast(Of DataRow).Select(Function(r) r(0) & " " & r(1)).ToArray())
-            Assert.Equal(0, Query("SELECT stanokTarif_id FROM stanok_tarif").Rows.Count)
+            Assert.Equal({"Kran yes", "Nasos no", "Tros no"}, Query("SELECT asbob_nomi, isDeleted FROM asbob_ruyhatlari ORDER BY asbob_id").Rows.Cast(Of DataRow).Select(Function(r) r(0) & " " & r(1)).ToArray())
+            Assert.Equal(1, Query("SELECT stanokTarif_id FROM stanok_tarif").Rows.Count)
             Assert.False(f.Visible)
+        End Using
+        ' Deleting the tariff's last equipment removes the tariff.
+        My.Forms.AltLabelSet.KeyLabel.Text = "9"
+        Using f As New MainForm2
+            f.Show()
+            f._gridView.FocusedRowHandle = 0
+            Answering(DialogResult.Yes, Sub() Raise(f._gridControl.Controls(0), "OnKeyDown", New KeyEventArgs(Keys.Delete)))
+            Assert.Equal(0, Query("SELECT stanokTarif_id FROM stanok_tarif").Rows.Count)
         End Using
     End Sub
 
