@@ -117,14 +117,6 @@ ELSE
     UPDATE ct_btxk SET MaTX = @LoaiXe, SoXe = @SoXe, ID_ttx = @LoaiToaThuoc, SoLuong = @SoLuong, ID_TT = @ID_TT, Deleted = @Deleted
     WHERE MaXe = @ID_DK
 GO
--- The customers' vehicles, by code (mask) and branch (mapb), against which a new code is checked.
-CREATE TABLE xe_kh (
-    id int IDENTITY(1,1) PRIMARY KEY,
-    makh nvarchar(50),
-    mask nvarchar(50),
-    mapb int
-)
-GO
 -- The side table of a unit's body type and value. Its name is a setting (AppSettings.TableConfig,
 -- column TenBang, one row per role), not in the code; this is the one the settings name.
 CREATE TABLE ct_btxk_thung (

@@ -380,7 +380,7 @@ Public Class RecordEditForm
     Function IsCodeDuplicate() As Boolean
         If AppSettings.CheckMode = "" Then Return False
         If FlagEdit = 1 Then
-            sdd = CStr(sql.LayGiaTri("select mask from xe_kh where mask='" & Replace(Trim(_codeTextBox.Text), "'", "''") & "' and mapb=" & AppSettings.BranchId))
+            sdd = CStr(sql.LayGiaTri("select MaTX from ct_btxk where MaTX='" & Replace(Trim(_codeTextBox.Text), "'", "''") & "' and ID_TT=" & AppSettings.BranchId))
             If Trim(_codeTextBox.Text) = sdd Then
                 Return True
             End If
@@ -388,7 +388,7 @@ Public Class RecordEditForm
         End If
         ' When editing, the record's own id is excluded, so keeping its current code is not
         ' reported.
-        sdd = CStr(sql.LayGiaTri("select mask from xe_kh where id <> " & Val(_idLabel.Text) & " and mask='" & Replace(Trim(_codeTextBox.Text), "'", "''") & "' and mapb=" & AppSettings.BranchId))
+        sdd = CStr(sql.LayGiaTri("select MaTX from ct_btxk where MaXe <> " & Val(_idLabel.Text) & " and MaTX='" & Replace(Trim(_codeTextBox.Text), "'", "''") & "' and ID_TT=" & AppSettings.BranchId))
         If Trim(_codeTextBox.Text) = sdd Then
             Return True
         End If

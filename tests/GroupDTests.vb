@@ -269,7 +269,7 @@ Public Class GroupDTests
         AppSettings.TableConfig.Tables.Add().Columns.Add("TenBang")
         AppSettings.TableConfig.Tables(0).Rows.Add("ct_btxk_thung")
         FirstRole()
-        Exec("DELETE FROM ct_btxk; DELETE FROM ct_btxk_thung; DELETE FROM ct_dangkybaoduongxe; DELETE FROM xe_kh; DELETE FROM ct_loaitoathuoc; INSERT INTO ct_loaitoathuoc (ct_hangsanxuat) VALUES ('Hino')")
+        Exec("DELETE FROM ct_btxk; DELETE FROM ct_btxk_thung; DELETE FROM ct_dangkybaoduongxe; DELETE FROM ct_loaitoathuoc; INSERT INTO ct_loaitoathuoc (ct_hangsanxuat) VALUES ('Hino')")
     End Sub
 
     <Fact>
@@ -332,15 +332,16 @@ Public Class GroupDTests
     End Sub
 
     <Fact>
-    Public Sub RecordEditFormRefusesACodeAVehicleHas()
+    Public Sub RecordEditFormRefusesACodeTheBranchHas()
         TractorSetUp()
-        Exec("INSERT INTO xe_kh (makh, mask, mapb) VALUES ('K1', 'TX00001', 1)")
+        Exec("INSERT INTO ct_btxk (STT, MaTX, SoXe, ID_TT) VALUES (1, 'TX00001', '51C-1', 1)")
         Using f As New RecordEditForm
             f.Show()
             f._addButton.PerformClick()
+            f._codeTextBox.Text = "TX00001"
             f._nameTextBox.Text = "51C-12345"
             Answering(DialogResult.OK, Sub() f._saveButton.PerformClick())
-            Assert.Equal(0, Query("SELECT MaXe FROM ct_btxk").Rows.Count)
+            Assert.Equal(1, Query("SELECT MaXe FROM ct_btxk").Rows.Count)
         End Using
     End Sub
 
