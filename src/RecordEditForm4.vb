@@ -813,6 +813,7 @@ Public Class RecordEditForm4
         Next
         For i As Integer = 0 To dsImport.Tables(0).Rows.Count - 1
             Dim rowId As Object = dsImport.Tables(0).Rows(i)(0)
+            If Trim(rowId) = "" Then Continue For
             If rowId = 0 Then
                 sq.runProc("", CommandKind.StoredProcedure)
                 sq.addPara("", SqlDataType.int, dsImport.Tables(0).Rows(i)(1), ParamDirection.Input, True)
