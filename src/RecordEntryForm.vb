@@ -612,6 +612,7 @@ Public Class RecordEntryForm
         Next
         For k As Integer = 0 To item.Tables(0).Rows.Count - 1
             Dim flag As Object = item.Tables(0).Rows(k)(0)
+            If Trim(flag) = "" Then Continue For
             If flag = 0 Then
                 db.PrepareCommand("", CommandKind.StoredProcedure)
                 db.AddParameter("", SqlDataType.int, item.Tables(0).Rows(k)(1), ParamDirection.Input, True)
